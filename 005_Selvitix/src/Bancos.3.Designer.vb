@@ -1,0 +1,67 @@
+Partial Class Bancos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtmontobs As System.Windows.Forms.TextBox
+    Friend WithEvents date2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents cmbopera As System.Windows.Forms.ComboBox
+    Friend WithEvents t3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents t2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Lblmoving As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents t1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents t4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtsaldoinicia As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents lblsaldoin As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tleditc As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btncanceladd As System.Windows.Forms.Button
+    Friend WithEvents lblfinal As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblp1 As System.Windows.Forms.Label
+    Friend WithEvents lbla1 As System.Windows.Forms.Label
+    Friend WithEvents lbla2 As System.Windows.Forms.Label
+    Friend WithEvents lblp2 As System.Windows.Forms.Label
+    Friend WithEvents lbla3 As System.Windows.Forms.Label
+    Friend WithEvents lblp3 As System.Windows.Forms.Label
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents ImprmirHistoricoDeCuentasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportarHistoricoDeCuentasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlegreso As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lbltipoOpera As System.Windows.Forms.Label
+    Friend WithEvents TlUpdateCta As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lblmonecheck As System.Windows.Forms.Label
+    Friend WithEvents cmbfrom As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents cmbmoneda As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents lblfulltotalall As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents lblb1 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents lblb2 As System.Windows.Forms.Label
+    Friend WithEvents chkinst4 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkins3 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkins2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents chkins1 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblxy1 As System.Windows.Forms.Label
+    Friend WithEvents lblxy2 As System.Windows.Forms.Label
+    Friend WithEvents lblxy3 As System.Windows.Forms.Label
+    Friend WithEvents pnlfiltro As System.Windows.Forms.Panel
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents datefiltro As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents tlfitro As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class ExpedientImportation
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,66 @@
+Partial Class PagoNew
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblextradatos As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents chkremota As System.Windows.Forms.CheckBox
+    Friend WithEvents lblagente As System.Windows.Forms.Label
+    Friend WithEvents cmbcontrol As System.Windows.Forms.ComboBox
+    Friend WithEvents linksucur As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblidvende As System.Windows.Forms.Label
+    Friend WithEvents lbldespacho As System.Windows.Forms.Label
+    Friend WithEvents lblsiniva As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.timer
+    Friend WithEvents chkguia As System.Windows.Forms.CheckBox
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ArchivoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FacturarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FacturadoManualmenteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuntesi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GuardarPedidoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeleccionarClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IncluirGuiaDeDespachoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VistaPreviaDeFacturaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tladjuntar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RegresarAVentasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbbulto As System.Windows.Forms.ComboBox
+    Friend WithEvents tpl1 As System.Windows.Forms.ToolTip
+    Friend WithEvents cmbvende As System.Windows.Forms.ComboBox
+    Friend WithEvents txtotrosmsg As System.Windows.Forms.TextBox
+    Friend WithEvents cmbtramsporte As System.Windows.Forms.ComboBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents lbltipodevenTa As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lbladjuntar As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents DbPagos As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents BtnDescuento As System.Windows.Forms.Button
+    Friend WithEvents pidcto As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents pirecargo As System.Windows.Forms.PictureBox
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents LblfinalEDIV As System.Windows.Forms.Label
+    Friend WithEvents LblfinalE As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Tbltop As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblcaligtf As System.Windows.Forms.Label
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanel8 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents LblPagadoEDIV As System.Windows.Forms.Label
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents LblFaltaE As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class Plantillado
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class Presupuestos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DevolverToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DevolverTodosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModificarProductoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mc1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents t1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents t2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Txtpedidito As ToolStripTextBox
+    Friend WithEvents tlfind As ToolStripButton
+    Friend WithEvents t3 As ToolStripButton
+    Friend WithEvents t4 As ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents btncancel As ToolStripButton
+    Friend WithEvents btnsave As ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents ToolStripButton12 As ToolStripButton
+    Friend WithEvents ToolStripButton6 As ToolStripDropDownButton
+    Friend WithEvents ImprimirToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents VistaPreliminarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripComboBox1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Tleditprod As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton11 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Btndevol1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Tldcto As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlrecarg As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ArchivoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgregarClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuscarPresupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GuardarPedidoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ActualizarTodosLosPreciosDelPedidoTarjetaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExportarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnviarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SalirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpcionesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuscarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CambiarDeProductosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BuscarClientesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

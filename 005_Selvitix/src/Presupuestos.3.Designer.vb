@@ -1,0 +1,56 @@
+Partial Class Presupuestos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AgregarServicioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuSealsee As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConvertirEnPedidoDeVentaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PredefinirBusquedaPorReferenciaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuselubicacion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExistenciaLocalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Deposito1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Deposito2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Deposito3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Deposito4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Deposito5ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Deposito6ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Deposito7ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Deposito8ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Deposito9ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Deposito10ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MostrarImaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EstiloDePresupuestoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Tipo1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Tipo2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Tipo3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TicketMiniToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EscogerMonedaParaFacturarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnumoneda1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnumoneda2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnumoneda3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnumoneda4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents tmrestado As System.Windows.Forms.Timer
+    Friend WithEvents lblEstado As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents lblvendId As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents lblidcl As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents lblinforma As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents lbldate As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblpresupuestonro As System.Windows.Forms.Label
+    Friend WithEvents TxtRif As System.Windows.Forms.TextBox
+    Friend WithEvents LblSealsOne As System.Windows.Forms.Label
+    Friend WithEvents TxtNombreCliente As System.Windows.Forms.TextBox
+    Friend WithEvents chkagente As System.Windows.Forms.CheckBox
+End Class

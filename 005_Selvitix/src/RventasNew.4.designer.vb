@@ -1,0 +1,55 @@
+Partial Class RventasNew
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SalirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResumenSimplificadoDeTotalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MinimoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EstandarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TodoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DepartamentosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SubDepartamentosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MarcasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbltitle1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CmbCaja As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CmbUsuario As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ClasificaciónToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblOpcione As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TlConsultar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tlmonsel As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents tlmonea As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tlmoneb As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tlmonec As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Lblmoneda As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripDropDownButton3 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PorTipoDeDocumentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FacturasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NotasDeCréditoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NotasDeDébitoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NotasDeEntregaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CobrosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AbonosDeApartadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalidasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PorVendedorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TxtCriterio As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents TlFiltros As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents VentasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AdmnistrativoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TodoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents LblTipoDocs As System.Windows.Forms.Label
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents lblmodea As System.Windows.Forms.ToolStripSplitButton
+End Class

@@ -1,0 +1,53 @@
+Partial Class compraspro
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtdeposito8 As System.Windows.Forms.TextBox
+    Friend WithEvents Label200 As System.Windows.Forms.Label
+    Friend WithEvents txtdeposito5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label201 As System.Windows.Forms.Label
+    Friend WithEvents txtdeposito4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label202 As System.Windows.Forms.Label
+    Friend WithEvents txtexistencia As System.Windows.Forms.TextBox
+    Friend WithEvents Label203 As System.Windows.Forms.Label
+    Friend WithEvents txtdeposito1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtdeposito2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtdeposito3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label206 As System.Windows.Forms.Label
+    Friend WithEvents Label204 As System.Windows.Forms.Label
+    Friend WithEvents tledit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tledititem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlremoveitem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlremoveall As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label208 As System.Windows.Forms.Label
+    Friend WithEvents cmbcriterio As System.Windows.Forms.ComboBox
+    Friend WithEvents tlaplicar As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents AplicarDeInmediatoAlInventarioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AplicarAutomaticamenteAlFinalizarElDíaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Friend WithEvents mnuincluirpeso As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label188 As System.Windows.Forms.Label
+    Friend WithEvents Label189 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label187 As System.Windows.Forms.Label
+    Friend WithEvents Label144 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents txtdesc2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents txtrec As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtdesc3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtdesc1 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Label124 As System.Windows.Forms.Label
+    Friend WithEvents Label207 As System.Windows.Forms.Label
+    Friend WithEvents txtnvinculotne As System.Windows.Forms.TextBox
+    Friend WithEvents txtdateaplica As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label162 As System.Windows.Forms.Label
+End Class

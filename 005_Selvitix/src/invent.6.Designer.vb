@@ -1,0 +1,54 @@
+Partial Class invent
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txt3mas As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cmbiva As System.Windows.Forms.ComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents cmbuni As System.Windows.Forms.ComboBox
+    Friend WithEvents Chkserial As System.Windows.Forms.CheckBox
+    Friend WithEvents txtgarantia As System.Windows.Forms.TextBox
+    Friend WithEvents cmdgarantia As System.Windows.Forms.Button
+    Friend WithEvents OtrosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtagotado As System.Windows.Forms.TextBox
+    Friend WithEvents lblcrearaqui As System.Windows.Forms.Label
+    Friend WithEvents AvanzadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertarImagenDeProductoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VerImagenDeProductoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuscarPorListadoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EntradaDeProToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgregarSerialesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InformeDeCostoDeInventarioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents txtalerta As System.Windows.Forms.TextBox
+    Friend WithEvents ModificarCódigoDeProductoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DescomprometerExistenciasDeEsteCodiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DesaspciarImagenDeProductoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DuplicarImagenDeProductoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents DesbloquearCasillasDePorcentajeDiferencialToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tpl1 As System.Windows.Forms.ToolTip
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents cmbtipoA As System.Windows.Forms.ComboBox
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents button2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdcancel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnrevisar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btninicia As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents txtcostfact As System.Windows.Forms.TextBox
+    Friend WithEvents cmdsalvar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents NuevoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GuardarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
