@@ -926,7 +926,7 @@ namespace TorvaLix
 
     public void Dispose()
     {
-      Finalize();
+      GetType().GetMethod("Finalize", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(this, null);
       GC.SuppressFinalize(this);
     }
   }

@@ -13,21 +13,8 @@ Partial Public Class Facturacion
 
 
 #Region "NotadeEntrega"
-    Private Clinti1,
-             Cii1,
-             Diri1,
-             Tili1,
-             FechaEmite1,
-             FechaVence1,
-             Lahora1,
-             vendedor1,
-             mensajeNuevo1,
-             MonedaSe As System.Text.StringBuilder
-    Private MontoApagar1 As Double,
-             Cond_pago1 As Boolean
-    Private PedNum1 As Integer,
-            EtipoDoc As Short,
-             TipoTicket As Integer
+    Private MontoApagar1 As Double
+    Private PedNum1 As Integer
 
     ''' <summary>
     ''' Handles one PrintPage call. Every page redraws the header, date, terms and customer block,

@@ -7,8 +7,6 @@ Imports Fiscal
 Imports PrtFiscal_DevPrSeInst
 Imports VB = Microsoft.VisualBasic
 Partial Public Class Facturacion
-    Private Det_pago1, Clinti1, Cii1, Diri1, Tili1, FechaEmite1, FechaVence1, vendedor1, Transportes1, CajasBulticos1,
-        NdetallesExtras, mensajeNuevo1 As StringBuilder
 
     ''' <summary>
     ''' Draws the whole slip on one page. Rows of Objtt are printed from ItemsImpresos up to

@@ -14,9 +14,7 @@ Partial Public Class FiscalPrinters_Aeg
 
     Public Declare Function bLeer_Ultimo_Documento Lib "AEG_COM_FISCAL.dll" (ByVal strDocumento As Global.System.Text.StringBuilder, ByVal strSize As Integer) As Boolean
 
-    Public Declare Function bLeer_Respuesta Lib "AEG_COM_FISCAL.dll" (ByVal pstrRtaComando As Global.System.Text.StringBuilder, ByVal strSize As Integer) As Boolean
 
-    Public Declare Function bEnviar_Mensaje Lib "AEG_COM_FISCAL.dll" (ByVal strComandos As String) As Boolean
 
 
 #End Region

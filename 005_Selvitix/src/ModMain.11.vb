@@ -6,7 +6,6 @@ Imports System.IO
 
 Partial Module ModMain
 
-    Friend Const lomasnuevo As String = "http://www.vendor.example/ve/productos/selvitix_/last_modified11.html"
     'Inv Fiscales, Combos, High Pyme
     'LiteSqls en Local Host
 

@@ -23,8 +23,8 @@ Partial Module ModMain
     ''' The first two characters are the role code read by Seguro and ValidarPrivilegios, and the
     ''' rest are the privilege digits.
     ''' </summary>
-    Friend Quien_es As String 'usuario que acceso
-    Friend Quien_esDiarioOper As String
+    Friend Quien_es As String = "" 'usuario que acceso
+    Friend Quien_esDiarioOper As String = ""
     Friend Function Seguro(ByVal CodEA As Short, ByVal edescribe As String) As Boolean
         'autentificar usando Password o Huella 
 

@@ -21,7 +21,6 @@ Partial Module ModMain
     Friend Const dataBback As String = "1.sql"
     Friend Ltrue As Boolean
     Friend LdemoX As Byte
-    Friend UsarBiometricFingerKey As Integer
 
 
     Friend Const Nmayor As String = "1"    'Versión Avanzada, etc.
@@ -49,10 +48,8 @@ Partial Module ModMain
     Friend YoSoy As String = ""
     Friend UsuarioWin As String = ""
     Friend UsuarioEnMemoriaTemporal As String = ""
-    Friend Quien_es As String = ""
     Friend OperadorDiariodeTurno As String = ""
     Friend EstacionDiarioTurno As String = ""
-    Friend Quien_esDiarioOper As String = ""
     Friend TipTon As Boolean = False
     ''' <summary>
     ''' VB array bounds are inclusive, so each of these arrays holds 11 entries, indexes 0 to 10.
@@ -186,7 +183,6 @@ Partial Module ModMain
     Friend DesactivarCTRS As Boolean
     Friend claveendday As Boolean
     Friend claveBeginDay As Boolean
-    Friend WhitoutSafe As Boolean
     Friend yessavepedid As Boolean
     Friend SiNoF4ventas As Boolean
     Friend YesCupon As Boolean
@@ -208,7 +204,6 @@ Partial Module ModMain
     Friend KeyToFactaCredit As Boolean
     Friend VenderSinExiste As Boolean
     Friend SiDctoGlobalSobreDcTOUni As Boolean
-    Friend NoBiometricHere As Boolean
 
     Friend PermitirMenuTactil As Boolean
     Friend HcheckBalB, HcheckBalC As Boolean
@@ -232,7 +227,6 @@ Partial Module ModMain
     Friend CuentasEnDivisasShort As Short
     Friend ApartadosEnDivisasShort As Short
     Friend eDec As Boolean
-    Friend HrespA As Boolean
     Friend LovenDen As Boolean
 
     Friend NFacturaGeneral, NCreditoGeneral As String

@@ -5,7 +5,6 @@ Imports System.Runtime.InteropServices
 ''' (SUCCESS) or an error code, and parsed replies are read afterwards through the Retorno
 ''' properties.
 ''' </summary>
-<ClassInterface(ClassInterfaceType.None)> _
 <ComClass(VmaxComClass.ClassId, VmaxComClass.InterfaceId, VmaxComClass.EventsId)> _
 Public Class VmaxComClass
     ''' <summary>
