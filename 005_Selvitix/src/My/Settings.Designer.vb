@@ -31,6 +31,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        ' The licence server; on this machine, the stand-in in stubs/licencias.
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8095/consola/")> _
+        Public ReadOnly Property ServidorLicencias() As String
+            Get
+                Return CType(Me("ServidorLicencias"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(), _
