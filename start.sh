@@ -1,0 +1,17 @@
+#!/usr/bin/env bash
+# Builds the program, creates its database from the shipped schema and start rows when it is
+# missing, and starts Selvitix.exe under Mono (on Xvfb when no display is set).
+# The database: MariaDB on 127.0.0.1:3306, user root_admin / secret (as .ci/run sets it up).
+set -euo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+dotnet build 005_Selvitix/src/Selvitix.vbproj -nologo -clp:ErrorsOnly
+out=005_Selvitix/src/bin/Debug/net48
+db="mysql -uroot_admin -psecret -h127.0.0.1"
+if ! $db -e "use dordabex_dbase" 2>/dev/null; then
+  $db -e "create database dordabex_dbase character set utf8mb4"
+  $db dordabex_dbase < $out/Database/selvitix.sql
+  $db dordabex_dbase < $out/Database/seed.sql
+fi
+cd $out
+if [ -n "${DISPLAY:-}" ]; then exec mono Selvitix.exe; else exec xvfb-run -a -s "-screen 0 1280x1024x24" mono Selvitix.exe; fi

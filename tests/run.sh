@@ -1,0 +1,11 @@
+#!/usr/bin/env bash
+# Builds the solution and runs the tests under Mono, on a display (Xvfb when none is set).
+# The database tests use the MariaDB on 127.0.0.1:3306 with user root_admin / secret (.ci/run sets it up).
+set -euo pipefail
+cd "$(dirname "$0")/.."
+export MONO_IOMAP=all
+dotnet build Selvitix.sln -nologo -clp:ErrorsOnly
+runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+cd tests/Selvitix.Tests/bin/Debug/net48
+if [ -n "${DISPLAY:-}" ]; then mono "$runner" Selvitix.Tests.dll "$@"
+else xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" Selvitix.Tests.dll "$@"; fi
