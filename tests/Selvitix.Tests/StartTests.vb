@@ -11,8 +11,8 @@ Public Class StartTests
     Private Const Base As String = "selvitix_start_db"
 
     Public Sub New()
-        ' The program ends at the start unless the short date reads dd/MM/yyyy.
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-VE")
+        ' The program ends at the start unless the short date reads dd/MM/yyyy (Mono's es-VE reads d/M/yyyy).
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
         ModMain.Ser_localHost = "localhost"
         ModMain.UserDordaBexRoot = "root_admin"
         ModMain.PassDordaBexRoot = "secret"
