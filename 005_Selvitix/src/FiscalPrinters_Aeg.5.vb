@@ -353,7 +353,7 @@ Partial Public Class FiscalPrinters_Aeg
     ''' and notes, subtotal adjustment, payments, footer, optional barcode, close. Any failure
     ''' cancels the document instead of just closing the port.
     ''' </summary>
-    Friend Function AEG_Legal(det_Pago As String, Obji As Object, MontoApagar As Double, prdes As Double, Tot_Desc As Double, prRec As Double, Tot_Recargo As Double, Cond_pago As Boolean, clinti As String, cii As String, diri As String, tili As String, FechaEmite As String, FechaVence As String, vendedor As String, Transporte As String, CajasBul As String, MontosPagados As Double(), MontosPagadosDet As String(), Mipago1 As Double, mensajeNuevo As String, PedNum As Integer, nota1 As String, nota2 As String, CuponDesc As String, NmontoIGTF As Double) As Boolean
+    Friend Function AEG_Legal(det_Pago As String, Obji As Object, MontoApagar As Double, prdes As Double, Tot_Desc As Double, prRec As Double, Tot_Recargo As Double, Cond_pago As Boolean, clinti As String, cii As String, diri As String, tili As String, FechaEmite As String, FechaVence As String, vendedor As String, Transporte As String, CajasBul As String, MontosPagados As Double(), MontosPagadosDet As String(), Mipago1 As Double, mensajeNuevo As String, PedNum As Integer, Optional nota1 As String = "", Optional nota2 As String = "", Optional CuponDesc As String = "", Optional NmontoIGTF As Double = 0) As Boolean
         'Para Factura
         Dim Cajita As System.Windows.Forms.DataGridView = Obji
         Dim uniT As Double

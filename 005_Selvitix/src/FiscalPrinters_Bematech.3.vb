@@ -25,8 +25,8 @@ Partial Public Class FiscalPrinters_Bematech
                             ByVal Transporte As String, ByVal CajasBul As String,
                             ByVal MontosPagados() As Double, ByVal MontosPagadosDet() As String, ByVal Mipago1 As Double,
                             ByVal mensajeNuevo As String, ByVal PedNum As Integer, _
-                            ByVal nota1 As String, ByVal nota2 As String, ByVal CuponDesc As String,
-                            ByVal NmontoIGTF As Double) As Boolean
+                            Optional ByVal nota1 As String = "", Optional ByVal nota2 As String = "", Optional ByVal CuponDesc As String = "",
+                            Optional ByVal NmontoIGTF As Double = 0) As Boolean
 
         Dim ii, Inc_prods As Integer
         Dim montoItem As Double

@@ -309,8 +309,8 @@ Partial Public Class FiscalPrinters_Bematech
                                         clinti As String, cii As String, diri As String, tili As String, FechaEmite As String,
                                            FechaVence As String, vendedor As String, Transporte As String,
                                             CajasBul As String, MontosPagados As Double(), MontosPagadosDet As String(),
-                                    Mipago1 As Double, mensajeNuevo As String, PedNum As Integer, nota1 As String,
-                                           nota2 As String, CuponDesc As String, NmontoIGTF As Double) As Boolean
+                                    Mipago1 As Double, mensajeNuevo As String, PedNum As Integer, Optional nota1 As String = "",
+                                           Optional nota2 As String = "", Optional CuponDesc As String = "", Optional NmontoIGTF As Double = 0) As Boolean
         ' Prints a sales receipt. Unlike the credit note, the unit price is sent unchanged, with
         ' the line discount as the item discount percent. The global discount and surcharge are
         ' applied at closing, and the footer adds the operator, payment details and a dynamic

@@ -1,4 +1,39 @@
 Partial Public Class FiscalPrinters_Bematech
+#Region "Bematech printer DLL"
+    ' Every function returns 1 when done. String arguments are also buffers that the DLL fills.
+    Public Declare Function Bematech_FI_NumeroComprobanteFiscal Lib "BemaFI32.dll" (ByVal numero As String) As Integer
+    Public Declare Function Bematech_FI_NumeroCupon Lib "BemaFI32.dll" (ByVal numero As String) As Integer
+    Public Declare Function Bematech_FI_NumeroReducciones Lib "BemaFI32.dll" (ByVal numero As String) As Integer
+    Public Declare Function Bematech_FI_NumeroSerie Lib "BemaFI32.dll" (ByVal serial As String) As Integer
+    Public Declare Function Bematech_FI_FechaHoraImpresora Lib "BemaFI32.dll" (ByVal fecha As String, ByVal hora As String) As Integer
+    Public Declare Function Bematech_FI_VersionFirmwareMFD Lib "BemaFI32.dll" (ByVal version As String) As Integer
+    Public Declare Function Bematech_FI_VerificaEstadoImpresora Lib "BemaFI32.dll" (ByRef ack As Integer, ByRef st1 As Integer, ByRef st2 As Integer) As Integer
+    Public Declare Function Bematech_FI_RetornoImpresora Lib "BemaFI32.dll" (ByRef ack As Integer, ByRef st1 As Integer, ByRef st2 As Integer) As Integer
+    Public Declare Function Bematech_FI_MonitoramentoPapel Lib "BemaFI32.dll" (ByVal lineas As String) As Integer
+    Public Declare Function Bematech_FI_AccionaGaveta Lib "BemaFI32.dll" () As Integer
+    Public Declare Function Bematech_FI_ImprimeConfiguracionesImpresora Lib "BemaFI32.dll" () As Integer
+    Public Declare Function Bematech_FI_ImpresionCintaDetalle Lib "BemaFI32.dll" (ByVal tipo As String, ByVal desde As String, ByVal hasta As String, ByVal usuario As String) As Integer
+    Public Declare Function Bematech_FI_LecturaMemoriaFiscalFecha Lib "BemaFI32.dll" (ByVal fecha1 As String, ByVal fecha2 As String) As Integer
+    Public Declare Function Bematech_FI_LecturaMemoriaFiscalReduccion Lib "BemaFI32.dll" (ByVal reduccion1 As String, ByVal reduccion2 As String) As Integer
+    Public Declare Function Bematech_FI_LecturaX Lib "BemaFI32.dll" () As Integer
+    Public Declare Function Bematech_FI_ReduccionZ Lib "BemaFI32.dll" (ByVal fecha As String, ByVal hora As String) As Integer
+    Public Declare Function Bematech_FI_InformeGerencial Lib "BemaFI32.dll" (ByVal texto As String) As Integer
+    Public Declare Function Bematech_FI_CierraInformeGerencial Lib "BemaFI32.dll" () As Integer
+    Public Declare Function Bematech_FI_AbreCupon Lib "BemaFI32.dll" (ByVal rif As String) As Integer
+    Public Declare Function Bematech_FI_AbreComprobanteDeVentaEx Lib "BemaFI32.dll" (ByVal rif As String, ByVal nombre As String, ByVal direccion As String) As Integer
+    Public Declare Function Bematech_FI_AbreNotaDeCredito Lib "BemaFI32.dll" (ByVal nombre As String, ByVal serial As String, ByVal rif As String, ByVal dia As String, ByVal mes As String, ByVal ano As String, ByVal hora As String, ByVal minuto As String, ByVal segundo As String, ByVal numero As String) As Integer
+    Public Declare Function Bematech_FI_VendeArticulo Lib "BemaFI32.dll" (ByVal codigo As String, ByVal descripcion As String, ByVal alicuota As String, ByVal tipoCantidad As String, ByVal cantidad As String, ByVal decimales As Integer, ByVal valorUnitario As String, ByVal tipoDescuento As String, ByVal descuento As String) As Integer
+    Public Declare Function Bematech_FI_ExtenderDescripcionArticulo Lib "BemaFI32.dll" (ByVal descripcion As String) As Integer
+    Public Declare Function Bematech_FI_IniciaCierreCupon Lib "BemaFI32.dll" (ByVal descuentoRecargo As String, ByVal tipo As String, ByVal valor As String) As Integer
+    Public Declare Function Bematech_FI_IniciaCierreCuponIGTF Lib "BemaFI32.dll" (ByVal monto As String) As Integer
+    Public Declare Function Bematech_FI_EfectuaFormaPagoDescripcionForma Lib "BemaFI32.dll" (ByVal forma As String, ByVal valor As String, ByVal descripcion As String) As Integer
+    Public Declare Function Bematech_FI_FinalizarCierreCupon Lib "BemaFI32.dll" (ByVal mensaje As String) As Integer
+    Public Declare Function Bematech_FI_AnulaCupon Lib "BemaFI32.dll" () As Integer
+    Public Declare Function Bematech_FI_CodigoBarrasEAN13MFD Lib "BemaFI32.dll" (ByVal codigo As String) As Integer
+    Public Declare Function Bematech_FI_CodigoBarrasCODE128MFD Lib "BemaFI32.dll" (ByVal codigo As String) As Integer
+    Public Declare Function Bematech_FI_CodigoBarrasITFMFD Lib "BemaFI32.dll" (ByVal codigo As String) As Integer
+#End Region
+
     Public Function BM_Funciones() As Boolean
 
         BM_Fecha()

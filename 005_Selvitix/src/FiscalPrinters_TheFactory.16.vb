@@ -12,9 +12,9 @@ Partial Public Class FiscalPrinters_TheFactory
                                      ByVal vendedor As String, ByVal Transporte As String, ByVal CajasBul As String, _
                                      ByVal MontosPagados() As Double, _
                                      ByVal MontosPagadosDet() As String, ByVal Mipago1 As Double, ByVal mensajeNuevo As String, _
-                                     ByVal PedNum As Integer, ByVal nota1 As String, ByVal nota2 As String, _
-                                     ByVal CuponDesc As String,
-                                     ByVal NmontoIGTF As Double) As Boolean
+                                     ByVal PedNum As Integer, Optional ByVal nota1 As String = "", Optional ByVal nota2 As String = "", _
+                                     Optional ByVal CuponDesc As String = "",
+                                     Optional ByVal NmontoIGTF As Double = 0) As Boolean
         'Facturar (Factura)
         Dim Hecho As Boolean
 

@@ -275,7 +275,7 @@ Partial Public Class FiscalPrinters_TheFactory
     ''' sent once more, zero-quantity rows printed as text, per-item barcodes, and extra footer
     ''' lines.
     ''' </summary>
-    Friend Function Pantum_Legal(det_Pago As String, Obji As Object, MontoApagar As Double, prdes As Double, Tot_Desc As Double, prRec As Double, Tot_Recargo As Double, Cond_pago As Boolean, clinti As String, cii As String, diri As String, tili As String, FechaEmite As String, FechaVence As String, vendedor As String, Transporte As String, CajasBul As String, MontosPagados() As Double, MontosPagadosDet() As String, Mipago1 As Double, mensajeNuevo As String, PedNum As Integer, nota1 As String, nota2 As String, CuponDesc As String, NmontoIGTF As Double) As Boolean
+    Friend Function Pantum_Legal(det_Pago As String, Obji As Object, MontoApagar As Double, prdes As Double, Tot_Desc As Double, prRec As Double, Tot_Recargo As Double, Cond_pago As Boolean, clinti As String, cii As String, diri As String, tili As String, FechaEmite As String, FechaVence As String, vendedor As String, Transporte As String, CajasBul As String, MontosPagados() As Double, MontosPagadosDet() As String, Mipago1 As Double, mensajeNuevo As String, PedNum As Integer, Optional nota1 As String = "", Optional nota2 As String = "", Optional CuponDesc As String = "", Optional NmontoIGTF As Double = 0) As Boolean
         Dim Mipas As DataGridView = CType(Obji, DataGridView)
         Dim vlPrint As Double, vlunitar As Double, VlTipoIva As Char
         Dim vlRecargo As Double, RespuestasP As Boolean

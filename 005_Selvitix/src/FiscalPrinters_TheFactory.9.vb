@@ -358,7 +358,7 @@ Partial Public Class FiscalPrinters_TheFactory
     ''' Same flow as Oki_LegNotaCr, for the "iR"/"iS" header layout. Adds warranty and serial notes
     ''' per item, plus coupon, bar code, dynamic message and exchange-rate notes.
     ''' </summary>
-    Friend Function BIO_280_Legal(det_Pago As String, Obji As Object, MontoApagar As Double, prdes As Double, Tot_Desc As Double, prRec As Double, Tot_Recargo As Double, Cond_pago As Boolean, clinti As String, cii As String, diri As String, tili As String, FechaEmite As String, FechaVence As String, vendedor As String, Transporte As String, CajasBul As String, MontosPagados() As Double, MontosPagadosDet() As String, Mipago1 As Double, mensajeNuevo As String, PedNum As Integer, nota1 As String, nota2 As String, CuponDesc As String) As Boolean
+    Friend Function BIO_280_Legal(det_Pago As String, Obji As Object, MontoApagar As Double, prdes As Double, Tot_Desc As Double, prRec As Double, Tot_Recargo As Double, Cond_pago As Boolean, clinti As String, cii As String, diri As String, tili As String, FechaEmite As String, FechaVence As String, vendedor As String, Transporte As String, CajasBul As String, MontosPagados() As Double, MontosPagadosDet() As String, Mipago1 As Double, mensajeNuevo As String, PedNum As Integer, Optional nota1 As String = "", Optional nota2 As String = "", Optional CuponDesc As String = "") As Boolean
 
         Dim e As DataGridView
         e = Obji
