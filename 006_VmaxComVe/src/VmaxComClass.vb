@@ -1078,7 +1078,7 @@ Public Class VmaxComClass
         Dim lFieldLenght As Integer
         Dim usAnchoEncabezado As Integer
         Dim bBuffer(16) As Byte
-        Dim sTextoSubstituido As String = ""
+        Dim sTextoSubstituido As String = Space(Len(sTexto))
         lFieldLenght = 0
 
         ' This call runs before the Try, so an exception from the native call reaches the COM
@@ -1190,7 +1190,7 @@ Public Class VmaxComClass
         Dim lFieldLenght As Integer
         Dim usAnchoEncabezado As Integer
         Dim bBuffer(16) As Byte
-        Dim sTextoSubstituido As String = ""
+        Dim sTextoSubstituido As String = Space(Len(sTexto))
         lFieldLenght = 0
         ' As in ConfigurarLineasEncabezado, this runs outside the Try, so its exceptions reach the
         ' caller.
@@ -1992,6 +1992,49 @@ Public Class VmaxComClass
         Return lResult
     End Function
 
+
+    ''' <summary>
+    ''' Subtotal ("O1") that also hands the printer the IGTF base, sMonto, as a second field
+    ''' ("000000000150.50"). The reply is read as Subtotal reads it.
+    ''' </summary>
+    Public Function SubtotalT(ByVal sMonto As String) As UInt32
+        Dim lResult As UInt32 = SubtotalT_sinRetorno(sMonto)
+        Dim lFieldLenght As UInt32 = 0
+        Dim bBuffer(19) As Byte
+        pRetornoSubtotal.llSubtotal = 0.0
+        pRetornoSubtotal.uiSubtotal = 0
+        If lResult <> SUCCESS Then Return lResult
+        Try
+            GetResponseField(bBuffer, lFieldLenght, 1)
+            pRetornoSubtotal.llSubtotal = Convert.ToDouble((System.Text.Encoding.ASCII.GetString(bBuffer)).Trim(Chr(0)))
+            If pRetornoSubtotal.llSubtotal <= 4294967295.0 Then pRetornoSubtotal.uiSubtotal = Convert.ToUInt32(pRetornoSubtotal.llSubtotal)
+        Catch ex As Exception
+            lResult = UNKNOWN_ERROR
+        End Try
+        Return lResult
+    End Function
+
+    ''' <summary>
+    ''' Same command as SubtotalT, without reading the subtotal back.
+    ''' </summary>
+    Public Function SubtotalT_sinRetorno(ByVal sMonto As String) As UInt32
+        Dim lResult As UInt32
+        Try
+            NewMessage()
+            AddMessageField("O1", 2)
+            AddFieldSeparator()
+            AddMessageField(sMonto, sMonto.Length)
+            lResult = SendSerialMessage(5000)
+            If lResult <> SUCCESS Then Return lResult
+            Do
+                lResult = GetCommunicationState()
+            Loop While (lResult = PORT_IDLE)
+            lResult = GetLastCommError()
+        Catch ex As Exception
+            lResult = UNKNOWN_ERROR
+        End Try
+        Return lResult
+    End Function
 
     Public Function DescuentoCF(ByVal sDescripcion As String, ByVal sMontoE As String, ByVal sMontoG As String, ByVal sMontoR As String, ByVal sMontoA As String, Optional ByVal sMontoP As String = "") As UInt32
         Dim lResult As UInt32
