@@ -4,7 +4,10 @@
 # The database: MariaDB on 127.0.0.1:3306, user root_admin / secret (as .ci/run sets it up).
 set -euo pipefail
 cd "$(dirname "$0")"
-export MONO_IOMAP=all
+export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD/stubs/lib${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
+# The native stand-ins of the fiscal printers' DLLs (Mono loads lib<name>.so for <name>.dll).
+mkdir -p stubs/lib
+for c in stubs/*/*.c; do gcc -shared -fPIC -o "stubs/lib/lib$(basename "$c" .c).so" "$c"; done
 dotnet build 005_Selvitix/src/Selvitix.vbproj -nologo -clp:ErrorsOnly
 out=005_Selvitix/src/bin/Debug/net48
 db="mysql -uroot_admin -psecret -h127.0.0.1"

@@ -3,7 +3,10 @@
 # The database tests use the MariaDB on 127.0.0.1:3306 with user root_admin / secret (.ci/run sets it up).
 set -euo pipefail
 cd "$(dirname "$0")/.."
-export MONO_IOMAP=all
+export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD/stubs/lib${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
+# The native stand-ins of the fiscal printers' DLLs (Mono loads lib<name>.so for <name>.dll).
+mkdir -p stubs/lib
+for c in stubs/*/*.c; do gcc -shared -fPIC -o "stubs/lib/lib$(basename "$c" .c).so" "$c"; done
 dotnet build Selvitix.sln -nologo -clp:ErrorsOnly
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 cd tests/Selvitix.Tests/bin/Debug/net48
