@@ -1,0 +1,17 @@
+-- Selvitix: the rows a new company's database needs to start, loaded after selvitix.sql.
+-- fijos: the company's parameters at database version 241, holddbname empty (no migration pending).
+INSERT INTO fijos (hdecov, hdbmysqlversion, holddbname, hempresaf, hregistro, hdireccion, htelefono, hcountry, hback2,
+  hfmone1, hndect, hiva1, hiva2, hiva3, hiva4, hinv8)
+VALUES (10, 241, '', 'EMPRESA DEMO C.A.', 'J000000000', 'CARACAS', '0212-0000000', 'Venezuela', 862,
+  'Bs', 2, 16, 8, 31, 9, 1);
+-- otrmoney: the other currencies and their exchange rates.
+INSERT INTO otrmoney (vdecov, vnomb1, vcambioa1, vcambiob1) VALUES (10, 'USD', 1, 1);
+-- dailydat: the business day, open.
+INSERT INTO dailydat (ddecovi, dfecha1, destadodia, dotros) VALUES (10, CURDATE(), 0, '');
+-- correlos: the one row of document counters.
+INSERT INTO correlos (corre1) VALUES (0);
+-- fondocajachica, fondocajachican: the petty cash funds.
+INSERT INTO fondocajachica (vdecovi) VALUES (10);
+INSERT INTO fondocajachican (vdecovi) VALUES (10);
+-- usuarios: the first user, full access (role 25), password 0000 stored as the code stores it.
+INSERT INTO usuarios (user, password, permisos, logsg, logsr) VALUES ('admin', SHA2('0000', 256), REPEAT('1', 200), 25, 25);
