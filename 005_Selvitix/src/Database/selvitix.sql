@@ -124,7 +124,7 @@ CREATE TABLE IF NOT EXISTS correlos (
 CREATE TABLE IF NOT EXISTS costosfijos (
   cmontovalor DOUBLE DEFAULT 0,
   cmoneda INT DEFAULT 0,
-  ccostodescribe DOUBLE DEFAULT 0
+  ccostodescribe VARCHAR(255) DEFAULT ''
 );
 CREATE TABLE IF NOT EXISTS cucontable (
   ccid INT AUTO_INCREMENT PRIMARY KEY,
@@ -729,7 +729,7 @@ CREATE TABLE IF NOT EXISTS lotes (
   lexiste10 DOUBLE DEFAULT 0,
   lpprecio DOUBLE DEFAULT 0,
   lpcosto DOUBLE DEFAULT 0,
-  lpor VARCHAR(255) DEFAULT ''
+  lpor DOUBLE DEFAULT 0
 );
 CREATE TABLE IF NOT EXISTS mlinea (
   llinea VARCHAR(255) DEFAULT '',
@@ -1302,7 +1302,7 @@ CREATE TABLE IF NOT EXISTS usuarios (
   logsr INT DEFAULT 0
 );
 CREATE TABLE IF NOT EXISTS vendedores (
-  vidvende VARCHAR(255) DEFAULT '',
+  vidvende INT DEFAULT 0,
   vnombre VARCHAR(255) DEFAULT ''
 );
 CREATE TABLE IF NOT EXISTS ventas (
