@@ -4,7 +4,10 @@ Imports Selvitix
 
 ' The shared database helpers every screen goes through (Module1 / ModMain): statements, the
 ' refused connection, the day start and the automatic backup. They run on their own database,
-' selvitix_test_db, on the MariaDB at localhost:3306 (user root_admin / secret).
+' selvitix_test_db, on the MariaDB at localhost:3306 (user root_admin / secret). The helpers share one
+' connection and the module's settings, as in the program, so every test class that uses the
+' database joins the collection "BaseDeDatos" and none of them run at the same time.
+<Collection("BaseDeDatos")>
 Public Class DbHelpersTests
     Private Const Base As String = "selvitix_test_db"
 
