@@ -283,8 +283,8 @@ Partial Class Main
     Private Sub mnuRetIvaRecibe_Click(sender As System.Object, e As System.EventArgs) Handles mnuRetIvaRecibe.Click
         Seguro(63, "Retenciones de Impuestos Recibidas")
         If HrespA Then
-            RetenidoIVA.MdiParent = Me
-            RetenidoIVA.Show()
+            retener.MdiParent = Me
+            retener.Show()
         End If
     End Sub
     Private Sub mnuRetIvaEmite_Click(sender As System.Object, e As System.EventArgs) Handles mnuRetIvaEmite.Click

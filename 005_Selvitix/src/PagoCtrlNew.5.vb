@@ -401,14 +401,14 @@ Partial Public Class PagoCtrlNew
                 Dim RespEstado As Short = MsgBox("¿Desea aplicar esta retención de " & IVApais.ToString & " sobre el libro de Ventas?", vbQuestion + vbYesNo, "Registrar Retenciones de " & IVApais.ToString)
                 ' MsgBox returns 6 for Yes.
                 If RespEstado = 6 Then
-                    RetenidoIVA.txtnum.Text = LblNrodoc.Text
+                    retener.txtnum.Text = LblNrodoc.Text
                     ' The retention amount starts at 0 for the user to enter.
-                    RetenidoIVA.txtmonto.Text = 0
+                    retener.txtmonto.Text = 0
                     ' This form is closed before the retention dialog is shown modally, so the two
                     ' are never open together.
                     Me.Close()
                     Me.Dispose()
-                    RetenidoIVA.ShowDialog()
+                    retener.ShowDialog()
                 End If
 
             End If
