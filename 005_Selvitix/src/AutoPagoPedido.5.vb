@@ -143,7 +143,7 @@ Partial Public Class AutoPagoPedido
 
         If Val(lblelcolor.Text) > 0 Then
             Try
-                ColorName = " Color (" & Left(DevColorName(Val(lblelcolor.Text)), 10) & ")"
+                ColorName = " Color (" & Strings.Left(DevColorName(Val(lblelcolor.Text)), 10) & ")"
             Catch ex As Exception
                 ColorName = ""
             End Try
@@ -152,14 +152,14 @@ Partial Public Class AutoPagoPedido
         'DESCRIPCION DEL PRODUCTO O SERVICIO
         Dim descripcionex As String
         ' The description is capped at 200 characters. The colour name alone is capped at 10.
-        descripcionex = Left(lblfind.Text & extracode & TallaName & ColorName, 200)
+        descripcionex = Strings.Left(lblfind.Text & extracode & TallaName & ColorName, 200)
 
         If IsNumeric(lbllitros.Text) = False Then lbllitros.Text = 0
         If IsNumeric(lblgrados.Text) = False Then lblgrados.Text = 0
 
         If AddItemInPedido(Val(lblPedido.Text), Trim(Main.LblFecaja.Text), Cuantos, LblCode.Text.ToUpper,
         descripcionex, PrecioFinal, TotalFinal, LblIvaTipo.Text, lbltipounidad.Text,
-        Left(lblGarantia.Text, 70), Left(lbldepartament.Text, 70), Left(lblsubdep.Text, 70), "", lblextrax.Text, "",
+        Strings.Left(lblGarantia.Text, 70), Strings.Left(lbldepartament.Text, 70), Strings.Left(lblsubdep.Text, 70), "", lblextrax.Text, "",
         PrecioCostoUni, CDS, CPS, Val(LblIdCl.Text), 0, YoSoy, 0,
         Val(lblseriales.Text), xTipo, Trim(lblnlote.Text), Trim(lblfechalote.Text), Val(lblubica.Text),
         Val(lbllatalla.Text), Val(lblelcolor.Text), cmbEmpaque.Text, EmpaqueQty, lblutcode.Text, "", CDbl(lbllitros.Text),

@@ -112,16 +112,16 @@ Partial Public Class Facturacion
         If TipoTicket = 2 Or TipoTicket = 3 Then
             ' Datos de Nota de Crédito.
             If Plt_Opciones(8) = 1 Then
-                ev.Graphics.DrawString(Left("Nota de Crédito # " & textoTit & ModMain.NCreditoGeneral, ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
+                ev.Graphics.DrawString(Strings.Left("Nota de Crédito # " & textoTit & ModMain.NCreditoGeneral, ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
             End If
         ElseIf TipoTicket = 4 Or TipoTicket = 5 Then
             ' Datos de Debito.
             If Plt_Opciones(8) = 1 Then
-                ev.Graphics.DrawString(Left("Nota de Débito # " & textoTit & ModMain.NDebitogeneral, ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
+                ev.Graphics.DrawString(Strings.Left("Nota de Débito # " & textoTit & ModMain.NDebitogeneral, ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
             End If
         Else
             If Plt_Opciones(8) = 1 Then
-                ev.Graphics.DrawString(Left(ModMain.DocSTR.ToString & " " & textoTit & ModMain.NFacturaGeneral, ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
+                ev.Graphics.DrawString(Strings.Left(ModMain.DocSTR.ToString & " " & textoTit & ModMain.NFacturaGeneral, ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
             End If
         End If
 
@@ -140,7 +140,7 @@ Partial Public Class Facturacion
             Cory += Fuente.GetHeight(ev.Graphics)
 
             If Plt_Opciones(8) = 1 Then
-                ev.Graphics.DrawString(Left(textoTit, ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
+                ev.Graphics.DrawString(Strings.Left(textoTit, ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
                 Cory += Fuente.GetHeight(ev.Graphics) + 2
             End If
 
@@ -157,7 +157,7 @@ Partial Public Class Facturacion
         End If
 
         Fuente = New Font(fontFamily, 8.0, FontStyle.Regular)
-        ev.Graphics.DrawString(Left("Fecha: " & FechaEmite1.ToString, ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
+        ev.Graphics.DrawString(Strings.Left("Fecha: " & FechaEmite1.ToString, ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
         Cory += Fuente.GetHeight(ev.Graphics) + 2
 
         If TipoTicket = 2 Or TipoTicket = 3 Then
@@ -173,9 +173,9 @@ Partial Public Class Facturacion
         Else
             ' Cond_pago1 = True prints credit terms with the due date. False prints cash.
             If Cond_pago1 = True Then
-                ev.Graphics.DrawString(Left("  CREDITO - Vence: " & FechaVence1.ToString, ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
+                ev.Graphics.DrawString(Strings.Left("  CREDITO - Vence: " & FechaVence1.ToString, ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
             Else
-                ev.Graphics.DrawString(Left("  CONTADO", ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
+                ev.Graphics.DrawString(Strings.Left("  CONTADO", ANCHOTICKET), Fuente, Brushes.Black, ANCHOMONTO, Cory, sf)
             End If
         End If
 
@@ -186,18 +186,18 @@ Partial Public Class Facturacion
 
         If Clinti1.ToString <> Nothing Then
             Fuente = New Font(fontFamily, 7.0, FontStyle.Bold)
-            ev.Graphics.DrawString(Left(ModMain.ClienteSTR.ToString, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(ModMain.ClienteSTR.ToString, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
             Cory += Fuente.GetHeight(ev.Graphics) + 2
             Fuente = New Font(fontFamily, 8.0, FontStyle.Regular)
-            ev.Graphics.DrawString(Left(Clinti1.ToString.ToUpper, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(Clinti1.ToString.ToUpper, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
             Cory += Fuente.GetHeight(ev.Graphics) + 2
-            ev.Graphics.DrawString(Left(ModMain.IDpais.ToString & " " & Cii1.ToString.ToUpper, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(ModMain.IDpais.ToString & " " & Cii1.ToString.ToUpper, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
             Cory += Fuente.GetHeight(ev.Graphics) + 2
             ' In VB, comparing a String to Nothing with <> is true only for a non-empty string, so
             ' an empty address, phone or client name is skipped.
             If Diri1.ToString <> Nothing Then
                 Fuente = New Font(fontFamily, 7.0, FontStyle.Regular)
-                ev.Graphics.DrawString(Left("DIRECCION: " & Diri1.ToString, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left("DIRECCION: " & Diri1.ToString, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
                 Cory += Fuente.GetHeight(ev.Graphics) + 2
                 ' "DIRECCION: " uses 11 characters, so the first line holds ANCHOTICKET - 11
                 ' characters of the address. At width 40, line one shows characters 1 to 29 and
@@ -210,7 +210,7 @@ Partial Public Class Facturacion
 
             If Tili1.ToString <> Nothing Then
                 Fuente = New Font(fontFamily, 8.0, FontStyle.Regular)
-                ev.Graphics.DrawString(Left(("TELEFONO: " & Tili1.ToString), ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left(("TELEFONO: " & Tili1.ToString), ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
                 Cory += Fuente.GetHeight(ev.Graphics) + 2
             End If
         End If
@@ -235,12 +235,12 @@ Partial Public Class Facturacion
         'VENDEDOR
         Fuente = New Font(fontFamily, 8.0, FontStyle.Regular)
         If vendedor1.ToString <> Nothing And Plt_Opciones(5) = 1 Then
-            ev.Graphics.DrawString(Left(("Vendedor: " & vendedor1.ToString), ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(("Vendedor: " & vendedor1.ToString), ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
             Cory += Fuente.GetHeight(ev.Graphics) + 2
         End If
 
         If ModMain.OperadorDiariodeTurno <> Nothing Then
-            ev.Graphics.DrawString(Left(("Operador: " & ModMain.OperadorDiariodeTurno), ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(("Operador: " & ModMain.OperadorDiariodeTurno), ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
             Cory += Fuente.GetHeight(ev.Graphics) + 2
         End If
 
@@ -296,7 +296,7 @@ Partial Public Class Facturacion
             ' aliq = 26, so the description is padded or cut to 26 characters.
             aliq = ANCHOTICKET - 14
 
-            AliStr = Left(StrPro & Space(aliq), aliq)
+            AliStr = Strings.Left(StrPro & Space(aliq), aliq)
             ev.Graphics.DrawString(AliStr, Fuente, Brushes.Black, 0, Cory)
             strImpu = ""
             ' A row whose column 0 is above zero gets " E" when its tax rate is zero and " G" when
@@ -327,7 +327,7 @@ Partial Public Class Facturacion
 
             If LoteN <> "" Then
                 Cory += Fuente.GetHeight(ev.Graphics)
-                ev.Graphics.DrawString(Left(LoteN, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left(LoteN, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
                 ItemsActuales += 1
             End If
 
@@ -336,7 +336,7 @@ Partial Public Class Facturacion
                     Cory += Fuente.GetHeight(ev.Graphics)
                     ' "00.00" pads the discount to two integer digits. For example, 5 prints as
                     ' "05.00".
-                    ev.Graphics.DrawString(Left("** Descuento ** " & Format(CDbl(Objtt(16, ItemsImpresos).Value), "00.00"), ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Strings.Left("** Descuento ** " & Format(CDbl(Objtt(16, ItemsImpresos).Value), "00.00"), ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
                 End If
             End If
 
@@ -348,7 +348,7 @@ Partial Public Class Facturacion
                     ' A second line prints characters ANCHOTICKET + 1 to 2 × ANCHOTICKET, and the
                     ' rest is cut.
                     Dim Usm As String = "S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  ")
-                    ev.Graphics.DrawString(Left(Usm, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Strings.Left(Usm, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
                     If Usm.Length > ANCHOTICKET + 1 Then
                         Cory += Fuente.GetHeight(ev.Graphics)
                         ev.Graphics.DrawString(Mid(Usm, ANCHOTICKET + 1, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
@@ -386,7 +386,7 @@ Partial Public Class Facturacion
 
             If CuponDesco.ToString <> "" Then
                 ' The coupon text is cut at 90 characters, not at ANCHOTICKET.
-                ev.Graphics.DrawString(Left(CuponDesco.ToString, 90), Fuente, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left(CuponDesco.ToString, 90), Fuente, Brushes.Black, 0, Cory)
                 Cory += Fuente.GetHeight(ev.Graphics)
             End If
             'DESCUENTOS

@@ -111,15 +111,15 @@ Partial Public Class Facturacion
         ' and anything else the invoice heading.
         If TipoTicket = 2 Or TipoTicket = 3 Then
             If Plt_Opciones(8) = 1 Then
-                ev.Graphics.DrawString(Left("Nota de Crédito # " & NumPrefijo & ModMain.NCreditoGeneral, strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
+                ev.Graphics.DrawString(Strings.Left("Nota de Crédito # " & NumPrefijo & ModMain.NCreditoGeneral, strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
             End If
         ElseIf TipoTicket = 4 Or TipoTicket = 5 Then
             If Plt_Opciones(8) = 1 Then
-                ev.Graphics.DrawString(Left("Nota de Débito # " & NumPrefijo & ModMain.NDebitogeneral, strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
+                ev.Graphics.DrawString(Strings.Left("Nota de Débito # " & NumPrefijo & ModMain.NDebitogeneral, strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
             End If
         Else
             If Plt_Opciones(8) = 1 Then
-                ev.Graphics.DrawString(Left(ModMain.DocSTR.ToString & " " & NumPrefijo & ModMain.NFacturaGeneral, strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
+                ev.Graphics.DrawString(Strings.Left(ModMain.DocSTR.ToString & " " & NumPrefijo & ModMain.NFacturaGeneral, strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
             End If
         End If
         ' The space is reserved even when Plt_Opciones(8) hides the number.
@@ -135,7 +135,7 @@ Partial Public Class Facturacion
             Cory += drawFont.GetHeight(ev.Graphics)
 
             If Plt_Opciones(8) = 1 Then
-                ev.Graphics.DrawString(Left(Strcontrolft, strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
+                ev.Graphics.DrawString(Strings.Left(Strcontrolft, strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
                 Cory += drawFont.GetHeight(ev.Graphics) + 2
             End If
 
@@ -153,7 +153,7 @@ Partial Public Class Facturacion
         End If
 
         drawFont = New Font("Arial", 8, FontStyle.Regular)
-        ev.Graphics.DrawString(Left("Fecha: " & FechaEmite1.ToString, strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
+        ev.Graphics.DrawString(Strings.Left("Fecha: " & FechaEmite1.ToString, strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
 
         Cory += drawFont.GetHeight(ev.Graphics) + 2
         If TipoTicket = 2 Or TipoTicket = 3 Then
@@ -167,9 +167,9 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString("  De Fecha " & FechaAfecta1.ToString, drawFont, Brushes.Black, totalSTR, Cory, sf)
         Else
             If Cond_pago1 Then
-                ev.Graphics.DrawString(Left("  CREDITO - Vence: " & FechaVence1.ToString, strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
+                ev.Graphics.DrawString(Strings.Left("  CREDITO - Vence: " & FechaVence1.ToString, strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
             Else
-                ev.Graphics.DrawString(Left("  CONTADO", strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
+                ev.Graphics.DrawString(Strings.Left("  CONTADO", strLength), drawFont, Brushes.Black, totalSTR, Cory, sf)
             End If
         End If
 
@@ -178,20 +178,20 @@ Partial Public Class Facturacion
         ' skips the whole customer block.
         If Clinti1.ToString <> Nothing Then  '  CLIENTE 
             drawFont = New Font("Arial", 7, FontStyle.Bold)
-            ev.Graphics.DrawString(Left(ModMain.ClienteSTR.ToString, strLength), drawFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(ModMain.ClienteSTR.ToString, strLength), drawFont, Brushes.Black, 0, Cory)
             Cory += drawFont.GetHeight(ev.Graphics) + 2
 
             drawFont = New Font("Arial", 8, FontStyle.Regular)
-            ev.Graphics.DrawString(Left(Clinti1.ToString.ToUpper, strLength), drawFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(Clinti1.ToString.ToUpper, strLength), drawFont, Brushes.Black, 0, Cory)
             Cory += drawFont.GetHeight(ev.Graphics) + 2
 
 
-            ev.Graphics.DrawString(Left(ModMain.IDpais.ToString & " " & Cii1.ToString.ToUpper, strLength), drawFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(ModMain.IDpais.ToString & " " & Cii1.ToString.ToUpper, strLength), drawFont, Brushes.Black, 0, Cory)
             Cory += drawFont.GetHeight(ev.Graphics) + 2
 
             If Diri1.ToString <> Nothing Then       '   DIRECCION
                 drawFont = New Font("Arial", 7, FontStyle.Regular)
-                ev.Graphics.DrawString(Left("DIRECCION: " & Diri1.ToString, strLength), drawFont, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left("DIRECCION: " & Diri1.ToString, strLength), drawFont, Brushes.Black, 0, Cory)
                 Cory += drawFont.GetHeight(ev.Graphics) + 2
                 ' The first line holds "DIRECCION: " (11 characters) plus strLength - 11
                 ' characters of the address. The continuation starts at the first character not
@@ -205,7 +205,7 @@ Partial Public Class Facturacion
             End If
             If Tili1.ToString <> Nothing Then
                 drawFont = New Font("Arial", 8, FontStyle.Regular)
-                ev.Graphics.DrawString(Left("TELEFONO: " & Tili1.ToString, strLength), drawFont, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left("TELEFONO: " & Tili1.ToString, strLength), drawFont, Brushes.Black, 0, Cory)
                 Cory += drawFont.GetHeight(ev.Graphics) + 2
             End If
             '   END CLIENTE
@@ -223,7 +223,7 @@ Partial Public Class Facturacion
 
         drawFont = New Font("Arial", 8, FontStyle.Regular) 'DATOS PERSONALES
         If vendedor1.ToString <> Nothing And Plt_Opciones(5) = 1 Then
-            ev.Graphics.DrawString(Left("Vendedor: " & vendedor1.ToString, strLength), drawFont, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Vendedor: " & vendedor1.ToString, strLength), drawFont, Brushes.Black, 0, Cory)
             Cory += drawFont.GetHeight(ev.Graphics) + 2
         End If
         Dim rect_Line As New Rectangle(0, Cory, totalSTR, 5)
@@ -268,7 +268,7 @@ Partial Public Class Facturacion
             ' Leaves 14 characters on the description line for the right-aligned line total. At
             ' strLength 40 the description gets 26 characters, padded with spaces.
             Dim Lantresp = CShort(strLength - 14)
-            Dim Cut_Detrsl As String = Left(Detrslt & Space(Lantresp), Lantresp) 'La descripcion  del objeto
+            Dim Cut_Detrsl As String = Strings.Left(Detrslt & Space(Lantresp), Lantresp) 'La descripcion  del objeto
             ev.Graphics.DrawString(Cut_Detrsl, drawFont, Brushes.Black, 0, Cory)
             '(X)CodigoBarra,Lote,CANTIDAD, "Codigo", "Detalle", "ValorUnitFinal", "total", "tarifaimp", "IVA_Alicuota"  , "Descuento_Total", "Valor_igtf ", "QtyDecimal "
             Dim mPatrao As String = ""
@@ -298,7 +298,7 @@ Partial Public Class Facturacion
 
             If TitLote <> "" Then
                 Cory += drawFont.GetHeight(ev.Graphics)
-                ev.Graphics.DrawString(Left(TitLote, strLength), drawFont, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left(TitLote, strLength), drawFont, Brushes.Black, 0, Cory)
                 ItemsActuales += 1
             End If
             ''Descuentos por items
@@ -308,7 +308,7 @@ Partial Public Class Facturacion
                 ' format shows 5 as "05.00".
                 If Plt_Opciones(50) = 1 And CDbl(Objtt(16, ItemsImpresos).Value) > 0 Then
                     Cory += drawFont.GetHeight(ev.Graphics)
-                    ev.Graphics.DrawString(Left("** Descuento ** " & Format(CDbl(Objtt(16, ItemsImpresos).Value), "00.00"), strLength), drawFont, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Strings.Left("** Descuento ** " & Format(CDbl(Objtt(16, ItemsImpresos).Value), "00.00"), strLength), drawFont, Brushes.Black, 0, Cory)
                 End If
             End If
 
@@ -320,7 +320,7 @@ Partial Public Class Facturacion
                     ' "#" separators in the serial become two spaces. Text beyond 2 × strLength
                     ' characters is not printed.
                     Dim TitSerial As String = "S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  ")
-                    ev.Graphics.DrawString(Left(TitSerial, strLength), drawFont, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Strings.Left(TitSerial, strLength), drawFont, Brushes.Black, 0, Cory)
                     If TitSerial.Length > (strLength + 1) Then
                         Cory += drawFont.GetHeight(ev.Graphics)
                         ev.Graphics.DrawString(Mid(TitSerial, strLength + 1, strLength), drawFont, Brushes.Black, 0, Cory)
@@ -353,7 +353,7 @@ Partial Public Class Facturacion
 
             If CuponDesco.ToString <> "" Then
                 ' The coupon text is cut at 90 characters, not strLength.
-                ev.Graphics.DrawString(Left(CuponDesco.ToString, 90), drawFont, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left(CuponDesco.ToString, 90), drawFont, Brushes.Black, 0, Cory)
                 Cory += drawFont.GetHeight(ev.Graphics)
             End If
 

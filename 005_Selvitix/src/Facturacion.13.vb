@@ -24,7 +24,7 @@ Partial Public Class Facturacion
         CorX = 0
         If Plt_Opciones(3) = 1 Then Cory = TituloFacturaTicket(ev, Cory, CorX, Col, FilaFuente)
         Cory += FilaFuente
-        ev.Graphics.DrawString(Left(mensajeNuevo1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
+        ev.Graphics.DrawString(Strings.Left(mensajeNuevo1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
         If Plt_Opciones(0) = 1 Then
             Cory += FilaFuente
             ev.Graphics.DrawString("  Serie " & NserieLocal.ToString, fuente, Brushes.Black, CorX, Cory)
@@ -32,17 +32,17 @@ Partial Public Class Facturacion
         If TipoTicket = 2 Or TipoTicket = 3 Then
             If Plt_Opciones(8) = 1 Then
                 Cory += FilaFuente
-                ev.Graphics.DrawString(Left("  Nota de Crédito # " & ModMain.NFacturaGeneral, Col), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left("  Nota de Crédito # " & ModMain.NFacturaGeneral, Col), fuente, Brushes.Black, CorX, Cory)
             End If
         ElseIf TipoTicket = 4 Or TipoTicket = 5 Then
             If Plt_Opciones(8) = 1 Then
                 Cory += FilaFuente
-                ev.Graphics.DrawString(Left("  Nota de Débito # " & ModMain.NDebitogeneral, Col), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left("  Nota de Débito # " & ModMain.NDebitogeneral, Col), fuente, Brushes.Black, CorX, Cory)
             End If
         Else
             If Plt_Opciones(8) = 1 Then
                 Cory += FilaFuente
-                ev.Graphics.DrawString(Left("  " & ModMain.DocSTR.ToString & " " & ModMain.NFacturaGeneral, Col), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left("  " & ModMain.DocSTR.ToString & " " & ModMain.NFacturaGeneral, Col), fuente, Brushes.Black, CorX, Cory)
             End If
         End If
         Cory += FilaFuente
@@ -52,7 +52,7 @@ Partial Public Class Facturacion
         If ModMain.UsingDigInvoice = True And ModMain.NControlft <> "" Then
             LaNControl = "    Nro. Control: " & ModMain.NControlft
             If Plt_Opciones(8) = 1 Then
-                ev.Graphics.DrawString(Left(LaNControl, Col), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left(LaNControl, Col), fuente, Brushes.Black, CorX, Cory)
                 Cory += FilaFuente
             End If
         End If
@@ -63,7 +63,7 @@ Partial Public Class Facturacion
             Dim FrmNumAfecta = Format(Val(NumAfecta), StrDup(Plt_Opciones(19), "0"))
             NumAfecta = FrmNumAfecta
         End If
-        ev.Graphics.DrawString(Left("  Fecha: " & FechaEmite1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
+        ev.Graphics.DrawString(Strings.Left("  Fecha: " & FechaEmite1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
         Cory += FilaFuente
         If TipoTicket = 2 Or TipoTicket = 3 Then
             ev.Graphics.DrawString("  Vinculada a la Factura " & NumAfecta, fuente, Brushes.Black, CorX, Cory)
@@ -75,9 +75,9 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString("  De Fecha " & FechaAfecta1.ToString, fuente, Brushes.Black, CorX, Cory)
         Else
             If Cond_pago1 = True Then
-                ev.Graphics.DrawString(Left("  CREDITO - Vence: " & FechaVence1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left("  CREDITO - Vence: " & FechaVence1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
             Else
-                ev.Graphics.DrawString(Left("  CONTADO", Col), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left("  CONTADO", Col), fuente, Brushes.Black, CorX, Cory)
             End If
         End If
         Cory += FilaFuente + 3
@@ -98,7 +98,7 @@ Partial Public Class Facturacion
         If Clinti1.ToString <> Nothing Then
             ev.Graphics.DrawString(ModMain.ClienteSTR.ToString, fuente, Brushes.Black, CorX, Cory)
             Cory += FilaFuente
-            ev.Graphics.DrawString(Left(UCase(Clinti1.ToString), Col), fuente, Brushes.Black, CorX, Cory)
+            ev.Graphics.DrawString(Strings.Left(UCase(Clinti1.ToString), Col), fuente, Brushes.Black, CorX, Cory)
             Cory += FilaFuente
             ev.Graphics.DrawString(ModMain.IDpais.ToString & " " & UCase(Cii1.ToString), fuente, Brushes.Black, CorX, Cory)
             Cory += FilaFuente
@@ -106,7 +106,7 @@ Partial Public Class Facturacion
                 ' "DIRECCION: " takes 11 characters, so the first line holds Col - 11 characters
                 ' of the address. The rest starts at character Col - 10, so with Col 40 the second
                 ' line starts at character 30, and only Col more characters are printed.
-                ev.Graphics.DrawString(Left("DIRECCION: " & Left(Diri1.ToString, Col - 11), Col), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left("DIRECCION: " & Strings.Left(Diri1.ToString, Col - 11), Col), fuente, Brushes.Black, CorX, Cory)
                 Cory += FilaFuente
                 If Len(Diri1.ToString) > Col - 11 Then
                     ev.Graphics.DrawString(Mid(Diri1.ToString, (Col - 10), Col), fuente, Brushes.Black, CorX, Cory)
@@ -114,12 +114,12 @@ Partial Public Class Facturacion
                 End If
             End If
             If Tili1.ToString <> Nothing Then
-                ev.Graphics.DrawString(Left("TELEFONO: " & Tili1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left("TELEFONO: " & Tili1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
                 Cory += FilaFuente
             End If
         End If
         If vendedor1.ToString <> Nothing And Plt_Opciones(5) = 1 Then
-            ev.Graphics.DrawString(Left("Vendedor: " & vendedor1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
+            ev.Graphics.DrawString(Strings.Left("Vendedor: " & vendedor1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
             Cory += FilaFuente
         End If
         ev.Graphics.DrawString(StrDup(Col, "-"), fuente, Brushes.Black, CorX, Cory)
@@ -154,7 +154,7 @@ Partial Public Class Facturacion
                 ' takes 14 characters and the description keeps Col - 14. With Col 40 that leaves
                 ' 26 characters for the description; the " E" or " G" flag is added after the
                 ' price.
-                Mensaje_PrecioEsp = " " & Right(Space(13) & My_Formati(LTmonedaCH(LocalVmoneda1, Objtt(4, ItemsImpresos).Value, MonedaSe.ToString), ModMain.DecTot, 1), 13) & ArrayTex1
+                Mensaje_PrecioEsp = " " & Strings.Right(Space(13) & My_Formati(LTmonedaCH(LocalVmoneda1, Objtt(4, ItemsImpresos).Value, MonedaSe.ToString), ModMain.DecTot, 1), 13) & ArrayTex1
                 Col1 = Col - 14
             End If
             Dim LineAuxStr = ""
@@ -164,14 +164,14 @@ Partial Public Class Facturacion
             ' first line, and its next Col1 characters share the second line with the price. A
             ' short one is padded to Col1 so the price lines up.
             If Mensaje_PrecioEsp = "" Then
-                LineAuxStr = Left(mensaje11, Col1)
+                LineAuxStr = Strings.Left(mensaje11, Col1)
                 If mensaje11.Length > Col1 Then LineaAuxStr2 = Mid(mensaje11, Col1 + 1, Col1)
             Else
                 If mensaje11.Length > Col1 Then
-                    LineAuxStr = Left(mensaje11, Col)
+                    LineAuxStr = Strings.Left(mensaje11, Col)
                     LineaAuxStr2 = Mid(mensaje11 & Space(Col), Col + 1, Col1) & Mensaje_PrecioEsp
                 Else
-                    LineAuxStr = Left(mensaje11 & Space(Col1), Col1) & Mensaje_PrecioEsp
+                    LineAuxStr = Strings.Left(mensaje11 & Space(Col1), Col1) & Mensaje_PrecioEsp
                 End If
             End If
             If LineAuxStr <> "" Then ev.Graphics.DrawString(LineAuxStr, fuente, Brushes.Black, CorX, Cory)
@@ -181,7 +181,7 @@ Partial Public Class Facturacion
             End If
             If Mensajex1 <> "" Then
                 Cory += FilaFuente
-                ev.Graphics.DrawString(Left(Mensajex1, Col), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left(Mensajex1, Col), fuente, Brushes.Black, CorX, Cory)
                 ' ItemsActuales counts only the extra lot lines, not the items.
                 ItemsActuales += 1
             End If
@@ -189,7 +189,7 @@ Partial Public Class Facturacion
                 If Plt_Opciones(50) = 1 And CDbl(Objtt(16, ItemsImpresos).Value) > 0 Then
                     Cory += FilaFuente
                     ' Format "00.00" always shows two integer digits, so 5 prints as "05.00".
-                    ev.Graphics.DrawString(Left("** Descuento ** " & Format(CDbl(Objtt(16, ItemsImpresos).Value), "00.00"), Col), fuente, Brushes.Black, CorX, Cory)
+                    ev.Graphics.DrawString(Strings.Left("** Descuento ** " & Format(CDbl(Objtt(16, ItemsImpresos).Value), "00.00"), Col), fuente, Brushes.Black, CorX, Cory)
                 End If
             End If
             ' Serial numbers are printed only when both serial options are off. The "#" separators
@@ -199,7 +199,7 @@ Partial Public Class Facturacion
                 If Trim(Objtt(10, ItemsImpresos).Value) <> Nothing Then
                     Cory += FilaFuente
                     Dim AuxSerial = "S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  ")
-                    ev.Graphics.DrawString(Left(AuxSerial, Col), fuente, Brushes.Black, CorX, Cory)
+                    ev.Graphics.DrawString(Strings.Left(AuxSerial, Col), fuente, Brushes.Black, CorX, Cory)
                     If AuxSerial.Length > Col + 1 Then
                         Cory += FilaFuente
                         ev.Graphics.DrawString(Mid(AuxSerial, Col + 1, Col), fuente, Brushes.Black, CorX, Cory)
@@ -220,7 +220,7 @@ Partial Public Class Facturacion
                 fuente = New Drawing.Font(Ctat, 8, FontStyle.Regular)
             End If
             If CuponDesco.ToString <> "" Then
-                ev.Graphics.DrawString(Left(CuponDesco.ToString, 90), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left(CuponDesco.ToString, 90), fuente, Brushes.Black, CorX, Cory)
                 Cory += FilaFuente
             End If
             If Plt_Opciones(55) = 1 Then
@@ -231,50 +231,50 @@ Partial Public Class Facturacion
                 ' right-aligned in 20 characters, which adds up to Col. That gives 19 + 1 + 20
                 ' with Col 40, or 9 + 1 + 20 with Col 30. An amount longer than 20 characters
                 ' loses its leftmost characters.
-                Dim Mont = Left("Sub Total " & Space(Col), Col - 21) & " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, montoSub, MonedaSe.ToString), ModMain.DecTot, 1), 20)
+                Dim Mont = Strings.Left("Sub Total " & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, montoSub, MonedaSe.ToString), ModMain.DecTot, 1), 20)
                 ev.Graphics.DrawString(Mont, fuente2, Brushes.Black, CorX, Cory)
                 Cory += FilaFuente
-                Dim Mont2 = Left("Descuentos " & prdes1 & " % " & Space(Col), Col - 21) & " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, Tot_Desc1, MonedaSe.ToString), ModMain.DecTot, 1), 20)
+                Dim Mont2 = Strings.Left("Descuentos " & prdes1 & " % " & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, Tot_Desc1, MonedaSe.ToString), ModMain.DecTot, 1), 20)
                 ev.Graphics.DrawString(Mont2, fuente, Brushes.Black, CorX, Cory)
                 Cory += FilaFuente
-                Dim Mont3 = Left("Recargos " & prRec1 & " % " & Space(Col), Col - 21) & " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, Tot_Recargo1, MonedaSe.ToString), ModMain.DecTot, 1), 20)
+                Dim Mont3 = Strings.Left("Recargos " & prRec1 & " % " & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, Tot_Recargo1, MonedaSe.ToString), ModMain.DecTot, 1), 20)
                 ev.Graphics.DrawString(Mont3, fuente, Brushes.Black, CorX, Cory)
                 Cory += FilaFuente
                 ' The exempt total and each of the three tax rates print only when their base is
                 ' above zero, so rates that are not used leave no empty lines.
                 If Be > 0 Then
-                    Dim Mont22 = Left("TOTAL EXENTO" & Space(Col), Col - 21) & " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, Be, MonedaSe.ToString), ModMain.DecTot, 1), 20)
+                    Dim Mont22 = Strings.Left("TOTAL EXENTO" & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, Be, MonedaSe.ToString), ModMain.DecTot, 1), 20)
                     ev.Graphics.DrawString(Mont22, fuente, Brushes.Black, CorX, Cory)
                     Cory += FilaFuente
                 End If
                 If B1 > 0 Then
-                    Dim Mont22 = Left("BASE IMPONIBLE " & ModMain.Iva1 & " % " & Space(Col), Col - 21) & " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, B1, MonedaSe.ToString), ModMain.DecTot, 1), 20)
+                    Dim Mont22 = Strings.Left("BASE IMPONIBLE " & ModMain.Iva1 & " % " & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, B1, MonedaSe.ToString), ModMain.DecTot, 1), 20)
                     ev.Graphics.DrawString(Mont22, fuente, Brushes.Black, CorX, Cory)
                     Cory += FilaFuente
-                    ev.Graphics.DrawString(Left(ModMain.IVApais.ToString & " " & ModMain.Iva1 & " % " & Space(Col), Col - 21) & " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, I1, MonedaSe.ToString), ModMain.DecTot, 1), 20), fuente, Brushes.Black, CorX, Cory)
+                    ev.Graphics.DrawString(Strings.Left(ModMain.IVApais.ToString & " " & ModMain.Iva1 & " % " & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, I1, MonedaSe.ToString), ModMain.DecTot, 1), 20), fuente, Brushes.Black, CorX, Cory)
                     Cory += FilaFuente
                 End If
                 If B2 > 0 Then
-                    Dim Mont22 = Left("BASE IMPONIBLE " & ModMain.Iva2 & " % " & Space(Col), Col - 21) & " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, B2, MonedaSe.ToString), ModMain.DecTot, 1), 20)
+                    Dim Mont22 = Strings.Left("BASE IMPONIBLE " & ModMain.Iva2 & " % " & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, B2, MonedaSe.ToString), ModMain.DecTot, 1), 20)
                     ev.Graphics.DrawString(Mont22, fuente, Brushes.Black, CorX, Cory)
                     Cory += FilaFuente
-                    ev.Graphics.DrawString(Left(ModMain.IVApais.ToString & " " & ModMain.Iva2 & " % " & Space(Col), Col - 21) & " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, I2, MonedaSe.ToString), ModMain.DecTot, 1), 20), fuente, Brushes.Black, CorX, Cory)
+                    ev.Graphics.DrawString(Strings.Left(ModMain.IVApais.ToString & " " & ModMain.Iva2 & " % " & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, I2, MonedaSe.ToString), ModMain.DecTot, 1), 20), fuente, Brushes.Black, CorX, Cory)
                     Cory += FilaFuente
                 End If
                 If B3 > 0 Then
-                    Dim Mont22 = Left("BASE IMPONIBLE " & ModMain.Iva3 & " % " & Space(Col), Col - 21) & " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, B3, MonedaSe.ToString), ModMain.DecTot, 1), 20)
+                    Dim Mont22 = Strings.Left("BASE IMPONIBLE " & ModMain.Iva3 & " % " & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, B3, MonedaSe.ToString), ModMain.DecTot, 1), 20)
                     ev.Graphics.DrawString(Mont22, fuente, Brushes.Black, CorX, Cory)
                     Cory += FilaFuente
-                    ev.Graphics.DrawString(Left(ModMain.IVApais.ToString & " " & ModMain.Iva3 & " % " & Space(Col), Col - 21) & " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, I3, MonedaSe.ToString), ModMain.DecTot, 1), 20), fuente, Brushes.Black, CorX, Cory)
+                    ev.Graphics.DrawString(Strings.Left(ModMain.IVApais.ToString & " " & ModMain.Iva3 & " % " & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, I3, MonedaSe.ToString), ModMain.DecTot, 1), 20), fuente, Brushes.Black, CorX, Cory)
                     Cory += FilaFuente
                 End If
-                ev.Graphics.DrawString(Left("TOTAL    " & Space(Col), Col - 21) & " " & Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, MontoApagar1, MonedaSe.ToString), ModMain.DecTot, 1), 20), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left("TOTAL    " & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, MontoApagar1, MonedaSe.ToString), ModMain.DecTot, 1), 20), fuente, Brushes.Black, CorX, Cory)
                 Cory += FilaFuente
                 If Plt_Opciones(56) = 1 Then
                     Cory += FilaFuente
                     Dim coletilla2 = ColetillaTasaCambio(MontoApagar1, B1, I1, Be, LocalTaxIGTF)
                     fuente = New Drawing.Font("Arial", 7, FontStyle.Regular)
-                    ev.Graphics.DrawString(Left(coletilla2, Col), fuente, Brushes.Black, CorX, Cory)
+                    ev.Graphics.DrawString(Strings.Left(coletilla2, Col), fuente, Brushes.Black, CorX, Cory)
                     Cory += FilaFuente
                     ' Prints the second Col characters of the exchange-rate note; anything after 2
                     ' x Col characters is not printed.
@@ -282,14 +282,14 @@ Partial Public Class Facturacion
                 End If
                 If Plt_Opciones(2) = 1 Then
                     Cory += FilaFuente
-                    ev.Graphics.DrawString(Left("Son " & MonedaSe.ToString & " " & ModMain.Num2Text(LTmonedaCH(LocalVmoneda1, MontoApagar1, MonedaSe.ToString)), Col), fuente, Brushes.Black, CorX, Cory)
+                    ev.Graphics.DrawString(Strings.Left("Son " & MonedaSe.ToString & " " & ModMain.Num2Text(LTmonedaCH(LocalVmoneda1, MontoApagar1, MonedaSe.ToString)), Col), fuente, Brushes.Black, CorX, Cory)
                 End If
                 If Plt_Opciones(1) = 1 Then
                     'Aumenta el Cory En el Ticket con el Detalle de Efectivo y Cambio
                     If EtipoDoc = 0 Then
                         Cory += FilaFuente
                         ' The payment details are printed only when EtipoDoc is 0.
-                        ev.Graphics.DrawString(Left("Pagado en: " & MontosPagos1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
+                        ev.Graphics.DrawString(Strings.Left("Pagado en: " & MontosPagos1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
                     End If
                 End If
             End If
@@ -299,7 +299,7 @@ Partial Public Class Facturacion
                 ev.Graphics.DrawString(ModMain.FisMsgDynamic.ToString, fuente, Brushes.Black, CorX, Cory)
             End If
             If ModMain.MensajeEnFacturayNotas.ToString <> "" Then
-                ev.Graphics.DrawString(Left(ModMain.MensajeEnFacturayNotas.ToString, Col), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left(ModMain.MensajeEnFacturayNotas.ToString, Col), fuente, Brushes.Black, CorX, Cory)
                 Cory += FilaFuente
                 If ModMain.MensajeEnFacturayNotas.ToString.Length > Col Then
                     Dim BanderaAux = 0
@@ -327,7 +327,7 @@ Partial Public Class Facturacion
             End If
             If Plt_Opciones(2) = 1 And mensajeNuevo1.ToString <> Nothing Then
                 Cory += FilaFuente
-                ev.Graphics.DrawString(Left(mensajeNuevo1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
+                ev.Graphics.DrawString(Strings.Left(mensajeNuevo1.ToString, Col), fuente, Brushes.Black, CorX, Cory)
             End If
             ' Draws the order barcode at 100 x 50 with a 20 point indent. Any exception here only
             ' skips the barcode, so the rest of the receipt still prints.

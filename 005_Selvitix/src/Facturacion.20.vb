@@ -102,13 +102,13 @@ Partial Public Class Facturacion
         ' In Visual Basic a string compared with Nothing is compared as "", so an empty seller
         ' name is skipped.
         If vendedor1.ToString <> Nothing And Plt_Opciones(5) = 1 Then
-            ev.Graphics.DrawString("Vendedor:" & Left(vendedor1.ToString, 25), SF7, Brushes.Black, Plt_Opciones(23), Cory, SF)
+            ev.Graphics.DrawString("Vendedor:" & VB.Left(vendedor1.ToString, 25), SF7, Brushes.Black, Plt_Opciones(23), Cory, SF)
             Cory += SF7.GetHeight(ev.Graphics)
         End If
 
         If Plt_Opciones(7) = 1 Then
             If Transportes1.ToString <> Nothing Then
-                ev.Graphics.DrawString("Transporte: " & Left(Transportes1.ToString, 50), SF7, Brushes.Black,
+                ev.Graphics.DrawString("Transporte: " & VB.Left(Transportes1.ToString, 50), SF7, Brushes.Black,
                                        Plt_Opciones(23), Cory, SF)
             End If
         End If
@@ -179,7 +179,7 @@ Partial Public Class Facturacion
 
             End If
             If Plt_Opciones(27) = 1 And Impresionunitem = True Then _
-                ev.Graphics.DrawString(Left(Objtt(1, ItemsImpresos).Value, 15), SF7, Brushes.Black, Plt_Opciones(34), Cory)
+                ev.Graphics.DrawString(VB.Left(Objtt(1, ItemsImpresos).Value, 15), SF7, Brushes.Black, Plt_Opciones(34), Cory)
             Lote = ""
             If Plt_Opciones(10) = 1 Then
                 If Objtt(18, ItemsImpresos).Value <> "" And Objtt(19, ItemsImpresos).Value <> "" Then
@@ -189,7 +189,7 @@ Partial Public Class Facturacion
             Dim Sdes As String = Objtt(2, ItemsImpresos).Value
             ' Only the exact forms "total" and "TOTAL" are rewritten with an asterisk; mixed case
             ' such as "Total" passes unchanged. The second row below prints the raw text.
-            ev.Graphics.DrawString(Left(Sdes.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), SF7, Brushes.Black, Plt_Opciones(35), Cory)
+            ev.Graphics.DrawString(VB.Left(Sdes.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), SF7, Brushes.Black, Plt_Opciones(35), Cory)
             ' Text wraps to one extra row of Plt_Opciones(42) characters. With 40 and a
             ' 95-character description, characters 1-40 and 41-80 print, and 81-95 are dropped.
             If Sdes.Length > Plt_Opciones(42) Then
@@ -239,7 +239,7 @@ Partial Public Class Facturacion
             End If
             If Lote <> "" Then
                 Cory += SF7.GetHeight(ev.Graphics) + 1
-                ev.Graphics.DrawString(Left(Lote, 90), SF7, Brushes.Black, Plt_Opciones(35), Cory)
+                ev.Graphics.DrawString(VB.Left(Lote, 90), SF7, Brushes.Black, Plt_Opciones(35), Cory)
                 ItemsActuales += 1
             End If
 
@@ -264,7 +264,7 @@ Partial Public Class Facturacion
 
         ' This is outside the last-page block, so the coupon text prints on every page.
         If CuponDesco.ToString <> "" Then
-            ev.Graphics.DrawString(Left(CuponDesco.ToString, 90), SF7, Brushes.Black, Plt_Opciones(35), Cory)
+            ev.Graphics.DrawString(VB.Left(CuponDesco.ToString, 90), SF7, Brushes.Black, Plt_Opciones(35), Cory)
             Cory += SF7.GetHeight(ev.Graphics) + 1
         End If
 

@@ -86,7 +86,7 @@ Partial Public Class Facturacion
             Cory += interlineado
             If Transportes1.ToString <> Nothing Then
                 ev.Graphics.DrawString("Transporte: ", New Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Val(Plt_Opciones(22)), Cory) ' tr
-                ev.Graphics.DrawString(Left(Transportes1.ToString, 50), New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Val(Plt_Opciones(22)) + 130, Cory)
+                ev.Graphics.DrawString(Strings.Left(Transportes1.ToString, 50), New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Val(Plt_Opciones(22)) + 130, Cory)
                 Transportador = True
             End If
         End If
@@ -121,7 +121,7 @@ Partial Public Class Facturacion
                 ev.Graphics.DrawString(Objtt(0, ItemsImpresos).Value & sizeDes, formatocampo, Brushes.Black, Val(Plt_Opciones(33)), Cory, SF) ' 0 cantidad
             End If
 
-            If Plt_Opciones(27) = 1 Then ev.Graphics.DrawString(Left(Objtt(1, ItemsImpresos).Value, 15), formatocampo, Brushes.Black, Val(Plt_Opciones(34)), Cory) ' Serial
+            If Plt_Opciones(27) = 1 Then ev.Graphics.DrawString(Strings.Left(Objtt(1, ItemsImpresos).Value, 15), formatocampo, Brushes.Black, Val(Plt_Opciones(34)), Cory) ' Serial
 
             Dim descLote As String = ""
             ' The lot suffix needs both columns 18 and 19 to be filled.
@@ -131,7 +131,7 @@ Partial Public Class Facturacion
 
             Dim descripcion As String = Objtt(2, ItemsImpresos).Value & descLote
 
-            ev.Graphics.DrawString(Left(descripcion.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), formatocampo, Brushes.Black, Val(Plt_Opciones(35)), Cory) ' Descripcion
+            ev.Graphics.DrawString(Strings.Left(descripcion.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), formatocampo, Brushes.Black, Val(Plt_Opciones(35)), Cory) ' Descripcion
             ' A description longer than Plt_Opciones(42) continues on a second line, which uses up
             ' one more line of the page's capacity. Text past twice that length is not printed.
             If Len(Objtt(2, ItemsImpresos).Value) > Plt_Opciones(42) Then ItemsActuales += 1 : Cory += 15 : ev.Graphics.DrawString(Mid(descripcion, Val(Plt_Opciones(42)) + 1, Plt_Opciones(42)), formatocampo, Brushes.Black, Val(Plt_Opciones(35)), Cory) ' Descripcion

@@ -88,7 +88,7 @@ Partial Public Class Facturacion
             If Transportes1.ToString <> Nothing Then
                 ev.Graphics.DrawString("Transporte: ", New System.Drawing.Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22), Cory)
                 ' The transport name is cut to 50 characters to fit the row.
-                ev.Graphics.DrawString(Left(Transportes1.ToString, 50), New System.Drawing.Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 130, Cory)
+                ev.Graphics.DrawString(Strings.Left(Transportes1.ToString, 50), New System.Drawing.Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 130, Cory)
                 BolEsta = True
             End If
         End If
@@ -144,7 +144,7 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(Objtt.Item(2, ItemsImpresos).Value, nFont, Brushes.Black, Plt_Opciones(33), Cory, sf)
             'Se imprime  Codigo del Producto
             If Plt_Opciones(27) = 1 Then
-                ev.Graphics.DrawString(Left(Objtt.Item(0, ItemsImpresos).Value, 15), nFont, Brushes.Black, Plt_Opciones(34), Cory)
+                ev.Graphics.DrawString(Strings.Left(Objtt.Item(0, ItemsImpresos).Value, 15), nFont, Brushes.Black, Plt_Opciones(34), Cory)
             End If
             Dim deta1 As String = ""
             ' The lot suffix is added only when both column 12 and column 13 are non-blank.
@@ -153,7 +153,7 @@ Partial Public Class Facturacion
             End If
             Dim Prdes As String = Objtt.Item(1, ItemsImpresos).Value & deta1
             'Se impriem Descripcion del Producto
-            ev.Graphics.DrawString(Left(Prdes.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), nFont, Brushes.Black, Plt_Opciones(35), Cory)
+            ev.Graphics.DrawString(Strings.Left(Prdes.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), nFont, Brushes.Black, Plt_Opciones(35), Cory)
 
             ' A description longer than Plt_Opciones(42) uses two slots on the page. For example,
             ' with 40 and a 95-character text, characters 1-40 and 41-80 are printed and 81-95 are

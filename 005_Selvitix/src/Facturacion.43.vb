@@ -65,7 +65,7 @@ Partial Public Class Facturacion
 
                 ' Cory is a class field that this method never resets, so drawing starts wherever
                 ' the previous value left it. Left keeps at most 40 characters of each line.
-                ev.Graphics.DrawString(Left(ArrayLista(i), TamLetra), prnFont, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left(ArrayLista(i), TamLetra), prnFont, Brushes.Black, 0, Cory)
                 Cory += fila 'El orden es importante
 
             Next

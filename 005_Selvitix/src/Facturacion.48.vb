@@ -47,14 +47,14 @@ Partial Public Class Facturacion
         FuenteP = New Font(ff, 9, FontStyle.Bold)
         If Plt_Opciones(8) = 1 Then
             ' Far alignment at x = AnchoEXT makes the text end at the right edge of the slip.
-            ev.Graphics.DrawString(Left(Det_pago1.ToString + " # " & PedNum1, ancho), FuenteP, Brushes.Black, AnchoEXT, Cory, Ali)
+            ev.Graphics.DrawString(Strings.Left(Det_pago1.ToString + " # " & PedNum1, ancho), FuenteP, Brushes.Black, AnchoEXT, Cory, Ali)
 
         End If
         ' The advance is outside the If, so the vertical layout is the same whether or not the
         ' order number is shown.
         Cory += FuenteP.GetHeight(ev.Graphics) + 2
         FuenteP = New Font(ff, 8, FontStyle.Regular)
-        ev.Graphics.DrawString(Left("Fecha: " + FechaEmite1.ToString(), ancho), FuenteP, Brushes.Black, AnchoEXT, Cory, Ali)
+        ev.Graphics.DrawString(Strings.Left("Fecha: " + FechaEmite1.ToString(), ancho), FuenteP, Brushes.Black, AnchoEXT, Cory, Ali)
         Cory += FuenteP.GetHeight(ev.Graphics) + 2
 
         ' In VB a string equals Nothing when it is empty, so an empty customer name also skips the
@@ -62,19 +62,19 @@ Partial Public Class Facturacion
         If Clinti1.ToString <> Nothing Then
             'Interlinea
             FuenteP = New Font(ff, 7, FontStyle.Bold)
-            ev.Graphics.DrawString(Left(ClienteSTR.ToString(), ancho), FuenteP, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(ClienteSTR.ToString(), ancho), FuenteP, Brushes.Black, 0, Cory)
             Cory += FuenteP.GetHeight(ev.Graphics) + 2
             FuenteP = New Font(ff, 8, FontStyle.Regular)
-            ev.Graphics.DrawString(Left(Clinti1.ToString.ToUpper, ancho), FuenteP, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(Clinti1.ToString.ToUpper, ancho), FuenteP, Brushes.Black, 0, Cory)
             Cory += FuenteP.GetHeight(ev.Graphics) + 2
 
-            ev.Graphics.DrawString(Left(IDpais.ToString + " " + Cii1.ToString.ToUpper, ancho), FuenteP, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left(IDpais.ToString + " " + Cii1.ToString.ToUpper, ancho), FuenteP, Brushes.Black, 0, Cory)
             Cory += FuenteP.GetHeight(ev.Graphics) + 2
             If Diri1.ToString <> Nothing Then
 
 
                 FuenteP = New Font(ff, 7, FontStyle.Regular)
-                ev.Graphics.DrawString(Left("DIRECCION: " + Diri1.ToString, ancho), FuenteP, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left("DIRECCION: " + Diri1.ToString, ancho), FuenteP, Brushes.Black, 0, Cory)
                 Cory += FuenteP.GetHeight(ev.Graphics) + 2
 
                 ' The "DIRECCION: " prefix takes 11 characters, so the first line holds ancho - 11
@@ -90,7 +90,7 @@ Partial Public Class Facturacion
 
             If Tili1.ToString <> Nothing Then
                 FuenteP = New Font(ff, 8, FontStyle.Regular)
-                ev.Graphics.DrawString(Left("TELEFONO: " + Tili1.ToString, ancho), FuenteP, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left("TELEFONO: " + Tili1.ToString, ancho), FuenteP, Brushes.Black, 0, Cory)
                 Cory += FuenteP.GetHeight(ev.Graphics) + 2
             End If
         End If
@@ -100,12 +100,12 @@ Partial Public Class Facturacion
 
         ' And evaluates both sides, so vendedor1.ToString runs even when option 5 is off.
         If vendedor1.ToString <> Nothing And Plt_Opciones(5) = 1 Then
-            ev.Graphics.DrawString(Left("Vendedor: " + vendedor1.ToString, ancho), FuenteP, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Vendedor: " + vendedor1.ToString, ancho), FuenteP, Brushes.Black, 0, Cory)
             Cory += FuenteP.GetHeight(ev.Graphics) + 2
         End If
 
         If OperadorDiariodeTurno <> Nothing Then
-            ev.Graphics.DrawString(Left("Operador: " + OperadorDiariodeTurno, ancho), FuenteP, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Strings.Left("Operador: " + OperadorDiariodeTurno, ancho), FuenteP, Brushes.Black, 0, Cory)
             Cory += FuenteP.GetHeight(ev.Graphics) + 2
         End If
         Dim Rec As New Rectangle(0, Cory, AnchoEXT, 5)
@@ -172,7 +172,7 @@ Partial Public Class Facturacion
             ' This leaves 14 characters on the right for the item amount, e.g. 40 - 14 = 26 for
             ' the code and description.
             Dim AnchoCantidad As Int16 = ancho - 14
-            Dim Izq As String = Left(Codigointxt + Space(AnchoCantidad), AnchoCantidad)
+            Dim Izq As String = Strings.Left(Codigointxt + Space(AnchoCantidad), AnchoCantidad)
 
             ev.Graphics.DrawString(Izq, FuenteP, Brushes.Black, 0, Cory) ' Id Producyo
 
@@ -198,7 +198,7 @@ Partial Public Class Facturacion
 
             If NLote <> "" Then
                 Cory += FuenteP.GetHeight(ev.Graphics)
-                ev.Graphics.DrawString(Left(NLote, 90), FuenteP, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left(NLote, 90), FuenteP, Brushes.Black, 0, Cory)
                 ItemsActuales += 1
             End If
             ' IsNumeric is checked first so CDbl never sees a non-numeric discount cell.
@@ -207,7 +207,7 @@ Partial Public Class Facturacion
                 If Plt_Opciones(50) = 1 And CDbl(Objtt(16, ItemsImpresos).Value) > 0 Then
 
 
-                    ev.Graphics.DrawString(Left("** Descuento ** " & Format(CDbl(Objtt(16, ItemsImpresos).Value), "00.00"), ancho), FuenteP, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Strings.Left("** Descuento ** " & Format(CDbl(Objtt(16, ItemsImpresos).Value), "00.00"), ancho), FuenteP, Brushes.Black, 0, Cory)
 
                 End If
 
@@ -239,7 +239,7 @@ Partial Public Class Facturacion
 
             ' The coupon text prints even when option 55 hides the totals.
             If CuponDesco.ToString <> "" Then
-                ev.Graphics.DrawString(Left(CuponDesco.ToString, 90), FuenteP, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Strings.Left(CuponDesco.ToString, 90), FuenteP, Brushes.Black, 0, Cory)
                 Cory += FuenteP.GetHeight(ev.Graphics)
             End If
 

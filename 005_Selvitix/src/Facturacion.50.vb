@@ -43,7 +43,7 @@ Partial Public Class Facturacion
         End If
         If vendedor1.ToString() <> Nothing And Plt_Opciones(5) = 1 Then
             ev.Graphics.DrawString("Vendedor:", New Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 500, Cory)
-            ev.Graphics.DrawString(Left(vendedor1.ToString(), 25), New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 580, Cory)
+            ev.Graphics.DrawString(Strings.Left(vendedor1.ToString(), 25), New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 580, Cory)
         End If
         Cory += EspacioLineas
         ev.Graphics.DrawString("Dirección:", New Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 80, Cory, formatedText)
@@ -67,7 +67,7 @@ Partial Public Class Facturacion
             If okx = False Then Cory += 20
             If Transportes1.ToString <> Nothing Then
                 ev.Graphics.DrawString("Transporte: ", New Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 130, Cory)
-                ev.Graphics.DrawString(Left(Transportes1.ToString(), 50), New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 230, Cory)
+                ev.Graphics.DrawString(Strings.Left(Transportes1.ToString(), 50), New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 230, Cory)
             End If
         End If
         Cory += EspacioLineas
@@ -115,13 +115,13 @@ Partial Public Class Facturacion
                 End If
                 ev.Graphics.DrawString(Objtt(0, ItemsImpresos).Value & serr, New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(33), Cory, formatedText)
             End If
-            If Plt_Opciones(27) = 1 Then ev.Graphics.DrawString(Left(Objtt(1, ItemsImpresos).Value, 15), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(34), Cory)
+            If Plt_Opciones(27) = 1 Then ev.Graphics.DrawString(Strings.Left(Objtt(1, ItemsImpresos).Value, 15), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(34), Cory)
             Dim iii3 As String = ""
             If CStr(Objtt(18, ItemsImpresos).Value) <> "" And CStr(Objtt(19, ItemsImpresos).Value) <> "" Then iii3 = " Lote # " & Objtt(18, ItemsImpresos).Value & "-" & Objtt(19, ItemsImpresos).Value
             Dim iii4 As String = Objtt(2, ItemsImpresos).Value & iii3
             ' Only lowercase "total" and uppercase "TOTAL" get the asterisk. Mixed case such as
             ' "Total" passes unchanged.
-            ev.Graphics.DrawString(Left(iii4.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory) 'descripcion
+            ev.Graphics.DrawString(Strings.Left(iii4.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory) 'descripcion
             ' Only the bare description length decides the second line, not the lot suffix. The
             ' second line carries characters Plt_Opciones(42)+1 onward, at most one more width,
             ' and the rest is dropped. With a width of 40 it prints characters 41 to 80.
@@ -156,7 +156,7 @@ Partial Public Class Facturacion
                 If Trim(Objtt(10, ItemsImpresos).Value) <> Nothing Then
                     Cory += EspacioLineasItems
                     Dim ddts As String = "S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  ")
-                    ev.Graphics.DrawString(Left(ddts, 90), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory) 'serial
+                    ev.Graphics.DrawString(Strings.Left(ddts, 90), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory) 'serial
                     If ddts.Length > 90 Then
                         Cory += EspacioLineasItems
                         ev.Graphics.DrawString(Mid(ddts, 91, 90), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory) 'serial

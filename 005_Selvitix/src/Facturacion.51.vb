@@ -52,13 +52,13 @@ Partial Public Class Facturacion
                 ' uses column 0. The code is padded or cut to 10 characters and the description to
                 ' 18; column 2 is added whole.
                 If dcd = 1 Then
-                    tempx = Left$((Objtt.Item(5, a).Value & Space$(10)), 10)
+                    tempx = Strings.Left((Objtt.Item(5, a).Value & Space$(10)), 10)
                 ElseIf dcd = 2 Then
-                    tempx = Left$((Objtt.Item(6, a).Value & Space$(10)), 10)
+                    tempx = Strings.Left((Objtt.Item(6, a).Value & Space$(10)), 10)
                 Else
-                    tempx = Left$((Objtt.Item(0, a).Value & Space$(10)), 10)
+                    tempx = Strings.Left((Objtt.Item(0, a).Value & Space$(10)), 10)
                 End If
-                Objtt1.Items.Add("*" & tempx & "  " & Left$((Objtt.Item(1, a).Value & Space$(18)), 18) & "  " & Objtt.Item(2, a).Value)
+                Objtt1.Items.Add("*" & tempx & "  " & Strings.Left((Objtt.Item(1, a).Value & Space$(18)), 18) & "  " & Objtt.Item(2, a).Value)
                 Dim serialtemp As New System.Text.StringBuilder
                 Dim Clave_Tablas() As String
                 Dim boo1 As Single

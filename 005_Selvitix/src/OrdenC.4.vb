@@ -219,7 +219,7 @@ Partial Public Class OrdenC
                     ' Apostrophes are stripped and the supplier name is cut to 70 characters
                     ' before storing.
                     MyCommand.Parameters.AddWithValue("@orifprov", Replace(txtrifprov.Text, "'", ""))
-                    MyCommand.Parameters.AddWithValue("@onombreprov", Left(Replace(txtprov.Text, "'", ""), 70))
+                    MyCommand.Parameters.AddWithValue("@onombreprov", Strings.Left(Replace(txtprov.Text, "'", ""), 70))
                     MyCommand.Parameters.AddWithValue("@omoneda", DevMonedaID(cmbtipomenda.Text))
                     MyCommand.Parameters.AddWithValue("@oidlist", Val(lblordennro.Text))
                     MyCommand.ExecuteNonQuery()
@@ -324,7 +324,7 @@ Partial Public Class OrdenC
                 Dim p1(20) As String
                 egt.Length = 0
                 egt.Append(LineInput(1))
-                TypeLineFile = Left(egt.ToString, 1)
+                TypeLineFile = Strings.Left(egt.ToString, 1)
                 If TypeLineFile = "*" Then
                     ' Dropping the "*" prefix and adding "^^" makes p1(10) and p1(11) exist even
                     ' when the line ends at the status field.

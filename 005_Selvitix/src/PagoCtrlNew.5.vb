@@ -140,7 +140,7 @@ Partial Public Class PagoCtrlNew
                                         Clientes.txtrif.Text, Clientes.txtdir.Text, Clientes.txttel.Text, titulosalida) = True Then
                     MsgBox("¡Pago Registrado correctamente!", vbInformation, "Pagos realizados")
                     '-->VOY A GENERAR UN RECIBO TAMBIEN
-                    Dim infojust As String = " Cobro Documento (" & ReferenciaUnica & ") Cliente: " & Clientes.txtrif.Text & "-" & Left(Clientes.txtnombre.Text, 7) & "..."
+                    Dim infojust As String = " Cobro Documento (" & ReferenciaUnica & ") Cliente: " & Clientes.txtrif.Text & "-" & Strings.Left(Clientes.txtnombre.Text, 7) & "..."
                     If chkrecibo.CheckState = Windows.Forms.CheckState.Checked Then
                         Dim TasadeCambio As Double = LocalTasaCambio
                         Dim Deudapago As Double = 0

@@ -16,138 +16,138 @@ Partial Public Class RetencionesISLR
         TxtPorcent.Text = ""
         ' Only the first branch that matches runs. Each code appears once, so branch order has no
         ' effect, but a new code must not repeat one already listed.
-        If Left(acode, 3) = "001" Then
+        If Strings.Left(acode, 3) = "001" Then
             ' Code 001 is the only one where the user types the rate. The field stays blank until
             ' they do.
             TxtPorcent.ReadOnly = False
             TxtPorcent.Text = ""
-        ElseIf Left(acode, 3) = "002" Then
+        ElseIf Strings.Left(acode, 3) = "002" Then
 
             ' An integer assigned to Text is converted implicitly, so 3 becomes "3".
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "006" Then
+        ElseIf Strings.Left(acode, 3) = "006" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "010" Then
+        ElseIf Strings.Left(acode, 3) = "010" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "012" Then
+        ElseIf Strings.Left(acode, 3) = "012" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "014" Then
+        ElseIf Strings.Left(acode, 3) = "014" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "018" Then
+        ElseIf Strings.Left(acode, 3) = "018" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "025" Then
+        ElseIf Strings.Left(acode, 3) = "025" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "041" Then
+        ElseIf Strings.Left(acode, 3) = "041" Then
 
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "045" Then
+        ElseIf Strings.Left(acode, 3) = "045" Then
 
             TxtPorcent.Text = 16
-        ElseIf Left(acode, 3) = "049" Then
+        ElseIf Strings.Left(acode, 3) = "049" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "053" Then
+        ElseIf Strings.Left(acode, 3) = "053" Then
 
             TxtPorcent.Text = 1
-        ElseIf Left(acode, 3) = "057" Then
+        ElseIf Strings.Left(acode, 3) = "057" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "061" Then
+        ElseIf Strings.Left(acode, 3) = "061" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "065" Then
+        ElseIf Strings.Left(acode, 3) = "065" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "069" Then
+        ElseIf Strings.Left(acode, 3) = "069" Then
 
             TxtPorcent.Text = 1
-        ElseIf Left(acode, 3) = "071" Then
+        ElseIf Strings.Left(acode, 3) = "071" Then
 
             TxtPorcent.Text = 1
-        ElseIf Left(acode, 3) = "073" Then
+        ElseIf Strings.Left(acode, 3) = "073" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "075" Then
+        ElseIf Strings.Left(acode, 3) = "075" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "077" Then
+        ElseIf Strings.Left(acode, 3) = "077" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "079" Then
+        ElseIf Strings.Left(acode, 3) = "079" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "083" Then
+        ElseIf Strings.Left(acode, 3) = "083" Then
 
             TxtPorcent.Text = 3
 
-        ElseIf Left(acode, 3) = "004" Then
+        ElseIf Strings.Left(acode, 3) = "004" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "008" Then
+        ElseIf Strings.Left(acode, 3) = "008" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "016" Then
+        ElseIf Strings.Left(acode, 3) = "016" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "020" Then
+        ElseIf Strings.Left(acode, 3) = "020" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "027" Then
+        ElseIf Strings.Left(acode, 3) = "027" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "043" Then
+        ElseIf Strings.Left(acode, 3) = "043" Then
 
             TxtPorcent.Text = 34
 
-        ElseIf Left(acode, 3) = "047" Then
+        ElseIf Strings.Left(acode, 3) = "047" Then
 
             TxtPorcent.Text = 16
-        ElseIf Left(acode, 3) = "051" Then
+        ElseIf Strings.Left(acode, 3) = "051" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "055" Then
+        ElseIf Strings.Left(acode, 3) = "055" Then
 
             TxtPorcent.Text = 2
-        ElseIf Left(acode, 3) = "059" Then
+        ElseIf Strings.Left(acode, 3) = "059" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "063" Then
+        ElseIf Strings.Left(acode, 3) = "063" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "067" Then
+        ElseIf Strings.Left(acode, 3) = "067" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "070" Then
+        ElseIf Strings.Left(acode, 3) = "070" Then
 
             TxtPorcent.Text = 1
-        ElseIf Left(acode, 3) = "072" Then
+        ElseIf Strings.Left(acode, 3) = "072" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "074" Then
+        ElseIf Strings.Left(acode, 3) = "074" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "076" Then
+        ElseIf Strings.Left(acode, 3) = "076" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "078" Then
+        ElseIf Strings.Left(acode, 3) = "078" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "081" Then
+        ElseIf Strings.Left(acode, 3) = "081" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "084" Then
+        ElseIf Strings.Left(acode, 3) = "084" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "086" Then
+        ElseIf Strings.Left(acode, 3) = "086" Then
 
             TxtPorcent.Text = 3
-        ElseIf Left(acode, 3) = "005" Then
+        ElseIf Strings.Left(acode, 3) = "005" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Tiered rate by the total in tax units: up to 2000 gives 15, above 2000 up to
@@ -160,7 +160,7 @@ Partial Public Class RetencionesISLR
             ElseIf CDbl(Me.lbltotaluni.Text) > 3000 Then
                 TxtPorcent.Text = 34
             End If
-        ElseIf Left(acode, 3) = "009" Then
+        ElseIf Strings.Left(acode, 3) = "009" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Same 2000/3000 tiers as code 005. A threshold change must be repeated in every
@@ -172,13 +172,13 @@ Partial Public Class RetencionesISLR
                 TxtPorcent.Text = 34
             End If
 
-        ElseIf Left(acode, 3) = "017" Then
+        ElseIf Strings.Left(acode, 3) = "017" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "021" Then
+        ElseIf Strings.Left(acode, 3) = "021" Then
 
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "023" Then
+        ElseIf Strings.Left(acode, 3) = "023" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Same tiers as code 005.
@@ -188,13 +188,13 @@ Partial Public Class RetencionesISLR
             ElseIf CDbl(Me.lbltotaluni.Text) > 3000 Then
                 TxtPorcent.Text = 34
             End If
-        ElseIf Left(acode, 3) = "024" Then
+        ElseIf Strings.Left(acode, 3) = "024" Then
 
             ' The only fractional rate. Converting a Double to text uses the current culture, so
             ' the field may read "4,95" where the comma is the decimal separator.
             TxtPorcent.Text = 4.95
 
-        ElseIf Left(acode, 3) = "028" Then
+        ElseIf Strings.Left(acode, 3) = "028" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Same tiers as code 005.
@@ -204,7 +204,7 @@ Partial Public Class RetencionesISLR
             ElseIf CDbl(Me.lbltotaluni.Text) > 3000 Then
                 TxtPorcent.Text = 34
             End If
-        ElseIf Left(acode, 3) = "029" Then
+        ElseIf Strings.Left(acode, 3) = "029" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Same tiers as code 005.
@@ -214,7 +214,7 @@ Partial Public Class RetencionesISLR
             ElseIf CDbl(Me.lbltotaluni.Text) > 3000 Then
                 TxtPorcent.Text = 34
             End If
-        ElseIf Left(acode, 3) = "031" Then
+        ElseIf Strings.Left(acode, 3) = "031" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Same tiers as code 005.
@@ -224,7 +224,7 @@ Partial Public Class RetencionesISLR
             ElseIf CDbl(Me.lbltotaluni.Text) > 3000 Then
                 TxtPorcent.Text = 34
             End If
-        ElseIf Left(acode, 3) = "033" Then
+        ElseIf Strings.Left(acode, 3) = "033" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Same tiers as code 005.
@@ -234,7 +234,7 @@ Partial Public Class RetencionesISLR
             ElseIf CDbl(Me.lbltotaluni.Text) > 3000 Then
                 TxtPorcent.Text = 34
             End If
-        ElseIf Left(acode, 3) = "035" Then
+        ElseIf Strings.Left(acode, 3) = "035" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Same tiers as code 005.
@@ -244,7 +244,7 @@ Partial Public Class RetencionesISLR
             ElseIf CDbl(Me.lbltotaluni.Text) > 3000 Then
                 TxtPorcent.Text = 34
             End If
-        ElseIf Left(acode, 3) = "037" Then
+        ElseIf Strings.Left(acode, 3) = "037" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Same tiers as code 005.
@@ -254,7 +254,7 @@ Partial Public Class RetencionesISLR
             ElseIf CDbl(Me.lbltotaluni.Text) > 3000 Then
                 TxtPorcent.Text = 34
             End If
-        ElseIf Left(acode, 3) = "039" Then
+        ElseIf Strings.Left(acode, 3) = "039" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Same tiers as code 005.
@@ -264,15 +264,15 @@ Partial Public Class RetencionesISLR
             ElseIf CDbl(Me.lbltotaluni.Text) > 3000 Then
                 TxtPorcent.Text = 34
             End If
-        ElseIf Left(acode, 3) = "040" Then
+        ElseIf Strings.Left(acode, 3) = "040" Then
             TxtPorcent.Text = 10
-        ElseIf Left(acode, 3) = "044" Then
+        ElseIf Strings.Left(acode, 3) = "044" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "048" Then
+        ElseIf Strings.Left(acode, 3) = "048" Then
             TxtPorcent.Text = 16
-        ElseIf Left(acode, 3) = "052" Then
+        ElseIf Strings.Left(acode, 3) = "052" Then
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "056" Then
+        ElseIf Strings.Left(acode, 3) = "056" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Same tiers as code 005.
@@ -282,7 +282,7 @@ Partial Public Class RetencionesISLR
             ElseIf CDbl(Me.lbltotaluni.Text) > 3000 Then
                 TxtPorcent.Text = 34
             End If
-        ElseIf Left(acode, 3) = "060" Then
+        ElseIf Strings.Left(acode, 3) = "060" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Same tiers as code 005.
@@ -292,32 +292,32 @@ Partial Public Class RetencionesISLR
             ElseIf CDbl(Me.lbltotaluni.Text) > 3000 Then
                 TxtPorcent.Text = 34
             End If
-        ElseIf Left(acode, 3) = "064" Then
+        ElseIf Strings.Left(acode, 3) = "064" Then
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "068" Then
+        ElseIf Strings.Left(acode, 3) = "068" Then
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "082" Then
+        ElseIf Strings.Left(acode, 3) = "082" Then
             TxtPorcent.Text = 5
-        ElseIf Left(acode, 3) = "085" Then
+        ElseIf Strings.Left(acode, 3) = "085" Then
             TxtPorcent.Text = 5
 
-        ElseIf Left(acode, 3) = "003" Then
+        ElseIf Strings.Left(acode, 3) = "003" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "007" Then
+        ElseIf Strings.Left(acode, 3) = "007" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "011" Then
+        ElseIf Strings.Left(acode, 3) = "011" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "013" Then
+        ElseIf Strings.Left(acode, 3) = "013" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "015" Then
+        ElseIf Strings.Left(acode, 3) = "015" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "019" Then
+        ElseIf Strings.Left(acode, 3) = "019" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "022" Then
+        ElseIf Strings.Left(acode, 3) = "022" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "026" Then
+        ElseIf Strings.Left(acode, 3) = "026" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "030" Then
+        ElseIf Strings.Left(acode, 3) = "030" Then
             'construccion
             If CDbl(Me.lbltotaluni.Text) <= 2000 Then
                 ' Same tiers as code 005.
@@ -327,29 +327,29 @@ Partial Public Class RetencionesISLR
             ElseIf CDbl(Me.lbltotaluni.Text) > 3000 Then
                 TxtPorcent.Text = 34
             End If
-        ElseIf Left(acode, 3) = "032" Then
+        ElseIf Strings.Left(acode, 3) = "032" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "034" Then
+        ElseIf Strings.Left(acode, 3) = "034" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "036" Then
+        ElseIf Strings.Left(acode, 3) = "036" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "038" Then
+        ElseIf Strings.Left(acode, 3) = "038" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "042" Then
+        ElseIf Strings.Left(acode, 3) = "042" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "046" Then
+        ElseIf Strings.Left(acode, 3) = "046" Then
             TxtPorcent.Text = 16
-        ElseIf Left(acode, 3) = "050" Then
+        ElseIf Strings.Left(acode, 3) = "050" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "054" Then
+        ElseIf Strings.Left(acode, 3) = "054" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "058" Then
+        ElseIf Strings.Left(acode, 3) = "058" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "062" Then
+        ElseIf Strings.Left(acode, 3) = "062" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "066" Then
+        ElseIf Strings.Left(acode, 3) = "066" Then
             TxtPorcent.Text = 34
-        ElseIf Left(acode, 3) = "080" Then
+        ElseIf Strings.Left(acode, 3) = "080" Then
             TxtPorcent.Text = 34
         End If
         ' Runs for every code, including unmatched ones and code 001, where the percentage is

@@ -36,7 +36,7 @@ Partial Public Class compraspro
                                                                       CDbl(DbProductos.Item(52, recorrido).Value),
                                                                       CDbl(DbProductos.Item(53, recorrido).Value),
                                                                       CDbl(DbProductos.Item(54, recorrido).Value),
-                                                                      "Anular Compra a: " & Left(txtprov.Text, 30), txtnumfac.Text, 1, 0) Then
+                                                                      "Anular Compra a: " & Strings.Left(txtprov.Text, 30), txtnumfac.Text, 1, 0) Then
 
                             'Las compras de lotes se quitan y si los lotes estan establecidos en la compra se remueven tambien.
                             If DbProductos.Item(37, recorrido).Value <> "" And DbProductos.Item(38, recorrido).Value <> "" Then
@@ -49,7 +49,7 @@ Partial Public Class compraspro
                             End If
                             ' The quantity reported is column 1 times column 35, e.g. 3 and 12
                             ' give 36.
-                            InformaAlModificarInventario(Main.LblFecaja.Text, 2, DbProductos.Item(2, recorrido).Value, DbProductos.Item(3, recorrido).Value, CDbl(DbProductos.Item(1, recorrido).Value) * CDbl(DbProductos.Item(35, recorrido).Value), CDbl(DbProductos.Item(10, recorrido).Value), DbProductos.Item(6, recorrido).Value, Main.LblFecaja.Text, PrepararFormatoTimeFree(Main.lblhora.Text), "Anulación de Compra # " & txtnumfac.Text & " " & Left(txtprov.Text, 20), UsuarioEnMemoriaTemporal, YoSoy, False, CShort(DevMonedaID(DbProductos.Item(20, recorrido).Value)))
+                            InformaAlModificarInventario(Main.LblFecaja.Text, 2, DbProductos.Item(2, recorrido).Value, DbProductos.Item(3, recorrido).Value, CDbl(DbProductos.Item(1, recorrido).Value) * CDbl(DbProductos.Item(35, recorrido).Value), CDbl(DbProductos.Item(10, recorrido).Value), DbProductos.Item(6, recorrido).Value, Main.LblFecaja.Text, PrepararFormatoTimeFree(Main.lblhora.Text), "Anulación de Compra # " & txtnumfac.Text & " " & Strings.Left(txtprov.Text, 20), UsuarioEnMemoriaTemporal, YoSoy, False, CShort(DevMonedaID(DbProductos.Item(20, recorrido).Value)))
                             DbProductos.Item(57, recorrido).Value = "OK"
                         Else
                             ' A failed row does not stop the loop; the rows after it are still
@@ -77,7 +77,7 @@ Partial Public Class compraspro
                                                                       CDbl(DbProductos.Item(52, recorrido).Value),
                                                                       CDbl(DbProductos.Item(53, recorrido).Value),
                                                                       CDbl(DbProductos.Item(54, recorrido).Value),
-                                                                      "Anular Nota de Credito Anterior: " & Left(txtprov.Text, 30), txtnumfac.Text, 0, CInt(Val(lblcompran.Text))) Then
+                                                                      "Anular Nota de Credito Anterior: " & Strings.Left(txtprov.Text, 30), txtnumfac.Text, 0, CInt(Val(lblcompran.Text))) Then
 
                             'Las Notas de Credito de lotes se quitan y si los lotes estan establecidos en la compra se remueven tambien.
                             If DbProductos.Item(37, recorrido).Value <> "" And DbProductos.Item(38, recorrido).Value <> "" Then
@@ -87,7 +87,7 @@ Partial Public Class compraspro
                                                              CDbl(DbProductos.Item(28, recorrido).Value), CDbl(DbProductos.Item(29, recorrido).Value), CDbl(DbProductos.Item(30, recorrido).Value), CDbl(DbProductos.Item(31, recorrido).Value),
                                                              CDbl(DbProductos.Item(48, recorrido).Value), CDbl(DbProductos.Item(49, recorrido).Value), CDbl(DbProductos.Item(50, recorrido).Value), CDbl(DbProductos.Item(51, recorrido).Value), CDbl(DbProductos.Item(52, recorrido).Value), CDbl(DbProductos.Item(53, recorrido).Value), CDbl(DbProductos.Item(54, recorrido).Value))
                             End If
-                            InformaAlModificarInventario(Main.LblFecaja.Text, 0, DbProductos.Item(2, recorrido).Value, DbProductos.Item(3, recorrido).Value, CDbl(DbProductos.Item(1, recorrido).Value) * CDbl(DbProductos.Item(35, recorrido).Value), CDbl(DbProductos.Item(10, recorrido).Value), DbProductos.Item(6, recorrido).Value, Main.LblFecaja.Text, PrepararFormatoTimeFree(Main.lblhora.Text), "Anulación de Nota de Crédito # " & txtnumfac.Text & " " & Left(txtprov.Text, 20), UsuarioEnMemoriaTemporal, YoSoy, False, CShort(DevMonedaID(DbProductos.Item(20, recorrido).Value)))
+                            InformaAlModificarInventario(Main.LblFecaja.Text, 0, DbProductos.Item(2, recorrido).Value, DbProductos.Item(3, recorrido).Value, CDbl(DbProductos.Item(1, recorrido).Value) * CDbl(DbProductos.Item(35, recorrido).Value), CDbl(DbProductos.Item(10, recorrido).Value), DbProductos.Item(6, recorrido).Value, Main.LblFecaja.Text, PrepararFormatoTimeFree(Main.lblhora.Text), "Anulación de Nota de Crédito # " & txtnumfac.Text & " " & Strings.Left(txtprov.Text, 20), UsuarioEnMemoriaTemporal, YoSoy, False, CShort(DevMonedaID(DbProductos.Item(20, recorrido).Value)))
                             DbProductos.Item(57, recorrido).Value = "OK"
                         Else
                             erroressilencianoscopion = erroressilencianoscopion + 1

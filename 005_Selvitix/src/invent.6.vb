@@ -346,7 +346,7 @@ Partial Public Class invent
             MsgBox(_me, vbCritical + vbOKOnly, "Producto vinculado a formula de produccion")
             Exit Sub
         End If
-        Dim _respuesta As String = MsgBox("¿Desea Eliminar este producto?" & vbCrLf & "#" & txtcode.Text & ", " & Left(txtdescribe.Text, 30) & "...", vbQuestion + vbYesNo, "Eliminar producto")
+        Dim _respuesta As String = MsgBox("¿Desea Eliminar este producto?" & vbCrLf & "#" & txtcode.Text & ", " & Strings.Left(txtdescribe.Text, 30) & "...", vbQuestion + vbYesNo, "Eliminar producto")
         If _respuesta = vbNo Then Exit Sub
         ' Reset before asking Seguro, so a True left over from an earlier prompt cannot let this
         ' deletion through; only a True set during this call continues.

@@ -431,7 +431,7 @@ Partial Public Class invent
 
         Dim Mensaje As Short
 
-        Mensaje = MsgBox("¿Seguro que desea dar entrada al producto" + vbCrLf + txtcode.Text + " " & Left(txtdescribe.Text, 70), MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Entrada de existencia")
+        Mensaje = MsgBox("¿Seguro que desea dar entrada al producto" + vbCrLf + txtcode.Text + " " & Strings.Left(txtdescribe.Text, 70), MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Entrada de existencia")
         If Mensaje = vbNo Then Exit Sub
 
         ' Seguro sets HrespA. The entry is abandoned unless it comes back True.

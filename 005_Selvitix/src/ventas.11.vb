@@ -158,7 +158,7 @@ Partial Public Class ventas
         End If
         Dim measage As String = db1.Item(6, Slrow).Value
         Dim VendeEn As String
-        SBmens.Append(Left(db1.Item(2, Slrow).Value, 20) & vbCrLf)
+        SBmens.Append(Strings.Left(db1.Item(2, Slrow).Value, 20) & vbCrLf)
         SBmens.Append(TextM & vbCrLf)
         SBmens.Append("Cantidad: " & db1.Item(0, Slrow).Value & " " & measage & vbCrLf & vbCrLf)
         VendeEn = "Total precio del producto por " & measage & " en " & Mone.ToString & " " & My_Formati(PrecioSinIVa, DecTot, 1) & vbCrLf
@@ -359,7 +359,7 @@ Partial Public Class ventas
             If Pfiscal Then
                 ' The printer is recognised only by name, so the configured name must start with
                 ' these 16 characters.
-                If Left(ImpFact.ToString, 16) <> "Impresora Fiscal" Then
+                If Strings.Left(ImpFact.ToString, 16) <> "Impresora Fiscal" Then
                     MsgBox("¡No se ha detectado la Impresora Fiscal!", MsgBoxStyle.Critical, "Impresora Fiscal")
                     Exit Sub
                 End If
