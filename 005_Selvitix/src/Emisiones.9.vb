@@ -104,8 +104,8 @@ Partial Public Class Emisiones
         ' Each payment type has an icon named by its number. A missing file falls back to the
         ' default icon, and a file that fails to load leaves the cell empty instead of stopping
         ' the load.
-        Dim nimagen As String = RutaMain & EmpFolder & "Servicios\ppayp" & nslcontar & ".png"
-        Dim xdefault As String = RutaLocal & "Others\xidefault.png"
+        Dim nimagen As String = RutaMain.ToString & EmpFolder & "Servicios\ppayp" & nslcontar & ".png"
+        Dim xdefault As String = RutaLocal.ToString & "Others\xidefault.png"
         Try
             If My.Computer.FileSystem.FileExists(nimagen) = False Then
                 nimagen = xdefault
@@ -168,8 +168,8 @@ Partial Public Class Emisiones
                                     CBool(MyData.Rows(nfila).Item("sstatuspayme").ToString), CBool(MyData.Rows(nfila).Item("sambito").ToString), fechapago, Val(MyData.Rows(nfila).Item("sidbankget").ToString), MyData.Rows(nfila).Item("sphone").ToString, MyData.Rows(nfila).Item("sdetb").ToString, scontar,
                                     Val(MyData.Rows(nfila).Item("sfree").ToString), CBool(MyData.Rows(nfila).Item("sinborrable").ToString), Val(MyData.Rows(nfila).Item("stipodoc").ToString), sidcomplent, sidrelation)
                     DbPagos.Rows(DbPagos.RowCount - 1).Height = 60
-                    Dim nimagen As String = RutaMain & EmpFolder & "Servicios\ppayp" & nsidvinccpay & ".png"
-                    Dim xdefault As String = RutaLocal & "Others\xidefault.png"
+                    Dim nimagen As String = RutaMain.ToString & EmpFolder & "Servicios\ppayp" & nsidvinccpay & ".png"
+                    Dim xdefault As String = RutaLocal.ToString & "Others\xidefault.png"
                     Try
                         If My.Computer.FileSystem.FileExists(nimagen) = False Then
                             nimagen = xdefault

@@ -23,7 +23,7 @@ Partial Public Class OrderServices
             ' This is written only when a number is first assigned, so the monthly index keeps the
             ' first save's values. Later edits change only the .Dx1 file. The field order differs
             ' from the header: cmbsujeto, date, number, name, rif, id, txte2, txte1.
-            GuardarCualquierDato_Append(RutaMain & EmpFolder & "OrServ\" & "ilcserv" & LoUnDia & ".dat", cmbsujeto.Text & "^" & Main.LblFecaja.Text & "^" & Val(lblordennro.Text) & "^" & txtprov.Text & "^" & txtrifprov.Text & "^" & txtidprov.Text & "^" & txte2.Text & "^" & txte1.Text)
+            GuardarCualquierDato_Append(RutaMain.ToString & EmpFolder & "OrServ\" & "ilcserv" & LoUnDia & ".dat", cmbsujeto.Text & "^" & Main.LblFecaja.Text & "^" & Val(lblordennro.Text) & "^" & txtprov.Text & "^" & txtrifprov.Text & "^" & txtidprov.Text & "^" & txte2.Text & "^" & txte1.Text)
         End If
         ' AbrirOrdensitas reads these fields back by position (indexes 0 to 10), so any change in
         ' order must be mirrored there. A value containing "^" would shift every later field on
@@ -50,7 +50,7 @@ Partial Public Class OrderServices
         dbf1 = obji
         Dim IBFDIR As String
 
-        IBFDIR = RutaMain & EmpFolder & "OrServ\"
+        IBFDIR = RutaMain.ToString & EmpFolder & "OrServ\"
         If My.Computer.FileSystem.DirectoryExists(IBFDIR) = False Then
             My.Computer.FileSystem.CreateDirectory(IBFDIR)
         End If
@@ -140,7 +140,7 @@ Partial Public Class OrderServices
             Txtordensita.Text = inumerped
         End If
         Dim IBFDIR As String
-        IBFDIR = RutaMain & EmpFolder & "OrServ\"
+        IBFDIR = RutaMain.ToString & EmpFolder & "OrServ\"
         If My.Computer.FileSystem.DirectoryExists(IBFDIR) = False Then
             My.Computer.FileSystem.CreateDirectory(IBFDIR)
         End If
@@ -160,7 +160,7 @@ Partial Public Class OrderServices
     Friend Function AbrirOrdensitas(ByVal enfile As String) As Boolean
         Dim IBFDIR As String
         Dim Nomb_arch As String
-        IBFDIR = RutaMain & EmpFolder & "OrServ\"
+        IBFDIR = RutaMain.ToString & EmpFolder & "OrServ\"
         If My.Computer.FileSystem.DirectoryExists(IBFDIR) = False Then
             My.Computer.FileSystem.CreateDirectory(IBFDIR)
         End If

@@ -5,24 +5,24 @@ Partial Public Class compraspro
         flp.Hide()
         Main.UpdateHeres()
         LlenarListados()
-        Label113.Text = Mone
-        Label75.Text = Mone
-        Label115.Text = Mone
+        Label113.Text = Mone.ToString
+        Label75.Text = Mone.ToString
+        Label115.Text = Mone.ToString
         chktipoprod.BackColor = MyColorDordaBex
         lbloldcode.BackColor = MyColorDordaBex
-        lblpcosto1.Text = Mone
-        Label71.Text = Mone
-        Label73.Text = Mone
-        lblmoneoficial.Text = Mone
-        Label42.Text = Mone
-        Label101.Text = Mone
-        lblformat.Text = Mone
-        Label158.Text = Mone
-        lblmonelote.Text = Mone
-        Label162.Text = Mone
+        lblpcosto1.Text = Mone.ToString
+        Label71.Text = Mone.ToString
+        Label73.Text = Mone.ToString
+        lblmoneoficial.Text = Mone.ToString
+        Label42.Text = Mone.ToString
+        Label101.Text = Mone.ToString
+        lblformat.Text = Mone.ToString
+        Label158.Text = Mone.ToString
+        lblmonelote.Text = Mone.ToString
+        Label162.Text = Mone.ToString
         lblcompran.Text = ""
-        Label86.Text = Mone
-        Label209.Text = Mone
+        Label86.Text = Mone.ToString
+        Label209.Text = Mone.ToString
         Label215.Text = "Otros" : Label210.Text = ""
         ' Only for this country code do the two labels read IGTF. Otherwise they show "Otros" and
         ' blank.
@@ -30,17 +30,17 @@ Partial Public Class compraspro
             Label215.Text = "IGTF"
             Label210.Text = "IGTF"
         End If
-        lblpbaserr.Text = Mone
-        Label19.Text = IDpais
-        label48.Text = "Compra Total " + Mone + " "
-        Label240.Text = ("Tasa " + IVApais)
-        Label44.Text = IVApais + " para Venta"
+        lblpbaserr.Text = Mone.ToString
+        Label19.Text = IDpais.ToString
+        label48.Text = "Compra Total " + Mone.ToString + " "
+        Label240.Text = ("Tasa " + IVApais.ToString)
+        Label44.Text = IVApais.ToString + " para Venta"
         Label3.Text = ""
-        Label70.Text = "Total Pagado en Documento " + Mone
+        Label70.Text = "Total Pagado en Documento " + Mone.ToString
         If YesIva = True Then
-            lblpciva.Text = (IVApais + " Incluido en Precio")
+            lblpciva.Text = (IVApais.ToString + " Incluido en Precio")
         Else
-            lblpciva.Text = (IVApais + " No Incluido en Precio")
+            lblpciva.Text = (IVApais.ToString + " No Incluido en Precio")
         End If
         ' "00.00" pads to two integer digits and two decimals, so a rate of 8 shows as "08.00".
         Label50.Text = (" Base Imp " + Format(Iva1, "00.00"))
@@ -50,17 +50,17 @@ Partial Public Class compraspro
         Label166.Text = (" Base Imp " + Format(0, "00.00"))
         Label199.Text = (" Base Imp PP")
 
-        Label69.Text = (" " + (IVApais + (" a " + Format(Iva1, "00.00"))))
+        Label69.Text = (" " + (IVApais.ToString + (" a " + Format(Iva1, "00.00"))))
         ' "00" drops the decimals, so a rate of 12.5 shows as a whole number, unlike the "00.00"
         ' captions.
-        Label67.Text = (" " + (IVApais + (" a " + Format(Iva2, "00"))))
-        Label53.Text = (" " + (IVApais + (" a " + Format(Iva3, "00"))))
-        Label168.Text = (" " + (IVApais + (" a " + Format(0, "00"))))
-        Label76.Text = ("Descuentos en " + Mone + " Sobre Base Imp. " + IVApais)
-        Label80.Text = ("Dct. B.I " + (IVApais + " " + Format(Iva1, "00.00")))
-        Label88.Text = ("Dct. B.I " + (IVApais + " " + Format(Iva2, "00.00")))
-        Label140.Text = ("Dct. B.I " + (IVApais + " " + Format(Iva3, "00.00")))
-        Label167.Text = ("Dct. B.I " + (IVApais + " " + Format(0, "00.00")))
+        Label67.Text = (" " + (IVApais.ToString + (" a " + Format(Iva2, "00"))))
+        Label53.Text = (" " + (IVApais.ToString + (" a " + Format(Iva3, "00"))))
+        Label168.Text = (" " + (IVApais.ToString + (" a " + Format(0, "00"))))
+        Label76.Text = ("Descuentos en " + Mone.ToString + " Sobre Base Imp. " + IVApais.ToString)
+        Label80.Text = ("Dct. B.I " + (IVApais.ToString + " " + Format(Iva1, "00.00")))
+        Label88.Text = ("Dct. B.I " + (IVApais.ToString + " " + Format(Iva2, "00.00")))
+        Label140.Text = ("Dct. B.I " + (IVApais.ToString + " " + Format(Iva3, "00.00")))
+        Label167.Text = ("Dct. B.I " + (IVApais.ToString + " " + Format(0, "00.00")))
         Label195.Text = "Dct. Exento "
         lblfact1.Text = "" : lblfecha1.Text = "" : lblprov1.Text = ""
         tl1.Text = ""
@@ -70,17 +70,17 @@ Partial Public Class compraspro
         txtdateemite.Value = Main.LblFecaja.Text
         txtdatevence.Value = Main.LblFecaja.Text
         txtdateaplica.Value = Main.LblFecaja.Text
-        lbldigale.Text = ("Total Compras " + Mone)
+        lbldigale.Text = ("Total Compras " + Mone.ToString)
         lblivaimporta.Text = My_Formati(Iva1, DecTot, 0)
-        Label84.Text = Mone
-        lblivaimporta2.Text = ("Total " + IVApais)
-        Label102.Text = ((IVApais + " a ") + Format(Iva1, "00"))
+        Label84.Text = Mone.ToString
+        lblivaimporta2.Text = ("Total " + IVApais.ToString)
+        Label102.Text = ((IVApais.ToString + " a ") + Format(Iva1, "00"))
         Label111.Text = "Total Gastos"
         Label94.Text = "Total Otros Gastos"
-        Label112.Text = ("Total Documento de Importación " + Mone)
-        Label130.Text = ("Total Costos de Importación " + Mone)
-        Label119.Text = ("Gran Total Costos de Importación " + Mone)
-        Label116.Text = ("Total Gastos de Nacionalización " + Mone)
+        Label112.Text = ("Total Documento de Importación " + Mone.ToString)
+        Label130.Text = ("Total Costos de Importación " + Mone.ToString)
+        Label119.Text = ("Gran Total Costos de Importación " + Mone.ToString)
+        Label116.Text = ("Total Gastos de Nacionalización " + Mone.ToString)
         ' The period items must exist before cmbmoving.Text is set below. Setting the text then
         ' selects a matching item and fires SelectedIndexChanged.
         InicioReporte()
@@ -106,7 +106,7 @@ Partial Public Class compraspro
         lblcolor.Text = 0
         LockProdts(True)
         CalcularVmonedas()
-        ToolStripLabel4.Text = "Total Medios de Pago " + Mone
+        ToolStripLabel4.Text = "Total Medios de Pago " + Mone.ToString
         LimpiarOrdenesdeCompraPrev()
         PreparaTipoDoc()
         PreparaAmbito()
@@ -128,11 +128,11 @@ Partial Public Class compraspro
     Function Devlacostos(ilo As Integer) As String
 
         If ilo = 1 Then
-            Return "en Moneda " + Monex1
+            Return "en Moneda " + Monex1.ToString
         ElseIf ilo = 2 Then
-            Return "en Moneda " + Monex2
+            Return "en Moneda " + Monex2.ToString
         Else
-            Return "en Moneda " + Mone
+            Return "en Moneda " + Mone.ToString
         End If
 
     End Function
