@@ -4,7 +4,6 @@ Imports System.Data.SqlClient
 Imports System.Security.Cryptography
 Imports System.Web.Script.Serialization
 Imports iTextSharp.text.pdf
-Imports iTextSharp.text
 Imports System.Net.Mail
 Imports System.Drawing
 

@@ -34,7 +34,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString(ClienteSTR.ToString, New Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 75, Cory, Tt)
         ev.Graphics.DrawString(Clinti1.ToString, New Font("Arial", Plt_Opciones(47) + 1, FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 80, Cory)
         Cory += 15
-        ev.Graphics.DrawString(IDpais.ToString, New Font("Arial", Microsoft.VisualBasic.Val(Plt_Opciones(47)) + 3, FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 75, Cory, Tt)
+        ev.Graphics.DrawString(IDpais.ToString, New Font("Arial", CSng(Microsoft.VisualBasic.Val(Plt_Opciones(47)) + 3), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 75, Cory, Tt)
         ev.Graphics.DrawString(Cii1.ToString, New Font("Arial", Plt_Opciones(47) + 1, FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 80, Cory)
         ' In Visual Basic, comparing a string with Nothing treats Nothing as "", so an empty
         ' seller name is skipped too.
@@ -43,14 +43,14 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(vendedor1.ToString, New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 330, Cory)
         End If
         Cory += 19
-        ev.Graphics.DrawString("Dirección:", New Font("Arial", Microsoft.VisualBasic.Val(Plt_Opciones(47)) - 1, FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 75, Cory, Tt)
+        ev.Graphics.DrawString("Dirección:", New Font("Arial", CSng(Microsoft.VisualBasic.Val(Plt_Opciones(47)) - 1), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 75, Cory, Tt)
         ' The box runs from column 22 + 80 to column 23 and is twice the font size tall (16 for
         ' size 8). With NoClip, wrapped text past that height still draws.
         Dim rectF1 As New Rectangle(Plt_Opciones(22) + 80, Cory, Microsoft.VisualBasic.Val(Plt_Opciones(23)) - Microsoft.VisualBasic.Val(Plt_Opciones(22) + 80), Microsoft.VisualBasic.Val(Plt_Opciones(47)) * 2)
-        ev.Graphics.DrawString(Diri1.ToString, New Font("Arial", Microsoft.VisualBasic.Val(Plt_Opciones(47)) - 1, FontStyle.Regular), Brushes.Black, rectF1, sfx)
+        ev.Graphics.DrawString(Diri1.ToString, New Font("Arial", CSng(Microsoft.VisualBasic.Val(Plt_Opciones(47)) - 1), FontStyle.Regular), Brushes.Black, rectF1, sfx)
         Cory += 20
-        ev.Graphics.DrawString("Teléfono:", New Font("Arial", Microsoft.VisualBasic.Val(Plt_Opciones(47)) - 1, FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 75, Cory, Tt)
-        ev.Graphics.DrawString(Tili1.ToString, New Font("Arial", Microsoft.VisualBasic.Val(Plt_Opciones(47)) - 1, FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 80, Cory)
+        ev.Graphics.DrawString("Teléfono:", New Font("Arial", CSng(Microsoft.VisualBasic.Val(Plt_Opciones(47)) - 1), FontStyle.Bold), Brushes.Black, Plt_Opciones(22) + 75, Cory, Tt)
+        ev.Graphics.DrawString(Tili1.ToString, New Font("Arial", CSng(Microsoft.VisualBasic.Val(Plt_Opciones(47)) - 1), FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 80, Cory)
         Cory += 5
         Dim Altor As Integer = 70
         Dim myPen As Pen = New Pen(System.Drawing.Color.Gray, 1)

@@ -348,7 +348,7 @@ Partial Public Class Facturacion
                     End If
                 End If
 
-                Fuen10 = New Font("Arial", CDbl(Plt_Opciones(48)), FontStyle.Regular)
+                Fuen10 = New Font("Arial", CSng(Plt_Opciones(48)), FontStyle.Regular)
                 If Plt_Opciones(31) = 1 Then   'ImporteItem
                     ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, DesdeItemDescuento, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(38)), Cory, sf)
                 End If
@@ -514,7 +514,7 @@ Partial Public Class Facturacion
                 If Tot_Recargo1 > 0 Then
 
                     ev.Graphics.DrawString("Recargos " & prRec1 & " % ", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString(Format(LTmonedaCH(LocalVmoneda1, Tot_Recargo1, MonedaSe.ToString()), "#,##0.00"), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                     Cory += Fuen10.GetHeight(ev.Graphics)
 
@@ -541,53 +541,53 @@ Partial Public Class Facturacion
 
 
                 If Be > 0 Then
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString("T. EXENTO ", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, Be, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                     Cory += Fuen10.GetHeight(ev.Graphics)
 
                 End If
                 ' The base at Iva1 always prints, even when zero. The other bases and their taxes
                 ' print only when above zero.
-                Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                 ev.Graphics.DrawString("B.I AL " & Iva1 & " %", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                 ev.Graphics.DrawString(MonedaSe.ToString() & " " & My_Formati(LTmonedaCH(LocalVmoneda1, B1, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                 Cory += Fuen10.GetHeight(ev.Graphics)
                 '
                 If B2 > 0 Then
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString("B.I. AL " & Iva2 & " %", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString(MonedaSe.ToString() & " " & My_Formati(LTmonedaCH(LocalVmoneda1, B2, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                     Cory += Fuen10.GetHeight(ev.Graphics)
 
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString(IVApais.ToString & " " & Iva2 & " %", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString(MonedaSe.ToString() & " " & My_Formati(LTmonedaCH(LocalVmoneda1, I2, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                     Cory += Fuen10.GetHeight(ev.Graphics)
                 End If
                 '
                 If B3 > 0 Then
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString("B.I. AL " & Iva3 & " %", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString(MonedaSe.ToString() & " " & My_Formati(LTmonedaCH(LocalVmoneda1, B3, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                     Cory += Fuen10.GetHeight(ev.Graphics)
 
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString(IVApais.ToString & " " & Iva3 & " %", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString(MonedaSe.ToString() & " " & My_Formati(LTmonedaCH(LocalVmoneda1, I3, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                     Cory += Fuen10.GetHeight(ev.Graphics)
                 End If
                 '
                 If B4 > 0 Then
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString(DevTaxNameSTR(4), Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                    Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                    Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                     ev.Graphics.DrawString(MonedaSe.ToString() & " " & My_Formati(LTmonedaCH(LocalVmoneda1, B4, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                     Cory += Fuen10.GetHeight(ev.Graphics)
                 End If
@@ -607,48 +607,48 @@ Partial Public Class Facturacion
                     Cory += Fuen10.GetHeight(ev.Graphics)
 
                     If Bet > 0 Then
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString("Total Exento ", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, Bet, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                         Cory += Fuen10.GetHeight(ev.Graphics)
                     End If
 
                     If B1t > 0 Then
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString("Base Imponible al " & Iva1 & " %", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, B1t, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                         Cory += Fuen10.GetHeight(ev.Graphics)
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString(IVApais.ToString & " " & Iva1 & " %", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, I1t, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                         Cory += Fuen10.GetHeight(ev.Graphics)
                     End If
 
                     If B2t > 0 Then
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString("Base Imponible al " & Iva2 & " %", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, B2t, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                         Cory += Fuen10.GetHeight(ev.Graphics)
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString(IVApais.ToString & " " & Iva2 & " %", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, I2t, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                         Cory += Fuen10.GetHeight(ev.Graphics)
                     End If
 
                     If B3t > 0 Then
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString("Base Imponible al " & Iva3 & " %", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, B3t, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                         Cory += Fuen10.GetHeight(ev.Graphics)
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString(IVApais.ToString & " " & Iva3 & " %", Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, I3t, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                         Cory += Fuen10.GetHeight(ev.Graphics)
                     End If
@@ -656,7 +656,7 @@ Partial Public Class Facturacion
                     If B4t > 0 Then
                         Fuen10 = New Font("Arial", 8, FontStyle.Regular)
                         ev.Graphics.DrawString(DevTaxNameSTR(4), Fuen10, Brushes.Black, CDbl(Plt_Opciones(54)), Cory)
-                        Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                        Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                         ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, B4t, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                         Cory += Fuen10.GetHeight(ev.Graphics)
                     End If
@@ -673,7 +673,7 @@ Partial Public Class Facturacion
                 ev.Graphics.DrawString(MonedaSe.ToString() & " " & My_Formati(LTmonedaCH(LocalVmoneda1, DevCalculoTotalIGTF(LocalTaxIGTF), MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                 Cory += (Fuen10.GetHeight(ev.Graphics) * 2) - 5
 
-                Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)), FontStyle.Regular)
+                Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)), FontStyle.Regular)
                 ' These three amounts carry no label text: subtotal, tax at Iva1, then total to
                 ' pay. Their order and spacing must match the boxes on the legal form.
                 ev.Graphics.DrawString(MonedaSe.ToString() & " " & Format(LTmonedaCH(LocalVmoneda1, montoSub, MonedaSe.ToString()), "#,##0.00"), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
@@ -682,7 +682,7 @@ Partial Public Class Facturacion
                 ev.Graphics.DrawString(Iva1 & " %" & "   " & MonedaSe.ToString() & " " & My_Formati(LTmonedaCH(LocalVmoneda1, I1, MonedaSe.ToString()), DecTot, 1), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                 Cory += Fuen10.GetHeight(ev.Graphics) + 8
 
-                Fuen10 = New Font("Arial", CDbl(Plt_Opciones(53)) + 3, FontStyle.Regular)
+                Fuen10 = New Font("Arial", CSng(Plt_Opciones(53)) + 3, FontStyle.Regular)
                 ev.Graphics.DrawString(MonedaSe.ToString() & " " & Format(LTmonedaCH(LocalVmoneda1, MontoApagar1, MonedaSe.ToString()), "#,##0.00"), Fuen10, Brushes.Black, CDbl(Plt_Opciones(25)), Cory, sf)
                 Cory += Fuen10.GetHeight(ev.Graphics)
 

@@ -349,7 +349,7 @@ Partial Public Class PagoNew
     Friend Sub AdjudicarCredito(ByVal nifo As Int16, ByVal siigtf As Byte)
         LblDaysCredit.Text = nifo
         ' Due date = register date + nifo days. For example, 30 gives a date thirty days out.
-        lblfechavence.Text = DateAdd(DateInterval.Day, nifo, EformatTime(Main.LblFecaja.Text))
+        lblfechavence.Text = DateAdd(DateInterval.Day, nifo, CDate(EformatTime(Main.LblFecaja.Text)))
 
         Dim nfinal As Double = LblFinal.Text
         Dim netiMone As String = Mone.ToString()

@@ -207,21 +207,21 @@ Partial Public Class proveedor
             cmbmovingReten.Text = "HOY"
             DateRet1.Text = Main.LblFecaja.Text : DateRet2.Text = DateRet1.Text
         ElseIf cmbmovingReten.Text = "AYER" Then
-            DateRet1.Text = DateAdd(DateInterval.Day, -1, Main.LblFecaja.Text).ToString : DateRet2.Text = DateRet1.Text
+            DateRet1.Text = DateAdd(DateInterval.Day, -1, CDate(Main.LblFecaja.Text)).ToString : DateRet2.Text = DateRet1.Text
         ElseIf cmbmovingReten.Text = "EL DIA" Then
             DateRet2.Text = DateRet1.Text
             DateRet1.Enabled = True : DateRet1.Focus()
         ElseIf cmbmovingReten.Text = "MES ACTUAL" Then
             DateRet1.Text = Main.LblFecaja.Text : DateRet2.Text = DateRet1.Text
         ElseIf cmbmovingReten.Text = "MES ANTERIOR" Then
-            DateRet1.Text = DateAdd(DateInterval.Month, -1, Main.LblFecaja.Text).ToString : DateRet2.Text = DateRet1.Text
+            DateRet1.Text = DateAdd(DateInterval.Month, -1, CDate(Main.LblFecaja.Text)).ToString : DateRet2.Text = DateRet1.Text
         ElseIf cmbmovingReten.Text = "MES" Then
             DateRet2.Text = DateRet1.Text
             DateRet1.Enabled = True : DateRet1.Focus()
         ElseIf cmbmovingReten.Text = "AÑO ACTUAL" Then
             DateRet1.Text = Main.LblFecaja.Text : DateRet2.Text = DateRet1.Text
         ElseIf cmbmovingReten.Text = "AÑO ANTERIOR" Then
-            DateRet1.Text = DateAdd(DateInterval.Year, -1, Main.LblFecaja.Text).ToString : DateRet2.Text = DateRet1.Text
+            DateRet1.Text = DateAdd(DateInterval.Year, -1, CDate(Main.LblFecaja.Text)).ToString : DateRet2.Text = DateRet1.Text
         ElseIf cmbmovingReten.Text = "POR RANGO" Then
             DateRet1.Enabled = True : DateRet2.Enabled = True : DateRet1.Focus()
         End If

@@ -273,7 +273,7 @@ Partial Public Class RetencionesISLR
         If HrespA = False Then Exit Sub
         ' The new period starts one month before the current start, and its end is the last day of
         ' that month.
-        Dim FechaIniEg As Date = DateAdd(DateInterval.Month, -1, lbldesde.Text)
+        Dim FechaIniEg As Date = DateAdd(DateInterval.Month, -1, CDate(lbldesde.Text))
         Dim FechaFinEg As Date = Fin_del_Mes(FechaIniEg)
         ' This UPDATE has no WHERE clause, so every preten row gets the new period and
         ' isrlestadodia=1.

@@ -69,7 +69,7 @@ Partial Public Class RventasNew
         Dim Fec1 As Date
         Dim Fec2 As Date
         If CmbMoving.Text = "AYER" Then
-            Fec1 = DateAdd(DateInterval.Day, -1, Main.LblFecaja.Text).ToString
+            Fec1 = DateAdd(DateInterval.Day, -1, CDate(Main.LblFecaja.Text)).ToString
             Fec2 = Fec1
         ElseIf CmbMoving.Text = "EL DIA" Then
             Fec1 = Main.LblFecaja.Text
@@ -86,7 +86,7 @@ Partial Public Class RventasNew
         ElseIf CmbMoving.Text = "MES ANTERIOR" Then
             ' With a cash date of 15/03, one month back gives 15/02, and the period starts 01/02
             ' and ends at Fin_del_Mes of that date.
-            Fec1 = DateAdd(DateInterval.Month, -1, Main.LblFecaja.Text).ToString
+            Fec1 = DateAdd(DateInterval.Month, -1, CDate(Main.LblFecaja.Text)).ToString
             Fec1 = Inicio_del_Mes(Fec1)
             Fec2 = Fin_del_Mes(Fec1)
         ElseIf CmbMoving.Text = "MES" Then
@@ -104,7 +104,7 @@ Partial Public Class RventasNew
         ElseIf CmbMoving.Text = "AÑO ANTERIOR" Then
             ' One year back from the cash date, then that whole year from Inicio_del_Año to
             ' Fin_del_Año.
-            Fec1 = DateAdd(DateInterval.Year, -1, Main.LblFecaja.Text).ToString
+            Fec1 = DateAdd(DateInterval.Year, -1, CDate(Main.LblFecaja.Text)).ToString
             Fec1 = Inicio_del_Año(Fec1)
             Fec2 = Fin_del_Año(Fec1)
         ElseIf CmbMoving.Text = "POR RANGO" Then

@@ -20,7 +20,7 @@ Public Class SellToCredit
         End If
 
         ' Example: 30 days from 15 May gives 14 June.
-        lblfechavence.Text = DateAdd(DateInterval.Day, diass, EformatTime(Main.LblFecaja.Text))
+        lblfechavence.Text = DateAdd(DateInterval.Day, diass, CDate(EformatTime(Main.LblFecaja.Text)))
     End Sub
 
 
@@ -41,7 +41,7 @@ Public Class SellToCredit
     End Sub
 
     Private Sub Nu1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Nu1.ValueChanged
-        lblfechavence.Text = DateAdd(DateInterval.Day, Nu1.Value, EformatTime(Main.LblFecaja.Text))
+        lblfechavence.Text = DateAdd(DateInterval.Day, Nu1.Value, CDate(EformatTime(Main.LblFecaja.Text)))
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -147,7 +147,7 @@ Partial Public Class Traslados
         ElseIf cmbmoving.Text = "AYER" Then
             ' This is one day before the cash date. The result is converted back to a Date when it
             ' is assigned.
-            date1.Value = DateAdd(DateInterval.Day, -1, Main.LblFecaja.Text).ToString
+            date1.Value = DateAdd(DateInterval.Day, -1, CDate(Main.LblFecaja.Text)).ToString
             date2.Value = date1.Value
         ElseIf cmbmoving.Text = "EL DIA" Then
             date2.Value = date1.Value : date1.Enabled = True : date1.Focus()
@@ -156,13 +156,13 @@ Partial Public Class Traslados
             ' them to CargarTrasLadosHistorico.
             date1.Value = Main.LblFecaja.Text : date2.Value = date1.Value
         ElseIf cmbmoving.Text = "MES ANTERIOR" Then
-            date1.Value = DateAdd(DateInterval.Month, -1, Main.LblFecaja.Text).ToString : date2.Value = date1.Value
+            date1.Value = DateAdd(DateInterval.Month, -1, CDate(Main.LblFecaja.Text)).ToString : date2.Value = date1.Value
         ElseIf cmbmoving.Text = "MES" Then
             date2.Value = date1.Value : date1.Enabled = True : date1.Focus()
         ElseIf cmbmoving.Text = "AÑO ACTUAL" Then
             date1.Value = Main.LblFecaja.Text : date2.Value = date1.Value
         ElseIf cmbmoving.Text = "AÑO ANTERIOR" Then
-            date1.Value = DateAdd(DateInterval.Year, -1, Main.LblFecaja.Text).ToString : date2.Value = date1.Value
+            date1.Value = DateAdd(DateInterval.Year, -1, CDate(Main.LblFecaja.Text)).ToString : date2.Value = date1.Value
         ElseIf cmbmoving.Text = "POR RANGO" Then
             date1.Enabled = True : date2.Enabled = True : date1.Focus()
         End If
