@@ -37,7 +37,7 @@ Partial Public Class Espreports
                          & "<th bgcolor='#D0DFDF' align='left' scope='col'>Extras</th></tr>")
         ' Dbcaja is read by column position: 1 description, 2 currency, 3 medium total, 9 total in
         ' Mone, 20 reference. Reordering the grid's columns changes the report silently.
-        For x = 0 To Rfinanciero.Dbcaja.Rows.Count - 1
+        For x As Integer = 0 To Rfinanciero.Dbcaja.Rows.Count - 1
             ' The row number is 1-based, so grid row 0 prints as 1.
             concatena.Append("<tr><td>" & (x + 1) & "</td>
             <td align='left'>" & Rfinanciero.Dbcaja.Item(1, x).Value & "</td>
@@ -59,7 +59,7 @@ Partial Public Class Espreports
                          & "<th bgcolor='#D0DFDF' align='right' scope='col'>Total Medio</th>" _
                          & "<th bgcolor='#D0DFDF' align='right' scope='col'>Total " & Mone.ToString & "</th></tr>")
         ' DbTotalMedios is read by position: 1 description, 2 medium total, 3 total in Mone.
-        For x = 0 To Rfinanciero.DbTotalMedios.Rows.Count - 1
+        For x As Integer = 0 To Rfinanciero.DbTotalMedios.Rows.Count - 1
             concatena.Append("<tr><td>" & (x + 1) & "</td>
             <td align='left'>" & Rfinanciero.DbTotalMedios.Item(1, x).Value & "</td>
           <td align='right'>" & Rfinanciero.DbTotalMedios.Item(2, x).Value & "</td>

@@ -111,7 +111,7 @@ Partial Module ModMain
         Const confile As String = "http://www.vendor.example/vistas/productos/sist1.xml"
         Dim textnet As System.Net.WebRequest = System.Net.WebRequest.Create(confile)
 
-        Dim subontar As New Text.StringBuilder
+        Dim subontar As New System.Text.StringBuilder
         Try
             Dim OpenPage As System.Net.WebResponse = textnet.GetResponse()
             Dim textSnet As IO.Stream = OpenPage.GetResponseStream()

@@ -1,7 +1,6 @@
 Imports System.Data.OleDb
 Imports System.Net.Mail
 Imports System.Data.SqlClient
-Imports System.Windows.Forms.ListBox
 Imports System.Windows.Forms.ListView
 Imports System.Security.Cryptography
 Imports DTPDFiscalCOM
