@@ -13,7 +13,7 @@ Partial Public Class dPdf
 
     Friend Function RetencionMCPal_PDF(ByVal NombreArchivo As String, ByVal T_titulo As String)
 
-        Dim mipdf As New Document(PageSize.A4_LANDSCAPE.Rotate(), 0, 0, 0, 0)
+        Dim mipdf As New Document(PageSize.A4.Rotate(), 0, 0, 0, 0)
 
         ' Y el flujo que se usará para escribir en el. 
         Dim pdfw As iTextSharp.text.pdf.PdfWriter
@@ -50,7 +50,7 @@ Partial Public Class dPdf
             ppage = 0 'First Page
 
             tam = 0
-            mediday = PageSize.A4_LANDSCAPE.Rotate().Height
+            mediday = PageSize.A4.Rotate().Height
 
             C_Linea = 0
             vini1 = 1

@@ -214,7 +214,7 @@ Partial Public Class dPdf
             y = y - 10
             'Cuerpo de la Mercancia
             cb.SetFontAndSize(bf_helv_normal, 12)
-            cb.SetColorFill(BaseColor.LIGHT_GRAY)
+            cb.SetColorFill(BaseColor.LightGray)
             ' The watermark is drawn at 45 degrees, centred 200 points below the first item row,
             ' in light gray before the rows so item text overprints it. It is drawn once, on the
             ' first page only.

@@ -23,7 +23,7 @@ Partial Public Class dPdf
                                            ByVal T_Totales As Double(),
                                            ByVal Obji As Object) As Object
         ' Zero margins, because every element is placed by absolute coordinates.
-        Dim doc As Document = New Document(PageSize.A4_LANDSCAPE.Rotate(), 0.0F, 0.0F, 0.0F, 0.0F)
+        Dim doc As Document = New Document(PageSize.A4.Rotate(), 0.0F, 0.0F, 0.0F, 0.0F)
         Dim pPdf As PdfWriter
         Dim cb As PdfContentByte
         Dim bf As BaseFont
@@ -42,7 +42,7 @@ Partial Public Class dPdf
             cb.BeginText()
 
             nL1 = 0
-            ntop = PageSize.A4_LANDSCAPE.Rotate.Height
+            ntop = PageSize.A4.Rotate.Height
 
             Dim x As Integer
             Dim par As Integer
@@ -232,7 +232,7 @@ Partial Public Class dPdf
                     doc.NewPage()
                     cb.BeginText()
                     nL1 = 0
-                    ntop = PageSize.A4_LANDSCAPE.Rotate.Height
+                    ntop = PageSize.A4.Rotate.Height
                     cb.SetColorFill(BaseColor.BLACK)
                     ntop = ntop - 12
                 End If

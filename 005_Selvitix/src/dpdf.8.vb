@@ -19,7 +19,7 @@ Partial Public Class dPdf
         '///////  COMPROBANTE DE RETENCION DE IMPUESTO AL VALOR AGREGADO (I.V.A.) 
         ''''' Modelo S/F SNAT 2016 000071 - Gaceta Oficial  
         '/////////////////////////////////////////////////////////
-        Dim oDocumento As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4_LANDSCAPE.Rotate(), 0, 0, 0, 0)
+        Dim oDocumento As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4.Rotate(), 0, 0, 0, 0)
         Dim oEscritor As iTextSharp.text.pdf.PdfWriter
         Dim ocb As iTextSharp.text.pdf.PdfContentByte
         Dim Pivote As Integer
@@ -49,7 +49,7 @@ Partial Public Class dPdf
             Pivote = 0
             ' Uses the same page size as the document, so the layout counts down from the top
             ' edge.
-            RowPosX = iTextSharp.text.PageSize.A4_LANDSCAPE.Rotate().Height
+            RowPosX = iTextSharp.text.PageSize.A4.Rotate().Height
             Dim P_Reng As Integer = 0
             Dim MaxLineas As Integer
             ' The loop below tests after its body, so row 0 is always read, even when there are no
@@ -312,7 +312,7 @@ Partial Public Class dPdf
                     oDocumento.NewPage()
                     ocb.BeginText()
                     Pivote = 0
-                    RowPosX = iTextSharp.text.PageSize.A4_LANDSCAPE.Rotate().Height
+                    RowPosX = iTextSharp.text.PageSize.A4.Rotate().Height
 
                     ocb.SetColorFill(iTextSharp.text.BaseColor.BLACK)
                     RowPosX = RowPosX - 12
