@@ -192,7 +192,7 @@ Partial Public Class Emisiones
         ' Cleared first so the other-currency text stays blank unless PvpEnOtraMOneda is set.
         lbllaotraMoneda.Text = ""
 
-        If IsContribuyente() = True Then lbliva.Text = Iva1 & " %" 'alicuota general
+        If IsContribuyente = True Then lbliva.Text = Iva1 & " %" 'alicuota general
 
 
         If IsNumeric(lblPorcenDescGlogalFCT.Text) = True Then desc = lblPorcenDescGlogalFCT.Text
@@ -277,7 +277,7 @@ Partial Public Class Emisiones
         ' or "Var. %". Only the own-item taxes decide this, and the value set on lbliva earlier is
         ' overwritten with it.
         puntoMixto = "Exento"
-        If IsContribuyente() = True Then
+        If IsContribuyente = True Then
             If ivcal1 = 0 And ivcal2 = 0 And ivcal3 = 0 Then
                 puntoMixto = ""
             ElseIf ivcal1 > 0 And ivcal2 = 0 And ivcal3 = 0 Then

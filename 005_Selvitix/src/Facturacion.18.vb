@@ -176,7 +176,7 @@ Partial Public Class Facturacion
         Cory += fontILCce.GetHeight(ev.Graphics) * Plt_Opciones(18)   'sube una linea para titulos de grid de Items 
 
         ' A nonzero value skips the column titles and their 20-pixel row.
-        If Plt_Opciones.Item(69) = 0 Then
+        If Plt_Opciones(69) = 0 Then
             ev.Graphics.DrawString("Cantidad", fontILCce, System.Drawing.Brushes.Black, Plt_Opciones(33), (Cory), strFmtR)
             If Plt_Opciones(27) = 1 Then ev.Graphics.DrawString("Código", fontILCce, System.Drawing.Brushes.Black, Plt_Opciones(34), Cory)
             ev.Graphics.DrawString("Descripción", fontILCce, System.Drawing.Brushes.Black, Plt_Opciones(35), Cory)

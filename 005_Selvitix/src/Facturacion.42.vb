@@ -53,7 +53,7 @@ Partial Public Class Facturacion
         RectangKV = New Rectangle(CorX, Cory, StanTicketCorteX, CInt(buscarfuente.GetHeight(ev.Graphics)))
         ' The receipt number is padded to six digits, so "42" prints as 000042. Val turns
         ' non-numeric text into 0, which prints as 000000.
-        ev.Graphics.DrawString(Rutinas.reciboNro() + Format(Val(NreciboX), "000000"), buscarfuente, Brushes.Black, RectangKV, centrarCabe)
+        ev.Graphics.DrawString(Rutinas.reciboNro + Format(Val(NreciboX), "000000"), buscarfuente, Brushes.Black, RectangKV, centrarCabe)
 
 
         ' Leaves a gap of two title-font lines under the receipt number.
@@ -61,20 +61,20 @@ Partial Public Class Facturacion
         Dim CalculoCorX As Integer = 0
 
         mifuente = New Drawing.Font("Arial", 10, FontStyle.Regular)
-        ev.Graphics.DrawString(Rutinas.nombre(), mifuente, Brushes.Black, CalculoCorX, Cory)
+        ev.Graphics.DrawString(Rutinas.nombre, mifuente, Brushes.Black, CalculoCorX, Cory)
         Cory += mifuente.GetHeight(ev.Graphics)
         mifuente = New Drawing.Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(TemporalObject.nombre, mifuente, Brushes.Black, (CalculoCorX + 20), Cory)
         Cory += mifuente.GetHeight(ev.Graphics) + 5
 
         mifuente = New Drawing.Font("Arial", 10, FontStyle.Regular)
-        ev.Graphics.DrawString(Rutinas.rifCedula(), mifuente, Brushes.Black, CalculoCorX, Cory)
+        ev.Graphics.DrawString(Rutinas.rifCedula, mifuente, Brushes.Black, CalculoCorX, Cory)
         Cory += mifuente.GetHeight(ev.Graphics)
         mifuente = New Drawing.Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(TemporalObject.rifCedula, mifuente, Brushes.Black, (CalculoCorX + 20), Cory)
         Cory += mifuente.GetHeight(ev.Graphics) + 5
         mifuente = New Drawing.Font("Arial", 12, FontStyle.Regular)
-        ev.Graphics.DrawString(Rutinas.concepto(), mifuente, Brushes.Black, CalculoCorX, Cory)
+        ev.Graphics.DrawString(Rutinas.concepto, mifuente, Brushes.Black, CalculoCorX, Cory)
         Cory += mifuente.GetHeight(ev.Graphics)
         mifuente = New Drawing.Font("Arial", 12, FontStyle.Bold)
         ev.Graphics.DrawString(TemporalObject.concepto, mifuente, Brushes.Black, (CalculoCorX + 20), Cory)
@@ -87,18 +87,18 @@ Partial Public Class Facturacion
         ' X.
         CalculoCorX = CInt(StanTicketCorteX / 2)
         mifuente = New Drawing.Font("Arial", 10, FontStyle.Bold)
-        ev.Graphics.DrawString(Rutinas.fechaEmite(), mifuente, Brushes.Black, CalculoCorX, Cory, DerechaAmontos)
+        ev.Graphics.DrawString(Rutinas.fechaEmite, mifuente, Brushes.Black, CalculoCorX, Cory, DerechaAmontos)
         mifuente = New Drawing.Font("Arial", 11, FontStyle.Regular)
         ev.Graphics.DrawString(TemporalObject.fechaEmite, mifuente, Brushes.Black, (CalculoCorX + 20), Cory)
         Cory += mifuente.GetHeight(ev.Graphics) + 5
 
         mifuente = New Drawing.Font("Arial", 10, FontStyle.Bold)
-        ev.Graphics.DrawString(Rutinas.horaEmite(), mifuente, Brushes.Black, CalculoCorX, Cory, DerechaAmontos)
+        ev.Graphics.DrawString(Rutinas.horaEmite, mifuente, Brushes.Black, CalculoCorX, Cory, DerechaAmontos)
         mifuente = New Drawing.Font("Arial", 11, FontStyle.Regular)
         ev.Graphics.DrawString(TemporalObject.horaEmite, mifuente, Brushes.Black, (CalculoCorX + 20), Cory)
         Cory += mifuente.GetHeight(ev.Graphics) + 5
         mifuente = New Drawing.Font("Arial", 10, FontStyle.Bold)
-        ev.Graphics.DrawString(Rutinas.ambitoDocumento(), mifuente, Brushes.Black, CorX, Cory)
+        ev.Graphics.DrawString(Rutinas.ambitoDocumento, mifuente, Brushes.Black, CorX, Cory)
         Cory += mifuente.GetHeight(ev.Graphics)
         mifuente = New Drawing.Font("Arial", 11, FontStyle.Regular)
         ev.Graphics.DrawString(TemporalObject.ambitoDocumentos, mifuente, Brushes.Black, 20, Cory)
@@ -111,7 +111,7 @@ Partial Public Class Facturacion
         Cory += mifuente.GetHeight(ev.Graphics) + 5
 
         mifuente = New Drawing.Font("Arial", 10, FontStyle.Bold)
-        ev.Graphics.DrawString(Rutinas.monedaDoc(), mifuente, Brushes.Black, CalculoCorX, Cory, DerechaAmontos)
+        ev.Graphics.DrawString(Rutinas.monedaDoc, mifuente, Brushes.Black, CalculoCorX, Cory, DerechaAmontos)
         mifuente = New Drawing.Font("Arial", 11, FontStyle.Regular)
         ev.Graphics.DrawString(TemporalObject.monedaDoc, mifuente, Brushes.Black, (CalculoCorX + 20), Cory)
         Cory += mifuente.GetHeight(ev.Graphics) + 5
@@ -278,12 +278,12 @@ Partial Public Class Facturacion
         Cory = TituloReportesTicket(ev, Cory, CorX, StandTicket, AspectoY)
         Dim Rutinas As New ReciboDatos
 
-        ev.Graphics.DrawString(Rutinas.reciboNro() + Format(Val(NreciboX), "000000"), mifuente, Brushes.Black, CorX, Cory)
+        ev.Graphics.DrawString(Rutinas.reciboNro + Format(Val(NreciboX), "000000"), mifuente, Brushes.Black, CorX, Cory)
         Cory = Cory + CInt(AspectoY)
         Dim CalculoCorX As Integer = 0
 
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Regular)
-        ev.Graphics.DrawString(Rutinas.nombre(), mifuente, Brushes.Black, CalculoCorX, Cory)
+        ev.Graphics.DrawString(Rutinas.nombre, mifuente, Brushes.Black, CalculoCorX, Cory)
         Cory = Cory + CInt(AspectoY)
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
         ev.Graphics.DrawString(TemporalObject.nombre, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
@@ -297,7 +297,7 @@ Partial Public Class Facturacion
         Cory = Cory + CInt(AspectoY) + 5
 
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Regular)
-        ev.Graphics.DrawString(Rutinas.concepto(), mifuente, Brushes.Black, CalculoCorX, Cory)
+        ev.Graphics.DrawString(Rutinas.concepto, mifuente, Brushes.Black, CalculoCorX, Cory)
         Cory = Cory + CInt(AspectoY)
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
         ev.Graphics.DrawString(TemporalObject.concepto, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)

@@ -106,7 +106,7 @@ Public Class HuellaReader
                 Do While reader4.Read
                     ' Every stored template is deserialized into the same UTemplate, overwriting
                     ' the previous row's, and the first row that verifies wins.
-                    Dim MS As New MemoryStream(reader4("lhuella"))
+                    Dim MS As New MemoryStream(CType(reader4("lhuella"), Byte()))
                     UTemplate.DeSerialize(MS.ToArray)
                     Verificador.Verify(features, UTemplate, result)
                     If result.Verified Then

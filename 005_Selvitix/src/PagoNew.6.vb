@@ -323,7 +323,7 @@ Partial Public Class PagoNew
         If MdescU = True Then
             HrespA = False
             ' Seguro must set HrespA to True for the discount to go on.
-            Seguro(41)
+            Seguro(41, "")
             If HrespA = False Then Exit Sub
         End If
 
