@@ -74,7 +74,7 @@ Partial Public Class AutoPagoPedido
         If Dejo Then
             ' Acceptance is triggered only when nopulse is True and the item needed no quantity
             ' entry.
-            If nopulse Then Me.PulsarAceptar()
+            If nopulse Then Me.ProMaked()
             Exit Sub
         End If
     End Sub

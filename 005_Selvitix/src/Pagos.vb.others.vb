@@ -240,8 +240,8 @@ Partial Class Pagos
         ''1ero quitar Pagos actuales
         FrmDesc.Text = "Recargos"
         If CDbl(lblrper.Text) > 0 Then
-            FrmDesc.txtporcent.Text = Format(CDbl(lblrper.Text), "0.00")
-            FrmDesc.txtbsespecific.Text = lblrecar.Text
+            FrmDesc.TxtValor.Text = Format(CDbl(lblrper.Text), "0.00")
+            FrmDesc.LblMontoFinal.Text = lblrecar.Text
             If IsNumeric(ventas.LBLSUBtotal.Text) Then
                 FrmDesc.lblbasecalculo.Text = My_Formati(CDbl(ventas.LBLSUBtotal.Text) - CDbl(ventas.lbldesc.Text) - CDbl(ventas.lblrecarga.Text), DecTot, 0)
             End If
@@ -296,8 +296,8 @@ Partial Class Pagos
             FrmDesc.Text = "Descuentos"
             FrmDesc.lblbasecalculo.Text = ventas.LBLSUBtotal.Text
             If CDbl(lblprd.Text) > 0 Then
-                FrmDesc.txtporcent.Text = Format(CDbl(lblprd.Text), "0.00")
-                FrmDesc.txtbsespecific.Text = lbldesc1.Text
+                FrmDesc.TxtValor.Text = Format(CDbl(lblprd.Text), "0.00")
+                FrmDesc.LblMontoFinal.Text = lbldesc1.Text
             End If
             FrmDesc.ShowDialog()
         Else
@@ -419,9 +419,6 @@ Partial Class Pagos
         If Not IsNumeric(ventas.lblb4.Text) Then
             ventas.lblb4.Text = 0
         End If
-        If Not IsNumeric(ventas.lblb5.Text) Then
-            ventas.lblb5.Text = 0
-        End If
         If Not IsNumeric(ventas.lblex.Text) Then
             ventas.lblex.Text = 0
         End If
@@ -433,9 +430,6 @@ Partial Class Pagos
         End If
         If Not IsNumeric(ventas.lbli3.Text) Then
             ventas.lbli3.Text = 0
-        End If
-        If Not IsNumeric(ventas.lbli4.Text) Then
-            ventas.lbli4.Text = 0
         End If
     End Sub
 

@@ -148,8 +148,8 @@ Public Class soporteDordaBex
                 Exit Function
             End If
             Setup.dBloquercorre(True)
-            Setup.TabControl1.SelectTab(0)
-            Setup.TabControl2.SelectTab(3)
+            Setup.TabMain.SelectTab(0)
+            Setup.TabGlobal.SelectTab(3)
             GuardarXCosa_Append(RutaMain.ToString & EmpFolder & "Cuentas\Log" & Replace(Mid(Main.LblFecaja.Text, 4), "/", "") & ".log", Main.LblFecaja.Text & vbTab & TimeOfDay & vbTab & UserOnline & vbTab & UsuarioDiario & vbTab & YoSoy & vbTab & "Modificar Correlativos(" & "" & ")" & vbTab & UsuarioWin & vbTab & "Modificar Correlativos")
             Close()
             Dispose()
