@@ -296,9 +296,9 @@ Partial Public Class ventas
                         ' single item.
                         If db1.Item(13, I).Value = 1 Then       'Servicios
                         ElseIf db1.Item(13, I).Value = 2 Then   'Articulos o combos
-                            Set_Combo_Apartar(db1.Item(1, I).Value, db1.Item(0, I).Value, Val(db1.Item(15, I).Value))
+                            Pro.Set_Combo_Apartar(db1.Item(1, I).Value, db1.Item(0, I).Value, Val(db1.Item(15, I).Value))
                         Else                                  'Articulos o productos unicos
-                            Set_Apartar(db1.Item(1, I).Value, db1.Item(0, I).Value)
+                            Pro.Set_Apartar(db1.Item(1, I).Value, db1.Item(0, I).Value)
                         End If
                     Next
                     MsgBox("¡Apartado creado satisfactoriamente!", MsgBoxStyle.Information, "Apartado")
