@@ -117,4 +117,37 @@ Partial Public Class FiscalPrinters_Aeg
         Return nResult
     End Function
 
+    ''' <summary>
+    ''' One of the printer's status answers (StaInf): its dataD. Without an answer the reading throws,
+    ''' which AEG_func takes as no data from the printer.
+    ''' </summary>
+    Private Function Fis_Estado(ByVal status As String) As String
+        AEG_Comando("{""cmd"":""StaInf"",""data"": {""status"":""" & status & """}}")
+        Dim serializer As New Web.Script.Serialization.JavaScriptSerializer()
+        Return CStr(serializer.Deserialize(Of Dictionary(Of String, Object))(AEG_UltimaRespuesta)("dataD"))
+    End Function
+
+    ''' <summary>Printer date and time as dd/MM/yyyy HHmmss.</summary>
+    Private Function Fis_GetFecha() As String
+        Return Fis_Estado("StaFeHo")
+    End Function
+
+    Private Function Fis_SerialPrinter() As String
+        Return Fis_Estado("StaSer")
+    End Function
+
+    Private Function Fis_RifPrinter() As String
+        Return Fis_Estado("StaRif")
+    End Function
+
+    ''' <summary>Last number of each kind: 0 invoice, 1 credit note, 2 debit note, 3 Z report.</summary>
+    Private Function Fis_NumbersDoc(ByVal nIndice As Integer) As String
+        Return Split(Fis_Estado("StaCont"), "|")(nIndice)
+    End Function
+
+    ''' <summary>Barcode of ncodigo in the open document.</summary>
+    Private Sub Fis_CodeBarras(ByVal ntipo As Byte, ByVal ncodigo As String, ByVal nposicion As Byte)
+        AEG_Comando("{""cmd"":""codBar"",""data"":{""tipo"":" & ntipo & ",""cod"":""" & ncodigo & """,""pos"":" & nposicion & "}}")
+    End Sub
+
 End Class
