@@ -140,7 +140,7 @@ Partial Public Class PagoCtrlNew
                                         Clientes.txtrif.Text, Clientes.txtdir.Text, Clientes.txttel.Text, titulosalida) = True Then
                     MsgBox("¡Pago Registrado correctamente!", vbInformation, "Pagos realizados")
                     '-->VOY A GENERAR UN RECIBO TAMBIEN
-                    Dim infojust As String = " Cobro Documento (" & ReferenciaUnica & ") Cliente: " & Clientes.txtrif.Text & "-" & Left(Clientes.txtnombre.Text, 7) & "..."
+                    Dim infojust As String = " Cobro Documento (" & ReferenciaUnica & ") Cliente: " & Clientes.txtrif.Text & "-" & Strings.Left(Clientes.txtnombre.Text, 7) & "..."
                     If chkrecibo.CheckState = Windows.Forms.CheckState.Checked Then
                         Dim TasadeCambio As Double = LocalTasaCambio
                         Dim Deudapago As Double = 0
@@ -401,14 +401,14 @@ Partial Public Class PagoCtrlNew
                 Dim RespEstado As Short = MsgBox("¿Desea aplicar esta retención de " & IVApais.ToString & " sobre el libro de Ventas?", vbQuestion + vbYesNo, "Registrar Retenciones de " & IVApais.ToString)
                 ' MsgBox returns 6 for Yes.
                 If RespEstado = 6 Then
-                    RetenidoIVA.txtnum.Text = LblNrodoc.Text
+                    retener.txtnum.Text = LblNrodoc.Text
                     ' The retention amount starts at 0 for the user to enter.
-                    RetenidoIVA.txtmonto.Text = 0
+                    retener.txtmonto.Text = 0
                     ' This form is closed before the retention dialog is shown modally, so the two
                     ' are never open together.
                     Me.Close()
                     Me.Dispose()
-                    RetenidoIVA.ShowDialog()
+                    retener.ShowDialog()
                 End If
 
             End If

@@ -158,7 +158,7 @@ Partial Public Class ventas
         End If
         Dim measage As String = db1.Item(6, Slrow).Value
         Dim VendeEn As String
-        SBmens.Append(Left(db1.Item(2, Slrow).Value, 20) & vbCrLf)
+        SBmens.Append(Strings.Left(db1.Item(2, Slrow).Value, 20) & vbCrLf)
         SBmens.Append(TextM & vbCrLf)
         SBmens.Append("Cantidad: " & db1.Item(0, Slrow).Value & " " & measage & vbCrLf & vbCrLf)
         VendeEn = "Total precio del producto por " & measage & " en " & Mone.ToString & " " & My_Formati(PrecioSinIVa, DecTot, 1) & vbCrLf
@@ -296,9 +296,9 @@ Partial Public Class ventas
                         ' single item.
                         If db1.Item(13, I).Value = 1 Then       'Servicios
                         ElseIf db1.Item(13, I).Value = 2 Then   'Articulos o combos
-                            Set_Combo_Apartar(db1.Item(1, I).Value, db1.Item(0, I).Value, Val(db1.Item(15, I).Value))
+                            Pro.Set_Combo_Apartar(db1.Item(1, I).Value, db1.Item(0, I).Value, Val(db1.Item(15, I).Value))
                         Else                                  'Articulos o productos unicos
-                            Set_Apartar(db1.Item(1, I).Value, db1.Item(0, I).Value)
+                            Pro.Set_Apartar(db1.Item(1, I).Value, db1.Item(0, I).Value)
                         End If
                     Next
                     MsgBox("¡Apartado creado satisfactoriamente!", MsgBoxStyle.Information, "Apartado")
@@ -359,7 +359,7 @@ Partial Public Class ventas
             If Pfiscal Then
                 ' The printer is recognised only by name, so the configured name must start with
                 ' these 16 characters.
-                If Left(ImpFact.ToString, 16) <> "Impresora Fiscal" Then
+                If Strings.Left(ImpFact.ToString, 16) <> "Impresora Fiscal" Then
                     MsgBox("¡No se ha detectado la Impresora Fiscal!", MsgBoxStyle.Critical, "Impresora Fiscal")
                     Exit Sub
                 End If
