@@ -1,3 +1,4 @@
+Imports DTPDFiscalCOM
 Partial Public Class FiscalPrinters_IICorpEcrs
 
 

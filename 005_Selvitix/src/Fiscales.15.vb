@@ -73,6 +73,25 @@ Partial Public Class Fiscales
         End If
     End Function
 
+    ' Deja la falla en nauditoria; las de nregistros -1 las lista el reporte de fallas críticas.
+    Private Sub MarcarAbusoFalla(ByVal ntabla As String, ByVal nfecha As String, ByVal ntime As String, ByVal nusuario As String, ByVal nregistros As Integer, ByVal ndescribe As String)
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Sub
+        Try
+            MyCommand.Connection = CoN
+            MyCommand.CommandText = "INSERT INTO nauditoria(nfecha, ntime, nusuarioguardia, ntabla, nregistros, ntabaudithas) VALUES(@nfecha, @ntime, @nusuario, @ntabla, @nregistros, @ndescribe)"
+            MyCommand.Parameters.Clear()
+            MyCommand.Parameters.AddWithValue("@nfecha", nfecha)
+            MyCommand.Parameters.AddWithValue("@ntime", Left(ntime, 10))
+            MyCommand.Parameters.AddWithValue("@nusuario", Left(nusuario, 30))
+            MyCommand.Parameters.AddWithValue("@ntabla", ntabla)
+            MyCommand.Parameters.AddWithValue("@nregistros", nregistros)
+            MyCommand.Parameters.AddWithValue("@ndescribe", Left(ndescribe, 150))
+            MyCommand.ExecuteNonQuery()
+        Catch ex As Exception
+        End Try
+        CN_Close(CoN)
+    End Sub
+
 #End Region
 
 End Class
