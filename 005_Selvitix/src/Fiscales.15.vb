@@ -14,12 +14,11 @@ Partial Public Class Fiscales
         Dim TipoPago As New Prod_listados
         Dim Fecha As String = Format(Now, "dd/MM/yyyy")
 
+        ' NFacturaGeneral: el número que la factura toma, leído antes o (Bematech) al abrirla.
         Get_FuncionesPF(ModelodeImpresionDoc, 0)
         If PFNerror = True Then Return False
-        Dim NumFactura As String = NFacturaGeneral
-
         If Set_FacturarPF(ModelodeImpresionDoc, TipoPago.DevCategoriaMedioPagoSTR(0), Grilla, 1, 0, 0, 0, 0, False, "CLIENTE DE PRUEBA", "0", "", "", Fecha, Fecha, "", "", "", MontosPagados, MontosPagadosDet, 1, "", 0, "", 0) = False Then Return False
-        Return Set_NotaCreditoPF(ModelodeImpresionDoc, TipoPago.DevCategoriaMedioPagoSTR(0), Grilla, 1, 0, 0, 0, 0, False, "CLIENTE DE PRUEBA", "0", "", "", Fecha, Fecha, "", "", "", MontosPagados, MontosPagadosDet, 1, "", 0, NumFactura, Fecha, SerialMaquinaN.ToString, "", 0)
+        Return Set_NotaCreditoPF(ModelodeImpresionDoc, TipoPago.DevCategoriaMedioPagoSTR(0), Grilla, 1, 0, 0, 0, 0, False, "CLIENTE DE PRUEBA", "0", "", "", Fecha, Fecha, "", "", "", MontosPagados, MontosPagadosDet, 1, "", 0, CStr(NFacturaGeneral), Fecha, SerialMaquinaN.ToString, "", 0)
     End Function
 
     ' Un cupón por llamada; Detmon: factura|monto|cliente|rif|dirección|teléfono|fecha|serial de la impresora.
