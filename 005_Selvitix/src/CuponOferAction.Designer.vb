@@ -1,0 +1,75 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class CuponOferAction
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.btnaplicar = New System.Windows.Forms.ToolStripButton()
+        Me.btnexit = New System.Windows.Forms.ToolStripButton()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TxtCupon = New System.Windows.Forms.TextBox()
+        Me.SuspendLayout()
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnaplicar, Me.btnexit})
+        Me.ToolStrip1.Name = "ToolStrip1"
+        '
+        'btnaplicar
+        '
+        Me.btnaplicar.Name = "btnaplicar"
+        Me.btnaplicar.Text = "&Aplicar"
+        '
+        'btnexit
+        '
+        Me.btnexit.Name = "btnexit"
+        Me.btnexit.Text = "&Salir"
+        '
+        'Label1
+        '
+        Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Código del cupón:"
+        Me.Label1.Location = New System.Drawing.Point(12, 30)
+        Me.Label1.Size = New System.Drawing.Size(300, 18)
+        '
+        'TxtCupon
+        '
+        Me.TxtCupon.Name = "TxtCupon"
+        Me.TxtCupon.Text = ""
+        Me.TxtCupon.Location = New System.Drawing.Point(12, 54)
+        Me.TxtCupon.Size = New System.Drawing.Size(320, 32)
+        Me.TxtCupon.Font = New System.Drawing.Font("Segoe UI", 14.0!)
+        '
+        'CuponOferAction
+        '
+        Me.ClientSize = New System.Drawing.Size(360, 150)
+        Me.Controls.Add(Me.TxtCupon)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Name = "CuponOferAction"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Cupones de Descuentos"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnaplicar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnexit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TxtCupon As System.Windows.Forms.TextBox
+End Class
