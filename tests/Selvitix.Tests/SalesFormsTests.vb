@@ -1,0 +1,62 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Threading
+Imports MySql.Data.MySqlClient
+Imports Selvitix
+
+' The product search (Busqueda) that sales, quotes, purchases, transfers and adjustments open,
+' on the schema the program ships (Database/selvitix.sql) loaded into selvitix_sales_db.
+Public Class SalesFormsTests
+    Private Const Base As String = "selvitix_sales_db"
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        ModMain.Ser_localHost = "localhost"
+        ModMain.UserDordaBexRoot = "root_admin"
+        ModMain.PassDordaBexRoot = "secret"
+        ModMain.DBGlobal = Base
+        Ejecutar("DROP DATABASE IF EXISTS " & Base & "; CREATE DATABASE " & Base, False)
+        Using con As New MySqlConnection(Cadena(True))
+            Call New MySqlScript(con, File.ReadAllText(Path.Combine(Fuente(), "Database", "selvitix.sql"))).Execute()
+        End Using
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,preferencia,pexiste,pventa1,piva,pdepartamento,pmarca,pden) VALUES" &
+                 "('100','CABLE UTP CAT6','R-77',10,5.5,1,'REDES','ACME',0)," &
+                 "('200','CONECTOR RJ45','CABLE-RJ',50,0.25,1,'REDES','ACME',0)," &
+                 "('300','TECLADO USB','T-1',3,12,1,'COMPUTACION','OTRA',0)")
+    End Sub
+
+    Private Shared Function Cadena(conBase As Boolean) As String
+        Return "server=localhost;user id=root_admin;password=secret" & If(conBase, ";database=" & Base, "")
+    End Function
+
+    Private Shared Function Ejecutar(sql As String, Optional conBase As Boolean = True) As Object
+        Using con As New MySqlConnection(Cadena(conBase))
+            con.Open()
+            Return New MySqlCommand(sql, con).ExecuteScalar()
+        End Using
+    End Function
+
+    ' 005_Selvitix/src, found upwards from the test's folder.
+    Private Shared Function Fuente() As String
+        Dim carpeta As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until Directory.Exists(Path.Combine(carpeta.FullName, "005_Selvitix", "src"))
+            carpeta = carpeta.Parent
+        Loop
+        Return Path.Combine(carpeta.FullName, "005_Selvitix", "src")
+    End Function
+
+    <Fact>
+    Public Sub BusquedaListsTheProductsWhoseCodeDescriptionOrReferenceHoldTheText()
+        Using f As New Busqueda
+            ' "CABLE" is in one description and in another product's reference, ordered by description.
+            Assert.Equal(2, f.BuscarProductos("cable"))
+            Assert.Equal("100", f.Db1.Item(0, 0).Value)
+            Assert.Equal("200", f.Db1.Item(0, 1).Value)
+            Assert.Equal("ACME", f.Db1.Item(7, 0).Value)
+            Assert.Equal(1, f.BuscarProductos("300"))
+            Assert.Equal("TECLADO USB", f.Db1.Item(1, 0).Value)
+            ' A quote in the text is a value, not SQL.
+            Assert.Equal(0, f.BuscarProductos("x' or '1'='1"))
+        End Using
+    End Sub
+End Class
