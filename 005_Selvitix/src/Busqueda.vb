@@ -132,12 +132,15 @@ Public Class Busqueda
         Me.Dispose()
     End Sub
 
+    Sub Local_inicia()
+        AplicarAnchos(Db1, RutaLocal.ToString & "B1S1LI.DAT")
+    End Sub
+
     ''' <summary>
-    ''' Applies the column widths that ConfBusqueda stores in B1S1LI.DAT, one ".*width" line per
+    ''' Applies the column widths that ConfBusqueda stores for a list, one ".*width" line per
     ''' column; a width of 0 hides the column.
     ''' </summary>
-    Sub Local_inicia()
-        Dim mystrLOCAL As String = RutaLocal.ToString & "B1S1LI.DAT"
+    Friend Shared Sub AplicarAnchos(ByVal grid As DataGridView, ByVal mystrLOCAL As String)
         If Not My.Computer.FileSystem.FileExists(mystrLOCAL) Then Exit Sub
         Dim Ix As Integer = 0
         Dim instr1 As String
@@ -145,12 +148,12 @@ Public Class Busqueda
             FileOpen(1, mystrLOCAL, OpenMode.Input)
             While Not EOF(1)
                 instr1 = LineInput(1)
-                If Microsoft.VisualBasic.Left(instr1, 2) = ".*" And Ix < Db1.Columns.Count Then
+                If Microsoft.VisualBasic.Left(instr1, 2) = ".*" And Ix < grid.Columns.Count Then
                     If Val(Mid(instr1, 3)) = 0 Then
-                        Db1.Columns(Ix).Visible = False
+                        grid.Columns(Ix).Visible = False
                     Else
-                        Db1.Columns(Ix).Visible = True
-                        Db1.Columns(Ix).Width = Val(Mid(instr1, 3))
+                        grid.Columns(Ix).Visible = True
+                        grid.Columns(Ix).Width = Val(Mid(instr1, 3))
                     End If
                     Ix += 1
                 End If

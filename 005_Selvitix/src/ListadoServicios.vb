@@ -93,32 +93,7 @@ Public Class ListadoServicios
         Me.Dispose()
     End Sub
 
-    ''' <summary>
-    ''' Applies the column widths that ConfBusqueda stores in B3S1LI.DAT; a width of 0 hides the
-    ''' column.
-    ''' </summary>
     Sub Local_inicia()
-        Dim mystrLOCAL As String = RutaLocal.ToString & "B3S1LI.DAT"
-        If Not My.Computer.FileSystem.FileExists(mystrLOCAL) Then Exit Sub
-        Dim Ix As Integer = 0
-        Dim instr1 As String
-        Try
-            FileOpen(1, mystrLOCAL, OpenMode.Input)
-            While Not EOF(1)
-                instr1 = LineInput(1)
-                If Microsoft.VisualBasic.Left(instr1, 2) = ".*" And Ix < db1.Columns.Count Then
-                    If Val(Mid(instr1, 3)) = 0 Then
-                        db1.Columns(Ix).Visible = False
-                    Else
-                        db1.Columns(Ix).Visible = True
-                        db1.Columns(Ix).Width = Val(Mid(instr1, 3))
-                    End If
-                    Ix += 1
-                End If
-            End While
-            FileClose(1)
-        Catch ex As Exception
-            FileClose(1)
-        End Try
+        Busqueda.AplicarAnchos(db1, RutaLocal.ToString & "B3S1LI.DAT")
     End Sub
 End Class
