@@ -78,7 +78,7 @@ Partial Module Module1
     ''' <summary>
     ''' Opens CoNsus on a branch database (same schema as the main one, on Suc_localHost).
     ''' </summary>
-    Private Function ConectaLeSuc(Cserver As String, Cuser As String, Cpassword As String, CDataBase As String, Optional Cport As String = "") As Boolean
+    Friend Function ConectaLe3(Cserver As String, Cuser As String, Cpassword As String, CDataBase As String, Optional Cport As String = "") As Boolean
         Dim conSB As New MySqlConnectionStringBuilder
         conSB.Server = Cserver
         If Val(Cport) > 0 Then conSB.Port = CUInt(Val(Cport))
@@ -115,7 +115,7 @@ Partial Module Module1
     ''' Runs one statement on a branch database. Nmostrar has the meaning it has in CrearVarios.
     ''' </summary>
     Friend Function CrearVariosSuc(Cserver As String, Cuser As String, Cpassword As String, CDataBase As String, ByVal Nsentencia As String, ByVal Nmostrar As Integer) As Boolean
-        If Not ConectaLeSuc(Cserver, Cuser, Cpassword, CDataBase) Then Return False
+        If Not ConectaLe3(Cserver, Cuser, Cpassword, CDataBase) Then Return False
         If EjecutarEnCoNsus(Nsentencia) Then Return True
         If Nmostrar = 1 Then MsgBox("¡Error al ejecutar la Instrucción en la Sucursal!", MsgBoxStyle.Exclamation, "Sucursal: " & Cserver)
         Return False
@@ -127,7 +127,7 @@ Partial Module Module1
     ''' comes, so a caller may add further conditions (e.g. "X' and ltipolinea='1").
     ''' </summary>
     Friend Function VerificarALGO_en_SUC(Cserver As String, Cuser As String, Cpassword As String, CDataBase As String, Ntabla As String, Ncampo As String, Nvalor As String) As Short
-        If Not ConectaLeSuc(Cserver, Cuser, Cpassword, CDataBase) Then Return 0
+        If Not ConectaLe3(Cserver, Cuser, Cpassword, CDataBase) Then Return 0
         Dim Comando As New MySqlCommand("select " & Ncampo & " from " & Ntabla & " where " & Ncampo & "='" & Nvalor & "' limit 1", CoNsus)
         Try
             Dim Hay As Boolean
@@ -148,7 +148,7 @@ Partial Module Module1
     ''' Opens CoNsus on the remote web-store database; the port comes from the form as text.
     ''' </summary>
     Friend Function ConectaLeVirtualStore(Cserver As String, Cuser As String, Cport As String, Cpassword As String, CDataBase As String) As Boolean
-        Return ConectaLeSuc(Cserver, Cuser, Cpassword, CDataBase, Cport)
+        Return ConectaLe3(Cserver, Cuser, Cpassword, CDataBase, Cport)
     End Function
 
     Friend Function CrearVariosVirtualStore(Cserver As String, Cuser As String, Cport As String, Cpassword As String, CDataBase As String, ByVal Nsentencia As String) As Boolean

@@ -408,9 +408,9 @@ Partial Public Class Traslados
         Dim i, cali As Integer
 
         For i = 0 To qq.Rows.Count - 1
-            ' A row counts when column 9 is 1 and column 10 is empty or only spaces; Trim of
+            ' A row counts when column 10 is 1 and column 11 is empty or only spaces; Trim of
             ' Nothing also gives an empty string, so it compares equal to Nothing.
-            If Val(qq(9, i).Value) = 1 And Trim(qq(10, i).Value) = Nothing Then
+            If Val(qq(10, i).Value) = 1 And Trim(qq(11, i).Value) = Nothing Then
                 cali = cali + 1
             End If
         Next
