@@ -175,8 +175,8 @@ Partial Module ModMain
             ' Same as code 27: declining still logs the access, and the function returns False.
             Dim iconfirm As Int16 = MsgBox("¿Esta seguro de realizar esta operación?", vbYesNo + vbQuestion, "Importar Base de Datos")
             If iconfirm = vbYes Then
-                ImportProdfromfiles.MdiParent = Main
-                ImportProdfromfiles.Show()
+                Ajlistados.MdiParent = Main
+                Ajlistados.Show()
             End If
 
 
