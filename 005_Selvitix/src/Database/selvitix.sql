@@ -413,6 +413,13 @@ CREATE TABLE IF NOT EXISTS fijos (
   hmonsim VARCHAR(255) NOT NULL DEFAULT '',
   hivareten DOUBLE NOT NULL DEFAULT 0
 );
+CREATE TABLE IF NOT EXISTS filiales (
+  idfil INT DEFAULT 0,
+  fil_name VARCHAR(255) DEFAULT '',
+  fil_ip VARCHAR(255) DEFAULT '',
+  fil_base VARCHAR(255) DEFAULT '',
+  fil_observa VARCHAR(255) DEFAULT ''
+);
 CREATE TABLE IF NOT EXISTS fmediospagos (
   mpnombre VARCHAR(255) DEFAULT '',
   mpmoneda INT DEFAULT 0,
@@ -516,6 +523,14 @@ CREATE TABLE IF NOT EXISTS inproducts (
   idescribe VARCHAR(255) DEFAULT '',
   iqty DOUBLE DEFAULT 0,
   idoc_pedido INT DEFAULT 0
+);
+CREATE TABLE IF NOT EXISTS insumos (
+  insid INT AUTO_INCREMENT PRIMARY KEY,
+  insdescribe VARCHAR(100) DEFAULT '',
+  insunidad VARCHAR(20) DEFAULT '',
+  inscantidad DOUBLE DEFAULT 0,
+  inscosto DOUBLE DEFAULT 0,
+  insmoneda INT DEFAULT 0
 );
 CREATE TABLE IF NOT EXISTS iserial (
   is_code VARCHAR(255) DEFAULT '',
@@ -751,6 +766,18 @@ CREATE TABLE IF NOT EXISTS moveproducts (
   mdocinternal DOUBLE DEFAULT 0,
   KEY inx_mcode(mcode),
   KEY inx_mdate(mdate)
+);
+CREATE TABLE IF NOT EXISTS muebles (
+  mid INT AUTO_INCREMENT PRIMARY KEY,
+  mdescribe VARCHAR(100) DEFAULT '',
+  mdepartamento VARCHAR(100) DEFAULT '',
+  midmarca INT DEFAULT 0,
+  mmarca VARCHAR(100) DEFAULT '',
+  mcolor VARCHAR(50) DEFAULT '',
+  midprov INT DEFAULT 0,
+  mprovee VARCHAR(150) DEFAULT '',
+  mcosto DOUBLE DEFAULT 0,
+  mubicacion VARCHAR(100) DEFAULT ''
 );
 CREATE TABLE IF NOT EXISTS nauditoria (
   ntime VARCHAR(10) DEFAULT '',
@@ -1120,6 +1147,20 @@ CREATE TABLE IF NOT EXISTS retmcpal (
   pensujeto DOUBLE DEFAULT 0,
   pefechret DATE,
   peperiodo VARCHAR(255) DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS retrecibidas (
+  rr_id INT AUTO_INCREMENT PRIMARY KEY,
+  rr_tiporet VARCHAR(10) DEFAULT '',
+  rr_pedid INT DEFAULT 0,
+  rr_tipodoc VARCHAR(10) DEFAULT '',
+  rr_numero VARCHAR(30) DEFAULT '',
+  rr_fechadoc DATE,
+  rr_rif VARCHAR(30) DEFAULT '',
+  rr_cliente VARCHAR(150) DEFAULT '',
+  rr_base DOUBLE DEFAULT 0,
+  rr_comprobante VARCHAR(30) DEFAULT '',
+  rr_fecharet DATE,
+  rr_monto DOUBLE DEFAULT 0
 );
 CREATE TABLE IF NOT EXISTS servicios (
   scode VARCHAR(255) NOT NULL PRIMARY KEY,
