@@ -297,8 +297,8 @@ Partial Class Main
     Private Sub mnuRetISLRRecibe_Click(sender As System.Object, e As System.EventArgs) Handles mnuRetISLRRecibe.Click
         Seguro(92, "Retenciones de ISLR recibidas")
         If HrespA Then
-            RetenidoISLR.MdiParent = Me
-            RetenidoISLR.Show()
+            RetIslr.MdiParent = Me
+            RetIslr.Show()
         End If
     End Sub
     Private Sub mnuRetISLREmite_Click(sender As System.Object, e As System.EventArgs) Handles mnuRetISLREmite.Click
