@@ -162,5 +162,9 @@ Partial Public Class Etiquet
     ''' assignment.
     ''' </summary>
     Dim ax As CodigosBarraAll
+    ''' <summary>
+    ''' Variante de etiqueta: con 3 o 7 no se leen la referencia ni el empaque del producto.
+    ''' </summary>
+    Dim Feature As Short
 
 End Class
