@@ -79,7 +79,7 @@ Partial Public Class RetencionesIVA
     ''' Las columnas son las de db1 (OpenRelaciones), en el mismo orden: los proveedores de
     ''' factura digital leen las filas de este grid por esos índices.
     ''' </summary>
-    Private Sub InicaColumnasVinculedAll()
+    Friend Sub InicaColumnasVinculedAll()
         DbDocsVinc.Columns.Clear()
         DbDocsVinc.Rows.Clear()
         Dim titulos() As String = {"Recibo", "Periodo Imposición", "Fecha documento", "Tipo de Operacion", "Tipo de Documento", "Rif", "Numero de Documento",

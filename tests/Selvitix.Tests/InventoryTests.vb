@@ -1,0 +1,54 @@
+Imports System.IO
+Imports MySql.Data.MySqlClient
+Imports Selvitix
+
+' Withholding vouchers (RetencionesIVA) on a database of their own built from Database/selvitix.sql;
+' they join the collection "BaseDeDatos" with the other database tests.
+<Collection("BaseDeDatos")>
+Public Class InventoryTests
+    Private Const Base As String = "selvitix_inv_test"
+    Private Const Servidor As String = "server=127.0.0.1;user id=root_admin;password=secret"
+
+    Public Sub New()
+        Using cn As New MySqlConnection(Servidor)
+            cn.Open()
+            Ejecutar(cn, "drop database if exists " & Base & "; create database " & Base & " character set utf8mb4")
+            cn.ChangeDatabase(Base)
+            Ejecutar(cn, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", "selvitix.sql")))
+        End Using
+        ModMain.Ser_localHost = "127.0.0.1"
+        ModMain.UserDordaBexRoot = "root_admin"
+        ModMain.PassDordaBexRoot = "secret"
+        ModMain.DBGlobal = Base
+    End Sub
+
+    Private Shared Sub Ejecutar(cn As MySqlConnection, sql As String)
+        Using cmd As New MySqlCommand(sql, cn)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnIvaVoucherWithholdsItsPercentOfTheTaxAndItsCreditNotesSubtract()
+        ModMain.DecTot = 2
+        Dim f As New RetencionesIVA
+        f.txtb1.Text = "1000" : f.lblAlicuotaA1.Text = "16" : f.lblprac.Text = "75" : f.txtex.Text = "100"
+        f.SumarCampos()
+        Assert.Equal(160.0, CDbl(f.LBLIVA1.Text))
+        Assert.Equal(120.0, CDbl(f.lblRetenx1.Text))
+        Assert.Equal(1260.0, CDbl(f.lblTotalDoc.Text))
+
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into pivva(pindice,pirif,pirecibo,pifecha,pifecharet,pitipdoc,pitotaltodo,pitotbase,pitotiva,pitotret,piname) values " &
+                     "('K','J1','7','2026-03-05','2026-03-05',1,1160,1000,160,120,'PROV'),('K','J1','7','2026-03-05','2026-03-05',3,116,100,16,12,'PROV')," &
+                     "('K','J1','7','2026-03-05','2026-03-05',1,580,500,80,60,'ANULADO'),('K','J1','8','2026-03-05','2026-03-05',1,1160,1000,160,120,'PROV')")
+        End Using
+        f.InicaColumnasVinculedAll()
+        f.OpenRelacionesXVinc("K", "J1", "7")
+        Assert.Equal(3, f.DbDocsVinc.RowCount)
+        Assert.Equal(1044.0, CDbl(f.lblv1p.Text))
+        Assert.Equal(108.0, CDbl(f.lblTotalaretenerFull.Text))
+        Assert.Equal(936.0, CDbl(f.lblTotalaPagar.Text))
+    End Sub
+End Class
