@@ -5,7 +5,7 @@ Partial Public Class Plantillado
     ''' Builds a throwaway grid of sample rows and sends it to the maker for the type shown in
     ''' lbltipo, so the template can be test-printed. porwhre goes unchanged to every maker.
     ''' </summary>
-    Private Sub PreDoc(ByVal porwhre As Boolean)
+    Friend Sub PreDoc(ByVal porwhre As Boolean)
         Dim Ledgrid2 As New DataGridView
         ELocal_inicia(Ledgrid2)
         Dim tnum As Integer = Convert.ToInt32(t3.Value)

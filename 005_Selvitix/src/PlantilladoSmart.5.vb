@@ -169,7 +169,7 @@ Partial Public Class PlantilladoSmart
         ' PerformClick raises Click only while the save button is enabled and available. Otherwise
         ' the preview runs on whatever file is already there.
         TlAlmacena.PerformClick()
-        PreDoc(True)
+        Plantillado.lbltipo.Text = lbltipo.Text : Plantillado.PreDoc(True)
 
     End Sub
 
