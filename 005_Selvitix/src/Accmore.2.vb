@@ -15,7 +15,7 @@ Partial Public Class Accmore
     ''' <summary>
     ''' While TipTon is set, closing is cancelled so a running operation is not cut off.
     ''' </summary>
-    Private Sub Accmore_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Accmore_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If TipTon Then
             MsgBox("¡No puede cerrar, hasta finalizar la operación!", MsgBoxStyle.Exclamation, "Salir de funciones")
             e.Cancel = True
@@ -26,7 +26,7 @@ Partial Public Class Accmore
         End If
 
     End Sub
-    Private Sub Accmore_Load(sender As Object, e As EventArgs)
+    Private Sub Accmore_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.lblacciones.BackColor = MyColorDordaBex
 

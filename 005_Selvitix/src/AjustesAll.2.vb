@@ -117,7 +117,7 @@ Partial Public Class AjustesAll
         tlseriales.Enabled = truep
     End Sub
 
-    Private Sub AjustesAll_Load(sender As Object, e As EventArgs)
+    Private Sub AjustesAll_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Label8.BackColor = MyColorDordaBex
         Label8.Text = "Preparación de Ajustes de Egresos e Ingresos"
         ' Both panels start locked until an adjustment is being prepared.

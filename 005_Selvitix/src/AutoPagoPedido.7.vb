@@ -371,19 +371,19 @@ Partial Public Class AutoPagoPedido
         PeticionLocal(BtnV.Text)
     End Sub
 
-    Private Sub BtnE_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BtnE_Click(sender As System.Object, e As System.EventArgs) Handles BtnE.Click
         PeticionLocal(BtnE.Text)
     End Sub
 
-    Private Sub BtnP_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BtnP_Click(sender As System.Object, e As System.EventArgs) Handles BtnP.Click
         PeticionLocal(BtnP.Text)
     End Sub
 
-    Private Sub BtnG_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BtnG_Click(sender As System.Object, e As System.EventArgs) Handles BtnG.Click
         PeticionLocal(BtnG.Text)
     End Sub
 
-    Private Sub BtnBuscar_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BtnBuscar_Click(sender As System.Object, e As System.EventArgs) Handles BtnBUscar.Click
         If lbladd.Text = "" Then
             lblComantario.Text = "!Debe escribir el número de Identificación!--->"
             Exit Sub
@@ -425,7 +425,7 @@ Partial Public Class AutoPagoPedido
         MontarPanelMain(False)
     End Sub
 
-    Private Sub BtnFacturar_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BtnFacturar_Click(sender As System.Object, e As System.EventArgs) Handles BtnFacturar.Click
         ' Payment must cover the total before anything else is checked.
         If CDbl(LblPagadoDev.Text) < CDbl(lblTotalVenta.Text) Then MsgBox("¡No está pagada la Totalidad de la Venta!", MsgBoxStyle.Exclamation, "Totalidad de la Venta NO Pagada") : Exit Sub
         If db1.Rows.Count = 0 Then MsgBox("¡No hay Items para Facturar!", MsgBoxStyle.Information, "Facturación desde AutoPago") : Exit Sub

@@ -5,12 +5,12 @@ Partial Public Class BalStreCon
     ''' The list is saved under the active profile only when the grid holds more than one row, so
     ''' closing with zero or one row leaves the stored list unchanged.
     ''' </summary>
-    Private Sub BalStreCon_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub BalStreCon_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Db1.Rows.Count > 1 Then
             GuardarPlantilla(Val(LblProfile.Tag))
         End If
     End Sub
-    Private Sub BalStreCon_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BalStreCon_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LblProfile.BackColor = MyColorDordaBex
         LblProfile.Text = "Perfil 1"
         ' The profile number lives in LblProfile.Tag, so it must be set before RecargarAll reads

@@ -3,7 +3,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Bancos
     Inherits System.Windows.Forms.Form
 
-    Private Sub Bancos_Load(sender As Object, e As EventArgs)
+    Private Sub Bancos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Label13.Text = Monex1.ToString
         Label10.Text = Monex2.ToString
         Label12.Text = Mone.ToString

@@ -348,7 +348,7 @@ Partial Public Class Bancos
 
         End Try
     End Sub
-    Private Sub Bancos_Shown(sender As Object, e As EventArgs)
+    Private Sub Bancos_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         db1.Focus()
     End Sub
 

@@ -7,7 +7,7 @@ Partial Public Class Consignac
         Me.Close()
         Me.Dispose()
     End Sub
-    Private Sub Consignac_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Consignac_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label86.BackColor = MyColorDordaBex
         Label23.Text = IDpais.ToString
         Me.Location = New Point(2, 2)

@@ -317,7 +317,7 @@ Partial Public Class Emisiones
     ''' <summary>
     ''' Closing is refused while payment rows exist. Otherwise the form disposes itself.
     ''' </summary>
-    Private Sub Emisiones_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Emisiones_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If DbPagos.RowCount > 0 Then
             MsgBox("¡No puede cerrar mientras tenga pagos en proceso!", vbExclamation, "Salir del Programa")
             e.Cancel = True
@@ -327,7 +327,7 @@ Partial Public Class Emisiones
         End If
     End Sub
 
-    Private Sub Emisiones_Load(sender As Object, e As EventArgs)
+    Private Sub Emisiones_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ELocal_inicia(db1)
         ELocal_inicia(Db2)
         LblPedidoE.Text = 0

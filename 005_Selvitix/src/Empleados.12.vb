@@ -211,7 +211,7 @@ Partial Public Class Empleados
         Slrow2 = dbnomina.CurrentRow.Index
     End Sub
 
-    Private Sub empleados_Shown(sender As Object, e As EventArgs)
+    Private Sub empleados_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         TextBox1.Focus()
     End Sub
 

@@ -21,7 +21,7 @@ Partial Public Class Empleados
         tlPrepararpagos.Enabled = truep
         tlnuevoemp.Enabled = truep
     End Sub
-    Private Sub Empleados_Load(sender As Object, e As EventArgs)
+    Private Sub Empleados_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Label86.BackColor = MyColorDordaBex
         Label2.Text = IDpais.ToString
         Label16.Text = "Deudas " & Mone.ToString

@@ -7,7 +7,7 @@ Partial Public Class ExpedientImportation
         Me.Close()
     End Sub
 
-    Private Sub ExpedientImportation_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub ExpedientImportation_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
     End Sub
 
@@ -283,7 +283,7 @@ Partial Public Class ExpedientImportation
         End Try
     End Function
 
-    Private Sub ExpedientImportation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExpedientImportation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The form starts locked and only becomes editable through the New button, which calls
         ' LockAndUnlock(False).
         LockAndUnlock(True)

@@ -241,7 +241,7 @@ Public Class KeyboardNew
     Private Sub Btl_barra_Click(sender As Object, e As EventArgs) Handles Btl_barra.Click
         SendCommand("-")
     End Sub
-    Private Sub BtArroba_Click(sender As Object, e As EventArgs)
+    Private Sub BtArroba_Click(sender As Object, e As EventArgs) Handles btArroba.Click
         SendCommand("@")
     End Sub
     Private Sub BtMayus_Click(sender As Object, e As EventArgs) Handles BtMayus.Click

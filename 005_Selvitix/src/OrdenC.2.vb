@@ -32,7 +32,7 @@ Partial Public Class OrdenC
         mostrardetallito()
         db1.Rows.Clear()
     End Sub
-    Private Sub Orden_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Orden_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label23.BackColor = MyColorDordaBex
         Label4.BackColor = MyColorDordaBex
         Label19.Text = IDpais.ToString

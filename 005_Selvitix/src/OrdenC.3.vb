@@ -407,7 +407,7 @@ Partial Public Class OrdenC
         Me.txtsearch.Focus()
 
     End Sub
-    Private Sub orden_Shown(sender As Object, e As EventArgs)
+    Private Sub orden_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         Me.txtrifprov.Focus()
 

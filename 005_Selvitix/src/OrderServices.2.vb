@@ -47,7 +47,7 @@ Partial Public Class OrderServices
         Me.Clear1()
     End Sub
 
-    Private Sub OrderServices_Load(sender As Object, e As System.EventArgs)
+    Private Sub OrderServices_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Label19.Text = IDpais.ToString
         Label2.Text = Mone.ToString
         Label5.Text = "Total"
@@ -429,7 +429,7 @@ Partial Public Class OrderServices
         Me.txtconcepto.BackColor = SystemColors.Window ' COLOR POR DEFECTO WINDOWS
     End Sub
 
-    Private Sub orden_Shown(sender As Object, e As System.EventArgs)
+    Private Sub orden_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         Me.Txtordensita.Focus()
     End Sub
 

@@ -158,7 +158,7 @@ Partial Public Class Plantillado
         Return instruccio
     End Function
 
-    Private Sub plantilla_Load(sender As Object, e As EventArgs)
+    Private Sub plantilla_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Label30.BackColor = MyColorDordaBex
         'Cargar combo
         cmblogoubica.Items.Clear()

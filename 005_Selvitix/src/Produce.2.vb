@@ -19,7 +19,7 @@ Partial Public Class Produce
     ''' Sets up labels and location lists, then loads the active runs. The finished list follows
     ''' from that call, so this must run last.
     ''' </summary>
-    Private Sub Produce_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Produce_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Label14.BackColor = MyColorDordaBex
         Label113.BackColor = MyColorDordaBex

@@ -40,7 +40,7 @@ Partial Public Class Produce
         End If
     End Sub
 
-    Private Sub Produce_Shown(sender As Object, e As EventArgs)
+    Private Sub Produce_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         db1.Focus()
     End Sub
 

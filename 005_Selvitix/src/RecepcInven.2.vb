@@ -50,7 +50,7 @@ Partial Public Class RecepcInven
         SumaRecepción()
 
     End Sub
-    Private Sub Recepción_Load(sender As Object, e As EventArgs)
+    Private Sub Recepción_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblstatusret.BackColor = MyColorDordaBex
         Label4.BackColor = MyColorDordaBex
         Label19.Text = IDpais.ToString
@@ -578,7 +578,7 @@ Partial Public Class RecepcInven
         txtcant.BackColor = SystemColors.Window
     End Sub
 
-    Private Sub Recepción_Shown(sender As Object, e As EventArgs)
+    Private Sub Recepción_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ToolStrip1.Focus()
     End Sub
 

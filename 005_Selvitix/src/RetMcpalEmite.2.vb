@@ -1,7 +1,7 @@
 Partial Public Class RetMcpalEmite
     Inherits System.Windows.Forms.Form
 
-    Private Sub RetencionesISLR_Load(sender As Object, e As EventArgs)
+    Private Sub RetencionesISLR_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         CargarConfiGLocal()
         Me.Label4.Text = "Total Retenido " + Mone.ToString
         Me.Label9.Text = "Total por Documentos " + Mone.ToString

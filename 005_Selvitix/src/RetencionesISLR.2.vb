@@ -5,7 +5,7 @@ Partial Public Class RetencionesISLR
     ''' CargarConfiGLocal must run first, because Periolocal parses lbldesde and lblhasta with CDate
     ''' and the history range is derived from them.
     ''' </summary>
-    Private Sub RetencionesISLR_Load(sender As Object, e As EventArgs)
+    Private Sub RetencionesISLR_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         CargarConfiGLocal()
         txtDateEmiteDoc.Enabled = True
         Label4.Text = "Total Ret. (Salarios y Otros) " + Mone.ToString

@@ -303,7 +303,7 @@ Partial Public Class RetencionesISLR
         Next
 
     End Function
-    Private Sub RetencionesISLR_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub RetencionesISLR_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
     End Sub
     Private Sub txtDateEmiteDoc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDateEmiteDoc.KeyPress

@@ -270,7 +270,7 @@ Partial Public Class TiendaVirtualForm
     ''' Restores the toolbar to its non-editing state: save and cancel are disabled, modify and
     ''' connect are enabled.
     ''' </summary>
-    Private Sub Tlcancel_Click(sender As Object, e As EventArgs)
+    Private Sub Tlcancel_Click(sender As Object, e As EventArgs) Handles tlcancel.Click
         DesbloquearaQUI(True)
         tlsave.Enabled = False
         tlcancel.Enabled = False
@@ -282,7 +282,7 @@ Partial Public Class TiendaVirtualForm
     ''' Builds the CREATE TABLE scripts from the current field names. The labels hold the statements
     ''' that tlreplicar runs, and txtsqlcosas only displays them with comments.
     ''' </summary>
-    Private Sub Tlexample_Click(sender As Object, e As EventArgs)
+    Private Sub Tlexample_Click(sender As Object, e As EventArgs) Handles tlexample.Click
 
         txtsqlcosas.Text = ""
         txtsqlcosas.Text += "//Ejemplos de las tablas en el servidor Web" & vbNewLine
@@ -328,7 +328,7 @@ Partial Public Class TiendaVirtualForm
     ''' Runs each generated CREATE statement on the web database after confirmation through Seguro
     ''' and HrespA.
     ''' </summary>
-    Private Sub tlreplicar_Click(sender As Object, e As EventArgs)
+    Private Sub tlreplicar_Click(sender As Object, e As EventArgs) Handles tlreplicar.Click
         If txtsqlcosas.Text = "" Then Exit Sub
 
         Seguro(103, "Redefinir datos de Tienda Virtual")
@@ -373,7 +373,7 @@ Partial Public Class TiendaVirtualForm
     ''' Drops all six tables after confirmation. Each DROP is attempted even if an earlier one
     ''' fails.
     ''' </summary>
-    Private Sub Tlkillall_Click(sender As Object, e As EventArgs)
+    Private Sub Tlkillall_Click(sender As Object, e As EventArgs) Handles tlkillall.Click
         If txtsqlcosas.Text = "" Then Exit Sub
         Seguro(103, "Eliminar todos los datos de la tienda virtual")
         If HrespA = False Then Exit Sub
@@ -402,7 +402,7 @@ Partial Public Class TiendaVirtualForm
 
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ActualizarX(1)
     End Sub
 
@@ -410,15 +410,15 @@ Partial Public Class TiendaVirtualForm
         ActualizarX(8)
     End Sub
 
-    Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         ActualizarX(3)
     End Sub
 
-    Private Sub LinkLabel4_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel4_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked
         ActualizarX(4)
     End Sub
 
-    Private Sub LinkLabel6_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel6_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel6.LinkClicked
         ActualizarX(5)
     End Sub
 
@@ -430,7 +430,7 @@ Partial Public Class TiendaVirtualForm
         ActualizarX(7)
     End Sub
 
-    Private Sub LinkLabel3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
         ActualizarX(2)
     End Sub
 

@@ -464,7 +464,7 @@ Partial Public Class Traslados
         End If
     End Sub
 
-    Private Sub ExportarListadoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ExportarListadoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarListadoToolStripMenuItem.Click
         If db1.Rows.Count = 0 Then
             Exit Sub
         End If

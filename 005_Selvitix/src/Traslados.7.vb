@@ -3,7 +3,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Traslados
     Inherits System.Windows.Forms.Form
 
-    Private Sub ExportarListadoYContenidoDeCadaAjusteToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ExportarListadoYContenidoDeCadaAjusteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarListadoYContenidoDeCadaAjusteToolStripMenuItem.Click
         ' With no transfers listed, there is nothing to export.
         If db1.RowCount < 1 Then Exit Sub
 
@@ -254,7 +254,7 @@ Partial Public Class Traslados
         LimpiarTraslados()
         Killguardado(YoSoy)
     End Sub
-    Private Sub TrasladoLocalToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TrasladoLocalToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TrasladoLocalToolStripMenuItem.Click
         NuevoTraslado(0)
     End Sub
     Sub NuevoTraslado(ByVal Nambito As Integer)
@@ -357,16 +357,16 @@ Partial Public Class Traslados
         Label23.Text = cadena
         Label157.Text = Label23.Text
     End Sub
-    Private Sub TrasladoASucursalesToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TrasladoASucursalesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TrasladoASucursalesToolStripMenuItem.Click
         NuevoTraslado(1)
     End Sub
-    Private Sub EnLineaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EnLineaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EnLineaToolStripMenuItem.Click
         LblModoSuc.Text = "En Linea"
     End Sub
-    Private Sub SinConexiónToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SinConexiónToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SinConexiónToolStripMenuItem.Click
         LblModoSuc.Text = "Sin Conexión"
     End Sub
-    Private Sub Tltest_Click(sender As Object, e As EventArgs)
+    Private Sub Tltest_Click(sender As Object, e As EventArgs) Handles tltest.Click
         ' The exact text "En Linea", set by the mode menu, is required for the test.
         If LblModoSuc.Text <> "En Linea" Then
             MsgBox("¡No se puede probar en la modalidad <Sin Conexión>!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Modalidad Sin Conexión")
@@ -420,7 +420,7 @@ Partial Public Class Traslados
             MsgBox(ex.Message)
         End Try
     End Sub
-    Private Sub ImprimirListadoDeProductosTrasladosToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImprimirListadoDeProductosTrasladosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirListadoDeProductosTrasladosToolStripMenuItem.Click
         ' Nothing is printed when the results grid is empty.
         If DbResultadoTR.Rows.Count = 0 Then Exit Sub
         Imprimirtodos(3, 1)

@@ -158,15 +158,15 @@ Partial Public Class Traslados
             Return False
         End Try
     End Function
-    Private Sub TabPage1_Enter(sender As Object, e As EventArgs)
+    Private Sub TabPage1_Enter(sender As Object, e As EventArgs) Handles TabPage1.Enter
         NTabDonde = 0
     End Sub
 
-    Private Sub TabTraslado_Enter(sender As Object, e As EventArgs)
+    Private Sub TabTraslado_Enter(sender As Object, e As EventArgs) Handles TabTraslado.Enter
         NTabDonde = 1
     End Sub
 
-    Private Sub btnagrega_Click(sender As Object, e As EventArgs)
+    Private Sub btnagrega_Click(sender As Object, e As EventArgs) Handles btnagrega.Click
         If cmdpr.Enabled = False Then Exit Sub
 
         ' Tag "8" marks that all transfer parameters have been set. Until then no product can be
@@ -304,7 +304,7 @@ Partial Public Class Traslados
         End If
     End Sub
 
-    Private Sub Tledit1_Click(sender As Object, e As EventArgs)
+    Private Sub Tledit1_Click(sender As Object, e As EventArgs) Handles Tledit1.Click
         Dim mbr As Int16
         ' Editing moves the row back into the entry fields and removes it from the grid. The user
         ' then adds it again.
@@ -333,7 +333,7 @@ Partial Public Class Traslados
         ActivarBotones(False)
     End Sub
 
-    Private Sub tlkill1_Click(sender As Object, e As EventArgs)
+    Private Sub tlkill1_Click(sender As Object, e As EventArgs) Handles tlkill1.Click
         Dim mbr As Int16
         mbr = MsgBox("Codigo # " & DbTrasl.Item(0, Slrow2).Value & " - " & DbTrasl.Item(1, Slrow2).Value & vbCrLf & "¿Confirme que desea eliminar este Item?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Traslados")
         If mbr = vbNo Then Exit Sub
@@ -350,7 +350,7 @@ Partial Public Class Traslados
         ActivarBotones(False)
     End Sub
 
-    Private Sub tlseriales_Click(sender As Object, e As EventArgs)
+    Private Sub tlseriales_Click(sender As Object, e As EventArgs) Handles tlseriales.Click
         If DbTrasl.Rows.Count = 0 Then Exit Sub
 
         ActivarBotones(False)
@@ -363,7 +363,7 @@ Partial Public Class Traslados
         Seriales.ShowDialog()
     End Sub
 
-    Private Sub tlkill2_Click(sender As Object, e As EventArgs)
+    Private Sub tlkill2_Click(sender As Object, e As EventArgs) Handles tlkill2.Click
         If DbTrasl.Rows.Count = 0 Then Exit Sub
         Dim mbr As Int16
         mbr = MsgBox("¿Confirme que desea Remover todos los items del listado?", vbQuestion + vbYesNo, "Remover todos del listado")
@@ -389,7 +389,7 @@ Partial Public Class Traslados
         ActivarBotones(False)
     End Sub
 
-    Private Sub cmborigena_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmborigena_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmborigena.SelectedIndexChanged
         ' Only user changes react here. Programmatic changes, such as those during file import,
         ' are ignored.
         If cmborigena.Focused = False Then Exit Sub
