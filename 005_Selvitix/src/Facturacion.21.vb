@@ -463,7 +463,7 @@ Partial Public Class Facturacion
                     ' Centres the 100-unit-wide barcode on the margin width plus 60, relative to
                     ' CorX. For example, a width of 650 gives (710 / 2) - 50 = 305.
                     Dim XX As Integer = ((ev.MarginBounds.Width + 60) / 2) - (wWi / 2)
-                    ev.Graphics.DrawImage(BarCode128.ReturnCodeBarCode128(PedNum1, False), CorX + XX, Cory, wWi, wHi)
+                    ev.Graphics.DrawImage(ax.ReturnCodeBarCode128(PedNum1, False), CorX + XX, Cory, wWi, wHi)
 
                 Catch ex As Exception
                 End Try

@@ -1167,7 +1167,7 @@ Partial Public Class Facturacion
                     Try
                         ' Any exception from building or drawing the barcode image is swallowed.
                         ' That area stays blank and the rest of the page still prints.
-                        ev.Graphics.DrawImage(codebar.ReturnCodeBarCode128(CStr(PedNum1), False), oCajasBult.LocationX, (oCajasBult.LocationY + Cory), oCajasBult.SizeWidth, oCajasBult.SizeHeight)
+                        ev.Graphics.DrawImage(ax.ReturnCodeBarCode128(CStr(PedNum1), False), oCajasBult.LocationX, (oCajasBult.LocationY + Cory), oCajasBult.SizeWidth, oCajasBult.SizeHeight)
                     Catch ex As Exception
                     End Try
                 End If

@@ -204,4 +204,20 @@ Public Class tarcnt
         If TextBox1.Text = "" Then Exit Sub
         Butok.PerformClick()
     End Sub
+    ''' <summary>
+    ''' The order linked to a card (cards.cid); 0 when the card is empty or not found.
+    ''' </summary>
+    Private Function MostrarPedidoInCard(ByVal ncard As String) As Integer
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return 0
+        Try
+            Dim Comando As New MySqlCommand("select cid from cards where code15=@code15", CoN)
+            Comando.Parameters.AddWithValue("@code15", ncard)
+            Dim npedido As Integer = Val(Convert.ToString(Comando.ExecuteScalar()))
+            CN_Close(CoN)
+            Return npedido
+        Catch ex As Exception
+            CN_Close(CoN)
+            Return 0
+        End Try
+    End Function
 End Class
