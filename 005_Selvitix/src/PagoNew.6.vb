@@ -9,7 +9,7 @@ Partial Public Class PagoNew
     Friend Function NoVenderhastaxdias(ByVal cfecha1 As String) As Boolean
         If maximodia_afact = 0 Then Return False
 
-        If VerificarRestriccionCompleja(ventas.db1) = False Then
+        If Pagos.VerificarRestriccionCompleja(ventas.db1) = False Then
             Return False
         End If
         ' This flag is set as soon as the restriction check passes, even when the date turns out
