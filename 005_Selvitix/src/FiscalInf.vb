@@ -219,7 +219,7 @@ Public Class FiscalInf
     ''' </summary>
     Private Sub TxtNzeta2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtnzeta2.KeyPress
         Select Case e.KeyChar
-            Case Chr(48) To Chr(57), vbBack, vbReturn
+            Case Chr(48) To Chr(57), vbBack, vbCr
             Case Else
                 e.KeyChar = Chr(0)
         End Select
@@ -230,7 +230,7 @@ Public Class FiscalInf
 
     Private Sub TxtNzeta1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtNzeta1.KeyPress
         Select Case e.KeyChar
-            Case Chr(48) To Chr(57), vbBack, vbReturn
+            Case Chr(48) To Chr(57), vbBack, vbCr
             Case Else
                 e.KeyChar = Chr(0)
         End Select
@@ -269,7 +269,7 @@ Public Class FiscalInf
 
     Private Sub Txtndesde_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtndesde.KeyPress
         Select Case e.KeyChar
-            Case Chr(48) To Chr(57), vbBack, vbReturn
+            Case Chr(48) To Chr(57), vbBack, vbCr
             Case Else
                 e.KeyChar = Chr(0)
         End Select
@@ -279,7 +279,7 @@ Public Class FiscalInf
 
     Private Sub Txtnhasta_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtnhasta.KeyPress
         Select Case e.KeyChar
-            Case Chr(48) To Chr(57), vbBack, vbReturn
+            Case Chr(48) To Chr(57), vbBack, vbCr
             Case Else
                 e.KeyChar = Chr(0)
         End Select
@@ -292,7 +292,7 @@ Public Class FiscalInf
     ''' </summary>
     Private Sub cmbtipo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbtipo.KeyPress
         Select Case e.KeyChar
-            Case vbReturn
+            Case vbCr
             Case Else
                 e.KeyChar = Chr(0)
         End Select
