@@ -94,21 +94,11 @@ Partial Module ModMain
         Dim Campos As String = "dv_code,dv_details,dv_medida,dv_iddeparta,dv_idsupdep,dv_qty,dv_dateseals,dv_freenow,dv_cce,dv_idpedido,dv_idthirds,dv_qtypiezas,dv_priceunit,dv_taxid," &
                                "dv_taxvalue,dv_costo,dv_dctos,dv_globaldesc,dv_tasac1,dv_ndocstyle,dv_utcode,dv_garantia,dv_extras,dv_seriales,dv_obliga,dv_vencelote,dv_ubica," &
                                "dv_comision,dv_lotes,dv_fechalote,dv_talla,dv_color,dv_empaque,dv_qtyemp,dv_msellers,dv_thirds,dv_ref,dv_devueltos,dv_litros,dv_grados,dv_especie"
-        Dim Nombres() As String = Split(Campos, ",")
-        If Not Module1.ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
-        Dim Comando As New MySqlCommand("INSERT INTO docventas(" & Campos & ") VALUES(@" & Replace(Campos, ",", ",@") & ")", CoN)
-        For i As Integer = 0 To Nombres.Length - 1
-            Comando.Parameters.AddWithValue("@" & Nombres(i), Valores(i))
+        Dim Marcas As String = "@p0"
+        For i As Integer = 1 To Valores.Length - 1
+            Marcas &= ",@p" & i
         Next
-        Try
-            Comando.ExecuteNonQuery()
-            CN_Close(CoN)
-            Return True
-        Catch ex As MySqlException
-            CN_Close(CoN)
-            Errores_locales(ex.Number, ex.Message, "Guardando producto " & dv_code & " del pedido " & dv_idpedido)
-            Return False
-        End Try
+        Return EjecutarConParametros("INSERT INTO docventas(" & Campos & ") VALUES(" & Marcas & ")", Valores)
     End Function
 
     Friend Function Get_StrucForCreateClientes(ByVal Nrif As String) As String
