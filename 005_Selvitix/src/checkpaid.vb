@@ -76,11 +76,11 @@ Public Class checkpaid
         ElseIf respondoen = 3 Then
             If whereim = 0 Then
                 ' Screens 3 and 4 receive the amount in Tag, not Text.
-                Clientes.tledittasa.Tag = My_Formati(txtc1.Text, DecTot, 1)
+                Clientes.LblTasaCambioDeuda.Tag = My_Formati(txtc1.Text, DecTot, 1)
             End If
         ElseIf respondoen = 4 Then
             If whereim = 0 Then
-                proveedor.tledittasa.Tag = My_Formati(txtc1.Text, DecTot, 1)
+                proveedor.LblTasaCambioDeuda.Tag = My_Formati(txtc1.Text, DecTot, 1)
             End If
         Else
             ' Any inswer other than 1 to 4 goes to Pagos or ventas.
