@@ -104,10 +104,11 @@ Partial Public Class ventas
 
     ''' <summary>
     ''' Vuelve a guardar en pedidos todas las líneas de db1 del pedido Npedido, en lugar de las
-    ''' guardadas (tras editar una línea o sus seriales).
+    ''' guardadas (tras editar una línea o sus seriales). Con Reemplazar False las agrega a las
+    ''' que ya tiene.
     ''' </summary>
-    Friend Function GuardarAqui(ByVal Npedido As Integer) As Boolean
-        If Not CrearVarios("delete from pedidos where jid=" & Npedido, 0) Then Return False
+    Friend Function GuardarAqui(ByVal Npedido As Integer, Optional ByVal Reemplazar As Boolean = True) As Boolean
+        If Reemplazar AndAlso Not CrearVarios("delete from pedidos where jid=" & Npedido, 0) Then Return False
         Dim sel As Integer = 0
         For i As Integer = 0 To db1.Rows.Count - 1
             With db1.Rows(i)
