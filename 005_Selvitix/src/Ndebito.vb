@@ -130,9 +130,11 @@ Public Class Ndebito
         btnaceptar.Enabled = True
         Clientes.FindCliente(idcl, 0)
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub btncancelar_Click(sender As Object, e As EventArgs) Handles btncancelar.Click
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class
