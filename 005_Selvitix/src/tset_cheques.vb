@@ -334,9 +334,9 @@ Public Class tset_cheques
                     MsgBox("¡La fecha del Cheque es mayor a la fecha actual!", MsgBoxStyle.Exclamation, "Cuentas Bancarias")
                     date1.Focus()
                 Else
-                    ' "-" records the amount as an outgoing movement on the account whose id is
+                    ' True records the amount as an outgoing ("-") movement on the account whose id is
                     ' held in lblidcta.
-                    If Guardar_Bancos_Moving(CInt(Val(lblidcta.Text)), "-", CDbl(txtmontocheq.Text), CStr(date1.Value), txtnro.Text, "Pago Cheque a " & txtnombre.Text, False, "CTA") = True Then
+                    If Set_Bancos_FeedLine(CInt(Val(lblidcta.Text)), True, CDbl(txtmontocheq.Text), CStr(date1.Value), txtnro.Text, "Pago Cheque a " & txtnombre.Text, False, 0, "CTA") = True Then
                         Add_cheqName(txtnombre.Text)
                         ' Disabling Save before clearing prevents recording the same cheque twice;
                         ' a new print is needed to enable it again.
