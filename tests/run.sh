@@ -3,6 +3,8 @@
 # The database tests use the MariaDB on 127.0.0.1:3306 with user root_admin / secret (.ci/run sets it up).
 set -euo pipefail
 cd "$(dirname "$0")/.."
+# The program wants a dd/MM/yyyy date and a comma decimal (it ends at the start otherwise).
+export LANG=es_ES.UTF-8
 export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD/stubs/lib${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 # The native stand-ins of the fiscal printers' DLLs (Mono loads lib<name>.so for <name>.dll).
 mkdir -p stubs/lib
