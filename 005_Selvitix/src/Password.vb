@@ -1,4 +1,4 @@
-Imports MySql.Data.MySqlClient
+﻿Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Seguro opens this dialog with the action code on Tag and its description on lblpasw.Tag. The
 ''' user and password are checked against usuarios, where usuariosf stores the name in lower case
@@ -43,10 +43,12 @@ Public Class Password
             Exit Sub
         End If
 
-        ' Both tags are read before the form is closed and disposed.
+        ' Both tags are read before the form is closed. It is not disposed here: Seguridad opens its
+        ' screen while this dialog's modal loop still runs, and a disposed dialog leaves Main disabled.
         Dim Fun As String = lblpasw.Tag
         Dim Tagi As Integer = Val(Tag)
-        Me.Close() : Me.Dispose()
+        Me.txtpasword.Text = ""
+        Me.Close()
         UsuarioEnMemoriaTemporal = Nombre1
         Seguridad(Tagi, Fun)
     End Sub
