@@ -1,4 +1,4 @@
-Imports MySql.Data.MySqlClient
+﻿Imports MySql.Data.MySqlClient
 
 Partial Public Class SessionsFrm
     ''' <summary>
@@ -7,13 +7,20 @@ Partial Public Class SessionsFrm
     ''' </summary>
     Friend Function IngresoSafeKeyPass(ByVal Nusuario As String, ByVal Nclave As String) As Boolean
         If Not Module1.ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
-        Dim Comando As New MySqlCommand("select count(*) from usuarios where user=lower(@usuario) and password=SHA2(@clave,256)", CoN)
+        Dim Comando As New MySqlCommand("select user, logsg, permisos from usuarios where user=lower(@usuario) and password=SHA2(@clave,256)", CoN)
         Comando.Parameters.AddWithValue("@usuario", Nusuario)
         Comando.Parameters.AddWithValue("@clave", Nclave)
         Try
-            Dim Cuantos As Integer = CInt(Comando.ExecuteScalar())
+            ' As Password and HuellaReader do, the operator becomes the user whose privileges Seguridad reads.
+            Dim reader4 As MySqlDataReader = Comando.ExecuteReader
+            Dim Hallado As Boolean = reader4.Read
+            If Hallado Then
+                Quien_es = reader4("logsg") & reader4("permisos")
+                UsuarioEnMemoriaTemporal = reader4("user")
+            End If
+            reader4.Dispose()
             CN_Close(CoN)
-            Return Cuantos > 0
+            Return Hallado
         Catch ex As Exception
             CN_Close(CoN)
             Return False
