@@ -317,6 +317,7 @@ Partial Class Clientes
         '
         Me.date1.Location = New System.Drawing.Point(8, 31)
         Me.date1.Size = New System.Drawing.Size(150, 20)
+        Me.date1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.date1.Name = "date1"
         '
         'dbg1
@@ -1915,6 +1916,7 @@ Partial Class Clientes
         '
         Me.date2.Location = New System.Drawing.Point(168, 34)
         Me.date2.Size = New System.Drawing.Size(150, 20)
+        Me.date2.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.date2.Name = "date2"
         '
         'ToolStripSeparator23

@@ -182,4 +182,61 @@ Partial Public Class PagoCtrlNew
         lblfechae.Text = My.Forms.Main.LblFecaja.Text
         lblfechavence.Text = My.Forms.Main.LblFecaja.Text
     End Sub
+    Private Sub PagoCtrlNew_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        Button7.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Agrega medios de pago al control interno LblPedidoE con MediosPagosAdd, como PagoNew.Button7:
+    ''' ingreso (LblEntraoSale 0) o egreso (1), en la moneda condicionada si así se pidió.
+    ''' </summary>
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        Dim Egreso As Boolean = (LblEntraoSale.Text = "1")
+        MediosPagosAdd.PrepararlosPagos(1, LblTipoDoc.Text, 0, Val(LblPedidoE.Text), CDbl(LblFalta.Text), 0, "", LblCedulaNro.Text, If(Egreso, 2, 1), Egreso, False, 0, 0, 0, 0, Text, Val(LblRegistarenMOneda.Text), LblCondicionarMonedas.Text = "1", LblOperador.Text, LblEstation.Text, False, False, False)
+        MediosPagosAdd.ShowDialog()
+        CargarPagos(Val(LblPedidoE.Text), DevTipoDocumentoSoloPagosByte(LblTipoDoc.Text))
+        SumaPagos()
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        SumaPagos()
+        If DbPagos.RowCount = 0 Then MsgBox("¡No hay medios de pago!", MsgBoxStyle.Exclamation, "Pagos y Cobros") : Exit Sub
+        If LblEntraoSale.Text = "1" Then
+            ProcesarEgreso(Val(LblTipo.Tag), Val(LblPedidoE.Text))
+        Else
+            ProcesarIngresos(Val(LblTipo.Tag), Val(LblPedidoE.Text))
+        End If
+    End Sub
+
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        RegresarAVentasToolStripMenuItem.PerformClick()
+    End Sub
+
+    Private Sub DbPagos_Click(sender As Object, e As EventArgs) Handles DbPagos.Click
+        If DbPagos.Rows.Count = 0 Then Exit Sub
+        slrow = DbPagos.CurrentRow.Index
+        Btndeletepay.Enabled = True
+    End Sub
+    Private Sub DbPagos_KeyUp(sender As Object, e As KeyEventArgs) Handles DbPagos.KeyUp
+        DbPagos_Click(sender, e)
+    End Sub
+
+    Private Sub Btndeletepay_Click(sender As Object, e As EventArgs) Handles Btndeletepay.Click
+        Btndeletepay.Enabled = False
+        If DbPagos.Rows.Count = 0 Then Exit Sub
+        If DbPagos.Item(23, slrow).Value = True Then
+            MsgBox("¡No se puede eliminar un pago Certificado!", MsgBoxStyle.Exclamation, "Error al eliminar medio de pago certificado")
+            Exit Sub
+        End If
+        If MsgBox("¿Desea eliminar el Pago " & DbPagos.Item(1, slrow).Value & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Eliminar pago seleccionado") = MsgBoxResult.No Then Exit Sub
+        If Inst_Borrar_Pago(Val(DbPagos.Item(7, slrow).Value), Val(DbPagos.Item(24, slrow).Value)) Then
+            If Val(DbPagos.Item(13, slrow).Value) > 0 Then
+                Set_Bancos_FeedLine(Val(DbPagos.Item(13, slrow).Value), Not DbPagos.Item(14, slrow).Value, DbPagos.Item(3, slrow).Value, DbPagos.Item(17, slrow).Value, DbPagos.Item(5, slrow).Value, "Anulación " & DbPagos.Item(20, slrow).Value, True, Val(DbPagos.Item(7, slrow).Value), "")
+            End If
+        Else
+            MsgBox("¡No se pudo eliminar el medio de pago seleccionado!", MsgBoxStyle.Exclamation, "Error al eliminar el medio de pago")
+        End If
+        CargarPagos(Val(LblPedidoE.Text), DevTipoDocumentoSoloPagosByte(LblTipoDoc.Text))
+        SumaPagos()
+    End Sub
 End Class

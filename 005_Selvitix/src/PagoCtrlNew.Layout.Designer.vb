@@ -175,13 +175,13 @@ Partial Class PagoCtrlNew
         '
         Me.Button6.Size = New System.Drawing.Size(150, 26)
         Me.Button6.Name = "Button6"
-        Me.Button6.Text = "Button6"
+        Me.Button6.Text = "Regresar"
         '
         'Button1
         '
         Me.Button1.Size = New System.Drawing.Size(150, 26)
         Me.Button1.Name = "Button1"
-        Me.Button1.Text = "Button1"
+        Me.Button1.Text = "Procesar"
         '
         'TableLayoutPanel3
         '
@@ -246,13 +246,13 @@ Partial Class PagoCtrlNew
         '
         Me.Btndeletepay.Size = New System.Drawing.Size(150, 26)
         Me.Btndeletepay.Name = "Btndeletepay"
-        Me.Btndeletepay.Text = "Deletepay"
+        Me.Btndeletepay.Text = "Eliminar Pago"
         '
         'Button7
         '
         Me.Button7.Size = New System.Drawing.Size(150, 26)
         Me.Button7.Name = "Button7"
-        Me.Button7.Text = "Button7"
+        Me.Button7.Text = "Agregar Pago"
         '
         'LblfinalEDIV
         '

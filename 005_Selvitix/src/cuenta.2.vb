@@ -239,7 +239,7 @@ Partial Public Class Cuenta
         MyCommand.Connection = CoN
         Dim XCriterioGrupo As String = ""
         If Me.nidProveeOrCustomer > 0 Then
-            XCriterioGrupo = XCriterioGrupo & " AND lidcliente=" & Me.nidProveeOrCustomer
+            XCriterioGrupo = XCriterioGrupo & " AND cid=" & Me.nidProveeOrCustomer
         End If
 
         Dim XQuery As String

@@ -400,6 +400,7 @@ Public Class grupos
         DbustomerVinc.Columns.Add(2, IDpais.ToString)
         DbustomerVinc.Columns.Add(3, "Dirección")
         DbustomerVinc.Columns.Add(4, "Teléfono")
+        DbustomerVinc.Columns.Add(5, "Deuda")
 
         DbustomerVinc.Columns(1).Width = 250
         lblTitularCustomers.Text = "Clientes Vinculados a (" & UCase(TxtNombreGrupo.Text) & ") "
