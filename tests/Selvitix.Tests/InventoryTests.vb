@@ -51,4 +51,55 @@ Public Class InventoryTests
         Assert.Equal(108.0, CDbl(f.lblTotalaretenerFull.Text))
         Assert.Equal(936.0, CDbl(f.lblTotalaPagar.Text))
     End Sub
+    ' The program answers with MsgBox; each message box is closed as it opens and its caption kept.
+    Private ReadOnly Mensajes As New List(Of String)
+    Private Sub CerrarMensajes()
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                                   If f.GetType().Name.Contains("MessageBox") Then Mensajes.Add(f.Text) : f.Close()
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Function Valor(sql As String) As Object
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Return New MySqlCommand(sql, cn).ExecuteScalar()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ANewDepartmentIsSavedInMlinea()
+        CerrarMensajes()
+        Dim f As New Departamentos
+        f.tlnew.PerformClick()
+        f.txtcode.Text = "7" : f.txtdescribe.Text = "Viveres"
+        f.tlsave.PerformClick()
+        Assert.Equal("VIVERES", Valor("select llinea from mlinea where ltipolinea=0 and lcodigo=7"))
+    End Sub
+
+    <Fact>
+    Public Sub AProductIsCreatedAndEditedOnItsCardAndAnEmptyCodeIsRefused()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Dim f As New invent
+        f.CrearFromCompras("")
+        f.txtdescribe.Text = "sin codigo"
+        f.GuardarToolStripMenuItem.PerformClick()
+        Assert.Contains("Error en campo", Mensajes)
+        f.CrearFromCompras("p1")
+        f.txtdescribe.Text = "Harina" : f.txtprecio1.Text = "12,5" : f.txtexistencia.Text = "4"
+        f.GuardarToolStripMenuItem.PerformClick()
+        Assert.Equal("HARINA", Valor("select pdescribe from productos where pcode='P1'"))
+        Assert.Equal(12.5, CDbl(Valor("select pventa1 from productos where pcode='P1'")))
+        Assert.Equal(4.0, CDbl(Valor("select pexiste from productos where pcode='P1'")))
+        f.ModificarYAgregarToolStripMenuItem.PerformClick()
+        f.txtdescribe.Text = "Harina de maiz"
+        f.GuardarToolStripMenuItem.PerformClick()
+        Assert.Equal("HARINA DE MAIZ", Valor("select pdescribe from productos where pcode='P1'"))
+        Assert.Equal(1, CInt(Valor("select count(*) from productos")))
+    End Sub
 End Class
