@@ -51,13 +51,16 @@ Public Class InventoryTests
         Assert.Equal(108.0, CDbl(f.lblTotalaretenerFull.Text))
         Assert.Equal(936.0, CDbl(f.lblTotalaPagar.Text))
     End Sub
-    ' The program answers with MsgBox; each message box is closed as it opens and its caption kept.
+    ' The program answers with MsgBox; each message box is answered Yes (or OK) as it opens and its caption kept.
     Private ReadOnly Mensajes As New List(Of String)
     Private Sub CerrarMensajes()
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
-                                   If f.GetType().Name.Contains("MessageBox") Then Mensajes.Add(f.Text) : f.Close()
+                                   If Not f.GetType().Name.Contains("MessageBox") Then Continue For
+                                   Mensajes.Add(f.Text)
+                                   Dim si = f.Controls.OfType(Of System.Windows.Forms.Button).FirstOrDefault(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.Yes OrElse b.DialogResult = System.Windows.Forms.DialogResult.OK)
+                                   If si IsNot Nothing Then si.PerformClick() Else f.Close()
                                Next
                            End Sub
         t.Start()
@@ -101,5 +104,29 @@ Public Class InventoryTests
         f.GuardarToolStripMenuItem.PerformClick()
         Assert.Equal("HARINA DE MAIZ", Valor("select pdescribe from productos where pcode='P1'"))
         Assert.Equal(1, CInt(Valor("select count(*) from productos")))
+    End Sub
+    Private Sub UnProducto(codigo As String, existencia As Double, costo As Double)
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into productos(pcode,pdescribe,pmedida,pexiste,pcosto,pcostoreal,pventa1,pden) values('" & codigo & "','PRODUCTO " & codigo & "','UNI'," & existencia & "," & costo & "," & costo & "," & costo * 2 & ",0)")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnEntryAdjustmentRaisesTheStock()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("P1", 4, 10)
+        Dim f As New AjustesAll
+        f.Show()
+        f.txtbuscarajuste.Text = "P1"
+        Assert.True(f.Buscar_ProdAjustes("P1"))
+        f.cmbtipoajuste.Text = "Entrada" : f.cmborigena.Text = "Existencia Local" : f.txtcant.Text = "3"
+        f.btnagrega.PerformClick()
+        Assert.Equal(1, f.dbajuste.RowCount)
+        f.cmdproceder.PerformClick()
+        f.Close()
+        Assert.Equal(7.0, CDbl(Valor("select pexiste from productos where pcode='P1'")))
     End Sub
 End Class
