@@ -52,11 +52,16 @@ Public Class InventoryTests
         Assert.Equal(936.0, CDbl(f.lblTotalaPagar.Text))
     End Sub
     ' The program answers with MsgBox; each message box is answered Yes (or OK) as it opens and its caption kept.
+    ' The password dialog (Seguro) gets the first user of seed.sql, admin / 0000.
     Private ReadOnly Mensajes As New List(Of String)
     Private Sub CerrarMensajes()
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                                   If TypeOf f Is Password Then
+                                       Dim p As Password = CType(f, Password)
+                                       p.txtUser.Text = "admin" : p.txtpasword.Text = "0000" : p.Button1.PerformClick()
+                                   End If
                                    If Not f.GetType().Name.Contains("MessageBox") Then Continue For
                                    Mensajes.Add(f.Text)
                                    Dim si = f.Controls.OfType(Of System.Windows.Forms.Button).FirstOrDefault(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.Yes OrElse b.DialogResult = System.Windows.Forms.DialogResult.OK)
@@ -72,6 +77,13 @@ Public Class InventoryTests
             Return New MySqlCommand(sql, cn).ExecuteScalar()
         End Using
     End Function
+
+    Private Sub ElAdministrador()
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into usuarios(user,password,permisos,logsg,logsr) values('admin',SHA2('0000',256),REPEAT('1',200),25,25)")
+        End Using
+    End Sub
 
     <Fact>
     Public Sub ANewDepartmentIsSavedInMlinea()
@@ -128,5 +140,28 @@ Public Class InventoryTests
         f.cmdproceder.PerformClick()
         f.Close()
         Assert.Equal(7.0, CDbl(Valor("select pexiste from productos where pcode='P1'")))
+    End Sub
+    <Fact>
+    Public Sub ALocalTransferMovesStockFromTheShopToADeposit()
+        CerrarMensajes()
+        ElAdministrador()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("P2", 5, 10)
+        Dim f As New Traslados
+        f.Show()
+        f.NuevoTraslado(0)
+        f.txtemisor.Text = "JUAN" : f.cmbmotivotr.Text = "Envio de productos" : f.txtreceptor.Text = "PEDRO"
+        f.cmborigena.Text = "Existencia Local" : f.cmbdestino.Text = "Deposito 1"
+        f.TxtBuscartraslado.Text = "P2"
+        Assert.True(f.Buscar_ProdTraslados("P2"))
+        f.Txtcant.Text = "2"
+        f.Checkfully()
+        f.btnagrega.PerformClick()
+        Assert.Equal(1, f.DbTrasl.RowCount)
+        f.cmdpr.PerformClick()
+        f.Close()
+        Assert.Equal(3.0, CDbl(Valor("select pexiste from productos where pcode='P2'")))
+        Assert.Equal(2.0, CDbl(Valor("select pdeposito1 from productos where pcode='P2'")))
     End Sub
 End Class
