@@ -164,4 +164,27 @@ Public Class InventoryTests
         Assert.Equal(3.0, CDbl(Valor("select pexiste from productos where pcode='P2'")))
         Assert.Equal(2.0, CDbl(Valor("select pdeposito1 from productos where pcode='P2'")))
     End Sub
+    <Fact>
+    Public Sub ATenPercentRiseChangesOnlyTheDepartmentsSalePrices()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        UnProducto("P3", 1, 10) : UnProducto("P4", 1, 20) : UnProducto("P5", 1, 30)
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "update productos set pdepaid=7 where pcode in ('P3','P4')")
+        End Using
+        Dim f As New Accmore
+        f.Show()
+        f.lblavise.Text = "Departamento" : f.lbliddepart.Text = "7"
+        Assert.True(f.Linkdeacciones("VIVERES"))
+        Assert.Equal(2, f.dbchargue.RowCount)
+        f.PorcentajeSobrePreciosDeVentaToolStripMenuItem.PerformClick()
+        f.txtfilt1.Text = "10"
+        f.tlcheck.PerformClick()
+        f.tlapplic.PerformClick()
+        f.Close()
+        Assert.Equal(22.0, CDbl(Valor("select pventa1 from productos where pcode='P3'")))
+        Assert.Equal(44.0, CDbl(Valor("select pventa1 from productos where pcode='P4'")))
+        Assert.Equal(60.0, CDbl(Valor("select pventa1 from productos where pcode='P5'")))
+    End Sub
 End Class
