@@ -639,6 +639,7 @@ Partial Class Produce
         '
         'cmdcancel
         '
+        Me.cmdcancel.Enabled = False
         Me.cmdcancel.Name = "cmdcancel"
         Me.cmdcancel.Text = "Cancel"
         '
@@ -681,6 +682,7 @@ Partial Class Produce
         '
         'cmdsalvar
         '
+        Me.cmdsalvar.Enabled = False
         Me.cmdsalvar.Name = "cmdsalvar"
         Me.cmdsalvar.Text = "Salvar"
         '

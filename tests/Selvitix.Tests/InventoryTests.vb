@@ -52,7 +52,7 @@ Public Class InventoryTests
         Assert.Equal(936.0, CDbl(f.lblTotalaPagar.Text))
     End Sub
     ' The program answers with MsgBox; each message box is answered Yes (or OK) as it opens and its caption kept.
-    ' The password dialog (Seguro) gets the first user of seed.sql, admin / 0000.
+    ' The password dialog (Seguro) gets the first user of seed.sql, admin / 0000; the formula picker, its first formula.
     Private ReadOnly Mensajes As New List(Of String)
     Private Sub CerrarMensajes()
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
@@ -61,6 +61,12 @@ Public Class InventoryTests
                                    If TypeOf f Is Password Then
                                        Dim p As Password = CType(f, Password)
                                        p.txtUser.Text = "admin" : p.txtpasword.Text = "0000" : p.Button1.PerformClick()
+                                   End If
+                                   If TypeOf f Is Produceformula AndAlso f.Visible AndAlso CType(f, Produceformula).lblaccion.Text = "ProcesosIN" Then
+                                       Dim pf As Produceformula = CType(f, Produceformula)
+                                       If pf.db1.RowCount = 0 Then Continue For
+                                       pf.lblidformula.Text = pf.db1.Item(0, 0).Value : pf.txtcodfinal.Text = pf.db1.Item(2, 0).Value
+                                       pf.btnseleccionar.PerformClick()
                                    End If
                                    If Not f.GetType().Name.Contains("MessageBox") Then Continue For
                                    Mensajes.Add(f.Text)
@@ -186,5 +192,33 @@ Public Class InventoryTests
         Assert.Equal(22.0, CDbl(Valor("select pventa1 from productos where pcode='P3'")))
         Assert.Equal(44.0, CDbl(Valor("select pventa1 from productos where pcode='P4'")))
         Assert.Equal(60.0, CDbl(Valor("select pventa1 from productos where pcode='P5'")))
+    End Sub
+    <Fact>
+    Public Sub AProductionRunConsumesItsFormulasMaterials()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("PF", 0, 0) : UnProducto("M1", 10, 2) : UnProducto("M2", 10, 3)
+        Dim fo As Produceformula = Selvitix.My.MyProject.Forms.Produceformula
+        fo.lblaccion.Text = "Inicio"
+        fo.Show()
+        fo.txtnombre.Text = "Pan" : fo.txtcodfinal.Text = "PF" : fo.txtqtyfinal.Text = "1"
+        fo.txtcodigo.Text = "M1" : fo.txtcant.Text = "2" : fo.btnagregar.PerformClick()
+        fo.txtcodigo.Text = "M2" : fo.txtcant.Text = "1" : fo.btnagregar.PerformClick()
+        fo.btnguardar.PerformClick()
+        fo.Close()
+        Assert.Equal(2, CInt(Valor("select count(*) from formula_prd")))
+        Dim p As Produce = Selvitix.My.MyProject.Forms.Produce
+        p.Show()
+        p.TabControl1.SelectTab(p.TabPage4)
+        p.btnnew.PerformClick()
+        Assert.Equal("PF", p.lblcodprodfinal.Text)
+        p.txtnameproduce.Text = "Lote de pan" : p.txtcant.Text = "3" : p.txtlote.Text = "L1"
+        p.cmdsalvar.PerformClick()
+        Assert.Equal(1, CInt(Valor("select count(*) from produce_list")))
+        p.btniniciarproceso.PerformClick()
+        p.Close()
+        Assert.Equal(4.0, CDbl(Valor("select pexiste from productos where pcode='M1'")))
+        Assert.Equal(7.0, CDbl(Valor("select pexiste from productos where pcode='M2'")))
     End Sub
 End Class
