@@ -51,4 +51,174 @@ Public Class InventoryTests
         Assert.Equal(108.0, CDbl(f.lblTotalaretenerFull.Text))
         Assert.Equal(936.0, CDbl(f.lblTotalaPagar.Text))
     End Sub
+    ' The program answers with MsgBox; each message box is answered Yes (or OK) as it opens and its caption kept.
+    ' The password dialog (Seguro) gets the first user of seed.sql, admin / 0000; the formula picker, its first formula.
+    Private ReadOnly Mensajes As New List(Of String)
+    Private Sub CerrarMensajes()
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                                   If TypeOf f Is Password Then
+                                       Dim p As Password = CType(f, Password)
+                                       p.txtUser.Text = "admin" : p.txtpasword.Text = "0000" : p.Button1.PerformClick()
+                                   End If
+                                   If TypeOf f Is Produceformula AndAlso f.Visible AndAlso CType(f, Produceformula).lblaccion.Text = "ProcesosIN" Then
+                                       Dim pf As Produceformula = CType(f, Produceformula)
+                                       If pf.db1.RowCount = 0 Then Continue For
+                                       pf.lblidformula.Text = pf.db1.Item(0, 0).Value : pf.txtcodfinal.Text = pf.db1.Item(2, 0).Value
+                                       pf.btnseleccionar.PerformClick()
+                                   End If
+                                   If Not f.GetType().Name.Contains("MessageBox") Then Continue For
+                                   Mensajes.Add(f.Text)
+                                   Dim si = f.Controls.OfType(Of System.Windows.Forms.Button).FirstOrDefault(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.Yes OrElse b.DialogResult = System.Windows.Forms.DialogResult.OK)
+                                   If si IsNot Nothing Then si.PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Function Valor(sql As String) As Object
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Return New MySqlCommand(sql, cn).ExecuteScalar()
+        End Using
+    End Function
+
+    Private Sub ElAdministrador()
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into usuarios(user,password,permisos,logsg,logsr) values('admin',SHA2('0000',256),REPEAT('1',200),25,25)")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ANewDepartmentIsSavedInMlinea()
+        CerrarMensajes()
+        Dim f As New Departamentos
+        f.tlnew.PerformClick()
+        f.txtcode.Text = "7" : f.txtdescribe.Text = "Viveres"
+        f.tlsave.PerformClick()
+        Assert.Equal("VIVERES", Valor("select llinea from mlinea where ltipolinea=0 and lcodigo=7"))
+    End Sub
+
+    <Fact>
+    Public Sub AProductIsCreatedAndEditedOnItsCardAndAnEmptyCodeIsRefused()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Dim f As New invent
+        f.CrearFromCompras("")
+        f.txtdescribe.Text = "sin codigo"
+        f.GuardarToolStripMenuItem.PerformClick()
+        Assert.Contains("Error en campo", Mensajes)
+        f.CrearFromCompras("p1")
+        f.txtdescribe.Text = "Harina" : f.txtprecio1.Text = "12,5" : f.txtexistencia.Text = "4"
+        f.GuardarToolStripMenuItem.PerformClick()
+        Assert.Equal("HARINA", Valor("select pdescribe from productos where pcode='P1'"))
+        Assert.Equal(12.5, CDbl(Valor("select pventa1 from productos where pcode='P1'")))
+        Assert.Equal(4.0, CDbl(Valor("select pexiste from productos where pcode='P1'")))
+        f.ModificarYAgregarToolStripMenuItem.PerformClick()
+        f.txtdescribe.Text = "Harina de maiz"
+        f.GuardarToolStripMenuItem.PerformClick()
+        Assert.Equal("HARINA DE MAIZ", Valor("select pdescribe from productos where pcode='P1'"))
+        Assert.Equal(1, CInt(Valor("select count(*) from productos")))
+    End Sub
+    Private Sub UnProducto(codigo As String, existencia As Double, costo As Double)
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into productos(pcode,pdescribe,pmedida,pexiste,pcosto,pcostoreal,pventa1,pden) values('" & codigo & "','PRODUCTO " & codigo & "','UNI'," & existencia & "," & costo & "," & costo & "," & costo * 2 & ",0)")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnEntryAdjustmentRaisesTheStock()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("P1", 4, 10)
+        Dim f As New AjustesAll
+        f.Show()
+        f.txtbuscarajuste.Text = "P1"
+        Assert.True(f.Buscar_ProdAjustes("P1"))
+        f.cmbtipoajuste.Text = "Entrada" : f.cmborigena.Text = "Existencia Local" : f.txtcant.Text = "3"
+        f.btnagrega.PerformClick()
+        Assert.Equal(1, f.dbajuste.RowCount)
+        f.cmdproceder.PerformClick()
+        f.Close()
+        Assert.Equal(7.0, CDbl(Valor("select pexiste from productos where pcode='P1'")))
+    End Sub
+    <Fact>
+    Public Sub ALocalTransferMovesStockFromTheShopToADeposit()
+        CerrarMensajes()
+        ElAdministrador()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("P2", 5, 10)
+        Dim f As New Traslados
+        f.Show()
+        f.NuevoTraslado(0)
+        f.txtemisor.Text = "JUAN" : f.cmbmotivotr.Text = "Envio de productos" : f.txtreceptor.Text = "PEDRO"
+        f.cmborigena.Text = "Existencia Local" : f.cmbdestino.Text = "Deposito 1"
+        f.TxtBuscartraslado.Text = "P2"
+        Assert.True(f.Buscar_ProdTraslados("P2"))
+        f.Txtcant.Text = "2"
+        f.Checkfully()
+        f.btnagrega.PerformClick()
+        Assert.Equal(1, f.DbTrasl.RowCount)
+        f.cmdpr.PerformClick()
+        f.Close()
+        Assert.Equal(3.0, CDbl(Valor("select pexiste from productos where pcode='P2'")))
+        Assert.Equal(2.0, CDbl(Valor("select pdeposito1 from productos where pcode='P2'")))
+    End Sub
+    <Fact>
+    Public Sub ATenPercentRiseChangesOnlyTheDepartmentsSalePrices()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        UnProducto("P3", 1, 10) : UnProducto("P4", 1, 20) : UnProducto("P5", 1, 30)
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "update productos set pdepaid=7 where pcode in ('P3','P4')")
+        End Using
+        Dim f As New Accmore
+        f.Show()
+        f.lblavise.Text = "Departamento" : f.lbliddepart.Text = "7"
+        Assert.True(f.Linkdeacciones("VIVERES"))
+        Assert.Equal(2, f.dbchargue.RowCount)
+        f.PorcentajeSobrePreciosDeVentaToolStripMenuItem.PerformClick()
+        f.txtfilt1.Text = "10"
+        f.tlcheck.PerformClick()
+        f.tlapplic.PerformClick()
+        f.Close()
+        Assert.Equal(22.0, CDbl(Valor("select pventa1 from productos where pcode='P3'")))
+        Assert.Equal(44.0, CDbl(Valor("select pventa1 from productos where pcode='P4'")))
+        Assert.Equal(60.0, CDbl(Valor("select pventa1 from productos where pcode='P5'")))
+    End Sub
+    <Fact>
+    Public Sub AProductionRunConsumesItsFormulasMaterials()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("PF", 0, 0) : UnProducto("M1", 10, 2) : UnProducto("M2", 10, 3)
+        Dim fo As Produceformula = Selvitix.My.MyProject.Forms.Produceformula
+        fo.lblaccion.Text = "Inicio"
+        fo.Show()
+        fo.txtnombre.Text = "Pan" : fo.txtcodfinal.Text = "PF" : fo.txtqtyfinal.Text = "1"
+        fo.txtcodigo.Text = "M1" : fo.txtcant.Text = "2" : fo.btnagregar.PerformClick()
+        fo.txtcodigo.Text = "M2" : fo.txtcant.Text = "1" : fo.btnagregar.PerformClick()
+        fo.btnguardar.PerformClick()
+        fo.Close()
+        Assert.Equal(2, CInt(Valor("select count(*) from formula_prd")))
+        Dim p As Produce = Selvitix.My.MyProject.Forms.Produce
+        p.Show()
+        p.TabControl1.SelectTab(p.TabPage4)
+        p.btnnew.PerformClick()
+        Assert.Equal("PF", p.lblcodprodfinal.Text)
+        p.txtnameproduce.Text = "Lote de pan" : p.txtcant.Text = "3" : p.txtlote.Text = "L1"
+        p.cmdsalvar.PerformClick()
+        Assert.Equal(1, CInt(Valor("select count(*) from produce_list")))
+        p.btniniciarproceso.PerformClick()
+        p.Close()
+        Assert.Equal(4.0, CDbl(Valor("select pexiste from productos where pcode='M1'")))
+        Assert.Equal(7.0, CDbl(Valor("select pexiste from productos where pcode='M2'")))
+    End Sub
 End Class
