@@ -39,4 +39,28 @@ Public Class FiscalTests
         vmax.CerrarPuerto()
         Assert.NotEqual(0UI, vmax.ObtenerContadores())
     End Sub
+
+    <Fact>
+    Public Sub TheFactoryInvoiceTakesTheNextNumberAndZClosesTheDay()
+        Dim tf As New Selvitix.FiscalPrinters_TheFactory
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM3")
+        tf.BIO_func(0)
+        Assert.False(ModMain.PFNerror)
+        Dim factura As String = ModMain.NFacturaGeneral
+        Dim z As String = ModMain.lAZz
+        ' An item of 10.00 x 1.000 with tax code " ", then "101" pays the rest in cash and closes it.
+        Assert.True(tf.BIO_Enviar(" " & "0000001000" & "00001000" & "PRODUCTO"))
+        Assert.True(tf.BIO_Enviar("101"))
+        tf.BIO_func(0)
+        Assert.Equal(CStr(Val(factura) + 1), ModMain.NFacturaGeneral)
+        Assert.Equal(z, ModMain.lAZz)
+        Assert.True(tf.BIO_CierreZ())
+        tf.BIO_func(0)
+        Assert.Equal(CStr(Val(z) + 1), ModMain.lAZz)
+
+        ' No printer answers on COM0.
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM0")
+        Assert.False(tf.BIO_CheckPrinter())
+        Assert.True(ModMain.PFNerror)
+    End Sub
 End Class
