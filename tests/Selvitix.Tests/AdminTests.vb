@@ -1,0 +1,82 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports MySql.Data.MySqlClient
+Imports Selvitix
+
+' Administration (issue 17): the configuration read back from fijos, users and their privileges,
+' and the exchange rates, on the schema and start rows the program ships (Database/selvitix.sql
+' and seed.sql) loaded into selvitix_admin_test.
+<Collection("BaseDeDatos")>
+Public Class AdminTests
+    Private Const Base As String = "selvitix_admin_test"
+    Private Const Servidor As String = "server=127.0.0.1;user id=root_admin;password=secret"
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        Using cn As New MySqlConnection(Servidor)
+            cn.Open()
+            Ejecutar(cn, "drop database if exists " & Base & "; create database " & Base & " character set utf8mb4")
+            cn.ChangeDatabase(Base)
+            For Each archivo In {"selvitix.sql", "seed.sql"}
+                Call New MySqlScript(cn, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", archivo))).Execute()
+            Next
+        End Using
+        ModMain.Ser_localHost = "127.0.0.1"
+        ModMain.UserDordaBexRoot = "root_admin"
+        ModMain.PassDordaBexRoot = "secret"
+        ModMain.DBGlobal = Base
+    End Sub
+
+    Private Shared Function Ejecutar(cn As MySqlConnection, sql As String) As Object
+        Using cmd As New MySqlCommand(sql, cn)
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Consultar(sql As String) As Object
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Return Ejecutar(cn, sql)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ConfigurationShowsTheFijosRowItReadsAtTheStart()
+        Consultar("update fijos set htelefono='0212-5551234', hdireccion='VALENCIA'")
+        Dim f As New Setup
+        GetType(Setup).GetMethod("CargarSetup", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)
+        Assert.Equal("0212-5551234", f.txttelefonoe.Text)
+        Assert.Equal("VALENCIA", f.txtdireccione.Text)
+        Assert.Equal("J000000000", f.TxtRifEmpresa.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ANewUserLogsInWithItsPasswordAndItsRoleIsRefusedTheConfiguration()
+        Dim u As New usuariosf
+        Assert.True(u.CreateUser("Cajero1", "1234", StrDup(200, "0"), 21, 0))
+        Dim p As New Password
+        p.txtUser.Text = "cajero1"
+        p.txtpasword.Text = "9999"
+        ' The refused login stays on the form and counts the attempt (Button1 is the form's accept button).
+        GetType(Password).GetMethod("Button1_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(p, {p.Button1, EventArgs.Empty})
+        Assert.Equal("Datos invalidos de acceso (1 de 3)", p.lblpasw.Text)
+        Assert.Equal(1L, Consultar("select count(*) from usuarios where user='cajero1' and password=SHA2('1234',256) and logsg=21"))
+        ModMain.Quien_es = "21" & StrDup(200, "0")
+        Assert.False(ModMain.ValidarPrivilegios(1))
+        ModMain.Quien_es = "25"
+        Assert.True(ModMain.ValidarPrivilegios(1))
+    End Sub
+
+    <Fact>
+    Public Sub AnExchangeRateIsStoredReloadedAndFollowedByTheLinkedProducts()
+        Consultar("insert into productos(pcode, pmoneydif, ptasac) values ('P1', 1, 1)")
+        ModMain.ReCargarTasasdeCambio()
+        Assert.Equal("USD", ModMain.Monex1.ToString)
+        Assert.True(ModMain.DefinirTasaCambioAllMonedas(36.5, 36.75, 0, 0, 0, 0, 0, 0, 0, 0, 1))
+        Assert.Equal(36.75, CDbl(Consultar("select vcambiob1 from otrmoney where vdecov=10")))
+        Assert.Equal(36.5, ModMain.DevMonedaValorcambioInternaDBL("USD"))
+        Assert.Equal(36.75, CDbl(Consultar("select ptasac from productos where pcode='P1'")))
+    End Sub
+End Class
