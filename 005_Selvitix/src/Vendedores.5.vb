@@ -36,6 +36,23 @@ Partial Public Class Vendedores
         For i = 0 To titulos.Length - 1
             DbHist.Columns.Add(i, titulos(i))
         Next
+        If nidvende = 0 OrElse ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Sub
+        Try
+            Using Comand As New MySqlCommand("select pcfecha, pcrecibo, pcvendedor, pcdesde, pchasta, pcvendido, pcporcent, pcpagado from pagocomisiones where pcidvende=@id order by pcrecibo", CoN)
+                Comand.Parameters.AddWithValue("@id", nidvende)
+                Using reader As MySqlDataReader = Comand.ExecuteReader()
+                    While reader.Read
+                        DbHist.Rows.Add(Format(CDate(reader("pcfecha")), "dd/MM/yyyy"), reader("pcrecibo").ToString, reader("pcvendedor").ToString, Format(CDate(reader("pcdesde")), "dd/MM/yyyy"), Format(CDate(reader("pchasta")), "dd/MM/yyyy"), My_Formati(reader("pcvendido"), DecTot, 1), reader("pcporcent").ToString, My_Formati(reader("pcpagado"), DecTot, 1))
+                        LblFechaLastCom.Text = DbHist.Item(0, DbHist.RowCount - 1).Value
+                        LblNroUltimoRecibo.Text = reader("pcrecibo").ToString
+                        LblTotalLastComi.Text = DbHist.Item(7, DbHist.RowCount - 1).Value
+                    End While
+                End Using
+            End Using
+            CN_Close(CoN)
+        Catch ex As Exception
+            CN_Close(CoN)
+        End Try
     End Sub
 
     ''' <summary>

@@ -79,4 +79,25 @@ Public Class AdminTests
         Assert.Equal(36.5, ModMain.DevMonedaValorcambioInternaDBL("USD"))
         Assert.Equal(36.75, CDbl(Consultar("select ptasac from productos where pcode='P1'")))
     End Sub
+
+    <Fact>
+    Public Sub ASellerIsSavedAndItsMonthCommissionIsComputedWithoutTaxesAndCreditNotes()
+        ModMain.DecTot = 2
+        Dim f As New Vendedores
+        f.TlNuevo.PerformClick()
+        f.Txtvendedor.Text = "Ana Perez"
+        f.TxtPOrcent.Text = "5"
+        f.cmdsalvar.PerformClick()
+        Assert.Equal(1L, Consultar("select count(*) from vendedores where vidvende=1 and vnombre='ANA PEREZ' and vporcent=5"))
+        Dim hoy As String = Format(Today, "yyyy-MM-dd")
+        Consultar("insert into ventas(fdate, fnumero, ftipo, fidvende, fvende, ftotal, fiva1) values ('" & hoy & "','1','FCT',1,'ANA PEREZ',1160,160)," &
+                  "('" & hoy & "','2','NCD',1,'ANA PEREZ',116,16),('" & hoy & "','3','FCT',2,'OTRO',5800,800)")
+        f.ToolStripMenuItem5.PerformClick()
+        f.Date1.Value = Today : f.Date2.Value = Today
+        f.BtnConsulta.PerformClick()
+        Assert.Equal(2, f.Db2.RowCount)
+        Assert.Equal(900.0, CDbl(f.Ltot3.Text))
+        Assert.Equal(45.0, CDbl(f.Ltot2.Text))
+        Assert.True(f.TlPagar.Enabled)
+    End Sub
 End Class

@@ -1353,7 +1353,22 @@ CREATE TABLE IF NOT EXISTS usuarios (
 );
 CREATE TABLE IF NOT EXISTS vendedores (
   vidvende INT DEFAULT 0,
-  vnombre VARCHAR(255) DEFAULT ''
+  vnombre VARCHAR(255) DEFAULT '',
+  vrif VARCHAR(255) DEFAULT '',
+  varea VARCHAR(255) DEFAULT '',
+  vnomina INT DEFAULT 0,
+  vporcent DOUBLE DEFAULT 0
+);
+CREATE TABLE IF NOT EXISTS pagocomisiones (
+  pcfecha DATE,
+  pcrecibo INT DEFAULT 0,
+  pcidvende INT DEFAULT 0,
+  pcvendedor VARCHAR(255) DEFAULT '',
+  pcdesde DATE,
+  pchasta DATE,
+  pcvendido DOUBLE DEFAULT 0,
+  pcporcent DOUBLE DEFAULT 0,
+  pcpagado DOUBLE DEFAULT 0
 );
 CREATE TABLE IF NOT EXISTS ventas (
   fvaliv1 DOUBLE DEFAULT 0,
