@@ -46,9 +46,10 @@ Public Class Password
         ' Both tags are read before the form is closed and disposed.
         Dim Fun As String = lblpasw.Tag
         Dim Tagi As Integer = Val(Tag)
-        Me.Close() : Me.Dispose()
+        Me.Hide()
         UsuarioEnMemoriaTemporal = Nombre1
         Seguridad(Tagi, Fun)
+        Me.Close() : Me.Dispose()
     End Sub
 
 End Class
