@@ -43,14 +43,13 @@ Public Class Password
             Exit Sub
         End If
 
-        ' Both tags are read before the form is closed. It is not disposed here: Seguridad opens its
-        ' screen while this dialog's modal loop still runs, and a disposed dialog leaves Main disabled.
+        ' Both tags are read before the form is hidden; it is closed and disposed once Seguridad returns.
         Dim Fun As String = lblpasw.Tag
         Dim Tagi As Integer = Val(Tag)
-        Me.txtpasword.Text = ""
-        Me.Close()
+        Me.Hide()
         UsuarioEnMemoriaTemporal = Nombre1
         Seguridad(Tagi, Fun)
+        Me.Close() : Me.Dispose()
     End Sub
 
 End Class
