@@ -585,11 +585,13 @@ Partial Class PagoProveedores
         '
         Me.date2.Size = New System.Drawing.Size(150, 20)
         Me.date2.Name = "date2"
+        Me.date2.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'date1
         '
         Me.date1.Size = New System.Drawing.Size(150, 20)
         Me.date1.Name = "date1"
+        Me.date1.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'Label23
         '

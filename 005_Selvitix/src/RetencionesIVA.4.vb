@@ -371,6 +371,34 @@ Partial Public Class RetencionesIVA
     End Sub
 
 
+    Private Sub datePeriodoDesde_ValueChanged(sender As Object, e As EventArgs) Handles datePeriodoDesde.ValueChanged
+        If Not datePeriodoDesde.Enabled = True Then Exit Sub
+        Verificar1()
+    End Sub
+
+    Private Sub TlNewPeriodo_Click(sender As Object, e As EventArgs) Handles TlNewPeriodo.Click
+        Dim esd As Int16 = MsgBox("¿Confirme que desea Iniciar un Nuevo Periodo para las Retenciones de IVA?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Iniciar Periodo de IVA")
+        If esd = 7 Then Exit Sub
+        datePeriodoDesde.Enabled = True
+        TlAplicarPeriodo.Text = "Aplicar Periodo IVA"
+        TlAplicarPeriodo.Enabled = True
+        TlNewPeriodo.Enabled = False
+        datePeriodoDesde.Value = DateAdd(DateInterval.Day, 1, CDate(lblhasta.Text))
+        datePeriodoDesde.Focus()
+    End Sub
+
+    Private Sub TlFinalizarPeriodo_Click(sender As Object, e As EventArgs) Handles TlFinalizarPeriodo.Click
+        Dim esd As Int16 = MsgBox("¿Confirme que desea Finalizar el Periodo de IVA " & lbldesde.Text & " - " & lblhasta.Text, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Finalizar Periodo de retenciones IVA")
+        If esd = 7 Then Exit Sub
+        If CrearVarios("UPDATE preten SET destadodia=0", 0) = True Then
+            CargarConfiGLocal()
+            datePeriodoDesde.Enabled = False
+            datePeriodoHasta.Enabled = False
+            TlAplicarPeriodo.Enabled = False
+            Periolocal()
+        End If
+    End Sub
+
     Private Sub mnimprimi_Click(sender As Object, e As EventArgs) Handles mnimprimi.Click
         If db1.Rows.Count = 0 Then Exit Sub
         Dim k As New OpcionPrint

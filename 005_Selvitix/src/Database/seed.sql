@@ -15,3 +15,8 @@ INSERT INTO fondocajachica (vdecovi) VALUES (10);
 INSERT INTO fondocajachican (vdecovi) VALUES (10);
 -- usuarios: the first user, full access (role 25), password 0000 stored as the code stores it.
 INSERT INTO usuarios (user, password, permisos, logsg, logsr) VALUES ('admin', SHA2('0000', 256), REPEAT('1', 200), 25, 25);
+-- preten: the one row of withholding periods (IVA, ISLR, municipal), last month's, finished.
+INSERT INTO preten (destadodia, fecha1, fecha2, isrlestadodia, isrlfecha1, isrlfecha2, imcplestadodia, imcplfecha1, imcplfecha2)
+VALUES (0, DATE_FORMAT(CURDATE() - INTERVAL 1 MONTH, '%Y-%m-01'), LAST_DAY(CURDATE() - INTERVAL 1 MONTH),
+  0, DATE_FORMAT(CURDATE() - INTERVAL 1 MONTH, '%Y-%m-01'), LAST_DAY(CURDATE() - INTERVAL 1 MONTH),
+  0, DATE_FORMAT(CURDATE() - INTERVAL 1 MONTH, '%Y-%m-01'), LAST_DAY(CURDATE() - INTERVAL 1 MONTH));
