@@ -88,7 +88,7 @@ Public Class Correo
     Friend Function Save_Correo(ByVal what_save As String) As Boolean
 
         Try
-            FileOpen(1, RutaMain.ToString & EmpFolder & "data\smail1.dbf", OpenMode.Output)
+            FileOpen(1, RutaMain.ToString & EmpFolder & "Data\smail1.dbf", OpenMode.Output)
             PrintLine(1, "Ü" & what_save)
             FileClose(1)
             Return True
@@ -105,7 +105,7 @@ Public Class Correo
         Dim lectura As String
 
         Try
-            FileOpen(1, RutaMain.ToString & EmpFolder & "data\smail1.dbf", OpenMode.Input)
+            FileOpen(1, RutaMain.ToString & EmpFolder & "Data\smail1.dbf", OpenMode.Input)
             Do While Not EOF(1)
                 lectura = LineInput(1)
                 ErrorRe = Mid(lectura, 2)

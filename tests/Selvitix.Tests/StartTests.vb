@@ -80,4 +80,22 @@ Public Class StartTests
         Ejecutar("DELETE FROM fijos WHERE hdecov=10")
         Assert.False(ModMain.CargarSetupValues())
     End Sub
+
+    <Fact>
+    Public Sub ThePasswordFormRefusesAWrongPasswordAndHandsTheRightOneToSeguridad()
+        Dim entrar = GetType(Password).GetMethod("Button1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using f As New Password
+            ' As Seguro opens it for action 1 (Configuración).
+            f.Tag = 1 : f.lblpasw.Tag = "Configuración"
+            f.txtUser.Text = "admin" : f.txtpasword.Text = "1234"
+            ModMain.HrespA = False
+            entrar.Invoke(f, {Nothing, EventArgs.Empty})
+            Assert.Equal("Datos invalidos de acceso (1 de 3)", f.lblpasw.Text)
+            Assert.False(ModMain.HrespA)
+            f.txtpasword.Text = "0000"
+            entrar.Invoke(f, {Nothing, EventArgs.Empty})
+            Assert.True(ModMain.HrespA)
+            Assert.Equal("admin", ModMain.UsuarioEnMemoriaTemporal)
+        End Using
+    End Sub
 End Class

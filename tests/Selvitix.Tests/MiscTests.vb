@@ -1,0 +1,143 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+Imports MySql.Data.MySqlClient
+Imports Selvitix
+
+' Misceláneos (issue 18): the dispatch validator, the SMS gateway call and the e-mail with an
+' attachment, on the schema the program ships loaded into selvitix_misc_db; the SMS gateway and the
+' SMTP server are small stand-ins on loopback that the call is pointed at, as the settings would.
+Public Class MiscTests
+    Private Const Base As String = "selvitix_misc_db"
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        ModMain.Ser_localHost = "localhost"
+        ModMain.UserDordaBexRoot = "root_admin"
+        ModMain.PassDordaBexRoot = "secret"
+        ModMain.DBGlobal = Base
+        Ejecutar("DROP DATABASE IF EXISTS " & Base & "; CREATE DATABASE " & Base, False)
+        Using con As New MySqlConnection(Cadena(True))
+            Call New MySqlScript(con, File.ReadAllText(Path.Combine(Fuente(), "Database", "selvitix.sql"))).Execute()
+        End Using
+    End Sub
+
+    Private Shared Function Cadena(conBase As Boolean) As String
+        Return "server=localhost;user id=root_admin;password=secret" & If(conBase, ";database=" & Base, "")
+    End Function
+
+    Private Shared Function Ejecutar(sql As String, Optional conBase As Boolean = True) As Object
+        Using con As New MySqlConnection(Cadena(conBase))
+            con.Open()
+            Return New MySqlCommand(sql, con).ExecuteScalar()
+        End Using
+    End Function
+
+    ' 005_Selvitix/src, found upwards from the test's folder.
+    Private Shared Function Fuente() As String
+        Dim carpeta As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until Directory.Exists(Path.Combine(carpeta.FullName, "005_Selvitix", "src"))
+            carpeta = carpeta.Parent
+        Loop
+        Return Path.Combine(carpeta.FullName, "005_Selvitix", "src")
+    End Function
+
+    <Fact>
+    Public Sub TheValidatorValidatesTheDaysOrderOnceAndRefusesItAgain()
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "14/12/2026"
+        Ejecutar("INSERT INTO ventas(fpedid,fdate,ftipo) VALUES(5,'2026-12-14','FCT')")
+        Using f As New ValidadorDocumentos
+            ' The scanned code ends in a check digit: "55" is order 5.
+            Assert.True(f.FindCode("55"))
+            Assert.Equal("Documento Validado Ok", f.LblDiga.Text)
+            Assert.Equal(1L, CLng(Ejecutar("select count(*) from checkinvoice where cpedid=5")))
+            Assert.False(f.FindCode("55"))
+            Assert.Equal("Documento Previamente validado", f.LblDiga.Text)
+            Assert.False(f.FindCode("66"))
+            Assert.Equal("Documento No encontrado", f.LblDiga.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnSmsReachesTheGatewayAndItsAnswerIsRead()
+        Dim puerto As Integer = PuertoLibre()
+        Dim recibido As String = ""
+        Using gateway As New HttpListener
+            gateway.Prefixes.Add("http://127.0.0.1:" & puerto & "/sms/")
+            gateway.Start()
+            Dim atiende As New Thread(Sub()
+                                          Dim ctx = gateway.GetContext()
+                                          recibido = New StreamReader(ctx.Request.InputStream).ReadToEnd()
+                                          Dim cuerpo = Text.Encoding.UTF8.GetBytes("200 / 1")
+                                          ctx.Response.OutputStream.Write(cuerpo, 0, cuerpo.Length)
+                                          ctx.Response.Close()
+                                      End Sub)
+            atiende.Start()
+            Dim proveedor As String = New Prod_listados().DevSMSProvidersSTR(1)
+            Assert.True(New SmsSMsg().EnviarSMSDone("Su pedido está listo", proveedor, "tienda", "http://127.0.0.1:" & puerto & "/sms/", "clave", "0414,555;1234"))
+            atiende.Join(5000)
+        End Using
+        Assert.StartsWith("phonenumber=04145551234&Text=", recibido)
+        Assert.EndsWith("&user=tienda&password=clave", recibido)
+        ' Another provider name sends nothing.
+        Assert.False(New SmsSMsg().EnviarSMSDone("x", New Prod_listados().DevSMSProvidersSTR(0), "u", "http://127.0.0.1:" & puerto & "/sms/", "p", "1"))
+    End Sub
+
+    <Fact>
+    Public Sub AnEmailWithAnAttachmentReachesTheSmtpServerOfTheMailSetup()
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_misc_" & Guid.NewGuid.ToString("N")) & "/"
+        Directory.CreateDirectory(carpeta & "Base/Data")
+        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(carpeta)
+        ModMain.EmpFolder = "Base\"
+        File.WriteAllText(carpeta & "factura5.txt", "Factura 5")
+        Dim servidor As New TcpListener(IPAddress.Loopback, 0)
+        servidor.Start()
+        Dim puerto As Integer = CType(servidor.LocalEndpoint, IPEndPoint).Port
+        Dim correo As New Correo
+        ' As the mail setup saves it: sender|server|port|user|password|default recipient|SSL.
+        Assert.True(correo.Save_Correo("ventas@empresa.example|127.0.0.1|" & puerto & "|u|p||False"))
+        Dim recibido As New Text.StringBuilder
+        Dim atiende As New Thread(Sub() SmtpUnMensaje(servidor, recibido))
+        atiende.Start()
+        Assert.True(correo.Enviar_correo("cliente@correo.example", "Factura 5", "Adjunto su factura", carpeta & "factura5.txt"))
+        atiende.Join(5000)
+        servidor.Stop()
+        Dim texto As String = recibido.ToString
+        Assert.Contains("MAIL FROM:<ventas@empresa.example>", texto)
+        Assert.Contains("RCPT TO:<cliente@correo.example>", texto)
+        Assert.Contains("factura5.txt", texto)
+    End Sub
+
+    ' The SMTP stand-in: answers one session and keeps what the client wrote.
+    Private Shared Sub SmtpUnMensaje(servidor As TcpListener, recibido As Text.StringBuilder)
+        Using cliente = servidor.AcceptTcpClient(), flujo = cliente.GetStream()
+            Dim lector As New StreamReader(flujo), escritor As New StreamWriter(flujo) With {.AutoFlush = True, .NewLine = vbCrLf}
+            escritor.WriteLine("220 stand-in")
+            Dim enDatos As Boolean = False
+            Do
+                Dim linea As String = lector.ReadLine()
+                If linea Is Nothing Then Exit Do
+                recibido.AppendLine(linea)
+                If enDatos Then
+                    If linea = "." Then enDatos = False : escritor.WriteLine("250 queued")
+                ElseIf linea.StartsWith("DATA") Then
+                    enDatos = True : escritor.WriteLine("354 go on")
+                ElseIf linea.StartsWith("QUIT") Then
+                    escritor.WriteLine("221 bye") : Exit Do
+                Else
+                    escritor.WriteLine("250 ok")
+                End If
+            Loop
+        End Using
+    End Sub
+
+    Private Shared Function PuertoLibre() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim p As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Return p
+    End Function
+End Class
