@@ -98,4 +98,20 @@ Public Class StartTests
             Assert.Equal("admin", ModMain.UsuarioEnMemoriaTemporal)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ConfRutWritesTheFileThatLeerInicioThenReads()
+        Dim exe As String = Path.Combine(Path.GetTempPath(), "selvitix_confrut_" & Guid.NewGuid.ToString("N")) & "/"
+        Directory.CreateDirectory(exe)
+        ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(exe)
+        Using f As New ConfRut
+            f.txtnombre.Text = "EMPRESA PRUEBA" : f.txtserver.Text = "localhost" : f.txtdbase.Text = "selvitix_prueba"
+            f.txtuser.Text = "root_admin" : f.txtpass.Text = "secret" : f.txtruta.Text = exe & "Datos\" : f.txtbackup.Text = exe & "Respaldos\"
+            GetType(ConfRut).GetMethod("btnsave_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
+        End Using
+        Assert.True(File.Exists(exe & "Center/eLoad.ini"))
+        Assert.Equal("selvitix_prueba", ModMain.DBGlobal)
+        Assert.Equal("secret", ModMain.PassDordaBexRoot)
+        Assert.Equal("EMPRESA PRUEBA", ModMain.Fantasia.ToString)
+    End Sub
 End Class
