@@ -80,4 +80,38 @@ Public Class StartTests
         Ejecutar("DELETE FROM fijos WHERE hdecov=10")
         Assert.False(ModMain.CargarSetupValues())
     End Sub
+
+    <Fact>
+    Public Sub ThePasswordFormRefusesAWrongPasswordAndHandsTheRightOneToSeguridad()
+        Dim entrar = GetType(Password).GetMethod("Button1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using f As New Password
+            ' As Seguro opens it for action 1 (Configuración).
+            f.Tag = 1 : f.lblpasw.Tag = "Configuración"
+            f.txtUser.Text = "admin" : f.txtpasword.Text = "1234"
+            ModMain.HrespA = False
+            entrar.Invoke(f, {Nothing, EventArgs.Empty})
+            Assert.Equal("Datos invalidos de acceso (1 de 3)", f.lblpasw.Text)
+            Assert.False(ModMain.HrespA)
+            f.txtpasword.Text = "0000"
+            entrar.Invoke(f, {Nothing, EventArgs.Empty})
+            Assert.True(ModMain.HrespA)
+            Assert.Equal("admin", ModMain.UsuarioEnMemoriaTemporal)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConfRutWritesTheFileThatLeerInicioThenReads()
+        Dim exe As String = Path.Combine(Path.GetTempPath(), "selvitix_confrut_" & Guid.NewGuid.ToString("N")) & "/"
+        Directory.CreateDirectory(exe)
+        ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(exe)
+        Using f As New ConfRut
+            f.txtnombre.Text = "EMPRESA PRUEBA" : f.txtserver.Text = "localhost" : f.txtdbase.Text = "selvitix_prueba"
+            f.txtuser.Text = "root_admin" : f.txtpass.Text = "secret" : f.txtruta.Text = exe & "Datos\" : f.txtbackup.Text = exe & "Respaldos\"
+            GetType(ConfRut).GetMethod("btnsave_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
+        End Using
+        Assert.True(File.Exists(exe & "Center/eLoad.ini"))
+        Assert.Equal("selvitix_prueba", ModMain.DBGlobal)
+        Assert.Equal("secret", ModMain.PassDordaBexRoot)
+        Assert.Equal("EMPRESA PRUEBA", ModMain.Fantasia.ToString)
+    End Sub
 End Class
