@@ -30,7 +30,7 @@ Partial Module ModMain
         Next
 
         claveBeginDay = (Val(b(0)) = 1)
-        prohibirfact = (Val(b(1)) <> 1)
+        prohibirfact = (Val(b(1)) = 1)
         SiNoF4ventas = (Val(b(2)) = 1)
         ' A one-character address is treated as empty, as the setup screen does.
         If Len(b(3)) = 1 Then b(3) = ""

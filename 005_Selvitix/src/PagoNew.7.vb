@@ -460,4 +460,14 @@ Partial Public Class PagoNew
     End Sub
 #End Region
 
+    Private Sub SeleccionarClienteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionarClienteToolStripMenuItem.Click
+        TxtSEarchKeyPressRemote()
+    End Sub
+
+    Private Sub GuardarPedidoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GuardarPedidoToolStripMenuItem.Click
+        ' The order is stored from the sales screen; its payments stay on it for when it is reopened.
+        ventas.GuardarPedidoToolStripMenuItem.PerformClick()
+        If HrespA Then Me.Close()
+    End Sub
+
 End Class

@@ -454,4 +454,20 @@ Partial Public Class ventas
         If IsNumeric(txtprecio.Text) Then txtprecio.Text = My_Formati(txtprecio.Text, DecTot, 1)
     End Sub
 
+    ''' <summary>
+    ''' Stores the order on screen (status 0, with its total and customer) for Pedidos to reopen, and
+    ''' clears the screen. HrespA tells the closing form whether it was stored.
+    ''' </summary>
+    Private Sub GuardarPedidoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GuardarPedidoToolStripMenuItem.Click
+        HrespA = False
+        If db1.Rows.Count = 0 Or Val(lblpedido.Text) = 0 Then Exit Sub
+        HrespA = ModMain.ActualizarPedidosTodos(Val(lblpedido.Text), 0, Main.LblFecaja.Text, Lbltotalventa.Text, ModMain.YoSoy.ToUpper, Val(lblidcl.Text), TxtRif.Text, LblNcliente.Text, TxtDirv.Text, TxtTelV.Text, lblmensaje.Text, Val(lblvendId.Text), lbldpor.Text, lblprr.Text, "", "", lblmoneda.Text, "", "", "", "", "", 0)
+        If HrespA Then Local_Clears(True)
+    End Sub
+
+    Private Sub AbrirPedidoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbrirPedidoToolStripMenuItem.Click
+        Pedidos.MdiParent = Main
+        Pedidos.Show()
+    End Sub
+
 End Class
