@@ -53,7 +53,7 @@ Namespace TfhkaNet.IF.VE
                 If Mem.Documento = "" Then Return False
                 Mem.Pagar(Mem.Subtotal - Mem.Pagado)
                 Mem.Cerrar()
-            ElseIf cmd.Length > 3 And cmd.StartsWith("2") And IsNumeric(cmd.Substring(3)) Then
+            ElseIf cmd.Length > 3 AndAlso cmd.StartsWith("2") AndAlso IsNumeric(cmd.Substring(3)) Then
                 If Mem.Documento = "" Then Return False
                 If Mem.Pagar(MemoriaFiscal.Monto(cmd.Substring(3))) Then Mem.Cerrar()
             End If
