@@ -435,4 +435,33 @@ Partial Public Class AutoPagoPedido
         If Pfiscal = False And UsingDigInvoice = False Then MsgBox("¡No puede procesar la facturación sino posee Equipo Fiscal o Facturación Digital!", MsgBoxStyle.Exclamation, "Metodo de Facturación No Permitido") : Exit Sub
         FacturacionLegal()
     End Sub
+    ' The headings over the tabs open them: customer, account, search by list, and pay.
+    Private Sub LblCustomer_Click(sender As Object, e As EventArgs) Handles lblCustomer.Click
+        TabMain.SelectTab(0)
+    End Sub
+
+    Private Sub LblCountIn_Click(sender As Object, e As EventArgs) Handles lblCountIn.Click
+        TabMain.SelectTab(1)
+    End Sub
+
+    Private Sub LblBusqueda_Click(sender As Object, e As EventArgs) Handles lblBusqueda.Click
+        TabMain.SelectTab(2)
+    End Sub
+
+    Private Sub LblPagar_Click(sender As Object, e As EventArgs) Handles lblPagar.Click
+        TabMain.SelectTab(3)
+    End Sub
+
+    ''' <summary>
+    ''' Adds a payment for what is still due, offering only the methods marked for self-checkout,
+    ''' then reloads the payments of the order.
+    ''' </summary>
+    Private Sub BtnAddMedios_Click(sender As Object, e As EventArgs) Handles BtnAddMedios.Click
+        If Val(lblPedido.Text) = 0 Then Exit Sub
+        MediosPagosAdd.PrepararlosPagos(1, TipoDoci, 0, Val(lblPedido.Text), CDbl(LblFalta.Text), 0, LblEmailCL.Text, LblRifCL.Text, 1, False, False, 0, 0, 0, 0, "Autopago pedido " & Val(lblPedido.Text) & " Cliente: " & LblRifCL.Text & " " & lblCliente.Text, 0, False, OperadorDiariodeTurno, EstacionDiarioTurno, False, False, True)
+        MediosPagosAdd.ShowDialog()
+        CargarPagos(Val(lblPedido.Text), DevTipoDocumentoSoloPagosByte(TipoDoci))
+        SumaPagos()
+    End Sub
+
 End Class

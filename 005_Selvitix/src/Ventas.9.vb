@@ -462,12 +462,16 @@ Partial Public Class ventas
         HrespA = False
         If db1.Rows.Count = 0 Or Val(lblpedido.Text) = 0 Then Exit Sub
         HrespA = ModMain.ActualizarPedidosTodos(Val(lblpedido.Text), 0, Main.LblFecaja.Text, Lbltotalventa.Text, ModMain.YoSoy.ToUpper, Val(lblidcl.Text), TxtRif.Text, LblNcliente.Text, TxtDirv.Text, TxtTelV.Text, lblmensaje.Text, Val(lblvendId.Text), lbldpor.Text, lblprr.Text, "", "", lblmoneda.Text, "", "", "", "", "", 0)
-        If HrespA Then Local_Clears(True)
+        If HrespA Then Local_Clears(True) : AutosumaFac()
     End Sub
 
     Private Sub AbrirPedidoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbrirPedidoToolStripMenuItem.Click
         Pedidos.MdiParent = Main
         Pedidos.Show()
+    End Sub
+
+    Private Sub ParkingControlToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ParkingControlToolStripMenuItem.Click
+        Main.MnuModext1.PerformClick()
     End Sub
 
 End Class
