@@ -464,4 +464,10 @@ Partial Public Class AutoPagoPedido
         SumaPagos()
     End Sub
 
+    ' Paying and invoicing open up on the payment tab once the order has items.
+    Private Sub TabPage4_Enter(sender As Object, e As EventArgs) Handles TabPage4.Enter
+        BtnAddMedios.Enabled = db1.Rows.Count > 0
+        BtnFacturar.Enabled = db1.Rows.Count > 0
+    End Sub
+
 End Class

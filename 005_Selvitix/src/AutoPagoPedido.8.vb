@@ -124,9 +124,9 @@ Partial Public Class AutoPagoPedido
                 Dim nsidvinccpay As Integer = Val(Fila("sidvinccpay").ToString)
                 Dim nsigno As String = ""
                 If Val(Fila("sdebehaber").ToString) <> 0 Then nsigno = "-"
-                DbPagos.Rows.Add(Nothing, Fila("sdeta").ToString, DevMonedaSTR(Fila("smoneda").ToString), nsigno & My_Formati(Val(Fila("smontob").ToString), DecTot, 1),
-                                 nsigno & My_Formati(Val(Fila("smontoa").ToString), DecTot, 1), Fila("sref").ToString, nsidvinccpay, Val(Fila("sidpayme").ToString), Val(Fila("sidped").ToString),
-                                 Esther.DevCategoriaMedioPagoSTR(Val(Fila("stipopago").ToString)), My_Formati(Val(Fila("stcambio").ToString), DecTot, 1), FechaFormatedCustomFromYMD(Fila("sdatepayme").ToString),
+                DbPagos.Rows.Add(Nothing, Fila("sdeta").ToString, DevMonedaSTR(Fila("smoneda").ToString), nsigno & My_Formati(CDbl(Fila("smontob").ToString), DecTot, 1),
+                                 nsigno & My_Formati(CDbl(Fila("smontoa").ToString), DecTot, 1), Fila("sref").ToString, nsidvinccpay, Val(Fila("sidpayme").ToString), Val(Fila("sidped").ToString),
+                                 Esther.DevCategoriaMedioPagoSTR(Val(Fila("stipopago").ToString)), My_Formati(CDbl(Fila("stcambio").ToString), DecTot, 1), FechaFormatedCustomFromYMD(Fila("sdatepayme").ToString),
                                  FechaFormatedCustomFromYMD(Fila("stime_reg").ToString), Val(Fila("sidbank").ToString), nsigno = "-", Val(Fila("sstatuspayme").ToString) <> 0, Val(Fila("sambito").ToString) <> 0,
                                  FechaFormatedCustomFromYMD(Fila("sdatepay").ToString), Val(Fila("sidbankget").ToString), Fila("sphone").ToString, Fila("sdetb").ToString, Val(Fila("scontar").ToString),
                                  Val(Fila("sfree").ToString), Val(Fila("sinborrable").ToString) <> 0, Val(Fila("stipodoc").ToString), Val(Fila("sidcomplent").ToString), Val(Fila("sidrelation").ToString))

@@ -1,0 +1,90 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Threading
+Imports MySql.Data.MySqlClient
+Imports Selvitix
+
+' Selling: the operator who starts a shift, the station setting that allows invoicing, and the
+' payments of an order as the payment screens write and read them, on the schema the program
+' ships (Database/selvitix.sql, with seed.sql's user admin / 0000) loaded into selvitix_ventas_db.
+Public Class SalesTests
+    Private Const Base As String = "selvitix_ventas_db"
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        ModMain.Ser_localHost = "localhost"
+        ModMain.UserDordaBexRoot = "root_admin"
+        ModMain.PassDordaBexRoot = "secret"
+        ModMain.DBGlobal = Base
+        Ejecutar("DROP DATABASE IF EXISTS " & Base & "; CREATE DATABASE " & Base, False)
+        Using con As New MySqlConnection(Cadena(True))
+            Call New MySqlScript(con, File.ReadAllText(Path.Combine(Fuente(), "Database", "selvitix.sql"))).Execute()
+            Call New MySqlScript(con, File.ReadAllText(Path.Combine(Fuente(), "Database", "seed.sql"))).Execute()
+        End Using
+    End Sub
+
+    Private Shared Function Cadena(conBase As Boolean) As String
+        Return "server=localhost;user id=root_admin;password=secret" & If(conBase, ";database=" & Base, "")
+    End Function
+
+    Private Shared Function Ejecutar(sql As String, Optional conBase As Boolean = True) As Object
+        Using con As New MySqlConnection(Cadena(conBase))
+            con.Open()
+            Return New MySqlCommand(sql, con).ExecuteScalar()
+        End Using
+    End Function
+
+    ' 005_Selvitix/src, found upwards from the test's folder.
+    Private Shared Function Fuente() As String
+        Dim carpeta As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until Directory.Exists(Path.Combine(carpeta.FullName, "005_Selvitix", "src"))
+            carpeta = carpeta.Parent
+        Loop
+        Return Path.Combine(carpeta.FullName, "005_Selvitix", "src")
+    End Function
+
+    <Fact>
+    Public Sub TheOperatorWhoStartsTheShiftIsTheUserWhosePrivilegesAreChecked()
+        ModMain.Quien_es = ""
+        Using f As New SessionsFrm
+            Assert.False(f.IngresoSafeKeyPass("admin", "1234"))
+            Assert.Equal("", ModMain.Quien_es)
+            Assert.True(f.IngresoSafeKeyPass("ADMIN", "0000"))
+        End Using
+        ' Role 25 followed by the privilege digits, so Seguridad's check of the start passes.
+        Assert.StartsWith("25111", ModMain.Quien_es)
+        Assert.Equal("admin", ModMain.UsuarioEnMemoriaTemporal)
+        Assert.True(ModMain.ValidarPrivilegios(22))
+    End Sub
+
+    <Fact>
+    Public Sub TheStationSettingPermitirFacturarAllowsInvoicing()
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_ventas_test") & "/"
+        Directory.CreateDirectory(carpeta & "Base/Data")
+        ModMain.RutaMain.Length = 0
+        ModMain.RutaMain.Append(carpeta)
+        ModMain.YoSoy = "CAJA9"
+        ' Lines as Setup writes them: start-day key, "Permitir facturar", F4 search.
+        File.WriteAllText(carpeta & "Base/Data/CAJA9_con.ini", "Ü0" & vbCrLf & "Ü1" & vbCrLf & "Ü1" & vbCrLf)
+        ModMain.Conf_Local_OPEN()
+        Assert.True(ModMain.prohibirfact)
+        Assert.True(ModMain.SiNoF4ventas)
+        File.WriteAllText(carpeta & "Base/Data/CAJA9_con.ini", "Ü0" & vbCrLf & "Ü0" & vbCrLf & "Ü0" & vbCrLf)
+        ModMain.Conf_Local_OPEN()
+        Assert.False(ModMain.prohibirfact)
+    End Sub
+
+    <Fact>
+    Public Sub APaymentOfAnOrderKeepsItsTimeAndIsReadBack()
+        ' Cash, 10,50 Bs, paid at 15:36 on order 7, as MediosPagosAdd registers it.
+        Assert.True(ModMain.Inst_AddEdit_PagosNew(False, 0, 7, 0, 1, 1, 0, 10.5, 10.5, 1, False, "14/12/2026", "14/12/2026", False, False, 0, "", "15:36:00", 0, 0, "EFECTIVO", "EFECTIVO", "", 1, False, 0, 0, "admin", 1))
+        ' The payment screens fill a table from these rows; a time that was no date made that fail.
+        Dim Filas As New DataTable
+        Using con As New MySqlConnection(Cadena(True))
+            Call New MySqlDataAdapter("select * from ispagos WHERE sidped=7 and stipodoc=0 and sstatuspayme=0", con).Fill(Filas)
+        End Using
+        Assert.Equal(1, Filas.Rows.Count)
+        Assert.Equal(10.5, CDbl(Filas.Rows(0)("smontoa")))
+        Assert.Equal(New TimeSpan(15, 36, 0), Filas.Rows(0)("stime_reg"))
+    End Sub
+End Class
