@@ -498,6 +498,7 @@ Partial Class Clientes
         '
         'cmdcancel
         '
+        Me.cmdcancel.Enabled = False
         Me.cmdcancel.Name = "cmdcancel"
         Me.cmdcancel.Text = "Cancel"
         '
@@ -513,6 +514,7 @@ Partial Class Clientes
         '
         'cmdsalvar
         '
+        Me.cmdsalvar.Enabled = False
         Me.cmdsalvar.Name = "cmdsalvar"
         Me.cmdsalvar.Text = "Salvar"
         '

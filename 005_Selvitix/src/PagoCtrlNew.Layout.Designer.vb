@@ -858,6 +858,7 @@ Partial Class PagoCtrlNew
         '
         Me.chkrecibo.Location = New System.Drawing.Point(8, 34)
         Me.chkrecibo.Size = New System.Drawing.Size(150, 20)
+        Me.chkrecibo.Checked = True
         Me.chkrecibo.Name = "chkrecibo"
         Me.chkrecibo.Text = "Recibo"
         '

@@ -557,7 +557,7 @@ CREATE TABLE IF NOT EXISTS ispagos (
   sambito TINYINT(1) DEFAULT 0,
   scontar DOUBLE DEFAULT 0,
   sref VARCHAR(255) DEFAULT '',
-  stime_reg DATE,
+  stime_reg TIME,
   sidbank DOUBLE DEFAULT 0,
   sidbankget DOUBLE DEFAULT 0,
   sdeta VARCHAR(255) DEFAULT '',
