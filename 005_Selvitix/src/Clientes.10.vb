@@ -83,7 +83,7 @@ Partial Public Class Clientes
     End Sub
 
     Private Shared Function TextoSql(ByVal valor As String) As String
-        Return MySqlHelper.EscapeString(valor)
+        Return MySqlHelper.EscapeString(valor & "")
     End Function
 
     Private Sub cmdcancel_Click(sender As Object, e As EventArgs) Handles cmdcancel.Click
