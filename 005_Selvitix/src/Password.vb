@@ -46,9 +46,10 @@ Public Class Password
         ' Both tags are read before the form is closed and disposed.
         Dim Fun As String = lblpasw.Tag
         Dim Tagi As Integer = Val(Tag)
-        Me.Close() : Me.Dispose()
+        Me.Close()
         UsuarioEnMemoriaTemporal = Nombre1
         Seguridad(Tagi, Fun)
+        Me.Dispose()
     End Sub
 
 End Class
