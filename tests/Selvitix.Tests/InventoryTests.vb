@@ -51,11 +51,16 @@ Public Class InventoryTests
         Assert.Equal(108.0, CDbl(f.lblTotalaretenerFull.Text))
         Assert.Equal(936.0, CDbl(f.lblTotalaPagar.Text))
     End Sub
-    ' The program answers with MsgBox; each message box is answered Yes (or OK) as it opens and its caption kept.
+
+    ' The program answers with MsgBox; each message box is answered with its first button (Yes or OK) as it opens and its caption kept.
     ' The password dialog (Seguro) gets the first user of seed.sql, admin / 0000; the formula picker, its first formula.
-    Private ReadOnly Mensajes As New List(Of String)
-    Private Sub CerrarMensajes()
+    Private Shared ReadOnly Mensajes As New List(Of String)
+    Private Shared Cerrador As System.Windows.Forms.Timer
+    Private Shared Sub CerrarMensajes()
+        Mensajes.Clear()
+        If Cerrador IsNot Nothing Then Exit Sub
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        Cerrador = t
         AddHandler t.Tick, Sub()
                                For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
                                    If TypeOf f Is Password Then
@@ -70,8 +75,7 @@ Public Class InventoryTests
                                    End If
                                    If Not f.GetType().Name.Contains("MessageBox") Then Continue For
                                    Mensajes.Add(f.Text)
-                                   Dim si = f.Controls.OfType(Of System.Windows.Forms.Button).FirstOrDefault(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.Yes OrElse b.DialogResult = System.Windows.Forms.DialogResult.OK)
-                                   If si IsNot Nothing Then si.PerformClick() Else f.Close()
+                                   f.Controls.OfType(Of System.Windows.Forms.Button).First().PerformClick()
                                Next
                            End Sub
         t.Start()
@@ -220,5 +224,20 @@ Public Class InventoryTests
         p.Close()
         Assert.Equal(4.0, CDbl(Valor("select pexiste from productos where pcode='M1'")))
         Assert.Equal(7.0, CDbl(Valor("select pexiste from productos where pcode='M2'")))
+    End Sub
+    <Fact>
+    Public Sub AServiceIsCreatedFromItsSearchCode()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Dim f As New iServicios
+        f.Show()
+        f.txtsearch.Text = "s1"
+        f.FindServicio("s1")
+        f.txtdescribe.Text = "Instalacion" : f.txtprecio1.Text = "50"
+        f.GuardarToolStripMenuItem.PerformClick()
+        f.Close()
+        Assert.Equal("INSTALACION", Valor("select sdescribe from servicios where scode='S1'"))
+        Assert.Equal(50.0, CDbl(Valor("select sventa1 from servicios where scode='S1'")))
     End Sub
 End Class
