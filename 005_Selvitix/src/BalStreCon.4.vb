@@ -106,4 +106,105 @@ Partial Public Class BalStreCon
         End Try
     End Function
 
+    ''' <summary>
+    ''' Llena el listado de PLU con los productos de la medida dada ("" = KG y UNI), de todo el
+    ''' inventario (ntipo 0), de un departamento (1) o de un sub departamento (2), y toma sus datos
+    ''' con tlupateplu. El departamento se escoge en Departamentos (lblllamada 7 lo deja en Label6.Tag).
+    ''' </summary>
+    Private Sub TraerProductosBal(nmedida As String, ntipo As Short)
+        Dim Filtro As String = If(nmedida = "", "pmedida in ('KG','UNI')", "pmedida=@medida")
+        If ntipo > 0 Then
+            Label6.Tag = ""
+            Departamentos.lblllamada.Text = 7
+            Departamentos.IniciaLocal(ntipo - 1)
+            Departamentos.ShowDialog()
+            If Val(Label6.Tag) = 0 Then Exit Sub
+            Filtro &= If(ntipo = 1, " and pdepaid=@id", " and plinid=@id")
+        End If
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Sub
+        Dim Codigos As New List(Of String)
+        Try
+            Using Comand As New MySqlCommand("select pcode from productos where " & Filtro & " order by pcode", CoN)
+                Comand.Parameters.AddWithValue("@medida", nmedida)
+                Comand.Parameters.AddWithValue("@id", Val(Label6.Tag))
+                Using reader As MySqlDataReader = Comand.ExecuteReader()
+                    While reader.Read
+                        Codigos.Add(reader("pcode").ToString)
+                    End While
+                End Using
+            End Using
+        Catch ex As Exception
+        End Try
+        CN_Close(CoN)
+        Db1.Rows.Clear()
+        For Each Codigo As String In Codigos
+            Db1.Rows.Add(Codigo)
+        Next
+        tlupateplu.PerformClick()
+        Sumarproductos()
+    End Sub
+
+    Private Sub ListadoConTodosLosProductosEnKGYUNIToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListadoConTodosLosProductosEnKGYUNIToolStripMenuItem.Click
+        TraerProductosBal("", 0)
+    End Sub
+
+    Private Sub TodosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TodosToolStripMenuItem.Click
+        TraerProductosBal("KG", 0)
+    End Sub
+
+    Private Sub PorDepartamentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PorDepartamentoToolStripMenuItem.Click
+        TraerProductosBal("KG", 1)
+    End Sub
+
+    Private Sub PorSubDepartamentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PorSubDepartamentoToolStripMenuItem.Click
+        TraerProductosBal("KG", 2)
+    End Sub
+
+    Private Sub TodosToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles TodosToolStripMenuItem1.Click
+        TraerProductosBal("UNI", 0)
+    End Sub
+
+    Private Sub PorDepartamentoToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PorDepartamentoToolStripMenuItem1.Click
+        TraerProductosBal("UNI", 1)
+    End Sub
+
+    Private Sub ProSubDepartamentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProSubDepartamentoToolStripMenuItem.Click
+        TraerProductosBal("UNI", 2)
+    End Sub
+
+    Private Sub UltimaPlantillaDeProductosEnviadosABalanzasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UltimaPlantillaDeProductosEnviadosABalanzasToolStripMenuItem.Click
+        OpenPlantilla(Val(LblProfile.Tag))
+    End Sub
+
+    ''' <summary>
+    ''' Guarda el listado del perfil actual, como al cerrar, y abre el del perfil escogido.
+    ''' </summary>
+    Private Sub CambiarPerfil(Nperfil As Short)
+        If Db1.Rows.Count > 1 Then GuardarPlantilla(Val(LblProfile.Tag))
+        LblProfile.Text = "Perfil " & Nperfil
+        LblProfile.Tag = Nperfil
+        RecargarAll()
+        Sumarproductos()
+    End Sub
+
+    Private Sub PerfilDeDatos1ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PerfilDeDatos1ToolStripMenuItem.Click
+        CambiarPerfil(1)
+    End Sub
+
+    Private Sub PerfilDeDatos2ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PerfilDeDatos2ToolStripMenuItem.Click
+        CambiarPerfil(2)
+    End Sub
+
+    Private Sub PerfilDeDatos3ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PerfilDeDatos3ToolStripMenuItem.Click
+        CambiarPerfil(3)
+    End Sub
+
+    ''' <summary>
+    ''' Los precios del listado pasan a la moneda escogida (Get_datos_bycode los convierte).
+    ''' </summary>
+    Private Sub Tlmone_Click(sender As Object, e As EventArgs) Handles tlmonea.Click, tlmoneb.Click, tlmonec.Click
+        lblmoneda.Text = CType(sender, ToolStripItem).Text
+        tlupateplu.PerformClick()
+    End Sub
+
 End Class

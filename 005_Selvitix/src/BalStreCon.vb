@@ -63,5 +63,5 @@ Partial Public Class BalStreCon
     ''' </summary>
     Dim Slrow As Integer
     Dim NtipoPlant As Boolean
-    Dim Nf As Balanzas_all
+    Dim Nf As New Balanzas_all
 End Class

@@ -240,4 +240,28 @@ Public Class InventoryTests
         Assert.Equal("INSTALACION", Valor("select sdescribe from servicios where scode='S1'"))
         Assert.Equal(50.0, CDbl(Valor("select sventa1 from servicios where scode='S1'")))
     End Sub
+    <Fact>
+    Public Sub TheKgProductsListIsSentToAScaleAsItsPluFile()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        UnProducto("B1", 1, 5) : UnProducto("B2", 1, 5)
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "update productos set pmedida='KG' where pcode='B1'")
+        End Using
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_balanza") & "/"
+        Directory.CreateDirectory(carpeta)
+        File.Delete(carpeta & "Datos0PLU.txt")
+        ModMain.RutaPlusFromFilesCSV.Length = 0
+        ModMain.RutaPlusFromFilesCSV.Append(carpeta)
+        Dim f As New BalStreCon
+        f.Show()
+        f.TodosToolStripMenuItem.PerformClick()
+        Assert.Equal(1, f.Db1.RowCount)
+        f.Db2.Rows.Add("Balanza XACTA XAC-30E", "", "Existencia Local", 0, 0)
+        f.ToolStripButton10.PerformClick()
+        f.Db1.Rows.Clear()
+        f.Close()
+        Assert.Equal({"Numero;Nombre;Precio", "B1;PRODUCTO B1;1000"}, File.ReadAllLines(carpeta & "Datos0PLU.txt"))
+    End Sub
 End Class

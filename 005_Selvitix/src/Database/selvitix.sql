@@ -1029,7 +1029,7 @@ CREATE TABLE IF NOT EXISTS productos (
   pdesc1 DOUBLE DEFAULT 0,
   pempaque DOUBLE DEFAULT 0,
   pmoneydif INT DEFAULT 0,
-  pmedida DOUBLE DEFAULT 0,
+  pmedida VARCHAR(255) DEFAULT '',
   pcomision DOUBLE DEFAULT 0,
   pdescuenta DOUBLE DEFAULT 0,
   pagotado DOUBLE DEFAULT 0,
