@@ -1,4 +1,4 @@
-Imports MySql.Data.MySqlClient
+﻿Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Seguro opens this dialog with the action code on Tag and its description on lblpasw.Tag. The
 ''' user and password are checked against usuarios, where usuariosf stores the name in lower case
@@ -43,12 +43,13 @@ Public Class Password
             Exit Sub
         End If
 
-        ' Both tags are read before the form is closed and disposed.
+        ' Both tags are read before the form is hidden; it is closed and disposed once Seguridad returns.
         Dim Fun As String = lblpasw.Tag
         Dim Tagi As Integer = Val(Tag)
-        Me.Close() : Me.Dispose()
+        Me.Hide()
         UsuarioEnMemoriaTemporal = Nombre1
         Seguridad(Tagi, Fun)
+        Me.Close() : Me.Dispose()
     End Sub
 
 End Class
