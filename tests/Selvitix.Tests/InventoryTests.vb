@@ -264,4 +264,28 @@ Public Class InventoryTests
         f.Close()
         Assert.Equal({"Numero;Nombre;Precio", "B1;PRODUCTO B1;1000"}, File.ReadAllLines(carpeta & "Datos0PLU.txt"))
     End Sub
+    <Fact>
+    Public Sub EquipmentSuppliesAndFixedCostsAreSavedFromTheirForms()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Dim m As New muebles
+        m.Show()
+        m.txtdescribe.Text = "Nevera" : m.txtcosto.Text = "300"
+        m.BtnGuardar.PerformClick()
+        m.Close()
+        Assert.Equal(300.0, CDbl(Valor("select mcosto from muebles")))
+        Dim i As New InsumosInv
+        i.Show()
+        i.txtdescribe.Text = "Bolsas" : i.txtcantidad.Text = "100" : i.txtcosto.Text = "1"
+        i.BtnGuardar.PerformClick()
+        i.Close()
+        Assert.Equal(100.0, CDbl(Valor("select inscantidad from insumos")))
+        Dim c As New CostosFijos
+        c.Show()
+        c.TxtDescribe.Text = "Alquiler" : c.TxtMonto.Text = "500"
+        c.BtnGuardar.PerformClick()
+        Assert.Contains("500", c.LblTotal.Text)
+        c.Close()
+        Assert.Equal(500.0, CDbl(Valor("select cmontovalor from costosfijos where ccostodescribe='ALQUILER'")))
+    End Sub
 End Class
