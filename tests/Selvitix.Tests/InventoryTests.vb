@@ -288,4 +288,19 @@ Public Class InventoryTests
         c.Close()
         Assert.Equal(500.0, CDbl(Valor("select cmontovalor from costosfijos where ccostodescribe='ALQUILER'")))
     End Sub
+    <Fact>
+    Public Sub AComboKeepsItsComponentsAndTakesTheirCost()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("K1", 0, 0) : UnProducto("C1", 5, 2) : UnProducto("C2", 5, 3)
+        Dim f As New frmcombo
+        f.Show()
+        Assert.True(f.IniciarlosCombos("K1", "COMBO", 0, 0, 0, 0))
+        f.txtbuscar.Text = "C1" : f.txtcant.Text = "2" : f.btnsearch.PerformClick()
+        f.txtbuscar.Text = "C2" : f.txtcant.Text = "1" : f.btnsearch.PerformClick()
+        f.btnguardar.PerformClick()
+        Assert.Equal(2, CInt(Valor("select count(*) from comboss where ccode1='K1'")))
+        Assert.Equal(7.0, CDbl(Valor("select pcostoreal from productos where pcode='K1'")))
+    End Sub
 End Class
