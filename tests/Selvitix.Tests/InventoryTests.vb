@@ -303,4 +303,28 @@ Public Class InventoryTests
         Assert.Equal(2, CInt(Valor("select count(*) from comboss where ccode1='K1'")))
         Assert.Equal(7.0, CDbl(Valor("select pcostoreal from productos where pcode='K1'")))
     End Sub
+    <Fact>
+    Public Sub ALabelSheetIsPreparedOnItsSavedTemplate()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("E1", 1, 5)
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_etiquetas") & "/"
+        If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
+        Directory.CreateDirectory(carpeta & ModMain.EmpFolder & "Servicios")
+        ModMain.RutaLocal.Length = 0
+        ModMain.RutaLocal.Append(carpeta)
+        Dim f As New Etiquet
+        f.Show()
+        Assert.True(f.BuscaEnProductos("E1"))
+        f.txtcant.Text = "3"
+        f.Button1.PerformClick()
+        Assert.Equal(1, f.Db1.RowCount)
+        f.cmbcombo.Text = "Carta I 30 Etiq. Hoja (5 x 2.5 cm)"
+        f.txtw.Text = "5" : f.txth.Text = "2,5"
+        f.cmdsalvar.PerformClick()
+        f.Close()
+        Assert.Equal("Carta I 30 Etiq. Hoja (5 x 2.5 cm)", f.lblplantilla.Text)
+        Assert.Equal({"Almacenar configuración"}, Mensajes)
+    End Sub
 End Class
