@@ -51,11 +51,16 @@ Public Class InventoryTests
         Assert.Equal(108.0, CDbl(f.lblTotalaretenerFull.Text))
         Assert.Equal(936.0, CDbl(f.lblTotalaPagar.Text))
     End Sub
-    ' The program answers with MsgBox; each message box is answered Yes (or OK) as it opens and its caption kept.
+
+    ' The program answers with MsgBox; each message box is answered with its first button (Yes or OK) as it opens and its caption kept.
     ' The password dialog (Seguro) gets the first user of seed.sql, admin / 0000; the formula picker, its first formula.
-    Private ReadOnly Mensajes As New List(Of String)
-    Private Sub CerrarMensajes()
+    Private Shared ReadOnly Mensajes As New List(Of String)
+    Private Shared Cerrador As System.Windows.Forms.Timer
+    Private Shared Sub CerrarMensajes()
+        Mensajes.Clear()
+        If Cerrador IsNot Nothing Then Exit Sub
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        Cerrador = t
         AddHandler t.Tick, Sub()
                                For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
                                    If TypeOf f Is Password Then
@@ -70,8 +75,7 @@ Public Class InventoryTests
                                    End If
                                    If Not f.GetType().Name.Contains("MessageBox") Then Continue For
                                    Mensajes.Add(f.Text)
-                                   Dim si = f.Controls.OfType(Of System.Windows.Forms.Button).FirstOrDefault(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.Yes OrElse b.DialogResult = System.Windows.Forms.DialogResult.OK)
-                                   If si IsNot Nothing Then si.PerformClick() Else f.Close()
+                                   f.Controls.OfType(Of System.Windows.Forms.Button).First().PerformClick()
                                Next
                            End Sub
         t.Start()
@@ -220,5 +224,107 @@ Public Class InventoryTests
         p.Close()
         Assert.Equal(4.0, CDbl(Valor("select pexiste from productos where pcode='M1'")))
         Assert.Equal(7.0, CDbl(Valor("select pexiste from productos where pcode='M2'")))
+    End Sub
+    <Fact>
+    Public Sub AServiceIsCreatedFromItsSearchCode()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Dim f As New iServicios
+        f.Show()
+        f.txtsearch.Text = "s1"
+        f.FindServicio("s1")
+        f.txtdescribe.Text = "Instalacion" : f.txtprecio1.Text = "50"
+        f.GuardarToolStripMenuItem.PerformClick()
+        f.Close()
+        Assert.Equal("INSTALACION", Valor("select sdescribe from servicios where scode='S1'"))
+        Assert.Equal(50.0, CDbl(Valor("select sventa1 from servicios where scode='S1'")))
+    End Sub
+    <Fact>
+    Public Sub TheKgProductsListIsSentToAScaleAsItsPluFile()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        UnProducto("B1", 1, 5) : UnProducto("B2", 1, 5)
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "update productos set pmedida='KG' where pcode='B1'")
+        End Using
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_balanza") & "/"
+        Directory.CreateDirectory(carpeta)
+        File.Delete(carpeta & "Datos0PLU.txt")
+        ModMain.RutaPlusFromFilesCSV.Length = 0
+        ModMain.RutaPlusFromFilesCSV.Append(carpeta)
+        Dim f As New BalStreCon
+        f.Show()
+        f.TodosToolStripMenuItem.PerformClick()
+        Assert.Equal(1, f.Db1.RowCount)
+        f.Db2.Rows.Add("Balanza XACTA XAC-30E", "", "Existencia Local", 0, 0)
+        f.ToolStripButton10.PerformClick()
+        f.Db1.Rows.Clear()
+        f.Close()
+        Assert.Equal({"Numero;Nombre;Precio", "B1;PRODUCTO B1;1000"}, File.ReadAllLines(carpeta & "Datos0PLU.txt"))
+    End Sub
+    <Fact>
+    Public Sub EquipmentSuppliesAndFixedCostsAreSavedFromTheirForms()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Dim m As New muebles
+        m.Show()
+        m.txtdescribe.Text = "Nevera" : m.txtcosto.Text = "300"
+        m.BtnGuardar.PerformClick()
+        m.Close()
+        Assert.Equal(300.0, CDbl(Valor("select mcosto from muebles")))
+        Dim i As New InsumosInv
+        i.Show()
+        i.txtdescribe.Text = "Bolsas" : i.txtcantidad.Text = "100" : i.txtcosto.Text = "1"
+        i.BtnGuardar.PerformClick()
+        i.Close()
+        Assert.Equal(100.0, CDbl(Valor("select inscantidad from insumos")))
+        Dim c As New CostosFijos
+        c.Show()
+        c.TxtDescribe.Text = "Alquiler" : c.TxtMonto.Text = "500"
+        c.BtnGuardar.PerformClick()
+        Assert.Contains("500", c.LblTotal.Text)
+        c.Close()
+        Assert.Equal(500.0, CDbl(Valor("select cmontovalor from costosfijos where ccostodescribe='ALQUILER'")))
+    End Sub
+    <Fact>
+    Public Sub AComboKeepsItsComponentsAndTakesTheirCost()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("K1", 0, 0) : UnProducto("C1", 5, 2) : UnProducto("C2", 5, 3)
+        Dim f As New frmcombo
+        f.Show()
+        Assert.True(f.IniciarlosCombos("K1", "COMBO", 0, 0, 0, 0))
+        f.txtbuscar.Text = "C1" : f.txtcant.Text = "2" : f.btnsearch.PerformClick()
+        f.txtbuscar.Text = "C2" : f.txtcant.Text = "1" : f.btnsearch.PerformClick()
+        f.btnguardar.PerformClick()
+        Assert.Equal(2, CInt(Valor("select count(*) from comboss where ccode1='K1'")))
+        Assert.Equal(7.0, CDbl(Valor("select pcostoreal from productos where pcode='K1'")))
+    End Sub
+    <Fact>
+    Public Sub ALabelSheetIsPreparedOnItsSavedTemplate()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("E1", 1, 5)
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_etiquetas") & "/"
+        If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
+        Directory.CreateDirectory(carpeta & ModMain.EmpFolder & "Servicios")
+        ModMain.RutaLocal.Length = 0
+        ModMain.RutaLocal.Append(carpeta)
+        Dim f As New Etiquet
+        f.Show()
+        Assert.True(f.BuscaEnProductos("E1"))
+        f.txtcant.Text = "3"
+        f.Button1.PerformClick()
+        Assert.Equal(1, f.Db1.RowCount)
+        f.cmbcombo.Text = "Carta I 30 Etiq. Hoja (5 x 2.5 cm)"
+        f.txtw.Text = "5" : f.txth.Text = "2,5"
+        f.cmdsalvar.PerformClick()
+        f.Close()
+        Assert.Equal("Carta I 30 Etiq. Hoja (5 x 2.5 cm)", f.lblplantilla.Text)
+        Assert.Equal({"Almacenar configuración"}, Mensajes)
     End Sub
 End Class
