@@ -43,12 +43,15 @@ Public Class Password
             Exit Sub
         End If
 
-        ' Both tags are read before the form is closed and disposed.
+        ' Both tags are read before the form is closed. It is disposed after the action: the
+        ' action's forms are built while this dialog's loop still runs, and Mono hands their
+        ' drop-down menus this form's handle.
         Dim Fun As String = lblpasw.Tag
         Dim Tagi As Integer = Val(Tag)
-        Me.Close() : Me.Dispose()
+        Me.Close()
         UsuarioEnMemoriaTemporal = Nombre1
         Seguridad(Tagi, Fun)
+        Me.Dispose()
     End Sub
 
 End Class
