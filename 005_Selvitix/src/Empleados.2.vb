@@ -150,7 +150,7 @@ Partial Public Class Empleados
         txtFechaUltpago.Text = ""
         txtultimopagoS.Text = 0
         txtfechapresta.Text = ""
-        TXTFECHAVACACION.Text = ""
+        TXTFECHAVACACION.Value = Now
         txtdiasfaltados.Text = 0
         txtHorasDescon.Text = 0
         txtperiodoAntes.Text = ""

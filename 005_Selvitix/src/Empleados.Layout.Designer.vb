@@ -745,6 +745,7 @@ Partial Class Empleados
         Me.txtfecini.Location = New System.Drawing.Point(168, 202)
         Me.txtfecini.Size = New System.Drawing.Size(150, 20)
         Me.txtfecini.Name = "txtfecini"
+        Me.txtfecini.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'cmbsueldo
         '
@@ -859,6 +860,7 @@ Partial Class Empleados
         'tlcancel
         '
         Me.tlcancel.Name = "tlcancel"
+        Me.tlcancel.Enabled = False
         Me.tlcancel.Text = "Cancel"
         '
         'tlPrepararpagos
@@ -896,6 +898,7 @@ Partial Class Empleados
         'tlsalvar
         '
         Me.tlsalvar.Name = "tlsalvar"
+        Me.tlsalvar.Enabled = False
         Me.tlsalvar.Text = "Salvar"
         '
         'chkdescdeuda
@@ -1106,6 +1109,7 @@ Partial Class Empleados
         Me.Btnpagar1.Location = New System.Drawing.Point(488, 538)
         Me.Btnpagar1.Size = New System.Drawing.Size(150, 26)
         Me.Btnpagar1.Name = "Btnpagar1"
+        Me.Btnpagar1.Enabled = False
         Me.Btnpagar1.Text = "Pagar"
         '
         'btnnocancel
@@ -1616,6 +1620,7 @@ Partial Class Empleados
         '
         Me.TXTFECHAVACACION.Size = New System.Drawing.Size(150, 20)
         Me.TXTFECHAVACACION.Name = "TXTFECHAVACACION"
+        Me.TXTFECHAVACACION.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'BTNBUSCAR
         '
@@ -1979,11 +1984,13 @@ Partial Class Empleados
         'cmdsavelo
         '
         Me.cmdsavelo.Name = "cmdsavelo"
+        Me.cmdsavelo.Enabled = False
         Me.cmdsavelo.Text = "Savelo"
         '
         'cmdcancelo
         '
         Me.cmdcancelo.Name = "cmdcancelo"
+        Me.cmdcancelo.Enabled = False
         Me.cmdcancelo.Text = "Cancelo"
         '
         'ToolStripSeparator7
