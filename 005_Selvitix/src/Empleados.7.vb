@@ -140,7 +140,7 @@ Partial Public Class Empleados
     ''' then handles the rest.
     ''' </summary>
     Private Shared Function TextoSql(valor As String) As String
-        Return MySqlHelper.EscapeString(Replace(valor, "'", ""))
+        Return MySqlHelper.EscapeString(valor.Replace("'", ""))
     End Function
 
 End Class

@@ -2,6 +2,7 @@ Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
+Imports System.Windows.Forms
 Imports MySql.Data.MySqlClient
 Imports Selvitix
 
@@ -41,6 +42,22 @@ Public Class AdminTests
             Return Ejecutar(cn, sql)
         End Using
     End Function
+
+    ' Answers the message boxes that accion opens: a timer on the test's thread ticks inside each box's own loop.
+    Private Shared Sub Responder(respuesta As DialogResult, accion As Action)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Modal Then f.DialogResult = respuesta
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
 
     <Fact>
     Public Sub ConfigurationShowsTheFijosRowItReadsAtTheStart()
@@ -98,6 +115,27 @@ Public Class AdminTests
         Assert.Equal(2, f.Db2.RowCount)
         Assert.Equal(900.0, CDbl(f.Ltot3.Text))
         Assert.Equal(45.0, CDbl(f.Ltot2.Text))
-        Assert.True(f.TlPagar.Enabled)
+        Responder(DialogResult.Yes, Sub() f.TlPagar.PerformClick())
+        Assert.Equal(45.0, CDbl(Consultar("select pcpagado from pagocomisiones where pcidvende=1 and pcrecibo=1")))
+        Assert.Equal(1, f.DbHist.RowCount)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmployeeIsCreatedOnASalaryProfileWithItsFortnightPay()
+        ModMain.DecTot = 2
+        Global.Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Format(Today, "dd/MM/yyyy")
+        Consultar("insert into emprofile(emprdet, emprtotals, emprdiasxsemanas, emprhorasxdia) values ('CAJERO', 3000, 5, 8)")
+        Dim f As New Empleados
+        f.tlnuevoemp.PerformClick()
+        Assert.Equal("Nuevo Empleado", f.lblestado.Text)
+        f.txtnombre.Text = "Luis Gil" : f.txtrif.Text = "V-1.234.567" : f.txtdir.Text = "Caracas"
+        f.cmbsueldo.Text = f.cmbsueldo.Items(0)
+        f.ajustarSueldoI(f.cmbsueldo.Text)
+        f.cmbperiodo.Text = "Quincenal"
+        f.ajustarPeriodo()
+        Assert.Equal(1500.0, CDbl(f.txtquincena.Text))
+        Responder(DialogResult.OK, Sub() f.tlsalvar.PerformClick())
+        Assert.Equal(1L, Consultar("select count(*) from employes where emrif='V1234567' and emnombre='LUIS GIL' and emsueldobase=3000 and emperiod='Quincenal'"))
+        Assert.False(f.tlsalvar.Enabled)
     End Sub
 End Class
