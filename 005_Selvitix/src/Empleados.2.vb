@@ -150,7 +150,7 @@ Partial Public Class Empleados
         txtFechaUltpago.Text = ""
         txtultimopagoS.Text = 0
         txtfechapresta.Text = ""
-        TXTFECHAVACACION.Value = Now
+        TXTFECHAVACACION.Text = ""
         txtdiasfaltados.Text = 0
         txtHorasDescon.Text = 0
         txtperiodoAntes.Text = ""

@@ -19,8 +19,8 @@ Partial Public Class Empleados
             Dim DT11 As DateTime
             ' The string is built day first, so CDate relies on a day/month/year culture.
             DT11 = CDate("01/" & DT1.Month & "/" & DT1.Year)
-            deldate.Text = DT11.ToString()
-            aldate.Text = Fin_del_Mes(DT1)
+            deldate.Value = DT11
+            aldate.Value = Fin_del_Mes(DT1)
             lblperiodo.Text = "1"
             txtacumulamonth.Text = 0
         ElseIf cmbperiodo.Text = "Quincenal" Then
@@ -30,8 +30,8 @@ Partial Public Class Empleados
                 ' Counter 1 means the first half is done, so this covers the 16th to the end of
                 ' the month.
                 DT11 = CDate("16/" & DT1.Month & "/" & DT1.Year)
-                deldate.Text = DT11.ToString()
-                aldate.Text = Fin_del_Mes(DT1)
+                deldate.Value = DT11
+                aldate.Value = Fin_del_Mes(DT1)
                 lblperiodo.Text = "2"
             Else
                 Dim DT1 As DateTime = EformatTime(lafechacalculo)
@@ -41,9 +41,9 @@ Partial Public Class Empleados
                 Dim DT11 As DateTime
                 Dim DT12 As DateTime
                 DT11 = CDate("01/" & DT2.Month & "/" & DT2.Year)
-                deldate.Text = DT11.ToString()
+                deldate.Value = DT11
                 DT12 = CDate("15/" & DT2.Month & "/" & DT2.Year)
-                aldate.Text = DT12.ToString()
+                aldate.Value = DT12
                 lblperiodo.Text = "1"
                 txtacumulamonth.Text = 0
             End If
@@ -59,7 +59,7 @@ Partial Public Class Empleados
             End If
             ' The end is seven days after the start, so 01/03 gives 08/03.
             Dim DT2 As DateTime = DateAdd(DateInterval.Day, 7, CDate(deldate.Text))
-            aldate.Text = DT2.ToString()
+            aldate.Value = DT2
         End If
     End Sub
 

@@ -1195,6 +1195,7 @@ Partial Class Empleados
         Me.deldate.Location = New System.Drawing.Point(168, 34)
         Me.deldate.Size = New System.Drawing.Size(150, 20)
         Me.deldate.Name = "deldate"
+        Me.deldate.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'Label26
         '
@@ -1208,6 +1209,7 @@ Partial Class Empleados
         Me.aldate.Location = New System.Drawing.Point(488, 34)
         Me.aldate.Size = New System.Drawing.Size(150, 20)
         Me.aldate.Name = "aldate"
+        Me.aldate.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'Label27
         '

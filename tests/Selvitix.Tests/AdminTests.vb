@@ -126,6 +126,11 @@ Public Class AdminTests
         Global.Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Format(Today, "dd/MM/yyyy")
         Consultar("insert into emprofile(emprdet, emprtotals, emprdiasxsemanas, emprhorasxdia) values ('CAJERO', 3000, 5, 8)")
         Dim f As New Empleados
+        ' Mono's date pickers give their Text once they have a window, as on the screen.
+        For Each fecha In {f.txtfecini, f.TXTFECHAVACACION, f.deldate, f.aldate}
+            fecha.CreateControl()
+            Assert.NotEqual(IntPtr.Zero, fecha.Handle)
+        Next
         f.tlnuevoemp.PerformClick()
         Assert.Equal("Nuevo Empleado", f.lblestado.Text)
         f.txtnombre.Text = "Luis Gil" : f.txtrif.Text = "V-1.234.567" : f.txtdir.Text = "Caracas"
@@ -137,5 +142,19 @@ Public Class AdminTests
         Responder(DialogResult.OK, Sub() f.tlsalvar.PerformClick())
         Assert.Equal(1L, Consultar("select count(*) from employes where emrif='V1234567' and emnombre='LUIS GIL' and emsueldobase=3000 and emperiod='Quincenal'"))
         Assert.False(f.tlsalvar.Enabled)
+        ' The fortnight is paid with its receipt, kept in the employee's history of payments.
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_nomina_test") & "/"
+        If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
+        ModMain.RutaMain.Length = 0
+        ModMain.RutaMain.Append(carpeta)
+        f.numax1.Value = 44 ' the weekly hours before overtime, from the module's profile (the form's Load)
+        f.tlPrepararpagos.PerformClick()
+        Assert.Equal("Preparando Recibo", f.lblestado.Text)
+        f.deldate.Value = New Date(Today.Year, Today.Month, 1) : f.aldate.Value = New Date(Today.Year, Today.Month, 15)
+        ' Btnpagar1 is a button, which clicks only on a shown form: its handler is called as the click calls it.
+        Responder(DialogResult.Yes, Sub() GetType(Empleados).GetMethod("Btnpagar1_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.Btnpagar1, EventArgs.Empty}))
+        Assert.Equal(1500.0, CDbl(Consultar("select emafavor from employes where emrif='V1234567'")))
+        Dim historia As String = File.ReadAllText(carpeta & "Base/Cuentas/Employs/EMP_V1234567l.emi")
+        Assert.Contains(vbTab & "1500" & vbTab, historia)
     End Sub
 End Class
