@@ -157,4 +157,27 @@ Public Class AdminTests
         Dim historia As String = File.ReadAllText(carpeta & "Base/Cuentas/Employs/EMP_V1234567l.emi")
         Assert.Contains(vbTab & "1500" & vbTab, historia)
     End Sub
+
+    <Fact>
+    Public Sub TheCompanyPickedFromTheLinkedListBecomesTheOneTheProgramRunsOn()
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_empresas_test") & "/"
+        Directory.CreateDirectory(carpeta & "Center")
+        Dim bloque = Function(nombre As String, base As String, pref As Integer, carpetaEmp As String) _
+            "[EMP]" & vbCrLf & String.Join(vbCrLf, {"#NAME=" & nombre, "#TYPE=0", "#SERVER=127.0.0.1", "#DBASE=" & base, "#PASSDB=", "#PATH1=" & carpeta, "#PATH2=" & carpeta,
+                                                    "#PATH3=/usr/bin/", "#PREF=" & pref, "#PATH4=", "#PATH5=" & carpetaEmp, "#PATH6="}) & vbCrLf & "[/EMP]" & vbCrLf
+        File.WriteAllText(carpeta & "Center/eLoad.ini", bloque("EMPRESA DEMO", "selvitix_uno", 0, "") & bloque("SEGUNDA EMPRESA", Base, 1, "2"))
+        ModMain.RutaLocal.Length = 0
+        ModMain.RutaLocal.Append(carpeta)
+        Dim f As New EmpresaS
+        GetType(EmpresaS).GetMethod("EmpresaS_Load", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f, EventArgs.Empty})
+        Assert.Equal(2, f.db1.RowCount)
+        ' The default company (PREF=1) is the current row; a click picks it and Aceptar starts it.
+        GetType(EmpresaS).GetMethod("db1_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.db1, EventArgs.Empty})
+        Assert.Equal("SEGUNDA EMPRESA", f.lbldefault1.Text)
+        ModMain.DBGlobal = "selvitix_uno"
+        Assert.True(f.IniciarEmpresa())
+        Assert.Equal(Base, ModMain.DBGlobal)
+        Assert.Equal("Base2\", ModMain.EmpFolder)
+        Assert.True(ModMain.VerificarVerDB())
+    End Sub
 End Class
