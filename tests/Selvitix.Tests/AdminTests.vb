@@ -180,4 +180,18 @@ Public Class AdminTests
         Assert.Equal("Base2\", ModMain.EmpFolder)
         Assert.True(ModMain.VerificarVerDB())
     End Sub
+
+    <Fact>
+    Public Sub APaymentMethodMadeInTheConfigurationIsStoredWithTheNextCode()
+        Dim f As New ConfMediosPagos
+        GetType(ConfMediosPagos).GetMethod("ConfMediosPagos_Load", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f, EventArgs.Empty})
+        Dim antes As Long = CLng(Consultar("select count(*) from fmediospagos"))
+        f.tlnew.PerformClick()
+        Assert.Equal(CStr(CLng(Consultar("select ifnull(max(mpidcode),0)+1 from fmediospagos"))), f.TxtIdCode.Text)
+        f.TxtNombre.Text = "ZELLE"
+        f.CmbCategoria.Text = f.CmbCategoria.Items(0)
+        Responder(DialogResult.OK, Sub() f.tlsave.PerformClick())
+        Assert.Equal(antes + 1, CLng(Consultar("select count(*) from fmediospagos")))
+        Assert.Equal(1L, Consultar("select count(*) from fmediospagos where mpnombre='ZELLE' and mpidcode=" & f.TxtIdCode.Text))
+    End Sub
 End Class
