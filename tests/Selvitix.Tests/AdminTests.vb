@@ -194,4 +194,18 @@ Public Class AdminTests
         Assert.Equal(antes + 1, CLng(Consultar("select count(*) from fmediospagos")))
         Assert.Equal(1L, Consultar("select count(*) from fmediospagos where mpnombre='ZELLE' and mpidcode=" & f.TxtIdCode.Text))
     End Sub
+
+    <Fact>
+    Public Sub TheLayoutEditorMarksTheSectionsBoxesAndNumbersTheDocumentWithItsDigits()
+        Dim f As New PlantilladoSmart
+        Dim cajas = f.PHeaders.Controls.OfType(Of CheckBox)().ToList()
+        Assert.NotEmpty(cajas)
+        f.MarcarTodosToolStripMenuItem.PerformClick()
+        Assert.True(cajas.All(Function(c) c.Checked))
+        f.DesmarcarTodosToolStripMenuItem.PerformClick()
+        Assert.True(cajas.All(Function(c) Not c.Checked))
+        f.chkDigitosNumberDoc.Checked = True
+        f.nuDiditosNUmberDoc.Value = 6
+        Assert.Equal("Nro. Doc 000123", f.ChkNroDocShow.Text)
+    End Sub
 End Class
