@@ -2,6 +2,7 @@ Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
+Imports System.Windows.Forms
 Imports MySql.Data.MySqlClient
 Imports Selvitix
 
@@ -41,6 +42,22 @@ Public Class AdminTests
             Return Ejecutar(cn, sql)
         End Using
     End Function
+
+    ' Answers the message boxes that accion opens: a timer on the test's thread ticks inside each box's own loop.
+    Private Shared Sub Responder(respuesta As DialogResult, accion As Action)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Modal Then f.DialogResult = respuesta
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
 
     <Fact>
     Public Sub ConfigurationShowsTheFijosRowItReadsAtTheStart()
@@ -98,6 +115,97 @@ Public Class AdminTests
         Assert.Equal(2, f.Db2.RowCount)
         Assert.Equal(900.0, CDbl(f.Ltot3.Text))
         Assert.Equal(45.0, CDbl(f.Ltot2.Text))
-        Assert.True(f.TlPagar.Enabled)
+        Responder(DialogResult.Yes, Sub() f.TlPagar.PerformClick())
+        Assert.Equal(45.0, CDbl(Consultar("select pcpagado from pagocomisiones where pcidvende=1 and pcrecibo=1")))
+        Assert.Equal(1, f.DbHist.RowCount)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmployeeIsCreatedOnASalaryProfileWithItsFortnightPay()
+        ModMain.DecTot = 2
+        Global.Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Format(Today, "dd/MM/yyyy")
+        Consultar("insert into emprofile(emprdet, emprtotals, emprdiasxsemanas, emprhorasxdia) values ('CAJERO', 3000, 5, 8)")
+        Dim f As New Empleados
+        ' Mono's date pickers give their Text once they have a window, as on the screen.
+        For Each fecha In {f.txtfecini, f.TXTFECHAVACACION, f.deldate, f.aldate}
+            fecha.CreateControl()
+            Assert.NotEqual(IntPtr.Zero, fecha.Handle)
+        Next
+        f.tlnuevoemp.PerformClick()
+        Assert.Equal("Nuevo Empleado", f.lblestado.Text)
+        f.txtnombre.Text = "Luis Gil" : f.txtrif.Text = "V-1.234.567" : f.txtdir.Text = "Caracas"
+        f.cmbsueldo.Text = f.cmbsueldo.Items(0)
+        f.ajustarSueldoI(f.cmbsueldo.Text)
+        f.cmbperiodo.Text = "Quincenal"
+        f.ajustarPeriodo()
+        Assert.Equal(1500.0, CDbl(f.txtquincena.Text))
+        Responder(DialogResult.OK, Sub() f.tlsalvar.PerformClick())
+        Assert.Equal(1L, Consultar("select count(*) from employes where emrif='V1234567' and emnombre='LUIS GIL' and emsueldobase=3000 and emperiod='Quincenal'"))
+        Assert.False(f.tlsalvar.Enabled)
+        ' The fortnight is paid with its receipt, kept in the employee's history of payments.
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_nomina_test") & "/"
+        If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
+        ModMain.RutaMain.Length = 0
+        ModMain.RutaMain.Append(carpeta)
+        f.numax1.Value = 44 ' the weekly hours before overtime, from the module's profile (the form's Load)
+        f.tlPrepararpagos.PerformClick()
+        Assert.Equal("Preparando Recibo", f.lblestado.Text)
+        f.deldate.Value = New Date(Today.Year, Today.Month, 1) : f.aldate.Value = New Date(Today.Year, Today.Month, 15)
+        ' Btnpagar1 is a button, which clicks only on a shown form: its handler is called as the click calls it.
+        Responder(DialogResult.Yes, Sub() GetType(Empleados).GetMethod("Btnpagar1_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.Btnpagar1, EventArgs.Empty}))
+        Assert.Equal(1500.0, CDbl(Consultar("select emafavor from employes where emrif='V1234567'")))
+        Dim historia As String = File.ReadAllText(carpeta & "Base/Cuentas/Employs/EMP_V1234567l.emi")
+        Assert.Contains(vbTab & "1500" & vbTab, historia)
+    End Sub
+
+    <Fact>
+    Public Sub TheCompanyPickedFromTheLinkedListBecomesTheOneTheProgramRunsOn()
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_empresas_test") & "/"
+        Directory.CreateDirectory(carpeta & "Center")
+        Dim bloque = Function(nombre As String, base As String, pref As Integer, carpetaEmp As String) _
+            "[EMP]" & vbCrLf & String.Join(vbCrLf, {"#NAME=" & nombre, "#TYPE=0", "#SERVER=127.0.0.1", "#DBASE=" & base, "#PASSDB=", "#PATH1=" & carpeta, "#PATH2=" & carpeta,
+                                                    "#PATH3=/usr/bin/", "#PREF=" & pref, "#PATH4=", "#PATH5=" & carpetaEmp, "#PATH6="}) & vbCrLf & "[/EMP]" & vbCrLf
+        File.WriteAllText(carpeta & "Center/eLoad.ini", bloque("EMPRESA DEMO", "selvitix_uno", 0, "") & bloque("SEGUNDA EMPRESA", Base, 1, "2"))
+        ModMain.RutaLocal.Length = 0
+        ModMain.RutaLocal.Append(carpeta)
+        Dim f As New EmpresaS
+        GetType(EmpresaS).GetMethod("EmpresaS_Load", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f, EventArgs.Empty})
+        Assert.Equal(2, f.db1.RowCount)
+        ' The default company (PREF=1) is the current row; a click picks it and Aceptar starts it.
+        GetType(EmpresaS).GetMethod("db1_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.db1, EventArgs.Empty})
+        Assert.Equal("SEGUNDA EMPRESA", f.lbldefault1.Text)
+        ModMain.DBGlobal = "selvitix_uno"
+        Assert.True(f.IniciarEmpresa())
+        Assert.Equal(Base, ModMain.DBGlobal)
+        Assert.Equal("Base2\", ModMain.EmpFolder)
+        Assert.True(ModMain.VerificarVerDB())
+    End Sub
+
+    <Fact>
+    Public Sub APaymentMethodMadeInTheConfigurationIsStoredWithTheNextCode()
+        Dim f As New ConfMediosPagos
+        GetType(ConfMediosPagos).GetMethod("ConfMediosPagos_Load", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f, EventArgs.Empty})
+        Dim antes As Long = CLng(Consultar("select count(*) from fmediospagos"))
+        f.tlnew.PerformClick()
+        Assert.Equal(CStr(CLng(Consultar("select ifnull(max(mpidcode),0)+1 from fmediospagos"))), f.TxtIdCode.Text)
+        f.TxtNombre.Text = "ZELLE"
+        f.CmbCategoria.Text = f.CmbCategoria.Items(0)
+        Responder(DialogResult.OK, Sub() f.tlsave.PerformClick())
+        Assert.Equal(antes + 1, CLng(Consultar("select count(*) from fmediospagos")))
+        Assert.Equal(1L, Consultar("select count(*) from fmediospagos where mpnombre='ZELLE' and mpidcode=" & f.TxtIdCode.Text))
+    End Sub
+
+    <Fact>
+    Public Sub TheLayoutEditorMarksTheSectionsBoxesAndNumbersTheDocumentWithItsDigits()
+        Dim f As New PlantilladoSmart
+        Dim cajas = f.PHeaders.Controls.OfType(Of CheckBox)().ToList()
+        Assert.NotEmpty(cajas)
+        f.MarcarTodosToolStripMenuItem.PerformClick()
+        Assert.True(cajas.All(Function(c) c.Checked))
+        f.DesmarcarTodosToolStripMenuItem.PerformClick()
+        Assert.True(cajas.All(Function(c) Not c.Checked))
+        f.chkDigitosNumberDoc.Checked = True
+        f.nuDiditosNUmberDoc.Value = 6
+        Assert.Equal("Nro. Doc 000123", f.ChkNroDocShow.Text)
     End Sub
 End Class
