@@ -6,6 +6,7 @@ Imports Selvitix
 ' they join the collection "BaseDeDatos" with the other database tests.
 <Collection("BaseDeDatos")>
 Public Class InventoryTests
+    Implements IDisposable
     Private Const Base As String = "selvitix_inv_test"
     Private Const Servidor As String = "server=127.0.0.1;user id=root_admin;password=secret"
 
@@ -79,6 +80,14 @@ Public Class InventoryTests
                                Next
                            End Sub
         t.Start()
+    End Sub
+
+    ' The answering stops with each test, so no other test class meets it.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Cerrador Is Nothing Then Exit Sub
+        Cerrador.Stop()
+        Cerrador.Dispose()
+        Cerrador = Nothing
     End Sub
 
     Private Function Valor(sql As String) As Object
