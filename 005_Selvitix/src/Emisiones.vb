@@ -38,9 +38,9 @@ Partial Public Class Emisiones
 	''' </summary>
 	Dim MultiplesVendedores As Boolean
 	''' <summary>
-	''' Starts as Nothing. Any member access before assignment throws NullReferenceException.
+	''' The payment-medium lists (categories of the refund's payments).
 	''' </summary>
-	Dim Esther As Prod_listados
+	Dim Esther As New Prod_listados
 	''' <summary>
 	''' Starts at 0 until assigned, so 0 is what a read sees if nothing has been stored.
 	''' </summary>
@@ -50,17 +50,14 @@ Partial Public Class Emisiones
 	''' </summary>
 	Dim MostrarReconvertido As Boolean
 	''' <summary>
-	''' Declared without a size, so the array is Nothing. Indexing it or reading Length before ReDim
-	''' throws NullReferenceException. ReDim without Preserve clears values already stored. Double
-	''' is binary floating point, so sums can carry tiny errors; for example, 0.1 + 0.2 gives
-	''' 0.30000000000000004. Round amounts before comparing or displaying them.
+	''' The payment slots of the document (as AutoPagoPedido sizes them). Double is binary floating
+	''' point, so sums can carry tiny errors; round amounts before comparing or displaying them.
 	''' </summary>
-	Dim ElValorMontosDBL() As Double
+	Dim ElValorMontosDBL(14) As Double
 	''' <summary>
-	''' Also Nothing until ReDim. A resized array holds Nothing in each new slot, not an empty
-	''' string, until a value is assigned.
+	''' The detail text of each payment slot.
 	''' </summary>
-	Dim ElValorPagoDetallesSTR() As String
+	Dim ElValorPagoDetallesSTR(14) As String
 	''' <summary>
 	''' A Byte holds only 0 to 255 and starts at 0. Under VB's default overflow checking, assigning
 	''' a value outside that range, such as 256 or -1, throws OverflowException.

@@ -16,6 +16,7 @@ Partial Public Class dPdf
         'Definimos el tamaño del documento
         Dim doc As New Document(PageSize.A4, 0.0F, 0.0F, 0.0F, 0.0F)
         Dim world As PdfWriter
+        Dim Archivo As FileStream = Nothing
         Dim cb As PdfContentByte
         'Declaramos las fuentes que vamos a usar
         Dim bf_helv_normal As BaseFont
@@ -34,7 +35,8 @@ Partial Public Class dPdf
 
             ' FileMode.Create overwrites an existing file. FileShare.None makes opening fail if
             ' another process holds it, and that failure lands in the Catch.
-            world = PdfWriter.GetInstance(doc, New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None))
+            Archivo = New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None)
+            world = PdfWriter.GetInstance(doc, Archivo)
 
             doc.Open()
 
@@ -562,10 +564,11 @@ Partial Public Class dPdf
 
             cb.EndText()
 
-            ' Close writes the PDF trailer and closes the underlying FileStream. Until then the
-            ' file is not a valid PDF.
+            ' Close writes the PDF trailer; the FileStream, which the library leaves open, is
+            ' closed after it. Until then the file is not a valid PDF.
             world.Flush()
             doc.Close()
+            Archivo.Close()
 
             Return True
         Catch ex As Exception
@@ -576,6 +579,7 @@ Partial Public Class dPdf
                 If doc.IsOpen Then
                     doc.Close()
                 End If
+                If Archivo IsNot Nothing Then Archivo.Close()
                 Try
                     IO.File.Delete(NombreArchivo)
                 Catch ex2 As Exception

@@ -1,0 +1,109 @@
+Imports System.IO
+Imports System.Reflection
+Imports MySql.Data.MySqlClient
+Imports Selvitix
+
+' The document jobs of the Ventas menu (returns and credit notes, documents to invoice, quotes),
+' through the forms and helpers the menu opens, on a database of their own built from
+' Database/selvitix.sql and seed.sql, holding one product pair, a customer, an issued invoice of
+' two lines (order 1) and a delivery note (order 2).
+<Collection("BaseDeDatos")>
+Public Class DocumentsJobsTests
+    Private Const Base As String = "selvitix_docjobs_test"
+    Private Const Servidor As String = "server=127.0.0.1;user id=root_admin;password=secret"
+    Private Shared ReadOnly Hoy As String = Format(Date.Today, "dd/MM/yyyy")
+
+    Public Sub New()
+        Using cn As New MySqlConnection(Servidor)
+            cn.Open()
+            Ejecutar(cn, "drop database if exists " & Base & "; create database " & Base & " character set utf8mb4")
+            cn.ChangeDatabase(Base)
+            For Each f In {"selvitix.sql", "seed.sql"}
+                Call New MySqlScript(cn, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", f))).Execute()
+            Next
+            Ejecutar(cn, "insert into productos(pcode,pdescribe,pexiste,pcosto,pventa1,piva) values('1001','TORNILLO',100,5,10,1),('1002','TUERCA',100,2,4,1);" &
+                         "insert into clientes(cid,crif,cnombre,cdireccion,ctelefono,cestado) values(1,'V12345678','CLIENTE PRUEBA','CARACAS','0212',0);" &
+                         "insert into ventas(fdate,fpedid,fnumero,ftipo,ftotal,fmoneda,fameri,fclienten,fclienterif,fclienteid,fclientetele,fbase1,fiva1,fvaliv1,fcondicion,fvencimiento,fhora,fpdesc,fprec,fespec) values" &
+                         "(curdate(),1,'00000001','FCT',34.8,'Bs',1,'CLIENTE PRUEBA','V12345678',1,'0212',30,4.8,16,'CONTADO','','10:00',0,0,0)," &
+                         "(curdate(),2,'00000001','NTE',23.2,'Bs',1,'CLIENTE PRUEBA','V12345678',1,'0212',20,3.2,16,'CREDITO','','11:00',0,0,0);" &
+                         "insert into docventas(dv_code,dv_details,dv_qty,dv_dateseals,dv_freenow,dv_idpedido,dv_priceunit,dv_taxid,dv_taxvalue,dv_costo,dv_tasac1) values" &
+                         "('1001','TORNILLO',2,curdate(),0,1,10,1,0,5,1),('1002','TUERCA',2.5,curdate(),0,1,4,1,0,2,1),('1001','TORNILLO',2,curdate(),3,2,10,1,0,5,1)")
+        End Using
+        ModMain.Ser_localHost = "127.0.0.1"
+        ModMain.UserDordaBexRoot = "root_admin"
+        ModMain.PassDordaBexRoot = "secret"
+        ModMain.DBGlobal = Base
+        Global.Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Hoy
+    End Sub
+
+    Private Shared Sub Ejecutar(cn As MySqlConnection, sql As String)
+        Using cmd As New MySqlCommand(sql, cn)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Leer(sql As String) As Object
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Return New MySqlCommand(sql, cn).ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Llamar(objeto As Object, metodo As String, ParamArray args() As Object) As Object
+        Return objeto.GetType.GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(objeto, args)
+    End Function
+
+    <Fact>
+    Public Sub AnInvoiceFoundByItsNumberIsReturnedInPartOnACreditNote()
+        ' Devolucion's search by invoice number, then one of the two screws onto the credit note.
+        Assert.True(ModMain.MostrarMyDocumento("", "00000001", "FCT", Hoy, True, 0))
+        Dim Emite = Global.Selvitix.My.MyProject.Forms.Emisiones
+        Assert.Equal(2, Emite.db1.Rows.Count)
+        Assert.Equal("FCT", Emite.ltipo.Text)
+        Emite.Show()
+        Emite.AgregaraNota(0, 1, False)
+        Assert.Equal(1, Emite.Db2.Rows.Count)
+        Assert.Equal(1.0, CDbl(Emite.Db2.Item(0, 0).Value))
+        Assert.Equal(1.0, CDbl(Emite.db1.Item(30, 0).Value))
+        ' The refund's payment slots are laid out before the note is issued.
+        Emite.EsquemadePagoDevolAnul()
+        Emite.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ADeliveryNoteToInvoiceIsListedAndOpened()
+        Using f As New PorFacturar
+            f.Show()
+            Assert.Equal(1, f.db1.Rows.Count)
+            Assert.Equal(2, CInt(f.db1.Item(5, 0).Value))
+            f.Close()
+        End Using
+        Assert.True(ModMain.MostrarMyDocumento("2", "", "NTE", Hoy, False, 0))
+        Assert.Equal("NTE", Global.Selvitix.My.MyProject.Forms.Emisiones.ltipo.Text)
+        Assert.Equal(1, Global.Selvitix.My.MyProject.Forms.Emisiones.db1.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AQuoteOfTwoItemsWithADiscountIsSavedAndWrittenToPdf()
+        Dim Carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_docjobs") & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(Carpeta & "Presupuestos")
+        ModMain.RutaMain = New System.Text.StringBuilder(Carpeta)
+        ModMain.EmpFolder = ""
+        Using f As New Presupuestos
+            f.IniciarGrid()
+            f.AddGridItem(2, "1001", "TORNILLO", 10, 10, 20, ModMain.DevTaxNameSTR(1), "UNI", 0, "", 1, "", 0, 0, "", "", 0, 0)
+            f.AddGridItem(3, "1002", "TUERCA", 4, 4, 12, ModMain.DevTaxNameSTR(1), "UNI", 0, "", 1, "", 0, 0, "", "", 0, 0)
+            f.lbldpor.Text = "10"
+            f.AutosumaFac()
+            Assert.True(CBool(Llamar(f, "GuardarPresup", f.DBItems, 0)))
+            Dim Numero As String = f.lblpresupuestonro.Text
+            Assert.True(File.Exists(Carpeta & "Presupuestos" & Path.DirectorySeparatorChar & Numero & ".Ste"))
+            Dim Pdf As String = Carpeta & "Presupuesto" & Numero & ".pdf"
+            Assert.True(CBool(Llamar(f, "MyPagina_PDF", Pdf)))
+            ' Written whole and let go of, so it can be opened or sent at once.
+            Dim Texto As String = File.ReadAllText(Pdf)
+            Assert.StartsWith("%PDF", Texto)
+            Assert.EndsWith("%%EOF" & vbLf, Texto)
+        End Using
+    End Sub
+End Class
