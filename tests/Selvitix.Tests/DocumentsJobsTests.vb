@@ -106,4 +106,21 @@ Public Class DocumentsJobsTests
             Assert.EndsWith("%%EOF" & vbLf, Texto)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ACustomersConsignmentIsFoundWithTheLinesOfItsOrder()
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into listaconsignaciones(c_idpedido,c_custum,c_rifcustum,c_id,c_total,c_fechasince,c_idcustum,c_status) values(5,'CLIENTE PRUEBA','V12345678',1,32,curdate(),1,0);" &
+                         "insert into pedidos(jid,jfecha,jcant,jcode,jdescribe,jprecio,jsub_total,jiva,jmedida) values(5,curdate(),2,'1001','TORNILLO',10,20,1,'UNI'),(5,curdate(),3,'1002','TUERCA',4,12,1,'UNI')")
+        End Using
+        Using f As New Consignac
+            Assert.False(f.FindConsignacPorIDcliente(2))
+            Assert.True(f.FindConsignacPorIDcliente(1))
+            Assert.Equal("5", f.lblpedidoid.Text)
+            Assert.Equal("CLIENTE PRUEBA", f.lblcliente.Text)
+            Assert.Equal(2, f.Db1.Rows.Count)
+            Assert.True(f.TlKillConsigna.Enabled)
+        End Using
+    End Sub
 End Class
