@@ -17,6 +17,7 @@ Partial Public Class dPdf
         ' A4 page, 595 by 842.
         Dim documento As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 0, 0, 0, 0)
         Dim archivodoc As iTextSharp.text.pdf.PdfWriter
+        Dim Archivo As FileStream = Nothing
         Dim cb As PdfContentByte
         Dim Courier As BaseFont
         Dim Courier_Bold As BaseFont
@@ -39,7 +40,8 @@ Partial Public Class dPdf
 
             ' FileMode.Create replaces an existing file, and FileShare.None keeps it locked until
             ' documento.Close.
-            archivodoc = iTextSharp.text.pdf.PdfWriter.GetInstance(documento, New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None))
+            Archivo = New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None)
+            archivodoc = iTextSharp.text.pdf.PdfWriter.GetInstance(documento, Archivo)
 
             documento.Open()
 
@@ -887,10 +889,12 @@ Partial Public Class dPdf
             cx = 0
             cy = 20
 
-            ' The text block must be closed before Close, which finishes writing the file.
+            ' The text block must be closed before Close, which finishes writing the file; the
+            ' FileStream, which the library leaves open, is closed after it.
             cb.EndText()
             archivodoc.Flush()
             documento.Close()
+            Archivo.Close()
 
 
             Return True
@@ -899,6 +903,7 @@ Partial Public Class dPdf
                 If documento.IsOpen() Then
                     documento.Close()
                 End If
+                If Archivo IsNot Nothing Then Archivo.Close()
 
                 Try
                     ' Delete failures are ignored, so the caller only sees False.
