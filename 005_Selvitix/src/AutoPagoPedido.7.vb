@@ -470,4 +470,42 @@ Partial Public Class AutoPagoPedido
         BtnFacturar.Enabled = db1.Rows.Count > 0
     End Sub
 
+    ' Descartar: every line goes back to stock and the order is dropped (QuitoTodos), then the welcome panel returns.
+    Private Sub LblDescartar_Click(sender As Object, e As EventArgs) Handles lblDescartar.Click
+        If Val(lblPedido.Text) = 0 Then Exit Sub
+        If QuitoTodos() = False Then Exit Sub
+        db1.Rows.Clear() : DbItems.Rows.Clear() : DbPagos.Rows.Clear()
+        lblPedido.Text = 0
+        AutosumaFac()
+        MontarPanelMain(True)
+    End Sub
+
+    ' The quantity buttons: one more, one less, and Incluir adds the item found with that quantity.
+    Private Sub TlMas_Click(sender As Object, e As EventArgs) Handles tlMas.Click
+        SumaroRestar(1)
+    End Sub
+
+    Private Sub TlMenos_Click(sender As Object, e As EventArgs) Handles TlMenos.Click
+        SumaroRestar(0)
+    End Sub
+
+    Private Sub TlAdd_Click(sender As Object, e As EventArgs) Handles TlAdd.Click
+        BloqAddQty(False)
+        ProMaked()
+    End Sub
+
+    ' Regresar (search and payment tabs) goes back to the order's items.
+    Private Sub BtnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click, btnBanc2.Click
+        TabMain.SelectTab(1)
+    End Sub
+
+    Private Sub BtnActivateKeyboard_Click(sender As Object, e As EventArgs) Handles BtnActivateKeyboard.Click
+        KeyboardNew.PrepararKeyBoard(True, Me.Text)
+        KeyboardNew.Show()
+    End Sub
+
+    Private Sub AutoPagoPedido_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+        ChangeSizeApariencia()
+    End Sub
+
 End Class

@@ -260,6 +260,8 @@ Partial Public Class AutoPagoPedido
         Dim TasadeCambio As Double = DevMonedaValorcambioDeCobroDBL(Monex1.ToString)
         Dim elpagado As Double = LblPagadoDev.Text
         Dim npedido As Integer = Val(lblPedido.Text)
+        ' The fiscal printer hands the number the invoice takes (NFacturaGeneral), as ventas reads it before PagoNew.
+        If Pfiscal Then Call New Fiscales().Get_FuncionesPF(ImpFact.ToString, 0)
         If StarInvoiceService(0, False, ImpFact.ToString, 0, tipoFact.ToString, lblpgo.Text, SerieNroUniqueA, db1, lblSubTotal.Text, lblTotalVenta.Text, 0, 0, 0, 0, 0, False,
                               lblCliente.Text.ToUpper, LblRifCL.Text.ToUpper, LblDirCL.Text.ToUpper, LblTelCL.Text.ToUpper, LblEmailCL.Text.ToLower, Val(LblIdCl.Text), "", "",
                               DevContribuyeSTR(Val(LblContribuyente.Text)), DevJuridicoSTR(Val(LblJuridico.Text)), DevIdentificaSTR(Val(LblIdentifica.Text)), "", Main.LblFecaja.Text, Main.LblFecaja.Text,

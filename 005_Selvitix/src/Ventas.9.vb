@@ -143,6 +143,60 @@ Partial Public Class ventas
         If bre1 = True Then ServicioCtrlS.Tag = "v1" : ServicioCtrlS.ShowDialog()
     End Sub
 
+    ' The line picked in the grid is the one Devolver, Modificar and the serials act on.
+    Private Sub Db1_Click(sender As Object, e As EventArgs) Handles db1.Click, db1.KeyUp, db1.MouseClick
+        If db1.CurrentRow Is Nothing Then Exit Sub
+        Slrow = db1.CurrentRow.Index
+        btnseriales.Enabled = True
+        Tldevol1.Enabled = True
+        Tleditprod.Enabled = True
+    End Sub
+
+    Private Sub Tleditprod_Click(sender As Object, e As EventArgs) Handles Tleditprod.Click
+        ModificarProductoToolStripMenuItem.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Devolver: the picked line goes back to stock (DevolverArticulo) and leaves the order, which
+    ''' is saved again without it, as ModificarProducto does.
+    ''' </summary>
+    Private Sub DevolverToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DevolverToolStripMenuItem.Click
+        If db1.Rows.Count < 1 Then Exit Sub
+        If DevolverArticulo(Val(db1.Item(13, Slrow).Value), db1.Item(1, Slrow).Value, db1.Item(0, Slrow).Value, Val(db1.Item(15, Slrow).Value), db1.Item(18, Slrow).Value, db1.Item(19, Slrow).Value, Val(db1.Item(20, Slrow).Value), Val(db1.Item(21, Slrow).Value), Trim(db1.Item(10, Slrow).Value), db1.Item(23, Slrow).Value) = False Then MsgBox("¡Imposible realizar esta operación!", vbExclamation, "Error de Datos") : Exit Sub
+        db1.Rows.RemoveAt(Slrow)
+        GuardarAqui(Val(lblpedido.Text))
+        If db1.Rows.Count = 0 Then Local_Clears(True)
+        AutosumaFac()
+        btnseriales.Enabled = False
+        Tldevol1.Enabled = False
+        Tleditprod.Enabled = False
+    End Sub
+
+    ' Devolver Todos: every line goes back to stock and the order is emptied.
+    Private Sub DevolverTodosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DevolverTodosToolStripMenuItem.Click
+        For Slrow = db1.Rows.Count - 1 To 0 Step -1
+            DevolverToolStripMenuItem.PerformClick()
+        Next
+        Slrow = 0
+    End Sub
+
+    ' F10 alternates the search between products and services; not while a product is located.
+    Private Sub CambiarDeProductosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarDeProductosToolStripMenuItem.Click
+        If lblfind.Text <> Nothing Then MsgBox("¡No puede cambiar de tipo de datos mientras tenga un producto ubicado!", vbInformation, "Alternar Tipos") : Exit Sub
+        lbltipe1.Text = If(lbltipe1.Text = "Productos", "Servicios", "Productos")
+        txtsearch.Focus()
+    End Sub
+
+    Private Sub Ventas_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        txtsearch.Focus()
+    End Sub
+
+    ' While a product is located its name blinks; LimpiarCtrls stops the timer and sets it back to black.
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        Timer1.Tag = If(Timer1.Tag = "0", "1", "0")
+        lblfind.ForeColor = If(Timer1.Tag = "0", Color.Black, MyColorDordaBex)
+    End Sub
+
     ''' <summary>
     ''' Writes one column width per line, in grid column order, to file number 1. A change in column
     ''' order changes what each line means. Errors are swallowed, so a failed write leaves no trace.
