@@ -87,4 +87,33 @@ Public Class SalesTests
         Assert.Equal(10.5, CDbl(Filas.Rows(0)("smontoa")))
         Assert.Equal(New TimeSpan(15, 36, 0), Filas.Rows(0)("stime_reg"))
     End Sub
+
+    <Fact>
+    Public Sub ASaleClosedOnTheSalesScreenIsStoredForTheReportAndLowersTheStock()
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pventa1,piva,pden) VALUES('100','CABLE UTP CAT6',10,5.5,1,0),('200','CONECTOR RJ45',50,0.25,1,0)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Selvitix.My.MyProject.Forms.Main.lblhora.Text = "10:30:00"
+        Using f As New ventas
+            f.Show()
+            ' Two codes typed in the search box, one of each (quantity entry is off by default).
+            For Each codigo As String In {"100", "200"}
+                f.txtsearch.Text = codigo
+                Assert.True(f.BuscaPorProductos(codigo))
+                f.ProMaked()
+            Next
+            Assert.Equal(2, f.db1.Rows.Count)
+            Dim pedido As Integer = Val(f.lblpedido.Text)
+            Assert.True(pedido > 0)
+            ' The number the printer handed for the invoice; PagoNew then closes the sale.
+            ModMain.NFacturaGeneral = "41"
+            f.ListoII("FCT", "CONTADO", 0, "05/03/2026", 0, "", "0", False)
+            Assert.Equal(0, f.db1.Rows.Count)
+            Assert.Equal("41", Ejecutar("select fnumero from ventas where ftipo='FCT' and fpedid=" & pedido))
+            ' 5,75 and the tax of piva 1 (16 %).
+            Assert.Equal(6.67, CDbl(Ejecutar("select ftotal from ventas where fpedid=" & pedido)), 2)
+            Assert.Equal(2L, Ejecutar("select count(*) from docventas where dv_idpedido=" & pedido))
+            Assert.Equal(9.0, CDbl(Ejecutar("select pexiste from productos where pcode='100'")))
+            Assert.Equal(49.0, CDbl(Ejecutar("select pexiste from productos where pcode='200'")))
+        End Using
+    End Sub
 End Class
