@@ -116,4 +116,22 @@ Public Class SalesTests
             Assert.Equal(49.0, CDbl(Ejecutar("select pexiste from productos where pcode='200'")))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DevolverGivesTheLineBackToStockAndDropsItFromTheOrder()
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pventa1,piva,pden) VALUES('100','CABLE UTP CAT6',10,5.5,1,0)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Using f As New ventas
+            f.Show()
+            f.txtsearch.Text = "100"
+            Assert.True(f.BuscaPorProductos("100"))
+            f.ProMaked()
+            ' The line taken into the order holds its unit.
+            Assert.Equal(9.0, CDbl(Ejecutar("select pexiste from productos where pcode='100'")))
+            f.DevolverToolStripMenuItem.PerformClick()
+            Assert.Equal(0, f.db1.Rows.Count)
+            Assert.Equal(10.0, CDbl(Ejecutar("select pexiste from productos where pcode='100'")))
+            Assert.Equal(0L, Ejecutar("select count(*) from pedidos"))
+        End Using
+    End Sub
 End Class
