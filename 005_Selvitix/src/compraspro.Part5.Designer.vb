@@ -77,6 +77,7 @@ Partial Class compraspro
         Me.txtdateaplica.Location = New System.Drawing.Point(8, 34)
         Me.txtdateaplica.Size = New System.Drawing.Size(150, 20)
         Me.txtdateaplica.Name = "txtdateaplica"
+        Me.txtdateaplica.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'Label162
         '
@@ -203,6 +204,7 @@ Partial Class compraspro
         Me.txtdatevence.Location = New System.Drawing.Point(488, 146)
         Me.txtdatevence.Size = New System.Drawing.Size(150, 20)
         Me.txtdatevence.Name = "txtdatevence"
+        Me.txtdatevence.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'cmbcondicion
         '
@@ -215,6 +217,7 @@ Partial Class compraspro
         Me.txtdateemite.Location = New System.Drawing.Point(328, 174)
         Me.txtdateemite.Size = New System.Drawing.Size(150, 20)
         Me.txtdateemite.Name = "txtdateemite"
+        Me.txtdateemite.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'Label127
         '
