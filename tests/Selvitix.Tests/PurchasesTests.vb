@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Windows.Forms
 Imports MySql.Data.MySqlClient
 Imports Selvitix
 
@@ -66,6 +67,21 @@ Public Class PurchasesTests
         End Using
         f.Close()
     End Sub
+    <Fact>
+    Public Sub AProductCodeTypedInThePurchaseOrderSearchBoxFillsTheLine()
+        CrearBase()
+        Using f As New OrdenC
+            f.Show()
+            ' "Nueva" checks "Producto Existente"; then the code and Enter in the search box.
+            f.tlnew.PerformClick()
+            Assert.Equal(CheckState.Checked, f.chkexiste.CheckState)
+            f.txtsearch.Text = "P001"
+            GetType(OrdenC).GetMethod("Txtsearch_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.txtsearch, New KeyPressEventArgs(ChrW(13))})
+            Assert.Equal("P001", f.lblsearch.Text)
+            Assert.Equal("ARROZ", f.txtconcepto.Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ThePurchaseDocumentPanelOpensWithItsEightSections()
         Using f As New compraspro
