@@ -108,7 +108,7 @@ Partial Public Class CajaInfp
             MyData = New DataTable
             MyCommand.Connection = CoN
             'tabla sesions
-            MyCommand.CommandText = "select nidcaja from sesions where nusuario=@nusuario and nequipo=@nequipo"
+            MyCommand.CommandText = "select sids from sesions where susuario=@nusuario and sestacion=@nequipo"
             MyCommand.Parameters.Clear()
             MyCommand.Parameters.AddWithValue("@nusuario", Nusuriol)
             MyCommand.Parameters.AddWithValue("@nequipo", nequipoName)

@@ -101,22 +101,22 @@ Partial Module ModMain
     End Function
 
     ''' <summary>
-    ''' Raises ("+") or lowers ("-") the petty-cash fund, the vbank columns of the fondocajachica row
-    ''' vdecovi=10 that Egresosmultip lists, one amount per currency (Mone, Monex1, Monex2). With
+    ''' Raises ("+") or lowers ("-") the petty-cash fund, the vcash columns of the fondocajachican row
+    ''' vdecovi=10 that CajaChica shows, one amount per currency (Mone, Monex1, Monex2). With
     ''' Nverificar 1 a fund that would fall below zero is refused.
     ''' </summary>
     Friend Function AddFondoValor(ByVal Nsigno As String, ByVal Monto1 As Double, ByVal Monto2 As Double, ByVal Monto3 As Double, ByVal Nvacio As Double, ByVal Nconcepto As String, ByVal Nverificar As Integer) As Boolean
         If Nsigno <> "-" Then Nsigno = "+"
-        Dim Fondo As DataTable = LeerConParametros("SELECT vbank1,vbank2,vbank3 FROM fondocajachica WHERE vdecovi=10")
+        Dim Fondo As DataTable = LeerConParametros("SELECT vcash1,vcash2,vcash3 FROM fondocajachican WHERE vdecovi=10")
         If Fondo.Rows.Count = 0 Then
-            If EjecutarConParametros("INSERT INTO fondocajachica(vdecovi) VALUES(10)") = False Then Return False
+            If EjecutarConParametros("INSERT INTO fondocajachican(vdecovi) VALUES(10)") = False Then Return False
         ElseIf Nverificar = 1 And Nsigno = "-" Then
-            If Val(Fondo.Rows(0).Item("vbank1").ToString) < Monto1 Or Val(Fondo.Rows(0).Item("vbank2").ToString) < Monto2 Or Val(Fondo.Rows(0).Item("vbank3").ToString) < Monto3 Then
+            If Val(Fondo.Rows(0).Item("vcash1").ToString) < Monto1 Or Val(Fondo.Rows(0).Item("vcash2").ToString) < Monto2 Or Val(Fondo.Rows(0).Item("vcash3").ToString) < Monto3 Then
                 MsgBox("¡El fondo de Caja Chica no alcanza para esta disminución!", MsgBoxStyle.Exclamation, "Caja Chica")
                 Return False
             End If
         End If
-        If EjecutarConParametros("UPDATE fondocajachica SET vbank1=vbank1" & Nsigno & "@p0,vbank2=vbank2" & Nsigno & "@p1,vbank3=vbank3" & Nsigno & "@p2 WHERE vdecovi=10", Monto1, Monto2, Monto3) = False Then Return False
+        If EjecutarConParametros("UPDATE fondocajachican SET vcash1=vcash1" & Nsigno & "@p0,vcash2=vcash2" & Nsigno & "@p1,vcash3=vcash3" & Nsigno & "@p2 WHERE vdecovi=10", Monto1, Monto2, Monto3) = False Then Return False
         AuditoriadeCambiosMakes("Caja Chica|" & Nsigno & "|" & Nconcepto)
         Return True
     End Function
