@@ -462,9 +462,9 @@ Partial Public Class PagoCtrlNew
 
         End Select
 
-        ' The pending payment is only marked done, and the drawer only opened, when an internal
-        ' control number was given and the chosen case reported success.
-        If CtrlInterno > 0 And EXLOk = True Then
+        ' The pending payments are marked done, and the drawer opened, when the chosen case reported
+        ' success; every caller hands internal control number 0, as ProcesarIngresos uses it.
+        If EXLOk = True Then
             ' The document type byte is taken from LblTipoDoc again, not from tip, so the "ADM"
             ' set in case 5 does not affect it.
             Inst_Marcar_PagosPorPedidos(CtrlInterno, Main.LblFecaja.Text, True, DevTipoDocumentoSoloPagosByte(LblTipoDoc.Text))
