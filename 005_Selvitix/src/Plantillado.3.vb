@@ -5,7 +5,7 @@ Partial Public Class Plantillado
     ''' Builds a throwaway grid of sample rows and sends it to the maker for the type shown in
     ''' lbltipo, so the template can be test-printed. porwhre goes unchanged to every maker.
     ''' </summary>
-    Friend Sub PreDoc(ByVal porwhre As Boolean)
+    Friend Sub PreDoc(ByVal porwhre As Boolean, Optional ByVal Cuadricula As Boolean = False)
         Dim Ledgrid2 As New DataGridView
         ELocal_inicia(Ledgrid2)
         Dim tnum As Integer = Convert.ToInt32(t3.Value)
@@ -17,6 +17,7 @@ Partial Public Class Plantillado
             , "Sin Garantia", "Dep " & i, "", "", 0, 0, 0, "", 0, 10, 0, 2)
         Next
         Dim midocument As New Facturacion
+        midocument.isCuadricula = Cuadricula
         Dim t0(5) As Double
         Dim t1(2) As Double
         Dim t2(4) As Double

@@ -163,13 +163,13 @@ Partial Public Class PlantilladoSmart
     End Sub
 
     ''' <summary>
-    ''' The preview runs off the saved template, so the current layout is saved first.
+    ''' The preview and the test print run off the saved template, so the current layout is saved first.
     ''' </summary>
-    Private Sub Tlfind_Click(sender As Object, e As EventArgs) Handles TlSeePreview.Click
+    Private Sub Tlfind_Click(sender As Object, e As EventArgs) Handles TlSeePreview.Click, TlPrint.Click
         ' PerformClick raises Click only while the save button is enabled and available. Otherwise
         ' the preview runs on whatever file is already there.
         TlAlmacena.PerformClick()
-        Plantillado.lbltipo.Text = lbltipo.Text : Plantillado.PreDoc(True)
+        Plantillado.lbltipo.Text = lbltipo.Text : Plantillado.PreDoc(sender Is TlSeePreview, lblStyle.Text = "Cuadricula")
 
     End Sub
 

@@ -27,4 +27,57 @@ Partial Public Class PlantilladoSmart
         ProcesosInternos()
     End Sub
 
+    ''' <summary>
+    ''' The style of the preview and the test print: with the calibration grid or plain.
+    ''' </summary>
+    Private Sub ImprimirConCuadriculaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirConCuadriculaToolStripMenuItem.Click, ImprmirOriginalToolStripMenuItem.Click
+        lblStyle.Text = If(sender Is ImprimirConCuadriculaToolStripMenuItem, "Cuadricula", "Normal")
+    End Sub
+
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        Timer1.Enabled = False
+        lblInforma.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' The template file of the document type and model being edited.
+    ''' </summary>
+    Private Function ArchivoPlantilla() As String
+        Return RutaMain.ToString & EmpFolder & "Servicios\" & (DevolverAl(lbltipo.Text) & lblmodel.Text).ToUpper & ".dll"
+    End Function
+
+    ''' <summary>
+    ''' Deletes the saved template and closes, so the next opening starts from the designer's layout.
+    ''' </summary>
+    Private Sub RestaurarPorDefectoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RestaurarPorDefectoToolStripMenuItem.Click
+        Dim UserQuiere As Int16 = MsgBox("¿Desea cargar los valores por defecto e ignorar esta configuración?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Plantilla por Defecto")
+        If UserQuiere = 7 Then Exit Sub
+        System.IO.File.Delete(ArchivoPlantilla())
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Saves the layout and copies its template file where the user chooses.
+    ''' </summary>
+    Private Sub TlExport_Click(sender As Object, e As EventArgs) Handles tlExport.Click
+        Dim Deposf As New SaveFileDialog
+        Deposf.Title = "Exportar Configuración"
+        Deposf.FileName = System.IO.Path.GetFileName(ArchivoPlantilla())
+        If Deposf.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        TlAlmacena.PerformClick()
+        System.IO.File.Copy(ArchivoPlantilla(), Deposf.FileName, True)
+    End Sub
+
+    ''' <summary>
+    ''' Takes a template file chosen by the user as this document's template and shows it.
+    ''' </summary>
+    Private Sub TlIMportar_Click(sender As Object, e As EventArgs) Handles TlIMportar.Click
+        Dim opFile As New OpenFileDialog
+        opFile.Title = "Importar Configuración desde archivo"
+        If opFile.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        System.IO.File.Copy(opFile.FileName, ArchivoPlantilla(), True)
+        IniciarConfDictionary(DevolverAl(lbltipo.Text) & lblmodel.Text)
+        AplicarConfAllControles()
+    End Sub
+
 End Class

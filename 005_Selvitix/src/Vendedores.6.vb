@@ -145,7 +145,7 @@ Partial Public Class Vendedores
         If e.KeyChar = Chr(13) Then Db1_DoubleClick(sender, e)
     End Sub
 
-    Private Sub Campos_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Txtvendedor.KeyPress, txtrif.KeyPress, Txtarea.KeyPress, Txtnnomina.KeyPress, TxtPOrcent.KeyPress, TxtComiCalculo.KeyPress
+    Private Sub Campos_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Txtvendedor.KeyPress, txtrif.KeyPress, Txtarea.KeyPress, Txtnnomina.KeyPress, TxtPOrcent.KeyPress, TxtComiCalculo.KeyPress, Cmbmoving.KeyPress, Date1.KeyPress, Date2.KeyPress
         If e.KeyChar = Chr(13) Then
             SelectNextControl(sender, True, True, True, True)
         ElseIf (sender Is TxtPOrcent Or sender Is TxtComiCalculo Or sender Is Txtnnomina) And Not (Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back Or e.KeyChar = ","c Or e.KeyChar = "."c) Then
@@ -220,6 +220,7 @@ Partial Public Class Vendedores
                 Using reader As MySqlDataReader = Comand.ExecuteReader()
                     While reader.Read
                         Dim Neto As Double = Val(reader("neto").ToString)
+                        If lblmoneda.Text <> Mone.ToString Then Neto = PriceInDifMoneyDownS(Neto, DevMonedaValorcambioInternaDBL(lblmoneda.Text))
                         If reader("ftipo").ToString = "NCD" Then Neto = -Neto : Anulado -= Neto
                         Vendido += Neto
                         Cantidad += 1
@@ -270,6 +271,36 @@ Partial Public Class Vendedores
         TlPagar.Enabled = False
         Cargar_Vendedor(Val(LblIdVende.Text))
         TabControl1.SelectedTab = TabPage4
+    End Sub
+
+    Private Sub Date1_ValueChanged(sender As Object, e As EventArgs) Handles Date1.ValueChanged, Date2.ValueChanged
+        LblOpcione.Text = Format(Date1.Value, "dd/MM/yyyy") & " - " & Format(Date2.Value, "dd/MM/yyyy")
+    End Sub
+
+    Private Sub CmbOrigen_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbOrigen.SelectedIndexChanged, CmbFiltros.SelectedIndexChanged
+        LblorigenAnsw.Text = CmbOrigen.Text
+        LblFilstroAnsw.Text = CmbFiltros.Text
+    End Sub
+
+    ''' <summary>
+    ''' The currency of the commission report: the amounts are converted at its exchange rate.
+    ''' </summary>
+    Private Sub Tlmone_Click(sender As Object, e As EventArgs) Handles tlmonea.Click, tlmoneb.Click, tlmonec.Click
+        lblmoneda.Text = CType(sender, ToolStripItem).Text
+        BtnConsulta.PerformClick()
+    End Sub
+
+    Private Sub ExportarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarToolStripMenuItem.Click, ToolStripButton2.Click
+        If Db1.Rows.Count = 0 Then Exit Sub
+        Dim Deposf As New SaveFileDialog
+        Deposf.Title = "Exportar Listado de Vendedores"
+        Deposf.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
+        If Deposf.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        If ExportarReporteS(Db1, "Listado de Vendedores", Deposf.FileName, "", vbTab, False) Then
+            MsgBox("¡Exportado satisfactoriamente!", 64, "Exportar")
+        Else
+            MsgBox("¡Imposible exportar información!", 48, "Exportar")
+        End If
     End Sub
 
 End Class

@@ -208,4 +208,40 @@ Public Class AdminTests
         f.nuDiditosNUmberDoc.Value = 6
         Assert.Equal("Nro. Doc 000123", f.ChkNroDocShow.Text)
     End Sub
+
+    <Fact>
+    Public Sub TheLayoutEditorPrintsWithTheGridAndItsDefaultRestoreDeletesTheSavedTemplate()
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_plantilla_test") & "/"
+        If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
+        ModMain.EmpFolder = "Base\"
+        Directory.CreateDirectory(carpeta & "Base/Servicios")
+        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(carpeta)
+        Dim f As New PlantilladoSmart
+        f.PreparaEntornoPlantilla("Factura", "Forma Libre Custom")
+        Dim archivo As String = carpeta & "Base/Servicios/LEFORMA LIBRE CUSTOM.dll"
+        Assert.True(File.Exists(archivo))
+        f.ImprimirConCuadriculaToolStripMenuItem.PerformClick()
+        Assert.Equal("Cuadricula", f.lblStyle.Text)
+        Responder(DialogResult.Yes, Sub() f.RestaurarPorDefectoToolStripMenuItem.PerformClick())
+        Assert.False(File.Exists(archivo))
+    End Sub
+
+    <Fact>
+    Public Sub TheCommissionReportIsShownInTheCurrencyPicked()
+        ModMain.DecTot = 2
+        ModMain.ReCargarTasasdeCambio()
+        Assert.True(ModMain.DefinirTasaCambioAllMonedas(36.5, 36.75, 0, 0, 0, 0, 0, 0, 0, 0, 1))
+        Consultar("insert into ventas(fdate, fnumero, ftipo, fidvende, fvende, ftotal, fiva1) values ('" & Format(Today, "yyyy-MM-dd") & "','1','FCT',1,'ANA',438,73)")
+        Dim f As New Vendedores
+        f.ToolStripMenuItem6.PerformClick()
+        f.tlmoneb.Text = ModMain.Monex1.ToString
+        ModMain.PvpEnOtraMOneda = True
+        Try
+            f.tlmoneb.PerformClick()
+        Finally
+            ModMain.PvpEnOtraMOneda = False
+        End Try
+        Assert.Equal("Total Vendido USD", f.Db2.Columns(5).HeaderText)
+        Assert.Equal(10.0, CDbl(f.Ltot3.Text))
+    End Sub
 End Class
