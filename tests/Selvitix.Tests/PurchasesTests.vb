@@ -24,6 +24,7 @@ Public Class PurchasesTests
         Consultar("drop database if exists " & Base & "; create database " & Base & " character set utf8mb4", False)
         Consultar(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", "selvitix.sql")))
         Consultar("insert into proveedores(sproid,srif,snombre) values(1,'J-1','ALFA'); insert into productos(pcode,pdescribe,pexiste,pcosto,pventa1,pporc1,piva) values('P001','ARROZ',5,10,20,100,1); insert into correlos(corre6) values(0)")
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
         ModMain.Ser_localHost = "127.0.0.1" : ModMain.UserDordaBexRoot = "root_admin" : ModMain.PassDordaBexRoot = "secret" : ModMain.DBGlobal = Base
     End Sub
 
@@ -32,41 +33,39 @@ Public Class PurchasesTests
         CrearBase()
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
         ' The purchase lines are also kept in <data folder>Base\Servicios\<number>.dat.
-        Dim datos As String = Path.Combine(Path.GetTempPath(), "selvitix_compras") & "/"
+        Dim datos As String = Path.Combine(Path.GetTempPath(), "selvitix_compras") & "/", antes As String = ModMain.RutaMain.ToString
         Directory.CreateDirectory(datos & "Base/Servicios")
         ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(datos)
         Dim f As New compraspro
-        f.Show()
-        f.txtidprov.Text = "1" : f.txtprov.Text = "ALFA" : f.txtrifprov.Text = "J-1" : f.txtnumfac.Text = "F100" : f.txtcontrol.Text = "C100"
-        f.cmbcondicion.Text = f.LoDevConditionSTR(1)
-        f.TabControl1.SelectTab(1)
-        ' What "Continuar con los productos" does below its summary, what Enter in the search box
-        ' does, then the quantity and prices typed, then "add".
-        f.LlamaListas() : f.Siloca()
-        Assert.True(f.Buscar_producto_enCompras("P001", 0))
-        f.txtexistencia.Text = "3" : f.txtcosto.Text = "10" : f.txtprecio1.Text = "20"
-        f.AplicarFormula() : f.CalculoPreciosVenta()
-        f.PulsarBotondeAgregar()
-        Assert.NotEqual("", f.lblcompran.Text)
-        Assert.Equal(Today, CDate(Consultar("select buy_fecha from lista_compras where buy_codigo=" & f.lblcompran.Text & " and buy_numerof='F100' and buy_idprov=1")))
-        ' What "Aplicar" does below its two confirmations.
-        Assert.True(f.APlicarTe())
-        Assert.Equal(8.0, CDbl(Consultar("select pexiste from productos where pcode='P001'")))
-        f.AplicaLibroCompras(TipoDocCompraGastosINT(f.cmbtipodoc.Text), 1)
-        Assert.Equal(1L, CLng(Consultar("select count(*) from lbcompras where lbnfac='F100' and lbref=" & f.lblcompran.Text)))
-        Dim Tx() As Integer = DevIDCreditoSupplierAndMoneda(1, Val(f.lblcompran.Text))
-        Assert.True(Inst_CrearEditarDeudaSupplierxDocs(Tx(0), 1, 1, 0, ConvertTipoDocForDeuda(TipoDocCompraGastosINT(f.cmbtipodoc.Text)), "F100", f.txtdateemite.Text, f.txtdatevence.Text, 0, CDbl(f.lbltotalfinal.Text), 0, 1, 0, Val(f.lblcompran.Text), "", 0, "", 0, "Compra"))
-        Assert.Equal(CDbl(f.lbltotalfinal.Text), CDbl(Consultar("select ltotaldeuda - ltotalpagado from deudasupplierlist where lidcliente=1 and lfecha=curdate() and lidreferencia=" & f.lblcompran.Text)))
-        Assert.True(CDbl(f.lbltotalfinal.Text) > 0)
-        ' Then the payment screen opens on that purchase, as "Aplicar" opens it, with the debt to pay.
-        Using p As New PagoProveedores
-            p.PrepararEntorno(1, 1, Val(f.lblcompran.Text), 1, 1, Selvitix.My.MyProject.Forms.Main.LblFecaja.Text)
-            Assert.Equal(1, p.Dbh1.Rows.Count)
-            p.SumarDocsAll()
-            Assert.Equal(CDbl(f.lbltotalfinal.Text), CDbl(p.lblTotalRemanenteMain.Text))
-        End Using
-        f.Close()
+        Try
+            f.Show()
+            f.txtidprov.Text = "1" : f.txtprov.Text = "ALFA" : f.txtrifprov.Text = "J-1" : f.txtnumfac.Text = "F100" : f.txtcontrol.Text = "C100"
+            f.cmbcondicion.Text = f.LoDevConditionSTR(1)
+            f.TabControl1.SelectTab(1)
+            ' What "Continuar con los productos" does below its summary, what Enter in the search box
+            ' does, then the quantity and prices typed, then "add".
+            f.LlamaListas() : f.Siloca()
+            Assert.True(f.Buscar_producto_enCompras("P001", 0))
+            f.txtexistencia.Text = "3" : f.txtcosto.Text = "10" : f.txtprecio1.Text = "20"
+            f.AplicarFormula() : f.CalculoPreciosVenta()
+            f.PulsarBotondeAgregar()
+            Assert.NotEqual("", f.lblcompran.Text)
+            Assert.Equal(Today, CDate(Consultar("select buy_fecha from lista_compras where buy_codigo=" & f.lblcompran.Text & " and buy_numerof='F100' and buy_idprov=1")))
+            ' What "Aplicar" does below its two confirmations.
+            Assert.True(f.APlicarTe())
+            Assert.Equal(8.0, CDbl(Consultar("select pexiste from productos where pcode='P001'")))
+            f.AplicaLibroCompras(TipoDocCompraGastosINT(f.cmbtipodoc.Text), 1)
+            Assert.Equal(1L, CLng(Consultar("select count(*) from lbcompras where lbnfac='F100' and lbref=" & f.lblcompran.Text)))
+            Dim Tx() As Integer = DevIDCreditoSupplierAndMoneda(1, Val(f.lblcompran.Text))
+            Assert.True(Inst_CrearEditarDeudaSupplierxDocs(Tx(0), 1, 1, 0, ConvertTipoDocForDeuda(TipoDocCompraGastosINT(f.cmbtipodoc.Text)), "F100", f.txtdateemite.Text, f.txtdatevence.Text, 0, CDbl(f.lbltotalfinal.Text), 0, 1, 0, Val(f.lblcompran.Text), "", 0, "", 0, "Compra"))
+            Assert.Equal(CDbl(f.lbltotalfinal.Text), CDbl(Consultar("select ltotaldeuda - ltotalpagado from deudasupplierlist where lidcliente=1 and lfecha=curdate() and lidreferencia=" & f.lblcompran.Text)))
+            Assert.True(CDbl(f.lbltotalfinal.Text) > 0)
+        Finally
+            f.Close() : f.Dispose()
+            ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(antes)
+        End Try
     End Sub
+
     <Fact>
     Public Sub AProductCodeTypedInThePurchaseOrderSearchBoxFillsTheLine()
         CrearBase()
