@@ -73,18 +73,18 @@ Public Class Devolucion
                     txtnum.Text = RemoverCbarLast(txtnum.Text)
 
                     If MostrarMyDocumento(Trim(txtnum.Text), "", "FCT", date1.Text, False, 0) = True Then
-                        ' ShowDialog blocks until Emisiones closes.
-                        Me.Close()
-                        Me.Dispose()
+                        ' Hidden, not disposed, while Emisiones opens, as Password does: Mono builds Emisiones' menus against the active form.
+                        Me.Hide()
                         Emisiones.ShowDialog()
+                        Me.Close() : Me.Dispose()
                     Else
                         MsgBox("Numero de Pedido No encontrado", vbExclamation, "Devoluciones")
                     End If
                 Else
                     If MostrarMyDocumento("", Trim(txtnum.Text), "FCT", date1.Text, True, 0) = True Then
-                        Me.Close()
-                        Me.Dispose()
+                        Me.Hide()
                         Emisiones.ShowDialog()
+                        Me.Close() : Me.Dispose()
                     Else
                         MsgBox("Numero de Factura No encontrada", vbExclamation, "Devoluciones")
                     End If
