@@ -71,6 +71,25 @@ Public Class DocumentsJobsTests
     End Sub
 
     <Fact>
+    Public Sub TheReturnSearchByInvoiceNumberOpensTheDocumentScreen()
+        ' Devolucion, modal as Seguridad shows it, searches invoice 00000001 and opens Emisiones on it.
+        Dim Emite = Global.Selvitix.My.MyProject.Forms.Emisiones
+        Dim Abierto As String = ""
+        AddHandler Emite.Shown, Sub()
+                                    Abierto = Emite.ldoc.Text
+                                    Emite.BeginInvoke(New Action(AddressOf Emite.Close))
+                                End Sub
+        Dim Busca = Global.Selvitix.My.MyProject.Forms.Devolucion
+        AddHandler Busca.Shown, Sub()
+                                    Busca.RadioButton2.Checked = True
+                                    Busca.txtnum.Text = "00000001"
+                                    Busca.BeginInvoke(New Action(AddressOf Busca.btnfind.PerformClick))
+                                End Sub
+        Busca.ShowDialog()
+        Assert.Equal("00000001", Abierto)
+    End Sub
+
+    <Fact>
     Public Sub ADeliveryNoteToInvoiceIsListedAndOpened()
         Using f As New PorFacturar
             f.Show()
