@@ -101,9 +101,10 @@ Public Class PorFacturar
         ' Disabled first so another Enter or double-click cannot start a second open.
         tlfct.Enabled = False
         If MostrarMyDocumento(Val(lblpedido.Text), "", "NTE", lblfecha.Text, False, 0) = True Then
-            Me.Close()
-            Me.Dispose()
+            ' Hidden, not disposed, while Emisiones opens, as in Devolucion: Mono builds Emisiones' menus against the active form.
+            Me.Hide()
             Emisiones.ShowDialog()
+            Me.Close() : Me.Dispose()
         Else
             MsgBox("Documento No encontrado", MsgBoxStyle.Exclamation, "Devoluciones")
         End If
