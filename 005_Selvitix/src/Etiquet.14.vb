@@ -70,7 +70,7 @@ Partial Public Class Etiquet
 
                 End If
 
-                Dim cellsUbound As Integer = UBound(Lines)
+                Dim cellsUbound As Integer = Math.Min(UBound(Lines), Db1.ColumnCount - 1)
                 Dim Cells As String() = New String(cellsUbound) {}
                 For IL = 0 To cellsUbound
                     Cells(IL) = Lines(IL)

@@ -329,11 +329,17 @@ Public Class InventoryTests
         f.txtcant.Text = "3"
         f.Button1.PerformClick()
         Assert.Equal(1, f.Db1.RowCount)
+        Assert.Equal("3", f.lbltotalA.Text)
         f.cmbcombo.Text = "Carta I 30 Etiq. Hoja (5 x 2.5 cm)"
         f.txtw.Text = "5" : f.txth.Text = "2,5"
         f.cmdsalvar.PerformClick()
         f.Close()
         Assert.Equal("Carta I 30 Etiq. Hoja (5 x 2.5 cm)", f.lblplantilla.Text)
         Assert.Equal({"Almacenar configuración"}, Mensajes)
+        ' The list kept in Reserva.prc opens with its label count, the count the sheet prints.
+        Dim g As New Etiquet
+        g.Show()
+        Assert.Equal("3", g.lbltotalA.Text)
+        g.Close()
     End Sub
 End Class
