@@ -192,6 +192,7 @@ Partial Public Class PagoCtrlNew
     ''' </summary>
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         Dim Egreso As Boolean = (LblEntraoSale.Text = "1")
+        If Val(LblPedidoE.Text) = 0 Then LblPedidoE.Text = AumentarNumbers("p")
         MediosPagosAdd.PrepararlosPagos(1, LblTipoDoc.Text, 0, Val(LblPedidoE.Text), CDbl(LblFalta.Text), 0, "", LblCedulaNro.Text, If(Egreso, 2, 1), Egreso, False, 0, 0, 0, 0, Text, Val(LblRegistarenMOneda.Text), LblCondicionarMonedas.Text = "1", LblOperador.Text, LblEstation.Text, False, False, False)
         MediosPagosAdd.ShowDialog()
         CargarPagos(Val(LblPedidoE.Text), DevTipoDocumentoSoloPagosByte(LblTipoDoc.Text))

@@ -463,7 +463,7 @@ Partial Public Class PagoCtrlNew
         End Select
 
         ' The pending payments are marked done, and the drawer opened, when the chosen case reported
-        ' success; every caller hands internal control number 0, as ProcesarIngresos uses it.
+        ' success, under the internal control number that Button7 took for them.
         If EXLOk = True Then
             ' The document type byte is taken from LblTipoDoc again, not from tip, so the "ADM"
             ' set in case 5 does not affect it.
