@@ -133,6 +133,55 @@ Public Class MiscTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ACouponAppliedAtPaymentReachesTheStoredSaleAndIsUsedOnce()
+        ' The order numbers come from seed.sql's rows.
+        Using con As New MySqlConnection(Cadena(True))
+            Call New MySqlScript(con, File.ReadAllText(Path.Combine(Fuente(), "Database", "seed.sql"))).Execute()
+        End Using
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pventa1,piva,pden) VALUES('100','CABLE UTP CAT6',10,10,1,0)")
+        ' As CuponOferta saves it: a single-use coupon of 10 % for March.
+        Ejecutar("INSERT INTO promoting(ppcod,ppromo,ppcount,pdateini,pdateend,ppclass,ppmount) VALUES('PROMO10','Marzo',0,'2026-03-01','2026-03-31',0,10)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Selvitix.My.MyProject.Forms.Main.lblhora.Text = "10:30:00"
+        ' The coupon form writes into the sales screen the program keeps open.
+        Dim f As ventas = Selvitix.My.MyProject.Forms.ventas
+        f.Show()
+        f.txtsearch.Text = "100"
+        Assert.True(f.BuscaPorProductos("100"))
+        f.ProMaked()
+        Dim pedido As Integer = Val(f.lblpedido.Text)
+        Dim cupon As New CuponOferAction
+        cupon.TxtCupon.Text = "PROMO10"
+        Responder(Sub() cupon.btnaplicar.PerformClick())
+        Assert.Equal(10.0, CDbl(f.lbldpor.Text))
+        ModMain.NFacturaGeneral = "42"
+        f.ListoII("FCT", "CONTADO", 0, "05/03/2026", 0, "", "0", False)
+        Assert.Equal(10.0, CDbl(Ejecutar("select fpdesc from ventas where fpedid=" & pedido)))
+        ' 10 less 10 %, and the tax of piva 1 (16 %).
+        Assert.Equal(10.44, CDbl(Ejecutar("select ftotal from ventas where fpedid=" & pedido)), 2)
+        ' Used once, it is refused.
+        cupon = New CuponOferAction
+        cupon.TxtCupon.Text = "PROMO10"
+        Responder(Sub() cupon.btnaplicar.PerformClick())
+        Assert.Equal(0.0, CDbl(f.lbldpor.Text))
+        cupon.Dispose()
+        f.Dispose()
+    End Sub
+
+    ' Answers the message boxes that accion opens: a timer on the test's thread ticks inside each box's own loop.
+    Private Shared Sub Responder(accion As Action)
+        Using t As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each v As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                                       If v.Modal Then v.DialogResult = System.Windows.Forms.DialogResult.OK
+                                   Next
+                               End Sub
+            t.Start()
+            accion()
+        End Using
+    End Sub
+
     Private Shared Function PuertoLibre() As Integer
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start()
