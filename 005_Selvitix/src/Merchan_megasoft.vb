@@ -760,7 +760,7 @@ Public Class Merchan_megasoft
             Case Else
                 'no hay que hacer nada 
         End Select
-        Return "{""codRespuesta"":""" + NumerescanQ + """,""mensajeRespuesta"":""" + errorcu + """,""nombreVoucher"":""" + "" + """,""numSeq"":0,""numeroTarjeta"":""" + "" + """,""cedula"":""" + "" + """,""montoTransaccion"":""" + "" + """,""montoAvance"":""" + "" + """,""montoServicios"":""" + "" + """,""montoServiciosAprobado"":""" + "" + """,""tipoCuenta"":""" + "" + """,""tipoTarjeta"":"" """ + """," + _
+        Return "{""codRespuesta"":""" + NumerescanQ + """,""mensajeRespuesta"":""" + errorcu + """,""nombreVoucher"":""" + "" + """,""numSeq"":0,""numeroTarjeta"":""" + "" + """,""cedula"":""" + "" + """,""montoTransaccion"":""" + "" + """,""montoAvance"":""" + "" + """,""montoServicios"":""" + "" + """,""montoServiciosAprobado"":""" + "" + """,""tipoCuenta"":""" + "" + """,""tipoTarjeta"":"" """ + "," + _
             """fechaExpiracion"":""" + "" + """,""existeCopiaVoucher"":false,""fechaTransaccion"":""" + "" + """,""horaTransaccion"":""" + "" + """,""terminalVirtual"":""" + "" + """,""tipoTransaccion"":""" + "" + """,""numeroAutorizacion"":""" + "" + """,""codigoAfiliacion"":""" + "" + """,""tid"":""" + "" + """,""numeroReferencia"":""" + "" + """,""nombreAutorizador"":""" + "" + """,""codigoAdquiriente"":""000"",""numeroLote"":""" + "" + """,""tipoProducto"":""" + "" + """,""bancoEmisorCheque"":""" + "" + """,""numeroCuenta"":""" + "" + """,""numeroCheque"":""" + "" + """,""archivoCierre"":""" + "" + """}"
     End Function
 

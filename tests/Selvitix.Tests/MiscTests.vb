@@ -169,6 +169,36 @@ Public Class MiscTests
         f.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub AMerchantBatchCloseIsSentToTheVposServiceAndItsAnswerRead()
+        Dim puerto As Integer = PuertoLibre()
+        Dim recibido As String = ""
+        Using vpos As New HttpListener
+            vpos.Prefixes.Add("http://localhost:" & puerto & "/vpos/")
+            vpos.Start()
+            ' The stand-in of the card terminal's local service answers the close it was sent.
+            Dim atiende As New Thread(Sub()
+                                          Dim ctx = vpos.GetContext()
+                                          recibido = New StreamReader(ctx.Request.InputStream).ReadToEnd()
+                                          Dim cuerpo = Text.Encoding.UTF8.GetBytes("{""codRespuesta"":""00"",""mensajeRespuesta"":""LOTE CERRADO"",""numeroLote"":""17""}")
+                                          ctx.Response.OutputStream.Write(cuerpo, 0, cuerpo.Length)
+                                          ctx.Response.Close()
+                                      End Sub)
+            atiende.Start()
+            ' The port as the merchant setup file gives it.
+            Dim respuesta() As String = Split(New Merchan_megasoft With {.MypuertoVpos = puerto}.Cierre_Caja(), "|")
+            atiende.Join(5000)
+            Assert.Equal("{""accion"":""cierre""}", recibido)
+            Assert.Equal("200", respuesta(0))
+            Assert.Equal("LOTE CERRADO", respuesta(1))
+            Assert.Equal("17", respuesta(25))
+        End Using
+        ' No service answering: the close is refused with the communication error, after its message box.
+        Dim fallo As String = ""
+        Responder(Sub() fallo = New Merchan_megasoft With {.MypuertoVpos = puerto}.Cierre_Caja())
+        Assert.StartsWith("199|Error de Comunicación con el Servicio Merchant|", fallo)
+    End Sub
+
     ' Answers the message boxes that accion opens: a timer on the test's thread ticks inside each box's own loop.
     Private Shared Sub Responder(accion As Action)
         Using t As New System.Windows.Forms.Timer With {.Interval = 200}
