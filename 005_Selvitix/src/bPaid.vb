@@ -98,7 +98,7 @@ Public Class bPaid
                     PrintLine(1, Titulofile)
                 End If
                 For r As Integer = 0 To i - 1
-                    Dim creation_date As String = Replace(Trim(MyData.Rows(r).Item("cfechainicio").ToString), "/", "")
+                    Dim creation_date As String = Replace(FechaFormatedCustomFromYMD(MyData.Rows(r).Item("cfechainicio").ToString), "/", "")
                     ' Turns the stored date, with slashes removed (ddmmyyyy), into yyyymmdd: the
                     ' last four characters, then characters 3 and 4, then the first two. A later
                     ' field takes the right six of this, giving yymmdd.

@@ -146,6 +146,7 @@ Public Class MiscTests
         Selvitix.My.MyProject.Forms.Main.lblhora.Text = "10:30:00"
         ' The coupon form writes into the sales screen the program keeps open.
         Dim f As ventas = Selvitix.My.MyProject.Forms.ventas
+        Dim decimales = ModMain.DecTot
         f.Show()
         f.txtsearch.Text = "100"
         Assert.True(f.BuscaPorProductos("100"))
@@ -167,6 +168,8 @@ Public Class MiscTests
         Assert.Equal(0.0, CDbl(f.lbldpor.Text))
         cupon.Dispose()
         f.Dispose()
+        ' The sales screen loaded the decimals of seed.sql's setup; the other tests start from none.
+        ModMain.DecTot = decimales
     End Sub
 
     <Fact>
@@ -197,6 +200,16 @@ Public Class MiscTests
         Dim fallo As String = ""
         Responder(Sub() fallo = New Merchan_megasoft With {.MypuertoVpos = puerto}.Cierre_Caja())
         Assert.StartsWith("199|Error de Comunicación con el Servicio Merchant|", fallo)
+    End Sub
+
+    <Fact>
+    Public Sub TheBpaidCustomersExportWritesTheCreationDateAsYearMonthDay()
+        Ejecutar("INSERT INTO clientes(cnombre,crif,cfechainicio) VALUES('FERRETERIA LUZ','J123','2012-12-14')")
+        Dim archivo As String = Path.Combine(Path.GetTempPath(), "selvitix_bpaid_" & Guid.NewGuid.ToString("N") & ".txt")
+        Using f As New bPaid
+            Assert.True(f.Customers_file("", "S1", "A1", "1", "VENDEDOR", "R1", "RUTA", archivo))
+        End Using
+        Assert.Contains(";20121214;", File.ReadAllText(archivo))
     End Sub
 
     ' Answers the message boxes that accion opens: a timer on the test's thread ticks inside each box's own loop.
