@@ -133,6 +133,98 @@ Public Class MiscTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ACouponAppliedAtPaymentReachesTheStoredSaleAndIsUsedOnce()
+        ' The order numbers come from seed.sql's rows.
+        Using con As New MySqlConnection(Cadena(True))
+            Call New MySqlScript(con, File.ReadAllText(Path.Combine(Fuente(), "Database", "seed.sql"))).Execute()
+        End Using
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pventa1,piva,pden) VALUES('100','CABLE UTP CAT6',10,10,1,0)")
+        ' As CuponOferta saves it: a single-use coupon of 10 % for March.
+        Ejecutar("INSERT INTO promoting(ppcod,ppromo,ppcount,pdateini,pdateend,ppclass,ppmount) VALUES('PROMO10','Marzo',0,'2026-03-01','2026-03-31',0,10)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Selvitix.My.MyProject.Forms.Main.lblhora.Text = "10:30:00"
+        ' The coupon form writes into the sales screen the program keeps open.
+        Dim f As ventas = Selvitix.My.MyProject.Forms.ventas
+        Dim decimales = ModMain.DecTot
+        f.Show()
+        f.txtsearch.Text = "100"
+        Assert.True(f.BuscaPorProductos("100"))
+        f.ProMaked()
+        Dim pedido As Integer = Val(f.lblpedido.Text)
+        Dim cupon As New CuponOferAction
+        cupon.TxtCupon.Text = "PROMO10"
+        Responder(Sub() cupon.btnaplicar.PerformClick())
+        Assert.Equal(10.0, CDbl(f.lbldpor.Text))
+        ModMain.NFacturaGeneral = "42"
+        f.ListoII("FCT", "CONTADO", 0, "05/03/2026", 0, "", "0", False)
+        Assert.Equal(10.0, CDbl(Ejecutar("select fpdesc from ventas where fpedid=" & pedido)))
+        ' 10 less 10 %, and the tax of piva 1 (16 %).
+        Assert.Equal(10.44, CDbl(Ejecutar("select ftotal from ventas where fpedid=" & pedido)), 2)
+        ' Used once, it is refused.
+        cupon = New CuponOferAction
+        cupon.TxtCupon.Text = "PROMO10"
+        Responder(Sub() cupon.btnaplicar.PerformClick())
+        Assert.Equal(0.0, CDbl(f.lbldpor.Text))
+        cupon.Dispose()
+        f.Dispose()
+        ' The sales screen loaded the decimals of seed.sql's setup; the other tests start from none.
+        ModMain.DecTot = decimales
+    End Sub
+
+    <Fact>
+    Public Sub AMerchantBatchCloseIsSentToTheVposServiceAndItsAnswerRead()
+        Dim puerto As Integer = PuertoLibre()
+        Dim recibido As String = ""
+        Using vpos As New HttpListener
+            vpos.Prefixes.Add("http://localhost:" & puerto & "/vpos/")
+            vpos.Start()
+            ' The stand-in of the card terminal's local service answers the close it was sent.
+            Dim atiende As New Thread(Sub()
+                                          Dim ctx = vpos.GetContext()
+                                          recibido = New StreamReader(ctx.Request.InputStream).ReadToEnd()
+                                          Dim cuerpo = Text.Encoding.UTF8.GetBytes("{""codRespuesta"":""00"",""mensajeRespuesta"":""LOTE CERRADO"",""numeroLote"":""17""}")
+                                          ctx.Response.OutputStream.Write(cuerpo, 0, cuerpo.Length)
+                                          ctx.Response.Close()
+                                      End Sub)
+            atiende.Start()
+            ' The port as the merchant setup file gives it.
+            Dim respuesta() As String = Split(New Merchan_megasoft With {.MypuertoVpos = puerto}.Cierre_Caja(), "|")
+            atiende.Join(5000)
+            Assert.Equal("{""accion"":""cierre""}", recibido)
+            Assert.Equal("200", respuesta(0))
+            Assert.Equal("LOTE CERRADO", respuesta(1))
+            Assert.Equal("17", respuesta(25))
+        End Using
+        ' No service answering: the close is refused with the communication error, after its message box.
+        Dim fallo As String = ""
+        Responder(Sub() fallo = New Merchan_megasoft With {.MypuertoVpos = puerto}.Cierre_Caja())
+        Assert.StartsWith("199|Error de Comunicación con el Servicio Merchant|", fallo)
+    End Sub
+
+    <Fact>
+    Public Sub TheBpaidCustomersExportWritesTheCreationDateAsYearMonthDay()
+        Ejecutar("INSERT INTO clientes(cnombre,crif,cfechainicio) VALUES('FERRETERIA LUZ','J123','2012-12-14')")
+        Dim archivo As String = Path.Combine(Path.GetTempPath(), "selvitix_bpaid_" & Guid.NewGuid.ToString("N") & ".txt")
+        Using f As New bPaid
+            Assert.True(f.Customers_file("", "S1", "A1", "1", "VENDEDOR", "R1", "RUTA", archivo))
+        End Using
+        Assert.Contains(";20121214;", File.ReadAllText(archivo))
+    End Sub
+
+    ' Answers the message boxes that accion opens: a timer on the test's thread ticks inside each box's own loop.
+    Private Shared Sub Responder(accion As Action)
+        Using t As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each v As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                                       If v.Modal Then v.DialogResult = System.Windows.Forms.DialogResult.OK
+                                   Next
+                               End Sub
+            t.Start()
+            accion()
+        End Using
+    End Sub
+
     Private Shared Function PuertoLibre() As Integer
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start()
