@@ -26,6 +26,7 @@ Public Class PurchasesTests
         Consultar("insert into proveedores(sproid,srif,snombre) values(1,'J-1','ALFA'); insert into productos(pcode,pdescribe,pexiste,pcosto,pventa1,pporc1,piva) values('P001','ARROZ',5,10,20,100,1); insert into correlos(corre6) values(0)")
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
         ModMain.Ser_localHost = "127.0.0.1" : ModMain.UserDordaBexRoot = "root_admin" : ModMain.PassDordaBexRoot = "secret" : ModMain.DBGlobal = Base
+        ModMain.DecTot = 2
     End Sub
 
     <Fact>
