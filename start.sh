@@ -18,7 +18,7 @@ if ! $db -e "use dordabex_dbase" 2>/dev/null; then
   $db dordabex_dbase < $out/Database/selvitix.sql
   $db dordabex_dbase < $out/Database/seed.sql
 fi
-# The backup runs mysqldump.exe from the configuration's MySQL folder (PATH3, <exe folder>/MySQL/).
-mkdir -p $out/MySQL && ln -sf /usr/bin/mysqldump $out/MySQL/mysqldump.exe
+# The backup runs mysqldump.exe, the restore MySql.exe, from the configuration's MySQL folder (PATH3, <exe folder>/MySQL/).
+mkdir -p $out/MySQL && ln -sf /usr/bin/mysqldump $out/MySQL/mysqldump.exe && ln -sf /usr/bin/mysql $out/MySQL/MySql.exe
 cd $out
 if [ -n "${DISPLAY:-}" ]; then exec mono Selvitix.exe; else exec xvfb-run -a -s "-screen 0 1280x1024x24" mono Selvitix.exe; fi

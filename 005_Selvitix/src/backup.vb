@@ -173,7 +173,6 @@ Public Class backup
         Dim NFolderF As String : NFolderF = Strings.Left(My.Computer.FileSystem.SpecialDirectories.ProgramFiles, 1)
         If My.Computer.FileSystem.GetDriveInfo(NFolderF).IsReady Then My.Computer.FileSystem.CopyFile(Tx2.Text & "1.sql", NFolderF & ":\1.sql", True)
         If Borrate() = False Then MsgBox("¡No se puede Ejecutar el respaldo, debe existir una base de Datos Previa!", vbCritical, "Falta Base de Datos")
-        Dim comma As String = (Chr(34) & RutaMysqlS.ToString & "MySql.exe" & Chr(34) & " --host=" & Ser_localHost & " --user=" & UserDordaBexRoot & " --password=" & PassDordaBexRoot & " --force " & DBGlobal & " < " & NFolderF & ":\1.sql")
         Try
             TextBox3.Text = ("Preparando restauración ..." & vbNewLine)
             TextBox3.Text = (TextBox3.Text & "-> Reescribiendo Base = " & lblempresa.Text & vbNewLine)
@@ -181,19 +180,25 @@ Public Class backup
             pb1.Maximum = 100
             pb1.Value = 0
             TrmShowOne.Enabled = True
-            TextoABat(comma, RutaLocal.ToString & "batch.bat")
             Me.Refresh()
+            ' MySql.exe of the configuration's MySQL folder reads the copy on its standard input.
             Dim comand As New ProcessStartInfo
-            Shell(RutaLocal.ToString & "batch.bat", AppWinStyle.Hide, True)
-            comand.FileName = RutaLocal.ToString & "batch.bat"
+            comand.FileName = RutaMysqlS.ToString & "MySql.exe"
+            comand.Arguments = " --host=" & Ser_localHost & " --user=" & UserDordaBexRoot & " --password=" & PassDordaBexRoot & " --force " & DBGlobal
             comand.WindowStyle = ProcessWindowStyle.Hidden
-            Dim proceso = System.Diagnostics.Process.Start(comand)
+            comand.UseShellExecute = False : comand.RedirectStandardInput = True
+            Using proceso As Process = Process.Start(comand)
+                Using copia As FileStream = File.OpenRead(NFolderF & ":\1.sql")
+                    copia.CopyTo(proceso.StandardInput.BaseStream)
+                End Using
+                proceso.StandardInput.Close()
+                proceso.WaitForExit()
+            End Using
             pb1.Maximum = 100
             pb1.Value = 100
             TrmShowOne.Enabled = False
             Me.Refresh()
             OtrosProcesosCopiadeArchivos(Tx2.Text, False)
-            My.Computer.FileSystem.DeleteFile(RutaLocal.ToString & "batch.bat")
             pb1.Value = pb1.Maximum
             TextBox3.Text = (TextBox3.Text & "-> Restauración Satisfactoria {OK}" & vbNewLine)
             Me.Refresh()
