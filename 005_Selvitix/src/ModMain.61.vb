@@ -118,6 +118,14 @@ Partial Module ModMain
         End If
         If EjecutarConParametros("UPDATE fondocajachican SET vcash1=vcash1" & Nsigno & "@p0,vcash2=vcash2" & Nsigno & "@p1,vcash3=vcash3" & Nsigno & "@p2 WHERE vdecovi=10", Monto1, Monto2, Monto3) = False Then Return False
         AuditoriadeCambiosMakes("Caja Chica|" & Nsigno & "|" & Nconcepto)
+        ' The month's transactions that CajaChica lists (Servicios\fvcce10_MM-yyyy.hab), a line per currency moved.
+        Dim Dia As Date = FechaDelDiaLog()
+        Dim Monedas() As String = {Mone.ToString, Monex1.ToString, Monex2.ToString}
+        Dim Montos() As Double = {Monto1, Monto2, Monto3}
+        For i As Integer = 0 To 2
+            If Montos(i) <> 0 Then GuardarCualquierDato_Append(RutaMain.ToString & EmpFolder & "Servicios\fvcce10_" & Format(Dia.Month, "00") & "-" & Dia.Year & ".hab",
+                                                               "Ü" & Nsigno & "|" & Format(Dia, "dd/MM/yyyy") & "|" & Nconcepto & "|" & Monedas(i) & "|" & Montos(i) & "|0|" & UsuarioEnMemoriaTemporal)
+        Next
         Return True
     End Function
 
