@@ -508,4 +508,61 @@ Partial Public Class AutoPagoPedido
         ChangeSizeApariencia()
     End Sub
 
+    ' Crear: a customer whose ID was not found is registered in ClienteSet, which loads it here.
+    Private Sub BtnCrearNUevo_Click(sender As Object, e As EventArgs) Handles BtnCrearNUevo.Click
+        ClienteSet.PreparoEntorno(3, lbladd.Tag, 0, "", "", "", "", 0, 0, 0, "")
+        ClienteSet.ShowDialog()
+    End Sub
+
+    Private Sub LblBuscaFacil_Click(sender As Object, e As EventArgs) Handles lblBuscaFacil.Click
+        BuscaFacil.PreparaEspacio(1)
+        BuscaFacil.ShowDialog()
+    End Sub
+
+    Private Sub AutoPagoPedido_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        TxtSearch.Focus()
+    End Sub
+
+    ' Search by list: the products whose code or description hold the text typed.
+    Private Sub TabPage3_Enter(sender As Object, e As EventArgs) Handles TabPage3.Enter
+        txtSearchProducts.Clear()
+        txtSearchProducts.Focus()
+    End Sub
+
+    Private Sub TxtSearchProducts_TextChanged(sender As Object, e As EventArgs) Handles txtSearchProducts.TextChanged
+        DbBuscar.Rows.Clear()
+        If Trim(txtSearchProducts.Text) = "" Then Exit Sub
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Sub
+        Dim LaData As New DataTable
+        Dim Cmd As New MySqlCommand("select pcode, pdescribe, pventa1 from productos where pcode like @text or pdescribe like @text order by pdescribe", CoN)
+        Cmd.Parameters.AddWithValue("@text", "%" & Trim(txtSearchProducts.Text) & "%")
+        Try
+            Dim Adp As New MySqlDataAdapter(Cmd)
+            Adp.Fill(LaData)
+            CN_Close(CoN)
+            For Each Fila As DataRow In LaData.Rows
+                DbBuscar.Rows.Add(ReturnImage(Fila("pcode").ToString, RutaMain.ToString & EmpFolder & "Data\", ".jpg"), Fila("pcode").ToString, Fila("pdescribe").ToString, My_Formati(Val(Fila("pventa1").ToString), DecTot, 1), "Productos")
+                DbBuscar.Rows(DbBuscar.RowCount - 1).Height = sizeItemsGrid
+            Next
+        Catch ex As Exception
+            CN_Close(CoN)
+        End Try
+    End Sub
+
+    Private Sub TxtSearchProducts_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSearchProducts.KeyPress
+        If e.KeyChar = Chr(13) And DbBuscar.RowCount > 0 Then DbBuscar.CurrentCell = DbBuscar.Item(1, 0) : DbBuscar_Click(DbBuscar, EventArgs.Empty)
+    End Sub
+
+    ' The product picked in the list goes through the scan path, as if its code were read.
+    Private Sub DbBuscar_Click(sender As Object, e As EventArgs) Handles DbBuscar.Click
+        If DbBuscar.CurrentRow Is Nothing Then Exit Sub
+        TxtSearch.Text = DbBuscar.Item(1, DbBuscar.CurrentRow.Index).Value
+        TabMain.SelectTab(1)
+        EjecutarTxtSearckProcess(True)
+    End Sub
+
+    Private Sub DbBuscar_KeyUp(sender As Object, e As KeyEventArgs) Handles DbBuscar.KeyUp
+        If e.KeyCode = Keys.Enter Then DbBuscar_Click(sender, e)
+    End Sub
+
 End Class

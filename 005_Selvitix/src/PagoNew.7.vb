@@ -470,4 +470,58 @@ Partial Public Class PagoNew
         If HrespA Then Me.Close()
     End Sub
 
+    ' Facturado Manualmente: the sale closes as an invoice written by hand (FacturarLegal mode 1, fmanual).
+    Private Sub FacturadoManualmenteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FacturadoManualmenteToolStripMenuItem.Click
+        FacturarLegal(1)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the invoice as FacturarLegal would issue it, with number 0 and VeroImprimir set, so no
+    ''' number is taken and nothing is stored. Fiscal printers and digital invoicing issue the
+    ''' document itself, so they have no preview.
+    ''' </summary>
+    Private Sub VistaPreviaDeFacturaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VistaPreviaDeFacturaToolStripMenuItem.Click
+        If Strings.Left(ImpFact.ToString, 16) = "Impresora Fiscal" Or Strings.Left(ImpFact.ToString, 15) = "Factura Digital" Or UsingDigInvoice Then
+            MsgBox("¡No hay Vista Previa para este medio de Facturación!", vbExclamation, "Vista Previa de Factura")
+            Exit Sub
+        End If
+        RepararValoresNumericos()
+        EsquemadePagoFacturar()
+        Dim backup_bases() As Double = {ventas.lblb1.Text, ventas.lblb2.Text, ventas.lblb3.Text, ventas.lblb4.Text, ventas.lblex.Text, ventas.lblGastosReemb.Text}
+        Dim backup_impuestos() As Double = {ventas.lbli1.Text, ventas.lbli2.Text, ventas.lbli3.Text}
+        Dim backup_basesT() As Double = {ventas.lblB1T.Text, ventas.lblb2T.Text, ventas.lblb3T.Text, ventas.lblb4T.Text, ventas.lblexT.Text}
+        Dim backup_impuestosT() As Double = {ventas.lbli1T.Text, ventas.lbli2T.Text, ventas.lbli3T.Text}
+        StarInvoiceService(0, False, ImpFact.ToString, 0, tipoFact.ToString, lblpgo.Text, SerieNroUniqueA, ventas.db1, lblsub.Text, LblFinal.Text, ventas.lblTotalTerceros.Text,
+               ventas.lbldpor.Text, ventas.lbldesc.Text, ventas.lblprr.Text, ventas.lblrecarga.Text, deContadoOaCRedito, LblNcliente.Text.ToUpper, TxtRif.Text.ToUpper, TxtDirv.Text.ToUpper, TxtTelV.Text.ToUpper, LblEmail.Text.ToLower, Val(lblidcl.Text), LblNombreTerceros.Text, LblRifTerceros.Text, DevContribuyeSTR(Val(LblContribuyente.Text)), DevJuridicoSTR(Val(LblJuridico.Text)), DevIdentificaSTR(Val(LblIdentifica.Text)), lblextradatos.Text, lblfechae.Text, lblfechavence.Text, PrepararFormatoTimeFree(Main.lblhora.Text), cmbvende.Text.ToUpper, cmbtramsporte.Text.ToUpper, cmbbulto.Text, ventas.lblExpedienteIMport.Text, ElValorMontosDBL, ElValorPagoDetallesSTR, LblPagado.Text, txtotrosmsg.Text, Val(ventas.lblpedido.Text), backup_bases, backup_impuestos, backup_basesT, backup_impuestosT, ventas.lblmoneda.Text, DevMonedaValorcambioDeCobroDBL(ventas.lblmoneda.Text), 0, 0, "", lbladjuntar.Text, "", "", "", "", "", 0, lblcaligtf.Text, ventas.lblQtyPiezas.Text, True)
+    End Sub
+
+    ' An inactive customer's status blinks while Timer1 runs; LocalCliente starts it and, for an active one, stops it and sets the colour.
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        LblStatus.ForeColor = If(LblStatus.ForeColor = Color.Red, Color.White, Color.Red)
+    End Sub
+
+    ' Enter moves on, as in txtotrosmsg: control number to the message, seller to transport, packages to Facturar.
+    Private Sub Cmbcontrol_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbcontrol.KeyPress
+        If e.KeyChar = Chr(13) Then txtotrosmsg.Focus()
+    End Sub
+
+    Private Sub Cmbvende_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbvende.KeyPress
+        If e.KeyChar = Chr(13) Then cmbtramsporte.Focus()
+    End Sub
+
+    Private Sub Cmbbulto_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbbulto.KeyPress
+        Select Case AscW(e.KeyChar)
+            Case 8, 48 To 57
+            Case 13 : Button1.Focus()
+            Case Else : e.KeyChar = ""
+        End Select
+    End Sub
+
+    ' Despachar: the customer's dispatch addresses; DirDespachos writes the chosen one into txtotrosmsg.
+    Private Sub Linksucur_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles linksucur.LinkClicked
+        DirDespachos.LblDespacho.Text = lbldespacho.Text
+        DirDespachos.Text = "Direcciones de despacho"
+        DirDespachos.ShowDialog()
+    End Sub
+
 End Class

@@ -15,6 +15,7 @@ Partial Class PagoNew
         Me.lbldespacho = New System.Windows.Forms.Label()
         Me.lblsiniva = New System.Windows.Forms.Label()
         Me.Timer1 = New System.Windows.Forms.timer(Me.components)
+        Me.Timer1.Interval = 500
         Me.chkguia = New System.Windows.Forms.CheckBox()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.ArchivoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -182,7 +183,7 @@ Partial Class PagoNew
         Me.Button1.Location = New System.Drawing.Point(328, 56)
         Me.Button1.Size = New System.Drawing.Size(150, 26)
         Me.Button1.Name = "Button1"
-        Me.Button1.Text = "Button1"
+        Me.Button1.Text = "Facturar"
         '
         'chkremota
         '
@@ -209,7 +210,7 @@ Partial Class PagoNew
         Me.linksucur.Location = New System.Drawing.Point(328, 84)
         Me.linksucur.Size = New System.Drawing.Size(150, 20)
         Me.linksucur.Name = "linksucur"
-        Me.linksucur.Text = "Sucur"
+        Me.linksucur.Text = "Otros"
         '
         'lblidvende
         '
@@ -262,7 +263,7 @@ Partial Class PagoNew
         'mnuntesi
         '
         Me.mnuntesi.Name = "mnuntesi"
-        Me.mnuntesi.Text = "Ntesi"
+        Me.mnuntesi.Text = "Orden de Entrega"
         '
         'ToolStripSeparator2
         '
@@ -300,7 +301,7 @@ Partial Class PagoNew
         'RegresarAVentasToolStripMenuItem
         '
         Me.RegresarAVentasToolStripMenuItem.Name = "RegresarAVentasToolStripMenuItem"
-        Me.RegresarAVentasToolStripMenuItem.Text = "Regresar AVentas"
+        Me.RegresarAVentasToolStripMenuItem.Text = "Regresar a Ventas"
         '
         'cmbbulto
         '
@@ -437,7 +438,7 @@ Partial Class PagoNew
         Me.Button3.Location = New System.Drawing.Point(168, 6)
         Me.Button3.Size = New System.Drawing.Size(150, 26)
         Me.Button3.Name = "Button3"
-        Me.Button3.Text = "Button3"
+        Me.Button3.Text = "Recargo"
         '
         'TableLayoutPanel2
         '
@@ -523,13 +524,13 @@ Partial Class PagoNew
         '
         Me.Button4.Size = New System.Drawing.Size(150, 26)
         Me.Button4.Name = "Button4"
-        Me.Button4.Text = "Button4"
+        Me.Button4.Text = "Crédito"
         '
         'Button7
         '
         Me.Button7.Size = New System.Drawing.Size(150, 26)
         Me.Button7.Name = "Button7"
-        Me.Button7.Text = "Button7"
+        Me.Button7.Text = "Agregar Pago"
         '
         'TableLayoutPanel8
         '
@@ -568,7 +569,7 @@ Partial Class PagoNew
         '
         Me.Button6.Size = New System.Drawing.Size(150, 26)
         Me.Button6.Name = "Button6"
-        Me.Button6.Text = "Button6"
+        Me.Button6.Text = "Regresar a Ventas"
         '
         'LblFaltaE
         '
@@ -640,7 +641,7 @@ Partial Class PagoNew
         '
         Me.Button5.Size = New System.Drawing.Size(150, 26)
         Me.Button5.Name = "Button5"
-        Me.Button5.Text = "Button5"
+        Me.Button5.Text = "Seleccionar Cliente"
         '
         'LblContribuyente
         '
@@ -949,7 +950,7 @@ Partial Class PagoNew
         Me.Button2.Location = New System.Drawing.Point(168, 6)
         Me.Button2.Size = New System.Drawing.Size(150, 26)
         Me.Button2.Name = "Button2"
-        Me.Button2.Text = "Button2"
+        Me.Button2.Text = "Sumar Pagos"
         '
         'Panel7
         '
@@ -1005,7 +1006,7 @@ Partial Class PagoNew
         '
         Me.Button9.Size = New System.Drawing.Size(150, 26)
         Me.Button9.Name = "Button9"
-        Me.Button9.Text = "Button9"
+        Me.Button9.Text = "Orden de Entrega"
         '
         'LblFinal
         '
@@ -1054,7 +1055,7 @@ Partial Class PagoNew
         '
         Me.Btndeletepay.Size = New System.Drawing.Size(150, 26)
         Me.Btndeletepay.Name = "Btndeletepay"
-        Me.Btndeletepay.Text = "Deletepay"
+        Me.Btndeletepay.Text = "Eliminar Pago"
         '
         'LblSaldoExplica
         '
@@ -1124,7 +1125,7 @@ Partial Class PagoNew
         Me.Button8.Location = New System.Drawing.Point(328, 34)
         Me.Button8.Size = New System.Drawing.Size(150, 26)
         Me.Button8.Name = "Button8"
-        Me.Button8.Text = "Button8"
+        Me.Button8.Text = "Teclado"
         '
         'LblNcliente
         '
@@ -1137,7 +1138,7 @@ Partial Class PagoNew
         Me.BtnAfavorCliente.Location = New System.Drawing.Point(8, 62)
         Me.BtnAfavorCliente.Size = New System.Drawing.Size(150, 26)
         Me.BtnAfavorCliente.Name = "BtnAfavorCliente"
-        Me.BtnAfavorCliente.Text = "Afavor Cliente"
+        Me.BtnAfavorCliente.Text = "Saldo a Favor"
         '
         'OpcionesDeBusquedaDeClienteToolStripMenuItem
         '
@@ -1218,12 +1219,12 @@ Partial Class PagoNew
         '
         Me.ToolStripButton6.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.IGTFSobreElMontoTotalToolStripMenuItem, Me.SobrePagoDeterminadoToolStripMenuItem})
         Me.ToolStripButton6.Name = "ToolStripButton6"
-        Me.ToolStripButton6.Text = "ToolStripButton6"
+        Me.ToolStripButton6.Text = "IGTF"
         '
         'IGTFSobreElMontoTotalToolStripMenuItem
         '
         Me.IGTFSobreElMontoTotalToolStripMenuItem.Name = "IGTFSobreElMontoTotalToolStripMenuItem"
-        Me.IGTFSobreElMontoTotalToolStripMenuItem.Text = "IGTFSobre El Monto Total"
+        Me.IGTFSobreElMontoTotalToolStripMenuItem.Text = "IGTF sobre el Monto Total"
         '
         'SobrePagoDeterminadoToolStripMenuItem
         '
@@ -1233,7 +1234,7 @@ Partial Class PagoNew
         'piIgtf
         '
         Me.piIgtf.Name = "piIgtf"
-        Me.piIgtf.Text = "Pi Igtf"
+        Me.piIgtf.Text = ""
         '
         'lbltotigtf
         '

@@ -528,4 +528,163 @@ Partial Public Class ventas
         Main.MnuModext1.PerformClick()
     End Sub
 
+    ' F9: the customer's data dialog, as an unknown RIF typed in TxtRif opens it.
+    Private Sub AgregarClienteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AgregarClienteToolStripMenuItem.Click
+        ClienteSet.PreparoEntorno(1, TxtRif.Text, Val(lblidcl.Text), LblNcliente.Text, TxtDirv.Text, TxtTelV.Text, LblEmail.Text, Val(LblIdentifica.Text), Val(LblContribuyente.Text), Val(LblJuridico.Text), lblextradatos.Text)
+        ClienteSet.ShowDialog()
+        If LblNcliente.Text <> "" Then TxtRif.Tag = TxtRif.Text : txtsearch.Focus()
+    End Sub
+
+    ' Ctrl+F2 gives the taxed generic product; Ctrl+F3 (the item named Gravado) the exempt one.
+    Private Sub AgregarProductoGenericoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AgregarProductoGenericoToolStripMenuItem.Click
+        If DesactivarCTRS = True Then MsgBox("¡Función No Disponible o Bloqueda!", vbExclamation, "Configuración del Programa") : Exit Sub
+        BuscarporGenericoF10(1)
+    End Sub
+
+    ' Ctrl+S: a free service line (ServicioCtrlS hands it to Add_EServicio).
+    Private Sub AgregarServicioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AgregarServicioToolStripMenuItem.Click
+        If DesactivarCTRS = True Then MsgBox("¡Función No Disponible o Bloqueda!", vbExclamation, "Configuración del Programa") : Exit Sub
+        ServicioCtrlS.Tag = "v1"
+        ServicioCtrlS.ShowDialog()
+    End Sub
+
+    ' Ctrl+F5: the discount of the located product, up to Max_des, on its price; AddItem applies lbldcto_prod.
+    Private Sub AplicarDescuentoAProductoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AplicarDescuentoAProductoToolStripMenuItem.Click
+        If lblfind.Text = "" Or Not IsNumeric(txtprecio.Text) Then MsgBox("¡Debe seleccionar un producto o servicio!", MsgBoxStyle.Exclamation, "Sin producto seleccionado") : Exit Sub
+        If MdescU = True Then
+            HrespA = False
+            Seguro(41, "Descuento producto " & LBLCODE.Text & "-" & lblfind.Text)
+            If HrespA = False Then Exit Sub
+        End If
+        FrmDesc.PrepareDescRecarg(2, Max_des, Val(lbldcto_prod.Text), DevMonedaID(Mone.ToString), CDbl(txtprecio.Text), 0)
+        FrmDesc.ShowDialog()
+    End Sub
+
+    Private Sub Lbldcto_prod_Click(sender As Object, e As EventArgs) Handles lbldcto_prod.Click
+        AplicarDescuentoAProductoToolStripMenuItem.PerformClick()
+    End Sub
+
+    Private Sub Lbldcto_prod_MouseHover(sender As Object, e As EventArgs) Handles lbldcto_prod.MouseHover
+        lbldcto_prod.ForeColor = Color.Red
+    End Sub
+
+    Private Sub Lbldcto_prod_MouseLeave(sender As Object, e As EventArgs) Handles lbldcto_prod.MouseLeave
+        lbldcto_prod.ForeColor = Color.Black
+    End Sub
+
+    ' F2 and F7 turn quantity and price entry on or off, where the settings allow them (SiNoF2Ventas, YesF7).
+    Private Sub EscogerCantidadToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EscogerCantidadToolStripMenuItem.Click
+        If SiNoF2Ventas = False Then MsgBox("¡Función No Disponible o Bloqueda!", vbExclamation, "Configuración del Programa") : Exit Sub
+        EscogerCantidadToolStripMenuItem.Checked = Not EscogerCantidadToolStripMenuItem.Checked
+        txtcant.Enabled = EscogerCantidadToolStripMenuItem.Checked
+    End Sub
+
+    Private Sub SelecionarPreciosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SelecionarPreciosToolStripMenuItem.Click
+        If YesF7 = False Then MsgBox("¡Función No Disponible o Bloqueda!", vbExclamation, "Configuración del Programa") : Exit Sub
+        SelecionarPreciosToolStripMenuItem.Checked = Not SelecionarPreciosToolStripMenuItem.Checked
+        txtprecio.Enabled = SelecionarPreciosToolStripMenuItem.Checked
+    End Sub
+
+    Private Sub PredefinirPagosMultiplesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PredefinirPagosMultiplesToolStripMenuItem.Click
+        PredefinirPagosMultiplesToolStripMenuItem.Checked = Not PredefinirPagosMultiplesToolStripMenuItem.Checked
+    End Sub
+
+    ' F3: the last code found (txtsearch.Tag) is searched again as if typed.
+    Private Sub RepetirUltimoCódigoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RepetirUltimoCódigoToolStripMenuItem.Click
+        If txtsearch.Tag = "" Or lblfind.Text <> "" Then Exit Sub
+        txtsearch.Text = txtsearch.Tag
+        Txtsearch_KeyPress(txtsearch, New KeyPressEventArgs(Chr(13)))
+    End Sub
+
+    ' Ctrl+F1 and Ctrl+F4: the next code read is a scale label (ComoBuscoAqui 1) or an external ticket (2).
+    Private Sub ModoBalanzaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModoBalanzaToolStripMenuItem.Click
+        If mnuticketdes.Checked Then MsgBox("¡No puede leer una Etiqueta de Balanza mientras este esperando un Ticket!", MsgBoxStyle.Exclamation, "En espera de Lectura de Ticket") : Exit Sub
+        ModoBalanzaToolStripMenuItem.Checked = Not ModoBalanzaToolStripMenuItem.Checked
+        ComoBuscoAqui = If(ModoBalanzaToolStripMenuItem.Checked, 1, 0)
+        txtsearch.BackColor = If(ModoBalanzaToolStripMenuItem.Checked, Color.LightGreen, Color.White)
+        Label29.Text = If(ModoBalanzaToolStripMenuItem.Checked, "Lea la Etiqueta de Balanza y Pulse Enter...", "")
+        txtsearch.Focus()
+    End Sub
+
+    Private Sub Mnuticketdes_Click(sender As Object, e As EventArgs) Handles mnuticketdes.Click
+        If ModoBalanzaToolStripMenuItem.Checked Then MsgBox("¡No puede leer un Ticket mientras este esperando una lectura de Balanza!", MsgBoxStyle.Exclamation, "En espera de Lectura de Etiqueta de Balanza") : Exit Sub
+        mnuticketdes.Checked = Not mnuticketdes.Checked
+        ComoBuscoAqui = If(mnuticketdes.Checked, 2, 0)
+        txtsearch.BackColor = If(mnuticketdes.Checked, Color.LightGreen, Color.White)
+        Label29.Text = If(mnuticketdes.Checked, "Lea el Ticket externo y Pulse Enter...", "")
+        txtsearch.Focus()
+    End Sub
+
+    Private Sub EnMonedaActualToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EnMonedaActualToolStripMenuItem.Click
+        EnMonedaActualToolStripMenuItem.Checked = True
+        EnMonedaAToolStripMenuItem.Checked = False
+        EnMonedaBToolStripMenuItem.Checked = False
+    End Sub
+
+    Private Sub EnMonedaAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EnMonedaAToolStripMenuItem.Click
+        EnMonedaActualToolStripMenuItem.Checked = False
+        EnMonedaAToolStripMenuItem.Checked = True
+        EnMonedaBToolStripMenuItem.Checked = False
+    End Sub
+
+    ' The picked line's serials (grid column 10), edited in Seriales, which writes them back and saves the order.
+    Private Sub EditarSerialesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditarSerialesToolStripMenuItem.Click
+        If db1.Rows.Count = 0 Then Exit Sub
+        Seriales.lblcuantoss.Text = db1.Item(0, Slrow).Value
+        Seriales.lblcode.Text = db1.Item(1, Slrow).Value
+        Seriales.lblwho.Text = Slrow
+        Seriales.Aserial(Trim(db1.Item(10, Slrow).Value))
+        Seriales.ShowDialog()
+    End Sub
+
+    Private Sub ExportarDatosDelPedidoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarDatosDelPedidoToolStripMenuItem.Click
+        If db1.Rows.Count = 0 Then MsgBox("¡No hay nada que Exportar!", MsgBoxStyle.Exclamation, "Pedido Vacio") : Exit Sub
+        Dim SaveFileDialog1 As New SaveFileDialog
+        SaveFileDialog1.Title = "Exportar Pedido " & lblpedido.Text
+        SaveFileDialog1.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
+        If SaveFileDialog1.ShowDialog <> DialogResult.OK Then Exit Sub
+        If ExportarReporteS(db1, "Pedido " & lblpedido.Text & " " & LblNcliente.Text, SaveFileDialog1.FileName, "", vbTab, False) Then
+            MsgBox("¡Exportado satisfactoriamente!", vbInformation, "Exportar")
+        Else
+            MsgBox("¡Imposible exportar información!", vbExclamation, "Exportar")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Every product or service line is returned to stock and entered again with its quantity, so it
+    ''' takes the price the catalogue and the customer give now; the order is then stored again. Free
+    ''' service lines (type 5) stay as they are.
+    ''' </summary>
+    Private Sub ActualizarTodosLosPreciosDelPedidoTarjetaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ActualizarTodosLosPreciosDelPedidoTarjetaToolStripMenuItem.Click
+        If db1.Rows.Count = 0 Or lblfind.Text <> "" Then Exit Sub
+        For i As Integer = db1.Rows.Count - 1 To 0 Step -1
+            Dim ntipo As Integer = Val(db1.Item(13, i).Value), ncodigo As String = db1.Item(1, i).Value, ncant As String = db1.Item(0, i).Value
+            If ntipo = 5 Then Continue For
+            If DevolverArticulo(ntipo, ncodigo, ncant, Val(db1.Item(15, i).Value), db1.Item(18, i).Value, db1.Item(19, i).Value, Val(db1.Item(20, i).Value), Val(db1.Item(21, i).Value), Trim(db1.Item(10, i).Value), db1.Item(23, i).Value) = False Then Continue For
+            db1.Rows.RemoveAt(i)
+            txtsearch.Text = ncodigo
+            lbltipe1.Text = If(ntipo = 1, "Servicios", "Productos")
+            If If(ntipo = 1, BuscaPorinServicios(ncodigo), BuscaPorProductos(ncodigo)) Then txtcant.Text = ncant : EmularQuanty()
+        Next
+        GuardarAqui(Val(lblpedido.Text))
+        AutosumaFac()
+        lbltipe1.Text = If(predefinirPrServicio.Checked, "Servicios", "Productos")
+    End Sub
+
+    Private Sub Pbpicture_Click(sender As Object, e As EventArgs) Handles pbpicture.Click
+        If pbpicture.Image Is Nothing Then Exit Sub
+        invImagenB.pb1.Image = pbpicture.Image
+        invImagenB.Text = UCase(LBLCODE.Text)
+        invImagenB.Show()
+    End Sub
+
+    Private Sub Txtcant_LostFocus(sender As Object, e As EventArgs) Handles txtcant.LostFocus
+        If txtcant.Enabled = True Then txtcant.BackColor = SystemColors.Window
+    End Sub
+
+    ' A price level picked from the list is shown in the other currencies, as on a lookup.
+    Private Sub Txtprecio_SelectedIndexChanged(sender As Object, e As EventArgs) Handles txtprecio.SelectedIndexChanged
+        If txtprecio.Focused Then MensajitoEmergente()
+    End Sub
+
 End Class

@@ -249,7 +249,7 @@ Partial Public Class ventas
         If TxtRif.Text = vbNullString Then LImpiarCliente()
     End Sub
 
-    Private Sub LbltotalventaClon_MouseHover(sender As Object, e As EventArgs) Handles LbltotalventaClon.MouseHover
+    Private Sub LbltotalventaClon_MouseHover(sender As Object, e As EventArgs) Handles LbltotalventaClon.MouseHover, LinkLabel1.MouseHover
         ' The tooltip is rebuilt on every hover, so it always shows the current totals.
         Dim PriceinOtherMoney As New StringBuilder
 
@@ -266,7 +266,7 @@ Partial Public Class ventas
             PriceinOtherMoney.Append("Total a Pagar en " & Monex1.ToString & " " & My_Formati(PriceInDifMoneyDownS(CDbl(Lbltotalventa.Text), DevMonedaValorcambioDeCobroDBL(Monex1.ToString)), DecTot, 1) & ControlChars.NewLine)
             If Monex2.ToString <> vbNullString Then PriceinOtherMoney.Append("Total a Pagar en " & Monex2.ToString & " " & My_Formati(PriceInDifMoneyDownS(CDbl(Lbltotalventa.Text), DevMonedaValorcambioDeCobroDBL(Monex2.ToString)), DecTot, 1) & ControlChars.NewLine & ControlChars.NewLine)
         End If
-        tpl1.SetToolTip(LbltotalventaClon, PriceinOtherMoney.ToString)
+        tpl1.SetToolTip(CType(sender, Control), PriceinOtherMoney.ToString)
         tpl1.ToolTipTitle = "Totales"
         tpl1.ToolTipIcon = ToolTipIcon.Info
     End Sub
