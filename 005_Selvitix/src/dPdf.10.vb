@@ -17,6 +17,7 @@ Partial Public Class dPdf
 
         ' Y el flujo que se usará para escribir en el. 
         Dim pdfw As iTextSharp.text.pdf.PdfWriter
+        Dim Archivo As FileStream = Nothing
         'Y la capa sobre la que se escribirá el texto 
         Dim cb As PdfContentByte
         Dim fuente As BaseFont
@@ -37,8 +38,9 @@ Partial Public Class dPdf
         Try
 
             ' FileMode.Create overwrites an existing file. FileShare.None keeps the file locked
-            ' until the document is closed.
-            pdfw = PdfWriter.GetInstance(mipdf, New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None))
+            ' until the stream is closed.
+            Archivo = New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None)
+            pdfw = PdfWriter.GetInstance(mipdf, Archivo)
             ' abrimos el archivo
             mipdf.Open()
             'A partir de aqui obtenemos la capa que nos permite escribir y 
@@ -257,18 +259,20 @@ Partial Public Class dPdf
             cb.EndText()
             pdfw.Flush()
             mipdf.Close()
+            Archivo.Close()
 
             Return True
 
         Catch ex As Exception
 
 
-            ' The document is closed before deleting so the writer releases the file. A failed
+            ' The document and its stream are closed before deleting so the file is released. A failed
             ' delete is ignored and the caller still gets False.
             If File.Exists(NombreArchivo) Then
                 If mipdf.IsOpen Then
                     mipdf.Close()
                 End If
+                If Archivo IsNot Nothing Then Archivo.Close()
 
                 Try
                     File.Delete(NombreArchivo)

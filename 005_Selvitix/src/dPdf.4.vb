@@ -38,6 +38,7 @@ Partial Public Class dPdf
         End If
 
         Dim instance As PdfWriter
+        Dim Archivo As FileStream = Nothing
         Dim cb As PdfContentByte
         Dim bf1, bf2, bf3 As BaseFont
 
@@ -62,8 +63,9 @@ Partial Public Class dPdf
 
         Try
             ' FileMode.Create overwrites an existing file of the same name. FileShare.None keeps
-            ' other processes out until the document is closed.
-            instance = PdfWriter.GetInstance(Mydoc, New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None))
+            ' other processes out until the stream is closed.
+            Archivo = New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None)
+            instance = PdfWriter.GetInstance(Mydoc, Archivo)
             Mydoc.Open()
             cb = instance.DirectContent
 
@@ -286,6 +288,7 @@ Partial Public Class dPdf
             instance.Flush()
             ' Close writes the end of the PDF. Before it the file on disk is incomplete.
             Mydoc.Close()
+            Archivo.Close()
 
             Return True
 
@@ -297,6 +300,7 @@ Partial Public Class dPdf
                 If Mydoc.IsOpen Then
                     Mydoc.Close()
                 End If
+                If Archivo IsNot Nothing Then Archivo.Close()
                 File.Delete(NombreArchivo)
             End If
 
@@ -340,6 +344,7 @@ Partial Public Class dPdf
         End If
 
         Dim instance As PdfWriter
+        Dim Archivo As FileStream = Nothing
         Dim cb As PdfContentByte
         Dim bf1, bf2, bf3 As BaseFont
 
@@ -361,7 +366,8 @@ Partial Public Class dPdf
         dtlistados = Obji
 
         Try
-            instance = PdfWriter.GetInstance(Mydoc, New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None))
+            Archivo = New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None)
+            instance = PdfWriter.GetInstance(Mydoc, Archivo)
             Mydoc.Open()
             cb = instance.DirectContent
 
@@ -621,6 +627,7 @@ Partial Public Class dPdf
             cb.EndText()
             instance.Flush()
             Mydoc.Close()
+            Archivo.Close()
 
             Return True
 
@@ -630,6 +637,7 @@ Partial Public Class dPdf
                 If Mydoc.IsOpen Then
                     Mydoc.Close()
                 End If
+                If Archivo IsNot Nothing Then Archivo.Close()
                 File.Delete(NombreArchivo)
             End If
 

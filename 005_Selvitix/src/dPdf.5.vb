@@ -38,6 +38,7 @@ Partial Public Class dPdf
         ' it shrinks.
         Dim document As New Document(PageSize.A4, 0.0F, 0.0F, 0.0F, 0.0F)
         Dim writer As PdfWriter
+        Dim Archivo As FileStream = Nothing
         Dim cb As PdfContentByte
         Dim bf, bf7, bf9 As BaseFont
         Dim iPagType As Integer = 1
@@ -50,8 +51,9 @@ Partial Public Class dPdf
         Try
 
             ' FileMode.Create overwrites an existing file, and FileShare.None keeps it locked
-            ' until document.Close releases the stream.
-            writer = PdfWriter.GetInstance(document, New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None))
+            ' until the stream is closed after document.Close.
+            Archivo = New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None)
+            writer = PdfWriter.GetInstance(document, Archivo)
             document.Open()
             cb = writer.DirectContent
             'encabezado
@@ -478,10 +480,11 @@ Partial Public Class dPdf
             maxY = 20
 
             cb.EndText()
-            ' Close writes the PDF trailer and releases the file, and only after that is the
-            ' result set to True.
+            ' Close writes the PDF trailer; the stream, which the library leaves open, is closed
+            ' after it, and only after that is the result set to True.
             writer.Flush()
             document.Close()
+            Archivo.Close()
 
 
             PDFOrdenCompra = True
@@ -492,6 +495,7 @@ Partial Public Class dPdf
             If System.IO.File.Exists(NombreArchivo) Then
                 Try
                     If document.IsOpen Then document.Close()
+                    If Archivo IsNot Nothing Then Archivo.Close()
                     System.IO.File.Delete(NombreArchivo)
                 Catch
                 End Try

@@ -16,6 +16,7 @@ Partial Public Class dPdf
         ' corner. A4 is 595 x 842, so Epos starts at 842 - 60 = 782.
         Dim DDoc As New Document(PageSize.A4, 0, 0, 0, 0)
         Dim WDoc As PdfWriter
+        Dim Archivo As System.IO.FileStream = Nothing
         Dim CDoc As PdfContentByte
         Dim Font1 As BaseFont
         Dim Font2 As BaseFont
@@ -37,7 +38,8 @@ Partial Public Class dPdf
 
             ' FileMode.Create overwrites any existing file. FileShare.None makes the open fail if
             ' another program holds the file, and that lands in the catch.
-            WDoc = PdfWriter.GetInstance(DDoc, New System.IO.FileStream(NombreArchivo, System.IO.FileMode.Create, System.IO.FileAccess.Write, System.IO.FileShare.None))
+            Archivo = New System.IO.FileStream(NombreArchivo, System.IO.FileMode.Create, System.IO.FileAccess.Write, System.IO.FileShare.None)
+            WDoc = PdfWriter.GetInstance(DDoc, Archivo)
             DDoc.Open()
             CDoc = WDoc.DirectContent
             DDoc.NewPage()
@@ -388,6 +390,7 @@ Partial Public Class dPdf
             CDoc.EndText()
             WDoc.Flush()
             DDoc.Close()
+            Archivo.Close()
             Return True
         Catch ex As Exception
             ' Both the close and the delete are inside the inner Try, so their errors are
@@ -395,6 +398,7 @@ Partial Public Class dPdf
             If IO.File.Exists(NombreArchivo) Then
                 Try
                     If DDoc.IsOpen Then DDoc.Close()
+                    If Archivo IsNot Nothing Then Archivo.Close()
                     IO.File.Delete(NombreArchivo)
                 Catch ex2 As Exception
                 End Try
@@ -416,6 +420,7 @@ Partial Public Class dPdf
 
         Dim DDoc As New Document(PageSize.A4, 0, 0, 0, 0)
         Dim WDoc As PdfWriter
+        Dim Archivo As System.IO.FileStream = Nothing
         Dim CDoc As PdfContentByte
         Dim Font1 As BaseFont
         Dim Font2 As BaseFont
@@ -426,7 +431,8 @@ Partial Public Class dPdf
         Dim Fac As New Facturacion
         Try
 
-            WDoc = PdfWriter.GetInstance(DDoc, New System.IO.FileStream(NombreArchivo, System.IO.FileMode.Create, System.IO.FileAccess.Write, System.IO.FileShare.None))
+            Archivo = New System.IO.FileStream(NombreArchivo, System.IO.FileMode.Create, System.IO.FileAccess.Write, System.IO.FileShare.None)
+            WDoc = PdfWriter.GetInstance(DDoc, Archivo)
             DDoc.Open()
             CDoc = WDoc.DirectContent
             DDoc.NewPage()
@@ -570,12 +576,14 @@ Partial Public Class dPdf
             CDoc.EndText()
             WDoc.Flush()
             DDoc.Close()
+            Archivo.Close()
             Return True
         Catch ex As Exception
             If IO.File.Exists(NombreArchivo) Then
                 ' Here Close sits outside the inner Try, so an error while closing reaches the
                 ' caller instead of returning False.
                 If DDoc.IsOpen Then DDoc.Close()
+                If Archivo IsNot Nothing Then Archivo.Close()
                 Try
                     IO.File.Delete(NombreArchivo)
                 Catch ex2 As Exception

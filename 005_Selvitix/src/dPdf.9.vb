@@ -25,6 +25,7 @@ Partial Public Class dPdf
         ' Zero margins, because every element is placed by absolute coordinates.
         Dim doc As Document = New Document(PageSize.A4.Rotate(), 0.0F, 0.0F, 0.0F, 0.0F)
         Dim pPdf As PdfWriter
+        Dim Archivo As FileStream = Nothing
         Dim cb As PdfContentByte
         Dim bf As BaseFont
         Dim abf As BaseFont
@@ -35,7 +36,8 @@ Partial Public Class dPdf
 
         Try
             ' FileMode.Create overwrites any existing file with the same name.
-            pPdf = PdfWriter.GetInstance(doc, New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None))
+            Archivo = New FileStream(NombreArchivo, FileMode.Create, FileAccess.Write, FileShare.None)
+            pPdf = PdfWriter.GetInstance(doc, Archivo)
             doc.Open()
             cb = pPdf.DirectContent
             doc.NewPage()
@@ -285,12 +287,14 @@ Partial Public Class dPdf
             cb.EndText()
             pPdf.Flush()
             doc.Close()
+            Archivo.Close()
             Return True
         Catch ex As Exception
             ' The writer holds the file with FileShare.None, so the document is closed before the
             ' delete. A failed delete is ignored, and the result is still False.
             If File.Exists(NombreArchivo) Then
                 If doc.IsOpen() Then doc.Close()
+                If Archivo IsNot Nothing Then Archivo.Close()
                 Try
                     File.Delete(NombreArchivo)
                 Catch
