@@ -52,10 +52,11 @@ Public Class listaClientes
             Case "Agregar Resultados a Clientes"
                 Clientes.FindCliente(Nid, 0)
             Case "Agregar Resultados a Consignaciones"
+                ' The search blanks the header of a customer with no consignment yet, so the customer is set after it.
+                Consignac.FindConsignacPorIDcliente(Val(Nid))
                 Consignac.lblidcliente.Text = Nid
                 Consignac.lblrifcliente.Text = Nrif
                 Consignac.lblcliente.Text = Nnombre
-                Consignac.FindConsignacPorIDcliente(Val(Nid))
             Case "Agregar Resultados a Cuentas"
                 Cuenta.LblCriterioFinal.Text = Nnombre
                 Cuenta.LblCriterioFinal.Tag = Val(Nid)
