@@ -208,7 +208,7 @@ Partial Public Class PagoProveedores
 
                 sumaDocTotal = sumaDocTotal + MontoFact
 
-                Dim MontoIva As Double = Dbh1.Item(12, i).Value + Dbh1.Item(14, i).Value + Dbh1.Item(16, i).Value
+                Dim MontoIva As Double = CDbl(Dbh1.Item(12, i).Value) + CDbl(Dbh1.Item(14, i).Value) + CDbl(Dbh1.Item(16, i).Value)
                 sumaTAX = sumaTAX + MontoIva
                 sumaTotalPrePagos = sumaTotalPrePagos + MontoAbonos
             ElseIf RealTipoDoc = 1 Then

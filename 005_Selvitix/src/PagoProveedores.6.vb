@@ -200,9 +200,9 @@ Partial Public Class PagoProveedores
         End If
         ' Taxable bases are columns 11, 13 and 15, tax amounts 12, 14 and 16, and the other
         ' amounts 17 and 18. For example, bases 100 + 50 + 0 give NTotalBases = 150.
-        Dim NTotalBases As Double = Dbh1.Item(11, slrow).Value + Dbh1.Item(13, slrow).Value + Dbh1.Item(15, slrow).Value
-        Dim NTotalDIs As Double = Dbh1.Item(17, slrow).Value + Dbh1.Item(18, slrow).Value
-        Dim NTotalIvas As Double = Dbh1.Item(12, slrow).Value + Dbh1.Item(14, slrow).Value + Dbh1.Item(16, slrow).Value
+        Dim NTotalBases As Double = CDbl(Dbh1.Item(11, slrow).Value) + CDbl(Dbh1.Item(13, slrow).Value) + CDbl(Dbh1.Item(15, slrow).Value)
+        Dim NTotalDIs As Double = CDbl(Dbh1.Item(17, slrow).Value) + CDbl(Dbh1.Item(18, slrow).Value)
+        Dim NTotalIvas As Double = CDbl(Dbh1.Item(12, slrow).Value) + CDbl(Dbh1.Item(14, slrow).Value) + CDbl(Dbh1.Item(16, slrow).Value)
         Dim NretTot As Double = Dbh1.Item(19, slrow).Value
         ' Withholdings are keyed by the document id in column 21 and the withholding kind, so each
         ' kind can be registered only once per document.

@@ -61,6 +61,12 @@ Public Class PurchasesTests
             Assert.True(Inst_CrearEditarDeudaSupplierxDocs(Tx(0), 1, 1, 0, ConvertTipoDocForDeuda(TipoDocCompraGastosINT(f.cmbtipodoc.Text)), "F100", f.txtdateemite.Text, f.txtdatevence.Text, 0, CDbl(f.lbltotalfinal.Text), 0, 1, 0, Val(f.lblcompran.Text), "", 0, "", 0, "Compra"))
             Assert.Equal(CDbl(f.lbltotalfinal.Text), CDbl(Consultar("select ltotaldeuda - ltotalpagado from deudasupplierlist where lidcliente=1 and lfecha=curdate() and lidreferencia=" & f.lblcompran.Text)))
             Assert.True(CDbl(f.lbltotalfinal.Text) > 0)
+            Using p As New PagoProveedores
+                p.PrepararEntorno(1, 1, Val(f.lblcompran.Text), 1, 1, Selvitix.My.MyProject.Forms.Main.LblFecaja.Text)
+                Assert.Equal(1, p.Dbh1.Rows.Count)
+                p.SumarDocsAll()
+                Assert.Equal(CDbl(f.lbltotalfinal.Text), CDbl(p.lblTotalRemanenteMain.Text))
+            End Using
         Finally
             f.Close() : f.Dispose()
             ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(antes)
