@@ -64,11 +64,12 @@ Partial Module ModMain
     End Function
 
     ''' <summary>
-    ''' An unknown code gives 0, an invoice.
+    ''' An unknown code, such as a withholding row's RET-IVA, gives 255: no official document, so
+    ''' the callers reach their own branches for it.
     ''' </summary>
     Friend Function DevTipoDocsOficialByte(ByVal ncode As String) As Byte
         Dim i As Integer = Array.IndexOf(DocsOficiales, UCase(Trim(ncode)))
-        If i < 0 Then i = 0
+        If i < 0 Then i = 255
         Return CByte(i)
     End Function
 

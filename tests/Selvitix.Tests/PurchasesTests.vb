@@ -23,10 +23,10 @@ Public Class PurchasesTests
     Private Shared Sub CrearBase()
         Consultar("drop database if exists " & Base & "; create database " & Base & " character set utf8mb4", False)
         Consultar(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", "selvitix.sql")))
-        Consultar("insert into proveedores(sproid,srif,snombre) values(1,'J-1','ALFA'); insert into productos(pcode,pdescribe,pexiste,pcosto,pventa1,pporc1,piva) values('P001','ARROZ',5,10,20,100,1); insert into correlos(corre6) values(0)")
+        Consultar("insert into proveedores(sproid,srif,snombre) values(1,'J-1','ALFA'); insert into productos(pcode,pdescribe,pexiste,pcosto,pventa1,pporc1,piva) values('P001','ARROZ',5,10,20,100,1); insert into correlos(corre6,corre23) values(0,0); insert into preten(destadodia,fecha1,fecha2) values(1,date_format(curdate(),'%Y-%m-01'),last_day(curdate()))")
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
         ModMain.Ser_localHost = "127.0.0.1" : ModMain.UserDordaBexRoot = "root_admin" : ModMain.PassDordaBexRoot = "secret" : ModMain.DBGlobal = Base
-        ModMain.DecTot = 2
+        ModMain.DecTot = 2 : ModMain.Iva1 = 16
     End Sub
 
     <Fact>
@@ -61,11 +61,34 @@ Public Class PurchasesTests
             Assert.True(Inst_CrearEditarDeudaSupplierxDocs(Tx(0), 1, 1, 0, ConvertTipoDocForDeuda(TipoDocCompraGastosINT(f.cmbtipodoc.Text)), "F100", f.txtdateemite.Text, f.txtdatevence.Text, 0, CDbl(f.lbltotalfinal.Text), 0, 1, 0, Val(f.lblcompran.Text), "", 0, "", 0, "Compra"))
             Assert.Equal(CDbl(f.lbltotalfinal.Text), CDbl(Consultar("select ltotaldeuda - ltotalpagado from deudasupplierlist where lidcliente=1 and lfecha=curdate() and lidreferencia=" & f.lblcompran.Text)))
             Assert.True(CDbl(f.lbltotalfinal.Text) > 0)
+            ' The payment screen opens on the purchase, as "Aplicar" opens it, with the debt to pay; its
+            ' "Retenciones de IVA" opens the withholding sheet on the document: "Comenzar", "Revisar
+            ' Documento" and "Ejecutar Retención" there file the voucher and credit the debt with it.
             Using p As New PagoProveedores
                 p.PrepararEntorno(1, 1, Val(f.lblcompran.Text), 1, 1, Selvitix.My.MyProject.Forms.Main.LblFecaja.Text)
                 Assert.Equal(1, p.Dbh1.Rows.Count)
-                p.SumarDocsAll()
                 Assert.Equal(CDbl(f.lbltotalfinal.Text), CDbl(p.lblTotalRemanenteMain.Text))
+                Dim ocupado As Boolean = False
+                Dim t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       For Each v As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           If v.GetType().Name.Contains("MessageBox") Then v.Controls.OfType(Of Button).First().PerformClick()
+                                           If TypeOf v Is RetencionesIVA AndAlso v.Visible AndAlso Not ocupado Then
+                                               Dim r As RetencionesIVA = CType(v, RetencionesIVA)
+                                               ocupado = True
+                                               r.BeginInvoke(Sub()
+                                                                 r.Button5.PerformClick() : r.TlRevisar.PerformClick() : r.TlAplicarReten.PerformClick()
+                                                                 r.Close()
+                                                             End Sub)
+                                           End If
+                                       Next
+                                   End Sub
+                t.Start()
+                p.AplicaRetenx(0)
+                t.Stop() : t.Dispose()
+                ' 3 at 10 on a 16% rate: 4,80 of tax, 75% of it withheld.
+                Assert.Equal(3.6, CDbl(Consultar("select pitotret from pivva where pindoc='F100' and pirif='J-1' and piempty=" & f.lblcompran.Text)))
+                Assert.Equal(CDbl(f.lbltotalfinal.Text) - 3.6, CDbl(p.lblTotalRemanenteMain.Text), 2)
             End Using
         Finally
             f.Close() : f.Dispose()
