@@ -37,7 +37,7 @@ Partial Public Class RetMcpalEmite
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, ModMain.DBGlobal) Then
             MyData = New DataTable
             MyCommand.Connection = CoN
-            MyCommand.CommandText = "select imcplestadodia, imcplfecha1, isrlfecha2 FROM preten"
+            MyCommand.CommandText = "select imcplestadodia, imcplfecha1, imcplfecha2 FROM preten"
             MyAdapter.SelectCommand = MyCommand
             Try
                 MyAdapter.Fill(Module1.MyData)
@@ -51,7 +51,7 @@ Partial Public Class RetMcpalEmite
                         lblestado.Text = "Iniciado"
                     End If
                     lbldesde.Text = FechaFormatedCustomFromYMD(MyData.Rows(0).Item("imcplfecha1").ToString)
-                    lblhasta.Text = FechaFormatedCustomFromYMD(MyData.Rows(0).Item("isrlfecha2").ToString)
+                    lblhasta.Text = FechaFormatedCustomFromYMD(MyData.Rows(0).Item("imcplfecha2").ToString)
                 End If
                 CN_Close(CoN)
             Catch ex As Exception

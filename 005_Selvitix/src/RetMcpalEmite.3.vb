@@ -631,7 +631,7 @@ Partial Public Class RetMcpalEmite
 
         ' The UPDATE has no WHERE clause, so every row in preten gets these values.
         ' CargarConfiGLocal is called only on success, so the form shows the new period only then.
-        If CrearVarios("UPDATE preten SET imcplestadodia=1, imcplfecha1='" & FechaFormatedYMD(nuevaDesde) & "',isrlfecha2='" & FechaFormatedYMD(nuevaHasta) & "'", 0) Then
+        If CrearVarios("UPDATE preten SET imcplestadodia=1, imcplfecha1='" & FechaFormatedYMD(nuevaDesde) & "',imcplfecha2='" & FechaFormatedYMD(nuevaHasta) & "'", 0) Then
             CargarConfiGLocal()
             MsgBox("¡Periodo Modificado satisfactoriamente!", MsgBoxStyle.Information, "Periodo Corregido")
         End If
