@@ -68,22 +68,7 @@ Public Class PurchasesTests
                 p.PrepararEntorno(1, 1, Val(f.lblcompran.Text), 1, 1, Selvitix.My.MyProject.Forms.Main.LblFecaja.Text)
                 Assert.Equal(1, p.Dbh1.Rows.Count)
                 Assert.Equal(CDbl(f.lbltotalfinal.Text), CDbl(p.lblTotalRemanenteMain.Text))
-                Dim ocupado As Boolean = False
-                Dim t As New Timer With {.Interval = 100}
-                AddHandler t.Tick, Sub()
-                                       For Each v As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                           If v.GetType().Name.Contains("MessageBox") Then v.Controls.OfType(Of Button).First().PerformClick()
-                                           If TypeOf v Is RetencionesIVA AndAlso v.Visible AndAlso Not ocupado Then
-                                               Dim r As RetencionesIVA = CType(v, RetencionesIVA)
-                                               ocupado = True
-                                               r.BeginInvoke(Sub()
-                                                                 r.Button5.PerformClick() : r.TlRevisar.PerformClick() : r.TlAplicarReten.PerformClick()
-                                                                 r.Close()
-                                                             End Sub)
-                                           End If
-                                       Next
-                                   End Sub
-                t.Start()
+                Dim t As Timer = Contestador()
                 p.AplicaRetenx(0)
                 t.Stop() : t.Dispose()
                 ' 3 at 10 on a 16% rate: 4,80 of tax, 75% of it withheld.
@@ -93,6 +78,125 @@ Public Class PurchasesTests
         Finally
             f.Close() : f.Dispose()
             ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(antes)
+        End Try
+    End Sub
+
+    ' Each message box is answered with its first button (Yes or OK) as it opens.
+    Private Shared ReadOnly Mensajes As New List(Of String), Atendidas As New HashSet(Of Form)
+    Private Shared Function Contestador() As Timer
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each v As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If v.GetType().Name.Contains("MessageBox") Then Mensajes.Add(v.Text & ": " & v.Controls.OfType(Of Button).First().Text) : v.Controls.OfType(Of Button).First().PerformClick()
+                                   ' The order list: its first order chosen, as a double click on it chooses it; the
+                                   ' payment screen that an applied purchase opens: closed.
+                                   If (TypeOf v Is ListOc Or TypeOf v Is PagoProveedores) AndAlso v.Visible AndAlso Atendidas.Add(v) Then
+                                       Dim l As Form = v
+                                       If TypeOf v Is ListOc Then l.BeginInvoke(Sub() GetType(ListOc).GetMethod("hacer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, Nothing)) Else l.BeginInvoke(Sub() l.Close())
+                                   End If
+                                   ' The IVA withholding sheet: "Comenzar", "Revisar Documento", "Ejecutar Retención", closed.
+                                   If TypeOf v Is RetencionesIVA AndAlso v.Visible AndAlso Atendidas.Add(v) Then
+                                       Dim r As RetencionesIVA = CType(v, RetencionesIVA)
+                                       r.BeginInvoke(Sub()
+                                                         r.Button5.PerformClick() : r.TlRevisar.PerformClick() : r.TlAplicarReten.PerformClick()
+                                                         r.Close()
+                                                     End Sub)
+                                   End If
+                                   If TypeOf v Is Password Then CType(v, Password).txtUser.Text = "admin" : CType(v, Password).txtpasword.Text = "0000" : CType(v, Password).Button1.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    <Fact>
+    Public Sub APurchaseOrderOfTwoProductsReceivedInPartIsBoughtIntoStock()
+        CrearBase()
+        Consultar("insert into productos(pcode,pdescribe,pexiste,pcosto,pventa1,pporc1,piva) values('P002','AZUCAR',0,5,8,60,1); insert into usuarios(user,password,permisos,logsg,logsr) values('admin',sha2('0000',256),repeat('1',200),25,25)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
+        Dim datos As String = Path.Combine(Path.GetTempPath(), "selvitix_compras") & "/", antes As String = ModMain.RutaMain.ToString
+        Directory.CreateDirectory(datos & "Base/Servicios")
+        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(datos)
+        Dim t As Timer = Contestador()
+        Try
+            ' The order: "Nueva", the supplier, each code and Enter, its cost and quantity and Enter; "Guardar".
+            Dim o As OrdenC = Selvitix.My.MyProject.Forms.OrdenC
+            o.Show()
+            o.tlnew.PerformClick()
+            o.txtidprov.Text = "1" : o.txtprov.Text = "ALFA" : o.txtrifprov.Text = "J-1"
+            Dim tecla = GetType(OrdenC).GetMethod("Txtsearch_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            For Each linea In {({"P001", "10", "5"}), ({"P002", "5", "4"})}
+                o.txtsearch.Text = linea(0)
+                tecla.Invoke(o, {o.txtsearch, New KeyPressEventArgs(ChrW(13))})
+                o.txtcosto.Text = linea(1) : o.txtcant.Text = linea(2)
+                GetType(OrdenC).GetMethod("TextBox3_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o, {o.txtcant, New KeyPressEventArgs(ChrW(13))})
+            Next
+            Assert.Equal(2, o.db1.RowCount)
+            o.tlsave.PerformClick()
+            Dim orden As Integer = Val(o.lblordennro.Text)
+            Assert.True(orden > 0, String.Join(vbLf, Mensajes))
+            o.Close()
+            ' The reception: "Nueva con orden de compra", the order chosen in the list, 3 of the 5 of
+            ' P001 received, then "Terminar y preparar para la carga por compras".
+            Dim r As RecepcInven = Selvitix.My.MyProject.Forms.RecepcInven
+            r.Show()
+            r.ConOrdenDeCompraToolStripMenuItem.PerformClick()
+            Assert.Equal(orden, Val(r.lblordencompra.Text))
+            r.txtsearch.Text = "P001"
+            r.Majoni()
+            r.txtcant.Text = "3"
+            GetType(RecepcInven).GetMethod("Txtcant_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(r, {r.txtcant, New KeyPressEventArgs(ChrW(13))})
+            r.YPrepararParaCargaPorComprasToolStripMenuItem.PerformClick()
+            Dim recepcion As Integer = Val(r.lblrecepnro.Text)
+            Assert.True(recepcion > 0, String.Join(vbLf, Mensajes))
+            r.Close()
+            ' The purchase from that reception: "Recepción previa", its number and Enter, the invoice,
+            ' "Continuar con los productos" (its items imported), each line added, then "Aplicar".
+            Dim f As New compraspro
+            f.Show()
+            f.tlnueva.PerformClick()
+            f.cmbprotocolo.Text = "Recepción previa" : f.txtnrordene.Text = recepcion
+            GetType(compraspro).GetMethod("Txtnrordene_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.txtnrordene, New KeyPressEventArgs(ChrW(13))})
+            Assert.Equal("ALFA", f.txtprov.Text)
+            f.txtnumfac.Text = "F200" : f.txtcontrol.Text = "C200" : f.cmbcondicion.Text = f.LoDevConditionSTR(1)
+            Mensajes.Clear()
+            f.btnfinpaso1.PerformClick()
+            Assert.Equal("P001", f.txtsearch.Text)
+            Assert.Equal(3.0, CDbl(f.txtexistencia.Text))
+            f.PulsarBotondeAgregar()
+            Dim compra As String = f.lblcompran.Text
+            f.AplicarDeInmediatoAlInventarioToolStripMenuItem.PerformClick()
+            Assert.Contains("Compras: OK", Mensajes)
+            Assert.Equal(8.0, CDbl(Consultar("select pexiste from productos where pcode='P001'")))
+            Assert.Equal(0.0, CDbl(Consultar("select pexiste from productos where pcode='P002'")))
+            ' 3 at 10 and 16% of tax, all owed.
+            Assert.Equal(34.8, CDbl(Consultar("select ltotaldeuda - ltotalpagado from deudasupplierlist where lidcliente=1 and lidreferencia=" & compra)), 2)
+            f.Close()
+        Finally
+            t.Stop() : t.Dispose()
+            ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(antes)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub APurchaseWithNoSupplierIsRefused()
+        CrearBase()
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
+        Dim t As Timer = Contestador()
+        Dim f As New compraspro
+        Try
+            ' "Nueva", the invoice and its control number but no supplier, then "Continuar con los productos".
+            f.Show()
+            f.tlnueva.PerformClick()
+            f.txtnumfac.Text = "F300" : f.txtcontrol.Text = "C300"
+            Mensajes.Clear()
+            f.btnfinpaso1.PerformClick()
+            Assert.Equal({"Compras: OK"}, Mensajes)
+            Assert.Equal(0, f.TabC2.SelectedIndex)
+            Assert.False(f.tlsalvar.Enabled)
+        Finally
+            t.Stop() : t.Dispose()
+            f.Close()
         End Try
     End Sub
 
