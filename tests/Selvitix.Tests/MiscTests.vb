@@ -212,6 +212,24 @@ Public Class MiscTests
         Assert.Contains(";20121214;", File.ReadAllText(archivo))
     End Sub
 
+    <Fact>
+    Public Sub TheNotificationsPageListsTheOutOfStockAndTheExpiredProducts()
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pdepartamento,pexiste,pagotado) VALUES('200','TONER NEGRO','OFICINA',0,5),('300','LECHE UHT','VIVERES',3,0),('400','CAFE','VIVERES',9,2)")
+        Ejecutar("UPDATE productos SET pcahonta=1,pdatevoid='" & Today.AddDays(-3).ToString("dd/MM/yyyy") & "' WHERE pcode='300'")
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_misc_" & Guid.NewGuid.ToString("N")) & "/"
+        Directory.CreateDirectory(carpeta & "Update")
+        ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(carpeta)
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "14/12/2026"
+        Call New Espreports().RepNoticiasfind()
+        Selvitix.My.MyProject.Forms.web1.Close()
+        Dim pagina As String = File.ReadAllText(Directory.GetFiles(carpeta & "Update", "tdnw*.htm").Single())
+        Assert.Contains("Existen 1 Productos que alcanzaron la existencia agotada!", pagina)
+        Assert.Contains("TONER NEGRO - OFICINA", pagina)
+        Assert.Contains("LECHE UHT - VIVERES", pagina)
+        Assert.Contains(">Vencido<", pagina)
+        Assert.DoesNotContain("CAFE", pagina)
+    End Sub
+
     ' Answers the message boxes that accion opens: a timer on the test's thread ticks inside each box's own loop.
     Private Shared Sub Responder(accion As Action)
         Using t As New System.Windows.Forms.Timer With {.Interval = 200}
