@@ -974,7 +974,7 @@ Public Class listadespacho
             Fuente2 = New Font("Arial", 8, FontStyle.Regular)
             AlturaInicial += Fuente2.GetHeight(ev.Graphics) * 2
             AlturaInicial += Fuente2.GetHeight(ev.Graphics) * 2
-            ev.Graphics.DrawString("Transporte " & cmbacargo.Text, Font, Brushes.Black, ColumnaInicial, AlturaInicial)
+            ev.Graphics.DrawString("Transporte " & cmbtransporte.Text, Font, Brushes.Black, ColumnaInicial, AlturaInicial)
             ColumnaInicial += 300
             ev.Graphics.DrawString("Encargado  ___________________", Font, Brushes.Black, ColumnaInicial, AlturaInicial)
             ColumnaInicial += 220

@@ -136,9 +136,7 @@ Public Class MiscTests
     <Fact>
     Public Sub ACouponAppliedAtPaymentReachesTheStoredSaleAndIsUsedOnce()
         ' The order numbers come from seed.sql's rows.
-        Using con As New MySqlConnection(Cadena(True))
-            Call New MySqlScript(con, File.ReadAllText(Path.Combine(Fuente(), "Database", "seed.sql"))).Execute()
-        End Using
+        Sembrar()
         Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pventa1,piva,pden) VALUES('100','CABLE UTP CAT6',10,10,1,0)")
         ' As CuponOferta saves it: a single-use coupon of 10 % for March.
         Ejecutar("INSERT INTO promoting(ppcod,ppromo,ppcount,pdateini,pdateend,ppclass,ppmount) VALUES('PROMO10','Marzo',0,'2026-03-01','2026-03-31',0,10)")
@@ -228,6 +226,103 @@ Public Class MiscTests
         Assert.Contains("LECHE UHT - VIVERES", pagina)
         Assert.Contains(">Vencido<", pagina)
         Assert.DoesNotContain("CAFE", pagina)
+    End Sub
+
+    <Fact>
+    Public Sub ThePriceCheckerShowsAScannedProductInBothCurrencies()
+        Sembrar()
+        ' Prices shown in the other currency too (hinv19), at 40 a dollar.
+        Ejecutar("UPDATE fijos SET hinv19=1 WHERE hdecov=10")
+        Ejecutar("UPDATE otrmoney SET vcambioa1=40,vcambiob1=40 WHERE vdecov=10")
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pventa1,piva) VALUES('7591','ACEITE 1L',116,1)")
+        NuevaCarpeta()
+        Dim decimales = ModMain.DecTot
+        ModMain.CargarSetupValues()
+        Using f As New PriceConsulter
+            Responder(Sub() f.Show())
+            f.txtsearch.Text = "7591"
+            Pulsar(f, "Txtsearch_KeyPress", f.txtsearch)
+            Assert.Equal("ACEITE 1L", f.lbldetalle.Text)
+            ' 116 and its 16 % tax, and the same in dollars.
+            Assert.Equal("134,56", f.lblpvp.Text)
+            Assert.Equal("Precio en USD", f.Lblp1.Text)
+            Assert.Equal("3,36", f.Lblotr1.Text)
+        End Using
+        ModMain.DecTot = decimales : ModMain.PvpEnOtraMOneda = False
+    End Sub
+
+    <Fact>
+    Public Sub ADispatchListGathersTheOrdersProductsOnceAndIsSaved()
+        Sembrar()
+        Venta()
+        Dim carpeta As String = NuevaCarpeta()
+        Using f As New listadespacho
+            Responder(Sub() f.Show())
+            f.btnnuevo.PerformClick()
+            f.cmbdestino.Text = "VALENCIA" : f.cmbtransporte.Text = "CAMION 01" : f.cmbacargo.Text = "JOSE"
+            For vez As Integer = 1 To 2
+                f.TxtpedidoNro.Text = "7"
+                Pulsar(f, "TxtpedidoNro_KeyPress", f.TxtpedidoNro)
+                ' The second time the order is in the list already: refused with a message.
+                Responder(Sub() f.btnagree.PerformClick())
+            Next
+            Assert.Equal(1, f.Dbdocus.Rows.Count)
+            Assert.Equal(3.0, CDbl(f.Dbproductos.Item(0, 0).Value))
+            Responder(Sub() f.cmdsalvar.PerformClick())
+        End Using
+        Dim lista() As String = File.ReadAllLines(Directory.GetFiles(carpeta & "Base/Clientes/Despachos", "ld*.pp1").Single())
+        Assert.Matches("^\*\d+\^VALENCIA\^JOSE\^CAMION 01\^", lista(0))
+        Assert.StartsWith("{14/12/2026" & vbTab & "7" & vbTab & "FCT-101", lista(1))
+        Assert.StartsWith("}3" & vbTab & "300" & vbTab, lista(2))
+    End Sub
+
+    <Fact>
+    Public Sub TheManualCountComparesTheDaysSalesWithTheStockAndIsStored()
+        Venta()
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste) VALUES('300','LECHE UHT',3)")
+        Dim carpeta As String = NuevaCarpeta()
+        Using f As New ContarInventManual
+            f.SetDatosIniciales(0, "Conteo", "14/12/2026", "14/12/2026")
+            Assert.Equal(1, f.Dbcaja.Rows.Count)
+            Assert.Equal(3.0, CDbl(f.Dbcaja.Item(5, 0).Value))
+            Assert.Equal(3.0, CDbl(f.Dbcaja.Item(6, 0).Value))
+            f.Dbcaja.Item(7, 0).Value = 1
+            f.SumarTodo()
+            Responder(Sub() f.TlSalvar.PerformClick())
+        End Using
+        ' Code, name, ..., sold 3, stock 3, counted 1: 2 missing.
+        Dim linea As String = File.ReadAllLines(Directory.GetFiles(carpeta & "Base/Servicios", "contInvres*.dat").Single())(0)
+        Assert.StartsWith("300|LECHE UHT|", linea)
+        Assert.EndsWith("|3|3|1|2|Faltante|", linea)
+    End Sub
+
+    ' Order 7, invoice 101 of 14/12/2026, as a sale stores it: two lines of product 300 and a returned one.
+    Private Shared Sub Venta()
+        Ejecutar("INSERT INTO ventas(fpedid,fnumero,fdate,ftipo,fclienten,ftotal,fameri,fcondicion) VALUES(7,'101','2026-12-14','FCT','MARIA PEREZ',6,1,'CONTADO')")
+        Ejecutar("INSERT INTO docventas(dv_idpedido,dv_code,dv_details,dv_qty,dv_dateseals,dv_freenow,dv_cce,dv_priceunit,dv_qtyemp) VALUES(7,'300','LECHE UHT',1,'2026-12-14',0,0,2,1),(7,'300','LECHE UHT',2,'2026-12-14',0,0,2,1),(8,'300','LECHE UHT',5,'2026-12-14',0,1,2,1)")
+    End Sub
+
+    Private Shared Sub Sembrar()
+        Using con As New MySqlConnection(Cadena(True))
+            Call New MySqlScript(con, File.ReadAllText(Path.Combine(Fuente(), "Database", "seed.sql"))).Execute()
+        End Using
+    End Sub
+
+    ' A new data folder with the company's folders, as RutaMain and EmpFolder point at it.
+    Private Shared Function NuevaCarpeta() As String
+        Dim ruta As String = Path.Combine(Path.GetTempPath(), "selvitix_misc_" & Guid.NewGuid.ToString("N")) & "/"
+        For Each sub_ As String In {"Base/Servicios", "Pub"}
+            Directory.CreateDirectory(ruta & sub_)
+        Next
+        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(ruta)
+        ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(ruta)
+        ModMain.EmpFolder = "Base\"
+        Return ruta
+    End Function
+
+    ' Enter in a text box of the form, as the scanner or the keyboard ends an entry.
+    Private Shared Sub Pulsar(forma As Object, manejador As String, caja As Object)
+        forma.GetType().GetMethod(manejador, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(forma, {caja, New System.Windows.Forms.KeyPressEventArgs(ChrW(13))})
     End Sub
 
     ' Answers the message boxes that accion opens: a timer on the test's thread ticks inside each box's own loop.
