@@ -22,6 +22,7 @@ Public Class FctDig_Novus
         Dim sb As New System.Text.StringBuilder
         sb.Clear()
 
+        If NovaToken = "" Then Call AbrirConfLocal()
         ' Create runs outside the Try. An empty or malformed UrlLink therefore raises an exception
         ' to the caller instead of returning False.
         Dim oRequest As System.Net.WebRequest = System.Net.WebRequest.Create(UrlLink)

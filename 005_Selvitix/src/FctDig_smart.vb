@@ -45,6 +45,7 @@ Public Class FctDig_smart
                 Dim dataStream As Stream = response.GetResponseStream()
                 Dim reader2 As New StreamReader(dataStream)
                 Dim responseFromServer As String = reader2.ReadToEnd()
+                response.Close()
                 If responseFromServer = "API Trabajando OK!" Or responseFromServer = "SMART - Derechos Reservados - 2023" Then
                     Exito = True
                     fail = 0
@@ -289,6 +290,7 @@ Public Class FctDig_smart
             Dim respCode As Integer = CType(response, HttpWebResponse).StatusCode
             Dim reader As StreamReader = New StreamReader(response.GetResponseStream())
             Dim result As String = reader.ReadToEnd()
+            response.Close()
             respuesta = result
             If respCode = 200 Then
                 Return ("201" & "|" & result)

@@ -1,5 +1,7 @@
 Imports System.Globalization
 Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Threading
 Imports System.Windows.Forms
@@ -243,5 +245,42 @@ Public Class AdminTests
         End Try
         Assert.Equal("Total Vendido USD", f.Db2.Columns(5).HeaderText)
         Assert.Equal(10.0, CDbl(f.Ltot3.Text))
+    End Sub
+    <Fact>
+    Public Sub ASaleIsInvoicedOnTheDigitalPlatformTheSettingsPointAtAndARefusalGivesItsNumberBack()
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_digital_test") & "/"
+        If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
+        Directory.CreateDirectory(carpeta & "Base/Servicios")
+        ModMain.EmpFolder = "Base\"
+        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(carpeta)
+        ' The platform's stand-in on a free loopback port, which the service URL of the set-up names.
+        Dim libre As New TcpListener(IPAddress.Loopback, 0)
+        libre.Start() : Dim puerto As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port : libre.Stop()
+        Dim servidor As New Thread(Sub() Plataforma.Servir(puerto)) With {.IsBackground = True}
+        servidor.Start() : Thread.Sleep(500)
+        ' Configuración › Factura Digital Smart: token, RIF, branch, e-mail and items options; 18 the branch address, 19 the URL.
+        Dim campos(19) As String
+        campos(0) = "TOKEN1" : campos(1) = "J000000000" : campos(2) = "PRINCIPAL" : campos(3) = "Enviar Email al cliente" : campos(4) = "Enviar Items del documento"
+        campos(18) = "CARACAS" : campos(19) = "http://127.0.0.1:" & puerto & "/"
+        Assert.True(New FctDigital().SaveProfileConFact("Smart", String.Join("||", campos) & "||||"))
+        Dim Grid As New DataGridView With {.ColumnCount = 20, .AllowUserToAddRows = False}
+        Grid.Rows.Add(2, "1001", "TORNILLO", 10, 20, "GENERAL")
+        Dim Pagos(10) As Double : Pagos(0) = 23.2
+        Dim Detalles() As String = Enumerable.Repeat("", 11).ToArray()
+        Dim Ceros() As Double = {0, 0, 0, 0, 0, 0}
+        Dim Emitir = Function() ModMain.StarInvoiceService(0, False, "Factura Digital Smart", "0", "", "", "", Grid, 20, 23.2, 0, 0, 0, 0, 0, False, "JUAN PEREZ", "V12345678", "CARACAS", "", "juan@example.com", 1, "", "", "", "", "", "", "14/12/2026", "14/12/2026", "10:00",
+                                                     "", "", "", "", Pagos, Detalles, 23.2, "", 7, {20.0, 0, 0, 0, 0, 0}, {3.2, 0, 0}, Ceros, Ceros, "Bs", 1, 0, 0, "", "", "", "", "", "", "", 0, 0, 0, False)
+        Dim Anterior As Integer = ModMain.LoadSecuencial_Numbers("a"c)
+        Dim emitida As Boolean
+        Responder(DialogResult.OK, Sub() emitida = Emitir())
+        Assert.True(emitida)
+        Assert.Equal(Anterior + 1, ModMain.LoadSecuencial_Numbers("a"c))
+        ' The control number the platform answered is the one the program keeps for the sale.
+        Assert.Equal(Format(Anterior + 1, "00000000"), Plataforma.Documentos(ModMain.NControlft)("numerointerno"))
+        ' A document the platform refuses (no items) is not issued, and its number goes back to the counter.
+        Grid.Rows.Clear()
+        Responder(DialogResult.OK, Sub() emitida = Emitir())
+        Assert.False(emitida)
+        Assert.Equal(Anterior + 1, ModMain.LoadSecuencial_Numbers("a"c))
     End Sub
 End Class
