@@ -290,6 +290,15 @@ Partial Public Class Vendedores
         BtnConsulta.PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Prints the list of sellers (Db1): id and name.
+    ''' </summary>
+    Private Sub ImprimirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirToolStripMenuItem.Click, Tlprint.Click
+        If Db1.Rows.Count = 0 Then Exit Sub
+        Dim Listado As New OpcionPrint
+        Listado.MadeReportPrinted(True, Db1, Db1.RowCount - 1, "Listado de Vendedores", "", 6, 7, False, {0, 1}, {80, 300}, {0, 80}, {0, 0}, {"", ""}, {0, 0}, 0, False)
+    End Sub
+
     Private Sub ExportarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarToolStripMenuItem.Click, ToolStripButton2.Click
         If Db1.Rows.Count = 0 Then Exit Sub
         Dim Deposf As New SaveFileDialog
