@@ -45,6 +45,7 @@ Public Class FctDig_Novus
             If SatatusResult = 200 Then
                 Dim sr As New System.IO.StreamReader(oResponse.GetResponseStream())
                 Dim Trsult As String = sr.ReadToEnd()
+                oResponse.Close()
                 If Trsult = "API Trabajando OK!" Then
                     SendBito = True
                     sendservcorrect = 0
@@ -349,6 +350,7 @@ Public Class FctDig_Novus
 
             Dim sr As New System.IO.StreamReader(oResponse.GetResponseStream())
             Dim Trsult As String = sr.ReadToEnd()
+            oResponse.Close()
             ResultaS = Trsult
             Select Case True
                 ' HTTP 200 is turned into the "201|" prefix, and a real 201 keeps its own code, so
