@@ -22,6 +22,7 @@ Public Class FctDig_Novus
         Dim sb As New System.Text.StringBuilder
         sb.Clear()
 
+        If NovaToken = "" Then Call AbrirConfLocal()
         ' Create runs outside the Try. An empty or malformed UrlLink therefore raises an exception
         ' to the caller instead of returning False.
         Dim oRequest As System.Net.WebRequest = System.Net.WebRequest.Create(UrlLink)
@@ -44,6 +45,7 @@ Public Class FctDig_Novus
             If SatatusResult = 200 Then
                 Dim sr As New System.IO.StreamReader(oResponse.GetResponseStream())
                 Dim Trsult As String = sr.ReadToEnd()
+                oResponse.Close()
                 If Trsult = "API Trabajando OK!" Then
                     SendBito = True
                     sendservcorrect = 0
@@ -348,6 +350,7 @@ Public Class FctDig_Novus
 
             Dim sr As New System.IO.StreamReader(oResponse.GetResponseStream())
             Dim Trsult As String = sr.ReadToEnd()
+            oResponse.Close()
             ResultaS = Trsult
             Select Case True
                 ' HTTP 200 is turned into the "201|" prefix, and a real 201 keeps its own code, so
