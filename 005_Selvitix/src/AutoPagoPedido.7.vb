@@ -541,7 +541,7 @@ Partial Public Class AutoPagoPedido
             Adp.Fill(LaData)
             CN_Close(CoN)
             For Each Fila As DataRow In LaData.Rows
-                DbBuscar.Rows.Add(ReturnImage(Fila("pcode").ToString, RutaMain.ToString & EmpFolder & "Data\", ".jpg"), Fila("pcode").ToString, Fila("pdescribe").ToString, My_Formati(Val(Fila("pventa1").ToString), DecTot, 1), "Productos")
+                DbBuscar.Rows.Add(ReturnImage(Fila("pcode").ToString, RutaMain.ToString & EmpFolder & "Data\", ".jpg"), Fila("pcode").ToString, Fila("pdescribe").ToString, My_Formati(Reemplazardecimales(Fila("pventa1").ToString), DecTot, 1), "Productos")
                 DbBuscar.Rows(DbBuscar.RowCount - 1).Height = sizeItemsGrid
             Next
         Catch ex As Exception
@@ -556,8 +556,10 @@ Partial Public Class AutoPagoPedido
     ' The product picked in the list goes through the scan path, as if its code were read.
     Private Sub DbBuscar_Click(sender As Object, e As EventArgs) Handles DbBuscar.Click
         If DbBuscar.CurrentRow Is Nothing Then Exit Sub
-        TxtSearch.Text = DbBuscar.Item(1, DbBuscar.CurrentRow.Index).Value
+        Dim ncode As String = DbBuscar.Item(1, DbBuscar.CurrentRow.Index).Value
+        ' The account tab empties the scan box when entered, so the code goes in after it.
         TabMain.SelectTab(1)
+        TxtSearch.Text = ncode
         EjecutarTxtSearckProcess(True)
     End Sub
 

@@ -59,7 +59,7 @@ Partial Public Class AutoPagoPedido
             CN_Close(CoN)
             If LaData.Rows.Count = 0 Then Exit Sub
             Pb1.Image = ReturnImage(ncode, RutaMain.ToString & EmpFolder & "Data\", ".jpg")
-            lblDesign.Text = LaData.Rows(0)("pdescribe").ToString & vbCrLf & Mone.ToString & " " & My_Formati(Val(LaData.Rows(0)("pventa1").ToString), DecTot, 1)
+            lblDesign.Text = LaData.Rows(0)("pdescribe").ToString & vbCrLf & Mone.ToString & " " & My_Formati(Reemplazardecimales(LaData.Rows(0)("pventa1").ToString), DecTot, 1)
         Catch ex As Exception
             CN_Close(CoN)
         End Try
