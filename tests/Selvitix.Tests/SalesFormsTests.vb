@@ -59,4 +59,30 @@ Public Class SalesFormsTests
             Assert.Equal(0, f.BuscarProductos("x' or '1'='1"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ACustomerCreatedFromTheSaleIsActive()
+        Using f As New ClienteSet
+            f.PreparoEntorno(1, "V99887766", 0, "", "", "", "", 0, 0, 0, "")
+            f.TxtNombre.Text = "ANA RIVAS"
+            f.btnaceptar.PerformClick()
+        End Using
+        ' An inactive one (cestado 0) could not be invoiced from PagoNew.
+        Assert.Equal(1, CInt(Ejecutar("select cestado from clientes where crif='V99887766'")))
+        Assert.Equal("ANA RIVAS", Selvitix.My.MyProject.Forms.ventas.LblNcliente.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TheKioskListsTheProductsThatHoldTheTextWithTheirPrice()
+        ModMain.DecTot = 2
+        Using f As New AutoPagoPedido
+            f.Show()
+            f.txtSearchProducts.Text = "conec"
+            Assert.Equal(1, f.DbBuscar.RowCount)
+            Assert.Equal("200", f.DbBuscar.Item(1, 0).Value)
+            Assert.Equal(0.25, CDbl(f.DbBuscar.Item(3, 0).Value))
+            f.txtSearchProducts.Text = ""
+            Assert.Equal(0, f.DbBuscar.RowCount)
+        End Using
+    End Sub
 End Class

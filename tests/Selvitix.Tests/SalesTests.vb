@@ -134,4 +134,28 @@ Public Class SalesTests
             Assert.Equal(0L, Ejecutar("select count(*) from pedidos"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub RepetirUltimoCodigoAndActualizarPreciosEnterTheLinesAgain()
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pventa1,piva,pden) VALUES('100','CABLE UTP CAT6',10,5.5,1,0)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Using f As New ventas
+            f.Show()
+            f.txtsearch.Text = "100"
+            Assert.True(f.BuscaPorProductos("100"))
+            f.ProMaked()
+            ' F3: the code found last is searched and sold again.
+            f.RepetirUltimoCódigoToolStripMenuItem.PerformClick()
+            Assert.Equal(2, f.db1.Rows.Count)
+            Assert.Equal(8.0, CDbl(Ejecutar("select pexiste from productos where pcode='100'")))
+            ' The catalogue price changes; the order's lines take it, with the stock as it was.
+            Ejecutar("UPDATE productos SET pventa1=6 WHERE pcode='100'")
+            f.ActualizarTodosLosPreciosDelPedidoTarjetaToolStripMenuItem.PerformClick()
+            Assert.Equal(2, f.db1.Rows.Count)
+            Assert.Equal(6.0, CDbl(f.db1.Item(3, 0).Value))
+            Assert.Equal(6.0, CDbl(f.db1.Item(3, 1).Value))
+            Assert.Equal(8.0, CDbl(Ejecutar("select pexiste from productos where pcode='100'")))
+            Assert.Equal(2L, Ejecutar("select count(*) from pedidos"))
+        End Using
+    End Sub
 End Class
