@@ -232,47 +232,47 @@ Partial Public Class AutoPagoPedido
         If Val(LblIdCl.Text) = 0 Then IniciarFichaClientes()
     End Sub
 
-    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles nbtn7.Click
         PeticionLocal("7")
     End Sub
 
-    Private Sub Button6_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button6_Click(sender As System.Object, e As System.EventArgs) Handles btn8.Click
         PeticionLocal("8")
     End Sub
 
-    Private Sub Button7_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button7_Click(sender As System.Object, e As System.EventArgs) Handles btn9.Click
         PeticionLocal("9")
     End Sub
 
-    Private Sub Button14_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button14_Click(sender As System.Object, e As System.EventArgs) Handles btn0.Click
         PeticionLocal("0")
     End Sub
 
-    Private Sub Button16_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button16_Click(sender As System.Object, e As System.EventArgs) Handles BtnJ.Click
         PeticionLocal(BtnJ.Text)
     End Sub
 
-    Private Sub Button13_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button13_Click(sender As System.Object, e As System.EventArgs) Handles btn3.Click
         PeticionLocal("3")
     End Sub
 
-    Private Sub Button12_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button12_Click(sender As System.Object, e As System.EventArgs) Handles btn2.Click
         PeticionLocal("2")
     End Sub
 
-    Private Sub Button11_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button11_Click(sender As System.Object, e As System.EventArgs) Handles btn1.Click
         PeticionLocal("1")
     End Sub
 
-    Private Sub Button8_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button8_Click(sender As System.Object, e As System.EventArgs) Handles btn4.Click
         PeticionLocal("4")
     End Sub
 
-    Private Sub Button9_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button9_Click(sender As System.Object, e As System.EventArgs) Handles btn5.Click
         PeticionLocal("5")
     End Sub
 
-    Private Sub Button10_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button10_Click(sender As System.Object, e As System.EventArgs) Handles btn6.Click
         PeticionLocal("6")
     End Sub
     ''' <summary>
@@ -297,7 +297,7 @@ Partial Public Class AutoPagoPedido
         End Select
     End Sub
 
-    Private Sub Button17_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button17_Click(sender As System.Object, e As System.EventArgs) Handles BtnDelete.Click
         PeticionLocal("<")
     End Sub
     Public Sub NuevoCliente()
@@ -367,7 +367,7 @@ Partial Public Class AutoPagoPedido
         End Try
     End Function
 
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles BtnV.Click
         PeticionLocal(BtnV.Text)
     End Sub
 

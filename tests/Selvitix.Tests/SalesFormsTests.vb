@@ -73,7 +73,7 @@ Public Class SalesFormsTests
     End Sub
 
     <Fact>
-    Public Sub TheKioskListsTheProductsThatHoldTheTextWithTheirPrice()
+    Public Sub TheKioskListsTheProductsWithTheirPriceAndTakesTheIDFromItsKeypad()
         ModMain.DecTot = 2
         Using f As New AutoPagoPedido
             f.Show()
@@ -83,6 +83,13 @@ Public Class SalesFormsTests
             Assert.Equal(0.25, CDbl(f.DbBuscar.Item(3, 0).Value))
             f.txtSearchProducts.Text = ""
             Assert.Equal(0, f.DbBuscar.RowCount)
+            ' The customer's ID typed on the keypad.
+            f.MontarPanelMain(False)
+            f.TabMain.SelectTab(0)
+            f.BtnV.PerformClick()
+            f.btn1.PerformClick()
+            f.btn2.PerformClick()
+            Assert.Equal("V12", f.lbladd.Text)
         End Using
     End Sub
 End Class
