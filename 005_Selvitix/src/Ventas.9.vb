@@ -599,19 +599,19 @@ Partial Public Class ventas
     ' Ctrl+F1 and Ctrl+F4: the next code read is a scale label (ComoBuscoAqui 1) or an external ticket (2).
     Private Sub ModoBalanzaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModoBalanzaToolStripMenuItem.Click
         If mnuticketdes.Checked Then MsgBox("¡No puede leer una Etiqueta de Balanza mientras este esperando un Ticket!", MsgBoxStyle.Exclamation, "En espera de Lectura de Ticket") : Exit Sub
-        ModoBalanzaToolStripMenuItem.Checked = Not ModoBalanzaToolStripMenuItem.Checked
-        ComoBuscoAqui = If(ModoBalanzaToolStripMenuItem.Checked, 1, 0)
-        txtsearch.BackColor = If(ModoBalanzaToolStripMenuItem.Checked, Color.LightGreen, Color.White)
-        Label29.Text = If(ModoBalanzaToolStripMenuItem.Checked, "Lea la Etiqueta de Balanza y Pulse Enter...", "")
-        txtsearch.Focus()
+        AlternarLectura(ModoBalanzaToolStripMenuItem, 1, "Lea la Etiqueta de Balanza y Pulse Enter...")
     End Sub
 
     Private Sub Mnuticketdes_Click(sender As Object, e As EventArgs) Handles mnuticketdes.Click
         If ModoBalanzaToolStripMenuItem.Checked Then MsgBox("¡No puede leer un Ticket mientras este esperando una lectura de Balanza!", MsgBoxStyle.Exclamation, "En espera de Lectura de Etiqueta de Balanza") : Exit Sub
-        mnuticketdes.Checked = Not mnuticketdes.Checked
-        ComoBuscoAqui = If(mnuticketdes.Checked, 2, 0)
-        txtsearch.BackColor = If(mnuticketdes.Checked, Color.LightGreen, Color.White)
-        Label29.Text = If(mnuticketdes.Checked, "Lea el Ticket externo y Pulse Enter...", "")
+        AlternarLectura(mnuticketdes, 2, "Lea el Ticket externo y Pulse Enter...")
+    End Sub
+
+    Private Sub AlternarLectura(ByVal nmenu As ToolStripMenuItem, ByVal ncomo As Short, ByVal naviso As String)
+        nmenu.Checked = Not nmenu.Checked
+        ComoBuscoAqui = If(nmenu.Checked, ncomo, 0)
+        txtsearch.BackColor = If(nmenu.Checked, Color.LightGreen, Color.White)
+        Label29.Text = If(nmenu.Checked, naviso, "")
         txtsearch.Focus()
     End Sub
 
