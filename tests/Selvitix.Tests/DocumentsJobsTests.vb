@@ -98,8 +98,25 @@ Public Class DocumentsJobsTests
             f.Close()
         End Using
         Assert.True(ModMain.MostrarMyDocumento("2", "", "NTE", Hoy, False, 0))
-        Assert.Equal("NTE", Global.Selvitix.My.MyProject.Forms.Emisiones.ltipo.Text)
-        Assert.Equal(1, Global.Selvitix.My.MyProject.Forms.Emisiones.db1.Rows.Count)
+        Dim Emite = Global.Selvitix.My.MyProject.Forms.Emisiones
+        Assert.Equal("NTE", Emite.ltipo.Text)
+        Assert.Equal(1, Emite.db1.Rows.Count)
+        ' Facturar (TofacturarNTE) on the fiscal printer: the invoice takes the number the printer hands.
+        ModMain.ImpFact.Length = 0 : ModMain.ImpFact.Append("Impresora Fiscal BIXOLON SRP-350")
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM1")
+        ModMain.RifEmpresa.Length = 0 : ModMain.RifEmpresa.Append("J000000000")
+        ModMain.Pfiscal = True
+        ModMain.NFacturaGeneral = ""
+        Dim Ceros As String = String.Join("!->", Enumerable.Repeat("0", 12))
+        Try
+            Assert.True(Emite.FacturarNTEaFCT(True, "Bs", 1, 1, Ceros, Ceros, Ceros, Ceros))
+        Finally
+            ModMain.Pfiscal = False : ModMain.ImpFact.Length = 0
+        End Try
+        Dim Numero As String = ModMain.NFacturaGeneral
+        Assert.True(Val(Numero) > 0)
+        Assert.Equal(1L, CLng(Leer("select count(*) from ventas where ftipo='FCT' and fnumero='" & Numero & "'")))
+        Assert.Equal("DOCUMENTO PROCESADO Factura " & Numero, Leer("select fclientetele from ventas where ftipo='NTE'"))
     End Sub
 
     <Fact>
@@ -128,6 +145,14 @@ Public Class DocumentsJobsTests
 
     <Fact>
     Public Sub ACustomersConsignmentIsFoundWithTheLinesOfItsOrder()
+        ' A new consignment's customer, picked in the customers' list, stays on the screen.
+        Using l As New listaClientes
+            l.chkopcion.Text = "Agregar Resultados a Consignaciones" : l.chkopcion.Checked = True
+            l.Show()
+            Assert.Equal(1, l.BuscarClientes("CLIENTE"))
+            l.btnadd.PerformClick()
+        End Using
+        Assert.Equal("1", Global.Selvitix.My.MyProject.Forms.Consignac.lblidcliente.Text)
         Using cn As New MySqlConnection(Servidor & ";database=" & Base)
             cn.Open()
             Ejecutar(cn, "insert into listaconsignaciones(c_idpedido,c_custum,c_rifcustum,c_id,c_total,c_fechasince,c_idcustum,c_status) values(5,'CLIENTE PRUEBA','V12345678',1,32,curdate(),1,0);" &
