@@ -33,6 +33,16 @@ Public Class empaque
             Exit Sub
         End If
         Dim Ncant As Double = CDbl(txtexistencia.Text)
+        ' No more than the row holds: sold less what is already on the note, or what is on consignment.
+        Dim Queda As Double = Ncant
+        Dim Fila As Integer = Val(txtexistencia.Tag)
+        If Modo = 1 Then Queda = CDbl(Emisiones.db1.Item(0, Fila).Value) - Val(Emisiones.db1.Item(30, Fila).Value)
+        If Modo = 2 Then Queda = CDbl(Consignac.Db1.Item(0, Fila).Value)
+        If Ncant > Queda Then
+            MsgBox("¡La cantidad supera la disponible (" & Queda & ")!", MsgBoxStyle.Exclamation, "Cantidad incorrecta")
+            txtexistencia.Focus()
+            Exit Sub
+        End If
         If Modo = 0 Then
             compraspro.lblderiva.Text = Ncant
         ElseIf Modo = 1 Then

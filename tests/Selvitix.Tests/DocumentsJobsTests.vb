@@ -65,6 +65,23 @@ Public Class DocumentsJobsTests
         Assert.Equal(1, Emite.Db2.Rows.Count)
         Assert.Equal(1.0, CDbl(Emite.Db2.Item(0, 0).Value))
         Assert.Equal(1.0, CDbl(Emite.db1.Item(30, 0).Value))
+        ' Two more than the one screw left are refused in the quantity box, and the note stays as it is.
+        Dim Caja = Global.Selvitix.My.MyProject.Forms.empaque
+        Caja.myWay(1) : Caja.txtexistencia.Tag = 0 : Caja.txtexistencia.Text = 2
+        Caja.Show()
+        Dim Avisos As New List(Of String)
+        Using t As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                                       If f.GetType().Name.Contains("MessageBox") Then Avisos.Add(f.Text) : f.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            Caja.btnaceptar.PerformClick()
+        End Using
+        Caja.Close()
+        Assert.Equal({"Cantidad incorrecta"}, Avisos)
+        Assert.Equal(1, Emite.Db2.Rows.Count)
         ' The refund's payment slots are laid out before the note is issued.
         Emite.EsquemadePagoDevolAnul()
         Emite.Close()
