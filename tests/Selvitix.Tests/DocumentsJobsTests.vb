@@ -151,6 +151,11 @@ Public Class DocumentsJobsTests
             Assert.True(CBool(Llamar(f, "GuardarPresup", f.DBItems, 0)))
             Dim Numero As String = f.lblpresupuestonro.Text
             Assert.True(File.Exists(Carpeta & "Presupuestos" & Path.DirectorySeparatorChar & Numero & ".Ste"))
+            ' Reopened, the quote keeps its two lines and its discount.
+            f.lbldpor.Text = "0"
+            Assert.True(CBool(Llamar(f, "AbrirPresupuesto", Numero, False)))
+            Assert.Equal(2, f.DBItems.Rows.Count)
+            Assert.Equal("10", f.lbldpor.Text)
             Dim Pdf As String = Carpeta & "Presupuesto" & Numero & ".pdf"
             Assert.True(CBool(Llamar(f, "MyPagina_PDF", Pdf)))
             ' Written whole and let go of, so it can be opened or sent at once.
