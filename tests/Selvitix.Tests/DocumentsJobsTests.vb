@@ -65,6 +65,23 @@ Public Class DocumentsJobsTests
         Assert.Equal(1, Emite.Db2.Rows.Count)
         Assert.Equal(1.0, CDbl(Emite.Db2.Item(0, 0).Value))
         Assert.Equal(1.0, CDbl(Emite.db1.Item(30, 0).Value))
+        ' Two more than the one screw left are refused in the quantity box, and the note stays as it is.
+        Dim Caja = Global.Selvitix.My.MyProject.Forms.empaque
+        Caja.myWay(1) : Caja.txtexistencia.Tag = 0 : Caja.txtexistencia.Text = 2
+        Caja.Show()
+        Dim Avisos As New List(Of String)
+        Using t As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                                       If f.GetType().Name.Contains("MessageBox") Then Avisos.Add(f.Text) : f.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            Caja.btnaceptar.PerformClick()
+        End Using
+        Caja.Close()
+        Assert.Equal({"Cantidad incorrecta"}, Avisos)
+        Assert.Equal(1, Emite.Db2.Rows.Count)
         ' The refund's payment slots are laid out before the note is issued.
         Emite.EsquemadePagoDevolAnul()
         Emite.Close()
@@ -98,8 +115,25 @@ Public Class DocumentsJobsTests
             f.Close()
         End Using
         Assert.True(ModMain.MostrarMyDocumento("2", "", "NTE", Hoy, False, 0))
-        Assert.Equal("NTE", Global.Selvitix.My.MyProject.Forms.Emisiones.ltipo.Text)
-        Assert.Equal(1, Global.Selvitix.My.MyProject.Forms.Emisiones.db1.Rows.Count)
+        Dim Emite = Global.Selvitix.My.MyProject.Forms.Emisiones
+        Assert.Equal("NTE", Emite.ltipo.Text)
+        Assert.Equal(1, Emite.db1.Rows.Count)
+        ' Facturar (TofacturarNTE) on the fiscal printer: the invoice takes the number the printer hands.
+        ModMain.ImpFact.Length = 0 : ModMain.ImpFact.Append("Impresora Fiscal BIXOLON SRP-350")
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM1")
+        ModMain.RifEmpresa.Length = 0 : ModMain.RifEmpresa.Append("J000000000")
+        ModMain.Pfiscal = True
+        ModMain.NFacturaGeneral = ""
+        Dim Ceros As String = String.Join("!->", Enumerable.Repeat("0", 12))
+        Try
+            Assert.True(Emite.FacturarNTEaFCT(True, "Bs", 1, 1, Ceros, Ceros, Ceros, Ceros))
+        Finally
+            ModMain.Pfiscal = False : ModMain.ImpFact.Length = 0
+        End Try
+        Dim Numero As String = ModMain.NFacturaGeneral
+        Assert.True(Val(Numero) > 0)
+        Assert.Equal(1L, CLng(Leer("select count(*) from ventas where ftipo='FCT' and fnumero='" & Numero & "'")))
+        Assert.Equal("DOCUMENTO PROCESADO Factura " & Numero, Leer("select fclientetele from ventas where ftipo='NTE'"))
     End Sub
 
     <Fact>
@@ -117,6 +151,11 @@ Public Class DocumentsJobsTests
             Assert.True(CBool(Llamar(f, "GuardarPresup", f.DBItems, 0)))
             Dim Numero As String = f.lblpresupuestonro.Text
             Assert.True(File.Exists(Carpeta & "Presupuestos" & Path.DirectorySeparatorChar & Numero & ".Ste"))
+            ' Reopened, the quote keeps its two lines and its discount.
+            f.lbldpor.Text = "0"
+            Assert.True(CBool(Llamar(f, "AbrirPresupuesto", Numero, False)))
+            Assert.Equal(2, f.DBItems.Rows.Count)
+            Assert.Equal("10", f.lbldpor.Text)
             Dim Pdf As String = Carpeta & "Presupuesto" & Numero & ".pdf"
             Assert.True(CBool(Llamar(f, "MyPagina_PDF", Pdf)))
             ' Written whole and let go of, so it can be opened or sent at once.
@@ -128,6 +167,14 @@ Public Class DocumentsJobsTests
 
     <Fact>
     Public Sub ACustomersConsignmentIsFoundWithTheLinesOfItsOrder()
+        ' A new consignment's customer, picked in the customers' list, stays on the screen.
+        Using l As New listaClientes
+            l.chkopcion.Text = "Agregar Resultados a Consignaciones" : l.chkopcion.Checked = True
+            l.Show()
+            Assert.Equal(1, l.BuscarClientes("CLIENTE"))
+            l.btnadd.PerformClick()
+        End Using
+        Assert.Equal("1", Global.Selvitix.My.MyProject.Forms.Consignac.lblidcliente.Text)
         Using cn As New MySqlConnection(Servidor & ";database=" & Base)
             cn.Open()
             Ejecutar(cn, "insert into listaconsignaciones(c_idpedido,c_custum,c_rifcustum,c_id,c_total,c_fechasince,c_idcustum,c_status) values(5,'CLIENTE PRUEBA','V12345678',1,32,curdate(),1,0);" &
