@@ -389,7 +389,10 @@ b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_gastos 
             Exit Sub
         End If
         ' This relies on slrow having been set by the Click events that fire before DoubleClick.
-        Laccion1()
+        ' Laccion1 disposes the form: it runs once the grid has finished its double click (Mono's
+        ' grid reads its own handle after the handler and threw on the disposed form, leaving the
+        ' caller's screen disabled).
+        BeginInvoke(New MethodInvoker(AddressOf Laccion1))
     End Sub
 
     Private Sub db1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles db1.KeyPress
