@@ -201,6 +201,29 @@ Public Class PurchasesTests
     End Sub
 
     <Fact>
+    Public Sub AMunicipalWithholdingPeriodIsOpenedAfterTheLastOneWithItsOwnEnd()
+        CrearBase()
+        Consultar("update preten set imcplestadodia=0, imcplfecha1='2026-11-01', imcplfecha2='2026-11-30', isrlestadodia=1, isrlfecha1='2026-11-01', isrlfecha2='2026-11-15'")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "14/12/2026"
+        Dim t As Timer = Contestador()
+        Dim f As New RetMcpalEmite
+        Try
+            ' The screen shows the municipal period, not the ISLR one; "Nuevo Periodo" and "Aplicar Periodo".
+            f.Show()
+            Assert.Equal("30/11/2026", f.lblhasta.Text)
+            f.btninicia.PerformClick()
+            f.TlAplicar.PerformClick()
+            Assert.Equal("Iniciado", f.lblestado.Text)
+            Assert.Equal("01/12/2026 31/12/2026", f.lbldesde.Text & " " & f.lblhasta.Text)
+            Assert.Equal(New Date(2026, 12, 31), CDate(Consultar("select imcplfecha2 from preten")))
+            Assert.Equal(New Date(2026, 11, 15), CDate(Consultar("select isrlfecha2 from preten")))
+        Finally
+            t.Stop() : t.Dispose()
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AProductCodeTypedInThePurchaseOrderSearchBoxFillsTheLine()
         CrearBase()
         Using f As New OrdenC
