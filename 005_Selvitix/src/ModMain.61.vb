@@ -6,7 +6,7 @@ Partial Module ModMain
     ''' Runs one statement on the shared connection with its values as parameters @p0, @p1, … in
     ''' the order given. Returns False when the connection or the statement fails.
     ''' </summary>
-    Private Function EjecutarConParametros(ByVal Nsentencia As String, ByVal ParamArray Valores() As Object) As Boolean
+    Friend Function EjecutarConParametros(ByVal Nsentencia As String, ByVal ParamArray Valores() As Object) As Boolean
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         Try
             Dim Comando As New MySqlCommand(Nsentencia, CoN)
@@ -27,7 +27,7 @@ Partial Module ModMain
     ''' Reads the rows of one query with its values as parameters @p0, @p1, …; an empty table when
     ''' the connection or the query fails.
     ''' </summary>
-    Private Function LeerConParametros(ByVal Nsentencia As String, ByVal ParamArray Valores() As Object) As DataTable
+    Friend Function LeerConParametros(ByVal Nsentencia As String, ByVal ParamArray Valores() As Object) As DataTable
         Dim Tabla As New DataTable
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return Tabla
         Try

@@ -37,7 +37,7 @@ Partial Public Class RetMcpalEmite
             MsgBox("¡No puede crear un Periodo mayor a un mes!", 48, "Error de Fechas") : Exit Sub
         End If
         If MsgBox("Confirme el Periodo de Impuestos (" & datePeriodoDesde.Text & " - " & datePeriodoHasta.Text & ")", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Periodo de Impuestos") = 7 Then Exit Sub
-        If CrearVarios("UPDATE preten SET imcplestadodia=1, imcplfecha1='" & FechaFormatedYMD(dias) & "', imcplfecha2='" & FechaFormatedYMD(dias1) & "'", 0) = True Then
+        If EjecutarConParametros("UPDATE preten SET imcplestadodia=1, imcplfecha1=@p0, imcplfecha2=@p1", FechaFormatedYMD(dias), FechaFormatedYMD(dias1)) = True Then
             CargarConfiGLocal()
             Periolocal()
             TlAplicar.Enabled = False
@@ -47,7 +47,7 @@ Partial Public Class RetMcpalEmite
             If TlAplicar.Text = "Modificar Periodo" Then
                 TlAplicar.Text = "Aplicar Periodo"
                 If datePeriodoDesde.Tag & "" <> "" Then
-                    CrearVarios("UPDATE retmcpal SET pendice='" & Replace(Replace(lbldesde.Text & lblhasta.Text, "/", ""), "-", "") & "' where pendice='" & Replace(datePeriodoDesde.Tag & datePeriodoHasta.Tag, "-", "") & "'", 1)
+                    EjecutarConParametros("UPDATE retmcpal SET pendice=@p0 where pendice=@p1", Replace(Replace(lbldesde.Text & lblhasta.Text, "/", ""), "-", ""), Replace(datePeriodoDesde.Tag & datePeriodoHasta.Tag, "-", ""))
                     datePeriodoDesde.Tag = "" : datePeriodoHasta.Tag = ""
                 End If
             End If

@@ -321,7 +321,7 @@ Partial Public Class RetencionesIVA
         Quien_es = "usuario"
         Seguro(88, "Forzar cierre de Periodo de IVA")
         If HrespA = False Then Exit Sub
-        If CrearVarios("UPDATE preten SET destadodia=1, fecha1='" & FechaFormatedYMD(datedesde1.Text) & "',fecha2='" & FechaFormatedYMD(datedesde2.Text) & "'", 0) Then
+        If EjecutarConParametros("UPDATE preten SET destadodia=1, fecha1=@p0, fecha2=@p1", FechaFormatedYMD(datedesde1.Text), FechaFormatedYMD(datedesde2.Text)) Then
             CargarConfiGLocal() : Periolocal()
             OpenRelaciones(ClavePeriodo())
             MsgBox("¡Periodo Modificado satisfactoriamente!", 64, "Periodo Corregido")
