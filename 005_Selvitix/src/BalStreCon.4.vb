@@ -207,4 +207,50 @@ Partial Public Class BalStreCon
         tlupateplu.PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Imprime la plantilla del teclado de la balanza: 14 columnas por 8 filas (112 teclas) o por 16
+    ''' (224, NtipoPlant), con el código y la descripción de cada acceso directo en su tecla, en orden.
+    ''' </summary>
+    Private Sub ImprimirPlantilla(Ntipo As Boolean)
+        If Dbhotkey.RowCount = 0 Then
+            MsgBox("¡No existen Accesos directos para imprimir!", MsgBoxStyle.Exclamation, "Imprimir Plantilla")
+            Exit Sub
+        End If
+        NtipoPlant = Ntipo
+        Dim printDialog1 As New PrintDialog()
+        Dim printDocument1 As New System.Drawing.Printing.PrintDocument()
+        printDialog1.UseEXDialog = True
+        printDialog1.Document = printDocument1
+        printDocument1.DefaultPageSettings.Landscape = True
+        If printDialog1.ShowDialog() = DialogResult.OK Then
+            AddHandler printDocument1.PrintPage, AddressOf PrintPlantilla
+            printDocument1.PrintController = New System.Drawing.Printing.StandardPrintController
+            printDocument1.Print()
+        End If
+    End Sub
+
+    Private Sub PrintPlantilla(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
+        Dim Filas As Integer = If(NtipoPlant, 16, 8)
+        Dim Ancho As Single = ev.MarginBounds.Width / 14
+        Dim Alto As Single = ev.MarginBounds.Height / Filas
+        Dim Letra As New Font("Arial", 6, FontStyle.Regular)
+        Dim Centro As New StringFormat(StringFormatFlags.NoClip)
+        Centro.Alignment = StringAlignment.Center
+        Centro.LineAlignment = StringAlignment.Center
+        For Tecla As Integer = 0 To 14 * Filas - 1
+            Dim Celda As New RectangleF(ev.MarginBounds.Left + (Tecla Mod 14) * Ancho, ev.MarginBounds.Top + (Tecla \ 14) * Alto, Ancho, Alto)
+            ev.Graphics.DrawRectangle(Pens.Black, Celda.X, Celda.Y, Celda.Width, Celda.Height)
+            If Tecla < Dbhotkey.RowCount Then ev.Graphics.DrawString(Dbhotkey.Item(0, Tecla).Value & vbCrLf & Dbhotkey.Item(1, Tecla).Value, Letra, Brushes.Black, Celda, Centro)
+        Next
+        ev.HasMorePages = False
+    End Sub
+
+    Private Sub XToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles XToolStripMenuItem.Click
+        ImprimirPlantilla(False)
+    End Sub
+
+    Private Sub X16224ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles X16224ToolStripMenuItem.Click
+        ImprimirPlantilla(True)
+    End Sub
+
 End Class

@@ -498,4 +498,18 @@ Partial Public Class Egresosmultip
         Me.Close()
         Me.Dispose()
     End Sub
+
+    ''' <summary>
+    ''' Aplicar Pago: los orígenes del listado deben cubrir el monto final (como pide SuperAccOne);
+    ''' el pago queda aceptado (HrespA) y la ventana se cierra con su listado para quien la abrió.
+    ''' </summary>
+    Private Sub BtnOK_Click(sender As Object, e As EventArgs) Handles BtnOK.Click
+        SumaPagos()
+        If db1.RowCount = 0 Or CDbl(lblpagado.Text) < CDbl(lblfinal.Text) Then
+            MsgBox("¡El monto pagado no cubre el total!", MsgBoxStyle.Exclamation, "Aplicar Pago")
+            Exit Sub
+        End If
+        HrespA = True
+        Me.Close()
+    End Sub
 End Class

@@ -8,4 +8,20 @@ Partial Public Class PagoCtrl
         ' shown again.
         Me.Dispose()
     End Sub
+
+    ''' <summary>
+    ''' Aplicar Pago: los medios deben cubrir el monto final; cobra por el terminal las tarjetas y el
+    ''' pago móvil, anota los montos en el protocolo de pagos del mes (Data\<año>\) y cierra aceptado.
+    ''' </summary>
+    Private Sub BtnOK_Click(sender As Object, e As EventArgs) Handles BtnOK.Click
+        SumaPagos()
+        If CDbl(lblpagado.Text) < CDbl(lblfinal.Text) Or CDbl(lblpagado.Text) = 0 Then
+            MsgBox("¡El monto pagado no cubre el total!", MsgBoxStyle.Exclamation, "Aplicar Pago")
+            Exit Sub
+        End If
+        If CobrarConTarjetas(lbllocalid.Text) = False Then Exit Sub
+        MakePagoProtocolsNew(Val(lblentraosale.Text), "Pagos" & Mid(Main.LblFecaja.Text, 4, 2) & ".dat", LBLTIPO.Text)
+        HrespA = True
+        Me.Close()
+    End Sub
 End Class
