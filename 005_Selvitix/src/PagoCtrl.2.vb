@@ -10,8 +10,8 @@ Partial Public Class PagoCtrl
     End Sub
 
     ''' <summary>
-    ''' Aplicar Pago: los medios deben cubrir el monto final; cobra por el terminal las tarjetas y el
-    ''' pago móvil, anota los montos en el protocolo de pagos del mes (Data\<año>\) y cierra aceptado.
+    ''' Aplicar Pago: los medios deben cubrir el monto final; el pago queda aceptado (HrespA) y la
+    ''' ventana se cierra.
     ''' </summary>
     Private Sub BtnOK_Click(sender As Object, e As EventArgs) Handles BtnOK.Click
         SumaPagos()
@@ -19,8 +19,6 @@ Partial Public Class PagoCtrl
             MsgBox("¡El monto pagado no cubre el total!", MsgBoxStyle.Exclamation, "Aplicar Pago")
             Exit Sub
         End If
-        If CobrarConTarjetas(lbllocalid.Text) = False Then Exit Sub
-        MakePagoProtocolsNew(Val(lblentraosale.Text), "Pagos" & Mid(Main.LblFecaja.Text, 4, 2) & ".dat", LBLTIPO.Text)
         HrespA = True
         Me.Close()
     End Sub
