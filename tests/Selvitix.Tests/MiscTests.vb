@@ -86,7 +86,7 @@ Public Class MiscTests
     End Sub
 
     <Fact>
-    Public Sub AnEmailWithAnAttachmentReachesTheSmtpServerOfTheMailSetup()
+    Public Sub AnEmailWithAnAttachmentReachesTheSmtpServerOfTheMailSetupAndNoneGoesWithoutRecipient()
         Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_misc_" & Guid.NewGuid.ToString("N")) & "/"
         Directory.CreateDirectory(carpeta & "Base/Data")
         ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(carpeta)
@@ -97,11 +97,18 @@ Public Class MiscTests
         Dim puerto As Integer = CType(servidor.LocalEndpoint, IPEndPoint).Port
         Dim correo As New Correo
         ' As the mail setup saves it: sender|server|port|user|password|default recipient|SSL.
-        Assert.True(correo.Save_Correo("ventas@empresa.example|127.0.0.1|" & puerto & "|u|p||False"))
+        Assert.True(correo.Save_Correo("ventas@empresa.example|127.0.0.1|" & puerto & "|u|p|gerencia@empresa.example|False"))
         Dim recibido As New Text.StringBuilder
         Dim atiende As New Thread(Sub() SmtpUnMensaje(servidor, recibido))
         atiende.Start()
-        Assert.True(correo.Enviar_correo("cliente@correo.example", "Factura 5", "Adjunto su factura", carpeta & "factura5.txt"))
+        Using f As New enviarcorreo
+            f.TextBox1.Text = "Factura 5" : f.TextBox2.Text = carpeta & "factura5.txt" : f.TextBox3.Text = "Adjunto su factura"
+            ' Without a recipient the form refuses: nothing reaches the server, not even for the setup's recipient.
+            Responder(Sub() f.btnenviar.PerformClick())
+            Assert.Equal("", recibido.ToString)
+            f.txtrecip.Text = "cliente@correo.example"
+            Responder(Sub() f.btnenviar.PerformClick())
+        End Using
         atiende.Join(5000)
         servidor.Stop()
         Dim texto As String = recibido.ToString
