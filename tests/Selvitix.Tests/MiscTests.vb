@@ -303,6 +303,44 @@ Public Class MiscTests
         Assert.EndsWith("|3|3|1|2|Faltante|", linea)
     End Sub
 
+    <Fact>
+    Public Sub AnImportCaseNeedsItsCustomerIsSavedAndListed()
+        Ejecutar("INSERT INTO clientes(cnombre,crif) VALUES('MARIA PEREZ','V12345678')")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
+        Using f As New ExpedientImportation
+            Responder(Sub() f.Show())
+            ' On the case's page, as the user fills it in.
+            f.tbAll.SelectedTab = f.TabPage7
+            f.TlNewExp.PerformClick()
+            f.TxtExpediente.Text = "EXP-001" : f.TxtValorador.Text = "PEDRO GOMEZ"
+            Responder(Sub() f.TlSalvar.PerformClick())
+            Assert.Equal(0L, CLng(Ejecutar("select count(*) from expedienteimport")))
+            Assert.True(f.FindCliente("1", 0))
+            Responder(Sub() f.TlSalvar.PerformClick())
+            Assert.Equal(1, CInt(Ejecutar("select lidcustomer from expedienteimport where lexpediente='EXP-001' and lvaluador='PEDRO GOMEZ'")))
+            Assert.Equal("MARIA PEREZ", f.DbHisExp.Item(2, 0).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ThePublicityShowsTheFoldersImagesAndKeepsAValidTime()
+        Dim carpeta As String = NuevaCarpeta()
+        Using imagen As New System.Drawing.Bitmap(4, 4)
+            imagen.Save(carpeta & "Pub/oferta.png", System.Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Using f As New Publicidad
+            f.Show()
+            Assert.StartsWith("1 imágenes en ", f.LblInfo.Text)
+            f.TxtTiempo.Text = "0"
+            Responder(Sub() f.BtnGuardar.PerformClick())
+            Assert.False(File.Exists(carpeta & "PubX1.DAT"))
+            f.TxtTiempo.Text = "3"
+            f.BtnGuardar.PerformClick()
+        End Using
+        ' The file the price checker reads too: line 3 the time, line 4 the folder.
+        Assert.Equal({"Publicidad", "1", "3", carpeta & "Pub\"}, File.ReadAllLines(carpeta & "PubX1.DAT"))
+    End Sub
+
     ' Order 7, invoice 101 of 14/12/2026, as a sale stores it: two lines of product 300 and a returned one.
     Private Shared Sub Venta()
         Ejecutar("INSERT INTO ventas(fpedid,fnumero,fdate,ftipo,fclienten,ftotal,fameri,fcondicion) VALUES(7,'101','2026-12-14','FCT','MARIA PEREZ',6,1,'CONTADO')")
