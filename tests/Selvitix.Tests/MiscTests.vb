@@ -86,7 +86,7 @@ Public Class MiscTests
     End Sub
 
     <Fact>
-    Public Sub AnEmailWithAnAttachmentReachesTheSmtpServerOfTheMailSetup()
+    Public Sub AnEmailWithAnAttachmentReachesTheSmtpServerOfTheMailSetupAndNoneGoesWithoutRecipient()
         Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_misc_" & Guid.NewGuid.ToString("N")) & "/"
         Directory.CreateDirectory(carpeta & "Base/Data")
         ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(carpeta)
@@ -97,11 +97,18 @@ Public Class MiscTests
         Dim puerto As Integer = CType(servidor.LocalEndpoint, IPEndPoint).Port
         Dim correo As New Correo
         ' As the mail setup saves it: sender|server|port|user|password|default recipient|SSL.
-        Assert.True(correo.Save_Correo("ventas@empresa.example|127.0.0.1|" & puerto & "|u|p||False"))
+        Assert.True(correo.Save_Correo("ventas@empresa.example|127.0.0.1|" & puerto & "|u|p|gerencia@empresa.example|False"))
         Dim recibido As New Text.StringBuilder
         Dim atiende As New Thread(Sub() SmtpUnMensaje(servidor, recibido))
         atiende.Start()
-        Assert.True(correo.Enviar_correo("cliente@correo.example", "Factura 5", "Adjunto su factura", carpeta & "factura5.txt"))
+        Using f As New enviarcorreo
+            f.TextBox1.Text = "Factura 5" : f.TextBox2.Text = carpeta & "factura5.txt" : f.TextBox3.Text = "Adjunto su factura"
+            ' Without a recipient the form refuses: nothing reaches the server, not even for the setup's recipient.
+            Responder(Sub() f.btnenviar.PerformClick())
+            Assert.Equal("", recibido.ToString)
+            f.txtrecip.Text = "cliente@correo.example"
+            Responder(Sub() f.btnenviar.PerformClick())
+        End Using
         atiende.Join(5000)
         servidor.Stop()
         Dim texto As String = recibido.ToString
@@ -294,6 +301,44 @@ Public Class MiscTests
         Dim linea As String = File.ReadAllLines(Directory.GetFiles(carpeta & "Base/Servicios", "contInvres*.dat").Single())(0)
         Assert.StartsWith("300|LECHE UHT|", linea)
         Assert.EndsWith("|3|3|1|2|Faltante|", linea)
+    End Sub
+
+    <Fact>
+    Public Sub AnImportCaseNeedsItsCustomerIsSavedAndListed()
+        Ejecutar("INSERT INTO clientes(cnombre,crif) VALUES('MARIA PEREZ','V12345678')")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
+        Using f As New ExpedientImportation
+            Responder(Sub() f.Show())
+            ' On the case's page, as the user fills it in.
+            f.tbAll.SelectedTab = f.TabPage7
+            f.TlNewExp.PerformClick()
+            f.TxtExpediente.Text = "EXP-001" : f.TxtValorador.Text = "PEDRO GOMEZ"
+            Responder(Sub() f.TlSalvar.PerformClick())
+            Assert.Equal(0L, CLng(Ejecutar("select count(*) from expedienteimport")))
+            Assert.True(f.FindCliente("1", 0))
+            Responder(Sub() f.TlSalvar.PerformClick())
+            Assert.Equal(1, CInt(Ejecutar("select lidcustomer from expedienteimport where lexpediente='EXP-001' and lvaluador='PEDRO GOMEZ'")))
+            Assert.Equal("MARIA PEREZ", f.DbHisExp.Item(2, 0).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ThePublicityShowsTheFoldersImagesAndKeepsAValidTime()
+        Dim carpeta As String = NuevaCarpeta()
+        Using imagen As New System.Drawing.Bitmap(4, 4)
+            imagen.Save(carpeta & "Pub/oferta.png", System.Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Using f As New Publicidad
+            f.Show()
+            Assert.StartsWith("1 imágenes en ", f.LblInfo.Text)
+            f.TxtTiempo.Text = "0"
+            Responder(Sub() f.BtnGuardar.PerformClick())
+            Assert.False(File.Exists(carpeta & "PubX1.DAT"))
+            f.TxtTiempo.Text = "3"
+            f.BtnGuardar.PerformClick()
+        End Using
+        ' The file the price checker reads too: line 3 the time, line 4 the folder.
+        Assert.Equal({"Publicidad", "1", "3", carpeta & "Pub\"}, File.ReadAllLines(carpeta & "PubX1.DAT"))
     End Sub
 
     ' Order 7, invoice 101 of 14/12/2026, as a sale stores it: two lines of product 300 and a returned one.
