@@ -208,7 +208,7 @@ Partial Public Class ReportsAll
                     Dim Proex As Double = 0
                     ' The total is pexiste plus the ten deposits, and each deposit is formatted
                     ' before it is parsed back to a number.
-                    Proex = Reemplazardecimales(MyData.Rows(i)("pexiste").ToString) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito1").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito2").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) +
+                    Proex = CDbl(Reemplazardecimales(MyData.Rows(i)("pexiste").ToString)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito1").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito2").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) +
                 Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito3").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito4").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) +
                 Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito5").ToString, 5, 0)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito6").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) +
                 Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito7").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito8").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) +
