@@ -104,11 +104,12 @@ Partial Public Class ventas
     End Sub
 
     ''' <summary>
-    ''' Skipped when UsuarioWin is set. Resumes the first unpaid (jstatus=1) type-0 order left open
-    ''' on this station, as AutoPagoPedido does.
+    ''' Skipped when UsuarioWin is set, and when the caption names a consignment or a layaway that
+    ''' its caller opened. Resumes the first unpaid (jstatus=1) type-0 order left open on this
+    ''' station, as AutoPagoPedido does.
     ''' </summary>
     Public Sub ComprobarEnuso()
-        If UsuarioWin <> "" Then Exit Sub
+        If UsuarioWin <> "" Or Text <> "Ventas" Then Exit Sub
         If Val(lblpedido.Text) > 0 Then Exit Sub
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Sub
         MyData = New DataTable

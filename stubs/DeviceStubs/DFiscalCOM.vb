@@ -4,7 +4,7 @@
 Namespace DFiscalCOM
 
     Public Class DFiscalCOMClass
-        Private ReadOnly Mem As New MemoriaFiscal
+        Private ReadOnly Mem As New MemoriaFiscal("DFiscal")
 
         Public Class stAbrirCF : Public uiNumeroDocumento As UInteger : End Class
         Public Class stEstado : Public iEstado As Integer : End Class

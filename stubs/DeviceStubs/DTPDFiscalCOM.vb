@@ -20,7 +20,7 @@ Namespace DTPDFiscalCOM
     End Enum
 
     Public Class DTPDFiscalCOMClass
-        Private ReadOnly Mem As New MemoriaFiscal
+        Private ReadOnly Mem As New MemoriaFiscal("DTPDFiscal")
 
         Public Class stAbrirCF : Public iNumeroDocumento As Integer : End Class
         Public Class stEstado : Public iEstado As Integer : End Class

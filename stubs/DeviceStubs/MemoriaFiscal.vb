@@ -1,7 +1,8 @@
 ' Stand-in: the memory of a fiscal printer, shared by the stand-ins of the device drivers
 ' (TfhkaNet.IF.VE, DFiscalCOM, DTPDFiscalCOM), which can't be had. It keeps the open document's
 ' items and totals, the counters that advance with each document, and the day's totals that a Z
-' report closes.
+' report closes. The counters and the day's totals stay across runs, as in a printer's memory, in
+' the file MemoriaFiscal_<driver>.txt beside the program.
 Friend Class MemoriaFiscal
     Public Const Serial As String = "STB0000001"
     Public Const Rif As String = "J-00000000-0"
@@ -16,6 +17,19 @@ Friend Class MemoriaFiscal
     Public Subtotal, Pagado As Double
     Public Pagos As Integer
     Public UltimoItem As Double
+    Private ReadOnly Archivo As String
+
+    Public Sub New(ByVal driver As String)
+        Archivo = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MemoriaFiscal_" & driver & ".txt")
+        If Not IO.File.Exists(Archivo) Then Return
+        Dim v() As String = IO.File.ReadAllText(Archivo).Split(";"c)
+        UltimaFactura = Val(v(0)) : UltimaNotaCredito = Val(v(1)) : UltimaNotaDebito = Val(v(2)) : NumeroZ = Val(v(3))
+        FacturasDia = Val(v(4)) : NotasCreditoDia = Val(v(5)) : VentasDia = Val(v(6)) : DevolucionesDia = Val(v(7))
+    End Sub
+
+    Private Sub Guardar()
+        IO.File.WriteAllText(Archivo, String.Join(";", UltimaFactura, UltimaNotaCredito, UltimaNotaDebito, NumeroZ, FacturasDia, NotasCreditoDia, Str(VentasDia), Str(DevolucionesDia)))
+    End Sub
 
     ''' <summary>A port answers when it names a port number of 1 or more ("COM3" or "3").</summary>
     Public Function Abrir(ByVal nombre As String) As Boolean
@@ -61,6 +75,7 @@ Friend Class MemoriaFiscal
             UltimaNotaCredito += 1 : NotasCreditoDia += 1 : DevolucionesDia += Subtotal : numero = UltimaNotaCredito
         End If
         Iniciar("")
+        If numero > 0 Then Guardar()
         Return numero
     End Function
 
@@ -72,6 +87,7 @@ Friend Class MemoriaFiscal
         If Documento <> "" Then Return False
         NumeroZ += 1
         FacturasDia = 0 : NotasCreditoDia = 0 : VentasDia = 0 : DevolucionesDia = 0
+        Guardar()
         Return True
     End Function
 

@@ -3,7 +3,7 @@
 Namespace TfhkaNet.IF.VE
 
     Public Class Tfhka
-        Private ReadOnly Mem As New MemoriaFiscal
+        Private ReadOnly Mem As New MemoriaFiscal("Tfhka")
 
         Public Function OpenFpCtrl(ByVal puerto As String) As Boolean
             Return Mem.Abrir(puerto)

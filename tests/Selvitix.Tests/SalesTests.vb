@@ -158,4 +158,32 @@ Public Class SalesTests
             Assert.Equal(2L, Ejecutar("select count(*) from pedidos"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AConsignmentLeavesTheSaleParkedOnTheStationForTheNextSale()
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pventa1,piva,pden) VALUES('100','CABLE UTP CAT6',10,5.5,1,0)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Dim pedido As Integer
+        Using f As New ventas
+            f.Show()
+            f.txtsearch.Text = "100"
+            Assert.True(f.BuscaPorProductos("100"))
+            f.ProMaked()
+            pedido = Val(f.lblpedido.Text)
+        End Using
+        ' Ventas › Consignaciones sets the caption and the customer before it shows the sales screen.
+        Using f As New ventas
+            f.Text = "Nuevo pedido de Consignación"
+            f.lblidcl.Text = 5
+            f.Show()
+            Assert.Equal(0, Val(f.lblpedido.Text))
+            Assert.Equal("5", f.lblidcl.Text)
+            Assert.Equal(0, f.db1.Rows.Count)
+        End Using
+        Using f As New ventas
+            f.Show()
+            Assert.Equal(pedido, Val(f.lblpedido.Text))
+            Assert.Equal(1, f.db1.Rows.Count)
+        End Using
+    End Sub
 End Class
