@@ -241,12 +241,13 @@ Partial Class PagoNew
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArchivoToolStripMenuItem, Me.FacturarToolStripMenuItem, Me.FacturadoManualmenteToolStripMenuItem, Me.mnuntesi, Me.ToolStripSeparator2, Me.GuardarPedidoToolStripMenuItem, Me.SeleccionarClienteToolStripMenuItem, Me.IncluirGuiaDeDespachoToolStripMenuItem, Me.VistaPreviaDeFacturaToolStripMenuItem, Me.tladjuntar, Me.ToolStripSeparator1, Me.RegresarAVentasToolStripMenuItem, Me.OpcionesDeBusquedaDeClienteToolStripMenuItem, Me.PorRIFToolStripMenuItem, Me.PorMembresíaToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArchivoToolStripMenuItem, Me.OpcionesDeBusquedaDeClienteToolStripMenuItem})
         Me.MenuStrip1.Dock = System.Windows.Forms.DockStyle.Top
         Me.MenuStrip1.Name = "MenuStrip1"
         '
         'ArchivoToolStripMenuItem
         '
+        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FacturarToolStripMenuItem, Me.FacturadoManualmenteToolStripMenuItem, Me.mnuntesi, Me.ToolStripSeparator2, Me.GuardarPedidoToolStripMenuItem, Me.SeleccionarClienteToolStripMenuItem, Me.IncluirGuiaDeDespachoToolStripMenuItem, Me.VistaPreviaDeFacturaToolStripMenuItem, Me.tladjuntar, Me.ToolStripSeparator1, Me.RegresarAVentasToolStripMenuItem})
         Me.ArchivoToolStripMenuItem.Name = "ArchivoToolStripMenuItem"
         Me.ArchivoToolStripMenuItem.Text = "Archivo"
         '
@@ -362,7 +363,7 @@ Partial Class PagoNew
         '
         Me.Panel1.Controls.Add(Me.lbladjuntar)
         Me.Panel1.AutoScroll = True
-        Me.Panel1.Location = New System.Drawing.Point(8, 196)
+        Me.Panel1.Location = New System.Drawing.Point(8, 942)
         Me.Panel1.Size = New System.Drawing.Size(656, 60)
         Me.Panel1.Name = "Panel1"
         '
@@ -384,7 +385,7 @@ Partial Class PagoNew
         Me.TableLayoutPanel1.Controls.Add(Me.DbPagos, 0, 0)
         Me.TableLayoutPanel1.SetColumnSpan(Me.DbPagos, 4)
         Me.TableLayoutPanel1.AutoScroll = True
-        Me.TableLayoutPanel1.Location = New System.Drawing.Point(8, 262)
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(8, 404)
         Me.TableLayoutPanel1.Size = New System.Drawing.Size(716, 220)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         '
@@ -401,7 +402,7 @@ Partial Class PagoNew
         Me.Panel3.Controls.Add(Me.BtnDescuento)
         Me.Panel3.Controls.Add(Me.pidcto)
         Me.Panel3.AutoScroll = True
-        Me.Panel3.Location = New System.Drawing.Point(8, 488)
+        Me.Panel3.Location = New System.Drawing.Point(8, 1008)
         Me.Panel3.Size = New System.Drawing.Size(656, 60)
         Me.Panel3.Name = "Panel3"
         '
@@ -423,7 +424,7 @@ Partial Class PagoNew
         Me.Panel4.Controls.Add(Me.pirecargo)
         Me.Panel4.Controls.Add(Me.Button3)
         Me.Panel4.AutoScroll = True
-        Me.Panel4.Location = New System.Drawing.Point(8, 554)
+        Me.Panel4.Location = New System.Drawing.Point(8, 1074)
         Me.Panel4.Size = New System.Drawing.Size(656, 60)
         Me.Panel4.Name = "Panel4"
         '
@@ -449,7 +450,7 @@ Partial Class PagoNew
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel2.RowCount = 0
         Me.TableLayoutPanel2.AutoScroll = True
-        Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 620)
+        Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 1140)
         Me.TableLayoutPanel2.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
         '
@@ -462,7 +463,7 @@ Partial Class PagoNew
         Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel3.RowCount = 0
         Me.TableLayoutPanel3.AutoScroll = True
-        Me.TableLayoutPanel3.Location = New System.Drawing.Point(8, 686)
+        Me.TableLayoutPanel3.Location = New System.Drawing.Point(8, 1206)
         Me.TableLayoutPanel3.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
         '
@@ -475,11 +476,11 @@ Partial Class PagoNew
         Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel5.RowCount = 1
         Me.TableLayoutPanel5.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel5.Controls.Add(Me.LblfinalEDIV, 0, 0)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label7, 0, 0)
         Me.TableLayoutPanel5.Controls.Add(Me.LblfinalE, 1, 0)
-        Me.TableLayoutPanel5.Controls.Add(Me.Label7, 2, 0)
+        Me.TableLayoutPanel5.Controls.Add(Me.LblfinalEDIV, 2, 0)
         Me.TableLayoutPanel5.AutoScroll = True
-        Me.TableLayoutPanel5.Location = New System.Drawing.Point(8, 752)
+        Me.TableLayoutPanel5.Location = New System.Drawing.Point(8, 772)
         Me.TableLayoutPanel5.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
         '
@@ -497,6 +498,7 @@ Partial Class PagoNew
         '
         Me.Label7.Size = New System.Drawing.Size(150, 20)
         Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Total"
         '
         'Tbltop
         '
@@ -511,7 +513,7 @@ Partial Class PagoNew
         Me.Tbltop.Controls.Add(Me.Button4, 1, 0)
         Me.Tbltop.Controls.Add(Me.Button7, 2, 0)
         Me.Tbltop.AutoScroll = True
-        Me.Tbltop.Location = New System.Drawing.Point(8, 818)
+        Me.Tbltop.Location = New System.Drawing.Point(8, 630)
         Me.Tbltop.Size = New System.Drawing.Size(656, 60)
         Me.Tbltop.Name = "Tbltop"
         '
@@ -542,16 +544,16 @@ Partial Class PagoNew
         Me.TableLayoutPanel8.RowCount = 2
         Me.TableLayoutPanel8.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel8.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel8.Controls.Add(Me.Label21, 0, 0)
-        Me.TableLayoutPanel8.Controls.Add(Me.LblPagadoEDIV, 1, 0)
-        Me.TableLayoutPanel8.Controls.Add(Me.Button6, 2, 0)
-        Me.TableLayoutPanel8.Controls.Add(Me.LblFaltaE, 3, 0)
-        Me.TableLayoutPanel8.Controls.Add(Me.Label4, 0, 1)
-        Me.TableLayoutPanel8.Controls.Add(Me.LblFaltaEDIV, 1, 1)
-        Me.TableLayoutPanel8.Controls.Add(Me.LblPagadoE, 2, 1)
+        Me.TableLayoutPanel8.Controls.Add(Me.Label4, 0, 0)
+        Me.TableLayoutPanel8.Controls.Add(Me.LblFaltaE, 1, 0)
+        Me.TableLayoutPanel8.Controls.Add(Me.LblFaltaEDIV, 2, 0)
+        Me.TableLayoutPanel8.Controls.Add(Me.Button6, 3, 0)
+        Me.TableLayoutPanel8.Controls.Add(Me.Label21, 0, 1)
+        Me.TableLayoutPanel8.Controls.Add(Me.LblPagadoE, 1, 1)
+        Me.TableLayoutPanel8.Controls.Add(Me.LblPagadoEDIV, 2, 1)
         Me.TableLayoutPanel8.Controls.Add(Me.Label20, 3, 1)
         Me.TableLayoutPanel8.AutoScroll = True
-        Me.TableLayoutPanel8.Location = New System.Drawing.Point(8, 884)
+        Me.TableLayoutPanel8.Location = New System.Drawing.Point(8, 696)
         Me.TableLayoutPanel8.Size = New System.Drawing.Size(656, 70)
         Me.TableLayoutPanel8.Name = "TableLayoutPanel8"
         '
@@ -559,6 +561,7 @@ Partial Class PagoNew
         '
         Me.Label21.Size = New System.Drawing.Size(150, 20)
         Me.Label21.Name = "Label21"
+        Me.Label21.Text = "Pagado"
         '
         'LblPagadoEDIV
         '
@@ -623,7 +626,7 @@ Partial Class PagoNew
         Me.TableLayoutPanel6.Controls.Add(Me.lblmensaje, 0, 3)
         Me.TableLayoutPanel6.Controls.Add(Me.lblidcl, 1, 3)
         Me.TableLayoutPanel6.AutoScroll = True
-        Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 960)
+        Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 196)
         Me.TableLayoutPanel6.Size = New System.Drawing.Size(656, 126)
         Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
         '
@@ -737,7 +740,7 @@ Partial Class PagoNew
         Me.Panel2.Controls.Add(Me.lbliva)
         Me.Panel2.Controls.Add(Me.lblprd)
         Me.Panel2.AutoScroll = True
-        Me.Panel2.Location = New System.Drawing.Point(8, 1092)
+        Me.Panel2.Location = New System.Drawing.Point(8, 1272)
         Me.Panel2.Size = New System.Drawing.Size(656, 238)
         Me.Panel2.Name = "Panel2"
         '
@@ -935,7 +938,7 @@ Partial Class PagoNew
         Me.Panel6.Controls.Add(Me.pipropinas)
         Me.Panel6.Controls.Add(Me.Button2)
         Me.Panel6.AutoScroll = True
-        Me.Panel6.Location = New System.Drawing.Point(8, 1336)
+        Me.Panel6.Location = New System.Drawing.Point(8, 1516)
         Me.Panel6.Size = New System.Drawing.Size(656, 60)
         Me.Panel6.Name = "Panel6"
         '
@@ -957,7 +960,7 @@ Partial Class PagoNew
         Me.Panel7.Controls.Add(Me.BtnVuelto)
         Me.Panel7.Controls.Add(Me.piVuelto)
         Me.Panel7.AutoScroll = True
-        Me.Panel7.Location = New System.Drawing.Point(8, 1402)
+        Me.Panel7.Location = New System.Drawing.Point(8, 1582)
         Me.Panel7.Size = New System.Drawing.Size(656, 60)
         Me.Panel7.Name = "Panel7"
         '
@@ -998,7 +1001,7 @@ Partial Class PagoNew
         Me.TableLayoutPanel7.Controls.Add(Me.LblSaldoExplica, 2, 2)
         Me.TableLayoutPanel7.Controls.Add(Me.lblSaldoDispo, 3, 2)
         Me.TableLayoutPanel7.AutoScroll = True
-        Me.TableLayoutPanel7.Location = New System.Drawing.Point(8, 1468)
+        Me.TableLayoutPanel7.Location = New System.Drawing.Point(8, 838)
         Me.TableLayoutPanel7.Size = New System.Drawing.Size(656, 98)
         Me.TableLayoutPanel7.Name = "TableLayoutPanel7"
         '
@@ -1077,10 +1080,9 @@ Partial Class PagoNew
         Me.Plock.Controls.Add(Me.LblPropinaEDIV)
         Me.Plock.Controls.Add(Me.lblpgo)
         Me.Plock.Controls.Add(Me.Button8)
-        Me.Plock.Controls.Add(Me.LblNcliente)
         Me.Plock.Controls.Add(Me.BtnAfavorCliente)
         Me.Plock.AutoScroll = True
-        Me.Plock.Location = New System.Drawing.Point(8, 1572)
+        Me.Plock.Location = New System.Drawing.Point(8, 1648)
         Me.Plock.Size = New System.Drawing.Size(656, 98)
         Me.Plock.Name = "Plock"
         '
@@ -1129,7 +1131,6 @@ Partial Class PagoNew
         '
         'LblNcliente
         '
-        Me.LblNcliente.Location = New System.Drawing.Point(488, 34)
         Me.LblNcliente.Size = New System.Drawing.Size(150, 20)
         Me.LblNcliente.Name = "LblNcliente"
         '
@@ -1142,6 +1143,7 @@ Partial Class PagoNew
         '
         'OpcionesDeBusquedaDeClienteToolStripMenuItem
         '
+        Me.OpcionesDeBusquedaDeClienteToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PorRIFToolStripMenuItem, Me.PorMembresíaToolStripMenuItem})
         Me.OpcionesDeBusquedaDeClienteToolStripMenuItem.Name = "OpcionesDeBusquedaDeClienteToolStripMenuItem"
         Me.OpcionesDeBusquedaDeClienteToolStripMenuItem.Text = "Opciones De Busqueda De Cliente"
         '
@@ -1164,7 +1166,7 @@ Partial Class PagoNew
         Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel4.RowCount = 0
         Me.TableLayoutPanel4.AutoScroll = True
-        Me.TableLayoutPanel4.Location = New System.Drawing.Point(8, 1676)
+        Me.TableLayoutPanel4.Location = New System.Drawing.Point(8, 1752)
         Me.TableLayoutPanel4.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel4.Name = "TableLayoutPanel4"
         '
@@ -1178,14 +1180,15 @@ Partial Class PagoNew
         Me.tbltitle.RowCount = 2
         Me.tbltitle.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.tbltitle.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.tbltitle.Controls.Add(Me.Label3, 0, 0)
-        Me.tbltitle.Controls.Add(Me.LblIdMembresia, 1, 0)
-        Me.tbltitle.Controls.Add(Me.LblLineaSaldoaFavor, 2, 0)
-        Me.tbltitle.Controls.Add(Me.TxtRif, 3, 0)
+        Me.tbltitle.Controls.Add(Me.TxtRif, 0, 0)
+        Me.tbltitle.Controls.Add(Me.LblNcliente, 1, 0)
+        Me.tbltitle.Controls.Add(Me.LblIdMembresia, 2, 0)
+        Me.tbltitle.Controls.Add(Me.LblLineaSaldoaFavor, 3, 0)
         Me.tbltitle.Controls.Add(Me.LblNombreTerceros, 0, 1)
         Me.tbltitle.Controls.Add(Me.LblRifTerceros, 1, 1)
+        Me.tbltitle.Controls.Add(Me.Label3, 2, 1)
         Me.tbltitle.AutoScroll = True
-        Me.tbltitle.Location = New System.Drawing.Point(8, 1742)
+        Me.tbltitle.Location = New System.Drawing.Point(8, 328)
         Me.tbltitle.Size = New System.Drawing.Size(656, 70)
         Me.tbltitle.Name = "tbltitle"
         '
@@ -1274,7 +1277,8 @@ Partial Class PagoNew
         'PagoNew
         '
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(732, 680)
+        Me.ClientSize = New System.Drawing.Size(732, 940)
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.lblextradatos)
         Me.Controls.Add(Me.Button1)
