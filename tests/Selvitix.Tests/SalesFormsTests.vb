@@ -92,4 +92,36 @@ Public Class SalesFormsTests
             Assert.Equal("V12", f.lbladd.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ACardSaleThroughTheSiTefBridgeIsApprovedWithAReferenceAndRefusedOverTheCardsBalance()
+        ModMain.DecTot = 2
+        ' The bridge's stand-in at the address the program names, its card holding 100.
+        Dim servidor As New Thread(Sub() Puente.Servir(100D, 5000)) With {.IsBackground = True}
+        servidor.Start() : Thread.Sleep(500)
+        Dim Cobrar = Sub()
+                         Using f As New Tpay_GetDatosCard
+                             f.PrepararEspacios(0, "V12345678", 58, 0, "", "", "", "", "", "77", 5, 0)
+                             f.CompraCards_Sitef("12345678", "Corriente", 58, "", "14/12/2026")
+                         End Using
+                     End Sub
+        Cobrar()
+        ' The record MediosPagosAdd reads: approved, the operation number as reference, the card type.
+        Dim aprobado() As String = Split(New MchSePotocols().ValidarRespuestasPasarellas(5, 1, ModMain.NMerchantParam.ToString(), False), "|")
+        Assert.Equal("1", aprobado(0))
+        Assert.Equal("000001", aprobado(3))
+        Assert.Equal("DEBITO", aprobado(5))
+        ' The second sale is more than the 42 left: denied, after the bridge's message box.
+        Using t As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each v As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                                       If v.Modal Then v.DialogResult = System.Windows.Forms.DialogResult.OK
+                                   Next
+                               End Sub
+            t.Start()
+            Cobrar()
+        End Using
+        Assert.StartsWith("199|", ModMain.NMerchantParam.ToString())
+        Assert.Contains("|rechazado|", ModMain.NMerchantParam.ToString())
+    End Sub
 End Class
