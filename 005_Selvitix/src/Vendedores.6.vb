@@ -291,25 +291,70 @@ Partial Public Class Vendedores
     End Sub
 
     ''' <summary>
-    ''' Prints the list of sellers (Db1): id and name.
+    ''' Prints the list of sellers (Db1): id and name; the toolbar's button on the commissions page prints the commission report (Db2).
     ''' </summary>
     Private Sub ImprimirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirToolStripMenuItem.Click, Tlprint.Click
-        If Db1.Rows.Count = 0 Then Exit Sub
         Dim Listado As New OpcionPrint
+        If sender Is Tlprint And NdonpageEstoy = 2 Then
+            If Db2.Rows.Count = 0 Then Exit Sub
+            Listado.MadeReportPrinted(True, Db2, Db2.RowCount - 1, "Comisiones " & LblNombreVende.Text, LblOpcione.Text, 6, 7, False, {0, 1, 2, 3, 4, 5, 6, 7}, {60, 60, 35, 90, 45, 80, 55, 80}, {0, 60, 60, 35, 90, 45, 80, 55}, {0, 0, 0, 0, 0, 0, 0, 0}, {Ltot3.Text, Ltot2.Text}, {370, 135}, 0, False)
+            Exit Sub
+        End If
+        If Db1.Rows.Count = 0 Then Exit Sub
         Listado.MadeReportPrinted(True, Db1, Db1.RowCount - 1, "Listado de Vendedores", "", 6, 7, False, {0, 1}, {80, 300}, {0, 80}, {0, 0}, {"", ""}, {0, 0}, 0, False)
     End Sub
 
     Private Sub ExportarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarToolStripMenuItem.Click, ToolStripButton2.Click
-        If Db1.Rows.Count = 0 Then Exit Sub
+        Dim Grid As DataGridView = If(sender Is ToolStripButton2 And NdonpageEstoy = 2, Db2, Db1)
+        If Grid.Rows.Count = 0 Then Exit Sub
         Dim Deposf As New SaveFileDialog
-        Deposf.Title = "Exportar Listado de Vendedores"
+        Deposf.Title = If(Grid Is Db2, "Exportar Comisiones", "Exportar Listado de Vendedores")
         Deposf.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         If Deposf.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-        If ExportarReporteS(Db1, "Listado de Vendedores", Deposf.FileName, "", vbTab, False) Then
+        If ExportarReporteS(Grid, If(Grid Is Db2, "Comisiones " & LblNombreVende.Text & " " & LblOpcione.Text, "Listado de Vendedores"), Deposf.FileName, "", vbTab, False) Then
             MsgBox("¡Exportado satisfactoriamente!", 64, "Exportar")
         Else
             MsgBox("¡Imposible exportar información!", 48, "Exportar")
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The page the toolbar's print and export work on: 0 the list of sellers, 1 the seller, 2 the commissions.
+    ''' </summary>
+    Private Sub TabPage1_Enter(sender As Object, e As EventArgs) Handles TabPage1.Enter
+        NdonpageEstoy = 0
+    End Sub
+
+    Private Sub TabPage2_Enter(sender As Object, e As EventArgs) Handles TabPage2.Enter
+        NdonpageEstoy = 1
+    End Sub
+
+    Private Sub TabPage3_Enter(sender As Object, e As EventArgs) Handles TabPage3.Enter
+        NdonpageEstoy = 2
+    End Sub
+
+    Private Sub DbHist_Click(sender As Object, e As EventArgs) Handles DbHist.Click, DbHist.KeyUp
+        If DbHist.Rows.Count = 0 Then Exit Sub
+        Slrow1 = DbHist.CurrentRow.Index
+    End Sub
+
+    ''' <summary>
+    ''' Shows again the commission of the paid row held in Slrow1: its seller, period and percent. It was paid, so it is not offered for payment again.
+    ''' </summary>
+    Private Sub DbHist_DoubleClick(sender As Object, e As EventArgs) Handles DbHist.DoubleClick
+        If DbHist.Rows.Count = 0 Then Exit Sub
+        LblNombreVende.Text = DbHist.Item(2, Slrow1).Value
+        TxtComiCalculo.Text = DbHist.Item(6, Slrow1).Value
+        Cmbmoving.Text = "POR RANGO"
+        Date1.Value = CDate(DbHist.Item(3, Slrow1).Value)
+        Date2.Value = CDate(DbHist.Item(4, Slrow1).Value)
+        TabControl1.SelectedTab = TabPage3
+        BtnConsulta.PerformClick()
+        TlPagar.Enabled = False
+    End Sub
+
+    Private Sub DbHist_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DbHist.KeyPress
+        If e.KeyChar = Chr(13) Then DbHist_DoubleClick(sender, e)
     End Sub
 
 End Class

@@ -120,6 +120,12 @@ Public Class AdminTests
         Responder(DialogResult.Yes, Sub() f.TlPagar.PerformClick())
         Assert.Equal(45.0, CDbl(Consultar("select pcpagado from pagocomisiones where pcidvende=1 and pcrecibo=1")))
         Assert.Equal(1, f.DbHist.RowCount)
+        ' A paid commission reopens from the history with its period and percent, and is not offered for payment again.
+        f.ToolStripButton1.PerformClick()
+        GetType(Vendedores).GetMethod("DbHist_DoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.DbHist, EventArgs.Empty})
+        Assert.Equal(2, f.Db2.RowCount)
+        Assert.Equal(45.0, CDbl(f.Ltot2.Text))
+        Assert.False(f.TlPagar.Enabled)
     End Sub
 
     <Fact>
