@@ -315,7 +315,7 @@ Partial Class Clientes
         '
         'date1
         '
-        Me.date1.Location = New System.Drawing.Point(8, 31)
+        Me.date1.Location = New System.Drawing.Point(8, 81)
         Me.date1.Size = New System.Drawing.Size(150, 20)
         Me.date1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.date1.Name = "date1"
@@ -325,8 +325,8 @@ Partial Class Clientes
         Me.dbg1.AllowUserToAddRows = False
         Me.dbg1.AllowUserToDeleteRows = False
         Me.dbg1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dbg1.Location = New System.Drawing.Point(8, 59)
-        Me.dbg1.Size = New System.Drawing.Size(700, 200)
+        Me.dbg1.Location = New System.Drawing.Point(8, 107)
+        Me.dbg1.Size = New System.Drawing.Size(700, 150)
         Me.dbg1.Name = "dbg1"
         '
         'TableLayoutPanel4
@@ -598,27 +598,22 @@ Partial Class Clientes
         Me.TabPage5.AutoScroll = True
         Me.TabPage5.Size = New System.Drawing.Size(732, 1289)
         Me.TabPage5.Name = "TabPage5"
-        Me.TabPage5.Text = "TabPage5"
+        Me.TabPage5.Text = "Control Integral"
         '
         'TabPage6
         '
         Me.TabPage6.Controls.Add(Me.Label113)
-        Me.TabPage6.Controls.Add(Me.ToolStrip2)
-        Me.TabPage6.Controls.Add(Me.TableLayoutPanel6)
-        Me.TabPage6.Controls.Add(Me.ToolStrip3)
         Me.TabPage6.Controls.Add(Me.TableLayoutPanel10)
-        Me.TabPage6.Controls.Add(Me.ToolStrip4)
         Me.TabPage6.Controls.Add(Me.ToolStrip5)
-        Me.TabPage6.Controls.Add(Me.ToolStrip1)
         Me.TabPage6.Controls.Add(Me.TableLayoutPanel2)
         Me.TabPage6.AutoScroll = True
         Me.TabPage6.Size = New System.Drawing.Size(732, 1289)
         Me.TabPage6.Name = "TabPage6"
-        Me.TabPage6.Text = "TabPage6"
+        Me.TabPage6.Text = "Datos del Cliente"
         '
         'Label113
         '
-        Me.Label113.Location = New System.Drawing.Point(8, 131)
+        Me.Label113.Location = New System.Drawing.Point(8, 565)
         Me.Label113.Size = New System.Drawing.Size(150, 20)
         Me.Label113.Name = "Label113"
         '
@@ -687,7 +682,7 @@ Partial Class Clientes
         Me.TableLayoutPanel6.Controls.Add(Me.lbldespachos, 0, 8)
         Me.TableLayoutPanel6.Controls.Add(Me.linksucur, 1, 8)
         Me.TableLayoutPanel6.AutoScroll = True
-        Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 159)
+        Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 31)
         Me.TableLayoutPanel6.Size = New System.Drawing.Size(716, 444)
         Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
         '
@@ -906,7 +901,7 @@ Partial Class Clientes
         Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel10.RowCount = 21
+        Me.TableLayoutPanel10.RowCount = 19
         Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
@@ -926,90 +921,84 @@ Partial Class Clientes
         Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.Controls.Add(Me.Dbpagohis, 0, 0)
-        Me.TableLayoutPanel10.SetColumnSpan(Me.Dbpagohis, 4)
-        Me.TableLayoutPanel10.Controls.Add(Me.cmbpriceaplica, 1, 1)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label41, 0, 1)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtddn, 3, 1)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label44, 2, 1)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtestado, 1, 2)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label43, 0, 2)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtcity, 3, 2)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label42, 2, 2)
-        Me.TableLayoutPanel10.Controls.Add(Me.Cmbclass, 1, 3)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label45, 0, 3)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtgrupo, 3, 3)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label47, 2, 3)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label49, 0, 4)
-        Me.TableLayoutPanel10.Controls.Add(Me.lbldateinactive, 1, 4)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label52, 2, 4)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblb4, 3, 4)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label57, 0, 5)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblfechaconsigna, 1, 5)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label59, 2, 5)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label9, 3, 5)
-        Me.TableLayoutPanel10.Controls.Add(Me.cmbjuridica, 1, 6)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label1, 0, 6)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label58, 2, 6)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblidcl, 3, 6)
-        Me.TableLayoutPanel10.Controls.Add(Me.cmbidentifica, 0, 7)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtrif, 2, 7)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label60, 1, 7)
-        Me.TableLayoutPanel10.Controls.Add(Me.cmbcontribuye, 3, 7)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblsaldoinf, 0, 8)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label53, 1, 8)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblpagadoinf, 2, 8)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label51, 3, 8)
-        Me.TableLayoutPanel10.Controls.Add(Me.lbldocstotal, 0, 9)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label48, 1, 9)
-        Me.TableLayoutPanel10.Controls.Add(Me.chkvencidas, 2, 9)
-        Me.TableLayoutPanel10.Controls.Add(Me.btnmoredata, 3, 9)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblextradatos, 0, 10)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblafavor, 1, 10)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblafavor2, 2, 10)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label65, 3, 10)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblafavor1, 0, 11)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label63, 1, 11)
-        Me.TableLayoutPanel10.Controls.Add(Me.TxtMenbresia, 3, 11)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label46, 2, 11)
-        Me.TableLayoutPanel10.Controls.Add(Me.LblSecretKey, 0, 12)
-        Me.TableLayoutPanel10.Controls.Add(Me.TxtConsignaciones, 1, 12)
-        Me.TableLayoutPanel10.Controls.Add(Me.LblDeudaTotalApartados, 2, 12)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label1, 0, 0)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtrif, 1, 0)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label3, 2, 0)
+        Me.TableLayoutPanel10.Controls.Add(Me.Txtsearch, 3, 0)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label18, 0, 1)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtnombre, 1, 1)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label58, 2, 1)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblidcl, 3, 1)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label2, 0, 2)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtdir, 1, 2)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label4, 2, 2)
+        Me.TableLayoutPanel10.Controls.Add(Me.txttel, 3, 2)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label5, 0, 3)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtemail, 1, 3)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label6, 2, 3)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtobserva, 3, 3)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label42, 0, 4)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtcity, 1, 4)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label43, 2, 4)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtestado, 3, 4)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label44, 0, 5)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtddn, 1, 5)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label60, 2, 5)
+        Me.TableLayoutPanel10.Controls.Add(Me.cmbjuridica, 3, 5)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label49, 0, 6)
+        Me.TableLayoutPanel10.Controls.Add(Me.cmbidentifica, 1, 6)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label52, 2, 6)
+        Me.TableLayoutPanel10.Controls.Add(Me.cmbcontribuye, 3, 6)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label41, 0, 7)
+        Me.TableLayoutPanel10.Controls.Add(Me.cmbpriceaplica, 1, 7)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label45, 2, 7)
+        Me.TableLayoutPanel10.Controls.Add(Me.Cmbclass, 3, 7)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label7, 0, 8)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtlimite, 1, 8)
+        Me.TableLayoutPanel10.Controls.Add(Me.chkstatus, 2, 8)
+        Me.TableLayoutPanel10.Controls.Add(Me.lbldateinactive, 3, 8)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label47, 0, 9)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtgrupo, 1, 9)
+        Me.TableLayoutPanel10.Controls.Add(Me.btngrupo, 2, 9)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtidgrupo, 3, 9)
+        Me.TableLayoutPanel10.Controls.Add(Me.chkvendei, 0, 10)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtidvende, 1, 10)
+        Me.TableLayoutPanel10.Controls.Add(Me.btnvende, 2, 10)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtvenden, 3, 10)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label46, 0, 11)
+        Me.TableLayoutPanel10.Controls.Add(Me.TxtMenbresia, 1, 11)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label57, 2, 11)
+        Me.TableLayoutPanel10.Controls.Add(Me.TxtConsignaciones, 3, 11)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label59, 0, 12)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblfechaconsigna, 1, 12)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label8, 2, 12)
         Me.TableLayoutPanel10.Controls.Add(Me.LblTotalDeuda, 3, 12)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtnombre, 0, 13)
-        Me.TableLayoutPanel10.Controls.Add(Me.Txtsearch, 2, 13)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label3, 1, 13)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label18, 3, 13)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtdir, 1, 14)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label2, 0, 14)
-        Me.TableLayoutPanel10.Controls.Add(Me.txttel, 3, 14)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label4, 2, 14)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtemail, 1, 15)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label5, 0, 15)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtobserva, 3, 15)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label6, 2, 15)
-        Me.TableLayoutPanel10.Controls.Add(Me.chkvendei, 0, 16)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label8, 1, 16)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtidvende, 2, 16)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtlimite, 0, 17)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label7, 3, 16)
-        Me.TableLayoutPanel10.Controls.Add(Me.chkstatus, 1, 17)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label10, 2, 17)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label14, 3, 17)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label13, 0, 18)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtvenden, 1, 18)
-        Me.TableLayoutPanel10.Controls.Add(Me.btnvende, 2, 18)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblinforma, 3, 18)
-        Me.TableLayoutPanel10.Controls.Add(Me.DbFact, 0, 19)
-        Me.TableLayoutPanel10.SetColumnSpan(Me.DbFact, 4)
-        Me.TableLayoutPanel10.Controls.Add(Me.btngrupo, 0, 20)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label16, 1, 20)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtidgrupo, 2, 20)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label48, 0, 13)
+        Me.TableLayoutPanel10.Controls.Add(Me.lbldocstotal, 1, 13)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label51, 2, 13)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblpagadoinf, 3, 13)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label53, 0, 14)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblsaldoinf, 1, 14)
+        Me.TableLayoutPanel10.Controls.Add(Me.chkvencidas, 2, 14)
+        Me.TableLayoutPanel10.Controls.Add(Me.btnmoredata, 3, 14)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label63, 0, 15)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblafavor1, 1, 15)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label65, 2, 15)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblafavor2, 3, 15)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label9, 0, 16)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblafavor, 1, 16)
+        Me.TableLayoutPanel10.Controls.Add(Me.LblSecretKey, 2, 16)
+        Me.TableLayoutPanel10.Controls.Add(Me.LblDeudaTotalApartados, 3, 16)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label13, 0, 17)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label14, 1, 17)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label16, 2, 17)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblb4, 3, 17)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblextradatos, 0, 18)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblinforma, 1, 18)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label10, 2, 18)
         Me.TableLayoutPanel10.AutoScroll = True
-        Me.TableLayoutPanel10.Location = New System.Drawing.Point(8, 609)
-        Me.TableLayoutPanel10.Size = New System.Drawing.Size(716, 600)
+        Me.TableLayoutPanel10.Location = New System.Drawing.Point(8, 31)
+        Me.TableLayoutPanel10.Size = New System.Drawing.Size(716, 500)
         Me.TableLayoutPanel10.Name = "TableLayoutPanel10"
         '
         'ToolStrip4
@@ -1027,7 +1016,8 @@ Partial Class Clientes
         Me.Dbpagohis.AllowUserToAddRows = False
         Me.Dbpagohis.AllowUserToDeleteRows = False
         Me.Dbpagohis.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.Dbpagohis.Size = New System.Drawing.Size(700, 200)
+        Me.Dbpagohis.Location = New System.Drawing.Point(8, 237)
+        Me.Dbpagohis.Size = New System.Drawing.Size(700, 120)
         Me.Dbpagohis.Name = "Dbpagohis"
         '
         'TlExporthis
@@ -1044,7 +1034,7 @@ Partial Class Clientes
         '
         Me.Label41.Size = New System.Drawing.Size(150, 20)
         Me.Label41.Name = "Label41"
-        Me.Label41.Text = "Priceaplica:"
+        Me.Label41.Text = "Precio que aplica:"
         '
         'ToolStripSeparator11
         '
@@ -1068,7 +1058,7 @@ Partial Class Clientes
         '
         Me.Label44.Size = New System.Drawing.Size(150, 20)
         Me.Label44.Name = "Label44"
-        Me.Label44.Text = "Ddn:"
+        Me.Label44.Text = "Código de área:"
         '
         'txtestado
         '
@@ -1090,7 +1080,7 @@ Partial Class Clientes
         '
         Me.Label42.Size = New System.Drawing.Size(150, 20)
         Me.Label42.Name = "Label42"
-        Me.Label42.Text = "City:"
+        Me.Label42.Text = "Ciudad:"
         '
         'Cmbclass
         '
@@ -1101,7 +1091,7 @@ Partial Class Clientes
         '
         Me.Label45.Size = New System.Drawing.Size(150, 20)
         Me.Label45.Name = "Label45"
-        Me.Label45.Text = "Class:"
+        Me.Label45.Text = "Clase:"
         '
         'txtgrupo
         '
@@ -1112,12 +1102,13 @@ Partial Class Clientes
         '
         Me.Label47.Size = New System.Drawing.Size(150, 20)
         Me.Label47.Name = "Label47"
-        Me.Label47.Text = "Grupo:"
+        Me.Label47.Text = "Grupo o zona:"
         '
         'Label49
         '
         Me.Label49.Size = New System.Drawing.Size(150, 20)
         Me.Label49.Name = "Label49"
+        Me.Label49.Text = "Identificación:"
         '
         'lbldateinactive
         '
@@ -1128,6 +1119,7 @@ Partial Class Clientes
         '
         Me.Label52.Size = New System.Drawing.Size(150, 20)
         Me.Label52.Name = "Label52"
+        Me.Label52.Text = "Contribuyente:"
         '
         'lblb4
         '
@@ -1149,6 +1141,7 @@ Partial Class Clientes
         '
         Me.Label59.Size = New System.Drawing.Size(150, 20)
         Me.Label59.Name = "Label59"
+        Me.Label59.Text = "Última consignación:"
         '
         'Label9
         '
@@ -1164,12 +1157,13 @@ Partial Class Clientes
         '
         Me.Label1.Size = New System.Drawing.Size(150, 20)
         Me.Label1.Name = "Label1"
-        Me.Label1.Text = "Juridica:"
+        Me.Label1.Text = "RIF:"
         '
         'Label58
         '
         Me.Label58.Size = New System.Drawing.Size(150, 20)
         Me.Label58.Name = "Label58"
+        Me.Label58.Text = "ID Cliente:"
         '
         'lblidcl
         '
@@ -1190,7 +1184,7 @@ Partial Class Clientes
         '
         Me.Label60.Size = New System.Drawing.Size(150, 20)
         Me.Label60.Name = "Label60"
-        Me.Label60.Text = "Rif:"
+        Me.Label60.Text = "Persona:"
         '
         'cmbcontribuye
         '
@@ -1240,7 +1234,7 @@ Partial Class Clientes
         '
         Me.btnmoredata.Size = New System.Drawing.Size(150, 26)
         Me.btnmoredata.Name = "btnmoredata"
-        Me.btnmoredata.Text = "Moredata"
+        Me.btnmoredata.Text = "Más datos"
         '
         'lblextradatos
         '
@@ -1445,26 +1439,30 @@ Partial Class Clientes
         '
         Me.Label46.Size = New System.Drawing.Size(150, 20)
         Me.Label46.Name = "Label46"
-        Me.Label46.Text = "Menbresia:"
+        Me.Label46.Text = "Membresía:"
         '
         'BuscarPorToolStripMenuItem
         '
         Me.BuscarPorToolStripMenuItem.Name = "BuscarPorToolStripMenuItem"
+        Me.BuscarPorToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.BuscarPorToolStripMenuItem.Text = "Buscar Por"
         '
         'RifToolStripMenuItem
         '
         Me.RifToolStripMenuItem.Name = "RifToolStripMenuItem"
+        Me.RifToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.RifToolStripMenuItem.Text = "Rif"
         '
         'IDToolStripMenuItem
         '
         Me.IDToolStripMenuItem.Name = "IDToolStripMenuItem"
+        Me.IDToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.IDToolStripMenuItem.Text = "ID"
         '
         'MembresiaToolStripMenuItem
         '
         Me.MembresiaToolStripMenuItem.Name = "MembresiaToolStripMenuItem"
+        Me.MembresiaToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.MembresiaToolStripMenuItem.Text = "Membresia"
         '
         'LblSecretKey
@@ -1568,12 +1566,13 @@ Partial Class Clientes
         '
         Me.Label3.Size = New System.Drawing.Size(150, 20)
         Me.Label3.Name = "Label3"
-        Me.Label3.Text = "Search:"
+        Me.Label3.Text = "Buscar:"
         '
         'Label18
         '
         Me.Label18.Size = New System.Drawing.Size(150, 20)
         Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Nombre:"
         '
         'txtdir
         '
@@ -1584,7 +1583,7 @@ Partial Class Clientes
         '
         Me.Label2.Size = New System.Drawing.Size(150, 20)
         Me.Label2.Name = "Label2"
-        Me.Label2.Text = "Dir:"
+        Me.Label2.Text = "Dirección:"
         '
         'txttel
         '
@@ -1595,7 +1594,7 @@ Partial Class Clientes
         '
         Me.Label4.Size = New System.Drawing.Size(150, 20)
         Me.Label4.Name = "Label4"
-        Me.Label4.Text = "Tel:"
+        Me.Label4.Text = "Teléfono:"
         '
         'txtemail
         '
@@ -1606,7 +1605,7 @@ Partial Class Clientes
         '
         Me.Label5.Size = New System.Drawing.Size(150, 20)
         Me.Label5.Name = "Label5"
-        Me.Label5.Text = "Email:"
+        Me.Label5.Text = "Correo:"
         '
         'txtobserva
         '
@@ -1617,13 +1616,13 @@ Partial Class Clientes
         '
         Me.Label6.Size = New System.Drawing.Size(150, 20)
         Me.Label6.Name = "Label6"
-        Me.Label6.Text = "Observa:"
+        Me.Label6.Text = "Observaciones:"
         '
         'chkvendei
         '
         Me.chkvendei.Size = New System.Drawing.Size(150, 20)
         Me.chkvendei.Name = "chkvendei"
-        Me.chkvendei.Text = "Vendei"
+        Me.chkvendei.Text = "Vendedor fijo"
         '
         'Label8
         '
@@ -1645,13 +1644,13 @@ Partial Class Clientes
         '
         Me.Label7.Size = New System.Drawing.Size(150, 20)
         Me.Label7.Name = "Label7"
-        Me.Label7.Text = "Limite:"
+        Me.Label7.Text = "Límite de crédito:"
         '
         'chkstatus
         '
         Me.chkstatus.Size = New System.Drawing.Size(150, 20)
         Me.chkstatus.Name = "chkstatus"
-        Me.chkstatus.Text = "Status"
+        Me.chkstatus.Text = "Activo"
         '
         'Label10
         '
@@ -1687,7 +1686,7 @@ Partial Class Clientes
         '
         Me.btnvende.Size = New System.Drawing.Size(150, 26)
         Me.btnvende.Name = "btnvende"
-        Me.btnvende.Text = "Vende"
+        Me.btnvende.Text = "Vendedor..."
         '
         'lblinforma
         '
@@ -1699,6 +1698,7 @@ Partial Class Clientes
         Me.DbFact.AllowUserToAddRows = False
         Me.DbFact.AllowUserToDeleteRows = False
         Me.DbFact.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DbFact.Location = New System.Drawing.Point(8, 31)
         Me.DbFact.Size = New System.Drawing.Size(700, 200)
         Me.DbFact.Name = "DbFact"
         '
@@ -1706,7 +1706,7 @@ Partial Class Clientes
         '
         Me.btngrupo.Size = New System.Drawing.Size(150, 26)
         Me.btngrupo.Name = "btngrupo"
-        Me.btngrupo.Text = "Grupo"
+        Me.btngrupo.Text = "Grupo..."
         '
         'Label16
         '
@@ -1760,7 +1760,7 @@ Partial Class Clientes
         Me.TableLayoutPanel2.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel2.Controls.Add(Me.Label15, 0, 0)
         Me.TableLayoutPanel2.AutoScroll = True
-        Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 1215)
+        Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 537)
         Me.TableLayoutPanel2.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
         '
@@ -1789,21 +1789,23 @@ Partial Class Clientes
         '
         'tab2
         '
+        Me.tab2.Controls.Add(Me.TabPage6)
         Me.tab2.Controls.Add(Me.TabPage2)
         Me.tab2.Controls.Add(Me.TabPage3)
         Me.tab2.Controls.Add(Me.TabPage4)
         Me.tab2.Controls.Add(Me.TabPage5)
-        Me.tab2.Controls.Add(Me.TabPage6)
-        Me.tab2.Location = New System.Drawing.Point(8, 265)
+        Me.tab2.Location = New System.Drawing.Point(8, 263)
         Me.tab2.Size = New System.Drawing.Size(740, 600)
         Me.tab2.Name = "tab2"
         '
         'TabPage3
         '
+        Me.TabPage3.Controls.Add(Me.TableLayoutPanel6)
+        Me.TabPage3.Controls.Add(Me.ToolStrip3)
         Me.TabPage3.AutoScroll = True
         Me.TabPage3.Size = New System.Drawing.Size(732, 1289)
         Me.TabPage3.Name = "TabPage3"
-        Me.TabPage3.Text = "TabPage3"
+        Me.TabPage3.Text = "Apartados"
         '
         'TabPage4
         '
@@ -1817,7 +1819,7 @@ Partial Class Clientes
         Me.TabPage4.AutoScroll = True
         Me.TabPage4.Size = New System.Drawing.Size(732, 1289)
         Me.TabPage4.Name = "TabPage4"
-        Me.TabPage4.Text = "TabPage4"
+        Me.TabPage4.Text = "Movimientos"
         '
         'TableLayoutPanel1
         '
@@ -1948,21 +1950,25 @@ Partial Class Clientes
         'MesActualToolStripMenuItem
         '
         Me.MesActualToolStripMenuItem.Name = "MesActualToolStripMenuItem"
+        Me.MesActualToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.MesActualToolStripMenuItem.Text = "Mes Actual"
         '
         'MesAnteriorToolStripMenuItem
         '
         Me.MesAnteriorToolStripMenuItem.Name = "MesAnteriorToolStripMenuItem"
+        Me.MesAnteriorToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.MesAnteriorToolStripMenuItem.Text = "Mes Anterior"
         '
         'SemestreActualToolStripMenuItem
         '
         Me.SemestreActualToolStripMenuItem.Name = "SemestreActualToolStripMenuItem"
+        Me.SemestreActualToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.SemestreActualToolStripMenuItem.Text = "Semestre Actual"
         '
         'AñoActualToolStripMenuItem
         '
         Me.AñoActualToolStripMenuItem.Name = "AñoActualToolStripMenuItem"
+        Me.AñoActualToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.AñoActualToolStripMenuItem.Text = "Año Actual"
         '
         'tlseepayway
@@ -1973,11 +1979,13 @@ Partial Class Clientes
         'HoyToolStripMenuItem
         '
         Me.HoyToolStripMenuItem.Name = "HoyToolStripMenuItem"
+        Me.HoyToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.HoyToolStripMenuItem.Text = "Hoy"
         '
         'EstaSemanaToolStripMenuItem
         '
         Me.EstaSemanaToolStripMenuItem.Name = "EstaSemanaToolStripMenuItem"
+        Me.EstaSemanaToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.EstaSemanaToolStripMenuItem.Text = "Esta Semana"
         '
         'Label21
@@ -1995,16 +2003,19 @@ Partial Class Clientes
         'FuncionesAvanzadasToolStripMenuItem
         '
         Me.FuncionesAvanzadasToolStripMenuItem.Name = "FuncionesAvanzadasToolStripMenuItem"
+        Me.FuncionesAvanzadasToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.FuncionesAvanzadasToolStripMenuItem.Text = "Funciones Avanzadas"
         '
         'AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem
         '
         Me.AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem.Name = "AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem"
+        Me.AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem.Text = "Ajustar Cuentas Por Cobrar Según Moneda Definida"
         '
         'PermitirEditarDeudasManualmenteToolStripMenuItem
         '
         Me.PermitirEditarDeudasManualmenteToolStripMenuItem.Name = "PermitirEditarDeudasManualmenteToolStripMenuItem"
+        Me.PermitirEditarDeudasManualmenteToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.PermitirEditarDeudasManualmenteToolStripMenuItem.Text = "Permitir Editar Deudas Manualmente"
         '
         'TlAjustDeuda
@@ -2045,18 +2056,21 @@ Partial Class Clientes
         '
         'TabPage2
         '
+        Me.TabPage2.Controls.Add(Me.DbFact)
+        Me.TabPage2.Controls.Add(Me.Dbpagohis)
+        Me.TabPage2.Controls.Add(Me.ToolStrip4)
         Me.TabPage2.Controls.Add(Me.Panel9)
         Me.TabPage2.Controls.Add(Me.TableLayoutPanel12)
         Me.TabPage2.Controls.Add(Me.TableLayoutPanel13)
         Me.TabPage2.AutoScroll = True
         Me.TabPage2.Size = New System.Drawing.Size(732, 1289)
         Me.TabPage2.Name = "TabPage2"
-        Me.TabPage2.Text = "TabPage2"
+        Me.TabPage2.Text = "Cuentas por Cobrar"
         '
         'Panel9
         '
         Me.Panel9.AutoScroll = True
-        Me.Panel9.Location = New System.Drawing.Point(8, 6)
+        Me.Panel9.Location = New System.Drawing.Point(8, 363)
         Me.Panel9.Size = New System.Drawing.Size(656, 60)
         Me.Panel9.Name = "Panel9"
         '
@@ -2077,7 +2091,7 @@ Partial Class Clientes
         Me.TableLayoutPanel12.Controls.Add(Me.Label62, 0, 1)
         Me.TableLayoutPanel12.Controls.Add(Me.LblPagadoApartN, 1, 1)
         Me.TableLayoutPanel12.AutoScroll = True
-        Me.TableLayoutPanel12.Location = New System.Drawing.Point(8, 72)
+        Me.TableLayoutPanel12.Location = New System.Drawing.Point(8, 429)
         Me.TableLayoutPanel12.Size = New System.Drawing.Size(656, 70)
         Me.TableLayoutPanel12.Name = "TableLayoutPanel12"
         '
@@ -2136,7 +2150,7 @@ Partial Class Clientes
         Me.TableLayoutPanel13.Controls.Add(Me.lblClonCliente, 2, 2)
         Me.TableLayoutPanel13.Controls.Add(Me.lblTitulDoc, 3, 2)
         Me.TableLayoutPanel13.AutoScroll = True
-        Me.TableLayoutPanel13.Location = New System.Drawing.Point(8, 148)
+        Me.TableLayoutPanel13.Location = New System.Drawing.Point(8, 505)
         Me.TableLayoutPanel13.Size = New System.Drawing.Size(656, 98)
         Me.TableLayoutPanel13.Name = "TableLayoutPanel13"
         '
@@ -2235,6 +2249,7 @@ Partial Class Clientes
         'RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem
         '
         Me.RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem.Name = "RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem"
+        Me.RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
         Me.RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem.Text = "Restaurar Las Cuentas Por Cobrar Al Original De Los Documentos"
         '
         'lblClonCliente
@@ -2266,9 +2281,11 @@ Partial Class Clientes
         'Clientes
         '
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(756, 680)
+        Me.ClientSize = New System.Drawing.Size(756, 890)
         Me.Controls.Add(Me.date1)
         Me.Controls.Add(Me.dbg1)
+        Me.Controls.Add(Me.ToolStrip2)
+        Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.tab2)
