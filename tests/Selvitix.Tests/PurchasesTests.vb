@@ -74,6 +74,16 @@ Public Class PurchasesTests
                 ' 3 at 10 on a 16% rate: 4,80 of tax, 75% of it withheld.
                 Assert.Equal(3.6, CDbl(Consultar("select pitotret from pivva where pindoc='F100' and pirif='J-1' and piempty=" & f.lblcompran.Text)))
                 Assert.Equal(CDbl(f.lbltotalfinal.Text) - 3.6, CDbl(p.lblTotalRemanenteMain.Text), 2)
+                ' With an operator on shift and a cash means: "Incluir Pagos" offers the rest, "Registrar"
+                ' pays it in cash, "Aplicar Pagos" applies it and the debt is at zero.
+                Consultar("insert into fmediospagos(mpnombre,mpmoneda,mpidcode,mptipo,mpdecimales) values('EFECTIVO',0,1,1,2)")
+                ModMain.OperadorDiariodeTurno = "admin" : ModMain.EstacionDiarioTurno = "CAJA 1"
+                t = Contestador()
+                GetType(PagoProveedores).GetMethod("TlIncluirPagos_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, {Nothing, EventArgs.Empty})
+                GetType(PagoProveedores).GetMethod("TlAplicarPagos_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, {Nothing, EventArgs.Empty})
+                t.Stop() : t.Dispose()
+                ModMain.OperadorDiariodeTurno = "" : ModMain.EstacionDiarioTurno = ""
+                Assert.Equal(0.0, CDbl(Consultar("select ltotaldeuda - ltotalpagado from deudasupplierlist where lidcliente=1 and lidreferencia=" & f.lblcompran.Text)), 2)
             End Using
         Finally
             f.Close() : f.Dispose()
@@ -102,6 +112,9 @@ Public Class PurchasesTests
                                                          r.Close()
                                                      End Sub)
                                    End If
+                                   ' The payment means list: its first means chosen; the cash amount: "Registrar".
+                                   If TypeOf v Is MediosPagosAdd AndAlso v.Visible AndAlso Atendidas.Add(v) Then Dim m As MediosPagosAdd = CType(v, MediosPagosAdd) : m.BeginInvoke(Sub() m.Selecc())
+                                   If TypeOf v Is Tpay_Cash AndAlso v.Visible AndAlso Atendidas.Add(v) Then Dim c As Tpay_Cash = CType(v, Tpay_Cash) : c.BeginInvoke(Sub() c.Button1.PerformClick())
                                    If TypeOf v Is Password Then CType(v, Password).txtUser.Text = "admin" : CType(v, Password).txtpasword.Text = "0000" : CType(v, Password).Button1.PerformClick()
                                Next
                            End Sub
