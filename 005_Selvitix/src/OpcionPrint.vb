@@ -594,9 +594,10 @@ Public Class OpcionPrint
                 If iNorma = True Then
                     Dim dr = objDialogoMr.ShowDialog()
                     If dr = System.Windows.Forms.DialogResult.OK Then
-                        ' No controller is set here, so the default Windows Forms controller shows
-                        ' its status dialog while printing.
+                        ' StandardPrintController replaces the default Windows Forms controller, so no
+                        ' printing-status window is left open after the voucher prints.
                         AddHandler AdocRete.PrintPage, AddressOf PrtRetenciónII
+                        AdocRete.PrintController = New StandardPrintController()
                         AdocRete.Print()
                     End If
                 Else
@@ -612,6 +613,7 @@ Public Class OpcionPrint
                     Dim dr = objDialogoMr.ShowDialog()
                     If dr = System.Windows.Forms.DialogResult.OK Then
                         AddHandler AdocRete.PrintPage, AddressOf PrtRetenciónISLRII
+                        AdocRete.PrintController = New StandardPrintController()
                         AdocRete.Print()
                     End If
                 Else
@@ -628,6 +630,7 @@ Public Class OpcionPrint
                     Dim dr = objDialogoMr.ShowDialog()
                     If dr = System.Windows.Forms.DialogResult.OK Then
                         AddHandler AdocRete.PrintPage, AddressOf PrtCintillo
+                        AdocRete.PrintController = New StandardPrintController()
                         AdocRete.Print()
                     End If
                 Else
@@ -642,6 +645,7 @@ Public Class OpcionPrint
                     Dim dr = objDialogoMr.ShowDialog()
                     If dr = System.Windows.Forms.DialogResult.OK Then
                         AddHandler AdocRete.PrintPage, AddressOf PrtCintilloISLR
+                        AdocRete.PrintController = New StandardPrintController()
                         AdocRete.Print()
                     End If
                 Else
@@ -656,6 +660,7 @@ Public Class OpcionPrint
                     Dim dr = objDialogoMr.ShowDialog()
                     If dr = System.Windows.Forms.DialogResult.OK Then
                         AddHandler AdocRete.PrintPage, AddressOf PrtRetenMcpal
+                        AdocRete.PrintController = New StandardPrintController()
                         AdocRete.Print()
                     End If
                 Else
@@ -669,6 +674,7 @@ Public Class OpcionPrint
                     Dim dr = objDialogoMr.ShowDialog()
                     If dr = System.Windows.Forms.DialogResult.OK Then
                         AddHandler AdocRete.PrintPage, AddressOf PrtCintilloMcpal
+                        AdocRete.PrintController = New StandardPrintController()
                         AdocRete.Print()
                     End If
                 Else
