@@ -723,6 +723,7 @@ Public Class OpcionPrint
                     Dim dr = objDialogoMr.ShowDialog()
                     If dr = System.Windows.Forms.DialogResult.OK Then
                         AddHandler AdocRete.PrintPage, AddressOf Reportesimple
+                        AdocRete.PrintController = New StandardPrintController()
                         AdocRete.Print()
                     End If
                 Else
@@ -739,6 +740,7 @@ Public Class OpcionPrint
                     Dim dr = objDialogoMr.ShowDialog()
                     If dr = System.Windows.Forms.DialogResult.OK Then
                         AddHandler AdocRete.PrintPage, AddressOf ReportesISLR
+                        AdocRete.PrintController = New StandardPrintController()
                         AdocRete.Print()
                     End If
                 Else
