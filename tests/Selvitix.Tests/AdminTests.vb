@@ -151,10 +151,7 @@ Public Class AdminTests
         Assert.Equal(1L, Consultar("select count(*) from employes where emrif='V1234567' and emnombre='LUIS GIL' and emsueldobase=3000 and emperiod='Quincenal'"))
         Assert.False(f.tlsalvar.Enabled)
         ' The fortnight is paid with its receipt, kept in the employee's history of payments.
-        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_nomina_test") & "/"
-        If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
-        ModMain.RutaMain.Length = 0
-        ModMain.RutaMain.Append(carpeta)
+        Dim carpeta As String = CarpetaDeDatos("nomina")
         f.numax1.Value = 44 ' the weekly hours before overtime, from the module's profile (the form's Load)
         f.tlPrepararpagos.PerformClick()
         Assert.Equal("Preparando Recibo", f.lblestado.Text)
@@ -168,7 +165,7 @@ Public Class AdminTests
 
     <Fact>
     Public Sub TheCompanyPickedFromTheLinkedListBecomesTheOneTheProgramRunsOn()
-        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_empresas_test") & "/"
+        Dim carpeta As String = CarpetaDeDatos("empresas")
         Directory.CreateDirectory(carpeta & "Center")
         Dim bloque = Function(nombre As String, base As String, pref As Integer, carpetaEmp As String) _
             "[EMP]" & vbCrLf & String.Join(vbCrLf, {"#NAME=" & nombre, "#TYPE=0", "#SERVER=127.0.0.1", "#DBASE=" & base, "#PASSDB=", "#PATH1=" & carpeta, "#PATH2=" & carpeta,
@@ -219,11 +216,7 @@ Public Class AdminTests
 
     <Fact>
     Public Sub TheLayoutEditorPrintsWithTheGridAndItsDefaultRestoreDeletesTheSavedTemplate()
-        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_plantilla_test") & "/"
-        If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
-        ModMain.EmpFolder = "Base\"
-        Directory.CreateDirectory(carpeta & "Base/Servicios")
-        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(carpeta)
+        Dim carpeta As String = CarpetaDeDatos("plantilla", "Servicios")
         Dim f As New PlantilladoSmart
         f.PreparaEntornoPlantilla("Factura", "Forma Libre Custom")
         Dim archivo As String = carpeta & "Base/Servicios/LEFORMA LIBRE CUSTOM.dll"
@@ -254,11 +247,7 @@ Public Class AdminTests
     End Sub
     <Fact>
     Public Sub ASaleIsInvoicedOnTheDigitalPlatformTheSettingsPointAtAndARefusalGivesItsNumberBack()
-        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_digital_test") & "/"
-        If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
-        Directory.CreateDirectory(carpeta & "Base/Servicios")
-        ModMain.EmpFolder = "Base\"
-        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(carpeta)
+        Dim carpeta As String = CarpetaDeDatos("digital", "Servicios")
         ' The platform's stand-in on a free loopback port, which the service URL of the set-up names.
         Dim libre As New TcpListener(IPAddress.Loopback, 0)
         libre.Start() : Dim puerto As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port : libre.Stop()

@@ -64,8 +64,7 @@ Public Class DbHelpersTests
     <Fact>
     Public Sub MakeAccionBackupWritesTheDumpFile()
         ' The MySQL folder of the configuration holds mysqldump.exe; here it is Debian's mysqldump.
-        Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "selvitix_backup_test") & "/"
-        If IO.Directory.Exists(carpeta) Then IO.Directory.Delete(carpeta, True)
+        Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "selvitix_backup_" & Guid.NewGuid.ToString("N")) & "/"
         IO.Directory.CreateDirectory(carpeta & "bin")
         Process.Start("ln", "-s /usr/bin/mysqldump " & carpeta & "bin/mysqldump.exe").WaitForExit()
         ModMain.RutaMysqlS.Length = 0

@@ -138,10 +138,7 @@ Public Class DocumentsJobsTests
 
     <Fact>
     Public Sub AQuoteOfTwoItemsWithADiscountIsSavedAndWrittenToPdf()
-        Dim Carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_docjobs") & Path.DirectorySeparatorChar
-        Directory.CreateDirectory(Carpeta & "Presupuestos")
-        ModMain.RutaMain = New System.Text.StringBuilder(Carpeta)
-        ModMain.EmpFolder = ""
+        Dim Carpeta As String = CarpetaDeDatos("docjobs", "Presupuestos") & "Base" & Path.DirectorySeparatorChar
         Using f As New Presupuestos
             f.IniciarGrid()
             f.AddGridItem(2, "1001", "TORNILLO", 10, 10, 20, ModMain.DevTaxNameSTR(1), "UNI", 0, "", 1, "", 0, 0, "", "", 0, 0)

@@ -258,9 +258,7 @@ Public Class InventoryTests
             cn.Open()
             Ejecutar(cn, "update productos set pmedida='KG' where pcode='B1'")
         End Using
-        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_balanza") & "/"
-        Directory.CreateDirectory(carpeta)
-        File.Delete(carpeta & "Datos0PLU.txt")
+        Dim carpeta As String = CarpetaDeDatos("balanza")
         ModMain.RutaPlusFromFilesCSV.Length = 0
         ModMain.RutaPlusFromFilesCSV.Append(carpeta)
         Dim f As New BalStreCon
@@ -318,9 +316,7 @@ Public Class InventoryTests
         ModMain.DecTot = 2
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
         UnProducto("E1", 1, 5)
-        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_etiquetas") & "/"
-        If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
-        Directory.CreateDirectory(carpeta & ModMain.EmpFolder & "Servicios")
+        Dim carpeta As String = CarpetaDeDatos("etiquetas", "Servicios")
         ModMain.RutaLocal.Length = 0
         ModMain.RutaLocal.Append(carpeta)
         Dim f As New Etiquet

@@ -355,13 +355,9 @@ Public Class MiscTests
 
     ' A new data folder with the company's folders, as RutaMain and EmpFolder point at it.
     Private Shared Function NuevaCarpeta() As String
-        Dim ruta As String = Path.Combine(Path.GetTempPath(), "selvitix_misc_" & Guid.NewGuid.ToString("N")) & "/"
-        For Each sub_ As String In {"Base/Servicios", "Pub"}
-            Directory.CreateDirectory(ruta & sub_)
-        Next
-        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(ruta)
+        Dim ruta As String = CarpetaDeDatos("misc", "Servicios")
+        Directory.CreateDirectory(ruta & "Pub")
         ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(ruta)
-        ModMain.EmpFolder = "Base\"
         Return ruta
     End Function
 

@@ -34,9 +34,7 @@ Public Class PurchasesTests
         CrearBase()
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
         ' The purchase lines are also kept in <data folder>Base\Servicios\<number>.dat.
-        Dim datos As String = Path.Combine(Path.GetTempPath(), "selvitix_compras") & "/", antes As String = ModMain.RutaMain.ToString
-        Directory.CreateDirectory(datos & "Base/Servicios")
-        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(datos)
+        CarpetaDeDatos("compras", "Servicios")
         Dim f As New compraspro
         Try
             f.Show()
@@ -87,7 +85,6 @@ Public Class PurchasesTests
             End Using
         Finally
             f.Close() : f.Dispose()
-            ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(antes)
         End Try
     End Sub
 
@@ -127,9 +124,7 @@ Public Class PurchasesTests
         CrearBase()
         Consultar("insert into productos(pcode,pdescribe,pexiste,pcosto,pventa1,pporc1,piva) values('P002','AZUCAR',0,5,8,60,1); insert into usuarios(user,password,permisos,logsg,logsr) values('admin',sha2('0000',256),repeat('1',200),25,25)")
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
-        Dim datos As String = Path.Combine(Path.GetTempPath(), "selvitix_compras") & "/", antes As String = ModMain.RutaMain.ToString
-        Directory.CreateDirectory(datos & "Base/Servicios")
-        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(datos)
+        CarpetaDeDatos("compras", "Servicios")
         Dim t As Timer = Contestador()
         Try
             ' The order: "Nueva", the supplier, each code and Enter, its cost and quantity and Enter; "Guardar".
@@ -187,7 +182,6 @@ Public Class PurchasesTests
             f.Close()
         Finally
             t.Stop() : t.Dispose()
-            ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(antes)
         End Try
     End Sub
 

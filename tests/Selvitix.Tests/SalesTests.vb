@@ -59,10 +59,7 @@ Public Class SalesTests
 
     <Fact>
     Public Sub TheStationSettingPermitirFacturarAllowsInvoicing()
-        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_ventas_test") & "/"
-        Directory.CreateDirectory(carpeta & "Base/Data")
-        ModMain.RutaMain.Length = 0
-        ModMain.RutaMain.Append(carpeta)
+        Dim carpeta As String = CarpetaDeDatos("ventas", "Data")
         ModMain.YoSoy = "CAJA9"
         ' Lines as Setup writes them: start-day key, "Permitir facturar", F4 search.
         File.WriteAllText(carpeta & "Base/Data/CAJA9_con.ini", "Ü0" & vbCrLf & "Ü1" & vbCrLf & "Ü1" & vbCrLf)
