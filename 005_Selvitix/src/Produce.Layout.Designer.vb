@@ -170,39 +170,39 @@ Partial Class Produce
         '
         'TabPage1
         '
+        Me.TabPage1.Controls.Add(Me.TableLayoutPanel2)
+        Me.TabPage1.Controls.Add(Me.Panel2)
+        Me.TabPage1.Controls.Add(Me.ToolStrip2)
+        Me.TabPage1.Controls.Add(Me.TableLayoutPanel3)
         Me.TabPage1.AutoScroll = True
         Me.TabPage1.Size = New System.Drawing.Size(732, 2292)
         Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Text = "TabPage1"
+        Me.TabPage1.Text = "Producciones activas"
         '
         'TabPage2
         '
+        Me.TabPage2.Controls.Add(Me.TableLayoutPanel5)
+        Me.TabPage2.Controls.Add(Me.Panel3)
+        Me.TabPage2.Controls.Add(Me.ToolStrip3)
+        Me.TabPage2.Controls.Add(Me.TableLayoutPanel6)
         Me.TabPage2.AutoScroll = True
         Me.TabPage2.Size = New System.Drawing.Size(732, 2292)
         Me.TabPage2.Name = "TabPage2"
-        Me.TabPage2.Text = "TabPage2"
+        Me.TabPage2.Text = "Producción"
         '
         'TabPage3
         '
+        Me.TabPage3.Controls.Add(Me.TableLayoutPanel1)
+        Me.TabPage3.Controls.Add(Me.Panel1)
+        Me.TabPage3.Controls.Add(Me.ToolStrip1)
+        Me.TabPage3.Controls.Add(Me.TableLayoutPanel4)
         Me.TabPage3.AutoScroll = True
         Me.TabPage3.Size = New System.Drawing.Size(732, 2292)
         Me.TabPage3.Name = "TabPage3"
-        Me.TabPage3.Text = "TabPage3"
+        Me.TabPage3.Text = "Producciones finalizadas"
         '
         'TabPage4
         '
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel2)
-        Me.TabPage4.Controls.Add(Me.Panel2)
-        Me.TabPage4.Controls.Add(Me.ToolStrip2)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel3)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel1)
-        Me.TabPage4.Controls.Add(Me.Panel1)
-        Me.TabPage4.Controls.Add(Me.ToolStrip1)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel4)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel5)
-        Me.TabPage4.Controls.Add(Me.Panel3)
-        Me.TabPage4.Controls.Add(Me.ToolStrip3)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel6)
         Me.TabPage4.Controls.Add(Me.TableLayoutPanel7)
         Me.TabPage4.Controls.Add(Me.Panel4)
         Me.TabPage4.Controls.Add(Me.ToolStrip4)
@@ -210,7 +210,7 @@ Partial Class Produce
         Me.TabPage4.AutoScroll = True
         Me.TabPage4.Size = New System.Drawing.Size(732, 2292)
         Me.TabPage4.Name = "TabPage4"
-        Me.TabPage4.Text = "TabPage4"
+        Me.TabPage4.Text = "Productos en proceso"
         '
         'TableLayoutPanel2
         '
@@ -221,7 +221,7 @@ Partial Class Produce
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel2.RowCount = 0
         Me.TableLayoutPanel2.AutoScroll = True
-        Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 106)
+        Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 31)
         Me.TableLayoutPanel2.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
         '
@@ -230,13 +230,13 @@ Partial Class Produce
         Me.Panel2.Controls.Add(Me.Label14)
         Me.Panel2.Controls.Add(Me.db1)
         Me.Panel2.AutoScroll = True
-        Me.Panel2.Location = New System.Drawing.Point(8, 172)
+        Me.Panel2.Location = New System.Drawing.Point(8, 97)
         Me.Panel2.Size = New System.Drawing.Size(716, 248)
         Me.Panel2.Name = "Panel2"
         '
         'ToolStrip2
         '
-        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton3, Me.ToolStripButton4, Me.ToolStripSeparator3, Me.ToolStripButton8, Me.ToolStripLabel1, Me.ToolStripSeparator1})
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton3, Me.ToolStripButton4, Me.ToolStripButton5, Me.ToolStripSeparator3, Me.ToolStripButton8, Me.ToolStripLabel1, Me.ToolStripSeparator1})
         Me.ToolStrip2.Dock = System.Windows.Forms.DockStyle.Top
         Me.ToolStrip2.Name = "ToolStrip2"
         '
@@ -293,7 +293,7 @@ Partial Class Produce
         Me.TableLayoutPanel3.Controls.Add(Me.Label11, 1, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.lbltotprodlist, 2, 0)
         Me.TableLayoutPanel3.AutoScroll = True
-        Me.TableLayoutPanel3.Location = New System.Drawing.Point(8, 426)
+        Me.TableLayoutPanel3.Location = New System.Drawing.Point(8, 351)
         Me.TableLayoutPanel3.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
         '
@@ -331,7 +331,7 @@ Partial Class Produce
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel1.RowCount = 0
         Me.TableLayoutPanel1.AutoScroll = True
-        Me.TableLayoutPanel1.Location = New System.Drawing.Point(8, 492)
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(8, 31)
         Me.TableLayoutPanel1.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         '
@@ -343,7 +343,7 @@ Partial Class Produce
         Me.Panel1.Controls.Add(Me.Label3)
         Me.Panel1.Controls.Add(Me.dbhistoric)
         Me.Panel1.AutoScroll = True
-        Me.Panel1.Location = New System.Drawing.Point(8, 558)
+        Me.Panel1.Location = New System.Drawing.Point(8, 97)
         Me.Panel1.Size = New System.Drawing.Size(716, 248)
         Me.Panel1.Name = "Panel1"
         '
@@ -358,6 +358,7 @@ Partial Class Produce
         Me.date1.Location = New System.Drawing.Point(168, 6)
         Me.date1.Size = New System.Drawing.Size(150, 20)
         Me.date1.Name = "date1"
+        Me.date1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         '
         'ToolStrip1
         '
@@ -463,7 +464,7 @@ Partial Class Produce
         Me.TableLayoutPanel4.Controls.Add(Me.Label4, 1, 0)
         Me.TableLayoutPanel4.Controls.Add(Me.Label9, 2, 0)
         Me.TableLayoutPanel4.AutoScroll = True
-        Me.TableLayoutPanel4.Location = New System.Drawing.Point(8, 812)
+        Me.TableLayoutPanel4.Location = New System.Drawing.Point(8, 351)
         Me.TableLayoutPanel4.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel4.Name = "TableLayoutPanel4"
         '
@@ -491,7 +492,7 @@ Partial Class Produce
         Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel5.RowCount = 0
         Me.TableLayoutPanel5.AutoScroll = True
-        Me.TableLayoutPanel5.Location = New System.Drawing.Point(8, 878)
+        Me.TableLayoutPanel5.Location = New System.Drawing.Point(8, 31)
         Me.TableLayoutPanel5.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
         '
@@ -499,13 +500,13 @@ Partial Class Produce
         '
         Me.Panel3.Controls.Add(Me.dbcomproduce)
         Me.Panel3.AutoScroll = True
-        Me.Panel3.Location = New System.Drawing.Point(8, 944)
+        Me.Panel3.Location = New System.Drawing.Point(8, 97)
         Me.Panel3.Size = New System.Drawing.Size(716, 220)
         Me.Panel3.Name = "Panel3"
         '
         'ToolStrip3
         '
-        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlformulas, Me.ToolStripSeparator2, Me.ToolStripSeparator5, Me.ToolStripButton9, Me.btnnew, Me.btnedit, Me.btnkill, Me.cmdcancel, Me.ToolStripSeparator6, Me.cmdsalvar, Me.btnaplic, Me.ToolStripSeparator8, Me.ToolStripButton1, Me.ToolStripButton5, Me.ToolStripSeparator9, Me.tlinforme})
+        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlformulas, Me.ToolStripSeparator2, Me.ToolStripSeparator5, Me.ToolStripButton9, Me.btnnew, Me.btnedit, Me.btnkill, Me.cmdcancel, Me.ToolStripSeparator6, Me.cmdsalvar, Me.btnaplic, Me.ToolStripSeparator8, Me.ToolStripButton1, Me.ToolStripSeparator9, Me.tlinforme})
         Me.ToolStrip3.Dock = System.Windows.Forms.DockStyle.Top
         Me.ToolStrip3.Name = "ToolStrip3"
         '
@@ -602,7 +603,7 @@ Partial Class Produce
         Me.TableLayoutPanel6.Controls.Add(Me.Label16, 2, 10)
         Me.TableLayoutPanel6.Controls.Add(Me.lblproduceqtyfinal, 3, 10)
         Me.TableLayoutPanel6.AutoScroll = True
-        Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 1170)
+        Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 323)
         Me.TableLayoutPanel6.Size = New System.Drawing.Size(716, 500)
         Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
         '
@@ -789,6 +790,7 @@ Partial Class Produce
         '
         Me.txtfechavence.Size = New System.Drawing.Size(150, 20)
         Me.txtfechavence.Name = "txtfechavence"
+        Me.txtfechavence.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         '
         'lbltimestimated
         '
@@ -905,7 +907,7 @@ Partial Class Produce
         Me.TableLayoutPanel7.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel7.RowCount = 0
         Me.TableLayoutPanel7.AutoScroll = True
-        Me.TableLayoutPanel7.Location = New System.Drawing.Point(8, 1676)
+        Me.TableLayoutPanel7.Location = New System.Drawing.Point(8, 31)
         Me.TableLayoutPanel7.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel7.Name = "TableLayoutPanel7"
         '
@@ -920,7 +922,7 @@ Partial Class Produce
         Me.Panel4.Controls.Add(Me.lblcoloris)
         Me.Panel4.Controls.Add(Me.lblloteis)
         Me.Panel4.AutoScroll = True
-        Me.Panel4.Location = New System.Drawing.Point(8, 1742)
+        Me.Panel4.Location = New System.Drawing.Point(8, 97)
         Me.Panel4.Size = New System.Drawing.Size(716, 304)
         Me.Panel4.Name = "Panel4"
         '
@@ -1020,7 +1022,7 @@ Partial Class Produce
         Me.TabControl2.Controls.Add(Me.TabPage5)
         Me.TabControl2.Controls.Add(Me.TabPage6)
         Me.TabControl2.Controls.Add(Me.TabPage7)
-        Me.TabControl2.Location = New System.Drawing.Point(8, 2052)
+        Me.TabControl2.Location = New System.Drawing.Point(8, 407)
         Me.TabControl2.Size = New System.Drawing.Size(664, 226)
         Me.TabControl2.Name = "TabControl2"
         '

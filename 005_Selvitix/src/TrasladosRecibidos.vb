@@ -373,7 +373,7 @@ Public Class TrasladosRecibidos
                         rqItem += 1
                         Call stk1.HistoricoMovimientosProductosDiarioLocaL(Main.LblFecaja.Text, Db1.Item(4, e).Value, Db1.Item(5, e).Value, elndoce, qtyneto, My_Formati(qtyneto * CDbl(Db1.Item(8, e).Value), DecTot, 0), 0, 0)
                         ' Lots are recorded only when both lot and lot date are present.
-                        If Db1.Item(14, e).Value <> "" And Db1.Item(15, e).Value <> "" Then
+                        If Val(Db1.Item(14, e).Value) > 0 And Db1.Item(15, e).Value <> "" Then
                             Call stk1.Set_AddIrrlevantLotes(Db1.Item(4, e).Value, Db1.Item(14, e).Value, Db1.Item(15, e).Value, 1, 0, CDbl(Db1.Item(36, e).Value) + CDbl(Db1.Item(35, e).Value), Db1.Item(37, e).Value, Db1.Item(38, e).Value, Db1.Item(39, e).Value, Db1.Item(40, e).Value, Db1.Item(41, e).Value, Db1.Item(42, e).Value, Db1.Item(43, e).Value, Db1.Item(44, e).Value, Db1.Item(45, e).Value, Db1.Item(46, e).Value)
                         End If
                         ' Size/color is recorded when either value is above zero.

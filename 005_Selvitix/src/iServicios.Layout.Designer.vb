@@ -188,6 +188,7 @@ Partial Class iServicios
         Me.txtprecio2.Location = New System.Drawing.Point(168, 31)
         Me.txtprecio2.Size = New System.Drawing.Size(150, 20)
         Me.txtprecio2.Name = "txtprecio2"
+        Me.txtprecio2.ReadOnly = True
         Me.txtprecio2.Text = "0"
         '
         'Label110
@@ -208,6 +209,7 @@ Partial Class iServicios
         Me.txtprecio3.Location = New System.Drawing.Point(8, 59)
         Me.txtprecio3.Size = New System.Drawing.Size(150, 20)
         Me.txtprecio3.Name = "txtprecio3"
+        Me.txtprecio3.ReadOnly = True
         Me.txtprecio3.Text = "0"
         '
         'Label108
@@ -234,6 +236,7 @@ Partial Class iServicios
         Me.txtprecio4.Location = New System.Drawing.Point(8, 87)
         Me.txtprecio4.Size = New System.Drawing.Size(150, 20)
         Me.txtprecio4.Name = "txtprecio4"
+        Me.txtprecio4.ReadOnly = True
         Me.txtprecio4.Text = "0"
         '
         'Label106
@@ -254,6 +257,7 @@ Partial Class iServicios
         Me.txtpr1.Location = New System.Drawing.Point(488, 87)
         Me.txtpr1.Size = New System.Drawing.Size(150, 20)
         Me.txtpr1.Name = "txtpr1"
+        Me.txtpr1.ReadOnly = True
         Me.txtpr1.Text = "0"
         '
         'Label73
@@ -268,6 +272,7 @@ Partial Class iServicios
         Me.txtpr2.Location = New System.Drawing.Point(168, 115)
         Me.txtpr2.Size = New System.Drawing.Size(150, 20)
         Me.txtpr2.Name = "txtpr2"
+        Me.txtpr2.ReadOnly = True
         Me.txtpr2.Text = "0"
         '
         'Label75
@@ -282,6 +287,7 @@ Partial Class iServicios
         Me.txtpr3.Location = New System.Drawing.Point(488, 115)
         Me.txtpr3.Size = New System.Drawing.Size(150, 20)
         Me.txtpr3.Name = "txtpr3"
+        Me.txtpr3.ReadOnly = True
         Me.txtpr3.Text = "0"
         '
         'Label76
@@ -296,6 +302,7 @@ Partial Class iServicios
         Me.txtpr4.Location = New System.Drawing.Point(168, 143)
         Me.txtpr4.Size = New System.Drawing.Size(150, 20)
         Me.txtpr4.Name = "txtpr4"
+        Me.txtpr4.ReadOnly = True
         Me.txtpr4.Text = "0"
         '
         'Label83
@@ -381,6 +388,7 @@ Partial Class iServicios
         Me.cmbiva.Location = New System.Drawing.Point(328, 227)
         Me.cmbiva.Size = New System.Drawing.Size(150, 21)
         Me.cmbiva.Name = "cmbiva"
+        Me.cmbiva.Enabled = False
         '
         'Label121
         '
@@ -418,6 +426,7 @@ Partial Class iServicios
         Me.txtmaxcomis.Location = New System.Drawing.Point(488, 255)
         Me.txtmaxcomis.Size = New System.Drawing.Size(150, 20)
         Me.txtmaxcomis.Name = "txtmaxcomis"
+        Me.txtmaxcomis.ReadOnly = True
         Me.txtmaxcomis.Text = "0"
         '
         'txtmaxdesc
@@ -425,6 +434,7 @@ Partial Class iServicios
         Me.txtmaxdesc.Location = New System.Drawing.Point(8, 283)
         Me.txtmaxdesc.Size = New System.Drawing.Size(150, 20)
         Me.txtmaxdesc.Name = "txtmaxdesc"
+        Me.txtmaxdesc.ReadOnly = True
         Me.txtmaxdesc.Text = "0"
         '
         'AvanzadosToolStripMenuItem
@@ -494,6 +504,7 @@ Partial Class iServicios
         Me.lnldicelo.Location = New System.Drawing.Point(8, 339)
         Me.lnldicelo.Size = New System.Drawing.Size(150, 20)
         Me.lnldicelo.Name = "lnldicelo"
+        Me.lnldicelo.Visible = False
         '
         'Label41
         '
@@ -659,11 +670,13 @@ Partial Class iServicios
         'cmdsalvar
         '
         Me.cmdsalvar.Name = "cmdsalvar"
+        Me.cmdsalvar.Enabled = False
         Me.cmdsalvar.Text = "Salvar"
         '
         'cmdcancel
         '
         Me.cmdcancel.Name = "cmdcancel"
+        Me.cmdcancel.Enabled = False
         Me.cmdcancel.Text = "Cancel"
         '
         'ToolStripSeparator3
@@ -728,18 +741,21 @@ Partial Class iServicios
         Me.txtgarantia.Location = New System.Drawing.Point(8, 97)
         Me.txtgarantia.Size = New System.Drawing.Size(150, 20)
         Me.txtgarantia.Name = "txtgarantia"
+        Me.txtgarantia.ReadOnly = True
         '
         'txtextras
         '
         Me.txtextras.Location = New System.Drawing.Point(168, 97)
         Me.txtextras.Size = New System.Drawing.Size(150, 20)
         Me.txtextras.Name = "txtextras"
+        Me.txtextras.ReadOnly = True
         '
         'txtdescribe
         '
         Me.txtdescribe.Location = New System.Drawing.Point(328, 97)
         Me.txtdescribe.Size = New System.Drawing.Size(150, 20)
         Me.txtdescribe.Name = "txtdescribe"
+        Me.txtdescribe.ReadOnly = True
         '
         'TabPage2
         '
@@ -873,11 +889,13 @@ Partial Class iServicios
         'CancelarToolStripMenuItem
         '
         Me.CancelarToolStripMenuItem.Name = "CancelarToolStripMenuItem"
+        Me.CancelarToolStripMenuItem.Enabled = False
         Me.CancelarToolStripMenuItem.Text = "Cancelar"
         '
         'GuardarToolStripMenuItem
         '
         Me.GuardarToolStripMenuItem.Name = "GuardarToolStripMenuItem"
+        Me.GuardarToolStripMenuItem.Enabled = False
         Me.GuardarToolStripMenuItem.Text = "Guardar"
         '
         'Label3
@@ -894,6 +912,7 @@ Partial Class iServicios
         'DesbloquearCasillasDePorcentajeDiferencialToolStripMenuItem
         '
         Me.DesbloquearCasillasDePorcentajeDiferencialToolStripMenuItem.Name = "DesbloquearCasillasDePorcentajeDiferencialToolStripMenuItem"
+        Me.DesbloquearCasillasDePorcentajeDiferencialToolStripMenuItem.Enabled = False
         Me.DesbloquearCasillasDePorcentajeDiferencialToolStripMenuItem.Text = "Desbloquear Casillas De Porcentaje Diferencial"
         '
         'txtdepartamento
@@ -901,6 +920,7 @@ Partial Class iServicios
         Me.txtdepartamento.Location = New System.Drawing.Point(168, 34)
         Me.txtdepartamento.Size = New System.Drawing.Size(150, 20)
         Me.txtdepartamento.Name = "txtdepartamento"
+        Me.txtdepartamento.ReadOnly = True
         '
         'ToolStripButton9
         '
@@ -912,6 +932,7 @@ Partial Class iServicios
         Me.chkcomifull.Location = New System.Drawing.Point(328, 34)
         Me.chkcomifull.Size = New System.Drawing.Size(150, 20)
         Me.chkcomifull.Name = "chkcomifull"
+        Me.chkcomifull.Enabled = False
         Me.chkcomifull.Text = "Comifull"
         '
         'Label6
@@ -949,6 +970,7 @@ Partial Class iServicios
         Me.txtprecio1.Location = New System.Drawing.Point(168, 90)
         Me.txtprecio1.Size = New System.Drawing.Size(150, 20)
         Me.txtprecio1.Name = "txtprecio1"
+        Me.txtprecio1.ReadOnly = True
         Me.txtprecio1.Text = "0"
         '
         'Label28
@@ -1093,6 +1115,7 @@ Partial Class iServicios
         Me.txtprcosto2.Location = New System.Drawing.Point(8, 258)
         Me.txtprcosto2.Size = New System.Drawing.Size(150, 20)
         Me.txtprcosto2.Name = "txtprcosto2"
+        Me.txtprcosto2.ReadOnly = True
         Me.txtprcosto2.Text = "0"
         '
         'Label7
@@ -1120,6 +1143,7 @@ Partial Class iServicios
         Me.txtprcosto1.Location = New System.Drawing.Point(488, 258)
         Me.txtprcosto1.Size = New System.Drawing.Size(150, 20)
         Me.txtprcosto1.Name = "txtprcosto1"
+        Me.txtprcosto1.ReadOnly = True
         Me.txtprcosto1.Text = "0"
         '
         'lblprcosto1
@@ -1134,6 +1158,7 @@ Partial Class iServicios
         Me.txtcostfact.Location = New System.Drawing.Point(328, 286)
         Me.txtcostfact.Size = New System.Drawing.Size(150, 20)
         Me.txtcostfact.Name = "txtcostfact"
+        Me.txtcostfact.ReadOnly = True
         Me.txtcostfact.Text = "0"
         '
         'Label13
@@ -1154,6 +1179,7 @@ Partial Class iServicios
         Me.cmbmonedappal.Location = New System.Drawing.Point(8, 314)
         Me.cmbmonedappal.Size = New System.Drawing.Size(150, 21)
         Me.cmbmonedappal.Name = "cmbmonedappal"
+        Me.cmbmonedappal.Enabled = False
         '
         'TabPage4
         '
@@ -1313,6 +1339,7 @@ Partial Class iServicios
         Me.frmThird.Location = New System.Drawing.Point(8, 313)
         Me.frmThird.Size = New System.Drawing.Size(656, 60)
         Me.frmThird.Name = "frmThird"
+        Me.frmThird.Enabled = False
         Me.frmThird.Text = "Frm Third"
         '
         'lblidTerceros

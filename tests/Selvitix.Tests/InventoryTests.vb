@@ -222,17 +222,24 @@ Public Class InventoryTests
         fo.Close()
         Assert.Equal(2, CInt(Valor("select count(*) from formula_prd")))
         Dim p As Produce = Selvitix.My.MyProject.Forms.Produce
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_produce_" & Guid.NewGuid.ToString("N")) & "/"
+        Directory.CreateDirectory(carpeta & "Base/Data")
+        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(carpeta) : ModMain.EmpFolder = "Base\"
         p.Show()
-        p.TabControl1.SelectTab(p.TabPage4)
-        p.btnnew.PerformClick()
+        p.ToolStripButton5.PerformClick()
         Assert.Equal("PF", p.lblcodprodfinal.Text)
         p.txtnameproduce.Text = "Lote de pan" : p.txtcant.Text = "3" : p.txtlote.Text = "L1"
         p.cmdsalvar.PerformClick()
         Assert.Equal(1, CInt(Valor("select count(*) from produce_list")))
         p.btniniciarproceso.PerformClick()
-        p.Close()
+        Assert.Equal("Iniciada la producción", p.lblstatusprod.Text)
         Assert.Equal(4.0, CDbl(Valor("select pexiste from productos where pcode='M1'")))
         Assert.Equal(7.0, CDbl(Valor("select pexiste from productos where pcode='M2'")))
+        p.btnfinalizaproceso.PerformClick()
+        p.Close()
+        Assert.Contains("Producción finalizada", Mensajes)
+        Assert.Equal(3.0, CDbl(Valor("select pexiste from productos where pcode='PF'")))
+        Assert.Equal(4, CInt(Valor("select plstatus from produce_list")))
     End Sub
     <Fact>
     Public Sub AServiceIsCreatedFromItsSearchCode()
@@ -242,12 +249,17 @@ Public Class InventoryTests
         Dim f As New iServicios
         f.Show()
         f.txtsearch.Text = "s1"
-        f.FindServicio("s1")
+        GetType(iServicios).GetMethod("Txtsearch_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.txtsearch, New System.Windows.Forms.KeyPressEventArgs(ChrW(13))})
         f.txtdescribe.Text = "Instalacion" : f.txtprecio1.Text = "50"
         f.GuardarToolStripMenuItem.PerformClick()
-        f.Close()
         Assert.Equal("INSTALACION", Valor("select sdescribe from servicios where scode='S1'"))
         Assert.Equal(50.0, CDbl(Valor("select sventa1 from servicios where scode='S1'")))
+        f.ModificarYAgregarToolStripMenuItem.PerformClick()
+        f.txtdescribe.Text = "Instalacion de red"
+        f.GuardarToolStripMenuItem.PerformClick()
+        f.Close()
+        Assert.Contains("Producto Guardado", Mensajes)
+        Assert.Equal("INSTALACION DE RED", Valor("select sdescribe from servicios where scode='S1'"))
     End Sub
     <Fact>
     Public Sub TheKgProductsListIsSentToAScaleAsItsPluFile()
@@ -341,5 +353,26 @@ Public Class InventoryTests
         g.Show()
         Assert.Equal("3", g.lbltotalA.Text)
         g.Close()
+    End Sub
+    <Fact>
+    Public Sub AReceivedTransferOfTwoLinesIsAppliedWhole()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("R1", 1, 10) : UnProducto("R2", 2, 10)
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into trasladomain(ts_idorder,ts_dateorder,ts_tipotras,ts_code,ts_describe,ts_quanty,ts_costofct,ts_costofull,ts_d0) values " &
+                     "(9,'2026-03-05',0,'R1','PRODUCTO R1',3,10,10,3),(9,'2026-03-05',0,'R2','PRODUCTO R2',4,10,10,4)")
+        End Using
+        Dim f As New TrasladosRecibidos
+        f.Show()
+        Assert.Equal("2", f.LblQuantyToAplic.Text)
+        f.TlAplicar.PerformClick()
+        f.Close()
+        Assert.Contains("Traslados aplicados", Mensajes)
+        Assert.Equal(4.0, CDbl(Valor("select pexiste from productos where pcode='R1'")))
+        Assert.Equal(6.0, CDbl(Valor("select pexiste from productos where pcode='R2'")))
+        Assert.Equal(2, CInt(Valor("select count(*) from trasladomain where ts_tipotras=1")))
     End Sub
 End Class

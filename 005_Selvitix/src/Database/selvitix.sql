@@ -970,7 +970,7 @@ CREATE TABLE IF NOT EXISTS produce_list (
   plfinaluni DOUBLE DEFAULT 0,
   plfinalqty DOUBLE DEFAULT 0,
   plnrolote VARCHAR(255) DEFAULT '',
-  pldatevence DATE,
+  pldatevence VARCHAR(255) DEFAULT '',
   plcostoinicia DOUBLE DEFAULT 0,
   plcostofinal DOUBLE DEFAULT 0,
   pltotqtyused DOUBLE DEFAULT 0,
