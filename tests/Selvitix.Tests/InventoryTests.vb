@@ -222,9 +222,7 @@ Public Class InventoryTests
         fo.Close()
         Assert.Equal(2, CInt(Valor("select count(*) from formula_prd")))
         Dim p As Produce = Selvitix.My.MyProject.Forms.Produce
-        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_produce_" & Guid.NewGuid.ToString("N")) & "/"
-        Directory.CreateDirectory(carpeta & "Base/Data")
-        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(carpeta) : ModMain.EmpFolder = "Base\"
+        CarpetaDeDatos("produce", "Data")
         p.Show()
         p.ToolStripButton5.PerformClick()
         Assert.Equal("PF", p.lblcodprodfinal.Text)
