@@ -133,12 +133,13 @@ Partial Class PagoProveedores
         '
         'mnuprovee
         '
-        Me.mnuprovee.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArchivoToolStripMenuItem, Me.ToolStripSeparator1, Me.SalirToolStripMenuItem})
+        Me.mnuprovee.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArchivoToolStripMenuItem})
         Me.mnuprovee.Dock = System.Windows.Forms.DockStyle.Top
         Me.mnuprovee.Name = "mnuprovee"
         '
         'ArchivoToolStripMenuItem
         '
+        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSeparator1, Me.SalirToolStripMenuItem})
         Me.ArchivoToolStripMenuItem.Name = "ArchivoToolStripMenuItem"
         Me.ArchivoToolStripMenuItem.Text = "Archivo"
         '
@@ -153,14 +154,14 @@ Partial Class PagoProveedores
         '
         'ToolStrip1
         '
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TlNewPay, Me.ToolStripSeparator7, Me.ToolStripLabel1, Me.lblIdPay, Me.ToolStripSeparator3, Me.ToolStripSeparator13, Me.ToolStripSeparator5, Me.TlPrint, Me.ToolStripSeparator8, Me.ToolStripSeparator12, Me.ToolStripLabel2, Me.lblDatePay})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TlNewPay, Me.ToolStripSeparator7, Me.ToolStripLabel1, Me.lblIdPay, Me.ToolStripSeparator3, Me.lblmostrarEstaus, Me.ToolStripSeparator13, Me.ToolStripLabel2, Me.lblDatePay, Me.ToolStripSeparator5, Me.TlPrint, Me.ToolStripSeparator8, Me.ToolStripButton12, Me.ToolStripSeparator12})
         Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.Top
         Me.ToolStrip1.Name = "ToolStrip1"
         '
         'TlNewPay
         '
         Me.TlNewPay.Name = "TlNewPay"
-        Me.TlNewPay.Text = "New Pay"
+        Me.TlNewPay.Text = "Nuevo Pago"
         '
         'ToolStripSeparator7
         '
@@ -169,7 +170,7 @@ Partial Class PagoProveedores
         'ToolStripLabel1
         '
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
-        Me.ToolStripLabel1.Text = "ToolStripLabel1"
+        Me.ToolStripLabel1.Text = "Pago Nro.:"
         '
         'lblIdPay
         '
@@ -190,7 +191,7 @@ Partial Class PagoProveedores
         'TlPrint
         '
         Me.TlPrint.Name = "TlPrint"
-        Me.TlPrint.Text = "Print"
+        Me.TlPrint.Text = "Imprimir"
         '
         'ToolStripSeparator8
         '
@@ -215,8 +216,8 @@ Partial Class PagoProveedores
         Me.TB1.Controls.Add(Me.Dbh1, 0, 0)
         Me.TB1.SetColumnSpan(Me.Dbh1, 4)
         Me.TB1.AutoScroll = True
-        Me.TB1.Location = New System.Drawing.Point(8, 81)
-        Me.TB1.Size = New System.Drawing.Size(716, 220)
+        Me.TB1.Location = New System.Drawing.Point(8, 31)
+        Me.TB1.Size = New System.Drawing.Size(1148, 206)
         Me.TB1.Name = "TB1"
         '
         'Dbh1
@@ -224,33 +225,48 @@ Partial Class PagoProveedores
         Me.Dbh1.AllowUserToAddRows = False
         Me.Dbh1.AllowUserToDeleteRows = False
         Me.Dbh1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.Dbh1.Size = New System.Drawing.Size(700, 200)
+        Me.Dbh1.Size = New System.Drawing.Size(1136, 196)
         Me.Dbh1.Name = "Dbh1"
         '
         'TableLayoutPanel2
         '
-        Me.TableLayoutPanel2.ColumnCount = 4
+        Me.TableLayoutPanel2.ColumnCount = 6
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel2.RowCount = 3
+        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel2.RowCount = 4
         Me.TableLayoutPanel2.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel2.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel2.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel2.Controls.Add(Me.lblTotalRet, 0, 0)
-        Me.TableLayoutPanel2.Controls.Add(Me.lbl4, 1, 0)
-        Me.TableLayoutPanel2.Controls.Add(Me.lblTotalDoc, 2, 0)
-        Me.TableLayoutPanel2.Controls.Add(Me.lblNroRet, 3, 0)
+        Me.TableLayoutPanel2.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.TableLayoutPanel2.Controls.Add(Me.lbl1, 0, 0)
+        Me.TableLayoutPanel2.Controls.Add(Me.lblNroDocs, 1, 0)
+        Me.TableLayoutPanel2.Controls.Add(Me.lbl2, 3, 0)
+        Me.TableLayoutPanel2.Controls.Add(Me.lblNroRet, 4, 0)
         Me.TableLayoutPanel2.Controls.Add(Me.lbl3, 0, 1)
-        Me.TableLayoutPanel2.Controls.Add(Me.lbl2, 1, 1)
-        Me.TableLayoutPanel2.Controls.Add(Me.lbl1, 2, 1)
-        Me.TableLayoutPanel2.Controls.Add(Me.lblNroDocs, 3, 1)
-        Me.TableLayoutPanel2.Controls.Add(Me.lblTotPagado, 0, 2)
-        Me.TableLayoutPanel2.Controls.Add(Me.lbl5, 1, 2)
+        Me.TableLayoutPanel2.Controls.Add(Me.lblTotalDoc, 1, 1)
+        Me.TableLayoutPanel2.Controls.Add(Me.lblTotalDocDiv, 2, 1)
+        Me.TableLayoutPanel2.Controls.Add(Me.lbl4, 3, 1)
+        Me.TableLayoutPanel2.Controls.Add(Me.lblTotalRet, 4, 1)
+        Me.TableLayoutPanel2.Controls.Add(Me.lblTotalRetDiv, 5, 1)
+        Me.TableLayoutPanel2.Controls.Add(Me.lblTpp, 0, 2)
+        Me.TableLayoutPanel2.Controls.Add(Me.LblTotPagoPrevio, 1, 2)
+        Me.TableLayoutPanel2.Controls.Add(Me.LblTotPagoPrevioDiv, 2, 2)
+        Me.TableLayoutPanel2.Controls.Add(Me.lbl7, 3, 2)
+        Me.TableLayoutPanel2.Controls.Add(Me.lblSaldoafavor, 4, 2)
+        Me.TableLayoutPanel2.Controls.Add(Me.lblSaldoafavorDIV, 5, 2)
+        Me.TableLayoutPanel2.Controls.Add(Me.lbl5, 0, 3)
+        Me.TableLayoutPanel2.Controls.Add(Me.lblTotPagado, 1, 3)
+        Me.TableLayoutPanel2.Controls.Add(Me.lblTotPagadoDiv, 2, 3)
+        Me.TableLayoutPanel2.Controls.Add(Me.lbl6, 3, 3)
+        Me.TableLayoutPanel2.Controls.Add(Me.lbltotalRemanente, 4, 3)
+        Me.TableLayoutPanel2.Controls.Add(Me.lbltotalRemanenteDiv, 5, 3)
         Me.TableLayoutPanel2.AutoScroll = True
-        Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 307)
-        Me.TableLayoutPanel2.Size = New System.Drawing.Size(656, 98)
+        Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 445)
+        Me.TableLayoutPanel2.Size = New System.Drawing.Size(1148, 110)
         Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
         '
         'lblTotalRet
@@ -262,6 +278,7 @@ Partial Class PagoProveedores
         '
         Me.lbl4.Size = New System.Drawing.Size(150, 20)
         Me.lbl4.Name = "lbl4"
+        Me.lbl4.Text = "Total Retenciones"
         '
         'lblTotalDoc
         '
@@ -277,16 +294,19 @@ Partial Class PagoProveedores
         '
         Me.lbl3.Size = New System.Drawing.Size(150, 20)
         Me.lbl3.Name = "lbl3"
+        Me.lbl3.Text = "Total Documentos"
         '
         'lbl2
         '
         Me.lbl2.Size = New System.Drawing.Size(150, 20)
         Me.lbl2.Name = "lbl2"
+        Me.lbl2.Text = "Retenciones"
         '
         'lbl1
         '
         Me.lbl1.Size = New System.Drawing.Size(150, 20)
         Me.lbl1.Name = "lbl1"
+        Me.lbl1.Text = "Documentos"
         '
         'lblNroDocs
         '
@@ -302,29 +322,25 @@ Partial Class PagoProveedores
         '
         Me.lbl5.Size = New System.Drawing.Size(150, 20)
         Me.lbl5.Name = "lbl5"
+        Me.lbl5.Text = "Total Pagos"
         '
         'Panel1
         '
-        Me.Panel1.Controls.Add(Me.lblIdProvee)
-        Me.Panel1.Controls.Add(Me.lblTotalDocsMain)
         Me.Panel1.Controls.Add(Me.DbPagos)
-        Me.Panel1.Controls.Add(Me.lbltipodocumento)
-        Me.Panel1.Controls.Add(Me.lblIdDocumento)
         Me.Panel1.AutoScroll = True
-        Me.Panel1.Location = New System.Drawing.Point(8, 411)
-        Me.Panel1.Size = New System.Drawing.Size(716, 276)
+        Me.Panel1.Location = New System.Drawing.Point(8, 243)
+        Me.Panel1.Size = New System.Drawing.Size(1148, 196)
         Me.Panel1.Name = "Panel1"
         '
         'lblIdProvee
         '
-        Me.lblIdProvee.Location = New System.Drawing.Point(8, 6)
         Me.lblIdProvee.Size = New System.Drawing.Size(150, 20)
         Me.lblIdProvee.Name = "lblIdProvee"
         '
         'ToolStripLabel2
         '
         Me.ToolStripLabel2.Name = "ToolStripLabel2"
-        Me.ToolStripLabel2.Text = "ToolStripLabel2"
+        Me.ToolStripLabel2.Text = "Fecha:"
         '
         'lblDatePay
         '
@@ -332,14 +348,13 @@ Partial Class PagoProveedores
         '
         'lblTotalDocsMain
         '
-        Me.lblTotalDocsMain.Location = New System.Drawing.Point(168, 6)
         Me.lblTotalDocsMain.Size = New System.Drawing.Size(150, 20)
         Me.lblTotalDocsMain.Name = "lblTotalDocsMain"
         Me.lblTotalDocsMain.Text = "0"
         '
         'ToolStrip2
         '
-        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSeparator2, Me.ToolStripSeparator4, Me.ToolStripSeparator6, Me.TlAppReten, Me.TlAddDoc})
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TlAddDoc, Me.ToolStripSeparator2, Me.TlAppReten, Me.ToolStripSeparator4, Me.TlIncluirPagos, Me.btndeletePay, Me.ToolStripSeparator6, Me.TlCambirTasaDivisa, Me.LblTasaCambioDeuda, Me.ToolStripSeparator9, Me.TlAplicarPagos, Me.ToolStripSeparator10, Me.TlKill, Me.ToolStripSeparator11})
         Me.ToolStrip2.Dock = System.Windows.Forms.DockStyle.Top
         Me.ToolStrip2.Name = "ToolStrip2"
         '
@@ -359,17 +374,17 @@ Partial Class PagoProveedores
         '
         Me.TlAppReten.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RetencionesDeIVAToolStripMenuItem, Me.RetencionesDeISLRToolStripMenuItem, Me.RetencionesMunicipalesToolStripMenuItem})
         Me.TlAppReten.Name = "TlAppReten"
-        Me.TlAppReten.Text = "App Reten"
+        Me.TlAppReten.Text = "Aplicar Retenciones"
         '
         'RetencionesDeIVAToolStripMenuItem
         '
         Me.RetencionesDeIVAToolStripMenuItem.Name = "RetencionesDeIVAToolStripMenuItem"
-        Me.RetencionesDeIVAToolStripMenuItem.Text = "Retenciones De IVA"
+        Me.RetencionesDeIVAToolStripMenuItem.Text = "Retenciones de IVA"
         '
         'RetencionesDeISLRToolStripMenuItem
         '
         Me.RetencionesDeISLRToolStripMenuItem.Name = "RetencionesDeISLRToolStripMenuItem"
-        Me.RetencionesDeISLRToolStripMenuItem.Text = "Retenciones De ISLR"
+        Me.RetencionesDeISLRToolStripMenuItem.Text = "Retenciones de ISLR"
         '
         'RetencionesMunicipalesToolStripMenuItem
         '
@@ -379,18 +394,18 @@ Partial Class PagoProveedores
         'TlAddDoc
         '
         Me.TlAddDoc.Name = "TlAddDoc"
-        Me.TlAddDoc.Text = "Add Doc"
+        Me.TlAddDoc.Text = "Incluir Documento"
         '
         'ToolStrip3
         '
-        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TlAddProveed, Me.ToolStripSeparator14, Me.ToolStripSeparator15, Me.ToolStripSeparator16, Me.ToolStripSeparator17, Me.lblrifdescribe, Me.LblRifProvee, Me.ToolStripLabel4, Me.lblProveedor, Me.Tlcancel})
+        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TlAddProveed, Me.ToolStripSeparator14, Me.lblrifdescribe, Me.LblRifProvee, Me.ToolStripSeparator15, Me.ToolStripLabel4, Me.lblProveedor, Me.ToolStripSeparator16, Me.Tlcancel, Me.ToolStripSeparator17})
         Me.ToolStrip3.Dock = System.Windows.Forms.DockStyle.Top
         Me.ToolStrip3.Name = "ToolStrip3"
         '
         'TlAddProveed
         '
         Me.TlAddProveed.Name = "TlAddProveed"
-        Me.TlAddProveed.Text = "Add Proveed"
+        Me.TlAddProveed.Text = "Seleccionar Proveedor"
         '
         'ToolStripSeparator14
         '
@@ -419,7 +434,7 @@ Partial Class PagoProveedores
         'ToolStripLabel4
         '
         Me.ToolStripLabel4.Name = "ToolStripLabel4"
-        Me.ToolStripLabel4.Text = "ToolStripLabel4"
+        Me.ToolStripLabel4.Text = "Proveedor:"
         '
         'lblProveedor
         '
@@ -430,49 +445,43 @@ Partial Class PagoProveedores
         Me.DbPagos.AllowUserToAddRows = False
         Me.DbPagos.AllowUserToDeleteRows = False
         Me.DbPagos.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DbPagos.Location = New System.Drawing.Point(8, 34)
-        Me.DbPagos.Size = New System.Drawing.Size(700, 200)
+        Me.DbPagos.Location = New System.Drawing.Point(0, 0)
+        Me.DbPagos.Size = New System.Drawing.Size(1136, 190)
         Me.DbPagos.Name = "DbPagos"
         '
         'lbltipodocumento
         '
-        Me.lbltipodocumento.Location = New System.Drawing.Point(8, 240)
         Me.lbltipodocumento.Size = New System.Drawing.Size(150, 20)
         Me.lbltipodocumento.Name = "lbltipodocumento"
         '
         'lblIdDocumento
         '
-        Me.lblIdDocumento.Location = New System.Drawing.Point(168, 240)
         Me.lblIdDocumento.Size = New System.Drawing.Size(150, 20)
         Me.lblIdDocumento.Name = "lblIdDocumento"
         '
         'Tlcancel
         '
         Me.Tlcancel.Name = "Tlcancel"
-        Me.Tlcancel.Text = "Cancel"
+        Me.Tlcancel.Text = "Cancelar"
         '
         'tbAll
         '
-        Me.tbAll.Controls.Add(Me.TabPage5)
         Me.tbAll.Controls.Add(Me.TabPage7)
-        Me.tbAll.Location = New System.Drawing.Point(8, 56)
-        Me.tbAll.Size = New System.Drawing.Size(740, 600)
+        Me.tbAll.Controls.Add(Me.TabPage5)
+        Me.tbAll.Location = New System.Drawing.Point(6, 78)
+        Me.tbAll.Size = New System.Drawing.Size(1168, 660)
         Me.tbAll.Name = "tbAll"
         '
         'TabPage5
         '
         Me.TabPage5.Controls.Add(Me.TB1)
-        Me.TabPage5.Controls.Add(Me.TableLayoutPanel2)
         Me.TabPage5.Controls.Add(Me.Panel1)
+        Me.TabPage5.Controls.Add(Me.TableLayoutPanel2)
+        Me.TabPage5.Controls.Add(Me.TableLayoutPanel4)
         Me.TabPage5.Controls.Add(Me.ToolStrip2)
-        Me.TabPage5.Controls.Add(Me.ToolStrip3)
-        Me.TabPage5.Controls.Add(Me.TableLayoutPanel3)
-        Me.TabPage5.Controls.Add(Me.TableLayoutPanel6)
-        Me.TabPage5.Controls.Add(Me.tlStrMain)
         Me.TabPage5.AutoScroll = True
-        Me.TabPage5.Size = New System.Drawing.Size(732, 1049)
         Me.TabPage5.Name = "TabPage5"
-        Me.TabPage5.Text = "TabPage5"
+        Me.TabPage5.Text = "Pago de Documentos"
         '
         'TableLayoutPanel3
         '
@@ -482,14 +491,12 @@ Partial Class PagoProveedores
         Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel3.RowCount = 0
-        Me.TableLayoutPanel3.AutoScroll = True
-        Me.TableLayoutPanel3.Location = New System.Drawing.Point(8, 693)
-        Me.TableLayoutPanel3.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
         '
         'TableLayoutPanel6
         '
-        Me.TableLayoutPanel6.ColumnCount = 4
+        Me.TableLayoutPanel6.ColumnCount = 5
+        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
@@ -498,19 +505,20 @@ Partial Class PagoProveedores
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel6.Controls.Add(Me.lblTotalPagosDoc, 0, 0)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label26, 1, 0)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label28, 2, 0)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblTotalPagados, 3, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label23, 0, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.date1, 1, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label24, 2, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.date2, 3, 0)
         Me.TableLayoutPanel6.Controls.Add(Me.DbHisPay, 0, 1)
-        Me.TableLayoutPanel6.SetColumnSpan(Me.DbHisPay, 4)
-        Me.TableLayoutPanel6.Controls.Add(Me.date2, 0, 2)
-        Me.TableLayoutPanel6.Controls.Add(Me.date1, 2, 2)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label23, 1, 2)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label24, 3, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label26, 0, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblTotalPagosDoc, 1, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label28, 2, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblTotalPagados, 3, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblTotalPagadosDIV, 4, 2)
+        Me.TableLayoutPanel6.SetColumnSpan(Me.DbHisPay, 5)
         Me.TableLayoutPanel6.AutoScroll = True
-        Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 759)
-        Me.TableLayoutPanel6.Size = New System.Drawing.Size(716, 276)
+        Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 56)
+        Me.TableLayoutPanel6.Size = New System.Drawing.Size(1148, 540)
         Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
         '
         'lblTotalPagosDoc
@@ -522,11 +530,13 @@ Partial Class PagoProveedores
         '
         Me.Label26.Size = New System.Drawing.Size(150, 20)
         Me.Label26.Name = "Label26"
+        Me.Label26.Text = "Nro. de Pagos:"
         '
         'Label28
         '
         Me.Label28.Size = New System.Drawing.Size(150, 20)
         Me.Label28.Name = "Label28"
+        Me.Label28.Text = "Total Pagos"
         '
         'lblTotalPagados
         '
@@ -538,30 +548,30 @@ Partial Class PagoProveedores
         Me.DbHisPay.AllowUserToAddRows = False
         Me.DbHisPay.AllowUserToDeleteRows = False
         Me.DbHisPay.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DbHisPay.Size = New System.Drawing.Size(700, 200)
+        Me.DbHisPay.Size = New System.Drawing.Size(1136, 440)
         Me.DbHisPay.Name = "DbHisPay"
         '
         'tlStrMain
         '
-        Me.tlStrMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlwhere, Me.TlPrint2, Me.TlExport2, Me.RangoToolStripMenuItem, Me.TlIncluirPagos, Me.TlCambirTasaDivisa, Me.LblTasaCambioDeuda, Me.ToolStripSeparator9, Me.ToolStripSeparator10, Me.TlAplicarPagos, Me.ToolStripSeparator11, Me.ToolStripSeparator20, Me.lblBuscando, Me.btndeletePay, Me.ToolStripButton12, Me.lblmostrarEstaus, Me.ToolStripSeparator18})
+        Me.tlStrMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlwhere, Me.ToolStripSeparator33, Me.TlPrint2, Me.TlExport2, Me.ToolStripSeparator20, Me.lblBuscando, Me.ToolStripSeparator18})
         Me.tlStrMain.Dock = System.Windows.Forms.DockStyle.Top
         Me.tlStrMain.Name = "tlStrMain"
         '
         'tlwhere
         '
-        Me.tlwhere.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHoyHistDoc, Me.mnuMesHistDoc, Me.ToolStripSeparator32, Me.ToolStripSeparator33})
+        Me.tlwhere.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHoyHistDoc, Me.mnuMesHistDoc, Me.ToolStripSeparator32, Me.RangoToolStripMenuItem})
         Me.tlwhere.Name = "tlwhere"
-        Me.tlwhere.Text = "Where"
+        Me.tlwhere.Text = "Hoy"
         '
         'mnuHoyHistDoc
         '
         Me.mnuHoyHistDoc.Name = "mnuHoyHistDoc"
-        Me.mnuHoyHistDoc.Text = "Hoy Hist Doc"
+        Me.mnuHoyHistDoc.Text = "Hoy"
         '
         'mnuMesHistDoc
         '
         Me.mnuMesHistDoc.Name = "mnuMesHistDoc"
-        Me.mnuMesHistDoc.Text = "Mes Hist Doc"
+        Me.mnuMesHistDoc.Text = "Mes Actual"
         '
         'ToolStripSeparator32
         '
@@ -574,12 +584,12 @@ Partial Class PagoProveedores
         'TlPrint2
         '
         Me.TlPrint2.Name = "TlPrint2"
-        Me.TlPrint2.Text = "Print"
+        Me.TlPrint2.Text = "Imprimir"
         '
         'TlExport2
         '
         Me.TlExport2.Name = "TlExport2"
-        Me.TlExport2.Text = "Export"
+        Me.TlExport2.Text = "Exportar"
         '
         'date2
         '
@@ -597,23 +607,22 @@ Partial Class PagoProveedores
         '
         Me.Label23.Size = New System.Drawing.Size(150, 20)
         Me.Label23.Name = "Label23"
-        Me.Label23.Text = "Date:"
+        Me.Label23.Text = "Desde:"
         '
         'Label24
         '
         Me.Label24.Size = New System.Drawing.Size(150, 20)
         Me.Label24.Name = "Label24"
+        Me.Label24.Text = "Hasta:"
         '
         'TabPage7
         '
-        Me.TabPage7.Controls.Add(Me.TableLayoutPanel1)
-        Me.TabPage7.Controls.Add(Me.TableLayoutPanel4)
-        Me.TabPage7.Controls.Add(Me.TableLayoutPanel5)
+        Me.TabPage7.Controls.Add(Me.TableLayoutPanel6)
         Me.TabPage7.Controls.Add(Me.ToolStrip4)
+        Me.TabPage7.Controls.Add(Me.tlStrMain)
         Me.TabPage7.AutoScroll = True
-        Me.TabPage7.Size = New System.Drawing.Size(732, 1049)
         Me.TabPage7.Name = "TabPage7"
-        Me.TabPage7.Text = "TabPage7"
+        Me.TabPage7.Text = "Histórico de Pagos"
         '
         'TableLayoutPanel1
         '
@@ -623,9 +632,6 @@ Partial Class PagoProveedores
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel1.RowCount = 0
-        Me.TableLayoutPanel1.AutoScroll = True
-        Me.TableLayoutPanel1.Location = New System.Drawing.Point(8, 31)
-        Me.TableLayoutPanel1.Size = New System.Drawing.Size(656, 60)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         '
         'TableLayoutPanel4
@@ -639,21 +645,19 @@ Partial Class PagoProveedores
         Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel4.Controls.Add(Me.lblTotPagadoDiv, 0, 0)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblTotalRetDiv, 1, 0)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblTotalDocDiv, 2, 0)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblTotalPagadoMain, 3, 0)
-        Me.TableLayoutPanel4.Controls.Add(Me.lbltotalRemanenteDiv, 0, 1)
-        Me.TableLayoutPanel4.Controls.Add(Me.lbltotalRemanente, 1, 1)
-        Me.TableLayoutPanel4.Controls.Add(Me.lbl6, 2, 1)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblTotalTax, 3, 1)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblTotalPagadosDIV, 0, 2)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblTotalPagos, 1, 2)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblTotalRemanenteMain, 2, 2)
-        Me.TableLayoutPanel4.Controls.Add(Me.LblTotallRetMain, 3, 2)
-        Me.TableLayoutPanel4.AutoScroll = True
-        Me.TableLayoutPanel4.Location = New System.Drawing.Point(8, 97)
-        Me.TableLayoutPanel4.Size = New System.Drawing.Size(656, 98)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblTotalDocsMain, 0, 0)
+        Me.TableLayoutPanel4.Controls.Add(Me.LblTotallRetMain, 1, 0)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblTotalPagadoMain, 2, 0)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblTotalPagos, 3, 0)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblTotalRemanenteMain, 0, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblSaldoaFavorMain, 1, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblTotalTax, 2, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblSaldoProveedor, 3, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.LblLineaSaldoaFavor, 0, 2)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblIdProvee, 1, 2)
+        Me.TableLayoutPanel4.Controls.Add(Me.lbltipodocumento, 2, 2)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblIdDocumento, 3, 2)
+        Me.TableLayoutPanel4.Visible = False
         Me.TableLayoutPanel4.Name = "TableLayoutPanel4"
         '
         'RangoToolStripMenuItem
@@ -669,7 +673,7 @@ Partial Class PagoProveedores
         'TlCambirTasaDivisa
         '
         Me.TlCambirTasaDivisa.Name = "TlCambirTasaDivisa"
-        Me.TlCambirTasaDivisa.Text = "Cambir Tasa Divisa"
+        Me.TlCambirTasaDivisa.Text = "Cambiar Tasa Divisa"
         '
         'LblTasaCambioDeuda
         '
@@ -736,11 +740,12 @@ Partial Class PagoProveedores
         '
         Me.lbl6.Size = New System.Drawing.Size(150, 20)
         Me.lbl6.Name = "lbl6"
+        Me.lbl6.Text = "Total Pendiente"
         '
         'btndeletePay
         '
         Me.btndeletePay.Name = "btndeletePay"
-        Me.btndeletePay.Text = "Delete Pay"
+        Me.btndeletePay.Text = "Remover Medio de Pago"
         '
         'lblTotalTax
         '
@@ -755,7 +760,7 @@ Partial Class PagoProveedores
         'ToolStripButton12
         '
         Me.ToolStripButton12.Name = "ToolStripButton12"
-        Me.ToolStripButton12.Text = "ToolStripButton12"
+        Me.ToolStripButton12.Text = "Salir"
         '
         'lblTotalPagos
         '
@@ -790,27 +795,12 @@ Partial Class PagoProveedores
         Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel5.RowCount = 3
-        Me.TableLayoutPanel5.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel5.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel5.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel5.Controls.Add(Me.LblTotPagoPrevioDiv, 0, 0)
-        Me.TableLayoutPanel5.Controls.Add(Me.LblTotPagoPrevio, 1, 0)
-        Me.TableLayoutPanel5.Controls.Add(Me.lblTpp, 2, 0)
-        Me.TableLayoutPanel5.Controls.Add(Me.lblSaldoProveedor, 3, 0)
-        Me.TableLayoutPanel5.Controls.Add(Me.LblLineaSaldoaFavor, 0, 1)
-        Me.TableLayoutPanel5.Controls.Add(Me.lblSaldoafavorDIV, 1, 1)
-        Me.TableLayoutPanel5.Controls.Add(Me.lblSaldoafavor, 2, 1)
-        Me.TableLayoutPanel5.Controls.Add(Me.lbl7, 3, 1)
-        Me.TableLayoutPanel5.Controls.Add(Me.lblSaldoaFavorMain, 0, 2)
-        Me.TableLayoutPanel5.AutoScroll = True
-        Me.TableLayoutPanel5.Location = New System.Drawing.Point(8, 201)
-        Me.TableLayoutPanel5.Size = New System.Drawing.Size(656, 98)
+        Me.TableLayoutPanel5.RowCount = 0
         Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
         '
         'ToolStrip4
         '
-        Me.ToolStrip4.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSeparator19, Me.TlBuscar, Me.ToolStripSeparator21, Me.ToolStripLabel3, Me.TxtRefSearch, Me.TlKill})
+        Me.ToolStrip4.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel3, Me.TxtRefSearch, Me.ToolStripSeparator19, Me.TlBuscar, Me.ToolStripSeparator21})
         Me.ToolStrip4.Dock = System.Windows.Forms.DockStyle.Top
         Me.ToolStrip4.Name = "ToolStrip4"
         '
@@ -841,11 +831,12 @@ Partial Class PagoProveedores
         '
         Me.lblTpp.Size = New System.Drawing.Size(150, 20)
         Me.lblTpp.Name = "lblTpp"
+        Me.lblTpp.Text = "Pagos Anteriores"
         '
         'ToolStripLabel3
         '
         Me.ToolStripLabel3.Name = "ToolStripLabel3"
-        Me.ToolStripLabel3.Text = "ToolStripLabel3"
+        Me.ToolStripLabel3.Text = "Referencia Doc.:"
         '
         'TxtRefSearch
         '
@@ -855,22 +846,22 @@ Partial Class PagoProveedores
         '
         Me.TlKill.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EliminarElPagoCompletoToolStripMenuItem, Me.EliminarLasRetencionesAplicadasToolStripMenuItem, Me.EliminarLosMediosDePagoToolStripMenuItem})
         Me.TlKill.Name = "TlKill"
-        Me.TlKill.Text = "Kill"
+        Me.TlKill.Text = "Eliminar"
         '
         'EliminarElPagoCompletoToolStripMenuItem
         '
         Me.EliminarElPagoCompletoToolStripMenuItem.Name = "EliminarElPagoCompletoToolStripMenuItem"
-        Me.EliminarElPagoCompletoToolStripMenuItem.Text = "Eliminar El Pago Completo"
+        Me.EliminarElPagoCompletoToolStripMenuItem.Text = "Eliminar el Pago completo"
         '
         'EliminarLasRetencionesAplicadasToolStripMenuItem
         '
         Me.EliminarLasRetencionesAplicadasToolStripMenuItem.Name = "EliminarLasRetencionesAplicadasToolStripMenuItem"
-        Me.EliminarLasRetencionesAplicadasToolStripMenuItem.Text = "Eliminar Las Retenciones Aplicadas"
+        Me.EliminarLasRetencionesAplicadasToolStripMenuItem.Text = "Eliminar las Retenciones aplicadas"
         '
         'EliminarLosMediosDePagoToolStripMenuItem
         '
         Me.EliminarLosMediosDePagoToolStripMenuItem.Name = "EliminarLosMediosDePagoToolStripMenuItem"
-        Me.EliminarLosMediosDePagoToolStripMenuItem.Text = "Eliminar Los Medios De Pago"
+        Me.EliminarLosMediosDePagoToolStripMenuItem.Text = "Eliminar los Medios de Pago"
         '
         'lblSaldoProveedor
         '
@@ -897,6 +888,7 @@ Partial Class PagoProveedores
         '
         Me.lbl7.Size = New System.Drawing.Size(150, 20)
         Me.lbl7.Name = "lbl7"
+        Me.lbl7.Text = "Total N. Crédito"
         '
         'lblSaldoaFavorMain
         '
@@ -907,10 +899,11 @@ Partial Class PagoProveedores
         'PagoProveedores
         '
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(756, 670)
-        Me.Controls.Add(Me.mnuprovee)
-        Me.Controls.Add(Me.ToolStrip1)
+        Me.ClientSize = New System.Drawing.Size(1180, 744)
         Me.Controls.Add(Me.tbAll)
+        Me.Controls.Add(Me.ToolStrip3)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.mnuprovee)
         Me.MainMenuStrip = Me.mnuprovee
         Me.Name = "PagoProveedores"
         Me.Text = "Pago a Proveedores"
