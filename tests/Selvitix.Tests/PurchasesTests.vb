@@ -93,6 +93,8 @@ Public Class PurchasesTests
 
     ' Each message box is answered with its first button (Yes or OK) as it opens.
     Private Shared ReadOnly Mensajes As New List(Of String), Atendidas As New HashSet(Of Form)
+    ' What a test does on the payment screen an applied purchase opens, before it is closed.
+    Private Shared PagarAlAbrir As Action(Of PagoProveedores)
     Private Shared Function Contestador() As Timer
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
@@ -102,7 +104,14 @@ Public Class PurchasesTests
                                    ' payment screen that an applied purchase opens: closed.
                                    If (TypeOf v Is ListOc Or TypeOf v Is PagoProveedores) AndAlso v.Visible AndAlso Atendidas.Add(v) Then
                                        Dim l As Form = v
-                                       If TypeOf v Is ListOc Then l.BeginInvoke(Sub() GetType(ListOc).GetMethod("hacer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, Nothing)) Else l.BeginInvoke(Sub() l.Close())
+                                       If TypeOf v Is ListOc Then
+                                           l.BeginInvoke(Sub() GetType(ListOc).GetMethod("hacer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, Nothing))
+                                       Else
+                                           l.BeginInvoke(Sub()
+                                                             If PagarAlAbrir IsNot Nothing Then PagarAlAbrir(CType(l, PagoProveedores))
+                                                             l.Close()
+                                                         End Sub)
+                                       End If
                                    End If
                                    ' The IVA withholding sheet: "Comenzar", "Revisar Documento", "Ejecutar Retención", closed.
                                    If TypeOf v Is RetencionesIVA AndAlso v.Visible AndAlso Atendidas.Add(v) Then
@@ -269,5 +278,52 @@ Public Class PurchasesTests
             Assert.Equal(New Date(2026, 3, 1), f.date1.Value.Date)
             Assert.Equal(New Date(2026, 3, 14), f.date2.Value.Date)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub APurchaseAppliedFromComprasIsPaidInThePaymentScreenItOpens()
+        CrearBase()
+        Consultar("insert into fmediospagos(mpnombre,mpmoneda,mpidcode,mptipo,mpdecimales) values('EFECTIVO',0,1,1,2)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
+        Dim datos As String = Path.Combine(Path.GetTempPath(), "selvitix_compras_" & Guid.NewGuid.ToString("N")) & "/", antes As String = ModMain.RutaMain.ToString
+        Directory.CreateDirectory(datos & "Base/Servicios")
+        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(datos)
+        ModMain.OperadorDiariodeTurno = "admin" : ModMain.EstacionDiarioTurno = "CAJA 1"
+        ' The payment screen "Aplicar" opens: a user clicks "Incluir Pagos" and "Aplicar Pagos" only
+        ' where they stand enabled on the page it shows, beside the documents grid.
+        Selvitix.My.MyProject.Forms.PagoProveedores = Nothing
+        Dim alAbrir As String = ""
+        PagarAlAbrir = Sub(p)
+                           For Each b As ToolStripItem In {p.TlIncluirPagos, p.TlAplicarPagos}
+                               alAbrir &= b.Name & "=" & (b.Enabled AndAlso p.tbAll.SelectedTab.Contains(b.Owner) AndAlso p.tbAll.SelectedTab.Contains(p.Dbh1)) & " "
+                               If b.Enabled AndAlso p.tbAll.SelectedTab.Contains(b.Owner) Then b.PerformClick()
+                           Next
+                       End Sub
+        Dim t As Timer = Contestador()
+        Dim f As New compraspro
+        Try
+            ' "Nueva", the supplier and invoice, "Continuar con los productos", the code and Enter,
+            ' 3 at 10, "add", then "Aplicar de Inmediato al Inventario".
+            f.Show()
+            f.tlnueva.PerformClick()
+            f.txtidprov.Text = "1" : f.txtprov.Text = "ALFA" : f.txtrifprov.Text = "J-1" : f.txtnumfac.Text = "F400" : f.txtcontrol.Text = "C400"
+            f.cmbcondicion.Text = f.LoDevConditionSTR(1)
+            f.btnfinpaso1.PerformClick()
+            f.txtsearch.Text = "P001"
+            GetType(compraspro).GetMethod("Txtsearch_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.txtsearch, New KeyPressEventArgs(ChrW(13))})
+            f.txtexistencia.Text = "3" : f.txtcosto.Text = "10" : f.txtprecio1.Text = "20"
+            f.btnagregaprod.PerformClick()
+            Dim compra As String = f.lblcompran.Text
+            f.AplicarDeInmediatoAlInventarioToolStripMenuItem.PerformClick()
+            Assert.Equal("TlIncluirPagos=True TlAplicarPagos=True ", alAbrir)
+            Assert.Equal(0.0, CDbl(Consultar("select ltotaldeuda - ltotalpagado from deudasupplierlist where lidcliente=1 and lidreferencia=" & compra)), 2)
+            Assert.Equal(34.8, CDbl(Consultar("select pay_montopago from paysmain where pay_idproveedor=1 and pay_moreinfo=1")), 2)
+        Finally
+            t.Stop() : t.Dispose()
+            PagarAlAbrir = Nothing
+            f.Close()
+            ModMain.OperadorDiariodeTurno = "" : ModMain.EstacionDiarioTurno = ""
+            ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(antes)
+        End Try
     End Sub
 End Class
