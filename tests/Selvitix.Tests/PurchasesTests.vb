@@ -279,9 +279,7 @@ Public Class PurchasesTests
         CrearBase()
         Consultar("insert into fmediospagos(mpnombre,mpmoneda,mpidcode,mptipo,mpdecimales) values('EFECTIVO',0,1,1,2)")
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
-        Dim datos As String = Path.Combine(Path.GetTempPath(), "selvitix_compras_" & Guid.NewGuid.ToString("N")) & "/", antes As String = ModMain.RutaMain.ToString
-        Directory.CreateDirectory(datos & "Base/Servicios")
-        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(datos)
+        CarpetaDeDatos("compras", "Servicios")
         ModMain.OperadorDiariodeTurno = "admin" : ModMain.EstacionDiarioTurno = "CAJA 1"
         ' The payment screen "Aplicar" opens: a user clicks "Incluir Pagos" and "Aplicar Pagos" only
         ' where they stand enabled on the page it shows, beside the documents grid.
@@ -317,7 +315,6 @@ Public Class PurchasesTests
             PagarAlAbrir = Nothing
             f.Close()
             ModMain.OperadorDiariodeTurno = "" : ModMain.EstacionDiarioTurno = ""
-            ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(antes)
         End Try
     End Sub
 End Class
