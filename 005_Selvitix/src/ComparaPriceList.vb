@@ -790,9 +790,9 @@ Public Class ComparaPriceList
         End If
         lblitemmax.Text = dbmain.Rows.Count
         lblencontrados.Text = 0
-        ' VB's / gives a Double and the assignment rounds it. Example: 12 columns give 11 / 5 =
-        ' 2.2, stored as 2. Arraynreal then has contprov + 1 slots.
-        Dim contprov As Integer = (dbmain.ColumnCount - 1) / 5
+        ' Each list is a block of six columns, so 12 columns give 2 lists. Arraynreal has one
+        ' slot per list.
+        Dim contprov As Integer = dbmain.ColumnCount / 6
         ' Every cost is brought to the currency in row 0, column 3.
         Dim primermoneda As String = dbmain.Item(3, 0).Value
         Dim ColI As Integer = dbmain.ColumnCount - 1
@@ -803,7 +803,7 @@ Public Class ComparaPriceList
             Dim tipbloq As Integer = 0
             Dim Valorenmoneda As Double = 0
             Dim nvalInicial As Double = 0
-            Dim Arraynreal(contprov) As Double
+            Dim Arraynreal(contprov - 1) As Double
             Dim Microindexar As Integer = 0
             Dim Actumone As String = Mone.ToString
             pbcompare.Maximum = dbmain.RowCount
@@ -851,9 +851,9 @@ Public Class ComparaPriceList
         For icall = 0 To ncu
             Dim icn As Integer = icall
             If icn = 0 Then icn = 1
-            ' The columns checked are icn * 5: icall 0 and 1 both map to column 5, then 10, 15 and
-            ' so on.
-            Dim ncoss As Integer = icn * 5
+            ' The columns checked are the lists' costs, icn * 6 - 2: icall 0 and 1 both map to
+            ' column 4, then 10, 16 and so on; the next column is the list's Resultado.
+            Dim ncoss As Integer = icn * 6 - 2
             Dim nvaa As Double = 0
             If IsNumeric(dbmain.Item(ncoss, Nfila).Value) Then nvaa = dbmain.Item(ncoss, Nfila).Value
             Dim refresc As Integer

@@ -169,12 +169,12 @@ Partial Public Class Facturacion
             Cory += alto
             ' Stops 85 units above the bottom margin, leaving room for the continuation line, or
             ' when all rows are printed. The last row may end below that limit.
-            If Cory >= (ev.MarginBounds.Bottom - 85) OrElse ItemsImpresos >= MaximoTotal Then Exit Do
+            If Cory >= (ev.MarginBounds.Bottom - 85) OrElse ItemsImpresos > MaximoTotal Then Exit Do
         Loop
 
         ' Totals, withholdings, amount in words and barcode print only on the page holding the
         ' last row.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             '--- ESTO ES PARA QUE RELLENE LA HOJA BLANCA
             Cory += ((MaxItems - ItemsActuales) * fontt.GetHeight(ev.Graphics))
 

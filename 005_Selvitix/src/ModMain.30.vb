@@ -5,26 +5,27 @@ Partial Module ModMain
     ''' <summary>
     ''' Loads this station's settings from RutaMain\EmpFolder\Data\YoSoy_con.ini, the file that
     ''' Setup writes (Conf_Local_Close): one "Ü"-prefixed value per line, by position. Without the
-    ''' file the settings keep their values.
+    ''' file (a new station) every setting takes the default it takes for an empty value.
     ''' </summary>
     Friend Sub Conf_Local_OPEN()
         Dim b(0 To 90) As String
         Dim LArch As String = RutaMain.ToString & EmpFolder & "Data\" & YoSoy & "_con.ini"
-        If My.Computer.FileSystem.FileExists(LArch) = False Then Exit Sub
         Dim nFiled As Short = FreeFile()
         Dim i As Integer
-        Try
-            FileOpen(nFiled, LArch, OpenMode.Input)
-            Do While Not EOF(nFiled) And i <= 90
-                b(i) = Mid(LineInput(nFiled), 2)
-                i = i + 1
-            Loop
-            FileClose(nFiled)
-        Catch ex As Exception
-            FileClose(nFiled)
-            Errores_locales(Err.Number, ex.Message, "Leyendo configuración de valores locales")
-            Exit Sub
-        End Try
+        If My.Computer.FileSystem.FileExists(LArch) Then
+            Try
+                FileOpen(nFiled, LArch, OpenMode.Input)
+                Do While Not EOF(nFiled) And i <= 90
+                    b(i) = Mid(LineInput(nFiled), 2)
+                    i = i + 1
+                Loop
+                FileClose(nFiled)
+            Catch ex As Exception
+                FileClose(nFiled)
+                Errores_locales(Err.Number, ex.Message, "Leyendo configuración de valores locales")
+                Exit Sub
+            End Try
+        End If
         For i = 0 To 90
             If b(i) Is Nothing Then b(i) = ""
         Next

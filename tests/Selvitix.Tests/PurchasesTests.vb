@@ -270,4 +270,95 @@ Public Class PurchasesTests
             Assert.Equal(New Date(2026, 3, 14), f.date2.Value.Date)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub APurchaseOrderOfTwoLinesPrintsBothOnAStationWithNoStationFile()
+        CrearBase()
+        Consultar("insert into productos(pcode,pdescribe,pexiste,pcosto,pventa1,pporc1,piva) values('P002','AZUCAR',0,5,8,60,1)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
+        Dim datos As String = Path.Combine(Path.GetTempPath(), "selvitix_ordenimp_" & Guid.NewGuid.ToString("N")) & "/", antes As String = ModMain.RutaMain.ToString
+        Directory.CreateDirectory(datos & "Base/Data")
+        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(datos) : ModMain.EmpFolder = "Base\" : ModMain.YoSoy = "CAJA7"
+        ModMain.TipoOrdenCompra.Length = 0
+        ' The printer dialog: "OK", the rows whose description is read noted while the order prints.
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each v As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If v.GetType().Name.Contains("MessageBox") Then v.Controls.OfType(Of Button).First().PerformClick()
+                                   If v.GetType().Name = "DialogForm" AndAlso v.Visible Then
+                                       Dim pd As Drawing.Printing.PrintDocument = CType(v.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(v), PrintDialog).Document
+                                       AddHandler pd.BeginPrint, Sub() CeldaVigilada.Imprimiendo = True
+                                       AddHandler pd.EndPrint, Sub() CeldaVigilada.Imprimiendo = False
+                                       v.AcceptButton.PerformClick()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            ' The station has no <data>\Base\Data\CAJA7_con.ini; "Nueva", two lines, "Guardar", "Imprimir".
+            Dim o As OrdenC = Selvitix.My.MyProject.Forms.OrdenC
+            o.Show()
+            o.db1.Columns(2).CellTemplate = New CeldaVigilada
+            o.tlnew.PerformClick()
+            o.txtidprov.Text = "1" : o.txtprov.Text = "ALFA" : o.txtrifprov.Text = "J-1"
+            For Each linea In {({"P001", "10", "5"}), ({"P002", "5", "4"})}
+                o.txtsearch.Text = linea(0)
+                GetType(OrdenC).GetMethod("Txtsearch_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o, {o.txtsearch, New KeyPressEventArgs(ChrW(13))})
+                o.txtcosto.Text = linea(1) : o.txtcant.Text = linea(2)
+                GetType(OrdenC).GetMethod("TextBox3_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o, {o.txtcant, New KeyPressEventArgs(ChrW(13))})
+            Next
+            o.tlsave.PerformClick()
+            Assert.True(Val(o.lblordennro.Text) > 0)
+            Assert.Equal("Estandar", ModMain.TipoOrdenCompra.ToString)
+            CeldaVigilada.Leidas.Clear()
+            o.ToolStripButton6.PerformClick()
+            Assert.Equal({0, 1}, CeldaVigilada.Leidas.Distinct().OrderBy(Function(x) x))
+            o.Close()
+        Finally
+            t.Stop() : t.Dispose()
+            ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(antes)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TwoPriceListsComparedMarkTheCheaperCostOfEachProduct()
+        CrearBase()
+        Consultar("update productos set pcostoreal=10, pmoneydif=0; insert into productos(pcode,pdescribe,pexiste,pcosto,pcostoreal,pmoneydif,pventa1,pporc1,piva) values('P002','AZUCAR',0,5,5,0,8,60,1)")
+        Dim datos As String = Path.Combine(Path.GetTempPath(), "selvitix_comparar_" & Guid.NewGuid.ToString("N")) & "/", antes As String = ModMain.RutaMain.ToString
+        Directory.CreateDirectory(datos & "Base/PrCompTr")
+        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(datos) : ModMain.EmpFolder = "Base\"
+        ModMain.Mone.Length = 0 : ModMain.Mone.Append("Bs")
+        ' A saved list format "BETA": supplier name in row 1 column 1, products from row 2, description
+        ' in column 1, cost in 2, code in 3; and the supplier's list in that format.
+        File.WriteAllText(datos & "Base/PrCompTr/ncomPsiz.inf", "*BETA^1^1^2^1^2^0^3^0^BETA^Bs^" & vbCrLf)
+        File.WriteAllText(datos & "lista.csv", "PROVEEDOR BETA;;" & vbCrLf & "ARROZ;8;B1" & vbCrLf & "AZUCAR;6;B2" & vbCrLf)
+        Dim f As New ComparaPriceList
+        Try
+            ' "Inventario", the format chosen and the file opened, "Preparar" and "Comparar".
+            f.Show()
+            f.InventarioToolStripMenuItem.PerformClick()
+            f.tllistperfilMain.SelectedIndex = 0
+            f.LLenarelTipoordenParametro("BETA")
+            Assert.True(CBool(GetType(ComparaPriceList).GetMethod("AbrirArchivo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {datos & "lista.csv"})))
+            f.tlsatrtcompare.PerformClick()
+            f.TlIniciarCompare.PerformClick()
+            ' Inventory: ARROZ 10, AZUCAR 5; the list: ARROZ 8, AZUCAR 6. Each row's cheaper source is "OK".
+            Assert.Equal("PROVEEDOR BETA", f.dbmain.Item(6, 0).Value)
+            Assert.Equal({"", "OK"}, {f.dbmain.Item(5, 0).Value, f.dbmain.Item(11, 0).Value})
+            Assert.Equal({"OK", ""}, {f.dbmain.Item(5, 1).Value, f.dbmain.Item(11, 1).Value})
+        Finally
+            f.Close()
+            ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(antes)
+        End Try
+    End Sub
+
+    ' A description cell that notes the rows read from it while a print runs.
+    Private Class CeldaVigilada
+        Inherits DataGridViewTextBoxCell
+        Public Shared Imprimiendo As Boolean, Leidas As New List(Of Integer)
+        Protected Overrides Function GetValue(rowIndex As Integer) As Object
+            If Imprimiendo Then Leidas.Add(rowIndex)
+            Return MyBase.GetValue(rowIndex)
+        End Function
+    End Class
 End Class
