@@ -18,17 +18,23 @@ Public Class RepCempresas
             Exit Sub
         End If
         Db1.Rows.Clear()
-        If EmpresaS.Read_ini() <> 1 Then
+        ' Una lista propia, sin mostrarla: las 13 columnas que Read_ini llena las crea EmpresaS_Load.
+        Dim Lista As New EmpresaS
+        For c As Integer = 0 To 12
+            Lista.db1.Columns.Add(c.ToString, "")
+        Next
+        If Lista.Read_ini() <> 1 Then
             MsgBox("¡No hay empresas registradas!", MsgBoxStyle.Exclamation, "Reporte Consolidado")
             Exit Sub
         End If
         Dim Gran As Double = 0
-        For Each Empresa As DataGridViewRow In EmpresaS.db1.Rows
+        For Each Empresa As DataGridViewRow In Lista.db1.Rows
             Dim Constructor As New MySqlConnectionStringBuilder
             Constructor.Server = Convert.ToString(Empresa.Cells(2).Value)
-            Constructor.Database = Convert.ToString(Empresa.Cells(3).Value)
+            ' La base es DBASE seguida de PATH4, como DBGlobal; con el usuario y la clave de la conexión del programa.
+            Constructor.Database = Convert.ToString(Empresa.Cells(3).Value) & Convert.ToString(Empresa.Cells(9).Value)
             Constructor.UserID = UserDordaBexRoot
-            Constructor.Password = Convert.ToString(Empresa.Cells(4).Value)
+            Constructor.Password = PassDordaBexRoot
             Try
                 Using ConEmpresa As New MySqlConnection(Constructor.ToString)
                     ConEmpresa.Open()
@@ -37,9 +43,9 @@ Public Class RepCempresas
                     Comando.Parameters.AddWithValue("@hasta", Date2.Value.Date)
                     Using Lector As MySqlDataReader = Comando.ExecuteReader()
                         Lector.Read()
-                        Dim Tfact As Double = Val(Lector("tfact").ToString)
-                        Dim Tndb As Double = Val(Lector("tndb").ToString)
-                        Dim Tncd As Double = Val(Lector("tncd").ToString)
+                        Dim Tfact As Double = Val(Replace(Lector("tfact").ToString, ",", "."))
+                        Dim Tndb As Double = Val(Replace(Lector("tndb").ToString, ",", "."))
+                        Dim Tncd As Double = Val(Replace(Lector("tncd").ToString, ",", "."))
                         ' Las notas de crédito se guardan en negativo: la suma es la venta neta.
                         Db1.Rows.Add(Empresa.Cells(0).Value, Constructor.Database, Val(Lector("nfact").ToString), My_Formati(Tfact, DecTot, 0), My_Formati(Tndb, DecTot, 0), My_Formati(Tncd, DecTot, 0), My_Formati(Tfact + Tndb + Tncd, DecTot, 0))
                         Gran += Tfact + Tndb + Tncd
@@ -49,7 +55,7 @@ Public Class RepCempresas
                 Db1.Rows.Add(Empresa.Cells(0).Value, Constructor.Database, "Sin conexión", "", "", "", "")
             End Try
         Next
-        EmpresaS.Dispose()
+        Lista.Dispose()
         LblTotal.Text = "Total Consolidado " & Mone.ToString & ": " & My_Formati(Gran, DecTot, 0)
     End Sub
 

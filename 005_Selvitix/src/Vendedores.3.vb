@@ -55,6 +55,8 @@ Partial Public Class Vendedores
         CmbFiltros.Items.Add("Solo Servicios")
         CmbFiltros.Text = "Documentos"
         PrepararColumnasDb2()
+        ' The first query covers every seller, as after a reset.
+        ClearConsult()
     End Sub
     Private Sub SalirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalirToolStripMenuItem.Click
         ' This is the same guard as on closing. The exit is ignored silently while the save button

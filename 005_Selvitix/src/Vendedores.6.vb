@@ -219,7 +219,7 @@ Partial Public Class Vendedores
                 Comand.Parameters.AddWithValue("@id", Val(LblIdVende.Text))
                 Using reader As MySqlDataReader = Comand.ExecuteReader()
                     While reader.Read
-                        Dim Neto As Double = Val(reader("neto").ToString)
+                        Dim Neto As Double = Val(Replace(reader("neto").ToString, ",", "."))
                         If lblmoneda.Text <> Mone.ToString Then Neto = PriceInDifMoneyDownS(Neto, DevMonedaValorcambioInternaDBL(lblmoneda.Text))
                         If reader("ftipo").ToString = "NCD" Then Neto = -Neto : Anulado -= Neto
                         Vendido += Neto

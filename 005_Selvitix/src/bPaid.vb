@@ -279,7 +279,8 @@ Public Class bPaid
         Dim i As Integer
         If prepararfinal = False Then
             Dim dg1 As New DataGridView
-            For i = 0 To 26
+            ' One column for each of the 37 values a line of Find_ItemsHereOnDocuments holds.
+            For i = 0 To 36
                 dg1.Columns.Add(i, "c" & i)
             Next
             dg1.AllowUserToAddRows = False
@@ -425,13 +426,14 @@ Public Class bPaid
                         Dim transaction_date As String = Microsoft.VisualBasic.Right(Main.LblFecaja.Text, 4) & Mid(Main.LblFecaja.Text, 4, 2) & Microsoft.VisualBasic.Left(Main.LblFecaja.Text, 2)
                         Dim operation As String = "F2"
                         Dim invoice_num As String = "00066"
-                        Dim item_code As String = "0" & i
-                        Dim quantity As String = 5
-                        Dim gross_price As String = 10
-                        Dim net_price As String = 10
-                        Dim totalDiscount As String = 10
-                        If totalDiscount = "0" Then totalDiscount = ""
-                        Dim totalGross As String = 10
+                        ' VirtualGrid's row: 0 quantity, 1 code, 3 unit price, 4 line total after the discount.
+                        Dim item_code As String = VirtualGrid.Item(1, i).Value
+                        Dim quantity As String = VirtualGrid.Item(0, i).Value
+                        Dim gross_price As String = My_Formati(CDbl(VirtualGrid.Item(3, i).Value), DecTot, 0)
+                        Dim net_price As String = My_Formati(CDbl(VirtualGrid.Item(4, i).Value) / CDbl(quantity), DecTot, 0)
+                        Dim totalDiscount As String = My_Formati(CDbl(gross_price) * CDbl(quantity) - CDbl(VirtualGrid.Item(4, i).Value), DecTot, 0)
+                        If CDbl(totalDiscount) = 0 Then totalDiscount = ""
+                        Dim totalGross As String = My_Formati(CDbl(gross_price) * CDbl(quantity), DecTot, 0)
                         Dim code_saleman As String = "001"
                         Dim characteristic As String = "V"
                         If operation = "RE" Then
@@ -510,21 +512,21 @@ Public Class bPaid
                         ' dd/mm/yyyy.
                         Dim operation As String = Microsoft.VisualBasic.Right(Main.LblFecaja.Text, 4) & Mid(Main.LblFecaja.Text, 4, 2) & Microsoft.VisualBasic.Left(Main.LblFecaja.Text, 2)
                         ' Stock on hand is the main quantity plus the ten depots. Each value is
-                        ' read through My_Formati and Reemplazardecimales.
+                        ' read through My_Formati and Reemplazardecimales, and added as a number.
                         Dim totalexist As Double = _
-                            Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pexiste").ToString, 3, 0)) + _
-                            Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito1").ToString, 3, 0)) + _
-                            Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito2").ToString, 3, 0)) + _
-                            Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito3").ToString, 3, 0)) + _
-                            Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito4").ToString, 3, 0)) + _
-                            Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito5").ToString, 3, 0)) + _
-                            Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito6").ToString, 3, 0)) + _
-                            Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito7").ToString, 3, 0)) + _
-                            Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito8").ToString, 3, 0)) + _
-                            Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito9").ToString, 3, 0)) + _
-                            Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito10").ToString, 3, 0))
-                        Dim totalComprometido As Double = Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pcomprometido").ToString, 3, 0)) + _
-                            Reemplazardecimales(My_Formati(MyData.Rows(r).Item("papartado").ToString, 3, 0))
+                            CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pexiste").ToString, 3, 0))) + _
+                            CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito1").ToString, 3, 0))) + _
+                            CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito2").ToString, 3, 0))) + _
+                            CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito3").ToString, 3, 0))) + _
+                            CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito4").ToString, 3, 0))) + _
+                            CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito5").ToString, 3, 0))) + _
+                            CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito6").ToString, 3, 0))) + _
+                            CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito7").ToString, 3, 0))) + _
+                            CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito8").ToString, 3, 0))) + _
+                            CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito9").ToString, 3, 0))) + _
+                            CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pdeposito10").ToString, 3, 0)))
+                        Dim totalComprometido As Double = CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("pcomprometido").ToString, 3, 0))) + _
+                            CDbl(Reemplazardecimales(My_Formati(MyData.Rows(r).Item("papartado").ToString, 3, 0)))
                         Dim status As String = "DISPONIBLE"
                         ' A product is BLOQUEADO whenever its on-hand total is zero, unless the
                         ' committed total is negative.

@@ -289,4 +289,48 @@ Public Class AdminTests
         Assert.False(emitida)
         Assert.Equal(Anterior + 1, ModMain.LoadSecuencial_Numbers("a"c))
     End Sub
+
+    <Fact>
+    Public Sub AnAccountCardIsCreatedOnceAndARepeatedNumberIsRefused()
+        Dim f As New tarcnt
+        f.SerieAccionesLocales(0)
+        Assert.True(f.GuardarCuenta("1001"))
+        Assert.True(f.GuardarCuenta("1002"))
+        Assert.False(f.GuardarCuenta("1001"))
+        Assert.Equal(1L, Consultar("select count(*) from cards where code15='1001'"))
+    End Sub
+
+    <Fact>
+    Public Sub TheConsolidatedReportListsTheDaysSalesOfEachCompanyInTheIniFile()
+        ModMain.DecTot = 2
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "selvitix_consolidado_" & Guid.NewGuid.ToString("N")) & "/"
+        Directory.CreateDirectory(carpeta & "Center")
+        ' The database is DBASE followed by PATH4; the password is the program's connection one, not PASSDB.
+        File.WriteAllText(carpeta & "Center/eLoad.ini", "[EMP]" & vbCrLf & String.Join(vbCrLf, {"#NAME=EMPRESA DEMO", "#TYPE=0", "#SERVER=127.0.0.1", "#DBASE=selvitix_admin", "#PASSDB=",
+            "#PATH1=" & carpeta, "#PATH2=" & carpeta, "#PATH3=/usr/bin/", "#PREF=1", "#PATH4=_test", "#PATH5=", "#PATH6="}) & vbCrLf & "[/EMP]" & vbCrLf)
+        ModMain.RutaLocal.Length = 0
+        ModMain.RutaLocal.Append(carpeta)
+        Dim hoy As String = Format(Today, "yyyy-MM-dd")
+        Consultar("insert into ventas(fdate, fnumero, ftipo, ftotal) values ('" & hoy & "','1','FCT',116.5),('" & hoy & "','2','FCT',58),('" & hoy & "','1','NCD',-10),('2001-01-01','9','FCT',500)")
+        Dim f As New RepCempresas
+        f.Date1.Value = Today : f.Date2.Value = Today
+        Responder(DialogResult.OK, Sub() GetType(RepCempresas).GetMethod("BtnConsultar_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.BtnConsultar, EventArgs.Empty}))
+        Assert.Equal(1, f.Db1.RowCount)
+        Assert.Equal({"EMPRESA DEMO", Base, "2", "174,50", "0,00", "-10,00", "164,50"}, f.Db1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub TheFirstCommissionQueryOfTheScreenCoversEverySeller()
+        ModMain.DecTot = 2
+        Dim hoy As String = Format(Today, "yyyy-MM-dd")
+        Consultar("insert into ventas(fdate, fnumero, ftipo, fidvende, fvende, ftotal) values ('" & hoy & "','1','FCT',1,'ANA',100.5),('" & hoy & "','2','FCT',2,'LUIS',50)")
+        Dim f As New Vendedores
+        GetType(Vendedores).GetMethod("Vendedores_Load", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f, EventArgs.Empty})
+        f.Date1.Value = Today : f.Date2.Value = Today
+        f.BtnConsulta.PerformClick()
+        Assert.Equal(2, f.Db2.RowCount)
+        Assert.Equal(150.5, CDbl(f.Ltot3.Text))
+        ' Paying is for one seller at a time.
+        Assert.False(f.TlPagar.Enabled)
+    End Sub
 End Class

@@ -383,6 +383,36 @@ Public Class MiscTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TheBpaidStockFileAddsTheDepotsOfEachCodedProduct()
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pdeposito1,pdeposito2,pcomprometido,pintercode,pcostoreal,pventa1) VALUES('100','CABLE',8,2.5,1,0,'MAT100',3,5.5),('200','CONECTOR',50,0,0,0,'',0.1,0.25)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "14/12/2026"
+        Dim archivo As String = Path.Combine(Path.GetTempPath(), "selvitix_bpaid_" & Guid.NewGuid.ToString("N") & ".csv")
+        Using f As New bPaid
+            Assert.True(f.Stock_file("", "S1", "A1", "1", "R1", archivo))
+        End Using
+        ' 8 + 2,5 + 1 = 11,5 on hand, written without its decimal comma; the product without a code is left out.
+        Assert.Equal({"20261214;S1;A1;MAT100;DISPONIBLE;WS01;115;EA;3;55;100;"}, File.ReadAllLines(archivo))
+    End Sub
+
+    <Fact>
+    Public Sub TheBpaidSellOutFileListsTheDaysSoldProductsWithTheirQuantitiesAndPrices()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "14/12/2026"
+        ' An invoice of the day as the sales screen stores it: two lines of 100 and one of 200; another day's sale stays out.
+        Ejecutar("INSERT INTO ventas(fpedid,fdate,fnumero,ftipo,ftotal,fclienten) VALUES(5,'2026-12-14','1','FCT',13.05,''),(6,'2026-12-13','2','FCT',5,'')")
+        Ejecutar("UPDATE ventas SET fpdesc=10 WHERE fpedid=5")
+        Ejecutar("INSERT INTO docventas(dv_idpedido,dv_freenow,dv_dateseals,dv_code,dv_details,dv_qty,dv_priceunit,dv_taxid,dv_qtyemp) VALUES" &
+                 "(5,0,'2026-12-14','100','CABLE',1,5.5,1,1),(5,0,'2026-12-14','100','CABLE',1,5.5,1,1),(5,0,'2026-12-14','200','CONECTOR',1,0.25,1,1),(6,0,'2026-12-13','300','OTRO',1,5,1,1)")
+        Dim archivo As String = Path.Combine(Path.GetTempPath(), "selvitix_bpaid_" & Guid.NewGuid.ToString("N") & ".csv")
+        Using f As New bPaid
+            Assert.True(f.Sell_Out_file("", "S1", "A1", "V01", "R1", archivo))
+        End Using
+        ' Each line: code, quantity, unit price, the price after the invoice's 10 % off, the discount and the gross total, written without decimal commas.
+        Dim lineas = File.ReadAllLines(archivo).Select(Function(l) l.Split(";"c)).Select(Function(c) String.Join(" ", c(1), c(9), c(11), c(12), c(13), c(14))).ToArray()
+        Assert.Equal({"100 2 550 495 110 1100", "200 1 025 023 002 025"}, lineas)
+    End Sub
+
     Private Shared Function PuertoLibre() As Integer
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start()
