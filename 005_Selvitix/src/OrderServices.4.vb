@@ -118,6 +118,7 @@ Partial Public Class OrderServices
         Dim nomarchivo As String = narchivo & "CrPlant.Dx2"
         If Not My.Computer.FileSystem.FileExists(nomarchivo) Then
             HagaelPerfil()
+            dbplant.Rows.Clear()
         End If
         ' Checked again because HagaelPerfil may leave no file. In that case the grid and both
         ' combos stay empty and False is returned.

@@ -394,6 +394,60 @@ Public Class PurchasesTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AServiceOrderOfTwoLinesIsSavedAndFoundAgain()
+        CrearBase()
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
+        CarpetaDeDatos("ordenserv", "OrServ")
+        Dim o As New OrderServices
+        Try
+            ' "Nueva", a client, the type "Equipo Electrónico" with its two first fields, two lines, "Guardar".
+            o.Show()
+            o.tlnew.PerformClick()
+            o.txtrifprov.Text = "V-1" : o.txtprov.Text = "TALLER"
+            o.cmbtipoorden.Text = "Equipo Electrónico" : o.LLenarelTipoorden(o.cmbtipoorden.Text)
+            o.txte1.Text = "SN-1" : o.txte2.Text = "LAPTOP"
+            For Each linea In {({"PANTALLA", "120"}), ({"LIMPIEZA", "30"})}
+                o.txtconcepto.Text = linea(0) : o.txtcosto.Text = linea(1) : o.btnadd.PerformClick()
+            Next
+            o.tlsave.PerformClick()
+            Assert.Equal("1", o.lblordennro.Text)
+            ' "Nueva", "Cancelar" and "Primera": the order comes back whole, its fields under the type's captions.
+            o.tlnew.PerformClick() : o.tlcancel.PerformClick()
+            o.t1.PerformClick()
+            Assert.Equal({"1", "TALLER", "Nro. Serial", "SN-1", "150,00"}, {o.lblordennro.Text, o.txtprov.Text, o.lble1.Text, o.txte1.Text, o.lblfulltotal.Text})
+            Assert.Equal(2, o.db1.Rows.Count)
+        Finally
+            o.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AServiceOrderTemplateDeletedOnANewStationIsGone()
+        CrearBase()
+        CarpetaDeDatos("plantillas", "OrServ")
+        Dim o As New OrderServices
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each v As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If v.Modal Then v.DialogResult = DialogResult.Yes
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            ' The station has no OrServ\CrPlant.Dx2: the screen writes the five templates and lists each once.
+            o.Show()
+            Assert.Equal(5, o.dbplant.Rows.Count)
+            ' Plantillas: "Equipo Electrónico" chosen, "Eliminar Plantilla" answered "Sí".
+            o.tlcmbbox.Text = "Equipo Electrónico"
+            o.tlkillpr.PerformClick()
+            Assert.Equal({"Producto Particular", "Mobiliario y Muebles", "Vehiculo o Transporte", "Talabarteria y Otros"}, o.cmbtipoorden.Items.Cast(Of String))
+        Finally
+            t.Stop() : t.Dispose()
+            o.Close()
+        End Try
+    End Sub
+
     ' A description cell that notes the rows read from it while a print runs.
     Private Class CeldaVigilada
         Inherits DataGridViewTextBoxCell
