@@ -127,7 +127,7 @@ Partial Public Class AutoPagoPedido
                 DbPagos.Rows.Add(Nothing, Fila("sdeta").ToString, DevMonedaSTR(Fila("smoneda").ToString), nsigno & My_Formati(CDbl(Fila("smontob").ToString), DecTot, 1),
                                  nsigno & My_Formati(CDbl(Fila("smontoa").ToString), DecTot, 1), Fila("sref").ToString, nsidvinccpay, Val(Fila("sidpayme").ToString), Val(Fila("sidped").ToString),
                                  Esther.DevCategoriaMedioPagoSTR(Val(Fila("stipopago").ToString)), My_Formati(CDbl(Fila("stcambio").ToString), DecTot, 1), FechaFormatedCustomFromYMD(Fila("sdatepayme").ToString),
-                                 FechaFormatedCustomFromYMD(Fila("stime_reg").ToString), Val(Fila("sidbank").ToString), nsigno = "-", Val(Fila("sstatuspayme").ToString) <> 0, Val(Fila("sambito").ToString) <> 0,
+                                 Fila("stime_reg").ToString, Val(Fila("sidbank").ToString), nsigno = "-", Val(Fila("sstatuspayme").ToString) <> 0, Val(Fila("sambito").ToString) <> 0,
                                  FechaFormatedCustomFromYMD(Fila("sdatepay").ToString), Val(Fila("sidbankget").ToString), Fila("sphone").ToString, Fila("sdetb").ToString, Val(Fila("scontar").ToString),
                                  Val(Fila("sfree").ToString), Val(Fila("sinborrable").ToString) <> 0, Val(Fila("stipodoc").ToString), Val(Fila("sidcomplent").ToString), Val(Fila("sidrelation").ToString))
                 DbPagos.Rows(DbPagos.RowCount - 1).Height = sizeItemsGrid
@@ -260,8 +260,6 @@ Partial Public Class AutoPagoPedido
         Dim TasadeCambio As Double = DevMonedaValorcambioDeCobroDBL(Monex1.ToString)
         Dim elpagado As Double = LblPagadoDev.Text
         Dim npedido As Integer = Val(lblPedido.Text)
-        ' The fiscal printer hands the number the invoice takes (NFacturaGeneral), as ventas reads it before PagoNew.
-        If Pfiscal Then Call New Fiscales().Get_FuncionesPF(ImpFact.ToString, 0)
         If StarInvoiceService(0, False, ImpFact.ToString, 0, tipoFact.ToString, lblpgo.Text, SerieNroUniqueA, db1, lblSubTotal.Text, lblTotalVenta.Text, 0, 0, 0, 0, 0, False,
                               lblCliente.Text.ToUpper, LblRifCL.Text.ToUpper, LblDirCL.Text.ToUpper, LblTelCL.Text.ToUpper, LblEmailCL.Text.ToLower, Val(LblIdCl.Text), "", "",
                               DevContribuyeSTR(Val(LblContribuyente.Text)), DevJuridicoSTR(Val(LblJuridico.Text)), DevIdentificaSTR(Val(LblIdentifica.Text)), "", Main.LblFecaja.Text, Main.LblFecaja.Text,

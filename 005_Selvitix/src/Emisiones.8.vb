@@ -115,8 +115,6 @@ Partial Public Class Emisiones
         End If
         Dim GuiaEnCron As String = "Vinculado Nota Entrega " & ldoc.Text & " del " & lfecha.Text        'DB1, OTROS VALORES, NRO SERIE FISCAL
 
-        ' The fiscal printer hands the number the invoice takes (NFacturaGeneral), as ventas reads it before PagoNew.
-        If Pfiscal Then Call New Fiscales().Get_FuncionesPF(LaImpresoratoPrintIn, 0)
         ' Nothing has been written to the database before this call. A failure here leaves the
         ' delivery note untouched.
         If StarInvoiceService(0, False, LaImpresoratoPrintIn, 0, LatipoDocumento, lblpgo.Text, SeriefiscalUnica, db1,

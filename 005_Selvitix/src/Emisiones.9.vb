@@ -153,7 +153,7 @@ Partial Public Class Emisiones
                     Dim sidcomplent As Integer = Val(MyData.Rows(nfila).Item("sidcomplent").ToString)
                     Dim stipopago As Byte = MyData.Rows(nfila).Item("stipopago").ToString
                     Dim sdatepay As String = FechaFormatedCustomFromYMD(MyData.Rows(nfila).Item("sdatepayme").ToString)
-                    Dim stime_reg As String = FechaFormatedCustomFromYMD(MyData.Rows(nfila).Item("stime_reg").ToString)
+                    Dim stime_reg As String = MyData.Rows(nfila).Item("stime_reg").ToString
                     Dim fechapago As String = FechaFormatedCustomFromYMD(MyData.Rows(nfila).Item("sdatepay").ToString)
                     Dim scontar As Byte = Val(MyData.Rows(nfila).Item("scontar").ToString)
                     Dim sdebehaber As Boolean = MyData.Rows(nfila).Item("sdebehaber").ToString

@@ -172,7 +172,7 @@ Public Class EmiteRecibos
                     Dim Referenciabco As String = MyData.Rows(I)("sref").ToString
                     Dim CatMediopago As Byte = MyData.Rows(I)("stipopago").ToString
                     Dim FechaPagoY_M_D As String = FechaFormatedCustomFromYMD(MyData.Rows(I)("sdatepayme").ToString)
-                    Dim HoraTransferencia As String = FechaFormatedCustomFromYMD(MyData.Rows(I)("stime_reg").ToString)
+                    Dim HoraTransferencia As String = MyData.Rows(I)("stime_reg").ToString
                     Dim FechaOperacionbco As String = FechaFormatedCustomFromYMD(MyData.Rows(I)("sdatepay").ToString)
                     Dim IDtipobanco As Byte = Val(MyData.Rows(I)("scontar").ToString)
                     Dim DebeHaberbco As Boolean = MyData.Rows(I)("sdebehaber").ToString

@@ -23,6 +23,8 @@ Partial Module ModMain
         Try
             If Left(ModelodeImpresionDoc, 16) = "Impresora Fiscal" Then
                 Dim Fiscal As New Fiscales
+                ' A new document takes the printer's next number (NFacturaGeneral or NCreditoGeneral), which its caller stores.
+                If nrft = "0" Then Fiscal.Get_FuncionesPF(ModelodeImpresionDoc, TipoDoc)
                 If TipoDoc = 0 And nrft <> "0" Then
                     Return Fiscal.Set_Reimprimefactura(nrft, ModelodeImpresionDoc, det_Pago, Obji, SubTotal, MontoTotalPropio, prdes, Tot_Desc, prRec, Tot_Recargo, Cond_pago, clinti, cii, diri, tili, FechaEmite, FechaVence, Vendedor, Transporte, CajasBul,
                                                        MontosPagados, MontosPagadosDet, Mipago, mensajeNuevo, PedNum, BasesImpo(0), BasesImpo(1), BasesImpo(2), BasesImpo(3), BasesImpo(4), TaxAmount(0), TaxAmount(1), TaxAmount(2), NmontoIGTF)

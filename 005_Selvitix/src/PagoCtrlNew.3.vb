@@ -117,7 +117,7 @@ Partial Public Class PagoCtrlNew
                     Dim referinfo As String = MyData.Rows(i).Item("sref").ToString
                     Dim stipopago As Byte = CByte(MyData.Rows(i).Item("stipopago").ToString)
                     Dim dfecha As String = FechaFormatedCustomFromYMD(MyData.Rows(i).Item("sdatepayme").ToString)
-                    Dim dhora As String = FechaFormatedCustomFromYMD(MyData.Rows(i).Item("stime_reg").ToString)
+                    Dim dhora As String = MyData.Rows(i).Item("stime_reg").ToString
                     Dim dfechaoper As String = FechaFormatedCustomFromYMD(MyData.Rows(i).Item("sdatepay").ToString)
                     Dim icontar As Byte = Val(MyData.Rows(i).Item("scontar").ToString)
                     ' The column text is converted implicitly to Boolean; "True", "False" or

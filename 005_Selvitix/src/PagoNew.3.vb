@@ -125,7 +125,7 @@ Partial Public Class PagoNew
                     referencia = MyData.Rows(x0).Item("sref").ToString()
                     stipopago = MyData.Rows(x0).Item("stipopago").ToString()
                     DatePay = FechaFormatedCustomFromYMD(MyData.Rows(x0).Item("sdatepayme").ToString)
-                    DateTime_reg = FechaFormatedCustomFromYMD(MyData.Rows(x0).Item("stime_reg").ToString)
+                    DateTime_reg = MyData.Rows(x0).Item("stime_reg").ToString
                     datecobro = FechaFormatedCustomFromYMD(MyData.Rows(x0).Item("sdatepay").ToString)
                     NumIgtf = Val(MyData.Rows(x0).Item("scontar").ToString())
                     sdebehaber = MyData.Rows(x0).Item("sdebehaber").ToString()

@@ -743,7 +743,7 @@ Public Class Rfinanciero
                     Dim Myreff As String = MyData.Rows(K).Item("sref").ToString
                     Dim Mycategoria As Byte = MyData.Rows(K).Item("stipopago").ToString
                     Dim Myfechapago As String = FechaFormatedCustomFromYMD(MyData.Rows(K).Item("sdatepayme").ToString)
-                    Dim MyHour As String = FechaFormatedCustomFromYMD(MyData.Rows(K).Item("stime_reg").ToString)
+                    Dim MyHour As String = MyData.Rows(K).Item("stime_reg").ToString
                     Dim MyDateRegistro As String = FechaFormatedCustomFromYMD(MyData.Rows(K).Item("sdatepay").ToString)
                     Dim Mycontar As Byte = Val(MyData.Rows(K).Item("scontar").ToString)
                     Dim Mydebehaber As Boolean = MyData.Rows(K).Item("sdebehaber").ToString

@@ -189,4 +189,38 @@ Public Class DocumentsJobsTests
             Assert.True(f.TlKillConsigna.Enabled)
         End Using
     End Sub
+    <Fact>
+    Public Sub ACreditNoteIssuedOnTheFiscalPrinterIsStoredUnderTheNumberItTook()
+        ' Devolucion's invoice 00000001 returned whole as a balance in the customer's favour, then Aplicar (NCREDITOLegal).
+        Assert.True(ModMain.MostrarMyDocumento("", "00000001", "FCT", Hoy, True, 0))
+        Dim Emite = Global.Selvitix.My.MyProject.Forms.Emisiones
+        Emite.Show()
+        Emite.AgregaraNota(0, 0, True)
+        Emite.AutosumaEmisiones()
+        Emite.AdjudicarMedio(5, 0)
+        Emite.SumaPagos()
+        ModMain.ImpFact.Length = 0 : ModMain.ImpFact.Append("Impresora Fiscal BIXOLON SRP-350")
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM1")
+        ModMain.RifEmpresa.Length = 0 : ModMain.RifEmpresa.Append("J000000000")
+        ModMain.prohibirfact = True
+        ModMain.NCreditoGeneral = ""
+        Dim Avisos As New List(Of String)
+        Using t As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                                       If f.GetType().Name.Contains("MessageBox") Then Avisos.Add(f.Text) : f.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            Try
+                Llamar(Emite, "NCREDITOLegal")
+            Finally
+                ModMain.ImpFact.Length = 0 : ModMain.prohibirfact = False
+            End Try
+        End Using
+        Assert.Equal({"Notas de credito"}, Avisos)
+        Dim Numero As String = ModMain.NCreditoGeneral
+        Assert.True(Val(Numero) > 0)
+        Assert.Equal(1L, CLng(Leer("select count(*) from ventas where ftipo='NCD' and fnumero='" & Numero & "'")))
+    End Sub
 End Class
