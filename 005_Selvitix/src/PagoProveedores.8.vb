@@ -31,7 +31,7 @@ Partial Public Class PagoProveedores
                     Dim idcomplent As Integer = Val(MyData.Rows(i)("sidcomplent").ToString)
                     Dim idtipopago As Byte = MyData.Rows(i)("stipopago").ToString
                     Dim dateN As String = FechaFormatedCustomFromYMD(MyData.Rows(i)("sdatepayme").ToString)
-                    Dim dateR As String = FechaFormatedCustomFromYMD(MyData.Rows(i)("stime_reg").ToString)
+                    Dim dateR As String = MyData.Rows(i)("stime_reg").ToString
                     Dim datepayF As String = FechaFormatedCustomFromYMD(MyData.Rows(i)("sdatepay").ToString)
 
                     Dim contarM As Byte = Val(MyData.Rows(i)("scontar").ToString)
