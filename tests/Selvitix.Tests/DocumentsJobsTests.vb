@@ -69,16 +69,7 @@ Public Class DocumentsJobsTests
         Dim Caja = Global.Selvitix.My.MyProject.Forms.empaque
         Caja.myWay(1) : Caja.txtexistencia.Tag = 0 : Caja.txtexistencia.Text = 2
         Caja.Show()
-        Dim Avisos As New List(Of String)
-        Using t As New System.Windows.Forms.Timer With {.Interval = 200}
-            AddHandler t.Tick, Sub()
-                                   For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
-                                       If f.GetType().Name.Contains("MessageBox") Then Avisos.Add(f.Text) : f.Close()
-                                   Next
-                               End Sub
-            t.Start()
-            Caja.btnaceptar.PerformClick()
-        End Using
+        Dim Avisos As List(Of String) = Avisar(Sub() Caja.btnaceptar.PerformClick())
         Caja.Close()
         Assert.Equal({"Cantidad incorrecta"}, Avisos)
         Assert.Equal(1, Emite.Db2.Rows.Count)
@@ -201,6 +192,20 @@ Public Class DocumentsJobsTests
         ModMain.RifEmpresa.Length = 0 : ModMain.RifEmpresa.Append("J000000000")
         ModMain.prohibirfact = True
         ModMain.NCreditoGeneral = ""
+        Dim Avisos As List(Of String)
+        Try
+            Avisos = Avisar(Sub() Llamar(Emite, "NCREDITOLegal"))
+        Finally
+            ModMain.ImpFact.Length = 0 : ModMain.prohibirfact = False
+        End Try
+        Assert.Equal({"Notas de credito"}, Avisos)
+        Dim Numero As String = ModMain.NCreditoGeneral
+        Assert.True(Val(Numero) > 0)
+        Assert.Equal(1L, CLng(Leer("select count(*) from ventas where ftipo='NCD' and fnumero='" & Numero & "'")))
+    End Sub
+
+    ' The captions of the message boxes that accion opens, each closed as it opens.
+    Private Shared Function Avisar(accion As Action) As List(Of String)
         Dim Avisos As New List(Of String)
         Using t As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler t.Tick, Sub()
@@ -209,15 +214,8 @@ Public Class DocumentsJobsTests
                                    Next
                                End Sub
             t.Start()
-            Try
-                Llamar(Emite, "NCREDITOLegal")
-            Finally
-                ModMain.ImpFact.Length = 0 : ModMain.prohibirfact = False
-            End Try
+            accion()
         End Using
-        Assert.Equal({"Notas de credito"}, Avisos)
-        Dim Numero As String = ModMain.NCreditoGeneral
-        Assert.True(Val(Numero) > 0)
-        Assert.Equal(1L, CLng(Leer("select count(*) from ventas where ftipo='NCD' and fnumero='" & Numero & "'")))
-    End Sub
+        Return Avisos
+    End Function
 End Class
