@@ -427,13 +427,7 @@ Public Class PurchasesTests
         CrearBase()
         CarpetaDeDatos("plantillas", "OrServ")
         Dim o As New OrderServices
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each v As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If v.Modal Then v.DialogResult = DialogResult.Yes
-                               Next
-                           End Sub
-        t.Start()
+        Dim t As Timer = Contestador()
         Try
             ' The station has no OrServ\CrPlant.Dx2: the screen writes the five templates and lists each once.
             o.Show()
