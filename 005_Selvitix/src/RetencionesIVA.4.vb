@@ -484,7 +484,12 @@ Partial Public Class RetencionesIVA
 
 
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
-        If db1.Rows.Count = 0 Then Exit Sub
+        ExportarListado(db1, lbldesde.Text, lblhasta.Text, Label4.Text & vbTab & lblTotRetenido.Text & vbTab & Label9.Text & vbTab & lbltotDocumentos.Text)
+    End Sub
+
+    ' The current list (db1) and the history (db2) are exported alike, each with its period and its totals line.
+    Private Sub ExportarListado(Grid As DataGridView, Desde As String, Hasta As String, Totales As String)
+        If Grid.Rows.Count = 0 Then Exit Sub
         Dim ok As New SaveFileDialog
         ok.Title = "Exportar Listado de Retenciones de IVA"
         ' Both choices are written tab-delimited, because vbTab is passed as the separator.
@@ -492,8 +497,8 @@ Partial Public Class RetencionesIVA
         Try
             If ok.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                If ExportarReporteS(db1, "Relación de Retenciones de " & IVApais.ToString & ", Periodo Desde " & lbldesde.Text & ", Hasta " & lblhasta.Text, ok.FileName,
-                            Label4.Text & vbTab & lblTotRetenido.Text & vbTab & Label9.Text & vbTab & lbltotDocumentos.Text, vbTab, False) = True Then
+                If ExportarReporteS(Grid, "Relación de Retenciones de " & IVApais.ToString & ", Periodo Desde " & Desde & ", Hasta " & Hasta, ok.FileName,
+                            Totales, vbTab, False) = True Then
                     MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio")
                 End If
             End If

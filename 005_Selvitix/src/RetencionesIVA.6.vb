@@ -393,19 +393,7 @@ Partial Public Class RetencionesIVA
     End Sub
 
     Private Sub ToolStripButton11_Click(sender As Object, e As EventArgs) Handles ToolStripButton11.Click
-        If db2.Rows.Count = 0 Then Exit Sub
-        Dim ok As New SaveFileDialog
-        ok.Title = "Exportar Listado de Retenciones de IVA"
-        ok.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
-        Try
-            If ok.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                If ExportarReporteS(db2, "Relación de Retenciones de " & IVApais.ToString & ", Periodo Desde " & datedesde1.Text & ", Hasta " & datedesde2.Text, ok.FileName,
-                            Label21.Text & vbTab & lblTotRetenidoHis.Text & vbTab & Label22.Text & vbTab & lbltotDocumentosHis.Text, vbTab, False) = True Then
-                    MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio")
-                End If
-            End If
-        Catch ex As Exception
-        End Try
+        ExportarListado(db2, datedesde1.Text, datedesde2.Text, Label21.Text & vbTab & lblTotRetenidoHis.Text & vbTab & Label22.Text & vbTab & lbltotDocumentosHis.Text)
     End Sub
 
     Private Sub RetencionesIVA_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
