@@ -165,7 +165,7 @@ Partial Class Produce
         Me.TabControl1.Controls.Add(Me.TabPage3)
         Me.TabControl1.Controls.Add(Me.TabPage4)
         Me.TabControl1.Location = New System.Drawing.Point(8, 31)
-        Me.TabControl1.Size = New System.Drawing.Size(740, 600)
+        Me.TabControl1.Size = New System.Drawing.Size(974, 720)
         Me.TabControl1.Name = "TabControl1"
         '
         'TabPage1
@@ -221,8 +221,8 @@ Partial Class Produce
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel2.RowCount = 0
         Me.TableLayoutPanel2.AutoScroll = True
-        Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 31)
-        Me.TableLayoutPanel2.Size = New System.Drawing.Size(656, 60)
+        Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 28)
+        Me.TableLayoutPanel2.Size = New System.Drawing.Size(940, 2)
         Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
         '
         'Panel2
@@ -230,8 +230,8 @@ Partial Class Produce
         Me.Panel2.Controls.Add(Me.Label14)
         Me.Panel2.Controls.Add(Me.db1)
         Me.Panel2.AutoScroll = True
-        Me.Panel2.Location = New System.Drawing.Point(8, 97)
-        Me.Panel2.Size = New System.Drawing.Size(716, 248)
+        Me.Panel2.Location = New System.Drawing.Point(8, 34)
+        Me.Panel2.Size = New System.Drawing.Size(950, 560)
         Me.Panel2.Name = "Panel2"
         '
         'ToolStrip2
@@ -243,12 +243,12 @@ Partial Class Produce
         'ToolStripButton3
         '
         Me.ToolStripButton3.Name = "ToolStripButton3"
-        Me.ToolStripButton3.Text = "ToolStripButton3"
+        Me.ToolStripButton3.Text = "Imprimir"
         '
         'ToolStripButton4
         '
         Me.ToolStripButton4.Name = "ToolStripButton4"
-        Me.ToolStripButton4.Text = "ToolStripButton4"
+        Me.ToolStripButton4.Text = "Exportar"
         '
         'ToolStripSeparator3
         '
@@ -257,13 +257,14 @@ Partial Class Produce
         'ToolStripButton8
         '
         Me.ToolStripButton8.Name = "ToolStripButton8"
-        Me.ToolStripButton8.Text = "ToolStripButton8"
+        Me.ToolStripButton8.Text = "Salir"
         '
         'Label14
         '
         Me.Label14.Location = New System.Drawing.Point(8, 6)
-        Me.Label14.Size = New System.Drawing.Size(150, 20)
+        Me.Label14.Size = New System.Drawing.Size(300, 20)
         Me.Label14.Name = "Label14"
+        Me.Label14.Text = "Producciones activas"
         '
         'db1
         '
@@ -272,13 +273,13 @@ Partial Class Produce
         Me.db1.AllowUserToDeleteRows = False
         Me.db1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.db1.Location = New System.Drawing.Point(8, 34)
-        Me.db1.Size = New System.Drawing.Size(700, 200)
+        Me.db1.Size = New System.Drawing.Size(930, 518)
         Me.db1.Name = "db1"
         '
         'Column2
         '
         Me.Column2.Name = "Column2"
-        Me.Column2.HeaderText = "Column"
+        Me.Column2.HeaderText = "Fecha Inicio"
         '
         'TableLayoutPanel3
         '
@@ -293,8 +294,8 @@ Partial Class Produce
         Me.TableLayoutPanel3.Controls.Add(Me.Label11, 1, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.lbltotprodlist, 2, 0)
         Me.TableLayoutPanel3.AutoScroll = True
-        Me.TableLayoutPanel3.Location = New System.Drawing.Point(8, 351)
-        Me.TableLayoutPanel3.Size = New System.Drawing.Size(656, 60)
+        Me.TableLayoutPanel3.Location = New System.Drawing.Point(8, 600)
+        Me.TableLayoutPanel3.Size = New System.Drawing.Size(950, 30)
         Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
         '
         'lblcuentas
@@ -316,7 +317,7 @@ Partial Class Produce
         'ToolStripLabel1
         '
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
-        Me.ToolStripLabel1.Text = "ToolStripLabel1"
+        Me.ToolStripLabel1.Text = "Doble clic en una producción para abrirla"
         '
         'ToolStripSeparator1
         '
@@ -331,8 +332,8 @@ Partial Class Produce
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel1.RowCount = 0
         Me.TableLayoutPanel1.AutoScroll = True
-        Me.TableLayoutPanel1.Location = New System.Drawing.Point(8, 31)
-        Me.TableLayoutPanel1.Size = New System.Drawing.Size(656, 60)
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(8, 28)
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(940, 2)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         '
         'Panel1
@@ -343,19 +344,20 @@ Partial Class Produce
         Me.Panel1.Controls.Add(Me.Label3)
         Me.Panel1.Controls.Add(Me.dbhistoric)
         Me.Panel1.AutoScroll = True
-        Me.Panel1.Location = New System.Drawing.Point(8, 97)
-        Me.Panel1.Size = New System.Drawing.Size(716, 248)
+        Me.Panel1.Location = New System.Drawing.Point(8, 34)
+        Me.Panel1.Size = New System.Drawing.Size(950, 560)
         Me.Panel1.Name = "Panel1"
         '
         'Label5
         '
         Me.Label5.Location = New System.Drawing.Point(8, 6)
-        Me.Label5.Size = New System.Drawing.Size(150, 20)
+        Me.Label5.Size = New System.Drawing.Size(60, 20)
         Me.Label5.Name = "Label5"
+        Me.Label5.Text = "Fecha:"
         '
         'date1
         '
-        Me.date1.Location = New System.Drawing.Point(168, 6)
+        Me.date1.Location = New System.Drawing.Point(72, 6)
         Me.date1.Size = New System.Drawing.Size(150, 20)
         Me.date1.Name = "date1"
         Me.date1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
@@ -370,7 +372,7 @@ Partial Class Produce
         '
         Me.ToolStripButton2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DelMesActualToolStripMenuItem, Me.DelMesAnteriorToolStripMenuItem, Me.DelMesEspecíficoToolStripMenuItem, Me.ToolStripMenuItem3, Me.DelAñoAnteriorToolStripMenuItem, Me.DelAñoEspecíficoToolStripMenuItem})
         Me.ToolStripButton2.Name = "ToolStripButton2"
-        Me.ToolStripButton2.Text = "ToolStripButton2"
+        Me.ToolStripButton2.Text = "Período"
         '
         'DelMesActualToolStripMenuItem
         '
@@ -390,7 +392,7 @@ Partial Class Produce
         'ToolStripMenuItem3
         '
         Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
-        Me.ToolStripMenuItem3.Text = "ToolStripMenuItem3"
+        Me.ToolStripMenuItem3.Text = "Del Año Actual"
         '
         'DelAñoAnteriorToolStripMenuItem
         '
@@ -413,12 +415,12 @@ Partial Class Produce
         'ToolStripButton6
         '
         Me.ToolStripButton6.Name = "ToolStripButton6"
-        Me.ToolStripButton6.Text = "ToolStripButton6"
+        Me.ToolStripButton6.Text = "Imprimir"
         '
         'ToolStripButton7
         '
         Me.ToolStripButton7.Name = "ToolStripButton7"
-        Me.ToolStripButton7.Text = "ToolStripButton7"
+        Me.ToolStripButton7.Text = "Exportar"
         '
         'ToolStripSeparator4
         '
@@ -426,15 +428,17 @@ Partial Class Produce
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(328, 6)
-        Me.Label1.Size = New System.Drawing.Size(150, 20)
+        Me.Label1.Location = New System.Drawing.Point(240, 6)
+        Me.Label1.Size = New System.Drawing.Size(300, 20)
         Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Producciones finalizadas"
         '
         'Label3
         '
-        Me.Label3.Location = New System.Drawing.Point(488, 6)
-        Me.Label3.Size = New System.Drawing.Size(150, 20)
+        Me.Label3.Location = New System.Drawing.Point(550, 6)
+        Me.Label3.Size = New System.Drawing.Size(300, 20)
         Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Seleccione una para su informe"
         '
         'dbhistoric
         '
@@ -443,13 +447,13 @@ Partial Class Produce
         Me.dbhistoric.AllowUserToDeleteRows = False
         Me.dbhistoric.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dbhistoric.Location = New System.Drawing.Point(8, 34)
-        Me.dbhistoric.Size = New System.Drawing.Size(700, 200)
+        Me.dbhistoric.Size = New System.Drawing.Size(930, 518)
         Me.dbhistoric.Name = "dbhistoric"
         '
         'DataGridViewTextBoxColumn1
         '
         Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
-        Me.DataGridViewTextBoxColumn1.HeaderText = "Data Grid View Text Box Column"
+        Me.DataGridViewTextBoxColumn1.HeaderText = "Fecha Final"
         '
         'TableLayoutPanel4
         '
@@ -464,8 +468,8 @@ Partial Class Produce
         Me.TableLayoutPanel4.Controls.Add(Me.Label4, 1, 0)
         Me.TableLayoutPanel4.Controls.Add(Me.Label9, 2, 0)
         Me.TableLayoutPanel4.AutoScroll = True
-        Me.TableLayoutPanel4.Location = New System.Drawing.Point(8, 351)
-        Me.TableLayoutPanel4.Size = New System.Drawing.Size(656, 60)
+        Me.TableLayoutPanel4.Location = New System.Drawing.Point(8, 600)
+        Me.TableLayoutPanel4.Size = New System.Drawing.Size(950, 30)
         Me.TableLayoutPanel4.Name = "TableLayoutPanel4"
         '
         'Label2
@@ -492,16 +496,16 @@ Partial Class Produce
         Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel5.RowCount = 0
         Me.TableLayoutPanel5.AutoScroll = True
-        Me.TableLayoutPanel5.Location = New System.Drawing.Point(8, 31)
-        Me.TableLayoutPanel5.Size = New System.Drawing.Size(656, 60)
+        Me.TableLayoutPanel5.Location = New System.Drawing.Point(8, 28)
+        Me.TableLayoutPanel5.Size = New System.Drawing.Size(940, 2)
         Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
         '
         'Panel3
         '
         Me.Panel3.Controls.Add(Me.dbcomproduce)
         Me.Panel3.AutoScroll = True
-        Me.Panel3.Location = New System.Drawing.Point(8, 97)
-        Me.Panel3.Size = New System.Drawing.Size(716, 220)
+        Me.Panel3.Location = New System.Drawing.Point(8, 434)
+        Me.Panel3.Size = New System.Drawing.Size(950, 230)
         Me.Panel3.Name = "Panel3"
         '
         'ToolStrip3
@@ -513,7 +517,7 @@ Partial Class Produce
         'tlformulas
         '
         Me.tlformulas.Name = "tlformulas"
-        Me.tlformulas.Text = "Formulas"
+        Me.tlformulas.Text = "Fórmulas"
         '
         'ToolStripSeparator2
         '
@@ -526,7 +530,7 @@ Partial Class Produce
         'ToolStripButton9
         '
         Me.ToolStripButton9.Name = "ToolStripButton9"
-        Me.ToolStripButton9.Text = "ToolStripButton9"
+        Me.ToolStripButton9.Text = "Salir"
         '
         'dbcomproduce
         '
@@ -534,18 +538,19 @@ Partial Class Produce
         Me.dbcomproduce.AllowUserToAddRows = False
         Me.dbcomproduce.AllowUserToDeleteRows = False
         Me.dbcomproduce.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dbcomproduce.Location = New System.Drawing.Point(8, 6)
-        Me.dbcomproduce.Size = New System.Drawing.Size(700, 200)
+        Me.dbcomproduce.Location = New System.Drawing.Point(0, 2)
+        Me.dbcomproduce.Size = New System.Drawing.Size(930, 222)
         Me.dbcomproduce.Name = "dbcomproduce"
         '
         'DataGridViewTextBoxColumn2
         '
         Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
-        Me.DataGridViewTextBoxColumn2.HeaderText = "Data Grid View Text Box Column"
+        Me.DataGridViewTextBoxColumn2.HeaderText = "Código"
         '
         'TableLayoutPanel6
         '
-        Me.TableLayoutPanel6.ColumnCount = 4
+        Me.TableLayoutPanel6.ColumnCount = 5
+        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
@@ -562,49 +567,51 @@ Partial Class Produce
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel6.Controls.Add(Me.lbllistar, 0, 0)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label8, 1, 0)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblcostosactuales, 2, 0)
-        Me.TableLayoutPanel6.Controls.Add(Me.txtnameproduce, 0, 1)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label15, 3, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label6, 0, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblidproduce, 1, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label10, 2, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblstatusprod, 3, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label113, 0, 1)
         Me.TableLayoutPanel6.Controls.Add(Me.lblidreceta, 1, 1)
-        Me.TableLayoutPanel6.Controls.Add(Me.btnformula, 2, 1)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label113, 3, 1)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblnamereceta, 0, 2)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblidproduce, 1, 2)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label6, 2, 2)
-        Me.TableLayoutPanel6.Controls.Add(Me.lbldescribefinal, 3, 2)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label17, 0, 3)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblcodprodfinal, 1, 3)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label13, 2, 3)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label18, 3, 3)
-        Me.TableLayoutPanel6.Controls.Add(Me.txtcant, 1, 4)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label19, 0, 4)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblfechainicia, 2, 4)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblfechafin, 3, 4)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label23, 0, 5)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label22, 1, 5)
-        Me.TableLayoutPanel6.Controls.Add(Me.txtlote, 2, 5)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblstatusprod, 3, 5)
-        Me.TableLayoutPanel6.Controls.Add(Me.txtfechavence, 0, 6)
-        Me.TableLayoutPanel6.Controls.Add(Me.lbltimestimated, 1, 6)
-        Me.TableLayoutPanel6.Controls.Add(Me.dbformulal, 0, 7)
-        Me.TableLayoutPanel6.SetColumnSpan(Me.dbformulal, 4)
-        Me.TableLayoutPanel6.Controls.Add(Me.pb1, 0, 8)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label7, 1, 8)
-        Me.TableLayoutPanel6.Controls.Add(Me.cmbubicaini, 2, 8)
-        Me.TableLayoutPanel6.Controls.Add(Me.lbltipounidad, 3, 8)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label10, 0, 9)
-        Me.TableLayoutPanel6.Controls.Add(Me.cmbubicafin, 2, 9)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label12, 1, 9)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblmedidas, 3, 9)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblqtyfinal, 0, 10)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label20, 1, 10)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label16, 2, 10)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblproduceqtyfinal, 3, 10)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblnamereceta, 2, 1)
+        Me.TableLayoutPanel6.Controls.Add(Me.btnformula, 3, 1)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label17, 0, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblcodprodfinal, 1, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.lbldescribefinal, 2, 2)
+        Me.TableLayoutPanel6.SetColumnSpan(Me.lbldescribefinal, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label15, 0, 3)
+        Me.TableLayoutPanel6.Controls.Add(Me.txtnameproduce, 1, 3)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label19, 2, 3)
+        Me.TableLayoutPanel6.Controls.Add(Me.txtcant, 3, 3)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label20, 0, 4)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblqtyfinal, 1, 4)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label16, 2, 4)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblproduceqtyfinal, 3, 4)
+        Me.TableLayoutPanel6.Controls.Add(Me.lbltipounidad, 4, 4)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label7, 0, 5)
+        Me.TableLayoutPanel6.Controls.Add(Me.cmbubicaini, 1, 5)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label12, 2, 5)
+        Me.TableLayoutPanel6.Controls.Add(Me.cmbubicafin, 3, 5)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label23, 0, 6)
+        Me.TableLayoutPanel6.Controls.Add(Me.txtlote, 1, 6)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label22, 2, 6)
+        Me.TableLayoutPanel6.Controls.Add(Me.txtfechavence, 3, 6)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label13, 0, 7)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblfechainicia, 1, 7)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label18, 2, 7)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblfechafin, 3, 7)
+        Me.TableLayoutPanel6.Controls.Add(Me.lbltimestimated, 4, 7)
+        Me.TableLayoutPanel6.Controls.Add(Me.pb1, 2, 8)
+        Me.TableLayoutPanel6.SetColumnSpan(Me.pb1, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.dbformulal, 0, 9)
+        Me.TableLayoutPanel6.SetColumnSpan(Me.dbformulal, 5)
+        Me.TableLayoutPanel6.Controls.Add(Me.lbllistar, 0, 10)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label8, 1, 10)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblcostosactuales, 2, 10)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblmedidas, 3, 10)
         Me.TableLayoutPanel6.AutoScroll = True
-        Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 323)
-        Me.TableLayoutPanel6.Size = New System.Drawing.Size(716, 500)
+        Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 28)
+        Me.TableLayoutPanel6.Size = New System.Drawing.Size(950, 404)
         Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
         '
         'lbllistar
@@ -626,23 +633,23 @@ Partial Class Produce
         'btnnew
         '
         Me.btnnew.Name = "btnnew"
-        Me.btnnew.Text = "New"
+        Me.btnnew.Text = "Nueva"
         '
         'btnedit
         '
         Me.btnedit.Name = "btnedit"
-        Me.btnedit.Text = "Edit"
+        Me.btnedit.Text = "Editar"
         '
         'btnkill
         '
         Me.btnkill.Name = "btnkill"
-        Me.btnkill.Text = "Kill"
+        Me.btnkill.Text = "Eliminar"
         '
         'cmdcancel
         '
         Me.cmdcancel.Enabled = False
         Me.cmdcancel.Name = "cmdcancel"
-        Me.cmdcancel.Text = "Cancel"
+        Me.cmdcancel.Text = "Cancelar"
         '
         'ToolStripSeparator6
         '
@@ -657,7 +664,7 @@ Partial Class Produce
         '
         Me.Label15.Size = New System.Drawing.Size(150, 20)
         Me.Label15.Name = "Label15"
-        Me.Label15.Text = "Nameproduce:"
+        Me.Label15.Text = "Descripción:"
         '
         'lblidreceta
         '
@@ -669,12 +676,13 @@ Partial Class Produce
         '
         Me.btnformula.Size = New System.Drawing.Size(150, 26)
         Me.btnformula.Name = "btnformula"
-        Me.btnformula.Text = "Formula"
+        Me.btnformula.Text = "Escoger fórmula"
         '
         'Label113
         '
         Me.Label113.Size = New System.Drawing.Size(150, 20)
         Me.Label113.Name = "Label113"
+        Me.Label113.Text = "Fórmula:"
         '
         'lblnamereceta
         '
@@ -697,16 +705,18 @@ Partial Class Produce
         '
         Me.Label6.Size = New System.Drawing.Size(150, 20)
         Me.Label6.Name = "Label6"
+        Me.Label6.Text = "Producción Nro.:"
         '
         'lbldescribefinal
         '
-        Me.lbldescribefinal.Size = New System.Drawing.Size(150, 20)
+        Me.lbldescribefinal.Size = New System.Drawing.Size(306, 20)
         Me.lbldescribefinal.Name = "lbldescribefinal"
         '
         'Label17
         '
         Me.Label17.Size = New System.Drawing.Size(150, 20)
         Me.Label17.Name = "Label17"
+        Me.Label17.Text = "Producto final:"
         '
         'lblcodprodfinal
         '
@@ -717,32 +727,34 @@ Partial Class Produce
         '
         Me.btnaplic.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btniniciarproceso, Me.btnfinalizaproceso, Me.btncancelaproceso})
         Me.btnaplic.Name = "btnaplic"
-        Me.btnaplic.Text = "Aplic"
+        Me.btnaplic.Text = "Aplicar"
         '
         'btniniciarproceso
         '
         Me.btniniciarproceso.Name = "btniniciarproceso"
-        Me.btniniciarproceso.Text = "Iniciarproceso"
+        Me.btniniciarproceso.Text = "Iniciar producción"
         '
         'btnfinalizaproceso
         '
         Me.btnfinalizaproceso.Name = "btnfinalizaproceso"
-        Me.btnfinalizaproceso.Text = "Finalizaproceso"
+        Me.btnfinalizaproceso.Text = "Finalizar producción"
         '
         'btncancelaproceso
         '
         Me.btncancelaproceso.Name = "btncancelaproceso"
-        Me.btncancelaproceso.Text = "Cancelaproceso"
+        Me.btncancelaproceso.Text = "Cancelar producción"
         '
         'Label13
         '
         Me.Label13.Size = New System.Drawing.Size(150, 20)
         Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Fecha inicio:"
         '
         'Label18
         '
         Me.Label18.Size = New System.Drawing.Size(150, 20)
         Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Fecha final:"
         '
         'txtcant
         '
@@ -754,7 +766,7 @@ Partial Class Produce
         '
         Me.Label19.Size = New System.Drawing.Size(150, 20)
         Me.Label19.Name = "Label19"
-        Me.Label19.Text = "Cant:"
+        Me.Label19.Text = "Preparaciones:"
         '
         'lblfechainicia
         '
@@ -770,11 +782,13 @@ Partial Class Produce
         '
         Me.Label23.Size = New System.Drawing.Size(150, 20)
         Me.Label23.Name = "Label23"
+        Me.Label23.Text = "Lote Nro.:"
         '
         'Label22
         '
         Me.Label22.Size = New System.Drawing.Size(150, 20)
         Me.Label22.Name = "Label22"
+        Me.Label22.Text = "Vencimiento:"
         '
         'txtlote
         '
@@ -794,7 +808,7 @@ Partial Class Produce
         '
         'lbltimestimated
         '
-        Me.lbltimestimated.Size = New System.Drawing.Size(150, 20)
+        Me.lbltimestimated.Size = New System.Drawing.Size(60, 20)
         Me.lbltimestimated.Name = "lbltimestimated"
         Me.lbltimestimated.Text = "0"
         '
@@ -804,23 +818,24 @@ Partial Class Produce
         Me.dbformulal.AllowUserToAddRows = False
         Me.dbformulal.AllowUserToDeleteRows = False
         Me.dbformulal.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dbformulal.Size = New System.Drawing.Size(700, 200)
+        Me.dbformulal.Size = New System.Drawing.Size(930, 150)
         Me.dbformulal.Name = "dbformulal"
         '
         'DataGridViewTextBoxColumn3
         '
         Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
-        Me.DataGridViewTextBoxColumn3.HeaderText = "Data Grid View Text Box Column"
+        Me.DataGridViewTextBoxColumn3.HeaderText = "Código"
         '
         'pb1
         '
-        Me.pb1.Size = New System.Drawing.Size(150, 20)
+        Me.pb1.Size = New System.Drawing.Size(306, 20)
         Me.pb1.Name = "pb1"
         '
         'Label7
         '
         Me.Label7.Size = New System.Drawing.Size(150, 20)
         Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Tomar componentes de:"
         '
         'cmbubicaini
         '
@@ -829,13 +844,14 @@ Partial Class Produce
         '
         'lbltipounidad
         '
-        Me.lbltipounidad.Size = New System.Drawing.Size(150, 20)
+        Me.lbltipounidad.Size = New System.Drawing.Size(60, 20)
         Me.lbltipounidad.Name = "lbltipounidad"
         '
         'Label10
         '
         Me.Label10.Size = New System.Drawing.Size(150, 20)
         Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Status:"
         '
         'cmbubicafin
         '
@@ -846,7 +862,7 @@ Partial Class Produce
         '
         Me.Label12.Size = New System.Drawing.Size(150, 20)
         Me.Label12.Name = "Label12"
-        Me.Label12.Text = "Ubicafin:"
+        Me.Label12.Text = "Ingresar producto en:"
         '
         'lblmedidas
         '
@@ -863,11 +879,13 @@ Partial Class Produce
         '
         Me.Label20.Size = New System.Drawing.Size(150, 20)
         Me.Label20.Name = "Label20"
+        Me.Label20.Text = "Rinde por preparación:"
         '
         'Label16
         '
         Me.Label16.Size = New System.Drawing.Size(150, 20)
         Me.Label16.Name = "Label16"
+        Me.Label16.Text = "Total a producir:"
         '
         'lblproduceqtyfinal
         '
@@ -882,12 +900,12 @@ Partial Class Produce
         'ToolStripButton1
         '
         Me.ToolStripButton1.Name = "ToolStripButton1"
-        Me.ToolStripButton1.Text = "ToolStripButton1"
+        Me.ToolStripButton1.Text = "Imprimir"
         '
         'ToolStripButton5
         '
         Me.ToolStripButton5.Name = "ToolStripButton5"
-        Me.ToolStripButton5.Text = "ToolStripButton5"
+        Me.ToolStripButton5.Text = "Nueva Producción"
         '
         'ToolStripSeparator9
         '
@@ -896,7 +914,7 @@ Partial Class Produce
         'tlinforme
         '
         Me.tlinforme.Name = "tlinforme"
-        Me.tlinforme.Text = "Informe"
+        Me.tlinforme.Text = "Informe de producción finalizada"
         '
         'TableLayoutPanel7
         '
@@ -907,8 +925,8 @@ Partial Class Produce
         Me.TableLayoutPanel7.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel7.RowCount = 0
         Me.TableLayoutPanel7.AutoScroll = True
-        Me.TableLayoutPanel7.Location = New System.Drawing.Point(8, 31)
-        Me.TableLayoutPanel7.Size = New System.Drawing.Size(656, 60)
+        Me.TableLayoutPanel7.Location = New System.Drawing.Point(8, 28)
+        Me.TableLayoutPanel7.Size = New System.Drawing.Size(940, 2)
         Me.TableLayoutPanel7.Name = "TableLayoutPanel7"
         '
         'Panel4
@@ -922,8 +940,8 @@ Partial Class Produce
         Me.Panel4.Controls.Add(Me.lblcoloris)
         Me.Panel4.Controls.Add(Me.lblloteis)
         Me.Panel4.AutoScroll = True
-        Me.Panel4.Location = New System.Drawing.Point(8, 97)
-        Me.Panel4.Size = New System.Drawing.Size(716, 304)
+        Me.Panel4.Location = New System.Drawing.Point(8, 34)
+        Me.Panel4.Size = New System.Drawing.Size(950, 420)
         Me.Panel4.Name = "Panel4"
         '
         'ToolStrip4
@@ -935,12 +953,12 @@ Partial Class Produce
         'ToolStripButton10
         '
         Me.ToolStripButton10.Name = "ToolStripButton10"
-        Me.ToolStripButton10.Text = "ToolStripButton10"
+        Me.ToolStripButton10.Text = "Imprimir"
         '
         'ToolStripButton11
         '
         Me.ToolStripButton11.Name = "ToolStripButton11"
-        Me.ToolStripButton11.Text = "ToolStripButton11"
+        Me.ToolStripButton11.Text = "Exportar"
         '
         'ToolStripSeparator11
         '
@@ -949,8 +967,9 @@ Partial Class Produce
         'Label24
         '
         Me.Label24.Location = New System.Drawing.Point(8, 6)
-        Me.Label24.Size = New System.Drawing.Size(150, 20)
+        Me.Label24.Size = New System.Drawing.Size(300, 20)
         Me.Label24.Name = "Label24"
+        Me.Label24.Text = "Productos en proceso"
         '
         'dbfinalpr
         '
@@ -959,13 +978,13 @@ Partial Class Produce
         Me.dbfinalpr.AllowUserToDeleteRows = False
         Me.dbfinalpr.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dbfinalpr.Location = New System.Drawing.Point(8, 34)
-        Me.dbfinalpr.Size = New System.Drawing.Size(700, 200)
+        Me.dbfinalpr.Size = New System.Drawing.Size(930, 320)
         Me.dbfinalpr.Name = "dbfinalpr"
         '
         'DataGridViewTextBoxColumn4
         '
         Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
-        Me.DataGridViewTextBoxColumn4.HeaderText = "Data Grid View Text Box Column"
+        Me.DataGridViewTextBoxColumn4.HeaderText = "Código"
         '
         'lblprodprocc
         '
@@ -974,45 +993,45 @@ Partial Class Produce
         'ToolStripButton12
         '
         Me.ToolStripButton12.Name = "ToolStripButton12"
-        Me.ToolStripButton12.Text = "ToolStripButton12"
+        Me.ToolStripButton12.Text = "Ayuda"
         '
         'lblotr2
         '
-        Me.lblotr2.Location = New System.Drawing.Point(8, 240)
+        Me.lblotr2.Location = New System.Drawing.Point(8, 360)
         Me.lblotr2.Size = New System.Drawing.Size(150, 20)
         Me.lblotr2.Name = "lblotr2"
         Me.lblotr2.Text = "0"
         '
         'lblotr1
         '
-        Me.lblotr1.Location = New System.Drawing.Point(168, 240)
+        Me.lblotr1.Location = New System.Drawing.Point(168, 360)
         Me.lblotr1.Size = New System.Drawing.Size(150, 20)
         Me.lblotr1.Name = "lblotr1"
         Me.lblotr1.Text = "0"
         '
         'lblmoneyprod
         '
-        Me.lblmoneyprod.Location = New System.Drawing.Point(328, 240)
+        Me.lblmoneyprod.Location = New System.Drawing.Point(328, 360)
         Me.lblmoneyprod.Size = New System.Drawing.Size(150, 20)
         Me.lblmoneyprod.Name = "lblmoneyprod"
         '
         'lbltallais
         '
-        Me.lbltallais.Location = New System.Drawing.Point(488, 240)
+        Me.lbltallais.Location = New System.Drawing.Point(488, 360)
         Me.lbltallais.Size = New System.Drawing.Size(150, 20)
         Me.lbltallais.Name = "lbltallais"
         Me.lbltallais.Text = "0"
         '
         'lblcoloris
         '
-        Me.lblcoloris.Location = New System.Drawing.Point(8, 268)
+        Me.lblcoloris.Location = New System.Drawing.Point(8, 388)
         Me.lblcoloris.Size = New System.Drawing.Size(150, 20)
         Me.lblcoloris.Name = "lblcoloris"
         Me.lblcoloris.Text = "0"
         '
         'lblloteis
         '
-        Me.lblloteis.Location = New System.Drawing.Point(168, 268)
+        Me.lblloteis.Location = New System.Drawing.Point(168, 388)
         Me.lblloteis.Size = New System.Drawing.Size(150, 20)
         Me.lblloteis.Name = "lblloteis"
         Me.lblloteis.Text = "0"
@@ -1022,32 +1041,32 @@ Partial Class Produce
         Me.TabControl2.Controls.Add(Me.TabPage5)
         Me.TabControl2.Controls.Add(Me.TabPage6)
         Me.TabControl2.Controls.Add(Me.TabPage7)
-        Me.TabControl2.Location = New System.Drawing.Point(8, 407)
-        Me.TabControl2.Size = New System.Drawing.Size(664, 226)
+        Me.TabControl2.Location = New System.Drawing.Point(8, 460)
+        Me.TabControl2.Size = New System.Drawing.Size(950, 226)
         Me.TabControl2.Name = "TabControl2"
         '
         'TabPage5
         '
         Me.TabPage5.AutoScroll = True
-        Me.TabPage5.Size = New System.Drawing.Size(656, 200)
+        Me.TabPage5.Size = New System.Drawing.Size(942, 200)
         Me.TabPage5.Name = "TabPage5"
-        Me.TabPage5.Text = "TabPage5"
+        Me.TabPage5.Text = "General"
         '
         'TabPage6
         '
         Me.TabPage6.AutoScroll = True
-        Me.TabPage6.Size = New System.Drawing.Size(656, 200)
+        Me.TabPage6.Size = New System.Drawing.Size(942, 200)
         Me.TabPage6.Name = "TabPage6"
-        Me.TabPage6.Text = "TabPage6"
+        Me.TabPage6.Text = "Detalle"
         '
         'TabPage7
         '
         Me.TabPage7.Controls.Add(Me.Label21)
         Me.TabPage7.Controls.Add(Me.Label25)
         Me.TabPage7.AutoScroll = True
-        Me.TabPage7.Size = New System.Drawing.Size(656, 200)
+        Me.TabPage7.Size = New System.Drawing.Size(942, 200)
         Me.TabPage7.Name = "TabPage7"
-        Me.TabPage7.Text = "TabPage7"
+        Me.TabPage7.Text = "Otros"
         '
         'Label21
         '
@@ -1064,7 +1083,7 @@ Partial Class Produce
         'Produce
         '
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(756, 645)
+        Me.ClientSize = New System.Drawing.Size(990, 760)
         Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.TabControl1)
         Me.MainMenuStrip = Me.MenuStrip1
