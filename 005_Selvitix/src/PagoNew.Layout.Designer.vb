@@ -1,6 +1,10 @@
 Partial Class PagoNew
     Inherits System.Windows.Forms.Form
 
+    ' Captions of the control number and of the customer's RIF, which had none.
+    Friend WithEvents LblControlTitulo As System.Windows.Forms.Label
+    Friend WithEvents LblRifTitulo As System.Windows.Forms.Label
+
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
@@ -39,6 +43,7 @@ Partial Class PagoNew
         Me.Label31 = New System.Windows.Forms.Label()
         Me.Label32 = New System.Windows.Forms.Label()
         Me.Label34 = New System.Windows.Forms.Label()
+        Me.LblControlTitulo = New System.Windows.Forms.Label()
         Me.lbltipodevenTa = New System.Windows.Forms.Label()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.lbladjuntar = New System.Windows.Forms.Label()
@@ -150,6 +155,7 @@ Partial Class PagoNew
         Me.TableLayoutPanel4 = New System.Windows.Forms.TableLayoutPanel()
         Me.tbltitle = New System.Windows.Forms.TableLayoutPanel()
         Me.Label3 = New System.Windows.Forms.Label()
+        Me.LblRifTitulo = New System.Windows.Forms.Label()
         Me.LblIdMembresia = New System.Windows.Forms.Label()
         Me.LblLineaSaldoaFavor = New System.Windows.Forms.Label()
         Me.PnlIGTF = New System.Windows.Forms.ToolStrip()
@@ -194,47 +200,47 @@ Partial Class PagoNew
         '
         'lblagente
         '
-        Me.lblagente.Location = New System.Drawing.Point(8, 84)
+        Me.lblagente.Location = New System.Drawing.Point(8, 168)
         Me.lblagente.Size = New System.Drawing.Size(150, 20)
         Me.lblagente.Name = "lblagente"
         Me.lblagente.Text = "0"
         '
         'cmbcontrol
         '
-        Me.cmbcontrol.Location = New System.Drawing.Point(168, 84)
-        Me.cmbcontrol.Size = New System.Drawing.Size(150, 21)
+        Me.cmbcontrol.Location = New System.Drawing.Point(560, 112)
+        Me.cmbcontrol.Size = New System.Drawing.Size(136, 21)
         Me.cmbcontrol.Name = "cmbcontrol"
         '
         'linksucur
         '
-        Me.linksucur.Location = New System.Drawing.Point(328, 84)
+        Me.linksucur.Location = New System.Drawing.Point(168, 140)
         Me.linksucur.Size = New System.Drawing.Size(150, 20)
         Me.linksucur.Name = "linksucur"
         Me.linksucur.Text = "Otros"
         '
         'lblidvende
         '
-        Me.lblidvende.Location = New System.Drawing.Point(488, 84)
+        Me.lblidvende.Location = New System.Drawing.Point(168, 168)
         Me.lblidvende.Size = New System.Drawing.Size(150, 20)
         Me.lblidvende.Name = "lblidvende"
         Me.lblidvende.Text = "0"
         '
         'lbldespacho
         '
-        Me.lbldespacho.Location = New System.Drawing.Point(8, 112)
+        Me.lbldespacho.Location = New System.Drawing.Point(328, 140)
         Me.lbldespacho.Size = New System.Drawing.Size(150, 20)
         Me.lbldespacho.Name = "lbldespacho"
         '
         'lblsiniva
         '
-        Me.lblsiniva.Location = New System.Drawing.Point(168, 112)
+        Me.lblsiniva.Location = New System.Drawing.Point(328, 168)
         Me.lblsiniva.Size = New System.Drawing.Size(150, 20)
         Me.lblsiniva.Name = "lblsiniva"
         Me.lblsiniva.Text = "0"
         '
         'chkguia
         '
-        Me.chkguia.Location = New System.Drawing.Point(328, 112)
+        Me.chkguia.Location = New System.Drawing.Point(488, 140)
         Me.chkguia.Size = New System.Drawing.Size(150, 20)
         Me.chkguia.Name = "chkguia"
         Me.chkguia.Text = "Guia"
@@ -306,56 +312,66 @@ Partial Class PagoNew
         '
         'cmbbulto
         '
-        Me.cmbbulto.Location = New System.Drawing.Point(488, 112)
-        Me.cmbbulto.Size = New System.Drawing.Size(150, 21)
+        Me.cmbbulto.Location = New System.Drawing.Point(328, 84)
+        Me.cmbbulto.Size = New System.Drawing.Size(136, 21)
         Me.cmbbulto.Name = "cmbbulto"
         '
         'cmbvende
         '
-        Me.cmbvende.Location = New System.Drawing.Point(8, 140)
-        Me.cmbvende.Size = New System.Drawing.Size(150, 21)
+        Me.cmbvende.Location = New System.Drawing.Point(96, 84)
+        Me.cmbvende.Size = New System.Drawing.Size(136, 21)
         Me.cmbvende.Name = "cmbvende"
         '
         'txtotrosmsg
         '
-        Me.txtotrosmsg.Location = New System.Drawing.Point(168, 140)
-        Me.txtotrosmsg.Size = New System.Drawing.Size(150, 20)
+        Me.txtotrosmsg.Location = New System.Drawing.Point(112, 112)
+        Me.txtotrosmsg.Size = New System.Drawing.Size(348, 20)
         Me.txtotrosmsg.Name = "txtotrosmsg"
         '
         'cmbtramsporte
         '
-        Me.cmbtramsporte.Location = New System.Drawing.Point(488, 140)
-        Me.cmbtramsporte.Size = New System.Drawing.Size(150, 21)
+        Me.cmbtramsporte.Location = New System.Drawing.Point(560, 84)
+        Me.cmbtramsporte.Size = New System.Drawing.Size(136, 21)
         Me.cmbtramsporte.Name = "cmbtramsporte"
         '
         'Label33
         '
-        Me.Label33.Location = New System.Drawing.Point(328, 140)
-        Me.Label33.Size = New System.Drawing.Size(150, 20)
+        Me.Label33.Location = New System.Drawing.Point(472, 87)
+        Me.Label33.Size = New System.Drawing.Size(84, 20)
         Me.Label33.Name = "Label33"
-        Me.Label33.Text = "Tramsporte:"
+        Me.Label33.Text = "Transporte"
         '
         'Label31
         '
-        Me.Label31.Location = New System.Drawing.Point(8, 168)
-        Me.Label31.Size = New System.Drawing.Size(150, 20)
+        Me.Label31.Location = New System.Drawing.Point(240, 87)
+        Me.Label31.Size = New System.Drawing.Size(84, 20)
         Me.Label31.Name = "Label31"
+        Me.Label31.Text = "Bultos"
         '
         'Label32
         '
-        Me.Label32.Location = New System.Drawing.Point(168, 168)
-        Me.Label32.Size = New System.Drawing.Size(150, 20)
+        Me.Label32.Location = New System.Drawing.Point(8, 87)
+        Me.Label32.Size = New System.Drawing.Size(84, 20)
         Me.Label32.Name = "Label32"
+        Me.Label32.Text = "Vendedor"
         '
         'Label34
         '
-        Me.Label34.Location = New System.Drawing.Point(328, 168)
-        Me.Label34.Size = New System.Drawing.Size(150, 20)
+        Me.Label34.Location = New System.Drawing.Point(8, 115)
+        Me.Label34.Size = New System.Drawing.Size(100, 20)
         Me.Label34.Name = "Label34"
+        Me.Label34.Text = "Otros Mensajes"
+        '
+        'LblControlTitulo
+        '
+        Me.LblControlTitulo.Location = New System.Drawing.Point(472, 115)
+        Me.LblControlTitulo.Size = New System.Drawing.Size(84, 20)
+        Me.LblControlTitulo.Name = "LblControlTitulo"
+        Me.LblControlTitulo.Text = "Nro. Control"
         '
         'lbltipodevenTa
         '
-        Me.lbltipodevenTa.Location = New System.Drawing.Point(488, 168)
+        Me.lbltipodevenTa.Location = New System.Drawing.Point(8, 140)
         Me.lbltipodevenTa.Size = New System.Drawing.Size(150, 20)
         Me.lbltipodevenTa.Name = "lbltipodevenTa"
         '
@@ -1180,13 +1196,14 @@ Partial Class PagoNew
         Me.tbltitle.RowCount = 2
         Me.tbltitle.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.tbltitle.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.tbltitle.Controls.Add(Me.TxtRif, 0, 0)
-        Me.tbltitle.Controls.Add(Me.LblNcliente, 1, 0)
-        Me.tbltitle.Controls.Add(Me.LblIdMembresia, 2, 0)
-        Me.tbltitle.Controls.Add(Me.LblLineaSaldoaFavor, 3, 0)
-        Me.tbltitle.Controls.Add(Me.LblNombreTerceros, 0, 1)
-        Me.tbltitle.Controls.Add(Me.LblRifTerceros, 1, 1)
-        Me.tbltitle.Controls.Add(Me.Label3, 2, 1)
+        Me.tbltitle.Controls.Add(Me.LblRifTitulo, 0, 0)
+        Me.tbltitle.Controls.Add(Me.TxtRif, 1, 0)
+        Me.tbltitle.Controls.Add(Me.Label3, 2, 0)
+        Me.tbltitle.Controls.Add(Me.LblNcliente, 3, 0)
+        Me.tbltitle.Controls.Add(Me.LblIdMembresia, 0, 1)
+        Me.tbltitle.Controls.Add(Me.LblLineaSaldoaFavor, 1, 1)
+        Me.tbltitle.Controls.Add(Me.LblNombreTerceros, 2, 1)
+        Me.tbltitle.Controls.Add(Me.LblRifTerceros, 3, 1)
         Me.tbltitle.AutoScroll = True
         Me.tbltitle.Location = New System.Drawing.Point(8, 328)
         Me.tbltitle.Size = New System.Drawing.Size(656, 70)
@@ -1194,8 +1211,17 @@ Partial Class PagoNew
         '
         'Label3
         '
-        Me.Label3.Size = New System.Drawing.Size(150, 20)
+        Me.Label3.Size = New System.Drawing.Size(48, 20)
+        Me.Label3.Anchor = System.Windows.Forms.AnchorStyles.Right
         Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Cliente"
+        '
+        'LblRifTitulo
+        '
+        Me.LblRifTitulo.Size = New System.Drawing.Size(30, 20)
+        Me.LblRifTitulo.Anchor = System.Windows.Forms.AnchorStyles.Right
+        Me.LblRifTitulo.Name = "LblRifTitulo"
+        Me.LblRifTitulo.Text = "RIF"
         '
         'LblIdMembresia
         '
@@ -1299,6 +1325,7 @@ Partial Class PagoNew
         Me.Controls.Add(Me.Label31)
         Me.Controls.Add(Me.Label32)
         Me.Controls.Add(Me.Label34)
+        Me.Controls.Add(Me.LblControlTitulo)
         Me.Controls.Add(Me.lbltipodevenTa)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.TableLayoutPanel1)

@@ -20,14 +20,14 @@ Partial Class compraspro
         'btnagregaprod
         '
         Me.btnagregaprod.Name = "btnagregaprod"
-        Me.btnagregaprod.Text = "Agregaprod"
+        Me.btnagregaprod.Text = "Agregar Producto"
         '
         'Button2
         '
         Me.Button2.Location = New System.Drawing.Point(8, 6)
         Me.Button2.Size = New System.Drawing.Size(150, 26)
         Me.Button2.Name = "Button2"
-        Me.Button2.Text = "Button2"
+        Me.Button2.Text = "Buscar..."
         '
         'txtsearch
         '
@@ -83,21 +83,21 @@ Partial Class compraspro
         Me.chkdirectos.Location = New System.Drawing.Point(8, 31)
         Me.chkdirectos.Size = New System.Drawing.Size(150, 20)
         Me.chkdirectos.Name = "chkdirectos"
-        Me.chkdirectos.Text = "Directos"
+        Me.chkdirectos.Text = "Directos %"
         '
         'chkindirectos
         '
         Me.chkindirectos.Location = New System.Drawing.Point(168, 31)
         Me.chkindirectos.Size = New System.Drawing.Size(150, 20)
         Me.chkindirectos.Name = "chkindirectos"
-        Me.chkindirectos.Text = "Indirectos"
+        Me.chkindirectos.Text = "Indirectos %"
         '
         'chkdesll
         '
         Me.chkdesll.Location = New System.Drawing.Point(328, 31)
         Me.chkdesll.Size = New System.Drawing.Size(150, 20)
         Me.chkdesll.Name = "chkdesll"
-        Me.chkdesll.Text = "Desll"
+        Me.chkdesll.Text = "Descuentos"
         '
         'Panel3
         '
@@ -119,7 +119,7 @@ Partial Class compraspro
         Me.Button7.Location = New System.Drawing.Point(168, 6)
         Me.Button7.Size = New System.Drawing.Size(150, 26)
         Me.Button7.Name = "Button7"
-        Me.Button7.Text = "Button7"
+        Me.Button7.Text = "Buscar"
         '
         'TableLayoutPanel1
         '
@@ -222,7 +222,7 @@ Partial Class compraspro
         '
         Me.chktipoprod.Size = New System.Drawing.Size(150, 20)
         Me.chktipoprod.Name = "chktipoprod"
-        Me.chktipoprod.Text = "Tipoprod"
+        Me.chktipoprod.Text = "Tipo de Producto"
         '
         'Label3
         '
@@ -253,7 +253,7 @@ Partial Class compraspro
         '
         Me.chktyc.Size = New System.Drawing.Size(150, 20)
         Me.chktyc.Name = "chktyc"
-        Me.chktyc.Text = "Tyc"
+        Me.chktyc.Text = "Tallas"
         '
         'chklote
         '
@@ -381,13 +381,13 @@ Partial Class compraspro
         'ToolStripButton4
         '
         Me.ToolStripButton4.Name = "ToolStripButton4"
-        Me.ToolStripButton4.Text = "ToolStripButton4"
+        Me.ToolStripButton4.Text = "Imprimir Listado"
         '
         'btnrevisar
         '
         Me.btnrevisar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExportarElListadoDeComprasToolStripMenuItem, Me.ExportarTodosLosProductosEnCadaCompraListadaToolStripMenuItem})
         Me.btnrevisar.Name = "btnrevisar"
-        Me.btnrevisar.Text = "Revisar"
+        Me.btnrevisar.Text = "Exportar"
         '
         'ExportarElListadoDeComprasToolStripMenuItem
         '
@@ -408,7 +408,7 @@ Partial Class compraspro
         '
         Me.chktasses.Size = New System.Drawing.Size(150, 20)
         Me.chktasses.Name = "chktasses"
-        Me.chktasses.Text = "Tasses"
+        Me.chktasses.Text = "Impuesto al Costo"
         '
         'lblconquecosto
         '
@@ -455,7 +455,7 @@ Partial Class compraspro
         '
         Me.LinkLabel6.Size = New System.Drawing.Size(150, 20)
         Me.LinkLabel6.Name = "LinkLabel6"
-        Me.LinkLabel6.Text = "Label"
+        Me.LinkLabel6.Text = "Omitir este Item"
         '
         'lblvoypor
         '
@@ -476,7 +476,7 @@ Partial Class compraspro
         '
         Me.LinkLabel8.Size = New System.Drawing.Size(150, 20)
         Me.LinkLabel8.Name = "LinkLabel8"
-        Me.LinkLabel8.Text = "Label"
+        Me.LinkLabel8.Text = "Orden de Compra"
         '
         'lblpaneloc
         '
@@ -695,7 +695,7 @@ Partial Class compraspro
         Me.LinkLabel5.Location = New System.Drawing.Point(488, 34)
         Me.LinkLabel5.Size = New System.Drawing.Size(150, 20)
         Me.LinkLabel5.Name = "LinkLabel5"
-        Me.LinkLabel5.Text = "Label"
+        Me.LinkLabel5.Text = "4. Descuentos y Recargos"
         '
         'txtdesc2
         '
@@ -709,7 +709,7 @@ Partial Class compraspro
         Me.Label90.Location = New System.Drawing.Point(8, 62)
         Me.Label90.Size = New System.Drawing.Size(150, 20)
         Me.Label90.Name = "Label90"
-        Me.Label90.Text = "Desc:"
+        Me.Label90.Text = "Descuentos %"
         '
         'txtrec
         '
@@ -723,7 +723,7 @@ Partial Class compraspro
         Me.Label16.Location = New System.Drawing.Point(328, 62)
         Me.Label16.Size = New System.Drawing.Size(150, 20)
         Me.Label16.Name = "Label16"
-        Me.Label16.Text = "Rec:"
+        Me.Label16.Text = "Recargo %"
         '
         'txtdesc3
 

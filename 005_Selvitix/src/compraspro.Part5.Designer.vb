@@ -84,7 +84,7 @@ Partial Class compraspro
         Me.Label162.Location = New System.Drawing.Point(488, 6)
         Me.Label162.Size = New System.Drawing.Size(150, 20)
         Me.Label162.Name = "Label162"
-        Me.Label162.Text = "Dateaplica:"
+        Me.Label162.Text = "Bs"
         '
         'Label173
         '
@@ -116,7 +116,7 @@ Partial Class compraspro
         Me.Label74.Location = New System.Drawing.Point(8, 62)
         Me.Label74.Size = New System.Drawing.Size(150, 20)
         Me.Label74.Name = "Label74"
-        Me.Label74.Text = "Tasacambio:"
+        Me.Label74.Text = "Tasa de Cambio"
         '
         'Label26
         '
@@ -135,7 +135,7 @@ Partial Class compraspro
         Me.Label13.Location = New System.Drawing.Point(488, 62)
         Me.Label13.Size = New System.Drawing.Size(150, 20)
         Me.Label13.Name = "Label13"
-        Me.Label13.Text = "Tipomenda:"
+        Me.Label13.Text = "Factura"
         '
         'txtna
         '
@@ -148,7 +148,7 @@ Partial Class compraspro
         Me.Label171.Location = New System.Drawing.Point(168, 90)
         Me.Label171.Size = New System.Drawing.Size(150, 20)
         Me.Label171.Name = "Label171"
-        Me.Label171.Text = "Na:"
+        Me.Label171.Text = "Doc. Afectado"
         '
         'txtnumfac
         '
@@ -173,7 +173,7 @@ Partial Class compraspro
         Me.Label12.Location = New System.Drawing.Point(168, 118)
         Me.Label12.Size = New System.Drawing.Size(150, 20)
         Me.Label12.Name = "Label12"
-        Me.Label12.Text = "Control:"
+        Me.Label12.Text = "Nro. Control"
         '
         'Label11
         '
@@ -224,7 +224,7 @@ Partial Class compraspro
         Me.Label127.Location = New System.Drawing.Point(168, 174)
         Me.Label127.Size = New System.Drawing.Size(150, 20)
         Me.Label127.Name = "Label127"
-        Me.Label127.Text = "Dateemite:"
+        Me.Label127.Text = "Fecha de Emisión"
         '
         'cmbambito
         '
@@ -237,7 +237,7 @@ Partial Class compraspro
         Me.Label126.Location = New System.Drawing.Point(488, 174)
         Me.Label126.Size = New System.Drawing.Size(150, 20)
         Me.Label126.Name = "Label126"
-        Me.Label126.Text = "Ambito:"
+        Me.Label126.Text = "Ámbito"
         '
         'cmbtipodoc
         '
@@ -250,7 +250,7 @@ Partial Class compraspro
         Me.LinkLabel3.Location = New System.Drawing.Point(328, 202)
         Me.LinkLabel3.Size = New System.Drawing.Size(150, 20)
         Me.LinkLabel3.Name = "LinkLabel3"
-        Me.LinkLabel3.Text = "Label"
+        Me.LinkLabel3.Text = "3. Documento"
         '
         'Panel8
         '
@@ -292,7 +292,7 @@ Partial Class compraspro
         Me.LinkLabel2.Location = New System.Drawing.Point(488, 6)
         Me.LinkLabel2.Size = New System.Drawing.Size(150, 20)
         Me.LinkLabel2.Name = "LinkLabel2"
-        Me.LinkLabel2.Text = "Label"
+        Me.LinkLabel2.Text = "2. Proveedor"
         '
         'txtprov
         '
@@ -311,7 +311,7 @@ Partial Class compraspro
         Me.Button10.Location = New System.Drawing.Point(328, 34)
         Me.Button10.Size = New System.Drawing.Size(150, 26)
         Me.Button10.Name = "Button10"
-        Me.Button10.Text = "Button10"
+        Me.Button10.Text = "Proveedores..."
         '
         'Label18
         '
@@ -330,7 +330,7 @@ Partial Class compraspro
         Me.Label19.Location = New System.Drawing.Point(8, 62)
         Me.Label19.Size = New System.Drawing.Size(150, 20)
         Me.Label19.Name = "Label19"
-        Me.Label19.Text = "Idprov:"
+        Me.Label19.Text = "RIF"
         '
         'Panel6
         '
@@ -371,7 +371,7 @@ Partial Class compraspro
         Me.GroupBox1.Controls.Add(Me.LblFalta)
         Me.GroupBox1.Controls.Add(Me.LblSaldoFavProveedor)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Text = "GroupBox1"
+        Me.GroupBox1.Text = "Otros Impuestos"
         '
         'Label217
         '
@@ -389,42 +389,42 @@ Partial Class compraspro
         '
         Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.MostrarSoloProductosComprometidosToolStripMenuItem, Me.MostrarSoloProductosPorVencerseOVencidosToolStripMenuItem, Me.ToolStripMenuItem6})
         Me.ToolStripDropDownButton1.Name = "ToolStripDropDownButton1"
-        Me.ToolStripDropDownButton1.Text = "ToolStripDropDownButton1"
+        Me.ToolStripDropDownButton1.Text = "Filtrar"
         '
         'ToolStripMenuItem1
         '
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Text = "ToolStripMenuItem1"
+        Me.ToolStripMenuItem1.Text = "Sin Filtrar"
         '
         'ToolStripMenuItem2
         '
         Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Text = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Text = "Por Proveedor"
         '
         'ToolStripMenuItem3
         '
         Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
-        Me.ToolStripMenuItem3.Text = "ToolStripMenuItem3"
+        Me.ToolStripMenuItem3.Text = "Por Documento"
         '
         'MostrarSoloProductosComprometidosToolStripMenuItem
         '
         Me.MostrarSoloProductosComprometidosToolStripMenuItem.Name = "MostrarSoloProductosComprometidosToolStripMenuItem"
-        Me.MostrarSoloProductosComprometidosToolStripMenuItem.Text = "Mostrar Solo Productos Comprometidos"
+        Me.MostrarSoloProductosComprometidosToolStripMenuItem.Text = "Por Control"
         '
         'MostrarSoloProductosPorVencerseOVencidosToolStripMenuItem
         '
         Me.MostrarSoloProductosPorVencerseOVencidosToolStripMenuItem.Name = "MostrarSoloProductosPorVencerseOVencidosToolStripMenuItem"
-        Me.MostrarSoloProductosPorVencerseOVencidosToolStripMenuItem.Text = "Mostrar Solo Productos Por Vencerse OVencidos"
+        Me.MostrarSoloProductosPorVencerseOVencidosToolStripMenuItem.Text = "Por Duplicidad"
         '
         'ToolStripMenuItem6
         '
         Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
-        Me.ToolStripMenuItem6.Text = "ToolStripMenuItem6"
+        Me.ToolStripMenuItem6.Text = "Por Referencia"
         '
         'LbFiltro
         '
         Me.LbFiltro.Name = "LbFiltro"
-        Me.LbFiltro.Text = "Lb Filtro"
+        Me.LbFiltro.Text = "Sin Filtrar"
         '
         'TxtFiltro
         '
@@ -648,13 +648,13 @@ Partial Class compraspro
         'ToolStripButton12
         '
         Me.ToolStripButton12.Name = "ToolStripButton12"
-        Me.ToolStripButton12.Text = "ToolStripButton12"
+        Me.ToolStripButton12.Text = "Salir"
         '
         'ToolStripDropDownButton2
         '
         Me.ToolStripDropDownButton2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ContadoToolStripMenuItem, Me.CréditoToolStripMenuItem, Me.TodasToolStripMenuItem})
         Me.ToolStripDropDownButton2.Name = "ToolStripDropDownButton2"
-        Me.ToolStripDropDownButton2.Text = "ToolStripDropDownButton2"
+        Me.ToolStripDropDownButton2.Text = "Condición"
         '
         'ContadoToolStripMenuItem
         '
@@ -710,7 +710,7 @@ Partial Class compraspro
         Me.linklabelbase.Location = New System.Drawing.Point(488, 6)
         Me.linklabelbase.Size = New System.Drawing.Size(150, 20)
         Me.linklabelbase.Name = "linklabelbase"
-        Me.linklabelbase.Text = "Labelbase"
+        Me.linklabelbase.Text = "Descuentos sobre Bases Imponibles"
         '
         'cmbDefinitionDeuda
         '
