@@ -433,7 +433,7 @@ Partial Public Class Produce
             If savedialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' The export always uses tab as the separator, whichever file type is chosen in
                 ' the dialog.
-                If ExportarReporteS(Me.db1, Me.Label24.Text, savedialog.FileName, lblprodprocc.Text, Chr(Keys.Tab), False) Then
+                If ExportarReporteS(Me.dbfinalpr, Me.Label24.Text, savedialog.FileName, lblprodprocc.Text, Chr(Keys.Tab), False) Then
                     MsgBox("¡Exportado satisfactoriamente!", MsgBoxStyle.Information, "Exportar")
                 Else
                     MsgBox("Imposible Exportar", MsgBoxStyle.Exclamation, "No Encontrado")
