@@ -313,200 +313,216 @@ Partial Class Clientes
         Me.CobradosToolStripMenuItem = New ToolStripMenuItem()
         Me.lblTitulDoc = New Label()
         '
-        'date1
+        'MenuStrip1
         '
-        Me.date1.Location = New System.Drawing.Point(8, 81)
-        Me.date1.Size = New System.Drawing.Size(150, 20)
-        Me.date1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.date1.Name = "date1"
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArchivoToolStripMenuItem, Me.BuscarPorToolStripMenuItem, Me.FuncionesAvanzadasToolStripMenuItem})
+        Me.MenuStrip1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.MenuStrip1.Name = "MenuStrip1"
         '
-        'dbg1
+        'ArchivoToolStripMenuItem
         '
-        Me.dbg1.AllowUserToAddRows = False
-        Me.dbg1.AllowUserToDeleteRows = False
-        Me.dbg1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dbg1.Location = New System.Drawing.Point(8, 107)
-        Me.dbg1.Size = New System.Drawing.Size(700, 150)
-        Me.dbg1.Name = "dbg1"
-        '
-        'TableLayoutPanel4
-        '
-        Me.TableLayoutPanel4.ColumnCount = 4
-        Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel4.RowCount = 8
-        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel4.Controls.Add(Me.lf4, 0, 0)
-        Me.TableLayoutPanel4.Controls.Add(Me.lf1, 1, 0)
-        Me.TableLayoutPanel4.Controls.Add(Me.lf2, 2, 0)
-        Me.TableLayoutPanel4.Controls.Add(Me.lf3, 3, 0)
-        Me.TableLayoutPanel4.Controls.Add(Me.lg1, 0, 1)
-        Me.TableLayoutPanel4.Controls.Add(Me.lg3, 1, 1)
-        Me.TableLayoutPanel4.Controls.Add(Me.lg2, 2, 1)
-        Me.TableLayoutPanel4.Controls.Add(Me.lg5, 3, 1)
-        Me.TableLayoutPanel4.Controls.Add(Me.lg4, 0, 2)
-        Me.TableLayoutPanel4.Controls.Add(Me.lf5, 1, 2)
-        Me.TableLayoutPanel4.Controls.Add(Me.dbcontrolintegral, 0, 3)
-        Me.TableLayoutPanel4.SetColumnSpan(Me.dbcontrolintegral, 4)
-        Me.TableLayoutPanel4.Controls.Add(Me.chkagente, 0, 4)
-        Me.TableLayoutPanel4.Controls.Add(Me.txtdesdef, 1, 4)
-        Me.TableLayoutPanel4.Controls.Add(Me.txtcompraf, 2, 4)
-        Me.TableLayoutPanel4.Controls.Add(Me.Label22, 3, 4)
-        Me.TableLayoutPanel4.Controls.Add(Me.txtultimabs, 0, 5)
-        Me.TableLayoutPanel4.Controls.Add(Me.txtrecordbs, 1, 5)
-        Me.TableLayoutPanel4.Controls.Add(Me.txtfcredito, 2, 5)
-        Me.TableLayoutPanel4.Controls.Add(Me.Label11, 3, 5)
-        Me.TableLayoutPanel4.Controls.Add(Me.Label23, 0, 6)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblpagadoaparta, 1, 6)
-        Me.TableLayoutPanel4.Controls.Add(Me.Label27, 2, 6)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblabonoaparta, 3, 6)
-        Me.TableLayoutPanel4.Controls.Add(Me.Label25, 0, 7)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblfechaaparta, 1, 7)
-        Me.TableLayoutPanel4.Controls.Add(Me.Label26, 2, 7)
-        Me.TableLayoutPanel4.AutoScroll = True
-        Me.TableLayoutPanel4.Location = New System.Drawing.Point(8, 6)
-        Me.TableLayoutPanel4.Size = New System.Drawing.Size(716, 416)
-        Me.TableLayoutPanel4.Name = "TableLayoutPanel4"
-        '
-        'lf4
-        '
-        Me.lf4.Size = New System.Drawing.Size(150, 20)
-        Me.lf4.Name = "lf4"
-        '
-        'lf1
-        '
-        Me.lf1.Size = New System.Drawing.Size(150, 20)
-        Me.lf1.Name = "lf1"
-        '
-        'lf2
-        '
-        Me.lf2.Size = New System.Drawing.Size(150, 20)
-        Me.lf2.Name = "lf2"
-        '
-        'lf3
-        '
-        Me.lf3.Size = New System.Drawing.Size(150, 20)
-        Me.lf3.Name = "lf3"
-        '
-        'lg1
-        '
-        Me.lg1.Size = New System.Drawing.Size(150, 20)
-        Me.lg1.Name = "lg1"
-        Me.lg1.Text = "0"
-        '
-        'lg3
-        '
-        Me.lg3.Size = New System.Drawing.Size(150, 20)
-        Me.lg3.Name = "lg3"
-        Me.lg3.Text = "0"
-        '
-        'lg2
-        '
-        Me.lg2.Size = New System.Drawing.Size(150, 20)
-        Me.lg2.Name = "lg2"
-        Me.lg2.Text = "0"
-        '
-        'lg5
-        '
-        Me.lg5.Size = New System.Drawing.Size(150, 20)
-        Me.lg5.Name = "lg5"
-        Me.lg5.Text = "0"
-        '
-        'lg4
-        '
-        Me.lg4.Size = New System.Drawing.Size(150, 20)
-        Me.lg4.Name = "lg4"
-        Me.lg4.Text = "0"
-        '
-        'lf5
-        '
-        Me.lf5.Size = New System.Drawing.Size(150, 20)
-        Me.lf5.Name = "lf5"
-        '
-        'tlupdate
-        '
-        Me.tlupdate.Name = "tlupdate"
-        Me.tlupdate.Text = "Update"
+        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ActualizarToolStripMenuItem, Me.ToolStripSeparator10, Me.BuscarPorListadosToolStripMenuItem, Me.ToolStripSeparator1, Me.SalirToolStripMenuItem})
+        Me.ArchivoToolStripMenuItem.Name = "ArchivoToolStripMenuItem"
+        Me.ArchivoToolStripMenuItem.Text = "Archivo"
         '
         'ActualizarToolStripMenuItem
         '
         Me.ActualizarToolStripMenuItem.Name = "ActualizarToolStripMenuItem"
         Me.ActualizarToolStripMenuItem.Text = "Actualizar"
         '
-        'dbcontrolintegral
+        'BuscarPorListadosToolStripMenuItem
         '
-        Me.dbcontrolintegral.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn20, Me.DataGridViewTextBoxColumn21, Me.DataGridViewTextBoxColumn22, Me.DataGridViewTextBoxColumn23, Me.DataGridViewTextBoxColumn24, Me.DataGridViewTextBoxColumn25, Me.DataGridViewTextBoxColumn26, Me.DataGridViewTextBoxColumn27, Me.DataGridViewTextBoxColumn28})
-        Me.dbcontrolintegral.AllowUserToAddRows = False
-        Me.dbcontrolintegral.AllowUserToDeleteRows = False
-        Me.dbcontrolintegral.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dbcontrolintegral.Size = New System.Drawing.Size(700, 200)
-        Me.dbcontrolintegral.Name = "dbcontrolintegral"
+        Me.BuscarPorListadosToolStripMenuItem.Name = "BuscarPorListadosToolStripMenuItem"
+        Me.BuscarPorListadosToolStripMenuItem.Text = "Buscar por listados"
         '
-        'DataGridViewTextBoxColumn20
+        'ToolStripSeparator1
         '
-        Me.DataGridViewTextBoxColumn20.Name = "DataGridViewTextBoxColumn20"
-        Me.DataGridViewTextBoxColumn20.HeaderText = "Data Grid View Text Box Column"
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         '
-        'DataGridViewTextBoxColumn21
+        'SalirToolStripMenuItem
         '
-        Me.DataGridViewTextBoxColumn21.Name = "DataGridViewTextBoxColumn21"
-        Me.DataGridViewTextBoxColumn21.HeaderText = "Data Grid View Text Box Column"
+        Me.SalirToolStripMenuItem.Name = "SalirToolStripMenuItem"
+        Me.SalirToolStripMenuItem.Text = "Salir"
         '
-        'DataGridViewTextBoxColumn22
+        'BuscarPorToolStripMenuItem
         '
-        Me.DataGridViewTextBoxColumn22.Name = "DataGridViewTextBoxColumn22"
-        Me.DataGridViewTextBoxColumn22.HeaderText = "Data Grid View Text Box Column"
+        Me.BuscarPorToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RifToolStripMenuItem, Me.IDToolStripMenuItem, Me.MembresiaToolStripMenuItem})
+        Me.BuscarPorToolStripMenuItem.Name = "BuscarPorToolStripMenuItem"
+        Me.BuscarPorToolStripMenuItem.Text = "Buscar por"
         '
-        'DataGridViewTextBoxColumn23
+        'RifToolStripMenuItem
         '
-        Me.DataGridViewTextBoxColumn23.Name = "DataGridViewTextBoxColumn23"
-        Me.DataGridViewTextBoxColumn23.HeaderText = "Data Grid View Text Box Column"
+        Me.RifToolStripMenuItem.Name = "RifToolStripMenuItem"
+        Me.RifToolStripMenuItem.Text = "RIF"
         '
-        'DataGridViewTextBoxColumn24
+        'IDToolStripMenuItem
         '
-        Me.DataGridViewTextBoxColumn24.Name = "DataGridViewTextBoxColumn24"
-        Me.DataGridViewTextBoxColumn24.HeaderText = "Data Grid View Text Box Column"
+        Me.IDToolStripMenuItem.Name = "IDToolStripMenuItem"
+        Me.IDToolStripMenuItem.Text = "ID"
         '
-        'DataGridViewTextBoxColumn25
+        'MembresiaToolStripMenuItem
         '
-        Me.DataGridViewTextBoxColumn25.Name = "DataGridViewTextBoxColumn25"
-        Me.DataGridViewTextBoxColumn25.HeaderText = "Data Grid View Text Box Column"
+        Me.MembresiaToolStripMenuItem.Name = "MembresiaToolStripMenuItem"
+        Me.MembresiaToolStripMenuItem.Text = "Membresía"
         '
-        'DataGridViewTextBoxColumn26
+        'FuncionesAvanzadasToolStripMenuItem
         '
-        Me.DataGridViewTextBoxColumn26.Name = "DataGridViewTextBoxColumn26"
-        Me.DataGridViewTextBoxColumn26.HeaderText = "Data Grid View Text Box Column"
+        Me.FuncionesAvanzadasToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem, Me.PermitirEditarDeudasManualmenteToolStripMenuItem, Me.ToolStripSeparator13, Me.RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem})
+        Me.FuncionesAvanzadasToolStripMenuItem.Name = "FuncionesAvanzadasToolStripMenuItem"
+        Me.FuncionesAvanzadasToolStripMenuItem.Text = "Funciones avanzadas"
         '
-        'DataGridViewTextBoxColumn27
+        'AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem
         '
-        Me.DataGridViewTextBoxColumn27.Name = "DataGridViewTextBoxColumn27"
-        Me.DataGridViewTextBoxColumn27.HeaderText = "Data Grid View Text Box Column"
+        Me.AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem.Name = "AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem"
+        Me.AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem.Text = "Ajustar cuentas por cobrar según moneda definida"
         '
-        'DataGridViewTextBoxColumn28
+        'PermitirEditarDeudasManualmenteToolStripMenuItem
         '
-        Me.DataGridViewTextBoxColumn28.Name = "DataGridViewTextBoxColumn28"
-        Me.DataGridViewTextBoxColumn28.HeaderText = "Data Grid View Text Box Column"
+        Me.PermitirEditarDeudasManualmenteToolStripMenuItem.Name = "PermitirEditarDeudasManualmenteToolStripMenuItem"
+        Me.PermitirEditarDeudasManualmenteToolStripMenuItem.Text = "Permitir editar deudas manualmente"
+        '
+        'ToolStripSeparator13
+        '
+        Me.ToolStripSeparator13.Name = "ToolStripSeparator13"
+        '
+        'RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem
+        '
+        Me.RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem.Name = "RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem"
+        Me.RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem.Text = "Restaurar las cuentas por cobrar al original de los documentos"
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripButton2, Me.ToolStripButton3, Me.ToolStripSeparator2, Me.ToolStripButton4, Me.ToolStripButton7, Me.tlndb, Me.ToolStripSeparator3, Me.ToolStripButton6, Me.ToolStripDropDownButton1, Me.ToolStripSeparator21, Me.ToolStripButton12})
+        Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.ToolStrip1.Name = "ToolStrip1"
+        '
+        'ToolStripButton1
+        '
+        Me.ToolStripButton1.Name = "ToolStripButton1"
+        Me.ToolStripButton1.Text = "Nuevo"
+        '
+        'ToolStripButton2
+        '
+        Me.ToolStripButton2.Name = "ToolStripButton2"
+        Me.ToolStripButton2.Text = "Modificar"
+        '
+        'ToolStripButton3
+        '
+        Me.ToolStripButton3.Name = "ToolStripButton3"
+        Me.ToolStripButton3.Text = "Eliminar"
+        '
+        'ToolStripButton4
+        '
+        Me.ToolStripButton4.Name = "ToolStripButton4"
+        Me.ToolStripButton4.Text = "Buscar"
+        '
+        'ToolStripButton7
+        '
+        Me.ToolStripButton7.Name = "ToolStripButton7"
+        Me.ToolStripButton7.Text = "Correo"
+        '
+        'tlndb
+        '
+        Me.tlndb.Name = "tlndb"
+        Me.tlndb.Text = "Nota de débito"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        '
+        'ToolStripButton6
+        '
+        Me.ToolStripButton6.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DatosDelClienteActualToolStripMenuItem, Me.AvisoDeCobroParaClienteActualToolStripMenuItem, Me.ToolStripSeparator18, Me.ImprimirDatosParaEnvioYoDespachoToolStripMenuItem, Me.ReferenciaComercialToolStripMenuItem1})
+        Me.ToolStripButton6.Name = "ToolStripButton6"
+        Me.ToolStripButton6.Text = "Imprimir"
+        '
+        'DatosDelClienteActualToolStripMenuItem
+        '
+        Me.DatosDelClienteActualToolStripMenuItem.Name = "DatosDelClienteActualToolStripMenuItem"
+        Me.DatosDelClienteActualToolStripMenuItem.Text = "Datos del cliente actual"
+        '
+        'AvisoDeCobroParaClienteActualToolStripMenuItem
+        '
+        Me.AvisoDeCobroParaClienteActualToolStripMenuItem.Name = "AvisoDeCobroParaClienteActualToolStripMenuItem"
+        Me.AvisoDeCobroParaClienteActualToolStripMenuItem.Text = "Aviso de cobro para el cliente actual"
+        '
+        'ImprimirDatosParaEnvioYoDespachoToolStripMenuItem
+        '
+        Me.ImprimirDatosParaEnvioYoDespachoToolStripMenuItem.Name = "ImprimirDatosParaEnvioYoDespachoToolStripMenuItem"
+        Me.ImprimirDatosParaEnvioYoDespachoToolStripMenuItem.Text = "Datos para envío y/o despacho"
+        '
+        'ReferenciaComercialToolStripMenuItem1
+        '
+        Me.ReferenciaComercialToolStripMenuItem1.Name = "ReferenciaComercialToolStripMenuItem1"
+        Me.ReferenciaComercialToolStripMenuItem1.Text = "Referencia comercial"
+        '
+        'ToolStripDropDownButton1
+        '
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnucusall, Me.ToolStripSeparator20, Me.mnucuscondeudas, Me.mnucusconsaldoa, Me.mnucusdeudaysaldoa})
+        Me.ToolStripDropDownButton1.Name = "ToolStripDropDownButton1"
+        Me.ToolStripDropDownButton1.Text = "Listados"
+        '
+        'mnucusall
+        '
+        Me.mnucusall.Name = "mnucusall"
+        Me.mnucusall.Text = "Todos los clientes"
+        '
+        'mnucuscondeudas
+        '
+        Me.mnucuscondeudas.Name = "mnucuscondeudas"
+        Me.mnucuscondeudas.Text = "Clientes con deuda"
+        '
+        'mnucusconsaldoa
+        '
+        Me.mnucusconsaldoa.Name = "mnucusconsaldoa"
+        Me.mnucusconsaldoa.Text = "Clientes con saldo a favor"
+        '
+        'mnucusdeudaysaldoa
+        '
+        Me.mnucusdeudaysaldoa.Name = "mnucusdeudaysaldoa"
+        Me.mnucusdeudaysaldoa.Text = "Clientes con deuda y saldo a favor"
+        '
+        'ToolStripSeparator20
+        '
+        Me.ToolStripSeparator20.Name = "ToolStripSeparator20"
+        '
+        'ToolStripSeparator10
+        '
+        Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        '
+        'ToolStripSeparator18
+        '
+        Me.ToolStripSeparator18.Name = "ToolStripSeparator18"
+        '
+        'ToolStripSeparator21
+        '
+        Me.ToolStripSeparator21.Name = "ToolStripSeparator21"
+        '
+        'ToolStripButton12
+        '
+        Me.ToolStripButton12.Name = "ToolStripButton12"
+        Me.ToolStripButton12.Text = "Salir"
+        '
+        'ToolStrip2
+        '
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlupdate, Me.ToolStripSeparator4, Me.cmdcancel, Me.cmdsalvar, Me.ToolStripSeparator9, Me.Tlpagar, Me.ToolStripSeparator8, Me.tlaumentarsaldo, Me.tldisminuyesaldo})
+        Me.ToolStrip2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.ToolStrip2.Name = "ToolStrip2"
+        '
+        'tlupdate
+        '
+        Me.tlupdate.Name = "tlupdate"
+        Me.tlupdate.Text = "Actualizar"
         '
         'cmdcancel
         '
         Me.cmdcancel.Enabled = False
         Me.cmdcancel.Name = "cmdcancel"
-        Me.cmdcancel.Text = "Cancel"
-        '
-        'chkagente
-        '
-        Me.chkagente.Size = New System.Drawing.Size(150, 20)
-        Me.chkagente.Name = "chkagente"
-        Me.chkagente.Text = "Agente"
+        Me.cmdcancel.Text = "Cancelar"
         '
         'ToolStripSeparator4
         '
@@ -516,411 +532,124 @@ Partial Class Clientes
         '
         Me.cmdsalvar.Enabled = False
         Me.cmdsalvar.Name = "cmdsalvar"
-        Me.cmdsalvar.Text = "Salvar"
+        Me.cmdsalvar.Text = "Guardar"
         '
-        'txtdesdef
+        'ToolStripSeparator9
         '
-        Me.txtdesdef.Size = New System.Drawing.Size(150, 20)
-        Me.txtdesdef.Name = "txtdesdef"
+        Me.ToolStripSeparator9.Name = "ToolStripSeparator9"
         '
-        'txtcompraf
+        'ToolStripSeparator8
         '
-        Me.txtcompraf.Size = New System.Drawing.Size(150, 20)
-        Me.txtcompraf.Name = "txtcompraf"
-        '
-        'Label22
-        '
-        Me.Label22.Size = New System.Drawing.Size(150, 20)
-        Me.Label22.Name = "Label22"
-        '
-        'txtultimabs
-        '
-        Me.txtultimabs.Size = New System.Drawing.Size(150, 20)
-        Me.txtultimabs.Name = "txtultimabs"
-        Me.txtultimabs.Text = "0"
-        '
-        'txtrecordbs
-        '
-        Me.txtrecordbs.Size = New System.Drawing.Size(150, 20)
-        Me.txtrecordbs.Name = "txtrecordbs"
-        Me.txtrecordbs.Text = "0"
-        '
-        'txtfcredito
-        '
-        Me.txtfcredito.Size = New System.Drawing.Size(150, 20)
-        Me.txtfcredito.Name = "txtfcredito"
-        '
-        'Label11
-        '
-        Me.Label11.Size = New System.Drawing.Size(150, 20)
-        Me.Label11.Name = "Label11"
-        '
-        'Label23
-        '
-        Me.Label23.Size = New System.Drawing.Size(150, 20)
-        Me.Label23.Name = "Label23"
-        '
-        'lblpagadoaparta
-        '
-        Me.lblpagadoaparta.Size = New System.Drawing.Size(150, 20)
-        Me.lblpagadoaparta.Name = "lblpagadoaparta"
-        Me.lblpagadoaparta.Text = "0"
-        '
-        'Label27
-        '
-        Me.Label27.Size = New System.Drawing.Size(150, 20)
-        Me.Label27.Name = "Label27"
-        '
-        'lblabonoaparta
-        '
-        Me.lblabonoaparta.Size = New System.Drawing.Size(150, 20)
-        Me.lblabonoaparta.Name = "lblabonoaparta"
-        Me.lblabonoaparta.Text = "0"
-        '
-        'Label25
-        '
-        Me.Label25.Size = New System.Drawing.Size(150, 20)
-        Me.Label25.Name = "Label25"
-        '
-        'lblfechaaparta
-        '
-        Me.lblfechaaparta.Size = New System.Drawing.Size(150, 20)
-        Me.lblfechaaparta.Name = "lblfechaaparta"
-        '
-        'Label26
-        '
-        Me.Label26.Size = New System.Drawing.Size(150, 20)
-        Me.Label26.Name = "Label26"
-        '
-        'TabPage5
-        '
-        Me.TabPage5.Controls.Add(Me.TableLayoutPanel4)
-        Me.TabPage5.AutoScroll = True
-        Me.TabPage5.Size = New System.Drawing.Size(732, 1289)
-        Me.TabPage5.Name = "TabPage5"
-        Me.TabPage5.Text = "Control Integral"
-        '
-        'TabPage6
-        '
-        Me.TabPage6.Controls.Add(Me.Label113)
-        Me.TabPage6.Controls.Add(Me.TableLayoutPanel10)
-        Me.TabPage6.Controls.Add(Me.ToolStrip5)
-        Me.TabPage6.Controls.Add(Me.TableLayoutPanel2)
-        Me.TabPage6.AutoScroll = True
-        Me.TabPage6.Size = New System.Drawing.Size(732, 1289)
-        Me.TabPage6.Name = "TabPage6"
-        Me.TabPage6.Text = "Datos del Cliente"
-        '
-        'Label113
-        '
-        Me.Label113.Location = New System.Drawing.Point(8, 565)
-        Me.Label113.Size = New System.Drawing.Size(150, 20)
-        Me.Label113.Name = "Label113"
-        '
-        'ToolStrip2
-        '
-        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlupdate, Me.ActualizarToolStripMenuItem, Me.cmdcancel, Me.ToolStripSeparator4, Me.cmdsalvar, Me.Tlpagar, Me.ToolStripSeparator9})
-        Me.ToolStrip2.Dock = System.Windows.Forms.DockStyle.Top
-        Me.ToolStrip2.Name = "ToolStrip2"
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
         '
         'Tlpagar
         '
         Me.Tlpagar.Name = "Tlpagar"
         Me.Tlpagar.Text = "Pagar"
         '
-        'ToolStripSeparator9
-        '
-        Me.ToolStripSeparator9.Name = "ToolStripSeparator9"
-        '
-        'TableLayoutPanel6
-        '
-        Me.TableLayoutPanel6.ColumnCount = 4
-        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel6.RowCount = 9
-        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel6.Controls.Add(Me.Db2, 0, 0)
-        Me.TableLayoutPanel6.SetColumnSpan(Me.Db2, 4)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblhidemone, 0, 1)
-        Me.TableLayoutPanel6.Controls.Add(Me.lbltotalCtaApartados, 1, 1)
-        Me.TableLayoutPanel6.Controls.Add(Me.lbli1, 2, 1)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblex, 3, 1)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblb3, 0, 2)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblb2, 1, 2)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblb1, 2, 2)
-        Me.TableLayoutPanel6.Controls.Add(Me.lbliva, 3, 2)
-        Me.TableLayoutPanel6.Controls.Add(Me.lbldpor, 0, 3)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblprr, 1, 3)
-        Me.TableLayoutPanel6.Controls.Add(Me.LBLSUBtotal, 2, 3)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblrecarga, 3, 3)
-        Me.TableLayoutPanel6.Controls.Add(Me.lbltotcosto, 0, 4)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblrenglon, 1, 4)
-        Me.TableLayoutPanel6.Controls.Add(Me.Lbldesc, 2, 4)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblimpuestos, 3, 4)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label36, 0, 5)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblrefaparta, 1, 5)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblfechaparatainicial, 2, 5)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label38, 3, 5)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblidvende, 0, 6)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label37, 1, 6)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblvende1, 2, 6)
-        Me.TableLayoutPanel6.Controls.Add(Me.lbldespro, 3, 6)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label12, 0, 7)
-        Me.TableLayoutPanel6.Controls.Add(Me.lblcomprabloq, 1, 7)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label40, 2, 7)
-        Me.TableLayoutPanel6.Controls.Add(Me.Label31, 3, 7)
-        Me.TableLayoutPanel6.Controls.Add(Me.lbldespachos, 0, 8)
-        Me.TableLayoutPanel6.Controls.Add(Me.linksucur, 1, 8)
-        Me.TableLayoutPanel6.AutoScroll = True
-        Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 31)
-        Me.TableLayoutPanel6.Size = New System.Drawing.Size(716, 444)
-        Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
-        '
-        'ToolStrip3
+        'tlaumentarsaldo
         '
-        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlabonarAparte, Me.tlremoverItem, Me.ToolStripSeparator6, Me.TlNuevoApartado, Me.TlDesabonar, Me.tlprintaqui})
-        Me.ToolStrip3.Dock = System.Windows.Forms.DockStyle.Top
-        Me.ToolStrip3.Name = "ToolStrip3"
+        Me.tlaumentarsaldo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlincluirSaldoEnmoneda, Me.tlincluirSaldoEnmoneda1, Me.tlincluirSaldoEnmoneda2})
+        Me.tlaumentarsaldo.Name = "tlaumentarsaldo"
+        Me.tlaumentarsaldo.Text = "Aumentar saldo a favor"
         '
-        'tlabonarAparte
+        'tlincluirSaldoEnmoneda
         '
-        Me.tlabonarAparte.Name = "tlabonarAparte"
-        Me.tlabonarAparte.Text = "Abonar Aparte"
+        Me.tlincluirSaldoEnmoneda.Name = "tlincluirSaldoEnmoneda"
+        Me.tlincluirSaldoEnmoneda.Text = "En moneda principal"
         '
-        'tlremoverItem
+        'tlincluirSaldoEnmoneda1
         '
-        Me.tlremoverItem.Name = "tlremoverItem"
-        Me.tlremoverItem.Text = "Remover Item"
+        Me.tlincluirSaldoEnmoneda1.Name = "tlincluirSaldoEnmoneda1"
+        Me.tlincluirSaldoEnmoneda1.Text = "En primera moneda alterna"
         '
-        'ToolStripSeparator6
+        'tlincluirSaldoEnmoneda2
         '
-        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.tlincluirSaldoEnmoneda2.Name = "tlincluirSaldoEnmoneda2"
+        Me.tlincluirSaldoEnmoneda2.Text = "En segunda moneda alterna"
         '
-        'Db2
+        'tldisminuyesaldo
         '
-        Me.Db2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1})
-        Me.Db2.AllowUserToAddRows = False
-        Me.Db2.AllowUserToDeleteRows = False
-        Me.Db2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.Db2.Size = New System.Drawing.Size(700, 200)
-        Me.Db2.Name = "Db2"
+        Me.tldisminuyesaldo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tldisminuirSaldoEnmoneda, Me.tldisminuirSaldoEnmoneda1, Me.tldisminuirSaldoEnmoneda2})
+        Me.tldisminuyesaldo.Name = "tldisminuyesaldo"
+        Me.tldisminuyesaldo.Text = "Disminuir saldo a favor"
         '
-        'DataGridViewTextBoxColumn1
+        'tldisminuirSaldoEnmoneda
         '
-        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
-        Me.DataGridViewTextBoxColumn1.HeaderText = "Data Grid View Text Box Column"
+        Me.tldisminuirSaldoEnmoneda.Name = "tldisminuirSaldoEnmoneda"
+        Me.tldisminuirSaldoEnmoneda.Text = "En moneda principal"
         '
-        'TlNuevoApartado
+        'tldisminuirSaldoEnmoneda1
         '
-        Me.TlNuevoApartado.Name = "TlNuevoApartado"
-        Me.TlNuevoApartado.Text = "Nuevo Apartado"
+        Me.tldisminuirSaldoEnmoneda1.Name = "tldisminuirSaldoEnmoneda1"
+        Me.tldisminuirSaldoEnmoneda1.Text = "En primera moneda alterna"
         '
-        'TlDesabonar
+        'tldisminuirSaldoEnmoneda2
         '
-        Me.TlDesabonar.Name = "TlDesabonar"
-        Me.TlDesabonar.Text = "Desabonar"
+        Me.tldisminuirSaldoEnmoneda2.Name = "tldisminuirSaldoEnmoneda2"
+        Me.tldisminuirSaldoEnmoneda2.Text = "En segunda moneda alterna"
         '
-        'tlprintaqui
+        'StatusStrip1
         '
-        Me.tlprintaqui.Name = "tlprintaqui"
-        Me.tlprintaqui.Text = "Printaqui"
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripProgressBar1})
+        Me.StatusStrip1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.StatusStrip1.Name = "StatusStrip1"
         '
-        'lblhidemone
+        'ToolStripProgressBar1
         '
-        Me.lblhidemone.Size = New System.Drawing.Size(150, 20)
-        Me.lblhidemone.Name = "lblhidemone"
+        Me.ToolStripProgressBar1.Name = "ToolStripProgressBar1"
         '
-        'lbltotalCtaApartados
+        'tab2
         '
-        Me.lbltotalCtaApartados.Size = New System.Drawing.Size(150, 20)
-        Me.lbltotalCtaApartados.Name = "lbltotalCtaApartados"
+        Me.tab2.Controls.Add(Me.TabPage6)
+        Me.tab2.Controls.Add(Me.TabPage2)
+        Me.tab2.Controls.Add(Me.TabPage3)
+        Me.tab2.Controls.Add(Me.TabPage4)
+        Me.tab2.Controls.Add(Me.TabPage5)
+        Me.tab2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tab2.Name = "tab2"
         '
-        'lbli1
+        'TabPage6
         '
-        Me.lbli1.Size = New System.Drawing.Size(150, 20)
-        Me.lbli1.Name = "lbli1"
-        Me.lbli1.Text = "0"
+        Me.TabPage6.Controls.Add(Me.Label113)
+        Me.TabPage6.Controls.Add(Me.TableLayoutPanel10)
+        Me.TabPage6.Controls.Add(Me.TableLayoutPanel2)
+        Me.TabPage6.Name = "TabPage6"
+        Me.TabPage6.Text = "Datos del Cliente"
         '
-        'lblex
+        'Label113
         '
-        Me.lblex.Size = New System.Drawing.Size(150, 20)
-        Me.lblex.Name = "lblex"
-        Me.lblex.Text = "0"
-        '
-        'lblb3
-        '
-        Me.lblb3.Size = New System.Drawing.Size(150, 20)
-        Me.lblb3.Name = "lblb3"
-        Me.lblb3.Text = "0"
-        '
-        'lblb2
-        '
-        Me.lblb2.Size = New System.Drawing.Size(150, 20)
-        Me.lblb2.Name = "lblb2"
-        Me.lblb2.Text = "0"
-        '
-        'lblb1
-        '
-        Me.lblb1.Size = New System.Drawing.Size(150, 20)
-        Me.lblb1.Name = "lblb1"
-        Me.lblb1.Text = "0"
-        '
-        'lbliva
-        '
-        Me.lbliva.Size = New System.Drawing.Size(150, 20)
-        Me.lbliva.Name = "lbliva"
-        '
-        'lbldpor
-        '
-        Me.lbldpor.Size = New System.Drawing.Size(150, 20)
-        Me.lbldpor.Name = "lbldpor"
-        Me.lbldpor.Text = "0"
-        '
-        'lblprr
-        '
-        Me.lblprr.Size = New System.Drawing.Size(150, 20)
-        Me.lblprr.Name = "lblprr"
-        Me.lblprr.Text = "0"
-        '
-        'LBLSUBtotal
-        '
-        Me.LBLSUBtotal.Size = New System.Drawing.Size(150, 20)
-        Me.LBLSUBtotal.Name = "LBLSUBtotal"
-        '
-        'lblrecarga
-        '
-        Me.lblrecarga.Size = New System.Drawing.Size(150, 20)
-        Me.lblrecarga.Name = "lblrecarga"
-        '
-        'lbltotcosto
-        '
-        Me.lbltotcosto.Size = New System.Drawing.Size(150, 20)
-        Me.lbltotcosto.Name = "lbltotcosto"
-        '
-        'lblrenglon
-        '
-        Me.lblrenglon.Size = New System.Drawing.Size(150, 20)
-        Me.lblrenglon.Name = "lblrenglon"
-        '
-        'Lbldesc
-        '
-        Me.Lbldesc.Size = New System.Drawing.Size(150, 20)
-        Me.Lbldesc.Name = "Lbldesc"
-        '
-        'lblimpuestos
-        '
-        Me.lblimpuestos.Size = New System.Drawing.Size(150, 20)
-        Me.lblimpuestos.Name = "lblimpuestos"
-        '
-        'Label36
-        '
-        Me.Label36.Size = New System.Drawing.Size(150, 20)
-        Me.Label36.Name = "Label36"
-        '
-        'lblrefaparta
-        '
-        Me.lblrefaparta.Size = New System.Drawing.Size(150, 20)
-        Me.lblrefaparta.Name = "lblrefaparta"
-        Me.lblrefaparta.Text = "0"
-        '
-        'lblfechaparatainicial
-        '
-        Me.lblfechaparatainicial.Size = New System.Drawing.Size(150, 20)
-        Me.lblfechaparatainicial.Name = "lblfechaparatainicial"
-        '
-        'Label38
-        '
-        Me.Label38.Size = New System.Drawing.Size(150, 20)
-        Me.Label38.Name = "Label38"
-        '
-        'lblidvende
-        '
-        Me.lblidvende.Size = New System.Drawing.Size(150, 20)
-        Me.lblidvende.Name = "lblidvende"
-        '
-        'Label37
-        '
-        Me.Label37.Size = New System.Drawing.Size(150, 20)
-        Me.Label37.Name = "Label37"
-        '
-        'lblvende1
-        '
-        Me.lblvende1.Size = New System.Drawing.Size(150, 20)
-        Me.lblvende1.Name = "lblvende1"
-        '
-        'lbldespro
-        '
-        Me.lbldespro.Size = New System.Drawing.Size(150, 20)
-        Me.lbldespro.Name = "lbldespro"
-        '
-        'Label12
-        '
-        Me.Label12.Size = New System.Drawing.Size(150, 20)
-        Me.Label12.Name = "Label12"
-        '
-        'lblcomprabloq
-        '
-        Me.lblcomprabloq.Size = New System.Drawing.Size(150, 20)
-        Me.lblcomprabloq.Name = "lblcomprabloq"
-        '
-        'Label40
-        '
-        Me.Label40.Size = New System.Drawing.Size(150, 20)
-        Me.Label40.Name = "Label40"
-        '
-        'Label31
-        '
-        Me.Label31.Size = New System.Drawing.Size(150, 20)
-        Me.Label31.Name = "Label31"
-        '
-        'lbldespachos
-        '
-        Me.lbldespachos.Size = New System.Drawing.Size(150, 20)
-        Me.lbldespachos.Name = "lbldespachos"
-        '
-        'linksucur
-        '
-        Me.linksucur.Size = New System.Drawing.Size(150, 20)
-        Me.linksucur.Name = "linksucur"
-        Me.linksucur.Text = "Sucur"
+        Me.Label113.Location = New System.Drawing.Point(6, 6)
+        Me.Label113.Size = New System.Drawing.Size(1176, 20)
+        Me.Label113.Name = "Label113"
+        Me.Label113.Text = "Datos del Cliente"
         '
         'TableLayoutPanel10
         '
         Me.TableLayoutPanel10.ColumnCount = 4
-        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel10.RowCount = 19
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 168.0!))
+        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 420.0!))
+        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 168.0!))
+        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 420.0!))
+        Me.TableLayoutPanel10.RowCount = 18
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 32.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 32.0!))
         Me.TableLayoutPanel10.Controls.Add(Me.Label1, 0, 0)
         Me.TableLayoutPanel10.Controls.Add(Me.txtrif, 1, 0)
         Me.TableLayoutPanel10.Controls.Add(Me.Label3, 2, 0)
@@ -955,1251 +684,785 @@ Partial Class Clientes
         Me.TableLayoutPanel10.Controls.Add(Me.Cmbclass, 3, 7)
         Me.TableLayoutPanel10.Controls.Add(Me.Label7, 0, 8)
         Me.TableLayoutPanel10.Controls.Add(Me.txtlimite, 1, 8)
-        Me.TableLayoutPanel10.Controls.Add(Me.chkstatus, 2, 8)
-        Me.TableLayoutPanel10.Controls.Add(Me.lbldateinactive, 3, 8)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label46, 2, 8)
+        Me.TableLayoutPanel10.Controls.Add(Me.TxtMenbresia, 3, 8)
         Me.TableLayoutPanel10.Controls.Add(Me.Label47, 0, 9)
         Me.TableLayoutPanel10.Controls.Add(Me.txtgrupo, 1, 9)
-        Me.TableLayoutPanel10.Controls.Add(Me.btngrupo, 2, 9)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label16, 2, 9)
         Me.TableLayoutPanel10.Controls.Add(Me.txtidgrupo, 3, 9)
-        Me.TableLayoutPanel10.Controls.Add(Me.chkvendei, 0, 10)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtidvende, 1, 10)
-        Me.TableLayoutPanel10.Controls.Add(Me.btnvende, 2, 10)
-        Me.TableLayoutPanel10.Controls.Add(Me.txtvenden, 3, 10)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label46, 0, 11)
-        Me.TableLayoutPanel10.Controls.Add(Me.TxtMenbresia, 1, 11)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label57, 2, 11)
-        Me.TableLayoutPanel10.Controls.Add(Me.TxtConsignaciones, 3, 11)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label59, 0, 12)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblfechaconsigna, 1, 12)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label8, 2, 12)
-        Me.TableLayoutPanel10.Controls.Add(Me.LblTotalDeuda, 3, 12)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label48, 0, 13)
-        Me.TableLayoutPanel10.Controls.Add(Me.lbldocstotal, 1, 13)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label51, 2, 13)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblpagadoinf, 3, 13)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label53, 0, 14)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblsaldoinf, 1, 14)
-        Me.TableLayoutPanel10.Controls.Add(Me.chkvencidas, 2, 14)
-        Me.TableLayoutPanel10.Controls.Add(Me.btnmoredata, 3, 14)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label63, 0, 15)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblafavor1, 1, 15)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label65, 2, 15)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblafavor2, 3, 15)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label9, 0, 16)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label10, 0, 10)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtvenden, 1, 10)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label9, 2, 10)
+        Me.TableLayoutPanel10.Controls.Add(Me.txtidvende, 3, 10)
+        Me.TableLayoutPanel10.Controls.Add(Me.btngrupo, 0, 11)
+        Me.TableLayoutPanel10.Controls.Add(Me.btnvende, 1, 11)
+        Me.TableLayoutPanel10.Controls.Add(Me.chkvendei, 2, 11)
+        Me.TableLayoutPanel10.Controls.Add(Me.chkvencidas, 3, 11)
+        Me.TableLayoutPanel10.Controls.Add(Me.chkstatus, 0, 12)
+        Me.TableLayoutPanel10.Controls.Add(Me.lbldateinactive, 1, 12)
+        Me.TableLayoutPanel10.Controls.Add(Me.chkagente, 2, 12)
+        Me.TableLayoutPanel10.Controls.Add(Me.linksucur, 0, 13)
+        Me.TableLayoutPanel10.Controls.Add(Me.lbldespachos, 1, 13)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label17, 2, 13)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblcomprabloq, 3, 13)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label8, 0, 14)
+        Me.TableLayoutPanel10.Controls.Add(Me.LblTotalDeuda, 1, 14)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label57, 2, 14)
+        Me.TableLayoutPanel10.Controls.Add(Me.TxtConsignaciones, 3, 14)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label59, 0, 15)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblfechaconsigna, 1, 15)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label23, 2, 15)
+        Me.TableLayoutPanel10.Controls.Add(Me.LblDeudaTotalApartados, 3, 15)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label15, 0, 16)
         Me.TableLayoutPanel10.Controls.Add(Me.lblafavor, 1, 16)
-        Me.TableLayoutPanel10.Controls.Add(Me.LblSecretKey, 2, 16)
-        Me.TableLayoutPanel10.Controls.Add(Me.LblDeudaTotalApartados, 3, 16)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label13, 0, 17)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label14, 1, 17)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label16, 2, 17)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblb4, 3, 17)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblextradatos, 0, 18)
-        Me.TableLayoutPanel10.Controls.Add(Me.lblinforma, 1, 18)
-        Me.TableLayoutPanel10.Controls.Add(Me.Label10, 2, 18)
-        Me.TableLayoutPanel10.AutoScroll = True
-        Me.TableLayoutPanel10.Location = New System.Drawing.Point(8, 31)
-        Me.TableLayoutPanel10.Size = New System.Drawing.Size(716, 500)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label63, 2, 16)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblafavor1, 3, 16)
+        Me.TableLayoutPanel10.Controls.Add(Me.Label65, 0, 17)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblafavor2, 1, 17)
+        Me.TableLayoutPanel10.Controls.Add(Me.btnmoredata, 2, 17)
+        Me.TableLayoutPanel10.Controls.Add(Me.lblextradatos, 3, 17)
+        Me.TableLayoutPanel10.Location = New System.Drawing.Point(6, 30)
+        Me.TableLayoutPanel10.Size = New System.Drawing.Size(1176, 480)
         Me.TableLayoutPanel10.Name = "TableLayoutPanel10"
-        '
-        'ToolStrip4
-        '
-        Me.ToolStrip4.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSeparator7, Me.TlExporthis, Me.ToolStripSeparator11, Me.ToolStripSeparator12, Me.ToolStripButton12, Me.ToolStripLabel1, Me.lblsele, Me.ToolStripSeparator14, Me.ToolStripSeparator15, Me.ToolStripSeparator16, Me.ToolStripSeparator18, Me.ToolStripSeparator17, Me.ToolStripSeparator19, Me.tlaumentarsaldo, Me.tldisminuyesaldo, Me.lbladonde, Me.ToolStripButton10, Me.tlanularpago, Me.ToolStripSeparator8, Me.ToolStripButton6, Me.ToolStripDropDownButton1, Me.BuscarPorToolStripMenuItem, Me.RifToolStripMenuItem, Me.IDToolStripMenuItem, Me.MembresiaToolStripMenuItem})
-        Me.ToolStrip4.Dock = System.Windows.Forms.DockStyle.Top
-        Me.ToolStrip4.Name = "ToolStrip4"
-        '
-        'ToolStripSeparator7
-        '
-        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
-        '
-        'Dbpagohis
-        '
-        Me.Dbpagohis.AllowUserToAddRows = False
-        Me.Dbpagohis.AllowUserToDeleteRows = False
-        Me.Dbpagohis.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.Dbpagohis.Location = New System.Drawing.Point(8, 237)
-        Me.Dbpagohis.Size = New System.Drawing.Size(700, 120)
-        Me.Dbpagohis.Name = "Dbpagohis"
-        '
-        'TlExporthis
-        '
-        Me.TlExporthis.Name = "TlExporthis"
-        Me.TlExporthis.Text = "Exporthis"
-        '
-        'cmbpriceaplica
-        '
-        Me.cmbpriceaplica.Size = New System.Drawing.Size(150, 21)
-        Me.cmbpriceaplica.Name = "cmbpriceaplica"
-        '
-        'Label41
-        '
-        Me.Label41.Size = New System.Drawing.Size(150, 20)
-        Me.Label41.Name = "Label41"
-        Me.Label41.Text = "Precio que aplica:"
-        '
-        'ToolStripSeparator11
-        '
-        Me.ToolStripSeparator11.Name = "ToolStripSeparator11"
-        '
-        'ToolStripSeparator12
-        '
-        Me.ToolStripSeparator12.Name = "ToolStripSeparator12"
-        '
-        'ToolStripButton12
-        '
-        Me.ToolStripButton12.Name = "ToolStripButton12"
-        Me.ToolStripButton12.Text = "ToolStripButton12"
-        '
-        'txtddn
-        '
-        Me.txtddn.Size = New System.Drawing.Size(150, 20)
-        Me.txtddn.Name = "txtddn"
-        '
-        'Label44
-        '
-        Me.Label44.Size = New System.Drawing.Size(150, 20)
-        Me.Label44.Name = "Label44"
-        Me.Label44.Text = "Código de área:"
-        '
-        'txtestado
-        '
-        Me.txtestado.Size = New System.Drawing.Size(150, 20)
-        Me.txtestado.Name = "txtestado"
-        '
-        'Label43
-        '
-        Me.Label43.Size = New System.Drawing.Size(150, 20)
-        Me.Label43.Name = "Label43"
-        Me.Label43.Text = "Estado:"
-        '
-        'txtcity
-        '
-        Me.txtcity.Size = New System.Drawing.Size(150, 20)
-        Me.txtcity.Name = "txtcity"
-        '
-        'Label42
-        '
-        Me.Label42.Size = New System.Drawing.Size(150, 20)
-        Me.Label42.Name = "Label42"
-        Me.Label42.Text = "Ciudad:"
-        '
-        'Cmbclass
-        '
-        Me.Cmbclass.Size = New System.Drawing.Size(150, 21)
-        Me.Cmbclass.Name = "Cmbclass"
-        '
-        'Label45
-        '
-        Me.Label45.Size = New System.Drawing.Size(150, 20)
-        Me.Label45.Name = "Label45"
-        Me.Label45.Text = "Clase:"
-        '
-        'txtgrupo
-        '
-        Me.txtgrupo.Size = New System.Drawing.Size(150, 20)
-        Me.txtgrupo.Name = "txtgrupo"
-        '
-        'Label47
-        '
-        Me.Label47.Size = New System.Drawing.Size(150, 20)
-        Me.Label47.Name = "Label47"
-        Me.Label47.Text = "Grupo o zona:"
-        '
-        'Label49
-        '
-        Me.Label49.Size = New System.Drawing.Size(150, 20)
-        Me.Label49.Name = "Label49"
-        Me.Label49.Text = "Identificación:"
-        '
-        'lbldateinactive
-        '
-        Me.lbldateinactive.Size = New System.Drawing.Size(150, 20)
-        Me.lbldateinactive.Name = "lbldateinactive"
-        '
-        'Label52
-        '
-        Me.Label52.Size = New System.Drawing.Size(150, 20)
-        Me.Label52.Name = "Label52"
-        Me.Label52.Text = "Contribuyente:"
-        '
-        'lblb4
-        '
-        Me.lblb4.Size = New System.Drawing.Size(150, 20)
-        Me.lblb4.Name = "lblb4"
-        Me.lblb4.Text = "0"
-        '
-        'Label57
-        '
-        Me.Label57.Size = New System.Drawing.Size(150, 20)
-        Me.Label57.Name = "Label57"
-        '
-        'lblfechaconsigna
-        '
-        Me.lblfechaconsigna.Size = New System.Drawing.Size(150, 20)
-        Me.lblfechaconsigna.Name = "lblfechaconsigna"
-        '
-        'Label59
-        '
-        Me.Label59.Size = New System.Drawing.Size(150, 20)
-        Me.Label59.Name = "Label59"
-        Me.Label59.Text = "Última consignación:"
-        '
-        'Label9
-        '
-        Me.Label9.Size = New System.Drawing.Size(150, 20)
-        Me.Label9.Name = "Label9"
-        '
-        'cmbjuridica
-        '
-        Me.cmbjuridica.Size = New System.Drawing.Size(150, 21)
-        Me.cmbjuridica.Name = "cmbjuridica"
         '
         'Label1
         '
-        Me.Label1.Size = New System.Drawing.Size(150, 20)
+        Me.Label1.Size = New System.Drawing.Size(164, 20)
         Me.Label1.Name = "Label1"
         Me.Label1.Text = "RIF:"
         '
+        'txtrif
+        '
+        Me.txtrif.Size = New System.Drawing.Size(410, 20)
+        Me.txtrif.Name = "txtrif"
+        '
+        'Label3
+        '
+        Me.Label3.Size = New System.Drawing.Size(164, 20)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Buscar:"
+        '
+        'Txtsearch
+        '
+        Me.Txtsearch.Size = New System.Drawing.Size(410, 20)
+        Me.Txtsearch.Name = "Txtsearch"
+        '
+        'Label18
+        '
+        Me.Label18.Size = New System.Drawing.Size(164, 20)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Nombre:"
+        '
+        'txtnombre
+        '
+        Me.txtnombre.Size = New System.Drawing.Size(410, 20)
+        Me.txtnombre.Name = "txtnombre"
+        '
         'Label58
         '
-        Me.Label58.Size = New System.Drawing.Size(150, 20)
+        Me.Label58.Size = New System.Drawing.Size(164, 20)
         Me.Label58.Name = "Label58"
         Me.Label58.Text = "ID Cliente:"
         '
         'lblidcl
         '
-        Me.lblidcl.Size = New System.Drawing.Size(150, 20)
+        Me.lblidcl.Size = New System.Drawing.Size(410, 20)
         Me.lblidcl.Name = "lblidcl"
         '
-        'cmbidentifica
+        'Label2
         '
-        Me.cmbidentifica.Size = New System.Drawing.Size(150, 21)
-        Me.cmbidentifica.Name = "cmbidentifica"
+        Me.Label2.Size = New System.Drawing.Size(164, 20)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Dirección:"
         '
-        'txtrif
+        'txtdir
         '
-        Me.txtrif.Size = New System.Drawing.Size(150, 20)
-        Me.txtrif.Name = "txtrif"
+        Me.txtdir.Size = New System.Drawing.Size(410, 20)
+        Me.txtdir.Name = "txtdir"
+        '
+        'Label4
+        '
+        Me.Label4.Size = New System.Drawing.Size(164, 20)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Text = "Teléfono:"
+        '
+        'txttel
+        '
+        Me.txttel.Size = New System.Drawing.Size(410, 20)
+        Me.txttel.Name = "txttel"
+        '
+        'Label5
+        '
+        Me.Label5.Size = New System.Drawing.Size(164, 20)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Text = "Correo:"
+        '
+        'txtemail
+        '
+        Me.txtemail.Size = New System.Drawing.Size(410, 20)
+        Me.txtemail.Name = "txtemail"
+        '
+        'Label6
+        '
+        Me.Label6.Size = New System.Drawing.Size(164, 20)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Text = "Observaciones:"
+        '
+        'txtobserva
+        '
+        Me.txtobserva.Size = New System.Drawing.Size(410, 20)
+        Me.txtobserva.Name = "txtobserva"
+        '
+        'Label42
+        '
+        Me.Label42.Size = New System.Drawing.Size(164, 20)
+        Me.Label42.Name = "Label42"
+        Me.Label42.Text = "Ciudad:"
+        '
+        'txtcity
+        '
+        Me.txtcity.Size = New System.Drawing.Size(410, 20)
+        Me.txtcity.Name = "txtcity"
+        '
+        'Label43
+        '
+        Me.Label43.Size = New System.Drawing.Size(164, 20)
+        Me.Label43.Name = "Label43"
+        Me.Label43.Text = "Estado:"
+        '
+        'txtestado
+        '
+        Me.txtestado.Size = New System.Drawing.Size(410, 20)
+        Me.txtestado.Name = "txtestado"
+        '
+        'Label44
+        '
+        Me.Label44.Size = New System.Drawing.Size(164, 20)
+        Me.Label44.Name = "Label44"
+        Me.Label44.Text = "Código de área:"
+        '
+        'txtddn
+        '
+        Me.txtddn.Size = New System.Drawing.Size(410, 20)
+        Me.txtddn.Name = "txtddn"
         '
         'Label60
         '
-        Me.Label60.Size = New System.Drawing.Size(150, 20)
+        Me.Label60.Size = New System.Drawing.Size(164, 20)
         Me.Label60.Name = "Label60"
         Me.Label60.Text = "Persona:"
         '
+        'cmbjuridica
+        '
+        Me.cmbjuridica.Size = New System.Drawing.Size(410, 21)
+        Me.cmbjuridica.Name = "cmbjuridica"
+        '
+        'Label49
+        '
+        Me.Label49.Size = New System.Drawing.Size(164, 20)
+        Me.Label49.Name = "Label49"
+        Me.Label49.Text = "Identificación:"
+        '
+        'cmbidentifica
+        '
+        Me.cmbidentifica.Size = New System.Drawing.Size(410, 21)
+        Me.cmbidentifica.Name = "cmbidentifica"
+        '
+        'Label52
+        '
+        Me.Label52.Size = New System.Drawing.Size(164, 20)
+        Me.Label52.Name = "Label52"
+        Me.Label52.Text = "Contribuyente:"
+        '
         'cmbcontribuye
         '
-        Me.cmbcontribuye.Size = New System.Drawing.Size(150, 21)
+        Me.cmbcontribuye.Size = New System.Drawing.Size(410, 21)
         Me.cmbcontribuye.Name = "cmbcontribuye"
         '
-        'lblsaldoinf
+        'Label41
         '
-        Me.lblsaldoinf.Size = New System.Drawing.Size(150, 20)
-        Me.lblsaldoinf.Name = "lblsaldoinf"
-        Me.lblsaldoinf.Text = "0"
+        Me.Label41.Size = New System.Drawing.Size(164, 20)
+        Me.Label41.Name = "Label41"
+        Me.Label41.Text = "Precio que aplica:"
         '
-        'Label53
+        'cmbpriceaplica
         '
-        Me.Label53.Size = New System.Drawing.Size(150, 20)
-        Me.Label53.Name = "Label53"
+        Me.cmbpriceaplica.Size = New System.Drawing.Size(410, 21)
+        Me.cmbpriceaplica.Name = "cmbpriceaplica"
         '
-        'lblpagadoinf
+        'Label45
         '
-        Me.lblpagadoinf.Size = New System.Drawing.Size(150, 20)
-        Me.lblpagadoinf.Name = "lblpagadoinf"
-        Me.lblpagadoinf.Text = "0"
+        Me.Label45.Size = New System.Drawing.Size(164, 20)
+        Me.Label45.Name = "Label45"
+        Me.Label45.Text = "Clase:"
         '
-        'Label51
+        'Cmbclass
         '
-        Me.Label51.Size = New System.Drawing.Size(150, 20)
-        Me.Label51.Name = "Label51"
+        Me.Cmbclass.Size = New System.Drawing.Size(410, 21)
+        Me.Cmbclass.Name = "Cmbclass"
         '
-        'lbldocstotal
+        'Label7
         '
-        Me.lbldocstotal.Size = New System.Drawing.Size(150, 20)
-        Me.lbldocstotal.Name = "lbldocstotal"
-        Me.lbldocstotal.Text = "0"
+        Me.Label7.Size = New System.Drawing.Size(164, 20)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Límite de crédito:"
         '
-        'Label48
+        'txtlimite
         '
-        Me.Label48.Size = New System.Drawing.Size(150, 20)
-        Me.Label48.Name = "Label48"
+        Me.txtlimite.Size = New System.Drawing.Size(410, 20)
+        Me.txtlimite.Name = "txtlimite"
+        Me.txtlimite.Text = "0"
+        '
+        'Label46
+        '
+        Me.Label46.Size = New System.Drawing.Size(164, 20)
+        Me.Label46.Name = "Label46"
+        Me.Label46.Text = "Membresía:"
+        '
+        'TxtMenbresia
+        '
+        Me.TxtMenbresia.Size = New System.Drawing.Size(410, 20)
+        Me.TxtMenbresia.Name = "TxtMenbresia"
+        Me.TxtMenbresia.Text = "0"
+        '
+        'Label47
+        '
+        Me.Label47.Size = New System.Drawing.Size(164, 20)
+        Me.Label47.Name = "Label47"
+        Me.Label47.Text = "Grupo o zona:"
+        '
+        'txtgrupo
+        '
+        Me.txtgrupo.Size = New System.Drawing.Size(410, 20)
+        Me.txtgrupo.Name = "txtgrupo"
+        '
+        'Label16
+        '
+        Me.Label16.Size = New System.Drawing.Size(164, 20)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Text = "ID del grupo:"
+        '
+        'txtidgrupo
+        '
+        Me.txtidgrupo.Size = New System.Drawing.Size(410, 20)
+        Me.txtidgrupo.Name = "txtidgrupo"
+        '
+        'Label10
+        '
+        Me.Label10.Size = New System.Drawing.Size(164, 20)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Vendedor:"
+        '
+        'txtvenden
+        '
+        Me.txtvenden.Size = New System.Drawing.Size(410, 20)
+        Me.txtvenden.Name = "txtvenden"
+        '
+        'Label9
+        '
+        Me.Label9.Size = New System.Drawing.Size(164, 20)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Text = "ID del vendedor:"
+        '
+        'txtidvende
+        '
+        Me.txtidvende.Size = New System.Drawing.Size(410, 20)
+        Me.txtidvende.Name = "txtidvende"
+        '
+        'btngrupo
+        '
+        Me.btngrupo.Size = New System.Drawing.Size(164, 24)
+        Me.btngrupo.Name = "btngrupo"
+        Me.btngrupo.Text = "Grupo..."
+        '
+        'btnvende
+        '
+        Me.btnvende.Size = New System.Drawing.Size(164, 24)
+        Me.btnvende.Name = "btnvende"
+        Me.btnvende.Text = "Vendedor..."
+        '
+        'chkvendei
+        '
+        Me.chkvendei.Size = New System.Drawing.Size(164, 20)
+        Me.chkvendei.Name = "chkvendei"
+        Me.chkvendei.Text = "Vendedor fijo"
         '
         'chkvencidas
         '
-        Me.chkvencidas.Size = New System.Drawing.Size(150, 20)
+        Me.chkvencidas.Size = New System.Drawing.Size(410, 20)
         Me.chkvencidas.Name = "chkvencidas"
         Me.chkvencidas.Text = "Vencidas"
         '
+        'chkstatus
+        '
+        Me.chkstatus.Size = New System.Drawing.Size(164, 20)
+        Me.chkstatus.Name = "chkstatus"
+        Me.chkstatus.Text = "Activo"
+        '
+        'lbldateinactive
+        '
+        Me.lbldateinactive.Size = New System.Drawing.Size(410, 20)
+        Me.lbldateinactive.Name = "lbldateinactive"
+        '
+        'chkagente
+        '
+        Me.chkagente.Size = New System.Drawing.Size(164, 20)
+        Me.chkagente.Name = "chkagente"
+        Me.chkagente.Text = "Agente de retención"
+        '
+        'linksucur
+        '
+        Me.linksucur.Size = New System.Drawing.Size(164, 20)
+        Me.linksucur.Name = "linksucur"
+        Me.linksucur.Text = "Direcciones de despacho"
+        '
+        'lbldespachos
+        '
+        Me.lbldespachos.Size = New System.Drawing.Size(410, 20)
+        Me.lbldespachos.Name = "lbldespachos"
+        '
+        'Label17
+        '
+        Me.Label17.Size = New System.Drawing.Size(164, 20)
+        Me.Label17.Name = "Label17"
+        Me.Label17.Text = "Fecha de bloqueo:"
+        '
+        'lblcomprabloq
+        '
+        Me.lblcomprabloq.Size = New System.Drawing.Size(410, 20)
+        Me.lblcomprabloq.Name = "lblcomprabloq"
+        '
+        'Label8
+        '
+        Me.Label8.Size = New System.Drawing.Size(164, 20)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Text = "Deuda créditos:"
+        '
+        'LblTotalDeuda
+        '
+        Me.LblTotalDeuda.Size = New System.Drawing.Size(410, 20)
+        Me.LblTotalDeuda.Name = "LblTotalDeuda"
+        Me.LblTotalDeuda.Text = "0"
+        '
+        'Label57
+        '
+        Me.Label57.Size = New System.Drawing.Size(164, 20)
+        Me.Label57.Name = "Label57"
+        Me.Label57.Text = "Deuda consignaciones:"
+        '
+        'TxtConsignaciones
+        '
+        Me.TxtConsignaciones.Size = New System.Drawing.Size(410, 20)
+        Me.TxtConsignaciones.Name = "TxtConsignaciones"
+        Me.TxtConsignaciones.Text = "0"
+        '
+        'Label59
+        '
+        Me.Label59.Size = New System.Drawing.Size(164, 20)
+        Me.Label59.Name = "Label59"
+        Me.Label59.Text = "Última consignación:"
+        '
+        'lblfechaconsigna
+        '
+        Me.lblfechaconsigna.Size = New System.Drawing.Size(410, 20)
+        Me.lblfechaconsigna.Name = "lblfechaconsigna"
+        '
+        'Label23
+        '
+        Me.Label23.Size = New System.Drawing.Size(164, 20)
+        Me.Label23.Name = "Label23"
+        Me.Label23.Text = "Deuda apartados:"
+        '
+        'LblDeudaTotalApartados
+        '
+        Me.LblDeudaTotalApartados.Size = New System.Drawing.Size(410, 20)
+        Me.LblDeudaTotalApartados.Name = "LblDeudaTotalApartados"
+        Me.LblDeudaTotalApartados.Text = "0"
+        '
+        'Label15
+        '
+        Me.Label15.Size = New System.Drawing.Size(164, 20)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Text = "Saldo a favor:"
+        '
+        'lblafavor
+        '
+        Me.lblafavor.Size = New System.Drawing.Size(410, 20)
+        Me.lblafavor.Name = "lblafavor"
+        Me.lblafavor.Text = "0"
+        '
+        'Label63
+        '
+        Me.Label63.Size = New System.Drawing.Size(164, 20)
+        Me.Label63.Name = "Label63"
+        Me.Label63.Text = "Saldo a favor:"
+        '
+        'lblafavor1
+        '
+        Me.lblafavor1.Size = New System.Drawing.Size(410, 20)
+        Me.lblafavor1.Name = "lblafavor1"
+        Me.lblafavor1.Text = "0"
+        '
+        'Label65
+        '
+        Me.Label65.Size = New System.Drawing.Size(164, 20)
+        Me.Label65.Name = "Label65"
+        Me.Label65.Text = "Saldo a favor:"
+        '
+        'lblafavor2
+        '
+        Me.lblafavor2.Size = New System.Drawing.Size(410, 20)
+        Me.lblafavor2.Name = "lblafavor2"
+        Me.lblafavor2.Text = "0"
+        '
         'btnmoredata
         '
-        Me.btnmoredata.Size = New System.Drawing.Size(150, 26)
+        Me.btnmoredata.Size = New System.Drawing.Size(164, 24)
         Me.btnmoredata.Name = "btnmoredata"
-        Me.btnmoredata.Text = "Más datos"
+        Me.btnmoredata.Text = "Más datos..."
         '
         'lblextradatos
         '
-        Me.lblextradatos.Size = New System.Drawing.Size(150, 20)
+        Me.lblextradatos.Size = New System.Drawing.Size(410, 20)
         Me.lblextradatos.Name = "lblextradatos"
+        '
+        'TableLayoutPanel2
+        '
+        Me.TableLayoutPanel2.ColumnCount = 2
+        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 588.0!))
+        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 588.0!))
+        Me.TableLayoutPanel2.RowCount = 1
+        Me.TableLayoutPanel2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel2.Controls.Add(Me.lblinforma, 0, 0)
+        Me.TableLayoutPanel2.Controls.Add(Me.LblSecretKey, 1, 0)
+        Me.TableLayoutPanel2.Location = New System.Drawing.Point(6, 516)
+        Me.TableLayoutPanel2.Size = New System.Drawing.Size(1176, 24)
+        Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
+        '
+        'lblinforma
+        '
+        Me.lblinforma.Size = New System.Drawing.Size(570, 20)
+        Me.lblinforma.Name = "lblinforma"
+        '
+        'LblSecretKey
+        '
+        Me.LblSecretKey.Size = New System.Drawing.Size(570, 20)
+        Me.LblSecretKey.Name = "LblSecretKey"
+        '
+        'TabPage2
+        '
+        Me.TabPage2.Controls.Add(Me.ToolStrip4)
+        Me.TabPage2.Controls.Add(Me.TableLayoutPanel13)
+        Me.TabPage2.Controls.Add(Me.DbFact)
+        Me.TabPage2.Controls.Add(Me.Panel9)
+        Me.TabPage2.Controls.Add(Me.Dbpagohis)
+        Me.TabPage2.Name = "TabPage2"
+        Me.TabPage2.Text = "Cuentas por Cobrar"
+        '
+        'ToolStrip4
+        '
+        Me.ToolStrip4.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripDropDownButton2, Me.ToolStripSeparator7, Me.TlSeeDocumentos, Me.TlAjustDeuda, Me.TlCambirTasaDivisa, Me.LblTasaCambioDeuda, Me.ToolStripSeparator11, Me.ToolStripLabel1, Me.lblsele, Me.ToolStripSeparator12, Me.ToolStripButton10, Me.lbladonde, Me.ToolStripSeparator14, Me.tlseepayway, Me.tlanularpago, Me.ToolStripSeparator15, Me.TlExporthis, Me.TlPrintHis})
+        Me.ToolStrip4.Dock = System.Windows.Forms.DockStyle.Top
+        Me.ToolStrip4.Name = "ToolStrip4"
+        '
+        'ToolStripDropDownButton2
+        '
+        Me.ToolStripDropDownButton2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PorCobrarToolStripMenuItem, Me.CobradosToolStripMenuItem})
+        Me.ToolStripDropDownButton2.Name = "ToolStripDropDownButton2"
+        Me.ToolStripDropDownButton2.Text = "Documentos"
+        '
+        'PorCobrarToolStripMenuItem
+        '
+        Me.PorCobrarToolStripMenuItem.Name = "PorCobrarToolStripMenuItem"
+        Me.PorCobrarToolStripMenuItem.Text = "Por cobrar"
+        '
+        'CobradosToolStripMenuItem
+        '
+        Me.CobradosToolStripMenuItem.Name = "CobradosToolStripMenuItem"
+        Me.CobradosToolStripMenuItem.Text = "Cobrados"
+        '
+        'ToolStripSeparator7
+        '
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        '
+        'TlSeeDocumentos
+        '
+        Me.TlSeeDocumentos.Name = "TlSeeDocumentos"
+        Me.TlSeeDocumentos.Text = "Ver documento"
+        '
+        'TlAjustDeuda
+        '
+        Me.TlAjustDeuda.Name = "TlAjustDeuda"
+        Me.TlAjustDeuda.Text = "Ajustar deuda"
+        '
+        'TlCambirTasaDivisa
+        '
+        Me.TlCambirTasaDivisa.Name = "TlCambirTasaDivisa"
+        Me.TlCambirTasaDivisa.Text = "Cambiar tasa"
+        '
+        'LblTasaCambioDeuda
+        '
+        Me.LblTasaCambioDeuda.Name = "LblTasaCambioDeuda"
+        Me.LblTasaCambioDeuda.Text = "0"
+        '
+        'ToolStripSeparator11
+        '
+        Me.ToolStripSeparator11.Name = "ToolStripSeparator11"
         '
         'ToolStripLabel1
         '
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
-        Me.ToolStripLabel1.Text = "ToolStripLabel1"
+        Me.ToolStripLabel1.Text = "Seleccionados:"
         '
         'lblsele
         '
         Me.lblsele.Name = "lblsele"
         Me.lblsele.Text = "0"
         '
-        'ToolStripSeparator14
+        'ToolStripSeparator12
         '
-        Me.ToolStripSeparator14.Name = "ToolStripSeparator14"
+        Me.ToolStripSeparator12.Name = "ToolStripSeparator12"
         '
-        'ToolStripSeparator15
+        'ToolStripButton10
         '
-        Me.ToolStripSeparator15.Name = "ToolStripSeparator15"
+        Me.ToolStripButton10.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HoyToolStripMenuItem, Me.EstaSemanaToolStripMenuItem, Me.MesActualToolStripMenuItem, Me.ToolStripSeparator16, Me.MesAnteriorToolStripMenuItem, Me.SemestreActualToolStripMenuItem, Me.AñoActualToolStripMenuItem, Me.ToolStripSeparator17, Me.TodosLosPagosVinculadosToolStripMenuItem})
+        Me.ToolStripButton10.Name = "ToolStripButton10"
+        Me.ToolStripButton10.Text = "Cobros"
         '
-        'ToolStripSeparator16
+        'HoyToolStripMenuItem
         '
-        Me.ToolStripSeparator16.Name = "ToolStripSeparator16"
+        Me.HoyToolStripMenuItem.Name = "HoyToolStripMenuItem"
+        Me.HoyToolStripMenuItem.Text = "Hoy"
         '
-        'ToolStripSeparator18
+        'EstaSemanaToolStripMenuItem
         '
-        Me.ToolStripSeparator18.Name = "ToolStripSeparator18"
+        Me.EstaSemanaToolStripMenuItem.Name = "EstaSemanaToolStripMenuItem"
+        Me.EstaSemanaToolStripMenuItem.Text = "Esta semana"
         '
-        'ToolStripSeparator17
+        'MesActualToolStripMenuItem
         '
-        Me.ToolStripSeparator17.Name = "ToolStripSeparator17"
+        Me.MesActualToolStripMenuItem.Name = "MesActualToolStripMenuItem"
+        Me.MesActualToolStripMenuItem.Text = "Mes actual"
         '
-        'ToolStripSeparator19
+        'MesAnteriorToolStripMenuItem
         '
-        Me.ToolStripSeparator19.Name = "ToolStripSeparator19"
+        Me.MesAnteriorToolStripMenuItem.Name = "MesAnteriorToolStripMenuItem"
+        Me.MesAnteriorToolStripMenuItem.Text = "Último trimestre"
         '
-        'lblafavor
+        'SemestreActualToolStripMenuItem
         '
-        Me.lblafavor.Size = New System.Drawing.Size(150, 20)
-        Me.lblafavor.Name = "lblafavor"
-        Me.lblafavor.Text = "0"
+        Me.SemestreActualToolStripMenuItem.Name = "SemestreActualToolStripMenuItem"
+        Me.SemestreActualToolStripMenuItem.Text = "Último semestre"
         '
-        'lblafavor2
+        'AñoActualToolStripMenuItem
         '
-        Me.lblafavor2.Size = New System.Drawing.Size(150, 20)
-        Me.lblafavor2.Name = "lblafavor2"
-        Me.lblafavor2.Text = "0"
+        Me.AñoActualToolStripMenuItem.Name = "AñoActualToolStripMenuItem"
+        Me.AñoActualToolStripMenuItem.Text = "Año actual"
         '
-        'Label65
+        'TodosLosPagosVinculadosToolStripMenuItem
         '
-        Me.Label65.Size = New System.Drawing.Size(150, 20)
-        Me.Label65.Name = "Label65"
-        '
-        'lblafavor1
-        '
-        Me.lblafavor1.Size = New System.Drawing.Size(150, 20)
-        Me.lblafavor1.Name = "lblafavor1"
-        Me.lblafavor1.Text = "0"
-        '
-        'Label63
-        '
-        Me.Label63.Size = New System.Drawing.Size(150, 20)
-        Me.Label63.Name = "Label63"
-        '
-        'tlaumentarsaldo
-        '
-        Me.tlaumentarsaldo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlincluirSaldoEnmoneda, Me.tlincluirSaldoEnmoneda1, Me.tlincluirSaldoEnmoneda2})
-        Me.tlaumentarsaldo.Name = "tlaumentarsaldo"
-        Me.tlaumentarsaldo.Text = "Aumentarsaldo"
-        '
-        'tlincluirSaldoEnmoneda
-        '
-        Me.tlincluirSaldoEnmoneda.Name = "tlincluirSaldoEnmoneda"
-        Me.tlincluirSaldoEnmoneda.Text = "Incluir Saldo Enmoneda"
-        '
-        'tlincluirSaldoEnmoneda1
-        '
-        Me.tlincluirSaldoEnmoneda1.Name = "tlincluirSaldoEnmoneda1"
-        Me.tlincluirSaldoEnmoneda1.Text = "Incluir Saldo Enmoneda"
-        '
-        'tlincluirSaldoEnmoneda2
-        '
-        Me.tlincluirSaldoEnmoneda2.Name = "tlincluirSaldoEnmoneda2"
-        Me.tlincluirSaldoEnmoneda2.Text = "Incluir Saldo Enmoneda"
-        '
-        'tldisminuyesaldo
-        '
-        Me.tldisminuyesaldo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tldisminuirSaldoEnmoneda, Me.tldisminuirSaldoEnmoneda1, Me.tldisminuirSaldoEnmoneda2})
-        Me.tldisminuyesaldo.Name = "tldisminuyesaldo"
-        Me.tldisminuyesaldo.Text = "Disminuyesaldo"
-        '
-        'tldisminuirSaldoEnmoneda
-        '
-        Me.tldisminuirSaldoEnmoneda.Name = "tldisminuirSaldoEnmoneda"
-        Me.tldisminuirSaldoEnmoneda.Text = "Disminuir Saldo Enmoneda"
-        '
-        'tldisminuirSaldoEnmoneda1
-        '
-        Me.tldisminuirSaldoEnmoneda1.Name = "tldisminuirSaldoEnmoneda1"
-        Me.tldisminuirSaldoEnmoneda1.Text = "Disminuir Saldo Enmoneda"
-        '
-        'tldisminuirSaldoEnmoneda2
-        '
-        Me.tldisminuirSaldoEnmoneda2.Name = "tldisminuirSaldoEnmoneda2"
-        Me.tldisminuirSaldoEnmoneda2.Text = "Disminuir Saldo Enmoneda"
+        Me.TodosLosPagosVinculadosToolStripMenuItem.Name = "TodosLosPagosVinculadosToolStripMenuItem"
+        Me.TodosLosPagosVinculadosToolStripMenuItem.Text = "Todos los pagos vinculados"
         '
         'lbladonde
         '
         Me.lbladonde.Name = "lbladonde"
         '
-        'ToolStripButton10
+        'ToolStripSeparator14
         '
-        Me.ToolStripButton10.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TodosLosPagosVinculadosToolStripMenuItem})
-        Me.ToolStripButton10.Name = "ToolStripButton10"
-        Me.ToolStripButton10.Text = "ToolStripButton10"
+        Me.ToolStripSeparator14.Name = "ToolStripSeparator14"
         '
-        'TodosLosPagosVinculadosToolStripMenuItem
+        'tlseepayway
         '
-        Me.TodosLosPagosVinculadosToolStripMenuItem.Name = "TodosLosPagosVinculadosToolStripMenuItem"
-        Me.TodosLosPagosVinculadosToolStripMenuItem.Text = "Todos Los Pagos Vinculados"
+        Me.tlseepayway.Name = "tlseepayway"
+        Me.tlseepayway.Text = "Ver recibo"
         '
         'tlanularpago
         '
         Me.tlanularpago.Name = "tlanularpago"
-        Me.tlanularpago.Text = "Anularpago"
+        Me.tlanularpago.Text = "Anular cobro"
         '
-        'ToolStripSeparator8
+        'ToolStripSeparator15
         '
-        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripSeparator15.Name = "ToolStripSeparator15"
         '
-        'ToolStripButton6
+        'TlExporthis
         '
-        Me.ToolStripButton6.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DatosDelClienteActualToolStripMenuItem, Me.AvisoDeCobroParaClienteActualToolStripMenuItem, Me.ImprimirDatosParaEnvioYoDespachoToolStripMenuItem, Me.ReferenciaComercialToolStripMenuItem1})
-        Me.ToolStripButton6.Name = "ToolStripButton6"
-        Me.ToolStripButton6.Text = "ToolStripButton6"
+        Me.TlExporthis.Name = "TlExporthis"
+        Me.TlExporthis.Text = "Exportar"
         '
-        'DatosDelClienteActualToolStripMenuItem
+        'TlPrintHis
         '
-        Me.DatosDelClienteActualToolStripMenuItem.Name = "DatosDelClienteActualToolStripMenuItem"
-        Me.DatosDelClienteActualToolStripMenuItem.Text = "Datos Del Cliente Actual"
+        Me.TlPrintHis.Name = "TlPrintHis"
+        Me.TlPrintHis.Text = "Imprimir"
         '
-        'AvisoDeCobroParaClienteActualToolStripMenuItem
+        'ToolStripSeparator16
         '
-        Me.AvisoDeCobroParaClienteActualToolStripMenuItem.Name = "AvisoDeCobroParaClienteActualToolStripMenuItem"
-        Me.AvisoDeCobroParaClienteActualToolStripMenuItem.Text = "Aviso De Cobro Para Cliente Actual"
+        Me.ToolStripSeparator16.Name = "ToolStripSeparator16"
         '
-        'ImprimirDatosParaEnvioYoDespachoToolStripMenuItem
+        'ToolStripSeparator17
         '
-        Me.ImprimirDatosParaEnvioYoDespachoToolStripMenuItem.Name = "ImprimirDatosParaEnvioYoDespachoToolStripMenuItem"
-        Me.ImprimirDatosParaEnvioYoDespachoToolStripMenuItem.Text = "Imprimir Datos Para Envio Yo Despacho"
+        Me.ToolStripSeparator17.Name = "ToolStripSeparator17"
         '
-        'ReferenciaComercialToolStripMenuItem1
+        'TableLayoutPanel13
         '
-        Me.ReferenciaComercialToolStripMenuItem1.Name = "ReferenciaComercialToolStripMenuItem1"
-        Me.ReferenciaComercialToolStripMenuItem1.Text = "Referencia Comercial"
+        Me.TableLayoutPanel13.ColumnCount = 2
+        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 400.0!))
+        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 776.0!))
+        Me.TableLayoutPanel13.RowCount = 1
+        Me.TableLayoutPanel13.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 22.0!))
+        Me.TableLayoutPanel13.Controls.Add(Me.lblTitulDoc, 0, 0)
+        Me.TableLayoutPanel13.Controls.Add(Me.lblClonCliente, 1, 0)
+        Me.TableLayoutPanel13.Location = New System.Drawing.Point(6, 30)
+        Me.TableLayoutPanel13.Size = New System.Drawing.Size(1176, 22)
+        Me.TableLayoutPanel13.Name = "TableLayoutPanel13"
         '
-        'ToolStripDropDownButton1
+        'lblTitulDoc
         '
-        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnucusall, Me.mnucuscondeudas, Me.mnucusconsaldoa, Me.mnucusdeudaysaldoa, Me.ToolStripSeparator20, Me.ToolStripSeparator10})
-        Me.ToolStripDropDownButton1.Name = "ToolStripDropDownButton1"
-        Me.ToolStripDropDownButton1.Text = "ToolStripDropDownButton1"
+        Me.lblTitulDoc.Size = New System.Drawing.Size(394, 20)
+        Me.lblTitulDoc.Name = "lblTitulDoc"
+        Me.lblTitulDoc.Text = "Documentos por Cobrar"
         '
-        'mnucusall
+        'lblClonCliente
         '
-        Me.mnucusall.Name = "mnucusall"
-        Me.mnucusall.Text = "Cusall"
-        '
-        'mnucuscondeudas
-        '
-        Me.mnucuscondeudas.Name = "mnucuscondeudas"
-        Me.mnucuscondeudas.Text = "Cuscondeudas"
-        '
-        'mnucusconsaldoa
-        '
-        Me.mnucusconsaldoa.Name = "mnucusconsaldoa"
-        Me.mnucusconsaldoa.Text = "Cusconsaldoa"
-        '
-        'mnucusdeudaysaldoa
-        '
-        Me.mnucusdeudaysaldoa.Name = "mnucusdeudaysaldoa"
-        Me.mnucusdeudaysaldoa.Text = "Cusdeudaysaldoa"
-        '
-        'ToolStripSeparator20
-        '
-        Me.ToolStripSeparator20.Name = "ToolStripSeparator20"
-        '
-        'ToolStripSeparator10
-        '
-        Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
-        '
-        'TxtMenbresia
-        '
-        Me.TxtMenbresia.Size = New System.Drawing.Size(150, 20)
-        Me.TxtMenbresia.Name = "TxtMenbresia"
-        Me.TxtMenbresia.Text = "0"
-        '
-        'Label46
-        '
-        Me.Label46.Size = New System.Drawing.Size(150, 20)
-        Me.Label46.Name = "Label46"
-        Me.Label46.Text = "Membresía:"
-        '
-        'BuscarPorToolStripMenuItem
-        '
-        Me.BuscarPorToolStripMenuItem.Name = "BuscarPorToolStripMenuItem"
-        Me.BuscarPorToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.BuscarPorToolStripMenuItem.Text = "Buscar Por"
-        '
-        'RifToolStripMenuItem
-        '
-        Me.RifToolStripMenuItem.Name = "RifToolStripMenuItem"
-        Me.RifToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.RifToolStripMenuItem.Text = "Rif"
-        '
-        'IDToolStripMenuItem
-        '
-        Me.IDToolStripMenuItem.Name = "IDToolStripMenuItem"
-        Me.IDToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.IDToolStripMenuItem.Text = "ID"
-        '
-        'MembresiaToolStripMenuItem
-        '
-        Me.MembresiaToolStripMenuItem.Name = "MembresiaToolStripMenuItem"
-        Me.MembresiaToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.MembresiaToolStripMenuItem.Text = "Membresia"
-        '
-        'LblSecretKey
-        '
-        Me.LblSecretKey.Size = New System.Drawing.Size(150, 20)
-        Me.LblSecretKey.Name = "LblSecretKey"
-        '
-        'TxtConsignaciones
-        '
-        Me.TxtConsignaciones.Size = New System.Drawing.Size(150, 20)
-        Me.TxtConsignaciones.Name = "TxtConsignaciones"
-        Me.TxtConsignaciones.Text = "0"
-        '
-        'LblDeudaTotalApartados
-        '
-        Me.LblDeudaTotalApartados.Size = New System.Drawing.Size(150, 20)
-        Me.LblDeudaTotalApartados.Name = "LblDeudaTotalApartados"
-        Me.LblDeudaTotalApartados.Text = "0"
-        '
-        'LblTotalDeuda
-        '
-        Me.LblTotalDeuda.Size = New System.Drawing.Size(150, 20)
-        Me.LblTotalDeuda.Name = "LblTotalDeuda"
-        Me.LblTotalDeuda.Text = "0"
-        '
-        'ToolStrip5
-        '
-        Me.ToolStrip5.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Lblopcione, Me.CmdConsult, Me.Tlmonsel, Me.LblMoneda, Me.ToolStripSeparator5})
-        Me.ToolStrip5.Dock = System.Windows.Forms.DockStyle.Top
-        Me.ToolStrip5.Name = "ToolStrip5"
-        '
-        'Lblopcione
-        '
-        Me.Lblopcione.Name = "Lblopcione"
-        '
-        'CmdConsult
-        '
-        Me.CmdConsult.Name = "CmdConsult"
-        Me.CmdConsult.Text = "Consult"
-        '
-        'Tlmonsel
-        '
-        Me.Tlmonsel.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlmonea, Me.tlmoneb, Me.tlmonec})
-        Me.Tlmonsel.Name = "Tlmonsel"
-        Me.Tlmonsel.Text = "Monsel"
-        '
-        'tlmonea
-        '
-        Me.tlmonea.Name = "tlmonea"
-        Me.tlmonea.Text = "Monea"
-        '
-        'tlmoneb
-        '
-        Me.tlmoneb.Name = "tlmoneb"
-        Me.tlmoneb.Text = "Moneb"
-        '
-        'tlmonec
-        '
-        Me.tlmonec.Name = "tlmonec"
-        Me.tlmonec.Text = "Monec"
-        '
-        'LblMoneda
-        '
-        Me.LblMoneda.Name = "LblMoneda"
-        '
-        'ToolStripSeparator5
-        '
-        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
-        '
-        'MenuStrip1
-        '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArchivoToolStripMenuItem, Me.ToolStripSeparator1, Me.SalirToolStripMenuItem})
-        Me.MenuStrip1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.MenuStrip1.Name = "MenuStrip1"
-        '
-        'ArchivoToolStripMenuItem
-        '
-        Me.ArchivoToolStripMenuItem.Name = "ArchivoToolStripMenuItem"
-        Me.ArchivoToolStripMenuItem.Text = "Archivo"
-        '
-        'ToolStripSeparator1
-        '
-        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
-        '
-        'SalirToolStripMenuItem
-        '
-        Me.SalirToolStripMenuItem.Name = "SalirToolStripMenuItem"
-        Me.SalirToolStripMenuItem.Text = "Salir"
-        '
-        'txtnombre
-        '
-        Me.txtnombre.Size = New System.Drawing.Size(150, 20)
-        Me.txtnombre.Name = "txtnombre"
-        '
-        'Txtsearch
-        '
-        Me.Txtsearch.Size = New System.Drawing.Size(150, 20)
-        Me.Txtsearch.Name = "Txtsearch"
-        '
-        'Label3
-        '
-        Me.Label3.Size = New System.Drawing.Size(150, 20)
-        Me.Label3.Name = "Label3"
-        Me.Label3.Text = "Buscar:"
-        '
-        'Label18
-        '
-        Me.Label18.Size = New System.Drawing.Size(150, 20)
-        Me.Label18.Name = "Label18"
-        Me.Label18.Text = "Nombre:"
-        '
-        'txtdir
-        '
-        Me.txtdir.Size = New System.Drawing.Size(150, 20)
-        Me.txtdir.Name = "txtdir"
-        '
-        'Label2
-        '
-        Me.Label2.Size = New System.Drawing.Size(150, 20)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Text = "Dirección:"
-        '
-        'txttel
-        '
-        Me.txttel.Size = New System.Drawing.Size(150, 20)
-        Me.txttel.Name = "txttel"
-        '
-        'Label4
-        '
-        Me.Label4.Size = New System.Drawing.Size(150, 20)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Text = "Teléfono:"
-        '
-        'txtemail
-        '
-        Me.txtemail.Size = New System.Drawing.Size(150, 20)
-        Me.txtemail.Name = "txtemail"
-        '
-        'Label5
-        '
-        Me.Label5.Size = New System.Drawing.Size(150, 20)
-        Me.Label5.Name = "Label5"
-        Me.Label5.Text = "Correo:"
-        '
-        'txtobserva
-        '
-        Me.txtobserva.Size = New System.Drawing.Size(150, 20)
-        Me.txtobserva.Name = "txtobserva"
-        '
-        'Label6
-        '
-        Me.Label6.Size = New System.Drawing.Size(150, 20)
-        Me.Label6.Name = "Label6"
-        Me.Label6.Text = "Observaciones:"
-        '
-        'chkvendei
-        '
-        Me.chkvendei.Size = New System.Drawing.Size(150, 20)
-        Me.chkvendei.Name = "chkvendei"
-        Me.chkvendei.Text = "Vendedor fijo"
-        '
-        'Label8
-        '
-        Me.Label8.Size = New System.Drawing.Size(150, 20)
-        Me.Label8.Name = "Label8"
-        '
-        'txtidvende
-        '
-        Me.txtidvende.Size = New System.Drawing.Size(150, 20)
-        Me.txtidvende.Name = "txtidvende"
-        '
-        'txtlimite
-        '
-        Me.txtlimite.Size = New System.Drawing.Size(150, 20)
-        Me.txtlimite.Name = "txtlimite"
-        Me.txtlimite.Text = "0"
-        '
-        'Label7
-        '
-        Me.Label7.Size = New System.Drawing.Size(150, 20)
-        Me.Label7.Name = "Label7"
-        Me.Label7.Text = "Límite de crédito:"
-        '
-        'chkstatus
-        '
-        Me.chkstatus.Size = New System.Drawing.Size(150, 20)
-        Me.chkstatus.Name = "chkstatus"
-        Me.chkstatus.Text = "Activo"
-        '
-        'Label10
-        '
-        Me.Label10.Size = New System.Drawing.Size(150, 20)
-        Me.Label10.Name = "Label10"
-        '
-        'Label14
-        '
-        Me.Label14.Size = New System.Drawing.Size(150, 20)
-        Me.Label14.Name = "Label14"
-        '
-        'Label13
-        '
-        Me.Label13.Size = New System.Drawing.Size(150, 20)
-        Me.Label13.Name = "Label13"
-        '
-        'StatusStrip1
-        '
-        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripProgressBar1, Me.BuscarPorListadosToolStripMenuItem})
-        Me.StatusStrip1.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.StatusStrip1.Name = "StatusStrip1"
-        '
-        'ToolStripProgressBar1
-        '
-        Me.ToolStripProgressBar1.Name = "ToolStripProgressBar1"
-        '
-        'txtvenden
-        '
-        Me.txtvenden.Size = New System.Drawing.Size(150, 20)
-        Me.txtvenden.Name = "txtvenden"
-        '
-        'btnvende
-        '
-        Me.btnvende.Size = New System.Drawing.Size(150, 26)
-        Me.btnvende.Name = "btnvende"
-        Me.btnvende.Text = "Vendedor..."
-        '
-        'lblinforma
-        '
-        Me.lblinforma.Size = New System.Drawing.Size(150, 20)
-        Me.lblinforma.Name = "lblinforma"
+        Me.lblClonCliente.Size = New System.Drawing.Size(770, 20)
+        Me.lblClonCliente.Name = "lblClonCliente"
         '
         'DbFact
         '
         Me.DbFact.AllowUserToAddRows = False
         Me.DbFact.AllowUserToDeleteRows = False
         Me.DbFact.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DbFact.Location = New System.Drawing.Point(8, 31)
-        Me.DbFact.Size = New System.Drawing.Size(700, 200)
+        Me.DbFact.Location = New System.Drawing.Point(6, 54)
+        Me.DbFact.Size = New System.Drawing.Size(1176, 300)
         Me.DbFact.Name = "DbFact"
-        '
-        'btngrupo
-        '
-        Me.btngrupo.Size = New System.Drawing.Size(150, 26)
-        Me.btngrupo.Name = "btngrupo"
-        Me.btngrupo.Text = "Grupo..."
-        '
-        'Label16
-        '
-        Me.Label16.Size = New System.Drawing.Size(150, 20)
-        Me.Label16.Name = "Label16"
-        '
-        'txtidgrupo
-        '
-        Me.txtidgrupo.Size = New System.Drawing.Size(150, 20)
-        Me.txtidgrupo.Name = "txtidgrupo"
-        '
-        'BuscarPorListadosToolStripMenuItem
-        '
-        Me.BuscarPorListadosToolStripMenuItem.Name = "BuscarPorListadosToolStripMenuItem"
-        Me.BuscarPorListadosToolStripMenuItem.Text = "Buscar Por Listados"
-        '
-        'ToolStrip1
-        '
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripButton2, Me.ToolStripButton3, Me.ToolStripButton4, Me.ToolStripButton7, Me.tlndb, Me.ToolStripSeparator2, Me.ToolStripSeparator3, Me.ToolStripSeparator23, Me.CmdExport, Me.TLImprimir, Me.ToolStripSeparator21, Me.MesActualToolStripMenuItem, Me.MesAnteriorToolStripMenuItem, Me.SemestreActualToolStripMenuItem, Me.AñoActualToolStripMenuItem, Me.tlseepayway, Me.HoyToolStripMenuItem, Me.EstaSemanaToolStripMenuItem, Me.FuncionesAvanzadasToolStripMenuItem, Me.AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem, Me.PermitirEditarDeudasManualmenteToolStripMenuItem, Me.TlAjustDeuda, Me.TlSeeDocumentos, Me.TlFiniquitar, Me.TlRedefineApartado, Me.TlCambirTasaDivisa, Me.LblTasaCambioDeuda, Me.TlPrintHis, Me.ToolStripSeparator13, Me.RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem, Me.ToolStripDropDownButton2})
-        Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.ToolStrip1.Name = "ToolStrip1"
-        '
-        'ToolStripButton1
-        '
-        Me.ToolStripButton1.Name = "ToolStripButton1"
-        Me.ToolStripButton1.Text = "Nuevo"
-        '
-        'ToolStripButton2
-        '
-        Me.ToolStripButton2.Name = "ToolStripButton2"
-        Me.ToolStripButton2.Text = "Modificar"
-        '
-        'ToolStripButton3
-        '
-        Me.ToolStripButton3.Name = "ToolStripButton3"
-        Me.ToolStripButton3.Text = "Eliminar"
-        '
-        'ToolStripButton4
-        '
-        Me.ToolStripButton4.Name = "ToolStripButton4"
-        Me.ToolStripButton4.Text = "Buscar"
-        '
-        'TableLayoutPanel2
-        '
-        Me.TableLayoutPanel2.ColumnCount = 4
-        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel2.RowCount = 1
-        Me.TableLayoutPanel2.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel2.Controls.Add(Me.Label15, 0, 0)
-        Me.TableLayoutPanel2.AutoScroll = True
-        Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 537)
-        Me.TableLayoutPanel2.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
-        '
-        'ToolStripButton7
-        '
-        Me.ToolStripButton7.Name = "ToolStripButton7"
-        Me.ToolStripButton7.Text = "Correo"
-        '
-        'tlndb
-        '
-        Me.tlndb.Name = "tlndb"
-        Me.tlndb.Text = "Ndb"
-        '
-        'ToolStripSeparator2
-        '
-        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
-        '
-        'ToolStripSeparator3
-        '
-        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
-        '
-        'Label15
-        '
-        Me.Label15.Size = New System.Drawing.Size(150, 20)
-        Me.Label15.Name = "Label15"
-        '
-        'tab2
-        '
-        Me.tab2.Controls.Add(Me.TabPage6)
-        Me.tab2.Controls.Add(Me.TabPage2)
-        Me.tab2.Controls.Add(Me.TabPage3)
-        Me.tab2.Controls.Add(Me.TabPage4)
-        Me.tab2.Controls.Add(Me.TabPage5)
-        Me.tab2.Location = New System.Drawing.Point(8, 263)
-        Me.tab2.Size = New System.Drawing.Size(740, 600)
-        Me.tab2.Name = "tab2"
-        '
-        'TabPage3
-        '
-        Me.TabPage3.Controls.Add(Me.TableLayoutPanel6)
-        Me.TabPage3.Controls.Add(Me.ToolStrip3)
-        Me.TabPage3.AutoScroll = True
-        Me.TabPage3.Size = New System.Drawing.Size(732, 1289)
-        Me.TabPage3.Name = "TabPage3"
-        Me.TabPage3.Text = "Apartados"
-        '
-        'TabPage4
-        '
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel1)
-        Me.TabPage4.Controls.Add(Me.Panel1)
-        Me.TabPage4.Controls.Add(Me.Panel2)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel3)
-        Me.TabPage4.Controls.Add(Me.Panel3)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel11)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel5)
-        Me.TabPage4.AutoScroll = True
-        Me.TabPage4.Size = New System.Drawing.Size(732, 1289)
-        Me.TabPage4.Name = "TabPage4"
-        Me.TabPage4.Text = "Movimientos"
-        '
-        'TableLayoutPanel1
-        '
-        Me.TableLayoutPanel1.ColumnCount = 4
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel1.RowCount = 0
-        Me.TableLayoutPanel1.AutoScroll = True
-        Me.TableLayoutPanel1.Location = New System.Drawing.Point(8, 6)
-        Me.TableLayoutPanel1.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
-        '
-        'Panel1
-        '
-        Me.Panel1.AutoScroll = True
-        Me.Panel1.Location = New System.Drawing.Point(8, 72)
-        Me.Panel1.Size = New System.Drawing.Size(656, 60)
-        Me.Panel1.Name = "Panel1"
-        '
-        'Panel2
-        '
-        Me.Panel2.Controls.Add(Me.Label17)
-        Me.Panel2.AutoScroll = True
-        Me.Panel2.Location = New System.Drawing.Point(8, 138)
-        Me.Panel2.Size = New System.Drawing.Size(656, 60)
-        Me.Panel2.Name = "Panel2"
-        '
-        'Label17
-        '
-        Me.Label17.Location = New System.Drawing.Point(8, 6)
-        Me.Label17.Size = New System.Drawing.Size(150, 20)
-        Me.Label17.Name = "Label17"
-        '
-        'TableLayoutPanel3
-        '
-        Me.TableLayoutPanel3.ColumnCount = 4
-        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel3.RowCount = 0
-        Me.TableLayoutPanel3.AutoScroll = True
-        Me.TableLayoutPanel3.Location = New System.Drawing.Point(8, 204)
-        Me.TableLayoutPanel3.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
-        '
-        'Panel3
-        '
-        Me.Panel3.Controls.Add(Me.cmbmoving)
-        Me.Panel3.Controls.Add(Me.RadioButton2)
-        Me.Panel3.Controls.Add(Me.RadioButton1)
-        Me.Panel3.Controls.Add(Me.Label20)
-        Me.Panel3.Controls.Add(Me.Label19)
-        Me.Panel3.Controls.Add(Me.date2)
-        Me.Panel3.Controls.Add(Me.Lblmonedafct)
-        Me.Panel3.Controls.Add(Me.Label21)
-        Me.Panel3.Controls.Add(Me.lblMOnedaApartado)
-        Me.Panel3.AutoScroll = True
-        Me.Panel3.Location = New System.Drawing.Point(8, 270)
-        Me.Panel3.Size = New System.Drawing.Size(656, 98)
-        Me.Panel3.Name = "Panel3"
-        '
-        'cmbmoving
-        '
-        Me.cmbmoving.Location = New System.Drawing.Point(8, 6)
-        Me.cmbmoving.Size = New System.Drawing.Size(150, 21)
-        Me.cmbmoving.Name = "cmbmoving"
-        '
-        'RadioButton2
-        '
-        Me.RadioButton2.Location = New System.Drawing.Point(168, 6)
-        Me.RadioButton2.Size = New System.Drawing.Size(150, 20)
-        Me.RadioButton2.Name = "RadioButton2"
-        Me.RadioButton2.Text = "RadioButton2"
-        '
-        'RadioButton1
-        '
-        Me.RadioButton1.Location = New System.Drawing.Point(328, 6)
-        Me.RadioButton1.Size = New System.Drawing.Size(150, 20)
-        Me.RadioButton1.Name = "RadioButton1"
-        Me.RadioButton1.Text = "RadioButton1"
-        '
-        'Label20
-        '
-        Me.Label20.Location = New System.Drawing.Point(488, 6)
-        Me.Label20.Size = New System.Drawing.Size(150, 20)
-        Me.Label20.Name = "Label20"
-        '
-        'Label19
-        '
-        Me.Label19.Location = New System.Drawing.Point(8, 34)
-        Me.Label19.Size = New System.Drawing.Size(150, 20)
-        Me.Label19.Name = "Label19"
-        '
-        'date2
-        '
-        Me.date2.Location = New System.Drawing.Point(168, 34)
-        Me.date2.Size = New System.Drawing.Size(150, 20)
-        Me.date2.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.date2.Name = "date2"
-        '
-        'ToolStripSeparator23
-        '
-        Me.ToolStripSeparator23.Name = "ToolStripSeparator23"
-        '
-        'CmdExport
-        '
-        Me.CmdExport.Name = "CmdExport"
-        Me.CmdExport.Text = "Export"
-        '
-        'TLImprimir
-        '
-        Me.TLImprimir.Name = "TLImprimir"
-        Me.TLImprimir.Text = "Imprimir"
-        '
-        'ToolStripSeparator21
-        '
-        Me.ToolStripSeparator21.Name = "ToolStripSeparator21"
-        '
-        'Lblmonedafct
-        '
-        Me.Lblmonedafct.Location = New System.Drawing.Point(328, 34)
-        Me.Lblmonedafct.Size = New System.Drawing.Size(150, 20)
-        Me.Lblmonedafct.Name = "Lblmonedafct"
-        '
-        'MesActualToolStripMenuItem
-        '
-        Me.MesActualToolStripMenuItem.Name = "MesActualToolStripMenuItem"
-        Me.MesActualToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.MesActualToolStripMenuItem.Text = "Mes Actual"
-        '
-        'MesAnteriorToolStripMenuItem
-        '
-        Me.MesAnteriorToolStripMenuItem.Name = "MesAnteriorToolStripMenuItem"
-        Me.MesAnteriorToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.MesAnteriorToolStripMenuItem.Text = "Mes Anterior"
-        '
-        'SemestreActualToolStripMenuItem
-        '
-        Me.SemestreActualToolStripMenuItem.Name = "SemestreActualToolStripMenuItem"
-        Me.SemestreActualToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.SemestreActualToolStripMenuItem.Text = "Semestre Actual"
-        '
-        'AñoActualToolStripMenuItem
-        '
-        Me.AñoActualToolStripMenuItem.Name = "AñoActualToolStripMenuItem"
-        Me.AñoActualToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.AñoActualToolStripMenuItem.Text = "Año Actual"
-        '
-        'tlseepayway
-        '
-        Me.tlseepayway.Name = "tlseepayway"
-        Me.tlseepayway.Text = "Seepayway"
-        '
-        'HoyToolStripMenuItem
-        '
-        Me.HoyToolStripMenuItem.Name = "HoyToolStripMenuItem"
-        Me.HoyToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.HoyToolStripMenuItem.Text = "Hoy"
-        '
-        'EstaSemanaToolStripMenuItem
-        '
-        Me.EstaSemanaToolStripMenuItem.Name = "EstaSemanaToolStripMenuItem"
-        Me.EstaSemanaToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.EstaSemanaToolStripMenuItem.Text = "Esta Semana"
-        '
-        'Label21
-        '
-        Me.Label21.Location = New System.Drawing.Point(488, 34)
-        Me.Label21.Size = New System.Drawing.Size(150, 20)
-        Me.Label21.Name = "Label21"
-        '
-        'lblMOnedaApartado
-        '
-        Me.lblMOnedaApartado.Location = New System.Drawing.Point(8, 62)
-        Me.lblMOnedaApartado.Size = New System.Drawing.Size(150, 20)
-        Me.lblMOnedaApartado.Name = "lblMOnedaApartado"
-        '
-        'FuncionesAvanzadasToolStripMenuItem
-        '
-        Me.FuncionesAvanzadasToolStripMenuItem.Name = "FuncionesAvanzadasToolStripMenuItem"
-        Me.FuncionesAvanzadasToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.FuncionesAvanzadasToolStripMenuItem.Text = "Funciones Avanzadas"
-        '
-        'AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem
-        '
-        Me.AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem.Name = "AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem"
-        Me.AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.AjustarCuentasPorCobrarSegúnMonedaDefinidaToolStripMenuItem.Text = "Ajustar Cuentas Por Cobrar Según Moneda Definida"
-        '
-        'PermitirEditarDeudasManualmenteToolStripMenuItem
-        '
-        Me.PermitirEditarDeudasManualmenteToolStripMenuItem.Name = "PermitirEditarDeudasManualmenteToolStripMenuItem"
-        Me.PermitirEditarDeudasManualmenteToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.PermitirEditarDeudasManualmenteToolStripMenuItem.Text = "Permitir Editar Deudas Manualmente"
-        '
-        'TlAjustDeuda
-        '
-        Me.TlAjustDeuda.Name = "TlAjustDeuda"
-        Me.TlAjustDeuda.Text = "Ajust Deuda"
-        '
-        'TlSeeDocumentos
-        '
-        Me.TlSeeDocumentos.Name = "TlSeeDocumentos"
-        Me.TlSeeDocumentos.Text = "See Documentos"
-        '
-        'TableLayoutPanel11
-        '
-        Me.TableLayoutPanel11.ColumnCount = 4
-        Me.TableLayoutPanel11.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel11.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel11.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel11.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel11.RowCount = 0
-        Me.TableLayoutPanel11.AutoScroll = True
-        Me.TableLayoutPanel11.Location = New System.Drawing.Point(8, 374)
-        Me.TableLayoutPanel11.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel11.Name = "TableLayoutPanel11"
-        '
-        'TableLayoutPanel5
-        '
-        Me.TableLayoutPanel5.ColumnCount = 4
-        Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel5.RowCount = 0
-        Me.TableLayoutPanel5.AutoScroll = True
-        Me.TableLayoutPanel5.Location = New System.Drawing.Point(8, 440)
-        Me.TableLayoutPanel5.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
-        '
-        'TabPage2
-        '
-        Me.TabPage2.Controls.Add(Me.DbFact)
-        Me.TabPage2.Controls.Add(Me.Dbpagohis)
-        Me.TabPage2.Controls.Add(Me.ToolStrip4)
-        Me.TabPage2.Controls.Add(Me.Panel9)
-        Me.TabPage2.Controls.Add(Me.TableLayoutPanel12)
-        Me.TabPage2.Controls.Add(Me.TableLayoutPanel13)
-        Me.TabPage2.AutoScroll = True
-        Me.TabPage2.Size = New System.Drawing.Size(732, 1289)
-        Me.TabPage2.Name = "TabPage2"
-        Me.TabPage2.Text = "Cuentas por Cobrar"
         '
         'Panel9
         '
-        Me.Panel9.AutoScroll = True
-        Me.Panel9.Location = New System.Drawing.Point(8, 363)
-        Me.Panel9.Size = New System.Drawing.Size(656, 60)
+        Me.Panel9.Controls.Add(Me.Label48)
+        Me.Panel9.Controls.Add(Me.lbldocstotal)
+        Me.Panel9.Controls.Add(Me.lbldocstotalClon)
+        Me.Panel9.Controls.Add(Me.Label51)
+        Me.Panel9.Controls.Add(Me.lblpagadoinf)
+        Me.Panel9.Controls.Add(Me.lblpagadoinfClon)
+        Me.Panel9.Controls.Add(Me.Label53)
+        Me.Panel9.Controls.Add(Me.lblsaldoinf)
+        Me.Panel9.Controls.Add(Me.lblsaldoinfClon)
+        Me.Panel9.Location = New System.Drawing.Point(6, 358)
+        Me.Panel9.Size = New System.Drawing.Size(1176, 24)
         Me.Panel9.Name = "Panel9"
         '
-        'TableLayoutPanel12
+        'Label48
         '
-        Me.TableLayoutPanel12.ColumnCount = 4
-        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel12.RowCount = 2
-        Me.TableLayoutPanel12.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel12.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel12.Controls.Add(Me.Label50, 0, 0)
-        Me.TableLayoutPanel12.Controls.Add(Me.Label55, 1, 0)
-        Me.TableLayoutPanel12.Controls.Add(Me.LblTotalDeudaApartN, 2, 0)
-        Me.TableLayoutPanel12.Controls.Add(Me.LblTsaldoApartadoN, 3, 0)
-        Me.TableLayoutPanel12.Controls.Add(Me.Label62, 0, 1)
-        Me.TableLayoutPanel12.Controls.Add(Me.LblPagadoApartN, 1, 1)
-        Me.TableLayoutPanel12.AutoScroll = True
-        Me.TableLayoutPanel12.Location = New System.Drawing.Point(8, 429)
-        Me.TableLayoutPanel12.Size = New System.Drawing.Size(656, 70)
-        Me.TableLayoutPanel12.Name = "TableLayoutPanel12"
+        Me.Label48.Location = New System.Drawing.Point(0, 2)
+        Me.Label48.Size = New System.Drawing.Size(126, 20)
+        Me.Label48.Name = "Label48"
+        Me.Label48.Text = "Total documentos:"
         '
-        'Label50
+        'lbldocstotal
         '
-        Me.Label50.Size = New System.Drawing.Size(150, 20)
-        Me.Label50.Name = "Label50"
-        '
-        'Label55
-        '
-        Me.Label55.Size = New System.Drawing.Size(150, 20)
-        Me.Label55.Name = "Label55"
-        '
-        'LblTotalDeudaApartN
-        '
-        Me.LblTotalDeudaApartN.Size = New System.Drawing.Size(150, 20)
-        Me.LblTotalDeudaApartN.Name = "LblTotalDeudaApartN"
-        '
-        'LblTsaldoApartadoN
-        '
-        Me.LblTsaldoApartadoN.Size = New System.Drawing.Size(150, 20)
-        Me.LblTsaldoApartadoN.Name = "LblTsaldoApartadoN"
-        Me.LblTsaldoApartadoN.Text = "0"
-        '
-        'Label62
-        '
-        Me.Label62.Size = New System.Drawing.Size(150, 20)
-        Me.Label62.Name = "Label62"
-        '
-        'LblPagadoApartN
-        '
-        Me.LblPagadoApartN.Size = New System.Drawing.Size(150, 20)
-        Me.LblPagadoApartN.Name = "LblPagadoApartN"
-        '
-        'TableLayoutPanel13
-        '
-        Me.TableLayoutPanel13.ColumnCount = 4
-        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel13.RowCount = 3
-        Me.TableLayoutPanel13.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel13.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel13.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel13.Controls.Add(Me.LblI3, 0, 0)
-        Me.TableLayoutPanel13.Controls.Add(Me.Lbli2, 1, 0)
-        Me.TableLayoutPanel13.Controls.Add(Me.lblTotalarticulos, 2, 0)
-        Me.TableLayoutPanel13.Controls.Add(Me.lbldocstotalClon, 3, 0)
-        Me.TableLayoutPanel13.Controls.Add(Me.lblpagadoinfClon, 0, 1)
-        Me.TableLayoutPanel13.Controls.Add(Me.lblsaldoinfClon, 1, 1)
-        Me.TableLayoutPanel13.Controls.Add(Me.LblTotalDeudaApartNClon, 2, 1)
-        Me.TableLayoutPanel13.Controls.Add(Me.LblPagadoApartNClon, 3, 1)
-        Me.TableLayoutPanel13.Controls.Add(Me.LblTsaldoApartadoNClon, 0, 2)
-        Me.TableLayoutPanel13.Controls.Add(Me.lblmonedaNTE, 1, 2)
-        Me.TableLayoutPanel13.Controls.Add(Me.lblClonCliente, 2, 2)
-        Me.TableLayoutPanel13.Controls.Add(Me.lblTitulDoc, 3, 2)
-        Me.TableLayoutPanel13.AutoScroll = True
-        Me.TableLayoutPanel13.Location = New System.Drawing.Point(8, 505)
-        Me.TableLayoutPanel13.Size = New System.Drawing.Size(656, 98)
-        Me.TableLayoutPanel13.Name = "TableLayoutPanel13"
-        '
-        'LblI3
-        '
-        Me.LblI3.Size = New System.Drawing.Size(150, 20)
-        Me.LblI3.Name = "LblI3"
-        Me.LblI3.Text = "0"
-        '
-        'Lbli2
-        '
-        Me.Lbli2.Size = New System.Drawing.Size(150, 20)
-        Me.Lbli2.Name = "Lbli2"
-        Me.Lbli2.Text = "0"
-        '
-        'lblTotalarticulos
-        '
-        Me.lblTotalarticulos.Size = New System.Drawing.Size(150, 20)
-        Me.lblTotalarticulos.Name = "lblTotalarticulos"
+        Me.lbldocstotal.Location = New System.Drawing.Point(130, 2)
+        Me.lbldocstotal.Size = New System.Drawing.Size(126, 20)
+        Me.lbldocstotal.Name = "lbldocstotal"
+        Me.lbldocstotal.Text = "0"
         '
         'lbldocstotalClon
         '
-        Me.lbldocstotalClon.Size = New System.Drawing.Size(150, 20)
+        Me.lbldocstotalClon.Location = New System.Drawing.Point(260, 2)
+        Me.lbldocstotalClon.Size = New System.Drawing.Size(126, 20)
         Me.lbldocstotalClon.Name = "lbldocstotalClon"
+        '
+        'Label51
+        '
+        Me.Label51.Location = New System.Drawing.Point(390, 2)
+        Me.Label51.Size = New System.Drawing.Size(126, 20)
+        Me.Label51.Name = "Label51"
+        Me.Label51.Text = "Total pagado:"
+        '
+        'lblpagadoinf
+        '
+        Me.lblpagadoinf.Location = New System.Drawing.Point(520, 2)
+        Me.lblpagadoinf.Size = New System.Drawing.Size(126, 20)
+        Me.lblpagadoinf.Name = "lblpagadoinf"
+        Me.lblpagadoinf.Text = "0"
         '
         'lblpagadoinfClon
         '
-        Me.lblpagadoinfClon.Size = New System.Drawing.Size(150, 20)
+        Me.lblpagadoinfClon.Location = New System.Drawing.Point(650, 2)
+        Me.lblpagadoinfClon.Size = New System.Drawing.Size(126, 20)
         Me.lblpagadoinfClon.Name = "lblpagadoinfClon"
+        '
+        'Label53
+        '
+        Me.Label53.Location = New System.Drawing.Point(780, 2)
+        Me.Label53.Size = New System.Drawing.Size(126, 20)
+        Me.Label53.Name = "Label53"
+        Me.Label53.Text = "Total por cobrar:"
+        '
+        'lblsaldoinf
+        '
+        Me.lblsaldoinf.Location = New System.Drawing.Point(910, 2)
+        Me.lblsaldoinf.Size = New System.Drawing.Size(126, 20)
+        Me.lblsaldoinf.Name = "lblsaldoinf"
+        Me.lblsaldoinf.Text = "0"
         '
         'lblsaldoinfClon
         '
-        Me.lblsaldoinfClon.Size = New System.Drawing.Size(150, 20)
+        Me.lblsaldoinfClon.Location = New System.Drawing.Point(1040, 2)
+        Me.lblsaldoinfClon.Size = New System.Drawing.Size(126, 20)
         Me.lblsaldoinfClon.Name = "lblsaldoinfClon"
         '
-        'LblTotalDeudaApartNClon
+        'Dbpagohis
         '
-        Me.LblTotalDeudaApartNClon.Size = New System.Drawing.Size(150, 20)
-        Me.LblTotalDeudaApartNClon.Name = "LblTotalDeudaApartNClon"
+        Me.Dbpagohis.AllowUserToAddRows = False
+        Me.Dbpagohis.AllowUserToDeleteRows = False
+        Me.Dbpagohis.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.Dbpagohis.Location = New System.Drawing.Point(6, 386)
+        Me.Dbpagohis.Size = New System.Drawing.Size(1176, 228)
+        Me.Dbpagohis.Name = "Dbpagohis"
         '
-        'LblPagadoApartNClon
+        'TabPage3
         '
-        Me.LblPagadoApartNClon.Size = New System.Drawing.Size(150, 20)
-        Me.LblPagadoApartNClon.Name = "LblPagadoApartNClon"
+        Me.TabPage3.Controls.Add(Me.ToolStrip3)
+        Me.TabPage3.Controls.Add(Me.TableLayoutPanel6)
+        Me.TabPage3.Controls.Add(Me.TableLayoutPanel12)
+        Me.TabPage3.Name = "TabPage3"
+        Me.TabPage3.Text = "Apartados"
         '
-        'LblTsaldoApartadoNClon
+        'ToolStrip3
         '
-        Me.LblTsaldoApartadoNClon.Size = New System.Drawing.Size(150, 20)
-        Me.LblTsaldoApartadoNClon.Name = "LblTsaldoApartadoNClon"
+        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TlNuevoApartado, Me.tlabonarAparte, Me.TlDesabonar, Me.ToolStripSeparator6, Me.tlremoverItem, Me.TlRedefineApartado, Me.TlFiniquitar, Me.ToolStripSeparator19, Me.tlprintaqui})
+        Me.ToolStrip3.Dock = System.Windows.Forms.DockStyle.Top
+        Me.ToolStrip3.Name = "ToolStrip3"
+        '
+        'TlNuevoApartado
+        '
+        Me.TlNuevoApartado.Name = "TlNuevoApartado"
+        Me.TlNuevoApartado.Text = "Nuevo apartado"
+        '
+        'tlabonarAparte
+        '
+        Me.tlabonarAparte.Name = "tlabonarAparte"
+        Me.tlabonarAparte.Text = "Abonar"
+        '
+        'TlDesabonar
+        '
+        Me.TlDesabonar.Name = "TlDesabonar"
+        Me.TlDesabonar.Text = "Desabonar"
+        '
+        'ToolStripSeparator6
+        '
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        '
+        'tlremoverItem
+        '
+        Me.tlremoverItem.Name = "tlremoverItem"
+        Me.tlremoverItem.Text = "Quitar artículo"
+        '
+        'TlRedefineApartado
+        '
+        Me.TlRedefineApartado.Name = "TlRedefineApartado"
+        Me.TlRedefineApartado.Text = "Redefinir precio"
         '
         'TlFiniquitar
         '
@@ -2215,80 +1478,798 @@ Partial Class Clientes
         'NotaDeEntregaToolStripMenuItem
         '
         Me.NotaDeEntregaToolStripMenuItem.Name = "NotaDeEntregaToolStripMenuItem"
-        Me.NotaDeEntregaToolStripMenuItem.Text = "Nota De Entrega"
+        Me.NotaDeEntregaToolStripMenuItem.Text = "Nota de entrega"
         '
-        'TlRedefineApartado
+        'ToolStripSeparator19
         '
-        Me.TlRedefineApartado.Name = "TlRedefineApartado"
-        Me.TlRedefineApartado.Text = "Redefine Apartado"
+        Me.ToolStripSeparator19.Name = "ToolStripSeparator19"
+        '
+        'tlprintaqui
+        '
+        Me.tlprintaqui.Name = "tlprintaqui"
+        Me.tlprintaqui.Text = "Imprimir"
+        '
+        'TableLayoutPanel6
+        '
+        Me.TableLayoutPanel6.ColumnCount = 6
+        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel6.RowCount = 7
+        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 300.0!))
+        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel6.Controls.Add(Me.Db2, 0, 0)
+        Me.TableLayoutPanel6.SetColumnSpan(Me.Db2, 6)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label36, 0, 1)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblrefaparta, 1, 1)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label38, 2, 1)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblfechaparatainicial, 3, 1)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label21, 4, 1)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblMOnedaApartado, 5, 1)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label37, 0, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblvende1, 1, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblidvende, 2, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label12, 3, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblTotalarticulos, 4, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblrenglon, 5, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label40, 0, 3)
+        Me.TableLayoutPanel6.Controls.Add(Me.LBLSUBtotal, 1, 3)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label31, 2, 3)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblimpuestos, 3, 3)
+        Me.TableLayoutPanel6.Controls.Add(Me.lbltotalCtaApartados, 4, 3)
+        Me.TableLayoutPanel6.Controls.Add(Me.lbltotcosto, 5, 3)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblb1, 0, 4)
+        Me.TableLayoutPanel6.Controls.Add(Me.lbli1, 1, 4)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblb2, 2, 4)
+        Me.TableLayoutPanel6.Controls.Add(Me.Lbli2, 3, 4)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblb3, 4, 4)
+        Me.TableLayoutPanel6.Controls.Add(Me.LblI3, 5, 4)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblb4, 0, 5)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblex, 1, 5)
+        Me.TableLayoutPanel6.Controls.Add(Me.lbliva, 2, 5)
+        Me.TableLayoutPanel6.Controls.Add(Me.lbldpor, 3, 5)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblprr, 4, 5)
+        Me.TableLayoutPanel6.Controls.Add(Me.lbldespro, 5, 5)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblmonedaNTE, 0, 6)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblhidemone, 1, 6)
+        Me.TableLayoutPanel6.Controls.Add(Me.lblrecarga, 2, 6)
+        Me.TableLayoutPanel6.Controls.Add(Me.Lbldesc, 3, 6)
+        Me.TableLayoutPanel6.Location = New System.Drawing.Point(6, 30)
+        Me.TableLayoutPanel6.Size = New System.Drawing.Size(1176, 444)
+        Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
+        '
+        'Db2
+        '
+        Me.Db2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1})
+        Me.Db2.AllowUserToAddRows = False
+        Me.Db2.AllowUserToDeleteRows = False
+        Me.Db2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.Db2.Size = New System.Drawing.Size(1170, 294)
+        Me.Db2.Name = "Db2"
+        '
+        'DataGridViewTextBoxColumn1
+        '
+        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
+        Me.DataGridViewTextBoxColumn1.HeaderText = "Cantidad"
+        '
+        'Label36
+        '
+        Me.Label36.Size = New System.Drawing.Size(190, 20)
+        Me.Label36.Name = "Label36"
+        Me.Label36.Text = "Apartado Nro.:"
+        '
+        'lblrefaparta
+        '
+        Me.lblrefaparta.Size = New System.Drawing.Size(190, 20)
+        Me.lblrefaparta.Name = "lblrefaparta"
+        Me.lblrefaparta.Text = "0"
+        '
+        'Label38
+        '
+        Me.Label38.Size = New System.Drawing.Size(190, 20)
+        Me.Label38.Name = "Label38"
+        Me.Label38.Text = "Fecha del apartado:"
+        '
+        'lblfechaparatainicial
+        '
+        Me.lblfechaparatainicial.Size = New System.Drawing.Size(190, 20)
+        Me.lblfechaparatainicial.Name = "lblfechaparatainicial"
+        '
+        'Label21
+        '
+        Me.Label21.Size = New System.Drawing.Size(190, 20)
+        Me.Label21.Name = "Label21"
+        Me.Label21.Text = "Moneda:"
+        '
+        'lblMOnedaApartado
+        '
+        Me.lblMOnedaApartado.Size = New System.Drawing.Size(190, 20)
+        Me.lblMOnedaApartado.Name = "lblMOnedaApartado"
+        '
+        'Label37
+        '
+        Me.Label37.Size = New System.Drawing.Size(190, 20)
+        Me.Label37.Name = "Label37"
+        Me.Label37.Text = "Vendedor:"
+        '
+        'lblvende1
+        '
+        Me.lblvende1.Size = New System.Drawing.Size(190, 20)
+        Me.lblvende1.Name = "lblvende1"
+        '
+        'lblidvende
+        '
+        Me.lblidvende.Size = New System.Drawing.Size(190, 20)
+        Me.lblidvende.Name = "lblidvende"
+        '
+        'Label12
+        '
+        Me.Label12.Size = New System.Drawing.Size(190, 20)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Text = "Artículos:"
+        '
+        'lblTotalarticulos
+        '
+        Me.lblTotalarticulos.Size = New System.Drawing.Size(190, 20)
+        Me.lblTotalarticulos.Name = "lblTotalarticulos"
+        '
+        'lblrenglon
+        '
+        Me.lblrenglon.Size = New System.Drawing.Size(190, 20)
+        Me.lblrenglon.Name = "lblrenglon"
+        '
+        'Label40
+        '
+        Me.Label40.Size = New System.Drawing.Size(190, 20)
+        Me.Label40.Name = "Label40"
+        Me.Label40.Text = "Sub total:"
+        '
+        'LBLSUBtotal
+        '
+        Me.LBLSUBtotal.Size = New System.Drawing.Size(190, 20)
+        Me.LBLSUBtotal.Name = "LBLSUBtotal"
+        '
+        'Label31
+        '
+        Me.Label31.Size = New System.Drawing.Size(190, 20)
+        Me.Label31.Name = "Label31"
+        Me.Label31.Text = "Impuestos:"
+        '
+        'lblimpuestos
+        '
+        Me.lblimpuestos.Size = New System.Drawing.Size(190, 20)
+        Me.lblimpuestos.Name = "lblimpuestos"
+        '
+        'lbltotalCtaApartados
+        '
+        Me.lbltotalCtaApartados.Size = New System.Drawing.Size(190, 20)
+        Me.lbltotalCtaApartados.Name = "lbltotalCtaApartados"
+        '
+        'lbltotcosto
+        '
+        Me.lbltotcosto.Size = New System.Drawing.Size(190, 20)
+        Me.lbltotcosto.Name = "lbltotcosto"
+        '
+        'lblb1
+        '
+        Me.lblb1.Size = New System.Drawing.Size(190, 20)
+        Me.lblb1.Name = "lblb1"
+        Me.lblb1.Text = "0"
+        '
+        'lbli1
+        '
+        Me.lbli1.Size = New System.Drawing.Size(190, 20)
+        Me.lbli1.Name = "lbli1"
+        Me.lbli1.Text = "0"
+        '
+        'lblb2
+        '
+        Me.lblb2.Size = New System.Drawing.Size(190, 20)
+        Me.lblb2.Name = "lblb2"
+        Me.lblb2.Text = "0"
+        '
+        'Lbli2
+        '
+        Me.Lbli2.Size = New System.Drawing.Size(190, 20)
+        Me.Lbli2.Name = "Lbli2"
+        Me.Lbli2.Text = "0"
+        '
+        'lblb3
+        '
+        Me.lblb3.Size = New System.Drawing.Size(190, 20)
+        Me.lblb3.Name = "lblb3"
+        Me.lblb3.Text = "0"
+        '
+        'LblI3
+        '
+        Me.LblI3.Size = New System.Drawing.Size(190, 20)
+        Me.LblI3.Name = "LblI3"
+        Me.LblI3.Text = "0"
+        '
+        'lblb4
+        '
+        Me.lblb4.Size = New System.Drawing.Size(190, 20)
+        Me.lblb4.Name = "lblb4"
+        Me.lblb4.Text = "0"
+        '
+        'lblex
+        '
+        Me.lblex.Size = New System.Drawing.Size(190, 20)
+        Me.lblex.Name = "lblex"
+        Me.lblex.Text = "0"
+        '
+        'lbliva
+        '
+        Me.lbliva.Size = New System.Drawing.Size(190, 20)
+        Me.lbliva.Name = "lbliva"
+        '
+        'lbldpor
+        '
+        Me.lbldpor.Size = New System.Drawing.Size(190, 20)
+        Me.lbldpor.Name = "lbldpor"
+        Me.lbldpor.Text = "0"
+        '
+        'lblprr
+        '
+        Me.lblprr.Size = New System.Drawing.Size(190, 20)
+        Me.lblprr.Name = "lblprr"
+        Me.lblprr.Text = "0"
+        '
+        'lbldespro
+        '
+        Me.lbldespro.Size = New System.Drawing.Size(190, 20)
+        Me.lbldespro.Name = "lbldespro"
         '
         'lblmonedaNTE
         '
-        Me.lblmonedaNTE.Size = New System.Drawing.Size(150, 20)
+        Me.lblmonedaNTE.Size = New System.Drawing.Size(190, 20)
         Me.lblmonedaNTE.Name = "lblmonedaNTE"
         '
-        'TlCambirTasaDivisa
+        'lblhidemone
         '
-        Me.TlCambirTasaDivisa.Name = "TlCambirTasaDivisa"
-        Me.TlCambirTasaDivisa.Text = "Cambir Tasa Divisa"
+        Me.lblhidemone.Size = New System.Drawing.Size(190, 20)
+        Me.lblhidemone.Name = "lblhidemone"
         '
-        'LblTasaCambioDeuda
+        'lblrecarga
         '
-        Me.LblTasaCambioDeuda.Name = "LblTasaCambioDeuda"
-        Me.LblTasaCambioDeuda.Text = "0"
+        Me.lblrecarga.Size = New System.Drawing.Size(190, 20)
+        Me.lblrecarga.Name = "lblrecarga"
         '
-        'TlPrintHis
+        'Lbldesc
         '
-        Me.TlPrintHis.Name = "TlPrintHis"
-        Me.TlPrintHis.Text = "Print His"
+        Me.Lbldesc.Size = New System.Drawing.Size(190, 20)
+        Me.Lbldesc.Name = "Lbldesc"
         '
-        'ToolStripSeparator13
+        'TableLayoutPanel12
         '
-        Me.ToolStripSeparator13.Name = "ToolStripSeparator13"
+        Me.TableLayoutPanel12.ColumnCount = 6
+        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel12.RowCount = 2
+        Me.TableLayoutPanel12.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel12.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel12.Controls.Add(Me.Label50, 0, 0)
+        Me.TableLayoutPanel12.Controls.Add(Me.LblTotalDeudaApartN, 1, 0)
+        Me.TableLayoutPanel12.Controls.Add(Me.LblTotalDeudaApartNClon, 2, 0)
+        Me.TableLayoutPanel12.Controls.Add(Me.Label62, 3, 0)
+        Me.TableLayoutPanel12.Controls.Add(Me.LblPagadoApartN, 4, 0)
+        Me.TableLayoutPanel12.Controls.Add(Me.LblPagadoApartNClon, 5, 0)
+        Me.TableLayoutPanel12.Controls.Add(Me.Label55, 0, 1)
+        Me.TableLayoutPanel12.Controls.Add(Me.LblTsaldoApartadoN, 1, 1)
+        Me.TableLayoutPanel12.Controls.Add(Me.LblTsaldoApartadoNClon, 2, 1)
+        Me.TableLayoutPanel12.Location = New System.Drawing.Point(6, 480)
+        Me.TableLayoutPanel12.Size = New System.Drawing.Size(1176, 48)
+        Me.TableLayoutPanel12.Name = "TableLayoutPanel12"
         '
-        'RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem
+        'Label50
         '
-        Me.RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem.Name = "RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem"
-        Me.RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem.Overflow = System.Windows.Forms.ToolStripItemOverflow.AsNeeded
-        Me.RestaurarLasCuentasPorCobrarAlOriginalDeLosDocumentosToolStripMenuItem.Text = "Restaurar Las Cuentas Por Cobrar Al Original De Los Documentos"
+        Me.Label50.Size = New System.Drawing.Size(190, 20)
+        Me.Label50.Name = "Label50"
         '
-        'lblClonCliente
+        'LblTotalDeudaApartN
         '
-        Me.lblClonCliente.Size = New System.Drawing.Size(150, 20)
-        Me.lblClonCliente.Name = "lblClonCliente"
+        Me.LblTotalDeudaApartN.Size = New System.Drawing.Size(190, 20)
+        Me.LblTotalDeudaApartN.Name = "LblTotalDeudaApartN"
         '
-        'ToolStripDropDownButton2
+        'LblTotalDeudaApartNClon
         '
-        Me.ToolStripDropDownButton2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PorCobrarToolStripMenuItem, Me.CobradosToolStripMenuItem})
-        Me.ToolStripDropDownButton2.Name = "ToolStripDropDownButton2"
-        Me.ToolStripDropDownButton2.Text = "ToolStripDropDownButton2"
+        Me.LblTotalDeudaApartNClon.Size = New System.Drawing.Size(190, 20)
+        Me.LblTotalDeudaApartNClon.Name = "LblTotalDeudaApartNClon"
         '
-        'PorCobrarToolStripMenuItem
+        'Label62
         '
-        Me.PorCobrarToolStripMenuItem.Name = "PorCobrarToolStripMenuItem"
-        Me.PorCobrarToolStripMenuItem.Text = "Por Cobrar"
+        Me.Label62.Size = New System.Drawing.Size(190, 20)
+        Me.Label62.Name = "Label62"
         '
-        'CobradosToolStripMenuItem
+        'LblPagadoApartN
         '
-        Me.CobradosToolStripMenuItem.Name = "CobradosToolStripMenuItem"
-        Me.CobradosToolStripMenuItem.Text = "Cobrados"
+        Me.LblPagadoApartN.Size = New System.Drawing.Size(190, 20)
+        Me.LblPagadoApartN.Name = "LblPagadoApartN"
         '
-        'lblTitulDoc
+        'LblPagadoApartNClon
         '
-        Me.lblTitulDoc.Size = New System.Drawing.Size(150, 20)
-        Me.lblTitulDoc.Name = "lblTitulDoc"
+        Me.LblPagadoApartNClon.Size = New System.Drawing.Size(190, 20)
+        Me.LblPagadoApartNClon.Name = "LblPagadoApartNClon"
+        '
+        'Label55
+        '
+        Me.Label55.Size = New System.Drawing.Size(190, 20)
+        Me.Label55.Name = "Label55"
+        '
+        'LblTsaldoApartadoN
+        '
+        Me.LblTsaldoApartadoN.Size = New System.Drawing.Size(190, 20)
+        Me.LblTsaldoApartadoN.Name = "LblTsaldoApartadoN"
+        Me.LblTsaldoApartadoN.Text = "0"
+        '
+        'LblTsaldoApartadoNClon
+        '
+        Me.LblTsaldoApartadoNClon.Size = New System.Drawing.Size(190, 20)
+        Me.LblTsaldoApartadoNClon.Name = "LblTsaldoApartadoNClon"
+        '
+        'TabPage4
+        '
+        Me.TabPage4.Controls.Add(Me.ToolStrip5)
+        Me.TabPage4.Controls.Add(Me.Panel3)
+        Me.TabPage4.Controls.Add(Me.dbg1)
+        Me.TabPage4.Controls.Add(Me.TableLayoutPanel1)
+        Me.TabPage4.Controls.Add(Me.Panel1)
+        Me.TabPage4.Controls.Add(Me.Panel2)
+        Me.TabPage4.Controls.Add(Me.TableLayoutPanel3)
+        Me.TabPage4.Controls.Add(Me.TableLayoutPanel11)
+        Me.TabPage4.Controls.Add(Me.TableLayoutPanel5)
+        Me.TabPage4.Name = "TabPage4"
+        Me.TabPage4.Text = "Movimientos"
+        '
+        'ToolStrip5
+        '
+        Me.ToolStrip5.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Lblopcione, Me.CmdConsult, Me.ToolStripSeparator5, Me.Tlmonsel, Me.LblMoneda, Me.ToolStripSeparator23, Me.CmdExport, Me.TLImprimir})
+        Me.ToolStrip5.Dock = System.Windows.Forms.DockStyle.Top
+        Me.ToolStrip5.Name = "ToolStrip5"
+        '
+        'Lblopcione
+        '
+        Me.Lblopcione.Name = "Lblopcione"
+        '
+        'CmdConsult
+        '
+        Me.CmdConsult.Name = "CmdConsult"
+        Me.CmdConsult.Text = "Consultar"
+        '
+        'ToolStripSeparator5
+        '
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        '
+        'Tlmonsel
+        '
+        Me.Tlmonsel.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tlmonea, Me.tlmoneb, Me.tlmonec})
+        Me.Tlmonsel.Name = "Tlmonsel"
+        Me.Tlmonsel.Text = "Moneda"
+        '
+        'tlmonea
+        '
+        Me.tlmonea.Name = "tlmonea"
+        Me.tlmonea.Text = "Moneda principal"
+        '
+        'tlmoneb
+        '
+        Me.tlmoneb.Name = "tlmoneb"
+        Me.tlmoneb.Text = "Primera moneda alterna"
+        '
+        'tlmonec
+        '
+        Me.tlmonec.Name = "tlmonec"
+        Me.tlmonec.Text = "Segunda moneda alterna"
+        '
+        'LblMoneda
+        '
+        Me.LblMoneda.Name = "LblMoneda"
+        '
+        'ToolStripSeparator23
+        '
+        Me.ToolStripSeparator23.Name = "ToolStripSeparator23"
+        '
+        'CmdExport
+        '
+        Me.CmdExport.Name = "CmdExport"
+        Me.CmdExport.Text = "Exportar"
+        '
+        'TLImprimir
+        '
+        Me.TLImprimir.Name = "TLImprimir"
+        Me.TLImprimir.Text = "Imprimir"
+        '
+        'Panel3
+        '
+        Me.Panel3.Controls.Add(Me.RadioButton1)
+        Me.Panel3.Controls.Add(Me.cmbmoving)
+        Me.Panel3.Controls.Add(Me.RadioButton2)
+        Me.Panel3.Controls.Add(Me.Label20)
+        Me.Panel3.Controls.Add(Me.date1)
+        Me.Panel3.Controls.Add(Me.Label19)
+        Me.Panel3.Controls.Add(Me.date2)
+        Me.Panel3.Controls.Add(Me.Lblmonedafct)
+        Me.Panel3.Location = New System.Drawing.Point(6, 30)
+        Me.Panel3.Size = New System.Drawing.Size(1176, 28)
+        Me.Panel3.Name = "Panel3"
+        '
+        'RadioButton1
+        '
+        Me.RadioButton1.Location = New System.Drawing.Point(0, 4)
+        Me.RadioButton1.Size = New System.Drawing.Size(100, 20)
+        Me.RadioButton1.Name = "RadioButton1"
+        Me.RadioButton1.Text = "Por período"
+        '
+        'cmbmoving
+        '
+        Me.cmbmoving.Location = New System.Drawing.Point(104, 2)
+        Me.cmbmoving.Size = New System.Drawing.Size(160, 21)
+        Me.cmbmoving.Name = "cmbmoving"
+        '
+        'RadioButton2
+        '
+        Me.RadioButton2.Location = New System.Drawing.Point(290, 4)
+        Me.RadioButton2.Size = New System.Drawing.Size(100, 20)
+        Me.RadioButton2.Name = "RadioButton2"
+        Me.RadioButton2.Text = "Por rango"
+        '
+        'Label20
+        '
+        Me.Label20.Location = New System.Drawing.Point(396, 6)
+        Me.Label20.Size = New System.Drawing.Size(50, 20)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Text = "Desde:"
+        '
+        'date1
+        '
+        Me.date1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.date1.Location = New System.Drawing.Point(448, 2)
+        Me.date1.Size = New System.Drawing.Size(120, 20)
+        Me.date1.Name = "date1"
+        '
+        'Label19
+        '
+        Me.Label19.Location = New System.Drawing.Point(584, 6)
+        Me.Label19.Size = New System.Drawing.Size(50, 20)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Text = "Hasta:"
+        '
+        'date2
+        '
+        Me.date2.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.date2.Location = New System.Drawing.Point(636, 2)
+        Me.date2.Size = New System.Drawing.Size(120, 20)
+        Me.date2.Name = "date2"
+        '
+        'Lblmonedafct
+        '
+        Me.Lblmonedafct.Location = New System.Drawing.Point(772, 6)
+        Me.Lblmonedafct.Size = New System.Drawing.Size(200, 20)
+        Me.Lblmonedafct.Name = "Lblmonedafct"
+        '
+        'dbg1
+        '
+        Me.dbg1.AllowUserToAddRows = False
+        Me.dbg1.AllowUserToDeleteRows = False
+        Me.dbg1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dbg1.Location = New System.Drawing.Point(6, 62)
+        Me.dbg1.Size = New System.Drawing.Size(1176, 496)
+        Me.dbg1.Name = "dbg1"
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 6
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 196.0!))
+        Me.TableLayoutPanel1.RowCount = 2
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.lf1, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lg1, 1, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lf2, 2, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lg2, 3, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lf3, 4, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lg3, 5, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lf4, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.lg4, 1, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.lf5, 2, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.lg5, 3, 1)
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(6, 564)
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(1176, 48)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        '
+        'lf1
+        '
+        Me.lf1.Size = New System.Drawing.Size(190, 20)
+        Me.lf1.Name = "lf1"
+        '
+        'lg1
+        '
+        Me.lg1.Size = New System.Drawing.Size(190, 20)
+        Me.lg1.Name = "lg1"
+        Me.lg1.Text = "0"
+        '
+        'lf2
+        '
+        Me.lf2.Size = New System.Drawing.Size(190, 20)
+        Me.lf2.Name = "lf2"
+        '
+        'lg2
+        '
+        Me.lg2.Size = New System.Drawing.Size(190, 20)
+        Me.lg2.Name = "lg2"
+        Me.lg2.Text = "0"
+        '
+        'lf3
+        '
+        Me.lf3.Size = New System.Drawing.Size(190, 20)
+        Me.lf3.Name = "lf3"
+        '
+        'lg3
+        '
+        Me.lg3.Size = New System.Drawing.Size(190, 20)
+        Me.lg3.Name = "lg3"
+        Me.lg3.Text = "0"
+        '
+        'lf4
+        '
+        Me.lf4.Size = New System.Drawing.Size(190, 20)
+        Me.lf4.Name = "lf4"
+        '
+        'lg4
+        '
+        Me.lg4.Size = New System.Drawing.Size(190, 20)
+        Me.lg4.Name = "lg4"
+        Me.lg4.Text = "0"
+        '
+        'lf5
+        '
+        Me.lf5.Size = New System.Drawing.Size(190, 20)
+        Me.lf5.Name = "lf5"
+        '
+        'lg5
+        '
+        Me.lg5.Size = New System.Drawing.Size(190, 20)
+        Me.lg5.Name = "lg5"
+        Me.lg5.Text = "0"
+        '
+        'Panel1
+        '
+        Me.Panel1.Location = New System.Drawing.Point(6, 614)
+        Me.Panel1.Size = New System.Drawing.Size(0, 0)
+        Me.Panel1.Name = "Panel1"
+        '
+        'Panel2
+        '
+        Me.Panel2.Location = New System.Drawing.Point(6, 614)
+        Me.Panel2.Size = New System.Drawing.Size(0, 0)
+        Me.Panel2.Name = "Panel2"
+        '
+        'TableLayoutPanel3
+        '
+        Me.TableLayoutPanel3.ColumnCount = 0
+        Me.TableLayoutPanel3.RowCount = 0
+        Me.TableLayoutPanel3.Location = New System.Drawing.Point(6, 614)
+        Me.TableLayoutPanel3.Size = New System.Drawing.Size(0, 0)
+        Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
+        '
+        'TableLayoutPanel11
+        '
+        Me.TableLayoutPanel11.ColumnCount = 0
+        Me.TableLayoutPanel11.RowCount = 0
+        Me.TableLayoutPanel11.Location = New System.Drawing.Point(6, 614)
+        Me.TableLayoutPanel11.Size = New System.Drawing.Size(0, 0)
+        Me.TableLayoutPanel11.Name = "TableLayoutPanel11"
+        '
+        'TableLayoutPanel5
+        '
+        Me.TableLayoutPanel5.ColumnCount = 0
+        Me.TableLayoutPanel5.RowCount = 0
+        Me.TableLayoutPanel5.Location = New System.Drawing.Point(6, 614)
+        Me.TableLayoutPanel5.Size = New System.Drawing.Size(0, 0)
+        Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
+        '
+        'TabPage5
+        '
+        Me.TabPage5.Controls.Add(Me.TableLayoutPanel4)
+        Me.TabPage5.Name = "TabPage5"
+        Me.TabPage5.Text = "Control Integral"
+        '
+        'TableLayoutPanel4
+        '
+        Me.TableLayoutPanel4.ColumnCount = 4
+        Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 294.0!))
+        Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 294.0!))
+        Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 294.0!))
+        Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 294.0!))
+        Me.TableLayoutPanel4.RowCount = 5
+        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 400.0!))
+        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel4.Controls.Add(Me.dbcontrolintegral, 0, 0)
+        Me.TableLayoutPanel4.SetColumnSpan(Me.dbcontrolintegral, 4)
+        Me.TableLayoutPanel4.Controls.Add(Me.Label22, 0, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.txtdesdef, 1, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.Label11, 2, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.txtcompraf, 3, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.Label13, 0, 2)
+        Me.TableLayoutPanel4.Controls.Add(Me.txtultimabs, 1, 2)
+        Me.TableLayoutPanel4.Controls.Add(Me.Label14, 2, 2)
+        Me.TableLayoutPanel4.Controls.Add(Me.txtrecordbs, 3, 2)
+        Me.TableLayoutPanel4.Controls.Add(Me.Label26, 0, 3)
+        Me.TableLayoutPanel4.Controls.Add(Me.txtfcredito, 1, 3)
+        Me.TableLayoutPanel4.Controls.Add(Me.Label27, 2, 3)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblpagadoaparta, 3, 3)
+        Me.TableLayoutPanel4.Controls.Add(Me.Label25, 0, 4)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblabonoaparta, 1, 4)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblfechaaparta, 2, 4)
+        Me.TableLayoutPanel4.Location = New System.Drawing.Point(6, 6)
+        Me.TableLayoutPanel4.Size = New System.Drawing.Size(1176, 496)
+        Me.TableLayoutPanel4.Name = "TableLayoutPanel4"
+        '
+        'dbcontrolintegral
+        '
+        Me.dbcontrolintegral.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn20, Me.DataGridViewTextBoxColumn21, Me.DataGridViewTextBoxColumn22, Me.DataGridViewTextBoxColumn23, Me.DataGridViewTextBoxColumn24, Me.DataGridViewTextBoxColumn25, Me.DataGridViewTextBoxColumn26, Me.DataGridViewTextBoxColumn27, Me.DataGridViewTextBoxColumn28})
+        Me.dbcontrolintegral.AllowUserToAddRows = False
+        Me.dbcontrolintegral.AllowUserToDeleteRows = False
+        Me.dbcontrolintegral.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dbcontrolintegral.Size = New System.Drawing.Size(1170, 394)
+        Me.dbcontrolintegral.Name = "dbcontrolintegral"
+        '
+        'DataGridViewTextBoxColumn20
+        '
+        Me.DataGridViewTextBoxColumn20.Name = "DataGridViewTextBoxColumn20"
+        Me.DataGridViewTextBoxColumn20.HeaderText = "ID Cliente"
+        '
+        'DataGridViewTextBoxColumn21
+        '
+        Me.DataGridViewTextBoxColumn21.Name = "DataGridViewTextBoxColumn21"
+        Me.DataGridViewTextBoxColumn21.HeaderText = "N. Doc."
+        '
+        'DataGridViewTextBoxColumn22
+        '
+        Me.DataGridViewTextBoxColumn22.Name = "DataGridViewTextBoxColumn22"
+        Me.DataGridViewTextBoxColumn22.HeaderText = "F.Emite"
+        '
+        'DataGridViewTextBoxColumn23
+        '
+        Me.DataGridViewTextBoxColumn23.Name = "DataGridViewTextBoxColumn23"
+        Me.DataGridViewTextBoxColumn23.HeaderText = "F.Vence"
+        '
+        'DataGridViewTextBoxColumn24
+        '
+        Me.DataGridViewTextBoxColumn24.Name = "DataGridViewTextBoxColumn24"
+        Me.DataGridViewTextBoxColumn24.HeaderText = "Tipo"
+        '
+        'DataGridViewTextBoxColumn25
+        '
+        Me.DataGridViewTextBoxColumn25.Name = "DataGridViewTextBoxColumn25"
+        Me.DataGridViewTextBoxColumn25.HeaderText = "Total"
+        '
+        'DataGridViewTextBoxColumn26
+        '
+        Me.DataGridViewTextBoxColumn26.Name = "DataGridViewTextBoxColumn26"
+        Me.DataGridViewTextBoxColumn26.HeaderText = "A favor"
+        '
+        'DataGridViewTextBoxColumn27
+        '
+        Me.DataGridViewTextBoxColumn27.Name = "DataGridViewTextBoxColumn27"
+        Me.DataGridViewTextBoxColumn27.HeaderText = "Pagado"
+        '
+        'DataGridViewTextBoxColumn28
+        '
+        Me.DataGridViewTextBoxColumn28.Name = "DataGridViewTextBoxColumn28"
+        Me.DataGridViewTextBoxColumn28.HeaderText = "Actual"
+        '
+        'Label22
+        '
+        Me.Label22.Size = New System.Drawing.Size(288, 20)
+        Me.Label22.Name = "Label22"
+        Me.Label22.Text = "Cliente desde:"
+        '
+        'txtdesdef
+        '
+        Me.txtdesdef.Size = New System.Drawing.Size(288, 20)
+        Me.txtdesdef.Name = "txtdesdef"
+        '
+        'Label11
+        '
+        Me.Label11.Size = New System.Drawing.Size(288, 20)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Text = "Fecha de última compra:"
+        '
+        'txtcompraf
+        '
+        Me.txtcompraf.Size = New System.Drawing.Size(288, 20)
+        Me.txtcompraf.Name = "txtcompraf"
+        '
+        'Label13
+        '
+        Me.Label13.Size = New System.Drawing.Size(288, 20)
+        Me.Label13.Name = "Label13"
+        '
+        'txtultimabs
+        '
+        Me.txtultimabs.Size = New System.Drawing.Size(288, 20)
+        Me.txtultimabs.Name = "txtultimabs"
+        Me.txtultimabs.Text = "0"
+        '
+        'Label14
+        '
+        Me.Label14.Size = New System.Drawing.Size(288, 20)
+        Me.Label14.Name = "Label14"
+        '
+        'txtrecordbs
+        '
+        Me.txtrecordbs.Size = New System.Drawing.Size(288, 20)
+        Me.txtrecordbs.Name = "txtrecordbs"
+        Me.txtrecordbs.Text = "0"
+        '
+        'Label26
+        '
+        Me.Label26.Size = New System.Drawing.Size(288, 20)
+        Me.Label26.Name = "Label26"
+        Me.Label26.Text = "Fecha de pago:"
+        '
+        'txtfcredito
+        '
+        Me.txtfcredito.Size = New System.Drawing.Size(288, 20)
+        Me.txtfcredito.Name = "txtfcredito"
+        '
+        'Label27
+        '
+        Me.Label27.Size = New System.Drawing.Size(288, 20)
+        Me.Label27.Name = "Label27"
+        Me.Label27.Text = "Total abonado a apartados:"
+        '
+        'lblpagadoaparta
+        '
+        Me.lblpagadoaparta.Size = New System.Drawing.Size(288, 20)
+        Me.lblpagadoaparta.Name = "lblpagadoaparta"
+        Me.lblpagadoaparta.Text = "0"
+        '
+        'Label25
+        '
+        Me.Label25.Size = New System.Drawing.Size(288, 20)
+        Me.Label25.Name = "Label25"
+        '
+        'lblabonoaparta
+        '
+        Me.lblabonoaparta.Size = New System.Drawing.Size(288, 20)
+        Me.lblabonoaparta.Name = "lblabonoaparta"
+        Me.lblabonoaparta.Text = "0"
+        '
+        'lblfechaaparta
+        '
+        Me.lblfechaaparta.Size = New System.Drawing.Size(288, 20)
+        Me.lblfechaaparta.Name = "lblfechaaparta"
         '
         'Clientes
         '
-        Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(756, 890)
-        Me.Controls.Add(Me.date1)
-        Me.Controls.Add(Me.dbg1)
+        Me.ClientSize = New System.Drawing.Size(1200, 740)
+        Me.Controls.Add(Me.tab2)
+        Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.ToolStrip2)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.MenuStrip1)
-        Me.Controls.Add(Me.StatusStrip1)
-        Me.Controls.Add(Me.tab2)
         Me.MainMenuStrip = Me.MenuStrip1
         Me.Name = "Clientes"
         Me.Text = "Ficha de Clientes"
