@@ -20,7 +20,7 @@ Partial Public Class Expinvent
         tlexport.Enabled = False
         ' The button text is what restore passes back in as auno, so it must stay equal to a
         ' NlistOpcionesSTR value for the branches below to match.
-        TLNUEVO.Text = Microsoft.VisualBasic.Left(auno, 15)
+        TLNUEVO.Text = auno
         TabControl1.SelectTab(0)
         db1.Columns.Clear()
         listresult.Focus()

@@ -369,4 +369,17 @@ Public Class InventoryTests
         Assert.Equal(6.0, CDbl(Valor("select pexiste from productos where pcode='R2'")))
         Assert.Equal(2, CInt(Valor("select count(*) from trasladomain where ts_tipotras=1")))
     End Sub
+    <Fact>
+    Public Sub AnInventoryExportModeIsSavedAndRestoredUnderItsOwnName()
+        CerrarMensajes()
+        Dim carpeta As String = CarpetaDeDatos("expinvent", "Servicios")
+        Dim f As New Expinvent
+        f.Show()
+        f.BásicoClasificadoPorDepartamentosToolStripMenuItem.PerformClick()
+        f.listresult.Items.RemoveAt(0)
+        f.RestaurarPlamtillaToolStripMenuItem.PerformClick()
+        Assert.Equal(12, f.listresult.Items.Count)
+        f.Close()
+        Assert.True(File.Exists(Path.Combine(carpeta, "Base", "Servicios", "CNFexpInv3.dat")))
+    End Sub
 End Class
