@@ -1351,12 +1351,14 @@ Partial Class Empleados
         'date2
         '
         Me.date2.Name = "date2"
+        Me.date2.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.date2.Location = New System.Drawing.Point(372, 5)
         Me.date2.Size = New System.Drawing.Size(250, 20)
         '
         'date1
         '
         Me.date1.Name = "date1"
+        Me.date1.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.date1.Location = New System.Drawing.Point(56, 5)
         Me.date1.Size = New System.Drawing.Size(250, 20)
         '

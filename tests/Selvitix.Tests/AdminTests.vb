@@ -135,7 +135,7 @@ Public Class AdminTests
         Consultar("insert into emprofile(emprdet, emprtotals, emprdiasxsemanas, emprhorasxdia) values ('CAJERO', 3000, 5, 8)")
         Dim f As New Empleados
         ' Mono's date pickers give their Text once they have a window, as on the screen.
-        For Each fecha In {f.txtfecini, f.TXTFECHAVACACION, f.deldate, f.aldate}
+        For Each fecha In {f.txtfecini, f.TXTFECHAVACACION, f.deldate, f.aldate, f.date1, f.date2}
             fecha.CreateControl()
             Assert.NotEqual(IntPtr.Zero, fecha.Handle)
         Next
@@ -161,6 +161,10 @@ Public Class AdminTests
         Assert.Equal(1500.0, CDbl(Consultar("select emafavor from employes where emrif='V1234567'")))
         Dim historia As String = File.ReadAllText(carpeta & "Base/Cuentas/Employs/EMP_V1234567l.emi")
         Assert.Contains(vbTab & "1500" & vbTab, historia)
+        ' Relación de Nómina finds the fortnight's payroll by the period the payment moved its dates to.
+        f.dbnomina.Columns.Clear()
+        GetType(Empleados).GetMethod("BTNBUSCAR_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.BTNBUSCAR, EventArgs.Empty})
+        Assert.Equal(1, f.dbnomina.RowCount)
     End Sub
 
     <Fact>
