@@ -1,9 +1,10 @@
 -- Selvitix: the rows a new company's database needs to start, loaded after selvitix.sql.
--- fijos: the company's parameters at database version 241, holddbname empty (no migration pending).
+-- fijos: the company's parameters at database version 241, holddbname empty (no migration pending);
+-- hmonsim, the name the screens give the warranty field (Configuración's Garantía).
 INSERT INTO fijos (hdecov, hdbmysqlversion, holddbname, hempresaf, hregistro, hdireccion, htelefono, hcountry, hback2,
-  hfmone1, hndect, hiva1, hiva2, hiva3, hiva4)
+  hfmone1, hndect, hiva1, hiva2, hiva3, hiva4, hmonsim)
 VALUES (10, 241, '', 'EMPRESA DEMO C.A.', 'J000000000', 'CARACAS', '0212-0000000', 'Venezuela', 862,
-  'Bs', 2, 16, 8, 31, 9);
+  'Bs', 2, 16, 8, 31, 9, 'Garantía');
 -- otrmoney: the other currencies and their exchange rates.
 INSERT INTO otrmoney (vdecov, vnomb1, vcambioa1, vcambiob1) VALUES (10, 'USD', 1, 1);
 -- dailydat: the business day, open.
