@@ -6,275 +6,29 @@ Partial Class compraspro
         Me.Label24 = New System.Windows.Forms.Label()
         Me.Label25 = New System.Windows.Forms.Label()
         '
-        'TabPage1
-        '
-        Me.TabPage1.Controls.Add(Me.Button2)
-        Me.TabPage1.Controls.Add(Me.txtsearch)
-        Me.TabPage1.Controls.Add(Me.date1)
-        Me.TabPage1.Controls.Add(Me.TabC2)
-        Me.TabPage1.AutoScroll = True
-        Me.TabPage1.Size = New System.Drawing.Size(732, 648)
-        Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Text = "Compra"
-        '
-        'btnagregaprod
-        '
-        Me.btnagregaprod.Name = "btnagregaprod"
-        Me.btnagregaprod.Text = "Agregar Producto"
-        '
-        'Button2
-        '
-        Me.Button2.Location = New System.Drawing.Point(8, 6)
-        Me.Button2.Size = New System.Drawing.Size(150, 26)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Text = "Buscar..."
-        '
-        'txtsearch
-        '
-        Me.txtsearch.Location = New System.Drawing.Point(168, 6)
-        Me.txtsearch.Size = New System.Drawing.Size(150, 20)
-        Me.txtsearch.Name = "txtsearch"
-        '
-        'date1
-        '
-        Me.date1.Location = New System.Drawing.Point(328, 6)
-        Me.date1.Size = New System.Drawing.Size(150, 20)
-        Me.date1.Name = "date1"
-        '
-        'TabC2
-        '
-        Me.TabC2.Controls.Add(Me.TabPage4)
-        Me.TabC2.Controls.Add(Me.TabPage5)
-        Me.TabC2.Controls.Add(Me.TabPage6)
-        Me.TabC2.Location = New System.Drawing.Point(8, 34)
-        Me.TabC2.Size = New System.Drawing.Size(680, 600)
-        Me.TabC2.Name = "TabC2"
-        Me.TabC2.Size = New System.Drawing.Size(827, 431)
-        '
-        'TabPage4
-        '
-        Me.TabPage4.Controls.Add(Me.chkdirectos)
-        Me.TabPage4.Controls.Add(Me.chkindirectos)
-        Me.TabPage4.Controls.Add(Me.chkdesll)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel1)
-        Me.TabPage4.Controls.Add(Me.ToolStrip2)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel6)
-        Me.TabPage4.Controls.Add(Me.Panel10)
-        Me.TabPage4.Controls.Add(Me.Panel9)
-        Me.TabPage4.Controls.Add(Me.Panel8)
-        Me.TabPage4.Controls.Add(Me.Panel6)
-        Me.TabPage4.Controls.Add(Me.Panel1)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel13)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel12)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel14)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel15)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel17)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel23)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel19)
-        Me.TabPage4.Controls.Add(Me.TableLayoutPanel34)
-        Me.TabPage4.Controls.Add(Me.Panel4)
-        Me.TabPage4.AutoScroll = True
-        Me.TabPage4.Size = New System.Drawing.Size(672, 1733)
-        Me.TabPage4.Name = "TabPage4"
-        Me.TabPage4.Text = "Paso 1 (Documento)"
-        '
-        'chkdirectos
-        '
-        Me.chkdirectos.Location = New System.Drawing.Point(8, 31)
-        Me.chkdirectos.Size = New System.Drawing.Size(150, 20)
-        Me.chkdirectos.Name = "chkdirectos"
-        Me.chkdirectos.Text = "Directos %"
-        '
-        'chkindirectos
-        '
-        Me.chkindirectos.Location = New System.Drawing.Point(168, 31)
-        Me.chkindirectos.Size = New System.Drawing.Size(150, 20)
-        Me.chkindirectos.Name = "chkindirectos"
-        Me.chkindirectos.Text = "Indirectos %"
-        '
-        'chkdesll
-        '
-        Me.chkdesll.Location = New System.Drawing.Point(328, 31)
-        Me.chkdesll.Size = New System.Drawing.Size(150, 20)
-        Me.chkdesll.Name = "chkdesll"
-        Me.chkdesll.Text = "Descuentos"
-        '
         'Panel3
         '
-        Me.Panel3.Controls.Add(Me.lbl26)
+        Me.Panel3.Controls.Add(Me.ToolStrip2)
+        Me.Panel3.Controls.Add(Me.Label20)
+        Me.Panel3.Controls.Add(Me.cmbmoving)
+        Me.Panel3.Controls.Add(Me.Label59)
+        Me.Panel3.Controls.Add(Me.date1)
+        Me.Panel3.Controls.Add(Me.Label72)
+        Me.Panel3.Controls.Add(Me.date2)
+        Me.Panel3.Controls.Add(Me.Label208)
+        Me.Panel3.Controls.Add(Me.cmbcriterio)
+        Me.Panel3.Controls.Add(Me.Label217)
+        Me.Panel3.Controls.Add(Me.TxtFiltro)
         Me.Panel3.Controls.Add(Me.Button7)
-        Me.Panel3.AutoScroll = True
-        Me.Panel3.Size = New System.Drawing.Size(656, 60)
+        Me.Panel3.Controls.Add(Me.lbl26)
+        Me.Panel3.Controls.Add(Me.Label214)
+        Me.Panel3.Controls.Add(Me.Label216)
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel3.Name = "Panel3"
-        '
-        'lbl26
-        '
-        Me.lbl26.Location = New System.Drawing.Point(8, 6)
-        Me.lbl26.Size = New System.Drawing.Size(150, 20)
-        Me.lbl26.Name = "lbl26"
-        Me.lbl26.Text = "0"
-        '
-        'Button7
-        '
-        Me.Button7.Location = New System.Drawing.Point(168, 6)
-        Me.Button7.Size = New System.Drawing.Size(150, 26)
-        Me.Button7.Name = "Button7"
-        Me.Button7.Text = "Buscar"
-        '
-        'TableLayoutPanel1
-        '
-        Me.TableLayoutPanel1.ColumnCount = 4
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel1.RowCount = 13
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel1.Controls.Add(Me.Label20, 0, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label59, 1, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label72, 2, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.date2, 3, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.chktipoprod, 0, 1)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label3, 1, 1)
-        Me.TableLayoutPanel1.Controls.Add(Me.chktyc, 2, 1)
-        Me.TableLayoutPanel1.Controls.Add(Me.chklote, 3, 1)
-        Me.TableLayoutPanel1.Controls.Add(Me.cmbmoving, 0, 2)
-        Me.TableLayoutPanel1.Controls.Add(Me.Chkcolores, 1, 2)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblmonedasem, 2, 2)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label33, 3, 2)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label60, 0, 3)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label10, 1, 3)
-        Me.TableLayoutPanel1.Controls.Add(Me.lbloldcode, 2, 3)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label30, 3, 3)
-        Me.TableLayoutPanel1.Controls.Add(Me.txtdescribe, 0, 4)
-        Me.TableLayoutPanel1.Controls.Add(Me.txtmide, 1, 4)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label4, 2, 4)
-        Me.TableLayoutPanel1.Controls.Add(Me.txtotroscostos, 3, 4)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblqtyempaque, 0, 5)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblivapventa, 1, 5)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label44, 2, 5)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label43, 3, 5)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label6, 0, 6)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblconquemon, 1, 6)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label73, 2, 6)
-        Me.TableLayoutPanel1.Controls.Add(Me.chktasses, 3, 6)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblconquecosto, 0, 7)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label157, 1, 7)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label51, 2, 7)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label24, 3, 7)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblclonmoeda, 0, 8)
-        Me.TableLayoutPanel1.Controls.Add(Me.lbltscambio, 1, 8)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label25, 2, 8)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label23, 3, 8)
-        Me.TableLayoutPanel1.Controls.Add(Me.LinkLabel6, 0, 9)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblvoypor, 1, 9)
-        Me.TableLayoutPanel1.Controls.Add(Me.lbltermina, 2, 9)
-        Me.TableLayoutPanel1.Controls.Add(Me.lbldicepor, 3, 9)
-        Me.TableLayoutPanel1.Controls.Add(Me.LinkLabel8, 0, 10)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblpaneloc, 1, 10)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblsubdeparta, 2, 10)
-        Me.TableLayoutPanel1.Controls.Add(Me.lbldeparta, 3, 10)
-        Me.TableLayoutPanel1.Controls.Add(Me.lbldesd, 0, 11)
-        Me.TableLayoutPanel1.Controls.Add(Me.lbldesc, 1, 11)
-        Me.TableLayoutPanel1.Controls.Add(Me.lbldesb, 2, 11)
-        Me.TableLayoutPanel1.Controls.Add(Me.lbldesa, 3, 11)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblmtpledcto, 0, 12)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label208, 1, 12)
-        Me.TableLayoutPanel1.Controls.Add(Me.cmbcriterio, 2, 12)
-        Me.TableLayoutPanel1.AutoScroll = True
-        Me.TableLayoutPanel1.Location = New System.Drawing.Point(8, 59)
-        Me.TableLayoutPanel1.Size = New System.Drawing.Size(656, 378)
-        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
-        '
-        'Label20
-        '
-        Me.Label20.Size = New System.Drawing.Size(150, 20)
-        Me.Label20.Name = "Label20"
-        '
-        'Label59
-        '
-        Me.Label59.Size = New System.Drawing.Size(150, 20)
-        Me.Label59.Name = "Label59"
-        '
-        'Label72
-        '
-        Me.Label72.Size = New System.Drawing.Size(150, 20)
-        Me.Label72.Name = "Label72"
-        '
-        'date2
-        '
-        Me.date2.Size = New System.Drawing.Size(150, 20)
-        Me.date2.Name = "date2"
-        '
-        'chktipoprod
-        '
-        Me.chktipoprod.Size = New System.Drawing.Size(150, 20)
-        Me.chktipoprod.Name = "chktipoprod"
-        Me.chktipoprod.Text = "Tipo de Producto"
-        '
-        'Label3
-        '
-        Me.Label3.Size = New System.Drawing.Size(150, 20)
-        Me.Label3.Name = "Label3"
-        '
-        'Column48
-        '
-        Me.Column48.Name = "Column48"
-        Me.Column48.HeaderText = "Column"
-        '
-        'Column62
-        '
-        Me.Column62.Name = "Column62"
-        Me.Column62.HeaderText = "Column"
-        '
-        'Column63
-        '
-        Me.Column63.Name = "Column63"
-        Me.Column63.HeaderText = "Column"
-        '
-        'Column64
-        '
-        Me.Column64.Name = "Column64"
-        Me.Column64.HeaderText = "Column"
-        '
-        'chktyc
-        '
-        Me.chktyc.Size = New System.Drawing.Size(150, 20)
-        Me.chktyc.Name = "chktyc"
-        Me.chktyc.Text = "Tallas"
-        '
-        'chklote
-        '
-        Me.chklote.Size = New System.Drawing.Size(150, 20)
-        Me.chklote.Name = "chklote"
-        Me.chklote.Text = "Lote"
-        '
-        'cmbmoving
-        '
-        Me.cmbmoving.Size = New System.Drawing.Size(150, 21)
-        Me.cmbmoving.Name = "cmbmoving"
-        '
-        'Chkcolores
-        '
-        Me.Chkcolores.Size = New System.Drawing.Size(150, 20)
-        Me.Chkcolores.Name = "Chkcolores"
-        Me.Chkcolores.Text = "Colores"
         '
         'ToolStrip2
         '
-        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TlNuevaCompra, Me.ToolStripSeparator6, Me.ToolStripSeparator8, Me.lblopcione, Me.ToolStripButton4, Me.btnrevisar, Me.ToolStripDropDownButton1, Me.LbFiltro, Me.ToolStripSeparator17, Me.ToolStripSeparator18, Me.ToolStripButton12, Me.ToolStripDropDownButton2, Me.lblContadoCredito})
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TlNuevaCompra, Me.ToolStripSeparator6, Me.lblopcione, Me.ToolStripSeparator8, Me.ToolStripDropDownButton1, Me.LbFiltro, Me.ToolStripDropDownButton2, Me.lblContadoCredito, Me.ToolStripSeparator17, Me.btnrevisar, Me.ToolStripButton4, Me.ToolStripSeparator18, Me.ToolStripButton12})
         Me.ToolStrip2.Dock = System.Windows.Forms.DockStyle.Top
         Me.ToolStrip2.Name = "ToolStrip2"
         '
@@ -287,96 +41,13 @@ Partial Class compraspro
         '
         Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
         '
-        'ToolStripSeparator8
-        '
-        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
-        '
         'lblopcione
         '
         Me.lblopcione.Name = "lblopcione"
         '
-        'lblmonedasem
+        'ToolStripSeparator8
         '
-        Me.lblmonedasem.Size = New System.Drawing.Size(150, 20)
-        Me.lblmonedasem.Name = "lblmonedasem"
-        Me.lblmonedasem.Text = "0"
-        '
-        'Label33
-        '
-        Me.Label33.Size = New System.Drawing.Size(150, 20)
-        Me.Label33.Name = "Label33"
-        '
-        'Label60
-        '
-        Me.Label60.Size = New System.Drawing.Size(150, 20)
-        Me.Label60.Name = "Label60"
-        '
-        'Label10
-        '
-        Me.Label10.Size = New System.Drawing.Size(150, 20)
-        Me.Label10.Name = "Label10"
-        '
-        'lbloldcode
-        '
-        Me.lbloldcode.Size = New System.Drawing.Size(150, 20)
-        Me.lbloldcode.Name = "lbloldcode"
-        '
-        'Label30
-        '
-        Me.Label30.Size = New System.Drawing.Size(150, 20)
-        Me.Label30.Name = "Label30"
-        '
-        'txtdescribe
-        '
-        Me.txtdescribe.Size = New System.Drawing.Size(150, 20)
-        Me.txtdescribe.Name = "txtdescribe"
-        '
-        'txtmide
-        '
-        Me.txtmide.Size = New System.Drawing.Size(150, 20)
-        Me.txtmide.Name = "txtmide"
-        '
-        'Label4
-        '
-        Me.Label4.Size = New System.Drawing.Size(150, 20)
-        Me.Label4.Name = "Label4"
-        '
-        'txtotroscostos
-        '
-        Me.txtotroscostos.Size = New System.Drawing.Size(150, 20)
-        Me.txtotroscostos.Name = "txtotroscostos"
-        Me.txtotroscostos.Text = "0"
-        '
-        'lblqtyempaque
-        '
-        Me.lblqtyempaque.Size = New System.Drawing.Size(150, 20)
-        Me.lblqtyempaque.Name = "lblqtyempaque"
-        Me.lblqtyempaque.Text = "0"
-        '
-        'lblivapventa
-        '
-        Me.lblivapventa.Size = New System.Drawing.Size(150, 20)
-        Me.lblivapventa.Name = "lblivapventa"
-        '
-        'Label44
-        '
-        Me.Label44.Size = New System.Drawing.Size(150, 20)
-        Me.Label44.Name = "Label44"
-        '
-        'Label43
-        '
-        Me.Label43.Size = New System.Drawing.Size(150, 20)
-        Me.Label43.Name = "Label43"
-        '
-        'Label6
-        '
-        Me.Label6.Size = New System.Drawing.Size(150, 20)
-        Me.Label6.Name = "Label6"
-        '
-        'lblconquemon
-        '
-        Me.lblconquemon.Size = New System.Drawing.Size(150, 20)
-        Me.lblconquemon.Name = "lblconquemon"
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
         '
         'ToolStripButton4
         '
@@ -399,220 +70,134 @@ Partial Class compraspro
         Me.ExportarTodosLosProductosEnCadaCompraListadaToolStripMenuItem.Name = "ExportarTodosLosProductosEnCadaCompraListadaToolStripMenuItem"
         Me.ExportarTodosLosProductosEnCadaCompraListadaToolStripMenuItem.Text = "Exportar Todos Los Productos En Cada Compra Listada"
         '
-        'Label73
+        'Label20
         '
-        Me.Label73.Size = New System.Drawing.Size(150, 20)
-        Me.Label73.Name = "Label73"
+        Me.Label20.Location = New System.Drawing.Point(6, 34)
+        Me.Label20.Size = New System.Drawing.Size(62, 20)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Text = "Período"
         '
-        'chktasses
+        'cmbmoving
         '
-        Me.chktasses.Size = New System.Drawing.Size(150, 20)
-        Me.chktasses.Name = "chktasses"
-        Me.chktasses.Text = "Impuesto al Costo"
+        Me.cmbmoving.Location = New System.Drawing.Point(70, 31)
+        Me.cmbmoving.Size = New System.Drawing.Size(150, 21)
+        Me.cmbmoving.Name = "cmbmoving"
         '
-        'lblconquecosto
+        'Label59
         '
-        Me.lblconquecosto.Size = New System.Drawing.Size(150, 20)
-        Me.lblconquecosto.Name = "lblconquecosto"
+        Me.Label59.Location = New System.Drawing.Point(232, 34)
+        Me.Label59.Size = New System.Drawing.Size(48, 20)
+        Me.Label59.Name = "Label59"
+        Me.Label59.Text = "Desde"
         '
-        'Label157
+        'date1
         '
-        Me.Label157.Size = New System.Drawing.Size(150, 20)
-        Me.Label157.Name = "Label157"
+        Me.date1.Location = New System.Drawing.Point(282, 31)
+        Me.date1.Size = New System.Drawing.Size(232, 21)
+        Me.date1.Name = "date1"
         '
-        'Label51
+        'Label72
         '
-        Me.Label51.Size = New System.Drawing.Size(150, 20)
-        Me.Label51.Name = "Label51"
+        Me.Label72.Location = New System.Drawing.Point(524, 34)
+        Me.Label72.Size = New System.Drawing.Size(46, 20)
+        Me.Label72.Name = "Label72"
+        Me.Label72.Text = "Hasta"
         '
-        'Label24
+        'date2
         '
-        Me.Label24.Size = New System.Drawing.Size(150, 20)
-        Me.Label24.Name = "Label24"
-        '
-        'lblclonmoeda
-        '
-        Me.lblclonmoeda.Size = New System.Drawing.Size(150, 20)
-        Me.lblclonmoeda.Name = "lblclonmoeda"
-        '
-        'lbltscambio
-        '
-        Me.lbltscambio.Size = New System.Drawing.Size(150, 20)
-        Me.lbltscambio.Name = "lbltscambio"
-        Me.lbltscambio.Text = "0"
-        '
-        'Label25
-        '
-        Me.Label25.Size = New System.Drawing.Size(150, 20)
-        Me.Label25.Name = "Label25"
-        '
-        'Label23
-        '
-        Me.Label23.Size = New System.Drawing.Size(150, 20)
-        Me.Label23.Name = "Label23"
-        '
-        'LinkLabel6
-        '
-        Me.LinkLabel6.Size = New System.Drawing.Size(150, 20)
-        Me.LinkLabel6.Name = "LinkLabel6"
-        Me.LinkLabel6.Text = "Omitir este Item"
-        '
-        'lblvoypor
-        '
-        Me.lblvoypor.Size = New System.Drawing.Size(150, 20)
-        Me.lblvoypor.Name = "lblvoypor"
-        '
-        'lbltermina
-        '
-        Me.lbltermina.Size = New System.Drawing.Size(150, 20)
-        Me.lbltermina.Name = "lbltermina"
-        '
-        'lbldicepor
-        '
-        Me.lbldicepor.Size = New System.Drawing.Size(150, 20)
-        Me.lbldicepor.Name = "lbldicepor"
-        '
-        'LinkLabel8
-        '
-        Me.LinkLabel8.Size = New System.Drawing.Size(150, 20)
-        Me.LinkLabel8.Name = "LinkLabel8"
-        Me.LinkLabel8.Text = "Orden de Compra"
-        '
-        'lblpaneloc
-        '
-        Me.lblpaneloc.Size = New System.Drawing.Size(150, 20)
-        Me.lblpaneloc.Name = "lblpaneloc"
-        '
-        'lblsubdeparta
-        '
-        Me.lblsubdeparta.Size = New System.Drawing.Size(150, 20)
-        Me.lblsubdeparta.Name = "lblsubdeparta"
-        '
-        'lbldeparta
-        '
-        Me.lbldeparta.Size = New System.Drawing.Size(150, 20)
-        Me.lbldeparta.Name = "lbldeparta"
-        '
-        'lbldesd
-        '
-        Me.lbldesd.Size = New System.Drawing.Size(150, 20)
-        Me.lbldesd.Name = "lbldesd"
-        Me.lbldesd.Text = "0"
-        '
-        'lbldesc
-        '
-        Me.lbldesc.Size = New System.Drawing.Size(150, 20)
-        Me.lbldesc.Name = "lbldesc"
-        Me.lbldesc.Text = "0"
-        '
-        'lbldesb
-        '
-        Me.lbldesb.Size = New System.Drawing.Size(150, 20)
-        Me.lbldesb.Name = "lbldesb"
-        Me.lbldesb.Text = "0"
-        '
-        'lbldesa
-        '
-        Me.lbldesa.Size = New System.Drawing.Size(150, 20)
-        Me.lbldesa.Name = "lbldesa"
-        Me.lbldesa.Text = "0"
-        '
-        'lblmtpledcto
-        '
-        Me.lblmtpledcto.Size = New System.Drawing.Size(150, 20)
-        Me.lblmtpledcto.Name = "lblmtpledcto"
-        '
-        'txtdeposito10
-        '
-        Me.txtdeposito10.Name = "txtdeposito10"
-        Me.txtdeposito10.Text = "0"
-        '
-        'Label38
-        '
-        Me.Label38.Name = "Label38"
-        Me.Label38.Text = "Deposito:"
-        '
-        'txtdeposito9
-        '
-        Me.txtdeposito9.Name = "txtdeposito9"
-        Me.txtdeposito9.Text = "0"
-        '
-        'Label39
-        '
-        Me.Label39.Name = "Label39"
-        Me.Label39.Text = "Deposito:"
-        '
-        'Label57
-        '
-        Me.Label57.Name = "Label57"
-        '
-        'txtdeposito6
-        '
-        Me.txtdeposito6.Name = "txtdeposito6"
-        Me.txtdeposito6.Text = "0"
-        '
-        'Label198
-        '
-        Me.Label198.Name = "Label198"
-        Me.Label198.Text = "Deposito:"
-        '
-        'txtdeposito7
-        '
-        Me.txtdeposito7.Name = "txtdeposito7"
-        Me.txtdeposito7.Text = "0"
-        '
-        'txtdeposito8
-        '
-        Me.txtdeposito8.Name = "txtdeposito8"
-        Me.txtdeposito8.Text = "0"
-        '
-        'Label200
-        '
-        Me.Label200.Name = "Label200"
-        Me.Label200.Text = "Deposito:"
-        '
-        'txtdeposito5
-        '
-        Me.txtdeposito5.Name = "txtdeposito5"
-        Me.txtdeposito5.Text = "0"
-        '
-        'Label201
-        '
-        Me.Label201.Name = "Label201"
-        Me.Label201.Text = "Deposito:"
-        '
-        'txtdeposito4
-        '
-        Me.txtdeposito4.Name = "txtdeposito4"
-        Me.txtdeposito4.Text = "0"
-        '
-        'txtdeposito2
-        '
-        Me.txtdeposito2.Name = "txtdeposito2"
-        Me.txtdeposito2.Text = "0"
-        '
-        'txtdeposito3
-        '
-        Me.txtdeposito3.Name = "txtdeposito3"
-        Me.txtdeposito3.Text = "0"
+        Me.date2.Location = New System.Drawing.Point(572, 31)
+        Me.date2.Size = New System.Drawing.Size(232, 21)
+        Me.date2.Name = "date2"
         '
         'Label208
         '
-        Me.Label208.Size = New System.Drawing.Size(150, 20)
+        Me.Label208.Location = New System.Drawing.Point(6, 64)
+        Me.Label208.Size = New System.Drawing.Size(62, 20)
         Me.Label208.Name = "Label208"
+        Me.Label208.Text = "Estado"
         '
         'cmbcriterio
         '
-        Me.cmbcriterio.Size = New System.Drawing.Size(150, 21)
+        Me.cmbcriterio.Location = New System.Drawing.Point(70, 61)
+        Me.cmbcriterio.Size = New System.Drawing.Size(180, 21)
         Me.cmbcriterio.Name = "cmbcriterio"
+        '
+        'Label217
+        '
+        Me.Label217.Location = New System.Drawing.Point(262, 64)
+        Me.Label217.Size = New System.Drawing.Size(48, 20)
+        Me.Label217.Name = "Label217"
+        Me.Label217.Text = "Filtro"
+        '
+        'TxtFiltro
+        '
+        Me.TxtFiltro.Location = New System.Drawing.Point(312, 61)
+        Me.TxtFiltro.Size = New System.Drawing.Size(250, 21)
+        Me.TxtFiltro.Name = "TxtFiltro"
+        '
+        'Button7
+        '
+        Me.Button7.Location = New System.Drawing.Point(572, 59)
+        Me.Button7.Size = New System.Drawing.Size(100, 26)
+        Me.Button7.Name = "Button7"
+        Me.Button7.Text = "Buscar"
+        '
+        'lbl26
+        '
+        Me.lbl26.Location = New System.Drawing.Point(682, 64)
+        Me.lbl26.Size = New System.Drawing.Size(30, 20)
+        Me.lbl26.Name = "lbl26"
+        Me.lbl26.Text = "0"
+        '
+        'Label214
+        '
+        Me.Label214.Location = New System.Drawing.Point(716, 64)
+        Me.Label214.Size = New System.Drawing.Size(20, 20)
+        Me.Label214.Name = "Label214"
+        '
+        'Label216
+        '
+        Me.Label216.Location = New System.Drawing.Point(740, 64)
+        Me.Label216.Size = New System.Drawing.Size(20, 20)
+        Me.Label216.Name = "Label216"
+        '
+        'TabPage1
+        '
+        Me.TabPage1.Controls.Add(Me.TableLayoutPanel1)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Text = "Compra"
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 1
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.RowCount = 2
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 48.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.ToolStrip1, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.TabC2, 0, 1)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        '
+        'TabC2
+        '
+        Me.TabC2.Controls.Add(Me.TabPage4)
+        Me.TabC2.Controls.Add(Me.TabPage5)
+        Me.TabC2.Controls.Add(Me.TabPage6)
+        Me.TabC2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabC2.Name = "TabC2"
+        '
+        'TabPage4
+        '
+        Me.TabPage4.Controls.Add(Me.TableLayoutPanel6)
+        Me.TabPage4.AutoScroll = True
+        Me.TabPage4.Name = "TabPage4"
+        Me.TabPage4.Text = "Paso 1 (Documento)"
         '
         'TableLayoutPanel6
         '
-        Me.TableLayoutPanel6.ColumnCount = 4
-        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel6.ColumnCount = 1
+        Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel6.RowCount = 8
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
@@ -622,13 +207,431 @@ Partial Class compraspro
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
-        Me.TableLayoutPanel6.AutoScroll = True
-        Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 443)
-        Me.TableLayoutPanel6.Size = New System.Drawing.Size(656, 60)
+        Me.TableLayoutPanel6.Controls.Add(Me.Panel6, 0, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.Panel8, 0, 1)
+        Me.TableLayoutPanel6.Controls.Add(Me.Panel9, 0, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.Panel10, 0, 3)
+        Me.TableLayoutPanel6.Controls.Add(Me.Panel4, 0, 4)
+        Me.TableLayoutPanel6.Controls.Add(Me.Panel2, 0, 5)
+        Me.TableLayoutPanel6.Controls.Add(Me.grpshow1, 0, 6)
+        Me.TableLayoutPanel6.Controls.Add(Me.Panel5, 0, 7)
+        Me.TableLayoutPanel6.Location = New System.Drawing.Point(3, 3)
+        Me.TableLayoutPanel6.Size = New System.Drawing.Size(796, 1164)
         Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        '
+        'Panel6
+        '
+        Me.Panel6.Controls.Add(Me.LblFalta)
+        Me.Panel6.Controls.Add(Me.LblPagadoDev)
+        Me.Panel6.Controls.Add(Me.lblocreg)
+        Me.Panel6.Controls.Add(Me.lblhora)
+        Me.Panel6.Controls.Add(Me.lblobservaciones)
+        Me.Panel6.Controls.Add(Me.lbltransporte)
+        Me.Panel6.Controls.Add(Me.lblobservadoc)
+        Me.Panel6.Controls.Add(Me.cmbprotocolo)
+        Me.Panel6.Controls.Add(Me.lblislrret)
+        Me.Panel6.Controls.Add(Me.lblivaret)
+        Me.Panel6.Controls.Add(Me.lblstatusoc)
+        Me.Panel6.Controls.Add(Me.dbocitems)
+        Me.Panel6.Controls.Add(Me.lblmonedaordenc)
+        Me.Panel6.Controls.Add(Me.Label129)
+        Me.Panel6.Controls.Add(Me.lblitemsordenc)
+        Me.Panel6.Controls.Add(Me.Label165)
+        Me.Panel6.Controls.Add(Me.lblfechaordenc)
+        Me.Panel6.Controls.Add(Me.Label128)
+        Me.Panel6.Controls.Add(Me.btnorden)
+        Me.Panel6.Controls.Add(Me.lbldetordenc)
+        Me.Panel6.Controls.Add(Me.Label47)
+        Me.Panel6.Controls.Add(Me.txtnrordene)
+        Me.Panel6.Controls.Add(Me.LinkLabel1)
+        Me.Panel6.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel6.Name = "Panel6"
+        '
+        'LblFalta
+        '
+        Me.LblFalta.Location = New System.Drawing.Point(530, -2)
+        Me.LblFalta.Size = New System.Drawing.Size(21, 25)
+        Me.LblFalta.Name = "LblFalta"
+        '
+        'LblPagadoDev
+        '
+        Me.LblPagadoDev.Location = New System.Drawing.Point(270, -2)
+        Me.LblPagadoDev.Size = New System.Drawing.Size(21, 25)
+        Me.LblPagadoDev.Name = "LblPagadoDev"
+        '
+        'lblocreg
+        '
+        Me.lblocreg.Location = New System.Drawing.Point(484, -2)
+        Me.lblocreg.Size = New System.Drawing.Size(21, 25)
+        Me.lblocreg.Name = "lblocreg"
+        Me.lblocreg.Text = "0"
+        '
+        'lblhora
+        '
+        Me.lblhora.Location = New System.Drawing.Point(507, -2)
+        Me.lblhora.Size = New System.Drawing.Size(21, 25)
+        Me.lblhora.Name = "lblhora"
+        '
+        'Panel8
+        '
+        Me.Panel8.Controls.Add(Me.LblSaldoFavProveedor)
+        Me.Panel8.Controls.Add(Me.Button10)
+        Me.Panel8.Controls.Add(Me.txtidprov)
+        Me.Panel8.Controls.Add(Me.txtprov)
+        Me.Panel8.Controls.Add(Me.Label19)
+        Me.Panel8.Controls.Add(Me.txtrifprov)
+        Me.Panel8.Controls.Add(Me.Label18)
+        Me.Panel8.Controls.Add(Me.txttelef)
+        Me.Panel8.Controls.Add(Me.Label24)
+        Me.Panel8.Controls.Add(Me.txtdir)
+        Me.Panel8.Controls.Add(Me.Label25)
+        Me.Panel8.Controls.Add(Me.txtmail)
+        Me.Panel8.Controls.Add(Me.LinkLabel2)
+        Me.Panel8.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel8.Name = "Panel8"
+        '
+        'LinkLabel2
+        '
+        Me.LinkLabel2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.LinkLabel2.Size = New System.Drawing.Size(150, 17)
+        Me.LinkLabel2.Name = "LinkLabel2"
+        Me.LinkLabel2.Text = "2. Proveedor"
+        '
+        'LblSaldoFavProveedor
+        '
+        Me.LblSaldoFavProveedor.Location = New System.Drawing.Point(600, 0)
+        Me.LblSaldoFavProveedor.Size = New System.Drawing.Size(186, 17)
+        Me.LblSaldoFavProveedor.Name = "LblSaldoFavProveedor"
+        Me.LblSaldoFavProveedor.Text = "0"
+        '
+        'Button10
+        '
+        Me.Button10.Location = New System.Drawing.Point(3, 17)
+        Me.Button10.Size = New System.Drawing.Size(106, 25)
+        Me.Button10.Name = "Button10"
+        Me.Button10.Text = "Proveedores..."
+        '
+        'txtidprov
+        '
+        Me.txtidprov.Location = New System.Drawing.Point(111, 18)
+        Me.txtidprov.Size = New System.Drawing.Size(30, 23)
+        Me.txtidprov.Name = "txtidprov"
+        '
+        'txtprov
+        '
+        Me.txtprov.Location = New System.Drawing.Point(143, 18)
+        Me.txtprov.Size = New System.Drawing.Size(162, 23)
+        Me.txtprov.Name = "txtprov"
+        '
+        'Label19
+        '
+        Me.Label19.Location = New System.Drawing.Point(309, 21)
+        Me.Label19.Size = New System.Drawing.Size(30, 17)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Text = "RIF"
+        '
+        'txtrifprov
+        '
+        Me.txtrifprov.Location = New System.Drawing.Point(341, 18)
+        Me.txtrifprov.Size = New System.Drawing.Size(86, 23)
+        Me.txtrifprov.Name = "txtrifprov"
+        '
+        'Label18
+        '
+        Me.Label18.Location = New System.Drawing.Point(431, 21)
+        Me.Label18.Size = New System.Drawing.Size(28, 17)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Tel."
+        '
+        'txttelef
+        '
+        Me.txttelef.Location = New System.Drawing.Point(461, 18)
+        Me.txttelef.Size = New System.Drawing.Size(80, 23)
+        Me.txttelef.Name = "txttelef"
+        '
+        'Label24
+        '
+        Me.Label24.Location = New System.Drawing.Point(545, 21)
+        Me.Label24.Size = New System.Drawing.Size(28, 17)
+        Me.Label24.Name = "Label24"
+        Me.Label24.Text = "Dir."
+        '
+        'txtdir
+        '
+        Me.txtdir.Location = New System.Drawing.Point(575, 18)
+        Me.txtdir.Size = New System.Drawing.Size(90, 23)
+        Me.txtdir.Name = "txtdir"
+        '
+        'Label25
+        '
+        Me.Label25.Location = New System.Drawing.Point(669, 21)
+        Me.Label25.Size = New System.Drawing.Size(44, 17)
+        Me.Label25.Name = "Label25"
+        Me.Label25.Text = "Correo"
+        '
+        'txtmail
+        '
+        Me.txtmail.Location = New System.Drawing.Point(715, 18)
+        Me.txtmail.Size = New System.Drawing.Size(72, 23)
+        Me.txtmail.Name = "txtmail"
+        '
+        'Panel9
+        '
+        Me.Panel9.Controls.Add(Me.Label14)
+        Me.Panel9.Controls.Add(Me.cmbtipodoc)
+        Me.Panel9.Controls.Add(Me.Label126)
+        Me.Panel9.Controls.Add(Me.cmbambito)
+        Me.Panel9.Controls.Add(Me.Label164)
+        Me.Panel9.Controls.Add(Me.cmbcondicion)
+        Me.Panel9.Controls.Add(Me.Label13)
+        Me.Panel9.Controls.Add(Me.txtnumfac)
+        Me.Panel9.Controls.Add(Me.Label12)
+        Me.Panel9.Controls.Add(Me.txtcontrol)
+        Me.Panel9.Controls.Add(Me.Label171)
+        Me.Panel9.Controls.Add(Me.txtna)
+        Me.Panel9.Controls.Add(Me.Label127)
+        Me.Panel9.Controls.Add(Me.txtdateemite)
+        Me.Panel9.Controls.Add(Me.Label95)
+        Me.Panel9.Controls.Add(Me.txtdatevence)
+        Me.Panel9.Controls.Add(Me.Label170)
+        Me.Panel9.Controls.Add(Me.txtdateaplica)
+        Me.Panel9.Controls.Add(Me.PictureBox3)
+        Me.Panel9.Controls.Add(Me.Label172)
+        Me.Panel9.Controls.Add(Me.cmbtipomenda)
+        Me.Panel9.Controls.Add(Me.Label74)
+        Me.Panel9.Controls.Add(Me.txttasacambio)
+        Me.Panel9.Controls.Add(Me.Label162)
+        Me.Panel9.Controls.Add(Me.Label124)
+        Me.Panel9.Controls.Add(Me.cmbDefinitionDeuda)
+        Me.Panel9.Controls.Add(Me.Label207)
+        Me.Panel9.Controls.Add(Me.txtnvinculotne)
+        Me.Panel9.Controls.Add(Me.Label173)
+        Me.Panel9.Controls.Add(Me.Label26)
+        Me.Panel9.Controls.Add(Me.Label11)
+        Me.Panel9.Controls.Add(Me.LinkLabel3)
+        Me.Panel9.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel9.Name = "Panel9"
+        '
+        'LinkLabel3
+        '
+        Me.LinkLabel3.Dock = System.Windows.Forms.DockStyle.Top
+        Me.LinkLabel3.Size = New System.Drawing.Size(150, 17)
+        Me.LinkLabel3.Name = "LinkLabel3"
+        Me.LinkLabel3.Text = "3. Documento"
+        '
+        'Label14
+        '
+        Me.Label14.Location = New System.Drawing.Point(3, 21)
+        Me.Label14.Size = New System.Drawing.Size(116, 17)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Text = "Tipo Documento"
+        '
+        'cmbtipodoc
+        '
+        Me.cmbtipodoc.Location = New System.Drawing.Point(121, 18)
+        Me.cmbtipodoc.Size = New System.Drawing.Size(136, 21)
+        Me.cmbtipodoc.Name = "cmbtipodoc"
+        '
+        'Label126
+        '
+        Me.Label126.Location = New System.Drawing.Point(263, 21)
+        Me.Label126.Size = New System.Drawing.Size(112, 17)
+        Me.Label126.Name = "Label126"
+        Me.Label126.Text = "Ámbito"
+        '
+        'cmbambito
+        '
+        Me.cmbambito.Location = New System.Drawing.Point(377, 18)
+        Me.cmbambito.Size = New System.Drawing.Size(136, 21)
+        Me.cmbambito.Name = "cmbambito"
+        '
+        'Label164
+        '
+        Me.Label164.Location = New System.Drawing.Point(523, 21)
+        Me.Label164.Size = New System.Drawing.Size(132, 17)
+        Me.Label164.Name = "Label164"
+        Me.Label164.Text = "Condición"
+        '
+        'cmbcondicion
+        '
+        Me.cmbcondicion.Location = New System.Drawing.Point(657, 18)
+        Me.cmbcondicion.Size = New System.Drawing.Size(128, 21)
+        Me.cmbcondicion.Name = "cmbcondicion"
+        '
+        'Label13
+        '
+        Me.Label13.Location = New System.Drawing.Point(3, 49)
+        Me.Label13.Size = New System.Drawing.Size(116, 17)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Factura"
+        '
+        'txtnumfac
+        '
+        Me.txtnumfac.Location = New System.Drawing.Point(121, 46)
+        Me.txtnumfac.Size = New System.Drawing.Size(136, 23)
+        Me.txtnumfac.Name = "txtnumfac"
+        '
+        'Label12
+        '
+        Me.Label12.Location = New System.Drawing.Point(263, 49)
+        Me.Label12.Size = New System.Drawing.Size(112, 17)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Text = "Nro. Control"
+        '
+        'txtcontrol
+        '
+        Me.txtcontrol.Location = New System.Drawing.Point(377, 46)
+        Me.txtcontrol.Size = New System.Drawing.Size(136, 23)
+        Me.txtcontrol.Name = "txtcontrol"
+        '
+        'Label171
+        '
+        Me.Label171.Location = New System.Drawing.Point(523, 49)
+        Me.Label171.Size = New System.Drawing.Size(132, 17)
+        Me.Label171.Name = "Label171"
+        Me.Label171.Text = "Doc. Afectado"
+        '
+        'txtna
+        '
+        Me.txtna.Location = New System.Drawing.Point(657, 46)
+        Me.txtna.Size = New System.Drawing.Size(128, 23)
+        Me.txtna.Name = "txtna"
+        '
+        'Label127
+        '
+        Me.Label127.Location = New System.Drawing.Point(3, 77)
+        Me.Label127.Size = New System.Drawing.Size(116, 17)
+        Me.Label127.Name = "Label127"
+        Me.Label127.Text = "Fecha de Emisión"
+        '
+        'txtdateemite
+        '
+        Me.txtdateemite.Location = New System.Drawing.Point(121, 74)
+        Me.txtdateemite.Size = New System.Drawing.Size(136, 23)
+        Me.txtdateemite.Name = "txtdateemite"
+        Me.txtdateemite.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        '
+        'Label95
+        '
+        Me.Label95.Location = New System.Drawing.Point(263, 77)
+        Me.Label95.Size = New System.Drawing.Size(112, 17)
+        Me.Label95.Name = "Label95"
+        Me.Label95.Text = "Vencimiento"
+        '
+        'txtdatevence
+        '
+        Me.txtdatevence.Location = New System.Drawing.Point(377, 74)
+        Me.txtdatevence.Size = New System.Drawing.Size(136, 23)
+        Me.txtdatevence.Name = "txtdatevence"
+        Me.txtdatevence.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        '
+        'Label170
+        '
+        Me.Label170.Location = New System.Drawing.Point(523, 77)
+        Me.Label170.Size = New System.Drawing.Size(132, 17)
+        Me.Label170.Name = "Label170"
+        Me.Label170.Text = "Registro"
+        '
+        'txtdateaplica
+        '
+        Me.txtdateaplica.Location = New System.Drawing.Point(657, 74)
+        Me.txtdateaplica.Size = New System.Drawing.Size(104, 23)
+        Me.txtdateaplica.Name = "txtdateaplica"
+        Me.txtdateaplica.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        '
+        'PictureBox3
+        '
+        Me.PictureBox3.Location = New System.Drawing.Point(765, 76)
+        Me.PictureBox3.Size = New System.Drawing.Size(20, 20)
+        Me.PictureBox3.Name = "PictureBox3"
+        '
+        'Label172
+        '
+        Me.Label172.Location = New System.Drawing.Point(3, 105)
+        Me.Label172.Size = New System.Drawing.Size(116, 17)
+        Me.Label172.Name = "Label172"
+        Me.Label172.Text = "Moneda"
+        '
+        'cmbtipomenda
+        '
+        Me.cmbtipomenda.Location = New System.Drawing.Point(121, 102)
+        Me.cmbtipomenda.Size = New System.Drawing.Size(136, 21)
+        Me.cmbtipomenda.Name = "cmbtipomenda"
+        '
+        'Label74
+        '
+        Me.Label74.Location = New System.Drawing.Point(263, 105)
+        Me.Label74.Size = New System.Drawing.Size(112, 17)
+        Me.Label74.Name = "Label74"
+        Me.Label74.Text = "Tasa de Cambio"
+        '
+        'txttasacambio
+        '
+        Me.txttasacambio.Location = New System.Drawing.Point(377, 102)
+        Me.txttasacambio.Size = New System.Drawing.Size(100, 23)
+        Me.txttasacambio.Name = "txttasacambio"
+        Me.txttasacambio.Text = "0"
+        '
+        'Label162
+        '
+        Me.Label162.Location = New System.Drawing.Point(479, 105)
+        Me.Label162.Size = New System.Drawing.Size(38, 17)
+        Me.Label162.Name = "Label162"
+        Me.Label162.Text = "Bs"
+        '
+        'Label124
+        '
+        Me.Label124.Location = New System.Drawing.Point(523, 105)
+        Me.Label124.Size = New System.Drawing.Size(132, 17)
+        Me.Label124.Name = "Label124"
+        Me.Label124.Text = "Moneda de Deuda"
+        '
+        'cmbDefinitionDeuda
+        '
+        Me.cmbDefinitionDeuda.Location = New System.Drawing.Point(657, 102)
+        Me.cmbDefinitionDeuda.Size = New System.Drawing.Size(128, 21)
+        Me.cmbDefinitionDeuda.Name = "cmbDefinitionDeuda"
+        '
+        'Label207
+        '
+        Me.Label207.Location = New System.Drawing.Point(3, 133)
+        Me.Label207.Size = New System.Drawing.Size(256, 17)
+        Me.Label207.Name = "Label207"
+        Me.Label207.Text = "Vinculado a Nota de Entrega"
+        '
+        'txtnvinculotne
+        '
+        Me.txtnvinculotne.Location = New System.Drawing.Point(263, 130)
+        Me.txtnvinculotne.Size = New System.Drawing.Size(136, 23)
+        Me.txtnvinculotne.Name = "txtnvinculotne"
+        '
+        'Label173
+        '
+        Me.Label173.Location = New System.Drawing.Point(409, 133)
+        Me.Label173.Size = New System.Drawing.Size(30, 17)
+        Me.Label173.Name = "Label173"
+        '
+        'Label26
+        '
+        Me.Label26.Location = New System.Drawing.Point(443, 133)
+        Me.Label26.Size = New System.Drawing.Size(30, 17)
+        Me.Label26.Name = "Label26"
+        '
+        'Label11
+        '
+        Me.Label11.Location = New System.Drawing.Point(477, 133)
+        Me.Label11.Size = New System.Drawing.Size(30, 17)
+        Me.Label11.Name = "Label11"
         '
         'Panel10
         '
+        Me.Panel10.Controls.Add(Me.Label90)
+        Me.Panel10.Controls.Add(Me.txtdesc1)
+        Me.Panel10.Controls.Add(Me.txtdesc2)
+        Me.Panel10.Controls.Add(Me.txtdesc3)
+        Me.Panel10.Controls.Add(Me.Label16)
+        Me.Panel10.Controls.Add(Me.txtrec)
         Me.Panel10.Controls.Add(Me.Label21)
         Me.Panel10.Controls.Add(Me.Label22)
         Me.Panel10.Controls.Add(Me.Label188)
@@ -637,95 +640,153 @@ Partial Class compraspro
         Me.Panel10.Controls.Add(Me.Label187)
         Me.Panel10.Controls.Add(Me.Label144)
         Me.Panel10.Controls.Add(Me.LinkLabel5)
-        Me.Panel10.Controls.Add(Me.txtdesc2)
-        Me.Panel10.Controls.Add(Me.Label90)
-        Me.Panel10.Controls.Add(Me.txtrec)
-        Me.Panel10.Controls.Add(Me.Label16)
-        Me.Panel10.Controls.Add(Me.txtdesc3)
-        Me.Panel10.Controls.Add(Me.txtdesc1)
-        Me.Panel10.AutoScroll = True
-        Me.Panel10.Location = New System.Drawing.Point(8, 509)
-        Me.Panel10.Size = New System.Drawing.Size(656, 126)
+        Me.Panel10.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel10.Name = "Panel10"
+        '
+        'LinkLabel5
+        '
+        Me.LinkLabel5.Dock = System.Windows.Forms.DockStyle.Top
+        Me.LinkLabel5.Size = New System.Drawing.Size(150, 17)
+        Me.LinkLabel5.Name = "LinkLabel5"
+        Me.LinkLabel5.Text = "4. Descuentos y Recargos"
+        '
+        'Label90
+        '
+        Me.Label90.Location = New System.Drawing.Point(3, 19)
+        Me.Label90.Size = New System.Drawing.Size(248, 17)
+        Me.Label90.Name = "Label90"
+        Me.Label90.Text = "Descuentos %"
+        '
+        'txtdesc1
+        '
+        Me.txtdesc1.Location = New System.Drawing.Point(3, 36)
+        Me.txtdesc1.Size = New System.Drawing.Size(80, 23)
+        Me.txtdesc1.Name = "txtdesc1"
+        Me.txtdesc1.Text = "0"
+        '
+        'txtdesc2
+        '
+        Me.txtdesc2.Location = New System.Drawing.Point(87, 36)
+        Me.txtdesc2.Size = New System.Drawing.Size(80, 23)
+        Me.txtdesc2.Name = "txtdesc2"
+        Me.txtdesc2.Text = "0"
+        '
+        'txtdesc3
+        '
+        Me.txtdesc3.Location = New System.Drawing.Point(171, 36)
+        Me.txtdesc3.Size = New System.Drawing.Size(80, 23)
+        Me.txtdesc3.Name = "txtdesc3"
+        Me.txtdesc3.Text = "0"
+        '
+        'Label16
+        '
+        Me.Label16.Location = New System.Drawing.Point(263, 19)
+        Me.Label16.Size = New System.Drawing.Size(100, 17)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Text = "Recargo %"
+        '
+        'txtrec
+        '
+        Me.txtrec.Location = New System.Drawing.Point(263, 36)
+        Me.txtrec.Size = New System.Drawing.Size(80, 23)
+        Me.txtrec.Name = "txtrec"
+        Me.txtrec.Text = "0"
         '
         'Label21
         '
-        Me.Label21.Location = New System.Drawing.Point(8, 6)
-        Me.Label21.Size = New System.Drawing.Size(150, 20)
+        Me.Label21.Location = New System.Drawing.Point(380, 39)
+        Me.Label21.Size = New System.Drawing.Size(36, 17)
         Me.Label21.Name = "Label21"
         '
         'Label22
         '
-        Me.Label22.Location = New System.Drawing.Point(168, 6)
-        Me.Label22.Size = New System.Drawing.Size(150, 20)
+        Me.Label22.Location = New System.Drawing.Point(420, 39)
+        Me.Label22.Size = New System.Drawing.Size(36, 17)
         Me.Label22.Name = "Label22"
         '
         'Label188
         '
-        Me.Label188.Location = New System.Drawing.Point(328, 6)
-        Me.Label188.Size = New System.Drawing.Size(150, 20)
+        Me.Label188.Location = New System.Drawing.Point(460, 39)
+        Me.Label188.Size = New System.Drawing.Size(36, 17)
         Me.Label188.Name = "Label188"
         '
         'Label189
         '
-        Me.Label189.Location = New System.Drawing.Point(488, 6)
-        Me.Label189.Size = New System.Drawing.Size(150, 20)
+        Me.Label189.Location = New System.Drawing.Point(500, 39)
+        Me.Label189.Size = New System.Drawing.Size(36, 17)
         Me.Label189.Name = "Label189"
         '
         'Label9
         '
-        Me.Label9.Location = New System.Drawing.Point(8, 34)
-        Me.Label9.Size = New System.Drawing.Size(150, 20)
+        Me.Label9.Location = New System.Drawing.Point(540, 39)
+        Me.Label9.Size = New System.Drawing.Size(36, 17)
         Me.Label9.Name = "Label9"
         '
         'Label187
         '
-        Me.Label187.Location = New System.Drawing.Point(168, 34)
-        Me.Label187.Size = New System.Drawing.Size(150, 20)
+        Me.Label187.Location = New System.Drawing.Point(580, 39)
+        Me.Label187.Size = New System.Drawing.Size(36, 17)
         Me.Label187.Name = "Label187"
         '
         'Label144
         '
-        Me.Label144.Location = New System.Drawing.Point(328, 34)
-        Me.Label144.Size = New System.Drawing.Size(150, 20)
+        Me.Label144.Location = New System.Drawing.Point(620, 39)
+        Me.Label144.Size = New System.Drawing.Size(36, 17)
         Me.Label144.Name = "Label144"
         '
-        'LinkLabel5
+        'Panel4
         '
-        Me.LinkLabel5.Location = New System.Drawing.Point(488, 34)
-        Me.LinkLabel5.Size = New System.Drawing.Size(150, 20)
-        Me.LinkLabel5.Name = "LinkLabel5"
-        Me.LinkLabel5.Text = "4. Descuentos y Recargos"
+        Me.Panel4.Controls.Add(Me.Label76)
+        Me.Panel4.Controls.Add(Me.Label29)
+        Me.Panel4.Controls.Add(Me.Label49)
+        Me.Panel4.Controls.Add(Me.linklabelbase)
+        Me.Panel4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel4.Name = "Panel4"
         '
-        'txtdesc2
+        'linklabelbase
         '
-        Me.txtdesc2.Location = New System.Drawing.Point(168, 62)
-        Me.txtdesc2.Size = New System.Drawing.Size(150, 20)
-        Me.txtdesc2.Name = "txtdesc2"
-        Me.txtdesc2.Text = "0"
+        Me.linklabelbase.Dock = System.Windows.Forms.DockStyle.Top
+        Me.linklabelbase.Size = New System.Drawing.Size(150, 17)
+        Me.linklabelbase.Name = "linklabelbase"
+        Me.linklabelbase.Text = "5. Descuentos sobre Bases Imponibles"
         '
-        'Label90
+        'Label76
         '
-        Me.Label90.Location = New System.Drawing.Point(8, 62)
-        Me.Label90.Size = New System.Drawing.Size(150, 20)
-        Me.Label90.Name = "Label90"
-        Me.Label90.Text = "Descuentos %"
+        Me.Label76.Location = New System.Drawing.Point(3, 20)
+        Me.Label76.Size = New System.Drawing.Size(780, 20)
+        Me.Label76.Name = "Label76"
         '
-        'txtrec
+        'Label29
         '
-        Me.txtrec.Location = New System.Drawing.Point(488, 62)
-        Me.txtrec.Size = New System.Drawing.Size(150, 20)
-        Me.txtrec.Name = "txtrec"
-        Me.txtrec.Text = "0"
+        Me.Label29.Location = New System.Drawing.Point(3, 42)
+        Me.Label29.Size = New System.Drawing.Size(780, 20)
+        Me.Label29.Name = "Label29"
         '
-        'Label16
+        'Label49
         '
-        Me.Label16.Location = New System.Drawing.Point(328, 62)
-        Me.Label16.Size = New System.Drawing.Size(150, 20)
-        Me.Label16.Name = "Label16"
-        Me.Label16.Text = "Recargo %"
+        Me.Label49.Location = New System.Drawing.Point(3, 62)
+        Me.Label49.Size = New System.Drawing.Size(780, 20)
+        Me.Label49.Name = "Label49"
         '
-        'txtdesc3
+        'Column48
+        '
+        Me.Column48.Name = "Column48"
+        Me.Column48.HeaderText = "Column"
+        '
+        'Column62
+        '
+        Me.Column62.Name = "Column62"
+        Me.Column62.HeaderText = "Column"
+        '
+        'Column63
+        '
+        Me.Column63.Name = "Column63"
+        Me.Column63.HeaderText = "Column"
+        '
+        'Column64
+        '
+        Me.Column64.Name = "Column64"
+        Me.Column64.HeaderText = "Column"
 
     End Sub
 

@@ -4,387 +4,6 @@ Partial Class compraspro
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponentPart5()
         '
-        Me.txtdesc3.Location = New System.Drawing.Point(8, 90)
-        Me.txtdesc3.Size = New System.Drawing.Size(150, 20)
-        Me.txtdesc3.Name = "txtdesc3"
-        Me.txtdesc3.Text = "0"
-        '
-        'txtdesc1
-        '
-        Me.txtdesc1.Location = New System.Drawing.Point(168, 90)
-        Me.txtdesc1.Size = New System.Drawing.Size(150, 20)
-        Me.txtdesc1.Name = "txtdesc1"
-        Me.txtdesc1.Text = "0"
-        '
-        'Panel9
-        '
-        Me.Panel9.Controls.Add(Me.Label124)
-        Me.Panel9.Controls.Add(Me.Label207)
-        Me.Panel9.Controls.Add(Me.txtnvinculotne)
-        Me.Panel9.Controls.Add(Me.txtdateaplica)
-        Me.Panel9.Controls.Add(Me.Label162)
-        Me.Panel9.Controls.Add(Me.Label173)
-        Me.Panel9.Controls.Add(Me.Label172)
-        Me.Panel9.Controls.Add(Me.Label14)
-        Me.Panel9.Controls.Add(Me.txttasacambio)
-        Me.Panel9.Controls.Add(Me.Label74)
-        Me.Panel9.Controls.Add(Me.Label26)
-        Me.Panel9.Controls.Add(Me.cmbtipomenda)
-        Me.Panel9.Controls.Add(Me.Label13)
-        Me.Panel9.Controls.Add(Me.txtna)
-        Me.Panel9.Controls.Add(Me.Label171)
-        Me.Panel9.Controls.Add(Me.txtnumfac)
-        Me.Panel9.Controls.Add(Me.PictureBox3)
-        Me.Panel9.Controls.Add(Me.txtcontrol)
-        Me.Panel9.Controls.Add(Me.Label12)
-        Me.Panel9.Controls.Add(Me.Label11)
-        Me.Panel9.Controls.Add(Me.Label95)
-        Me.Panel9.Controls.Add(Me.Label170)
-        Me.Panel9.Controls.Add(Me.Label164)
-        Me.Panel9.Controls.Add(Me.txtdatevence)
-        Me.Panel9.Controls.Add(Me.cmbcondicion)
-        Me.Panel9.Controls.Add(Me.txtdateemite)
-        Me.Panel9.Controls.Add(Me.Label127)
-        Me.Panel9.Controls.Add(Me.cmbambito)
-        Me.Panel9.Controls.Add(Me.Label126)
-        Me.Panel9.Controls.Add(Me.cmbtipodoc)
-        Me.Panel9.Controls.Add(Me.LinkLabel3)
-        Me.Panel9.AutoScroll = True
-        Me.Panel9.Location = New System.Drawing.Point(8, 641)
-        Me.Panel9.Size = New System.Drawing.Size(656, 238)
-        Me.Panel9.Name = "Panel9"
-        '
-        'Label124
-        '
-        Me.Label124.Location = New System.Drawing.Point(8, 6)
-        Me.Label124.Size = New System.Drawing.Size(150, 20)
-        Me.Label124.Name = "Label124"
-        '
-        'Label207
-        '
-        Me.Label207.Location = New System.Drawing.Point(168, 6)
-        Me.Label207.Size = New System.Drawing.Size(150, 20)
-        Me.Label207.Name = "Label207"
-        '
-        'txtnvinculotne
-        '
-        Me.txtnvinculotne.Location = New System.Drawing.Point(328, 6)
-        Me.txtnvinculotne.Size = New System.Drawing.Size(150, 20)
-        Me.txtnvinculotne.Name = "txtnvinculotne"
-        '
-        'txtdateaplica
-        '
-        Me.txtdateaplica.Location = New System.Drawing.Point(8, 34)
-        Me.txtdateaplica.Size = New System.Drawing.Size(150, 20)
-        Me.txtdateaplica.Name = "txtdateaplica"
-        Me.txtdateaplica.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        '
-        'Label162
-        '
-        Me.Label162.Location = New System.Drawing.Point(488, 6)
-        Me.Label162.Size = New System.Drawing.Size(150, 20)
-        Me.Label162.Name = "Label162"
-        Me.Label162.Text = "Bs"
-        '
-        'Label173
-        '
-        Me.Label173.Location = New System.Drawing.Point(168, 34)
-        Me.Label173.Size = New System.Drawing.Size(150, 20)
-        Me.Label173.Name = "Label173"
-        '
-        'Label172
-        '
-        Me.Label172.Location = New System.Drawing.Point(328, 34)
-        Me.Label172.Size = New System.Drawing.Size(150, 20)
-        Me.Label172.Name = "Label172"
-        '
-        'Label14
-        '
-        Me.Label14.Location = New System.Drawing.Point(488, 34)
-        Me.Label14.Size = New System.Drawing.Size(150, 20)
-        Me.Label14.Name = "Label14"
-        '
-        'txttasacambio
-        '
-        Me.txttasacambio.Location = New System.Drawing.Point(168, 62)
-        Me.txttasacambio.Size = New System.Drawing.Size(150, 20)
-        Me.txttasacambio.Name = "txttasacambio"
-        Me.txttasacambio.Text = "0"
-        '
-        'Label74
-        '
-        Me.Label74.Location = New System.Drawing.Point(8, 62)
-        Me.Label74.Size = New System.Drawing.Size(150, 20)
-        Me.Label74.Name = "Label74"
-        Me.Label74.Text = "Tasa de Cambio"
-        '
-        'Label26
-        '
-        Me.Label26.Location = New System.Drawing.Point(328, 62)
-        Me.Label26.Size = New System.Drawing.Size(150, 20)
-        Me.Label26.Name = "Label26"
-        '
-        'cmbtipomenda
-        '
-        Me.cmbtipomenda.Location = New System.Drawing.Point(8, 90)
-        Me.cmbtipomenda.Size = New System.Drawing.Size(150, 21)
-        Me.cmbtipomenda.Name = "cmbtipomenda"
-        '
-        'Label13
-        '
-        Me.Label13.Location = New System.Drawing.Point(488, 62)
-        Me.Label13.Size = New System.Drawing.Size(150, 20)
-        Me.Label13.Name = "Label13"
-        Me.Label13.Text = "Factura"
-        '
-        'txtna
-        '
-        Me.txtna.Location = New System.Drawing.Point(328, 90)
-        Me.txtna.Size = New System.Drawing.Size(150, 20)
-        Me.txtna.Name = "txtna"
-        '
-        'Label171
-        '
-        Me.Label171.Location = New System.Drawing.Point(168, 90)
-        Me.Label171.Size = New System.Drawing.Size(150, 20)
-        Me.Label171.Name = "Label171"
-        Me.Label171.Text = "Doc. Afectado"
-        '
-        'txtnumfac
-        '
-        Me.txtnumfac.Location = New System.Drawing.Point(488, 90)
-        Me.txtnumfac.Size = New System.Drawing.Size(150, 20)
-        Me.txtnumfac.Name = "txtnumfac"
-        '
-        'PictureBox3
-        '
-        Me.PictureBox3.Location = New System.Drawing.Point(8, 118)
-        Me.PictureBox3.Size = New System.Drawing.Size(150, 60)
-        Me.PictureBox3.Name = "PictureBox3"
-        '
-        'txtcontrol
-        '
-        Me.txtcontrol.Location = New System.Drawing.Point(328, 118)
-        Me.txtcontrol.Size = New System.Drawing.Size(150, 20)
-        Me.txtcontrol.Name = "txtcontrol"
-        '
-        'Label12
-        '
-        Me.Label12.Location = New System.Drawing.Point(168, 118)
-        Me.Label12.Size = New System.Drawing.Size(150, 20)
-        Me.Label12.Name = "Label12"
-        Me.Label12.Text = "Nro. Control"
-        '
-        'Label11
-        '
-        Me.Label11.Location = New System.Drawing.Point(488, 118)
-        Me.Label11.Size = New System.Drawing.Size(150, 20)
-        Me.Label11.Name = "Label11"
-        '
-        'Label95
-        '
-        Me.Label95.Location = New System.Drawing.Point(8, 146)
-        Me.Label95.Size = New System.Drawing.Size(150, 20)
-        Me.Label95.Name = "Label95"
-        '
-        'Label170
-        '
-        Me.Label170.Location = New System.Drawing.Point(168, 146)
-        Me.Label170.Size = New System.Drawing.Size(150, 20)
-        Me.Label170.Name = "Label170"
-        '
-        'Label164
-        '
-        Me.Label164.Location = New System.Drawing.Point(328, 146)
-        Me.Label164.Size = New System.Drawing.Size(150, 20)
-        Me.Label164.Name = "Label164"
-        '
-        'txtdatevence
-        '
-        Me.txtdatevence.Location = New System.Drawing.Point(488, 146)
-        Me.txtdatevence.Size = New System.Drawing.Size(150, 20)
-        Me.txtdatevence.Name = "txtdatevence"
-        Me.txtdatevence.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        '
-        'cmbcondicion
-        '
-        Me.cmbcondicion.Location = New System.Drawing.Point(8, 174)
-        Me.cmbcondicion.Size = New System.Drawing.Size(150, 21)
-        Me.cmbcondicion.Name = "cmbcondicion"
-        '
-        'txtdateemite
-        '
-        Me.txtdateemite.Location = New System.Drawing.Point(328, 174)
-        Me.txtdateemite.Size = New System.Drawing.Size(150, 20)
-        Me.txtdateemite.Name = "txtdateemite"
-        Me.txtdateemite.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        '
-        'Label127
-        '
-        Me.Label127.Location = New System.Drawing.Point(168, 174)
-        Me.Label127.Size = New System.Drawing.Size(150, 20)
-        Me.Label127.Name = "Label127"
-        Me.Label127.Text = "Fecha de Emisión"
-        '
-        'cmbambito
-        '
-        Me.cmbambito.Location = New System.Drawing.Point(8, 202)
-        Me.cmbambito.Size = New System.Drawing.Size(150, 21)
-        Me.cmbambito.Name = "cmbambito"
-        '
-        'Label126
-        '
-        Me.Label126.Location = New System.Drawing.Point(488, 174)
-        Me.Label126.Size = New System.Drawing.Size(150, 20)
-        Me.Label126.Name = "Label126"
-        Me.Label126.Text = "Ámbito"
-        '
-        'cmbtipodoc
-        '
-        Me.cmbtipodoc.Location = New System.Drawing.Point(168, 202)
-        Me.cmbtipodoc.Size = New System.Drawing.Size(150, 21)
-        Me.cmbtipodoc.Name = "cmbtipodoc"
-        '
-        'LinkLabel3
-        '
-        Me.LinkLabel3.Location = New System.Drawing.Point(328, 202)
-        Me.LinkLabel3.Size = New System.Drawing.Size(150, 20)
-        Me.LinkLabel3.Name = "LinkLabel3"
-        Me.LinkLabel3.Text = "3. Documento"
-        '
-        'Panel8
-        '
-        Me.Panel8.Controls.Add(Me.txttelef)
-        Me.Panel8.Controls.Add(Me.txtdir)
-        Me.Panel8.Controls.Add(Me.txtmail)
-        Me.Panel8.Controls.Add(Me.LinkLabel2)
-        Me.Panel8.Controls.Add(Me.txtprov)
-        Me.Panel8.Controls.Add(Me.txtrifprov)
-        Me.Panel8.Controls.Add(Me.Button10)
-        Me.Panel8.Controls.Add(Me.Label18)
-        Me.Panel8.Controls.Add(Me.txtidprov)
-        Me.Panel8.Controls.Add(Me.Label19)
-        Me.Panel8.AutoScroll = True
-        Me.Panel8.Location = New System.Drawing.Point(8, 885)
-        Me.Panel8.Size = New System.Drawing.Size(656, 98)
-        Me.Panel8.Name = "Panel8"
-        '
-        'txttelef
-        '
-        Me.txttelef.Location = New System.Drawing.Point(8, 6)
-        Me.txttelef.Size = New System.Drawing.Size(150, 20)
-        Me.txttelef.Name = "txttelef"
-        '
-        'txtdir
-        '
-        Me.txtdir.Location = New System.Drawing.Point(168, 6)
-        Me.txtdir.Size = New System.Drawing.Size(150, 20)
-        Me.txtdir.Name = "txtdir"
-        '
-        'txtmail
-        '
-        Me.txtmail.Location = New System.Drawing.Point(328, 6)
-        Me.txtmail.Size = New System.Drawing.Size(150, 20)
-        Me.txtmail.Name = "txtmail"
-        '
-        'LinkLabel2
-        '
-        Me.LinkLabel2.Location = New System.Drawing.Point(488, 6)
-        Me.LinkLabel2.Size = New System.Drawing.Size(150, 20)
-        Me.LinkLabel2.Name = "LinkLabel2"
-        Me.LinkLabel2.Text = "2. Proveedor"
-        '
-        'txtprov
-        '
-        Me.txtprov.Location = New System.Drawing.Point(8, 34)
-        Me.txtprov.Size = New System.Drawing.Size(150, 20)
-        Me.txtprov.Name = "txtprov"
-        '
-        'txtrifprov
-        '
-        Me.txtrifprov.Location = New System.Drawing.Point(168, 34)
-        Me.txtrifprov.Size = New System.Drawing.Size(150, 20)
-        Me.txtrifprov.Name = "txtrifprov"
-        '
-        'Button10
-        '
-        Me.Button10.Location = New System.Drawing.Point(328, 34)
-        Me.Button10.Size = New System.Drawing.Size(150, 26)
-        Me.Button10.Name = "Button10"
-        Me.Button10.Text = "Proveedores..."
-        '
-        'Label18
-        '
-        Me.Label18.Location = New System.Drawing.Point(488, 34)
-        Me.Label18.Size = New System.Drawing.Size(150, 20)
-        Me.Label18.Name = "Label18"
-        '
-        'txtidprov
-        '
-        Me.txtidprov.Location = New System.Drawing.Point(168, 62)
-        Me.txtidprov.Size = New System.Drawing.Size(150, 20)
-        Me.txtidprov.Name = "txtidprov"
-        '
-        'Label19
-        '
-        Me.Label19.Location = New System.Drawing.Point(8, 62)
-        Me.Label19.Size = New System.Drawing.Size(150, 20)
-        Me.Label19.Name = "Label19"
-        Me.Label19.Text = "RIF"
-        '
-        'Panel6
-        '
-        Me.Panel6.Controls.Add(Me.lblocreg)
-        Me.Panel6.Controls.Add(Me.lblhora)
-        Me.Panel6.AutoScroll = True
-        Me.Panel6.Location = New System.Drawing.Point(8, 989)
-        Me.Panel6.Size = New System.Drawing.Size(656, 60)
-        Me.Panel6.Name = "Panel6"
-        '
-        'lblocreg
-        '
-        Me.lblocreg.Location = New System.Drawing.Point(8, 6)
-        Me.lblocreg.Size = New System.Drawing.Size(150, 20)
-        Me.lblocreg.Name = "lblocreg"
-        Me.lblocreg.Text = "0"
-        '
-        'lblhora
-        '
-        Me.lblhora.Location = New System.Drawing.Point(168, 6)
-        Me.lblhora.Size = New System.Drawing.Size(150, 20)
-        Me.lblhora.Name = "lblhora"
-        '
-        'GroupBox1
-        '
-        Me.GroupBox1.Controls.Add(Me.Label209)
-        Me.GroupBox1.Controls.Add(Me.PictureBox7)
-        Me.GroupBox1.Controls.Add(Me.Label211)
-        Me.GroupBox1.Controls.Add(Me.Txtigtf)
-        Me.GroupBox1.Controls.Add(Me.TextBox3)
-        Me.GroupBox1.Controls.Add(Me.TextBox6)
-        Me.GroupBox1.Controls.Add(Me.Label215)
-        Me.GroupBox1.Controls.Add(Me.Label217)
-        Me.GroupBox1.Controls.Add(Me.Label216)
-        Me.GroupBox1.Controls.Add(Me.Label214)
-        Me.GroupBox1.Controls.Add(Me.TxtFiltro)
-        Me.GroupBox1.Controls.Add(Me.LblPagadoDev)
-        Me.GroupBox1.Controls.Add(Me.LblFalta)
-        Me.GroupBox1.Controls.Add(Me.LblSaldoFavProveedor)
-        Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Text = "Otros Impuestos"
-        '
-        'Label217
-        '
-        Me.Label217.Name = "Label217"
-        '
-        'Label216
-        '
-        Me.Label216.Name = "Label216"
-        '
-        'Label214
-        '
-        Me.Label214.Name = "Label214"
-        '
         'ToolStripDropDownButton1
         '
         Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.MostrarSoloProductosComprometidosToolStripMenuItem, Me.MostrarSoloProductosPorVencerseOVencidosToolStripMenuItem, Me.ToolStripMenuItem6})
@@ -426,220 +45,9 @@ Partial Class compraspro
         Me.LbFiltro.Name = "LbFiltro"
         Me.LbFiltro.Text = "Sin Filtrar"
         '
-        'TxtFiltro
-        '
-        Me.TxtFiltro.Name = "TxtFiltro"
-        '
         'ToolStripSeparator17
         '
         Me.ToolStripSeparator17.Name = "ToolStripSeparator17"
-        '
-        'LblPagadoDev
-        '
-        Me.LblPagadoDev.Name = "LblPagadoDev"
-        '
-        'LblFalta
-        '
-        Me.LblFalta.Name = "LblFalta"
-        '
-        'LblSaldoFavProveedor
-        '
-        Me.LblSaldoFavProveedor.Name = "LblSaldoFavProveedor"
-        Me.LblSaldoFavProveedor.Text = "0"
-        '
-        'Panel1
-        '
-        Me.Panel1.AutoScroll = True
-        Me.Panel1.Location = New System.Drawing.Point(8, 1055)
-        Me.Panel1.Size = New System.Drawing.Size(656, 60)
-        Me.Panel1.Name = "Panel1"
-        '
-        'Panel13
-        '
-        Me.Panel13.AutoScroll = True
-        Me.Panel13.Name = "Panel13"
-        '
-        'TableLayoutPanel10
-        '
-        Me.TableLayoutPanel10.ColumnCount = 4
-        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel10.RowCount = 0
-        Me.TableLayoutPanel10.AutoScroll = True
-        Me.TableLayoutPanel10.Name = "TableLayoutPanel10"
-        '
-        'TableLayoutPanel13
-        '
-        Me.TableLayoutPanel13.ColumnCount = 4
-        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel13.RowCount = 0
-        Me.TableLayoutPanel13.AutoScroll = True
-        Me.TableLayoutPanel13.Location = New System.Drawing.Point(8, 1121)
-        Me.TableLayoutPanel13.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel13.Name = "TableLayoutPanel13"
-        '
-        'TableLayoutPanel12
-        '
-        Me.TableLayoutPanel12.ColumnCount = 4
-        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel12.RowCount = 0
-        Me.TableLayoutPanel12.AutoScroll = True
-        Me.TableLayoutPanel12.Location = New System.Drawing.Point(8, 1187)
-        Me.TableLayoutPanel12.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel12.Name = "TableLayoutPanel12"
-        '
-        'TableLayoutPanel14
-        '
-        Me.TableLayoutPanel14.ColumnCount = 4
-        Me.TableLayoutPanel14.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel14.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel14.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel14.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel14.RowCount = 1
-        Me.TableLayoutPanel14.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel14.Controls.Add(Me.Label223, 0, 0)
-        Me.TableLayoutPanel14.AutoScroll = True
-        Me.TableLayoutPanel14.Location = New System.Drawing.Point(8, 1253)
-        Me.TableLayoutPanel14.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel14.Name = "TableLayoutPanel14"
-        '
-        'Label223
-        '
-        Me.Label223.Size = New System.Drawing.Size(150, 20)
-        Me.Label223.Name = "Label223"
-        '
-        'TableLayoutPanel15
-        '
-        Me.TableLayoutPanel15.ColumnCount = 4
-        Me.TableLayoutPanel15.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel15.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel15.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel15.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel15.RowCount = 0
-        Me.TableLayoutPanel15.AutoScroll = True
-        Me.TableLayoutPanel15.Location = New System.Drawing.Point(8, 1319)
-        Me.TableLayoutPanel15.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel15.Name = "TableLayoutPanel15"
-        '
-        'TableLayoutPanel17
-        '
-        Me.TableLayoutPanel17.ColumnCount = 4
-        Me.TableLayoutPanel17.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel17.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel17.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel17.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel17.RowCount = 0
-        Me.TableLayoutPanel17.AutoScroll = True
-        Me.TableLayoutPanel17.Location = New System.Drawing.Point(8, 1385)
-        Me.TableLayoutPanel17.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel17.Name = "TableLayoutPanel17"
-        '
-        'TableLayoutPanel18
-        '
-        Me.TableLayoutPanel18.ColumnCount = 4
-        Me.TableLayoutPanel18.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel18.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel18.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel18.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel18.RowCount = 0
-        Me.TableLayoutPanel18.AutoScroll = True
-        Me.TableLayoutPanel18.Name = "TableLayoutPanel18"
-        '
-        'TableLayoutPanel23
-        '
-        Me.TableLayoutPanel23.ColumnCount = 4
-        Me.TableLayoutPanel23.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel23.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel23.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel23.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel23.RowCount = 1
-        Me.TableLayoutPanel23.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel23.Controls.Add(Me.Label243, 0, 0)
-        Me.TableLayoutPanel23.Controls.Add(Me.Label239, 1, 0)
-        Me.TableLayoutPanel23.Controls.Add(Me.Label240, 2, 0)
-        Me.TableLayoutPanel23.AutoScroll = True
-        Me.TableLayoutPanel23.Location = New System.Drawing.Point(8, 1451)
-        Me.TableLayoutPanel23.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel23.Name = "TableLayoutPanel23"
-        '
-        'Label243
-        '
-        Me.Label243.Size = New System.Drawing.Size(150, 20)
-        Me.Label243.Name = "Label243"
-        '
-        'Label239
-        '
-        Me.Label239.Size = New System.Drawing.Size(150, 20)
-        Me.Label239.Name = "Label239"
-        '
-        'Label240
-        '
-        Me.Label240.Size = New System.Drawing.Size(150, 20)
-        Me.Label240.Name = "Label240"
-        '
-        'TableLayoutPanel19
-        '
-        Me.TableLayoutPanel19.ColumnCount = 4
-        Me.TableLayoutPanel19.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel19.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel19.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel19.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel19.RowCount = 1
-        Me.TableLayoutPanel19.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel19.Controls.Add(Me.Label8, 0, 0)
-        Me.TableLayoutPanel19.Controls.Add(Me.lblref, 1, 0)
-        Me.TableLayoutPanel19.Controls.Add(Me.Label97, 2, 0)
-        Me.TableLayoutPanel19.AutoScroll = True
-        Me.TableLayoutPanel19.Location = New System.Drawing.Point(8, 1517)
-        Me.TableLayoutPanel19.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel19.Name = "TableLayoutPanel19"
-        '
-        'Label8
-        '
-        Me.Label8.Size = New System.Drawing.Size(150, 20)
-        Me.Label8.Name = "Label8"
-        '
-        'lblref
-        '
-        Me.lblref.Size = New System.Drawing.Size(150, 20)
-        Me.lblref.Name = "lblref"
-        '
-        'Label97
-        '
-        Me.Label97.Size = New System.Drawing.Size(150, 20)
-        Me.Label97.Name = "Label97"
-        '
-        'Label148
-        '
-        Me.Label148.Name = "Label148"
-        '
-        'TableLayoutPanel34
-        '
-        Me.TableLayoutPanel34.ColumnCount = 4
-        Me.TableLayoutPanel34.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel34.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel34.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel34.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel34.RowCount = 1
-        Me.TableLayoutPanel34.RowStyles.Add(New System.Windows.Forms.RowStyle())
-        Me.TableLayoutPanel34.Controls.Add(Me.txttipo, 0, 0)
-        Me.TableLayoutPanel34.AutoScroll = True
-        Me.TableLayoutPanel34.Location = New System.Drawing.Point(8, 1583)
-        Me.TableLayoutPanel34.Size = New System.Drawing.Size(656, 60)
-        Me.TableLayoutPanel34.Name = "TableLayoutPanel34"
-        '
-        'txttipo
-        '
-        Me.txttipo.Size = New System.Drawing.Size(150, 20)
-        Me.txttipo.Name = "txttipo"
         '
         'ToolStripSeparator18
         '
@@ -675,48 +83,623 @@ Partial Class compraspro
         '
         Me.lblContadoCredito.Name = "lblContadoCredito"
         '
-        'Panel4
+        'TableLayoutPanel10
         '
-        Me.Panel4.Controls.Add(Me.Label76)
-        Me.Panel4.Controls.Add(Me.Label29)
-        Me.Panel4.Controls.Add(Me.Label49)
-        Me.Panel4.Controls.Add(Me.linklabelbase)
-        Me.Panel4.Controls.Add(Me.cmbDefinitionDeuda)
-        Me.Panel4.AutoScroll = True
-        Me.Panel4.Location = New System.Drawing.Point(8, 1649)
-        Me.Panel4.Size = New System.Drawing.Size(656, 70)
-        Me.Panel4.Name = "Panel4"
+        Me.TableLayoutPanel10.ColumnCount = 1
+        Me.TableLayoutPanel10.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel10.RowCount = 5
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 40.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 32.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 32.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 40.0!))
+        Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel10.Controls.Add(Me.TableLayoutPanel13, 0, 0)
+        Me.TableLayoutPanel10.Controls.Add(Me.TableLayoutPanel12, 0, 1)
+        Me.TableLayoutPanel10.Controls.Add(Me.TableLayoutPanel14, 0, 2)
+        Me.TableLayoutPanel10.Controls.Add(Me.TableLayoutPanel15, 0, 3)
+        Me.TableLayoutPanel10.Controls.Add(Me.Panel1, 0, 4)
+        Me.TableLayoutPanel10.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel10.Name = "TableLayoutPanel10"
         '
-        'Label76
+        'TableLayoutPanel13
         '
-        Me.Label76.Location = New System.Drawing.Point(8, 6)
-        Me.Label76.Size = New System.Drawing.Size(150, 20)
-        Me.Label76.Name = "Label76"
+        Me.TableLayoutPanel13.ColumnCount = 6
+        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 80.0!))
+        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 180.0!))
+        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 110.0!))
+        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 90.0!))
+        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel13.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 10.0!))
+        Me.TableLayoutPanel13.RowCount = 1
+        Me.TableLayoutPanel13.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel13.Controls.Add(Me.Label6, 0, 0)
+        Me.TableLayoutPanel13.Controls.Add(Me.txtsearch, 1, 0)
+        Me.TableLayoutPanel13.Controls.Add(Me.Button2, 2, 0)
+        Me.TableLayoutPanel13.Controls.Add(Me.Label30, 3, 0)
+        Me.TableLayoutPanel13.Controls.Add(Me.lblref, 4, 0)
+        Me.TableLayoutPanel13.Controls.Add(Me.Label33, 5, 0)
+        Me.TableLayoutPanel13.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel13.Name = "TableLayoutPanel13"
         '
-        'Label29
+        'Label6
         '
-        Me.Label29.Location = New System.Drawing.Point(168, 6)
-        Me.Label29.Size = New System.Drawing.Size(150, 20)
-        Me.Label29.Name = "Label29"
+        Me.Label6.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label6.Name = "Label6"
+        Me.Label6.Text = "Código"
         '
-        'Label49
+        'txtsearch
         '
-        Me.Label49.Location = New System.Drawing.Point(328, 6)
-        Me.Label49.Size = New System.Drawing.Size(150, 20)
-        Me.Label49.Name = "Label49"
+        Me.txtsearch.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.txtsearch.Name = "txtsearch"
         '
-        'linklabelbase
+        'Button2
         '
-        Me.linklabelbase.Location = New System.Drawing.Point(488, 6)
-        Me.linklabelbase.Size = New System.Drawing.Size(150, 20)
-        Me.linklabelbase.Name = "linklabelbase"
-        Me.linklabelbase.Text = "Descuentos sobre Bases Imponibles"
+        Me.Button2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Button2.Name = "Button2"
+        Me.Button2.Text = "Buscar..."
         '
-        'cmbDefinitionDeuda
+        'Label30
         '
-        Me.cmbDefinitionDeuda.Location = New System.Drawing.Point(8, 34)
-        Me.cmbDefinitionDeuda.Size = New System.Drawing.Size(150, 21)
-        Me.cmbDefinitionDeuda.Name = "cmbDefinitionDeuda"
+        Me.Label30.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label30.Name = "Label30"
+        Me.Label30.Text = "Referencia"
+        '
+        'lblref
+        '
+        Me.lblref.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblref.Name = "lblref"
+        '
+        'Label33
+        '
+        Me.Label33.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label33.Name = "Label33"
+        '
+        'TableLayoutPanel12
+        '
+        Me.TableLayoutPanel12.ColumnCount = 3
+        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 110.0!))
+        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 10.0!))
+        Me.TableLayoutPanel12.RowCount = 1
+        Me.TableLayoutPanel12.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel12.Controls.Add(Me.Label60, 0, 0)
+        Me.TableLayoutPanel12.Controls.Add(Me.txtdescribe, 1, 0)
+        Me.TableLayoutPanel12.Controls.Add(Me.Label223, 2, 0)
+        Me.TableLayoutPanel12.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel12.Name = "TableLayoutPanel12"
+        '
+        'Label60
+        '
+        Me.Label60.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label60.Name = "Label60"
+        Me.Label60.Text = "Descripción"
+        '
+        'txtdescribe
+        '
+        Me.txtdescribe.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.txtdescribe.Name = "txtdescribe"
+        '
+        'Label223
+        '
+        Me.Label223.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label223.Name = "Label223"
+        '
+        'TableLayoutPanel14
+        '
+        Me.TableLayoutPanel14.ColumnCount = 7
+        Me.TableLayoutPanel14.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 130.0!))
+        Me.TableLayoutPanel14.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 90.0!))
+        Me.TableLayoutPanel14.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 60.0!))
+        Me.TableLayoutPanel14.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 90.0!))
+        Me.TableLayoutPanel14.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 110.0!))
+        Me.TableLayoutPanel14.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 60.0!))
+        Me.TableLayoutPanel14.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel14.RowCount = 1
+        Me.TableLayoutPanel14.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel14.Controls.Add(Me.Label44, 0, 0)
+        Me.TableLayoutPanel14.Controls.Add(Me.lblivapventa, 1, 0)
+        Me.TableLayoutPanel14.Controls.Add(Me.Label4, 2, 0)
+        Me.TableLayoutPanel14.Controls.Add(Me.txtmide, 3, 0)
+        Me.TableLayoutPanel14.Controls.Add(Me.Label43, 4, 0)
+        Me.TableLayoutPanel14.Controls.Add(Me.lblqtyempaque, 5, 0)
+        Me.TableLayoutPanel14.Controls.Add(Me.Label3, 6, 0)
+        Me.TableLayoutPanel14.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel14.Name = "TableLayoutPanel14"
+        '
+        'Label44
+        '
+        Me.Label44.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label44.Name = "Label44"
+        '
+        'lblivapventa
+        '
+        Me.lblivapventa.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblivapventa.Name = "lblivapventa"
+        '
+        'Label4
+        '
+        Me.Label4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label4.Name = "Label4"
+        Me.Label4.Text = "Unidad"
+        '
+        'txtmide
+        '
+        Me.txtmide.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.txtmide.Name = "txtmide"
+        '
+        'Label43
+        '
+        Me.Label43.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label43.Name = "Label43"
+        Me.Label43.Text = "Unid. Empaque"
+        '
+        'lblqtyempaque
+        '
+        Me.lblqtyempaque.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblqtyempaque.Name = "lblqtyempaque"
+        Me.lblqtyempaque.Text = "0"
+        '
+        'Label3
+        '
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label3.Name = "Label3"
+        '
+        'TableLayoutPanel15
+        '
+        Me.TableLayoutPanel15.ColumnCount = 2
+        Me.TableLayoutPanel15.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 40.0!))
+        Me.TableLayoutPanel15.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 60.0!))
+        Me.TableLayoutPanel15.RowCount = 1
+        Me.TableLayoutPanel15.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel15.Controls.Add(Me.TableLayoutPanel34, 0, 0)
+        Me.TableLayoutPanel15.Controls.Add(Me.TableLayoutPanel17, 1, 0)
+        Me.TableLayoutPanel15.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel15.Name = "TableLayoutPanel15"
+        '
+        'TableLayoutPanel34
+        '
+        Me.TableLayoutPanel34.ColumnCount = 2
+        Me.TableLayoutPanel34.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 110.0!))
+        Me.TableLayoutPanel34.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel34.RowCount = 1
+        Me.TableLayoutPanel34.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel34.Controls.Add(Me.Label10, 0, 0)
+        Me.TableLayoutPanel34.Controls.Add(Me.txtotroscostos, 1, 0)
+        Me.TableLayoutPanel34.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel34.Name = "TableLayoutPanel34"
+        '
+        'Label10
+        '
+        Me.Label10.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Otros Costos"
+        '
+        'txtotroscostos
+        '
+        Me.txtotroscostos.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.txtotroscostos.Name = "txtotroscostos"
+        Me.txtotroscostos.Text = "0"
+        '
+        'TableLayoutPanel17
+        '
+        Me.TableLayoutPanel17.ColumnCount = 3
+        Me.TableLayoutPanel17.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 130.0!))
+        Me.TableLayoutPanel17.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 80.0!))
+        Me.TableLayoutPanel17.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel17.RowCount = 1
+        Me.TableLayoutPanel17.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel17.Controls.Add(Me.LinkLabel6, 0, 0)
+        Me.TableLayoutPanel17.Controls.Add(Me.lbldicepor, 1, 0)
+        Me.TableLayoutPanel17.Controls.Add(Me.Label23, 2, 0)
+        Me.TableLayoutPanel17.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel17.Name = "TableLayoutPanel17"
+        '
+        'LinkLabel6
+        '
+        Me.LinkLabel6.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.LinkLabel6.Name = "LinkLabel6"
+        Me.LinkLabel6.Text = "Omitir este Item"
+        '
+        'lbldicepor
+        '
+        Me.lbldicepor.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lbldicepor.Name = "lbldicepor"
+        '
+        'Label23
+        '
+        Me.Label23.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label23.Name = "Label23"
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.chkdirectos)
+        Me.Panel1.Controls.Add(Me.chkindirectos)
+        Me.Panel1.Controls.Add(Me.chkdesll)
+        Me.Panel1.Controls.Add(Me.chktasses)
+        Me.Panel1.Controls.Add(Me.lblmtpledcto)
+        Me.Panel1.Controls.Add(Me.Label157)
+        Me.Panel1.Controls.Add(Me.Label97)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel1.Name = "Panel1"
+        '
+        'chkdirectos
+        '
+        Me.chkdirectos.Location = New System.Drawing.Point(3, 3)
+        Me.chkdirectos.Size = New System.Drawing.Size(150, 20)
+        Me.chkdirectos.Name = "chkdirectos"
+        Me.chkdirectos.Text = "Directos %"
+        '
+        'chkindirectos
+        '
+        Me.chkindirectos.Location = New System.Drawing.Point(157, 3)
+        Me.chkindirectos.Size = New System.Drawing.Size(150, 20)
+        Me.chkindirectos.Name = "chkindirectos"
+        Me.chkindirectos.Text = "Indirectos %"
+        '
+        'chkdesll
+        '
+        Me.chkdesll.Location = New System.Drawing.Point(311, 3)
+        Me.chkdesll.Size = New System.Drawing.Size(120, 20)
+        Me.chkdesll.Name = "chkdesll"
+        Me.chkdesll.Text = "Descuentos"
+        '
+        'chktasses
+        '
+        Me.chktasses.Location = New System.Drawing.Point(435, 3)
+        Me.chktasses.Size = New System.Drawing.Size(170, 20)
+        Me.chktasses.Name = "chktasses"
+        Me.chktasses.Text = "Impuesto al Costo"
+        '
+        'lblmtpledcto
+        '
+        Me.lblmtpledcto.Location = New System.Drawing.Point(3, 28)
+        Me.lblmtpledcto.Size = New System.Drawing.Size(300, 20)
+        Me.lblmtpledcto.Name = "lblmtpledcto"
+        '
+        'Label157
+        '
+        Me.Label157.Location = New System.Drawing.Point(311, 28)
+        Me.Label157.Size = New System.Drawing.Size(120, 20)
+        Me.Label157.Name = "Label157"
+        '
+        'Label97
+        '
+        Me.Label97.Location = New System.Drawing.Point(435, 28)
+        Me.Label97.Size = New System.Drawing.Size(120, 20)
+        Me.Label97.Name = "Label97"
+        '
+        'TableLayoutPanel18
+        '
+        Me.TableLayoutPanel18.ColumnCount = 1
+        Me.TableLayoutPanel18.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel18.RowCount = 5
+        Me.TableLayoutPanel18.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 22.0!))
+        Me.TableLayoutPanel18.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 34.0!))
+        Me.TableLayoutPanel18.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 37.0!))
+        Me.TableLayoutPanel18.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 37.0!))
+        Me.TableLayoutPanel18.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel18.Controls.Add(Me.Label243, 0, 0)
+        Me.TableLayoutPanel18.Controls.Add(Me.TableLayoutPanel19, 0, 1)
+        Me.TableLayoutPanel18.Controls.Add(Me.TableLayoutPanel23, 0, 2)
+        Me.TableLayoutPanel18.Controls.Add(Me.TableLayoutPanel21, 0, 3)
+        Me.TableLayoutPanel18.Controls.Add(Me.TableLayoutPanel16, 0, 4)
+        Me.TableLayoutPanel18.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel18.Name = "TableLayoutPanel18"
+        '
+        'Label243
+        '
+        Me.Label243.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label243.Name = "Label243"
+        Me.Label243.Text = "Costos"
+        '
+        'TableLayoutPanel19
+        '
+        Me.TableLayoutPanel19.ColumnCount = 6
+        Me.TableLayoutPanel19.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 100.0!))
+        Me.TableLayoutPanel19.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 80.0!))
+        Me.TableLayoutPanel19.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 120.0!))
+        Me.TableLayoutPanel19.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 90.0!))
+        Me.TableLayoutPanel19.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 60.0!))
+        Me.TableLayoutPanel19.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel19.RowCount = 1
+        Me.TableLayoutPanel19.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel19.Controls.Add(Me.Label8, 0, 0)
+        Me.TableLayoutPanel19.Controls.Add(Me.lblclonmoeda, 1, 0)
+        Me.TableLayoutPanel19.Controls.Add(Me.Label51, 2, 0)
+        Me.TableLayoutPanel19.Controls.Add(Me.lbltscambio, 3, 0)
+        Me.TableLayoutPanel19.Controls.Add(Me.Label73, 4, 0)
+        Me.TableLayoutPanel19.Controls.Add(Me.lblconquecosto, 5, 0)
+        Me.TableLayoutPanel19.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel19.Name = "TableLayoutPanel19"
+        '
+        'Label8
+        '
+        Me.Label8.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label8.Name = "Label8"
+        Me.Label8.Text = "Moneda"
+        '
+        'lblclonmoeda
+        '
+        Me.lblclonmoeda.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblclonmoeda.Name = "lblclonmoeda"
+        '
+        'Label51
+        '
+        Me.Label51.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label51.Name = "Label51"
+        Me.Label51.Text = "Tasa de Cambio"
+        '
+        'lbltscambio
+        '
+        Me.lbltscambio.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lbltscambio.Name = "lbltscambio"
+        Me.lbltscambio.Text = "0"
+        '
+        'Label73
+        '
+        Me.Label73.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label73.Name = "Label73"
+        '
+        'lblconquecosto
+        '
+        Me.lblconquecosto.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblconquecosto.Name = "lblconquecosto"
+        '
+        'TableLayoutPanel23
+        '
+        Me.TableLayoutPanel23.ColumnCount = 8
+        Me.TableLayoutPanel23.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 100.0!))
+        Me.TableLayoutPanel23.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 138.0!))
+        Me.TableLayoutPanel23.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 96.0!))
+        Me.TableLayoutPanel23.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 53.0!))
+        Me.TableLayoutPanel23.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 28.0!))
+        Me.TableLayoutPanel23.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 78.0!))
+        Me.TableLayoutPanel23.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 83.0!))
+        Me.TableLayoutPanel23.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel23.RowCount = 1
+        Me.TableLayoutPanel23.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel23.Controls.Add(Me.Label242, 0, 0)
+        Me.TableLayoutPanel23.Controls.Add(Me.cmbunidas, 1, 0)
+        Me.TableLayoutPanel23.Controls.Add(Me.Label239, 2, 0)
+        Me.TableLayoutPanel23.Controls.Add(Me.btndescascade, 3, 0)
+        Me.TableLayoutPanel23.Controls.Add(Me.Label32, 4, 0)
+        Me.TableLayoutPanel23.Controls.Add(Me.Label240, 5, 0)
+        Me.TableLayoutPanel23.Controls.Add(Me.cmbivacompra, 6, 0)
+        Me.TableLayoutPanel23.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel23.Name = "TableLayoutPanel23"
+        '
+        'Label240
+        '
+        Me.Label240.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label240.Name = "Label240"
+        '
+        'Label239
+        '
+        Me.Label239.Name = "Label239"
+        '
+        'Panel13
+        '
+        Me.Panel13.Controls.Add(Me.chktipoprod)
+        Me.Panel13.Controls.Add(Me.chktyc)
+        Me.Panel13.Controls.Add(Me.Chkcolores)
+        Me.Panel13.Controls.Add(Me.chklote)
+        Me.Panel13.Controls.Add(Me.LinkLabel8)
+        Me.Panel13.Controls.Add(Me.txttipo)
+        Me.Panel13.Controls.Add(Me.lbloldcode)
+        Me.Panel13.Controls.Add(Me.lblpaneloc)
+        Me.Panel13.Controls.Add(Me.lblsubdeparta)
+        Me.Panel13.Controls.Add(Me.lbldeparta)
+        Me.Panel13.Controls.Add(Me.lblmonedasem)
+        Me.Panel13.Controls.Add(Me.lbltermina)
+        Me.Panel13.Controls.Add(Me.lblvoypor)
+        Me.Panel13.Controls.Add(Me.lbldesa)
+        Me.Panel13.Controls.Add(Me.lbldesb)
+        Me.Panel13.Controls.Add(Me.lbldesc)
+        Me.Panel13.Controls.Add(Me.lbldesd)
+        Me.Panel13.Controls.Add(Me.lblconquemon)
+        Me.Panel13.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel13.Name = "Panel13"
+        '
+        'chktipoprod
+        '
+        Me.chktipoprod.Location = New System.Drawing.Point(3, 0)
+        Me.chktipoprod.Size = New System.Drawing.Size(130, 19)
+        Me.chktipoprod.Name = "chktipoprod"
+        Me.chktipoprod.Text = "Tipo de Producto"
+        '
+        'chktyc
+        '
+        Me.chktyc.Location = New System.Drawing.Point(135, 0)
+        Me.chktyc.Size = New System.Drawing.Size(66, 19)
+        Me.chktyc.Name = "chktyc"
+        Me.chktyc.Text = "Tallas"
+        '
+        'Chkcolores
+        '
+        Me.Chkcolores.Location = New System.Drawing.Point(203, 0)
+        Me.Chkcolores.Size = New System.Drawing.Size(76, 19)
+        Me.Chkcolores.Name = "Chkcolores"
+        Me.Chkcolores.Text = "Colores"
+        '
+        'chklote
+        '
+        Me.chklote.Location = New System.Drawing.Point(281, 0)
+        Me.chklote.Size = New System.Drawing.Size(56, 19)
+        Me.chklote.Name = "chklote"
+        Me.chklote.Text = "Lote"
+        '
+        'LinkLabel8
+        '
+        Me.LinkLabel8.Location = New System.Drawing.Point(339, 0)
+        Me.LinkLabel8.Size = New System.Drawing.Size(110, 19)
+        Me.LinkLabel8.Name = "LinkLabel8"
+        Me.LinkLabel8.Text = "Orden de Compra"
+        '
+        'txttipo
+        '
+        Me.txttipo.Location = New System.Drawing.Point(451, 0)
+        Me.txttipo.Size = New System.Drawing.Size(25, 19)
+        Me.txttipo.Name = "txttipo"
+        '
+        'lbloldcode
+        '
+        Me.lbloldcode.Location = New System.Drawing.Point(477, 0)
+        Me.lbloldcode.Size = New System.Drawing.Size(25, 19)
+        Me.lbloldcode.Name = "lbloldcode"
+        '
+        'lblpaneloc
+        '
+        Me.lblpaneloc.Location = New System.Drawing.Point(503, 0)
+        Me.lblpaneloc.Size = New System.Drawing.Size(25, 19)
+        Me.lblpaneloc.Name = "lblpaneloc"
+        '
+        'lblsubdeparta
+        '
+        Me.lblsubdeparta.Location = New System.Drawing.Point(529, 0)
+        Me.lblsubdeparta.Size = New System.Drawing.Size(25, 19)
+        Me.lblsubdeparta.Name = "lblsubdeparta"
+        '
+        'lbldeparta
+        '
+        Me.lbldeparta.Location = New System.Drawing.Point(555, 0)
+        Me.lbldeparta.Size = New System.Drawing.Size(25, 19)
+        Me.lbldeparta.Name = "lbldeparta"
+        '
+        'lblmonedasem
+        '
+        Me.lblmonedasem.Location = New System.Drawing.Point(581, 0)
+        Me.lblmonedasem.Size = New System.Drawing.Size(25, 19)
+        Me.lblmonedasem.Name = "lblmonedasem"
+        Me.lblmonedasem.Text = "0"
+        '
+        'lbltermina
+        '
+        Me.lbltermina.Location = New System.Drawing.Point(607, 0)
+        Me.lbltermina.Size = New System.Drawing.Size(25, 19)
+        Me.lbltermina.Name = "lbltermina"
+        '
+        'lblvoypor
+        '
+        Me.lblvoypor.Location = New System.Drawing.Point(633, 0)
+        Me.lblvoypor.Size = New System.Drawing.Size(25, 19)
+        Me.lblvoypor.Name = "lblvoypor"
+        '
+        'lbldesa
+        '
+        Me.lbldesa.Location = New System.Drawing.Point(659, 0)
+        Me.lbldesa.Size = New System.Drawing.Size(25, 19)
+        Me.lbldesa.Name = "lbldesa"
+        Me.lbldesa.Text = "0"
+        '
+        'lbldesb
+        '
+        Me.lbldesb.Location = New System.Drawing.Point(685, 0)
+        Me.lbldesb.Size = New System.Drawing.Size(25, 19)
+        Me.lbldesb.Name = "lbldesb"
+        Me.lbldesb.Text = "0"
+        '
+        'lbldesc
+        '
+        Me.lbldesc.Location = New System.Drawing.Point(711, 0)
+        Me.lbldesc.Size = New System.Drawing.Size(25, 19)
+        Me.lbldesc.Name = "lbldesc"
+        Me.lbldesc.Text = "0"
+        '
+        'lbldesd
+        '
+        Me.lbldesd.Location = New System.Drawing.Point(737, 0)
+        Me.lbldesd.Size = New System.Drawing.Size(25, 19)
+        Me.lbldesd.Name = "lbldesd"
+        Me.lbldesd.Text = "0"
+        '
+        'lblconquemon
+        '
+        Me.lblconquemon.Location = New System.Drawing.Point(763, 0)
+        Me.lblconquemon.Size = New System.Drawing.Size(25, 19)
+        Me.lblconquemon.Name = "lblconquemon"
+        '
+        'txtdeposito2
+        '
+        Me.txtdeposito2.Name = "txtdeposito2"
+        Me.txtdeposito2.Text = "0"
+        '
+        'txtdeposito3
+        '
+        Me.txtdeposito3.Name = "txtdeposito3"
+        Me.txtdeposito3.Text = "0"
+        '
+        'txtdeposito4
+        '
+        Me.txtdeposito4.Name = "txtdeposito4"
+        Me.txtdeposito4.Text = "0"
+        '
+        'txtdeposito5
+        '
+        Me.txtdeposito5.Name = "txtdeposito5"
+        Me.txtdeposito5.Text = "0"
+        '
+        'txtdeposito6
+        '
+        Me.txtdeposito6.Name = "txtdeposito6"
+        Me.txtdeposito6.Text = "0"
+        '
+        'txtdeposito7
+        '
+        Me.txtdeposito7.Name = "txtdeposito7"
+        Me.txtdeposito7.Text = "0"
+        '
+        'txtdeposito8
+        '
+        Me.txtdeposito8.Name = "txtdeposito8"
+        Me.txtdeposito8.Text = "0"
+        '
+        'txtdeposito9
+        '
+        Me.txtdeposito9.Name = "txtdeposito9"
+        Me.txtdeposito9.Text = "0"
+        '
+        'txtdeposito10
+        '
+        Me.txtdeposito10.Name = "txtdeposito10"
+        Me.txtdeposito10.Text = "0"
+        '
+        'Label38
+        '
+        Me.Label38.Name = "Label38"
+        Me.Label38.Text = "Deposito:"
+        '
+        'Label39
+        '
+        Me.Label39.Name = "Label39"
+        Me.Label39.Text = "Deposito:"
+        '
+        'Label198
+        '
+        Me.Label198.Name = "Label198"
+        Me.Label198.Text = "Deposito:"
+        '
+        'Label200
+        '
+        Me.Label200.Name = "Label200"
+        Me.Label200.Text = "Deposito:"
+        '
+        'Label201
+        '
+        Me.Label201.Name = "Label201"
+        Me.Label201.Text = "Deposito:"
+        '
+        'Label57
+        '
+        Me.Label57.Name = "Label57"
+        '
+        'Label148
+        '
+        Me.Label148.Name = "Label148"
+        '
+        'btnagregaprod
+        '
+        Me.btnagregaprod.Name = "btnagregaprod"
+        Me.btnagregaprod.Text = "Agregar Producto"
 
     End Sub
 
