@@ -432,6 +432,7 @@ Partial Class compraspro
         Me.cmbtipodoc.Location = New System.Drawing.Point(121, 18)
         Me.cmbtipodoc.Size = New System.Drawing.Size(136, 21)
         Me.cmbtipodoc.Name = "cmbtipodoc"
+        Me.cmbtipodoc.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
         'Label126
         '

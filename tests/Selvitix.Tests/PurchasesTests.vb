@@ -38,6 +38,7 @@ Public Class PurchasesTests
         Dim f As New compraspro
         Try
             f.Show()
+            f.tlnueva.PerformClick() ' Nueva: a new purchase on the screen's defaults, a Factura
             f.txtidprov.Text = "1" : f.txtprov.Text = "ALFA" : f.txtrifprov.Text = "J-1" : f.txtnumfac.Text = "F100" : f.txtcontrol.Text = "C100"
             f.cmbcondicion.Text = f.LoDevConditionSTR(1)
             f.TabControl1.SelectTab(1)
