@@ -48,13 +48,12 @@ Partial Public Class Accmore
         If dbchargue.ColumnCount > 1 Then Exit Sub
         dbchargue.Columns.Clear()
 
-        Using CadCheck As New DataGridViewCheckBoxColumn
-            ' With Option Strict Off, each Columns.Add(n, header) below turns n into the column
-            ' name. Every column is therefore named after its own index, "0" to "25".
-            CadCheck.Name = "0"
-            CadCheck.HeaderText = "Aplicar"
-            dbchargue.Columns.Add(CadCheck)
-        End Using
+        Dim CadCheck As New DataGridViewCheckBoxColumn
+        ' With Option Strict Off, each Columns.Add(n, header) below turns n into the column
+        ' name. Every column is therefore named after its own index, "0" to "25".
+        CadCheck.Name = "0"
+        CadCheck.HeaderText = "Aplicar"
+        dbchargue.Columns.Add(CadCheck)
 
         dbchargue.Columns.Add(1, "Codigo")
         dbchargue.Columns.Add(2, "Detalle")
