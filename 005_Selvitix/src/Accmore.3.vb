@@ -165,6 +165,8 @@ Partial Public Class Accmore
             pb1.Value = pb1.Maximum
             Return dbchargue.RowCount
         Catch ex As Exception
+            dbchargue.Rows.Clear()
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             CN_Close(CoN)
             Return 0
         Finally
