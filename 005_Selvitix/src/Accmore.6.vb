@@ -99,18 +99,18 @@ Partial Public Class Accmore
                 dbchargue.Item(17, i).Value = My_Formati(preciou5, DecTot, 1)
 
                 ' The divisor is built as text: the rate is padded to two integer digits, any
-                ' comma is removed, and the result follows "1.". Val always reads a dot as the
-                ' decimal point and stops at a second dot, so 16 gives 1.16 and 5 gives 1.05 under
+                ' comma or dot is removed, and the result follows "1.". Val always reads a dot as
+                ' the decimal point, so 16 gives 1.16 and 5 gives 1.05 under
                 ' comma or dot cultures. A rate of 0 gives 1.
-                Dim tot1 As Double = preciou / Val("1." & Replace(Format(ivap, "00.00"), ",", ""))
+                Dim tot1 As Double = preciou / Val("1." & Replace(Replace(Format(ivap, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(10, i).Value = My_Formati(DevPorcent(preciot, tot1), DecTot, 1)
-                tot1 = preciou2 / Val("1." & Replace(Format(ivap, "00.00"), ",", ""))
+                tot1 = preciou2 / Val("1." & Replace(Replace(Format(ivap, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(12, i).Value = My_Formati(DevPorcent(preciot, tot1), DecTot, 1)
-                tot1 = preciou3 / Val("1." & Replace(Format(ivap, "00.00"), ",", ""))
+                tot1 = preciou3 / Val("1." & Replace(Replace(Format(ivap, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(14, i).Value = My_Formati(DevPorcent(preciot, tot1), DecTot, 1)
-                tot1 = preciou4 / Val("1." & Replace(Format(ivap, "00.00"), ",", ""))
+                tot1 = preciou4 / Val("1." & Replace(Replace(Format(ivap, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(16, i).Value = My_Formati(DevPorcent(preciot, tot1), DecTot, 1)
-                tot1 = preciou5 / Val("1." & Replace(Format(ivap, "00.00"), ",", ""))
+                tot1 = preciou5 / Val("1." & Replace(Replace(Format(ivap, "00.00"), ",", ""), ".", ""))
                 ' The fifth level's margin is measured against preciototivac (preciot times column
                 ' 23), not against preciot like the other four levels.
                 dbchargue.Item(18, i).Value = My_Formati(DevPorcent(preciototivac, tot1), DecTot, 1)
@@ -231,15 +231,15 @@ Partial Public Class Accmore
                     dbchargue.Item(15, i).Value = My_Formati(preciou4, DecTot, 1)
                     dbchargue.Item(17, i).Value = My_Formati(preciou5, DecTot, 1)
 
-                    Dim tot1 As Double = preciou / Val("1." & Replace(Format(ivap, "00.00"), ",", ""))
+                    Dim tot1 As Double = preciou / Val("1." & Replace(Replace(Format(ivap, "00.00"), ",", ""), ".", ""))
                     dbchargue.Item(10, i).Value = My_Formati(DevPorcent(preciot, tot1), DecTot, 1)
-                    tot1 = preciou2 / Val("1." & Replace(Format(ivap, "00.00"), ",", ""))
+                    tot1 = preciou2 / Val("1." & Replace(Replace(Format(ivap, "00.00"), ",", ""), ".", ""))
                     dbchargue.Item(12, i).Value = My_Formati(DevPorcent(preciot, tot1), DecTot, 1)
-                    tot1 = preciou3 / Val("1." & Replace(Format(ivap, "00.00"), ",", ""))
+                    tot1 = preciou3 / Val("1." & Replace(Replace(Format(ivap, "00.00"), ",", ""), ".", ""))
                     dbchargue.Item(14, i).Value = My_Formati(DevPorcent(preciot, tot1), DecTot, 1)
-                    tot1 = preciou4 / Val("1." & Replace(Format(ivap, "00.00"), ",", ""))
+                    tot1 = preciou4 / Val("1." & Replace(Replace(Format(ivap, "00.00"), ",", ""), ".", ""))
                     dbchargue.Item(16, i).Value = My_Formati(DevPorcent(preciot, tot1), DecTot, 1)
-                    tot1 = preciou5 / Val("1." & Replace(Format(ivap, "00.00"), ",", ""))
+                    tot1 = preciou5 / Val("1." & Replace(Replace(Format(ivap, "00.00"), ",", ""), ".", ""))
                     dbchargue.Item(18, i).Value = My_Formati(DevPorcent(preciototivac, tot1), DecTot, 1)
                     If CDbl(dbchargue.Item(10, i).Value) < 0 Then
                         dbchargue.Item(10, i).Value = 0
