@@ -54,8 +54,8 @@ Partial Public Class Accmore
                 Dim LeTotal, ltotalCUN As Double
                 LeTotal = My_Formati((LeBase + LeIvaRVal + LeGanaRVal), DecTot, 0)
                 ' Column 23 multiplies the unit total. Only the fifth tier (columns 17/18) is
-                ' priced against this figure when setting a percentage. The add branch below
-                ' prices every tier against the unit total.
+                ' priced against this figure, both when setting and when adding a percentage.
+                ' The other tiers are priced against the unit total.
                 ltotalCUN = LeTotal * CDbl(dbchargue.Item(23, k).Value)
 
                 Dim LeCosto, LeCosto2, LeCosto3, LeCosto4, LeCosto5 As Double
@@ -76,23 +76,23 @@ Partial Public Class Accmore
                 If EstableceOsuma = False Then
                     If Lcacc = 0 Then
                         'grilla item 9
-                        LeCosto = My_Formati(DevPrecioVal(LeTotal, Ab, "+"c) * Val("1." & Replace(Format(xiva, "00.00"), ",", "")), DecTot, 0)
+                        LeCosto = My_Formati(DevPrecioVal(LeTotal, Ab, "+"c) * Val("1." & Replace(Replace(Format(xiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         dbchargue.Item(10, k).Value = My_Formati(Ab, DecTot, 1)
                     ElseIf Lcacc = 1 Then
                         'grilla item 11
-                        LeCosto2 = My_Formati(DevPrecioVal(LeTotal, Ab, "+"c) * Val("1." & Replace(Format(xiva, "00.00"), ",", "")), DecTot, 0)
+                        LeCosto2 = My_Formati(DevPrecioVal(LeTotal, Ab, "+"c) * Val("1." & Replace(Replace(Format(xiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         dbchargue.Item(12, k).Value = My_Formati(Ab, DecTot, 1)
                     ElseIf Lcacc = 2 Then
                         'grilla item 13
-                        LeCosto3 = My_Formati(DevPrecioVal(LeTotal, Ab, "+"c) * Val("1." & Replace(Format(xiva, "00.00"), ",", "")), DecTot, 0)
+                        LeCosto3 = My_Formati(DevPrecioVal(LeTotal, Ab, "+"c) * Val("1." & Replace(Replace(Format(xiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         dbchargue.Item(14, k).Value = My_Formati(Ab, DecTot, 1)
                     ElseIf Lcacc = 3 Then
                         'grilla item 15
-                        LeCosto4 = My_Formati(DevPrecioVal(LeTotal, Ab, "+"c) * Val("1." & Replace(Format(xiva, "00.00"), ",", "")), DecTot, 0)
+                        LeCosto4 = My_Formati(DevPrecioVal(LeTotal, Ab, "+"c) * Val("1." & Replace(Replace(Format(xiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         dbchargue.Item(16, k).Value = My_Formati(Ab, DecTot, 1)
                     ElseIf Lcacc = 4 Then
                         'grilla item 17
-                        LeCosto5 = My_Formati(DevPrecioVal(ltotalCUN, Ab, "+"c) * Val("1." & Replace(Format(xiva, "00.00"), ",", "")), DecTot, 0)
+                        LeCosto5 = My_Formati(DevPrecioVal(ltotalCUN, Ab, "+"c) * Val("1." & Replace(Replace(Format(xiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         dbchargue.Item(18, k).Value = My_Formati(Ab, DecTot, 1)
                     End If
                 Else
@@ -104,35 +104,35 @@ Partial Public Class Accmore
                     If cosxxx > 0 Then
                         'grilla item 9
                         cosxxx = cosxxx + Ab
-                        LeCosto = My_Formati(DevPrecioVal(LeTotal, cosxxx, "+"c) * Val("1." & Replace(Format(xiva, "00.00"), ",", "")), DecTot, 0)
+                        LeCosto = My_Formati(DevPrecioVal(LeTotal, cosxxx, "+"c) * Val("1." & Replace(Replace(Format(xiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         dbchargue.Item(10, k).Value = My_Formati(cosxxx, DecTot, 1)
                     End If
                     cosxxx = CDbl(dbchargue.Item(12, k).Value)
                     If cosxxx > 0 Then
                         'grilla item 11
                         cosxxx = cosxxx + Ab
-                        LeCosto2 = My_Formati(DevPrecioVal(LeTotal, cosxxx, "+"c) * Val("1." & Replace(Format(xiva, "00.00"), ",", "")), DecTot, 0)
+                        LeCosto2 = My_Formati(DevPrecioVal(LeTotal, cosxxx, "+"c) * Val("1." & Replace(Replace(Format(xiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         dbchargue.Item(12, k).Value = My_Formati(cosxxx, DecTot, 1)
                     End If
                     cosxxx = CDbl(dbchargue.Item(14, k).Value)
                     If cosxxx > 0 Then
                         'grilla item 13
                         cosxxx = cosxxx + Ab
-                        LeCosto3 = My_Formati(DevPrecioVal(LeTotal, cosxxx, "+"c) * Val("1." & Replace(Format(xiva, "00.00"), ",", "")), DecTot, 0)
+                        LeCosto3 = My_Formati(DevPrecioVal(LeTotal, cosxxx, "+"c) * Val("1." & Replace(Replace(Format(xiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         dbchargue.Item(14, k).Value = My_Formati(cosxxx, DecTot, 1)
                     End If
                     cosxxx = CDbl(dbchargue.Item(16, k).Value)
                     If cosxxx > 0 Then
                         'grilla item 15
                         cosxxx = cosxxx + Ab
-                        LeCosto4 = My_Formati(DevPrecioVal(LeTotal, cosxxx, "+"c) * Val("1." & Replace(Format(xiva, "00.00"), ",", "")), DecTot, 0)
+                        LeCosto4 = My_Formati(DevPrecioVal(LeTotal, cosxxx, "+"c) * Val("1." & Replace(Replace(Format(xiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         dbchargue.Item(16, k).Value = My_Formati(cosxxx, DecTot, 1)
                     End If
                     cosxxx = CDbl(dbchargue.Item(18, k).Value)
                     If cosxxx > 0 Then
                         'grilla item 17
                         cosxxx = cosxxx + Ab
-                        LeCosto5 = My_Formati(DevPrecioVal(LeTotal, cosxxx, "+"c) * Val("1." & Replace(Format(xiva, "00.00"), ",", "")), DecTot, 0)
+                        LeCosto5 = My_Formati(DevPrecioVal(ltotalCUN, cosxxx, "+"c) * Val("1." & Replace(Replace(Format(xiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         dbchargue.Item(18, k).Value = My_Formati(cosxxx, DecTot, 1)
                     End If
                 End If
@@ -214,15 +214,15 @@ Partial Public Class Accmore
                 ' Prices include tax, so each tier price is divided by the same 1-plus-rate factor
                 ' to get the pre-tax amount. The percentage is then worked back from that amount
                 ' against the recomputed total.
-                Dim xxx As Double = (LeCosto / Val("1." & Replace(Format(CDbl(LeImpuesto), "00.00"), ",", "")))
+                Dim xxx As Double = (LeCosto / Val("1." & Replace(Replace(Format(CDbl(LeImpuesto), "00.00"), ",", ""), ".", "")))
                 dbchargue.Item(10, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                xxx = (LeCosto2 / Val("1." & Replace(Format(CDbl(LeImpuesto), "00.00"), ",", "")))
+                xxx = (LeCosto2 / Val("1." & Replace(Replace(Format(CDbl(LeImpuesto), "00.00"), ",", ""), ".", "")))
                 dbchargue.Item(12, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                xxx = (LeCosto3 / Val("1." & Replace(Format(CDbl(LeImpuesto), "00.00"), ",", "")))
+                xxx = (LeCosto3 / Val("1." & Replace(Replace(Format(CDbl(LeImpuesto), "00.00"), ",", ""), ".", "")))
                 dbchargue.Item(14, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                xxx = (LeCosto4 / Val("1." & Replace(Format(CDbl(LeImpuesto), "00.00"), ",", "")))
+                xxx = (LeCosto4 / Val("1." & Replace(Replace(Format(CDbl(LeImpuesto), "00.00"), ",", ""), ".", "")))
                 dbchargue.Item(16, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                xxx = (LeCosto5 / Val("1." & Replace(Format(CDbl(LeImpuesto), "00.00"), ",", "")))
+                xxx = (LeCosto5 / Val("1." & Replace(Replace(Format(CDbl(LeImpuesto), "00.00"), ",", ""), ".", "")))
                 ' The fifth tier is measured against the total scaled by column 23, matching how
                 ' it is priced.
                 dbchargue.Item(18, k).Value = My_Formati(DevPorcent(LetotalCUN, xxx), DecTot, 1)
@@ -314,9 +314,9 @@ Partial Public Class Accmore
                     Proceda = False
                 End If
                 ' The new base is capped at the first tier price. For example, a base of 300
-                ' divided by 2 with tier one at 120 gives 120. Because the positive check above
-                ' runs first, a tier one of zero still lets the row through with a base of zero.
-                If Precio2 > counto Then
+                ' divided by 2 with tier one at 120 gives 120. A tier one of zero or less sets
+                ' no cap.
+                If counto > 0 AndAlso Precio2 > counto Then
                     Precio2 = counto
                 End If
                 If Proceda = True Then
@@ -357,15 +357,15 @@ Partial Public Class Accmore
                     End If
 
 
-                    Dim xxx As Double = (LeCosto / Val("1." & Replace(Format(CDbl(LeImpuesto), "00.00"), ",", "")))
+                    Dim xxx As Double = (LeCosto / Val("1." & Replace(Replace(Format(CDbl(LeImpuesto), "00.00"), ",", ""), ".", "")))
                     dbchargue.Item(10, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                    xxx = (LeCosto2 / Val("1." & Replace(Format(CDbl(LeImpuesto), "00.00"), ",", "")))
+                    xxx = (LeCosto2 / Val("1." & Replace(Replace(Format(CDbl(LeImpuesto), "00.00"), ",", ""), ".", "")))
                     dbchargue.Item(12, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                    xxx = (LeCosto3 / Val("1." & Replace(Format(CDbl(LeImpuesto), "00.00"), ",", "")))
+                    xxx = (LeCosto3 / Val("1." & Replace(Replace(Format(CDbl(LeImpuesto), "00.00"), ",", ""), ".", "")))
                     dbchargue.Item(14, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                    xxx = (LeCosto4 / Val("1." & Replace(Format(CDbl(LeImpuesto), "00.00"), ",", "")))
+                    xxx = (LeCosto4 / Val("1." & Replace(Replace(Format(CDbl(LeImpuesto), "00.00"), ",", ""), ".", "")))
                     dbchargue.Item(16, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                    xxx = (LeCosto5 / Val("1." & Replace(Format(CDbl(LeImpuesto), "00.00"), ",", "")))
+                    xxx = (LeCosto5 / Val("1." & Replace(Replace(Format(CDbl(LeImpuesto), "00.00"), ",", ""), ".", "")))
                     ' The fifth tier uses the column 23 scaled total, as in the other routines.
                     dbchargue.Item(18, k).Value = My_Formati(DevPorcent(ltotalCUN, xxx), DecTot, 1)
 
