@@ -38,6 +38,7 @@ Partial Public Class Accmore
         ' Value is zeroed before Maximum is lowered. If it were not, a Value above the new Maximum
         ' would throw.
         pb1.Value = 0 : pb1.Maximum = Me.dbchargue.RowCount : pb1.Value = 0
+        Try
         For i = 0 To Me.dbchargue.RowCount - 1
             ' Only rows checked in column 0 are written. Column 1 holds pcode, the key of the
             ' UPDATE.
@@ -63,8 +64,12 @@ Partial Public Class Accmore
         Else
             MsgBox("¡Aplicados los cambios solicitados!", MsgBoxStyle.Information, "Proceso Satisfactorio")
         End If
-        lblresultado.Text = "..." : TipTon = False : tlypanel.Enabled = True : chktodos.Enabled = True
-        limpiarLocal()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Proceso Fallido")
+        Finally
+            lblresultado.Text = "..." : TipTon = False : tlypanel.Enabled = True : chktodos.Enabled = True
+            limpiarLocal()
+        End Try
     End Sub
 
     Private Sub EliminarOciosos()
@@ -78,6 +83,7 @@ Partial Public Class Accmore
         Dim a As Integer = 0
         TipTon = True : tlypanel.Enabled = False : lblresultado.Text = "..>" : tlapplic.Enabled = False : tlcheck.Enabled = False : Me.sliminarproduct = False
         pb1.Value = 0 : pb1.Maximum = Me.dbchargue.RowCount : pb1.Value = 0
+        Try
         For i = 0 To Me.dbchargue.RowCount - 1
             ' Only rows that are still checked and that VerificarProductosSinMovimiento tagged
             ' with "KILL1" in column 19 are deleted.
@@ -117,8 +123,12 @@ Partial Public Class Accmore
         Else
             MsgBox("¡Eliminados los productos marcados!", MsgBoxStyle.Information, "Proceso Satisfactorio")
         End If
-        lblresultado.Text = "..." : TipTon = False : tlypanel.Enabled = True
-        limpiarLocal()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Proceso Fallido")
+        Finally
+            lblresultado.Text = "..." : TipTon = False : tlypanel.Enabled = True
+            limpiarLocal()
+        End Try
     End Sub
 #End Region
 
