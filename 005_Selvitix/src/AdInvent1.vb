@@ -87,6 +87,7 @@ Public Class AdInvent1
             AbrirArchivo = True
         Catch ex As Exception
             FileClose(1)
+            MsgBox(ex.Message)
             AbrirArchivo = False
         Finally
             FileClose(1)
@@ -166,8 +167,8 @@ Public Class AdInvent1
                 End If
             Else
                 i += 1
-                ' Column 6 is overwritten with the marker "E" for a row with no code.
-                dbi1.Item(6, iii).Value = "E"
+                ' The row's Tag takes the marker "E" for a row with no code.
+                dbi1.Rows(iii).Tag = "E"
                 dbi1.Item(0, iii).Style.ForeColor = Color.Blue
             End If
             Pb1.Value = iii
@@ -208,7 +209,7 @@ Public Class AdInvent1
         For I = 0 To dbi1.Rows.Count - 1
             ' Rows already marked "P" are skipped, so a rerun after partial failure only retries
             ' the remaining rows.
-            If dbi1.Item(6, I).Value <> "P" Then
+            If Not "P".Equals(dbi1.Rows(I).Tag) Then
                 dataariel = dbi1.Item(2, I).Value 'Existencia
                 datalocal = dbi1.Item(3, I).Value 'Deposito 1
                 dataregi = dbi1.Item(4, I).Value 'Deposito 2
@@ -243,12 +244,12 @@ Public Class AdInvent1
                     If CrearVarios(sql, 0) Then
                         nExitos += 1
                         ' "P" marks the row for removal by borrar1 and for skipping on a rerun.
-                        dbi1.Item(6, I).Value = "P"
+                        dbi1.Rows(I).Tag = "P"
                         dbi1.Item(0, I).Style.ForeColor = Color.Green
                     Else
                         nErrores += 1
                         ' "H" keeps a failed row in the grid, drawn in red.
-                        dbi1.Item(6, I).Value = "H"
+                        dbi1.Rows(I).Tag = "H"
                         dbi1.Item(0, I).Style.ForeColor = Color.Red
                     End If
 
@@ -275,7 +276,7 @@ Public Class AdInvent1
         ' Going backwards keeps RemoveAt from shifting rows that have not been visited yet.
         For i = dbi1.Rows.Count - 1 To 0 Step -1
             Try
-                If dbi1.Item(6, i).Value = "P" Then
+                If "P".Equals(dbi1.Rows(i).Tag) Then
                     dbi1.Rows.RemoveAt(i)
                 End If
             Catch ex As Exception
