@@ -680,7 +680,7 @@ Public Class Ajlistados
                 End If
 
             Catch ex As Exception
-
+                If ntrue = True Then nErroresFis += 1 Else Errores += 1
             End Try
         Next
 
@@ -698,6 +698,10 @@ Public Class Ajlistados
                     Dim nEstado As String = "1"
                     Inst_CrearEditarAjusteAuto(NroAjusteSalidaEntrada, Main.LblFecaja.Text, "Ajuste mediante Listado " & NroAjusteSalidaEntrada, "Desde Listado", "", "admin", nEstado, "Ajuste", "Dpto", Nentro, Nsalio, NtotalEntro, NtotalSalio, "", YoSoy, UsuarioEnMemoriaTemporal, "", 0)
                     NroAjusteSalidaEntrada = 0    '// Para reiniciar los registros
+                    Nentro = 0
+                    Nsalio = 0
+                    NtotalEntro = 0
+                    NtotalSalio = 0
                 End If
             Else
                 MsgBox("¡Surgieron " & nErroresFis & " Errores de " & dbi1.Rows.Count & " al Importar los registros, verifique el Listado", MsgBoxStyle.Exclamation, "Errores Marcados en color Naranja en listado")
@@ -871,6 +875,7 @@ Public Class Ajlistados
         Pb1.Value = 0
         Pb1.Maximum = dbprepara.Rows.Count
         '//volvemos a llenar el dbi1 y los coloreamos igual
+        If dbprepara.Rows.Count > 0 Then dbi1.Rows.Clear()
         For i = 0 To dbprepara.Rows.Count - 1
             Dim n3 As Integer
             Dim NADatas2(dbprepara.Columns.Count) As String
