@@ -8,7 +8,6 @@ Public Class AjustIva
         Else
             Me.Text = "Tasas de " & IVApais.ToString & " No detectadas"
         End If
-        Me.Text = "Tasas de " & IVApais.ToString & " No detectadas"
         l1.Text = IVApais.ToString & " 1"
         l2.Text = IVApais.ToString & " 2"
         l3.Text = IVApais.ToString & " 3"
