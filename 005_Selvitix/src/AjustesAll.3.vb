@@ -83,7 +83,7 @@ Partial Public Class AjustesAll
         lbltotalsalidas.Text = My_Formati(Tsali(3), DecTot, 1)
         ' Second-currency totals use the mean of the per-row rates, not each row's own rate. Two
         ' rows at 10 and 12 are both converted at 11.
-        Dim lanztk As Double = preciosmonedasx / dbajuste.Rows.Count
+        Dim lanztk As Double = If(dbajuste.Rows.Count > 0, preciosmonedasx / dbajuste.Rows.Count, 1.0)
         Lbltotalentradasx.Text = My_Formati(PriceInDifMoneyDownS(Tsali(2), lanztk), DecTot, 1)
         LbltotalsalidasX.Text = My_Formati(PriceInDifMoneyDownS(Tsali(3), lanztk), DecTot, 1)
         lbltodositems.Text = dbajuste.Rows.Count
@@ -164,8 +164,8 @@ Partial Public Class AjustesAll
                     ' trorigen "2" marks an adjustment left incomplete. Every other value shows as
                     ' completed.
                     If MyData.Rows(i).Item("trorigen").ToString = "2" Then estatu = "Incompleta"
-                    db1.Rows.Add(FechaFormatedCustomFromYMD(MyData.Rows(i).Item("tras_fecha").ToString), MyData.Rows(i).Item("trasref").ToString, MyData.Rows(i).Item("trresponsable").ToString, MyData.Rows(i).Item("trmotivo").ToString, My_Formati(ValEntradas, DecTot, 1), My_Formati(ValSalidas, DecTot, 1), DevValorBusy(Val(MyData.Rows(i).Item("trst").ToString)), MyData.Rows(i).Item("trequipo").ToString, MyData.Rows(i).Item("trvacio").ToString, MyData.Rows(i).Item("trextras").ToString, estatu)
-                    If estatu = "Incompleta" Then ColorearUnaLinea(db1, db1.RowCount, Color.LightYellow)
+                    Dim nfila As Integer = db1.Rows.Add(FechaFormatedCustomFromYMD(MyData.Rows(i).Item("tras_fecha").ToString), MyData.Rows(i).Item("trasref").ToString, MyData.Rows(i).Item("trresponsable").ToString, MyData.Rows(i).Item("trmotivo").ToString, My_Formati(ValEntradas, DecTot, 1), My_Formati(ValSalidas, DecTot, 1), DevValorBusy(Val(MyData.Rows(i).Item("trst").ToString)), MyData.Rows(i).Item("trequipo").ToString, MyData.Rows(i).Item("trvacio").ToString, MyData.Rows(i).Item("trextras").ToString, estatu)
+                    If estatu = "Incompleta" Then ColorearUnaLinea(db1, nfila, Color.LightYellow)
 
                 Next
 
@@ -173,6 +173,7 @@ Partial Public Class AjustesAll
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, vbExclamation, "Ajustes")
         End Try
 
     End Function
@@ -221,17 +222,17 @@ Partial Public Class AjustesAll
                 Else
 
                     ' The decimals shown follow the product's unit, taken from pmedida.
-                    lblexlocal.Text = Reemplazardecimales(My_Formati(CDbl(MyData.Rows(0).Item("pexiste").ToString), DevFormatoUnidadINT(lbltipoprod.Text), 0))
-                    lblex1.Text = Reemplazardecimales(My_Formati(CDbl(MyData.Rows(0).Item("pdeposito1").ToString), DevFormatoUnidadINT(lbltipoprod.Text), 0))
-                    lblex2.Text = Reemplazardecimales(My_Formati(CDbl(MyData.Rows(0).Item("pdeposito2").ToString), DevFormatoUnidadINT(lbltipoprod.Text), 0))
-                    lblex3.Text = Reemplazardecimales(My_Formati(CDbl(MyData.Rows(0).Item("pdeposito3").ToString), DevFormatoUnidadINT(lbltipoprod.Text), 0))
-                    lblex4.Text = Reemplazardecimales(My_Formati(CDbl(MyData.Rows(0).Item("pdeposito4").ToString), DevFormatoUnidadINT(lbltipoprod.Text), 0))
-                    lblex5.Text = Reemplazardecimales(My_Formati(CDbl(MyData.Rows(0).Item("pdeposito5").ToString), DevFormatoUnidadINT(lbltipoprod.Text), 0))
-                    lblex6.Text = Reemplazardecimales(My_Formati(CDbl(MyData.Rows(0).Item("pdeposito6").ToString), DevFormatoUnidadINT(lbltipoprod.Text), 0))
-                    lblex7.Text = Reemplazardecimales(My_Formati(CDbl(MyData.Rows(0).Item("pdeposito7").ToString), DevFormatoUnidadINT(lbltipoprod.Text), 0))
-                    lblex8.Text = Reemplazardecimales(My_Formati(CDbl(MyData.Rows(0).Item("pdeposito8").ToString), DevFormatoUnidadINT(lbltipoprod.Text), 0))
-                    lblex9.Text = Reemplazardecimales(My_Formati(CDbl(MyData.Rows(0).Item("pdeposito9").ToString), DevFormatoUnidadINT(lbltipoprod.Text), 0))
-                    lblex10.Text = Reemplazardecimales(My_Formati(CDbl(MyData.Rows(0).Item("pdeposito10").ToString), DevFormatoUnidadINT(lbltipoprod.Text), 0))
+                    lblexlocal.Text = Reemplazardecimales(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(0).Item("pexiste").ToString)), DevFormatoUnidadINT(lbltipoprod.Text), 0))
+                    lblex1.Text = Reemplazardecimales(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(0).Item("pdeposito1").ToString)), DevFormatoUnidadINT(lbltipoprod.Text), 0))
+                    lblex2.Text = Reemplazardecimales(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(0).Item("pdeposito2").ToString)), DevFormatoUnidadINT(lbltipoprod.Text), 0))
+                    lblex3.Text = Reemplazardecimales(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(0).Item("pdeposito3").ToString)), DevFormatoUnidadINT(lbltipoprod.Text), 0))
+                    lblex4.Text = Reemplazardecimales(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(0).Item("pdeposito4").ToString)), DevFormatoUnidadINT(lbltipoprod.Text), 0))
+                    lblex5.Text = Reemplazardecimales(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(0).Item("pdeposito5").ToString)), DevFormatoUnidadINT(lbltipoprod.Text), 0))
+                    lblex6.Text = Reemplazardecimales(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(0).Item("pdeposito6").ToString)), DevFormatoUnidadINT(lbltipoprod.Text), 0))
+                    lblex7.Text = Reemplazardecimales(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(0).Item("pdeposito7").ToString)), DevFormatoUnidadINT(lbltipoprod.Text), 0))
+                    lblex8.Text = Reemplazardecimales(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(0).Item("pdeposito8").ToString)), DevFormatoUnidadINT(lbltipoprod.Text), 0))
+                    lblex9.Text = Reemplazardecimales(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(0).Item("pdeposito9").ToString)), DevFormatoUnidadINT(lbltipoprod.Text), 0))
+                    lblex10.Text = Reemplazardecimales(My_Formati(CDbl(Reemplazardecimales(MyData.Rows(0).Item("pdeposito10").ToString)), DevFormatoUnidadINT(lbltipoprod.Text), 0))
                     Dedondeagarro()
                 End If
                 lblserial.Text = Val(MyData.Rows(0).Item("pserialchk").ToString)
