@@ -599,8 +599,8 @@ Partial Public Class AjustesAll
         If SerIn Then
             Dim i As Integer
             For i = 0 To dbajuste.Rows.Count - 1
-                If SerIn And (Trim(dbajuste(10, i).Value) <> "") Then
-                    DevolverSeriales(Trim(dbajuste(10, i).Value), dbajuste(0, i).Value)
+                If SerIn And (Trim(dbajuste(12, i).Value) <> "") Then
+                    DevolverSeriales(Trim(dbajuste(12, i).Value), dbajuste(0, i).Value)
                 End If
             Next
         End If
