@@ -133,8 +133,10 @@ Partial Public Class AjustesAll
         ' A nonzero number in lblnu1 is reused, so a retry after a partial run books the remaining
         ' rows under the same adjustment number. A new number is taken only when the label is 0.
         invnumber = Val(lblnu1.Text) 'txtcontrolinv
+        Dim numero_nuevo As Boolean = False
         If invnumber = Val(0) Then
             invnumber = AumentarNumbers("m")
+            numero_nuevo = True
             lblnu1.Text = invnumber
         End If
 
@@ -242,8 +244,10 @@ Partial Public Class AjustesAll
 
         Next
         If salidas_buenas = 0 And I > 0 And salidasw > 0 Then
-            DisminuirNumbers("m")
-            lblnu1.Text = "0"
+            If numero_nuevo Then
+                DisminuirNumbers("m")
+                lblnu1.Text = "0"
+            End If
             Return False
         Else
             ' Status "1" means every row was applied. Status "2" means a partial run.
