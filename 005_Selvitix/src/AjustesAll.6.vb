@@ -16,10 +16,10 @@ Partial Public Class AjustesAll
         Dim sn As Int16 = MsgBox("¿Confirme que desea Modificar este Item: " & dbajuste.Item(0, slrow1).Value & " - " & dbajuste.Item(1, slrow1).Value & "?", vbQuestion + vbYesNo, "Editar Item del listado")
         If sn = 7 Then Exit Sub
 
-        ' Serials must be returned while the row still exists, because column 10 and the code in
+        ' Serials must be returned while the row still exists, because column 12 and the code in
         ' column 0 are read from it.
-        If SerIn And Trim(dbajuste.Item(10, slrow1).Value) <> "" Then
-            Call DevolverSeriales(Trim(dbajuste.Item(10, slrow1).Value), dbajuste.Item(0, slrow1).Value)
+        If SerIn And Trim(dbajuste.Item(12, slrow1).Value) <> "" Then
+            Call DevolverSeriales(Trim(dbajuste.Item(12, slrow1).Value), dbajuste.Item(0, slrow1).Value)
         End If
 
         ' Every value must be read from slrow1 before RemoveAt below, which shifts the rows and
@@ -74,8 +74,8 @@ Partial Public Class AjustesAll
 
         If sn = 7 Then Exit Sub
         ' Same order as editing: serials first, then the row removal that invalidates slrow1.
-        If SerIn And Trim(dbajuste.Item(10, slrow1).Value) <> "" Then
-            Call DevolverSeriales(Trim(dbajuste.Item(10, slrow1).Value), dbajuste.Item(0, slrow1).Value)
+        If SerIn And Trim(dbajuste.Item(12, slrow1).Value) <> "" Then
+            Call DevolverSeriales(Trim(dbajuste.Item(12, slrow1).Value), dbajuste.Item(0, slrow1).Value)
         End If
         dbajuste.Rows.RemoveAt(slrow1)
         Call Suma_autoconsumo()
@@ -97,13 +97,13 @@ Partial Public Class AjustesAll
         Dim sn As Int16 = MsgBox("¿Confirme que desea Remover todos los items del listado?", vbQuestion + vbYesNo, "Remover todos del listado")
         If sn = 7 Then Exit Sub
 
-        ' Serials are returned for every row before Clear, since the loop reads columns 0 and 10
+        ' Serials are returned for every row before Clear, since the loop reads columns 0 and 12
         ' from the rows being cleared.
         If SerIn Then
             Dim i As Integer
             For i = 0 To dbajuste.Rows.Count - 1
-                If Trim(dbajuste.Item(10, i).Value) <> "" Then
-                    Call DevolverSeriales(Trim(dbajuste.Item(10, i).Value), dbajuste.Item(0, i).Value)
+                If Trim(dbajuste.Item(12, i).Value) <> "" Then
+                    Call DevolverSeriales(Trim(dbajuste.Item(12, i).Value), dbajuste.Item(0, i).Value)
                 End If
             Next i
 
@@ -266,49 +266,49 @@ Partial Public Class AjustesAll
         ev.Graphics.DrawString("ACTA DE AJUSTE # " & lblnu1.Text, fuente, Brushes.Blue, Rect3, tl)
         X = X + fuente.GetHeight(ev.Graphics)
 
-        fuente2 = New Font("Arial", 9, FontStyle.Bold)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Bold)
         ev.Graphics.DrawString("Responsable", fuente2, Brushes.Black, 140, X, tc)
-        fuente2 = New Font("Arial", 9, FontStyle.Regular)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString(txtresponsable.Text.ToUpper, fuente2, Brushes.Black, 150, X)
         X = X + fuente2.GetHeight(ev.Graphics) + 3
 
-        fuente2 = New Font("Arial", 9, FontStyle.Bold)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Bold)
         ev.Graphics.DrawString("Fecha de Ajuste", fuente2, Brushes.Black, 140, X, tc)
-        fuente2 = New Font("Arial", 9, FontStyle.Regular)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString(lblfechaajuste.Text, fuente2, Brushes.Black, 150, X)
         X = X + fuente2.GetHeight(ev.Graphics) + 3
 
-        fuente2 = New Font("Arial", 9, FontStyle.Bold)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Bold)
         ev.Graphics.DrawString("Aprobado por", fuente2, Brushes.Black, 140, X, tc)
-        fuente2 = New Font("Arial", 9, FontStyle.Regular)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString(txtfirmaajuste.Text, fuente2, Brushes.Black, 150, X)
         X = X + fuente2.GetHeight(ev.Graphics) + 3
 
-        fuente2 = New Font("Arial", 9, FontStyle.Bold)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Bold)
         ev.Graphics.DrawString("Entradas ", fuente2, Brushes.Black, 140, X, tc)
-        fuente2 = New Font("Arial", 9, FontStyle.Regular)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString(lbltentradas.Text, fuente2, Brushes.Black, 150, X)
-        fuente2 = New Font("Arial", 9, FontStyle.Bold)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Bold)
         ev.Graphics.DrawString("Total Entradas en " & Mone.ToString, fuente2, Brushes.Black, 400, X, tc)
-        fuente2 = New Font("Arial", 9, FontStyle.Regular)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString(lbltottalentradas.Text, fuente2, Brushes.Black, 410, X)
         X = X + fuente2.GetHeight(ev.Graphics) + 3
 
 
-        fuente2 = New Font("Arial", 9, FontStyle.Bold)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Bold)
         ev.Graphics.DrawString("Salidas ", fuente2, Brushes.Black, 140, X, tc)
-        fuente2 = New Font("Arial", 9, FontStyle.Regular)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString(lbltsalidas.Text, fuente2, Brushes.Black, 150, X)
-        fuente2 = New Font("Arial", 9, FontStyle.Bold)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Bold)
         ev.Graphics.DrawString("Total Salidas en " & Mone.ToString, fuente2, Brushes.Black, 400, X, tc)
-        fuente2 = New Font("Arial", 9, FontStyle.Regular)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString(lbltotalsalidas.Text, fuente2, Brushes.Black, 410, X)
         X = X + fuente2.GetHeight(ev.Graphics) + 3
 
         ev.Graphics.DrawLine(Pens.Gray, Y, X, ev.MarginBounds.Width + 160, X)
 
         X = X + 10
-        fuente2 = New Font("Arial", 7, FontStyle.Bold)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 7, FontStyle.Bold)
         ev.Graphics.DrawString("Codigo", fuente2, Brushes.Black, Y, X)
         ' These horizontal steps (95, 280, 80, 50, 130, 100, 10) must stay equal to those in the
         ' row loop, or the values drift away from their headings.
@@ -328,7 +328,7 @@ Partial Public Class AjustesAll
         Y = Y + 10
         ev.Graphics.DrawString("Motivo y Observaciones", fuente2, Brushes.Black, Y, X)
         X = X + fuente2.GetHeight(ev.Graphics) + 2
-        fuente2 = New Font("Arial", 7, FontStyle.Regular)
+        fuente2.Dispose() : fuente2 = New Font("Arial", 7, FontStyle.Regular)
         Y = ev.MarginBounds.Left - 70
         ' Do...Loop Until prints at least one row per page, so dbajuste must not be empty; the
         ' caller checks RowCount first.
@@ -349,10 +349,10 @@ Partial Public Class AjustesAll
             Y = Y + 100
             ev.Graphics.DrawString(My_Formati(dbajuste.Item(5, ItemsImpresos).Value, DecTot, 1), fuente2, Brushes.Black, Y, X, tc)
             Y = Y + 10
-            fuente2 = New Font("Arial", 6, FontStyle.Regular)
+            fuente2.Dispose() : fuente2 = New Font("Arial", 6, FontStyle.Regular)
             ev.Graphics.DrawString(dbajuste.Item(8, ItemsImpresos).Value & " - " & dbajuste.Item(22, ItemsImpresos).Value, fuente2, Brushes.Black, Y, X)
 
-            fuente2 = New Font("Arial", 7, FontStyle.Regular)
+            fuente2.Dispose() : fuente2 = New Font("Arial", 7, FontStyle.Regular)
             Y = ev.MarginBounds.Left - 70
             Dim xx As String = ""
             ' The lot line is printed only when both column 13 and column 14 are non-empty, and it
@@ -374,7 +374,7 @@ Partial Public Class AjustesAll
             X = X + fuente2.GetHeight(ev.Graphics)
             ev.Graphics.DrawLine(Pens.Gray, Y, X, ev.MarginBounds.Width + 160, X)
 
-            fuente2 = New Font("Arial", 7, FontStyle.Bold)
+            fuente2.Dispose() : fuente2 = New Font("Arial", 7, FontStyle.Bold)
             Y = Y + 95
             Y = Y + 280
 
@@ -383,7 +383,7 @@ Partial Public Class AjustesAll
             ev.Graphics.DrawString(lbltsalidas.Text, fuente2, Brushes.Black, Y, X, tc)
             Y = Y + 50
             Y = Y + 130
-            fuente2 = New Font("Arial", 6, FontStyle.Bold)
+            fuente2.Dispose() : fuente2 = New Font("Arial", 6, FontStyle.Bold)
             ev.Graphics.DrawString(Mone.ToString & " " & lbltottalentradas.Text, fuente2, Brushes.Black, Y, X, tc)
             Y = Y + 100
             ev.Graphics.DrawString(Mone.ToString & " " & lbltotalsalidas.Text, fuente2, Brushes.Black, Y, X, tc)
@@ -396,14 +396,15 @@ Partial Public Class AjustesAll
             Y = Y + 50
             Y = Y + 130
 
-            fuente2 = New Font("Arial", 6, FontStyle.Bold)
+            fuente2.Dispose() : fuente2 = New Font("Arial", 6, FontStyle.Bold)
             ev.Graphics.DrawString(Monex1.ToString & " " & Lbltotalentradasx.Text, fuente2, Brushes.Black, Y, X, tc)
             Y = Y + 100
 
             ev.Graphics.DrawString(Monex1.ToString & " " & LbltotalsalidasX.Text, fuente2, Brushes.Black, Y, X, tc)
             Y = ev.MarginBounds.Left - 70
             X = X + fuente2.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, Y, ev.MarginBounds.Bottom + 20)
+            fuente2.Dispose() : fuente2 = New Font("Arial", 6, FontStyle.Regular)
+            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", fuente2, Brushes.Black, Y, ev.MarginBounds.Bottom + 20)
 
 
             ' Reset so the next print of this document starts again from row 0.
@@ -413,12 +414,14 @@ Partial Public Class AjustesAll
             X = X + fuente2.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Continua en la siguiente pagina ... ", fuente2, Brushes.Black, Y, X)
             X = X + fuente2.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, Y, ev.MarginBounds.Bottom + 20)
+            fuente2.Dispose() : fuente2 = New Font("Arial", 6, FontStyle.Regular)
+            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", fuente2, Brushes.Black, Y, ev.MarginBounds.Bottom + 20)
             page1 += 1
             ' HasMorePages = True makes the print system call this handler again for the next
             ' page.
             ev.HasMorePages = True
         End If
+        fuente.Dispose() : fuente2.Dispose()
     End Sub
 
 
@@ -502,7 +505,7 @@ Partial Public Class AjustesAll
         SaveFileDialog1.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If SaveFileDialog1.ShowDialog = DialogResult.OK Then
-                ' Whichever extension is chosen in the dialog, the data is written with a tab
+                ' ExportarReporteS writes a .csv name with ";" and any other name with this tab
                 ' delimiter.
                 If ExportarReporteS(dbajuste, "Exportar Ajuste de " & lblnu1.Text & " de fecha " & lblfechaajuste.Text, SaveFileDialog1.FileName, "", vbTab, True) Then
                     MsgBox("¡Exportado satisfactoriamente!", vbInformation, "Exportar")
