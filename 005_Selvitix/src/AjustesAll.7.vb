@@ -278,9 +278,12 @@ Partial Public Class AjustesAll
             If Deposf.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If ExportarReporteS(dbex, "Listado de Ajustes y Productos Incluidos (" & LblOpciones.Text & ")", Deposf.FileName, "", vbTab, True) Then
                     MsgBox("¡Reporte Exportado Satisfactoriamente!", 64, "Reporte Satisfactorio")
+                Else
+                    MsgBox("¡Imposible exportar información!", 48, "Exportar")
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, 48, "Exportar")
         End Try
     End Sub
 
