@@ -81,6 +81,9 @@ Public Class ApartadosN
                 Next
             Else
                 ' The grid was already cleared above, so an empty result leaves it with no rows.
+                l1.Text = 0
+                l2.Text = 0
+                l3.Text = 0
                 CN_Close(CoN)
                 Return False
             End If
@@ -89,6 +92,7 @@ Public Class ApartadosN
             Return True
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox("Error al cargar los apartados: " & ex.Message, MsgBoxStyle.Critical, "Apartados")
             Return False
         End Try
     End Function
@@ -176,14 +180,15 @@ Public Class ApartadosN
         Fuente = New Font("Arial", 7, FontStyle.Regular)
         ' ItemsImpresos is a form field, so it carries over between PrintPage calls. Each page
         ' continues from the first row not yet printed.
+        Dim Fuente6 As New Font("Arial", 6, FontStyle.Regular)
         Do
-            ev.Graphics.DrawString(Strings.Left(db1(0, ItemsImpresos).Value, 15), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, LeftMargin, YPos)
-            ev.Graphics.DrawString(Strings.Left(db1(1, ItemsImpresos).Value, 10), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, LeftMargin + 70, YPos)
-            ev.Graphics.DrawString(Strings.Left(db1(2, ItemsImpresos).Value, 45), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, LeftMargin + 130, YPos)
-            ev.Graphics.DrawString(Strings.Left(db1(3, ItemsImpresos).Value, 15), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, LeftMargin + 350, YPos)
-            ev.Graphics.DrawString(Format(CDbl(db1(6, ItemsImpresos).Value), "#,##0.00"), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, ev.MarginBounds.Width, YPos, rightalign)
-            ev.Graphics.DrawString(Format(CDbl(db1(7, ItemsImpresos).Value), "#,##0.00"), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, ev.MarginBounds.Width + 80, YPos, rightalign)
-            ev.Graphics.DrawString(Format(CDbl(db1(8, ItemsImpresos).Value), "#,##0.00"), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, ev.MarginBounds.Width + 160, YPos, rightalign)
+            ev.Graphics.DrawString(Strings.Left(db1(0, ItemsImpresos).Value, 15), Fuente6, Brushes.Black, LeftMargin, YPos)
+            ev.Graphics.DrawString(Strings.Left(db1(1, ItemsImpresos).Value, 10), Fuente6, Brushes.Black, LeftMargin + 70, YPos)
+            ev.Graphics.DrawString(Strings.Left(db1(2, ItemsImpresos).Value, 45), Fuente6, Brushes.Black, LeftMargin + 130, YPos)
+            ev.Graphics.DrawString(Strings.Left(db1(3, ItemsImpresos).Value, 15), Fuente6, Brushes.Black, LeftMargin + 350, YPos)
+            ev.Graphics.DrawString(Format(CDbl(db1(6, ItemsImpresos).Value), "#,##0.00"), Fuente6, Brushes.Black, ev.MarginBounds.Width, YPos, rightalign)
+            ev.Graphics.DrawString(Format(CDbl(db1(7, ItemsImpresos).Value), "#,##0.00"), Fuente6, Brushes.Black, ev.MarginBounds.Width + 80, YPos, rightalign)
+            ev.Graphics.DrawString(Format(CDbl(db1(8, ItemsImpresos).Value), "#,##0.00"), Fuente6, Brushes.Black, ev.MarginBounds.Width + 160, YPos, rightalign)
             ItemsImpresos += 1
             YPos += Fuente.GetHeight(ev.Graphics)
             ' The row is drawn before this check, so the last row on a page may start just above
@@ -191,6 +196,7 @@ Public Class ApartadosN
             If YPos >= ev.MarginBounds.Bottom Then Exit Do
             If ItemsImpresos > maximoTotal Then Exit Do
         Loop While True
+        Fuente6.Dispose()
 
         YPos += Fuente12.GetHeight(ev.Graphics)
         ' ItemsImpresos only passes maximoTotal once every row is printed, so the totals appear on
