@@ -97,9 +97,10 @@ Public Class AuditoriaFiscal
         SaveFileDialog1.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                ExportarReporteS(Db1, "Auditoría Fiscal " + Main.LblFecaja.Text, SaveFileDialog1.FileName, "", vbTab, False)
+                If Not ExportarReporteS(Db1, "Auditoría Fiscal " + Main.LblFecaja.Text, SaveFileDialog1.FileName, "", vbTab, False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, SaveFileDialog1.Title)
             End If
         Catch ex As System.Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, SaveFileDialog1.Title)
         End Try
 
 
