@@ -85,12 +85,12 @@ Partial Public Class AutoPagoPedido
         Dim LParamProdID As String = Mid(Me.TxtSearch.Text, codiDesde, CodiHasta)
         Dim LParamProdPeso As String = Mid(Me.TxtSearch.Text, PesoDesde, PesoHasta)
         ' The last three digits of the weight field become decimals, so "01250" turns into
-        ' "01,250". The field needs at least three characters, because Left is given its length
-        ' minus 3.
-        LParamProdPeso = Microsoft.VisualBasic.Left(LParamProdPeso, Microsoft.VisualBasic.Val(LParamProdPeso.Length) - 3) + "," + Microsoft.VisualBasic.Right(LParamProdPeso, 3)
+        ' "01,250" where the decimal separator is a comma. The field needs at least three
+        ' characters, because Left is given its length minus 3.
+        LParamProdPeso = Microsoft.VisualBasic.Left(LParamProdPeso, Microsoft.VisualBasic.Val(LParamProdPeso.Length) - 3) + System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator + Microsoft.VisualBasic.Right(LParamProdPeso, 3)
 
-        ' The comma reads as a decimal point only where the current culture uses a comma as
-        ' decimal separator.
+        ' The separator inserted is the current culture's decimal separator, so the weight
+        ' parses as a decimal value on any culture.
         If IsNumeric(LParamProdPeso) = False Then
             Exit Sub
         End If
@@ -231,6 +231,8 @@ Partial Public Class AutoPagoPedido
         ' A scanned quantity of 2 with a multiplier of 6 gives 12. A multiplier of 0 gives 0,
         ' which the check below rejects.
         txtcant.Text = CDbl(Me.txtcant.Text) * Me.CantPseudo
+        ' The multiplier is applied only once to the shown quantity.
+        Me.CantPseudo = 1
 
         If IsNumeric(Me.txtcant.Text) = False Then
             MsgBox("¡Cantidad Unidades Incorrecta!", MsgBoxStyle.Exclamation, "Cantidad Incorrecto")
