@@ -175,7 +175,7 @@ Partial Public Class AutoPagoPedido
                 lbllatalla.Text = "0"
                 lblelcolor.Text = "0"
                 Dim Litros As Double = 0
-                If IsNumeric(CDbl(MyData.Rows(0).Item("plitros").ToString)) Then
+                If IsNumeric(MyData.Rows(0).Item("plitros").ToString) Then
                     Litros = CDbl(MyData.Rows(0).Item("plitros").ToString)
                 End If
                 lbllitros.Text = Litros
@@ -214,6 +214,7 @@ Partial Public Class AutoPagoPedido
     ''' lingers.
     ''' </summary>
     Sub BringImage(ByVal bfind As String)
+        If pbImage1.Image IsNot Nothing Then pbImage1.Image.Dispose()
         pbImage1.Image = Nothing
         Try
             If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\" & bfind & ".jpg") Then
@@ -402,6 +403,7 @@ Partial Public Class AutoPagoPedido
         lblespecie.Text = ""
         LblvendeSinEx.Text = 0
         lblutcode.Text = ""
+        If pbImage1.Image IsNot Nothing Then pbImage1.Image.Dispose()
         pbImage1.Image = Nothing
     End Sub
 End Class
