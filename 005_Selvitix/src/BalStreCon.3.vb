@@ -458,7 +458,11 @@ Partial Public Class BalStreCon
         ' After clearing, an empty profile file is still written. OpenListBal then finds that file
         ' and does not fall back to the shared BalList.cfg.
         Db2.Rows.Clear()
-        SaveListBal(Val(LblProfile.Tag))
+        If Not SaveListBal(Val(LblProfile.Tag)) Then
+            MsgBox("¡No se pudo guardar el listado de balanzas!", MsgBoxStyle.Exclamation, "Listado de Balanzas")
+            OpenListBal(Val(LblProfile.Tag))
+            Exit Sub
+        End If
         tlkillbalanzas.Enabled = False
 
         MsgBox("¡Eliminado el listado de balanzas!", MsgBoxStyle.Exclamation, "Listado de Balanzas")
@@ -488,8 +492,12 @@ Partial Public Class BalStreCon
 
         ' New scales are stored with the decimal setting from LdevoneINT in column 3 and 0 in
         ' column 4.
-        Db2.Rows.Add(cmbbalanzanumber.Text, txtipadd.Text, cmbubicacion.Text, LdevoneINT(cmbdecimal.Text), 0)
-        SaveListBal(Val(LblProfile.Tag))
+        Dim NewRow As Integer = Db2.Rows.Add(cmbbalanzanumber.Text, txtipadd.Text, cmbubicacion.Text, LdevoneINT(cmbdecimal.Text), 0)
+        If Not SaveListBal(Val(LblProfile.Tag)) Then
+            Db2.Rows.RemoveAt(NewRow)
+            MsgBox("¡No se pudo guardar el listado de balanzas!", MsgBoxStyle.Exclamation, "Listado de Balanzas")
+            Exit Sub
+        End If
 
         tleditbal.Enabled = False
         tlsave.Enabled = False
