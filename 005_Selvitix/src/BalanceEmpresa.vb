@@ -368,7 +368,7 @@ Public Class BalanceEmpresa
             If Export.ShowDialog = DialogResult.OK Then
                 Dim Exportado As Boolean
                 ' The footer line is separated by tabs, the same delimiter passed for the rows.
-                Exportado = ExportarReporteS(db1, "BALANCE ADMINISTRATIVO AL " & LFECHA.Text, Export.FileName, vbCrLf & "Totales " + Mone.ToString + vbTab + lbla.Text + vbTab + lblb.Text, vbTab, False)
+                Exportado = ExportarReporteS(db1, "BALANCE ADMINISTRATIVO AL " & LFECHA.Text, Export.FileName, vbCrLf & "Totales " + Mone.ToString + vbTab + lbla.Text + vbTab + lblb.Text + vbTab + lblc.Text + vbTab + lbld.Text, vbTab, False)
                 If Exportado = True Then
                     MsgBox("¡Exportado satisfactoriamente!", 64, "Exportar")
                 Else
