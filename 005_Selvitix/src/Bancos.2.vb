@@ -90,6 +90,7 @@ Partial Public Class Bancos
             Return lali
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Mis Cuentas")
             Return False
         End Try
     End Function
@@ -175,14 +176,15 @@ Partial Public Class Bancos
                 tledit.Enabled = True
                 tldelete.Enabled = True
                 tbl1.Enabled = True
-                CN_Close(CoN)
                 nval = True
             End If
+            CN_Close(CoN)
             ' If no row was found, Localclear has set lblidcuenta to 0, so LeerMovimientos returns
             ' at once without a query.
             LeerMovimientos(3)
             Return nval
         Catch ex As Exception
+            CN_Close(CoN)
             Return False
         End Try
     End Function
@@ -395,7 +397,7 @@ Partial Public Class Bancos
         ' lug 0 steps one month back, 1 one month forward, 2 jumps to twelve months before the
         ' cash date, and 3 resets to the cash date month.
         If lug = 0 Then
-            dactHoy = DateAdd(DateInterval.Month, -24, datemov).ToString
+            dactHoy = DateAdd(DateInterval.Month, -24, dactHoy).ToString
             If datemov.Month = dactHoy.Month And dactHoy.Year = datemov.Year Then Exit Function
             ' Stepping back from January gives December of the previous year.
             datemov = DateAdd(DateInterval.Month, -1, datemov).ToString
