@@ -68,10 +68,9 @@ Partial Public Class Bancos
                 If IsNumeric(db2(3, k).Value) Then debe = CDbl(db2(3, k).Value)
                 If IsNumeric(db2(4, k).Value) Then haber = CDbl(db2(4, k).Value)
                 newsaldo = debe + haber
-                ' The row format is "{date|description|reference|amount|sign|0|origin". The amount
-                ' carries no sign, and every row gets the first 5 characters of cmbfrom.Text as
-                ' origin.
-                nmsg = "{" & db2(0, k).Value & "|" & db2(1, k).Value & "|" & db2(2, k).Value & "|" & newsaldo & "|" & db2(6, k).Value & "|" & 0 & "|" & Strings.Left(cmbfrom.Text, 5)
+                ' The row format is "{date|description|reference|amount|sign|0|origin|extra". The
+                ' amount carries no sign, and each row keeps its own origin and extra data.
+                nmsg = "{" & db2(0, k).Value & "|" & db2(1, k).Value & "|" & db2(2, k).Value & "|" & newsaldo & "|" & db2(6, k).Value & "|" & 0 & "|" & db2(7, k).Value & "|" & db2(8, k).Value
                 PrintLine(1, nmsg)
             Next
             FileClose(1)
@@ -395,7 +394,7 @@ Partial Public Class Bancos
         txtref.Text = db2(2, Slrow1).Value
         txtref.Tag = db2(2, Slrow1).Value
         cmbfrom.Tag = db2(7, Slrow1).Value
-        If db2(5, Slrow1).Value = "+" Then
+        If db2(6, Slrow1).Value = "+" Then
             lbltipoOpera.Text = "Ingreso (+)"
             ' The label's Tag holds the sign opposite to the movement's own sign.
             lbltipoOpera.Tag = "-"
@@ -445,7 +444,7 @@ Partial Public Class Bancos
         loadvalue(0) = CStr(db2(0, Slrow1).Value)
         loadvalue(1) = CStr(db2(1, Slrow1).Value)
         loadvalue(2) = CStr(db2(2, Slrow1).Value)
-        loadvalue(3) = CStr(db2(5, Slrow1).Value)
+        loadvalue(3) = CStr(db2(6, Slrow1).Value)
         Dim montolin As Double
         ' The amount is read from the income or expense column, depending on the row's sign.
         If loadvalue(3) = "+" Then
