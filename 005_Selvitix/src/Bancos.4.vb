@@ -79,6 +79,7 @@ Partial Public Class Bancos
         ' sets the direction.
         If lbltipoOpera.Text = "Egreso (-)" Then
             Esegreso = True
+            setmonto = "-"c
         End If
         ' Isedit 0 means a new record; Tlremove_Click sets it to 0 before opening the panel.
         If Isedit = 0 Then
@@ -96,7 +97,7 @@ Partial Public Class Bancos
         Else
             ' The banco.btotal update runs only when the record is in the current month.
             If respAction = True Then
-                If CrearVarios("update banco set btotal=btotal" & lbltipoOpera.Tag & PrepararMontosDBLparaDB(CStr(CDbl(txtmontobs.Tag))) & ",btotal=btotal " & setmonto & PrepararMontosDBLparaDB(CStr(CDbl(txtmontobs.Tag))) & " where bid=" & Val(lblidcuenta.Text), 0) = False Then
+                If CrearVarios("update banco set btotal=btotal" & lbltipoOpera.Tag & PrepararMontosDBLparaDB(CStr(CDbl(txtmontobs.Tag))) & ",btotal=btotal " & setmonto & PrepararMontosDBLparaDB(CStr(CDbl(txtmontobs.Text))) & " where bid=" & Val(lblidcuenta.Text), 0) = False Then
                     MsgBox("Imposible Modificar este registro", vbExclamation + vbOKOnly, "Error al Modificar")
                     Exit Sub
                 End If
@@ -345,7 +346,7 @@ Partial Public Class Bancos
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox("Imposible Exportar archivo: " & ex.Message, vbExclamation + vbOKOnly, "Exportar")
         End Try
     End Sub
     Private Sub Bancos_Shown(sender As Object, e As EventArgs) Handles Me.Shown
