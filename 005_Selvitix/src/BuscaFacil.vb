@@ -82,7 +82,7 @@ Public Class BuscaFacil
     ''' </summary>
     Private Sub CargarDepartamentos()
         TblContornosPrincipal.RowCount = 0
-        TblContornosPrincipal.Controls.Clear()
+        LiberarTiles()
         TblContornosPrincipal.RowStyles.Clear()
         TblContornosPrincipal.ColumnStyles.Clear()
 
@@ -164,7 +164,7 @@ Public Class BuscaFacil
 
     Private Sub CargarSubDepartamentos()
         TblContornosPrincipal.RowCount = 0
-        TblContornosPrincipal.Controls.Clear()
+        LiberarTiles()
         TblContornosPrincipal.RowStyles.Clear()
         TblContornosPrincipal.ColumnStyles.Clear()
 
@@ -239,7 +239,7 @@ Public Class BuscaFacil
 
     Private Sub CargarClasifica()
         TblContornosPrincipal.RowCount = 0
-        TblContornosPrincipal.Controls.Clear()
+        LiberarTiles()
         TblContornosPrincipal.RowStyles.Clear()
         TblContornosPrincipal.ColumnStyles.Clear()
 
@@ -314,7 +314,7 @@ Public Class BuscaFacil
 
     Private Sub CargarMarcas()
         TblContornosPrincipal.RowCount = 0
-        TblContornosPrincipal.Controls.Clear()
+        LiberarTiles()
         TblContornosPrincipal.RowStyles.Clear()
         TblContornosPrincipal.ColumnStyles.Clear()
 
@@ -389,7 +389,7 @@ Public Class BuscaFacil
 
     Private Sub CargarProductos(ndatoas As String)
         TblContornosPrincipal.RowCount = 0
-        TblContornosPrincipal.Controls.Clear()
+        LiberarTiles()
         TblContornosPrincipal.RowStyles.Clear()
         TblContornosPrincipal.ColumnStyles.Clear()
 
@@ -478,6 +478,23 @@ Public Class BuscaFacil
         If TblContornosPrincipal.RowCount > 0 Then
             ReadyProductsX = 2
         End If
+    End Sub
+
+    Private Sub LiberarTiles()
+        Dim viejos(TblContornosPrincipal.Controls.Count - 1) As Control
+        TblContornosPrincipal.Controls.CopyTo(viejos, 0)
+        TblContornosPrincipal.Controls.Clear()
+        For Each viejo As Control In viejos
+            For Each hijo As Control In viejo.Controls
+                Dim pic As PictureBox = TryCast(hijo, PictureBox)
+                If pic IsNot Nothing AndAlso pic.Image IsNot Nothing Then
+                    Dim img As Image = pic.Image
+                    pic.Image = Nothing
+                    img.Dispose()
+                End If
+            Next
+            viejo.Dispose()
+        Next
     End Sub
 
     Private Function CrearItemInterno(datos As DatosItemsLocal) As TableLayoutPanel
