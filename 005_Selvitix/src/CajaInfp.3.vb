@@ -6,6 +6,8 @@ Imports System.Web.Script.Serialization
 Partial Public Class CajaInfp
     Inherits System.Windows.Forms.Form
 
+    Private Shared FilasCopiadas As String = ""
+
     Private Sub Txtcant_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtcant.KeyPress
         ' The separator is rewritten before the filter runs, so the filter judges the rewritten
         ' character.
@@ -193,6 +195,7 @@ Partial Public Class CajaInfp
             ' "5|20|100@".
             nstring = nstring & Dbcash(0, i).Value & "|" & Dbcash(1, i).Value & "|" & Dbcash(2, i).Value & "@"
         Next
+        FilasCopiadas = nstring
     End Sub
 
     Public Sub UpfilasCopy()
@@ -200,7 +203,7 @@ Partial Public Class CajaInfp
         ' when the text is empty.
         Dbcash.Rows.Clear()
         Dim nstring As String
-        nstring = ""
+        nstring = FilasCopiadas
         Try
             If nstring <> "" Then
                 Dim i As Integer
