@@ -97,7 +97,7 @@ Partial Public Class CajaInfp
                 End Using
             End Using
         Catch exSQLC As Exception
-
+            MsgBox("No se pudo cargar la lista de estaciones." & vbCrLf & exSQLC.Message, MsgBoxStyle.Exclamation, "Operadores")
         End Try
         If CmbEstation.Items.Count = 1 Then
             CmbEstation.Text = CmbEstation.Items.Item(0)
@@ -131,6 +131,7 @@ Partial Public Class CajaInfp
                 CmbOperador.Text = CmbOperador.Items.Item(0)
             End If
         Catch exSQLC As Exception
+            MsgBox("No se pudo cargar la lista de operadores." & vbCrLf & exSQLC.Message, MsgBoxStyle.Exclamation, "Operadores")
 
         End Try
 
@@ -590,7 +591,7 @@ Partial Public Class CajaInfp
                     If UBound(msg1) > 3 Then
                         ' The status image is not stored in the file, so every reloaded row starts
                         ' with My.Resources._error.
-                        DbCuadre.Rows.Add(msg1(0), msg1(1), msg1(2), msg1(3), My.Resources._error, msg1(4), msg1(5))
+                        DbCuadre.Rows.Add(msg1(0), msg1(1), msg1(2), msg1(3), My.Resources._error, msg1(4), If(UBound(msg1) > 4, msg1(5), ""))
                     End If
 
                 End If
