@@ -23,7 +23,7 @@ Partial Public Class CajaInfp
                     Dim idatoSplit() As String = Split(Mid(idatos, 2), "|")
                     ' Lines with fewer than five fields are skipped.
                     If UBound(idatoSplit) > 3 Then
-                        Dim nRow As Integer = DbHistoricCuadre.Rows.Add(idatoSplit(0), idatoSplit(1), idatoSplit(2), idatoSplit(3), My.Resources._error, idatoSplit(4), idatoSplit(5))
+                        Dim nRow As Integer = DbHistoricCuadre.Rows.Add(idatoSplit(0), idatoSplit(1), idatoSplit(2), idatoSplit(3), My.Resources._error, idatoSplit(4), If(UBound(idatoSplit) > 4, idatoSplit(5), ""))
                         ' Field 4 equal to "OK" replaces the default error icon set in the line
                         ' above.
                         If idatoSplit(4) = "OK" Then DbHistoricCuadre.Item(4, nRow).Value = My.Resources.accept
@@ -295,9 +295,8 @@ Partial Public Class CajaInfp
     Private Sub Tlexport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tlexport.Click
 
         If Ydondestoy = 1 And DbTrasancciones.Rows.Count = 0 Then Exit Sub
-        ' In view 2 this checks DbCuadre while the Select below checks Dbcash, so both need rows
-        ' for that export.
-        If Ydondestoy = 2 And DbCuadre.Rows.Count = 0 Then Exit Sub
+        ' In view 2 this checks Dbcash, the same grid the Select below checks for that export.
+        If Ydondestoy = 2 And Dbcash.Rows.Count = 0 Then Exit Sub
 
         Select Case Ydondestoy
             Case 1 : If DbTrasancciones.Rows.Count = 0 Then Exit Sub
@@ -322,13 +321,13 @@ Partial Public Class CajaInfp
             Select Case Ydondestoy
                 Case 1
                     If DbTrasancciones.Rows.Count = 0 Then Exit Sub
-                    tpex = ExportarReporteS(DbTrasancciones, "Transacciones de Estación " & CmbOperador.Text & " " & CmbOperador.Text, print.FileName, "", vbTab, False)
+                    tpex = ExportarReporteS(DbTrasancciones, "Transacciones de Estación " & CmbEstation.Text & " " & CmbOperador.Text, print.FileName, "", vbTab, False)
                 Case 2
                     If Dbcash.Rows.Count = 0 Then Exit Sub
-                    tpex = ExportarReporteS(Dbcash, "Calculo de Billetes " & CmbOperador.Text & " " & CmbOperador.Text, print.FileName, "", vbTab, False)
-                Case 3 : tpex = ExportarReporteS(DbHistoric, "Histórico de Turnos " & CmbOperador.Text & " " & CmbOperador.Text, print.FileName, "", vbTab, False)
-                Case 5 : tpex = ExportarReporteS(DbHistoricCuadre, "Cuadre Histórico de Caja " & CmbOperador.Text & " " & CmbOperador.Text, print.FileName, "", vbTab, False)
-                Case Else : tpex = ExportarReporteS(DbCuadre, "Cuadre de Caja " & CmbOperador.Text & " " & CmbOperador.Text, print.FileName, "", vbTab, False)
+                    tpex = ExportarReporteS(Dbcash, "Calculo de Billetes " & CmbEstation.Text & " " & CmbOperador.Text, print.FileName, "", vbTab, False)
+                Case 3 : tpex = ExportarReporteS(DbHistoric, "Histórico de Turnos " & CmbEstation.Text & " " & CmbOperador.Text, print.FileName, "", vbTab, False)
+                Case 5 : tpex = ExportarReporteS(DbHistoricCuadre, "Cuadre Histórico de Caja " & CmbEstation.Text & " " & CmbOperador.Text, print.FileName, "", vbTab, False)
+                Case Else : tpex = ExportarReporteS(DbCuadre, "Cuadre de Caja " & CmbEstation.Text & " " & CmbOperador.Text, print.FileName, "", vbTab, False)
             End Select
             If tpex Then
                 MsgBox("¡Exportado satisfactoriamente!", MsgBoxStyle.Information, "Exportar")
@@ -385,7 +384,7 @@ Partial Public Class CajaInfp
             Dim infcompany() As String, tsiz() As Integer
 
             Dim gg As New OpcionPrint
-            Dim infoexper As String = "Estación: " & CmbOperador.Text & "|" & "Operador: " & CmbOperador.Text & "|" & "Inicio: " & lblinicia.Text & "|" & "Finalización: " & lbltermina.Text & "|"
+            Dim infoexper As String = "Estación: " & CmbEstation.Text & "|" & "Operador: " & CmbOperador.Text & "|" & "Inicio: " & lblinicia.Text & "|" & "Finalización: " & lbltermina.Text & "|"
             If i = 0 Then
                 ' llopciones lists grid columns to print; sizes, vPosP, block, infcompany and tsiz
                 ' hold one entry per listed column.
@@ -441,7 +440,7 @@ Partial Public Class CajaInfp
     Public Sub ImprimirAllaMini(ByVal i As Short, ByVal iNorma As Boolean, ByVal tipeprint As Byte)
         Dim llopciones() As Integer, sizes() As Integer, block() As Integer, vPosP() As Integer
         Dim head As Integer = 8, size_head As Integer = 7
-        Dim infoexper As String = "Estación: " & CmbOperador.Text & "|" & "Operador: " & CmbOperador.Text & "|" & "Inicio: " & lblinicia.Text & "|" & "Finalización: " & lbltermina.Text & "|"
+        Dim infoexper As String = "Estación: " & CmbEstation.Text & "|" & "Operador: " & CmbOperador.Text & "|" & "Inicio: " & lblinicia.Text & "|" & "Finalización: " & lbltermina.Text & "|"
 
         Dim gg As New OpcionPrint
         If i = 0 Then
@@ -491,7 +490,7 @@ Partial Public Class CajaInfp
         Dim llopciones() As Integer = {0, 1, 3, 5}
         Dim sizes() As Integer = {0, 1, 3, 5}
         Dim titul As String = ""
-        Dim infoexper As String = "Estación: " & CmbOperador.Text & "|" & "Operador: " & CmbOperador.Text & "|" & "Inicio: " & lblinicia.Text & "|" & "Finalización: " & lbltermina.Text & "|"
+        Dim infoexper As String = "Estación: " & CmbEstation.Text & "|" & "Operador: " & CmbOperador.Text & "|" & "Inicio: " & lblinicia.Text & "|" & "Finalización: " & lbltermina.Text & "|"
 
         Dim gg As New Fiscales
         ' Here tipeprint carries the report index from ImprimirAlla, not a printer kind.
