@@ -6,6 +6,7 @@ Partial Public Class CajaInfp
 
     Private Sub Tlx_Click(sender As Object, e As EventArgs) Handles tlx.Click
         'cierre X por pantalla
+        HrespA = False
         Seguro(76, "Imprimir cierre X")
 
         ' Seguro reports its result through HrespA, and the X report goes ahead only when it is
@@ -17,7 +18,7 @@ Partial Public Class CajaInfp
             '--LLAMA REPORTE CON FUNCION CORRECTA DE SQL PARA CIERRE X
             '-----------------------------------------------------------
             Dim MyRepa As New ReportsAll
-            Dim OperS = CmbOperador.Text + " " + CmbOperador.Text
+            Dim OperS = CmbEstation.Text + " " + CmbOperador.Text
             ' The same date is passed as start and end, so the report covers only the current
             ' register date.
             Dim OkLoad = MyRepa.Rep_XZ(Main.LblFecaja.Text, Main.LblFecaja.Text, OperS, "", Mone.ToString)
@@ -717,6 +718,8 @@ Partial Public Class CajaInfp
             If HrespA = False Then Exit Sub
         End If
 
+        AUTORIZADO_DESBLOQUE = True
+
     End Sub
 
     Private Sub DesbloquearQuickSaleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DesbloquearQuickSaleToolStripMenuItem.Click
@@ -726,6 +729,7 @@ Partial Public Class CajaInfp
             If HrespA = False Then Exit Sub
         End If
 
+        AUTORIZADO_DESBLOQUE = True
     End Sub
 
     Private Sub DbHistoric_KeyUp(sender As Object, e As KeyEventArgs) Handles DbHistoric.KeyUp
