@@ -1,9 +1,12 @@
 Imports System.IO
 Imports System.Text
+Imports System.Collections.Generic
 
 Public Class CheckListDF
 
     Dim slrow1 As Integer = 0
+    Dim filaQuitada As Object() = Nothing
+    Dim filaQuitadaIdx As Integer = 0
 
     Private Sub SalirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click
         Me.Close()
@@ -115,6 +118,10 @@ Public Class CheckListDF
     End Sub
 
     Private Sub TlCancel_Click(sender As Object, e As EventArgs) Handles TlCancel.Click
+        If filaQuitada IsNot Nothing Then
+            DbFact.Rows.Insert(filaQuitadaIdx, filaQuitada)
+            filaQuitada = Nothing
+        End If
         LockUnlock(False)
         TlNew.Enabled = True
         TlEdit.Enabled = False
@@ -130,6 +137,7 @@ Public Class CheckListDF
         ' The fields are locked before writing, so a row left unadded in the form is not saved.
         Dim filePath As String = RutaMain.ToString & EmpFolder & "Data\dfMain.dat"
         SaveDataToCSV(DbFact, filePath)
+        filaQuitada = Nothing
 
         TlNew.Enabled = True
         TlEdit.Enabled = False
@@ -160,7 +168,10 @@ Public Class CheckListDF
         cmbAnualMensual.Text = Me.DbFact(5, slrow1).Value
 
         ' Editing and removing both start here: the selected row leaves the grid at once and comes
-        ' back only when TlAdd adds the form values as a new row at the end of the grid.
+        ' back when TlAdd adds the form values as a new row at the end of the grid, or when
+        ' TlCancel puts it back in its place.
+        filaQuitadaIdx = slrow1
+        filaQuitada = New Object() {Me.DbFact(0, slrow1).Value, Me.DbFact(1, slrow1).Value, Me.DbFact(2, slrow1).Value, Me.DbFact(3, slrow1).Value, Me.DbFact(4, slrow1).Value, Me.DbFact(5, slrow1).Value}
         DbFact.Rows.RemoveAt(slrow1)
     End Sub
     Sub DatosClear()
@@ -209,6 +220,7 @@ Public Class CheckListDF
 
         ' The authority is always stored in upper case.
         Me.DbFact.Rows.Add(False, txtReferencia.Text, TxtEnte.Text.ToUpper, date1.Text, date2.Text, cmbAnualMensual.Text)
+        filaQuitada = Nothing
         sumarData()
         DatosClear()
         LockUnlock(False)
@@ -275,7 +287,7 @@ Public Class CheckListDF
 
 
                 ' Dividir la línea en valores utilizando el delimitador ";"
-                Dim values As String() = line.Split(";"c)
+                Dim values As String() = DividirLinea(line)
 
                 ' Limpiar valores envueltos entre comillas dobles, si existen
                 For i As Integer = 0 To values.Length - 1
@@ -291,6 +303,27 @@ Public Class CheckListDF
 
         End Using
     End Sub
+
+    Private Function DividirLinea(line As String) As String()
+        Dim campos As New List(Of String)
+        Dim actual As New StringBuilder()
+        Dim enComillas As Boolean = False
+        For p As Integer = 0 To line.Length - 1
+            Dim c As Char = line(p)
+            If enComillas Then
+                If c = """"c AndAlso (p = line.Length - 1 OrElse line(p + 1) = ";"c) Then enComillas = False
+                actual.Append(c)
+            ElseIf c = ";"c Then
+                campos.Add(actual.ToString())
+                actual.Length = 0
+            Else
+                If c = """"c AndAlso actual.Length = 0 Then enComillas = True
+                actual.Append(c)
+            End If
+        Next
+        campos.Add(actual.ToString())
+        Return campos.ToArray()
+    End Function
 
     Private Sub dbfact_KeyUp(sender As Object, e As KeyEventArgs) Handles DbFact.KeyUp
         If Me.DbFact.Rows.Count = 0 Then Exit Sub
@@ -364,11 +397,12 @@ Public Class CheckListDF
         Try
             If (dialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
 
-                ' Any error from the dialog or the export is caught here and not shown.
-                ExportarReporteS(DbFact, dialog.Title, dialog.FileName, "", ";", False)
+                ' A dialog error is caught and shown here; a failed export returns False and is shown too.
+                If Not ExportarReporteS(DbFact, dialog.Title, dialog.FileName, "", ";", False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Critical, dialog.Title)
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, dialog.Title)
 
         End Try
     End Sub
