@@ -168,9 +168,11 @@ Partial Public Class Clientes
         If CrearVarios("delete from pedidos where jid=" & Val(lblrefaparta.Text) & ";", 0) = True Then
             Db2.Rows.RemoveAt(slrow2)
             If Db2.Rows.Count = 0 Then
-                If CrearVarios("UPDATE clientes SET catotaldeuda=0,caaparte='0' where cid=" & Val(lblidcl.Text) & ";", 0) <> True Then
+                If CrearVarios("UPDATE clientes SET catotaldeuda=0,caaparte='0' where cid=" & Val(lblidcl.Text) & ";", 0) = True Then
                     tab2.SelectTab(0)
                     SumarApartado()
+                Else
+                    MsgBox("¡No se pudo actualizar la deuda!", vbInformation, "Actualizar deuda")
                 End If
             Else
                 ' Totals are recalculated before saving, so ReAjustarApartadoaCliente receives the
@@ -248,6 +250,7 @@ Partial Public Class Clientes
                 ' The line total is recomputed from the converted price times the quantity. It is
                 ' not taken from column 4.
                 Aplicaacumula = My_Formati(CDbl(fijapre * fijacant), DecTot, 0)
+                Regresiva = 0
                 If IsNumeric(Db2(23, Contador).Value) Then
                     Regresiva = Val(Db2(23, Contador).Value)
                 End If
