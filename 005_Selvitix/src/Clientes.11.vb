@@ -300,11 +300,11 @@ Partial Public Class Clientes
         Dim Stockz As New Stock
         Dim n, errores As Integer
         Dim valor2 As Double
-        ' Declared outside the loop, so a row whose column 16 is not numeric reuses the discount
-        ' of the last numeric row, or 0 if none came before.
+        ' Reset for each row, so a row whose column 16 is not numeric gets a discount of 0.
         Dim desdetalle3 As Double
         With Db2
             For n = 0 To .Rows.Count - 1
+                desdetalle3 = 0
                 If IsNumeric(.Item(16, n).Value) Then
                     desdetalle3 = .Item(16, n).Value
                 End If
@@ -378,11 +378,7 @@ Partial Public Class Clientes
             ' If saving fails, nothing further happens and no message is shown.
             Dim resp As Boolean = GuardaVenta_New(Db2, CInt(Val(lblrefaparta.Text)), tIPOdOC, Main.LblFecaja.Text, lbldpor.Text, DevMonedaValorcambioInternaDBL(Monex1.ToString))
             If resp = True Then
-                ' The layaway rows are deleted once GuardaVenta_New succeeds and before
-                ' Inst_int_Ventas runs. If that insert returns False, the layaway rows are already
-                ' gone and the customer balance is not reset.
-                CrearVarios("delete from listadopedidos where jid=" & Val(lblrefaparta.Text), 0)
-                CrearVarios("delete from pedidos where jid=" & Val(lblrefaparta.Text), 0)
+                ' The layaway rows are deleted only after Inst_int_Ventas succeeds.
                 Dim srespueser As String = ""
                 ' Without an answer from the fiscal device, an empty string is stored.
                 If DFactureAnswerSTR.ToString <> "" Then
@@ -393,6 +389,8 @@ txtrif.Text, txtdir.Text, txttel.Text, "", lbltotcosto.Text, lbltotalCtaApartado
  CInt(Val(Vendeid1)), vende1, "", "", SerialMaquinaN.ToString, 0, 1, 0, srespueser, 0,
 Mone.ToString, Main.LblFecaja.Text, 0, 0, 0, EstacionDiarioTurno, OperadorDiariodeTurno, 0) = True Then
 
+                    CrearVarios("delete from listadopedidos where jid=" & Val(lblrefaparta.Text), 0)
+                    CrearVarios("delete from pedidos where jid=" & Val(lblrefaparta.Text), 0)
                     ' The grid is cleared and summed before the customer's layaway totals are
                     ' zeroed and reloaded.
                     Db2.Rows.Clear()
