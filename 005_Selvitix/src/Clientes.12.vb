@@ -207,13 +207,12 @@ Partial Public Class Clientes
             If Val(Db2(0, A1).Value) > 1 And Trim(Db2(10, A1).Value) <> "" Then PREPARAsERIAL = True
             If Val(Db2(0, A1).Value) > 0 And Val(Db2(26, A1).Value) > 0 Then MultiplesVendedores = True
         Next
-        ' Turns the rate into a fraction by prefixing "0.". For example, 16 gives "0.16.00", and
-        ' Val stops at the second dot to return 0.16. With a comma locale, "16,00" becomes
-        ' "0.1600". Only the first three rates produce tax, and b4 enters the subtotal with no
+        ' Turns the rate into a fraction by dividing it by 100. For example, 16 gives 0.16.
+        ' Only the first three rates produce tax, and b4 enters the subtotal with no
         ' tax.
-        ix1 = My_Formati(b1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot)
-        ix2 = My_Formati(b2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot)
-        ix3 = My_Formati(b3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot)
+        ix1 = My_Formati(b1 * (CDbl(Iva1) / 100), DecTot)
+        ix2 = My_Formati(b2 * (CDbl(Iva2) / 100), DecTot)
+        ix3 = My_Formati(b3 * (CDbl(Iva3) / 100), DecTot)
         lblb1.Text = b1
         lblb2.Text = b2
         lblb3.Text = b3
@@ -365,27 +364,29 @@ Partial Public Class Clientes
         ev.Graphics.DrawString("Total " + Mone.ToString, font, Brushes.Black, ev.MarginBounds.Width + 160, linecount, sf)
         linecount = linecount + fonti.GetHeight(ev.Graphics) + 2
         font = New Font("Arial", 7, FontStyle.Regular)
+        Dim rowFont As New Font("Arial", 6, FontStyle.Regular)
         ' Do…Loop Until prints at least one row per page before testing the bottom margin.
         Do
-            ev.Graphics.DrawString(Format(CDbl(Db2(0, ItemsImpresos).Value), "#,##0.00"), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, leftmargin + 100, linecount, sf)
+            ev.Graphics.DrawString(Format(CDbl(Db2(0, ItemsImpresos).Value), "#,##0.00"), rowFont, Brushes.Black, leftmargin + 100, linecount, sf)
 
             ' Code is cut to 10 characters and description to 45 so they fit their columns.
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(Db2(1, ItemsImpresos).Value, 10), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, leftmargin + 130, linecount)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(Db2(1, ItemsImpresos).Value, 10), rowFont, Brushes.Black, leftmargin + 130, linecount)
 
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(Db2(2, ItemsImpresos).Value, 45), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, leftmargin + 230, linecount)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(Db2(2, ItemsImpresos).Value, 45), rowFont, Brushes.Black, leftmargin + 230, linecount)
 
-            ev.Graphics.DrawString(Db2(5, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, ev.MarginBounds.Width - 20, linecount, sf)
+            ev.Graphics.DrawString(Db2(5, ItemsImpresos).Value, rowFont, Brushes.Black, ev.MarginBounds.Width - 20, linecount, sf)
 
-            ev.Graphics.DrawString(My_Formati(Db2(3, ItemsImpresos).Value, DecTot, 1), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, ev.MarginBounds.Width + 70, linecount, sf)
-            ev.Graphics.DrawString(My_Formati(Db2(4, ItemsImpresos).Value, DecTot, 1), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, ev.MarginBounds.Width + 160, linecount, sf)
+            ev.Graphics.DrawString(My_Formati(Db2(3, ItemsImpresos).Value, DecTot, 1), rowFont, Brushes.Black, ev.MarginBounds.Width + 70, linecount, sf)
+            ev.Graphics.DrawString(My_Formati(Db2(4, ItemsImpresos).Value, DecTot, 1), rowFont, Brushes.Black, ev.MarginBounds.Width + 160, linecount, sf)
 
             ItemsImpresos += 1
             ' Rows advance by the 7-point font height, although the row text is drawn at 6 points.
             linecount = linecount + font.GetHeight(ev.Graphics)
         Loop Until linecount >= ev.MarginBounds.Bottom OrElse ItemsImpresos > maximoTotal
+        rowFont.Dispose()
         linecount = linecount + fonti.GetHeight(ev.Graphics)
         ' ItemsImpresos is reset so the next print job starts from the first row.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             ItemsImpresos = 0
             '------------------------pie de pagina-------------------------------------
             ev.Graphics.DrawLine(Pens.Gray, leftmargin, linecount, ev.MarginBounds.Width + 160, linecount)
