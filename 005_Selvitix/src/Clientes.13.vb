@@ -552,9 +552,9 @@ Partial Public Class Clientes
     End Sub
 
     Private Sub TlCambirTasaDivisa_Click(sender As Object, e As EventArgs) Handles TlCambirTasaDivisa.Click 'Cambiar la Conversión a la Tasa de Cobros
-        ' Runs only when HrespA is already True from an earlier authorization. Seguro(105) below
-        ' is still required on top of it.
-        If HrespA = False Then Exit Sub
+        ' Cleared first so an approval left from an earlier action cannot carry over; only
+        ' Seguro(105) below setting it True lets it proceed.
+        HrespA = False
         If cmdsalvar.Enabled Then Exit Sub
         If DbFact.RowCount = 0 Then Exit Sub
         MsgBox("¡Esta opción ajusta la moneda de calculo de todos los documentos en el modulo, no es un cambio particular ni permanente, solo a efectos de cobros o pagos, no afecta el documento en su moneda original!", MsgBoxStyle.Information, "Cambiar tasa de cobros o pagos")
