@@ -13,7 +13,9 @@ Partial Public Class Clientes
         ' Close raises FormClosing, so the unsaved-edit check above also applies to this menu
         ' path.
         Me.Close()
-        Me.Dispose()
+        If Me.cmdsalvar.Enabled = False Then
+            Me.Dispose()
+        End If
 
     End Sub
 
