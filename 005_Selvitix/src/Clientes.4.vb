@@ -196,6 +196,7 @@ Partial Public Class Clientes
 
         Catch myerror As Exception
             CN_Close(CoN)
+            MsgBox(myerror.Message, MsgBoxStyle.Exclamation)
             Return 0
         End Try
 
@@ -284,6 +285,7 @@ Partial Public Class Clientes
                 If DbFact.RowCount > 0 Then reading = True
                 Return reading
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 Return False
             End Try
         End With
