@@ -248,6 +248,7 @@ Partial Public Class Clientes
             Sumadeudas()
             Dbpagohis.Rows.Clear()
             CN_Close(CoN)
+            MsgBox("Error al cargar los documentos del cliente: " & ex.Message, 16, "Error de datos")
         End Try
     End Sub
     Private Function SeleccionarDocs() As Integer
@@ -368,7 +369,7 @@ Partial Public Class Clientes
         End If
         If Val(lblsele.Text) > 1 Then Exit Sub
         If CBool(DbFact.Item(0, slrow).Value) = False Then Exit Sub
-        Dim tipodoc As String = DevTipoDocsOficialSTR(Val(DbFact.Item(5, slrow).Value))
+        Dim tipodoc As String = DbFact.Item(5, slrow).Value.ToString
         Dim okey As Boolean = False
         If tipodoc = "FCT" Or tipodoc = "NCD" Or tipodoc = "NDB" Or tipodoc = "NTE" Then okey = True
         Dim NroDoc As Integer = Val(DbFact.Item(11, slrow).Value)
@@ -457,7 +458,7 @@ Partial Public Class Clientes
         If My.Computer.FileSystem.FileExists(CCuenta) = False Then
             Return ""
         End If
-        Dim files As System.IO.StreamReader
+        Dim files As System.IO.StreamReader = Nothing
         Try
             files = New System.IO.StreamReader(CCuenta)
             Dim cont_Lines As String = ""
@@ -471,6 +472,8 @@ Partial Public Class Clientes
             Return cont_Lines
         Catch ex As Exception
             Return ""
+        Finally
+            If files IsNot Nothing Then files.Close()
         End Try
     End Function
 
