@@ -81,12 +81,15 @@ Partial Public Class Clientes
                 Dim MontoenDoc As Double
 
                 ' Debts are restored before the collection record is voided below, and that void
-                ' runs however many of these calls succeeded.
+                ' runs only when at least one of these calls succeeded.
                 If Inst_AbonarDevolverDeudaClientexDocs(Documentox, ElMontoEnBase, Main.LblFecaja.Text, False) = True Then resultosx += 1
 
             End If
         Next
 
+        If resultosx = 0 Then
+            MsgBox("No se pudo restituir la deuda del documento; el Cobro no fue anulado", MsgBoxStyle.Exclamation, "Proceso fallido") : Exit Sub
+        End If
         Dim Doc1 As String = dbpagohis.Item(2, slrow2).Value
         Dim nped As Integer = Val(dbpagohis.Item(8, slrow2).Value)
         Dim Elmonto As Double = dbpagohis.Item(3, slrow2).Value
