@@ -126,7 +126,7 @@ Partial Public Class Clientes
         ' already starts at or below the bottom margin.
         Do
 
-            printFont2 = New Font("Arial", 8, FontStyle.Regular)
+            If printFont2.Style <> FontStyle.Regular Then printFont2.Dispose() : printFont2 = New Font("Arial", 8, FontStyle.Regular)
             ' Rows come from dbcontrolintegral by position: columns 1 to 7 map to document,
             ' issued, due, type, total, credit and paid. Text columns are cut to 10, 80 and 18
             ' characters.
@@ -152,7 +152,7 @@ Partial Public Class Clientes
             ItemsImpresos += 1
             yPos += printFont2.GetHeight(ev.Graphics)
         Loop Until yPos >= ev.MarginBounds.Bottom Or ItemsImpresos > maximoTotal
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             yPos += printFont2.GetHeight(ev.Graphics)
             ' The grand total comes from LblTotalDeuda, not from the printed rows, so it is the
             ' same whichever rows fit on a page.
@@ -162,6 +162,8 @@ Partial Public Class Clientes
             ' Setting the index back to 0 makes the next print of this notice start again from the
             ' first row.
             ItemsImpresos = 0
+            printFont2.Dispose()
+            printFont.Dispose()
             ev.HasMorePages = False
             Exit Sub
         Else
@@ -173,6 +175,8 @@ Partial Public Class Clientes
             ' page1 is passed to TituloReportes, so it must advance before HasMorePages asks for
             ' another page.
             page1 += 1
+            printFont2.Dispose()
+            printFont.Dispose()
             ev.HasMorePages = True
             Exit Sub
         End If
