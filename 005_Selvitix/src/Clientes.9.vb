@@ -137,8 +137,8 @@ Partial Public Class Clientes
                 Dim c As Integer
                 For c = 0 To MyData.Rows.Count - 1
                     ' Any conversion error here, as with every other step in the Try, makes the
-                    ' function return False with no message. The rows added up to that point stay
-                    ' in the grid.
+                    ' function show a message, clear the grid, recompute the totals and return
+                    ' False.
                     Dim D6 As Double = MyData.Rows(c)("ftotal").ToString
                     Dim D11 As Double = MyData.Rows(c)("fcobros").ToString
                     Dim D12 As Double = MyData.Rows(c)("fameri").ToString
@@ -181,12 +181,18 @@ Partial Public Class Clientes
             SumarHistoricos()
             Return printB
         Catch ex As Exception
+            dbg1.Rows.Clear()
+            CmdExport.Enabled = False
+            SumarHistoricos()
+            MsgBox("¡Imposible mostrar el histórico del cliente!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Histórico")
             Return False
         End Try
     End Function
     Private Sub ImprimeDetallesHistoricos(ByVal sender As System.Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
         Dim Nfont As New Font("Arial", 12.0, FontStyle.Bold)
         Dim Nfont2 As New Font("Arial", 8.0, FontStyle.Bold)
+        Dim fRow7 As New Font("Arial", 7.0, FontStyle.Regular)
+        Dim fRow8 As New Font("Arial", 8.0, FontStyle.Regular)
         ' The header starts 70 units above and to the left of the printable margins.
         Dim Ytop As Single = CInt(ev.MarginBounds.Top - 70)
         Dim Xleft As Single = CInt(ev.MarginBounds.Left - 70)
@@ -212,20 +218,20 @@ Partial Public Class Clientes
         ev.Graphics.DrawString("Hora", New Font("Arial", 7.0, FontStyle.Bold), Brushes.Black, 400, Ytop)
         ev.Graphics.DrawString("Condición", New Font("Arial", 7.0, FontStyle.Bold), Brushes.Black, 500, Ytop)
         ' t22 right-aligns the total at x=700, with the seller name starting just after it at 720.
-        ev.Graphics.DrawString("Total " & Mone.ToString, New Font("Arial", 7.0, FontStyle.Bold), Brushes.Black, 700, Ytop, t22)
+        ev.Graphics.DrawString("Total " & LblMoneda.Text, New Font("Arial", 7.0, FontStyle.Bold), Brushes.Black, 700, Ytop, t22)
         ev.Graphics.DrawString("Vendedor", New Font("Arial", 7.0, FontStyle.Bold), Brushes.Black, 720, Ytop)
         Ytop += 20
         Do
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(0, ItemsImpresos).Value, 12), New Font("Arial", 7.0, FontStyle.Regular), Brushes.Black, 20, Ytop)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(1, ItemsImpresos).Value, 5), New Font("Arial", 7.0, FontStyle.Regular), Brushes.Black, 100, Ytop)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(2, ItemsImpresos).Value, 8), New Font("Arial", 7.0, FontStyle.Regular), Brushes.Black, 200, Ytop)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(3, ItemsImpresos).Value, 20), New Font("Arial", 7.0, FontStyle.Regular), Brushes.Black, 300, Ytop)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(4, ItemsImpresos).Value, 8), New Font("Arial", 7.0, FontStyle.Regular), Brushes.Black, 400, Ytop)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(5, ItemsImpresos).Value, 10), New Font("Arial", 7.0, FontStyle.Regular), Brushes.Black, 500, Ytop)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(0, ItemsImpresos).Value, 12), fRow7, Brushes.Black, 20, Ytop)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(1, ItemsImpresos).Value, 5), fRow7, Brushes.Black, 100, Ytop)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(2, ItemsImpresos).Value, 8), fRow7, Brushes.Black, 200, Ytop)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(3, ItemsImpresos).Value, 20), fRow7, Brushes.Black, 300, Ytop)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(4, ItemsImpresos).Value, 8), fRow7, Brushes.Black, 400, Ytop)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(5, ItemsImpresos).Value, 10), fRow7, Brushes.Black, 500, Ytop)
             ' The cell already holds formatted text, which is passed to My_Formati again before
             ' drawing.
-            ev.Graphics.DrawString(My_Formati(dbg1.Item(6, ItemsImpresos).Value, DecTot, 1), New Font("Arial", 8.0, FontStyle.Regular), Brushes.Black, 700, Ytop, t22)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(9, ItemsImpresos).Value, 10), New Font("Arial", 7.0, FontStyle.Regular), Brushes.Black, 720, Ytop)
+            ev.Graphics.DrawString(My_Formati(dbg1.Item(6, ItemsImpresos).Value, DecTot, 1), fRow8, Brushes.Black, 700, Ytop, t22)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(9, ItemsImpresos).Value, 10), fRow7, Brushes.Black, 720, Ytop)
             ItemsImpresos += 1
             Ytop += +Nfont2.GetHeight(ev.Graphics)
         Loop Until Ytop >= CInt(ev.MarginBounds.Bottom) OrElse ItemsImpresos > maximoTotal
@@ -233,7 +239,7 @@ Partial Public Class Clientes
             Ytop += 15
             ev.Graphics.DrawLine(Pens.Gray, 20, Ytop, 800, Ytop)
             Ytop += 5
-            ev.Graphics.DrawString("Totales " & Mone.ToString, New Font("Arial", 8.0, FontStyle.Bold), Brushes.Black, 20, Ytop)
+            ev.Graphics.DrawString("Totales " & LblMoneda.Text, New Font("Arial", 8.0, FontStyle.Bold), Brushes.Black, 20, Ytop)
             ev.Graphics.DrawString(lf1.Text, New Font("Arial", 7.0, FontStyle.Regular), Brushes.Black, 350, Ytop, t22)
             ev.Graphics.DrawString(lg1.Text, New Font("Arial", 8.0, FontStyle.Bold), Brushes.Black, 370, Ytop)
             ev.Graphics.DrawString(lf2.Text, New Font("Arial", 7.0, FontStyle.Regular), Brushes.Black, 630, Ytop, t22)
@@ -261,6 +267,8 @@ Partial Public Class Clientes
             page1 += 1
             ev.HasMorePages = True
         End If
+        fRow7.Dispose()
+        fRow8.Dispose()
     End Sub
     Private Sub dbg1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dbg1.Click
         If dbg1.Rows.Count < 1 Then Exit Sub
