@@ -103,6 +103,8 @@ Partial Public Class compraspro
 
         End If
 
+        tl1.Text = ""
+
         ' MyCriterio1 is a string compared with numbers here, so it must hold a number. Any value
         ' other than 0, 1 or 2 removes the status filter.
         Select Case MyCriterio1
@@ -154,7 +156,6 @@ Partial Public Class compraspro
         End If
 
 
-        tl1.Text = ""
         pb1.Value = 0
 
         ' If the connection fails, the function exits after the columns have already been rebuilt.
@@ -181,7 +182,7 @@ Partial Public Class compraspro
                 For p = 0 To MyData.Rows.Count - 1
 
                     ' CDbl on an empty string throws, so a NULL in any numeric column used below
-                    ' stops the load at that row and leaves only the rows added so far.
+                    ' stops the load at that row; the Catch reports it.
                     Dim MyTasaCambio As Double = CDbl(MyData.Rows(p).Item("buy_tasacambio").ToString)
                     Dim MyTasaOtraMoneda As Double = 0
                     Dim MonedaDoc As String = DevMonedaSTR(Val(MyData.Rows(p).Item("Buy_moneda").ToString))
@@ -265,8 +266,11 @@ Partial Public Class compraspro
             SumarHistoricos()
 
         Catch ex As Exception
-            ' Any failure closes the connection and exits without a message.
+            ' Any failure closes the connection, empties the grid and its totals, and says why.
             CN_Close(CoN)
+            Dbcompra.Rows.Clear()
+            SumarHistoricos()
+            MsgBox("¡Imposible mostrar las compras!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Compras")
             Exit Function
         End Try
 
