@@ -113,7 +113,12 @@ Public Class ConfBusqueda
                 End If
             End If
         Next
-        Local_Cierra(NparametroMain & NparametroSec)
+        Try
+            Local_Cierra(NparametroMain & NparametroSec)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Configuración")
+            Exit Sub
+        End Try
         MsgBox("¡Configuración Almacenada Satisfactoriamente!", MsgBoxStyle.Information, "Configuración Almacenada")
         ' "lrep" has no branch of its own and falls to the Else, which reloads Busqueda.
         If NparametroMain = "cpcc" Or NparametroMain = "cppc" Or NparametroMain = "cppp" Then
@@ -144,24 +149,26 @@ Public Class ConfBusqueda
             FileClose(1)
         Catch ex As Exception
             FileClose(1)
+            Throw
         End Try
     End Sub
 
     Private Sub btnadd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnadd.Click
         Dim I As Integer
-        Dim Pos As Integer = 0
+        Dim Pos As Integer = -1
         For I = 0 To db1.Rows.Count - 1
             db1.Item(0, I).Value = 1
             If Val(db1.Item(2, I).Value) = 0 Then
                 db1.Item(2, I).Value = 100
             End If
-            ' If no row is headed "DspEr", Pos stays 0 and the reset hides the first column
-            ' instead.
+            ' If no row is headed "DspEr", Pos stays -1 and the reset hides no column.
             If db1.Item(1, I).Value = "DspEr" Then
                 Pos = I
             End If
         Next
-        db1.Item(2, Pos).Value = 0
-        db1.Item(0, Pos).Value = 0
+        If Pos >= 0 Then
+            db1.Item(2, Pos).Value = 0
+            db1.Item(0, Pos).Value = 0
+        End If
     End Sub
 End Class
