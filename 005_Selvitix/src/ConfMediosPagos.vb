@@ -225,7 +225,7 @@ Public Class ConfMediosPagos
 
         Catch ex As Exception
             CN_Close(CoN)
-            Return False
+            Return True
         End Try
 
     End Function
@@ -267,7 +267,7 @@ Public Class ConfMediosPagos
 
             CN_Close(CoN)
 
-            If Val(lblidbanco.Text) > 0 Then
+            If Val(lblidbanco.Text) = 0 Then
                 lblnombrebanco.Text = ""
             End If
 
@@ -954,6 +954,7 @@ mpcodefiscal,mpdecimales,mpposicion,mppredefine,mpvisible,mpemiteorecibe,mautopa
             Return resp
 
         Catch ex As Exception
+            CN_Close(CoN)
             Return False
         End Try
     End Function
