@@ -41,6 +41,7 @@ Public Class Conffiscal
         chkcodebar1.Checked = Fis6
         chklotes.Checked = Fis7
         chkanothermonto.Checked = Fis8
+        Label1.Tag = Label1.Text
 
         Dim puet As New Fiscales()
         ' PFpuerto is cleared before the append so the port text is not added onto an earlier
@@ -140,8 +141,8 @@ Public Class Conffiscal
         ' 7 is the No answer of a Yes/No box.
         If resp = 7 Then Exit Sub
         Dim puf As New Fiscales
-        ' "hh" is a 12-hour format, so 15:30:00 is sent as "03:30:00".
-        If puf.SET_CambiarFechaHora(Label2.Text, Today.Date, Format(TimeOfDay, "hh:mm:ss")) Then
+        ' "HH" is a 24-hour format, so 15:30:00 is sent as "15:30:00".
+        If puf.SET_CambiarFechaHora(Label2.Text, Today.Date, Format(TimeOfDay, "HH:mm:ss")) Then
             MsgBox("¡Cambio realizado satisfactoriamente!", MsgBoxStyle.Information, "Parametro Establecido")
         Else
             MsgBox("¡No se pudo ejecutar la solicitud!", MsgBoxStyle.Exclamation, "Parametro No Establecido")
@@ -182,8 +183,14 @@ Public Class Conffiscal
         Panel1.Left = 0
         ' Saving is blocked while the panel is open and re-enabled only after a successful apply.
         cmdsalvar.Enabled = False
-        ' cleartxt also empties cmbchuf, whose Text then maps to 0 on the next save.
         cleartxt()
+        Label1.Text = CStr(Label1.Tag)
+        tx3.Enabled = True
+        tx4.Enabled = True
+        tx5.Enabled = True
+        tx6.Enabled = True
+        tx7.Enabled = True
+        tx8.Enabled = True
         tx1.Focus()
         ' The tag picks the action in btnaplica_Click: "1" sends headers, "1wf" sends WiFi, and
         ' anything else sends the footer.
@@ -231,8 +238,6 @@ Public Class Conffiscal
         tx6.Text = ""
         tx7.Text = ""
         tx8.Text = ""
-        cmbchuf.Items.Clear()
-        cmbchuf.Text = ""
     End Sub
 
     Private Sub ImprimirProgramaciónToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ImprimirProgramaciónToolStripMenuItem.Click
