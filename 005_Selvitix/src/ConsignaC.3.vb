@@ -97,10 +97,9 @@ Partial Public Class Consignac
                     Else
                         iv = 0
                     End If
-                    ' Turns a percentage into a fraction through its text. For example, 16 becomes
-                    ' "16.00" or "16,00", and Val reads 0.16 either way. This only holds for rates
-                    ' from 0 up to but not including 100.
-                    Dim mproceep As Double = P_uni * Val("0." & Replace(Format(iv, "00.00"), ",", ""))
+                    ' Turns a percentage into a fraction. For example, 16 becomes 0.16 and 12.5
+                    ' becomes 0.125.
+                    Dim mproceep As Double = P_uni * iv / 100
                     Dim Cant As Double = Reemplazardecimales(MyData.Rows(i).Item("jcant").ToString) 'Cant
                     P_uni += mproceep
                     ' For example, a price of 100 at 16% becomes 116, and 3 units give 348.
@@ -196,6 +195,7 @@ Partial Public Class Consignac
                 End If
             End If
         Catch ex As Exception
+            MsgBox("¡Imposible exportar información!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Exportar")
         End Try
     End Sub
     ''' <summary>
@@ -255,6 +255,7 @@ Partial Public Class Consignac
                 End If
             End If
         Catch ex As Exception
+            MsgBox("¡Imposible exportar información!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Exportar")
         End Try
     End Sub
     Private Sub Txtlink_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtlink.GotFocus
