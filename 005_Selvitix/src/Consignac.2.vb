@@ -430,11 +430,10 @@ Partial Public Class Consignac
             Else
                 Dim vfact As Double
 
-                ' Column 11 is reduced in proportion to the quantity moved: 50 over 5 units,
-                ' moving 2, leaves 30. Column 0 must be nonzero here.
+                ' Column 11 holds the unit cost, so it stays as it is and the moved row takes the
+                ' same value.
                 If IsNumeric(Me.db1.Item(11, fila).Value) Then 'costo
-                    vfact = db1.Item(11, fila).Value / db1.Item(0, fila).Value
-                    db1.Item(11, fila).Value = CDbl(db1.Item(11, fila).Value) - (vfact * cnatid)
+                    vfact = CDbl(db1.Item(11, fila).Value)
                 Else
                     vfact = 0
                 End If
