@@ -112,7 +112,7 @@ Partial Public Class Consignac
         For i = 0 To l
             Call GuardarCualquierDato_Append(RutaMain.ToString() & EmpFolder & "Cuentas\" & "ccpe" & IDPedidoViejo & ".dat", Main.LblFecaja.Text & vbTab & enquedb.Item(1, i).Value & vbTab & enquedb.Item(2, i).Value & vbTab & enquedb.Item(0, i).Value & vbTab & enquedb.Item(3, i).Value & vbTab & enquedb.Item(4, i).Value & vbTab & "Procesado" & vbTab & "Convertido en Pedido " & IDPedidoNuevo & vbTab & enquedb.Item(5, i).Value & "")
         Next
-        If l = i Then
+        If i = l + 1 Then
             'Todo está correcto
             Return True
         Else
@@ -137,10 +137,11 @@ Partial Public Class Consignac
         If db.Rows.Count = 0 Then Return False
         l = db.Rows.Count - 1
         For i = 0 To l
-            ' A non-numeric cell keeps the value from the previous row, or 0 on the first row,
-            ' because qty_Seriales lives outside the loop.
+            ' A non-numeric cell gives 0.
             If IsNumeric(db.Item(23, i).Value) Then
                 qty_Seriales = Val(db.Item(23, i).Value)
+            Else
+                qty_Seriales = 0
             End If
             ' Column 2 is cut to 200 characters. Columns 29 and 28 are passed in that order.
             If AddItemInPedido(IDPedido, Trim(Main.LblFecaja.Text), db.Item(0, i).Value, db.Item(1, i).Value, Strings.Left(db.Item(2, i).Value, 200), db.Item(3, i).Value, db.Item(4, i).Value, db.Item(5, i).Value, db.Item(6, i).Value, db.Item(7, i).Value, db.Item(8, i).Value, db.Item(29, i).Value, db.Item(28, i).Value, db.Item(9, i).Value, db.Item(10, i).Value, db.Item(11, i).Value, db.Item(16, i).Value, db.Item(17, i).Value, lblidcliente.Text, "0", YoSoy, 0, Val(db.Item(12, i).Value), Val(db.Item(13, i).Value), db.Item(18, i).Value, db.Item(19, i).Value, Val(db.Item(15, i).Value), Val(db.Item(20, i).Value), Val(db.Item(21, i).Value), db.Item(22, i).Value, qty_Seriales, db.Item(24, i).Value, db.Item(26, i).Value, db.Item(31, i).Value, Val(db.Item(32, i).Value), db.Item(33, i).Value, 0, Val(db.Item(27, i).Value), db.Item(37, i).Value, 0) = True Then sel += 1
@@ -278,7 +279,7 @@ Partial Public Class Consignac
             Call CrearVarios("delete from pedidos where jid=" & Val(lblpedidoid.Text) & ";", 0)
 
             ' When nothing is left on consignment, the consignment entry is deleted and totalfinal
-            ' stays 0, so the later ctotconsigna update subtracts nothing.
+            ' stays 0.
             If pedidoViejo = 0 Then
                 Call CrearVarios("delete from listaConsignaciones where c_id=" & Val(lblidcuenta.Text) & ";", 0)
             Else
@@ -297,7 +298,7 @@ Partial Public Class Consignac
             ' naming the new order id.
             Call InformaArchivitoAqui(db2, Val(lblpedidoid.Text), IDnuevo)
             MsgBox("¡Pedido de Venta Almacenado Satisfactoriamente!", MsgBoxStyle.Information, "Pedido Almacendado Número " & IDnuevo)
-            Call CrearVarios("Update clientes Set ctotconsigna=ctotconsigna-" & Replace(totalfinal, ",", ".") & ",clastconsigna='" & Main.LblFecaja.Text & "' where cid=" & Val(lblidcliente.Text) & ";", 0)
+            Call CrearVarios("Update clientes Set ctotconsigna=ctotconsigna-" & Replace(My_Formati(pedidoNuevo, DecTot, 0), ",", ".") & ",clastconsigna='" & Main.LblFecaja.Text & "' where cid=" & Val(lblidcliente.Text) & ";", 0)
             ' The form is cleared only after every write, because those writes read the grids and
             ' labels.
             Call local_clear()
