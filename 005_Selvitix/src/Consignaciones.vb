@@ -114,6 +114,8 @@ Partial Public Class Consignac
             SumarConsigna()
         Catch ex As Exception
             CN_Close(CoN)
+            SumarConsigna()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
     Private Sub SumarConsigna()
@@ -227,6 +229,7 @@ Partial Public Class Consignac
             Return okfind
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
             Return False
         End Try
     End Function
