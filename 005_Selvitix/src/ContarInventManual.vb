@@ -63,9 +63,9 @@ Public Class ContarInventManual
                     nMedida = Val(Myrow0("dv_medida").ToString)
                     npdeparta = Val(Myrow0("dv_iddeparta").ToString)
                     nlinitem = Val(Myrow0("dv_idsupdep").ToString)
-                    ' Stock, count and difference start at 0, and stock is filled in afterwards by
-                    ' RellenarExistenciasTodas.
-                    Dbcaja.Rows.Add(Codigo, nombre, npdeparta, nlinitem, DevUniMedidaStr(nMedida), cantidad, 0, 0, 0, "Sin Contar")
+                    ' Stock and difference start at 0 and the count starts empty, and stock is filled
+                    ' in afterwards by RellenarExistenciasTodas.
+                    Dbcaja.Rows.Add(Codigo, nombre, npdeparta, nlinitem, DevUniMedidaStr(nMedida), cantidad, 0, Nothing, 0, "Sin Contar")
                 Next
             End If
 
@@ -179,9 +179,11 @@ Public Class ContarInventManual
                     End If
                     ' The difference is recorded stock minus manual count. A positive value is a
                     ' shortage and a negative value is a surplus; for example, stock 10 and count
-                    ' 7 give 3, which is "Faltante". Columns 8 and 9 are written back into the
-                    ' grid even though they are hidden.
+                    ' 7 give 3, which is "Faltante". A row left uncounted has no difference and is
+                    ' "No Contabilizado". Columns 8 and 9 are written back into the grid even though
+                    ' they are hidden.
                     Malo = ExistenciasTotal - ConteoItem
+                    If itemsintProcessed Then Malo = 0
                     Dbcaja.Item(8, xa).Value = Malo
                     If Malo > 0 Then
                         Dbcaja.Item(9, xa).Value = "Faltante"
@@ -212,7 +214,8 @@ Public Class ContarInventManual
             End Using
             Return True
         Catch ex As Exception
-            ' Any write failure returns False without a message, so the caller shows nothing.
+            ' Any write failure shows a message and returns False.
+            MsgBox("No se pudo guardar el conteo manual: " & ex.Message, MsgBoxStyle.Critical, "Datos almacenados")
             Return False
         End Try
     End Function
@@ -345,8 +348,8 @@ Public Class ContarInventManual
         dialogo.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If dialogo.ShowDialog() = DialogResult.OK Then
-                ' The ";" delimiter is passed whichever file type is chosen.
-                If ExportarReporteS(Dbcaja, LblTitular.Text, dialogo.FileName, "", ";", False) Then
+                ' The ";" delimiter is passed for csv and a tab for the text file type.
+                If ExportarReporteS(Dbcaja, LblTitular.Text, dialogo.FileName, "", If(dialogo.FilterIndex = 2, vbTab, ";"), False) Then
                     MsgBox("¡archivo Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Exportar")
                 Else
                     MsgBox("¡No se pudo exportar el listado!", MsgBoxStyle.Exclamation, "Exportar")
