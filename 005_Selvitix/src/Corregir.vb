@@ -24,9 +24,9 @@ Public Class Corregir
                 End If
 
                 If Label13.Text = "Nota de Credito #" Then
-                    If CrearVarios("UPDATE VENTAS set fdate='" & FechaFormatedYMD(txtemite.Text) & "', fnumero ='" & Trim(txtnumfac.Text) _
-                                   & "', fnfact2 ='" & Trim(txtcontrol.Text) & "', fnafec ='" & txtna.Text _
-                                   & "',fempty='" & Trim(TxtRepZ.Text) & "' where Ftipo ='NCD' and fpedid = '" & lblpedido.Text & "'; ", 0) = True Then
+                    If CrearVarios("UPDATE VENTAS set fdate='" & FechaFormatedYMD(txtemite.Text) & "', fnumero ='" & EscSql(Trim(txtnumfac.Text)) _
+                                   & "', fnfact2 ='" & EscSql(Trim(txtcontrol.Text)) & "', fnafec ='" & EscSql(txtna.Text) _
+                                   & "',fempty='" & EscSql(Trim(TxtRepZ.Text)) & "' where Ftipo ='NCD' and fpedid = '" & lblpedido.Text & "'; ", 0) = True Then
 
 
                         Dim tipodenota As Byte = DevTipoDocumentoSoloPagosByte("NCD")
@@ -39,7 +39,7 @@ Public Class Corregir
                         MsgBox("¡Imposible Aplicar Cambios!", MsgBoxStyle.Exclamation + vbOKOnly, "Corregir Libro de Ventas")
                     End If
                 ElseIf Label13.Text = "Nota de Debito #" Then
-                    If CrearVarios("UPDATE VENTAS set fdate='" & FechaFormatedYMD(txtemite.Text) & "', fnumero ='" & Trim(txtnumfac.Text) & "', fnfact2 ='" & Trim(txtcontrol.Text) & "', fnafec ='" & txtna.Text & "',fempty='" & Trim(TxtRepZ.Text) & "' where Ftipo ='FCT' and fpedid = '" & lblpedido.Text & "'; ", 0) = True Then
+                    If CrearVarios("UPDATE VENTAS set fdate='" & FechaFormatedYMD(txtemite.Text) & "', fnumero ='" & EscSql(Trim(txtnumfac.Text)) & "', fnfact2 ='" & EscSql(Trim(txtcontrol.Text)) & "', fnafec ='" & EscSql(txtna.Text) & "',fempty='" & EscSql(Trim(TxtRepZ.Text)) & "' where Ftipo ='NDB' and fpedid = '" & lblpedido.Text & "'; ", 0) = True Then
                         MsgBox("¡Cambios Realizados Satisfactoriamente!", MsgBoxStyle.Information + vbOKOnly, "Corregir Libro de Ventas")
                         Libros.btnshow.PerformClick()
                         Dim NDTipoByte As Byte = DevTipoDocumentoSoloPagosByte("NDB")
@@ -50,7 +50,7 @@ Public Class Corregir
                         MsgBox("¡Imposible Aplicar Cambios!", MsgBoxStyle.Exclamation + vbOKOnly, "Corregir Libro de Ventas")
                     End If
                 Else
-                    If CrearVarios("UPDATE VENTAS set fdate='" & FechaFormatedYMD(txtemite.Text) & "', fnumero ='" & Trim(txtnumfac.Text) & "', fnfact2 ='" & Trim(txtcontrol.Text) & "',fempty='" & Trim(TxtRepZ.Text) & "' where Ftipo ='FCT' and fpedid = '" & lblpedido.Text & "'; ", 0) = True Then
+                    If CrearVarios("UPDATE VENTAS set fdate='" & FechaFormatedYMD(txtemite.Text) & "', fnumero ='" & EscSql(Trim(txtnumfac.Text)) & "', fnfact2 ='" & EscSql(Trim(txtcontrol.Text)) & "',fempty='" & EscSql(Trim(TxtRepZ.Text)) & "' where Ftipo ='FCT' and fpedid = '" & lblpedido.Text & "'; ", 0) = True Then
                         MsgBox("¡Cambios Realizados Satisfactoriamente!", MsgBoxStyle.Information + vbOKOnly, "Corregir Libro de Ventas")
 
                         Dim FacTipoByte As Byte = DevTipoDocumentoSoloPagosByte("FCT")
@@ -75,7 +75,7 @@ Public Class Corregir
             If HrespA = True Then
                 Dim fec As Date = CDate(EformatTime(txtemite.Text))
                 Dim fem As Date = CDate(EformatTime(txtaplica.Text))
-                If fem.Month < fec.Month Then
+                If fem.Year * 12 + fem.Month < fec.Year * 12 + fec.Month Then
                     MsgBox("¡El Mes (Fecha)de Aplicación de esta compra es menor al mes(Periodo) en curso!", MsgBoxStyle.Exclamation + vbOKOnly, "Fecha de Registro: " & txtaplica.Value & " Fecha de Hoy: " & (Main.LblFecaja.Text))
                     Dim answer2 As Short = MsgBox("Fecha de Emisión: " & txtemite.Value & ", Fecha de Aplicación: " & txtaplica.Value & vbCrLf & "¿Desea Permitir este Cambio? ", MsgBoxStyle.Question + vbYesNo, "Fecha de Aplicación distinta a Emisión")
                     If answer2 = vbNo Then
@@ -83,7 +83,7 @@ Public Class Corregir
                         Exit Sub
                     End If
 
-                ElseIf fem.Month > fec.Month Then
+                ElseIf fem.Year * 12 + fem.Month > fec.Year * 12 + fec.Month Then
                     Dim fecgua As String
                     If EF_fechas(txtaplica.Text) = True Then
                         fecgua = Format(fem.Month, "00") & "/01/" & fem.Year
@@ -94,7 +94,7 @@ Public Class Corregir
                     txtaplica.Text = fecgua
                 End If
                 If Label13.Text = "Nota de Credito #" Then
-                    If CrearVarios("UPDATE lbcompras SET lbfechaa='" & FechaFormatedYMD(txtaplica.Text) & "', lbfecha='" & FechaFormatedYMD(txtemite.Text) & "', lbnnc = '" & txtnumfac.Text & "', lbctrl ='" & Trim(txtcontrol.Text) & "', lbnafec ='" & txtna.Text & "' where lbtipo ='" & "1" & "' and lbref = '" & lblpedido.Text & "'; ", 0) = True Then
+                    If CrearVarios("UPDATE lbcompras SET lbfechaa='" & FechaFormatedYMD(txtaplica.Text) & "', lbfecha='" & FechaFormatedYMD(txtemite.Text) & "', lbnnc = '" & EscSql(txtnumfac.Text) & "', lbctrl ='" & EscSql(Trim(txtcontrol.Text)) & "', lbnafec ='" & EscSql(txtna.Text) & "' where lbtipo ='" & "1" & "' and lbref = '" & lblpedido.Text & "'; ", 0) = True Then
                         MsgBox("¡Cambios Realizados Satisfactoriamente!", MsgBoxStyle.Information + vbOKOnly, "Corregir Libro de Ventas")
                         Libros.btnshow.PerformClick()
                     Else
@@ -103,7 +103,7 @@ Public Class Corregir
                     End If
 
                 Else
-                    If CrearVarios("UPDATE lbcompras SET lbfechaa='" & FechaFormatedYMD(txtaplica.Text) & "', lbfecha='" & FechaFormatedYMD(txtemite.Text) & "', lbnfac = '" & txtnumfac.Text & "', lbctrl ='" & Trim(txtcontrol.Text) & "' where lbtipo ='" & "0" & "' and lbref = '" & lblpedido.Text & "'; ", 0) = True Then
+                    If CrearVarios("UPDATE lbcompras SET lbfechaa='" & FechaFormatedYMD(txtaplica.Text) & "', lbfecha='" & FechaFormatedYMD(txtemite.Text) & "', lbnfac = '" & EscSql(txtnumfac.Text) & "', lbctrl ='" & EscSql(Trim(txtcontrol.Text)) & "' where lbtipo ='" & "0" & "' and lbref = '" & lblpedido.Text & "'; ", 0) = True Then
                         MsgBox("¡Cambios Realizados Satisfactoriamente!", MsgBoxStyle.Information + vbOKOnly, "Corregir Libro de Ventas")
                         Libros.btnshow.PerformClick()
                     Else
@@ -166,4 +166,11 @@ Public Class Corregir
     Private Sub Corregir_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
+
+    ''' <summary>
+    ''' Doubles backslashes and quotes so typed text stays inside its quoted literal.
+    ''' </summary>
+    Private Function EscSql(ByVal s As String) As String
+        Return s.Replace("\", "\\").Replace("'", "''")
+    End Function
 End Class
