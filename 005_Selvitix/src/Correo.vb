@@ -55,7 +55,7 @@ Public Class Correo
         End If
 
         Try
-            Dim correo As New MailMessage
+            Using correo As New MailMessage
             correo.From = New Net.Mail.MailAddress(smailfrom)
             correo.To.Add(para)
             correo.Subject = asunto
@@ -69,7 +69,7 @@ Public Class Correo
                 Dim datta As New Net.Mail.Attachment(adjunto)
                 correo.Attachments.Add(datta)
             End If
-            Dim cliente As New SmtpClient(ssmtpserver, ismtpserverport)
+            Using cliente As New SmtpClient(ssmtpserver, ismtpserverport)
             ' 
             ' NETWORK CREDENTIAL IS SO THAT YOUR MAILSERVER DOES NOT MARK YOUR'RE COMING MAIL AS SPAM 
             ' 
@@ -78,6 +78,8 @@ Public Class Correo
             cliente.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.Network
             cliente.Send(correo) ' SEND THE MAIL 
             Return True
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error Nro. " & Err.Number)
             Errores_locales(Err.Number, ex.Message, "Al enviar correo electronico")
