@@ -174,6 +174,9 @@ Partial Public Class Cuenta
             SumarClientesCtasporCobrar()
         Catch ex As Exception
             CN_Close(CoN)
+            Db1.Rows.Clear()
+            SumarClientesCtasporCobrar()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     ''' <summary>
