@@ -52,14 +52,17 @@ Partial Public Class Cuenta
         ' reached the bottom margin.
         Do
             x = 20
+            fontSmall.Dispose()
             fontSmall = New Font("Arial", 8, FontStyle.Regular)
             Select Case CStr(DbTemp.Item(0, ItemsImpresos).Value)
                 Case "*"
+                    fontSmall.Dispose()
                     fontSmall = New Font("Arial", 12, FontStyle.Bold)
                     Recuadro1 = New Rectangle(x, y, ev.MarginBounds.Width + 160, 20)
                     ev.Graphics.DrawString(DbTemp.Item(1, ItemsImpresos).Value, fontSmall, Brushes.Black, Recuadro1, FormatoCentrado)
                     y += CSng(fontSmall.GetHeight(ev.Graphics))
                 Case "="
+                    fontSmall.Dispose()
                     fontSmall = New Font("Arial", 9, FontStyle.Bold)
                     ' These steps add up to 490 and bring x to 510, the position of column 4, so
                     ' the label and amount line up with the detail rows.
@@ -79,6 +82,7 @@ Partial Public Class Cuenta
                     x += 250
                     x += 60
                     x += 100
+                    fontSmall.Dispose()
                     fontSmall = New Font("Arial", 12, FontStyle.Bold)
                     ev.Graphics.DrawString(DbTemp.Item(5, ItemsImpresos).Value, fontSmall, Brushes.Black, x, y)
                     x += 280
@@ -90,6 +94,7 @@ Partial Public Class Cuenta
                     ' Adds an extra line of space above the heading and draws a rule under it.
                     y += CSng(fontSmall.GetHeight(ev.Graphics)) + 1
                     x += 100
+                    fontSmall.Dispose()
                     fontSmall = New Font("Arial", 9, FontStyle.Bold)
                     ev.Graphics.DrawString(DbTemp.Item(1, ItemsImpresos).Value, fontSmall, Brushes.Black, x, y)
                     y += CSng(fontSmall.GetHeight(ev.Graphics)) + 1
@@ -97,6 +102,7 @@ Partial Public Class Cuenta
                 Case "!2"
                     x += 100
                     x += 150
+                    fontSmall.Dispose()
                     fontSmall = New Font("Arial", 8, FontStyle.Bold)
                     ev.Graphics.DrawString(DbTemp.Item(1, ItemsImpresos).Value, fontSmall, Brushes.Black, x, y, formato)
                     x += 150
@@ -109,6 +115,7 @@ Partial Public Class Cuenta
                 Case "!3"
                     x += 100
                     x += 150
+                    fontSmall.Dispose()
                     fontSmall = New Font("Arial", 8, FontStyle.Regular)
                     ev.Graphics.DrawString(DbTemp.Item(1, ItemsImpresos).Value, fontSmall, Brushes.Black, x, y, formato)
                     x += 150
@@ -121,6 +128,7 @@ Partial Public Class Cuenta
                 Case "!4"
                     y += CSng(fontSmall.GetHeight(ev.Graphics)) + 1
                     x += 100
+                    fontSmall.Dispose()
                     fontSmall = New Font("Arial", 8, FontStyle.Regular)
                     ev.Graphics.DrawLine(Pens.Gray, x, y, ev.MarginBounds.Width + 100, y)
                     y += CSng(fontSmall.GetHeight(ev.Graphics)) + 1
@@ -153,7 +161,7 @@ Partial Public Class Cuenta
         Loop While y < ev.MarginBounds.Bottom - 20 AndAlso ItemsImpresos <= Maximototal
         ' Reaching the end resets the counters, so the next print starts again at row 0 and page
         ' 1.
-        If ItemsImpresos >= Maximototal Then
+        If ItemsImpresos > Maximototal Then
             ItemsImpresos = 0
             x = 0
             y = 20
@@ -446,14 +454,15 @@ Partial Public Class Cuenta
         Dim sfd As New Windows.Forms.SaveFileDialog
         sfd.Title = "Exportar Reporte "
         sfd.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
-        ' Any failure in the dialog or the export is caught and dropped without a message.
+        ' Any failure in the dialog or the export is caught and shown in a message.
         Try
             If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' The separator is vbTab whichever file type was chosen, and the company name and
-                ' RIF lines are passed as the heading.
-                ExportarReporteS(Db1, NombreEmpresa.ToString & vbNewLine & RifEmpresa.ToString, sfd.FileName, "", vbTab, False)
+                ' vbTab is passed, and ExportarReporteS turns it into ";" for a .csv name. The
+                ' company name and RIF lines are passed as the heading.
+                If Not ExportarReporteS(Db1, NombreEmpresa.ToString & vbNewLine & RifEmpresa.ToString, sfd.FileName, "", vbTab, False) Then MsgBox("¡Imposible exportar información!", MsgBoxStyle.Exclamation, "Exportar")
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Exportar Reporte")
         End Try
     End Sub
     Private Sub Date1_ValueChanged(sender As Object, e As EventArgs) Handles Date1.ValueChanged
