@@ -119,9 +119,9 @@ Public Class CuentaCont
 
     Private Sub Tlsave_Click(sender As Object, e As EventArgs) Handles tlsave.Click
         Dim IdCtaCtble As Integer = 0
-        ' An empty or non-numeric code is saved as 0, and leading zeros are lost: "0045" is stored
-        ' as 45.
-        If IsNumeric(txtCodigoCtaCtbleS.Text) Then
+        ' An empty, non-numeric or out-of-range code is saved as 0, and leading zeros are lost:
+        ' "0045" is stored as 45.
+        If IsNumeric(txtCodigoCtaCtbleS.Text) AndAlso Math.Abs(CDbl(txtCodigoCtaCtbleS.Text)) <= Integer.MaxValue Then
             IdCtaCtble = CInt(txtCodigoCtaCtbleS.Text)
         End If
         If editar = 0 Then
@@ -192,7 +192,7 @@ Public Class CuentaCont
         db1.Focus()
     End Sub
     Private Sub txtgasto_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtgasto.KeyPress
-        If e.KeyChar = Chr(13) Then txtgasto.Focus()
+        If e.KeyChar = Chr(13) Then txtCodigoCtaCtbleS.Focus()
     End Sub
     Private Sub txtCodigoCtaCtbleS_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoCtaCtbleS.KeyPress
         ' Only digits, Backspace and Enter get through, and other keys are dropped by setting
