@@ -52,6 +52,9 @@ Public Class CuponOferta
             Return True
         Catch ex As Exception
             MsgBox(ex.Message)
+            bmp.Dispose()
+            g.Dispose()
+            bmpDestino.Dispose()
             Return False
         End Try
     End Function
@@ -60,7 +63,7 @@ Public Class CuponOferta
         txtnamepr.ReadOnly = ick
         txtcodig.ReadOnly = ick
         txtvaldesc.ReadOnly = ick
-        If ick = False Then ick = True
+        ick = Not ick
         date1.Enabled = ick
         date2.Enabled = ick
         rbmultiple.Enabled = ick
@@ -217,6 +220,7 @@ Public Class CuponOferta
     End Sub
 
     Private Sub btncancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncancel.Click
+        Call FindPromoting(lblidpro.Text, 0)
         Call Llock(True)
         btnnuevo.Enabled = True
         btnsave.Enabled = False
@@ -289,7 +293,7 @@ Public Class CuponOferta
         vl.Filter = "Archivo de Excel (*.csv) |*.csv"
         Try
             If vl.ShowDialog = DialogResult.OK Then
-                Call ExportarReporteS(dbpromoting, "Cupones de Descuento", vl.FileName, "", vbTab, False)
+                If Not ExportarReporteS(dbpromoting, "Cupones de Descuento", vl.FileName, "", vbTab, False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, vl.Title)
             End If
         Catch ex As Exception
         End Try
