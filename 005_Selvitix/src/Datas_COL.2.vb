@@ -60,8 +60,8 @@ Partial Public Class Datas_COL
             Case "NIT" : salir = 31
             Case "Pasaporte" : salir = 41
             Case "Documento de Identificación Extranjero" : salir = 42
-            Case "NIT de otro país" : salir = 42
-            Case "NUIP" : salir = 31
+            Case "NIT de otro país" : salir = 50
+            Case "NUIP" : salir = 91
             Case Else : salir = 13
         End Select
 
