@@ -338,6 +338,10 @@ Public Class Departamentos
             End If
         Else    ''Editar
             elcod = Val(txtcode.Tag)
+            If Val(txtcode.Text) <> elcod AndAlso DevolverDepartayMarcaSTR(dondebusco, CInt(Val(txtcode.Text))) <> "" Then
+                MsgBox("¡Ya existe este " & lbltit.Text & "!", MsgBoxStyle.Exclamation, "Imposible continuar")
+                Exit Sub
+            End If
             ' The WHERE uses the original code kept in Tag, so the code itself can be changed.
             ' lcodigosub is reset to 0 on every edit.
             Dim sq1 = "UPDATE mlinea set lcodigo=" & Val(txtcode.Text) & ",llinea='" & Replace(txtdescribe.Text.ToUpper, "'", "") & "',lcodigosub=0 where ltipolinea=" & dondebusco & " and lcodigo=" & elcod & ";"
