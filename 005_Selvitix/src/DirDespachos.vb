@@ -6,6 +6,11 @@ Public Class DirDespachos
     ''' </summary>
     Private Slrows As Integer
 
+    ''' <summary>
+    ''' Text of the row taken out by TlEdit until TlAdd puts it back; empty when no edit is open.
+    ''' </summary>
+    Private EditOriginal As String = ""
+
     Private Sub Despacho_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim ct As String = ""
         Dim clg As Integer
@@ -15,6 +20,7 @@ Public Class DirDespachos
                 ' written back in client mode with Tag 2.
                 ct = ct & Me.Db1.Item(0, clg).Value & "£"
             Next
+            If EditOriginal <> "" Then ct = ct & EditOriginal & "£"
             ' Apostrophes are stripped from the saved text.
             Clientes.lbldespachos.Text = Replace(ct, "'", "")
         End If
@@ -124,6 +130,7 @@ Public Class DirDespachos
     ''' </summary>
     Private Sub TlEdit_Click(sender As Object, e As EventArgs) Handles TlEdit.Click
         If Me.TxtAddDir.Text = "" Then Exit Sub
+        EditOriginal = Me.TxtAddDir.Text
         Me.TxtAddDir.Enabled = True
         Me.TlAdd.Enabled = True
         Me.TlNew.Enabled = False
@@ -160,6 +167,7 @@ Public Class DirDespachos
     Private Sub TlAdd_Click(sender As Object, e As EventArgs) Handles TlAdd.Click
         ' An empty box adds nothing, but the buttons still reset.
         If Me.TxtAddDir.Text <> "" Then Me.Db1.Rows.Add(Me.TxtAddDir.Text)
+        EditOriginal = ""
         Me.TlAdd.Enabled = False
         Me.TlNew.Enabled = True
         Me.TxtAddDir.Enabled = False
