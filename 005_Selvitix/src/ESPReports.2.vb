@@ -127,7 +127,7 @@ Partial Public Class Espreports
 
             ' Each position n of ParamEmailSends switches one report on when it reads 1. An
             ' exception in any report stops the remaining reports, but the sections already
-            ' appended, the footer and the send still go ahead.
+            ' appended, a notice of the missing sections, the footer and the send still go ahead.
             If DevuelveParametroEmailstoSend(1, ParamEmailSends.ToString) = 1 Then xx.Append(RepWeb_MovimientosDiarios())
             If DevuelveParametroEmailstoSend(2, ParamEmailSends.ToString) = 1 Then xx.Append(RepWeb_Administrativo())
             If DevuelveParametroEmailstoSend(3, ParamEmailSends.ToString) = 1 Then xx.Append(RepWeb_MovimientosDepart())
@@ -142,7 +142,8 @@ Partial Public Class Espreports
 
 
         Catch ex As Exception
-
+            xx.Append("<p><strong>Atención: el informe está incompleto, no se pudieron generar todas las secciones solicitadas.</strong><br>")
+            xx.Append("Detalle: " & ex.Message & "</p>")
 
         End Try
 
