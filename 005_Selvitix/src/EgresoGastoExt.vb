@@ -160,6 +160,7 @@ Public Class EgresoGastoExt
             End Using
 
         Catch ex As Exception
+            MsgBox("¡Imposible listar las estaciones!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Estaciones")
 
         End Try
     End Sub
@@ -189,6 +190,7 @@ Public Class EgresoGastoExt
             End Using
 
         Catch ex As Exception
+            MsgBox("¡Imposible listar los operadores!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Operadores")
 
         End Try
     End Sub
@@ -313,14 +315,15 @@ Public Class EgresoGastoExt
         builder.Password = PassDordaBexRoot
         builder.ConnectionTimeout = 240
 
-        ' The grid is cleared before the query. If the query fails, it stays empty while the total
-        ' label keeps its old value, because SumaRep is not reached.
+        ' The grid is cleared before the query. If the query fails, it stays empty, the error is
+        ' shown and the total is summed again from the empty grid.
         DbTrasancciones.Rows.Clear()
+        Slrow3 = 0
+        TlseeDoc.Enabled = False
         Dim Referania1 As Boolean = False
-        Dim Adicional2 As String = " and fuser=@fuser and fequipo=@fequipo"
-        If nuser = "" And ncaja = "" Or nuser = "Todos" And ncaja = "Todos" Then
-            Adicional2 = ""
-        End If
+        Dim Adicional2 As String = ""
+        If nuser <> "" And nuser <> "Todos" Then Adicional2 = Adicional2 & " and fuser=@fuser"
+        If ncaja <> "" And ncaja <> "Todos" Then Adicional2 = Adicional2 & " and fequipo=@fequipo"
 
         Try
             Using connection As New MySqlConnection(builder.ToString)
@@ -373,6 +376,8 @@ Public Class EgresoGastoExt
             Call SumaRep()
             BuscarDocEgresos = Referania1
         Catch ex As Exception
+            MsgBox("¡Imposible consultar los egresos!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Egresos")
+            Call SumaRep()
             BuscarDocEgresos = False
         End Try
     End Function
