@@ -214,8 +214,8 @@ Partial Public Class Egresosmultip
                     ' wanted.
                     cmborigenaldo.Items.Add(nuser)
                 Next
-                CN_Close(CoN)
             End If
+            CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
         End Try
