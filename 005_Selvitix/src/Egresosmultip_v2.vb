@@ -53,7 +53,7 @@ Partial Public Class Egresosmultip
                 DetalleSaldos(0) &= db1.Item(8, i).Value
             ElseIf (db1.Item(1, i).Value = Esther.DevMedioPagoSTR(2) & " " & Monex1.ToString) Then
                 saldoschange(5) += CDbl(db1.Item(10, i).Value)
-                DetalleSaldos(0) &= db1.Item(1, i).Value
+                DetalleSaldos(0) &= db1.Item(8, i).Value
                 saldoschange(16) += CDbl(db1.Item(5, i).Value)
             ElseIf (db1.Item(1, i).Value = Esther.DevMedioPagoSTR(2) & " " & Monex2.ToString) Then
                 saldoschange(6) += CDbl(db1.Item(11, i).Value)
@@ -68,7 +68,7 @@ Partial Public Class Egresosmultip
                 saldoschange(17) += CDbl(db1.Item(5, i).Value)
             ElseIf (db1.Item(1, i).Value = Esther.DevMedioPagoSTR(3) & " " & Monex2.ToString) Then
                 saldoschange(9) += CDbl(db1.Item(11, i).Value)
-                DetalleSaldos(0) &= db1.Item(8, i).Value
+                DetalleSaldos(1) &= db1.Item(8, i).Value
                 saldoschange(17) += CDbl(db1.Item(5, i).Value)
             ElseIf (db1.Item(1, i).Value = Esther.DevMedioPagoSTR(4) & " " & Mone.ToString) Then
                 saldoschange(10) += CDbl(db1.Item(9, i).Value)
