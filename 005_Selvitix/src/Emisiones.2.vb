@@ -146,8 +146,8 @@ Partial Public Class Emisiones
                         dev4 = dev4 + a
                     End If
 
-                ' Slot 10 ignores the column 27 flag. dev5 shows on lblGastosReemb but is not part
-                ' of NetoD or totfactura.
+                ' Slot 10 ignores the column 27 flag. dev5 shows on lblGastosReemb and counts in
+                ' NetoD and totfactura, as the sale's own total counts it.
                 Case DevTaxNameSTR(10)
                     dev5 = dev5 + a
                 Case Else
@@ -240,17 +240,17 @@ Partial Public Class Emisiones
         preExenDevxIva = DColiva1 * prr / 100
         aExcDevxIva = DexNoivas * prr / 100
 
-        dev1 = My_Formati(dev1 - recar1, DecTot, 0)
-        dev2 = My_Formati(dev2 - recar2, DecTot, 0)
-        dev3 = My_Formati(dev3 - recar3, DecTot, 0)
-        dev4 = My_Formati(dev4 - recarEx, DecTot, 0)
-        dev6 = My_Formati(dev6 - recarExb, DecTot, 0)
-        dev5 = My_Formati(dev5 - recarExa, DecTot, 0)
-        ivana1 = My_Formati(ivana1 - prrTdevxivaa1, DecTot, 0)
-        ivana2 = My_Formati(ivana2 - prrTdevxivaa2, DecTot, 0)
-        ivana3 = My_Formati(ivana3 - prrTdevxivaa3, DecTot, 0)
-        DColiva1 = My_Formati(DColiva1 - preExenDevxIva, DecTot, 0)
-        DexNoivas = My_Formati(DexNoivas - aExcDevxIva, DecTot, 0)
+        dev1 = My_Formati(dev1 + recar1, DecTot, 0)
+        dev2 = My_Formati(dev2 + recar2, DecTot, 0)
+        dev3 = My_Formati(dev3 + recar3, DecTot, 0)
+        dev4 = My_Formati(dev4 + recarEx, DecTot, 0)
+        dev6 = My_Formati(dev6 + recarExb, DecTot, 0)
+        dev5 = My_Formati(dev5 + recarExa, DecTot, 0)
+        ivana1 = My_Formati(ivana1 + prrTdevxivaa1, DecTot, 0)
+        ivana2 = My_Formati(ivana2 + prrTdevxivaa2, DecTot, 0)
+        ivana3 = My_Formati(ivana3 + prrTdevxivaa3, DecTot, 0)
+        DColiva1 = My_Formati(DColiva1 + preExenDevxIva, DecTot, 0)
+        DexNoivas = My_Formati(DexNoivas + aExcDevxIva, DecTot, 0)
 
         Dim totDesc As Double = prr1a + prr2a + prr3a + preExen + aExb + aExa
         Dim totDescT As Double = descT1 + descT2 + descT3 + descTEx + preExenDevxIvaa
@@ -268,7 +268,7 @@ Partial Public Class Emisiones
         Dim ivaExa2 As Double = My_Formati(ivana2 * (Val("0." & Replace(Format(Iva2, "00.00"), ",", ""))), DecTot, 0)
         Dim ivaExa3 As Double = My_Formati(ivana3 * (Val("0." & Replace(Format(Iva3, "00.00"), ",", ""))), DecTot, 0)
 
-        Dim NetoD As Double = dev1 + dev2 + dev3 + dev4 + dev6
+        Dim NetoD As Double = dev1 + dev2 + dev3 + dev4 + dev6 + dev5
         Dim NetoDev As Double = ivana1 + ivana2 + ivana3 + DColiva1 + DexNoivas
         Dim Cdatos As Double = ivcal1 + ivcal2 + ivcal3
         Dim Cdatos2 As Double = ivaExa1 + ivaExa2 + ivaExa3
