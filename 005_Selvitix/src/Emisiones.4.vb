@@ -243,6 +243,7 @@ Partial Public Class Emisiones
         End If
 
         PrepararParametrosDevol(lcondicion.Text)
+        If FlagIvaSetting Then btnAplicar.Enabled = False
 
     End Sub
 
