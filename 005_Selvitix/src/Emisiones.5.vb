@@ -221,7 +221,7 @@ Partial Public Class Emisiones
         Dim forder As Integer = 0
 
         For ii = 0 To db1.Rows.Count - 1
-            If IsNumeric(db1.Item(16, ii).Value) Then bb = db1.Item(16, ii).Value
+            If IsNumeric(db1.Item(16, ii).Value) Then bb = db1.Item(16, ii).Value Else bb = 0
 
             'Obtener el precio base para el monto de devolucion
             dinero1 = db1.Item(4, ii).Value - ((db1.Item(4, ii).Value * bb) / 100)
