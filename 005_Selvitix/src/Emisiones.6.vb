@@ -12,7 +12,7 @@ Partial Public Class Emisiones
             ' Label texts go into Double and Integer parameters through implicit conversion.
             ' Non-numeric text throws, which the Catch turns into False. lblpedido.Text is passed
             ' both as CajasBul and as PedNum, and Mipago is always 0.
-            If ExportFactura(ndoc, ldoc.Text, nfile, "", db1, LBLSUBtotal.Text, lblTotalVenta.Text, lblPorcenDescGlogalFCT.Text, lbldesc.Text, lblprr.Text, lblrecarga.Text, cfp, lblcliente.Text, lblrif.Text, lbldir.Text, lbltel.Text, lfecha.Text, ldateafec.Text, lvence.Text, lblvendedor.Text, lbltransporte.Text, lblpedido.Text, lafec.Text, 0, lblmensaje.Text, CInt(lblpedido.Text), lblb1.Text, lblb2.Text, lblb3.Text, lblex.Text, lbli1.Text, lbli2.Text, lbli3.Text, lblmoneda.Text) = True Then
+            If ExportFactura(ndoc, ldoc.Text, nfile, "", db1, LBLSUBtotal.Text, lblTotalVenta.Text, lblPorcenDescGlogalFCT.Text, lbldesc.Text, lblprr.Text, lblrecarga.Text, cfp, lblcliente.Text, lblrif.Text, lbldir.Text, lbltel.Text, lfecha.Text, lvence.Text, lblvendedor.Text, lbltransporte.Text, lblpedido.Text, lafec.Text, ldateafec.Text, 0, lblmensaje.Text, CInt(lblpedido.Text), lblb1.Text, lblb2.Text, lblb3.Text, lblex.Text, lbli1.Text, lbli2.Text, lbli3.Text, lblmoneda.Text) = True Then
                 Return True
             Else
                 Return False
