@@ -137,8 +137,8 @@ Partial Public Class Emisiones
         If ltipo.Text = "FCT" Or ltipo.Text = "NCD" Then
 
             Dim selectcaond As New FolderBrowserDialog
-            selectcaond.RootFolder = System.Environment.SpecialFolder.MyComputer
             selectcaond.Reset()
+            selectcaond.RootFolder = System.Environment.SpecialFolder.MyComputer
             selectcaond.ShowDialog()
             ' A cancelled dialog leaves SelectedPath empty, and an empty string equals Nothing in
             ' VB, so the export stops here.
@@ -377,6 +377,8 @@ Partial Public Class Emisiones
         Try
             If saveDialog.ShowDialog() = DialogResult.OK Then
                 RutadeArchivo = saveDialog.FileName
+            Else
+                Return False
             End If
 
             Dim TodoCorrecto As Boolean
@@ -415,6 +417,8 @@ Partial Public Class Emisiones
         Try
             If saveDialog.ShowDialog() = DialogResult.OK Then
                 RutadeArchivo = saveDialog.FileName
+            Else
+                Return False
             End If
 
             Dim TodoCorrecto As Boolean
