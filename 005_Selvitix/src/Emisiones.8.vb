@@ -55,9 +55,10 @@ Partial Public Class Emisiones
                                         , SeriesPayTagB(9), SeriesPayTagB(10), "", ""}
         'vinculados
         Dim PedidoGT As Integer = BuscarEnPedidosOciosos()
+        Dim PedidoDesdeContador As Boolean = False
         ' A result of 0 means no idle order number was found, so a new one is drawn from counter
         ' "i".
-        If PedidoGT = 0 Then PedidoGT = AumentarNumbers("i")
+        If PedidoGT = 0 Then PedidoGT = AumentarNumbers("i") : PedidoDesdeContador = True
         If PedidoGT <= 0 Then
             MsgBox("¡" & "Imposible preparar el pedido de venta" & "!", MsgBoxStyle.Exclamation, "Pedido de venta")
             Exit Function
@@ -66,6 +67,7 @@ Partial Public Class Emisiones
             ' no printing takes place.
             If CheckIndicePedido(PedidoGT) = True Then
                 PedidoGT = AumentarNumbers("i")
+                PedidoDesdeContador = True
                 If CheckIndicePedido(PedidoGT) = True Then
                     MsgBox("¡" & "Error grave al crear Pedido (" & PedidoGT & ")! ", MsgBoxStyle.Exclamation, "Aparecen como ya Creados los pedidos")
                     Exit Function
@@ -108,6 +110,8 @@ Partial Public Class Emisiones
         ' In Visual Basic, comparing a string with Nothing is also true for an empty string.
         If LaImpresoratoPrintIn = Nothing Then
             Conf_Local_OPEN()
+            LaImpresoratoPrintIn = ImpFact.ToString
+            If MetodoFacturaUNooDos = 1 Then LaImpresoratoPrintIn = ImpFactAlternative.ToString
             If LaImpresoratoPrintIn = Nothing Then
                 MsgBox("¡" & "No se ha detectado impresora para facturar" & "!", MsgBoxStyle.Critical, "Facturación")
                 Exit Function
@@ -123,7 +127,7 @@ Partial Public Class Emisiones
                             PedidoGT, BasesIVAD, IvasIVAD, BasesIVAT, IvasIVAT, Nlamoneda, CDbl(lblvtasaCambioX.Text), 0, 0, "", "", "", "", "", "", "", CDbl(lblTotalVenta.Text), CDbl(lbligtf.Text), 0, False) = False Then 'pagoensupay: se maneja
             ' no crea el documento
             MsgBox("¡" & "No se pudo realizar la factura" & "!", MsgBoxStyle.Exclamation, "Error al facturar")
-            DisminuirNumbers("p") 'quitarle al pedido el numero
+            If PedidoDesdeContador = True Then DisminuirNumbers("i") 'quitarle al pedido el numero
             Return False
         End If
 
@@ -145,7 +149,7 @@ Partial Public Class Emisiones
         ' The total counts as credited only for a credit sale. Otherwise it stays 0.
         If Condpago = True Then PagoAcreditadoB = CDbl(lblTotalVenta.Text)
         ' If the sale header is not stored, the grid and the linked credit are left as they are,
-        ' but True is still returned.
+        ' and False is returned.
         If Inst_int_Ventas(PedidoGT, NFacturaGeneral, NControlft, "", Main.LblFecaja.Text, "FCT", PrepararFormatoTimeFree(Main.lblhora.Text), Val(lblidcliente.Text), lblcliente.Text, lblrif.Text, lbldir.Text, lbltel.Text, "", CDbl(lbltotcosto.Text), CDbl(lblTotalVenta.Text), CDbl(lblPorcenDescGlogalFCT.Text), CDbl(lblprr.Text), CDbl(lblb1.Text), CDbl(lblb2.Text), CDbl(lblb3.Text), CDbl(lblb4.Text), CDbl(lblex.Text), CDbl(lblGastosReemb.Text), CDbl(lbli1.Text), CDbl(lbli2.Text), CDbl(lbli3.Text), Iva1, Iva2, Iva3, CDbl(lblB1T.Text), CDbl(lblb2T.Text), CDbl(lblb3T.Text), CDbl(lblb4T.Text), CDbl(lblexT.Text) _
                             , CDbl(lblTotalVentaTerceros.Text), CDbl(lbldesc.Text), CDbl(lblrecarga.Text), PagoAcreditadoB, CDbl(lbltasacambio1.Text), lcondicion.Text.ToUpper, lvence.Text, "", Val(lblidvende.Text), lblvendedor.Text, "", "", SerialMaquinaN.ToString, 0, 1, 0, IdenFiscalUnica, 0, Nlamoneda, Main.LblFecaja.Text, CDbl(lbligtf.Text), 0, 0, EstacionDiarioTurno, OperadorDiariodeTurno, Val(lblidterceros.Text)) = True Then
             ' The grid is cleared only after the header has been stored.
@@ -186,6 +190,9 @@ Partial Public Class Emisiones
             End If
 
 
+        Else
+            MsgBox("¡" & "Ha ocurrido un error grave al guardar el documento" & "!", MsgBoxStyle.Critical, "Error de archivo")
+            Return False
         End If
         Return True
     End Function
