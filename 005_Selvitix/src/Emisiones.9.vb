@@ -21,6 +21,7 @@ Partial Public Class Emisiones
             Case "Crear Saldo a Favor en " & Mone.ToString
                 ' The tag is read back below: 5 marks a credit balance and 0 marks debt repayment.
                 LblPgoNC.Tag = 5
+                lblMOnedaFavorSaldo.Text = 0
             Case "Crear Saldo a Favor en " & Monex1.ToString
                 LblPgoNC.Tag = 5
                 lblMOnedaFavorSaldo.Text = 1
@@ -110,7 +111,9 @@ Partial Public Class Emisiones
             If My.Computer.FileSystem.FileExists(nimagen) = False Then
                 nimagen = xdefault
             End If
-            DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Image.FromFile(nimagen)
+            Using nimg As Image = Image.FromFile(nimagen)
+                DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = New Bitmap(nimg)
+            End Using
         Catch ex As Exception
             DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Nothing
         End Try
@@ -174,7 +177,9 @@ Partial Public Class Emisiones
                         If My.Computer.FileSystem.FileExists(nimagen) = False Then
                             nimagen = xdefault
                         End If
-                        DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Image.FromFile(nimagen)
+                        Using nimg As Image = Image.FromFile(nimagen)
+                            DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = New Bitmap(nimg)
+                        End Using
                     Catch ex As Exception
                         DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Nothing
                     End Try
@@ -220,7 +225,7 @@ Partial Public Class Emisiones
             removiosatisfactorio = Inst_Borrar_Pago(Val(DbPagos.Item(7, Slrow3).Value), Val(DbPagos.Item(24, Slrow3).Value))
             ' When the payment is tied to a bank, a reversing bank line is written. Its direction
             ' is the opposite of the debit/credit flag in column 14.
-            If Val(DbPagos.Item(13, Slrow3).Value) > 0 Then
+            If removiosatisfactorio AndAlso Val(DbPagos.Item(13, Slrow3).Value) > 0 Then
                 Dim cargo As Boolean = True
                 If DbPagos.Item(14, Slrow3).Value Then cargo = False
                 Set_Bancos_FeedLine(Val(DbPagos.Item(13, Slrow3).Value), cargo, DbPagos.Item(3, Slrow3).Value, DbPagos.Item(17, Slrow3).Value, DbPagos.Item(4, Slrow3).Value, "Anulación " & DbPagos.Item(20, Slrow3).Value, True, Val(DbPagos.Item(7, Slrow3).Value), "")
@@ -230,7 +235,7 @@ Partial Public Class Emisiones
             MsgBox("¡No se pudo eliminar el medio de pago seleccionado!", MsgBoxStyle.Exclamation, "Error al eliminar el medio de pago")
         End If
         'Recargar metodos de pagos
-        CargarPagos(Val(LblPedidoE.Text), DevTipoDocumentoSoloPagosByte(ltipo.Text))
+        CargarPagos(Val(LblPedidoE.Text), DevTipoDocumentoSoloPagosByte(If(btnAplicar.Text = "Procesar Anulación", ltipo.Text, "NCD")))
         SumaPagos()
     End Sub
 
