@@ -188,18 +188,18 @@ Partial Public Class Emisiones
         DesproM4T = baseIXt * d2 / 100
         DesproM5T = baseexetT * d2 / 100
 
-        Base1 = My_Formati(Base1 - DesproM1, DecTot, 0)
-        Base2 = My_Formati(Base2 - DesproM2, DecTot, 0)
-        Base3 = My_Formati(Base3 - DesproM3, DecTot, 0)
-        BaseIX = My_Formati(BaseIX - DesproM4, DecTot, 0)
-        baseexet = My_Formati(baseexet - DesproM5, DecTot, 0)
-        BaseIVBGobern = My_Formati(BaseIVBGobern - DesproM6, DecTot, 0)
+        Base1 = My_Formati(Base1 + DesproM1, DecTot, 0)
+        Base2 = My_Formati(Base2 + DesproM2, DecTot, 0)
+        Base3 = My_Formati(Base3 + DesproM3, DecTot, 0)
+        BaseIX = My_Formati(BaseIX + DesproM4, DecTot, 0)
+        baseexet = My_Formati(baseexet + DesproM5, DecTot, 0)
+        BaseIVBGobern = My_Formati(BaseIVBGobern + DesproM6, DecTot, 0)
 
-        base1t = My_Formati(base1t - DesproM1T, DecTot, 0)
-        Base2t = My_Formati(Base2t - DesproM2T, DecTot, 0)
-        Base3t = My_Formati(Base3t - DesproM3T, DecTot, 0)
-        baseIXt = My_Formati(baseIXt - DesproM4T, DecTot, 0)
-        baseexetT = My_Formati(baseexetT - DesproM5T, DecTot, 0)
+        base1t = My_Formati(base1t + DesproM1T, DecTot, 0)
+        Base2t = My_Formati(Base2t + DesproM2T, DecTot, 0)
+        Base3t = My_Formati(Base3t + DesproM3T, DecTot, 0)
+        baseIXt = My_Formati(baseIXt + DesproM4T, DecTot, 0)
+        baseexetT = My_Formati(baseexetT + DesproM5T, DecTot, 0)
 
 
         Dim IVADesp, IVADespT, IVADescBs, IVADescBsT As Double
@@ -223,7 +223,7 @@ Partial Public Class Emisiones
 
         'Totales en Divisa
         Dim sumaBaseImpoDivisa, BaseImpoDivisila, Impuest, ImpuestBs As Double
-        sumaBaseImpoDivisa = Base1 + Base2 + Base3 + BaseIX + baseexet
+        sumaBaseImpoDivisa = Base1 + Base2 + Base3 + BaseIX + baseexet + BaseIVBGobern
         BaseImpoDivisila = base1t + Base2t + Base3t + baseIXt + baseexetT
         Impuest = imp1 + imp2 + imp3
         ImpuestBs = imp1t + imp2t + imp3t
@@ -290,8 +290,8 @@ Partial Public Class Emisiones
         Label76.Text = My_Formati(CFlex, DecTot, 1)
 
 
-        ' The subtotal adds back the global discount amounts, so it is net of the currency
-        ' discount only.
+        ' The subtotal adds back the global discount amounts, so beside the bases it holds only
+        ' the invoice's surcharge (lbld2), added as AutosumaEmisiones adds it.
         LblSubTotalNCD.Text = My_Formati(sumaBaseImpoDivisa + BaseImpoDivisila + IVADesp + IVADespT, DecTot, 1)
 
         Label86.Text = My_Formati(Impuest + ImpuestBs, DecTot, 1)
@@ -495,6 +495,8 @@ Partial Public Class Emisiones
 
                 If resultBase Then
                     GuardaVenta_New(db1, Val(lblpedido.Text), ltipo.Text, lfecha.Text, lblPorcenDescGlogalFCT.Text, lbltasacambio1.Text)
+                Else
+                    MsgBox("¡Imposible modificar los productos de este documento!", vbExclamation, "Cambios no realizados")
                 End If
 
                 If ltipo.Text = "NTE" Then
@@ -504,7 +506,7 @@ Partial Public Class Emisiones
                 ' The payment grid must be empty before Close, because Emisiones_FormClosing
                 ' cancels the close while DbPagos has rows.
                 DbPagos.Rows.Clear()
-                MsgBox("¡Anulado y Modificado Satisfactoriamente!", vbInformation, "Datos actualizados")
+                If resultBase Then MsgBox("¡Anulado y Modificado Satisfactoriamente!", vbInformation, "Datos actualizados")
 
                 Inst_Borrar_TodoslosPagosVinculadosPedido(Val(LblPedidoE.Text), DevTipoDocumentoSoloPagosByte(ltipo.Text))
                 Close()
