@@ -156,8 +156,8 @@ Public Class EmiteRecibos
                 For I As Integer = 0 To MyData.Rows.Count - 1
 
                     ' Val gives a Double; a value above 255 cannot fit the Byte and throws, which
-                    ' the Catch turns into a False return with the rows added so far left in the
-                    ' grid.
+                    ' the Catch turns into a False return with the grid emptied and the error
+                    ' shown.
                     Dim Idbanco As Byte = Val(MyData.Rows(I).Item("sidvinccpay").ToString)
                     Dim Conceptobco As String = MyData.Rows(I)("sdeta").ToString
                     Dim Monedabco As String = DevMonedaSTR(MyData.Rows(I)("smoneda").ToString)
@@ -207,6 +207,8 @@ Public Class EmiteRecibos
             Return ST
         Catch myerror As Exception
             CN_Close(CoN)
+            Dbcaja.Rows.Clear()
+            MsgBox(myerror.Message)
             Return False
         End Try
     End Function
@@ -312,7 +314,7 @@ Public Class EmiteRecibos
         Dim clasefiscal As New Fiscales
 
         Select Case tipeprint
-            Case 0
+            Case 0, 3
                 Titulo = "Recibo Nro. " & lblPedidoInterno.Text
                 T = {40, 10, 20, 20, 10}
                 P = {1, 2, 3, 4, 5, 9}
