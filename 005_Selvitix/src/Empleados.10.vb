@@ -27,12 +27,11 @@ Partial Public Class Empleados
             If IsNumeric(lblcostopordia.Text) Then DIAS_ADIC_OBLIGATORIOS = CDbl(lblcostopordia.Text)
             If IsNumeric(lblcostoporhora.Text) Then costoporhora = CDbl(lblcostoporhora.Text)
 
-            ' The surcharge digits are appended after "1." and read with Val, which always takes
-            ' '.' as the decimal point whatever the locale. A value of 50 gives 1.50, so an hourly
-            ' cost of 10 becomes 15.
-            If IsNumeric(lblcostoporhora.Text) Then costoporhora150 = CDbl(lblcostoporhora.Text) * Val("1." & numax2.Value)
-            If IsNumeric(lblcostoporhora.Text) Then costoporhora200 = CDbl(lblcostoporhora.Text) * Val("1." & numax4.Value)
-            Diaferiadoo = DIAS_ADIC_OBLIGATORIOS * Val("1." & numax3.Value)
+            ' The surcharge percent is divided by 100 and added to 1. A value of 50 gives 1.50,
+            ' so an hourly cost of 10 becomes 15.
+            If IsNumeric(lblcostoporhora.Text) Then costoporhora150 = CDbl(lblcostoporhora.Text) * (1 + System.Convert.ToDouble(numax2.Value) / 100)
+            If IsNumeric(lblcostoporhora.Text) Then costoporhora200 = CDbl(lblcostoporhora.Text) * (1 + System.Convert.ToDouble(numax4.Value) / 100)
+            Diaferiadoo = DIAS_ADIC_OBLIGATORIOS * (1 + System.Convert.ToDouble(numax3.Value) / 100)
             Dim bono1, bono2i As Double
             If IsNumeric(txbono1.Text) Then bono1 = CDbl(txbono1.Text)
             If IsNumeric(txbono2i.Text) Then bono2i = CDbl(txbono2i.Text)
