@@ -14,7 +14,7 @@ Partial Public Class Empleados
             ' of one job.
             AddHandler PrtDoc.PrintPage, AddressOf EmpleadoYo
             If iNorma Then
-                Dim lPrinter = New PrintDialog
+                Using lPrinter As New PrintDialog
                 lPrinter.UseEXDialog = True
                 lPrinter.Document = PrtDoc
                 Dim lResult As DialogResult = lPrinter.ShowDialog
@@ -24,16 +24,20 @@ Partial Public Class Empleados
                     PrtDoc.PrintController = New Drawing.Printing.StandardPrintController
                     PrtDoc.Print()
                 End If
+                End Using
             Else
                 ' When iNorma is False the receipt is only previewed, using the same document and
                 ' handler.
-                Dim lVistaP = New PrintPreviewDialog
+                Using lVistaP As New PrintPreviewDialog
                 lVistaP.Document = PrtDoc
                 lVistaP.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             ' Errors from the dialog or the printer are shown to the user, not rethrown.
             MessageBox.Show(ex.Message)
+        Finally
+            PrtDoc.Dispose()
         End Try
     End Sub
 
@@ -140,7 +144,11 @@ Partial Public Class Empleados
         ' MsgBox returns a MsgBoxResult. Comparing it with DialogResult.No works because both
         ' enumerations use 7 for No.
         If l1 = DialogResult.No Then Exit Sub
-        ' CDbl throws if the salary or debt box is empty or not a number. The employee number is
+        If Not IsNumeric(txtsueldo.Text) Or Not IsNumeric(txtdeuda.Text) Then
+            MsgBox("¡Sueldo o deuda no válidos!", MsgBoxStyle.Exclamation, "Prestamos a empleado")
+            Exit Sub
+        End If
+        ' CDbl only reads the salary and debt boxes once both hold numbers. The employee number is
         ' CInt(Val(RIF)), which reads only the leading digits, so "12-345" gives 12.
         PrepararDocsEgresosNew(0, 4, 1, CDbl(txtsueldo.Text), "Prestamos a Empleado", "", "", Main.LblFecaja.Text, 0, CDbl(txtdeuda.Text), 0, 0, 0, False, CInt(Val(txtrif.Text)), txtrif.Text, DevMonedaID(Mone.ToString), OperadorDiariodeTurno, EstacionDiarioTurno, DevMonedaValorcambioDeCobroDBL(Monex1.ToString), False)
     End Sub
@@ -152,12 +160,12 @@ Partial Public Class Empleados
         Dim saved = New SaveFileDialog
         saved.Title = "Exportar Nomina"
         saved.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
-        ' Any error raised while exporting is caught with no message shown.
+        ' Any error raised while exporting is caught and reported to the user.
         Try
             If saved.ShowDialog = DialogResult.OK Then
                 ' Values in the totals line are tab separated so each one falls under its grid
                 ' column. The doubled tabs leave a cell empty where a column has no total.
-                Dim l2 As String = vbTab + vbTab + vbTab + vbTab + vbTab + "Totales " + Mone.ToString + vbTab + Me.lblp1.Text + vbTab + vbTab + Me.lblp2.Text + vbTab + vbTab + Me.lblp3.Text + vbTab + vbTab + Me.lblp4.Text + vbTab + Me.lblp5.Text + vbTab + Me.lblp6.Text + vbTab + Me.lblp7.Text + vbTab + Me.lblp8.Text + vbTab + Me.lblp9.Text + vbTab + Me.lblp10.Text + vbTab + vbTab + Me.lblp11.Text + vbTab + Me.lblpb1.Text + vbTab + Me.lblpb2.Text + vbTab + Me.lblpb3.Text + vbTab + Me.lblpb4.Text + vbTab + Me.lblpb5.Text + vbTab + Me.lblpb6.Text + vbTab + Me.lblpb7.Text + vbTab + Me.lblpb8.Text + vbTab + Me.lblpb9.Text + vbTab + Me.lblpb10.Text + vbTab + Me.lblpb11.Text
+                Dim l2 As String = vbTab + vbTab + vbTab + vbTab + vbTab + "Totales " + Mone.ToString + vbTab + Me.lblp1.Text + vbTab + vbTab + Me.lblp2.Text + vbTab + vbTab + Me.lblp9.Text + vbTab + vbTab + Me.lblp3.Text + vbTab + vbTab + Me.lblp4.Text + vbTab + Me.lblp5.Text + vbTab + Me.lblp6.Text + vbTab + Me.lblp7.Text + vbTab + Me.lblp8.Text + vbTab + Me.lblp10.Text + vbTab + vbTab + Me.lblp11.Text + vbTab + Me.lblpb1.Text + vbTab + Me.lblpb2.Text + vbTab + Me.lblpb3.Text + vbTab + Me.lblpb4.Text + vbTab + Me.lblpb5.Text + vbTab + Me.lblpb6.Text + vbTab + Me.lblpb7.Text + vbTab + Me.lblpb8.Text + vbTab + Me.lblpb9.Text + vbTab + Me.lblpb10.Text + vbTab + Me.lblpb11.Text
                 ' Both filter choices write tab-separated text, since the delimiter passed is
                 ' always vbTab.
                 If ExportarReporteS(dbnomina, "Relación de Nomina del " + CStr(date1.Value) + " al " + CStr(date2.Value), saved.FileName, l2, vbTab, False) Then
@@ -167,7 +175,7 @@ Partial Public Class Empleados
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox("¡Imposible exportar información!", vbExclamation, "Exportar")
         End Try
     End Sub
 
