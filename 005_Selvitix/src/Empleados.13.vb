@@ -386,22 +386,22 @@ Partial Public Class Empleados
     End Sub
 
     ''' <summary>
-    ''' Calsuma runs only while txtsueldobase has focus. Changes made from other fields are not
+    ''' Calsuma runs only while the changed field itself has focus. Values set from code are not
     ''' recomputed here.
     ''' </summary>
     Private Sub nh1_ValueChanged(sender As Object, e As EventArgs) Handles nhorasxdia.ValueChanged
-        If txtsueldobase.Focused = True Then
+        If nhorasxdia.ContainsFocus = True Then
             Calsuma()
         End If
     End Sub
 
     Private Sub Txbono1_TextChanged(sender As Object, e As EventArgs) Handles txbono1.TextChanged
-        If txtsueldobase.Focused = True Then
+        If txbono1.Focused = True Then
             Calsuma()
         End If
     End Sub
     Private Sub Txbono2i_TextChanged(sender As Object, e As EventArgs) Handles txbono2i.TextChanged
-        If txtsueldobase.Focused = True Then
+        If txbono2i.Focused = True Then
             Calsuma()
         End If
     End Sub
