@@ -45,15 +45,15 @@ Partial Public Class Empleados
         End If
     End Sub
     ''' <summary>
-    ''' Returns True only when at least one employee row holds bfind. It returns False both when
-    ''' none match and when the connection or query fails.
+    ''' Returns True when at least one employee row holds bfind, and also when the connection or
+    ''' query fails. It returns False only when the query succeeds and none match.
     ''' </summary>
     Public Function RevisarInEmployes(bfind As String) As Boolean
         Dim conex As Boolean = False
         Dim RR As Boolean = False
         conex = ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)
         If conex = False Then
-            Return False
+            Return True
         End If
         MyData = New DataTable()
         MyCommand.Connection = CoN
@@ -75,7 +75,7 @@ Partial Public Class Empleados
             RR = exist
         Catch ex As Exception
             CN_Close(CoN)
-            RR = False
+            RR = True
         End Try
         MyCommand.Parameters.Clear()
         RevisarInEmployes = RR
