@@ -69,6 +69,7 @@ Partial Public Class Empleados
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
+            Errores_locales(Err.Number, ex.Message, "Listando perfiles de sueldo")
         End Try
     End Sub
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles tlnuevoemp.Click
@@ -107,7 +108,7 @@ Partial Public Class Empleados
         txtdescuentadeuda.Enabled = truep
         lbltotvalor1.Enabled = truep
         lbltotvalor2.Enabled = truep
-        lbltotvalor2.Enabled = truep
+        lbltotvalor3.Enabled = truep
         lbltotvalor4.Enabled = truep
         lbltotvalor5.Enabled = truep
         ' Flips the flag so the fields below get the opposite state. Bloq(False) makes the text
