@@ -398,8 +398,10 @@ Partial Public Class Empleados
             If b > 0 Then Return True
             Return False
         Catch ex As Exception
-            ' Rows added before the exception remain in the grid.
+            ' Rows added before the exception are removed from the grid and the error is shown.
+            db1.Rows.Clear()
             CN_Close(CoN)
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
     End Function
