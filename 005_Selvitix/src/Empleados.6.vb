@@ -250,24 +250,27 @@ Partial Public Class Empleados
     End Sub
 
     Private Sub nd1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ndiasxsemana.ValueChanged
-        ' Recalculates only while txtsueldobase has focus, not when this control has it.
-        If txtsueldobase.Focused Then Calsuma()
+        ' Recalculates only while this control has focus, so setting the value from code does
+        ' not trigger Calsuma.
+        If ndiasxsemana.ContainsFocus Then Calsuma()
     End Sub
 
     Private Sub btcancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tlcancel.Click
 
         Bloq(True)
-        nuevo = 0
         TabC3.SelectTab(0)
         lblestado.Text = "Proceso Cancelado"
-        If nuevo = 0 Then
+        If nuevo <> 2 Then
             Lclear()
             ClearReciboE()
             Iconosact(False)
             tlnuevoemp.Enabled = True
         Else
+            ' A cancelled edit shows the employee's stored values again.
+            FindEmploy(CStr(txtrif.Tag))
             Iconosact(True)
         End If
+        nuevo = 0
 
     End Sub
 
