@@ -100,6 +100,11 @@ Partial Public Class Empleados
             ' nuevo 1 inserts and 2 updates. Any other value skips saving but still runs the reset
             ' steps below.
             If nuevo = 1 Then ' Creacion de nuevo Empleado
+                ' Blank or non-numeric amounts become 0, like ISLR above.
+                If Not IsNumeric(txtdeuda.Text) Then txtdeuda.Text = 0
+                If Not IsNumeric(txtultimopagoS.Text) Then txtultimopagoS.Text = 0
+                If Not IsNumeric(txtdiasfaltados.Text) Then txtdiasfaltados.Text = 0
+                If Not IsNumeric(txtHorasDescon.Text) Then txtHorasDescon.Text = 0
                 ' The tax ID is stored without dots or dashes. CDbl and the implicit string
                 ' conversion follow the current culture, so a decimal comma is swapped for a dot:
                 ' 1500,5 is written as 1500.5. CheckState is written as 0, 1 or 2, and emince and
