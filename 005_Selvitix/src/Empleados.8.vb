@@ -158,6 +158,7 @@ Partial Public Class Empleados
             ' is left as it was.
             If noprint = True Then
                 DisminuirNumbers("g"c)
+                lblnroRecibo.Text = ""
             End If
             MsgBox("¡Imposible Guardar Datos!", MsgBoxStyle.Exclamation, "¡Existe algún valor incorrecto!")
             ' Leaving here skips the state reset below, so the receipt stays in "Preparando
