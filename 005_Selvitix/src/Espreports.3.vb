@@ -120,7 +120,7 @@ Partial Public Class Espreports
                 concatena.Append("<tr><td align='right'>" & RventasNew.LblTit21.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo21.Text & "</td></tr>")
                 concatena.Append("<tr><td align='right'>" & RventasNew.LblTit22.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo22.Text & "</td></tr>")
                 concatena.Append("<tr><td align='right'>" & RventasNew.LblTit23.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo23.Text & "</td></tr>")
-                concatena.Append("<tr><td align='right'>" & RventasNew.LblTit23.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo24.Text & "</td></tr>")
+                concatena.Append("<tr><td align='right'>" & RventasNew.LblTit24.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo24.Text & "</td></tr>")
                 concatena.Append("</table>")
                 concatena.Append(vbCrLf)
 
@@ -182,7 +182,7 @@ Partial Public Class Espreports
         Dim a As Integer = 0
         ' db1 is read by position: 0 description, 1 amount A, 2 amount B.
         For a = 0 To BalanceEmpresa.db1.RowCount - 1
-            concatena.Append("<td>" & (a + 1) & "</td> <td align='right'>" & BalanceEmpresa.db1.Item(0, a).Value & "</td><td align='right'>" & BalanceEmpresa.db1.Item(1, a).Value & "</td><td align='right'>" & BalanceEmpresa.db1.Item(2, a).Value & "</td></tr>")
+            concatena.Append("<tr><td>" & (a + 1) & "</td> <td align='right'>" & BalanceEmpresa.db1.Item(0, a).Value & "</td><td align='right'>" & BalanceEmpresa.db1.Item(1, a).Value & "</td><td align='right'>" & BalanceEmpresa.db1.Item(2, a).Value & "</td></tr>")
         Next
         ' The footer totals come from lbla and lblb as already shown on the form. They are not
         ' summed from the rows above.
@@ -219,7 +219,11 @@ Partial Public Class Espreports
             Return ""
         End If
 
-        If Lreports.Dbh.RowCount = 0 Then Return ""
+        If Lreports.Dbh.RowCount = 0 Then
+            Lreports.Close()
+            Lreports.Dispose()
+            Return ""
+        End If
 
 
         concatena.Length = 0
@@ -245,8 +249,7 @@ Partial Public Class Espreports
         concatena.Append("<h6>(**) Los totales de ventas por departamentos no incluyen los montos vendidos por servicios CTRL+S, ya que estos no pertenecen a ningún departamento</h6>")
 
 
-        ' Lreports is closed only after the rows and footer labels have been read, and only on
-        ' this path.
+        ' On this path, Lreports is closed only after the rows and footer labels have been read.
         Lreports.Close()
         Lreports.Dispose()
 
@@ -262,8 +265,12 @@ Partial Public Class Espreports
             Return ""
         Else
 
-            ' When the query returns no rows, the method exits before Lreports is closed.
-            If Lreports.Dbh.RowCount = 0 Then Return ""
+            ' When the query returns no rows, Lreports is closed and the method exits.
+            If Lreports.Dbh.RowCount = 0 Then
+                Lreports.Close()
+                Lreports.Dispose()
+                Return ""
+            End If
 
             Dim concatena As New StringBuilder
 
