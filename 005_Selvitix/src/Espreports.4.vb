@@ -20,6 +20,8 @@ Partial Public Class Espreports
             Return ""
         End If
         If Lreports.Dbh.RowCount = 0 Then
+            Lreports.Close()
+            Lreports.Dispose()
             Return ""
         End If
         Dim miImprime As StringBuilder = New StringBuilder()
@@ -74,6 +76,8 @@ Partial Public Class Espreports
             Return ""
         End If
         If Lreports.Dbh.RowCount = 0 Then
+            Lreports.Close()
+            Lreports.Dispose()
             Return ""
         End If
         Dim miImprime As StringBuilder = New StringBuilder()
@@ -108,8 +112,7 @@ Partial Public Class Espreports
             miImprime.Append("<tr>" & _
                             "<td class='ftit5'>" & (x + 1) & "</td>" & _
                             "<td class='ftit5'>" & EncodeCell(Lreports.Dbh(0, x).Value) & "</td>" & _
-                            "<td class='ftit5'>" & EncodeCell(Lreports.Dbh(1, x).Value) & "</td>" & _
-                             "<td class='ftit5'>" & EncodeCell(Lreports.Dbh(2, x).Value) & "</td>" & _
+                            "<td class='ftit5'>" & EncodeCell(Lreports.Dbh(1, x).Value) & " - " & EncodeCell(Lreports.Dbh(2, x).Value) & "</td>" & _
                               "<td align='right' class='ftit5'>" & EncodeCell(Lreports.Dbh(5, x).Value) & "</td>" & _
                                "<td align='right' class='ftit5'>" & EncodeCell(Lreports.Dbh(6, x).Value) & "</td>" & _
                              "<td " & miBg & "class='ftit5'>" & EncodeCell(Lreports.Dbh(3, x).Value) & "</td>" & _
@@ -128,6 +131,8 @@ Partial Public Class Espreports
             Return ""
         End If
         If Lreports.Dbh.RowCount = 0 Then
+            Lreports.Close()
+            Lreports.Dispose()
             Return ""
         End If
         Dim miImprime As StringBuilder = New StringBuilder()
@@ -179,6 +184,8 @@ Partial Public Class Espreports
             Return ""
         End If
         If Lreports.Dbh.RowCount = 0 Then
+            Lreports.Close()
+            Lreports.Dispose()
             Return ""
         End If
         Dim miImprime As StringBuilder = New StringBuilder()
