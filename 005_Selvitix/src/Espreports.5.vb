@@ -43,15 +43,15 @@ Partial Public Class Espreports
                 Dim titulo As String = "<th bgcolor='#CCCCCC' scope='col'>#</th><th bgcolor='#CCCCCC' scope='col'>Concepto</th><th align='right' scope='col' bgcolor='#CCCCCC'>Total</th>"
                 tmpo.PrintHTM(titulo, "tr", 0, False, "")
                 Dim line As String
-                If CDbl(paramet(22)) > 0 Then
+                If IsNumeric(paramet(22)) AndAlso CDbl(paramet(22)) > 0 Then
                     line = "<td class='ftit5'>1</td> <td class='ftit5'>Efectivo en " & Mone.ToString & "</td><td class='ftit5'>" & paramet(22) & "</td>"
                     tmpo.PrintHTM(line, "tr", 0, False, "")
                 End If
-                If CDbl(paramet(23)) > 0 Then
+                If IsNumeric(paramet(23)) AndAlso CDbl(paramet(23)) > 0 Then
                     line = "<td class='ftit5'>2</td> <td class='ftit5'>Efectivo en " & Monex1.ToString & "</td><td class='ftit5'>" & paramet(23) & "</td>"
                     tmpo.PrintHTM(line, "tr", 0, False, "")
                 End If
-                If CDbl(paramet(24)) > 0 Then
+                If IsNumeric(paramet(24)) AndAlso CDbl(paramet(24)) > 0 Then
                     line = "<td class='ftit5'>3</td> <td class='ftit5'>Efectivo en " & Monex2.ToString & "</td><td class='ftit5'>" & paramet(24) & "</td>"
                     tmpo.PrintHTM(line, "tr", 0, False, "")
                 End If
@@ -197,117 +197,117 @@ Partial Public Class Espreports
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(1) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(3)) Then mntor = CDbl(paramet(3))
+            If IsNumeric(paramet(3)) Then mntor = CDbl(paramet(3)) Else mntor = 0
             If mntor > 0 Then
                 mob = mntor : rest1 += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(1) & "</td><td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(4)) Then mntor = CDbl(paramet(4))
+            If IsNumeric(paramet(4)) Then mntor = CDbl(paramet(4)) Else mntor = 0
             If mntor > 0 Then
                 mo2 = mntor : rest2 += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(1) & "</td><td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(5)) Then mntor = CDbl(paramet(5))
+            If IsNumeric(paramet(5)) Then mntor = CDbl(paramet(5)) Else mntor = 0
             If mntor > 0 Then
                 rest += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(6)) Then mntor = CDbl(paramet(6))
+            If IsNumeric(paramet(6)) Then mntor = CDbl(paramet(6)) Else mntor = 0
             If mntor > 0 Then
                 rest1 += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td><td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(7)) Then mntor = CDbl(paramet(7))
+            If IsNumeric(paramet(7)) Then mntor = CDbl(paramet(7)) Else mntor = 0
             If mntor > 0 Then
                 rest2 += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td><td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(8)) Then mntor = CDbl(paramet(8))
+            If IsNumeric(paramet(8)) Then mntor = CDbl(paramet(8)) Else mntor = 0
             If mntor > 0 Then
                 rest += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(9)) Then mntor = CDbl(paramet(9))
+            If IsNumeric(paramet(9)) Then mntor = CDbl(paramet(9)) Else mntor = 0
             If mntor > 0 Then
                 rest1 += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td><td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(10)) Then mntor = CDbl(paramet(10))
+            If IsNumeric(paramet(10)) Then mntor = CDbl(paramet(10)) Else mntor = 0
             If mntor > 0 Then
                 rest2 += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td><td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(11)) Then mntor = CDbl(paramet(11))
+            If IsNumeric(paramet(11)) Then mntor = CDbl(paramet(11)) Else mntor = 0
             If mntor > 0 Then
                 rest += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(12)) Then mntor = CDbl(paramet(12))
+            If IsNumeric(paramet(12)) Then mntor = CDbl(paramet(12)) Else mntor = 0
             If mntor > 0 Then
                 rest1 += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(13)) Then mntor = CDbl(paramet(13))
+            If IsNumeric(paramet(13)) Then mntor = CDbl(paramet(13)) Else mntor = 0
             If mntor > 0 Then
                 rest2 += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
 
-            If IsNumeric(paramet(19)) Then mntor = CDbl(paramet(19))
+            If IsNumeric(paramet(19)) Then mntor = CDbl(paramet(19)) Else mntor = 0
             If mntor > 0 Then
                 rest += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(20)) Then mntor = CDbl(paramet(20))
+            If IsNumeric(paramet(20)) Then mntor = CDbl(paramet(20)) Else mntor = 0
             If mntor > 0 Then
                 rest1 += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(21)) Then mntor = CDbl(paramet(21))
+            If IsNumeric(paramet(21)) Then mntor = CDbl(paramet(21)) Else mntor = 0
             If mntor > 0 Then
                 rest2 += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
 
-            If IsNumeric(paramet(14)) Then mntor = CDbl(paramet(14))
+            If IsNumeric(paramet(14)) Then mntor = CDbl(paramet(14)) Else mntor = 0
             If mntor > 0 Then
                 rest += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(0) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(15)) Then mntor = CDbl(paramet(15))
+            If IsNumeric(paramet(15)) Then mntor = CDbl(paramet(15)) Else mntor = 0
             If mntor > 0 Then
                 rest += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(5) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(16)) Then mntor = CDbl(paramet(16))
+            If IsNumeric(paramet(16)) Then mntor = CDbl(paramet(16)) Else mntor = 0
             If mntor > 0 Then
                 rest += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(6) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(17)) Then mntor = CDbl(paramet(17))
+            If IsNumeric(paramet(17)) Then mntor = CDbl(paramet(17)) Else mntor = 0
             If mntor > 0 Then
                 rest += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(7) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
                 nts += 1
             End If
-            If IsNumeric(paramet(18)) Then mntor = CDbl(paramet(18))
+            If IsNumeric(paramet(18)) Then mntor = CDbl(paramet(18)) Else mntor = 0
             If mntor > 0 Then
                 rest += mntor
                 tmpo.PrintHTM("<tr><td>" & CStr(nts + 1) & "</td><td align='left'>Extra</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mntor, DecTot, 1) & "</td></tr>", "", 0, False, "")
@@ -670,83 +670,83 @@ Partial Public Class Espreports
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(1) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
-                        If IsNumeric(tmcuadre(2)) Then mnto = CDbl(tmcuadre(2))
+                        If IsNumeric(tmcuadre(2)) Then mnto = CDbl(tmcuadre(2)) Else mnto = 0
                         If mnto > 0 Then
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(1) & "</td><td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
-                        If IsNumeric(tmcuadre(3)) Then mnto = CDbl(tmcuadre(3))
+                        If IsNumeric(tmcuadre(3)) Then mnto = CDbl(tmcuadre(3)) Else mnto = 0
                         If mnto > 0 Then
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(1) & "</td><td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
 
-                        If IsNumeric(tmcuadre(4)) Then mnto = CDbl(tmcuadre(4))
+                        If IsNumeric(tmcuadre(4)) Then mnto = CDbl(tmcuadre(4)) Else mnto = 0
                         If mnto > 0 Then
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
-                        If IsNumeric(tmcuadre(5)) Then mnto = CDbl(tmcuadre(5))
+                        If IsNumeric(tmcuadre(5)) Then mnto = CDbl(tmcuadre(5)) Else mnto = 0
                         If mnto > 0 Then
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td><td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
-                        If IsNumeric(tmcuadre(6)) Then mnto = CDbl(tmcuadre(6))
+                        If IsNumeric(tmcuadre(6)) Then mnto = CDbl(tmcuadre(6)) Else mnto = 0
                         If mnto > 0 Then
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td><td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
 
-                        If IsNumeric(tmcuadre(7)) Then mnto = CDbl(tmcuadre(7))
+                        If IsNumeric(tmcuadre(7)) Then mnto = CDbl(tmcuadre(7)) Else mnto = 0
                         If mnto > 0 Then
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
-                        If IsNumeric(tmcuadre(8)) Then mnto = CDbl(tmcuadre(8))
+                        If IsNumeric(tmcuadre(8)) Then mnto = CDbl(tmcuadre(8)) Else mnto = 0
                         If mnto > 0 Then
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td><td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
-                        If IsNumeric(tmcuadre(9)) Then mnto = CDbl(tmcuadre(9))
+                        If IsNumeric(tmcuadre(9)) Then mnto = CDbl(tmcuadre(9)) Else mnto = 0
                         If mnto > 0 Then
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td><td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
 
-                        If IsNumeric(tmcuadre(10)) Then mnto = CDbl(tmcuadre(10))
+                        If IsNumeric(tmcuadre(10)) Then mnto = CDbl(tmcuadre(10)) Else mnto = 0
                         If mnto > 0 Then
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
-                        If IsNumeric(tmcuadre(11)) Then mnto = CDbl(tmcuadre(11))
+                        If IsNumeric(tmcuadre(11)) Then mnto = CDbl(tmcuadre(11)) Else mnto = 0
                         If mnto > 0 Then
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
-                        If IsNumeric(tmcuadre(12)) Then mnto = CDbl(tmcuadre(12))
+                        If IsNumeric(tmcuadre(12)) Then mnto = CDbl(tmcuadre(12)) Else mnto = 0
                         If mnto > 0 Then
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
 
-                        If IsNumeric(tmcuadre(13)) Then mnto = CDbl(tmcuadre(13))
+                        If IsNumeric(tmcuadre(13)) Then mnto = CDbl(tmcuadre(13)) Else mnto = 0
                         If mnto > 0 Then
                             tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(0) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
-                        If IsNumeric(tmcuadre(14)) Then mnto = CDbl(tmcuadre(14))
+                        If IsNumeric(tmcuadre(14)) Then mnto = CDbl(tmcuadre(14)) Else mnto = 0
                         If mnto > 0 Then
-                            tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(5) & "</td><td align='left'>" & Monex1.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
+                            tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(5) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
-                        If IsNumeric(tmcuadre(15)) Then mnto = CDbl(tmcuadre(15))
+                        If IsNumeric(tmcuadre(15)) Then mnto = CDbl(tmcuadre(15)) Else mnto = 0
                         If mnto > 0 Then
-                            tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(6) & "</td><td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
+                            tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(6) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
-                        If IsNumeric(tmcuadre(16)) Then mnto = CDbl(tmcuadre(16))
+                        If IsNumeric(tmcuadre(16)) Then mnto = CDbl(tmcuadre(16)) Else mnto = 0
                         If mnto > 0 Then
-                            tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(7) & "</td><td align='left'>" & Monex2.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
+                            tmpo.PrintHTM("<tr><td>" & CStr(nsq + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(7) & "</td><td align='left'>" & Mone.ToString & "</td><td align='right'>" & My_Formati(mnto, DecTot, 1) & "</td></tr>", "", 0, False, "")
                             nsq += 1
                         End If
                         tmpo.PrintHTM("<tr><td align='right' th colspan='5' bgcolor='#AED6F1'>Total Transacciones <strong>" & CStr(nsq) & "</strong> </td></tr>", "", 0, True, "")
