@@ -41,6 +41,7 @@ Partial Public Class Etiquet
 
             If chktitulo.CheckState = CheckState.Checked Then
                 Dim firstpositionimpreso As Integer = Val(nuoferta.Value)
+                sfont.Dispose()
                 sfont = New Font("Arial", firstpositionimpreso, FontStyle.Bold)
                 ev.Graphics.DrawString(txtmensoferta.Text, sfont, Brushes.Black, New Rectangle(Marginx, Marginy, Vwidth, firstpositionimpreso), sformatcenter)
                 ' Marginy is an Integer, so the Single font height is rounded to whole pixels each
@@ -108,7 +109,7 @@ Partial Public Class Etiquet
             If pricex > 0 Then
                 If YesIva = True Then
                 Else
-                    pricing = pricing * Format(porcentaje, "00.00")  ''obtener el ivanumero real'dejarlo aqui
+                    pricing = Val(pricing) * Format(porcentaje, "00.00")  ''obtener el ivanumero real'dejarlo aqui
                 End If
                 pricing = txtprex.Text & " " & lblhidemoneda.Text & " " & My_Formati(pricex, DecTot, 1)
                 If ponmoneda = True Then precio_finalpricingx = txtnameotrmone.Text & " " & PriceInDifMoneyDownS(pricex, DevMonedaValorcambioInternaDBL(Monex1.ToString))
@@ -116,7 +117,7 @@ Partial Public Class Etiquet
             If pricex1 > 0 Then
                 If YesIva = True Then
                 Else
-                    conivas = conivas * Format(porcentaje, "00.00")  ''obtener el ivanumero real'dejarlo aqui
+                    conivas = Val(conivas) * Format(porcentaje, "00.00")  ''obtener el ivanumero real'dejarlo aqui
                 End If
                 conivas = txtprex.Text & " " & lblhidemoneda.Text & " " & My_Formati(pricex1, DecTot, 1)
                 If ponmoneda = True Then precio_final = txtnameotrmone.Text & " " & PriceInDifMoneyDownS(pricex1, DevMonedaValorcambioInternaDBL(Monex1.ToString))
@@ -124,7 +125,7 @@ Partial Public Class Etiquet
             If pricex2 > 0 Then
                 If YesIva = True Then
                 Else
-                    textoprecio2 = textoprecio2 * Format(porcentaje, "00.00")  ''obtener el ivanumero real'dejarlo aqui
+                    textoprecio2 = Val(textoprecio2) * Format(porcentaje, "00.00")  ''obtener el ivanumero real'dejarlo aqui
                 End If
                 textoprecio2 = txtprex.Text & " " & lblhidemoneda.Text & " " & My_Formati(pricex2, DecTot, 1)
                 If ponmoneda = True Then preciomayorx = txtnameotrmone.Text & " " & PriceInDifMoneyDownS(pricex2, DevMonedaValorcambioInternaDBL(Monex1.ToString))
@@ -132,7 +133,7 @@ Partial Public Class Etiquet
             If especial > 0 Then
                 If YesIva = True Then
                 Else
-                    textoespecial = textoespecial * Format(porcentaje, "00.00")  ''obtener el ivanumero real'dejarlo aqui
+                    textoespecial = Val(textoespecial) * Format(porcentaje, "00.00")  ''obtener el ivanumero real'dejarlo aqui
                 End If
                 textoespecial = txtprex.Text & " " & lblhidemoneda.Text & " " & My_Formati(especial, DecTot, 1)
                 If ponmoneda = True Then especialx = txtnameotrmone.Text & " " & PriceInDifMoneyDownS(especial, DevMonedaValorcambioInternaDBL(Monex1.ToString))
@@ -141,7 +142,7 @@ Partial Public Class Etiquet
             If preciomayor > 0 Then
                 If YesIva = True Then
                 Else
-                    textomayor = textomayor * Format(porcentaje, "00.00")  ''obtener el ivanumero real'dejarlo aqui
+                    textomayor = Val(textomayor) * Format(porcentaje, "00.00")  ''obtener el ivanumero real'dejarlo aqui
                 End If
                 textomayor = txtprex.Text & " " & lblhidemoneda.Text & " " & My_Formati(preciomayor, DecTot, 1)
                 If ponmoneda = True Then precio_finalpricing = txtnameotrmone.Text & " " & PriceInDifMoneyDownS(preciomayor, DevMonedaValorcambioInternaDBL(Monex1.ToString))
@@ -171,6 +172,7 @@ Partial Public Class Etiquet
             Dim stylenegrill As FontStyle
             If chkdatos.CheckState = CheckState.Checked Then
                 Dim firstpositionimpreso As Integer = Val(NuDatosEmpresa.Value)
+                sfont.Dispose()
                 sfont = New Font("Arial", firstpositionimpreso, FontStyle.Regular)
                 ' The company name and tax ID are drawn 10 pixels narrower than the label width.
                 ev.Graphics.DrawString(NombreEmpresa.ToString & " " & RifEmpresa.ToString, sfont, Brushes.Black, New Rectangle(Marginx, Marginy, Vwidth - 10, defaudsplit), sformatcenter)
@@ -205,11 +207,12 @@ Partial Public Class Etiquet
                 ' Linear codes are drawn 50 high, but the cursor moves down only 40.
                 Marginy += 40
             End If
-            ' This flag is declared inside the loop, so it starts False for every label. Once a
-            ' "Precio" line sets it, it stays set for the rest of this label.
+            ' This flag is declared inside the loop, so it starts False for every label. A
+            ' "Precio" line sets it for that line only.
             Dim yrecprecio As Boolean = False
             For j As Integer = 0 To UBound(liniali)
                 If liniali(j) <> "" Then
+                    yrecprecio = False
                     If liniali(j) = "Codigo" Then
                         Texto.Length = 0
                         Texto.Append("Código: " & Db1.Item(0, linea).Value)
@@ -229,6 +232,7 @@ Partial Public Class Etiquet
                     End If
                     ' Each line's font size comes from its own NumericUpDown. An unchecked line
                     ' keeps size 0 but is skipped because its text is empty.
+                    sfont.Dispose()
                     sfont = New Font("Arial", tamlinea(j), stylenegrill)
                     If yrecprecio = False Then
                         ev.Graphics.DrawString(Texto.ToString, sfont, Brushes.Black, New Rectangle(Marginx, Marginy, Vwidth - 10, sfont.GetHeight(ev.Graphics)), sformatcenter)
@@ -319,6 +323,7 @@ Partial Public Class Etiquet
             Next
             If chkfecha.CheckState = CheckState.Checked Then
                 Dim firstposicionfecha As Integer = Val(NuFecha.Value)
+                sfont.Dispose()
                 sfont = New Font("Arial", firstposicionfecha, FontStyle.Regular)
                 Dim str As String = ""
                 ' Column 5 is cut to its first 10 characters. An empty value falls back to the
@@ -333,9 +338,8 @@ Partial Public Class Etiquet
             End If
             ' Column 3 holds the copies wanted for the row, and PorActual counts the copies
             ' already drawn, starting at 0. With a quantity of 3, PorActual goes 0, 1, 2, and on
-            ' the third copy the row advances and the counter resets. A quantity that reads as 0
-            ' or less never matches, so the same row repeats until maximoTotal stops the loop.
-            If PorActual = Val(Db1.Item(3, linea).Value) - 1 Then
+            ' the third copy the row advances and the counter resets.
+            If PorActual >= Val(Db1.Item(3, linea).Value) - 1 Then
                 linea += 1
                 PorActual = 0
             Else
@@ -360,6 +364,7 @@ Partial Public Class Etiquet
             Marginx = 2
             ev.HasMorePages = True
         End If
+        sfont.Dispose()
 
     End Sub
 
