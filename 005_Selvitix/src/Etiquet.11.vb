@@ -76,11 +76,9 @@ Partial Public Class Etiquet
                     If YesIva = True Then
 
                         ' YesIva means column 2 already includes tax, so the net price is taken
-                        ' out. Rate 16 formats as "16.00" and becomes Val("1.16..") = 1.16, so 116
-                        ' gives 100.00. The "00" pads single digits, so rate 8 gives 1.08.
-                        ' Removing the comma keeps a comma decimal separator from breaking the
-                        ' number.
-                        precScPT = My_Formati((Db1.Item(2, linea).Value / Val("1." & Replace(Format(Ivax, "00.00"), ",", ""))), DecTot)
+                        ' out. Rate 16 gives a divisor of 1 + 16 / 100 = 1.16, so 116 gives
+                        ' 100.00. Rate 8 gives 1.08 and rate 12.5 gives 1.125.
+                        precScPT = My_Formati((Db1.Item(2, linea).Value / (1 + Ivax / 100)), DecTot)
                         xd3 = My_Formati(precScPT * CDbl(Format(Ivax, "00.00")) / 100, DecTot)
                         ' The total is the stored price itself. Only the net and tax parts are
                         ' derived.
@@ -130,6 +128,7 @@ Partial Public Class Etiquet
             If chkdatos.CheckState = CheckState.Checked Then
                 ' Company and date sizes are rounded to whole points, while the three text lines
                 ' keep fractional sizes.
+                PrintFontw.Dispose()
                 PrintFontw = New System.Drawing.Font("Arial", CInt(Val(NuDatosEmpresa.Value)), System.Drawing.FontStyle.Regular)
 
                 ' Text boxes are Vwidth - 10 wide from aw, and their height is the font height
@@ -199,6 +198,7 @@ Partial Public Class Etiquet
                     ' under it in the same font.
                     T1 = 1
                 End If
+                PrintFontw.Dispose()
                 PrintFontw = New System.Drawing.Font("Arial", Convert.ToSingle(NuLinea1.Value), dw)
                 Dim myRectangle As New System.Drawing.Rectangle(aw, bw, Vwidth - 10, PrintFontw.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(StHolder.ToString(), PrintFontw, System.Drawing.Brushes.Black, myRectangle, sf1)
@@ -239,6 +239,7 @@ Partial Public Class Etiquet
                     txtiva2 = mone1 : txtmona2 = txtmonaStr
                     T1 = 2
                 End If
+                PrintFontw.Dispose()
                 PrintFontw = New System.Drawing.Font("Arial", Convert.ToSingle(nu2.Value), dw)
                 Dim myRectangle As New System.Drawing.Rectangle(aw, bw, Vwidth - 10, PrintFontw.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(StHolder.ToString(), PrintFontw, System.Drawing.Brushes.Black, myRectangle, sf1)
@@ -276,6 +277,7 @@ Partial Public Class Etiquet
                     txtiva2 = mone1 : txtmona2 = txtmonaStr
                     T1 = 3
                 End If
+                PrintFontw.Dispose()
                 PrintFontw = New System.Drawing.Font("Arial", Convert.ToSingle(nu3.Value), dw)
                 Dim myRectangle As New System.Drawing.Rectangle(aw, bw, Vwidth - 10, PrintFontw.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(StHolder.ToString(), PrintFontw, System.Drawing.Brushes.Black, myRectangle, sf1)
@@ -290,6 +292,7 @@ Partial Public Class Etiquet
             End If
 
             If chkfecha.CheckState = CheckState.Checked Then
+                PrintFontw.Dispose()
                 PrintFontw = New System.Drawing.Font("Arial", CInt(Val(NuFecha.Value)), System.Drawing.FontStyle.Regular)
 
                 Dim LafechaV As String = ""
@@ -308,7 +311,7 @@ Partial Public Class Etiquet
 
             ' Column 3 is the copy count. With 3 copies PorActual runs 0, 1, 2 and then moves to
             ' the next grid row.
-            If PorActual = (Val(Db1.Item(3, linea).Value) - 1) Then
+            If PorActual >= (Val(Db1.Item(3, linea).Value) - 1) Then
                 linea += 1 : PorActual = 0
             Else : PorActual += 1
             End If
@@ -331,6 +334,8 @@ Partial Public Class Etiquet
             bw = 4 : aw = 10
             ev.HasMorePages = True
         End If
+        PrintFontw.Dispose()
+        sf.Dispose() : sf1.Dispose() : sf2.Dispose()
     End Sub
 
 End Class
