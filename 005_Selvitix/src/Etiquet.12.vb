@@ -83,10 +83,10 @@ Partial Public Class Etiquet
                     Else
                         If YesIva Then
                             ' The stored price already includes tax, so the net is taken out of
-                            ' it. Val reads up to the second dot and uses "." as decimal in either
-                            ' culture. With a rate of 16, "1.16.00" or "1.1600" both give 1.16, so
+                            ' it. The divisor is 1 plus the rate over 100. With a rate of 16 it
+                            ' is 1.16, so
                             ' 116 gives net 100, tax 16 and total 116.
-                            precrecargo = My_Formati(CDbl(Db1(2, linea).Value) / Val("1." & Replace(Format(IvaTxC, "00.00"), ",", "")), DecTot, 0)
+                            precrecargo = My_Formati(CDbl(Db1(2, linea).Value) / (1 + IvaTxC / 100), DecTot, 0)
                         pretasa = My_Formati(precrecargo * CDbl(Format(IvaTxC, "00.00")) / 100, DecTot, 0)
                         total = My_Formati(Db1(2, linea).Value, DecTot, 0)
                         Else
@@ -126,6 +126,7 @@ Partial Public Class Etiquet
                 ' is the order on the label.
                 If chkdatos.CheckState = CheckState.Checked Then
 
+                    fBold.Dispose()
                     fBold = New Font("Arial", CInt(Val(NuDatosEmpresa.Value)), FontStyle.Regular)
                     Dim Rect As New Rectangle(xl, yl, Vwidth2 - Vmar, fBold.GetHeight(ev.Graphics))    'Rectangulo para texto
                     ev.Graphics.DrawString(NombreEmpresa.ToString & " " & RifEmpresa.ToString, fBold, Brushes.Black, Rect, sf2)
@@ -220,6 +221,7 @@ Partial Public Class Etiquet
                         sbinital = 1
 
                     End If
+                    fBold.Dispose()
                     fBold = New Font("Arial", NuLinea1.Value, fxx)
                     Dim Rect As New Rectangle(xl, yl, Vwidth2 - Vmar, fBold.GetHeight(ev.Graphics))    'Rectangulo para texto
                     ev.Graphics.DrawString(sb.ToString(), fBold, Brushes.Black, Rect, sf2)
@@ -274,6 +276,7 @@ Partial Public Class Etiquet
                         sbinital = 2
 
                     End If
+                    fBold.Dispose()
                     fBold = New Font("Arial", nu2.Value, fxx)
                     Dim Rect As New Rectangle(xl, yl, Vwidth2 - Vmar, fBold.GetHeight(ev.Graphics))    'Rectangulo para texto
                     ev.Graphics.DrawString(sb.ToString(), fBold, Brushes.Black, Rect, sf2)
@@ -326,6 +329,7 @@ Partial Public Class Etiquet
                         sbinital = 3
 
                     End If
+                    fBold.Dispose()
                     fBold = New Font("Arial", nu3.Value, fxx)
                     Dim Rect As New Rectangle(xl, yl, Vwidth2 - Vmar, fBold.GetHeight(ev.Graphics))    'Rectangulo para texto
                     ev.Graphics.DrawString(sb.ToString(), fBold, Brushes.Black, Rect, sf2)
@@ -342,6 +346,7 @@ Partial Public Class Etiquet
                 End If
 
                 If chkfecha.CheckState = CheckState.Checked Then
+                    fBold.Dispose()
                     fBold = New Font("Arial", CInt(Val(NuFecha.Value)), FontStyle.Regular) 'Definiendo la fuente con la que se imprimira
                     Dim dateselect As String = ""
                     ' If the row has no date, the date shown in Main.LblFecaja is used. Otherwise
@@ -359,7 +364,7 @@ Partial Public Class Etiquet
                     yl = yl + fBold.GetHeight(ev.Graphics)
                 End If
             '** Cantida por Pagina v
-            If PorActual = Val(Db1(3, linea).Value) - 1 Then
+            If PorActual >= Val(Db1(3, linea).Value) - 1 Then
                 ' Db1 column 3 is the number of copies for the row. The row advances only after
                 ' that many labels, so a value of 3 prints the same product on three consecutive
                 ' labels.
@@ -382,6 +387,7 @@ Partial Public Class Etiquet
             End While
 
 
+        fBold.Dispose()
         '**Se agrego la propiedad para imprimir más de una página
         If ItemsImpresos >= maximoTotal Then
             ' Counters are reset once the run is finished so that the next print starts from zero.
