@@ -540,7 +540,7 @@ Partial Public Class Etiquet
                 lbldress.Text = dialog.FileName
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
