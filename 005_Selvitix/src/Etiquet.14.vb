@@ -357,12 +357,13 @@ Partial Public Class Etiquet
 
 
                 ' Services carry a single price list, so lists 2 to 5 show 0 and the personalize
-                ' text is emptied. lblubicaplace is not set here and keeps its previous value.
+                ' and location texts are emptied.
                 LblPrecio2.Text = 0
                 LblPrecio3.Text = 0
                 LblPrecio4.Text = 0
                 LblPrecio5.Text = 0
                 lblpersonlize.Text = ""
+                lblubicaplace.Text = ""
                 cmbiva.Text = DevTaxNameSTR(Val(MyData.Rows(0)("siva").ToString))
                 SoN = True
             Else
