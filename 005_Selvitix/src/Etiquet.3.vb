@@ -72,11 +72,9 @@ Partial Public Class Etiquet
                     ' tax 16 and total 116. Otherwise tax is added on top: 100 gives tax 16 and
                     ' total 116.
                     If YesIva Then
-                        ' Val always reads "." as the decimal point and stops at a second one, so
-                        ' the divisor is the same in either locale: 16% formats as "16.00" or
-                        ' "16,00", giving "1.16.00" or "1.1600", and both read as 1.16. The
-                        ' "00.00" pattern keeps two integer digits, so 5% gives 1.05, not 1.5.
-                        BasImpo = My_Formati(Db1.Item(2, linea).Value / Val("1." + Replace(Format(iva, "00.00"), ",", "")), DecTot, 0)
+                        ' The divisor is 1 plus the rate as a fraction, the same in either locale:
+                        ' 16% gives 1.16, 5% gives 1.05 and 12.5% gives 1.125.
+                        BasImpo = My_Formati(Db1.Item(2, linea).Value / (1 + iva / 100), DecTot, 0)
                         ivaimp = My_Formati(BasImpo * Format(iva, "00.00") / 100, DecTot, 0)
                         bastot = My_Formati(Db1.Item(2, linea).Value, DecTot, 0)
                     Else
@@ -106,15 +104,15 @@ Partial Public Class Etiquet
             If chkdatos.CheckState = CheckState.Checked Then
                 ' CInt rounds the company line to whole points, while the three text lines use
                 ' Convert.ToSingle and keep fractions.
+                xSegoeUIFont.Dispose()
                 xSegoeUIFont = New Font("Arial", CInt(Val(NuDatosEmpresa.Value)), FontStyle.Regular)
                 Dim nrect As New Rectangle(ix, iy + atualY, Vwidth - 10, xSegoeUIFont.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(NombreEmpresa.ToString + " " + RifEmpresa.ToString, xSegoeUIFont, Brushes.Black, nrect, xCenterFormat)
                 atualY = atualY + xSegoeUIFont.GetHeight(ev.Graphics)
             End If
-            ' The margin is a tenth of the barcode width left by the previous label, and the width
-            ' is then recomputed from that margin. From a width of 200 the margin is 20 and the
-            ' width 160, then 16 and 168, then it stays at 17 and 166.
-            Dim auxhheight As Integer = sizecodeW / 10
+            ' The margin is a tenth of the label width, so every label gets the same barcode width
+            ' and position. With a width of 200 the margin is 20 and the barcode 160 wide.
+            Dim auxhheight As Integer = Vwidth / 10
             sizecodeW = Vwidth - auxhheight * 2
             sizecodeH = Vheigh / 2
             If chkbarra.CheckState = CheckState.Checked Then
@@ -174,6 +172,7 @@ Partial Public Class Etiquet
                     RealTot2 = RealTot
                     idpmerc = 1
                 End If
+                xSegoeUIFont.Dispose()
                 xSegoeUIFont = New Font("Arial", Convert.ToSingle(NuLinea1.Value), fontfont)
                 Dim nrect As New Rectangle(ix, iy + atualY, Vwidth - 10, xSegoeUIFont.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(sb.ToString, xSegoeUIFont, Brushes.Black, nrect, xCenterFormat)
@@ -222,6 +221,7 @@ Partial Public Class Etiquet
                     RealTot2 = RealTot
                     idpmerc = 2
                 End If
+                xSegoeUIFont.Dispose()
                 xSegoeUIFont = New Font("Arial", Convert.ToSingle(nu2.Value), fontfont)
                 Dim nrect As New Rectangle(ix, iy + atualY, Vwidth - 10, xSegoeUIFont.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(sb.ToString, xSegoeUIFont, Brushes.Black, nrect, xCenterFormat)
@@ -267,6 +267,7 @@ Partial Public Class Etiquet
                     RealTot2 = RealTot
                     idpmerc = 3
                 End If
+                xSegoeUIFont.Dispose()
                 xSegoeUIFont = New Font("Arial", Convert.ToSingle(nu3.Value), fontfont)
                 Dim nrect As New Rectangle(ix, iy + atualY, Vwidth - 10, xSegoeUIFont.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(sb.ToString, xSegoeUIFont, Brushes.Black, nrect, xCenterFormat)
@@ -285,6 +286,7 @@ Partial Public Class Etiquet
                 End If
             End If
             If chkfecha.CheckState = CheckState.Checked Then
+                xSegoeUIFont.Dispose()
                 xSegoeUIFont = New Font("Arial", CInt(Val(NuFecha.Value)), FontStyle.Regular)
                 Dim fecha As String = ""
                 ' The date from column 5 is cut to its first 10 characters. When it is empty, the
@@ -309,9 +311,8 @@ Partial Public Class Etiquet
                 ev.Graphics.DrawLine(Pens.LightGray, 1, iy + 90, 800, iy + 90)
             End If
             ' Column 3 is how many copies of the row to print. With 3, the row prints at PorActual
-            ' 0, 1 and 2, then linea moves on. The count must be at least 1 for the row to
-            ' advance.
-            If PorActual = Val(Db1.Item(3, linea).Value) - 1 Then
+            ' 0, 1 and 2, then linea moves on.
+            If PorActual >= Val(Db1.Item(3, linea).Value) - 1 Then
                 linea = linea + 1
                 PorActual = 0
             Else
@@ -347,6 +348,7 @@ Partial Public Class Etiquet
             iy = 40
             ev.HasMorePages = True
         End If
+        xSegoeUIFont.Dispose()
     End Sub
 
 End Class
