@@ -67,12 +67,10 @@ Partial Public Class Etiquet
                     precio = txtprex.Text & " " & lblhidemoneda.Text & My_Formati(prc, DecTot, 1) & " " & bsiva
                 Else
                     If YesIva Then
-                        ' The divisor is built as text. Format pads the rate to two integer
-                        ' digits, and the comma is removed so a comma-decimal culture gives the
-                        ' same result. Val always reads a period and stops at the second one. Rate
-                        ' 16 gives "1.16" and rate 8 gives "1.08". With YesIva the grid price is
+                        ' The divisor is 1 plus the rate as a fraction. Rate 16 gives 1.16, rate 8
+                        ' gives 1.08 and rate 12.5 gives 1.125. With YesIva the grid price is
                         ' taken as tax-included, so 116 yields a base of 100.
-                        prc = My_Formati(CDbl(Db1.Item(2, linea).Value) / Val("1." & Replace(Format(iva, "00.00"), ",", "")), DecTot, 0)
+                        prc = My_Formati(CDbl(Db1.Item(2, linea).Value) / (1 + iva / 100), DecTot, 0)
                         ' Tax on the base: 100 at 16% gives a1 = 16, and a2 stays the grid price
                         ' of 116.
                         a1 = My_Formati(prc * CDbl(Format(iva, "00.00")) / 100, DecTot, 0)
@@ -109,16 +107,16 @@ Partial Public Class Etiquet
             End If
 
             If chkdatos.CheckState = Windows.Forms.CheckState.Checked Then
+                Font.Dispose()
                 Font = New System.Drawing.Font("Arial", CInt(Val(NuDatosEmpresa.Value)), FontStyle.Regular)
                 Dim rectx As New Rectangle(n, p + ydescriptiva, Vwidth - 10, Font.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(NombreEmpresa.ToString & " " & RifEmpresa.ToString, Font, Brushes.Black, rectx, FormatRec)
                 ydescriptiva += Font.GetHeight(ev.Graphics)
             End If
 
-            ' desp comes from the barcode width left by the previous label, before sizecodeW is
-            ' recomputed, so these two lines must keep this order. With Vwidth 150 and a prior
-            ' width of 150, desp is 15 and the barcode is 120 wide and centred.
-            Dim desp As Integer = sizecodeW / 10
+            ' desp is a tenth of the label width, so every label gets the same barcode width and
+            ' position. With Vwidth 150, desp is 15 and the barcode is 120 wide and centred.
+            Dim desp As Integer = Vwidth / 10
             sizecodeW = Vwidth - (desp * 2)
             sizecodeH = Vheigh / 2
             'imprimimos las etiquetas
@@ -185,6 +183,7 @@ Partial Public Class Etiquet
                     otramoneda1 = BS
                     entro = 1
                 End If
+                Font.Dispose()
                 Font = New System.Drawing.Font("Arial", Convert.ToSingle(NuLinea1.Value), aj)
                 Dim lines As New Rectangle(n, p + ydescriptiva, Vwidth - 10, Font.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(textdo1.ToString, Font, Brushes.Black, lines, FormatRec)
@@ -228,6 +227,7 @@ Partial Public Class Etiquet
                     otramoneda2 = BS
                     entro = 2
                 End If
+                Font.Dispose()
                 Font = New System.Drawing.Font("Arial", Convert.ToSingle(nu2.Value), aj)
                 Dim lines As New Rectangle(n, p + ydescriptiva, Vwidth - 10, Font.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(textdo1.ToString, Font, Brushes.Black, lines, FormatRec)
@@ -269,6 +269,7 @@ Partial Public Class Etiquet
                     otramoneda3 = BS
                     entro = 3
                 End If
+                Font.Dispose()
                 Font = New System.Drawing.Font("Arial", Convert.ToSingle(nu3.Value), aj)
                 Dim lines As New Rectangle(n, p + ydescriptiva, Vwidth - 10, Font.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(textdo1.ToString, Font, Brushes.Black, lines, FormatRec)
@@ -283,6 +284,7 @@ Partial Public Class Etiquet
             End If
 
             If chkfecha.CheckState = Windows.Forms.CheckState.Checked Then
+                Font.Dispose()
                 Font = New System.Drawing.Font("Arial", CInt(Val(NuFecha.Value)), FontStyle.Regular)
                 Dim FechaProd As String = ""
                 ' Column 5 holds the item date, cut to its first 10 characters. When it is empty,
@@ -309,7 +311,7 @@ Partial Public Class Etiquet
 
             ' Column 3 holds how many copies of the row to print. PorActual counts from 0, so with
             ' 3 copies the row advances after its third label.
-            If PorActual = Val(Db1.Item(3, linea).Value) - 1 Then
+            If PorActual >= Val(Db1.Item(3, linea).Value) - 1 Then
                 'si ya imprimio las cantidades pedidas mandamos a la siguiente linea
                 linea += 1
                 PorActual = 0
@@ -346,5 +348,6 @@ Partial Public Class Etiquet
             n = 20
             ev.HasMorePages = True
         End If
+        Font.Dispose()
     End Sub
 End Class
