@@ -52,11 +52,10 @@ Partial Public Class Etiquet
                     ' With YesIva the stored price already includes tax and is split back into
                     ' base and tax. Otherwise tax is added on top of the stored price.
                     If YesIva = True Then
-                        ' The rate is padded to two integer digits so 8% reads "1.08" and not
-                        ' "1.8". Val stops at the second period, and the comma is stripped, so 16%
-                        ' gives 1.16 either way. A stored price of 116 then splits into 100 base,
-                        ' 16 tax and 116 total.
-                        IvaPrice = (My_Formati(CDbl(Db1.Item(2, linea).Value) / Val(("1." & Replace(Microsoft.VisualBasic.Format(CDbl(ivat), "00.00"), ",", ""))), DecTot))
+                        ' The divisor is one plus the rate over 100, so 8% gives 1.08 and 16%
+                        ' gives 1.16 whatever the decimal separator. A stored price of 116 then
+                        ' splits into 100 base, 16 tax and 116 total.
+                        IvaPrice = (My_Formati(CDbl(Db1.Item(2, linea).Value) / (1 + CDbl(ivat) / 100), DecTot))
                         IvaTax = (My_Formati(IvaPrice * CDbl(Microsoft.VisualBasic.Format(CDbl(ivat), "00.00")) / 100, DecTot))
                         IvaTot = CDbl(My_Formati(CDbl(Db1.Item(2, linea).Value), DecTot))
                     Else
@@ -86,6 +85,7 @@ Partial Public Class Etiquet
                 Guardo = "" : SinBoni = ""
             End If
             If chkdatos.CheckState = CheckState.Checked Then
+                SimpleFont.Dispose()
                 SimpleFont = New Font("Arial", CInt(Val(NuDatosEmpresa.Value)), FontStyle.Regular)
                 ' GetHeight is a Single and is converted to Integer here and in iy, so each line's
                 ' height is rounded.
@@ -97,7 +97,9 @@ Partial Public Class Etiquet
             ' The logo is 50 by 50 at a 10-pixel indent. dx shifts the barcode and the date right
             ' by 70 to clear it.
             If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") Then
-                ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png"), marginLeft + 10, marginTop + (iy + 5), 50, 50)
+                Using logoImg As Image = Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
+                    ev.Graphics.DrawImage(logoImg, marginLeft + 10, marginTop + (iy + 5), 50, 50)
+                End Using
                 dx = 70
             End If
 
@@ -139,6 +141,7 @@ Partial Public Class Etiquet
 
             texto = New StringBuilder
             If chkfecha.CheckState = CheckState.Checked Then
+                SimpleFont.Dispose()
                 SimpleFont = New Font("Arial", CInt(Val(NuFecha.Value)), FontStyle.Regular)
                 Dim FechaA As String = ""
                 ' Only the first 10 characters of column 5 are used. An empty value falls back to
@@ -149,7 +152,7 @@ Partial Public Class Etiquet
                     FechaA = Main.LblFecaja.Text
                 End If
                 texto.Length = 0 : texto.Append(GetLaFechaAqui(FechaA))
-                Dim r1 As New Rectangle(marginLeft + dx, marginTop + iy, sizecodeW - dx, SimpleFont.GetHeight(ev.Graphics))
+                Dim r1 As New Rectangle(marginLeft + dx, marginTop + iy, sizecodeW, SimpleFont.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(texto.ToString, SimpleFont, Brushes.Black, r1, format1)
                 iy = iy + SimpleFont.GetHeight(ev.Graphics)
             End If
@@ -175,6 +178,7 @@ Partial Public Class Etiquet
                     texto.Length = 0 : texto.Append(Riff)
                     fontStyleX = FontStyle.Bold : ax = Guardo : az = SinBoni : wrt = 1
                 End If
+                SimpleFont.Dispose()
                 SimpleFont = New Font("Arial", Convert.ToSingle(NuLinea1.Value), fontStyleX)
                 Dim r0 As New Rectangle(marginLeft, marginTop + iy, Vwidth - 10, SimpleFont.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(texto.ToString, SimpleFont, Brushes.Black, r0, format0)
@@ -211,6 +215,7 @@ Partial Public Class Etiquet
                     texto.Length = 0 : texto.Append(Riff)
                     fontStyleX = FontStyle.Bold : ax = Guardo : az = SinBoni : wrt = 2
                 End If
+                SimpleFont.Dispose()
                 SimpleFont = New Font("Arial", Convert.ToSingle(nu2.Value), fontStyleX)
                 Dim r0 As New Rectangle(marginLeft, marginTop + iy, Vwidth - 10, SimpleFont.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(texto.ToString, SimpleFont, Brushes.Black, r0, format0)
@@ -247,6 +252,7 @@ Partial Public Class Etiquet
                     texto.Length = 0 : texto.Append(Riff)
                     fontStyleX = FontStyle.Bold : ax = Guardo : az = SinBoni : wrt = 3
                 End If
+                SimpleFont.Dispose()
                 SimpleFont = New Font("Arial", Convert.ToSingle(nu3.Value), fontStyleX)
                 Dim r9 As New Rectangle(marginLeft, marginTop + iy, Vwidth - 10, SimpleFont.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(texto.ToString, SimpleFont, Brushes.Black, r9, format0)
@@ -269,7 +275,7 @@ Partial Public Class Etiquet
             iy = 0
             ' Column 3 holds the copy count for the row. The grid row only advances after that
             ' many labels, so a count of 3 prints labels 0, 1 and 2 of the row.
-            If PorActual = Val(Db1.Item(3, linea).Value) - 1 Then
+            If PorActual >= Val(Db1.Item(3, linea).Value) - 1 Then
                 linea = linea + 1
                 PorActual = 0
             Else
@@ -301,6 +307,7 @@ Partial Public Class Etiquet
             marginLeft = 30
             ev.HasMorePages = True
         End If
+        SimpleFont.Dispose()
     End Sub
 
 End Class
