@@ -59,9 +59,9 @@ Partial Public Class Etiquet
                     If YesIva = True Then
                         ' The stored price includes tax, so it is divided by 1 plus the rate to
                         ' get the net price. For example, 116 at 16% gives a net of 100, tax of 16
-                        ' and a total of 116. Removing the comma lets the divisor come out the
-                        ' same when the current culture uses a comma as the decimal separator.
-                        sqitem = My_Formati(((Db1.Item(2, linea).Value / Val("1." & Replace(Format(ivi, "00.00"), ",", "")))), DecTot, 0)
+                        ' and a total of 116. The divisor is 1 plus the rate over 100 in any
+                        ' culture, so 12.5% gives 1.125.
+                        sqitem = My_Formati(((Db1.Item(2, linea).Value / (1 + ivi / 100))), DecTot, 0)
                         ivi_only = My_Formati(CDbl(sqitem * CDbl(Format(ivi, "00.00")) / 100), DecTot, 0)
                         ivi_total = My_Formati(Db1.Item(2, linea).Value, DecTot, 0)
                     Else
@@ -114,7 +114,9 @@ Partial Public Class Etiquet
             Dim vdx As Int32
             vdx = 0
             If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") = True Then
-                ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png"), PosX + 10, posy + posyAct + 5, 100, 100)
+                Using logoImg As Image = Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
+                    ev.Graphics.DrawImage(logoImg, PosX + 10, posy + posyAct + 5, 100, 100)
+                End Using
                 ' The barcode and company data start to the right of the logo.
                 vdx = 130
             End If
@@ -126,6 +128,7 @@ Partial Public Class Etiquet
             Dim lh As Int32 = CInt(MobjFont.GetHeight(ev.Graphics) * 2)
 
             If chkdatos.CheckState = CheckState.Checked Then
+                MobjFont.Dispose()
                 MobjFont = New Font("Arial", CInt(Val(NuDatosEmpresa.Value)), FontStyle.Regular)
                 Dim rect = New Rectangle(PosX + vdx, posy + posyAct + 5, Vwidth - 10, lh)
 
@@ -169,6 +172,7 @@ Partial Public Class Etiquet
             Dim Base11 As New StringBuilder
             If chkfecha.CheckState = CheckState.Checked Then
                 'fecha caducidad
+                MobjFont.Dispose()
                 MobjFont = New Font("Arial", CInt(Val(NuFecha.Value)), FontStyle.Regular)
                 Dim f As String = ""
                 ' Column 5 holds the expiry date, of which the first 10 characters are used. When
@@ -182,7 +186,7 @@ Partial Public Class Etiquet
                 Base11.Append(GetLaFechaAqui(f))
                 ' The date sits to the right of the 140-pixel barcode area with a 20-pixel gap.
                 Dim posx3 As Int32 = PosX + vdx + sizecodeW + 20
-                Dim rect2 = New Rectangle(posx3, posy + posyAct + 20, Vwidth - posx3, CInt(MobjFont.GetHeight(ev.Graphics)))
+                Dim rect2 = New Rectangle(posx3, posy + posyAct + 20, PosX + Vwidth - posx3, CInt(MobjFont.GetHeight(ev.Graphics)))
                 ev.Graphics.DrawString(Base11.ToString, MobjFont, Brushes.Black, rect2, sf2)
                 posyAct = CInt(posyAct + MobjFont.GetHeight(ev.Graphics))
             End If
@@ -237,6 +241,7 @@ Partial Public Class Etiquet
                         esivta = 1
                     End If
 
+                    MobjFont.Dispose()
                     MobjFont = New Font("Arial", vpik(qs), elestilo)
                     Dim rect2 = New Rectangle(PosX, posy + posyAct, Vwidth - 10, CInt(MobjFont.GetHeight(ev.Graphics)))
                     ev.Graphics.DrawString(Base11.ToString, MobjFont, Brushes.Black, rect2, sf1)
@@ -271,7 +276,7 @@ Partial Public Class Etiquet
             ' Column 3 holds how many copies of the row to print, and PorActual counts the copies
             ' already printed. For example, with 3 copies the row prints at PorActual 0, 1 and 2,
             ' and then linea moves to the next row.
-            If PorActual = Val(Db1.Item(3, linea).Value) - 1 Then
+            If PorActual >= Val(Db1.Item(3, linea).Value) - 1 Then
                 linea = linea + 1
                 PorActual = 0
             Else
@@ -309,6 +314,7 @@ Partial Public Class Etiquet
             PosX = 30
             ev.HasMorePages = True
         End If
+        MobjFont.Dispose()
 
     End Sub
 
