@@ -64,10 +64,9 @@ Partial Public Class Etiquet
                     Wmon2av = lblhidemoneda.Text & " " & My_Formati(TotalOne, DecTot, 1)
                 Else
                     If YesIva = True Then
-                        ' The tax-included divisor is built as text. IVa 16 formats as "16.00", or
-                        ' "16,00" with the comma removed, giving "1.16.00" or "1.1600". Val reads
-                        ' either as 1.16, so 116 splits into 100 base and 16 tax.
-                        TotalOne = My_Formati(CDbl(Db1.Item(2, linea).Value) / Val("1." & Replace(Format(IVa, "00.00"), ",", "")), DecTot, 0)
+                        ' The tax-included price is divided by 1 plus the rate. With IVa 16 the
+                        ' divisor is 1.16, so 116 splits into 100 base and 16 tax.
+                        TotalOne = My_Formati(CDbl(Db1.Item(2, linea).Value) / (1 + IVa / 100), DecTot, 0)
                         TotalTwo = My_Formati(TotalOne * CDbl(Format(IVa, "00.00")) / 100, DecTot, 0)
                         TotalThree = My_Formati(Db1.Item(2, linea).Value, DecTot, 0)
                     Else
@@ -116,7 +115,9 @@ Partial Public Class Etiquet
             ' A logo shifts the company line and the barcode 130 units right, past the 100-unit
             ' image.
             If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") Then
-                ev.Graphics.DrawImage(System.Drawing.Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png"), Xc + 10, Yc + (Grupos + 5), 100, 100)
+                Using logo As System.Drawing.Image = System.Drawing.Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
+                    ev.Graphics.DrawImage(logo, Xc + 10, Yc + (Grupos + 5), 100, 100)
+                End Using
                 GruposSeg = 130
 
             Else
@@ -125,6 +126,7 @@ Partial Public Class Etiquet
 
             Dim Corpo = CInt(font.GetHeight(ev.Graphics) * 2)
             If chkdatos.CheckState = CheckState.Checked Then
+                font.Dispose()
                 font = New Font("Arial", CInt(Val(NuDatosEmpresa.Value)), FontStyle.Regular)
                 Dim Sdeci As New Rectangle(Xc + GruposSeg, Yc + (Grupos + 5), Vwidth - 10, Corpo)
                 ev.Graphics.DrawString(NombreEmpresa.ToString & " " & RifEmpresa.ToString, font, Brushes.Black, Sdeci, AlineadoL)
@@ -168,6 +170,7 @@ Partial Public Class Etiquet
             Dim texto0 As New StringBuilder
 
             If chkfecha.CheckState = CheckState.Checked Then
+                font.Dispose()
                 font = New Font("Arial", 14, FontStyle.Bold)
                 Dim SFecha As String = ""
                 If CStr(Db1.Item(5, linea).Value) <> "" Then
@@ -241,6 +244,7 @@ Partial Public Class Etiquet
                         EsPrecio = 1
                     End If
 
+                    font.Dispose()
                     font = New Font("Arial", OptLineasSize(count), Est)
                     Dim SFecha1 = New Rectangle(Xc, Yc + Grupos, Vwidth - 10, font.GetHeight(ev.Graphics))
                     ev.Graphics.DrawString(texto0.ToString, font, Brushes.Black, SFecha1, AlineadoC)
@@ -271,7 +275,7 @@ Partial Public Class Etiquet
 
             ' Column 3 is the row's copy count. With 3 copies PorActual runs 0, 1, 2, and after
             ' the third label printing moves on to the next row.
-            If PorActual = Val(Db1.Item(3, linea).Value) - 1 Then
+            If PorActual >= Val(Db1.Item(3, linea).Value) - 1 Then
                 linea += 1
                 PorActual = 0
             Else
@@ -305,6 +309,7 @@ Partial Public Class Etiquet
             Xc = 30
             ev.HasMorePages = True
         End If
+        font.Dispose()
 
     End Sub
 
