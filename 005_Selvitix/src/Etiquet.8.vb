@@ -43,12 +43,15 @@ Partial Public Class Etiquet
             If My.Computer.FileSystem.FileExists(lblimagenruta.Text) Then
                 ' The logo is drawn at the label origin at Vwidth by Vheigh, and only if the file
                 ' exists.
-                ev.Graphics.DrawImage(Image.FromFile(lblimagenruta.Text), x, y, Vwidth, Vheigh)
+                Using logoImg As Image = Image.FromFile(lblimagenruta.Text)
+                    ev.Graphics.DrawImage(logoImg, x, y, Vwidth, Vheigh)
+                End Using
 
             End If
             'imprime oferta
             If chktitulo.CheckState = CheckState.Checked Then
                 Dim tor As Integer = CInt(Val(nuoferta.Value))
+                Arial8.Dispose()
                 Arial8 = New Font("Arial", tor, FontStyle.Bold)
                 Dim rect = New Rectangle(x, starty + 10, Vwidth, tor * 2)
                 ev.Graphics.DrawString(txtmensoferta.Text, Arial8, Brushes.Black, rect, sf2)
@@ -81,10 +84,10 @@ Partial Public Class Etiquet
                     strrrrrr = lblhidemoneda.Text & " " & My_Formati(Precio, DecTot, 1)
                 Else
                     If YesIva Then
-                        ' Strips tax from a tax-inclusive price. The divisor is built as text: a
-                        ' rate of 16 gives 1.16 and a rate of 5 gives 1.05, whether the culture
-                        ' formats "16.00" or "16,00". For example, 116 / 1.16 = 100 net.
-                        Precio = My_Formati(CDbl(Db1(2, linea).Value) / Val("1." & Replace(Format(podi, "00.00"), ",", "")), DecTot, 0)
+                        ' Strips tax from a tax-inclusive price. The divisor is 1 plus the rate
+                        ' over 100: a rate of 16 gives 1.16 and a rate of 5 gives 1.05, whatever
+                        ' the culture. For example, 116 / 1.16 = 100 net.
+                        Precio = My_Formati(CDbl(Db1(2, linea).Value) / (1 + podi / 100), DecTot, 0)
                         ' Tax is always computed on the net price. With 100 net at 16%, the tax is
                         ' 16.
                         taxmod = My_Formati(CDbl(Precio * CDbl(Format(podi, "00.00")) / 100), DecTot, 0)
@@ -177,6 +180,7 @@ Partial Public Class Etiquet
                     End If
                     ' The size comes from that row's NumericUpDown, and a Font needs a size above
                     ' zero.
+                    Arial8.Dispose()
                     Arial8 = New Font("Arial", wrow(aa), fosi)
                     Dim rect As New Rectangle(x, y + starty, Vwidth - 10, Arial8.GetHeight(ev.Graphics))
                     ev.Graphics.DrawString(lieneas.ToString, Arial8, Brushes.Black, rect, sf2)
@@ -209,7 +213,9 @@ Partial Public Class Etiquet
             Dim starcodeBar = 700
 
             If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") Then
-                ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png"), x, y + (starcodeBar + 5), 100, 100)
+                Using servLogo As Image = Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
+                    ev.Graphics.DrawImage(servLogo, x, y + (starcodeBar + 5), 100, 100)
+                End Using
                 ' Shifts the company data and barcode right of the 100-pixel service logo.
                 codesta = 130
             End If
@@ -217,6 +223,7 @@ Partial Public Class Etiquet
             Dim stringTam As Integer = CInt(Arial8.GetHeight(ev.Graphics) * 2)
 
             If chkdatos.CheckState = CheckState.Checked Then
+                Arial8.Dispose()
                 Arial8 = New Font("Arial", CInt(Val(NuDatosEmpresa.Value)), FontStyle.Regular)
                 Dim rect5 As New Rectangle(x + codesta, y + starcodeBar + 5, Vwidth - 10, stringTam)
                 ev.Graphics.DrawString(NombreEmpresa.ToString & " " & RifEmpresa.ToString, Arial8, Brushes.Black, rect5, sf3)
@@ -245,6 +252,7 @@ Partial Public Class Etiquet
                 End If
             End If
             If chkfecha.CheckState = CheckState.Checked Then
+                Arial8.Dispose()
                 Arial8 = New Font("Arial", CInt(Val(NuFecha.Value)), FontStyle.Regular)
                 Dim fec As String = ""
                 If CStr(Db1(5, linea).Value) <> "" Then
@@ -264,8 +272,8 @@ Partial Public Class Etiquet
                 starcodeBar = CInt(starcodeBar + Arial8.GetHeight(ev.Graphics))
             End If
             ' Column 3 is the copy count. With a count of 3, PorActual runs 0, 1, 2 and then the
-            ' next grid row starts. The row advances only for counts of 1 or more.
-            If PorActual = Val(Db1(3, linea).Value) - 1 Then
+            ' next grid row starts.
+            If PorActual >= Val(Db1(3, linea).Value) - 1 Then
                 linea += 1
                 PorActual = 0
             Else
@@ -287,6 +295,7 @@ Partial Public Class Etiquet
             x = 30
             ev.HasMorePages = True
         End If
+        Arial8.Dispose()
 
     End Sub
 
