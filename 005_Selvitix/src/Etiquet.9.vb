@@ -41,6 +41,7 @@ Partial Public Class Etiquet
         While ItemsActuales < maxItems And ItemsImpresos < maximoTotal
             If chktitulo.CheckState = CheckState.Checked Then
                 Dim porcient As Int32 = Val(nuoferta.Value)
+                Ftitulo.Dispose()
                 Ftitulo = New Font("Arial", porcient, FontStyle.Bold)
                 Rectan = New Rectangle(LeftMargin, TopMargin, Vwidth, porcient)
                 ev.Graphics.DrawString(txtmensoferta.Text, Ftitulo, Brushes.Black, Rectan, StrFormatL)
@@ -75,7 +76,7 @@ Partial Public Class Etiquet
                         ' Builds the divisor "1." plus the rate digits. With rate 16, "16.00" or
                         ' "16,00" becomes 1.16, so 116 / 1.16 = 100. Rate 8 gives "08.00", which
                         ' becomes 1.08. This holds only for rates below 100.
-                        prevBs = My_Formati(CDbl(Db1(2, linea).Value) / Val("1." & Replace(Format(ivat, "00.00"), ",", "")), DecTot, 0)
+                        prevBs = My_Formati(CDbl(Db1(2, linea).Value) / Val("1." & Replace(Replace(Format(ivat, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         ' Tax is net times rate / 100. For example, 100 * 16 / 100 = 16.
                         porsiemitidofactura = My_Formati((prevBs * CDbl(Format(ivat, "00.00")) / 100.0), DecTot, 0)
                         totalconivabs = My_Formati(CDbl(Db1(2, linea).Value), DecTot, 0)
@@ -122,6 +123,7 @@ Partial Public Class Etiquet
             ' the previous label's date or company font, and that font sets this height.
             Dim Alto As Int32 = Ftitulo.GetHeight(ev.Graphics) * 2
             If chkdatos.CheckState = CheckState.Checked Then
+                Ftitulo.Dispose()
                 Ftitulo = New Font("Arial", CInt(Val(NuDatosEmpresa.Value)), FontStyle.Regular)
                 Rectan = New Rectangle(LeftMargin, TopMargin, Vwidth - 10, Alto)
                 ev.Graphics.DrawString(NombreEmpresa.ToString & " " & RifEmpresa.ToString, Ftitulo, Brushes.Black, Rectan, StrFormatL)
@@ -214,9 +216,11 @@ Partial Public Class Etiquet
                             TopMargin = TopMargin + (Font.GetHeight(ev.Graphics))
                         End If
                     End If
+                    Font.Dispose()
                 End If
             Next
             If chkfecha.CheckState = CheckState.Checked Then
+                Ftitulo.Dispose()
                 Ftitulo = New Font("Arial", CInt(Val(NuFecha.Value)), FontStyle.Regular)
                 Dim FechaM As String = ""
                 If CStr(Db1(5, linea).Value) <> "" Then
@@ -234,7 +238,7 @@ Partial Public Class Etiquet
             End If
             ' Column 3 is the copy count. With 3 copies, PorActual goes 0, 1, 2, and on the third
             ' copy the next row is taken.
-            If PorActual = Val(Db1(3, linea).Value) - 1 Then
+            If PorActual >= Val(Db1(3, linea).Value) - 1 Then
                 linea += 1
                 PorActual = 0
             Else
@@ -245,6 +249,7 @@ Partial Public Class Etiquet
             ItemsActuales += 1
 
         End While
+        Ftitulo.Dispose()
 
         ' The job is done. The per-job counters are zeroed so a later print starts counting again.
         If ItemsImpresos >= maximoTotal Then
