@@ -60,9 +60,10 @@ Partial Public Class Etiquet
             CN_Close(CoN)
             sumar1()
         Catch ex As Exception
-            ' On any failure the connection is closed and the error is dropped with no message.
+            ' On any failure the connection is closed and the error is shown in a message.
             ' Rows added before the failure stay in the grid.
             CN_Close(CoN)
+            MsgBox("Error al cargar los productos: " & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
     Public Function GetLaFechaAqui(ndeta As String) As String
@@ -128,6 +129,7 @@ Partial Public Class Etiquet
         watermark_bm.MakeTransparent(watermark_bm.GetPixel(0, 0))
         Dim gr As Graphics = Graphics.FromImage(result_bm)
         gr.DrawImage(watermark_bm, x, y)
+        gr.Dispose()
     End Sub
 
 
