@@ -221,7 +221,7 @@ Partial Public Class ExpedientImportation
 
 
         cmbPrioridad.Items.Clear()
-        For i = 0 To 3
+        For i = 0 To 4
             cmbPrioridad.Items.Add(devPrioridadSTR(i))
         Next
 
@@ -286,11 +286,12 @@ Partial Public Class ExpedientImportation
             devStatuProgresoBOL(CmbStatusProgreso.Text), devCalculodBOOL(CmbCalculo.Text), devClientePropioBOOL(CmbClientePropio.Text),
             TxtValorador.Text, TxtBultos.Text, 0, TxtValorCif.Text, 0)
 
-        ' The form reset below runs whether the save succeeded or not.
+        ' The form reset below runs only when the save succeeded.
         If Guardado = True Then
             MsgBox("¡Cambios Almacenados Satisfactoriamente!", MsgBoxStyle.Information, "Proceso Satisfactorio")
         Else
             MsgBox("¡Error al almacenar los cambios!", MsgBoxStyle.Exclamation, "Error al Almacenar cambios")
+            Exit Sub
         End If
         ' The typed number becomes the current id, so the reload and any later edit target the row
         ' under its saved number.
