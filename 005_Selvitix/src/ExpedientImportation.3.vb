@@ -21,13 +21,15 @@ Partial Public Class ExpedientImportation
         Try
             If sreport.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                ' ";" is passed as the separator whichever filter is chosen.
-                ExportarReporteS(DbHisExp, sreport.Title, _
-                    sreport.FileName, "", ";", False)
+                ' ";" is passed as the separator for .csv, a tab for the .txt filter.
+                Dim sSeparador As String = ";"
+                If sreport.FilterIndex = 2 Then sSeparador = vbTab
+                If Not ExportarReporteS(DbHisExp, sreport.Title, _
+                    sreport.FileName, "", sSeparador, False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Critical, sreport.Title)
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, sreport.Title)
         End Try
     End Sub
     ''' <summary>
@@ -92,11 +94,13 @@ Partial Public Class ExpedientImportation
             Exit Sub
         End If
 
+        Dim nuevoAntes As Boolean = TlNewExp.Enabled
         TlNewExp.Enabled = False
         lexp = lblIdExpediente.Text
 
         response = MsgBox("¿Desea eliminar el expediente de importación Nro. " + lexp + "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Eliminar expediente de Importación")
         If response = vbNo Then
+            TlNewExp.Enabled = nuevoAntes
             Exit Sub
         End If
         ' The text passed here describes the action being authorised.
@@ -119,6 +123,8 @@ Partial Public Class ExpedientImportation
             ' The history is reloaded with the current date range so the deleted case drops out of
             ' the grid.
             CargarHisExpedientes(date1.Text, date2.Text, "")
+        Else
+            TlNewExp.Enabled = nuevoAntes
         End If
     End Sub
 
