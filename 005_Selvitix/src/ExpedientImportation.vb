@@ -51,6 +51,7 @@ Partial Public Class ExpedientImportation
         TxtEnvases.Clear()
         txtPesoBruto.Clear()
         txtPesoNeto.Clear()
+        TxtBultos.Text = ""
         cmbLiquidacion.Text = ""
         cmbdeclaracion.Text = ""
         cmbValoracion.Text = ""
