@@ -190,7 +190,7 @@ Partial Public Class Expinvent
         MyData = New DataTable()
         MyCommand.Connection = CoN
 
-        MyCommand.CommandText = "select * FROM productos " & Condiciona & Loordeno & ";"
+        MyCommand.CommandText = "select * FROM productos " & Condiciona & " " & Loordeno & ";"
         MyCommand.Parameters.Clear()
         ' @filtro is only added when a WHERE clause uses it.
         If Condiciona <> "" Then MyCommand.Parameters.AddWithValue("@filtro", Valorfiltro)
@@ -321,7 +321,7 @@ Partial Public Class Expinvent
                         ColsValues(Nelem) = My_Formati(MXDSP, DecTot, 1)
                     Else
 
-                        If LvPrint(Nelem).Length > 0 Then
+                        If Len(LvPrint(Nelem)) > 0 Then
                             ColsValues(Nelem) = MyData.Rows(pr).Item(LvPrint(Nelem)).ToString
                         Else
                             ColsValues(Nelem) = ""
@@ -341,7 +341,7 @@ Partial Public Class Expinvent
                 ElseIf FilterSkip = 4 Then
                     ' "Solo Agotado" lists a product when its quantity is at or below its pagotado
                     ' level. For example, pagotado 5 and quantity 3 is listed; quantity 6 is not.
-                    If MXDSP <= Muenex Then AddOK = True
+                    If Muenex <= MXDSP Then AddOK = True
 
                 ElseIf FilterSkip = 5 Then
                     If eProd > 0 Then AddOK = True
@@ -366,6 +366,7 @@ Partial Public Class Expinvent
 
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
             MyListados = False
         Finally
             ' CN_Close runs here on every path, after the close in the body or Catch, so it must
