@@ -118,7 +118,7 @@ Partial Public Class Expinvent
         For i = 0 To db1.ColumnCount - 1
             If db1.Columns(i).HeaderText = "Descripción" Then
                 ce = ce + 4
-            ElseIf db1.Columns(i).HeaderText = "Existencia Local" Or db1.Columns(i).HeaderText = "Deposito 1" Or db1.Columns(i).HeaderText = "Deposito 2" Or db1.Columns(i).HeaderText = "Deposito 3" Or db1.Columns(i).HeaderText = "Deposito 4" Or db1.Columns(i).HeaderText = "Deposito 5" Or db1.Columns(i).HeaderText = "Deposito 6" Or db1.Columns(i).HeaderText = "Deposito 7" Or db1.Columns(i).HeaderText = "Deposito 8" Or db1.Columns(i).HeaderText = "Deposito 9" Or db1.Columns(i).HeaderText = "Deposito 10" Or db1.Columns(i).HeaderText = "Comprometido" Or db1.Columns(i).HeaderText = "Apartado" Or db1.Columns(i).HeaderText = "En Producción" Or db1.Columns(i).HeaderText = "Cantidad Empaque" Or db1.Columns(i).HeaderText = "Unidad de Medida" Then
+            ElseIf db1.Columns(i).HeaderText = "Existencia Local" Or db1.Columns(i).HeaderText = "Deposito 1" Or db1.Columns(i).HeaderText = "Deposito 2" Or db1.Columns(i).HeaderText = "Deposito 3" Or db1.Columns(i).HeaderText = "Deposito 4" Or db1.Columns(i).HeaderText = "Deposito 5" Or db1.Columns(i).HeaderText = "Deposito 6" Or db1.Columns(i).HeaderText = "Deposito 7" Or db1.Columns(i).HeaderText = "Deposito 8" Or db1.Columns(i).HeaderText = "Deposito 9" Or db1.Columns(i).HeaderText = "Deposito 10" Or db1.Columns(i).HeaderText = "Comprometido" Or db1.Columns(i).HeaderText = "Apartado" Or db1.Columns(i).HeaderText = "En Producción" Or db1.Columns(i).HeaderText = "Cantidad Empaque" Or db1.Columns(i).HeaderText = "Unidad de Medida" Or db1.Columns(i).HeaderText = "Ext.Agotada" Then
                 cnti = cnti + 1
             Else
                 cp = cp + 2
@@ -278,6 +278,7 @@ Partial Public Class Expinvent
                     End If
                 End If
             Catch ex As Exception
+                MsgBox("¡Imposible exportar información!" + vbCrLf + ex.Message, MsgBoxStyle.Exclamation, "Exportar")
             End Try
         ElseIf o = 2 Then
             Dim savedialog As New SaveFileDialog
@@ -295,6 +296,7 @@ Partial Public Class Expinvent
                     End If
                 End If
             Catch ex As Exception
+                MsgBox("¡Imposible exportar información!" + vbCrLf + ex.Message, MsgBoxStyle.Exclamation, "Exportar")
             End Try
         End If
     End Sub
@@ -326,6 +328,7 @@ Partial Public Class Expinvent
                 End If
             End If
         Catch ex As Exception
+            MsgBox("¡Imposible exportar información!" + vbCrLf + ex.Message, MsgBoxStyle.Exclamation, "Exportar")
         End Try
     End Sub
     Private Sub ArchivoDeTextoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivoDeTextoToolStripMenuItem.Click
@@ -351,6 +354,7 @@ Partial Public Class Expinvent
                 End If
             End If
         Catch ex As Exception
+            MsgBox("¡Imposible exportar información!" + vbCrLf + ex.Message, MsgBoxStyle.Exclamation, "Exportar")
         End Try
     End Sub
     Private Sub FormatoPDFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormatoPDFToolStripMenuItem.Click
@@ -378,8 +382,8 @@ Partial Public Class Expinvent
                     End If
                 Else
                     If Strings.Left(db1.Item(0, i).Value, 1) = "'" Then
-                        ' Replace removes every apostrophe in the value, not only the leading one.
-                        Dim ss As String = Replace(db1.Item(0, i).Value, "'", "")
+                        ' Only the leading apostrophe is removed; any others in the value stay.
+                        Dim ss As String = Mid(db1.Item(0, i).Value, 2)
                         db1.Item(0, i).Value = ss
                     End If
                 End If
