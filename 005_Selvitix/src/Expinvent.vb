@@ -77,9 +77,8 @@ Partial Public Class Expinvent
 
 
     Private Sub loadSeleccionar(midata() As String)
-        ' A one-entry array returns here without moving anything. An empty array has an upper
-        ' bound of -1, so the loop below simply does not run.
-        If UBound(midata) = 0 Then Exit Sub
+        ' An empty array has an upper bound of -1 and returns here without moving anything.
+        If UBound(midata) < 0 Then Exit Sub
 
         Dim i As Integer
 
@@ -417,10 +416,10 @@ Partial Public Class Expinvent
         Dim stRelaciones As String = listresult.SelectedItem
         ' The returned field goes to the end of listinicia, not back to its original place.
         listinicia.Items.Add(stRelaciones)
-        ' The rebuild runs before RemoveAt, while the field is still in listresult.
+        ' The rebuild runs after RemoveAt, once the field is out of listresult.
+        listresult.Items.RemoveAt(listresult.SelectedIndex)
         IChecklist(stRelaciones, 1)
 
-        listresult.Items.RemoveAt(listresult.SelectedIndex)
         Button2.Enabled = False
     End Sub
 
