@@ -119,10 +119,10 @@ Partial Public Class ventas
         ' positions.
         Dim cldesde As String = Mid(txtsearch.Text, codiDesde, CodiHasta)
         Dim clpeso As String = Mid(txtsearch.Text, PesoDesde, PesoHasta)
-        ' The last three digits become decimals: "01250" gives "01,250", which is 1.25 in a
-        ' comma-decimal culture. The weight field must be at least three characters long, or
+        ' The last three digits become decimals: "01250" gives "01,250" (the culture's decimal
+        ' separator), which is 1.25. The weight field must be at least three characters long, or
         ' Strings.Left gets a negative length.
-        clpeso = Strings.Left(clpeso, Val(clpeso.Length) - 3) + "," + Strings.Right(clpeso, 3)
+        clpeso = Strings.Left(clpeso, Val(clpeso.Length) - 3) + System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator + Strings.Right(clpeso, 3)
         If IsNumeric(clpeso) = True Then
             txtsearch.Text = cldesde
             If Label32.Text = "Ref..." Then
