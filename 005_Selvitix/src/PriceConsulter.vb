@@ -365,9 +365,9 @@ Public Class PriceConsulter
         ' positions.
         codefind = Mid(bfind, codiDesde, CodiHasta)
         pesofind = Mid(bfind, PesoDesde, PesoHasta)
-        ' The last three weight digits are the fraction. "01250" becomes "01,250", which reads as
-        ' 1.25 only where the comma is the decimal separator.
-        pesofind = Strings.Left(pesofind, Val(pesofind.Length) - 3) & "," & Strings.Right(pesofind, 3)
+        ' The last three weight digits are the fraction. "01250" becomes "01,250" with the
+        ' culture's decimal separator, which reads as 1.25.
+        pesofind = Strings.Left(pesofind, Val(pesofind.Length) - 3) & System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator & Strings.Right(pesofind, 3)
 
         ' A non-numeric weight leaves the screen as it is.
         If Not IsNumeric(pesofind) Then Exit Sub
