@@ -203,6 +203,8 @@ Partial Public Class Presupuestos
                 ' From here txtcant holds the quantity scaled by CantPseudo, and the stock and
                 ' limit checks use that value.
                 txtcant.Text = CDbl(txtcant.Text) * CantPseudo
+                ' The multiplier is applied only once to the shown quantity.
+                CantPseudo = 1
                 ' cantidad holds the typed price. Unless ventasEnPerdida is set, a price below
                 ' cost is refused.
                 If Not ventasEnPerdida And cantidad < CDbl(lblcostos.Text) Then
