@@ -56,7 +56,7 @@ Public Class ComprasAnalist
         SaveFileDialog1.Filter = "Archivo de texto (*.txt)|*.txt"
         SaveFileDialog1.FileName = "Recomendaciones " & Lblnameprovee.Text
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
-            ExportarReporteS(Db1, "Recomendaciones en compras " & Lblnameprovee.Text, SaveFileDialog1.FileName, "", vbTab, False)
+            If Not ExportarReporteS(Db1, "Recomendaciones en compras " & Lblnameprovee.Text, SaveFileDialog1.FileName, "", vbTab, False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, SaveFileDialog1.Title)
         End If
     End Sub
 End Class
