@@ -220,7 +220,7 @@ Public Class Libros
         SaveFileDialog1.Filter = "Archivo de texto (*.txt)|*.txt"
         SaveFileDialog1.FileName = TabControl1.SelectedTab.Text & " " & lbldondeE.Text.Replace("/", "-")
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
-            ExportarReporteS(Grilla, TabControl1.SelectedTab.Text & " " & lbldondeE.Text, SaveFileDialog1.FileName, "", vbTab, False)
+            If Not ExportarReporteS(Grilla, TabControl1.SelectedTab.Text & " " & lbldondeE.Text, SaveFileDialog1.FileName, "", vbTab, False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, SaveFileDialog1.Title)
         End If
     End Sub
 End Class
