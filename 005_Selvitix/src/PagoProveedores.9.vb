@@ -13,7 +13,7 @@ Partial Public Class PagoProveedores
         DialogoExport2.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If DialogoExport2.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ExportarReporteS(DbHisPay, DialogoExport2.Title, DialogoExport2.FileName, "", ";", False)
+                If Not ExportarReporteS(DbHisPay, DialogoExport2.Title, DialogoExport2.FileName, "", ";", False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, DialogoExport2.Title)
             End If
         Catch ea As Exception
         End Try
