@@ -51,7 +51,7 @@ Partial Public Class proveedor
         g.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If g.ShowDialog = Windows.Forms.DialogResult.OK Then
-                ExportarReporteS(dbhistoric, "Listado de Retenciones de " & lblWhat.Text, g.FileName, "", vbTab, False)
+                If Not ExportarReporteS(dbhistoric, "Listado de Retenciones de " & lblWhat.Text, g.FileName, "", vbTab, False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, g.Title)
             End If
         Catch ex As Exception
         End Try
