@@ -936,7 +936,7 @@ WHERE D.fdate BETWEEN " & filtFECHAS & " and D.ftipo<>'ADM' and D.ftipo<>'COB' a
         exportad.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If exportad.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Call ExportarReporteS(Db1, "Listado de Grupos o Zonas", exportad.FileName, "", vbTab, False)
+                If Not ExportarReporteS(Db1, "Listado de Grupos o Zonas", exportad.FileName, "", vbTab, False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, exportad.Title)
             End If
         Catch ex As Exception
 
@@ -949,7 +949,7 @@ WHERE D.fdate BETWEEN " & filtFECHAS & " and D.ftipo<>'ADM' and D.ftipo<>'COB' a
         exportad.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If exportad.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Call ExportarReporteS(DbustomerVinc, "Listado de Clientes vinculados a Grupos o Zonas", exportad.FileName, "", vbTab, False)
+                If Not ExportarReporteS(DbustomerVinc, "Listado de Clientes vinculados a Grupos o Zonas", exportad.FileName, "", vbTab, False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, exportad.Title)
             End If
         Catch ex As Exception
 
@@ -962,7 +962,7 @@ WHERE D.fdate BETWEEN " & filtFECHAS & " and D.ftipo<>'ADM' and D.ftipo<>'COB' a
         exportad.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If exportad.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Call ExportarReporteS(DbReport, lblNombreReporte.Text, exportad.FileName, "", vbTab, False)
+                If Not ExportarReporteS(DbReport, lblNombreReporte.Text, exportad.FileName, "", vbTab, False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, exportad.Title)
             End If
         Catch ex As Exception
 
