@@ -389,7 +389,7 @@ Partial Public Class Clientes
 
         ' Only the last page prints the debt total. ItemsImpresos is reset here so the next print
         ' starts at the first row. page1 is only incremented in this method and is never reset.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             Y += font2.GetHeight(ev.Graphics) + 5
             ev.Graphics.DrawString("Total Deuda " & DevMonedaSTR(CuentasEnDivisasShort) & "  " & My_Formati(CDbl(LblTotalDeuda.Text), DecTot, 1), New System.Drawing.Font("Arial", 12, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width + 150, Y, z)
             Y += font2.GetHeight(ev.Graphics) + 10
