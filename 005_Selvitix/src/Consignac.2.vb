@@ -218,12 +218,10 @@ Partial Public Class Consignac
 
         Dim ii1, ii2, ii3, ii4 As Double 'declaracion impuesto 1
 
-        ' The rate is turned into a fraction through text: 16 gives "16.00" or "16,00", commas are
-        ' dropped, and Val reads "0.16.00" or "0.1600" as 0.16. A rate of 5 gives "05.00" and
-        ' 0.05. Rates of 100 or more do not convert correctly.
-        ii1 = My_Formati(tG1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot, 0)
-        ii2 = My_Formati(tg2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot, 0)
-        ii3 = My_Formati(tg3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot, 0)
+        ' The rate is a percentage: 16 gives 0.16 and 12.5 gives 0.125.
+        ii1 = My_Formati(tG1 * Iva1 / 100, DecTot, 0)
+        ii2 = My_Formati(tg2 * Iva2 / 100, DecTot, 0)
+        ii3 = My_Formati(tg3 * Iva3 / 100, DecTot, 0)
         ' The rate here is 0, so ii4 is always 0. Bands tg5 and tgexcent carry no tax.
         ii4 = My_Formati(tg4 * Val("0." & Replace(Format(0, "00.00"), ",", "")), DecTot, 0)
 
@@ -328,9 +326,9 @@ Partial Public Class Consignac
 
         ' Same rate-to-fraction conversion as in AutosumaFac; the two methods must be kept in
         ' step.
-        ii1 = My_Formati(tG1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot, 0)
-        ii2 = My_Formati(tg2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot, 0)
-        ii3 = My_Formati(tg3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot, 0)
+        ii1 = My_Formati(tG1 * Iva1 / 100, DecTot, 0)
+        ii2 = My_Formati(tg2 * Iva2 / 100, DecTot, 0)
+        ii3 = My_Formati(tg3 * Iva3 / 100, DecTot, 0)
         ii4 = My_Formati(tg4 * Val("0." & Replace(Format(0, "00.00"), ",", "")), DecTot, 0)
 
 
