@@ -144,19 +144,18 @@ Partial Public Class Accmore
                         MontoyTasa = PrecioyTasa * CDbl(Rw.Cells(23).Value)
                         Rw.Cells(5).Value = My_Formati(CDbl(imp1), DecTot, 1)
                         Rw.Cells(8).Value = My_Formati(CDbl(PrecioyTasa), DecTot, 1)
-                        ' The divisor is built as text from the tax rate. For a rate of 16, "1."
-                        ' and "16.00" under a dot separator gives "1.16.00", and Val stops at the
-                        ' second dot. Under a comma separator, "16,00" becomes "1.1600". Both give
-                        ' 1.16, and a rate of 0 gives 1.
-                        Dim ValoreG As Double = pp1 / Val("1." & Replace(Format(CDbl(valoriva), "00.00"), ",", ""))
+                        ' The divisor is built as text from the tax rate. For a rate of 16, "16.00"
+                        ' or "16,00" loses its dot or comma, and "1." and "1600" give 1.16 under
+                        ' either separator; 12.5 gives 1.125, and a rate of 0 gives 1.
+                        Dim ValoreG As Double = pp1 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
                         Rw.Cells(10).Value = My_Formati(DevPorcent(PrecioyTasa, ValoreG), DecTot, 1)
-                        ValoreG = pp2 / Val("1." & Replace(Format(CDbl(valoriva), "00.00"), ",", ""))
+                        ValoreG = pp2 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
                         Rw.Cells(12).Value = My_Formati(DevPorcent(PrecioyTasa, ValoreG), DecTot, 1)
-                        ValoreG = pp3 / Val("1." & Replace(Format(CDbl(valoriva), "00.00"), ",", ""))
+                        ValoreG = pp3 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
                         Rw.Cells(14).Value = My_Formati(DevPorcent(PrecioyTasa, ValoreG), DecTot, 1)
-                        ValoreG = pp4 / Val("1." & Replace(Format(CDbl(valoriva), "00.00"), ",", ""))
+                        ValoreG = pp4 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
                         Rw.Cells(16).Value = My_Formati(DevPorcent(PrecioyTasa, ValoreG), DecTot, 1)
-                        ValoreG = pp5 / Val("1." & Replace(Format(CDbl(valoriva), "00.00"), ",", ""))
+                        ValoreG = pp5 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
                         ' Price 5 is measured against the column 23 scaled cost, not the unit
                         ' cost.
                         Rw.Cells(18).Value = My_Formati(DevPorcent(MontoyTasa, ValoreG), DecTot, 1)
@@ -335,15 +334,15 @@ Partial Public Class Accmore
                 Rw.Cells(15).Value = My_Formati(CDbl(pp4), DecTot, 1)
                 Rw.Cells(17).Value = My_Formati(CDbl(pp5), DecTot, 1)
                 '======================================================
-                ValoreGs = pp1 / Val("1." & Replace(Format(CDbl(valoriva), "00.00"), ",", ""))
+                ValoreGs = pp1 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
                 Rw.Cells(10).Value = My_Formati(DevPorcent(PrecioMonto, ValoreGs), DecTot, 1)
-                ValoreGs = pp2 / Val("1." & Replace(Format(CDbl(valoriva), "00.00"), ",", ""))
+                ValoreGs = pp2 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
                 Rw.Cells(12).Value = My_Formati(DevPorcent(PrecioMonto, ValoreGs), DecTot, 1)
-                ValoreGs = pp3 / Val("1." & Replace(Format(CDbl(valoriva), "00.00"), ",", ""))
+                ValoreGs = pp3 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
                 Rw.Cells(14).Value = My_Formati(DevPorcent(PrecioMonto, ValoreGs), DecTot, 1)
-                ValoreGs = pp4 / Val("1." & Replace(Format(CDbl(valoriva), "00.00"), ",", ""))
+                ValoreGs = pp4 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
                 Rw.Cells(16).Value = My_Formati(DevPorcent(PrecioMonto, ValoreGs), DecTot, 1)
-                ValoreGs = pp5 / Val("1." & Replace(Format(CDbl(valoriva), "00.00"), ",", ""))
+                ValoreGs = pp5 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
                 ' The level 5 margin uses the scaled cost pmonto, to match its scaled price.
                 Rw.Cells(18).Value = My_Formati(DevPorcent(pmonto, ValoreGs), DecTot, 1)
 
