@@ -113,21 +113,20 @@ Partial Public Class Accmore
                 '*********************************************************************************
                 ' Enero 11 de 2.012
                 '*********************************************************************************
-                Dim tNumero As Double = PreciListaNuevo / Val("1." & Replace(Format(IVA, "00.00"), ",", ""))
-                ' The divisor is built as text. For an IVA of 12, Format gives "12.00" and Val
-                ' reads "1.12.00" only up to the second point, giving 1.12. Under a comma
-                ' separator the comma is removed, giving "1.1200", which is also 1.12. An IVA of 0
-                ' gives 1. The result equals 1 + IVA/100 under both separators only for whole
-                ' rates from 0 to 99. DevPorcent then receives the base cost and the price net of
+                Dim tNumero As Double = PreciListaNuevo / Val("1." & Replace(Replace(Format(IVA, "00.00"), ",", ""), ".", ""))
+                ' The divisor is built as text. For an IVA of 12, Format gives "12.00" or "12,00",
+                ' whose dot or comma is removed, giving "1.1200", which is 1.12. An IVA of 0 gives
+                ' 1. The result equals 1 + IVA/100 under both separators for rates from 0 to
+                ' 99.99. DevPorcent then receives the base cost and the price net of
                 ' IVA.
                 dbchargue.Item(10, cont).Value = My_Formati(DevPorcent(PreciCostSinIVA, tNumero), DecTot, 1)
-                tNumero = PreciLista2Nuevo / Val("1." & Replace(Format(IVA, "00.00"), ",", ""))
+                tNumero = PreciLista2Nuevo / Val("1." & Replace(Replace(Format(IVA, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(12, cont).Value = My_Formati(DevPorcent(PreciCostSinIVA, tNumero), DecTot, 1)
-                tNumero = PreciLista3Nuevo / Val("1." & Replace(Format(IVA, "00.00"), ",", ""))
+                tNumero = PreciLista3Nuevo / Val("1." & Replace(Replace(Format(IVA, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(14, cont).Value = My_Formati(DevPorcent(PreciCostSinIVA, tNumero), DecTot, 1)
-                tNumero = PreciLista4Nuevo / Val("1." & Replace(Format(IVA, "00.00"), ",", ""))
+                tNumero = PreciLista4Nuevo / Val("1." & Replace(Replace(Format(IVA, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(16, cont).Value = My_Formati(DevPorcent(PreciCostSinIVA, tNumero), DecTot, 1)
-                tNumero = PreciLista5Nuevo / Val("1." & Replace(Format(IVA, "00.00"), ",", ""))
+                tNumero = PreciLista5Nuevo / Val("1." & Replace(Replace(Format(IVA, "00.00"), ",", ""), ".", ""))
                 ' List 5's margin is taken against the base cost multiplied by column 23, not the
                 ' plain base cost used for lists 1 to 4. Column 23 goes through CDbl unchecked, so
                 ' it must be numeric on every marked row.
