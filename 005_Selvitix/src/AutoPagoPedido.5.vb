@@ -99,7 +99,7 @@ Partial Public Class AutoPagoPedido
         If YesIva = True Then
             ' The price is stored without tax. With a rate of 16, the divisor becomes 1.16, so
             ' 116.00 becomes 100.00.
-            PrecioFinal = My_Formati(PrecioFinal / Val("1." & Replace(Format(Precarga, "00.00"), ",", "")), DecTot, 0)
+            PrecioFinal = My_Formati(PrecioFinal / Val("1." & Replace(Replace(Format(Precarga, "00.00"), ",", ""), ".", "")), DecTot, 0)
         End If
 
         TotalFinal = My_Formati(PrecioFinal * Cuantos, DecTot, 0)
@@ -177,7 +177,7 @@ Partial Public Class AutoPagoPedido
         If PvpEnOtraMOneda = True Then
             pvpReal = PriceInDifMoneyDownS(pvpReal, DevMonedaValorcambioDeCobroDBL(Monex1.ToString))
             If YesIva = True Then
-                pvpReal = My_Formati(pvpReal * Val("1." & Replace(Format(Precarga, "00.00"), ",", "")), DecTot, 0)
+                pvpReal = My_Formati(pvpReal * Val("1." & Replace(Replace(Format(Precarga, "00.00"), ",", ""), ".", "")), DecTot, 0)
             End If
             pvptReal = My_Formati(pvpReal * Cuantos, DecTot, 0)
         End If
@@ -460,12 +460,12 @@ Partial Public Class AutoPagoPedido
         TotalExtraDesc_a = bi1_a + bi2_a + bi3_a + bip4_a + biex_a
 
         '-------- CALCULO DEL IVA
-        iyo = My_Formati(xtotal1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot, 0)
-        iyo2 = My_Formati(xtotal2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot, 0)
-        iyo3 = My_Formati(xtotal3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot, 0)
-        iya = My_Formati(xtotal1_a * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot, 0)
-        iya2 = My_Formati(xtotal2_a * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot, 0)
-        iya3 = My_Formati(xtotal3_a * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot, 0)
+        iyo = My_Formati(xtotal1 * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), DecTot, 0)
+        iyo2 = My_Formati(xtotal2 * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), DecTot, 0)
+        iyo3 = My_Formati(xtotal3 * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), DecTot, 0)
+        iya = My_Formati(xtotal1_a * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), DecTot, 0)
+        iya2 = My_Formati(xtotal2_a * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), DecTot, 0)
+        iya3 = My_Formati(xtotal3_a * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), DecTot, 0)
 
         Dim subtotales As Double
         Dim subtotales_a As Double
