@@ -56,9 +56,9 @@ Partial Public Class Consignac
                     End If
                 End If
                 tasa_imponible = DevTaxNowValorDbl(CStr(dtgDetalle.Item(5, i).Value))
-                ' Strips tax by dividing by "1." plus the rate digits with the comma removed. For
+                ' Strips tax by dividing by "1." plus the rate digits with the comma or dot removed. For
                 ' example, a 5 rate gives "05,00", then "0500", then 1.05, so 105 becomes 100.
-                If YesIva = True Then newiprice = CDbl(My_Formati(newiprice / Val("1." & Replace(Format(tasa_imponible, "00.00"), ",", "")), DecTot, 0))
+                If YesIva = True Then newiprice = CDbl(My_Formati(newiprice / Val("1." & Replace(Replace(Format(tasa_imponible, "00.00"), ",", ""), ".", "")), DecTot, 0))
                 dtgDetalle.Item(3, i).Value = My_Formati(newiprice, DecTot, 1)
                 dtgDetalle.Item(4, i).Value = My_Formati(newiprice * CDbl(dtgDetalle.Item(0, i).Value), DecTot, 1)
                 dtgDetalle.Item(11, i).Value = My_Formati(CDbl(thearray(2)), DecTot, 1)
