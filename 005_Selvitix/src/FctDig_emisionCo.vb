@@ -708,17 +708,16 @@ Public Class FctDig_emisionCo
                 ' Column 5 is compared with the three tax names. A positive NCantImp with a name
                 ' matching none of them leaves an empty object inside tax_totals.
                 If GridsET.Item(5, i).Value = DevTaxNameSTR(1) Then
-                    ' Converts the configured percentage to a rate. Iva1 = 19 formats as "19.00",
-                    ' giving "0.19.00", or as "19,00" in a comma culture, which becomes "1900" and
-                    ' then "0.1900". Val stops reading at the second dot, so both give 0.19. This
-                    ' works only for percentages below 100; 100 would give 0.1.
-                    Dim PriceTaxAmount As Double = My_Formati(RateBaseImpo * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot)
+                    ' Converts the configured percentage to a rate. Iva1 = 19 formats as "19.00" or
+                    ' "19,00", whose dot or comma is removed, giving "0.1900", so 0.19 in either
+                    ' culture. This works only for percentages below 100; 100 would give 0.1.
+                    Dim PriceTaxAmount As Double = My_Formati(RateBaseImpo * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), DecTot)
                     ci.Append("""tax_code"":""" & "01" & """,""percent"":""" & PrepararMontosDBLparaDB(Iva1) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, PriceTaxAmount, ISO4217Code), DecTot)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, RateBaseImpo, ISO4217Code), DecTot)).Replace(",", ".") & """")
                 ElseIf GridsET.Item(5, i).Value = DevTaxNameSTR(2) Then
-                    Dim PriceTaxAmount As Double = My_Formati(RateBaseImpo * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot)
+                    Dim PriceTaxAmount As Double = My_Formati(RateBaseImpo * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), DecTot)
                     ci.Append("""tax_code"":""" & "01" & """,""percent"":""" & PrepararMontosDBLparaDB(Iva2) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, PriceTaxAmount, ISO4217Code), DecTot)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, RateBaseImpo, ISO4217Code), DecTot)).Replace(",", ".") & """")
                 ElseIf GridsET.Item(5, i).Value = DevTaxNameSTR(3) Then
-                    Dim PriceTaxAmount As Double = My_Formati(RateBaseImpo * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot)
+                    Dim PriceTaxAmount As Double = My_Formati(RateBaseImpo * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), DecTot)
                     ci.Append("""tax_code"":""" & "04" & """,""percent"":""" & PrepararMontosDBLparaDB(Iva3) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, PriceTaxAmount, ISO4217Code), DecTot)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, RateBaseImpo, ISO4217Code), DecTot)).Replace(",", ".") & """")
                 End If
                 ci.Append("}]")
@@ -993,13 +992,13 @@ Public Class FctDig_emisionCo
                 If GridsET.Item(5, i).Value = DevTaxNameSTR(1) Then
                     ' Same rate conversion as in the invoice builder: 19 becomes 0.19, and only
                     ' percentages below 100 convert into the right rate.
-                    Dim PriceTaxAmount As Double = My_Formati(RateBaseImpo * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot)
+                    Dim PriceTaxAmount As Double = My_Formati(RateBaseImpo * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), DecTot)
                     ci.Append("""tax_code"":""" & "01" & """,""percent"":""" & PrepararMontosDBLparaDB(Iva1) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, PriceTaxAmount, ISO4217Code), DecTot)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, RateBaseImpo, ISO4217Code), DecTot)).Replace(",", ".") & """")
                 ElseIf GridsET.Item(5, i).Value = DevTaxNameSTR(2) Then
-                    Dim PriceTaxAmount As Double = My_Formati(RateBaseImpo * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot)
+                    Dim PriceTaxAmount As Double = My_Formati(RateBaseImpo * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), DecTot)
                     ci.Append("""tax_code"":""" & "01" & """,""percent"":""" & PrepararMontosDBLparaDB(Iva2) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, PriceTaxAmount, ISO4217Code), DecTot)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, RateBaseImpo, ISO4217Code), DecTot)).Replace(",", ".") & """")
                 ElseIf GridsET.Item(5, i).Value = DevTaxNameSTR(3) Then
-                    Dim PriceTaxAmount As Double = My_Formati(RateBaseImpo * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot)
+                    Dim PriceTaxAmount As Double = My_Formati(RateBaseImpo * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), DecTot)
                     ci.Append("""tax_code"":""" & "04" & """,""percent"":""" & PrepararMontosDBLparaDB(Iva3) & """,""tax_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, PriceTaxAmount, ISO4217Code), DecTot)).Replace(",", ".") & """,""taxable_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, RateBaseImpo, ISO4217Code), DecTot)).Replace(",", ".") & """")
                 End If
                 ci.Append("}]")
