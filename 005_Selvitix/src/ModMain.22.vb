@@ -125,14 +125,14 @@ Partial Module ModMain
                     Dim ivadef As Double = DevTaxNowValorDbl(DevTaxNameSTR(NowTaxV1))
                     If YesIva = True Then
                         ' With YesIva set, each sale price is divided by 1 plus the tax rate to
-                        ' get its net value. The rate is padded to "00.00" and the decimal comma
-                        ' is dropped so that Val, which always reads a dot as the decimal point,
-                        ' sees one number. For example, 16 becomes "1.16.00", Val stops at the
-                        ' second dot and gives 1.16, so 116 becomes 100. In a comma culture
-                        ' "08,00" becomes "1.0800", giving 1.08. Cost ACU is never divided, so the
+                        ' get its net value. The rate is padded to "00.00" and its decimal comma or
+                        ' dot is dropped so that Val, which always reads a dot as the decimal point,
+                        ' sees one number. For example, 16 becomes "1.1600", giving 1.16, so 116
+                        ' becomes 100, and "08,00" becomes "1.0800", giving 1.08. Cost ACU is never
+                        ' divided, so the
                         ' margin section compares net prices with cost.
-                        CPVSTockUM1 = CDbl(My_Formati((CPVSTockUM1 / Val("1." & Replace(Format(ivadef, "00.00"), ",", ""))), DecTot, 0))
-                        CPVSTockUM2 = CDbl(My_Formati((CPVSTockUM2 / Val("1." & Replace(Format(ivadef, "00.00"), ",", ""))), DecTot, 0))
+                        CPVSTockUM1 = CDbl(My_Formati((CPVSTockUM1 / Val("1." & Replace(Replace(Format(ivadef, "00.00"), ",", ""), ".", ""))), DecTot, 0))
+                        CPVSTockUM2 = CDbl(My_Formati((CPVSTockUM2 / Val("1." & Replace(Replace(Format(ivadef, "00.00"), ",", ""), ".", ""))), DecTot, 0))
                     End If
 
                     TTEUNMED = MyData.Rows(j)("pmedida").ToString
