@@ -382,10 +382,10 @@ Partial Module ModMain
                             TasaxImp = PriceInDifMoneyDownS(TasaxImp, DevMonedaValorcambioDeCobroDBL(Monex1.ToString))
                             If YesIva = True Then
                                 ' The tax factor is built as text. A rate of 16 formats as
-                                ' "16.00", giving "1.16.00", or as "16,00" with the comma removed,
-                                ' giving "1.1600". Val reads 1.16 either way. A price of 100.00
+                                ' "16.00" or "16,00", and with the dot or comma removed gives
+                                ' "1.1600". Val reads 1.16 either way. A price of 100.00
                                 ' becomes 116.00 before My_Formati applies DecTot decimals.
-                                TasaxImp = My_Formati(TasaxImp * Val("1." & Replace(Format(DevTaxNowValorDbl(xiv), "00.00"), ",", "")), DecTot, 0)
+                                TasaxImp = My_Formati(TasaxImp * Val("1." & Replace(Replace(Format(DevTaxNowValorDbl(xiv), "00.00"), ",", ""), ".", "")), DecTot, 0)
                             End If
 
                             ' The subtotal in the other currency uses the converted, tax-included
