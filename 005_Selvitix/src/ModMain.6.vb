@@ -128,10 +128,10 @@ Partial Module ModMain
 
                         If YesIva = True Then 'ModMain
                             ' The tax value is turned into a multiplier by text. With a tax value
-                            ' of 16, Format gives "16.00" (or "16,00"), the comma is removed, and
-                            ' Val("1.16.00") or Val("1.1600") both give 1.16, because Val stops at
-                            ' the second dot. A value of 8 becomes "08.00", which gives 1.08.
-                            PrecioUnit33 = My_Formati(PrecioUnit33 * Val("1." & Replace(Format(DevTaxNowValorDbl(cert(5)), "00.00"), ",", "")), DecTot, 0)
+                            ' of 16, Format gives "16.00" (or "16,00"), the dot or comma is removed,
+                            ' and Val("1.1600") gives 1.16. A value of 8 becomes "08.00", which gives
+                            ' 1.08.
+                            PrecioUnit33 = My_Formati(PrecioUnit33 * Val("1." & Replace(Replace(Format(DevTaxNowValorDbl(cert(5)), "00.00"), ",", ""), ".", "")), DecTot, 0)
                         End If
 
                         ' The total uses the rounded unit price. For example, a unit of 1.16 times
