@@ -99,7 +99,7 @@ Partial Module ModMain
                     ' The tax rate is looked up by the name that the piva code maps to.
                     Dim iFiva As Double = DevTaxNowValorDbl(DevTaxNameSTR(Val(MyData.Rows(i).Item("piva").ToString)))
                     If iTotalVentas > 0 Then
-                        If YesIva Then iTotalVentas = My_Formati(iTotalVentas / Val("1." & Replace(Format(iFiva, "00.00"), ",", "")), DecTot, 0)
+                        If YesIva Then iTotalVentas = My_Formati(iTotalVentas / Val("1." & Replace(Replace(Format(iFiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         iTotalVentasIva = My_Formati(iTotalVentas * Format(iFiva, "00.00") / 100, DecTot, 0)
                     End If
                     Dim iTotalCostoEntradas As Double = MyData.Rows(i).Item("ptotalentradas").ToString
