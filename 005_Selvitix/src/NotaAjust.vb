@@ -41,7 +41,7 @@ Public Class NotaAjust
         ' As in the generic service of ventas, with YesIva the amount typed includes the tax.
         Dim Tasa As Double = DevTaxNowValorDbl(cmbiva.Text)
         Dim Precio As Double = CDbl(TxtMonto.Text)
-        If YesIva Then Precio = My_Formati(Precio / Val("1." & Replace(Format(Tasa, "00.00"), ",", "")), DecTot, 0)
+        If YesIva Then Precio = My_Formati(Precio / Val("1." & Replace(Replace(Format(Tasa, "00.00"), ",", ""), ".", "")), DecTot, 0)
         Dim ConTax As Double = My_Formati(Precio + (Precio * Tasa / 100), DecTot, 0)
 
         ' The note may not take the credited total past the sale total.
