@@ -653,28 +653,28 @@ Public Class PedidosRemotos
                     If YesIva = True Then
                         ' With YesIva set the list prices include tax, so each tier is made net
                         ' before comparing. The divisor is built as text: lporcent 16 formats as
-                        ' "16.00" (or "16,00" with the comma removed), Val reads "1.16..." as
+                        ' "16.00" (or "16,00", with the dot or comma removed), Val reads "1.1600" as
                         ' 1.16, and a tier of 116 becomes 100 before rounding to DecTot.
-                        laventa1 = My_Formati(laventa1 / Val("1." & Replace(Format(lporcent, "00.00"), ",", "")), DecTot)
+                        laventa1 = My_Formati(laventa1 / Val("1." & Replace(Replace(Format(lporcent, "00.00"), ",", ""), ".", "")), DecTot)
                     End If
                     If elprecioactual = laventa1 Then DoSprice = laventa1 : DoExiste = True
                 End If
                 If laventa2 > 0 Then 'se comparan los precios multiples
                     If YesIva = True Then
-                        laventa2 = My_Formati(laventa2 / Val("1." & Replace(Format(lporcent, "00.00"), ",", "")), DecTot)
+                        laventa2 = My_Formati(laventa2 / Val("1." & Replace(Replace(Format(lporcent, "00.00"), ",", ""), ".", "")), DecTot)
                     End If
                     If elprecioactual = laventa2 Then DoSprice = laventa2 : DoExiste = True
                 End If
                 If laventa3 > 0 Then 'se comparan los precios multiples
                     If YesIva = True Then
-                        laventa3 = My_Formati(laventa3 / Val("1." & Replace(Format(lporcent, "00.00"), ",", "")), DecTot)
+                        laventa3 = My_Formati(laventa3 / Val("1." & Replace(Replace(Format(lporcent, "00.00"), ",", ""), ".", "")), DecTot)
                     End If
                     If elprecioactual = laventa3 Then DoSprice = laventa3 : DoExiste = True
                 End If
 
                 If laventa4 > 0 Then 'se comparan los precios multiples
                     If YesIva = True Then
-                        laventa4 = My_Formati(laventa4 / Val("1." & Replace(Format(lporcent, "00.00"), ",", "")), DecTot)
+                        laventa4 = My_Formati(laventa4 / Val("1." & Replace(Replace(Format(lporcent, "00.00"), ",", ""), ".", "")), DecTot)
                     End If
                     If elprecioactual = laventa4 Then DoSprice = laventa4 : DoExiste = True
                 End If
