@@ -44,9 +44,9 @@ Partial Public Class Presupuestos
                 pp = DevTaxNowValorDbl(DBItems.Item(6, nxx).Value)
                 ' The rate is padded to two integer digits so that 8 gives "08.00" and a divisor
                 ' of 1.08, not 1.8. With 16 the divisor is 1.16, so a price of 116 becomes 100.
-                ' The comma is stripped for comma-decimal cultures, where "16,00" becomes
+                ' The comma or dot is stripped, so "16,00" and "16.00" both become
                 ' "1.1600".
-                If YesIva = True Then miprecio = My_Formati(miprecio / Val("1." & Replace(Format(pp, "00.00"), ",", "")), DecTot, 0)
+                If YesIva = True Then miprecio = My_Formati(miprecio / Val("1." & Replace(Replace(Format(pp, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 ' The refreshed price goes into hidden column 3. Currency conversion runs once
                 ' after the loop, not per row.
                 DBItems.Item(3, nxx).Value = My_Formati(miprecio, DecTot, 1)
