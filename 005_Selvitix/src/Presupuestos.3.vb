@@ -67,10 +67,10 @@ Partial Public Class Presupuestos
                 impuesto = 0
             Else : impuesto = 0
             End If
-            ' Builds the multiplier as text: a rate of 13 formats as "13.00" (or "13,00", whose
-            ' comma is removed), giving "1.13.00" or "1.1300"; Val reads both as 1.13, so a price
+            ' Builds the multiplier as text: a rate of 13 formats as "13.00" (or "13,00"), whose
+            ' dot or comma is removed, giving "1.1300"; Val reads it as 1.13, so a price
             ' of 100 shows 113.
-            lblprecioiva.Text = My_Formati((precio * Val("1." & Replace(Format(impuesto, "00.00"), ",", ""))), DecTot, 0)
+            lblprecioiva.Text = My_Formati((precio * Val("1." & Replace(Replace(Format(impuesto, "00.00"), ",", ""), ".", ""))), DecTot, 0)
         Catch ex As Exception
             lblprecioiva.Text = 0
         End Try
