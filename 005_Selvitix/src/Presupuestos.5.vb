@@ -131,9 +131,9 @@ Partial Public Class Presupuestos
             ' Builds the rate as a fraction from its two-digit format. Iva1 = 16 formats as
             ' "16.00" or "16,00" and both yield 0.16, so rates must stay below 100 to fit the two
             ' digits.
-            iva1p = CDbl(My_Formati(Xr * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot))
-            iva2p = CDbl(My_Formati(Xrr * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot))
-            iva3p = CDbl(My_Formati(Xrrr * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot))
+            iva1p = CDbl(My_Formati(Xr * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), DecTot))
+            iva2p = CDbl(My_Formati(Xrr * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), DecTot))
+            iva3p = CDbl(My_Formati(Xrrr * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), DecTot))
             lblb1.Text = Xr
             lblb2.Text = Xrr
             lblb3.Text = Xrrr
@@ -290,8 +290,8 @@ Partial Public Class Presupuestos
         If YesIva Then
             ' With YesIva the typed prices include tax and it is divided out here. At GanarIva =
             ' 16 the divisor is 1.16, so 116.00 becomes 100.00.
-            myprecioPub = CDbl(My_Formati(myprecioPub / Val("1." & Replace(Format(GanarIva, "00.00"), ",", "")), DecTot))
-            miprecioPubOR = CDbl(My_Formati(miprecioPubOR / Val("1." & Replace(Format(GanarIva, "00.00"), ",", "")), DecTot))
+            myprecioPub = CDbl(My_Formati(myprecioPub / Val("1." & Replace(Replace(Format(GanarIva, "00.00"), ",", ""), ".", "")), DecTot))
+            miprecioPubOR = CDbl(My_Formati(miprecioPubOR / Val("1." & Replace(Replace(Format(GanarIva, "00.00"), ",", ""), ".", "")), DecTot))
         End If
         miprecio = CDbl(My_Formati(myprecioPub * cuantos, DecTot))
         costos = CDbl(My_Formati(CDbl(lblcostos.Text), DecTot))
