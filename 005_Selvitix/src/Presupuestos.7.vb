@@ -35,11 +35,11 @@ Partial Public Class Presupuestos
 
             Dim P As Double = CDbl(DBItems.Item(4, Slrow).Value)
             Dim x1 As Double = DevTaxNowValorDbl(DBItems.Item(6, Slrow).Value)
-            ' The tax rate is turned into a multiplier by text: a rate of 16 formats as "16.00",
-            ' which becomes "1.16.00" with a point separator or "1.1600" with a comma. Val reads
-            ' either one as 1.16, so a price of 100 becomes 116 before rounding to DecTot. The
+            ' The tax rate is turned into a multiplier by text: a rate of 16 formats as "16.00"
+            ' or "16,00", which becomes "1.1600" once its separator is removed. Val reads it as
+            ' 1.16, so a price of 100 becomes 116 before rounding to DecTot. The
             ' format has two integer digits, so the rate must stay below 100.
-            If YesIva = True Then P = My_Formati(P * (Val("1." & Replace(Format(x1, "00.00"), ",", ""))), DecTot, 0)
+            If YesIva = True Then P = My_Formati(P * (Val("1." & Replace(Replace(Format(x1, "00.00"), ",", ""), ".", ""))), DecTot, 0)
 
             ServicioCtrlS.CmbTax.Text = DBItems.Item(6, Slrow).Value
             ServicioCtrlS.TxtCant.Text = CDbl(DBItems.Item(0, Slrow).Value)
