@@ -137,7 +137,7 @@ Partial Public Class Presupuestos
                     ' Removes tax from the stored price. Format gives "16.00" (or "16,00"), and
                     ' Replace and the "1." prefix turn it into 1.16, so 116 / 1.16 = 100. This
                     ' only holds for rates from 0 to 99.99.
-                    pprecio1b = My_Formati(pprecio1b / Val("1." & Replace(Format(piva, "00.00"), ",", "")), DecTot, 0)
+                    pprecio1b = My_Formati(pprecio1b / Val("1." & Replace(Replace(Format(piva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 End If
                 If Prec = pprecio1b Then
                     Prec = pprecio1b
@@ -148,7 +148,7 @@ Partial Public Class Presupuestos
 
             If pprecio2b > 0 Then
                 If YesIva = True Then
-                    pprecio2b = My_Formati(pprecio2b / Val("1." & Replace(Format(piva, "00.00"), ",", "")), DecTot, 0)
+                    pprecio2b = My_Formati(pprecio2b / Val("1." & Replace(Replace(Format(piva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 End If
                 If Prec = pprecio2b Then
                     Prec = pprecio2b
@@ -159,7 +159,7 @@ Partial Public Class Presupuestos
 
             If pprecio3b > 0 Then
                 If YesIva = True Then
-                    pprecio3b = My_Formati(pprecio3b / Val("1." & Replace(Format(piva, "00.00"), ",", "")), DecTot, 0)
+                    pprecio3b = My_Formati(pprecio3b / Val("1." & Replace(Replace(Format(piva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 End If
                 If Prec = pprecio3b Then
                     Prec = pprecio3b
@@ -170,7 +170,7 @@ Partial Public Class Presupuestos
 
             If pprecio4b > 0 Then
                 If YesIva = True Then
-                    pprecio4b = My_Formati(pprecio4b / Val("1." & Replace(Format(piva, "00.00"), ",", "")), DecTot, 0)
+                    pprecio4b = My_Formati(pprecio4b / Val("1." & Replace(Replace(Format(piva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 End If
                 If Prec = pprecio4b Then
                     Prec = pprecio4b
@@ -193,7 +193,7 @@ Partial Public Class Presupuestos
             If DifMayor = True Then
                 If pprecio5b > 0 Then
                     If YesIva = True Then
-                        pprecio5b = My_Formati(pprecio5b / Val("1." & Replace(Format(piva, "00.00"), ",", "")), DecTot, 0)
+                        pprecio5b = My_Formati(pprecio5b / Val("1." & Replace(Replace(Format(piva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                     End If
                     If Prec = pprecio5b Then
                         Prec = pprecio5b
@@ -360,7 +360,7 @@ Partial Public Class Presupuestos
             Prec = precioDelItem
             If pprecio1b > 0 Then
                 If YesIva = True Then
-                    pprecio1b = My_Formati(pprecio1b / Val("1." & Replace(Format(piva, "00.00"), ",", "")), DecTot, 0)
+                    pprecio1b = My_Formati(pprecio1b / Val("1." & Replace(Replace(Format(piva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 End If
                 If Prec = pprecio1b Then
                     Prec = pprecio1b
@@ -371,7 +371,7 @@ Partial Public Class Presupuestos
 
             If pprecio2b > 0 Then
                 If YesIva = True Then
-                    pprecio2b = My_Formati(pprecio2b / Val("1." & Replace(Format(piva, "00.00"), ",", "")), DecTot, 0)
+                    pprecio2b = My_Formati(pprecio2b / Val("1." & Replace(Replace(Format(piva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 End If
                 If Prec = pprecio2b Then
                     Prec = pprecio2b
@@ -382,7 +382,7 @@ Partial Public Class Presupuestos
 
             If pprecio3b > 0 Then
                 If YesIva = True Then
-                    pprecio3b = My_Formati(pprecio3b / Val("1." & Replace(Format(piva, "00.00"), ",", "")), DecTot, 0)
+                    pprecio3b = My_Formati(pprecio3b / Val("1." & Replace(Replace(Format(piva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 End If
                 If Prec = pprecio3b Then
                     Prec = pprecio3b
@@ -393,7 +393,7 @@ Partial Public Class Presupuestos
 
             If pprecio4b > 0 Then
                 If YesIva = True Then
-                    pprecio4b = My_Formati(pprecio4b / Val("1." & Replace(Format(piva, "00.00"), ",", "")), DecTot, 0)
+                    pprecio4b = My_Formati(pprecio4b / Val("1." & Replace(Replace(Format(piva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 End If
                 If Prec = pprecio4b Then
                     Prec = pprecio4b
