@@ -490,7 +490,7 @@ Partial Public Class Presupuestos
             ' The price comes in with tax included when YesIva is set, so it is divided by 1 plus
             ' the rate to get the net price. For whole rates below 100, 16 gives a divisor of 1.16
             ' and 8 gives 1.08, so 116 becomes 100.
-            Mprec = My_Formati(Mprec / Val("1." & Replace(Format(losiva, "00.00"), ",", "")), DecTot, 0)
+            Mprec = My_Formati(Mprec / Val("1." & Replace(Replace(Format(losiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
         End If
 
         ' MMprec keeps the net price in the base currency and goes into the grid's column 3.
