@@ -144,19 +144,18 @@ Public Class PriceConsulter
                 Dim ivat As Double = DevTaxNowValorDbl(lbleiva.Text)
                 Dim mpriIva As Double = mprix
                 If YesIva Then
-                    ' The tax factor is built from text. Rate 16 formats as "16.00", giving
-                    ' "1.16.00", and Val stops at the second period, so the factor is 1.16. Rate 8
-                    ' gives 1.08 and rate 0 gives 1. This holds only for rates below 100, and a
-                    ' fractional rate keeps its decimals only where Format writes a comma.
+                    ' The tax factor is built from text. Rate 16 formats as "16.00", and with its
+                    ' separator removed gives "1.1600", so the factor is 1.16. Rate 8 gives 1.08,
+                    ' rate 12.5 gives 1.125 and rate 0 gives 1. This holds only for rates below 100.
                     ' Example: 116 at 16 splits into 100 net and 16 tax.
-                    mpSiniva = My_Formati(mprix / Val("1." & Replace(Format(ivat, "00.00"), ",", "")), DecTot, 0)
+                    mpSiniva = My_Formati(mprix / Val("1." & Replace(Replace(Format(ivat, "00.00"), ",", ""), ".", "")), DecTot, 0)
                     ivaesp = My_Formati(mpSiniva * Format(ivat, "00.00") / 100, DecTot, 0)
                 Else
                     mpSiniva = My_Formati(mprix, DecTot, 0)
                     ivaesp = My_Formati(mpSiniva * Format(ivat, "00.00") / 100, DecTot, 0)
                     ' Here the stored price is net. 100 at 16 gives 16 tax and 116 gross, the
                     ' reverse of the tax-included branch.
-                    mpriIva = My_Formati(mpSiniva * Val("1." & Replace(Format(ivat, "00.00"), ",", "")), DecTot, 0)
+                    mpriIva = My_Formati(mpSiniva * Val("1." & Replace(Replace(Format(ivat, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 End If
                 ' This is the rate of the product's own currency (pmoneydif). A positive ptasac
                 ' replaces it only when SiTasaCambioxprod is on.
@@ -288,12 +287,12 @@ Public Class PriceConsulter
                 Dim ivat As Double = DevTaxNowValorDbl(lbleiva.Text)
                 Dim mpriIva As Double = mprix
                 If YesIva Then
-                    mpSiniva = My_Formati(mprix / Val("1." & Replace(Format(ivat, "00.00"), ",", "")), DecTot, 0)
+                    mpSiniva = My_Formati(mprix / Val("1." & Replace(Replace(Format(ivat, "00.00"), ",", ""), ".", "")), DecTot, 0)
                     ivaesp = My_Formati(mpSiniva * Format(ivat, "00.00") / 100, DecTot, 0)
                 Else
                     mpSiniva = My_Formati(mprix, DecTot, 0)
                     ivaesp = My_Formati(mpSiniva * Format(ivat, "00.00") / 100, DecTot, 0)
-                    mpriIva = My_Formati(mpSiniva * Val("1." & Replace(Format(ivat, "00.00"), ",", "")), DecTot, 0)
+                    mpriIva = My_Formati(mpSiniva * Val("1." & Replace(Replace(Format(ivat, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 End If
                 Dim tasacambioProd As Double = DevMonedaValorcambioInternaDBL(DevMonedaSTR(Monedadif))
                 Dim TasacambioXprodx As Double = Reemplazardecimales(MyData.Rows(0).Item("stasac").ToString)
