@@ -119,11 +119,10 @@ Partial Public Class ReportsAll
                         Dim impuestos As Double = 0.0
                         If YesIva Then
                             impuestos = DevTaxNowValorDbl(param1(6))
-                            ' Strips tax from the gross amount. The rate is formatted as "00.00"
-                            ' and appended after "1.", and Val stops at the second dot, so 16
-                            ' becomes "1.16.00", read as 1.16, and 116.00 turns into 100.00.
-                            ' Removing a comma decimal gives "1.1600", the same factor.
-                            param1(8) = My_Formati(CDbl(param1(8)) / Val("1." + Replace(Format(impuestos, "00.00"), ",", "")), DecTot, 0)
+                            ' Strips tax from the gross amount. The rate is formatted as "00.00",
+                            ' its decimal dot or comma removed and appended after "1.", so 16
+                            ' becomes "1.1600", read as 1.16, and 116.00 turns into 100.00.
+                            param1(8) = My_Formati(CDbl(param1(8)) / Val("1." + Replace(Replace(Format(impuestos, "00.00"), ",", ""), ".", "")), DecTot, 0)
                             ' This must run after the line above, because the tax is taken from
                             ' the already-reduced amount: 100.00 * 16 / 100 = 16.00.
                             param1(18) = My_Formati(CDbl(param1(8)) * CDbl(Format(impuestos, "00.00")) / 100, DecTot, 0)
@@ -250,7 +249,7 @@ Partial Public Class ReportsAll
                             impuestos = 0.0
                         End If
 
-                        param1(8) = My_Formati(CDbl(param1(8)) / Val("1." + Replace(Format(impuestos, "00.00"), ",", "")), DecTot, 0)
+                        param1(8) = My_Formati(CDbl(param1(8)) / Val("1." + Replace(Replace(Format(impuestos, "00.00"), ",", ""), ".", "")), DecTot, 0)
                         param1(18) = My_Formati(CDbl(param1(8)) * CDbl(Format(impuestos, "00.00")) / 100, DecTot, 0)
                     End If
                 End If
