@@ -98,7 +98,7 @@ Partial Public Class ReportsAll
                     ' Removes tax from the sale price. The divisor is built as "1." followed by
                     ' the rate's digits, so 16 gives 1.16 and a price of 116 becomes 100. This
                     ' holds only for rates below 100.
-                    If YesIva Then Vu1 = CDbl(My_Formati(Vu1 / Val("1." & Replace(Format(vnow, "00.00"), ",", "")), DecTot, 0))
+                    If YesIva Then Vu1 = CDbl(My_Formati(Vu1 / Val("1." & Replace(Replace(Format(vnow, "00.00"), ",", ""), ".", "")), DecTot, 0))
 
                     Dim mone1 As Integer = 1
 
