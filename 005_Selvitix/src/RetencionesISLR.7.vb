@@ -221,10 +221,10 @@ Partial Public Class RetencionesISLR
             If IsNumeric(TxtPorcent.Text) Then PorcentReten = TxtPorcent.Text
 
             ' The percentage becomes a fraction by building a "0." string, so 5.5 formats as
-            ' "05.50" (or "05,50", comma dropped) and Val reads "0.0550" as 0.055. Val always uses
+            ' "05.50" (or "05,50", dot or comma dropped) and Val reads "0.0550" as 0.055. Val always uses
             ' "." as its decimal mark, so this holds under any culture, but only for percentages
             ' with two integer digits.
-            LBLSUSTRAENDO.Text = My_Formati(Unidadtributaria * Val("0." + Replace(Format(PorcentReten, "00.00"), ",", "")) * SusBase, DecTot, 0)
+            LBLSUSTRAENDO.Text = My_Formati(Unidadtributaria * Val("0." + Replace(Replace(Format(PorcentReten, "00.00"), ",", ""), ".", "")) * SusBase, DecTot, 0)
         Else
             LBLSUSTRAENDO.Text = 0
         End If
@@ -246,7 +246,7 @@ Partial Public Class RetencionesISLR
         CalcSustraendo()
         ' Same percentage-to-fraction conversion as in CalcSustraendo. For a base of 1000 at 3%,
         ' the amount withheld is 1000 * 0.03 = 30 before the subtractive amount is taken off.
-        Dim MontoRetenido As Double = montoDoc * Val("0." + Replace(Format(MontoPorcent, "00.00"), ",", ""))
+        Dim MontoRetenido As Double = montoDoc * Val("0." + Replace(Replace(Format(MontoPorcent, "00.00"), ",", ""), ".", ""))
         Dim TotretenAux As Double = MontoRetenido - LBLSUSTRAENDO.Text
 
         ' A subtractive amount larger than the amount withheld would give a negative result, so it
