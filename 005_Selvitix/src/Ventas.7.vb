@@ -164,13 +164,13 @@ Partial Public Class ventas
         lbldesproTot.Text = My_Formati(DescARR, DecTot, 1)
 
         'calcular impuestos IVA
-        PorIva1Base = My_Formati(Desc1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot, 0)
-        ' The rate becomes a fraction through text. For 16, "16.00" or "16,00" becomes "0.16.00"
-        ' or "0.1600", and Val reads 0.16 either way. This holds only for rates below 100.
-        PorIva2Base = My_Formati(Desc2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot, 0)
-        PorIva3Base = My_Formati(Desc3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot, 0)
+        PorIva1Base = My_Formati(Desc1 * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), DecTot, 0)
+        ' The rate becomes a fraction through text. For 16, "16.00" or "16,00" becomes "0.1600",
+        ' and Val reads 0.16 either way. This holds only for rates below 100.
+        PorIva2Base = My_Formati(Desc2 * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), DecTot, 0)
+        PorIva3Base = My_Formati(Desc3 * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), DecTot, 0)
         ' This bucket is always taxed at zero.
-        PorIva4Base = My_Formati(Desc4 * Val("0." & Replace(Format(0, "00.00"), ",", "")), DecTot, 0)
+        PorIva4Base = My_Formati(Desc4 * Val("0." & Replace(Replace(Format(0, "00.00"), ",", ""), ".", "")), DecTot, 0)
 
         lblb1.Text = My_Formati(Desc1, DecTot, 1)
         lblb2.Text = My_Formati(Desc2, DecTot, 1)
