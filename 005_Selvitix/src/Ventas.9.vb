@@ -111,9 +111,9 @@ Partial Public Class ventas
             Dim VrTmp1 As Double = db1.Item(3, Slrow).Value
             Dim vt2 As Double = DevTaxNowValorDbl(db1.Item(5, Slrow).Value)
             ' Builds the tax multiplier from the rate text. For a rate of 16, Format gives "16.00"
-            ' or "16,00", which becomes "1.1600" or "1.16.00"; Val reads either as 1.16. A rate of
+            ' or "16,00", which becomes "1.1600" either way; Val reads it as 1.16. A rate of
             ' 5 gives "05.00", which becomes 1.05.
-            If YesIva = True Then VrTmp1 = My_Formati(VrTmp1 * Val("1." & Replace(Format(vt2, "00.00"), ",", "")), DecTot, 0)
+            If YesIva = True Then VrTmp1 = My_Formati(VrTmp1 * Val("1." & Replace(Replace(Format(vt2, "00.00"), ",", ""), ".", "")), DecTot, 0)
             ServicioCtrlS.CmbTax.Text = db1.Item(5, Slrow).Value
             ServicioCtrlS.TxtCant.Text = CDbl(db1.Item(0, Slrow).Value)
             ServicioCtrlS.TxtPrecio.Text = VrTmp1
