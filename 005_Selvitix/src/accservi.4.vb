@@ -122,18 +122,18 @@ Partial Public Class accservi
                 dbchargue.Item(17, i).Value = My_Formati(lfpre3, DecTot, 1)
 
                 ' This builds the divisor that removes tax. A rate of 16 formats as "16.00", or
-                ' "16,00" with the comma removed, so it becomes "1.16" or "1.1600". Val reads
-                ' either one as 1.16. A rate of 5 gives 1.05. Rates must stay below 100 for this
+                ' "16,00", and with the dot or comma removed it becomes "1.1600". Val reads
+                ' it as 1.16. A rate of 5 gives 1.05. Rates must stay below 100 for this
                 ' to hold.
-                lfdiv = lfpre1 / Val("1." & Replace(Format(liva, "00.00"), ",", ""))
+                lfdiv = lfpre1 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(10, i).Value = My_Formati(DevPorcent(lfpre4, lfdiv), DecTot, 1)
-                lfdiv = lfpor1 / Val("1." & Replace(Format(liva, "00.00"), ",", ""))
+                lfdiv = lfpor1 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(12, i).Value = My_Formati(DevPorcent(lfpre4, lfdiv), DecTot, 1)
-                lfdiv = lfpre2 / Val("1." & Replace(Format(liva, "00.00"), ",", ""))
+                lfdiv = lfpre2 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(14, i).Value = My_Formati(DevPorcent(lfpre4, lfdiv), DecTot, 1)
-                lfdiv = lfpor2 / Val("1." & Replace(Format(liva, "00.00"), ",", ""))
+                lfdiv = lfpor2 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(16, i).Value = My_Formati(DevPorcent(lfpre4, lfdiv), DecTot, 1)
-                lfdiv = lfpre3 / Val("1." & Replace(Format(liva, "00.00"), ",", ""))
+                lfdiv = lfpre3 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 ' The fifth level's margin is taken against the scaled cost from column 23.
                 dbchargue.Item(18, i).Value = My_Formati(DevPorcent(lfval, lfdiv), DecTot, 1)
 
@@ -259,15 +259,15 @@ Partial Public Class accservi
 
                 ' The divisor is built the same way as in CambiarPrecios, so the same rate range
                 ' applies.
-                lfdiv = lfpre1 / Val("1." & Replace(Format(liva, "00.00"), ",", ""))
+                lfdiv = lfpre1 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(10, i).Value = My_Formati(DevPorcent(lfpre4, lfdiv), DecTot, 1)
-                lfdiv = lfpor1 / Val("1." & Replace(Format(liva, "00.00"), ",", ""))
+                lfdiv = lfpor1 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(12, i).Value = My_Formati(DevPorcent(lfpre4, lfdiv), DecTot, 1)
-                lfdiv = lfpre2 / Val("1." & Replace(Format(liva, "00.00"), ",", ""))
+                lfdiv = lfpre2 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(14, i).Value = My_Formati(DevPorcent(lfpre4, lfdiv), DecTot, 1)
-                lfdiv = lfpor2 / Val("1." & Replace(Format(liva, "00.00"), ",", ""))
+                lfdiv = lfpor2 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(16, i).Value = My_Formati(DevPorcent(lfpre4, lfdiv), DecTot, 1)
-                lfdiv = lfpre3 / Val("1." & Replace(Format(liva, "00.00"), ",", ""))
+                lfdiv = lfpre3 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(18, i).Value = My_Formati(DevPorcent(lfval, lfdiv), DecTot, 1)
 
                 If CDbl(dbchargue.Item(10, i).Value) < 0 Then dbchargue.Item(10, i).Value = 0
