@@ -109,17 +109,17 @@ Partial Public Class accservi
                     Me.dbchargue.Item(17, i).Value = My_Formati(p9, DecTot, 1)
 
                     ' This builds the tax factor as text. A rate of 16 formats as "16.00" (or
-                    ' "16,00" with the comma removed), so "1." plus that reads as 1.16. A rate of
+                    ' "16,00"), whose dot or comma is removed, so "1." plus that reads as 1.16. A rate of
                     ' 0 gives 1. The price is divided by this factor before its margin is taken.
-                    Dim agreGan As Double = p5 / Val("1." & Replace(Format(CDbl(lcdatot), "00.00"), ",", ""))
+                    Dim agreGan As Double = p5 / Val("1." & Replace(Replace(Format(CDbl(lcdatot), "00.00"), ",", ""), ".", ""))
                     Me.dbchargue.Item(10, i).Value = My_Formati(DevPorcent(precio111, agreGan), DecTot, 1)
-                    agreGan = p6 / Val("1." & Replace(Format(CDbl(lcdatot), "00.00"), ",", ""))
+                    agreGan = p6 / Val("1." & Replace(Replace(Format(CDbl(lcdatot), "00.00"), ",", ""), ".", ""))
                     Me.dbchargue.Item(12, i).Value = My_Formati(DevPorcent(precio111, agreGan), DecTot, 1)
-                    agreGan = p7 / Val("1." & Replace(Format(CDbl(lcdatot), "00.00"), ",", ""))
+                    agreGan = p7 / Val("1." & Replace(Replace(Format(CDbl(lcdatot), "00.00"), ",", ""), ".", ""))
                     Me.dbchargue.Item(14, i).Value = My_Formati(DevPorcent(precio111, agreGan), DecTot, 1)
-                    agreGan = p8 / Val("1." & Replace(Format(CDbl(lcdatot), "00.00"), ",", ""))
+                    agreGan = p8 / Val("1." & Replace(Replace(Format(CDbl(lcdatot), "00.00"), ",", ""), ".", ""))
                     Me.dbchargue.Item(16, i).Value = My_Formati(DevPorcent(precio111, agreGan), DecTot, 1)
-                    agreGan = p9 / Val("1." & Replace(Format(CDbl(lcdatot), "00.00"), ",", ""))
+                    agreGan = p9 / Val("1." & Replace(Replace(Format(CDbl(lcdatot), "00.00"), ",", ""), ".", ""))
                     ' The fifth margin is measured against p10, not precio111.
                     Me.dbchargue.Item(18, i).Value = My_Formati(DevPorcent(p10, agreGan), DecTot, 1)
 
@@ -189,21 +189,21 @@ Partial Public Class accservi
                 ' factor. For example, with 16 percent tax the factor is 1.16. Any lcacc outside 0
                 ' to 4 changes no level.
                 If lcacc = 0 Then
-                    p5 = My_Formati(DevPrecioVal(precio111, ab, "+"c) * Val("1." & Replace(Format(lcdatot, "00.00"), ",", "")), DecTot, 0)
+                    p5 = My_Formati(DevPrecioVal(precio111, ab, "+"c) * Val("1." & Replace(Replace(Format(lcdatot, "00.00"), ",", ""), ".", "")), DecTot, 0)
                     ' The margin is stored as given, not recomputed from the new price.
                     Me.dbchargue.Item(10, i).Value = My_Formati(ab, DecTot, 1)
                 ElseIf lcacc = 1 Then
-                    p6 = My_Formati(DevPrecioVal(precio111, ab, "+"c) * Val("1." & Replace(Format(lcdatot, "00.00"), ",", "")), DecTot, 0)
+                    p6 = My_Formati(DevPrecioVal(precio111, ab, "+"c) * Val("1." & Replace(Replace(Format(lcdatot, "00.00"), ",", ""), ".", "")), DecTot, 0)
                     Me.dbchargue.Item(12, i).Value = My_Formati(ab, DecTot, 1)
                 ElseIf lcacc = 2 Then
-                    p7 = My_Formati(DevPrecioVal(precio111, ab, "+"c) * Val("1." & Replace(Format(lcdatot, "00.00"), ",", "")), DecTot, 0)
+                    p7 = My_Formati(DevPrecioVal(precio111, ab, "+"c) * Val("1." & Replace(Replace(Format(lcdatot, "00.00"), ",", ""), ".", "")), DecTot, 0)
                     Me.dbchargue.Item(14, i).Value = My_Formati(ab, DecTot, 1)
                 ElseIf lcacc = 3 Then
-                    p8 = My_Formati(DevPrecioVal(precio111, ab, "+"c) * Val("1." & Replace(Format(lcdatot, "00.00"), ",", "")), DecTot, 0)
+                    p8 = My_Formati(DevPrecioVal(precio111, ab, "+"c) * Val("1." & Replace(Replace(Format(lcdatot, "00.00"), ",", ""), ".", "")), DecTot, 0)
                     Me.dbchargue.Item(16, i).Value = My_Formati(ab, DecTot, 1)
                 ElseIf lcacc = 4 Then
                     ' Level five builds on p10, the base scaled by column 23.
-                    p9 = My_Formati(DevPrecioVal(p10, ab, "+"c) * Val("1." & Replace(Format(lcdatot, "00.00"), ",", "")), DecTot, 0)
+                    p9 = My_Formati(DevPrecioVal(p10, ab, "+"c) * Val("1." & Replace(Replace(Format(lcdatot, "00.00"), ",", ""), ".", "")), DecTot, 0)
                     Me.dbchargue.Item(18, i).Value = My_Formati(ab, DecTot, 1)
                 End If
 
@@ -306,15 +306,15 @@ Partial Public Class accservi
 
                 ' Margins are rebuilt from the rounded prices, so they reflect the new
                 ' whole-number values.
-                Dim agreGan As Double = p5 / Val("1." & Replace(Format(CDbl(lcdatot), "00.00"), ",", ""))
+                Dim agreGan As Double = p5 / Val("1." & Replace(Replace(Format(CDbl(lcdatot), "00.00"), ",", ""), ".", ""))
                 Me.dbchargue.Item(10, i).Value = My_Formati(DevPorcent(precio111, agreGan), DecTot, 1)
-                agreGan = p6 / Val("1." & Replace(Format(CDbl(lcdatot), "00.00"), ",", ""))
+                agreGan = p6 / Val("1." & Replace(Replace(Format(CDbl(lcdatot), "00.00"), ",", ""), ".", ""))
                 Me.dbchargue.Item(12, i).Value = My_Formati(DevPorcent(precio111, agreGan), DecTot, 1)
-                agreGan = p7 / Val("1." & Replace(Format(CDbl(lcdatot), "00.00"), ",", ""))
+                agreGan = p7 / Val("1." & Replace(Replace(Format(CDbl(lcdatot), "00.00"), ",", ""), ".", ""))
                 Me.dbchargue.Item(14, i).Value = My_Formati(DevPorcent(precio111, agreGan), DecTot, 1)
-                agreGan = p8 / Val("1." & Replace(Format(CDbl(lcdatot), "00.00"), ",", ""))
+                agreGan = p8 / Val("1." & Replace(Replace(Format(CDbl(lcdatot), "00.00"), ",", ""), ".", ""))
                 Me.dbchargue.Item(16, i).Value = My_Formati(DevPorcent(precio111, agreGan), DecTot, 1)
-                agreGan = p9 / Val("1." & Replace(Format(CDbl(lcdatot), "00.00"), ",", ""))
+                agreGan = p9 / Val("1." & Replace(Replace(Format(CDbl(lcdatot), "00.00"), ",", ""), ".", ""))
                 Me.dbchargue.Item(18, i).Value = My_Formati(DevPorcent(p10, agreGan), DecTot, 1)
 
                 If CDbl(Me.dbchargue.Item(10, i).Value) < 0 Then Me.dbchargue.Item(10, i).Value = 0
