@@ -46,9 +46,9 @@ Partial Public Class compraspro
             End If
             If CDbl(txtpr1.Text) > 0 Then 'APUNTANDO CON PORCENTAJE
                 ' The text built here is the tax multiplier. For 16 it is "16.00", or "1600" once
-                ' a decimal comma is removed, so Val reads "1.16.00" or "1.1600" as 1.16. The "00"
+                ' the decimal dot or comma is removed, so Val reads "1.1600" as 1.16. The "00"
                 ' padding keeps 5 as 1.05, not 1.5. It holds only for rates below 100.
-                txtprecio1.Text = My_Formati(CDbl((DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr1.Text), "+")) * Val("1." & Replace(Format(ttIVA, "00.00"), ",", ""))), DecTot, 0)
+                txtprecio1.Text = My_Formati(CDbl((DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr1.Text), "+")) * Val("1." & Replace(Replace(Format(ttIVA, "00.00"), ",", ""), ".", ""))), DecTot, 0)
                 lblpreciop1.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio1.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(Val(lblmonedasem.Text)))), DecTot, 1)
             Else
                 txtprecio1.Text = 0
@@ -60,7 +60,7 @@ Partial Public Class compraspro
                 lblpreciop2.Text = 0
             End If
             If CDbl(txtpr2.Text) > 0 Then 'APUNTANDO CON PORCENTAJE
-                txtprecio2.Text = My_Formati(CDbl((DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr2.Text), "+")) * Val("1." & Replace(Format(ttIVA, "00.00"), ",", ""))), DecTot, 0)
+                txtprecio2.Text = My_Formati(CDbl((DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr2.Text), "+")) * Val("1." & Replace(Replace(Format(ttIVA, "00.00"), ",", ""), ".", ""))), DecTot, 0)
                 lblpreciop2.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio2.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(Val(lblmonedasem.Text)))), DecTot, 1)
             Else
                 txtprecio2.Text = 0
@@ -72,7 +72,7 @@ Partial Public Class compraspro
                 lblpreciop3.Text = 0
             End If
             If CDbl(txtpr3.Text) > 0 Then 'APUNTANDO CON PORCENTAJE
-                txtprecio3.Text = My_Formati(CDbl((DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr3.Text), "+")) * Val("1." & Replace(Format(ttIVA, "00.00"), ",", ""))), DecTot, 0)
+                txtprecio3.Text = My_Formati(CDbl((DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr3.Text), "+")) * Val("1." & Replace(Replace(Format(ttIVA, "00.00"), ",", ""), ".", ""))), DecTot, 0)
                 lblpreciop3.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio3.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(Val(lblmonedasem.Text)))), DecTot, 1)
             Else
                 txtprecio3.Text = 0
@@ -84,7 +84,7 @@ Partial Public Class compraspro
                 lblpreciop4.Text = 0
             End If
             If CDbl(txtpr4.Text) > 0 Then 'APUNTANDO CON PORCENTAJE
-                txtprecio4.Text = My_Formati(CDbl((DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr4.Text), "+")) * Val("1." & Replace(Format(ttIVA, "00.00"), ",", ""))), DecTot, 0)
+                txtprecio4.Text = My_Formati(CDbl((DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr4.Text), "+")) * Val("1." & Replace(Replace(Format(ttIVA, "00.00"), ",", ""), ".", ""))), DecTot, 0)
                 lblpreciop4.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio4.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(Val(lblmonedasem.Text)))), DecTot, 1)
             Else
                 txtprecio4.Text = 0
@@ -98,7 +98,7 @@ Partial Public Class compraspro
             If CDbl(txtpr5.Text) > 0 Then 'APUNTANDO CON PORCENTAJE
                 ' Cost times package quantity. With a cost of 2 and 12 per package, the margin is
                 ' applied to 24 before tax.
-                txtprecio5.Text = My_Formati(CDbl((DevPrecioVal((CDbl(lblCostoOtrMoney.Text) * vp), CDbl(txtpr5.Text), "+")) * Val("1." & Replace(Format(ttIVA, "00.00"), ",", ""))), DecTot, 0)
+                txtprecio5.Text = My_Formati(CDbl((DevPrecioVal((CDbl(lblCostoOtrMoney.Text) * vp), CDbl(txtpr5.Text), "+")) * Val("1." & Replace(Replace(Format(ttIVA, "00.00"), ",", ""), ".", ""))), DecTot, 0)
                 lblpreciop5.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio5.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(Val(lblmonedasem.Text)))), DecTot, 1)
             Else
                 txtprecio5.Text = 0
@@ -116,7 +116,7 @@ Partial Public Class compraspro
             If CDbl(txtprecio1.Text) > 0 Then
                 ' Divides by the same multiplier to strip tax before the margin is worked out.
                 ' With 1.16, a price of 116 gives 100.
-                Dim RetrieveNumberSinD As Double = CDbl(txtprecio1.Text) / Val("1." & Replace(Format(ttIVA, "00.00"), ",", ""))
+                Dim RetrieveNumberSinD As Double = CDbl(txtprecio1.Text) / Val("1." & Replace(Replace(Format(ttIVA, "00.00"), ",", ""), ".", ""))
                 txtpr1.Text = DevPorcent(CDbl(lblCostoOtrMoney.Text), RetrieveNumberSinD)
             Else
                 txtpr1.Text = 0
@@ -129,7 +129,7 @@ Partial Public Class compraspro
             End If
             lblpreciop2.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio2.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(Val(lblmonedasem.Text)))), DecTot, 1)
             If CDbl(txtprecio2.Text) > 0 Then
-                Dim RetrieveNumberSinD As Double = CDbl(txtprecio2.Text) / Val("1." & Replace(Format(ttIVA, "00.00"), ",", ""))
+                Dim RetrieveNumberSinD As Double = CDbl(txtprecio2.Text) / Val("1." & Replace(Replace(Format(ttIVA, "00.00"), ",", ""), ".", ""))
                 txtpr2.Text = DevPorcent(CDbl(lblCostoOtrMoney.Text), RetrieveNumberSinD)
             Else
                 txtpr2.Text = 0
@@ -142,7 +142,7 @@ Partial Public Class compraspro
             End If
             lblpreciop3.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio3.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(Val(lblmonedasem.Text)))), DecTot, 1)
             If CDbl(txtprecio3.Text) > 0 Then
-                Dim RetrieveNumberSinD As Double = CDbl(txtprecio3.Text) / Val("1." & Replace(Format(ttIVA, "00.00"), ",", ""))
+                Dim RetrieveNumberSinD As Double = CDbl(txtprecio3.Text) / Val("1." & Replace(Replace(Format(ttIVA, "00.00"), ",", ""), ".", ""))
                 txtpr3.Text = DevPorcent(CDbl(lblCostoOtrMoney.Text), RetrieveNumberSinD)
             Else
                 txtpr3.Text = 0
@@ -155,7 +155,7 @@ Partial Public Class compraspro
             End If
             lblpreciop4.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio4.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(Val(lblmonedasem.Text)))), DecTot, 1)
             If CDbl(txtprecio4.Text) > 0 Then
-                Dim RetrieveNumberSinD As Double = CDbl(txtprecio4.Text) / Val("1." & Replace(Format(ttIVA, "00.00"), ",", ""))
+                Dim RetrieveNumberSinD As Double = CDbl(txtprecio4.Text) / Val("1." & Replace(Replace(Format(ttIVA, "00.00"), ",", ""), ".", ""))
                 txtpr4.Text = DevPorcent(CDbl(lblCostoOtrMoney.Text), RetrieveNumberSinD)
             Else
                 txtpr4.Text = 0
@@ -168,7 +168,7 @@ Partial Public Class compraspro
             End If
             lblpreciop5.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio5.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(Val(lblmonedasem.Text)))), DecTot, 1)
             If CDbl(txtprecio5.Text) > 0 Then
-                Dim RetrieveNumberSinD As Double = CDbl(txtprecio5.Text) / Val("1." & Replace(Format(ttIVA, "00.00"), ",", ""))
+                Dim RetrieveNumberSinD As Double = CDbl(txtprecio5.Text) / Val("1." & Replace(Replace(Format(ttIVA, "00.00"), ",", ""), ".", ""))
                 ' Measured against the package cost, matching how the fifth price is built in
                 ' margin mode.
                 txtpr5.Text = DevPorcent(CDbl(lblCostoOtrMoney.Text) * vp, RetrieveNumberSinD)
