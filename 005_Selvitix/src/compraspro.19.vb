@@ -320,15 +320,15 @@ Partial Public Class compraspro
         If YesIva Then
             tpp = " Precio de Venta sin " + IVApais.ToString
             ' The tax factor is built as text: "1." plus the rate formatted as "00.00" with any
-            ' comma removed. A rate of 16 gives "1.16.00" or "1.1600", and Val reads either as
+            ' dot or comma removed. A rate of 16 gives "1.1600", and Val reads it as
             ' 1.16. A rate of 8 gives 1.08. The pattern only holds for rates from 0 to 99.99.
             ' Rates with more than two decimals are rounded to two first. For example, a price of
             ' 116 at 16 becomes 100 without tax.
-            vvc = CDbl(My_Formati((vvs / Val("1." + Replace(Format(CDbl(Me.txteiva1.Text), "00.00"), ",", ""))), DecTot, 0))
+            vvc = CDbl(My_Formati((vvs / Val("1." + Replace(Replace(Format(CDbl(Me.txteiva1.Text), "00.00"), ",", ""), ".", ""))), DecTot, 0))
             tpx = Mone.ToString + " " + CStr(vvc)
         Else
             tpp = " Precio de Venta con " + IVApais.ToString
-            vvc = CDbl(My_Formati((vvs * Val("1." + Replace(Format(CDbl(Me.txteiva1.Text), "00.00"), ",", ""))), DecTot, 0))
+            vvc = CDbl(My_Formati((vvs * Val("1." + Replace(Replace(Format(CDbl(Me.txteiva1.Text), "00.00"), ",", ""), ".", ""))), DecTot, 0))
             tpx = Mone.ToString + " " + CStr(vvc)
         End If
         ' A zero or non-numeric price leaves any earlier tooltip on the label unchanged.
