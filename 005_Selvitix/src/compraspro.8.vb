@@ -402,10 +402,10 @@ Partial Public Class compraspro
         If ivav <= 0 Then Exit Sub
 
         Dim Doit As Double = TNewcost
-        ' Val always reads "." as the decimal point, whatever the culture. The comma is removed so
-        ' a "16,00" culture string still works: 16 gives "1.16.00" or "1.1600", and both read as
+        ' Val always reads "." as the decimal point, whatever the culture. The dot or comma is removed
+        ' so either culture's string works: 16 gives "1.1600", which reads as
         ' 1.16. A rate of 5 gives 1.05.
-        Dim elval As Double = Val("1." & Replace(Format(ivav, "00.00"), ",", ""))
+        Dim elval As Double = Val("1." & Replace(Replace(Format(ivav, "00.00"), ",", ""), ".", ""))
         ' Takes the tax back out of the typed cost: 116 / 1.16 = 100.
         Dim VNet As Double = (Doit / elval)
         TNewcost = VNet
