@@ -39,12 +39,12 @@ Partial Public Class iServicios
             ' refreshed.
             If CDbl(txtpr1.Text) > 0.0 Then
                 ' The tax factor is built as text so Val can read it: Format gives "16.00" or
-                ' "16,00" depending on culture, the comma is dropped, and "1." is put in front.
-                ' For example, 16 gives "1.16.00" or "1.1600", and both read as 1.16, because Val
-                ' stops at the second period. A rate of 5 gives "05.00", which reads as 1.05. The
+                ' "16,00" depending on culture, the dot or comma is dropped, and "1." is put in
+                ' front. For example, 16 gives "1.1600", which reads as 1.16. A rate of 5 gives
+                ' "05.00", which reads as 1.05. The
                 ' result is only right for rates from 0 to 99.99, and any third decimal is rounded
                 ' away.
-                txtprecio1.Text = My_Formati(DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr1.Text), "+") * Val("1." + Replace(Format(valiva, "00.00"), ",", "")), DecTot, 0)
+                txtprecio1.Text = My_Formati(DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr1.Text), "+") * Val("1." + Replace(Replace(Format(valiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 lblpreciop1.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio1.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(cmbmonedappal.Text)))), DecTot, 0)
             Else
                 txtprecio1.Text = 0
@@ -57,7 +57,7 @@ Partial Public Class iServicios
                     lblpreciop2.Text = 0
                 End If
                 If CDbl(txtpr2.Text) > 0.0 Then
-                txtprecio2.Text = My_Formati(DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr2.Text), "+") * Val("1." + Replace(Format(valiva, "00.00"), ",", "")), DecTot, 0)
+                txtprecio2.Text = My_Formati(DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr2.Text), "+") * Val("1." + Replace(Replace(Format(valiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 lblpreciop2.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio2.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(cmbmonedappal.Text)))), DecTot, 0)
                 Else
                     txtprecio2.Text = 0
@@ -70,7 +70,7 @@ Partial Public Class iServicios
                 lblpreciop3.Text = 0
             End If
             If CDbl(txtpr3.Text) > 0.0 Then
-                txtprecio3.Text = My_Formati(DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr3.Text), "+") * Val("1." + Replace(Format(valiva, "00.00"), ",", "")), DecTot, 0)
+                txtprecio3.Text = My_Formati(DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr3.Text), "+") * Val("1." + Replace(Replace(Format(valiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 lblpreciop3.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio3.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(cmbmonedappal.Text)))), DecTot, 0)
             Else
                 txtprecio3.Text = 0
@@ -83,7 +83,7 @@ Partial Public Class iServicios
                 lblpreciop4.Text = 0
             End If
             If CDbl(txtpr4.Text) > 0.0 Then
-                txtprecio4.Text = My_Formati(DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr4.Text), "+") * Val("1." + Replace(Format(valiva, "00.00"), ",", "")), DecTot, 0)
+                txtprecio4.Text = My_Formati(DevPrecioVal(CDbl(lblCostoOtrMoney.Text), CDbl(txtpr4.Text), "+") * Val("1." + Replace(Replace(Format(valiva, "00.00"), ",", ""), ".", "")), DecTot, 0)
                 lblpreciop4.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio4.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(cmbmonedappal.Text)))), DecTot, 0)
             Else
                 txtprecio4.Text = 0
@@ -101,7 +101,7 @@ Partial Public Class iServicios
                 ' This is the reverse of the margin mode: the tax factor is divided out first, so
                 ' the margin is measured on the price before tax. With a tax rate of 16, a price
                 ' of 116 becomes 100 before DevPorcent compares it with the cost.
-                Dim preconiva As Double = CDbl(txtprecio1.Text) / Val("1." + Replace(Format(valiva, "00.00"), ",", ""))
+                Dim preconiva As Double = CDbl(txtprecio1.Text) / Val("1." + Replace(Replace(Format(valiva, "00.00"), ",", ""), ".", ""))
                 txtpr1.Text = DevPorcent(CDbl(lblCostoOtrMoney.Text), preconiva)
             Else
                 txtpr1.Text = 0
@@ -116,7 +116,7 @@ Partial Public Class iServicios
             End If
             lblpreciop2.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio2.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(cmbmonedappal.Text)))), DecTot, 1)
             If CDbl(txtprecio2.Text) > 0.0 Then
-                Dim preconiva As Double = CDbl(txtprecio2.Text) / Val("1." + Replace(Format(valiva, "00.00"), ",", ""))
+                Dim preconiva As Double = CDbl(txtprecio2.Text) / Val("1." + Replace(Replace(Format(valiva, "00.00"), ",", ""), ".", ""))
                 txtpr2.Text = DevPorcent(CDbl(lblCostoOtrMoney.Text), preconiva)
             Else
                 txtpr2.Text = 0
@@ -131,7 +131,7 @@ Partial Public Class iServicios
             End If
             lblpreciop3.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio3.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(cmbmonedappal.Text)))), DecTot, 1)
             If CDbl(txtprecio3.Text) > 0.0 Then
-                Dim preconiva As Double = CDbl(txtprecio3.Text) / Val("1." + Replace(Format(valiva, "00.00"), ",", ""))
+                Dim preconiva As Double = CDbl(txtprecio3.Text) / Val("1." + Replace(Replace(Format(valiva, "00.00"), ",", ""), ".", ""))
                 txtpr3.Text = DevPorcent(CDbl(lblCostoOtrMoney.Text), preconiva)
             Else
                 txtpr3.Text = 0
@@ -145,7 +145,7 @@ Partial Public Class iServicios
             End If
             lblpreciop4.Text = My_Formati(PriceInDifMoneyUPS(CDbl(txtprecio4.Text), DevMonedaValorcambioInternaDBL(DevMonedaSTR(DevMonedaID(cmbmonedappal.Text)))), DecTot, 1)
             If CDbl(txtprecio4.Text) > 0.0 Then
-                Dim preconiva As Double = CDbl(txtprecio4.Text) / Val("1." + Replace(Format(valiva, "00.00"), ",", ""))
+                Dim preconiva As Double = CDbl(txtprecio4.Text) / Val("1." + Replace(Replace(Format(valiva, "00.00"), ",", ""), ".", ""))
                 txtpr4.Text = DevPorcent(CDbl(lblCostoOtrMoney.Text), preconiva)
             Else
                 txtpr4.Text = 0
@@ -301,11 +301,11 @@ Partial Public Class iServicios
             ' The tooltip shows the opposite tax view of the price. With tax on, it shows the
             ' price without tax, and with tax off, the price with tax. txteiva1 must be numeric in
             ' both cases. The factor follows the same rules as in CalculoPreciosVenta.
-            DeVenta = My_Formati(precioMain / Val("1." + Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", "")), DecTot, 0)
+            DeVenta = My_Formati(precioMain / Val("1." + Replace(Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""), ".", "")), DecTot, 0)
             preciotal = Mone.ToString & " " & DeVenta
         Else
             msgprecioIVA = " Precio de Venta con " & IVApais.ToString
-            DeVenta = My_Formati(precioMain * Val("1." + Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", "")), DecTot, 0)
+            DeVenta = My_Formati(precioMain * Val("1." + Replace(Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""), ".", "")), DecTot, 0)
             preciotal = Mone.ToString & " " & DeVenta
         End If
         ' A zero price or an ilo outside 1 to 4 leaves the tooltip as it was.
