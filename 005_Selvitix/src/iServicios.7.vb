@@ -144,27 +144,27 @@ Partial Public Class iServicios
             por3 = Format(CDbl(Ser_Afeccion.Item(7, por).Value), "00.00")
             por4 = Format(CDbl(Ser_Afeccion.Item(9, por).Value), "00.00")
             ' Strips tax from the gross price by dividing by "1." plus the two-digit rate. A rate
-            ' of 16 gives "16.00" ("16,00" in comma locales, with the comma removed). Val reads
-            ' "1.16.00" or "1.1600" as 1.16, and a rate of 5 gives 1.05. This holds only for rates
+            ' of 16 gives "16.00" ("16,00" in comma locales), with the dot or comma removed. Val
+            ' reads "1.1600" as 1.16, and a rate of 5 gives 1.05. This holds only for rates
             ' below 100.
-            Dim fCalc1 As Double = V1 / Val("1." & Replace(Format(IvaVal, "00.00"), ",", ""))
+            Dim fCalc1 As Double = V1 / Val("1." & Replace(Replace(Format(IvaVal, "00.00"), ",", ""), ".", ""))
             V1 = PriceInDifMoneyDownS(fCalc1, DevMonedaValorcambioInternaDBL(DevMonedaSTR(MoneSel)))
             ' The converted price is taken back up to the cost's currency, so the margin compares
             ' cost and price in the same unit.
             Dim V1Up As Double = PriceInDifMoneyUPS(V1, DevMonedaValorcambioInternaDBL(DevMonedaSTR(MoneSel)))
             por1 = DevPorcent(Costo, V1Up)
             'Aqui empieza el 2
-            fCalc1 = V2 / Val("1." & Replace(Format(IvaVal, "00.00"), ",", ""))
+            fCalc1 = V2 / Val("1." & Replace(Replace(Format(IvaVal, "00.00"), ",", ""), ".", ""))
             V2 = PriceInDifMoneyDownS(fCalc1, DevMonedaValorcambioInternaDBL(DevMonedaSTR(MoneSel)))
             Dim V2UP As Double = PriceInDifMoneyUPS(V2, DevMonedaValorcambioInternaDBL(DevMonedaSTR(MoneSel)))
             por2 = DevPorcent(Costo, V2UP)
             'Aqui empieza el 3
-            fCalc1 = V3 / Val("1." & Replace(Format(IvaVal, "00.00"), ",", ""))
+            fCalc1 = V3 / Val("1." & Replace(Replace(Format(IvaVal, "00.00"), ",", ""), ".", ""))
             V3 = PriceInDifMoneyDownS(fCalc1, DevMonedaValorcambioInternaDBL(DevMonedaSTR(MoneSel)))
             Dim V3UP As Double = PriceInDifMoneyUPS(V3, DevMonedaValorcambioInternaDBL(DevMonedaSTR(MoneSel)))
             por3 = DevPorcent(Costo, V3UP)
             'Aqui empieza el 4
-            fCalc1 = V4 / Val("1." & Replace(Format(IvaVal, "00.00"), ",", ""))
+            fCalc1 = V4 / Val("1." & Replace(Replace(Format(IvaVal, "00.00"), ",", ""), ".", ""))
             V4 = PriceInDifMoneyDownS(fCalc1, DevMonedaValorcambioInternaDBL(DevMonedaSTR(MoneSel)))
             Dim V4UP As Double = PriceInDifMoneyUPS(V4, DevMonedaValorcambioInternaDBL(DevMonedaSTR(MoneSel)))
             por4 = DevPorcent(Costo, V4UP)
