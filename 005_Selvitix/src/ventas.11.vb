@@ -148,12 +148,12 @@ Partial Public Class ventas
         Dim tasw As Double = DevTaxNowValorDbl(db1.Item(5, Slrow).Value)
         Dim TextM As String = "Con " & IVApais.ToString & " Incluido"
         If YesIva = True Then
-            ' Val always reads "." as the decimal point, so the comma a local culture may produce
+            ' Val always reads "." as the decimal point, so the comma or dot that Format may produce
             ' is removed. Example: tasw 16 formats to "16,00", becomes "1.1600", and Val gives
             ' 1.16. A rate of 8 gives 1.08. The "00.00" pattern keeps two integer digits, so this
             ' only holds for rates below 100.
-            PrecioSinIVa = My_Formati(PrecioSinIVa * Val("1." & Replace(Format(tasw, "00.00"), ",", "")), DecTot, 0)
-            PrecioSiniva2 = My_Formati(PrecioSiniva2 * Val("1." & Replace(Format(tasw, "00.00"), ",", "")), DecTot, 0)
+            PrecioSinIVa = My_Formati(PrecioSinIVa * Val("1." & Replace(Replace(Format(tasw, "00.00"), ",", ""), ".", "")), DecTot, 0)
+            PrecioSiniva2 = My_Formati(PrecioSiniva2 * Val("1." & Replace(Replace(Format(tasw, "00.00"), ",", ""), ".", "")), DecTot, 0)
             TextM = "Sin " & IVApais.ToString & " Incluido"
         End If
         Dim measage As String = db1.Item(6, Slrow).Value
