@@ -215,11 +215,11 @@ Partial Public Class ventas
         Dim dbscpre As Double
         dbscpre = lbscpre
         If ModMain.YesIva Then
-            ' Val always reads a period as the decimal point and stops at a second one, so this
-            ' builds 1.16 from a rate of 16 whatever the regional separator. "16.00" gives
-            ' "1.16.00" and "16,00" gives "1.1600". A gross price of 116 becomes a net 100, and a
+            ' Val always reads a period as the decimal point, so the separator is removed and this
+            ' builds 1.16 from a rate of 16 whatever the regional separator: "16.00" and "16,00"
+            ' both give "1.1600". A gross price of 116 becomes a net 100, and a
             ' rate of 8 gives 1.08. Rates must stay below 100 for this to hold.
-            dbscpre = ModMain.My_Formati(dbscpre / Val("1." & Replace(Format(IVAcalculo, "00.00"), ",", "")), DecTot, 0)
+            dbscpre = ModMain.My_Formati(dbscpre / Val("1." & Replace(Replace(Format(IVAcalculo, "00.00"), ",", ""), ".", "")), DecTot, 0)
         End If
 
         X2 = ModMain.My_Formati(CDbl(dbscpre) * cant1, DecTot, 0)
@@ -244,7 +244,7 @@ Partial Public Class ventas
 
             lbscprecioOtraMoneda = ModMain.PriceInDifMoneyDownS(lbscprecioOtraMoneda, ModMain.DevMonedaValorcambioDeCobroDBL(ModMain.Monex1.ToString))
             If YesIva Then
-                lbscprecioOtraMoneda = ModMain.My_Formati(CDbl(lbscprecioOtraMoneda) * Val("1." & Replace(Format(IVAcalculo, "00.00"), ",", "")), DecTot, 0)
+                lbscprecioOtraMoneda = ModMain.My_Formati(CDbl(lbscprecioOtraMoneda) * Val("1." & Replace(Replace(Format(IVAcalculo, "00.00"), ",", ""), ".", "")), DecTot, 0)
             End If
 
             x2SubTotalOtraMoneda = ModMain.My_Formati(CDbl(lbscprecioOtraMoneda) * cant1, DecTot, 0)
@@ -451,7 +451,7 @@ ByVal ValorTax As Double, ByVal idmultiselling As Integer, ByVal naterceros As I
         End If
 
         If ModMain.YesIva Then
-            Dcatorcepre = ModMain.My_Formati(Dcatorcepre / Val("1." & Replace(Format(IVAcalculo, "00.00"), ",", "")), DecTot, 0)
+            Dcatorcepre = ModMain.My_Formati(Dcatorcepre / Val("1." & Replace(Replace(Format(IVAcalculo, "00.00"), ",", ""), ".", "")), DecTot, 0)
         End If
 
         N1 = ModMain.My_Formati(Dcatorcepre * Cuantos, DecTot, 0)
@@ -547,7 +547,7 @@ ByVal ValorTax As Double, ByVal idmultiselling As Integer, ByVal naterceros As I
             'implementa calculos de cambios de moneda al precio del articulo
             lbscprecioOtraMoneda = ModMain.PriceInDifMoneyDownS(lbscprecioOtraMoneda, ModMain.DevMonedaValorcambioDeCobroDBL(ModMain.Monex1.ToString))
             If YesIva Then
-                lbscprecioOtraMoneda = ModMain.My_Formati(CDbl(lbscprecioOtraMoneda) * Val("1." & Replace(Format(IVAcalculo, "00.00"), ",", "")), DecTot, 0)
+                lbscprecioOtraMoneda = ModMain.My_Formati(CDbl(lbscprecioOtraMoneda) * Val("1." & Replace(Replace(Format(IVAcalculo, "00.00"), ",", ""), ".", "")), DecTot, 0)
             End If
             x2SubTotalOtraMoneda = ModMain.My_Formati(CDbl(lbscprecioOtraMoneda) * Cuantos, DecTot, 0)
         End If
