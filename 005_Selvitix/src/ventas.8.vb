@@ -242,16 +242,16 @@ Partial Public Class ventas
 
         ' IVA CALCULOS
 
-        Desc1_IVA = My_Formati(BaseB1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot, 0) 'replace
+        Desc1_IVA = My_Formati(BaseB1 * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), DecTot, 0) 'replace
         ' These lines turn a percentage into a fraction. Iva2 = 16 formats as "16.00" or "16,00".
-        ' The comma is dropped, so Val reads "0.16.00" or "0.1600", and both give 0.16. Val always
-        ' uses a dot, so this works under either decimal separator.
-        Suma2BaseG = My_Formati(BaseB2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot, 0) 'replace
-        Suma1BaseG = My_Formati(BaseB3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot, 0) 'replace
+        ' The dot or comma is dropped, so Val reads "0.1600" and gives 0.16. Val always uses a dot,
+        ' so this works under either decimal separator.
+        Suma2BaseG = My_Formati(BaseB2 * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), DecTot, 0) 'replace
+        Suma1BaseG = My_Formati(BaseB3 * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), DecTot, 0) 'replace
 
-        BaseG1DIVISA = My_Formati(BaseB1T * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot, 0) 'replace
-        BaseG2DIVISA = My_Formati(BaseB2T * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot, 0) 'replace
-        BaseG3DIVISA = My_Formati(BaseB3T * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot, 0) 'replace
+        BaseG1DIVISA = My_Formati(BaseB1T * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), DecTot, 0) 'replace
+        BaseG2DIVISA = My_Formati(BaseB2T * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), DecTot, 0) 'replace
+        BaseG3DIVISA = My_Formati(BaseB3T * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), DecTot, 0) 'replace
 
 
 
