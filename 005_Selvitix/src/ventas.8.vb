@@ -12,7 +12,7 @@ Partial Public Class ventas
 
     ''' <summary>
     ''' Rebuilds every total label from the db1 rows. Call it after any change to the rows, the
-    ''' discount percentages (lbldpor, lblprr) or the third-party mark.
+    ''' discount and surcharge percentages (lbldpor, lblprr) or the third-party mark.
     ''' </summary>
     Friend Sub AutosumaFac()
         Dim i As Short
@@ -196,9 +196,9 @@ Partial Public Class ventas
         BaseB4T = My_Formati(BaseB4T - DescBIVA4, DecTot, 0)
         BaseExeT = My_Formati(BaseExeT - DescBExentoT, DecTot, 0)
 
-        ' The prompt-payment discount is taken from the base already reduced by the general
-        ' discount, not from the original base. Base 100 with 10 % general and 5 % prompt payment:
-        ' 100 becomes 90, then 4.50 comes off, leaving 85.50, not 85.
+        ' The surcharge (lblprr, applied as "Recargo") is taken on the base already reduced by the
+        ' general discount, not on the original base. Base 100 with 10 % general and 5 % surcharge:
+        ' 100 becomes 90, then 4.50 is added, giving 94.50, not 95.
         DescBImpuesto1D = BaseB1 * porpprr / 100
         DescBImpuesto2D = BaseB2 * porpprr / 100
         DescBImpuesto3D = BaseB3 * porpprr / 100
@@ -214,18 +214,18 @@ Partial Public Class ventas
         DescBExentoDT = BaseExeT * porpprr / 100
 
 
-        BaseB1 = My_Formati(BaseB1 - DescBImpuesto1D, DecTot, 0)
-        BaseB2 = My_Formati(BaseB2 - DescBImpuesto2D, DecTot, 0)
-        BaseB3 = My_Formati(BaseB3 - DescBImpuesto3D, DecTot, 0)
-        BaseB4 = My_Formati(BaseB4 - DescBImpuesto4D, DecTot, 0)
-        BaseExe = My_Formati(BaseExe - DescBImpuesto5d, DecTot, 0)
-        Exento = My_Formati(Exento - DescBExentoD, DecTot, 0)
+        BaseB1 = My_Formati(BaseB1 + DescBImpuesto1D, DecTot, 0)
+        BaseB2 = My_Formati(BaseB2 + DescBImpuesto2D, DecTot, 0)
+        BaseB3 = My_Formati(BaseB3 + DescBImpuesto3D, DecTot, 0)
+        BaseB4 = My_Formati(BaseB4 + DescBImpuesto4D, DecTot, 0)
+        BaseExe = My_Formati(BaseExe + DescBImpuesto5d, DecTot, 0)
+        Exento = My_Formati(Exento + DescBExentoD, DecTot, 0)
 
-        BaseB1T = My_Formati(BaseB1T - DescBIVA1D, DecTot, 0)
-        BaseB2T = My_Formati(BaseB2T - DescBIVA2D, DecTot, 0)
-        BaseB3T = My_Formati(BaseB3T - DescBIVA3D, DecTot, 0)
-        BaseB4T = My_Formati(BaseB4T - DescBIVA4D, DecTot, 0)
-        BaseExeT = My_Formati(BaseExeT - DescBExentoDT, DecTot, 0)
+        BaseB1T = My_Formati(BaseB1T + DescBIVA1D, DecTot, 0)
+        BaseB2T = My_Formati(BaseB2T + DescBIVA2D, DecTot, 0)
+        BaseB3T = My_Formati(BaseB3T + DescBIVA3D, DecTot, 0)
+        BaseB4T = My_Formati(BaseB4T + DescBIVA4D, DecTot, 0)
+        BaseExeT = My_Formati(BaseExeT + DescBExentoDT, DecTot, 0)
 
 
         Dim DescTot1 As Double
@@ -312,8 +312,8 @@ Partial Public Class ventas
 
         lbliva.Text = MnedaDescIva
         lbltotcosto.Text = My_Formati(TotalCosto, DecTot, 1)
-        ' The subtotal adds the general discounts back onto the discounted bases but not the
-        ' prompt-payment ones. In the 100 / 10 % / 5 % case it shows 95.50.
+        ' The subtotal adds the general discounts back onto the bases, which carry the
+        ' surcharge. In the 100 / 10 % / 5 % case it shows 104.50.
         LBLSUBtotal.Text = My_Formati(BaseTot1 + BaseTot2 + DescTot1 + DescTot2, DecTot, 1)
 
 
