@@ -134,7 +134,9 @@ Partial Public Class AutoPagoPedido
                 Dim nimagen As String = RutaMain.ToString & EmpFolder & "Servicios\ppayp" & nsidvinccpay & ".png"
                 If Not My.Computer.FileSystem.FileExists(nimagen) Then nimagen = RutaLocal.ToString & "Others\xidefault.png"
                 Try
-                    DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Image.FromFile(nimagen)
+                    Using nimg As Image = Image.FromFile(nimagen)
+                        DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = New Bitmap(nimg)
+                    End Using
                 Catch ex As Exception
                     DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Nothing
                 End Try
