@@ -107,7 +107,9 @@ Partial Public Class PagoNew
             ' A missing service image falls back to the default image; if loading fails, the cell
             ' is left empty.
             If Not My.Computer.FileSystem.FileExists(Archi) Then Archi = FileDefault
-            DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Image.FromFile(Archi)
+            Using nimg As Image = Image.FromFile(Archi)
+                DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = New Bitmap(nimg)
+            End Using
         Catch ex As Exception
             DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Nothing
         End Try
