@@ -145,15 +145,16 @@ Partial Public Class PagoNew
                                          Val(MyData.Rows(x0).Item("stipodoc").ToString()), idcomplemnt, idrelation)
                     DbPagos.Rows(DbPagos.RowCount - 1).Height = 60
                     ' Each payment medium shows ppayp<id>.png when that file exists and the shared
-                    ' default image otherwise. Image.FromFile keeps the file locked while the
-                    ' image is alive.
+                    ' default image otherwise. A copy is shown, so the file is not kept locked.
                     sRutaImgur = RutaMain.ToString() + EmpFolder + "Servicios\ppayp" + idpago2.ToString() + ".png"
                     sRutaImgDefault = RutaLocal.ToString() + "Others\xidefault.png"
                     Try
                         If My.Computer.FileSystem.FileExists(sRutaImgur) = False Then
                             sRutaImgur = sRutaImgDefault
                         End If
-                        DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Image.FromFile(sRutaImgur)
+                        Using nimg As Image = Image.FromFile(sRutaImgur)
+                            DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = New Bitmap(nimg)
+                        End Using
                     Catch ex As Exception
                         DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Nothing
                     End Try
