@@ -201,7 +201,9 @@ Public Class MediosPagosAdd
                             If Not My.Computer.FileSystem.FileExists(archiv) Then
                                 archiv = archiDefa
                             End If
-                            Db1.Rows(Db1.RowCount() - 1).Cells(0).Value = Image.FromFile(archiv)
+                            Using nimg As Image = Image.FromFile(archiv)
+                                Db1.Rows(Db1.RowCount() - 1).Cells(0).Value = New Bitmap(nimg)
+                            End Using
                         Catch ex As Exception
                             Db1.Rows(Db1.RowCount() - 1).Cells(0).Value = Nothing
                         End Try
@@ -246,7 +248,9 @@ Public Class MediosPagosAdd
                 If Not My.Computer.FileSystem.FileExists(archiv) Then
                     archiv = archiDefa
                 End If
-                Db1.Rows(Db1.RowCount() - 1).Cells(0).Value = Image.FromFile(archiv)
+                Using nimg As Image = Image.FromFile(archiv)
+                    Db1.Rows(Db1.RowCount() - 1).Cells(0).Value = New Bitmap(nimg)
+                End Using
             Catch ex As Exception
                 Db1.Rows(Db1.RowCount() - 1).Cells(0).Value = Nothing
             End Try
@@ -290,7 +294,9 @@ Public Class MediosPagosAdd
                 If Not My.Computer.FileSystem.FileExists(archiv) Then
                     archiv = archiDefa
                 End If
-                Db1.Rows(Db1.RowCount() - 1).Cells(0).Value = Image.FromFile(archiv)
+                Using nimg As Image = Image.FromFile(archiv)
+                    Db1.Rows(Db1.RowCount() - 1).Cells(0).Value = New Bitmap(nimg)
+                End Using
             Catch ex As Exception
                 Db1.Rows(Db1.RowCount() - 1).Cells(0).Value = Nothing
             End Try
