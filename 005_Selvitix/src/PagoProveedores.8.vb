@@ -53,7 +53,9 @@ Partial Public Class PagoProveedores
                     Dim rutinidef As String = RutaLocal.ToString & "Others\xidefault.png"
                     Try
                         If Not My.Computer.FileSystem.FileExists(rutica) Then rutica = rutinidef
-                        DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Image.FromFile(rutica)
+                        Using nimg As Image = Image.FromFile(rutica)
+                            DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = New Bitmap(nimg)
+                        End Using
                     Catch ex As Exception
                         DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Nothing
                     End Try
