@@ -140,7 +140,9 @@ Partial Public Class PagoCtrlNew
                         If My.Computer.FileSystem.FileExists(rutaImagen) = False Then
                             rutaImagen = rutaImagenPredt
                         End If
-                        DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Image.FromFile(rutaImagen)
+                        Using nimg As Image = Image.FromFile(rutaImagen)
+                            DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = New Bitmap(nimg)
+                        End Using
                     Catch ex As Exception
                         DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Nothing
                     End Try
