@@ -397,7 +397,9 @@ Partial Public Class PagoNew
                 ' no image if loading fails.
                 way = wayx
             End If
-            DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Image.FromFile(way)
+            Using nimg As Image = Image.FromFile(way)
+                DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = New Bitmap(nimg)
+            End Using
         Catch ex As Exception
             DbPagos.Rows(DbPagos.RowCount - 1).Cells(0).Value = Nothing
 
