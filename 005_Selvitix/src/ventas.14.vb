@@ -14,7 +14,7 @@ Partial Public Class ventas
         Dim errores As Integer = 0
         Dim desdetalle As Double = 0
         For n As Integer = 0 To db1.Rows.Count - 1
-            If IsNumeric(db1.Item(16, n).Value) Then desdetalle = db1.Item(16, n).Value
+            If IsNumeric(db1.Item(16, n).Value) Then desdetalle = db1.Item(16, n).Value Else desdetalle = 0
             ' Net unit price: line discount, then the global discount, then the surcharge.
             Dim valor2 As Double = db1.Item(4, n).Value - ((db1.Item(4, n).Value * desdetalle) / 100)
             valor2 -= (valor2 * CDbl(lbldpor.Text)) / 100
