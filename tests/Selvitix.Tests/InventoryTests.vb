@@ -161,6 +161,27 @@ Public Class InventoryTests
         Assert.Equal(7.0, CDbl(Valor("select pexiste from productos where pcode='P1'")))
     End Sub
     <Fact>
+    Public Sub CancellingAnAdjustmentReturnsNoUnitAsASerial()
+        CerrarMensajes()
+        ElAdministrador()
+        ModMain.DecTot = 2 : ModMain.YoSoy = "CAJA3"
+        Dim ruta = CarpetaDeDatos("ajuste", "Data", "Cuentas")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("P7", 4, 10)
+        Dim f As New AjustesAll
+        f.Show()
+        f.cmdnuevo.PerformClick()
+        f.txtbuscarajuste.Text = "P7"
+        Assert.True(f.Buscar_ProdAjustes("P7"))
+        f.cmbtipoajuste.Text = "Entrada" : f.cmborigena.Text = "Existencia Local" : f.txtcant.Text = "3"
+        f.btnagrega.PerformClick()
+        ModMain.SerIn = True
+        f.cmdcancel.PerformClick()
+        ModMain.SerIn = False
+        f.Close()
+        Assert.False(File.Exists(ruta & "Base/Data/_P7.dat"))
+    End Sub
+    <Fact>
     Public Sub ALocalTransferMovesStockFromTheShopToADeposit()
         CerrarMensajes()
         ElAdministrador()
@@ -205,6 +226,26 @@ Public Class InventoryTests
         Assert.Equal(22.0, CDbl(Valor("select pventa1 from productos where pcode='P3'")))
         Assert.Equal(44.0, CDbl(Valor("select pventa1 from productos where pcode='P4'")))
         Assert.Equal(60.0, CDbl(Valor("select pventa1 from productos where pcode='P5'")))
+    End Sub
+    <Fact>
+    Public Sub DividingTheCostsKeepsTheBaseOfAProductWithoutAFirstPrice()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        UnProducto("P6", 1, 10)
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "update productos set pventa1=0, pdepaid=8 where pcode='P6'")
+        End Using
+        Dim f As New Accmore
+        f.Show()
+        f.lblavise.Text = "Departamento" : f.lbliddepart.Text = "8"
+        Assert.True(f.Linkdeacciones("VIVERES"))
+        f.AjustarLosCostosPorRecoversióndividirEntreToolStripMenuItem.PerformClick()
+        f.txtfilt1.Text = "2"
+        f.tlcheck.PerformClick()
+        f.tlapplic.PerformClick()
+        f.Close()
+        Assert.Equal(5.0, CDbl(Valor("select pcostoreal from productos where pcode='P6'")))
     End Sub
     <Fact>
     Public Sub AProductionRunConsumesItsFormulasMaterials()
