@@ -218,6 +218,24 @@ Public Class MiscTests
     End Sub
 
     <Fact>
+    Public Sub AFormalDutyWithASemicolonIsReadWholeAndARemovalCancelledIsStillSaved()
+        Dim carpeta As String = CarpetaDeDatos("deberes", "Data")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Dim linea As String = "False;""Libro de Ventas; Compras"";SENIAT;01/03/2026;31/03/2026;Mensual"
+        File.WriteAllText(carpeta & "Base/Data/dfMain.dat", linea & vbCrLf)
+        Using f As New CheckListDF
+            Dim Llamar = Sub(nombre As String) GetType(CheckListDF).GetMethod(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})
+            Llamar("CheckListDF_Load")
+            Assert.Equal("Libro de Ventas; Compras", CStr(f.DbFact(1, 0).Value))
+            ' Remover, Cancelar, Guardar: the duty stays in the file as it was.
+            Llamar("TlKill_Click")
+            Llamar("TlCancel_Click")
+            Llamar("TlSave_Click")
+        End Using
+        Assert.Equal({linea}, File.ReadAllLines(carpeta & "Base/Data/dfMain.dat"))
+    End Sub
+
+    <Fact>
     Public Sub TheNotificationsPageListsTheOutOfStockAndTheExpiredProducts()
         Ejecutar("INSERT INTO productos(pcode,pdescribe,pdepartamento,pexiste,pagotado) VALUES('200','TONER NEGRO','OFICINA',0,5),('300','LECHE UHT','VIVERES',3,0),('400','CAFE','VIVERES',9,2)")
         Ejecutar("UPDATE productos SET pcahonta=1,pdatevoid='" & Today.AddDays(-3).ToString("dd/MM/yyyy") & "' WHERE pcode='300'")
