@@ -1,5 +1,8 @@
 Imports System.Globalization
+Imports System.IO
+Imports System.Reflection
 Imports System.Threading
+Imports System.Windows.Forms
 
 ' The fiscal printer jobs (invoice at the end of a sale, X and Z reports of the printer console)
 ' through the printer drivers, against the stand-ins in stubs/ (libvmax3fpi.so for 006).
@@ -62,5 +65,29 @@ Public Class FiscalTests
         ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM0")
         Assert.False(tf.BIO_CheckPrinter())
         Assert.True(ModMain.PFNerror)
+    End Sub
+
+    <Fact>
+    Public Sub TheBarcodeFormatIsStillSavedAfterTheWifiPanelIsOpened()
+        Dim carpeta As String = CarpetaDeDatos("pf")
+        Directory.CreateDirectory(carpeta & "Center")
+        ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(carpeta)
+        ModMain.Fis6 = True : ModMain.CodPartfis = 2
+        Using f As New Selvitix.Conffiscal
+            GetType(Selvitix.Conffiscal).GetMethod("conffiscal_Load", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f, EventArgs.Empty})
+            ' Configurar WiFi: its notice and then Yes to go on.
+            Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                       m.DialogResult = DialogResult.Yes
+                                   Next
+                               End Sub
+            t.Start()
+            f.EstablecerConexiónWiFiToolStripMenuItem.PerformClick()
+            t.Dispose()
+            Assert.True(CBool(GetType(Selvitix.Conffiscal).GetMethod("SaveFiscalSconf", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)))
+        End Using
+        ' Field 7 of the line is the code format: 2, "Código + Cantidad".
+        Assert.Equal("2", File.ReadAllLines(carpeta & "Center/PF.ini")(0).Split("|"c)(7))
     End Sub
 End Class
