@@ -178,6 +178,24 @@ Public Class DocumentsJobsTests
         End Using
     End Sub
     <Fact>
+    Public Sub PartOfAConsignedLineMovedToTheOrderKeepsItsUnitCost()
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into listaconsignaciones(c_idpedido,c_custum,c_rifcustum,c_id,c_total,c_fechasince,c_idcustum,c_status) values(5,'CLIENTE PRUEBA','V12345678',1,20,curdate(),1,0);" &
+                         "insert into pedidos(jid,jfecha,jcant,jcode,jdescribe,jprecio,jsub_total,jiva,jmedida,jcosto) values(5,curdate(),2,'1001','TORNILLO',10,20,1,'UNI',5)")
+        End Using
+        Using f As New Consignac
+            Assert.True(f.FindConsignacPorIDcliente(1))
+            ModMain.ELocal_inicia(f.db2)
+            ' One of the two screws goes to the sales order; both lines cost 5 a unit.
+            f.AgregaraPedido(0, 1, False)
+            Assert.Equal(1.0, CDbl(f.Db1.Item(0, 0).Value))
+            Assert.Equal(5.0, CDbl(f.Db1.Item(11, 0).Value))
+            Assert.Equal(5.0, CDbl(f.db2.Item(11, 0).Value))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ACreditNoteIssuedOnTheFiscalPrinterIsStoredUnderTheNumberItTook()
         ' Devolucion's invoice 00000001 returned whole as a balance in the customer's favour, then Aplicar (NCREDITOLegal).
         Assert.True(ModMain.MostrarMyDocumento("", "00000001", "FCT", Hoy, True, 0))

@@ -322,6 +322,25 @@ Public Class MiscTests
     End Sub
 
     <Fact>
+    Public Sub AProductLeftUncountedIsStoredAsNotCountedNotAsMissing()
+        Venta()
+        Ejecutar("INSERT INTO docventas(dv_idpedido,dv_code,dv_details,dv_qty,dv_dateseals,dv_freenow,dv_cce,dv_priceunit,dv_qtyemp) VALUES(7,'400','PAN',1,'2026-12-14',0,0,1,1)")
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste) VALUES('300','LECHE UHT',3),('400','PAN',4)")
+        Dim carpeta As String = NuevaCarpeta()
+        Using f As New ContarInventManual
+            f.SetDatosIniciales(0, "Conteo", "14/12/2026", "14/12/2026")
+            Dim leche As Integer = If(CStr(f.Dbcaja.Item(0, 0).Value) = "300", 0, 1)
+            f.Dbcaja.Item(7, leche).Value = 3
+            f.SumarTodo()
+            Responder(Sub() f.TlSalvar.PerformClick())
+        End Using
+        ' Only the milk was counted: the bread keeps its stock and is not reported missing.
+        Dim lineas() As String = File.ReadAllLines(Directory.GetFiles(carpeta & "Base/Servicios", "contInvres*.dat").Single())
+        Assert.EndsWith("|3|3|3|0|Coincide|", lineas.Single(Function(l) l.StartsWith("300|")))
+        Assert.EndsWith("|No Contabilizado|", lineas.Single(Function(l) l.StartsWith("400|")))
+    End Sub
+
+    <Fact>
     Public Sub AnImportCaseNeedsItsCustomerIsSavedAndListed()
         Ejecutar("INSERT INTO clientes(cnombre,crif) VALUES('MARIA PEREZ','V12345678')")
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
