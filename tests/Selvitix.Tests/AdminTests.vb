@@ -152,6 +152,24 @@ Public Class AdminTests
     End Sub
 
     <Fact>
+    Public Sub OvertimeIsPaidWithTheSurchargePercentOfTheModule()
+        ModMain.DecTot = 2
+        Global.Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Format(Today, "dd/MM/yyyy")
+        CarpetaDeDatos("nomina")
+        Consultar("insert into emprofile(emprid, emprdet, emprtotals, emprdiasxsemanas, emprhorasxdia) values (7, 'VIGILANTE', 3000, 6, 8)")
+        Consultar("insert into employes(emnombre, emrif, emdir, emsueldotxt, emperiod, emotro, emsueldobase) values ('ANA RUIZ', 'V7', 'CARACAS', '7-VIGILANTE', 'Quincenal', 1500, 3000)")
+        Dim f As New Empleados
+        For Each fecha In {f.deldate, f.aldate}
+            fecha.CreateControl()
+        Next
+        Assert.True(f.FindEmploy("V7"))
+        f.numax1.Value = 44 : f.numax2.Value = 100
+        f.tlPrepararpagos.PerformClick()
+        ' 48 weekly hours over 44 give 8 in the fortnight, at 3000 / 30 / 8 = 12,50 an hour plus 100 %.
+        Assert.Equal(200.0, CDbl(f.lbltothorasestrasf.Text))
+    End Sub
+
+    <Fact>
     Public Sub TheCompanyPickedFromTheLinkedListBecomesTheOneTheProgramRunsOn()
         Dim carpeta As String = CarpetaDeDatos("empresas")
         Directory.CreateDirectory(carpeta & "Center")

@@ -423,4 +423,37 @@ Public Class InventoryTests
         f.Close()
         Assert.True(File.Exists(Path.Combine(carpeta, "Base", "Servicios", "CNFexpInv3.dat")))
     End Sub
+    <Fact>
+    Public Sub AnInventoryListIsFilteredByCodeAndBySoldOutStock()
+        CarpetaDeDatos("expinvent", "Servicios")
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into productos(pcode,pdescribe,pexiste,pagotado) values('A1','AZUCAR',2,5),('A2','ARROZ',10,5)")
+        End Using
+        Dim f As New Expinvent
+        f.Show()
+        f.BásicoClasificadoPorDepartamentosToolStripMenuItem.PerformClick()
+        ' The demo offer is declined, so the list is built as a demo.
+        Dim listar = Sub()
+                         Using t As New System.Windows.Forms.Timer With {.Interval = 200}
+                             AddHandler t.Tick, Sub()
+                                                    For Each v In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).Where(Function(x) x.Modal).ToList()
+                                                        v.DialogResult = System.Windows.Forms.DialogResult.No
+                                                    Next
+                                                End Sub
+                             t.Start()
+                             f.ToolStripButton1.PerformClick()
+                         End Using
+                     End Sub
+        f.cmbcampofiltra.Text = "Código" : f.txtfiltrar.Text = "A2"
+        listar()
+        Assert.Equal(1, f.db1.RowCount)
+        Assert.Equal("A2", f.db1.Item(0, 0).Value)
+        ' Solo Agotado: the stock at or below its sold-out level, 2 of 5.
+        f.cmbcampofiltra.Text = "No Filtrar" : f.txtfiltrar.Text = "" : f.cmbtipoeixte.Text = "Solo Agotado"
+        listar()
+        Assert.Equal(1, f.db1.RowCount)
+        Assert.Equal("A1", f.db1.Item(0, 0).Value)
+        f.Close()
+    End Sub
 End Class

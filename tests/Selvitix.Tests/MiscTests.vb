@@ -360,6 +360,25 @@ Public Class MiscTests
     End Sub
 
     <Fact>
+    Public Sub AnImportCaseKeepsItsMinimumPriorityAndTheNextStartsWithoutItsPackages()
+        Ejecutar("INSERT INTO clientes(cnombre,crif) VALUES('MARIA PEREZ','V12345678')")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
+        Using f As New ExpedientImportation
+            Responder(Sub() f.Show())
+            f.tbAll.SelectedTab = f.TabPage7
+            For Each caso In {"EXP-001", "EXP-002"}
+                f.TlNewExp.PerformClick()
+                f.TxtExpediente.Text = caso
+                If caso = "EXP-001" Then f.TxtBultos.Text = "5" : f.cmbPrioridad.Text = "Minima"
+                Assert.True(f.FindCliente("1", 0))
+                Responder(Sub() f.TlSalvar.PerformClick())
+            Next
+            Assert.Equal("4|5", CStr(Ejecutar("select concat(lprioridad,'|',lbultos) from expedienteimport where lexpediente='EXP-001'")))
+            Assert.Equal(0.0, CDbl(Ejecutar("select lbultos from expedienteimport where lexpediente='EXP-002'")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ThePublicityShowsTheFoldersImagesAndKeepsAValidTime()
         Dim carpeta As String = NuevaCarpeta()
         Using imagen As New System.Drawing.Bitmap(4, 4)
