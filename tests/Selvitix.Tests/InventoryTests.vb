@@ -390,6 +390,38 @@ Public Class InventoryTests
         g.Close()
     End Sub
     <Fact>
+    Public Sub AMultiPriceTicketOfNetPricesIsPreviewedWithoutAnError()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        ModMain.YesIva = False
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Dim carpeta As String = CarpetaDeDatos("etiquetasmulti", "Servicios")
+        ModMain.RutaLocal.Length = 0
+        ModMain.RutaLocal.Append(carpeta)
+        ' The preview of the sample label ("Vista previa"), closed once its page is drawn; the YesIva off
+        ' price line read an empty text as a number and the preview showed that error instead.
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 500}
+        AddHandler t.Tick, Sub()
+                               For Each v In System.Windows.Forms.Application.OpenForms.OfType(Of System.Windows.Forms.PrintPreviewDialog).ToList()
+                                   v.PrintPreviewControl.Refresh()
+                                   v.Close()
+                               Next
+                           End Sub
+        Dim f As New Etiquet
+        Try
+            f.Show()
+            f.cmbcombo.Text = "Ticket por Rollo (57 mm) Multi Precio"
+            f.txtw.Text = "5,7" : f.txth.Text = "5"
+            f.chkbarra.Checked = False
+            t.Start()
+            f.ToolStripButton5.PerformClick()
+            Assert.Empty(Mensajes)
+        Finally
+            t.Stop() : t.Dispose()
+            f.Close()
+        End Try
+    End Sub
+    <Fact>
     Public Sub AReceivedTransferOfTwoLinesIsAppliedWhole()
         CerrarMensajes()
         ModMain.DecTot = 2
