@@ -79,6 +79,23 @@ Public Class DocumentsJobsTests
     End Sub
 
     <Fact>
+    Public Sub AnInvoicesSurchargeIsAddedToItsTotalAndToTheNoteThatReturnsItWhole()
+        ' Invoice 00000001 (30 + 16 %) stored with a 10 % surcharge: 33 + 5,28.
+        ModMain.DecTot = 2 : ModMain.Iva1 = 16
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "update ventas set fprec=10 where ftipo='FCT'")
+        End Using
+        Assert.True(ModMain.MostrarMyDocumento("", "00000001", "FCT", Hoy, True, 0))
+        Dim Emite = Global.Selvitix.My.MyProject.Forms.Emisiones
+        Assert.Equal(38.28, CDbl(Emite.lblTotalVenta.Text), 2)
+        Emite.Show()
+        Emite.AgregaraNota(0, 0, True)
+        Assert.Equal(38.28, CDbl(Emite.LblTotalNota.Text), 2)
+        Emite.Close()
+    End Sub
+
+    <Fact>
     Public Sub TheReturnSearchByInvoiceNumberOpensTheDocumentScreen()
         ' Devolucion, modal as Seguridad shows it, searches invoice 00000001 and opens Emisiones on it.
         Dim Emite = Global.Selvitix.My.MyProject.Forms.Emisiones

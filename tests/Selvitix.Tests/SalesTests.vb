@@ -115,6 +115,23 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub ASurchargeOnTheSaleRaisesItsTotal()
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pventa1,piva,pden) VALUES('100','CABLE UTP CAT6',10,5.5,1,0)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Using f As New ventas
+            f.Show()
+            f.txtsearch.Text = "100"
+            Assert.True(f.BuscaPorProductos("100"))
+            f.ProMaked()
+            ' Pagar's Recargo of 10 %: 5,50 + 0,55 and the tax of piva 1 (16 %).
+            f.lblprr.Text = "10"
+            f.AutosumaFac()
+            Assert.Equal(0.55, CDbl(f.lblrecarga.Text), 2)
+            Assert.Equal(7.02, CDbl(f.Lbltotalventa.Text), 2)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DevolverGivesTheLineBackToStockAndDropsItFromTheOrder()
         Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pventa1,piva,pden) VALUES('100','CABLE UTP CAT6',10,5.5,1,0)")
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
