@@ -286,7 +286,7 @@ Public Class OpcionPrint
             Loop
             ' Closing block: separator, totals row and credit line. The counters go back to their
             ' start values so the same document can be printed again from row 0 and page 1.
-            If ItemsImpresos >= maximoTotal Then
+            If ItemsImpresos > maximoTotal Then
                 corex = 20
                 ItemsImpresos = 0
                 ev.Graphics.DrawLine(Pens.Gray, corex, corey, ev.MarginBounds.Width + 160, corey)
