@@ -40,7 +40,7 @@ Partial Public Class proveedor
             posY += Font7b.GetHeight(ev.Graphics)
             'si supera el margen inferior, no se dibuja mas nada  
         Loop While (posY < ev.MarginBounds.Bottom) AndAlso ItemsImpresos <= maximoTotal
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             posY += Font7b.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, margenIzquierdo, ev.MarginBounds.Bottom + 20)
             ItemsImpresos = 0
