@@ -158,10 +158,9 @@ Partial Public Class Etiquet
     Dim Vwidth As Integer
     Dim Vheigh As Integer
     ''' <summary>
-    ''' It is Nothing until an instance is created, so members must not be called on it before
-    ''' assignment.
+    ''' Draws the label's barcode (Code 39, Code 128, EAN-13 or QR) for every print routine.
     ''' </summary>
-    Dim ax As CodigosBarraAll
+    Dim ax As New CodigosBarraAll
     ''' <summary>
     ''' Variante de etiqueta: con 3 o 7 no se leen la referencia ni el empaque del producto.
     ''' </summary>

@@ -412,7 +412,6 @@ Public Class InventoryTests
             f.Show()
             f.cmbcombo.Text = "Ticket por Rollo (57 mm) Multi Precio"
             f.txtw.Text = "5,7" : f.txth.Text = "5"
-            f.chkbarra.Checked = False
             t.Start()
             f.ToolStripButton5.PerformClick()
             Assert.Empty(Mensajes)
