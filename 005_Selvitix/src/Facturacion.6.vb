@@ -375,7 +375,7 @@ Partial Public Class Facturacion
         End If
         '============================================================================================================
         '==== Impresion cuando llega el Limite de la Impresion de hoja ============================================================
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Only the page that reaches the last item prints the totals and footer; every earlier
             ' page takes the Else branch and asks for another page. This line pads down by the
             ' unused lines so the totals always start at the same height. Example: MaxItems 20,
