@@ -434,7 +434,7 @@ Partial Public Class Facturacion
         ' This is the last-page test. The other branch does not reset ItemsImpresos, so the
         ' next page resumes at the following row. Only here are both counters and the position
         ' zeroed.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Pushes the totals down by the unused lines so they land at the same height on
             ' every last page. Example: with MaxItems 30, 22 lines used and a 14-unit step, 8
             ' × 14 = 112 units are added, then one more line.
