@@ -424,7 +424,7 @@ Partial Public Class Facturacion
 
         ' The totals, legends and barcode print only once every item has been printed. Otherwise
         ' the Else branch asks for another page.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Skips the unused item lines so the totals always start at the same height on the
             ' form. For example, MaxItems 20, 12 lines used and a 14-unit line height moves down
             ' 112.
