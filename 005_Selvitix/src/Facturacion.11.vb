@@ -340,7 +340,7 @@ Partial Public Class Facturacion
 
         ' The totals, messages and barcode go on the closing page. The Else branch asks for
         ' another page instead and puts Cory back at the top offset.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             If Plt_Opciones(4) = 1 Then
                 drawFont = New Font("Arial", 6, FontStyle.Bold)
                 ' After the loop has passed the last index, ItemsImpresos equals MaximoTotal + 1,
