@@ -291,7 +291,7 @@ Partial Public Class Facturacion
         ' Last page. Cory first skips the unused item rows so the totals sit at the bottom of the
         ' item area. For example, with MaxItems 20, 14 rows used and Salt2 12, it moves down 6 *
         ' 12 = 72.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             Cory += (MaxItems - ItemsActuales) * Salt2
             ' The top of the totals frame drawn near the end of this block.
             XC = Cory - 1
