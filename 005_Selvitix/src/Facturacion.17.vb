@@ -309,7 +309,7 @@ Partial Public Class Facturacion
             '---
 
 
-            If ItemsImpresos >= MaximoTotal Then
+            If ItemsImpresos > MaximoTotal Then
 
                 ' Moves the cursor down by the unused line slots, so the totals block always
                 ' starts at the same height. For example, with MaxItems 20, ItemsActuales 12 and
