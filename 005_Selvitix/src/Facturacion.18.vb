@@ -306,7 +306,7 @@ Partial Public Class Facturacion
         '****************************
         'Donde se van imprimir los Pagos
 
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Pads Cory down to where line MaxItems would end, so the totals block starts at the
             ' same height however many lines the last page holds. Example: MaxItems 20 with 12
             ' lines used adds 8 line heights.
