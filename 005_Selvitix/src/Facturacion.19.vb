@@ -270,7 +270,7 @@ Partial Public Class Facturacion
 
         ' Last page once every item row is printed. Otherwise the page ends with a continuation
         ' note.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Pads Cory by the unused item lines so the totals start at the same height as on a
             ' full page. For example, with MaxItems 20 and 12 lines used, it moves down 8 × (line
             ' height + 1).
