@@ -270,7 +270,7 @@ Partial Public Class Facturacion
 
         ' This block runs only on the page that finishes the items; otherwise the Else branch asks
         ' for another page.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Skips the unused rows so the totals start at the same height on every document. For
             ' example, with MaxItems 20, 14 rows used and a row height of 12, this adds 6 * 13 =
             ' 78.
