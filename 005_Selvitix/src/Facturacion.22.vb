@@ -321,8 +321,8 @@ Partial Public Class Facturacion
             Cory += cf.GetHeight(ev.Graphics) + 1
         End If
         ' The totals, notes and barcode are drawn only on the page where the item index has
-        ' reached MaximoTotal. Every earlier page takes the Else branch and asks for another page.
-        If ItemsImpresos >= MaximoTotal Then
+        ' passed MaximoTotal. Every earlier page takes the Else branch and asks for another page.
+        If ItemsImpresos > MaximoTotal Then
             ' Pads Cory by the unused rows so the totals start at the same height whatever the
             ' item count. For example, MaxItems 20 with 12 rows used moves Cory down 8 line
             ' heights.
