@@ -344,7 +344,7 @@ Partial Public Class Facturacion
 
         ' This is the last page, so totals, legends and barcode follow. Any other outcome prints a
         ' continuation note and asks for another page.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Moves down past the unused rows so the totals block starts at the same height on
             ' every page. For example, MaxItems 20 and ItemsActuales 12 move down 8 item rows.
             Cory += (MaxItems - ItemsActuales) * dfont.GetHeight(ev.Graphics)
