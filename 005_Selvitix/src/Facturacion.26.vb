@@ -264,7 +264,7 @@ Partial Public Class Facturacion
         End If
 
         ' This is the last page: the totals, notices and barcode follow.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Skips the unused lines so the footer sits at the same height on a full page and on a
             ' short one. For example, 20 lines allowed, 12 used and a grid height of 15 move it
             ' down 120.
