@@ -274,7 +274,7 @@ Partial Public Class Facturacion
 
         ' Past this point the footer is drawn and state is reset. Otherwise HasMorePages makes the
         ' framework call this handler again for another page.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
 
             If Plt_Opciones(4) = 1 Then
                 My_font_Detalle = New Drawing.Font(texto_titulo, 6, FontStyle.Bold)
