@@ -146,7 +146,7 @@ Partial Public Class Facturacion
 
 
         ' Last page: the footer, notice and barcode appear only here.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Pads the unused lines so the footer sits where a full page would put it; e.g. 20
             ' lines with 12 used adds 8 × 15 = 120.
             Cory += (MaxItems - ItemsActuales) * 15
