@@ -406,7 +406,7 @@ Partial Public Class Facturacion
         '####################################### DETALLES
 
         '############################################## END DETALLES
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
 
             '####################################### CUERPO.PIE
             If Plt_Opciones(4) = 1 Then
