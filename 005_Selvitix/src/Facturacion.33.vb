@@ -184,7 +184,7 @@ Partial Public Class Facturacion
         Loop
 
         ''*****************************************************************************************************
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Advances past the unused line slots so the footer always lands at the same height.
             ' For example, MaxItems 30 with 12 slots used moves down 18 * 15 = 270.
             Cory += (MaxItems - ItemsActuales) * 15
