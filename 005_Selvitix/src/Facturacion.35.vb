@@ -244,7 +244,7 @@ Partial Public Class Facturacion
         End While
 
         ' The footer is drawn only on the page where the item loop has reached the end.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             'TOTAL DE ITEMS
             If Plt_Opciones(4) = 1 Then
                 fontTitleInStore = New Font(fontName, 6, FontStyle.Bold)
