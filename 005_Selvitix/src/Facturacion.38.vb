@@ -242,7 +242,7 @@ Partial Public Class Facturacion
             Cory += cabecera.GetHeight(ev.Graphics) + Ct
         Loop Until Cory >= ev.MarginBounds.Bottom - 85 OrElse ItemsImpresos > MaximoTotal
         '-------------------------------------------------------------
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             CorX = ev.MarginBounds.Left - 70 'le quito algunos pixeles para ganar espacio e imprimir mas
             ev.Graphics.DrawLine(Pens.Black, CorX, Cory, ev.MarginBounds.Width + 150, Cory)
             Cory += cabecera.GetHeight(ev.Graphics) / 2
