@@ -374,9 +374,9 @@ Partial Public Class Facturacion
         Loop
         ' ItemsImpresos keeps its value between PrintPage calls, so each page resumes at the next
         ' unprinted row. Totals, disclaimer and barcode go only on the page where the count
-        ' reaches MaximoTotal; any other page ends with a continuation note and asks for another
+        ' passes MaximoTotal; any other page ends with a continuation note and asks for another
         ' page.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ''''Imprimir detalle de pago y los totales
             Cory += ImpFont.GetHeight(ev.Graphics) + 2
             CorX = ev.MarginBounds.Left - 70
