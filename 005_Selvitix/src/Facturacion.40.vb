@@ -211,7 +211,7 @@ Partial Public Class Facturacion
 
         ' The totals block prints only on the page where the rows run out. Otherwise the page ends
         ' with a continuation note and the handler is called again.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
 
             Cory += fuente.GetHeight(ev.Graphics) + 2
             CorX = 0
