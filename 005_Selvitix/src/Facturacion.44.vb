@@ -235,7 +235,7 @@ Partial Public Class Facturacion
 
         ' Totals, messages and the barcode go only on the page where all items are done. Every
         ' other page gets the continuation note instead.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Pushes the totals down by 15 for every unused line, e.g. MaxItems 20 and
             ' ItemsActuales 12 gives 8 * 15 = 120. Item lines advance by altoprecios, so the fill
             ' matches them only when altoprecios is 15.
