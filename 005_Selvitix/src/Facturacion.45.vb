@@ -210,7 +210,7 @@ Partial Public Class Facturacion
         End While
         ' Last page. Rows left unused are added as blank height so the item box keeps its full
         ' size. With MaxItems 20, 12 rows used and AltolinC 15, that is 8 × 15 = 120 px.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             Dim Faltantes As Integer = MaxItems - ItemsActuales
             Cory += (Faltantes * AltolinC)
             AcuAlto1 += CInt(Faltantes * AltolinC)
