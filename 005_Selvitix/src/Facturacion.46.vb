@@ -270,7 +270,7 @@ Partial Public Class Facturacion
 
         ' Totals, messages and barcode are printed only once the items are done. Otherwise the
         ' page ends and the next call resumes at ItemsImpresos.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
 
 
             If Plt_Opciones(4) = 1 Then
