@@ -234,7 +234,7 @@ Partial Public Class Facturacion
 
         ' The totals, messages and barcode go only on the page where the item loop reached the
         ' end. Earlier pages get just the items and the notice.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
 
 
             ' The coupon text prints even when option 55 hides the totals.
