@@ -167,9 +167,9 @@ Partial Public Class Facturacion
             ItemsActuales += 1
             Cory += EspacioLineasItems
         Loop
-        ' This branch draws the last page. It runs once ItemsImpresos reaches MaximoTotal,
+        ' This branch draws the last page. It runs once ItemsImpresos passes MaximoTotal,
         ' otherwise the else branch asks for another page.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' This skips the unused item slots so totals sit at the same height as on a full page.
             ' For example, MaxItems 30, 12 lines used and spacing 10 move down 180.
             Cory += (MaxItems - ItemsActuales) * EspacioLineasItems
