@@ -1083,11 +1083,11 @@ Partial Public Class Facturacion
             ItemsActuales += 1
 
         End While
-        ' Reaching this point with ItemsImpresos at or past MaximoTotal means every row has been
+        ' Reaching this point with ItemsImpresos past MaximoTotal means every row has been
         ' printed, so this page also carries the totals block and ends the job. Otherwise the Else
         ' branch asks for another page, and the next call continues from the row held in
         ' ItemsImpresos.
-        If ItemsImpresos >= MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Pushes the totals block down by the line slots this page did not use, so totals land
             ' where a full page of items would have ended. Example: MaxItems 20, 12 lines used,
             ' line height 13 gives 8 × 13 = 104 added to Cory.
