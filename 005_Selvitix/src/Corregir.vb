@@ -1,3 +1,4 @@
+Imports MySql.Data.MySqlClient
 Public Class Corregir
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Me.Close()
@@ -24,9 +25,9 @@ Public Class Corregir
                 End If
 
                 If Label13.Text = "Nota de Credito #" Then
-                    If CrearVarios("UPDATE VENTAS set fdate='" & FechaFormatedYMD(txtemite.Text) & "', fnumero ='" & EscSql(Trim(txtnumfac.Text)) _
-                                   & "', fnfact2 ='" & EscSql(Trim(txtcontrol.Text)) & "', fnafec ='" & EscSql(txtna.Text) _
-                                   & "',fempty='" & EscSql(Trim(TxtRepZ.Text)) & "' where Ftipo ='NCD' and fpedid = '" & lblpedido.Text & "'; ", 0) = True Then
+                    If CrearVarios("UPDATE VENTAS set fdate='" & FechaFormatedYMD(txtemite.Text) & "', fnumero ='" & MySqlHelper.EscapeString(Trim(txtnumfac.Text)) _
+                                   & "', fnfact2 ='" & MySqlHelper.EscapeString(Trim(txtcontrol.Text)) & "', fnafec ='" & MySqlHelper.EscapeString(txtna.Text) _
+                                   & "',fempty='" & MySqlHelper.EscapeString(Trim(TxtRepZ.Text)) & "' where Ftipo ='NCD' and fpedid = '" & lblpedido.Text & "'; ", 0) = True Then
 
 
                         Dim tipodenota As Byte = DevTipoDocumentoSoloPagosByte("NCD")
@@ -39,7 +40,7 @@ Public Class Corregir
                         MsgBox("¡Imposible Aplicar Cambios!", MsgBoxStyle.Exclamation + vbOKOnly, "Corregir Libro de Ventas")
                     End If
                 ElseIf Label13.Text = "Nota de Debito #" Then
-                    If CrearVarios("UPDATE VENTAS set fdate='" & FechaFormatedYMD(txtemite.Text) & "', fnumero ='" & EscSql(Trim(txtnumfac.Text)) & "', fnfact2 ='" & EscSql(Trim(txtcontrol.Text)) & "', fnafec ='" & EscSql(txtna.Text) & "',fempty='" & EscSql(Trim(TxtRepZ.Text)) & "' where Ftipo ='NDB' and fpedid = '" & lblpedido.Text & "'; ", 0) = True Then
+                    If CrearVarios("UPDATE VENTAS set fdate='" & FechaFormatedYMD(txtemite.Text) & "', fnumero ='" & MySqlHelper.EscapeString(Trim(txtnumfac.Text)) & "', fnfact2 ='" & MySqlHelper.EscapeString(Trim(txtcontrol.Text)) & "', fnafec ='" & MySqlHelper.EscapeString(txtna.Text) & "',fempty='" & MySqlHelper.EscapeString(Trim(TxtRepZ.Text)) & "' where Ftipo ='NDB' and fpedid = '" & lblpedido.Text & "'; ", 0) = True Then
                         MsgBox("¡Cambios Realizados Satisfactoriamente!", MsgBoxStyle.Information + vbOKOnly, "Corregir Libro de Ventas")
                         Libros.btnshow.PerformClick()
                         Dim NDTipoByte As Byte = DevTipoDocumentoSoloPagosByte("NDB")
@@ -50,7 +51,7 @@ Public Class Corregir
                         MsgBox("¡Imposible Aplicar Cambios!", MsgBoxStyle.Exclamation + vbOKOnly, "Corregir Libro de Ventas")
                     End If
                 Else
-                    If CrearVarios("UPDATE VENTAS set fdate='" & FechaFormatedYMD(txtemite.Text) & "', fnumero ='" & EscSql(Trim(txtnumfac.Text)) & "', fnfact2 ='" & EscSql(Trim(txtcontrol.Text)) & "',fempty='" & EscSql(Trim(TxtRepZ.Text)) & "' where Ftipo ='FCT' and fpedid = '" & lblpedido.Text & "'; ", 0) = True Then
+                    If CrearVarios("UPDATE VENTAS set fdate='" & FechaFormatedYMD(txtemite.Text) & "', fnumero ='" & MySqlHelper.EscapeString(Trim(txtnumfac.Text)) & "', fnfact2 ='" & MySqlHelper.EscapeString(Trim(txtcontrol.Text)) & "',fempty='" & MySqlHelper.EscapeString(Trim(TxtRepZ.Text)) & "' where Ftipo ='FCT' and fpedid = '" & lblpedido.Text & "'; ", 0) = True Then
                         MsgBox("¡Cambios Realizados Satisfactoriamente!", MsgBoxStyle.Information + vbOKOnly, "Corregir Libro de Ventas")
 
                         Dim FacTipoByte As Byte = DevTipoDocumentoSoloPagosByte("FCT")
@@ -94,7 +95,7 @@ Public Class Corregir
                     txtaplica.Text = fecgua
                 End If
                 If Label13.Text = "Nota de Credito #" Then
-                    If CrearVarios("UPDATE lbcompras SET lbfechaa='" & FechaFormatedYMD(txtaplica.Text) & "', lbfecha='" & FechaFormatedYMD(txtemite.Text) & "', lbnnc = '" & EscSql(txtnumfac.Text) & "', lbctrl ='" & EscSql(Trim(txtcontrol.Text)) & "', lbnafec ='" & EscSql(txtna.Text) & "' where lbtipo ='" & "1" & "' and lbref = '" & lblpedido.Text & "'; ", 0) = True Then
+                    If CrearVarios("UPDATE lbcompras SET lbfechaa='" & FechaFormatedYMD(txtaplica.Text) & "', lbfecha='" & FechaFormatedYMD(txtemite.Text) & "', lbnnc = '" & MySqlHelper.EscapeString(txtnumfac.Text) & "', lbctrl ='" & MySqlHelper.EscapeString(Trim(txtcontrol.Text)) & "', lbnafec ='" & MySqlHelper.EscapeString(txtna.Text) & "' where lbtipo ='" & "1" & "' and lbref = '" & lblpedido.Text & "'; ", 0) = True Then
                         MsgBox("¡Cambios Realizados Satisfactoriamente!", MsgBoxStyle.Information + vbOKOnly, "Corregir Libro de Ventas")
                         Libros.btnshow.PerformClick()
                     Else
@@ -103,7 +104,7 @@ Public Class Corregir
                     End If
 
                 Else
-                    If CrearVarios("UPDATE lbcompras SET lbfechaa='" & FechaFormatedYMD(txtaplica.Text) & "', lbfecha='" & FechaFormatedYMD(txtemite.Text) & "', lbnfac = '" & EscSql(txtnumfac.Text) & "', lbctrl ='" & EscSql(Trim(txtcontrol.Text)) & "' where lbtipo ='" & "0" & "' and lbref = '" & lblpedido.Text & "'; ", 0) = True Then
+                    If CrearVarios("UPDATE lbcompras SET lbfechaa='" & FechaFormatedYMD(txtaplica.Text) & "', lbfecha='" & FechaFormatedYMD(txtemite.Text) & "', lbnfac = '" & MySqlHelper.EscapeString(txtnumfac.Text) & "', lbctrl ='" & MySqlHelper.EscapeString(Trim(txtcontrol.Text)) & "' where lbtipo ='" & "0" & "' and lbref = '" & lblpedido.Text & "'; ", 0) = True Then
                         MsgBox("¡Cambios Realizados Satisfactoriamente!", MsgBoxStyle.Information + vbOKOnly, "Corregir Libro de Ventas")
                         Libros.btnshow.PerformClick()
                     Else
@@ -166,11 +167,4 @@ Public Class Corregir
     Private Sub Corregir_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
-
-    ''' <summary>
-    ''' Doubles backslashes and quotes so typed text stays inside its quoted literal.
-    ''' </summary>
-    Private Function EscSql(ByVal s As String) As String
-        Return s.Replace("\", "\\").Replace("'", "''")
-    End Function
 End Class
