@@ -318,7 +318,7 @@ Partial Public Class Facturacion
             End If
             ' The overflow line takes the next ANCHOTICKET characters starting at aliq + 1. Any
             ' text beyond that is not printed.
-            If StrPro.Length > aliq + 1 Then
+            If StrPro.Length > aliq Then
                 Cory += Fuente.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(Mid(StrPro, aliq + 1, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
 
@@ -349,7 +349,7 @@ Partial Public Class Facturacion
                     ' rest is cut.
                     Dim Usm As String = "S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  ")
                     ev.Graphics.DrawString(Strings.Left(Usm, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
-                    If Usm.Length > ANCHOTICKET + 1 Then
+                    If Usm.Length > ANCHOTICKET Then
                         Cory += Fuente.GetHeight(ev.Graphics)
                         ev.Graphics.DrawString(Mid(Usm, ANCHOTICKET + 1, ANCHOTICKET), Fuente, Brushes.Black, 0, Cory)
                     End If
@@ -369,10 +369,10 @@ Partial Public Class Facturacion
             End If
         Loop
 
-        ' The totals and footer block runs only once ItemsImpresos has reached MaximoTotal.
+        ' The totals and footer block runs only once ItemsImpresos has passed MaximoTotal.
         ' Otherwise the Else branch requests another page, and the next call resumes from the same
         ' ItemsImpresos.
-        If Not (ItemsImpresos < MaximoTotal) Then
+        If ItemsImpresos > MaximoTotal Then
             RectST = New Rectangle(0, Cory, ANCHOMONTO, 5)
             ev.Graphics.DrawLine(Pens.Black, CorX, Cory, ANCHOMONTO, Cory)
             Cory += 1
@@ -552,6 +552,7 @@ Partial Public Class Facturacion
 
             ' la leyenda.
             If Not ModMain.MensajeEnFacturayNotas.ToString = "" Then
+                Cory += Fuente.GetHeight(ev.Graphics)
 
                 Dim Longi As Integer = Len(ModMain.MensajeEnFacturayNotas.ToString)
                 Dim I As Integer
