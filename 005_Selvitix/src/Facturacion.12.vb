@@ -134,7 +134,7 @@ Partial Public Class Facturacion
 
         drawFont = New Font("Arial", 8, FontStyle.Bold)
         ev.Graphics.DrawString("Hora: " & Lahora1.ToString, drawFont, Brushes.Black, 0, Cory + Paso + 3)
-        Cory = Cory + Paso + 3
+        Cory = Cory + Paso + Paso + 3
 
         drawFont = New Font("Arial", 8, FontStyle.Regular)
 
@@ -293,7 +293,7 @@ Partial Public Class Facturacion
                     Dim Cadena As String
                     Cadena = "S/N: " & Strings.Replace(Objtt(10, ItemsImpresos).Value, "#", "  ")
                     ev.Graphics.DrawString(Strings.Left(Cadena, Carac), drawFont, Brushes.Black, 0, Cory)
-                    If Cadena.Length > Carac + 1 Then
+                    If Cadena.Length > Carac Then
                         Cory = Cory + Paso
                         ev.Graphics.DrawString(Strings.Mid(Cadena, Carac + 1, Carac), drawFont, Brushes.Black, 0, Cory)
                     End If
@@ -429,6 +429,7 @@ Partial Public Class Facturacion
             End If
 
             If MensajeEnFacturayNotas.ToString <> "" Then
+                Cory = Cory + Paso
                 ev.Graphics.DrawString(Strings.Left(MensajeEnFacturayNotas.ToString, Carac), drawFont, Brushes.Black, 0, Cory)
                 Cory = Cory + Paso
                 ' Text beyond the first Carac characters is drawn in further Carac-wide pieces
@@ -439,7 +440,7 @@ Partial Public Class Facturacion
                     Dim flag As Short
                     Dim inicio As Integer = Carac + 1
                     For con2 = Carac + 1 To MensajeEnFacturayNotas.ToString.Length
-                        If con3 = Carac Or con2 = MensajeEnFacturayNotas.ToString.Length Then
+                        If con3 = Carac - 1 Or con2 = MensajeEnFacturayNotas.ToString.Length Then
                             flag = 1
                             con3 = 0
                         Else
