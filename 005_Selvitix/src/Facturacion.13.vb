@@ -81,9 +81,11 @@ Partial Public Class Facturacion
             End If
         End If
         Cory += FilaFuente + 3
+        fuente.Dispose()
         fuente = New Drawing.Font(Ctat, 8, FontStyle.Bold)
         ev.Graphics.DrawString("Hora: " & Lahora1.ToString, fuente, Brushes.Black, CorX, Cory)
         Cory += FilaFuente + 3
+        fuente.Dispose()
         fuente = New Drawing.Font(Ctat, 8, FontStyle.Regular)
         If Plt_Opciones(61) = 1 Then
             If EtipoDoc = 0 Then
@@ -200,7 +202,7 @@ Partial Public Class Facturacion
                     Cory += FilaFuente
                     Dim AuxSerial = "S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  ")
                     ev.Graphics.DrawString(Strings.Left(AuxSerial, Col), fuente, Brushes.Black, CorX, Cory)
-                    If AuxSerial.Length > Col + 1 Then
+                    If AuxSerial.Length > Col Then
                         Cory += FilaFuente
                         ev.Graphics.DrawString(Mid(AuxSerial, Col + 1, Col), fuente, Brushes.Black, CorX, Cory)
                     End If
@@ -213,10 +215,12 @@ Partial Public Class Facturacion
         ' this same page.
         If ItemsImpresos >= MaximoTotal Then
             If Plt_Opciones(4) = 1 Then
+                fuente.Dispose()
                 fuente = New Drawing.Font(Ctat, 6, FontStyle.Bold)
                 ' At this point ItemsImpresos equals the number of rows printed.
                 ev.Graphics.DrawString("Total Items " & CStr(ItemsImpresos), fuente, Brushes.Black, CorX, Cory)
                 Cory += FilaFuente
+                fuente.Dispose()
                 fuente = New Drawing.Font(Ctat, 8, FontStyle.Regular)
             End If
             If CuponDesco.ToString <> "" Then
@@ -233,6 +237,7 @@ Partial Public Class Facturacion
                 ' loses its leftmost characters.
                 Dim Mont = Strings.Left("Sub Total " & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, montoSub, MonedaSe.ToString), ModMain.DecTot, 1), 20)
                 ev.Graphics.DrawString(Mont, fuente2, Brushes.Black, CorX, Cory)
+                fuente2.Dispose()
                 Cory += FilaFuente
                 Dim Mont2 = Strings.Left("Descuentos " & prdes1 & " % " & Space(Col), Col - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, Tot_Desc1, MonedaSe.ToString), ModMain.DecTot, 1), 20)
                 ev.Graphics.DrawString(Mont2, fuente, Brushes.Black, CorX, Cory)
@@ -273,6 +278,7 @@ Partial Public Class Facturacion
                 If Plt_Opciones(56) = 1 Then
                     Cory += FilaFuente
                     Dim coletilla2 = ColetillaTasaCambio(MontoApagar1, B1, I1, Be, LocalTaxIGTF)
+                    fuente.Dispose()
                     fuente = New Drawing.Font("Arial", 7, FontStyle.Regular)
                     ev.Graphics.DrawString(Strings.Left(coletilla2, Col), fuente, Brushes.Black, CorX, Cory)
                     Cory += FilaFuente
@@ -295,8 +301,10 @@ Partial Public Class Facturacion
             End If
             If ModMain.FisMsgDynamic.ToString <> Nothing Then
                 Cory += FilaFuente
+                fuente.Dispose()
                 fuente = New Drawing.Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(ModMain.FisMsgDynamic.ToString, fuente, Brushes.Black, CorX, Cory)
+                Cory += FilaFuente
             End If
             If ModMain.MensajeEnFacturayNotas.ToString <> "" Then
                 ev.Graphics.DrawString(Strings.Left(ModMain.MensajeEnFacturayNotas.ToString, Col), fuente, Brushes.Black, CorX, Cory)
@@ -353,5 +361,6 @@ Partial Public Class Facturacion
             Cory = 20
             ev.HasMorePages = False
         End If
+        fuente.Dispose()
     End Sub
 End Class
