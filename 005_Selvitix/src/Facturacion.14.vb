@@ -117,6 +117,7 @@ Partial Public Class Facturacion
             End If
             ' Adds 3 extra units of space before the smaller bold time line.
             Cory += IntervalLineas + 3
+            ff2.Dispose()
             ff2 = New System.Drawing.Font(TipoLetra, 7, FontStyle.Bold)
             'ESCRIBE HORA DE LA VENTA'
             ev.Graphics.DrawString("Hora: " & Lahora1.ToString, ff2, Brushes.Black, 0, Cory)
@@ -134,6 +135,7 @@ Partial Public Class Facturacion
             End If
 
             'ESCRIBE CLIENTE'
+            ff2.Dispose()
             ff2 = New System.Drawing.Font(TipoLetra, 8, FontStyle.Regular)
             ' In VB, a string compared with Nothing equals "", so an empty customer name skips the
             ' whole customer block.
@@ -149,10 +151,10 @@ Partial Public Class Facturacion
                 If Diri1.ToString <> Nothing Then
                     ' "DIRECCION: " takes 11 characters, so the address itself is cut to
                     ' Anchofactura - 11. At width 40 that leaves 29 address characters.
-                    ev.Graphics.DrawString(Microsoft.VisualBasic.Left("DIRECCION: " & Microsoft.VisualBasic.Left(Diri1.ToString, Anchofactura - 11), Anchofactura), New System.Drawing.Font(TipoLetra, 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Microsoft.VisualBasic.Left("DIRECCION: " & Microsoft.VisualBasic.Left(Diri1.ToString, Anchofactura - 11), Anchofactura), ff2, Brushes.Black, 0, Cory)
                     Cory += IntervalLineas
                     If Len(Diri1.ToString) > (Anchofactura - 11) Then
-                        ev.Graphics.DrawString(Mid(Diri1.ToString, Anchofactura + 1, Anchofactura), ff2, Brushes.Black, 0, Cory)
+                        ev.Graphics.DrawString(Mid(Diri1.ToString, Anchofactura - 10, Anchofactura), ff2, Brushes.Black, 0, Cory)
                         Cory += 20
                     End If
                 End If
@@ -266,7 +268,7 @@ Partial Public Class Facturacion
                         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(ExtraLine, Anchofactura), ff2, Brushes.Black, 0, Cory)
                         ' At most one continuation line is printed; text past 2 * Anchofactura is
                         ' dropped.
-                        If ExtraLine.Length > Anchofactura + 1 Then 'Calcula' si debe combrinar la palabra'
+                        If ExtraLine.Length > Anchofactura Then 'Calcula' si debe combrinar la palabra'
                             Cory += IntervalLineas
                             ev.Graphics.DrawString(Mid(ExtraLine, Anchofactura + 1, Anchofactura), ff2, Brushes.Black, 0, Cory)
                         End If
@@ -280,11 +282,13 @@ Partial Public Class Facturacion
                 ev.Graphics.DrawString(StrDup(Anchofactura, "-"), ff2, Brushes.Black, 0, Cory)
                 Cory += IntervalLineas
                 If Plt_Opciones(4) = 1 Then 'Escribe el numero de totales'
+                    ff2.Dispose()
                     ff2 = New System.Drawing.Font(TipoLetra, 6, FontStyle.Bold)
                     ' ItemsImpresos is MaximoTotal + 1 here. For example, rows 0 to 4 print "Total
                     ' Items 5".
                     ev.Graphics.DrawString("Total Items " & ItemsImpresos, ff2, Brushes.Black, 0, Cory)
                     Cory += IntervalLineas
+                    ff2.Dispose()
                     ff2 = New System.Drawing.Font(TipoLetra, 8, FontStyle.Regular)
                 End If
 
@@ -294,7 +298,7 @@ Partial Public Class Facturacion
                     ' Totals layout: the label is padded, then cut to Anchofactura - 21, followed
                     ' by a space and the amount right-aligned in 20 characters. At width 40 that
                     ' gives 19 + 1 + 20 characters.
-                    ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Sub Total " & Space(Anchofactura), Anchofactura - 21) & " " & Microsoft.VisualBasic.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, montoSub, MonedaSe.ToString), DecTot, 1), 20), New System.Drawing.Font(TipoLetra, 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Sub Total " & Space(Anchofactura), Anchofactura - 21) & " " & Microsoft.VisualBasic.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, montoSub, MonedaSe.ToString), DecTot, 1), 20), ff2, Brushes.Black, 0, Cory)
                     Cory += IntervalLineas
                     ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Descuentos " & prdes1 & " % " & Space(Anchofactura), Anchofactura - 21) & " " & Microsoft.VisualBasic.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, Tot_Desc1, MonedaSe.ToString), DecTot, 1), 20), ff2, Brushes.Black, 0, Cory)
                     Cory += IntervalLineas
@@ -350,6 +354,7 @@ Partial Public Class Facturacion
                     If Plt_Opciones(56) = 1 Then
                         Cory += IntervalLineas
                         Dim Cole As String = ColetillaTasaCambio(MontoApagar1, B1, I1, Be, LocalTaxIGTF)
+                        ff2.Dispose()
                         ff2 = New System.Drawing.Font("Arial", 7, FontStyle.Regular)
                         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(Cole, Anchofactura), ff2, Brushes.Black, 0, Cory)
                         Cory += IntervalLineas
@@ -365,6 +370,7 @@ Partial Public Class Facturacion
                     Dim Leyenda As String = DevolverLeyendaformlIbreVzla() 'ESCRIBE LEYENDA DE LA RESPOLUCION'
                     If Leyenda <> "" Then
                         Cory += IntervalLineas
+                        ff2.Dispose()
                         ff2 = New System.Drawing.Font("Arial", 8, FontStyle.Bold)
                         ev.Graphics.DrawString(Leyenda, ff2, Brushes.Black, CorX, Cory)
                     End If
@@ -379,8 +385,10 @@ Partial Public Class Facturacion
                 Dim MensajeCerca As String = FisMsgDynamic.ToString
                 If MensajeCerca <> Nothing Then
                     Cory += IntervalLineas
+                    ff2.Dispose()
                     ff2 = New System.Drawing.Font("Arial", 8, FontStyle.Bold)
                     ev.Graphics.DrawString(FisMsgDynamic.ToString, ff2, Brushes.Black, 0, Cory)
+                    Cory += IntervalLineas
                 End If
                 'Si hay Mensajes en las facturas'
                 If MensajeEnFacturayNotas.ToString <> "" Then
@@ -390,14 +398,14 @@ Partial Public Class Facturacion
                         Dim contadorLocal As Integer
                         Dim CorRep As Integer
                         For rf = (Anchofactura + 1) To MensajeEnFacturayNotas.ToString.Length Step 1
-                            If contadorLocal = Anchofactura Or rf = MensajeEnFacturayNotas.ToString.Length Then
+                            If (rf - Anchofactura) Mod Anchofactura = 0 Or rf = MensajeEnFacturayNotas.ToString.Length Then
                                 CorRep = 1
                                 contadorLocal = 0
                             Else
                                 contadorLocal += 1
                             End If
                             If CorRep = 1 Then
-                                ev.Graphics.DrawString(Mid(MensajeEnFacturayNotas.ToString, Anchofactura + 1, Anchofactura), ff2, Brushes.Black, 0, Cory)
+                                ev.Graphics.DrawString(Mid(MensajeEnFacturayNotas.ToString, rf - ((rf - Anchofactura - 1) Mod Anchofactura), Anchofactura), ff2, Brushes.Black, 0, Cory)
                                 Cory += IntervalLineas
                                 CorRep = 0
                             End If
@@ -447,6 +455,7 @@ Partial Public Class Facturacion
                 Cory = 20
             End If
 
+            ff2.Dispose()
         Next
         ' All three copies go on this single page.
         ev.HasMorePages = False
