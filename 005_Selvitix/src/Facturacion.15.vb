@@ -94,7 +94,7 @@ Partial Public Class Facturacion
             End If
 
             Cory += FCTama + 3
-            FFact = New Font(FConten, 8, FontStyle.Bold)
+            FFact.Dispose() : FFact = New Font(FConten, 8, FontStyle.Bold)
             ' Advances by the measured height of the bold font plus 2 pixels instead of FCTama.
             ev.Graphics.DrawString("Hora: " & Lahora1.ToString(), FFact, Brushes.Black, 0, Cory) : Cory += FFact.GetHeight(ev.Graphics) + 2
 
@@ -107,7 +107,7 @@ Partial Public Class Facturacion
                 Cory += FCTama
             End If
 
-            FFact = New Font(FConten, 8, FontStyle.Regular)
+            FFact.Dispose() : FFact = New Font(FConten, 8, FontStyle.Regular)
             ' Comparing a String with Nothing in Visual Basic treats Nothing as an empty string,
             ' so this block and the similar checks below run only for non-empty text.
             If Clinti1.ToString() <> Nothing Then
@@ -115,7 +115,7 @@ Partial Public Class Facturacion
                 ev.Graphics.DrawString(Strings.Left(UCase(Clinti1.ToString()), LCANCHO), FFact, Brushes.Black, 0, Cory) : Cory += FCTama
                 ev.Graphics.DrawString(IDpais.ToString() & " " & UCase(Cii1.ToString()), FFact, Brushes.Black, 0, Cory) : Cory += FCTama
                 If Diri1.ToString() <> Nothing Then
-                    ev.Graphics.DrawString(Strings.Left("DIRECCION: " & Strings.Left(Diri1.ToString(), LCANCHO - 11), LCANCHO), New Font(FConten, 8, FontStyle.Regular), Brushes.Black, 0, Cory) : Cory += FCTama
+                    ev.Graphics.DrawString(Strings.Left("DIRECCION: " & Strings.Left(Diri1.ToString(), LCANCHO - 11), LCANCHO), FFact, Brushes.Black, 0, Cory) : Cory += FCTama
                     ' The first address line holds LCANCHO - 11 characters after the 11-character
                     ' "DIRECCION: " prefix. The continuation therefore starts at character LCANCHO
                     ' - 10 (30 at width 40) and holds at most LCANCHO more; the rest is not
@@ -208,7 +208,7 @@ Partial Public Class Facturacion
                     If Trim(Objtt(10, ItemsImpresos).Value) <> Nothing Then
                         ' A '#' in the serial field separates serials and becomes two spaces.
                         Cory += FCTama : Dim SERIAL As String = "S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  ") : ev.Graphics.DrawString(Strings.Left(SERIAL, LCANCHO), FFact, Brushes.Black, 0, Cory)
-                        If SERIAL.Length > (LCANCHO + 1) Then Cory += FCTama : ev.Graphics.DrawString(Mid(SERIAL, LCANCHO + 1, LCANCHO), FFact, Brushes.Black, 0, Cory)
+                        If SERIAL.Length > LCANCHO Then Cory += FCTama : ev.Graphics.DrawString(Mid(SERIAL, LCANCHO + 1, LCANCHO), FFact, Brushes.Black, 0, Cory)
                     End If
                 End If
 
@@ -222,9 +222,9 @@ Partial Public Class Facturacion
                 ev.Graphics.DrawString(StrDup(LCANCHO, "-"), FFact, Brushes.Black, 0, Cory) : Cory += FCTama
 
                 If Plt_Opciones(4) = 1 Then
-                    FFact = New Font(FConten, 6, FontStyle.Bold)
+                    FFact.Dispose() : FFact = New Font(FConten, 6, FontStyle.Bold)
                     ev.Graphics.DrawString("Total Items " & ItemsImpresos, FFact, Brushes.Black, 0, Cory) : Cory += FCTama
-                    FFact = New Font(FConten, 8, FontStyle.Regular)
+                    FFact.Dispose() : FFact = New Font(FConten, 8, FontStyle.Regular)
                 End If
 
                 If Plt_Opciones(55) = 1 Then
@@ -232,7 +232,7 @@ Partial Public Class Facturacion
                     ' space, and a 20-character right-aligned amount. That is 19 + 1 + 20 at width
                     ' 40, but only 9 label characters at width 30. Strings.Right keeps the last 20
                     ' characters of a longer amount.
-                    ev.Graphics.DrawString(Strings.Left("Sub Total " & Space(LCANCHO), LCANCHO - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, montoSub, MonedaSe.ToString()), DecTot, 1), 20), New Font(FConten, 8, FontStyle.Regular), Brushes.Black, 0, Cory) : Cory += FCTama
+                    ev.Graphics.DrawString(Strings.Left("Sub Total " & Space(LCANCHO), LCANCHO - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, montoSub, MonedaSe.ToString()), DecTot, 1), 20), FFact, Brushes.Black, 0, Cory) : Cory += FCTama
 
                     ev.Graphics.DrawString(Strings.Left("Descuentos " & prdes1 & " % " & Space(LCANCHO), LCANCHO - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, Tot_Desc1, MonedaSe.ToString()), DecTot, 1), 20), FFact, Brushes.Black, 0, Cory) : Cory += FCTama
                     ev.Graphics.DrawString(Strings.Left("Recargos " & prRec1 & " % " & Space(LCANCHO), LCANCHO - 21) & " " & Strings.Right(Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, Tot_Recargo1, MonedaSe.ToString()), DecTot, 1), 20), FFact, Brushes.Black, 0, Cory) : Cory += FCTama
@@ -259,7 +259,7 @@ Partial Public Class Facturacion
                     If Plt_Opciones(56) = 1 Then
                         ' The 7-point font set here stays in effect for the amount in words and
                         ' the payment line below.
-                        Cory += FCTama : Dim TextoTCambio As String = ColetillaTasaCambio(MontoApagar1, B1, I1, Be, LocalTaxIGTF) : FFact = New Font("Arial", 7, FontStyle.Regular)
+                        Cory += FCTama : Dim TextoTCambio As String = ColetillaTasaCambio(MontoApagar1, B1, I1, Be, LocalTaxIGTF) : FFact.Dispose() : FFact = New Font("Arial", 7, FontStyle.Regular)
                         ev.Graphics.DrawString(Strings.Left(TextoTCambio, LCANCHO), FFact, Brushes.Black, 0, Cory) : Cory += FCTama
                         ' Text beyond twice LCANCHO characters is not printed.
                         ev.Graphics.DrawString(Mid(TextoTCambio, LCANCHO + 1, LCANCHO), FFact, Brushes.Black, 0, Cory)
@@ -276,13 +276,13 @@ Partial Public Class Facturacion
 
                 If FisMsgDynamic.ToString <> Nothing Then
                     Cory += FCTama
-                    FFact = New Font("Arial", 8, FontStyle.Bold)
+                    FFact.Dispose() : FFact = New Font("Arial", 8, FontStyle.Bold)
                     ev.Graphics.DrawString(FisMsgDynamic.ToString, FFact, Brushes.Black, 0, Cory)
                 End If
 
                 If MensajeEnFacturayNotas.ToString <> "" Then
 
-                    ev.Graphics.DrawString(Strings.Left(MensajeEnFacturayNotas.ToString, LCANCHO), FFact, Brushes.Black, 0, Cory) : Cory += FCTama
+                    Cory += FCTama : ev.Graphics.DrawString(Strings.Left(MensajeEnFacturayNotas.ToString, LCANCHO), FFact, Brushes.Black, 0, Cory) : Cory += FCTama
                     If MensajeEnFacturayNotas.ToString.Length > LCANCHO Then
                         Dim InicioMensaje As Integer = LCANCHO + 1
                         For CastigoMensaje As Integer = LCANCHO + 1 To MensajeEnFacturayNotas.ToString.Length
@@ -302,9 +302,6 @@ Partial Public Class Facturacion
 
 
                 If Plt_Opciones(2) = 1 And mensajeNuevo1.ToString() <> Nothing Then Cory += FCTama : ev.Graphics.DrawString(Strings.Left(mensajeNuevo1.ToString(), LCANCHO), FFact, Brushes.Black, 0, Cory)
-                If MensajeEnFacturayNotas.ToString <> Nothing Then
-                    Cory += FCTama : ev.Graphics.DrawString(Strings.Left(MensajeEnFacturayNotas.ToString, LCANCHO), FFact, Brushes.Black, 0, Cory)
-                End If
                 If Plt_Opciones(16) = 1 Then
                     ' A failed barcode is swallowed so the rest of the receipt still prints. Cory
                     ' then advances only by the FCTama step, not by the 50-pixel barcode height.
@@ -312,7 +309,7 @@ Partial Public Class Facturacion
                         Cory += FCTama
                         Dim AnchoBarCode As Short = 100 : Dim AltoBarCode As Short = 50
                         Dim PUnoZ As Integer = 20
-                        ev.Graphics.DrawImage(Me.ax.ReturnCodeBarCode128(PedNum1, False), CorX + PUnoZ, Cory, AnchoBarCode, AltoBarCode) : Cory += AltoBarCode
+                        Dim Barra As Image = Me.ax.ReturnCodeBarCode128(PedNum1, False) : ev.Graphics.DrawImage(Barra, CorX + PUnoZ, Cory, AnchoBarCode, AltoBarCode) : Barra.Dispose() : Cory += AltoBarCode
                     Catch ex As Exception
 
                     End Try
@@ -325,6 +322,7 @@ Partial Public Class Facturacion
                 ' totals. Cory is set again at the top of each pass.
                 ItemsImpresos = 0 : ItemsActuales = 0 : CorX = 0 : Cory = 20
             End If
+            FFact.Dispose()
             ContadorCopias += 1
 
         Loop Until ContadorCopias > 2
