@@ -182,7 +182,7 @@ Partial Public Class Facturacion
 
         ' Each printed row, including continuation and lot rows, counts against the page budget
         ' MaxItems. Without that count the item rows would run past the space reserved for them.
-        While ItemsActuales <> MaxItems
+        While ItemsActuales < MaxItems
             If ItemsImpresos > MaximoTotal Then Exit While
 
             Fuente = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
@@ -257,7 +257,7 @@ Partial Public Class Facturacion
             If STDescrip.Length > Plt_Opciones(42) Then
                 ItemsActuales += 1
                 Cory += Salt2
-                ev.Graphics.DrawString(Mid(STDescrip, Plt_Opciones(42) + 1, Plt_Opciones(42)), Fuente, Brushes.Black, Plt_Opciones(35), Cory)
+                ev.Graphics.DrawString(Mid(STDescrip.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42) + 1, Plt_Opciones(42)), Fuente, Brushes.Black, Plt_Opciones(35), Cory)
             End If
 
             If lot <> "" Then
@@ -272,6 +272,7 @@ Partial Public Class Facturacion
                 If Not Trim(Objtt(10, ItemsImpresos).Value) = Nothing Then
                     Cory += Salt2
                     ev.Graphics.DrawString("S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  "), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory)
+                    ItemsActuales += 1
                 End If
             End If
 
@@ -292,7 +293,7 @@ Partial Public Class Facturacion
         ' item area. For example, with MaxItems 20, 14 rows used and Salt2 12, it moves down 6 *
         ' 12 = 72.
         If ItemsImpresos > MaximoTotal Then
-            Cory += (MaxItems - ItemsActuales) * Salt2
+            Cory += Math.Max(0, MaxItems - ItemsActuales) * Salt2
             ' The top of the totals frame drawn near the end of this block.
             XC = Cory - 1
 
@@ -332,7 +333,7 @@ Partial Public Class Facturacion
                         Dim fntpg As Font = New System.Drawing.Font("Arial", 7, FontStyle.Bold)
 
                         If Plt_Opciones(12) = 1 And ModMain.Monex1.ToString() <> "" Then
-                            ev.Graphics.DrawString("Total en " & ModMain.Monex1.ToString() & " " & My_Formati(LTmonedaCH(LocalVmoneda1, MontoApagar1, ModMain.Monex1.ToString()), ModMain.DecTot, 1), fntpg, Brushes.Black, Plt_Opciones(24), con)
+                            ev.Graphics.DrawString("Total en " & ModMain.Monex1.ToString() & " " & My_Formati(LTmonedaCH(DevMonedaValorcambioDeCobroDBL(ModMain.Monex1.ToString()), MontoApagar1, ModMain.Monex1.ToString()), ModMain.DecTot, 1), fntpg, Brushes.Black, Plt_Opciones(24), con)
                             con += 15
                         End If
 
@@ -414,7 +415,7 @@ Partial Public Class Facturacion
 
                 ' Frames the totals block from XC, just above the item count, down to the current
                 ' row.
-                If Plt_Opciones(58) = 1 Then ev.Graphics.DrawRectangle(Pens.Black, CorX + 2, XC, ev.MarginBounds.Width + 140, Cory - XC)
+                If Plt_Opciones(58) = 1 Then ev.Graphics.DrawRectangle(Pens.Black, CorX - 2, XC, ev.MarginBounds.Width + 140, Cory - XC)
 
             End If
 
@@ -471,7 +472,7 @@ Partial Public Class Facturacion
         Else
             If Plt_Opciones(4) = 1 Then
                 Cory += Salt
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
             End If
 
             ' Only the per-page counters are reset. ItemsImpresos is kept so the next call
