@@ -100,7 +100,7 @@ Partial Public Class Facturacion
                 ' NomfontC stays italic after this, so the extra-currency price headers below are
                 ' drawn in italic whenever this notice is printed.
                 NomfontC = New Font("Arial", 8, FontStyle.Italic)
-                ev.Graphics.DrawString("Documento procesado mediante " + ImpFact.ToString, NomfontC, Brushes.Gray, Plt_Opciones(23), CoTemp, sf)
+                ev.Graphics.DrawString("Documento procesado mediante " + ImpFact.ToString, NomfontC, Brushes.Gray, Plt_Opciones(23) + CorX, CoTemp, sf)
             End If
 
             If Plt_Opciones(8) = 1 Then
@@ -130,7 +130,7 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(IDpais.ToString + ": " + Cii1.ToString + "   Telefono:" + Tili1.ToString + "  Vendedor: " + Microsoft.VisualBasic.Left(vendedor1.ToString, 25), New Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + CorX, Cory)
             Cory += SALTOlet
             'Direccion
-            Dim RECdir As New Rectangle(Plt_Opciones(22) + CorX, Cory, Val(Plt_Opciones(23)) - (Plt_Opciones(22) + CorX), Val(Plt_Opciones(47)) * 2)
+            Dim RECdir As New Rectangle(Plt_Opciones(22) + CorX, Cory, Val(Plt_Opciones(23)) + CorX - (Plt_Opciones(22) + CorX), Val(Plt_Opciones(47)) * 2)
             ev.Graphics.DrawString("Dirección: " + Diri1.ToString, New Font("Arial", Plt_Opciones(47)), Brushes.Black, RECdir, sf1)
             Cory += SALTOlet
 
@@ -182,9 +182,9 @@ Partial Public Class Facturacion
 
             End If
 
-            ' ItemsActuales counts printed lines, not items. A wrapped description or a lot line
-            ' adds one more, so a single item can use two or three slots.
-            While ItemsActuales <> MaxItems
+            ' ItemsActuales counts printed lines, not items. A wrapped description, a lot line or a
+            ' serial line adds one more, so a single item can use up to four slots.
+            While ItemsActuales < MaxItems
                 ' Ends the page early once every row up to MaximoTotal has been drawn, even if
                 ' line slots are still free.
                 If ItemsImpresos > MaximoTotal Then
@@ -262,7 +262,7 @@ Partial Public Class Facturacion
                             If (Iunidad > 0) Then
                                 VivaName = My_Formati(Iunidad, DecTot, 0)
                             End If
-                            ev.Graphics.DrawString(VivaName, New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(39), Cory, sf)
+                            ev.Graphics.DrawString(VivaName, New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(39) + CorX, Cory, sf)
                         End If
 
                     End If
@@ -273,7 +273,7 @@ Partial Public Class Facturacion
                 If Desc.Length > Plt_Opciones(42) Then
                     ItemsActuales = ItemsActuales + 1
                     Cory += SALTOitem
-                    ev.Graphics.DrawString(Mid(Desc, Plt_Opciones(42) + 1, Plt_Opciones(42)), NomfontC, Brushes.Black, Plt_Opciones(35) + CorX, Cory)
+                    ev.Graphics.DrawString(Mid(Desc.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42) + 1, Plt_Opciones(42)), NomfontC, Brushes.Black, Plt_Opciones(35) + CorX, Cory)
                 End If
 
                 If Ndesc <> "" Then
@@ -289,6 +289,7 @@ Partial Public Class Facturacion
                         Cory += SALTOitem
                         ' Each # in the serial list becomes two spaces.
                         ev.Graphics.DrawString("S/N: " + Replace(Objtt(10, ItemsImpresos).Value, "#", "  "), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(35) + CorX, Cory)
+                        ItemsActuales += 1
                     End If
                 End If
                 ItemsImpresos += 1
@@ -314,7 +315,7 @@ Partial Public Class Facturacion
                 ' Moves the cursor down by the unused line slots, so the totals block always
                 ' starts at the same height. For example, with MaxItems 20, ItemsActuales 12 and
                 ' SALTOitem 12, this moves down 8 * 12 = 96.
-                Cory += ((MaxItems - ItemsActuales) * SALTOitem)
+                Cory += (Math.Max(0, MaxItems - ItemsActuales) * SALTOitem)
 
 
                 ' VXX is reused here as the top of the totals box, after framing the header block
@@ -354,7 +355,7 @@ Partial Public Class Facturacion
                             Dim corTempo As Integer = Cory
                             Dim Monfont As New Font("Arial", 7, FontStyle.Bold)
                             If Plt_Opciones(12) = 1 And Monex1.ToString <> "" Then
-                                ev.Graphics.DrawString("Total en " + Monex1.ToString + " " + My_Formati(LTmonedaCH(LocalVmoneda1, MontoApagar1, Monex1.ToString), DecTot, 1), Monfont, Brushes.Black, Plt_Opciones(24), corTempo)
+                                ev.Graphics.DrawString("Total en " + Monex1.ToString + " " + My_Formati(LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex1.ToString), MontoApagar1, Monex1.ToString), DecTot, 1), Monfont, Brushes.Black, Plt_Opciones(24), corTempo)
                                 corTempo += 15
                             End If
                             If Plt_Opciones(13) = 1 And Monex2.ToString <> "" Then
@@ -418,7 +419,7 @@ Partial Public Class Facturacion
                         ev.Graphics.DrawString("Responsable: _____________________________________________", NomfontC, Brushes.Black, Plt_Opciones(24), Cory)
                     End If
 
-                    If Plt_Opciones(58) = 1 Then ev.Graphics.DrawRectangle(Pens.Black, CorX + 2, VXX, ev.MarginBounds.Width + 140, Cory - VXX)
+                    If Plt_Opciones(58) = 1 Then ev.Graphics.DrawRectangle(Pens.Black, CorX - 2, VXX, ev.MarginBounds.Width + 140, Cory - VXX)
                 End If
 
 
@@ -477,7 +478,7 @@ Partial Public Class Facturacion
             Else
                 If Plt_Opciones(4) = 1 Then
                     Cory += SALTOlet
-                    ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(24) + CorX, Cory)
+                    ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", Plt_Opciones(47), FontStyle.Bold), Brushes.Black, Plt_Opciones(24) + CorX, Cory)
                 End If
                 ' ItemsImpresos is deliberately left where it stopped, so the next copy or the
                 ' next page resumes at that row instead of restarting at the first one.
@@ -487,9 +488,9 @@ Partial Public Class Facturacion
                 SaltoL = True
             End If
 
-            ' After the first copy, each copy starts at Plt_Opciones(23) + 20, just right of the
-            ' first copy's right-aligned column edge.
-            CorX = Plt_Opciones(23) + 20
+            ' After the first copy, each copy starts Plt_Opciones(23) + 20 further right than the
+            ' copy before it.
+            CorX = (CntL + 1) * (Plt_Opciones(23) + 20)
         Next
 
         ' Only the last copy's outcome sets HasMorePages. SaltoL is reset on every pass, so an
