@@ -166,10 +166,10 @@ Partial Public Class Facturacion
         'DEscripcion y cantidad de la Factura
         drFont = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
         ' Loops over physical printed lines for this page, not over items. ItemsActuales counts
-        ' lines on the page, and an item can use up to three of them. ItemsImpresos is the item
+        ' lines on the page, and an item can use up to four of them. ItemsImpresos is the item
         ' row in Objtt and carries over to later pages. The loop also ends once ItemsImpresos
         ' passes MaximoTotal.
-        While ItemsActuales <> MaxItems
+        While ItemsActuales < MaxItems
             If ItemsImpresos > MaximoTotal Then Exit While
             Dim Cambios As Object = False
             ' A row with quantity 0 or less is a text-only line. Its description prints, but the
@@ -206,7 +206,7 @@ Partial Public Class Facturacion
             If MiDes.Length > Plt_Opciones(42) Then
                 ItemsActuales += 1
                 Cory += drFont.GetHeight(ev.Graphics) + 1
-                ev.Graphics.DrawString(Mid(MiDes, Plt_Opciones(42) + 1, Plt_Opciones(42)), drFont, Brushes.Black, Plt_Opciones(35), Cory)
+                ev.Graphics.DrawString(Mid(MiDes.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42) + 1, Plt_Opciones(42)), drFont, Brushes.Black, Plt_Opciones(35), Cory)
             End If
 
             If Plt_Opciones(29) = 1 Then ev.Graphics.DrawString(Objtt(7, ItemsImpresos).Value, drFont, Brushes.Black, Plt_Opciones(36), Cory)
@@ -246,10 +246,11 @@ Partial Public Class Facturacion
                 ItemsActuales += 1
             End If
 
-            ' The serial line moves Cory down but is not added to ItemsActuales.
+            ' The serial line moves Cory down and counts toward ItemsActuales.
             If Serfact = False And PREPARAsERIAL = False Then
                 If Not Trim(Objtt(10, ItemsImpresos).Value) = Nothing Then
                     Cory += drFont.GetHeight(ev.Graphics) + 1
+                    ItemsActuales += 1
                     ' Serial numbers are stored separated by '#' and print with two spaces between
                     ' them.
                     ev.Graphics.DrawString("S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  "), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory)
@@ -274,7 +275,7 @@ Partial Public Class Facturacion
             ' Pads Cory by the unused item lines so the totals start at the same height as on a
             ' full page. For example, with MaxItems 20 and 12 lines used, it moves down 8 × (line
             ' height + 1).
-            Cory += (MaxItems - ItemsActuales) * (drFont.GetHeight(ev.Graphics) + 1)
+            Cory += Math.Max(0, MaxItems - ItemsActuales) * (drFont.GetHeight(ev.Graphics) + 1)
             ' Moves the border top to the end of the item area, so the second rectangle encloses
             ' only the totals block.
             PagY = Cory - 1
@@ -322,7 +323,7 @@ Partial Public Class Facturacion
                         Dim yya As Integer = Cory
                         Dim nbFont As New Font("Arial", 7, FontStyle.Bold)
                         If Plt_Opciones(12) = 1 And Monex1.ToString <> "" Then
-                            ev.Graphics.DrawString("Total en " & Monex1.ToString & " " & My_Formati(LTmonedaCH(LocalVmoneda1, MontoApagar1, Monex1.ToString), DecTot, 1), nbFont, Brushes.Black, Plt_Opciones(24), yya)
+                            ev.Graphics.DrawString("Total en " & Monex1.ToString & " " & My_Formati(LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex1.ToString), MontoApagar1, Monex1.ToString), DecTot, 1), nbFont, Brushes.Black, Plt_Opciones(24), yya)
                             yya += 15
                         End If
                         If Plt_Opciones(13) = 1 And Monex2.ToString <> "" Then
@@ -427,7 +428,7 @@ Partial Public Class Facturacion
                 End If
 
                 If Plt_Opciones(58) = 1 Then
-                    ev.Graphics.DrawRectangle(Pens.Black, CorX + 2, PagY, ev.MarginBounds.Width + 140, Cory - PagY) ' Cx, y, Ancho, Alto
+                    ev.Graphics.DrawRectangle(Pens.Black, CorX - 2, PagY, ev.MarginBounds.Width + 140, Cory - PagY) ' Cx, y, Ancho, Alto
                 End If
 
             End If
@@ -469,7 +470,7 @@ Partial Public Class Facturacion
         Else
             If Plt_Opciones(4) = 1 Then
                 Cory += drFont.GetHeight(ev.Graphics)
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
             End If
 
             ' Only the per-page line count is reset. ItemsImpresos is kept, so the next PrintPage
