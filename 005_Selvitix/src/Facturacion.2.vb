@@ -265,6 +265,7 @@ Partial Public Class Facturacion
         ' A new PrintDocument is created on each call, so handlers attached below never pile up
         ' across invoices. Within one call, each branch attaches exactly one handler.
         Dim PrintFact As New System.Drawing.Printing.PrintDocument()
+        Dim copiasImpresas As Integer = 0
         PrintFact.DefaultPageSettings.Landscape = False
 
 
@@ -337,14 +338,15 @@ Partial Public Class Facturacion
                             ' Print runs synchronously, so an exception thrown inside the
                             ' PrintPage handler reaches the Catch below.
                             PrintFact.Print()
+                            copiasImpresas += 1
 
                         Next
                         ' True is returned only after every copy has been sent.
                         Return True
                     Catch ex As Exception
-                        ' Only a new invoice took a number, so only then is it given back. A
-                        ' reprint's number stays as it is.
-                        If nrft = "0" Then
+                        ' Only a new invoice took a number, and it is given back only when no copy
+                        ' bearing it was printed. A reprint's number stays as it is.
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -388,6 +390,7 @@ Partial Public Class Facturacion
                         ' ShowDialog blocks until the preview is closed. Execution then leaves the
                         ' Select and reaches the final Return False.
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -438,10 +441,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -478,6 +482,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -528,10 +533,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -568,6 +574,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -619,10 +626,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -659,6 +667,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -713,10 +722,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -751,6 +761,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -805,10 +816,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -845,6 +857,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -879,10 +892,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -901,6 +915,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -935,10 +950,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -957,6 +973,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -991,10 +1008,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -1014,6 +1032,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -1050,10 +1069,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -1073,6 +1093,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = True
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -1107,10 +1128,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -1129,6 +1151,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -1158,10 +1181,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -1180,6 +1204,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -1210,10 +1235,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -1232,6 +1258,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -1262,10 +1289,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -1284,6 +1312,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -1314,10 +1343,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -1336,6 +1366,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -1365,10 +1396,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -1387,6 +1419,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -1418,10 +1451,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -1440,6 +1474,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -1472,10 +1507,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -1494,6 +1530,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -1534,10 +1571,11 @@ Partial Public Class Facturacion
 
 
                             PrintFact.Print()
+                            copiasImpresas += 1
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -1556,6 +1594,7 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = PrintFact
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -1565,6 +1604,7 @@ Partial Public Class Facturacion
 
         ' This is reached after any preview and after an unmatched layout name. In both cases
         ' nothing was printed and no number was taken.
+        PrintFact.Dispose()
         Return False
 
     End Function
