@@ -157,10 +157,10 @@ Partial Public Class Facturacion
         SF7 = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
         Dim Lote As String
 
-        ' ItemsActuales counts printed rows on this page, not items; a wrapped description and a
-        ' lot line each add an extra row. ItemsImpresos is the item index into Objtt and carries
-        ' over between pages.
-        While Not ItemsActuales = MaxItems
+        ' ItemsActuales counts printed rows on this page, not items; a wrapped description, a lot
+        ' line and a serial line each add an extra row. ItemsImpresos is the item index into Objtt
+        ' and carries over between pages.
+        While ItemsActuales < MaxItems
             If ItemsImpresos > MaximoTotal Then Exit While
             Dim Impresionunitem As Boolean = False
             ' Rows whose column 0 is not positive print only their description, lot and serial,
@@ -188,14 +188,14 @@ Partial Public Class Facturacion
             End If
             Dim Sdes As String = Objtt(2, ItemsImpresos).Value
             ' Only the exact forms "total" and "TOTAL" are rewritten with an asterisk; mixed case
-            ' such as "Total" passes unchanged. The second row below prints the raw text.
+            ' such as "Total" passes unchanged, on the second row below as well.
             ev.Graphics.DrawString(VB.Left(Sdes.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), SF7, Brushes.Black, Plt_Opciones(35), Cory)
             ' Text wraps to one extra row of Plt_Opciones(42) characters. With 40 and a
             ' 95-character description, characters 1-40 and 41-80 print, and 81-95 are dropped.
             If Sdes.Length > Plt_Opciones(42) Then
                 ItemsActuales += 1
                 Cory += SF7.GetHeight(ev.Graphics) + 1
-                ev.Graphics.DrawString(Mid(Sdes, Plt_Opciones(42) + 1, Plt_Opciones(42)), SF7, Brushes.Black, Plt_Opciones(35), Cory)
+                ev.Graphics.DrawString(Mid(Sdes.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42) + 1, Plt_Opciones(42)), SF7, Brushes.Black, Plt_Opciones(35), Cory)
             End If
             If Plt_Opciones(29) = 1 Then ev.Graphics.DrawString(Objtt(7, ItemsImpresos).Value, SF7, _
                                           Brushes.Black, Plt_Opciones(36), Cory)
@@ -222,7 +222,7 @@ Partial Public Class Facturacion
                 If IsNumeric(Objtt(16, ItemsImpresos).Value) Then
                     If Plt_Opciones(50) = 1 And Objtt(16, ItemsImpresos).Value > 0 Then _
                         ev.Graphics.DrawString(Format(CDbl(Objtt(16, ItemsImpresos).Value), "00.00"),
-                                               New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(51),
+                                               SF7, Brushes.Black, Plt_Opciones(51),
                                                Cory)
                 End If
 
@@ -233,7 +233,7 @@ Partial Public Class Facturacion
                     Dim Exenta As String = "(E)"
                     ' A zero tax rate prints the marker (E) instead of a percentage.
                     If LaExenta > 0 Then Exenta = My_Formati(LaExenta, DecTot, 0)
-                    ev.Graphics.DrawString(Exenta, New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black,
+                    ev.Graphics.DrawString(Exenta, SF7, Brushes.Black,
                                            Plt_Opciones(39), Cory, SF)
                 End If
             End If
@@ -243,20 +243,21 @@ Partial Public Class Facturacion
                 ItemsActuales += 1
             End If
 
-            ' Unlike the lot line, this serial row moves Cory down but does not add to
-            ' ItemsActuales. "#" in column 10 separates serials and prints as two spaces.
+            ' Like the lot line, this serial row moves Cory down and adds to ItemsActuales. "#" in
+            ' column 10 separates serials and prints as two spaces.
             If Serfact = False And PREPARAsERIAL = False Then
                 ' Serials that are empty or only spaces are skipped.
                 If Trim(Objtt(10, ItemsImpresos).Value) <> Nothing Then
                     Cory += SF7.GetHeight(ev.Graphics) + 1
+                    ItemsActuales += 1
                     ev.Graphics.DrawString("S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  "), SF7, Brushes.Black,
                                            Plt_Opciones(35), Cory)
                 End If
 
 
             End If
-            ' Both counters advance once per item here; the extra rows for wrapping and lots were
-            ' already counted above.
+            ' Both counters advance once per item here; the extra rows for wrapping, lots and serials
+            ' were already counted above.
             ItemsImpresos += 1
             ItemsActuales += 1
             Cory += SF7.GetHeight(ev.Graphics) + 1
@@ -274,7 +275,7 @@ Partial Public Class Facturacion
             ' Skips the unused rows so the totals start at the same height on every document. For
             ' example, with MaxItems 20, 14 rows used and a row height of 12, this adds 6 * 13 =
             ' 78.
-            Cory += (MaxItems - ItemsActuales) * (SF7.GetHeight(ev.Graphics) + 1)
+            Cory += Max(0, MaxItems - ItemsActuales) * (SF7.GetHeight(ev.Graphics) + 1)
             ' Yi becomes the top of the totals box drawn when Plt_Opciones(58) is 1.
             Yi = Cory - 1
             If Plt_Opciones(4) = 1 Then
@@ -326,7 +327,7 @@ Partial Public Class Facturacion
                         Dim SWFont As New Font("Arial", 7, FontStyle.Bold)
 
                         If Plt_Opciones(12) = 1 And Monex1.ToString <> "" Then
-                            ev.Graphics.DrawString("Total en " & Monex1.ToString & " " & My_Formati(LTmonedaCH(LocalVmoneda1, MontoApagar1,
+                            ev.Graphics.DrawString("Total en " & Monex1.ToString & " " & My_Formati(LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex1.ToString), MontoApagar1,
                                                                                                               Monex1.ToString),
                                                                                                     DecTot, 1), SWFont,
                                                    Brushes.Black, Plt_Opciones(24), YcoryMonex)
@@ -451,7 +452,7 @@ Partial Public Class Facturacion
                 End If
 
                 If Plt_Opciones(58) = 1 Then
-                    ev.Graphics.DrawRectangle(Pens.Black, CorX + 2, Yi, ev.MarginBounds.Width + 140, Cory - Yi)
+                    ev.Graphics.DrawRectangle(Pens.Black, CorX - 2, Yi, ev.MarginBounds.Width + 140, Cory - Yi)
                 End If
             End If
 
@@ -489,7 +490,7 @@ Partial Public Class Facturacion
         Else
             If Plt_Opciones(4) = 1 Then
                 Cory += SF7.GetHeight(ev.Graphics)
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
             End If
             ' ItemsImpresos is kept so the next page resumes at the next item. Cory is set again
             ' from Plt_Opciones(17) at the start of the next call.
