@@ -84,6 +84,7 @@ Partial Public Class Facturacion
             CorYaalfrente = Cory - LIna5
             Font = New System.Drawing.Font("Arial", 8, FontStyle.Italic)
             ev.Graphics.DrawString("Documento procesado mediante " + ModMain.ImpFact.ToString, Font, Brushes.Gray, Plt_Opciones(23), CorYaalfrente, Frt)
+            Font = New System.Drawing.Font("Arial", 12, FontStyle.Bold)
         End If
         If Plt_Opciones(8) = 1 Then
             ev.Graphics.DrawString(cade + cade2 + cade4, Font, Brushes.Black, Plt_Opciones(23), Cory, Frt)
@@ -159,12 +160,13 @@ Partial Public Class Facturacion
         CorY += LIna5 * Plt_Opciones(18)
         ' Each pass prints grid rows starting at row ItemsImpresos, which carries over from the
         ' previous page. ItemsActuales counts printed lines on this page, and the loop stops when
-        ' it reaches exactly MaxItems or when the row index passes MaximoTotal. One row can use up
+        ' it reaches or passes MaxItems or when the row index passes MaximoTotal. One row can use up
         ' to five lines: its own line, a wrapped description, a lot line and two serial lines.
-        While ItemsActuales <> MaxItems
+        While ItemsActuales < MaxItems
             If ItemsImpresos > MaximoTotal Then
                 Exit While
             End If
+            Font.Dispose()
             Font = New System.Drawing.Font("Arial", Plt_Opciones(48), FontStyle.Regular)
             Dim Piezadibujo = False
             Dim IMPRMS As String
@@ -198,7 +200,7 @@ Partial Public Class Facturacion
             Dim textos As String
             textos = Objtt(2, ItemsImpresos).Value
             ' Only the exact lowercase and uppercase forms are replaced, so "Total" prints
-            ' unchanged. The wrapped second line prints the text without the replacement.
+            ' unchanged. The wrapped second line gets the same replacement.
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(textos.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), Font, Brushes.Black, Plt_Opciones(35), Cory)
             ' The description wraps to one extra line of Plt_Opciones(42) characters, and Mid is
             ' 1-based. With a width of 40 and 95 characters, characters 1-40 and 41-80 print and
@@ -206,7 +208,7 @@ Partial Public Class Facturacion
             If textos.Length > Plt_Opciones(42) Then
                 ItemsActuales = ItemsActuales + 1
                 Cory += Linea6
-                ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(textos, Plt_Opciones(42) + 1, Plt_Opciones(42)), Font, Brushes.Black, Plt_Opciones(35), Cory)
+                ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(textos.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42) + 1, Plt_Opciones(42)), Font, Brushes.Black, Plt_Opciones(35), Cory)
             End If
             If Plt_Opciones(29) = 1 Then
                 ev.Graphics.DrawString(Objtt(7, ItemsImpresos).Value, Font, Brushes.Black, Plt_Opciones(36), Cory)
@@ -270,7 +272,7 @@ Partial Public Class Facturacion
                     ItemsActuales = ItemsActuales + 1
                     ' Serials print on at most two lines of 90 characters. Anything past the
                     ' second line is not printed.
-                    If Cades.Length > 91 Then
+                    If Cades.Length > 90 Then
                         CorY += Linea6
                         ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(Cades, 91, 90), Font, Brushes.Black, Plt_Opciones(35), Cory)
                         ItemsActuales = ItemsActuales + 1
@@ -289,13 +291,13 @@ Partial Public Class Facturacion
             CorY += Linea6
         End If
 
-        ' This is the last page once the row index has reached MaximoTotal. Only then are totals
+        ' This is the last page once the row index has passed MaximoTotal. Only then are totals
         ' and legends printed, the counters reset and HasMorePages set to False.
-        If Not ItemsImpresos < MaximoTotal Then
+        If ItemsImpresos > MaximoTotal Then
             ' Pushes the totals block down as if every line on the page had been used, so totals
             ' land at a fixed height. For example, with MaxItems 30, 22 lines used and Linea6 15,
             ' the block moves down 120 units.
-            CorY += (MaxItems - ItemsActuales) * Linea6
+            CorY += Math.Max(0, MaxItems - ItemsActuales) * Linea6
             Font = New System.Drawing.Font("Arial", 8, FontStyle.Bold)
             If Plt_Opciones(4) = 1 Then
                 ev.Graphics.DrawString("Total Items " & ItemsImpresos, Font, Brushes.Black, Plt_Opciones(24), Cory)
@@ -331,8 +333,8 @@ Partial Public Class Facturacion
                     CorY += LIna7
                 End If
 
-                ' The alternate-currency totals use their own Y, 15 units apart, and do not
-                ' advance CorY. The next row is drawn starting from the same CorY.
+                ' The alternate-currency totals use their own Y, 15 units apart, and CorY then
+                ' moves below them. The next row is drawn below the last of them.
                 If Plt_Opciones(59) > 0 Then
                     If MonedaSe.ToString = Mone.ToString Then
                         Dim CorYAlt As Integer
@@ -340,13 +342,15 @@ Partial Public Class Facturacion
                         Dim FontDo As System.Drawing.Font
                         FontDo = New System.Drawing.Font("Arial", 7, FontStyle.Bold)
                         If Plt_Opciones(12) = 1 And Monex1.ToString <> "" Then
-                            ev.Graphics.DrawString("Total en " + Monex1.ToString + " " + ModMain.My_Formati(ModMain.LTmonedaCH(LocalVmoneda1, MontoApagar1, Monex1.ToString), ModMain.DecTot, 1), FontDo, Brushes.Black, Plt_Opciones(24), CorYAlt)
+                            ev.Graphics.DrawString("Total en " + Monex1.ToString + " " + ModMain.My_Formati(ModMain.LTmonedaCH(ModMain.DevMonedaValorcambioDeCobroDBL(Monex1.ToString), MontoApagar1, Monex1.ToString), ModMain.DecTot, 1), FontDo, Brushes.Black, Plt_Opciones(24), CorYAlt)
                             CorYAlt = CorYAlt + 15
                         End If
 
                         If Plt_Opciones(13) = 1 And Monex2.ToString <> "" Then
                             ev.Graphics.DrawString("Total en " + Monex2.ToString + " " + ModMain.My_Formati(ModMain.LTmonedaCH(ModMain.DevMonedaValorcambioDeCobroDBL(Monex2.ToString), MontoApagar1, Monex2.ToString), ModMain.DecTot, 1), FontDo, Brushes.Black, Plt_Opciones(24), CorYAlt)
+                            CorYAlt = CorYAlt + 15
                         End If
+                        Cory = CorYAlt
                     End If
                 End If
 
@@ -482,7 +486,7 @@ Partial Public Class Facturacion
         Else
             If Plt_Opciones(4) = 1 Then
                 CorY = CorY + LIna5
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New System.Drawing.Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New System.Drawing.Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
             End If
             ' ItemsImpresos is deliberately left unchanged, so the next page resumes at the first
             ' row not yet printed. Only the line count and vertical position restart.
