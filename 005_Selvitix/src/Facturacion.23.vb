@@ -149,7 +149,7 @@ Partial Public Class Facturacion
 
         ' ItemsActuales counts printed rows, not items. A wrapped description, a lot line or a
         ' serial line each add an extra row, so one item can use up to five rows of the page.
-        While Not (ItemsActuales = MaxItems)
+        While ItemsActuales < MaxItems
             ' Desde aqui valido cuando no quepa todos los item en una sola pagina
             If ItemsImpresos > MaximoTotal Then
                 Exit While
@@ -347,7 +347,7 @@ Partial Public Class Facturacion
         If ItemsImpresos > MaximoTotal Then
             ' Moves down past the unused rows so the totals block starts at the same height on
             ' every page. For example, MaxItems 20 and ItemsActuales 12 move down 8 item rows.
-            Cory += (MaxItems - ItemsActuales) * dfont.GetHeight(ev.Graphics)
+            Cory += Math.Max(0, MaxItems - ItemsActuales) * dfont.GetHeight(ev.Graphics)
             dfont = New Font("Arial", 8, FontStyle.Bold)
 
 
@@ -439,7 +439,7 @@ Partial Public Class Facturacion
                         Dim intliita As Integer = Cory
                         Dim strCOTIZA As Font = New Font("Arial", 7, FontStyle.Bold)
                         If Plt_Opciones(12) = 1 And Monex1.ToString <> "" Then
-                            ev.Graphics.DrawString("Total en " & Monex1.ToString & " " & My_Formati(LTmonedaCH(LocalVmoneda1, MontoApagar1, Monex1.ToString), DecTot, 1), strCOTIZA, Brushes.Black, Plt_Opciones(24), intliita)
+                            ev.Graphics.DrawString("Total en " & Monex1.ToString & " " & My_Formati(LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex1.ToString), MontoApagar1, Monex1.ToString), DecTot, 1), strCOTIZA, Brushes.Black, Plt_Opciones(24), intliita)
                             intliita += 15
                         End If
                         If Plt_Opciones(13) = 1 And Monex2.ToString <> "" Then
@@ -726,7 +726,7 @@ Partial Public Class Facturacion
         Else
             If Plt_Opciones(4) = 1 Then
                 Cory += dfont.GetHeight(ev.Graphics)
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
             End If
             ' ItemsImpresos is kept, so the next call resumes at the following item. Only the
             ' per-page row count and Y cursor restart.
