@@ -265,8 +265,8 @@ Alto:
             Plt_Opciones(79) = 1 'INLINE_VALOR_TOTAL parametro 73
             Plt_Opciones(80) = 1 'FONT_TITULO_FACTURA parametro 74
             Plt_Opciones(81) = 1 'FONT_SALUDO parametro 75
-            Plt_Opciones(82) = Plt_Opciones(56) 'INLINE_MENSAJE parametro 76
-            Plt_Opciones(83) = Plt_Opciones(56) 'FONT_TELEFONO parametro 77
+            Plt_Opciones(82) = Plt_Opciones(54) 'INLINE_MENSAJE parametro 76
+            Plt_Opciones(83) = Plt_Opciones(54) 'FONT_TELEFONO parametro 77
             Plt_Opciones(84) = Plt_Opciones(25) 'FONT_MENSAJE parametro 78
             Plt_Opciones(85) = Plt_Opciones(25) 'FONT_DIRECCION parametro 79
             Plt_Opciones(86) = 1 'INLINE_DATOS_ADICIONALES parametro 80
