@@ -99,6 +99,7 @@ Partial Public Class Facturacion
         ' This is the index of the last grid row: for example, 5 rows give 4.
         MaximoTotal = Val(Objtt.Rows.Count) - 1
         Dim VGprintDoc As New PrintDocument
+        Dim CopiaImpresa As Boolean = False
 
         ' The model picks both the PrintPage handler and TipoTicket. "Ticket" and "Ticket SF 40"
         ' use 0, while "Ticket Mini" and "Ticket SF 30" use 1. Case Else does not set TipoTicket,
@@ -115,8 +116,8 @@ Partial Public Class Facturacion
                         ' are printed. Any other value reprints that note number as a single copy
                         ' and takes no new number.
                         If nrft = "0" Then
-                            ' The number is taken before the first Print. Any failure in the copy
-                            ' loop lands in Catch and gives it back.
+                            ' The number is taken before the first Print. A failure before any copy
+                            ' is printed lands in Catch and gives it back.
                             NNotadeEntrega = AumentarNumbers("q"c)
                             Localcopias = Ncopias2
                         Else
@@ -136,13 +137,14 @@ Partial Public Class Facturacion
                             ' dialog.
                             VGprintDoc.PrintController = New StandardPrintController
                             VGprintDoc.Print()
+                            CopiaImpresa = True
                         Next
 
                         Return True
                     Catch exc As Exception
-                        ' The number is given back only when this call took it. A reprint never
-                        ' took one.
-                        If nrft = "0" Then
+                        ' The number is given back only when this call took it and no copy was
+                        ' printed. A reprint never took one.
+                        If nrft = "0" And Not CopiaImpresa Then
                             Call DisminuirNumbers("q"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & exc.ToString, MsgBoxStyle.Critical, "Error de impresora")
@@ -165,6 +167,8 @@ Partial Public Class Facturacion
                         ' The preview branches have no Return, so the function returns False after
                         ' the dialog closes, even when nothing failed.
                         VGpreview1.ShowDialog()
+                        VGpreview1.Dispose()
+                        VGprintDoc.Dispose()
 
                     Catch exc As Exception
                         ' Preview errors are only shown here. They are not rethrown, and no number
@@ -194,11 +198,12 @@ Partial Public Class Facturacion
                             VGprintDoc.DefaultPageSettings.Landscape = False
                             VGprintDoc.PrintController = New StandardPrintController
                             VGprintDoc.Print()
+                            CopiaImpresa = True
                         Next
 
                         Return True
                     Catch exc As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" And Not CopiaImpresa Then
                             Call DisminuirNumbers("q"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & exc.ToString, MsgBoxStyle.Critical, "Error de impresora")
@@ -216,6 +221,8 @@ Partial Public Class Facturacion
                         VGpreview1.Document = VGprintDoc
                         VGpreview1.Document.DefaultPageSettings.Landscape = False
                         VGpreview1.ShowDialog()
+                        VGpreview1.Dispose()
+                        VGprintDoc.Dispose()
 
                     Catch exc As Exception
                         MessageBox.Show(exc.Message)
@@ -243,11 +250,12 @@ Partial Public Class Facturacion
                             VGprintDoc.DefaultPageSettings.Landscape = False
                             VGprintDoc.PrintController = New StandardPrintController
                             VGprintDoc.Print()
+                            CopiaImpresa = True
                         Next
 
                         Return True
                     Catch exc As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" And Not CopiaImpresa Then
                             Call DisminuirNumbers("q"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & exc.ToString, MsgBoxStyle.Critical, "Error de impresora")
@@ -265,6 +273,8 @@ Partial Public Class Facturacion
                         VGpreview1.Document = VGprintDoc
                         VGpreview1.Document.DefaultPageSettings.Landscape = False
                         VGpreview1.ShowDialog()
+                        VGpreview1.Dispose()
+                        VGprintDoc.Dispose()
 
                     Catch exc As Exception
                         MessageBox.Show(exc.Message)
@@ -292,11 +302,12 @@ Partial Public Class Facturacion
                             VGprintDoc.DefaultPageSettings.Landscape = False
                             VGprintDoc.PrintController = New StandardPrintController
                             VGprintDoc.Print()
+                            CopiaImpresa = True
                         Next
 
                         Return True
                     Catch exc As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" And Not CopiaImpresa Then
                             Call DisminuirNumbers("q"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & exc.ToString, MsgBoxStyle.Critical, "Error de impresora")
@@ -314,6 +325,8 @@ Partial Public Class Facturacion
                         VGpreview1.Document = VGprintDoc
                         VGpreview1.Document.DefaultPageSettings.Landscape = False
                         VGpreview1.ShowDialog()
+                        VGpreview1.Dispose()
+                        VGprintDoc.Dispose()
 
                     Catch exc As Exception
                         MessageBox.Show(exc.Message)
@@ -341,11 +354,12 @@ Partial Public Class Facturacion
                             VGprintDoc.DefaultPageSettings.Landscape = False
                             VGprintDoc.PrintController = New StandardPrintController
                             VGprintDoc.Print()
+                            CopiaImpresa = True
                         Next
 
                         Return True
                     Catch exc As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" And Not CopiaImpresa Then
                             Call DisminuirNumbers("q"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & exc.ToString, MsgBoxStyle.Critical, "Error de impresora")
@@ -363,6 +377,8 @@ Partial Public Class Facturacion
                         VGpreview1.Document = VGprintDoc
                         VGpreview1.Document.DefaultPageSettings.Landscape = False
                         VGpreview1.ShowDialog()
+                        VGpreview1.Dispose()
+                        VGprintDoc.Dispose()
 
                     Catch exc As Exception
                         MessageBox.Show(exc.Message)
