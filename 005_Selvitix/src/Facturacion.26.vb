@@ -54,12 +54,15 @@ Partial Public Class Facturacion
         ' Labels are right-aligned to end at +80, and values start at +85, so each label sits
         ' against its value.
         ev.Graphics.DrawString(ClienteSTR.ToString, dfont1, Brushes.Black, Plt_Opciones(22) + 80, Cory, stftable)
+        dfont1.Dispose()
         dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Bold)
         ev.Graphics.DrawString(Clinti1.ToString, dfont1, Brushes.Black, Plt_Opciones(22) + 85, Cory)
 
         Cory += TextHeigh
+        dfont1.Dispose()
         dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Regular)
         ev.Graphics.DrawString(IDpais.ToString & ":", dfont1, Brushes.Black, Plt_Opciones(22) + 80, Cory, stftable)
+        dfont1.Dispose()
         dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Bold)
         ev.Graphics.DrawString(Cii1.ToString, dfont1, Brushes.Black, Plt_Opciones(22) + 85, Cory)
 
@@ -68,8 +71,10 @@ Partial Public Class Facturacion
         ' Comparing a String with Nothing in VB treats Nothing as an empty string, so this is an
         ' empty test.
         If Tili1.ToString <> Nothing Then
+            dfont1.Dispose()
             dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Regular)
             ev.Graphics.DrawString("Telefono:", dfont1, Brushes.Black, Plt_Opciones(22) + incX, Cory, stftable)
+            dfont1.Dispose()
             dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Bold)
             ev.Graphics.DrawString(Strings.Left(Tili1.ToString, 30), dfont1, Brushes.Black, Plt_Opciones(22) + (incX + 5), Cory)
             ' With a phone shown, the seller moves to 560. Without one, the seller takes the 280
@@ -77,15 +82,19 @@ Partial Public Class Facturacion
             incX = 560
         End If
         If vendedor1.ToString <> Nothing And Plt_Opciones(5) = 1 Then
+            dfont1.Dispose()
             dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Regular)
             ev.Graphics.DrawString("Vendedor:", dfont1, Brushes.Black, Plt_Opciones(22) + incX, Cory, stftable)
+            dfont1.Dispose()
             dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Bold)
             ev.Graphics.DrawString(Strings.Left(vendedor1.ToString, 25), dfont1, Brushes.Black, Plt_Opciones(22) + (incX + 5), Cory)
         End If
 
         Cory += TextHeigh
+        dfont1.Dispose()
         dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Regular)
         ev.Graphics.DrawString("Dirección:", dfont1, Brushes.Black, Plt_Opciones(22) + 80, Cory, stftable)
+        dfont1.Dispose()
         dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Bold)
         ' The address box is two font sizes high, so a long address wraps onto a second line and
         ' the rest is clipped.
@@ -99,8 +108,10 @@ Partial Public Class Facturacion
             Cory += TextHeigh
             Bultos = True
             If CajasBulticos1.ToString <> "" And EtipoDoc = 0 Then
+                dfont1.Dispose()
                 dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Regular)
                 ev.Graphics.DrawString("Bultos:", dfont1, Brushes.Black, Plt_Opciones(22) + incX, Cory, stftable)
+                dfont1.Dispose()
                 dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Bold)
                 ev.Graphics.DrawString(CajasBulticos1.ToString, dfont1, Brushes.Black, Plt_Opciones(22) + (incX + 5), Cory)
                 incX = 230
@@ -110,8 +121,10 @@ Partial Public Class Facturacion
             ' Without the Bultos row, the transport row still gets its own vertical step.
             If Bultos = False Then Cory += 20
             If Transportes1.ToString <> Nothing Then
+                dfont1.Dispose()
                 dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Regular)
                 ev.Graphics.DrawString("Transporte: ", dfont1, Brushes.Black, Plt_Opciones(22) + incX, Cory, stftable)
+                dfont1.Dispose()
                 dfont1 = New Font("Arial", Plt_Opciones(47), FontStyle.Bold)
                 ev.Graphics.DrawString(Strings.Left(Transportes1.ToString, 50), dfont1, Brushes.Black, Plt_Opciones(22) + (incX + 5), Cory)
             End If
@@ -121,6 +134,7 @@ Partial Public Class Facturacion
         If Plt_Opciones(58) = 1 Then ev.Graphics.DrawRectangle(Pens.Black, CorX - 2, TituloSuperiorY, ev.MarginBounds.Width + 145, Cory - TituloSuperiorY)
         ' Option 18 sets the gap, in header rows, between the header frame and the column titles.
         Cory += TextHeigh * Plt_Opciones(18)
+        dfont1.Dispose()
         dfont1 = New Font("Arial", Plt_Opciones(48), FontStyle.Bold)
 
         ' Column titles are repeated on every page, because this runs for each page.
@@ -151,8 +165,9 @@ Partial Public Class Facturacion
         End If
         ' Each pass prints one grid row plus any wrapped description, lot and serial lines. Every
         ' line counts against MaxItems.
-        Do Until ItemsActuales = MaxItems
+        Do Until ItemsActuales >= MaxItems
             If ItemsImpresos > MaximoTotal Then Exit Do
+            dfont1.Dispose()
             dfont1 = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
             ' Rows with a quantity of zero or less print no quantity, price, discount or tax.
             If CDbl(Objtt.Item(0, ItemsImpresos).Value) > 0 Then
@@ -212,6 +227,7 @@ Partial Public Class Facturacion
                         ' Half the grid font plus 2, for example 9 gives CInt(4.5)+2 = 6. This
                         ' size stays in effect for the tax and the extra lines of this row until
                         ' the next row resets it.
+                        dfont1.Dispose()
                         dfont1 = New Font("Arial", CInt(Val(Plt_Opciones(48)) / 2) + 2, FontStyle.Regular)
                         ev.Graphics.DrawString(descuentoStr, dfont1, Brushes.Black, Plt_Opciones(51), Cory, stftable)
                     End If
@@ -268,8 +284,9 @@ Partial Public Class Facturacion
             ' Skips the unused lines so the footer sits at the same height on a full page and on a
             ' short one. For example, 20 lines allowed, 12 used and a grid height of 15 move it
             ' down 120.
-            Cory += (MaxItems - ItemsActuales) * ALTURAGRID
+            Cory += Math.Max(0, MaxItems - ItemsActuales) * ALTURAGRID
             TituloSuperiorY = Cory - 1
+            dfont.Dispose()
             dfont = New Font("Arial", 8, FontStyle.Bold)
             If Plt_Opciones(4) = 1 Then
                 ev.Graphics.DrawString("Total Items " & ItemsImpresos, dfont, Brushes.Black, Plt_Opciones(24), Cory)
@@ -286,11 +303,13 @@ Partial Public Class Facturacion
             End If
             If FisMsgDynamic.ToString <> Nothing Then
                 Cory += TextHeigh
+                dfont.Dispose()
                 dfont = New Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(FisMsgDynamic.ToString, dfont, Brushes.Black, Plt_Opciones(24), Cory)
             End If
             If mensajeNuevo1.ToString <> Nothing Then
                 Cory += TextHeigh
+                dfont.Dispose()
                 dfont = New Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(mensajeNuevo1.ToString, dfont, Brushes.Black, Plt_Opciones(24), Cory)
             End If
@@ -318,6 +337,7 @@ Partial Public Class Facturacion
 
             If NdetallesExtras.ToString() <> Nothing Then
                 Cory += TextHeigh
+                dfont.Dispose()
                 dfont = New Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString("Importante: " & NdetallesExtras.ToString, dfont, Brushes.Black, Plt_Opciones(24), Cory)
             End If
@@ -345,12 +365,14 @@ Partial Public Class Facturacion
         Else
             If Plt_Opciones(4) = 1 Then
                 Cory += TextHeigh
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ", " & " Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ", " & " Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
             End If
             ' ItemsImpresos is kept, so the next page resumes at the first row not yet printed.
             ItemsActuales = 0
             Cory = 0
             ev.HasMorePages = True
         End If
+        dfont1.Dispose()
+        dfont.Dispose()
     End Sub
 End Class
