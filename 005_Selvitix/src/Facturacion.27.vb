@@ -20,7 +20,7 @@ Partial Public Class Facturacion
         ' Encabezado
         If Plt_Opciones(3) = 1 Then 'Imprecion del Encabezado
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(NombreEmpresa.ToString, Total_Caracteres), printFont, System.Drawing.Brushes.Blue, 0, Cory)
-            Cory += AumentoCor : printFont = New System.Drawing.Font("Arial", 7, System.Drawing.FontStyle.Regular)
+            Cory += AumentoCor : printFont.Dispose() : printFont = New System.Drawing.Font("Arial", 7, System.Drawing.FontStyle.Regular)
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(IDpais.ToString + ": " + RifEmpresa.ToString, Total_Caracteres), printFont, System.Drawing.Brushes.Black, 0, Cory)
             Cory += AumentoCor
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DirEmpresa.ToString, Total_Caracteres), printFont, System.Drawing.Brushes.Black, 0, Cory)
@@ -28,12 +28,12 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(TelEmpresa.ToString, Total_Caracteres), printFont, System.Drawing.Brushes.Black, 0, Cory)
             Cory += AumentoCor
         End If
-        printFont = New System.Drawing.Font(fontName, 10, System.Drawing.FontStyle.Bold)
+        printFont.Dispose() : printFont = New System.Drawing.Font(fontName, 10, System.Drawing.FontStyle.Bold)
         If Plt_Opciones(8) = 1 Then
             ev.Graphics.DrawString("Orden de Entrega # " + NNotadeEntrega, printFont, System.Drawing.Brushes.Black, 0, Cory)
             Cory += AumentoCor
         End If
-        printFont = New System.Drawing.Font(fontName, 8, System.Drawing.FontStyle.Regular)
+        printFont.Dispose() : printFont = New System.Drawing.Font(fontName, 8, System.Drawing.FontStyle.Regular)
         ev.Graphics.DrawString("Fecha Emisión: " + FechaEmite1.ToString, printFont, System.Drawing.Brushes.Black, 0, Cory)
         Cory += AumentoCor
         'Condicones de Pago
@@ -43,10 +43,10 @@ Partial Public Class Facturacion
         Cory += AumentoCor
         ev.Graphics.DrawString(ClienteSTR.ToString, printFont, System.Drawing.Brushes.Black, 0, Cory) '> Cliente Nombre
         Cory += AumentoCor
-        printFont = New System.Drawing.Font(fontName, 8, System.Drawing.FontStyle.Bold)
+        printFont.Dispose() : printFont = New System.Drawing.Font(fontName, 8, System.Drawing.FontStyle.Bold)
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left(Clinti1.ToString, Total_Caracteres), printFont, System.Drawing.Brushes.Black, 0, Cory)
         Cory += AumentoCor
-        printFont = New System.Drawing.Font(fontName, 8, System.Drawing.FontStyle.Regular)
+        printFont.Dispose() : printFont = New System.Drawing.Font(fontName, 8, System.Drawing.FontStyle.Regular)
         ev.Graphics.DrawString(IDpais.ToString + ": " + Cii1.ToString, printFont, System.Drawing.Brushes.Black, 0, Cory)
         Cory += AumentoCor
         If Tili1.ToString <> Nothing Then ev.Graphics.DrawString("Telefono: " + Tili1.ToString, printFont, System.Drawing.Brushes.Black, 0, Cory) : Cory += AumentoCor
@@ -64,9 +64,9 @@ Partial Public Class Facturacion
             End If
         End If
         If OperadorDiariodeTurno <> Nothing Then ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Operador: " + OperadorDiariodeTurno, Total_Caracteres), printFont, System.Drawing.Brushes.Black, 0, Cory) : Cory += AumentoCor
-        printFont = New System.Drawing.Font(fontName, 7, System.Drawing.FontStyle.Bold)
+        printFont.Dispose() : printFont = New System.Drawing.Font(fontName, 7, System.Drawing.FontStyle.Bold)
         ev.Graphics.DrawString("Hora: " + Lahora1.ToString, printFont, System.Drawing.Brushes.Black, 0, Cory) : Cory += AumentoCor
-        printFont = New System.Drawing.Font(fontName, 7, System.Drawing.FontStyle.Bold)
+        printFont.Dispose() : printFont = New System.Drawing.Font(fontName, 7, System.Drawing.FontStyle.Bold)
         If Plt_Opciones(61) = 1 Then
             If EtipoDoc = 0 Then
                 ev.Graphics.DrawString("Pedido # " & PedNum1, printFont, System.Drawing.Brushes.Black, 0, Cory)
@@ -76,10 +76,10 @@ Partial Public Class Facturacion
             Cory += AumentoCor
         End If
         If Diri1.ToString <> Nothing Then
-            printFont = New System.Drawing.Font(fontName, 7, System.Drawing.FontStyle.Bold)
+            printFont.Dispose() : printFont = New System.Drawing.Font(fontName, 7, System.Drawing.FontStyle.Bold)
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Dirección:", Total_Caracteres), printFont, System.Drawing.Brushes.Black, 0, Cory)
             Cory += AumentoCor
-            printFont = New System.Drawing.Font(fontName, 8, System.Drawing.FontStyle.Regular)
+            printFont.Dispose() : printFont = New System.Drawing.Font(fontName, 8, System.Drawing.FontStyle.Regular)
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(Diri1.ToString, Total_Caracteres), printFont, System.Drawing.Brushes.Black, 0, Cory)
             Cory += AumentoCor
             ' The address continues on a second line of at most 40 more characters. With width 30
@@ -172,11 +172,11 @@ Partial Public Class Facturacion
         ' The loop only ends once ItemsImpresos is above MaximoTotal, so the footer always prints
         ' after it.
         If Not ItemsImpresos < MaximoTotal Then
-            printFont = New System.Drawing.Font(fontName, 7, System.Drawing.FontStyle.Bold)
+            printFont.Dispose() : printFont = New System.Drawing.Font(fontName, 7, System.Drawing.FontStyle.Bold)
             ' ItemsImpresos now equals MaximoTotal + 1, which is the number of rows printed when
             ' the count started at 0.
             If Plt_Opciones(4) = 1 Then ev.Graphics.DrawString("Total Items " & ItemsImpresos, printFont, System.Drawing.Brushes.Black, CorX, Cory) : Cory += AumentoCor
-            printFont = New System.Drawing.Font(fontName, 8, System.Drawing.FontStyle.Regular)
+            printFont.Dispose() : printFont = New System.Drawing.Font(fontName, 8, System.Drawing.FontStyle.Regular)
             ev.Graphics.DrawString(StrDup(Total_Caracteres, "-"), printFont, System.Drawing.Brushes.Black, 0, Cory) : Cory += AumentoCor
             '> NOTAS
             If MyCodeCountry = 862 Then Plt_Opciones(55) = 0
@@ -193,7 +193,9 @@ Partial Public Class Facturacion
                     Dim FilX As Integer = ((recto.Width + 60) / 2) - (BCWidth / 2)
                     ' If the barcode cannot be built or drawn, the catch skips it and the note
                     ' prints without it. Cory has then already moved down one row.
-                    ev.Graphics.DrawImage(ax.ReturnCodeBarCode128(PedNum1, False), CorX + FilX, Cory, BCWidth, BCHeight)
+                    Using bcImg As System.Drawing.Image = ax.ReturnCodeBarCode128(PedNum1, False)
+                        ev.Graphics.DrawImage(bcImg, CorX + FilX, Cory, BCWidth, BCHeight)
+                    End Using
                     Cory += BCHeight
                 Catch ex As Exception
                 End Try
@@ -201,9 +203,11 @@ Partial Public Class Facturacion
             Cory += AumentoCor
             ' The notice's X comes from option 24. The feed after it is option 21 rows of 20
             ' units, so 3 gives 60.
-            ev.Graphics.DrawString("¡Sin Derecho a Credito Fiscal!", New System.Drawing.Font("Arial", 10, System.Drawing.FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(24), Cory) : Cory += Val(Plt_Opciones(21)) * 20
+            printFont.Dispose() : printFont = New System.Drawing.Font("Arial", 10, System.Drawing.FontStyle.Regular)
+            ev.Graphics.DrawString("¡Sin Derecho a Credito Fiscal!", printFont, System.Drawing.Brushes.Black, Plt_Opciones(24), Cory) : Cory += Val(Plt_Opciones(21)) * 20
             ' A mark drawn after the feed puts that blank space inside the printed area.
-            ev.Graphics.DrawString("-", New System.Drawing.Font(fontName, 8, System.Drawing.FontStyle.Regular), System.Drawing.Brushes.Black, 0, Cory)
+            printFont.Dispose() : printFont = New System.Drawing.Font(fontName, 8, System.Drawing.FontStyle.Regular)
+            ev.Graphics.DrawString("-", printFont, System.Drawing.Brushes.Black, 0, Cory)
             ' Resetting these fields makes the next print start again at row 0 and at the top of
             ' the page.
             ItemsImpresos = 0 'Limpiamos
@@ -212,6 +216,7 @@ Partial Public Class Facturacion
             Cory = 0
             ev.HasMorePages = False
         End If
+        printFont.Dispose()
     End Sub
 
 End Class
