@@ -63,6 +63,7 @@ Partial Public Class Facturacion
         ' Index of the last grid row: 5 rows give 4, and an empty grid gives -1.
         MaximoTotal = Val(Objtt.Rows.Count) - 1
         Dim p1 As New System.Drawing.Printing.PrintDocument
+        Dim CopiaImpresa As Boolean = False
 
         ' Every case runs the same print-or-preview flow and differs only in TipoTicket and the
         ' page handler. "Ticket" and "Ticket SF 40" use 0, "Ticket Mini" and "Ticket SF 30" use 1.
@@ -96,13 +97,14 @@ Partial Public Class Facturacion
                             ' PrintDocument shows by default.
                             p1.PrintController = New StandardPrintController()
                             p1.Print()
+                            CopiaImpresa = True
                         Next
                         Return True
                     Catch ex As Exception
                         ' Only new guides give their reserved number back. A reprint keeps the
-                        ' number it was called with. The number is returned even if some copies
-                        ' already printed before the error.
-                        If nrft = "0" Then DisminuirNumbers("d"c)
+                        ' number it was called with. The number is returned only if no copy
+                        ' printed before the error.
+                        If nrft = "0" AndAlso Not CopiaImpresa Then DisminuirNumbers("d"c)
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                         Return False
                     End Try
@@ -120,6 +122,8 @@ Partial Public Class Facturacion
                         pd.Document = p1
                         pd.Document.DefaultPageSettings.Landscape = False
                         pd.ShowDialog()
+                        pd.Dispose()
+                        p1.Dispose()
                     Catch ex As Exception
                         ' Preview errors are only shown to the user; the function still returns
                         ' False.
@@ -146,10 +150,11 @@ Partial Public Class Facturacion
                             p1.DefaultPageSettings.Landscape = False
                             p1.PrintController = New StandardPrintController()
                             p1.Print()
+                            CopiaImpresa = True
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then DisminuirNumbers("d"c)
+                        If nrft = "0" AndAlso Not CopiaImpresa Then DisminuirNumbers("d"c)
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                         Return False
                     End Try
@@ -164,6 +169,8 @@ Partial Public Class Facturacion
                         pd.Document = p1
                         pd.Document.DefaultPageSettings.Landscape = False
                         pd.ShowDialog()
+                        pd.Dispose()
+                        p1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -188,10 +195,11 @@ Partial Public Class Facturacion
                             p1.DefaultPageSettings.Landscape = False
                             p1.PrintController = New StandardPrintController()
                             p1.Print()
+                            CopiaImpresa = True
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then DisminuirNumbers("d"c)
+                        If nrft = "0" AndAlso Not CopiaImpresa Then DisminuirNumbers("d"c)
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                         Return False
                     End Try
@@ -206,6 +214,8 @@ Partial Public Class Facturacion
                         pd.Document = p1
                         pd.Document.DefaultPageSettings.Landscape = False
                         pd.ShowDialog()
+                        pd.Dispose()
+                        p1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -230,10 +240,11 @@ Partial Public Class Facturacion
                             p1.DefaultPageSettings.Landscape = False
                             p1.PrintController = New StandardPrintController()
                             p1.Print()
+                            CopiaImpresa = True
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then DisminuirNumbers("d"c)
+                        If nrft = "0" AndAlso Not CopiaImpresa Then DisminuirNumbers("d"c)
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                         Return False
                     End Try
@@ -248,6 +259,8 @@ Partial Public Class Facturacion
                         pd.Document = p1
                         pd.Document.DefaultPageSettings.Landscape = False
                         pd.ShowDialog()
+                        pd.Dispose()
+                        p1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -273,10 +286,11 @@ Partial Public Class Facturacion
                             p1.DefaultPageSettings.Landscape = False
                             p1.PrintController = New StandardPrintController()
                             p1.Print()
+                            CopiaImpresa = True
                         Next
                         Return True
                     Catch ex As Exception
-                        If nrft = "0" Then DisminuirNumbers("d"c)
+                        If nrft = "0" AndAlso Not CopiaImpresa Then DisminuirNumbers("d"c)
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                         Return False
                     End Try
@@ -291,6 +305,8 @@ Partial Public Class Facturacion
                         pd.Document = p1
                         pd.Document.DefaultPageSettings.Landscape = False
                         pd.ShowDialog()
+                        pd.Dispose()
+                        p1.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
