@@ -244,6 +244,7 @@ Partial Public Class Facturacion
 
 
         Dim Llenarlo As PrintDocument = New PrintDocument
+        Dim CopiasImpresas As Integer = 0
 
 
         ' Only "Forma Libre Horizontal Doble" switches to landscape. Every other model prints
@@ -314,14 +315,15 @@ Partial Public Class Facturacion
                         ' above. An exception from the handler stops the loop and lands in the
                         ' Catch below.
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    ' The rollback runs for any exception in this Try, including one raised after
-                    ' earlier copies have already printed.
-                    If nrft = "0" Then
+                    ' The rollback runs only when no copy has printed yet; once a copy is out,
+                    ' its number stays used.
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     ' ex.ToString shows the exception type and stack trace as well as the message.
@@ -368,12 +370,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -419,12 +422,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -469,12 +473,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -520,12 +525,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -570,12 +576,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -611,12 +618,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -652,12 +660,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -696,12 +705,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -741,12 +751,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -783,12 +794,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -825,12 +837,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -867,12 +880,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -909,12 +923,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -951,12 +966,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -993,12 +1009,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -1034,12 +1051,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -1075,12 +1093,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
@@ -1123,12 +1142,13 @@ Partial Public Class Facturacion
                         Llenarlo.PrintController = New StandardPrintController
 
                         Llenarlo.Print() 'Impresion de Facutura 
+                        CopiasImpresas += 1
                     Next
 
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then
+                    If nrft = "0" And CopiasImpresas = 0 Then
                         ModMain.DisminuirNumbers("b"c)
                     End If
                     MsgBox("No se puede imprimir, Error: " & ex.ToString(), MsgBoxStyle.Critical, "Error de impresora")
