@@ -103,7 +103,7 @@ Partial Public Class Facturacion
         formatocampo = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
         ' ItemsActuales counts printed lines on this page, ItemsImpresos is the grid row across
         ' all pages. The loop stops when the page is full or the rows run out.
-        Do Until ItemsActuales = MaxItems
+        Do Until ItemsActuales >= MaxItems
             If ItemsImpresos > MaximoTotal Then
                 Exit Do
             End If
@@ -134,7 +134,7 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(Strings.Left(descripcion.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), formatocampo, Brushes.Black, Val(Plt_Opciones(35)), Cory) ' Descripcion
             ' A description longer than Plt_Opciones(42) continues on a second line, which uses up
             ' one more line of the page's capacity. Text past twice that length is not printed.
-            If Len(Objtt(2, ItemsImpresos).Value) > Plt_Opciones(42) Then ItemsActuales += 1 : Cory += 15 : ev.Graphics.DrawString(Mid(descripcion, Val(Plt_Opciones(42)) + 1, Plt_Opciones(42)), formatocampo, Brushes.Black, Val(Plt_Opciones(35)), Cory) ' Descripcion
+            If Len(descripcion) > Plt_Opciones(42) Then ItemsActuales += 1 : Cory += 15 : ev.Graphics.DrawString(Mid(descripcion, Val(Plt_Opciones(42)) + 1, Plt_Opciones(42)), formatocampo, Brushes.Black, Val(Plt_Opciones(35)), Cory) ' Descripcion
             ' Drawn after the wrap, so a wrapped row shows its warranty on the second line.
             If Plt_Opciones(29) = 1 Then ev.Graphics.DrawString(Objtt(7, ItemsImpresos).Value, formatocampo, Brushes.Black, Val(Plt_Opciones(36)), Cory) ' 7 GarantiaCampo
 
@@ -149,7 +149,7 @@ Partial Public Class Facturacion
         If ItemsImpresos > MaximoTotal Then
             ' Pads the unused lines so the footer sits where a full page would put it; e.g. 20
             ' lines with 12 used adds 8 × 15 = 120.
-            Cory += (MaxItems - ItemsActuales) * 15
+            Cory += Math.Max(0, MaxItems - ItemsActuales) * 15
             NdetallesAjuste = Cory - 1
 
             If Plt_Opciones(4) = 1 Then ev.Graphics.DrawString("Total Items " & ItemsImpresos, New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Val(Plt_Opciones(24)), Cory) ' Total items factura
@@ -199,7 +199,7 @@ Partial Public Class Facturacion
         Else
             If Plt_Opciones(4) = 1 Then
                 Cory += 20
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Val(Plt_Opciones(24)), Cory)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Val(Plt_Opciones(24)), Cory)
             End If
             ' Only the per-page line count is reset; ItemsImpresos keeps its value so the next
             ' page starts from the next row.
