@@ -122,9 +122,9 @@ Partial Public Class Facturacion
                         Return True
 
                     Catch ex As Exception
-                        ' Only a newly taken number is released. This happens even if an exception
-                        ' hits a later copy after earlier copies were already printed.
-                        If nrft = "0" Then
+                        ' Only a newly taken number is released, and only while no copy has been
+                        ' printed with it.
+                        If nrft = "0" AndAlso ErrH = 0 Then
                             DisminuirNumbers("d"c)
                         End If
                         ' ex.ToString shows the full exception text, including the stack trace, in
@@ -144,9 +144,11 @@ Partial Public Class Facturacion
                         ppi.Document = papi
                         ppi.Document.DefaultPageSettings.Landscape = False
                         ppi.ShowDialog()
+                        ppi.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
+                    papi.Dispose()
                     ' Exit Select falls through to the final Return False, so a preview returns
                     ' False even when the dialog was shown.
                     Exit Select
@@ -178,7 +180,7 @@ Partial Public Class Facturacion
                         Return True
 
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso ErrH = 0 Then
                             DisminuirNumbers("d"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
@@ -194,9 +196,11 @@ Partial Public Class Facturacion
                         ppi.Document = papi
                         ppi.Document.DefaultPageSettings.Landscape = False
                         ppi.ShowDialog()
+                        ppi.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
+                    papi.Dispose()
                     Exit Select
                 End If
             Case "Ticket SF 40"
@@ -226,7 +230,7 @@ Partial Public Class Facturacion
                         Return True
 
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso ErrH = 0 Then
                             DisminuirNumbers("d"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
@@ -241,9 +245,11 @@ Partial Public Class Facturacion
                         ppi.Document = papi
                         ppi.Document.DefaultPageSettings.Landscape = False
                         ppi.ShowDialog()
+                        ppi.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
+                    papi.Dispose()
                     Exit Select
                 End If
             Case "Ticket SF 30"
@@ -272,7 +278,7 @@ Partial Public Class Facturacion
                         Return True
 
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso ErrH = 0 Then
                             DisminuirNumbers("d"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
@@ -287,9 +293,11 @@ Partial Public Class Facturacion
                         ppi.Document = papi
                         ppi.Document.DefaultPageSettings.Landscape = False
                         ppi.ShowDialog()
+                        ppi.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
+                    papi.Dispose()
                     Exit Select
                 End If
             ' Any layout name not listed above, including an empty one, prints with Guiatraslado1.
@@ -319,7 +327,7 @@ Partial Public Class Facturacion
                         Return True
 
                     Catch ex As Exception
-                        If nrft = "0" Then
+                        If nrft = "0" AndAlso ErrH = 0 Then
                             DisminuirNumbers("d"c)
                         End If
                         MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
@@ -334,9 +342,11 @@ Partial Public Class Facturacion
                         ppi.Document = papi
                         ppi.Document.DefaultPageSettings.Landscape = False
                         ppi.ShowDialog()
+                        ppi.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
+                    papi.Dispose()
                     Exit Select
                 End If
         End Select
