@@ -101,6 +101,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString(FechaVence1.ToString, New System.Drawing.Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 380, Cory)
 
         'En Guia de traslado cambia el Dias de credito por el sguiente texto: Cantidad de Items:  y Items 
+        Cory += intFilas
         ev.Graphics.DrawString("Cantidad de Items: ", New System.Drawing.Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 300, Cory)
         ev.Graphics.DrawString(prdes1, New System.Drawing.Font("Arial", Plt_Opciones(47), FontStyle.Regular), Brushes.Black, Plt_Opciones(22) + 450, Cory)
 
@@ -136,7 +137,7 @@ Partial Public Class Facturacion
         ' Detail rows use the Plt_Opciones(48) font size, like the column titles.
         nFont = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
         ''Imprime las Lineas Detalles de la Factura 
-        Do While ItemsActuales <> MaxItems
+        Do While ItemsActuales < MaxItems
             'Se pregunta si los Items Impresos son los Ultimos a Imprimir
             If ItemsImpresos > MaximoTotal Then
                 Exit Do
@@ -187,7 +188,7 @@ Partial Public Class Facturacion
         If ItemsImpresos > MaximoTotal Then
             ' Advances past the unused line slots so the footer always lands at the same height.
             ' For example, MaxItems 30 with 12 slots used moves down 18 * 15 = 270.
-            Cory += (MaxItems - ItemsActuales) * 15
+            Cory += Math.Max(0, MaxItems - ItemsActuales) * 15
             Dim Cyl As Integer = Cory - 1
             If Plt_Opciones(4) = 1 Then
                 ' ItemsImpresos counts grid rows, not printed lines, so wrapped descriptions are
@@ -249,7 +250,7 @@ Partial Public Class Facturacion
         Else
             If Plt_Opciones(4) = 1 Then
                 Cory += 20
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New System.Drawing.Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New System.Drawing.Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
             End If
             ' Only the per-page slot count restarts; ItemsImpresos is kept so the next page
             ' continues the list.
