@@ -34,6 +34,7 @@ Partial Public Class Facturacion
         If Plt_Opciones(3) = 1 Then
             ev.Graphics.DrawString(VB.Left(NombreEmpresa.ToString, AnchoTicket), FontTit, Brushes.Blue, 0, Cory)
             Cory += altodeFila
+            FontTit.Dispose()
             FontTit = New Font("Arial", 7, FontStyle.Regular)
             ev.Graphics.DrawString(VB.Left(IDpais.ToString & ": " & RifEmpresa.ToString, AnchoTicket), FontTit, Brushes.Black, 0, Cory)
             Cory += altodeFila
@@ -42,6 +43,7 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(VB.Left(TelEmpresa.ToString, AnchoTicket), FontTit, Brushes.Black, 0, Cory)
             Cory += altodeFila
         End If
+        FontTit.Dispose()
         FontTit = New Font(fuente, 10, FontStyle.Bold)
 
         If Plt_Opciones(8) = 1 Then
@@ -49,6 +51,7 @@ Partial Public Class Facturacion
             Cory += altodeFila
         End If
 
+        FontTit.Dispose()
         FontTit = New Font(fuente, 8, FontStyle.Regular)
         ev.Graphics.DrawString("Fecha Emisión: " & FechaEmite1.ToString, FontTit, Brushes.Black, 0, Cory)
         Cory += altodeFila
@@ -62,9 +65,11 @@ Partial Public Class Facturacion
 
         ev.Graphics.DrawString(ClienteSTR.ToString, FontTit, Brushes.Black, 0, Cory)
         Cory += altodeFila
+        FontTit.Dispose()
         FontTit = New Font(fuente, 8, FontStyle.Bold)
         ev.Graphics.DrawString(VB.Left(Clinti1.ToString, AnchoTicket), FontTit, Brushes.Black, 0, Cory)
         Cory += altodeFila
+        FontTit.Dispose()
         FontTit = New Font(fuente, 8, FontStyle.Regular)
         ev.Graphics.DrawString(IDpais.ToString & ": " & Cii1.ToString, FontTit, Brushes.Black, 0, Cory)
         Cory += altodeFila
@@ -154,6 +159,7 @@ Partial Public Class Facturacion
         'Caja Total
 
         If ItemsImpresos >= MaximoTotal Then
+            FontTit.Dispose()
             FontTit = New Font(fuente, 8, FontStyle.Regular)
             If Plt_Opciones(4) = 1 Then
                 ' The x position is taken from Plt_Opciones(24).
@@ -163,16 +169,20 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(StrDup(AnchoTicket, "-"), FontTit, Brushes.Black, 0, Cory)
             Cory += altodeFila
             If Plt_Opciones(4) = 1 Then
+                FontTit.Dispose()
                 FontTit = New Font(fuente, 6, FontStyle.Bold)
                 ev.Graphics.DrawString("Total Items " & ItemsImpresos, FontTit, Brushes.Black, 0, Cory)
                 Cory += altodeFila
+                FontTit.Dispose()
                 FontTit = New Font(fuente, 8, FontStyle.Regular)
             End If
 
             If Plt_Opciones(2) = 1 And mensajeNuevo1.ToString <> Nothing Then
+                ev.Graphics.DrawString(VB.Left(mensajeNuevo1.ToString, AnchoTicket), FontTit, Brushes.Black, 0, Cory)
                 Cory += altodeFila
             End If
             If MensajeEnFacturayNotas.ToString <> Nothing Then
+                ev.Graphics.DrawString(VB.Left(MensajeEnFacturayNotas.ToString, AnchoTicket), FontTit, Brushes.Black, 0, Cory)
                 Cory += altodeFila
             End If
 
@@ -196,12 +206,16 @@ Partial Public Class Facturacion
             End If
             Cory += altodeFila
 
-            ev.Graphics.DrawString("¡Sin Derecho a Credito Fiscal!", New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 0, Cory)
+            Using FontSinCredito As New Font("Arial", 10, FontStyle.Regular)
+                ev.Graphics.DrawString("¡Sin Derecho a Credito Fiscal!", FontSinCredito, Brushes.Black, 0, Cory)
+            End Using
             ' Bottom feed, again 20 pixels per unit.
             Cory += Val(Plt_Opciones(21)) * 20
 
 
-            ev.Graphics.DrawString("-", New Font(fuente, 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            Using FontGuion As New Font(fuente, 8, FontStyle.Regular)
+                ev.Graphics.DrawString("-", FontGuion, Brushes.Black, 0, Cory)
+            End Using
             ' Resets the shared state so the next job starts at the first row and at the top of
             ' the page.
             ItemsImpresos = 0
@@ -209,8 +223,10 @@ Partial Public Class Facturacion
             CorX = 0
             Cory = 0
             ev.HasMorePages = False
+            FontTit.Dispose()
             Exit Sub
         End If
+        FontTit.Dispose()
 
     End Sub
 
