@@ -98,6 +98,7 @@ Partial Public Class Facturacion
 
         Dim pvDialog As New PrintPreviewDialog
 
+        Try
         Select Case ModelodeImpresionDoc
             Case "Estandar"
                 If VeroImprimir = False Then
@@ -108,6 +109,7 @@ Partial Public Class Facturacion
                         PrintDiag.Document = pd
 
                         Dim result As DialogResult = PrintDiag.ShowDialog()
+                        PrintDiag.Dispose()
 
                         If result = DialogResult.OK Then
                             ' The handler is attached only after OK. pd is local, so each call
@@ -154,6 +156,7 @@ Partial Public Class Facturacion
                         PrintDiag.Document = pd
 
                         Dim result As DialogResult = PrintDiag.ShowDialog()
+                        PrintDiag.Dispose()
 
                         If result = DialogResult.OK Then
                             AddHandler pd.PrintPage, AddressOf OrdendeCompraTicket_legal
@@ -194,6 +197,7 @@ Partial Public Class Facturacion
                         PrintDiag.Document = pd
 
                         Dim result As DialogResult = PrintDiag.ShowDialog()
+                        PrintDiag.Dispose()
 
                         If result = DialogResult.OK Then
                             AddHandler pd.PrintPage, AddressOf OrdendeCompraTicket_legal
@@ -222,7 +226,12 @@ Partial Public Class Facturacion
                 End If
 
         End Select
+        Finally
+            pvDialog.Dispose()
+            pd.Dispose()
+        End Try
 
+        Return True
     End Function
 
 #End Region
