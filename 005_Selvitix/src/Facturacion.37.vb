@@ -78,10 +78,10 @@ Partial Public Class Facturacion
                 Cory += Tipoletra.GetHeight(ev.Graphics) + 2
 
                 ' The first line holds col-11 address characters after the 11-character
-                ' "DIRECCION: " label. The continuation always starts at character 29, whatever
-                ' col is.
+                ' "DIRECCION: " label. The continuation starts at the next character, at position
+                ' col-10.
                 If Len(Diri1.ToString) > col - 11 Then
-                    ev.Graphics.DrawString(Mid(Diri1.ToString, 29, col), Tipoletra, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Mid(Diri1.ToString, col - 10, col), Tipoletra, Brushes.Black, 0, Cory)
                     Cory += Tipoletra.GetHeight(ev.Graphics)
                 End If
             End If
@@ -173,7 +173,7 @@ Partial Public Class Facturacion
 
             ' Only one continuation line is printed. Characters past position CantC+col are
             ' dropped.
-            If nombret.Length > CantC + 1 Then
+            If nombret.Length > CantC Then
                 Cory += Tipoletra.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(Mid(nombret, CantC + 1, col), Tipoletra, Brushes.Black, 0, Cory)
             End If
@@ -186,9 +186,9 @@ Partial Public Class Facturacion
                 Exit Do
             End If
         Loop
-        ' A new page is requested only while ItemsImpresos is still below MaximoTotal.
+        ' A new page is requested only while ItemsImpresos is still at or below MaximoTotal.
         ' ItemsImpresos is left untouched so the next call continues from that row.
-        If ItemsImpresos < MaximoTotal Then
+        If ItemsImpresos <= MaximoTotal Then
             CorX = 0
             Cory = (Plt_Opciones(17) * 20)
             ev.HasMorePages = True
