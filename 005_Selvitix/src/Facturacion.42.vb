@@ -407,14 +407,14 @@ Partial Public Class Facturacion
                         finalv = StandTicket + 1
                         ff = CadenaGeneralUnida.Length
                         For ii = finalv To ff
+                            LongMax = LongMax + 1
                             If LongMax = StandTicket Or ii = CadenaGeneralUnida.Length Then
                                 CalculO = 1
                                 LongMax = 0
-                            Else
-                                LongMax = LongMax + 1
                             End If
                             If CalculO = 1 Then
-                                ev.Graphics.DrawString(Mid(CadenaGeneralUnida, StandTicket + 1, StandTicket), mifuente, Brushes.Black, 0, Cory)
+                                ev.Graphics.DrawString(Mid(CadenaGeneralUnida, finalv, StandTicket), mifuente, Brushes.Black, 0, Cory)
+                                finalv = finalv + StandTicket
                                 Cory = Cory + AspectoY
                                 CalculO = 0
                             End If
