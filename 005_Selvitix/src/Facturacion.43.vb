@@ -59,6 +59,7 @@ Partial Public Class Facturacion
             ' "a","b" the split gives "a","b","","" and the loop stops before the last element.
             ArrayLista = Split(ArchivoVx.ToString + "|", "|")
 
+            prnFont.Dispose()
             prnFont = New Font("Arial", 8, FontStyle.Regular)
 
             For i As Integer = 0 To UBound(ArrayLista) - 1
@@ -72,6 +73,8 @@ Partial Public Class Facturacion
 
         Catch ex As Exception
 
+        Finally
+            prnFont.Dispose()
         End Try
 
         ' This runs even after an error, so the job always ends after one page. Lines below the
@@ -251,6 +254,8 @@ Partial Public Class Facturacion
                         ' Landscape value the preview uses.
                         dialogoP.Document.DefaultPageSettings.Landscape = False
                         dialogoP.ShowDialog()
+                        dialogoP.Dispose()
+                        PDp9.Dispose()
 
                     Catch ex As Exception
                         ' A preview error is only shown. Unlike a print error, it does not return
@@ -313,6 +318,8 @@ Partial Public Class Facturacion
 
                         dialogoP.Document.DefaultPageSettings.Landscape = False
                         dialogoP.ShowDialog()
+                        dialogoP.Dispose()
+                        PDp9.Dispose()
 
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -377,6 +384,8 @@ Partial Public Class Facturacion
 
                         dialogoP.Document.DefaultPageSettings.Landscape = False
                         dialogoP.ShowDialog()
+                        dialogoP.Dispose()
+                        PDp9.Dispose()
 
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -437,6 +446,8 @@ Partial Public Class Facturacion
 
                         dialogoP.Document.DefaultPageSettings.Landscape = False
                         dialogoP.ShowDialog()
+                        dialogoP.Dispose()
+                        PDp9.Dispose()
 
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -446,6 +457,8 @@ Partial Public Class Facturacion
 
 
         End Select
+
+        Return True
 
     End Function
 
