@@ -117,11 +117,12 @@ Partial Public Class Facturacion
         ' light-gray notice.
         Dim rectF3 As New Rectangle(70, 500, ev.MarginBounds.Width + 100, 50)
         ev.Graphics.DrawString("PRESUPUESTO NO VÁLIDO COMO FACTURA - SIN DERECHO A CREDITO FISCAL", New Font("Arial", 20, FontStyle.Bold), Brushes.LightGray, rectF3, f)
-        Do While ItemsActuales <> MaxItems
+        Do While ItemsActuales < MaxItems
             If ItemsImpresos > MaximoTotal Then
                 Exit Do
             End If
 
+            b11.Dispose()
             b11 = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
 
             ' Rows whose quantity is zero or negative print only code, description, warranty and
@@ -188,6 +189,7 @@ Partial Public Class Facturacion
                         ppounit1 = My_Formati(tp - p5, DecTot, 0)
                         tc = My_Formati(Objtt(16, ItemsImpresos).Value, DecTot, 1) & "%   " & My_Formati(ppounit1, DecTot, 1)
                         imarg1 = My_Formati(ppounit1 * CDbl(Objtt(0, ItemsImpresos).Value), DecTot, 0)
+                        b11.Dispose()
                         b11 = New Font("Arial", CInt(Val(Plt_Opciones(48)) / 2) + 2, FontStyle.Regular)
                         ev.Graphics.DrawString(tc, b11, Brushes.Black, Plt_Opciones(51), Cory, format)
                     End If
@@ -201,6 +203,7 @@ Partial Public Class Facturacion
                         ev.Graphics.DrawString(My_Formati(LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex2.ToString), ppounit1, Monex2.ToString), DecTot, 1), b11, Brushes.Black, Plt_Opciones(15), Cory, format)
                     End If
                 End If
+                b11.Dispose()
                 b11 = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
 
                 If Plt_Opciones(31) = 1 Then
@@ -239,7 +242,7 @@ Partial Public Class Facturacion
             ' Pushes the totals down by 15 for every unused line, e.g. MaxItems 20 and
             ' ItemsActuales 12 gives 8 * 15 = 120. Item lines advance by altoprecios, so the fill
             ' matches them only when altoprecios is 15.
-            Cory += ((MaxItems - ItemsActuales) * 15)
+            Cory += (Math.Max(0, MaxItems - ItemsActuales) * 15)
             Cory += 20
 
             If Plt_Opciones(4) = 1 Then
@@ -400,7 +403,7 @@ Partial Public Class Facturacion
             Cory = 20
         Else
             If Plt_Opciones(4) = 1 Then
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
             End If
 
             ' ItemsImpresos is kept, so the next page resumes at the next item row. Only the
