@@ -135,6 +135,7 @@ Partial Public Class Facturacion
                         vistaprevia.Document = (printDoc)
                         vistaprevia.Document.DefaultPageSettings.Landscape = False
                         vistaprevia.ShowDialog()
+                        vistaprevia.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                         vRetorno = False
@@ -165,6 +166,7 @@ Partial Public Class Facturacion
                         vistaprevia.Document = (printDoc)
                         vistaprevia.Document.DefaultPageSettings.Landscape = False
                         vistaprevia.ShowDialog()
+                        vistaprevia.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                         vRetorno = False
@@ -197,6 +199,7 @@ Partial Public Class Facturacion
                         vistaprevia.Document = (printDoc)
                         vistaprevia.Document.DefaultPageSettings.Landscape = False
                         vistaprevia.ShowDialog()
+                        vistaprevia.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                         vRetorno = False
@@ -227,6 +230,7 @@ Partial Public Class Facturacion
                         vistaprevia.Document = (printDoc)
                         vistaprevia.Document.DefaultPageSettings.Landscape = False
                         vistaprevia.ShowDialog()
+                        vistaprevia.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                         vRetorno = False
@@ -255,6 +259,7 @@ Partial Public Class Facturacion
                         vistaprevia.Document = (printDoc)
                         vistaprevia.Document.DefaultPageSettings.Landscape = False
                         vistaprevia.ShowDialog()
+                        vistaprevia.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                         vRetorno = False
