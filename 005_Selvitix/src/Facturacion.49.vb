@@ -36,6 +36,7 @@ Partial Public Class Facturacion
             Cory += Scor
             ' The smaller font is only set inside the header branch. Without the header, the whole
             ' slip stays at 8 point.
+            myFont.Dispose()
             myFont = New Font("Arial", 7, FontStyle.Regular)
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(IDpais.ToString & ": " & RifEmpresa.ToString, MaxCaracter), myFont, Brushes.Black, 0, Cory)
             Cory += Scor
@@ -104,9 +105,9 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(minuni, myFont, Brushes.Black, 0, Cory)
             Cory = Cory + Scor
             Dim Brra_Adic As String
-            ' At width 40 this gives 26 characters of text, a space, and the amount right-aligned
+            ' At width 40 this gives 19 characters of text, a space, and the amount right-aligned
             ' in 20 characters.
-            CUniSpace = MaxCaracter - 14
+            CUniSpace = MaxCaracter - 21
             Brra_Adic = Microsoft.VisualBasic.Left(tluna & Microsoft.VisualBasic.Space(CUniSpace), CUniSpace) & " " & Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Space(19) & My_Formati(LTmonedaCH(LocalVmoneda1, Objtt.Item(4, ItemsImpresos).Value, MonedaSe.ToString), DecTot, 1), 20)
             ' Plt_Opciones(31) = 0 drops the line amount and gives the text the full width.
             If Plt_Opciones(31) = 0 Then
@@ -116,7 +117,7 @@ Partial Public Class Facturacion
 
             ' When MyCodeCountry is 862, the text and amount line is not drawn.
             If Not MyCodeCountry = 862 Then ev.Graphics.DrawString(Brra_Adic, myFont, Brushes.Black, 0, Cory)
-            If tluna.Length > CUniSpace + 1 Then
+            If tluna.Length > CUniSpace Then
                 Cory += Scor
                 ev.Graphics.DrawString(Microsoft.VisualBasic.Strings.Mid(tluna, CUniSpace + 1, MaxCaracter), myFont, Brushes.Black, 0, Cory)
             End If
@@ -229,6 +230,7 @@ Partial Public Class Facturacion
 
 
         End If
+        myFont.Dispose()
 
     End Sub
 
