@@ -61,7 +61,7 @@ Partial Public Class Facturacion
                 Objtt1.Items.Add("*" & tempx & "  " & Strings.Left((Objtt.Item(1, a).Value & Space$(18)), 18) & "  " & Objtt.Item(2, a).Value)
                 Dim serialtemp As New System.Text.StringBuilder
                 Dim Clave_Tablas() As String
-                Dim boo1 As Single
+                Dim boo1 As Single = 0
                 Clave_Tablas = Split(Objtt.Item(10, a).Value, "#")
                 Dim b As Integer
                 ' The loop stops one short of the last element, so each serial must be followed by
@@ -129,29 +129,36 @@ Partial Public Class Facturacion
                           Val(Plt_Opciones(9)), Val(Plt_Opciones(40)), _
                           Val(Plt_Opciones(41)), Val(Plt_Opciones(44)))
 
+        fuentetitulos.Dispose()
         fuentetitulos = New Font("Arial", 14, FontStyle.Bold)
         ev.Graphics.DrawString("HOJA DE SERIALES", fuentetitulos, Brushes.Black, CorX, Cory)
         Cory += fuentetitulos.GetHeight(ev.Graphics) + 2
+        fuentetitulos.Dispose()
         fuentetitulos = New Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString("Fecha de Emisión: " & FechaEmite1.ToString, fuentetitulos, Brushes.Black, ev.MarginBounds.Width + 150, Cory, sf)
         Cory += fuentetitulos.GetHeight(ev.Graphics) + 1
 
+        fuentetitulos.Dispose()
         fuentetitulos = New Font("Arial", 7, FontStyle.Bold)
         ev.Graphics.DrawString("Pagina: " & Page1, fuentetitulos, Brushes.Black, ev.MarginBounds.Width + 150, Cory, sf)
         Cory += fuentetitulos.GetHeight(ev.Graphics) + 2
         Cory += 2
+        fuentetitulos.Dispose()
         fuentetitulos = New Font("Arial", 7, FontStyle.Regular)
         ev.Graphics.DrawString(ClienteSTR.ToString, fuentetitulos, Brushes.Black, CorX, Cory)
         Cory += fuentetitulos.GetHeight(ev.Graphics)
+        fuentetitulos.Dispose()
         fuentetitulos = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(IDpais.ToString & ": " & Cii1.ToString & " - " & Clinti1.ToString, fuentetitulos, Brushes.Black, CorX, Cory)
         Cory += fuentetitulos.GetHeight(ev.Graphics) + 5
+        fuentetitulos.Dispose()
         fuentetitulos = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString("Corresponde a la Factura  " & NHojaSeriales, fuentetitulos, Brushes.Black, CorX, Cory)
         Cory += fuentetitulos.GetHeight(ev.Graphics) + 5
         ev.Graphics.DrawLine(Pens.Gray, CorX, Cory, ev.MarginBounds.Width + 150, Cory)
 
         Cory += 5
+        fuentetitulos.Dispose()
         fuentetitulos = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString("Descripción Y ESPECIFICACIÓN DE SERIALES ", fuentetitulos, Brushes.Black, CorX, Cory)
         Cory += fuentetitulos.GetHeight(ev.Graphics) + 5
@@ -164,10 +171,12 @@ Partial Public Class Facturacion
                 If Microsoft.VisualBasic.Left(Objtt1.Items.Item(ItemsImpresos).ToString, 1) = "*" Then
                     ' fuentetitulos is set to the header font so the advance below uses the header
                     ' height.
+                    fuentetitulos.Dispose()
                     fuentetitulos = New Font("Arial", 9, FontStyle.Bold)
                     ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(Objtt1.Items.Item(ItemsImpresos).ToString, 2), _
-                                New Font("Arial", 9, FontStyle.Bold), Brushes.Black, CorX, Cory)
+                                fuentetitulos, Brushes.Black, CorX, Cory)
                 Else
+                    fuentetitulos.Dispose()
                     fuentetitulos = New Font("Arial", 8, FontStyle.Regular)
                     ev.Graphics.DrawString(Objtt1.Items.Item(ItemsImpresos).ToString, fuentetitulos, Brushes.Black, CorX + 20, Cory)
                 End If
@@ -189,7 +198,9 @@ Partial Public Class Facturacion
             Cory = 20
             ev.HasMorePages = False
         Else
-            ev.Graphics.DrawString("Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), _
+            fuentetitulos.Dispose()
+            fuentetitulos = New Font("Arial", 8, FontStyle.Bold)
+            ev.Graphics.DrawString("Continua en la siguiente página ", fuentetitulos, _
                                    Brushes.Black, CorX, Cory)
             ' ItemsImpresos is kept, so the next page resumes at the first entry not yet drawn.
             ItemsActuales = 0
@@ -198,6 +209,7 @@ Partial Public Class Facturacion
             ev.HasMorePages = True
 
         End If
+        fuentetitulos.Dispose()
     End Sub
 
 
@@ -246,7 +258,7 @@ Partial Public Class Facturacion
 
         path.CloseFigure()
 
-        Dim m_pen As New Pen(System.Drawing.Color.DarkBlue, anchoLineRect)
+        Dim m_pen As New Pen(coroborder, anchoLineRect)
         ev.Graphics.DrawPath(m_pen, path)
 
         m_pincel.Dispose()
@@ -308,8 +320,9 @@ Partial Public Class Facturacion
                 xtem = (ev.MarginBounds.Width + 60) - (NsizeLogoH - 100)
             End If
             ' NsizeLogoH is the drawn width and NsizeLogoW the drawn height.
-            ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png"), _
-                                                 xtem, Corey, NsizeLogoH, NsizeLogoW)
+            Using imgLogo As Image = Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
+                ev.Graphics.DrawImage(imgLogo, xtem, Corey, NsizeLogoH, NsizeLogoW)
+            End Using
         End If
         ' Only positions 2 to 4 move the Y below the logo. With 1 or any other value, the text
         ' starts level with the top of the logo.
@@ -419,8 +432,9 @@ Partial Public Class Facturacion
             ' Centres the 130 × 130 logo; with tam_ancho 280, x = 140 - 65 = 75. The Y then moves
             ' down 140, leaving a 10-unit gap.
             Dim tamframeX As Integer = tam_ancho / 2 - 65
-            ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png"), _
-                                                     tamframeX, corey, 130, 130)
+            Using imgLogo As Image = Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
+                ev.Graphics.DrawImage(imgLogo, tamframeX, corey, 130, 130)
+            End Using
             corey += 140
         End If
 
