@@ -77,7 +77,9 @@ Partial Public Class Facturacion
             End If
             ' DrawImage takes width and then height. NsizeLogoH is therefore the drawn width and
             ' NsizeLogoW the drawn height.
-            ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png"), ImagenCorX, Corey, NsizeLogoH, NsizeLogoW)
+            Using ImagenLogo As Image = Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
+                ev.Graphics.DrawImage(ImagenLogo, ImagenCorX, Corey, NsizeLogoH, NsizeLogoW)
+            End Using
         End If
         Corey = Corey + CorsunoTot
         ev.Graphics.DrawString(NombreEmpresa.ToString, NombrEmpresa_Font, Brushes.DarkBlue, Corex + CorrSunoRifx, Corey)
@@ -172,7 +174,9 @@ Partial Public Class Facturacion
             ' Centers the fixed 130x130 logo on the ticket width. For example, tam_ancho 280 gives
             ' 140 - 65 = 75.
             ImagenCorX = (tam_ancho / 2) - 65
-            ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png"), ImagenCorX, corey, 130, 130)
+            Using ImagenLogo As Image = Image.FromFile(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
+                ev.Graphics.DrawImage(ImagenLogo, ImagenCorX, corey, 130, 130)
+            End Using
             ' Moves down 140: the 130 logo height plus a 10 gap before the company name.
             corey = corey + 140
         End If
