@@ -31,6 +31,7 @@ Partial Public Class Facturacion
         'AQUI LA IMPRESION PROPIADAMENTE DICHA **********************
         Cory = TituloFacturaTicket_Best(ev, Cory, CorX, TamLinea, ImpresionMedidaTicket, CByte(Val(Plt_Opciones(44)))) 'MOSTRAR DATOS DE LA EMPRESA *********************
 
+        fuente.Dispose()
         fuente = New Font(LetraTitulos, 12, FontStyle.Bold)
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left("", TamLinea), fuente, Brushes.Black, 0, Cory)
         ' Cory is an Integer, so each fractional font height is rounded as it is added, and these
@@ -41,6 +42,7 @@ Partial Public Class Facturacion
         Dim rectFR = New Rectangle(CorX, Cory, ImpresionMedidaTicket, fuente.GetHeight(ev.Graphics))
         ev.Graphics.DrawString("CUPON", fuente, Brushes.Black, rectFR, SToFormat2)
         Cory += fuente.GetHeight(ev.Graphics)
+        fuente.Dispose()
         fuente = New Font(LetraTitulos, 10, FontStyle.Regular)
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left("CLIENTE: " + registros(2), TamLinea), fuente, Brushes.Black, 0, Cory)
         Cory += fuente.GetHeight(ev.Graphics)
@@ -60,6 +62,7 @@ Partial Public Class Facturacion
             Cory += fuente.GetHeight(ev.Graphics)
         End If
 
+        fuente.Dispose()
         fuente = New Font(LetraTitulos, 11, FontStyle.Bold)
         ' CDbl parses field 1 with the current culture, so a blank or non-numeric amount throws
         ' InvalidCastException.
@@ -68,6 +71,10 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString(Microsoft.VisualBasic.Left("-", TamLinea), fuente, Brushes.Black, 0, Cory)
         Cory += fuente.GetHeight(ev.Graphics)
         ' The coupon always fits on one page, so printing stops here.
+        fuente.Dispose()
+        SToFormat.Dispose()
+        SToFormat2.Dispose()
+        SToFormat3.Dispose()
         ev.HasMorePages = False 'no hay mas paginas por imprimir
     End Sub
     '******************************************************
