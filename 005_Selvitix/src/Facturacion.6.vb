@@ -106,6 +106,7 @@ Partial Public Class Facturacion
         End If
         CorY += vSalto
         If Plt_Opciones(61) = 1 Then
+            titulo = ""
             If Plt_Opciones(81) = 1 Then titulo = "Pedido Nro. "
             ev.Graphics.DrawString(titulo & PedNum1, TipLetra, Brushes.Black, Plt_Opciones(74), CorY, Objstr)
             CorY += vSalto
@@ -230,7 +231,7 @@ Partial Public Class Facturacion
         ' line and each serial line all add to ItemsActuales besides the item itself, so a page
         ' holds fewer items when those appear. The loop also stops once ItemsImpresos passes
         ' MaximoTotal.
-        Do While ItemsActuales <> MaxItems
+        Do While ItemsActuales < MaxItems OrElse ItemsActuales = 0
             If ItemsImpresos > MaximoTotal Then Exit Do
             TipLetra = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
             Dim Aststr As String = ""
@@ -352,7 +353,7 @@ Partial Public Class Facturacion
                     ItemsActuales += 1
                     ' A second serial line carries characters 91 to 180, and anything beyond that
                     ' is not printed. Each serial line counts toward the page budget.
-                    If Strdini.Length > 91 Then
+                    If Strdini.Length > 90 Then
                         CorY += salto2
                         ev.Graphics.DrawString(Strings.Mid(Strdini, 91, 90), TipLetra, Brushes.Black, Plt_Opciones(35), CorY) 'Descripcion
                         ItemsActuales += 1
@@ -380,7 +381,7 @@ Partial Public Class Facturacion
             ' page takes the Else branch and asks for another page. This line pads down by the
             ' unused lines so the totals always start at the same height. Example: MaxItems 20,
             ' ItemsActuales 14 and salto2 17 give 6 * 17 = 102 units.
-            CorY += (MaxItems - ItemsActuales) * (salto2)
+            CorY += Math.Max(0, MaxItems - ItemsActuales) * (salto2)
             TipLetra = New Font("Arial", 8, FontStyle.Bold)
             ' The totals frame drawn at the end starts one unit above the totals.
             CorLog = CorY - 1
@@ -475,7 +476,7 @@ Partial Public Class Facturacion
                         Dim yort As Integer = CorY
                         Dim TipLetraSmall As New Font("Arial", 7, FontStyle.Bold)
                         If Plt_Opciones(12) = 1 And Monex1.ToString <> "" Then
-                            ev.Graphics.DrawString("Total en " + Monex1.ToString + " " + My_Formati(LTmonedaCH(LocalVmoneda1, MontoApagar1, Monex1.ToString), DecTot, 1), TipLetraSmall, Brushes.Black, Plt_Opciones(24), yort)
+                            ev.Graphics.DrawString("Total en " + Monex1.ToString + " " + My_Formati(LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex1.ToString), MontoApagar1, Monex1.ToString), DecTot, 1), TipLetraSmall, Brushes.Black, Plt_Opciones(24), yort)
                             yort = yort + 15
                         End If
                         If Plt_Opciones(13) = 1 And Monex2.ToString <> "" Then
@@ -687,7 +688,7 @@ Partial Public Class Facturacion
                     ev.Graphics.DrawString("Responsable: _____________________________________________", TipLetra, Brushes.Black, RectanAux3, objstr2)
                 End If
                 '=============================================================================================================
-                If Plt_Opciones(58) = 1 Then ev.Graphics.DrawRectangle(Pens.Black, CorX + 2, CorLog, ev.MarginBounds.Width + 140, CorY - CorLog)
+                If Plt_Opciones(58) = 1 Then ev.Graphics.DrawRectangle(Pens.Black, CorX - 2, CorLog, ev.MarginBounds.Width + 140, CorY - CorLog)
                 '=============================================================================================================
             End If
             ' Once the footer has passed below the totals (xC1 > xy1), nothing sits beside it, so
@@ -773,7 +774,7 @@ Partial Public Class Facturacion
 
             If Plt_Opciones(4) = 1 Then
                 CorY += vSalto
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), CorY)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), CorY)
             End If
             ' ItemsImpresos is left as it is, so the next call resumes with the item after the
             ' last one printed on this page.
