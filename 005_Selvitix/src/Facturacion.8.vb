@@ -171,7 +171,7 @@ Partial Public Class Facturacion
             Fuen10 = New Font("Arial", Plt_Opciones(47), FontStyle.Regular)
             ev.Graphics.DrawString("Vendedor:", Fuen10, Brushes.Black, Val(Plt_Opciones(22)) + ComeLax, TmpCoryVendedorTransporte, sf)
             Fuen10 = New Font("Arial", Plt_Opciones(47), FontStyle.Regular)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(vendedor1.ToString, 25), Fuen10, Brushes.Black, CDbl(Plt_Opciones(22)) + (ComeLax + 5), Cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(vendedor1.ToString, 25), Fuen10, Brushes.Black, CDbl(Plt_Opciones(22)) + (ComeLax + 5), TmpCoryVendedorTransporte)
         End If
 
         ' Adds the font size value itself, not a line height.
@@ -201,7 +201,7 @@ Partial Public Class Facturacion
 
         If Plt_Opciones(7) = 1 Then
             If Not TieneCajasoTrasnporte Then
-                Cory += 20
+                TmpCoryVendedorTransporte += 20
             End If
             If Transportes1.ToString() <> Nothing Then
                 Fuen10 = New Font("Arial", Plt_Opciones(47), FontStyle.Regular)
@@ -226,7 +226,7 @@ Partial Public Class Facturacion
         ' ItemsActuales counts printed lines, not items. Wrapped descriptions, lot lines and
         ' serial lines each add one, so a single item can use several of the page's MaxItems
         ' lines.
-        While ItemsActuales <> MaxItems
+        While ItemsActuales < MaxItems OrElse ItemsActuales = 0
 
 
             If ItemsImpresos > MaximoTotal Then Exit While
@@ -392,7 +392,7 @@ Partial Public Class Facturacion
                     SNstr = "S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  ")
                     ev.Graphics.DrawString(Microsoft.VisualBasic.Left(SNstr, 90), Fuen10, Brushes.Black, CDbl(Plt_Opciones(35)), Cory)
                     ItemsActuales += 1
-                    If SNstr.Length > 91 Then
+                    If SNstr.Length > 90 Then
                         Cory += Fuen10.GetHeight(ev.Graphics)
                         ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(SNstr, 91, 90), Fuen10, Brushes.Black, CDbl(Plt_Opciones(35)), Cory)
                         ItemsActuales += 1
@@ -428,7 +428,7 @@ Partial Public Class Facturacion
             ' Skips the unused item lines so the totals always start at the same height on the
             ' form. For example, MaxItems 20, 12 lines used and a 14-unit line height moves down
             ' 112.
-            Cory += (MaxItems - ItemsActuales) * Fuen10.GetHeight(ev.Graphics)
+            Cory += Math.Max(0, MaxItems - ItemsActuales) * Fuen10.GetHeight(ev.Graphics)
 
             Fuen10 = New Font("Arial", 8, FontStyle.Regular)
             ' mCorY is the top of the optional border drawn at the end of the totals.
@@ -529,7 +529,7 @@ Partial Public Class Facturacion
 
                         Dim FuenTotalesEn As New Font("Arial", 7, FontStyle.Regular)
                         If Plt_Opciones(12) = 1 And Monex1.ToString() <> "" Then
-                            ev.Graphics.DrawString("Total en " & Monex1.ToString & " " & My_Formati(LTmonedaCH(LocalVmoneda1, MontoApagar1, Monex1.ToString()), DecTot, 1), FuenTotalesEn, Brushes.Black, CDbl(Plt_Opciones(24)), tmpCory2)
+                            ev.Graphics.DrawString("Total en " & Monex1.ToString & " " & My_Formati(LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex1.ToString()), MontoApagar1, Monex1.ToString()), DecTot, 1), FuenTotalesEn, Brushes.Black, CDbl(Plt_Opciones(24)), tmpCory2)
                             tmpCory2 = tmpCory2 + 15
                         End If
 
@@ -837,7 +837,7 @@ Partial Public Class Facturacion
 
             If Plt_Opciones(4) = 1 Then
                 Cory += Fuen10.GetHeight(ev.Graphics)
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CDbl(Plt_Opciones(24)), Cory)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CDbl(Plt_Opciones(24)), Cory)
             End If
             ' Only the per-page line count resets. ItemsImpresos keeps its value so the next page
             ' continues with the next item.
