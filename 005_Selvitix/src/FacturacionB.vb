@@ -130,9 +130,11 @@ Partial Public Class Facturacion
         ' The exit test comes after drawing, so every page prints at least one row. This needs
         ' ItemsImpresos to be below the grid's row count when the page starts.
         Do
+            fontt.Dispose()
             fontt = New Font("Arial", 7, FontStyle.Regular)
             Cory += 2
 
+            fontt.Dispose()
             fontt = New Font("Arial", 7, FontStyle.Bold)
             ev.Graphics.DrawString(Objtt(0, ItemsImpresos).Value, fontt, Brushes.Black, Plt_Opciones(33), Cory, printFormatt)
             If Plt_Opciones(27) = 1 Then
@@ -176,7 +178,7 @@ Partial Public Class Facturacion
         ' last row.
         If ItemsImpresos > MaximoTotal Then
             '--- ESTO ES PARA QUE RELLENE LA HOJA BLANCA
-            Cory += ((MaxItems - ItemsActuales) * fontt.GetHeight(ev.Graphics))
+            Cory += (Math.Max(0, MaxItems - ItemsActuales) * fontt.GetHeight(ev.Graphics))
 
             CorX = ev.MarginBounds.Left + (0 * 10) - 70
             If Plt_Opciones(58) = 1 Then
@@ -217,7 +219,7 @@ Partial Public Class Facturacion
                 fontt = New Font("Arial", Plt_Opciones(53), FontStyle.Regular)
                 ev.Graphics.DrawString("Total Exento " & MonedaSe.ToString, fontt, Brushes.Black, Plt_Opciones(82), Cory)
                 fontt = New Font("Arial", Plt_Opciones(53), FontStyle.Bold)
-                ev.Graphics.DrawString(My_Formati(Be, DecTot, 1), fontt, Brushes.Black, Plt_Opciones(82), Cory, printFormatt)
+                ev.Graphics.DrawString(My_Formati(Be, DecTot, 1), fontt, Brushes.Black, Plt_Opciones(84), Cory, printFormatt)
                 Cory += fontt.GetHeight(ev.Graphics) + 2
             End If
 
@@ -245,6 +247,7 @@ Partial Public Class Facturacion
                 fontt = New Font("Arial", Plt_Opciones(53), FontStyle.Regular)
                 ev.Graphics.DrawString("TOTAL " & DevTaxNameSTR(4) & " " & My_Formati(B4, DecTot, 1), fontt, Brushes.Black, Plt_Opciones(84), Cory)
                 fontt = New Font("Arial", Plt_Opciones(53), FontStyle.Bold)
+                Cory += fontt.GetHeight(ev.Graphics) + 2
             End If
 
             fontt = New Font("Arial", Plt_Opciones(53), FontStyle.Regular)
