@@ -98,20 +98,22 @@ Public Class FctDig_CGImprenta
 
             request.Headers.Add("Authorization", "Bearer " & TokenBearer)
 
-            Dim response As System.Net.WebResponse = request.GetResponse()
-            Dim ResultadoLocal As String = ""
-            Dim httpResponse As HttpWebResponse = CType(response, HttpWebResponse)
-            Dim httpStatusCode As Integer = CType(httpResponse.StatusCode, Integer)
-            Dim sr As New System.IO.StreamReader(response.GetResponseStream())
-            Dim rstes As String = sr.ReadToEnd()
-            ' Same 200 to "201|" mapping as PostComProcesar. Any exception, including 4xx and 5xx,
-            ' returns "" instead of a "199|" text.
-            If httpStatusCode = 200 Then
-                ResultadoLocal = "201|" & rstes
-            Else
-                ResultadoLocal = httpStatusCode & "|" & rstes
-            End If
-            Return ResultadoLocal
+            Using response As System.Net.WebResponse = request.GetResponse()
+                Dim ResultadoLocal As String = ""
+                Dim httpResponse As HttpWebResponse = CType(response, HttpWebResponse)
+                Dim httpStatusCode As Integer = CType(httpResponse.StatusCode, Integer)
+                Using sr As New System.IO.StreamReader(response.GetResponseStream())
+                    Dim rstes As String = sr.ReadToEnd()
+                    ' Same 200 to "201|" mapping as PostComProcesar. Any exception, including 4xx and 5xx,
+                    ' returns "" instead of a "199|" text.
+                    If httpStatusCode = 200 Then
+                        ResultadoLocal = "201|" & rstes
+                    Else
+                        ResultadoLocal = httpStatusCode & "|" & rstes
+                    End If
+                    Return ResultadoLocal
+                End Using
+            End Using
         Catch ex As Exception
             Return ""
         End Try
@@ -431,21 +433,23 @@ C:      Return Resultado
             Using postStream As IO.Stream = request.GetRequestStream()
                 postStream.Write(ByteData, 0, ByteData.Length)
             End Using
-            Dim response As System.Net.WebResponse = request.GetResponse()
-            Dim ResultadoLocal As String = ""
-            Dim httpResponse As HttpWebResponse = CType(response, HttpWebResponse)
-            Dim httpStatusCode As Integer = CType(httpResponse.StatusCode, Integer)
-            Dim sr As New System.IO.StreamReader(response.GetResponseStream())
-            Dim rstes As String = sr.ReadToEnd()
-            ' HTTP 200 is reported as "201|" because every caller tests arr(0) = "201" for
-            ' success. GetResponse throws for 4xx and 5xx, so only other codes below 400 reach the
-            ' Else.
-            If httpStatusCode = 200 Then
-                ResultadoLocal = "201|" & rstes
-            Else
-                ResultadoLocal = httpStatusCode & "|" & rstes
-            End If
-            Return ResultadoLocal
+            Using response As System.Net.WebResponse = request.GetResponse()
+                Dim ResultadoLocal As String = ""
+                Dim httpResponse As HttpWebResponse = CType(response, HttpWebResponse)
+                Dim httpStatusCode As Integer = CType(httpResponse.StatusCode, Integer)
+                Using sr As New System.IO.StreamReader(response.GetResponseStream())
+                    Dim rstes As String = sr.ReadToEnd()
+                    ' HTTP 200 is reported as "201|" because every caller tests arr(0) = "201" for
+                    ' success. GetResponse throws for 4xx and 5xx, so only other codes below 400 reach the
+                    ' Else.
+                    If httpStatusCode = 200 Then
+                        ResultadoLocal = "201|" & rstes
+                    Else
+                        ResultadoLocal = httpStatusCode & "|" & rstes
+                    End If
+                    Return ResultadoLocal
+                End Using
+            End Using
         Catch ex As Exception
             ' The token is refreshed only when the exception text equals this exact message, which
             ' is the Spanish text of a 401 WebException. The current call still returns its 199
@@ -476,6 +480,7 @@ C:      Return Resultado
             PassHerePlatform = detPrinter(1)
             ' Val keeps only a leading number: "12" stays "12", and "abc" becomes "0".
             strongIdSeries = Val(detPrinter(2))
+            strongIdTemp = strongIdSeries
             SucursalName = detPrinter(17)
             UrlLink = detPrinter(19)
             EnviarEmailconFct = 0
@@ -943,7 +948,7 @@ C:      Return Resultado
 
         Renglones.Append("],")
 
-        Renglones.Append(Chr(34) & "tasa_del_dia" & Chr(34) & ": " & Chr(34) & ntasaCambioMoneda & Chr(34) & "," & Chr(34) & "order_payment_methods" & Chr(34) & ": " & "[")
+        Renglones.Append(Chr(34) & "tasa_del_dia" & Chr(34) & ": " & Chr(34) & ntasaCambioMoneda.ToString(System.Globalization.CultureInfo.InvariantCulture) & Chr(34) & "," & Chr(34) & "order_payment_methods" & Chr(34) & ": " & "[")
         '          Forma de Pago e 
         Dim nhf1 As Boolean = False
         ' A credit sale (Cond_pago True) sends an empty order_payment_methods array.
@@ -1196,7 +1201,7 @@ C:      Return Resultado
         Renglones.Length = 0
         Renglones.Append("{" & Chr(34) & "SerieStrongId" & Chr(34) & ":" & Chr(34) & strongIdTemp & Chr(34) & "," & Chr(
                                         34) & "DocumentType" & Chr(34) & ":" & Chr(34) & prefijDocument & Chr(34) & "," & Chr(34) & "Number" & Chr(34) & ":" & Chr(34) & NdocumentoOK & Chr(34) & "," & Chr(34) & "EmissionDateAndTime" & Chr(
-                                        34) & ":" & Chr(34) & "2025 - 2 - 11T16:10:53.249Z" & Chr(34) & "," & Chr(
+                                        34) & ":" & Chr(34) & CDate(FechaEmite).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & Chr(34) & "," & Chr(
                                         34) & "Name" & Chr(34) & ":" & Chr(34) & JsonTexto(clinti) & Chr(34) & "," & Chr(34) & "FiscalRegistry" & Chr(
                                         34) & ":" & Chr(34) & JsonTexto(cii) & Chr(34) & "," & Chr(34) & "Address" & Chr(34) & ":" & Chr(34) & JsonTexto(Ndireccione) & Chr(
                                         34) & "," & Chr(34) & "Phone" & Chr(34) & ":" & Chr(34) & JsonTexto(Ntelefcliente) & Chr(34) & "," & Chr(34) & "EmailTo" & Chr(
@@ -1213,8 +1218,8 @@ C:      Return Resultado
                                         34) & "TotalVES" & Chr(34) & ":" & 0 & "," & Chr(
                                         34) & "GrandTotalVES" & Chr(34) & ":" & 0 & "," & Chr(34) & "ExchangeRate" & Chr(
                                         34) & ":" & 1 & "," & Chr(34) & "Extra" & Chr(
-                                        34) & ":{" & Chr(34) & "OriginWarehouse" & Chr(34) & "{" & Chr(34) & "Name" & Chr(34) & ":" & Chr(34) & JsonTexto(norigen) & Chr(
-                                            34) & "," & Chr(34) & "Address" & Chr(34) & ":" & Chr(34) & JsonTexto(norigenAddress) & Chr(34) & "}," & Chr(34) & "ReceivingWarehouse" & Chr(34) & "{" & Chr(34) & "Name" & Chr(34) & ":" & Chr(34) & JsonTexto(ndestino) & Chr(
+                                        34) & ":{" & Chr(34) & "OriginWarehouse" & Chr(34) & ":{" & Chr(34) & "Name" & Chr(34) & ":" & Chr(34) & JsonTexto(norigen) & Chr(
+                                            34) & "," & Chr(34) & "Address" & Chr(34) & ":" & Chr(34) & JsonTexto(norigenAddress) & Chr(34) & "}," & Chr(34) & "ReceivingWarehouse" & Chr(34) & ":{" & Chr(34) & "Name" & Chr(34) & ":" & Chr(34) & JsonTexto(ndestino) & Chr(
                                             34) & "," & Chr(34) & "Address" & Chr(34) & ":" & Chr(34) & JsonTexto(ndestinoAddress) & Chr(34) & "}," &
                                     Chr(34) & "Reason" & Chr(34) & ":" & Chr(34) & JsonTexto(nMotivo) & Chr(34) & "}," &
                                     Chr(34) & "Details" & Chr(34) & ":[" &
@@ -1228,10 +1233,8 @@ C:      Return Resultado
             ErrLocal = "201|" & LocalAnswer
         Else
             ErrLocal = "199|" & LocalAnswer
-            ' Only Idtipoc 3 gives its "d" number back on rejection.
-            If Idtipoc = 3 Then
-                If Nrft = "0" Then DisminuirNumbers("d"c)
-            End If
+            ' Both branches took their number from "d", so it is given back on rejection.
+            If Nrft = "0" Then DisminuirNumbers("d"c)
         End If
         Return ErrLocal
     End Function
