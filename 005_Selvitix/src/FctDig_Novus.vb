@@ -33,7 +33,7 @@ Public Class FctDig_Novus
         Dim Detaerror As String = "No hay conexión con la plataforma de NOVUS, verifique su conexión a internet o comuniquese con el proveedor del servicio"
         Dim sendservcorrect As Byte = 1
         Try
-            Dim oResponse As System.Net.WebResponse = oRequest.GetResponse()
+            Using oResponse As System.Net.WebResponse = oRequest.GetResponse()
             Dim httpResponse As System.Net.HttpWebResponse = oResponse
 
             Dim SatatusResult As Integer
@@ -51,6 +51,7 @@ Public Class FctDig_Novus
                     sendservcorrect = 0
                 End If
             End If
+            End Using
 
             '-- Devolver valor de estado de servicio
             If sendservcorrect = 1 Then MessageBox.Show(Detaerror, "Error en respuesta de la plataforma NOVUS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -73,7 +74,7 @@ Public Class FctDig_Novus
         '-- numero de factura
         Dim numefact = NroControl
         Dim tipodocSelvitix As Byte = 1
-        ' For voiding, type 1 maps to 3, 2 to 2 and 3 to 4. Every other type, 4 included, maps to
+        ' For voiding, type 1 maps to 3, 2 to 2, 3 to 4 and 4 to 5. Every other type maps to
         ' 1.
         Select Case Idtipoc
             Case 1
@@ -82,6 +83,8 @@ Public Class FctDig_Novus
                 tipodocSelvitix = 2
             Case 3
                 tipodocSelvitix = 4
+            Case 4
+                tipodocSelvitix = 5
             Case Else
                 tipodocSelvitix = 1
         End Select
@@ -341,6 +344,7 @@ Public Class FctDig_Novus
 
 
             oResponse = oRequest.GetResponse()
+            Using oResponse
 
             Dim SatatusResult As Integer
             Dim ResultaS As String
@@ -362,6 +366,7 @@ Public Class FctDig_Novus
                     ResultaS = SatatusResult & "|" & Trsult
             End Select
             Return ResultaS
+            End Using
 
         Catch ex As Exception
             '-- Error de Servicio..consulta a pagina
@@ -679,7 +684,7 @@ Public Class FctDig_Novus
             Dim Descuento1 As Double = My_Formati(Neto * prdes / 100, DecTot, 0)
             Dim Descuento2 As Double = My_Formati(Neto * prRec / 100, DecTot, 0)
 
-            Neto = My_Formati(Neto - (Descuento1 + Descuento2), DecTot, 0)
+            Neto = My_Formati(Neto - Descuento1 + Descuento2, DecTot, 0)
 
             Dim DescuemtimpuestoX As Double = My_Formati(Montodesc + Descuento1 - Descuento2, DecTot, 0)
             ' This sums Descuento1 over all rows and is subtracted from Nsubtotal for the
@@ -716,7 +721,7 @@ Public Class FctDig_Novus
                 Next
             End If
 
-            sb2.Append("{""codigo"":""" & ReemP(dg.Item(1, rec).Value) & """,""descripcion"":""" & ReemP(dg.Item(2, rec).Value) & """,""comentario"":""" & "Prueba de Producto de prueba" & """,""precio"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, Cu1ods, NtipoMOnedaX)) & """,""cantidad"":""" & PrepararMontosDBLparaDB(Cantods) & """,""tasa"":""" & Tax1STR & """,""impuesto"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, ImpuestoperItem, NtipoMOnedaX)) & """,""descuento"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, DescuemtimpuestoX, NtipoMOnedaX)) & """,""exento"":""" & ExentoSend & """,""monto"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, Neto, NtipoMOnedaX)) & """}")
+            sb2.Append("{""codigo"":""" & ReemP(dg.Item(1, rec).Value) & """,""descripcion"":""" & ReemP(dg.Item(2, rec).Value) & """,""comentario"":""" & JsonTexto(memo1) & """,""precio"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, Cu1ods, NtipoMOnedaX)) & """,""cantidad"":""" & PrepararMontosDBLparaDB(Cantods) & """,""tasa"":""" & Tax1STR & """,""impuesto"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, ImpuestoperItem, NtipoMOnedaX)) & """,""descuento"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, DescuemtimpuestoX, NtipoMOnedaX)) & """,""exento"":""" & ExentoSend & """,""monto"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, Neto, NtipoMOnedaX)) & """}")
 
         Next
 
@@ -749,7 +754,7 @@ Public Class FctDig_Novus
                 """sendmail"":""" & EnviarEmailconFct & """," &
                 """relacionado"":""" & JsonTexto(numeroCtrODev) & """," &
                 """sucursal"":""" & JsonTexto(Microsoft.VisualBasic.Left(nombreSucursal, 10)) & """," &
-                """direccionsucursal "":""" & JsonTexto(Microsoft.VisualBasic.Left(direccSucursal, 500)) & """," &
+                """direccionsucursal"":""" & JsonTexto(Microsoft.VisualBasic.Left(direccSucursal, 500)) & """," &
                 """numerointerno"":""" & JsonTexto(numefact) & """," &
                 """tasacambio"":""" & PrepararMontosDBLparaDB(My_Formati(ntasaCambioMoneda, 4, 0)) & """," &
                  """tipomoneda"":""" & TipoMoned & """," &
