@@ -291,7 +291,7 @@ Partial Public Class Facturacion
 
             ' The continuation shows up to strLength more characters. At 40 that is characters
             ' 27–66, and the rest of the description is not printed.
-            If Detrslt.Length > Lantresp + 1 Then
+            If Detrslt.Length > Lantresp Then
                 Cory += drawFont.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(Mid(Detrslt, Lantresp + 1, strLength), drawFont, Brushes.Black, 0, Cory)
             End If
@@ -321,7 +321,7 @@ Partial Public Class Facturacion
                     ' characters is not printed.
                     Dim TitSerial As String = "S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  ")
                     ev.Graphics.DrawString(Strings.Left(TitSerial, strLength), drawFont, Brushes.Black, 0, Cory)
-                    If TitSerial.Length > (strLength + 1) Then
+                    If TitSerial.Length > strLength Then
                         Cory += drawFont.GetHeight(ev.Graphics)
                         ev.Graphics.DrawString(Mid(TitSerial, strLength + 1, strLength), drawFont, Brushes.Black, 0, Cory)
                     End If
@@ -484,7 +484,7 @@ Partial Public Class Facturacion
                     Dim rect_TasaCambio As New Rectangle(0, Cory, totalSTR, alttTexto)
                     drawFont = New Font("Arial", 7, FontStyle.Regular)
                     ev.Graphics.DrawString(str_Cambio, drawFont, Brushes.Black, rect_TasaCambio, sf2)
-                    Cory += alttTexto - 20
+                    Cory += alttTexto
                 End If
 
 
@@ -505,6 +505,7 @@ Partial Public Class Facturacion
             End If
 
             If ModMain.MensajeEnFacturayNotas.ToString <> "" Then
+                Cory += drawFont.GetHeight(ev.Graphics)
 
                 ' Same chunk-count height estimate as the top message, giving 2 lines for 25
                 ' characters at strLength 30.
