@@ -117,8 +117,6 @@ Partial Public Class Facturacion
             Else
                 ev.Graphics.DrawString("CONTADO,   Vence: " & FechaVence1.ToString, fontILCce, System.Drawing.Brushes.Black, Plt_Opciones(23), Cory, strFmtR)
             End If
-        Else
-            ev.Graphics.DrawString(nproforma & " Vinculada a " & DocSTR.ToString & " " & NFacturaAfec & ", de Fecha: " & FechaAfecta1.ToString, New Font("Arial", Plt_Opciones(47), FontStyle.Regular), System.Drawing.Brushes.Black, Plt_Opciones(23), Cory, strFmtR)
         End If
 
         Cory += 30
@@ -194,10 +192,10 @@ Partial Public Class Facturacion
             Cory += 20
         End If
         fontILCce = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
-        ' The page is full when ItemsActuales equals MaxItems. A wrapped description and a lot
-        ' line each add one more to ItemsActuales, so a single item can use up to three of the
-        ' MaxItems lines.
-        Do While Not ItemsActuales = MaxItems        '34 MaxItem es la cantidad de lineas que imprimio en la primera Pagina, 
+        ' The page is full when ItemsActuales reaches MaxItems. A wrapped description, a lot line
+        ' and a serial line each add one more to ItemsActuales, so a single item can use up to four
+        ' of the MaxItems lines.
+        Do While ItemsActuales < MaxItems        '34 MaxItem es la cantidad de lineas que imprimio en la primera Pagina, 
             ' Leaves the loop once the rows up to MaximoTotal have been read, which ends the last
             ' page before MaxItems lines are used.
             If ItemsImpresos > MaximoTotal Then
@@ -241,7 +239,7 @@ Partial Public Class Facturacion
             If cadenaX2.Length > Plt_Opciones(42) Then
                 ItemsActuales += 1
                 Cory += fontILCce.GetHeight(ev.Graphics) + 1
-                ev.Graphics.DrawString(Mid(cadenaX2, Plt_Opciones(42) + 1, Plt_Opciones(42)), fontILCce, System.Drawing.Brushes.Black, Plt_Opciones(35), Cory)
+                ev.Graphics.DrawString(Mid(cadenaX2.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42) + 1, Plt_Opciones(42)), fontILCce, System.Drawing.Brushes.Black, Plt_Opciones(35), Cory)
             End If
             ' GARANTIAS
             If Plt_Opciones(29) = 1 Then ev.Graphics.DrawString(Objtt(7, ItemsImpresos).Value, fontILCce, System.Drawing.Brushes.Black, Plt_Opciones(36), Cory)
@@ -284,6 +282,7 @@ Partial Public Class Facturacion
                     Cory += fontILCce.GetHeight(ev.Graphics) + 1
                     ' Each "#" in the serial text becomes two spaces.
                     ev.Graphics.DrawString("S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  "), fontILCce, System.Drawing.Brushes.Black, Plt_Opciones(35), Cory)
+                    ItemsActuales += 1
                 End If
             End If
 
@@ -310,7 +309,7 @@ Partial Public Class Facturacion
             ' Pads Cory down to where line MaxItems would end, so the totals block starts at the
             ' same height however many lines the last page holds. Example: MaxItems 20 with 12
             ' lines used adds 8 line heights.
-            Cory += (MaxItems - ItemsActuales) * fontILCce.GetHeight(ev.Graphics)
+            Cory += Max(0, MaxItems - ItemsActuales) * fontILCce.GetHeight(ev.Graphics)
             ' From here on, Rowtop marks the top of the totals box drawn at the end when
             ' Plt_Opciones(58) is 1.
             Rowtop = Cory - 1
@@ -347,7 +346,7 @@ Partial Public Class Facturacion
                         Dim fontPrecioTotal As New Font("Arial", 7, FontStyle.Bold)
 
                         If Plt_Opciones(12) = 1 And Monex1.ToString <> "" Then
-                            ev.Graphics.DrawString("Total en " & Monex1.ToString & " " & My_Formati(LTmonedaCH(LocalVmoneda1, MontoApagar1, Monex1.ToString), DecTot, 1), fontPrecioTotal, System.Drawing.Brushes.Black, Plt_Opciones(24), coryN)
+                            ev.Graphics.DrawString("Total en " & Monex1.ToString & " " & My_Formati(LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex1.ToString), MontoApagar1, Monex1.ToString), DecTot, 1), fontPrecioTotal, System.Drawing.Brushes.Black, Plt_Opciones(24), coryN)
                             coryN += 15
                         End If
 
@@ -422,7 +421,7 @@ Partial Public Class Facturacion
                 End If
 
                 If Plt_Opciones(58) = 1 Then
-                    ev.Graphics.DrawRectangle(Pens.Black, CorX + 2, Rowtop, ev.MarginBounds.Width + 140, Cory - Rowtop)  'Opcion que me coloca en rectangulo todas la lineas de los items y totalissimo
+                    ev.Graphics.DrawRectangle(Pens.Black, CorX - 2, Rowtop, ev.MarginBounds.Width + 140, Cory - Rowtop)  'Opcion que me coloca en rectangulo todas la lineas de los items y totalissimo
                 End If
 
             End If
@@ -516,7 +515,7 @@ Partial Public Class Facturacion
             ' included in this figure.
             If Plt_Opciones(4) = 1 Then
                 Cory += fontILCce.GetHeight(ev.Graphics)
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(24), Cory)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(24), Cory)
             End If
             ' Page break. Cory and the line count start over while ItemsImpresos is kept, and
             ' HasMorePages makes the print engine call this handler again for the next page. CorX
