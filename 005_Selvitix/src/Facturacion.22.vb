@@ -189,11 +189,11 @@ Partial Public Class Facturacion
         Dim DescMoneda As String
         Dim CurrentCodigo As String
         Dim NumeroLeft As Integer
-        ' The page ends when ItemsActuales equals MaxItems or when ItemsImpresos passes
+        ' The page ends when ItemsActuales reaches MaxItems or when ItemsImpresos passes
         ' MaximoTotal. Rows are read as Objtt(column, ItemsImpresos), so MaximoTotal is treated as
         ' an index that still gets printed.
         Do
-            If ItemsActuales = MaxItems Then
+            If ItemsActuales >= MaxItems Then
                 Exit Do
             Else
                 If ItemsImpresos > MaximoTotal Then Exit Do
@@ -298,8 +298,8 @@ Partial Public Class Facturacion
             If NumerosSerie2 <> "" Then
                 Cory += cf.GetHeight(ev.Graphics) + 1
                 ev.Graphics.DrawString(Strings.Left(NumerosSerie2, 90), cf, Brushes.Black, Plt_Opciones(35), Cory)
-                ' A lot line takes a page row, so it counts against MaxItems like an item. The
-                ' serial line drawn below does not increase ItemsActuales.
+                ' A lot line takes a page row, so it counts against MaxItems like an item, and so
+                ' does the serial line drawn below.
                 ItemsActuales += 1
             End If
             ' '#' separates serial numbers; each becomes two spaces. For example, "A1#B2" prints
@@ -308,6 +308,7 @@ Partial Public Class Facturacion
                 If Trim(Objtt(10, ItemsImpresos).Value) <> Nothing Then
                     Cory += cf.GetHeight(ev.Graphics) + 1
                     ev.Graphics.DrawString("S/N: " + Replace(Objtt(10, ItemsImpresos).Value, "#", "  "), cf, Brushes.Black, Plt_Opciones(35), Cory)
+                    ItemsActuales += 1
                 End If
             End If
             ItemsImpresos += 1
@@ -326,7 +327,7 @@ Partial Public Class Facturacion
             ' Pads Cory by the unused rows so the totals start at the same height whatever the
             ' item count. For example, MaxItems 20 with 12 rows used moves Cory down 8 line
             ' heights.
-            Cory += (MaxItems - ItemsActuales) * cf.GetHeight(ev.Graphics)
+            Cory += Max(0, MaxItems - ItemsActuales) * cf.GetHeight(ev.Graphics)
             cf = New Font("Arial", 8, FontStyle.Regular)
             Cuadro = Cory - 1
             Dim Xfinal1 As Integer = 0
@@ -408,7 +409,7 @@ Partial Public Class Facturacion
                         Dim CoryDOLAR As Integer = Cory
                         Dim cfDOLAR As New Font("Arial", 7, FontStyle.Regular)
                         If Plt_Opciones(12) = 1 And Monex1.ToString <> "" Then
-                            ev.Graphics.DrawString("Total en " + Monex1.ToString + " " + My_Formati(LTmonedaCH(LocalVmoneda1, MontoApagar1, Monex1.ToString), DecTot, 1), cfDOLAR, Brushes.Black, Plt_Opciones(24), CoryDOLAR)
+                            ev.Graphics.DrawString("Total en " + Monex1.ToString + " " + My_Formati(LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex1.ToString), MontoApagar1, Monex1.ToString), DecTot, 1), cfDOLAR, Brushes.Black, Plt_Opciones(24), CoryDOLAR)
                             CoryDOLAR += 15
                         End If
                         If Plt_Opciones(13) = 1 And Monex2.ToString <> "" Then
@@ -596,7 +597,7 @@ Partial Public Class Facturacion
                     ev.Graphics.DrawString("Responsable: _____________________________________________", cf, Brushes.Black, rClientenotas, objformato)
                 End If
 
-                If Plt_Opciones(58) = 1 Then ev.Graphics.DrawRectangle(Pens.Black, CorX + 2, Cuadro, ev.MarginBounds.Width + 140, Cory - Cuadro)
+                If Plt_Opciones(58) = 1 Then ev.Graphics.DrawRectangle(Pens.Black, CorX - 2, Cuadro, ev.MarginBounds.Width + 140, Cory - Cuadro)
             End If
 
             ' Once the notes run below the bottom of the totals, nothing shares their rows, so
@@ -664,7 +665,7 @@ Partial Public Class Facturacion
         Else
             If Plt_Opciones(4) = 1 Then
                 Cory += cf.GetHeight(ev.Graphics)
-                ev.Graphics.DrawString("Items Impresos " + CStr(ItemsActuales) + ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Regular), Brushes.Black, Plt_Opciones(24), Cory)
+                ev.Graphics.DrawString("Items Impresos " + CStr(ItemsImpresos) + ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Regular), Brushes.Black, Plt_Opciones(24), Cory)
             End If
             ' ItemsImpresos is kept so the next page resumes at the following row. Cory is set
             ' again from Plt_Opciones(17) at the top of the next call.
