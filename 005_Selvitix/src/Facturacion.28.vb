@@ -78,18 +78,18 @@ Partial Public Class Facturacion
                 End If
             Next
             EmergenteP2 += 1
-            My_font_Detalle = New Drawing.Font("Arial", 9, FontStyle.Regular)
+            My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font("Arial", 9, FontStyle.Regular)
             Dim rectangle50 As Rectangle = New Rectangle(CorX, Cory, MR, (EmergenteP2 * My_font_Detalle.GetHeight(ev.Graphics)))
             ev.Graphics.DrawString(mensajeNuevo1.ToString, My_font_Detalle, Brushes.Black, rectangle50, DerechaALaIzquierda)
             Cory += (EmergenteP2 * My_font_Detalle.GetHeight(ev.Graphics))
         End If
 
-        My_font_Detalle = New Font(texto_titulo, 9, FontStyle.Bold)
+        My_font_Detalle.Dispose() : My_font_Detalle = New Font(texto_titulo, 9, FontStyle.Bold)
         ' With Far alignment and x = MR, the text ends at the right edge.
         If Plt_Opciones(8) = 1 Then ev.Graphics.DrawString(Strings.Left("Orden de Entrega # " & NNotadeEntrega, Cant_Caracteres), My_font_Detalle, Brushes.Black, MR, Cory, DataStringFormat)
 
         Cory += My_font_Detalle.GetHeight(ev.Graphics) + 2
-        My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
+        My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
         ev.Graphics.DrawString(Strings.Left("Fecha: " & FechaEmite1.ToString, Cant_Caracteres), My_font_Detalle, Brushes.Black, MR, Cory, DataStringFormat)
         Cory += My_font_Detalle.GetHeight(ev.Graphics) + 2
 
@@ -103,11 +103,11 @@ Partial Public Class Facturacion
 
         If Clinti1.ToString <> Nothing Then
 
-            My_font_Detalle = New Font(texto_titulo, 7, FontStyle.Bold)
+            My_font_Detalle.Dispose() : My_font_Detalle = New Font(texto_titulo, 7, FontStyle.Bold)
             ev.Graphics.DrawString(Strings.Left(ClienteSTR.ToString, Cant_Caracteres), My_font_Detalle, Brushes.Black, 0, Cory)
             Cory += My_font_Detalle.GetHeight(ev.Graphics) + 2
 
-            My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
+            My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
             ev.Graphics.DrawString(Strings.Left(Clinti1.ToString.ToUpper, Cant_Caracteres), My_font_Detalle, Brushes.Black, 0, Cory)
             Cory += My_font_Detalle.GetHeight(ev.Graphics) + 2
 
@@ -116,7 +116,7 @@ Partial Public Class Facturacion
 
             If Diri1.ToString <> Nothing Then
 
-                My_font_Detalle = New Drawing.Font(texto_titulo, 7, FontStyle.Regular)
+                My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 7, FontStyle.Regular)
                 ev.Graphics.DrawString(Strings.Left("DIRECCION: " & Diri1.ToString, Cant_Caracteres), My_font_Detalle, Brushes.Black, 0, Cory)
                 Cory += My_font_Detalle.GetHeight(ev.Graphics) + 2
 
@@ -132,17 +132,17 @@ Partial Public Class Facturacion
             End If
 
             If Tili1.ToString <> Nothing Then
-                My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
+                My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
                 ev.Graphics.DrawString(Strings.Left("TELEFONO: " & Tili1.ToString, Cant_Caracteres), My_font_Detalle, Brushes.Black, 0, Cory)
                 Cory += My_font_Detalle.GetHeight(ev.Graphics) + 2
             End If
         End If
 
-        My_font_Detalle = New Drawing.Font(texto_titulo, 7, FontStyle.Bold)
+        My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 7, FontStyle.Bold)
         ev.Graphics.DrawString("Hora: " & Lahora1.ToString, My_font_Detalle, Brushes.Black, 0, Cory)
         Cory += My_font_Detalle.GetHeight(ev.Graphics) + 2
 
-        My_font_Detalle = New Drawing.Font(texto_titulo, 7, FontStyle.Bold)
+        My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 7, FontStyle.Bold)
         If Plt_Opciones(61) = 1 Then
             If EtipoDoc = 0 Then 'PEDIDO
                 ev.Graphics.DrawString("Pedido # " & PedNum1, My_font_Detalle, Brushes.Black, 0, Cory)
@@ -153,7 +153,7 @@ Partial Public Class Facturacion
             Cory += My_font_Detalle.GetHeight(ev.Graphics) + 2
         End If
 
-        My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
+        My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
         If vendedor1.ToString <> Nothing And Plt_Opciones(5) = 1 Then
             ev.Graphics.DrawString(Strings.Left("Vendedor: " & vendedor1.ToString, Cant_Caracteres), My_font_Detalle, Brushes.Black, 0, Cory)
             Cory += My_font_Detalle.GetHeight(ev.Graphics) + 2
@@ -166,7 +166,7 @@ Partial Public Class Facturacion
         requiredwidth = New Rectangle(0, Cory, MR, 5)
         ev.Graphics.DrawLine(Pens.Black, CorX, Cory, MR, Cory)
         Cory += 2
-        My_font_Detalle = New Drawing.Font(texto_titulo, 7, FontStyle.Bold)
+        My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 7, FontStyle.Bold)
 
         mensaje1 = "Descripción"
         ev.Graphics.DrawString(mensaje1, My_font_Detalle, Brushes.Black, 0, Cory)
@@ -174,7 +174,7 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString("PRECIOS " & MonedaSe.ToString, My_font_Detalle, Brushes.Black, MR, Cory, DataStringFormat)
         End If
         Cory += My_font_Detalle.GetHeight(ev.Graphics) + 2
-        My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
+        My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
         ev.Graphics.DrawLine(Pens.Black, CorX, Cory, MR, Cory)
         Cory += My_font_Detalle.GetHeight(ev.Graphics)
 
@@ -232,7 +232,7 @@ Partial Public Class Facturacion
             End If
 
             ' Longer descriptions continue on the next line, starting from character y2 + 1.
-            If CodC.Length > y2 + 1 Then
+            If CodC.Length > y2 Then
                 Cory += My_font_Detalle.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(Mid(CodC, y2 + 1, Cant_Caracteres), My_font_Detalle, Brushes.Black, 0, Cory)
             End If
@@ -257,7 +257,7 @@ Partial Public Class Facturacion
                     Cory += My_font_Detalle.GetHeight(ev.Graphics)
                     Dim ru As String = "S/N: " & Replace(Objtt.Item(10, ItemsImpresos).Value, "#", "  ")
                     ev.Graphics.DrawString(Strings.Left(ru, Cant_Caracteres), My_font_Detalle, Brushes.Black, 0, Cory)
-                    If ru.Length > Cant_Caracteres + 1 Then
+                    If ru.Length > Cant_Caracteres Then
                         Cory += My_font_Detalle.GetHeight(ev.Graphics)
                         ev.Graphics.DrawString(Mid(ru, Cant_Caracteres + 1, Cant_Caracteres), My_font_Detalle, Brushes.Black, 0, Cory)
                     End If
@@ -277,10 +277,10 @@ Partial Public Class Facturacion
         If ItemsImpresos > MaximoTotal Then
 
             If Plt_Opciones(4) = 1 Then
-                My_font_Detalle = New Drawing.Font(texto_titulo, 6, FontStyle.Bold)
+                My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 6, FontStyle.Bold)
                 ev.Graphics.DrawString("Total Items " & ItemsImpresos, My_font_Detalle, Brushes.Black, 0, Cory)
                 Cory += My_font_Detalle.GetHeight(ev.Graphics)
-                My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
+                My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
             End If
             ' This writes into the shared option array, so for country code 862 the total block
             ' stays off for later prints as well.
@@ -288,16 +288,16 @@ Partial Public Class Facturacion
             If Plt_Opciones(55) = 1 Then
                 ev.Graphics.DrawLine(Pens.Black, CorX, Cory, MR, Cory)
                 Cory += My_font_Detalle.GetHeight(ev.Graphics)
-                My_font_Detalle = New Drawing.Font(texto_titulo, 10, FontStyle.Bold)
+                My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 10, FontStyle.Bold)
                 ev.Graphics.DrawString("TOTAL " & MonedaSe.ToString, My_font_Detalle, Brushes.Black, 0, Cory)
                 ev.Graphics.DrawString(My_Formati(LTmonedaCH(LocalVmoneda1, MontoApagar1, MonedaSe.ToString), DecTot, 1), My_font_Detalle, Brushes.Black, MR, Cory, DataStringFormat)
                 Cory += My_font_Detalle.GetHeight(ev.Graphics)
                 ev.Graphics.DrawLine(Pens.Black, CorX, Cory, MR, Cory)
                 Cory += My_font_Detalle.GetHeight(ev.Graphics)
-                My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
+                My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 8, FontStyle.Regular)
 
                 If Plt_Opciones(2) = 1 Then
-                    My_font_Detalle = New Drawing.Font(texto_titulo, 7, FontStyle.Regular)
+                    My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font(texto_titulo, 7, FontStyle.Regular)
                     Dim requiredwidth3 As Rectangle = New Rectangle(CorX, Cory, MR, (My_font_Detalle.GetHeight(ev.Graphics) * 2))
                     ' The amount in words uses the same converted amount as the TOTAL line above,
                     ' so the two always match.
@@ -308,7 +308,7 @@ Partial Public Class Facturacion
 
             If FisMsgDynamic.ToString <> Nothing Then
                 Cory += My_font_Detalle.GetHeight(ev.Graphics)
-                My_font_Detalle = New Drawing.Font("Arial", 8, FontStyle.Bold)
+                My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(FisMsgDynamic.ToString, My_font_Detalle, Brushes.Black, 0, Cory)
             End If
 
@@ -328,7 +328,7 @@ Partial Public Class Facturacion
                     End If
                 Next
                 EmergenteNota2 += 1
-                My_font_Detalle = New Drawing.Font("Arial", 9, FontStyle.Regular)
+                My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font("Arial", 9, FontStyle.Regular)
                 Dim rectangle50 As Rectangle = New Rectangle(CorX, Cory, MR, (EmergenteNota2 * My_font_Detalle.GetHeight(ev.Graphics)))
                 ev.Graphics.DrawString(MensajeEnFacturayNotas.ToString, My_font_Detalle, Brushes.Black, rectangle50, DerechaALaIzquierda)
                 Cory += (EmergenteNota2 * My_font_Detalle.GetHeight(ev.Graphics))
@@ -344,7 +344,9 @@ Partial Public Class Facturacion
                     Dim BarHeight As Short = 50
                     ' Centers the barcode. For a margin width of 200: (200 + 60) / 2 - 50 = 80.
                     Dim CtabX As Integer = (ev.MarginBounds.Width + 60) / 2 - BarWidth / 2
-                    ev.Graphics.DrawImage(ax.ReturnCodeBarCode128(PedNum1, False), CorX + CtabX, Cory, BarWidth, BarHeight)
+                    Using ImagenBarra As Image = ax.ReturnCodeBarCode128(PedNum1, False)
+                        ev.Graphics.DrawImage(ImagenBarra, CorX + CtabX, Cory, BarWidth, BarHeight)
+                    End Using
                     Cory += BarHeight
                 Catch ex As Exception
 
@@ -352,7 +354,9 @@ Partial Public Class Facturacion
             End If
 
             Cory += My_font_Detalle.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("¡Sin Derecho a Credito Fiscal!", New Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, 0, Cory)
+            Using FuenteAviso As New Drawing.Font("Arial", 10, FontStyle.Regular)
+                ev.Graphics.DrawString("¡Sin Derecho a Credito Fiscal!", FuenteAviso, Brushes.Black, 0, Cory)
+            End Using
 
             ' Adds Plt_Opciones(21) blank line heights before the final "-" mark.
             Cory += Val(Plt_Opciones(21)) * My_font_Detalle.GetHeight(ev.Graphics)
@@ -364,11 +368,12 @@ Partial Public Class Facturacion
             Cory = 0
             ev.HasMorePages = False
         Else
-            My_font_Detalle = New Drawing.Font("Arial", 9, FontStyle.Regular)
+            My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font("Arial", 9, FontStyle.Regular)
             CorX = 0
             Cory = Plt_Opciones(17) * 20
             ev.HasMorePages = True
         End If
+        My_font_Detalle.Dispose()
 
     End Sub
 
