@@ -95,7 +95,7 @@ Partial Public Class Facturacion
             ' Long addresses get one continuation line. With limiteLinea 40 and a 90-character
             ' address, characters 1-40 go on the first line and 41-80 on the second; the rest is
             ' not printed.
-            If Len(Diri1.ToString) > limiteLinea + 1 Then
+            If Len(Diri1.ToString) > limiteLinea Then
                 ev.Graphics.DrawString(VB.Mid(Diri1.ToString, limiteLinea + 1, 40), fuente, Brushes.Black, 0, Cory)
                 Cory += AltoLinea
             End If
@@ -137,7 +137,7 @@ Partial Public Class Facturacion
             'Si la cadena es mayor de X caracteres 28-14
             anchoLinea = limiteLinea - 14
             ev.Graphics.DrawString(VB.Left(dLinea1, anchoLinea), fuente, Brushes.Black, 0, Cory)
-            If dLinea1.Length > anchoLinea + 1 Then
+            If dLinea1.Length > anchoLinea Then
                 Cory += AltoLinea
                 ev.Graphics.DrawString(VB.Mid(dLinea1, anchoLinea + 1, limiteLinea), fuente, Brushes.Black, 0, Cory)
             End If
@@ -166,6 +166,7 @@ Partial Public Class Facturacion
 
 
             If Plt_Opciones(2) = 1 And mensajeNuevo1.ToString <> Nothing Then
+                ev.Graphics.DrawString(VB.Left(mensajeNuevo1.ToString, limiteLinea), fuente, Brushes.Black, 0, Cory)
                 Cory += AltoLinea
             End If
 
@@ -174,6 +175,7 @@ Partial Public Class Facturacion
 
             If MensajeEnFacturayNotas.ToString <> Nothing Then
                 Cory += AltoLinea
+                ev.Graphics.DrawString(VB.Left(MensajeEnFacturayNotas.ToString, limiteLinea), fuente, Brushes.Black, 0, Cory)
             End If
 
 
@@ -314,7 +316,7 @@ Partial Public Class Facturacion
                 ' The "DIRECCION: " prefix takes 11 of the tsty characters, so only tsty-11
                 ' address characters fit on the first line.
                 If Len(Diri1.ToString) > tsty - 11 Then
-                    ev.Graphics.DrawString(VB.Mid(Diri1.ToString, 29, tsty), fuente, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(VB.Mid(Diri1.ToString, tsty - 10, tsty), fuente, Brushes.Black, 0, Cory)
                     Cory += fuente.GetHeight(ev.Graphics)
                 End If
             End If
@@ -381,7 +383,7 @@ Partial Public Class Facturacion
             ' Pads or cuts the description to exactly anchoDescripcion characters.
             Dim LineaStr As String = VB.Left(dLinea1 & VB.Space(anchoDescripcion), anchoDescripcion)
             ev.Graphics.DrawString(LineaStr, fuente, Brushes.Black, 0, Cory)
-            If dLinea1.Length > anchoDescripcion + 1 Then
+            If dLinea1.Length > anchoDescripcion Then
                 Cory += fuente.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(VB.Mid(dLinea1, anchoDescripcion + 1, tsty), fuente, Brushes.Black, 0, Cory)
             End If
