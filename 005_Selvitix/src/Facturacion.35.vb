@@ -75,6 +75,7 @@ Partial Public Class Facturacion
             countSalto = countSalto + 1
 
 
+            fontTitleInStore.Dispose()
             fontTitleInStore = New Font("Arial", 9, FontStyle.Regular)
             Dim rectSpace As New Rectangle(CorX, Cory, anchoItems, countSalto * fontTitleInStore.GetHeight(ev.Graphics))
 
@@ -84,12 +85,14 @@ Partial Public Class Facturacion
 
         End If
 
+        fontTitleInStore.Dispose()
         fontTitleInStore = New Font(fontName, 9, FontStyle.Bold)
         ' Strings.Left cuts the text to contsepara characters. Far alignment at x = anchoItems
         ' right-aligns it against the ticket edge.
         If Plt_Opciones(8) = 1 Then ev.Graphics.DrawString(Strings.Left("Guía de Traslado # " + NGuiaDespacho, contsepara), fontTitleInStore, Brushes.Black, anchoItems, Cory, printFormat)
         Cory += fontTitleInStore.GetHeight(ev.Graphics) + 2
 
+        fontTitleInStore.Dispose()
         fontTitleInStore = New Font(fontName, 8, FontStyle.Regular)
 
 
@@ -105,25 +108,28 @@ Partial Public Class Facturacion
         ' customer name.
         If Clinti1.ToString <> Nothing Then
 
+            fontTitleInStore.Dispose()
             fontTitleInStore = New Font(fontName, 7, FontStyle.Bold)
             ev.Graphics.DrawString(Strings.Left(ClienteSTR.ToString(), contsepara), fontTitleInStore, Brushes.Black, 0, Cory)
             Cory += fontTitleInStore.GetHeight(ev.Graphics) + 2
 
+            fontTitleInStore.Dispose()
             fontTitleInStore = New Font(fontName, 8, FontStyle.Regular)
             ev.Graphics.DrawString(Strings.Left(Clinti1.ToString().ToUpper(), contsepara), fontTitleInStore, Brushes.Black, 0, Cory)
             Cory += fontTitleInStore.GetHeight(ev.Graphics) + 2
             ev.Graphics.DrawString(Strings.Left(IDpais.ToString() + " " + Cii1.ToString().ToUpper(), contsepara), fontTitleInStore, Brushes.Black, 0, Cory)
             Cory += fontTitleInStore.GetHeight(ev.Graphics) + 2
             If Diri1.ToString <> Nothing Then
+                fontTitleInStore.Dispose()
                 fontTitleInStore = New Font(fontName, 7, FontStyle.Regular)
                 ev.Graphics.DrawString(Strings.Left("DIRECCION: " + Diri1.ToString(), contsepara), fontTitleInStore, Brushes.Black, 0, Cory)
 
                 Cory += fontTitleInStore.GetHeight(ev.Graphics) + 2
 
                 ' 11 is the length of "DIRECCION: ". A longer address gets a second line taken
-                ' from character 29 onward.
+                ' from the first character that did not fit.
                 If Len(Diri1.ToString) > contsepara - 11 Then
-                    ev.Graphics.DrawString(Mid(Diri1.ToString, 29, contsepara), fontTitleInStore, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Mid(Diri1.ToString, contsepara - 10, contsepara), fontTitleInStore, Brushes.Black, 0, Cory)
 
                     Cory += fontTitleInStore.GetHeight(ev.Graphics)
                 End If
@@ -132,6 +138,7 @@ Partial Public Class Facturacion
 
 
             If Tili1.ToString <> Nothing Then
+                fontTitleInStore.Dispose()
                 fontTitleInStore = New Font(fontName, 8, FontStyle.Regular)
                 ev.Graphics.DrawString(Strings.Left("TELEFONO: " + Tili1.ToString(), contsepara), fontTitleInStore, Brushes.Black, 0, Cory)
                 Cory += fontTitleInStore.GetHeight(ev.Graphics) + 2
@@ -139,6 +146,7 @@ Partial Public Class Facturacion
 
         End If
 
+        fontTitleInStore.Dispose()
         fontTitleInStore = New Font(fontName, 7, FontStyle.Bold)
 
         If Plt_Opciones(61) = 1 Then
@@ -154,6 +162,7 @@ Partial Public Class Facturacion
         ' would be.
         Cory += fontTitleInStore.GetHeight(ev.Graphics) + 2
 
+        fontTitleInStore.Dispose()
         fontTitleInStore = New Font(fontName, 8, FontStyle.Regular)
 
 
@@ -168,6 +177,7 @@ Partial Public Class Facturacion
 
         ev.Graphics.DrawString(StrDup(contsepara, "-"), fontTitleInStore, Brushes.Black, rect, PrintCentrado)
         Cory += fontTitleInStore.GetHeight(ev.Graphics)
+        fontTitleInStore.Dispose()
         fontTitleInStore = New Font(fontName, 7, FontStyle.Bold)
 
         Dim columnDesc As String = "Descripción"
@@ -177,6 +187,7 @@ Partial Public Class Facturacion
         If Plt_Opciones(31) = 1 Then ev.Graphics.DrawString("PRECIOS " + MonedaSe.ToString(), fontTitleInStore, Brushes.Black, anchoItems, Cory, printFormat)
         Cory += fontTitleInStore.GetHeight(ev.Graphics)
 
+        fontTitleInStore.Dispose()
         fontTitleInStore = New Font(fontName, 8, FontStyle.Regular)
         rect = New Rectangle(0, Cory, anchoItems, 5)
         ev.Graphics.DrawString(StrDup(contsepara, "-"), fontTitleInStore, Brushes.Black, rect, PrintCentrado)
@@ -223,7 +234,7 @@ Partial Public Class Facturacion
 
             ' Only one continuation line is drawn, taking up to contsepara characters after the
             ' first medio. Any text beyond that is not printed.
-            If LineDesc.Length > medio + 1 Then
+            If LineDesc.Length > medio Then
                 Cory += fontTitleInStore.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(Mid(LineDesc, medio + 1, contsepara), fontTitleInStore, Brushes.Black, 0, Cory)
             End If
@@ -234,7 +245,7 @@ Partial Public Class Facturacion
                 ItemsActuales += 1
             End If
             ' IsNumeric keeps CDbl from throwing on a blank or non-numeric discount cell.
-            If IsNumeric(Objtt.Item(16, ItemsImpresos).Value) Then If Plt_Opciones(50) = 1 And CDbl(Objtt.Item(16, ItemsImpresos).Value) > 0 Then ev.Graphics.DrawString(Strings.Left("** Descuento ** " & Format(CDbl(Objtt.Item(16, ItemsImpresos).Value), "00.00"), contsepara), fontTitleInStore, Brushes.Black, 0, Cory)
+            If IsNumeric(Objtt.Item(16, ItemsImpresos).Value) Then If Plt_Opciones(50) = 1 And CDbl(Objtt.Item(16, ItemsImpresos).Value) > 0 Then Cory += fontTitleInStore.GetHeight(ev.Graphics) : ev.Graphics.DrawString(Strings.Left("** Descuento ** " & Format(CDbl(Objtt.Item(16, ItemsImpresos).Value), "00.00"), contsepara), fontTitleInStore, Brushes.Black, 0, Cory)
             Cory += fontTitleInStore.GetHeight(ev.Graphics) + 2
             ItemsImpresos += 1
 
@@ -247,10 +258,12 @@ Partial Public Class Facturacion
         If ItemsImpresos > MaximoTotal Then
             'TOTAL DE ITEMS
             If Plt_Opciones(4) = 1 Then
+                fontTitleInStore.Dispose()
                 fontTitleInStore = New Font(fontName, 6, FontStyle.Bold)
                 ' At this point ItemsImpresos equals the number of rows printed, MaximoTotal + 1.
                 ev.Graphics.DrawString("Total Items " & ItemsImpresos, fontTitleInStore, Brushes.Black, 0, Cory)
                 Cory += fontTitleInStore.GetHeight(ev.Graphics)
+                fontTitleInStore.Dispose()
                 fontTitleInStore = New Font(fontName, 8, FontStyle.Regular)
             End If
 
@@ -266,6 +279,7 @@ Partial Public Class Facturacion
                 ev.Graphics.DrawString(StrDup(contsepara, "="), fontTitleInStore, Brushes.Black, rect, PrintCentrado)
                 Cory += fontTitleInStore.GetHeight(ev.Graphics)
                 If Plt_Opciones(2) = 1 Then
+                    fontTitleInStore.Dispose()
                     fontTitleInStore = New Font(fontName, 7, FontStyle.Regular)
                     ' The amount in words gets a two-line box so it can wrap within the ticket
                     ' width.
@@ -280,6 +294,7 @@ Partial Public Class Facturacion
 
             If FisMsgDynamic.ToString() <> Nothing Then
                 Cory += fontTitleInStore.GetHeight(ev.Graphics)
+                fontTitleInStore.Dispose()
                 fontTitleInStore = New Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(FisMsgDynamic.ToString(), fontTitleInStore, Brushes.Black, 0, Cory)
             End If
@@ -308,6 +323,7 @@ Partial Public Class Facturacion
 
                 countSalto = countSalto + 1
 
+                fontTitleInStore.Dispose()
                 fontTitleInStore = New Font("Arial", 9, FontStyle.Regular)
                 Dim rectSpace As New Rectangle(CorX, Cory, anchoItems, countSalto * fontTitleInStore.GetHeight(ev.Graphics))
 
@@ -319,7 +335,9 @@ Partial Public Class Facturacion
 
             Cory += fontTitleInStore.GetHeight(ev.Graphics)
 
-            ev.Graphics.DrawString("¡Sin Derecho a Credito Fiscal!", New Font("Arial", 10, FontStyle.Regular), Brushes.Black, CorX, Cory)
+            Using fontSinDerecho As New Font("Arial", 10, FontStyle.Regular)
+                ev.Graphics.DrawString("¡Sin Derecho a Credito Fiscal!", fontSinDerecho, Brushes.Black, CorX, Cory)
+            End Using
 
 
             If Plt_Opciones(16) = 1 Then
@@ -358,6 +376,7 @@ Partial Public Class Facturacion
             Cory = 0
             ev.HasMorePages = False
         Else
+            fontTitleInStore.Dispose()
             fontTitleInStore = New Font("Arial", 9, FontStyle.Regular)
             CorX = 0
             Cory = Plt_Opciones(17) * 20
@@ -365,6 +384,11 @@ Partial Public Class Facturacion
             ' The next page starts at the same top offset and continues from row ItemsImpresos.
             ev.HasMorePages = True
         End If
+
+        fontTitleInStore.Dispose()
+        printFormat.Dispose()
+        PrintCentrado.Dispose()
+        Alineado.Dispose()
     End Sub
 
 
