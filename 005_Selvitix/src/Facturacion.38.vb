@@ -91,6 +91,7 @@ Partial Public Class Facturacion
                     ' controller shows.
                     Doct.PrintController = New StandardPrintController
                     Doct.Print()
+                    ijh = True
                 End If
 
             Catch ex As Exception
@@ -109,6 +110,7 @@ Partial Public Class Facturacion
                 ' whose Landscape was changed one line earlier.
                 cuadrodial.Document.DefaultPageSettings.Landscape = False
                 cuadrodial.ShowDialog()
+                ijh = True
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
@@ -305,6 +307,7 @@ Partial Public Class Facturacion
                 cabecera = New Font("Arial", 8, FontStyle.Regular)
                 ev.Graphics.DrawString("B.I. " & DevTaxNameSTR(4) & " " & My_Formati(B4, DecTot, 1), cabecera, Brushes.Black, CorX, Cory)
                 cabecera = New Font("Arial", 9, FontStyle.Bold)
+                Cory += cabecera.GetHeight(ev.Graphics) + 2
             End If
             cabecera = New Font("Arial", 8, FontStyle.Regular)
             ev.Graphics.DrawString("RETENIDO " & MonedaSe.ToString, cabecera, Brushes.Black, CorX, Cory)
@@ -329,9 +332,9 @@ Partial Public Class Facturacion
             ' rate is looked up for Monex1 when the selection equals it, otherwise for Monex2.
             If Mone.ToString <> MonedaSe.ToString() Then
                 If MonedaSe.ToString() = Monex1.ToString() Then
-                    ev.Graphics.DrawString("Total General en Moneda Nacional " & MonedaSe.ToString & " " & My_Formati(MontoApagar1, DecTot, 1) & " Calculado en Base a " & MonedaSe.ToString & " " & DevMonedaValorcambioInternaDBL(Monex1.ToString) & " Por " & MonedaSe.ToString, cabecera, Brushes.Black, CorX, Cory)
+                    ev.Graphics.DrawString("Total General en Moneda Nacional " & Mone.ToString & " " & My_Formati(MontoApagar1 * DevMonedaValorcambioInternaDBL(Monex1.ToString), DecTot, 1) & " Calculado en Base a " & Mone.ToString & " " & DevMonedaValorcambioInternaDBL(Monex1.ToString) & " Por " & MonedaSe.ToString, cabecera, Brushes.Black, CorX, Cory)
                 Else
-                    ev.Graphics.DrawString("Total General en Moneda Nacional " & MonedaSe.ToString & " " & My_Formati(MontoApagar1, DecTot, 1) & " Calculado en Base a " & MonedaSe.ToString & " " & DevMonedaValorcambioInternaDBL(Monex2.ToString) & " Por " & MonedaSe.ToString, cabecera, Brushes.Black, CorX, Cory)
+                    ev.Graphics.DrawString("Total General en Moneda Nacional " & Mone.ToString & " " & My_Formati(MontoApagar1 * DevMonedaValorcambioInternaDBL(Monex2.ToString), DecTot, 1) & " Calculado en Base a " & Mone.ToString & " " & DevMonedaValorcambioInternaDBL(Monex2.ToString) & " Por " & MonedaSe.ToString, cabecera, Brushes.Black, CorX, Cory)
                 End If
 
                 Cory += cabecera.GetHeight(ev.Graphics) + 2
@@ -354,7 +357,7 @@ Partial Public Class Facturacion
 
             ' The counters are reset here so that a second pass over the same document, such as
             ' printing from the preview, starts again at the first row.
-            ItemsImpresos = 0 : ItemsActuales = 0 : CorX = 0 : Cory = 20
+            ItemsImpresos = 0 : ItemsActuales = 0 : CorX = 0 : Cory = 20 : Page1 = 1
             ' Setting HasMorePages to False here ends the job after the totals page.
             ev.HasMorePages = False
         Else
