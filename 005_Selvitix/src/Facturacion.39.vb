@@ -114,6 +114,7 @@ Partial Public Class Facturacion
                         Viewpr.Document = p1
                         Viewpr.Document.DefaultPageSettings.Landscape = False
                         Viewpr.ShowDialog()
+                        Viewpr.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -163,6 +164,7 @@ Partial Public Class Facturacion
                         Viewpr.Document = p1
                         Viewpr.Document.DefaultPageSettings.Landscape = False
                         Viewpr.ShowDialog()
+                        Viewpr.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -213,6 +215,7 @@ Partial Public Class Facturacion
                         Viewpr.Document = p1
                         Viewpr.Document.DefaultPageSettings.Landscape = False
                         Viewpr.ShowDialog()
+                        Viewpr.Dispose()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     End Try
@@ -220,7 +223,7 @@ Partial Public Class Facturacion
 
         End Select
 
-
+        Return True
     End Function
 
 
@@ -354,7 +357,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString("Costo Estimado", ImpFont, Brushes.Black, ev.MarginBounds.Width + 150, Cory, padding3)
         Cory += ImpFont.GetHeight(ev.Graphics) + 7
         ItemsActuales = 0
-        Do
+        Do While ItemsImpresos <= MaximoTotal
             ImpFont = New Font("Arial", 10, FontStyle.Regular)
             ' Each description is clipped to a single-line rectangle 700 wide.
             rectF1 = New Rectangle(CorX, Cory, 700, ImpFont.GetHeight(ev.Graphics))
@@ -418,6 +421,7 @@ Partial Public Class Facturacion
             ' Resetting the row counter and coordinates means a later print of the same document,
             ' such as the print button in the preview window, starts again from the first row.
             ItemsImpresos = 0
+            Page1 = 1
             CorX = 0
             Cory = 20
             ev.HasMorePages = False
