@@ -98,7 +98,7 @@ Partial Public Class Facturacion
         Dim AcuAlto1 As Integer = 0
         ' ItemsActuales counts rows, not items. A wrapped description or a lot line each take one
         ' more row, so a page holds fewer items than MaxItems when those occur.
-        While ItemsActuales <> MaxItems
+        While ItemsActuales < MaxItems
             If ItemsImpresos > MaximoTotal Then Exit While
             Titulos1 = New Font("Arial", Plt_Opciones(48), FontStyle.Regular)
             ' Rows with a quantity of zero or less print only code and description, with no
@@ -211,7 +211,7 @@ Partial Public Class Facturacion
         ' Last page. Rows left unused are added as blank height so the item box keeps its full
         ' size. With MaxItems 20, 12 rows used and AltolinC 15, that is 8 × 15 = 120 px.
         If ItemsImpresos > MaximoTotal Then
-            Dim Faltantes As Integer = MaxItems - ItemsActuales
+            Dim Faltantes As Integer = Math.Max(0, MaxItems - ItemsActuales)
             Cory += (Faltantes * AltolinC)
             AcuAlto1 += CInt(Faltantes * AltolinC)
             ev.Graphics.DrawRectangle(myPen, CorX, Cory1 - 5, ev.MarginBounds.Width + 140 - CorX, AcuAlto1 + 5)
@@ -350,8 +350,8 @@ Partial Public Class Facturacion
             ev.Graphics.DrawLine(LineaHorizontal, CorX, Cory, ev.MarginBounds.Width + 140, Cory)
             Cory += 5
             If Plt_Opciones(4) = 1 Then
-                ' This shows rows used on the page, which can exceed the number of items printed.
-                ev.Graphics.DrawString("Items Impresos " & CStr(ItemsActuales) & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
+                ' This shows the number of items printed so far.
+                ev.Graphics.DrawString("Items Impresos " & CStr(ItemsImpresos) & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
             End If
             ItemsActuales = 0
             Cory = 20
