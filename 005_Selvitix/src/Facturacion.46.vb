@@ -121,7 +121,7 @@ Partial Public Class Facturacion
                 ' 11 is the length of the "Dirección: " prefix. The test fires once the address
                 ' alone no longer fits the first line.
                 If Microsoft.VisualBasic.Len(Diri1.ToString) > TamanoLetra - 11 Then
-                    ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(Diri1.ToString, 29, TamanoLetra), font, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(Diri1.ToString, TamanoLetra - 10, TamanoLetra), font, Brushes.Black, 0, Cory)
 
                     Cory += font.GetHeight(ev.Graphics)
                 End If
@@ -234,7 +234,7 @@ Partial Public Class Facturacion
 
             ' Name overflow goes to one extra line of up to TamanoLetra characters. Anything past
             ' LarTip + TamanoLetra is not printed.
-            If strTAM.Length > LarTip + 1 Then
+            If strTAM.Length > LarTip Then
                 Cory += font.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(strTAM, LarTip + 1, TamanoLetra), font, Brushes.Black, 0, Cory)
             End If
@@ -432,8 +432,8 @@ Partial Public Class Facturacion
                     Dim ColectillaRec As Rectangle = New Rectangle(0, Cory, AnchoTotal, LineasC)
                     font = New Font("Arial", 7, FontStyle.Regular)
                     ev.Graphics.DrawString(ColetillaT, font, Brushes.Black, ColectillaRec, drawFormatCenter)
-                    ' Only the height beyond the first 20 is added to Cory.
-                    Cory += LineasC - 20
+                    ' The full box height is added to Cory.
+                    Cory += LineasC
                 End If
 
             End If
