@@ -274,7 +274,7 @@ Partial Public Class Facturacion
         ' description, wrapped description, lot, and two serial lines. ItemsImpresos indexes
         ' Objtt, and the loop leaves only once it passes MaximoTotal, so row MaximoTotal
         ' itself is still printed.
-        While ItemsActuales <> MaxItems
+        While ItemsActuales < MaxItems OrElse ItemsActuales = 0
             If ItemsImpresos > MaximoTotal Then
                 Exit While
             End If
@@ -406,7 +406,7 @@ Partial Public Class Facturacion
             End If
             ' Serials print only when both flags are False. '#' separates the serials in
             ' column 10 and is replaced by two spaces. The first line holds 90 characters. A
-            ' second line starting at character 91 is added when the text is longer than 91.
+            ' second line starting at character 91 is added when the text is longer than 90.
             ' Anything past 180 is not printed.
             If ModMain.Serfact = False And ModMain.PREPARAsERIAL = False Then
                 If Trim(Objtt(10, ItemsImpresos).Value) <> vbNullString Then
@@ -414,7 +414,7 @@ Partial Public Class Facturacion
                     ITem = "S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  ")
                     ev.Graphics.DrawString(Strings.Left(ITem, 90), FontItemsGrande, Brushes.Black, Plt_Opciones(35), Cory)
                     ItemsActuales += 1
-                    If ITem.Length > 91 Then
+                    If ITem.Length > 90 Then
                         Cory += lineasacumula
                         ev.Graphics.DrawString(Mid(ITem, 91, 90), FontItemsGrande, Brushes.Black, Plt_Opciones(35), Cory)
                         ItemsActuales += 1
@@ -438,7 +438,7 @@ Partial Public Class Facturacion
             ' Pushes the totals down by the unused lines so they land at the same height on
             ' every last page. Example: with MaxItems 30, 22 lines used and a 14-unit step, 8
             ' × 14 = 112 units are added, then one more line.
-            Cory += (MaxItems - ItemsActuales) * lineasacumula
+            Cory += Max(0, MaxItems - ItemsActuales) * lineasacumula
             Cory += lineasacumula
             FontItemsGrande = New System.Drawing.Font("Arial", 8, FontStyle.Bold)
             If Plt_Opciones(58) = 1 Then
@@ -674,10 +674,10 @@ Partial Public Class Facturacion
                 midivisa = MonedaSe.ToString
                 segundadivisa = 0
                 ' A local-currency document shows Monex1 in the second column, converted at
-                ' LocalVmoneda1. Any other document shows Mone there and passes 0 as the rate.
+                ' Monex1's own rate. Any other document shows Mone there and passes 0 as the rate.
                 If midivisa = ModMain.Mone.ToString Then
                     midivisa = ModMain.Monex1.ToString
-                    segundadivisa = LocalVmoneda1
+                    segundadivisa = DevMonedaValorcambioDeCobroDBL(ModMain.Monex1.ToString)
                 Else
                     midivisa = ModMain.Mone.ToString
                     segundadivisa = 0
@@ -944,8 +944,8 @@ Partial Public Class Facturacion
         Else
             If Plt_Opciones(4) = 1 Then
                 Cory += FontItemsGrande.GetHeight(ev.Graphics)
-                ' The count shown is lines on this page, not rows.
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  " & "Continua en la siguiente página ", New System.Drawing.Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
+                ' The count shown is the items printed so far.
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  " & "Continua en la siguiente página ", New System.Drawing.Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory)
             End If
             ' ItemsImpresos is kept, so the next page resumes at the following row.
             ' HasMorePages True makes PrintPage fire again, which redraws the header.
