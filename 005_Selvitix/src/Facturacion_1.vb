@@ -704,7 +704,7 @@ Partial Public Class Facturacion
 
         ' MaxItems is a shared field and is loaded only while it is 0, so the setting is read once
         ' and then kept across pages. If nuItemsMaximos is never saved it stays 0, and the loop
-        ' below ends as soon as ItemsActuales is 0.
+        ' below then prints a single row per page.
         If MaxItems = 0 Then
             cmp = "nuItemsMaximos"
             If ConfiguracionGuardada.ContainsKey(cmp) Then
@@ -850,7 +850,7 @@ Partial Public Class Facturacion
         ' for a lot line and one for a serial line. Example: with MaxItems 20, a row with both lot
         ' and serial lines uses 3 of the 20 slots. ItemsImpresos is the row index into Objtt and
         ' keeps its value across pages.
-        While ItemsActuales <> MaxItems
+        While ItemsActuales < MaxItems OrElse ItemsActuales = 0
             ' Stops once the row index passes MaximoTotal, even when the page still has free
             ' slots. That is the last-page case tested after the loop.
             If ItemsImpresos > MaximoTotal Then
@@ -934,10 +934,10 @@ Partial Public Class Facturacion
                     Dim dosYsuport As Integer = 1
                     If DescAmplia Then
                         ' Estimates how many wrapped lines the description needs: measured text
-                        ' width divided by the column width. The Integer assignment rounds rather
-                        ' than truncates. Example: 260 / 100 = 2.6 gives 3 lines, while 240 / 100
-                        ' gives 2. Any result below 1 is forced to 1.
-                        dosYsuport = LetHaR.Width / oCajasBult.SizeWidth
+                        ' width divided by the column width. Any fraction rounds up. Example:
+                        ' 260 / 100 = 2.6 and 240 / 100 = 2.4 both give 3 lines. Any result below
+                        ' 1 is forced to 1.
+                        dosYsuport = CInt(Math.Ceiling(LetHaR.Width / oCajasBult.SizeWidth))
                         If dosYsuport < 1 Then dosYsuport = 1
                     End If
                     ' From here until the reset after the row, Altoren is the wrapped description
@@ -1091,7 +1091,7 @@ Partial Public Class Facturacion
             ' Pushes the totals block down by the line slots this page did not use, so totals land
             ' where a full page of items would have ended. Example: MaxItems 20, 12 lines used,
             ' line height 13 gives 8 × 13 = 104 added to Cory.
-            Cory += (((MaxItems - ItemsActuales)) * fuente8.GetHeight(ev.Graphics))
+            Cory += ((Math.Max(0, MaxItems - ItemsActuales)) * fuente8.GetHeight(ev.Graphics))
 
             Dim TextoLetr = 7
             cmp = "nuLetrasDetalles"
