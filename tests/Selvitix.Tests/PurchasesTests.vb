@@ -443,6 +443,58 @@ Public Class PurchasesTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub APurchaseOrderTicketPrintsItsLastRowWhenAPageFillsJustBeforeIt()
+        ' The rows the ticket's first page holds, from an order of 200; then an order of one row more.
+        Dim porPagina As Integer = PaginasDeOrden("OrdendeCompraTicket_legal", 200)(0)
+        Assert.InRange(porPagina, 5, 199)
+        ' Its first page fills one row before the end: the last row goes on a second page.
+        Assert.Equal({porPagina, -1}, PaginasDeOrden("OrdendeCompraTicket_legal", porPagina + 1))
+    End Sub
+
+    <Fact>
+    Public Sub AServiceOrderWithNoLinesPrintsItsTotalsOnOnePage()
+        Assert.Equal({-1}, PaginasDeOrden("OrdendeServicio_print", 0))
+    End Sub
+
+    ' Sets up a purchase order ("Ticket") or a service order of n lines through its own print call, its
+    ' printer dialog cancelled; then prints the named page routine as a preview and gives the row
+    ' reached at the end of each page (-1 on the last page).
+    Private Shared Function PaginasDeOrden(rutina As String, n As Integer) As Integer()
+        CarpetaDeDatos("paginasorden")
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        ModMain.Mone.Length = 0 : ModMain.Mone.Append("Bs")
+        ModMain.DecTot = 2
+        Dim db As New DataGridView With {.AllowUserToAddRows = False}
+        For c As Integer = 0 To 10
+            db.Columns.Add(CStr(c), CStr(c))
+        Next
+        For i As Integer = 1 To n
+            db.Rows.Add("1", "P" & i, "ARROZ", "10", "UND", "10", "10", "", "", "", "16")
+        Next
+        Dim f As New Facturacion
+        If rutina = "OrdendeServicio_print" Then
+            ' The type's captions and fields, as the order screen joins its eight of each.
+            Dim campos As String = String.Concat(Enumerable.Repeat("|~|", 9))
+            Responder(DialogResult.Cancel, Sub() f.OrdendeServicio("1", "Estandar", "", "TALLER", "V-1", "TALLER", "CALLE 1", "0212", "", "", "", "Equipo", campos, campos, db, 0, "Bs", "01/01/2026", False))
+        Else
+            Responder(DialogResult.Cancel, Sub() f.OrdendeCompra("1", "Ticket", "", db, 10, 10, 0, 0, 0, 0, False, "ALFA", "J-1", "CALLE 1", "0212", "01/01/2026", "01/01/2026", "", "", "", "", 0, "", 1, 0, 0, 0, 0, 0, 0, 0, 0, "Bs", 1, 0, 0, "", False))
+        End If
+        Dim pagina = GetType(Facturacion).GetMethod(rutina, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim campo = GetType(Facturacion).GetField("ItemsImpresos", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim paginas As New List(Of Integer)
+        Using doc As New Drawing.Printing.PrintDocument
+            doc.PrintController = New Drawing.Printing.PreviewPrintController
+            AddHandler doc.PrintPage, Sub(s, e)
+                                          pagina.Invoke(f, {s, e})
+                                          paginas.Add(If(e.HasMorePages, CInt(campo.GetValue(f)), -1))
+                                          If paginas.Count > 20 Then e.HasMorePages = False
+                                      End Sub
+            doc.Print()
+        End Using
+        Return paginas.ToArray()
+    End Function
+
     ' A description cell that notes the rows read from it while a print runs.
     Private Class CeldaVigilada
         Inherits DataGridViewTextBoxCell
