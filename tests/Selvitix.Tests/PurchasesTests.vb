@@ -458,8 +458,7 @@ Public Class PurchasesTests
     End Sub
 
     ' Sets up a purchase order ("Ticket") or a service order of n lines through its own print call, its
-    ' printer dialog cancelled; then prints the named page routine as a preview and gives the row
-    ' reached at the end of each page (-1 on the last page).
+    ' printer dialog cancelled; then prints the named page routine.
     Private Shared Function PaginasDeOrden(rutina As String, n As Integer) As Integer()
         CarpetaDeDatos("paginasorden")
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
@@ -480,19 +479,7 @@ Public Class PurchasesTests
         Else
             Responder(DialogResult.Cancel, Sub() f.OrdendeCompra("1", "Ticket", "", db, 10, 10, 0, 0, 0, 0, False, "ALFA", "J-1", "CALLE 1", "0212", "01/01/2026", "01/01/2026", "", "", "", "", 0, "", 1, 0, 0, 0, 0, 0, 0, 0, 0, "Bs", 1, 0, 0, "", False))
         End If
-        Dim pagina = GetType(Facturacion).GetMethod(rutina, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        Dim campo = GetType(Facturacion).GetField("ItemsImpresos", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        Dim paginas As New List(Of Integer)
-        Using doc As New Drawing.Printing.PrintDocument
-            doc.PrintController = New Drawing.Printing.PreviewPrintController
-            AddHandler doc.PrintPage, Sub(s, e)
-                                          pagina.Invoke(f, {s, e})
-                                          paginas.Add(If(e.HasMorePages, CInt(campo.GetValue(f)), -1))
-                                          If paginas.Count > 20 Then e.HasMorePages = False
-                                      End Sub
-            doc.Print()
-        End Using
-        Return paginas.ToArray()
+        Return PaginasImpresas(f, rutina)
     End Function
 
     ' A description cell that notes the rows read from it while a print runs.
