@@ -251,6 +251,7 @@ Partial Public Class Facturacion
         ' A new PrintDocument is made on every call, so the AddHandler calls below never stack
         ' handlers from earlier notes.
         Dim x As New PrintDocument
+        Dim CopiasImpresas As Integer = 0
         ' Portrait is the default here. Only "Forma Libre Horizontal Doble" turns on landscape.
         x.DefaultPageSettings.Landscape = False
 
@@ -304,14 +305,15 @@ Partial Public Class Facturacion
                         ' PrintDocument shows by default.
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
 
 
                 Catch ex As Exception
-                    ' The counter is only rolled back when this call took the number. A number
-                    ' passed in through nrft belongs to the caller.
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    ' The counter is only rolled back when this call took the number and no copy
+                    ' bearing it has printed. A number passed in through nrft belongs to the caller.
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     ' ex.ToString shows the full exception with its stack trace in the message.
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
@@ -347,11 +349,12 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
 
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -388,11 +391,12 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
 
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -425,10 +429,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -464,10 +469,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -501,10 +507,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -532,10 +539,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -562,10 +570,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -592,10 +601,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -621,10 +631,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -650,10 +661,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -679,10 +691,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -708,10 +721,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -735,10 +749,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -762,10 +777,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -789,10 +805,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -817,10 +834,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -844,10 +862,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
@@ -877,10 +896,11 @@ Partial Public Class Facturacion
                         If ValPrinter(ImpresoraAsignada) Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.PrintController = New StandardPrintController()
                         x.Print()
+                        CopiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = "0" Then DisminuirNumbers("c"c)
+                    If nrft = "0" And CopiasImpresas = 0 Then DisminuirNumbers("c"c)
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, vbCritical, "Error de impresora")
                     Return False
                 End Try
