@@ -68,10 +68,10 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Dirección: " & Diri1.ToString(), altoti), fuente, Brushes.Black, 0, Cory)
             Cory += fuente.GetHeight(ev.Graphics) + 2
             ' The "Dirección: " prefix is 11 characters, so the first line holds altoti - 11
-            ' address characters (29 on the 40-character ticket). The second line always starts at
-            ' character 29, since Mid is 1-based.
+            ' address characters (29 on the 40-character ticket). The second line starts right
+            ' after them, at character altoti - 10, since Mid is 1-based.
             If Microsoft.VisualBasic.Len(Diri1.ToString()) > (altoti - 11) Then
-                ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(Diri1.ToString(), 29, altoti), fuente, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(Diri1.ToString(), altoti - 10, altoti), fuente, Brushes.Black, 0, Cory)
                 Cory += fuente.GetHeight(ev.Graphics)
             End If
         End If
@@ -189,7 +189,7 @@ Partial Public Class Facturacion
 
         ' The bottom check comes after a row is drawn, so every page prints at least one row, even
         ' one that runs past the margin.
-        Do
+        Do While ItemsImpresos <= MaximoTotal
             fuente = New Font("Arial", 10, FontStyle.Regular)
             rectx = New Rectangle(CorX, Cory, itti, (fuente.GetHeight(ev.Graphics)))
             ev.Graphics.DrawString(Objtt.Item(0, ItemsImpresos).Value, fuente, Brushes.Black, rectx, CenterFormat)
@@ -310,6 +310,7 @@ Partial Public Class Facturacion
                 ' StandardPrintController sends the job without the default progress dialog.
                 pd.PrintController = New StandardPrintController
                 pd.Print()
+                Return True
             End If
 
         Catch ex As Exception
