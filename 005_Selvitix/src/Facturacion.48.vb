@@ -190,7 +190,7 @@ Partial Public Class Facturacion
 
             ' Code and description text longer than the left column continues on its own line, up
             ' to ancho characters.
-            If Codigointxt.Length > AnchoCantidad + 1 Then
+            If Codigointxt.Length > AnchoCantidad Then
                 Cory += FuenteP.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(Mid(Codigointxt, AnchoCantidad + 1, ancho), FuenteP, Brushes.Black, 0, Cory)
 
@@ -207,6 +207,7 @@ Partial Public Class Facturacion
                 If Plt_Opciones(50) = 1 And CDbl(Objtt(16, ItemsImpresos).Value) > 0 Then
 
 
+                    Cory += FuenteP.GetHeight(ev.Graphics)
                     ev.Graphics.DrawString(Strings.Left("** Descuento ** " & Format(CDbl(Objtt(16, ItemsImpresos).Value), "00.00"), ancho), FuenteP, Brushes.Black, 0, Cory)
 
                 End If
@@ -374,9 +375,8 @@ Partial Public Class Facturacion
                         Dim Rec2 As New Rectangle(0, Cory, AnchoEXT, altol)
                         FuenteP = New Font("Arial", 7, FontStyle.Regular)
                         ev.Graphics.DrawString(lineaInfoTaza, FuenteP, Brushes.Black, Rec2, Ali_Centro)
-                        ' The first line was already advanced before the box, so only the extra 0,
-                        ' 20 or 40 is added here.
-                        Cory += altol - 20
+                        ' The full box height is added to Cory.
+                        Cory += altol
                     End If
                 End If
             End If
