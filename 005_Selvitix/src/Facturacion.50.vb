@@ -100,8 +100,8 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString("PEDIDO NO VÁLIDO COMO FACTURA - SIN DERECHO A CREDITO FISCAL", New Font("Arial", 20, FontStyle.Bold), Brushes.LightGray, r, Fuentee)
         ' Each PrintPage call draws one page. ItemsImpresos persists across pages and indexes
         ' Objtt. ItemsActuales counts lines used on this page and stops the loop at MaxItems. A
-        ' wrapped description counts as two lines.
-        Do While ItemsActuales <> MaxItems
+        ' wrapped description counts as two lines, and each serial line as one more.
+        Do While ItemsActuales < MaxItems OrElse ItemsActuales = 0
             If ItemsImpresos > MaximoTotal Then Exit Do
             ' Quantity, price, discount and tax cells print only for a quantity above zero. Code
             ' and description print for every row.
@@ -122,13 +122,13 @@ Partial Public Class Facturacion
             ' Only lowercase "total" and uppercase "TOTAL" get the asterisk. Mixed case such as
             ' "Total" passes unchanged.
             ev.Graphics.DrawString(Strings.Left(iii4.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42)), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory) 'descripcion
-            ' Only the bare description length decides the second line, not the lot suffix. The
-            ' second line carries characters Plt_Opciones(42)+1 onward, at most one more width,
-            ' and the rest is dropped. With a width of 40 it prints characters 41 to 80.
-            If Len(Objtt(2, ItemsImpresos).Value) > Plt_Opciones(42) Then
+            ' The description with its lot suffix decides the second line. The second line
+            ' carries characters Plt_Opciones(42)+1 onward, at most one more width, and the rest
+            ' is dropped. With a width of 40 it prints characters 41 to 80.
+            If Len(iii4) > Plt_Opciones(42) Then
                 ItemsActuales += 1
                 Cory += EspacioLineasItems
-                ev.Graphics.DrawString(Mid(iii4, Plt_Opciones(42) + 1, Plt_Opciones(42)), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory) 'descripcion
+                ev.Graphics.DrawString(Mid(iii4.Replace("total", "t*tal").Replace("TOTAL", "T*TAL"), Plt_Opciones(42) + 1, Plt_Opciones(42)), New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory) 'descripcion
             End If
             If Plt_Opciones(29) = 1 Then ev.Graphics.DrawString(Objtt(7, ItemsImpresos).Value, New Font("Arial", Plt_Opciones(48), FontStyle.Regular), Brushes.Black, Plt_Opciones(36), Cory) 'garantia
             If Not MyCodeCountry = 862 Then
@@ -155,10 +155,12 @@ Partial Public Class Facturacion
             If Serfact = False And PREPARAsERIAL = False Then
                 If Trim(Objtt(10, ItemsImpresos).Value) <> Nothing Then
                     Cory += EspacioLineasItems
+                    ItemsActuales += 1
                     Dim ddts As String = "S/N: " & Replace(Objtt(10, ItemsImpresos).Value, "#", "  ")
                     ev.Graphics.DrawString(Strings.Left(ddts, 90), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory) 'serial
                     If ddts.Length > 90 Then
                         Cory += EspacioLineasItems
+                        ItemsActuales += 1
                         ev.Graphics.DrawString(Mid(ddts, 91, 90), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, Plt_Opciones(35), Cory) 'serial
                     End If
                 End If
@@ -172,7 +174,7 @@ Partial Public Class Facturacion
         If ItemsImpresos > MaximoTotal Then
             ' This skips the unused item slots so totals sit at the same height as on a full page.
             ' For example, MaxItems 30, 12 lines used and spacing 10 move down 180.
-            Cory += (MaxItems - ItemsActuales) * EspacioLineasItems
+            Cory += Math.Max(0, MaxItems - ItemsActuales) * EspacioLineasItems
             If Plt_Opciones(4) = 1 Then ev.Graphics.DrawString("Total Items " & ItemsImpresos, New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory) 'total de items
             If Plt_Opciones(55) = 1 Then
                 ' The payment breakdown prints only when option 1 is on and EtipoDoc is 0.
@@ -279,7 +281,7 @@ Partial Public Class Facturacion
         Else
             ' Only the per-page count is reset. ItemsImpresos is kept, so the next page resumes at
             ' the next item.
-            If Plt_Opciones(4) = 1 Then ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory) 'total de items
+            If Plt_Opciones(4) = 1 Then ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, Plt_Opciones(24), Cory) 'total de items
             ItemsActuales = 0
             Cory = 20
             ev.HasMorePages = True
