@@ -772,7 +772,9 @@ Public Class OpcionPrint
         myformat.Alignment = System.Drawing.StringAlignment.Far
         ' The logo is optional. When the file exists, it is drawn 100×100 at the top right.
         If My.Computer.FileSystem.FileExists(RutaMain.ToString + EmpFolder + "Servicios\logo.png") Then
-            ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString + EmpFolder + "Servicios\logo.png"), ev.MarginBounds.Width + 70, corey, 100, 100)
+            Using logoImg As Image = Image.FromFile(RutaMain.ToString + EmpFolder + "Servicios\logo.png")
+                ev.Graphics.DrawImage(logoImg, ev.MarginBounds.Width + 70, corey, 100, 100)
+            End Using
         End If
         ev.Graphics.DrawString(NombreEmpresa.ToString, bFont, Brushes.DarkBlue, corex, corey)
         corey += bFont.GetHeight(ev.Graphics)
@@ -955,7 +957,9 @@ Public Class OpcionPrint
         iformat.Alignment = System.Drawing.StringAlignment.Near
         myformat.Alignment = System.Drawing.StringAlignment.Far
         If My.Computer.FileSystem.FileExists(RutaMain.ToString + EmpFolder + "Servicios\logo.png") Then
-            ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString + EmpFolder + "Servicios\logo.png"), ev.MarginBounds.Width + 70, corey, 100, 100)
+            Using logoImg As Image = Image.FromFile(RutaMain.ToString + EmpFolder + "Servicios\logo.png")
+                ev.Graphics.DrawImage(logoImg, ev.MarginBounds.Width + 70, corey, 100, 100)
+            End Using
         End If
         ev.Graphics.DrawString(NombreEmpresa.ToString, bFont, Brushes.DarkBlue, corex, corey)
         corey += bFont.GetHeight(ev.Graphics)
@@ -1888,7 +1892,9 @@ Public Class OpcionPrint
         ' 100-wide image. Example with landscape Letter and 1-inch margins: 1040 without a logo,
         ' 935 with one.
         If My.Computer.FileSystem.FileExists(RutaMain.ToString + EmpFolder + "Servicios\logo.png") Then
-            ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString + EmpFolder + "Servicios\logo.png"), ev.MarginBounds.Width + 40, corey, 100, 100)
+            Using logoImg As Image = Image.FromFile(RutaMain.ToString + EmpFolder + "Servicios\logo.png")
+                ev.Graphics.DrawImage(logoImg, ev.MarginBounds.Width + 40, corey, 100, 100)
+            End Using
             salto = 105
         End If
         putx = ev.MarginBounds.Width + 140 - salto
