@@ -111,7 +111,9 @@ Partial Public Class iServicios
         cory = 20
         ev.Graphics.DrawString(NombreEmpresa.ToString, New Font("Arial", 12, FontStyle.Bold), Brushes.Blue, 20, cory)
         If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") Then
-            ev.Graphics.DrawImage(Image.FromFile(RutaMain.ToString + EmpFolder + "Servicios\logo.png"), 700, cory, 100, 100)
+            Using logoImg As Image = Image.FromFile(RutaMain.ToString + EmpFolder + "Servicios\logo.png")
+                ev.Graphics.DrawImage(logoImg, 700, cory, 100, 100)
+            End Using
         End If
 
         cory += 20
