@@ -490,6 +490,7 @@ Public Class FctDig_TheFhkaVE
 			dataStream = response.GetResponseStream()
 			reader = New StreamReader(dataStream)
 			responseFromServer = reader.ReadToEnd
+			response.Close()
 			ContCrear = responseFromServer
 			If statusCode = 200 Then ContCrear = "201|" & responseFromServer Else ContCrear = statusCode & "|" & responseFromServer
 			Return (ContCrear)
@@ -535,6 +536,7 @@ Public Class FctDig_TheFhkaVE
 			dataStream = response.GetResponseStream()
 			reader = New StreamReader(dataStream)
 			responseFromServer = reader.ReadToEnd
+			response.Close()
 			ContCrear = "Ninguna"
 			ContCrear = responseFromServer
 			If statusCode = 200 Then ContCrear = "201|" & responseFromServer Else ContCrear = statusCode & "|" & responseFromServer
@@ -1175,7 +1177,7 @@ Public Class FctDig_TheFhkaVE
 				End If
 				' Comma before every item but the first.
 				If NItemsAutoriz Then DatosItems.Append(",")
-				DatosItems.Append("{""numeroLinea"":""" & i + 1 & """,""codigoCIIU"":""" & "" & """,""codigoPLU"":""" & .Item(1, i).Value & """,""indicadorBienoServicio""" & ":" & """" & IDEsServicio & """,""descripcion""" & ":" & """" & .Item(2, i).Value & """,""cantidad""" & ":" & """" & canti & """,""unidadMedida""" & ":" & """" & unidadMedida & """,""precioUnitario""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, Precio_Flex, NmonedaFCT), DecTot, 0)) & """,""precioUnitarioDescuento""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, PrecioUnit, NmonedaFCT), DecTot, 0)) & """,""montoBonificacion""" & ":" & """" & "" & """,""descripcionBonificacion""" & ":" & """" & "" & """,""descuentoMonto""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalMontoIncluidoImpuestoLTFcalculado, NmonedaFCT), DecTot, 0)) & """,""precioItem""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalDescuento, NmonedaFCT), DecTot, 0)) & """,""codigoImpuesto""" & ":" & """" & TipoImpuesto & """,""tasaIVA""" & ":" & """" & PrepararMontosDBLparaDB(MitasaLocal) & """,""valorIVA""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalItenImpuesto, NmonedaFCT), DecTot, 0)) & """,""valorTotalItem""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalItenImpuesto + PrecioUnit, NmonedaFCT), DecTot, 0)) & """,""infoAdicionalItem""" & ": [{" & """campo""" & ":" & """" & "" & """,""valor""" & ":" & """" & "" & """}],""listaItemOTI""" & ": [{" & """tasaOTI""" & ":" & """" & "" & """,""codigoOTI""" & ":" & """" & "" & """,""valorOTI""" & ":" & """" & "" & """}]" & "}")
+				DatosItems.Append("{""numeroLinea"":""" & i + 1 & """,""codigoCIIU"":""" & "" & """,""codigoPLU"":""" & .Item(1, i).Value & """,""indicadorBienoServicio""" & ":" & """" & IDEsServicio & """,""descripcion""" & ":" & """" & .Item(2, i).Value & """,""cantidad""" & ":" & """" & PrepararMontosDBLparaDB(canti) & """,""unidadMedida""" & ":" & """" & unidadMedida & """,""precioUnitario""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, Precio_Flex, NmonedaFCT), DecTot, 0)) & """,""precioUnitarioDescuento""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, PrecioUnit, NmonedaFCT), DecTot, 0)) & """,""montoBonificacion""" & ":" & """" & "" & """,""descripcionBonificacion""" & ":" & """" & "" & """,""descuentoMonto""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalMontoIncluidoImpuestoLTFcalculado, NmonedaFCT), DecTot, 0)) & """,""precioItem""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalDescuento, NmonedaFCT), DecTot, 0)) & """,""codigoImpuesto""" & ":" & """" & TipoImpuesto & """,""tasaIVA""" & ":" & """" & PrepararMontosDBLparaDB(MitasaLocal) & """,""valorIVA""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalItenImpuesto, NmonedaFCT), DecTot, 0)) & """,""valorTotalItem""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalItenImpuesto + PrecioUnit, NmonedaFCT), DecTot, 0)) & """,""infoAdicionalItem""" & ": [{" & """campo""" & ":" & """" & "" & """,""valor""" & ":" & """" & "" & """}],""listaItemOTI""" & ": [{" & """tasaOTI""" & ":" & """" & "" & """,""codigoOTI""" & ":" & """" & "" & """,""valorOTI""" & ":" & """" & "" & """}]" & "}")
 				NItemsAutoriz = True
 			Next
 		End With
