@@ -114,6 +114,7 @@ Public Class FctDig_Unidigital
                 Result = responseData
                 succes = 0
             End If
+            response.Close()
             If succes = 1 Then Result = ""
 
             Return Result
@@ -399,6 +400,7 @@ Public Class FctDig_Unidigital
             Dim statusCode As Integer = CType(webResponce, HttpWebResponse).StatusCode
             Dim reader As New StreamReader(webResponce.GetResponseStream())
             Dim responseData As String = reader.ReadToEnd()
+            webResponce.Close()
             If statusCode = 200 Then
                 Result = "201|" & responseData
             Else
@@ -997,7 +999,7 @@ Public Class FctDig_Unidigital
         jsonBodyEnc.Length = 0
         ' The non-VES fields are converted with LTmonedaCH, while the VES fields below send the
         ' raw amounts. GrandTotal comes from MontoTotalPropio, not from the sum of the parts.
-        jsonBodyEnc.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & ardcTIPO & """,""Number"":""" & MySerie & """,""EmissionDateAndTime"":""2025 - 2 - 11T16:10:53.249Z"",""Name"":""" & clinti & """,""FiscalRegistryCode"":""" & tipoDocumentoCustomer & """,""FiscalRegistry"":""" & ciiCustomert & """,""Address"":""" & Ndireccione & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """,""PaymentType"":""" & det_Pago & """,""Currency"":""" & tiponame & """,""PreviousBalance"":" & 0 & ",""Discount"":0,""SubtotalPlusDiscount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, bImpo0 + BasesImpo(4), NtipoMOnedaX)) & ",""ExemptAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(4), NtipoMOnedaX)) & ",""TaxBase"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(0), NtipoMOnedaX)) & ",""TaxAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(0), NtipoMOnedaX)) & ",""TaxPercent"":" & PrepararMontosDBLparaDB(Iva1) & ",""TaxPercentReduced"":" & PrepararMontosDBLparaDB(Iva2) & ",""TaxPercentSumptuary"":" & PrepararMontosDBLparaDB(Iva3) & ",""TaxBaseReduced"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(1), NtipoMOnedaX)) & ",""TaxAmountReduced"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(1), NtipoMOnedaX)) & ",""TaxBaseSumptuary"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(2), NtipoMOnedaX)) & ",""TaxAmountSumptuary"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(2), NtipoMOnedaX)) & ",""Subtotal"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, bImpo0 + BasesImpo(4), NtipoMOnedaX)) & ",""Total"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, bImpo0 + BasesImpo(4) + bImpoX, NtipoMOnedaX)) & ",""IGTFBaseAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, NmontoIGTF, NtipoMOnedaX)) & ",""IGTFAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, montoIgtf, NtipoMOnedaX)) & ",""IGTFPercentage"":" & PrepararMontosDBLparaDB(PorcIgtf) & ",""GrandTotal"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & ",""AmountLetters"":""" & Num2Text(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & """,")
+        jsonBodyEnc.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & ardcTIPO & """,""Number"":""" & MySerie & """,""EmissionDateAndTime"":""" & CDate(FechaEmite).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & """,""Name"":""" & clinti & """,""FiscalRegistryCode"":""" & tipoDocumentoCustomer & """,""FiscalRegistry"":""" & ciiCustomert & """,""Address"":""" & Ndireccione & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """,""PaymentType"":""" & det_Pago & """,""Currency"":""" & tiponame & """,""PreviousBalance"":" & 0 & ",""Discount"":0,""SubtotalPlusDiscount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, bImpo0 + BasesImpo(4), NtipoMOnedaX)) & ",""ExemptAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(4), NtipoMOnedaX)) & ",""TaxBase"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(0), NtipoMOnedaX)) & ",""TaxAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(0), NtipoMOnedaX)) & ",""TaxPercent"":" & PrepararMontosDBLparaDB(Iva1) & ",""TaxPercentReduced"":" & PrepararMontosDBLparaDB(Iva2) & ",""TaxPercentSumptuary"":" & PrepararMontosDBLparaDB(Iva3) & ",""TaxBaseReduced"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(1), NtipoMOnedaX)) & ",""TaxAmountReduced"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(1), NtipoMOnedaX)) & ",""TaxBaseSumptuary"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(2), NtipoMOnedaX)) & ",""TaxAmountSumptuary"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(2), NtipoMOnedaX)) & ",""Subtotal"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, bImpo0 + BasesImpo(4), NtipoMOnedaX)) & ",""Total"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, bImpo0 + BasesImpo(4) + bImpoX, NtipoMOnedaX)) & ",""IGTFBaseAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, NmontoIGTF, NtipoMOnedaX)) & ",""IGTFAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, montoIgtf, NtipoMOnedaX)) & ",""IGTFPercentage"":" & PrepararMontosDBLparaDB(PorcIgtf) & ",""GrandTotal"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & ",""AmountLetters"":""" & Num2Text(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & """,")
         jsonBodyEnc.Append("""ConversionCurrency"":""VES""," &
                     """" & "ExemptAmountVES" & """" & ":" & PrepararMontosDBLparaDB(BasesImpo(4)) & "," &
                         """" & "TaxBaseVES" & """" & ":" & PrepararMontosDBLparaDB(BasesImpo(0)) & "," &
@@ -1141,7 +1143,7 @@ Public Class FctDig_Unidigital
 
             Dim MontoDscto As Double = My_Formati(MontoBase * prdes / 100, DecTot, 0)
             Dim MontoRecargo As Double = My_Formati(MontoBase * prRec / 100, DecTot, 0)
-            MontoBase = My_Formati(MontoBase - (MontoDscto + MontoRecargo), DecTot, 0)
+            MontoBase = My_Formati(MontoBase - MontoDscto + MontoRecargo, DecTot, 0)
 
             Dim taxSncomision As Double = My_Formati(TostT + MontoDscto - MontoRecargo, DecTot, 0)
 
@@ -1187,7 +1189,7 @@ Public Class FctDig_Unidigital
         jsonBodyEnc.Length = 0
         ' FiscalRegistry carries cii unchanged, letter included, and no FiscalRegistryCode is
         ' sent, unlike on invoices.
-        jsonBodyEnc.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & ardcTIPO & """,""Number"":""" & MySerie & """,""EmissionDateAndTime"":""2025 - 2 - 11T16:10:53.249Z"",""Name"":""" & clinti & """,""FiscalRegistry"":""" & cii & """,""Address"":""" & Ndireccione & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """,""PaymentType"":""" & det_Pago & """,""TemplateName"":""" & "SandboxGD" & """,""Currency"":""" & tiponame & """,""ExemptAmount"":" & 0 & ",""TaxBase"":" & 0 & ",""TaxAmount"":" & 0 & ",""TaxPercent"":" & PrepararMontosDBLparaDB(Iva1) & ",""Total"":" & 0 & ",""ConversionCurrency"":" & """" & "VES" & """" & ",""ExemptAmountVES"":" & 0 & ",""TaxBaseVES"":" & 0 & ",""TaxAmountVES"":" & 0 & ",""TaxPercentVES"":" & PrepararMontosDBLparaDB(Iva1) & ",""TotalVES"":" & 0 & ",""GrandTotalVES"":" & 0 & ",""ExchangeRate"":" & 1 & ",""Extra"":{" & """OriginWarehouse""" & ":{" & """Name""" & ":""" & norigen & """," & """Address""" & ":""" & norigenAddress & """},""ReceivingWarehouse""" & ":{" & """Name""" & ":""" & ndestino & """," & """Address""" & ":""" & ndestinoAddress & """},""Reason""" & ":""" & nMotivo & """},""Details""" & ":[" & jsonBodyDet.ToString & "]}")
+        jsonBodyEnc.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & ardcTIPO & """,""Number"":""" & MySerie & """,""EmissionDateAndTime"":""" & CDate(FechaEmite).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & """,""Name"":""" & clinti & """,""FiscalRegistry"":""" & cii & """,""Address"":""" & Ndireccione & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """,""PaymentType"":""" & det_Pago & """,""TemplateName"":""" & "SandboxGD" & """,""Currency"":""" & tiponame & """,""ExemptAmount"":" & 0 & ",""TaxBase"":" & 0 & ",""TaxAmount"":" & 0 & ",""TaxPercent"":" & PrepararMontosDBLparaDB(Iva1) & ",""Total"":" & 0 & ",""ConversionCurrency"":" & """" & "VES" & """" & ",""ExemptAmountVES"":" & 0 & ",""TaxBaseVES"":" & 0 & ",""TaxAmountVES"":" & 0 & ",""TaxPercentVES"":" & PrepararMontosDBLparaDB(Iva1) & ",""TotalVES"":" & 0 & ",""GrandTotalVES"":" & 0 & ",""ExchangeRate"":" & 1 & ",""Extra"":{" & """OriginWarehouse""" & ":{" & """Name""" & ":""" & norigen & """," & """Address""" & ":""" & norigenAddress & """},""ReceivingWarehouse""" & ":{" & """Name""" & ":""" & ndestino & """," & """Address""" & ":""" & ndestinoAddress & """},""Reason""" & ":""" & nMotivo & """},""Details""" & ":[" & jsonBodyDet.ToString & "]}")
         Dim CompleteUrl As String = UrlLink & "documents/createandapprove"
         Dim PostorGet As String = PostComProcesar(CompleteUrl, jsonBodyEnc.ToString(), UniToken)
 
@@ -1197,10 +1199,8 @@ Public Class FctDig_Unidigital
         Else
             Resp = "199" & "|" & LocalAnswer
 
-            If Idtipoc = 3 Then
-                If Nrft = "0" Then
-                    DisminuirNumbers("d"c)
-                End If
+            If Nrft = "0" Then
+                DisminuirNumbers("d"c)
             End If
         End If
         Return Resp
