@@ -50,6 +50,7 @@ Public Class FctDig_Serdimpre
             Dim statusCode As Integer = CType(response, System.Net.HttpWebResponse).StatusCode
             Dim reader As New IO.StreamReader(response.GetResponseStream)
             Dim json As String = reader.ReadToEnd()
+            response.Close()
             ' HTTP 200 is reported as 201 because every caller tests for "201" as success.
             If statusCode = 200 Then
                 Rspta_S = "201|" & json
@@ -446,6 +447,7 @@ Public Class FctDig_Serdimpre
             Dim reader As New IO.StreamReader(response.GetResponseStream)
 
             Dim json As String = reader.ReadToEnd()
+            response.Close()
             If statusCode = 200 Then
                 Rspta_S = "201|" & json
             Else
@@ -934,7 +936,7 @@ Public Class FctDig_Serdimpre
             Dim PrecioNetoItm As Double = My_Formati((PrccioxCantidad - DescuentoxItm), DecTot)
             Dim montdescuentoAplicado As Double = My_Formati((PrecioNetoItm * prdes / 100), DecTot)
             Dim montrecargoAplicado As Double = My_Formati((PrecioNetoItm * prRec / 100), DecTot)
-            PrecioNetoItm = My_Formati((PrecioNetoItm - (montdescuentoAplicado + montrecargoAplicado)), DecTot)
+            PrecioNetoItm = My_Formati((PrecioNetoItm - montdescuentoAplicado + montrecargoAplicado), DecTot)
             Dim PrecioFinalItm As Double = My_Formati(DescuentoxItm + montdescuentoAplicado - montrecargoAplicado, DecTot)
             Dim TaxItmActual As Double = 0
             Dim TaxExcen As String = "true"
@@ -967,28 +969,26 @@ Public Class FctDig_Serdimpre
         Next
         strFatura.Length = 0
         strFatura.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & tdoc & """,""Number"":""" & NnewNumber _
-                       & """,""EmissionDateAndTime"":""" & "2025 - 2 - 11T16:10:53.249Z" & """,""Name"":""" & clinti & """,""FiscalRegistry"":""" & cii _
+                       & """,""EmissionDateAndTime"":""" & CDate(FechaEmite).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & """,""Name"":""" & clinti & """,""FiscalRegistry"":""" & cii _
                        & """,""Address"":""" & Ndireccione & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """,""PaymentType"":""" & det_Pago _
                        & """,""TemplateName"":""" & "SandboxGD" & """,""Currency"":""" & (SimbolMoneda) & """,""ExemptAmount"":" & 0 & ",""TaxBase"":" & (0) _
                        & ",""TaxAmount"":" & (0) & ",""TaxPercent"":" & PrepararMontosDBLparaDB(Iva1) & ",""Total"":" & (0) _
                        & ",""ConversionCurrency"":""VES"",""ExemptAmountVES"":" & (0) & ",""TaxBaseVES"":" & (0) & ",""TaxAmountVES"":" & (0) _
                        & ",""TaxPercentVES"":" & PrepararMontosDBLparaDB(Iva1) & ",""TotalVES"":" & (0) & ",""GrandTotalVES"":" & (0) _
-                       & ",""ExchangeRate"":" & (1) & ",""Extra"":{""OriginWarehouse""{""Name"":""" & norigen & """,""Address"":""" & norigenAddress _
-                       & """},""ReceivingWarehouse""{""Name"":""" & ndestino & """,""Address"":""" & ndestinoAddress & """},""Reason"":""" & nMotivo _
+                       & ",""ExchangeRate"":" & (1) & ",""Extra"":{""OriginWarehouse"":{""Name"":""" & norigen & """,""Address"":""" & norigenAddress _
+                       & """},""ReceivingWarehouse"":{""Name"":""" & ndestino & """,""Address"":""" & ndestinoAddress & """},""Reason"":""" & nMotivo _
                        & """},""Details"":[" & vecdet.ToString & "]}")
 
         Dim adressStr As String = UrlLink & "documents/createandapprove"
         Dim ResultadoPost As String = PostComProcesar(adressStr, strFatura.ToString, KeyTokenTemp)
-        ' Only Idtipoc 3 hands its reserved number back to counter d when the service rejects the
-        ' document.
+        ' Both guide types took their number from counter d, so it is handed back when the
+        ' service rejects the document.
         If AdministraResultadoLoc(ResultadoPost) Then
             Respuesta_Internaw = "201|" & LocalAnswer
         Else
             Respuesta_Internaw = "199|" & LocalAnswer
-            If Idtipoc = 3 Then
-                If Nrft = "0" Then
-                    DisminuirNumbers("d")
-                End If
+            If Nrft = "0" Then
+                DisminuirNumbers("d")
             End If
         End If
         Return Respuesta_Internaw
@@ -1377,7 +1377,7 @@ Public Class FctDig_Serdimpre
             Dim UnidadMedida As String = Principal1GRid.Item(6, filcodi).Value
             Dim montdescuentoAplicado As Double = My_Formati((PrecioNetoItm * prdes / 100), DecTot)
             Dim montrecargoAplicado As Double = My_Formati((PrecioNetoItm * prRec / 100), DecTot)
-            PrecioNetoItm = My_Formati((PrecioNetoItm - (montdescuentoAplicado + montrecargoAplicado)), DecTot)
+            PrecioNetoItm = My_Formati((PrecioNetoItm - montdescuentoAplicado + montrecargoAplicado), DecTot)
             Dim PrecioFinalItm As Double = My_Formati(DescuentoxItm + montdescuentoAplicado - montrecargoAplicado, DecTot)
             TotalDescuentoItems += DescuentoxItm
             Dim TaxItmActual As Double = 0
