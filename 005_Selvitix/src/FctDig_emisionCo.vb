@@ -697,7 +697,7 @@ Public Class FctDig_emisionCo
             If NoFirtsRegist Then ci.Append(",")
             '---Fin pre processing detail
 
-            ci.Append("{""unit_measure_code"":""" & 94 & """,""invoiced_quantity"":""" & Cantidad & """,""line_extension_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, ValorPriceBasic, ISO4217Code), DecTot)).Replace(",", ".") & """,""free_of_charge_indicator"":false,""description"":""" & GridsET.Item(2, i).Value.ToString.Replace(",", "") & """,""code"":""" & GridsET.Item(1, i).Value & """,""item_identification_type_code"":""" & "999" & """,""price_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, ValorUnitarioIWtax, ISO4217Code), DecTot)).Replace(",", ".") & """,""base_quantity"":""" & Cantidad & """")
+            ci.Append("{""unit_measure_code"":""" & 94 & """,""invoiced_quantity"":""" & PrepararMontosDBLparaDB(Cantidad) & """,""line_extension_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, ValorPriceBasic, ISO4217Code), DecTot)).Replace(",", ".") & """,""free_of_charge_indicator"":false,""description"":""" & GridsET.Item(2, i).Value.ToString.Replace(",", "") & """,""code"":""" & GridsET.Item(1, i).Value & """,""item_identification_type_code"":""" & "999" & """,""price_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, ValorUnitarioIWtax, ISO4217Code), DecTot)).Replace(",", ".") & """,""base_quantity"":""" & PrepararMontosDBLparaDB(Cantidad) & """")
 
             If NCantImp > 0 Then
                 ci.Append(",")
@@ -983,7 +983,7 @@ Public Class FctDig_emisionCo
             If NoFirtsRegist Then ci.Append(",")
             '---Fin pre processing detail
 
-            ci.Append("{""unit_measure_code"":""" & 94 & """,""invoiced_quantity"":""" & Cantidad & """,""line_extension_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, ValorPriceBasic, ISO4217Code), DecTot)).Replace(",", ".") & """,""free_of_charge_indicator"":false,""description"":""" & GridsET.Item(2, i).Value.ToString.Replace(",", "") & """,""code"":""" & GridsET.Item(1, i).Value & """,""item_identification_type_code"":""" & "999" & """,""price_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, ValorUnitarioIWtax, ISO4217Code), DecTot)).Replace(",", ".") & """,""base_quantity"":""" & Cantidad & """")
+            ci.Append("{""unit_measure_code"":""" & 94 & """,""invoiced_quantity"":""" & PrepararMontosDBLparaDB(Cantidad) & """,""line_extension_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, ValorPriceBasic, ISO4217Code), DecTot)).Replace(",", ".") & """,""free_of_charge_indicator"":false,""description"":""" & GridsET.Item(2, i).Value.ToString.Replace(",", "") & """,""code"":""" & GridsET.Item(1, i).Value & """,""item_identification_type_code"":""" & "999" & """,""price_amount"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, ValorUnitarioIWtax, ISO4217Code), DecTot)).Replace(",", ".") & """,""base_quantity"":""" & PrepararMontosDBLparaDB(Cantidad) & """")
 
             If NCantImp > 0 Then
                 ci.Append(",")
