@@ -275,10 +275,10 @@ Partial Public Class FiscalPrinters_Bematech
             PagoForma = BM_ExtraDatosdePagos(MontosPagadosDet)
             If PagoForma <> "" Then My_Mensaje1.Append(PagoForma)
             ' Printed only when longer than 2 characters, on at most two lines: characters 1 to
-            ' 38, then 39 to 76 once the text passes 39 characters.
+            ' 38, then 39 to 76 once the text passes 38 characters.
             If FisMsgDynamic.Length > 2 Then
                 My_Mensaje1.Append(Microsoft.VisualBasic.Left(FisMsgDynamic.ToString, 38) & Chr(13) & Chr(10))
-                If FisMsgDynamic.Length > 39 Then My_Mensaje1.Append(Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString, 39, 38) & Chr(13) & Chr(10))
+                If FisMsgDynamic.Length > 38 Then My_Mensaje1.Append(Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString, 39, 38) & Chr(13) & Chr(10))
             End If
             ' The barcode carries the order number and is sent before the receipt is closed.
             If Fis5 Then BM_CodigoBarra(CStr(PedNum))
