@@ -293,7 +293,7 @@ Partial Public Class FiscalPrinters_Bematech
             ' picks up right after the first 38 characters.
             If FisMsgDynamic.Length > 2 Then
                 detalle.Append(Left(FisMsgDynamic.ToString, 38))
-                If FisMsgDynamic.Length > 39 Then
+                If FisMsgDynamic.Length > 38 Then
                     detalle.Append(Mid(FisMsgDynamic.ToString, 39, 38))
                 End If
             End If
