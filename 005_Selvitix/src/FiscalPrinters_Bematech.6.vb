@@ -515,7 +515,7 @@ Partial Public Class FiscalPrinters_Bematech
             ' The dynamic message fills at most two 38-character footer lines.
             If FisMsgDynamic.Length > 2 Then '(2 LINEAS EN UNA COLETILLA)
                 coli1.Append(Strings.Left(FisMsgDynamic.ToString, 38))
-                If FisMsgDynamic.Length > 39 Then coli1.Append(Strings.Mid(FisMsgDynamic.ToString, 39, 38))
+                If FisMsgDynamic.Length > 38 Then coli1.Append(Strings.Mid(FisMsgDynamic.ToString, 39, 38))
             End If
 
 
