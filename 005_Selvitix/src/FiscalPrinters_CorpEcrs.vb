@@ -892,7 +892,7 @@ Public Class FiscalPrinters_CorpEcrs
             Dim lanrtf As UInt32 = Dfiscal.RetornoAbrirCF.uiNumeroDocumento
             If Not diri = Nothing Then
                 Minu = Dfiscal.LineaComentarioCF(Left(diri, Isizes))
-                If diri.Length > Isizes + 1 Then Minu = Dfiscal.LineaComentarioCF(Mid(diri, Isizes + 1, Isizes))
+                If diri.Length > Isizes Then Minu = Dfiscal.LineaComentarioCF(Mid(diri, Isizes + 1, Isizes))
             End If
 
             Dim lacadhenas As String = ""
@@ -1057,7 +1057,7 @@ Public Class FiscalPrinters_CorpEcrs
             If mensajeNuevo.Length > 2 Then Minu = Dfiscal.LineaComentarioCF(Left(mensajeNuevo, Isizes))
             If FisMsgDynamic.Length > 2 Then
                 Minu = Dfiscal.LineaComentarioCF(Left(FisMsgDynamic.ToString, Isizes))
-                If FisMsgDynamic.Length > Isizes + 1 Then Minu = Dfiscal.LineaComentarioCF(Mid(FisMsgDynamic.ToString, Isizes + 1, Isizes))
+                If FisMsgDynamic.Length > Isizes Then Minu = Dfiscal.LineaComentarioCF(Mid(FisMsgDynamic.ToString, Isizes + 1, Isizes))
             End If
             If Fis8 Then
                 Minu = Dfiscal.LineaComentarioCF(ColetillaTasaCambioFiscal(MontoApagar, 0))
@@ -1123,7 +1123,7 @@ Public Class FiscalPrinters_CorpEcrs
             Dim lanrtf As UInt32 = Dfiscal.RetornoAbrirCF.uiNumeroDocumento
             If Not diri = Nothing Then
                 Minu = Dfiscal.LineaComentarioCF(Left(diri, Isizes))
-                If diri.Length > Isizes + 1 Then Minu = Dfiscal.LineaComentarioCF(Mid(diri, Isizes + 1, Isizes))
+                If diri.Length > Isizes Then Minu = Dfiscal.LineaComentarioCF(Mid(diri, Isizes + 1, Isizes))
             End If
             Dim lacadhenas As String = ""
             If Not tili = Nothing Then lacadhenas = lacadhenas + "Tlf: " & tili & " "
@@ -1284,7 +1284,7 @@ Public Class FiscalPrinters_CorpEcrs
             If mensajeNuevo.Length > 2 Then Minu = Dfiscal.LineaComentarioCF(Left(mensajeNuevo, Isizes))
             If FisMsgDynamic.Length > 2 Then
                 Minu = Dfiscal.LineaComentarioCF(Left(FisMsgDynamic.ToString, Isizes))
-                If FisMsgDynamic.Length > Isizes + 1 Then Minu = Dfiscal.LineaComentarioCF(Mid(FisMsgDynamic.ToString, Isizes + 1, Isizes))
+                If FisMsgDynamic.Length > Isizes Then Minu = Dfiscal.LineaComentarioCF(Mid(FisMsgDynamic.ToString, Isizes + 1, Isizes))
             End If
             If NmontoIGTF > 0 Then
                 Minu = Dfiscal.LineaComentarioCF(Left("PAGO DIVISAS IGTF 3,00% " & NmontoIGTF, Isizes))
