@@ -66,7 +66,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 int2 = DTPDfiscal.LineaComentarioCF(Left(diri, n_lin))
                 ' At most a second 100-character line is printed, so address text past 200
                 ' characters never reaches the receipt.
-                If diri.Length > n_lin + 1 Then int2 = DTPDfiscal.LineaComentarioCF(Mid(diri, n_lin + 1, longl))
+                If diri.Length > n_lin Then int2 = DTPDfiscal.LineaComentarioCF(Mid(diri, n_lin + 1, longl))
             End If
             Dim lindos As String = ""
             If tili <> Nothing Then 'telefono
@@ -286,7 +286,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             '   LINEAS DINAMICAS
             If FisMsgDynamic.Length > 2 Then
                 int2 = DTPDfiscal.LineaComentarioCF(Left(FisMsgDynamic.ToString, n_lin))
-                If FisMsgDynamic.Length > n_lin + 1 Then int2 = DTPDfiscal.LineaComentarioCF(Mid(FisMsgDynamic.ToString, n_lin + 1, longl))
+                If FisMsgDynamic.Length > n_lin Then int2 = DTPDfiscal.LineaComentarioCF(Mid(FisMsgDynamic.ToString, n_lin + 1, longl))
             End If
 
             If Fis8 = True Then
