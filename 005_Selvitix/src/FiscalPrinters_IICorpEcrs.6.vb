@@ -57,9 +57,9 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             Dim Facnum As UInteger = CType(DTPDfiscal.RetornoAbrirCF.iNumeroDocumento, UInteger)
             If diri <> Nothing Then
                 rcm = DTPDfiscal.LineaComentarioCF(Left(diri, Cdev), 0, 0, 0)
-                ' A second line appears only past 101 characters and covers characters 101 to 200.
+                ' A second line appears only past 100 characters and covers characters 101 to 200.
                 ' Anything beyond that is not printed.
-                If diri.Length > Cdev + 1 Then rcm = DTPDfiscal.LineaComentarioCF(Mid(diri, Cdev + 1, Cdev), 0, 0, 0)
+                If diri.Length > Cdev Then rcm = DTPDfiscal.LineaComentarioCF(Mid(diri, Cdev + 1, Cdev), 0, 0, 0)
             End If
             Dim Ptlf As String = ""
             If tili <> Nothing Then Ptlf = Ptlf & "Tlf: " & tili & " "
@@ -290,7 +290,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 rcm = DTPDfiscal.LineaComentarioCF(Left(FisMsgDynamic.ToString(), Cdev), 0, 0, 0)
                 ' The second message line follows the same 101 to 200 character rule as the
                 ' address.
-                If FisMsgDynamic.Length > Cdev + 1 Then
+                If FisMsgDynamic.Length > Cdev Then
                     rcm = DTPDfiscal.LineaComentarioCF(Mid(FisMsgDynamic.ToString(), Cdev + 1, Cdev), 0, 0, 0)
                 End If
 
