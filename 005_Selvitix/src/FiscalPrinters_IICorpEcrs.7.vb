@@ -52,7 +52,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             Dim NumeroFactura As UInt32 = CUInt(DTPDfiscal.RetornoAbrirCF.iNumeroDocumento)
             If diri <> Nothing Then
                 respu = DTPDfiscal.LineaComentarioCF(Microsoft.VisualBasic.Left(diri, longitud), 0, 0, 0)
-                If diri.Length > longitud + 1 Then
+                If diri.Length > longitud Then
                     respu = DTPDfiscal.LineaComentarioCF(Microsoft.VisualBasic.Mid(diri, longitud + 1, longitud), 0, 0, 0)
                 End If
             End If
@@ -256,7 +256,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             'MsgDyn
             If FisMsgDynamic.Length > 2 Then
                 respu = DTPDfiscal.LineaComentarioCF(Microsoft.VisualBasic.Left(FisMsgDynamic.ToString, longitud), 0, 0, 0)
-                If FisMsgDynamic.Length > longitud + 1 Then
+                If FisMsgDynamic.Length > longitud Then
                     respu = DTPDfiscal.LineaComentarioCF(Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString, longitud + 1, longitud), 0, 0, 0)
                 End If
             End If
