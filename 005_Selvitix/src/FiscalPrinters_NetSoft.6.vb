@@ -196,7 +196,7 @@ Partial Public Class FiscalPrinters_NetSoft
                 If Not IsContribuyente Then RIG_LineaEXFiscal(ElTipo_Contribuyente(MyContribuyentE, MyCodeCountry))
                 If (FisMsgDynamic.Length > 2) Then
                     RIG_LineaEXFiscal(Left(FisMsgDynamic.ToString, 40))
-                    If (FisMsgDynamic.Length > 42 - 1) Then RIG_LineaEXFiscal(Mid(FisMsgDynamic.ToString, 41, 40))
+                    If (FisMsgDynamic.Length > 40) Then RIG_LineaEXFiscal(Mid(FisMsgDynamic.ToString, 41, 40))
                 End If
                 If (Fis8) Then RIG_LineaEXFiscal(Left(ColetillaTasaCambioFiscal(MontoApagar, 0), 40))
                 ' The return value is ignored. Success is decided by PFNerror after this call.
