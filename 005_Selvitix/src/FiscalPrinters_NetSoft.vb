@@ -494,7 +494,7 @@ Partial Public Class FiscalPrinters_NetSoft
 
             ' "CLIENTE: " plus 31 characters fills the 40-column line.
             If clinti <> Nothing Then RIGTextoNF(Left(("CLIENTE: " & Left(clinti, 31)), 40)) 'Cliente
-            If clinti <> Nothing AndAlso clinti.Length > 32 Then RIGTextoNF(Mid(UCase(clinti), 34, 40)) 'Cliente
+            If clinti <> Nothing AndAlso clinti.Length > 31 Then RIGTextoNF(Mid(UCase(clinti), 32, 40)) 'Cliente
             If cii <> Nothing Then RIGTextoNF(Left(IVApais.ToString & " " & cii, 30) & "") 'RIF del cliente
 
 
