@@ -25,7 +25,7 @@ Partial Public Class FiscalPrinters_Pnp
             PNPTextoNF(Left(DirEmpresa.ToString, 40))
             PNPTextoNF(" ")
             If clinti <> Nothing Then PNPTextoNF(Left("CLIENTE: " & Left(clinti, 31), 40))
-            If clinti <> Nothing AndAlso clinti.Length > 32 Then PNPTextoNF(Mid(UCase(clinti), 34, 40))
+            If clinti <> Nothing AndAlso clinti.Length > 31 Then PNPTextoNF(Mid(UCase(clinti), 32, 40))
             If cii <> Nothing Then PNPTextoNF(Left(IVApais.ToString & " " & cii, 30) & "")
             PNPTextoNF("----------------------------------------")
 
