@@ -429,11 +429,11 @@ Partial Public Class FiscalPrinters_Pnp
                         cantSer += 1
                     Next
                 End If
-                ' Descriptions over 22 chars are split. Up to 41 chars, chars 1-20 go on a text
+                ' Descriptions over 22 chars are split. Up to 40 chars, chars 1-20 go on a text
                 ' line and 21-40 stay for the item. Longer ones print 40 chars first and keep
                 ' 41-60.
                 If Fis3 And (textl.Length > (caract + 2)) Then
-                    If textl.Length > 41 Then
+                    If textl.Length > 40 Then
                         PNP_LineaEXFiscal(Left(ReemP(textl), 40))
                         textl = Mid(textl, 41, caract)
                     Else
@@ -509,7 +509,7 @@ Partial Public Class FiscalPrinters_Pnp
             ' Prints up to 80 chars over two lines.
             If FisMsgDynamic.Length > 2 Then
                 PNP_LineaEXFiscal(Microsoft.VisualBasic.Left(FisMsgDynamic.ToString, 40))
-                If FisMsgDynamic.Length > 41 Then
+                If FisMsgDynamic.Length > 40 Then
                     PNP_LineaEXFiscal(Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString, 41, 40))
                 End If
             End If
