@@ -359,7 +359,7 @@ Partial Public Class FiscalPrinters_Pnp
             End If
             If FisMsgDynamic.Length > 2 Then
                 PNP_LineaEXFiscal(Left(FisMsgDynamic.ToString, 40))
-                If FisMsgDynamic.Length > 41 Then PNP_LineaEXFiscal(Mid(FisMsgDynamic.ToString, 41, 40))
+                If FisMsgDynamic.Length > 40 Then PNP_LineaEXFiscal(Mid(FisMsgDynamic.ToString, 41, 40))
             End If
 
             ' The exchange-rate line must come before the total close. After the close no more
