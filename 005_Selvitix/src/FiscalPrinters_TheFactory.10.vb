@@ -62,9 +62,9 @@ Partial Public Class FiscalPrinters_TheFactory
                 count6 = count6 + 1
                 ConSN = SendCmdToLast("i" & Format(count6, "00") & Left(diri, u_l), 50)
 
-                ' A second address line is sent only for addresses over 41 characters. Characters
+                ' A second address line is sent only for addresses over 40 characters. Characters
                 ' past 80 are never sent.
-                If diri.Length > u_l + 1 Then
+                If diri.Length > u_l Then
                     count6 = count6 + 1
                     ConSN = SendCmdToLast("i" & Format(count6, "00") & Mid(diri, (u_l + 1), u_l), 50)
                 End If
@@ -312,7 +312,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 ' Name characters 40–77 go, uppercased, on a text line numbered "00".
-                If clinti.Length > u_l + 1 Then
+                If clinti.Length > u_l Then
                     ConSN = SendCmdToLast("i" & "00" & Mid(UCase(clinti), (u_l + 1), u_l), 50)
                 End If
 
@@ -320,7 +320,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     count6 = count6 + 1
                     ConSN = SendCmdToLast("i" & Format(count6, "00") & Left(diri, u_l), 50)
 
-                    If diri.Length > u_l + 1 Then
+                    If diri.Length > u_l Then
                         count6 = count6 + 1
                         ConSN = SendCmdToLast("i" & Format(count6, "00") & Mid(diri, (u_l + 1), u_l), 50)
                     End If
@@ -477,8 +477,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 'DATOS PARA UNA SEGUNDA LINEA O MENSAJE EXTRA
                 count7 = count7 + 1
                 ConSN = SendCmdToLast("i" & Format(count7, "00") & Microsoft.VisualBasic.Left(FisMsgDynamic.ToString(), u_l), 50)
-                ' A second line is sent only when the message is over 39 characters.
-                If FisMsgDynamic.Length > u_l + 1 Then
+                ' A second line is sent only when the message is over 38 characters.
+                If FisMsgDynamic.Length > u_l Then
                     count7 = count7 + 1
                     ConSN = SendCmdToLast("i" & Format(count7, "00") & Mid(FisMsgDynamic.ToString(), (u_l + 1), u_l), 50)
                 End If
