@@ -60,7 +60,7 @@ Partial Public Class FiscalPrinters_TheFactory
             resp = SendCmdToLast("iS*" & Left(clinti, MaxLengRazSoc - 13), 50)
             If Not resp Then BIO_CancelTR() : Return False
 
-            If clinti.Length > MaxLengRazSoc - 13 + 1 Then
+            If clinti.Length > MaxLengRazSoc - 13 Then
                 resp = SendCmdToLast("i00" & Mid(UCase(clinti), MaxLengRazSoc - 13 + 1, MaxLengRazSoc), 50)
             End If
 
@@ -312,16 +312,16 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 ' The iS line holds the first 34 characters. The i00 continuation starts at
                 ' character 35, upper-cased.
-                If clinti.Length > 35 Then
+                If clinti.Length > 34 Then
                     resp = SendCmdToLast("i00" & Mid(UCase(clinti), 35, MaxLengRazSoc), 50)
                 End If
 
                 If diri <> Nothing Then
                     y += 1
                     resp = SendCmdToLast("i" & Format(y, "00") & Left(diri, MaxLengRazSoc), 50)
-                    ' An address longer than 49 characters continues on one more header line, from
+                    ' An address longer than 48 characters continues on one more header line, from
                     ' character 49.
-                    If diri.Length > MaxLengRazSoc + 1 Then
+                    If diri.Length > MaxLengRazSoc Then
                         y += 1
                         resp = SendCmdToLast("i" & Format(y, "00") & Mid(diri, MaxLengRazSoc + 1, MaxLengRazSoc), 50)
                     End If
@@ -526,9 +526,9 @@ IntentoNum:
             If FisMsgDynamic.Length > 2 Then
                 contlineaDINAMICOl += 1
                 resp = SendCmdToLast("i" & Format(contlineaDINAMICOl, "00") & Left(FisMsgDynamic.ToString, MaxLengRazSoc), 50)
-                ' Dynamic text longer than 49 characters continues from character 49 on a second
+                ' Dynamic text longer than 48 characters continues from character 49 on a second
                 ' line. Anything beyond 96 characters is dropped.
-                If FisMsgDynamic.Length > MaxLengRazSoc + 1 Then
+                If FisMsgDynamic.Length > MaxLengRazSoc Then
                     contlineaDINAMICOl += 1
                     resp = SendCmdToLast("i" & Format(contlineaDINAMICOl, "00") & Mid(FisMsgDynamic.ToString, MaxLengRazSoc + 1, MaxLengRazSoc), 50)
                 End If
