@@ -141,7 +141,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If diri <> Nothing Then
                 nreng = nreng + 1
                 sendOK = SendCmdToLast("i" & Format(nreng, "00") & Microsoft.VisualBasic.Left(diri, LenNomCl), 50)
-                If diri.Length > LenNomCl + 1 Then
+                If diri.Length > LenNomCl Then
                     nreng = nreng + 1
                     sendOK = SendCmdToLast("i" & Format(nreng, "00") & Microsoft.VisualBasic.Mid(diri, LenNomCl + 1, LenNomCl), 50)
                 End If
@@ -525,7 +525,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If diri <> Nothing Then
                 nreng = nreng + 1
                 sendOK = SendCmdToLast("i" & Format(nreng, "00") & Microsoft.VisualBasic.Left(diri, LenNomCl), 50)
-                If diri.Length > LenNomCl + 1 Then
+                If diri.Length > LenNomCl Then
                     nreng = nreng + 1
                     sendOK = SendCmdToLast("i" & Format(nreng, "00") & Microsoft.VisualBasic.Mid(diri, LenNomCl + 1, LenNomCl), 50)
                 End If
