@@ -56,15 +56,15 @@ Partial Public Class FiscalPrinters_TheFactory
                     BIO_CancelTR()
                     Return False
                 End If
-                If clinti.Length > 35 Then
+                If clinti.Length > 34 Then
                     band = SendCmdToLast("i00" & Mid(UCase(clinti), 35, Lon), 50)
                 End If
                 If diri <> Nothing Then
                     ' Extra header lines are numbered "i01", "i02" and so on from NumLin5; an
-                    ' address over 49 characters takes a second line with characters 49 to 96.
+                    ' address over 48 characters takes a second line with characters 49 to 96.
                     NumLin5 = NumLin5 + 1
                     band = SendCmdToLast("i" & Format(NumLin5, "00") & Microsoft.VisualBasic.Left(diri, Lon), 50)
-                    If diri.Length > Lon + 1 Then
+                    If diri.Length > Lon Then
                         NumLin5 = NumLin5 + 1
                         band = SendCmdToLast("i" & Format(NumLin5, "00") & Mid(diri, Lon + 1, Lon), 50)
                     End If
@@ -278,7 +278,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If FisMsgDynamic.Length > 2 Then
                 NumLin6 = NumLin6 + 1
                 ImpInsc = SendCmdToLast("i" & Format(NumLin6, "00") & Microsoft.VisualBasic.Left(FisMsgDynamic.ToString(), Lon), 50)
-                If FisMsgDynamic.Length > Lon + 1 Then
+                If FisMsgDynamic.Length > Lon Then
                     NumLin6 = NumLin6 + 1
                     ImpInsc = SendCmdToLast("i" & Format(NumLin6, "00") & Mid(FisMsgDynamic.ToString(), Lon + 1, Lon), 50)
                 End If
@@ -394,7 +394,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If diri <> Nothing Then
                 NumLin5 = NumLin5 + 1
                 band = SendCmdToLast("i" & Format(NumLin5, "00") & Microsoft.VisualBasic.Left(diri, Lon), 50)
-                If diri.Length > Lon + 1 Then
+                If diri.Length > Lon Then
                     NumLin5 = NumLin5 + 1
                     band = SendCmdToLast("i" & Format(NumLin5, "00") & Microsoft.VisualBasic.Mid(diri, Lon + 1, Lon), 50)
                 End If
