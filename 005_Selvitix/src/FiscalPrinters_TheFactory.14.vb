@@ -116,7 +116,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' address goes out as "i01" (characters 1–48) and "i02" (characters 49–96),
                     ' and the rest is not printed.
                     fcp = SendCmdToLast("i" & Format(PlaceHold, "00") & Left(diri, lchar), 50)
-                    If diri.Length > lchar + 1 Then
+                    If diri.Length > lchar Then
                         PlaceHold += 1
                         fcp = SendCmdToLast("i" & Format(PlaceHold, "00") & Mid(diri, lchar + 1, lchar), 50)
                     End If
@@ -431,7 +431,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         Return False
                     End If
 
-                    If clinti.Length > lchar + 1 Then
+                    If clinti.Length > lchar Then
                         ' Name characters 41–80 go uppercase on header line "i00", ahead of the
                         ' numbered lines.
                         fcp = SendCmdToLast("i00" & Mid(UCase(clinti), lchar + 1, lchar), 50)
@@ -440,7 +440,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     If Not diri = Nothing Then
                         PlaceHold += 1
                         fcp = SendCmdToLast("i" & Format(PlaceHold, "00") & Left(diri, lchar), 50)
-                        If diri.Length > lchar + 1 Then
+                        If diri.Length > lchar Then
                             PlaceHold += 1
                             fcp = SendCmdToLast("i" & Format(PlaceHold, "00") & Mid(diri, lchar + 1, lchar), 50)
                         End If
@@ -700,9 +700,9 @@ Partial Public Class FiscalPrinters_TheFactory
                 If FisMsgDynamic.Length > 2 Then
                     PlaceMsg += 1
                     fcp = SendCmdToLast("i" & Format(PlaceMsg, "00") & Left(FisMsgDynamic.ToString, lchar), 50)
-                    ' A dynamic message longer than 41 characters uses a second footer line for
+                    ' A dynamic message longer than 40 characters uses a second footer line for
                     ' characters 41–80.
-                    If FisMsgDynamic.Length > lchar + 1 Then
+                    If FisMsgDynamic.Length > lchar Then
                         PlaceMsg += 1
                         fcp = SendCmdToLast("i" & Format(PlaceMsg, "00") & Mid(FisMsgDynamic.ToString, lchar + 1, lchar), 50)
                     End If
