@@ -109,12 +109,12 @@ Partial Public Class FiscalPrinters_TheFactory
             responseTwo = SendCmdToLast("iD*" + Left(nota2, 6) + Right(nota2, 2), 50)
             If responseTwo = False Then PFNerror = True
             ' Address lines are numbered from i01. A second line, characters 41–80, is sent only
-            ' when the address is longer than 41 characters. Example: a 60-character address gives
+            ' when the address is longer than 40 characters. Example: a 60-character address gives
             ' i01 = 1–40 and i02 = 41–60.
             If Not diri = Nothing Then
                 indexx = indexx + 1
                 responseTwo = SendCmdToLast("i" + Format(indexx, "00") + Left(diri, longLineClientName), 50)
-                If diri.Length > longLineClientName + 1 Then
+                If diri.Length > longLineClientName Then
                     indexx = indexx + 1
                     responseTwo = SendCmdToLast("i" + Format(indexx, "00") + Mid(diri, longLineClientName + 1, longLineClientName), 50)
                 End If
@@ -403,12 +403,12 @@ Partial Public Class FiscalPrinters_TheFactory
             ' Sends the first 6 and last 2 characters, as in the credit note.
             responseTwo = SendCmdToLast("iD*" + Left(nota2, 6) + Right(nota2, 2), 50)
             If responseTwo = False Then PFNerror = True
-            ' The second address line, characters 41–80, is sent only for addresses longer than 41
+            ' The second address line, characters 41–80, is sent only for addresses longer than 40
             ' characters.
             If Not diri = Nothing Then
                 indexx = indexx + 1
                 responseTwo = SendCmdToLast("i" + Format(indexx, "00") + Left(diri, longLineClientName), 50)
-                If diri.Length > longLineClientName + 1 Then
+                If diri.Length > longLineClientName Then
                     indexx = indexx + 1
                     responseTwo = SendCmdToLast("i" + Format(indexx, "00") + Mid(diri, longLineClientName + 1, longLineClientName), 50)
                 End If
