@@ -99,14 +99,14 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
                 ' A long name continues on line i00, starting at character 41, with up to 40 more
                 ' characters.
-                If clinti.Length > MaxLengAUX + 1 Then
+                If clinti.Length > MaxLengAUX Then
                     Hecho = SendCmdToLast("i00" & Mid(UCase(clinti), MaxLengAUX + 1, MaxLengAUX), 50)
                 End If
                 If diri <> Nothing Then
                     ' Header lines are numbered i01, i02... by j3, formatted as two digits. An
-                    ' address longer than 41 characters takes a second numbered line.
+                    ' address longer than 40 characters takes a second numbered line.
                     j3 = j3 + 1 : Hecho = SendCmdToLast("i" & Format(j3, "00") & Left(diri, MaxLengAUX), 50)
-                    If diri.Length > MaxLengAUX + 1 Then j3 = j3 + 1 : Hecho = SendCmdToLast("i" & Format(j3, "00") & Mid(diri, MaxLengAUX + 1, MaxLengAUX), 50)
+                    If diri.Length > MaxLengAUX Then j3 = j3 + 1 : Hecho = SendCmdToLast("i" & Format(j3, "00") & Mid(diri, MaxLengAUX + 1, MaxLengAUX), 50)
                 End If
 
                 Dim tel_cli As String = ""
@@ -342,9 +342,9 @@ Partial Public Class FiscalPrinters_TheFactory
             If FisMsgDynamic.Length > 2 Then
                 shorti = shorti + 1
                 Hecho = SendCmdToLast("i" & Format(shorti, "00") & Left(FisMsgDynamic.ToString, MaxLengAUX), 50)
-                ' A dynamic message longer than 41 characters takes a second numbered line,
+                ' A dynamic message longer than 40 characters takes a second numbered line,
                 ' starting at character 41.
-                If FisMsgDynamic.Length > MaxLengAUX + 1 Then shorti = shorti + 1 : Hecho = SendCmdToLast("i" & Format(shorti, "00") & Mid(FisMsgDynamic.ToString, MaxLengAUX + 1, MaxLengAUX), 50)
+                If FisMsgDynamic.Length > MaxLengAUX Then shorti = shorti + 1 : Hecho = SendCmdToLast("i" & Format(shorti, "00") & Mid(FisMsgDynamic.ToString, MaxLengAUX + 1, MaxLengAUX), 50)
             End If
 
             If Fis8 Then
@@ -505,7 +505,7 @@ Partial Public Class FiscalPrinters_TheFactory
             Dim shortj3 As Short = 0
             If diri <> Nothing Then
                 shortj3 = shortj3 + 1 : Hecho = SendCmdToLast("i" & Format(shortj3, "00") & Left(diri, MaxLengAUX), 50)
-                If diri.Length > MaxLengAUX + 1 Then shortj3 = shortj3 + 1 : Hecho = SendCmdToLast("i" & Format(shortj3, "00") & Mid(diri, MaxLengAUX + 1, MaxLengAUX), 50)
+                If diri.Length > MaxLengAUX Then shortj3 = shortj3 + 1 : Hecho = SendCmdToLast("i" & Format(shortj3, "00") & Mid(diri, MaxLengAUX + 1, MaxLengAUX), 50)
             End If
 
             Dim tel_cli As String = ""
