@@ -75,7 +75,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 carsE = carsE + 1
                 RespuestasP = SendCmdToLast("i" & Format(carsE, "00") & Left(diri, CantDig), 50)
 
-                If diri.Length > CantDig + 1 Then
+                If diri.Length > CantDig Then
                     carsE = carsE + 1
                     RespuestasP = SendCmdToLast("i" & Format(carsE, "00") & Mid(diri, CantDig + 1, CantDig), 50)
                 End If
@@ -308,14 +308,14 @@ Partial Public Class FiscalPrinters_TheFactory
                     BIO_CancelTR()
                     Return False
                 End If
-                ' The name is limited to 27 characters (40 - 13). Only when it is 29 or more
+                ' The name is limited to 27 characters (40 - 13). Only when it is 28 or more
                 ' characters long is the rest, from character 28, sent in upper case on line "00".
                 RespuestasP = SendCmdToLast("iS*" & Left(clinti, CantDig - 13), 50)
                 If RespuestasP = False Then
                     BIO_CancelTR()
                     Return False
                 End If
-                If clinti.Length > CantDig - 13 + 1 Then
+                If clinti.Length > CantDig - 13 Then
                     RespuestasP = SendCmdToLast("i00" & Mid(UCase(clinti), CantDig - 13 + 1, CantDig), 50)
                 End If
 
@@ -323,7 +323,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     carsE = carsE + 1
                     RespuestasP = SendCmdToLast("i" & Format(carsE, "00") & Left(diri, CantDig), 50)
 
-                    If diri.Length > CantDig + 1 Then
+                    If diri.Length > CantDig Then
                         carsE = carsE + 1
                         RespuestasP = SendCmdToLast("i" & Format(carsE, "00") & Mid(diri, CantDig + 1, CantDig), 50)
                     End If
@@ -538,8 +538,8 @@ BuclArti:
                 carsPie = carsPie + 1
                 RespuestasP = SendCmdToLast("i" & Format(carsPie, "00") & Left(FisMsgDynamic.ToString(), CantDig), 50)
                 ' A second line holds characters 41-80 and is sent only when the message is longer
-                ' than 41 characters.
-                If FisMsgDynamic.Length > CantDig + 1 Then
+                ' than 40 characters.
+                If FisMsgDynamic.Length > CantDig Then
                     carsPie = carsPie + 1
                     RespuestasP = SendCmdToLast("i" & Format(carsPie, "00") & Mid(FisMsgDynamic.ToString(), CantDig + 1, CantDig), 50)
                 End If
