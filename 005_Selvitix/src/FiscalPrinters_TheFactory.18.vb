@@ -83,7 +83,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 BIO_CancelTR()
                 Return False
             End If
-            If clinti.Length > ComColumnas - 13 + 1 Then
+            If clinti.Length > ComColumnas - 13 Then
                 Result = SendCmdToLast("i00" & Mid(UCase(clinti), ComColumnas - 13 + 1, ComColumnas), 50)
             End If
             If serialprt1 = "" Then
@@ -400,7 +400,7 @@ loopfac:        If item <> "" Then
                 BIO_CancelTR()
                 Return False
             End If
-            If clinti.Length > ComColumnas - 13 + 1 Then
+            If clinti.Length > ComColumnas - 13 Then
                 Result = SendCmdToLast("i00" & Mid(UCase(clinti), ComColumnas - 13 + 1, ComColumnas), 50)
             End If
             If serialprt1 = "" Then
