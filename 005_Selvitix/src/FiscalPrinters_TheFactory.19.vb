@@ -58,9 +58,9 @@ Partial Public Class FiscalPrinters_TheFactory
                     Return False
                 End If
 
-                ' Names longer than 41 characters get a second, uppercased line with characters 41
+                ' Names longer than 40 characters get a second, uppercased line with characters 41
                 ' to 80. Its send result is not checked.
-                If clinti.Length > Lar + 1 Then
+                If clinti.Length > Lar Then
                     SendCmd = SendCmdToLast("i00" & Mid(UCase(clinti), Lar + 1, Lar), 50)
                 End If
 
@@ -69,7 +69,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' Format(code, "00") gives the two-digit number.
                     code = code + 1
                     SendCmd = SendCmdToLast("i" & Format(code, "00") & Left(diri, Lar), 50)
-                    If diri.Length > Lar + 1 Then
+                    If diri.Length > Lar Then
                         code = code + 1
                         SendCmd = SendCmdToLast("i" & Format(code, "00") & Mid(diri, Lar + 1, Lar), 50)
                     End If
@@ -281,7 +281,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If FisMsgDynamic.Length > 2 Then
                 code2 = code2 + 1
                 SendCmd = SendCmdToLast("i" & Format(code2, "00") & Left(FisMsgDynamic.ToString, Lar), 50)
-                If FisMsgDynamic.Length > Lar + 1 Then
+                If FisMsgDynamic.Length > Lar Then
                     code2 = code2 + 1
                     SendCmd = SendCmdToLast("i" & Format(code2, "00") & Mid(FisMsgDynamic.ToString, Lar + 1, Lar), 50)
                 End If
@@ -400,7 +400,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If diri <> Nothing Then
                 code = code + 1
                 SendCmd = SendCmdToLast("i" & Format(code, "00") & Left(diri, Lar), 50)
-                If diri.Length > Lar + 1 Then
+                If diri.Length > Lar Then
                     code = code + 1
                     SendCmd = SendCmdToLast("i" & Format(code, "00") & Mid(diri, Lar + 1, Lar), 50)
                 End If
