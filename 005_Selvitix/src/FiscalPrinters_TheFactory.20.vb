@@ -69,9 +69,9 @@ Partial Public Class FiscalPrinters_TheFactory
                 cliygravados = cliygravados + 1
                 flag50 = SendCmdToLast("i" & Format(cliygravados, "00") & Microsoft.VisualBasic.Left(diri, maxlnclte), 50)
                 ' The second address line carries characters 41 to 80. Anything beyond 80 is not
-                ' sent, and the second line is only sent when the address is longer than 41
+                ' sent, and the second line is only sent when the address is longer than 40
                 ' characters.
-                If diri.Length > maxlnclte + 1 Then
+                If diri.Length > maxlnclte Then
                     cliygravados = cliygravados + 1
                     flag50 = SendCmdToLast("i" & Format(cliygravados, "00") & Microsoft.VisualBasic.Mid(diri, maxlnclte + 1, maxlnclte), 50)
                 End If
@@ -291,12 +291,12 @@ Fra:
                 End If
                 Dim cliygravados As Integer = 0
                 ' Name characters 39 to 76 go, upper-cased, on header line "i00".
-                If clinti.Length > maxlnclte + 1 Then
+                If clinti.Length > maxlnclte Then
                     flag50 = SendCmdToLast("i00" & Microsoft.VisualBasic.Mid(UCase(clinti), maxlnclte + 1, maxlnclte), 50)
                 End If
                 If diri <> Nothing Then
                     cliygravados = cliygravados + 1 : flag50 = SendCmdToLast("i" & Format(cliygravados, "00") & Microsoft.VisualBasic.Left(diri, maxlnclte), 50)
-                    If diri.Length > maxlnclte + 1 Then
+                    If diri.Length > maxlnclte Then
                         cliygravados = cliygravados + 1 : flag50 = SendCmdToLast("i" & Format(cliygravados, "00") & Microsoft.VisualBasic.Mid(diri, maxlnclte + 1, maxlnclte), 50)
                     End If
                 End If
@@ -446,7 +446,7 @@ Fra:
                 dkWT = dkWT + 1
                 flag50 = SendCmdToLast("i" & Format(dkWT, "00") & Microsoft.VisualBasic.Left(FisMsgDynamic.ToString(), maxlnclte), 50)
                 ' The second line carries characters 39 to 76 of the dynamic message.
-                If FisMsgDynamic.Length > maxlnclte + 1 Then
+                If FisMsgDynamic.Length > maxlnclte Then
                     dkWT = dkWT + 1
                     flag50 = SendCmdToLast("i" & Format(dkWT, "00") & Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString(), maxlnclte + 1, maxlnclte), 50)
                 End If
