@@ -56,7 +56,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 BIO_CancelTR()
                 Return False
             End If
-            If clinti.Length > longposeDESC - 13 + 1 Then sta = SendCmdToLast("i00" & Microsoft.VisualBasic.Mid(Microsoft.VisualBasic.UCase(clinti), longposeDESC - 13 + 1, longposeDESC), 50)
+            If clinti.Length > longposeDESC - 13 Then sta = SendCmdToLast("i00" & Microsoft.VisualBasic.Mid(Microsoft.VisualBasic.UCase(clinti), longposeDESC - 13 + 1, longposeDESC), 50)
 
             If serialprt1 = "" Then serialprt1 = "N/A"
             sta = SendCmdToLast("iF*" & Microsoft.VisualBasic.Left(nota1, 15), 50)
