@@ -72,9 +72,9 @@ Partial Public Class FiscalPrinters_TheFactory
                     BIO_CancelTR()
                     Return False
                 End If
-                ' The second line is sent only for names longer than 41 characters. It always goes
+                ' The second line is sent only for names longer than 40 characters. It always goes
                 ' under line number 00, uppercased, and Mid takes characters 41 to 80.
-                If clinti.Length > tamsg + 1 Then
+                If clinti.Length > tamsg Then
                     FLAGi = SendCmdToLast("i00" & Microsoft.VisualBasic.Mid(UCase(clinti), tamsg + 1, tamsg), 50)
 
                 End If
@@ -83,8 +83,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     mgs = mgs + 1
                     FLAGi = SendCmdToLast("i" & Format(mgs, "00") & Microsoft.VisualBasic.Left(diri, tamsg), 50)
                     ' Same split as the name: characters 41 to 80 go on the next numbered line,
-                    ' only when diri is longer than 41.
-                    If diri.Length > tamsg + 1 Then
+                    ' only when diri is longer than 40.
+                    If diri.Length > tamsg Then
                         mgs = mgs + 1
                         FLAGi = SendCmdToLast("i" & Format(mgs, "00") & Microsoft.VisualBasic.Mid(diri, tamsg + 1, tamsg), 50)
                     End If
@@ -326,9 +326,9 @@ Partial Public Class FiscalPrinters_TheFactory
             If FisMsgDynamic.Length > 2 Then
                 msgt = msgt + 1
                 FLAGi = SendCmdToLast("i" & Format(msgt, "00") & Left(FisMsgDynamic.ToString, tamsg), 50)
-                ' The second footer line is sent only when the message is longer than 41
+                ' The second footer line is sent only when the message is longer than 40
                 ' characters.
-                If FisMsgDynamic.Length > tamsg + 1 Then
+                If FisMsgDynamic.Length > tamsg Then
                     msgt = msgt + 1
                     FLAGi = SendCmdToLast("i" & Format(msgt, "00") & Mid(FisMsgDynamic.ToString, tamsg + 1, tamsg), 50)
                 End If
@@ -447,7 +447,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If diri = Nothing = False Then
                 mgs = mgs + 1
                 FLAGi = SendCmdToLast("i" & Format(mgs, "00") & Microsoft.VisualBasic.Left(diri, tamsg), 50)
-                If diri.Length > tamsg + 1 Then
+                If diri.Length > tamsg Then
                     mgs = mgs + 1
                     FLAGi = SendCmdToLast("i" & Format(mgs, "00") & Microsoft.VisualBasic.Mid(diri, tamsg + 1, tamsg), 50)
                 End If
