@@ -44,7 +44,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
                 ' The first line holds "CLIENTE: " (9 characters) plus 47 characters of name; this
                 ' second line starts at character 48.
-                If clinti.Length > longCli - 9 + 1 Then
+                If clinti.Length > longCli - 9 Then
                     cantRecLines += 1
                     GrabarFS = SendCmdToLast("i" & Format(cantRecLines, "00") & Mid(UCase(clinti), longCli - 9 + 1, longCli), 50)
                 End If
@@ -54,7 +54,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     GrabarFS = SendCmdToLast("i" & Format(cantRecLines, "00") & Left(diri, longCli), 50)
                     ' The address continuation starts at character 57, right after the 56 printed
                     ' on the first line.
-                    If diri.Length > longCli + 1 Then
+                    If diri.Length > longCli Then
                         cantRecLines += 1
                         GrabarFS = SendCmdToLast("i" & Format(cantRecLines, "00") & Mid(diri, longCli + 1, longCli), 50)
                     End If
@@ -256,8 +256,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 cantMsgLines += 1
                 GrabarFS = SendCmdToLast("i" & Format(cantMsgLines, "00") & Left(FisMsgDynamic.ToString, longCli), 50)
                 ' FisMsgDynamic continues on a second line from character 57 when it is longer
-                ' than 57.
-                If FisMsgDynamic.Length > longCli + 1 Then
+                ' than 56.
+                If FisMsgDynamic.Length > longCli Then
                     cantMsgLines += 1
                     GrabarFS = SendCmdToLast("i" & Format(cantMsgLines, "00") & Mid(FisMsgDynamic.ToString, longCli + 1, longCli), 50)
                 End If
@@ -335,7 +335,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     BIO_CancelTR()
                     Return False
                 End If
-                If clinti.Length > longCli - 9 + 1 Then
+                If clinti.Length > longCli - 9 Then
                     cantRecLines += 1
                     GrabarFS = SendCmdToLast("i" & Format(cantRecLines, "00") & Mid(UCase(clinti), longCli - 9 + 1, longCli), 50)
                 End If
@@ -343,7 +343,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 If diri <> Nothing Then
                     cantRecLines += 1
                     GrabarFS = SendCmdToLast("i" & Format(cantRecLines, "00") & Left(diri, longCli), 50)
-                    If diri.Length > longCli + 1 Then
+                    If diri.Length > longCli Then
                         cantRecLines += 1
                         GrabarFS = SendCmdToLast("i" & Format(cantRecLines, "00") & Mid(diri, longCli + 1, longCli), 50)
                     End If
