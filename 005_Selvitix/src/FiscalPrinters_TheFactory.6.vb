@@ -61,10 +61,10 @@ Partial Public Class FiscalPrinters_TheFactory
                 co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Left("CLIENTE: " & Microsoft.VisualBasic.Left(UCase(clinti), mxcar - 9), mxcar), 50)
                 If rr2 = False Then BIO_CancelTR() : Return False
                 ' The rest of a long name goes on one more line of up to 56 characters.
-                If clinti.Length > mxcar - 9 + 1 Then co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Mid(UCase(clinti), mxcar - 9 + 1, mxcar), 50)
+                If clinti.Length > mxcar - 9 Then co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Mid(UCase(clinti), mxcar - 9 + 1, mxcar), 50)
                 If diri <> Nothing Then
                     co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Left(diri, mxcar), 50)
-                    If diri.Length > mxcar + 1 Then co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Mid(diri, mxcar + 1, mxcar), 50)
+                    If diri.Length > mxcar Then co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Mid(diri, mxcar + 1, mxcar), 50)
                 End If
                 If tili <> Nothing Then co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Left("Tlf: " & tili, mxcar), 50)
             End If
@@ -223,7 +223,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If FisMsgDynamic.Length > 2 Then
                 cp2 += 1 : rr2 = SendCmdToLast("i" & Format(cp2, "00") & Microsoft.VisualBasic.Left(FisMsgDynamic.ToString(), mxcar), 50)
-                If FisMsgDynamic.Length > mxcar + 1 Then cp2 += 1 : rr2 = SendCmdToLast("i" & Format(cp2, "00") & Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString(), mxcar + 1, mxcar), 50)
+                If FisMsgDynamic.Length > mxcar Then cp2 += 1 : rr2 = SendCmdToLast("i" & Format(cp2, "00") & Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString(), mxcar + 1, mxcar), 50)
             End If
 
             If Fis8 Then cp2 += 1 : rr2 = SendCmdToLast("i" & Format(cp2, "00") & Microsoft.VisualBasic.Left(ColetillaTasaCambioFiscal(MontoApagar, 0), mxcar), 50)
@@ -289,10 +289,10 @@ Partial Public Class FiscalPrinters_TheFactory
                 If rr2 = False Then BIO_CancelTR() : Return False
                 co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Left("CLIENTE: " & Microsoft.VisualBasic.Left(UCase(clinti), mxcar - 9), mxcar), 50)
                 If rr2 = False Then BIO_CancelTR() : Return False
-                If clinti.Length > mxcar - 9 + 1 Then co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Mid(UCase(clinti), mxcar - 9 + 1, mxcar), 50)
+                If clinti.Length > mxcar - 9 Then co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Mid(UCase(clinti), mxcar - 9 + 1, mxcar), 50)
                 If diri <> Nothing Then
                     co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Left(diri, mxcar), 50)
-                    If diri.Length > mxcar + 1 Then co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Mid(diri, mxcar + 1, mxcar), 50)
+                    If diri.Length > mxcar Then co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Mid(diri, mxcar + 1, mxcar), 50)
                 End If
                 If tili <> Nothing Then co += 1 : rr2 = SendCmdToLast("i" & Format(co, "00") & Microsoft.VisualBasic.Left("Tlf: " & tili, mxcar), 50)
             End If
