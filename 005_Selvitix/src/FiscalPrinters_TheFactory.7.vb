@@ -75,7 +75,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
                 ' The rest of a long name goes on the next numbered line, starting at character
                 ' 42. Example: a 60-character name sends characters 1-41, then 42-60.
-                If clinti.Length > (spaceP - 9) + 1 Then
+                If clinti.Length > spaceP - 9 Then
                     al = al + 1
                     s = SendCmdToLast("i" & Format(al, "00") & Mid(Microsoft.VisualBasic.UCase(clinti), (spaceP - 9) + 1, spaceP), spaceP)
                 End If
@@ -84,7 +84,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     s = SendCmdToLast("i" & Format(al, "00") & Left(diri, spaceP), spaceP)
                     ' A long address continues on the next numbered line, starting at character
                     ' 51.
-                    If diri.Length > spaceP + 1 Then
+                    If diri.Length > spaceP Then
                         al = al + 1
                         s = SendCmdToLast("i" & Format(al, "00") & Mid(diri, spaceP + 1, spaceP), spaceP)
                     End If
@@ -333,7 +333,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 by = by + 1
                 s = SendCmdToLast("i" & Format(by, "00") & Left(FisMsgDynamic.ToString, spaceP), spaceP)
                 ' A long footer message continues on the next numbered line from character 51.
-                If FisMsgDynamic.Length > spaceP + 1 Then
+                If FisMsgDynamic.Length > spaceP Then
                     by = by + 1
                     s = SendCmdToLast("i" & Format(by, "00") & Mid(FisMsgDynamic.ToString, spaceP + 1, spaceP), spaceP)
                 End If
@@ -433,14 +433,14 @@ Partial Public Class FiscalPrinters_TheFactory
                     BIO_112LegNotaCr = False
                     Exit Function
                 End If
-                If clinti.Length > (spaceP - 9) + 1 Then
+                If clinti.Length > spaceP - 9 Then
                     al = al + 1
                     s = SendCmdToLast("i" & Format(al, "00") & Mid(Microsoft.VisualBasic.UCase(clinti), (spaceP - 9) + 1, spaceP), spaceP)
                 End If
                 If diri <> Nothing Then
                     al = al + 1
                     s = SendCmdToLast("i" & Format(al, "00") & Left(diri, spaceP), spaceP)
-                    If diri.Length > spaceP + 1 Then
+                    If diri.Length > spaceP Then
                         al = al + 1
                         s = SendCmdToLast("i" & Format(al, "00") & Mid(diri, spaceP + 1, spaceP), spaceP)
                     End If
