@@ -55,7 +55,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     End If
                     ' The first line holds "CLIENTE: " (9 chars) plus 31 name chars, 40 in all.
                     ' The rest of the name continues from char 32.
-                    If clinti.Length > LenLine - 9 + 1 Then
+                    If clinti.Length > LenLine - 9 Then
                         C1 = C1 + 1
                         RT = SendCmdToLast("i" & Format(C1, "00") & Mid(UCase(clinti), LenLine - 9 + 1, LenLine), 50)
                     End If
@@ -64,7 +64,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         C1 = C1 + 1
                         RT = SendCmdToLast("i" & Format(C1, "00") & Left(direcC, LenLine), 50)
                         ' The address continues from char 41 on a second line.
-                        If direcC.Length > LenLine + 1 And SItamPapel = 0 Then
+                        If direcC.Length > LenLine And SItamPapel = 0 Then
                             C1 = C1 + 1
                             RT = SendCmdToLast("i" & Format(C1, "00") & Mid(direcC, LenLine + 1, LenLine), 50)
                         End If
@@ -237,7 +237,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 C2 = C2 + 1
                 RT = SendCmdToLast("i" & Format(C2, "00") & Left(FisMsgDynamic.ToString, LenLine), 50)
                 ' A longer message continues from char 41 on one more line.
-                If FisMsgDynamic.Length > LenLine + 1 Then
+                If FisMsgDynamic.Length > LenLine Then
                     C2 = C2 + 1
                     RT = SendCmdToLast("i" & Format(C2, "00") & Mid(FisMsgDynamic.ToString, LenLine + 1, LenLine), 50)
                 End If
