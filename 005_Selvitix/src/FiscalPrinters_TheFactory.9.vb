@@ -69,7 +69,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     End If
                     ' The continuation starts at name character 32 and carries up to 40 more
                     ' characters.
-                    If clinti.Length > C40 - 9 + 1 Then
+                    If clinti.Length > C40 - 9 Then
                         UltiId += 1
                         R = SendCmdToLast("i" & Format(UltiId, "00") & Mid(UCase(clinti), C40 - 9 + 1, C40), 50)
                     End If
@@ -79,8 +79,8 @@ Partial Public Class FiscalPrinters_TheFactory
                         UltiId += 1
                         R = SendCmdToLast("i" & Format(UltiId, "00") & Left(d2, C40), 50)
                         ' The address and phone are joined. A second line with characters 41 to 80
-                        ' goes out only when the text is longer than 41.
-                        If d2.Length > C40 + 1 And SItamPapel = 0 Then
+                        ' goes out only when the text is longer than 40.
+                        If d2.Length > C40 And SItamPapel = 0 Then
                             UltiId += 1
                             R = SendCmdToLast("i" & Format(UltiId, "00") & Mid(d2, C40 + 1, C40), 50)
                         End If
@@ -415,7 +415,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     UltiId += 1
                     R = SendCmdToLast("i" & Format(UltiId, "00") & Left(diri, C40Enc), 50)
 
-                    If diri.Length > C40Enc + 1 Then
+                    If diri.Length > C40Enc Then
                         UltiId += 1
                         R = SendCmdToLast("i" & Format(UltiId, "00") & Mid(diri, C40Enc + 1, C40Enc), 50)
                     End If
@@ -695,7 +695,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 R = SendCmdToLast("i" & Format(UltiIdMsg, "00") & Left(FisMsgDynamic.ToString, C40Enc), 50)
                 ' The dynamic message takes up to two trailer lines, with characters 41 to 80 on
                 ' the second.
-                If FisMsgDynamic.Length > C40Enc + 1 Then
+                If FisMsgDynamic.Length > C40Enc Then
                     UltiIdMsg += 1
                     R = SendCmdToLast("i" & Format(UltiIdMsg, "00") & Mid(FisMsgDynamic.ToString, C40Enc + 1, C40Enc), 50)
                 End If
