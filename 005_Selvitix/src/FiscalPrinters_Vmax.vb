@@ -1294,7 +1294,7 @@ Ultimo:
             If FisMsgDynamic.Length > 2 Then
                 VmaxHere.TextoNoFiscal(Left(FisMsgDynamic.ToString, isizes))
 
-                If FisMsgDynamic.Length > isizes + 1 Then
+                If FisMsgDynamic.Length > isizes Then
                     VmaxHere.TextoNoFiscal(Mid(FisMsgDynamic.ToString, isizes + 1, isizes))
                 End If
             End If
@@ -1567,7 +1567,7 @@ ultimo:
             If FisMsgDynamic.Length > 2 Then
                 VmaxHere.TextoNoFiscal(Left(FisMsgDynamic.ToString, isizes))
 
-                If FisMsgDynamic.Length > isizes + 1 Then
+                If FisMsgDynamic.Length > isizes Then
                     VmaxHere.TextoNoFiscal(Mid(FisMsgDynamic.ToString, isizes + 1, isizes))
                 End If
             End If
