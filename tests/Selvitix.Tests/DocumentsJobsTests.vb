@@ -239,6 +239,37 @@ Public Class DocumentsJobsTests
         Assert.Equal(1L, CLng(Leer("select count(*) from ventas where ftipo='NCD' and fnumero='" & Numero & "'")))
     End Sub
 
+    <Fact>
+    Public Sub ALetterOrderWhoseWrappedDescriptionPassesThePageLimitGoesOnToASecondPage()
+        Entorno.CarpetaDeDatos("pedido_carta")
+        ' A page of two lines; the second row's description wraps and takes the count to three.
+        Dim ped As New Facturacion
+        ped.Plt_Opciones(42) = 40 : ped.Plt_Opciones(47) = 9 : ped.Plt_Opciones(48) = 8
+        Dim db As New System.Windows.Forms.DataGridView
+        For c As Integer = 0 To 23
+            db.Columns.Add(c.ToString, c.ToString)
+        Next
+        For Each d In {"TORNILLO", New String("D"c, 50), "TUERCA"}
+            db.Rows.Add("1", "1001", d)
+        Next
+        db.AllowUserToAddRows = False
+        Dim Campo = Function(n As String) GetType(Facturacion).GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic)
+        Campo("MaxItems").SetValue(ped, 2) : Campo("MaximoTotal").SetValue(ped, 2) : Campo("Objtt").SetValue(ped, db)
+        Dim Pagina = GetType(Facturacion).GetMethod("PedidoCarta", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim Paginas As New List(Of Integer)
+        Using doc As New Drawing.Printing.PrintDocument
+            doc.PrintController = New Drawing.Printing.PreviewPrintController
+            AddHandler doc.PrintPage, Sub(s, e)
+                                          Pagina.Invoke(ped, {s, e})
+                                          Paginas.Add(If(e.HasMorePages, CInt(Campo("ItemsImpresos").GetValue(ped)), -1))
+                                          If Paginas.Count > 5 Then e.HasMorePages = False
+                                      End Sub
+            doc.Print()
+        End Using
+        ' The first page stops after the wrapped row; the last row goes on a second page.
+        Assert.Equal({2, -1}, Paginas.ToArray())
+    End Sub
+
     ' The captions of the message boxes that accion opens, each closed as it opens.
     Private Shared Function Avisar(accion As Action) As List(Of String)
         Dim Avisos As New List(Of String)
