@@ -171,6 +171,44 @@ Public Class DocumentsJobsTests
     End Sub
 
     <Fact>
+    Public Sub AQuoteWhoseFirstPageEndsOnAWrappedDescriptionGoesOnToASecondPage()
+        ' Ten lines a page (the default layout); the tenth item's description wraps onto an eleventh
+        ' line, so the eleventh item goes on a second page, in both quote layouts.
+        CarpetaDeDatos("docjobs", "Servicios")
+        For Each Modelo In {"Tipo 1", "Tipo 3"}
+            Assert.Equal({10, -1}, PaginasDelPresupuesto(Modelo))
+        Next
+    End Sub
+
+    ' Prints an eleven-item quote in the given layout through its own page routine, as a preview, and
+    ' gives the item reached at the end of each page (-1 on the last page).
+    Private Shared Function PaginasDelPresupuesto(Modelo As String) As Integer()
+        Using f As New Presupuestos
+            f.IniciarGrid()
+            For i As Integer = 1 To 11
+                f.AddGridItem(1, "1001", If(i = 10, StrDup(80, "T"), "TORNILLO"), 10, 10, 10, ModMain.DevTaxNameSTR(1), "UNI", 0, "", 1, "", 0, 0, "", "", 0, 0)
+            Next
+            Dim Fac As New Facturacion
+            ' No printer is assigned: its print dialog is cancelled, and the quote is set up unprinted.
+            Responder(System.Windows.Forms.DialogResult.Cancel, Sub() Fac.PresupuestoMake("1", Modelo, "", "", f.DBItems, 110, 110, 0, 0, 0, 0, False, "CLIENTE PRUEBA", "V12345678", "CARACAS", "0212",
+                Hoy, Hoy, "", "", "", 0, "", 0, 110, 0, 0, 0, 0, 17.6, 0, 0, "Bs", 1, 1, 0, 0, False))
+            Dim Pagina = GetType(Facturacion).GetMethod(If(Modelo = "Tipo 1", "ElpresuPuesto", "ElpresuPuestoB"), BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim Impresos = GetType(Facturacion).GetField("ItemsImpresos", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim Paginas As New List(Of Integer)
+            Using doc As New Drawing.Printing.PrintDocument
+                doc.PrintController = New Drawing.Printing.PreviewPrintController
+                AddHandler doc.PrintPage, Sub(s, e)
+                                              Pagina.Invoke(Fac, {s, e})
+                                              Paginas.Add(If(e.HasMorePages, CInt(Impresos.GetValue(Fac)), -1))
+                                              If Paginas.Count > 5 Then e.HasMorePages = False
+                                          End Sub
+                doc.Print()
+            End Using
+            Return Paginas.ToArray()
+        End Using
+    End Function
+
+    <Fact>
     Public Sub ACustomersConsignmentIsFoundWithTheLinesOfItsOrder()
         ' A new consignment's customer, picked in the customers' list, stays on the screen.
         Using l As New listaClientes
