@@ -209,6 +209,22 @@ Public Class DocumentsJobsTests
     End Function
 
     <Fact>
+    Public Sub TheSerialSheetPutsFiveSerialsOnALineForEachItem()
+        ' The first item's three serials take part of a line; the second item's six still go five and one.
+        Dim db As New System.Windows.Forms.DataGridView
+        For c As Integer = 0 To 10
+            db.Columns.Add(CStr(c), CStr(c))
+        Next
+        db.Rows.Add("2", "1001", "TORNILLO", "", "", "", "", "", "", "", "A1#A2#A3#")
+        db.Rows.Add("6", "1002", "TUERCA", "", "", "", "", "", "", "", "B1#B2#B3#B4#B5#B6#")
+        Dim Fac As New Facturacion
+        Responder(System.Windows.Forms.DialogResult.OK, Sub() Fac.HojadeSeriales("1", "", "", db, "CLIENTE PRUEBA", "V12345678", "CARACAS", "0212", Hoy))
+        Dim Hoja = CType(GetType(Facturacion).GetField("Objtt1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Fac), System.Windows.Forms.ListBox)
+        Dim Seriales = Hoja.Items.Cast(Of Object).Select(Function(l) Split(l.ToString, "S/N:").Length - 1).Where(Function(n) n > 0)
+        Assert.Equal({3, 5, 1}, Seriales)
+    End Sub
+
+    <Fact>
     Public Sub ACustomersConsignmentIsFoundWithTheLinesOfItsOrder()
         ' A new consignment's customer, picked in the customers' list, stays on the screen.
         Using l As New listaClientes
