@@ -1051,7 +1051,7 @@ Public Class FrmProveedor
                 End If
             End If
         Else
-            ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, 30, point1.Y)
+            ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, 30, point1.Y)
             ItemsActuales = 0
             point1.Y = 20
             ev.HasMorePages = True
