@@ -324,6 +324,21 @@ Public Class DocumentsJobsTests
         Assert.Equal({2, -1}, Paginas.ToArray())
     End Sub
 
+    <Fact>
+    Public Sub ALetterOrderWhoseLayoutHoldsNoItemLinesPrintsARowAPageAndEnds()
+        Entorno.CarpetaDeDatos("pedido_carta_cero")
+        ' A layout saved with 0 item lines a page, as its designer allows: three short rows.
+        Dim ped As New Facturacion
+        ped.Plt_Opciones(42) = 40 : ped.Plt_Opciones(47) = 9 : ped.Plt_Opciones(48) = 8
+        Dim db As New System.Windows.Forms.DataGridView With {.ColumnCount = 24, .AllowUserToAddRows = False}
+        For Each d In {"TORNILLO", "TUERCA", "ARANDELA"}
+            db.Rows.Add("1", "1001", d)
+        Next
+        Dim Campo = Function(n As String) GetType(Facturacion).GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic)
+        Campo("MaxItems").SetValue(ped, 0) : Campo("MaximoTotal").SetValue(ped, 2) : Campo("Objtt").SetValue(ped, db)
+        Assert.Equal({1, 2, -1}, PaginasImpresas(ped, "PedidoCarta"))
+    End Sub
+
     ' The captions of the message boxes that accion opens, each closed as it opens.
     Private Shared Function Avisar(accion As Action) As List(Of String)
         Dim Avisos As New List(Of String)
