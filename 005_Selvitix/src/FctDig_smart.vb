@@ -45,12 +45,12 @@ Public Class FctDig_smart
                 Dim dataStream As Stream = response.GetResponseStream()
                 Dim reader2 As New StreamReader(dataStream)
                 Dim responseFromServer As String = reader2.ReadToEnd()
-                response.Close()
                 If responseFromServer = "API Trabajando OK!" Or responseFromServer = "SMART - Derechos Reservados - 2023" Then
                     Exito = True
                     fail = 0
                 End If
             End If
+            response.Close()
             If fail = 1 Then
                 MessageBox.Show(MensajeError, "Error en respuesta de la plataforma", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
@@ -731,7 +731,7 @@ Public Class FctDig_smart
 
             Dim NDescuentoIncondicional As Double = My_Formati(NTotMenosDEsc * prdes / 100, DecTot)
             Dim NRecargoXItems As Double = My_Formati(NTotMenosDEsc * prRec / 100, DecTot)
-            NTotMenosDEsc = My_Formati(NTotMenosDEsc - (NDescuentoIncondicional + NRecargoXItems), DecTot)
+            NTotMenosDEsc = My_Formati(NTotMenosDEsc - NDescuentoIncondicional + NRecargoXItems, DecTot)
 
             Dim Ntaxtamont As Double = My_Formati((NdescuentoAplicadoItem + NDescuentoIncondicional) - NRecargoXItems, DecTot)
             ' The global discount per line is totalled here and taken off Nsubtotal in the header
