@@ -282,7 +282,7 @@ Partial Public Class FiscalPrinters_Aeg
             End If
             dirCliente = ReemP(dirCliente)
             Dim ndFisico As String = "{""cmd"":""" & vcreacion & """,""data"": {""razSoc"":[""" & ReemP(nombreCliente) & """" & MostrandoCliente & _
-                    "],""LineAd""" & ":[""" & "Direccion:" & Left(dirCliente, 48) & totCliente & """," & """" & "Telefono: " & ReemP(tili) & """,""" & npedido & """,""" & "Operador: " & ReemP(nOperador) & """" & totChoferLInea & "]}}"
+                    "],""LineAd""" & ":[""" & "Direccion:" & Left(dirCliente, 38) & totCliente & """," & """" & "Telefono: " & ReemP(tili) & """,""" & npedido & """,""" & "Operador: " & ReemP(nOperador) & """" & totChoferLInea & "]}}"
             SendResultsCommand = bEnviar_Mensaje(ndFisico)
             If SendResultsCommand = False Then
                 Return False
