@@ -67,10 +67,10 @@ Partial Public Class FiscalPrinters_Bematech
                 Mistring = Microsoft.VisualBasic.Left("CLIENTE: " + Microsoft.VisualBasic.Left(clinti, 33), 38) & vbCrLf
                 Bematech_FI_InformeGerencial(Mistring)
             End If
-            ' A name longer than 33 characters continues on a second, upper-cased line starting at
-            ' character 34.
-            If clinti <> Nothing And clinti.Length > 33 Then
-                Mistring = Microsoft.VisualBasic.Mid(UCase(clinti), 34, 38) & vbCrLf
+            ' A name longer than the 29 characters the first line holds continues on a second,
+            ' upper-cased line starting at character 30.
+            If clinti <> Nothing And clinti.Length > 29 Then
+                Mistring = Microsoft.VisualBasic.Mid(UCase(clinti), 30, 38) & vbCrLf
                 Bematech_FI_InformeGerencial(Mistring)
             End If
             If cii <> Nothing Then
