@@ -286,6 +286,35 @@ Public Class AdminTests
     End Sub
 
     <Fact>
+    Public Sub ASurchargedSaleSendsEachItemLineToTheDigitalPlatformWithItsSurchargeAdded()
+        Dim carpeta As String = CarpetaDeDatos("digitalrecargo", "Servicios")
+        Dim libre As New TcpListener(IPAddress.Loopback, 0)
+        libre.Start() : Dim puerto As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port : libre.Stop()
+        Dim servidor As New Thread(Sub() Plataforma.Servir(puerto)) With {.IsBackground = True}
+        servidor.Start() : Thread.Sleep(500)
+        Dim campos(19) As String
+        campos(0) = "TOKEN1" : campos(1) = "J000000010" : campos(2) = "PRINCIPAL" : campos(3) = "Enviar Email al cliente" : campos(4) = "Enviar Items del documento"
+        campos(18) = "CARACAS" : campos(19) = "http://127.0.0.1:" & puerto & "/"
+        Assert.True(New FctDigital().SaveProfileConFact("Smart", String.Join("||", campos) & "||||"))
+        Dim Grid As New DataGridView With {.ColumnCount = 20, .AllowUserToAddRows = False}
+        Grid.Rows.Add(2, "1001", "TORNILLO", 10, 20, "GENERAL")
+        Dim Pagos(10) As Double : Pagos(0) = 25.52
+        Dim Ceros() As Double = {0, 0, 0, 0, 0, 0}
+        ' A 10% surcharge on the 20 of the line: the platform's log (its console) shows the line sent at 22.
+        Dim registro As New StringWriter, consola As TextWriter = Console.Out
+        Console.SetOut(registro)
+        Dim emitida As Boolean
+        Try
+            Responder(DialogResult.OK, Sub() emitida = ModMain.StarInvoiceService(0, False, "Factura Digital Smart", "0", "", "", "", Grid, 22, 25.52, 0, 0, 0, 10, 2, False, "JUAN PEREZ", "V12345678", "CARACAS", "", "juan@example.com", 1, "", "", "", "", "", "", "14/12/2026", "14/12/2026", "10:00",
+                                                     "", "", "", "", Pagos, Enumerable.Repeat("", 11).ToArray(), 25.52, "", 7, {22.0, 0, 0, 0, 0, 0}, {3.52, 0, 0}, Ceros, Ceros, "Bs", 1, 0, 0, "", "", "", "", "", "", "", 0, 0, 0, False))
+        Finally
+            Console.SetOut(consola)
+        End Try
+        Assert.True(emitida)
+        Assert.Contains("""monto"":""22""", registro.ToString())
+    End Sub
+
+    <Fact>
     Public Sub AnAccountCardIsCreatedOnceAndARepeatedNumberIsRefused()
         Dim f As New tarcnt
         f.SerieAccionesLocales(0)
