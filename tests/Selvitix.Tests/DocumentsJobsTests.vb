@@ -180,8 +180,7 @@ Public Class DocumentsJobsTests
         Next
     End Sub
 
-    ' Prints an eleven-item quote in the given layout through its own page routine, as a preview, and
-    ' gives the item reached at the end of each page (-1 on the last page).
+    ' Prints an eleven-item quote in the given layout through its own page routine.
     Private Shared Function PaginasDelPresupuesto(Modelo As String) As Integer()
         Using f As New Presupuestos
             f.IniciarGrid()
@@ -192,19 +191,7 @@ Public Class DocumentsJobsTests
             ' No printer is assigned: its print dialog is cancelled, and the quote is set up unprinted.
             Responder(System.Windows.Forms.DialogResult.Cancel, Sub() Fac.PresupuestoMake("1", Modelo, "", "", f.DBItems, 110, 110, 0, 0, 0, 0, False, "CLIENTE PRUEBA", "V12345678", "CARACAS", "0212",
                 Hoy, Hoy, "", "", "", 0, "", 0, 110, 0, 0, 0, 0, 17.6, 0, 0, "Bs", 1, 1, 0, 0, False))
-            Dim Pagina = GetType(Facturacion).GetMethod(If(Modelo = "Tipo 1", "ElpresuPuesto", "ElpresuPuestoB"), BindingFlags.NonPublic Or BindingFlags.Instance)
-            Dim Impresos = GetType(Facturacion).GetField("ItemsImpresos", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Dim Paginas As New List(Of Integer)
-            Using doc As New Drawing.Printing.PrintDocument
-                doc.PrintController = New Drawing.Printing.PreviewPrintController
-                AddHandler doc.PrintPage, Sub(s, e)
-                                              Pagina.Invoke(Fac, {s, e})
-                                              Paginas.Add(If(e.HasMorePages, CInt(Impresos.GetValue(Fac)), -1))
-                                              If Paginas.Count > 5 Then e.HasMorePages = False
-                                          End Sub
-                doc.Print()
-            End Using
-            Return Paginas.ToArray()
+            Return PaginasImpresas(Fac, If(Modelo = "Tipo 1", "ElpresuPuesto", "ElpresuPuestoB"))
         End Using
     End Function
 
@@ -309,19 +296,8 @@ Public Class DocumentsJobsTests
         db.AllowUserToAddRows = False
         Dim Campo = Function(n As String) GetType(Facturacion).GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic)
         Campo("MaxItems").SetValue(ped, 2) : Campo("MaximoTotal").SetValue(ped, 2) : Campo("Objtt").SetValue(ped, db)
-        Dim Pagina = GetType(Facturacion).GetMethod("PedidoCarta", BindingFlags.Instance Or BindingFlags.NonPublic)
-        Dim Paginas As New List(Of Integer)
-        Using doc As New Drawing.Printing.PrintDocument
-            doc.PrintController = New Drawing.Printing.PreviewPrintController
-            AddHandler doc.PrintPage, Sub(s, e)
-                                          Pagina.Invoke(ped, {s, e})
-                                          Paginas.Add(If(e.HasMorePages, CInt(Campo("ItemsImpresos").GetValue(ped)), -1))
-                                          If Paginas.Count > 5 Then e.HasMorePages = False
-                                      End Sub
-            doc.Print()
-        End Using
         ' The first page stops after the wrapped row; the last row goes on a second page.
-        Assert.Equal({2, -1}, Paginas.ToArray())
+        Assert.Equal({2, -1}, PaginasImpresas(ped, "PedidoCarta"))
     End Sub
 
     <Fact>
