@@ -403,7 +403,7 @@ Partial Public Class FiscalPrinters_Pnp
                 Dim MontoDescPie As Double = (prneto * prdes) / 100
                 prneto = prneto - MontoDescPie
                 Dim MontoRecargoPie As Double = (prneto * prRec) / 100
-                prneto = prneto - MontoRecargoPie
+                prneto = prneto + MontoRecargoPie
                 Dim textl As String = Grilla.Item(2, i).Value 'desc
                 If Fis1 Then textl = Grilla.Item(1, i).Value.ToString & "-" & Grilla.Item(2, i).Value
                 Dim caract As Integer = 20
