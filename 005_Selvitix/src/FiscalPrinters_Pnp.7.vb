@@ -75,7 +75,7 @@ Partial Public Class FiscalPrinters_Pnp
                 MontoAp = MontoAp - TotalDesG
                 'Calculando Recargos
                 Dim TotalRecA As Double = MontoAp * prRec / 100
-                MontoAp = MontoAp - TotalRecA
+                MontoAp = MontoAp + TotalRecA
                 Dim BraviPart As String = fila.Item(2, J).Value
                 If Fis1 Then
                     BraviPart = fila.Item(1, J).Value.ToString & "-" & fila.Item(2, J).Value
@@ -246,7 +246,7 @@ Partial Public Class FiscalPrinters_Pnp
                 MontoAp = MontoAp - DesMonto
                 'Calculando Recargos
                 Dim TotalRecA As Double = MontoAp * prRec / 100
-                MontoAp = MontoAp - TotalRecA
+                MontoAp = MontoAp + TotalRecA
                 Dim BraviPart As String = fila.Item(2, J).Value
 
                 If Fis1 Then
