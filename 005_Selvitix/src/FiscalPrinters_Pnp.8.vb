@@ -75,12 +75,12 @@ Partial Public Class FiscalPrinters_Pnp
 
                 ' The line discount from column 16 is applied first, then prRec on the already
                 ' discounted price. For example, 100 with 10% gives 90, and prRec 5 then gives
-                ' 85.5.
+                ' 94.5.
                 Dim MontoDes As Double = PrecioUN * MyDesctoN / 100
                 PrecioUN = PrecioUN - MontoDes
 
                 Dim MontoRec As Double = PrecioUN * prRec / 100
-                PrecioUN = PrecioUN - MontoRec
+                PrecioUN = PrecioUN + MontoRec
 
                 Dim MyDesc As String = Mygride.Item(2, r).Value
 
