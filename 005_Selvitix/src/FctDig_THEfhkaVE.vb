@@ -1127,7 +1127,7 @@ Public Class FctDig_TheFhkaVE
 				'aplicar descuento porcentual  y/o aumentao por item
 				Dim DescuItm As Double = My_Formati(TotalDescuento * prdes / 100, DecTot)
 				Dim AumentoItm As Double = My_Formati(TotalDescuento * prRec / 100, DecTot)
-				TotalDescuento = My_Formati(TotalDescuento - (DescuItm + AumentoItm), DecTot)
+				TotalDescuento = My_Formati(TotalDescuento - DescuItm + AumentoItm, DecTot)
 				' Continuing: 10 + 4.5 = 14.5, which is sent as descuentoMonto.
 				Dim TotalMontoIncluidoImpuestoLTFcalculado As Double = My_Formati(PrecioItemMenosdescu + DescuItm - AumentoItm, DecTot)
 				' Only item-level discounts accumulate here; this total feeds "Descuentos Por
