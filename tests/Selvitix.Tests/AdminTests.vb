@@ -253,17 +253,8 @@ Public Class AdminTests
     End Sub
     <Fact>
     Public Sub ASaleIsInvoicedOnTheDigitalPlatformTheSettingsPointAtAndARefusalGivesItsNumberBack()
-        Dim carpeta As String = CarpetaDeDatos("digital", "Servicios")
-        ' The platform's stand-in on a free loopback port, which the service URL of the set-up names.
-        Dim libre As New TcpListener(IPAddress.Loopback, 0)
-        libre.Start() : Dim puerto As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port : libre.Stop()
-        Dim servidor As New Thread(Sub() Plataforma.Servir(puerto)) With {.IsBackground = True}
-        servidor.Start() : Thread.Sleep(500)
-        ' Configuración › Factura Digital Smart: token, RIF, branch, e-mail and items options; 18 the branch address, 19 the URL.
-        Dim campos(19) As String
-        campos(0) = "TOKEN1" : campos(1) = "J000000000" : campos(2) = "PRINCIPAL" : campos(3) = "Enviar Email al cliente" : campos(4) = "Enviar Items del documento"
-        campos(18) = "CARACAS" : campos(19) = "http://127.0.0.1:" & puerto & "/"
-        Assert.True(New FctDigital().SaveProfileConFact("Smart", String.Join("||", campos) & "||||"))
+        CarpetaDeDatos("digital", "Servicios")
+        PlataformaSmart("J000000000")
         Dim Grid As New DataGridView With {.ColumnCount = 20, .AllowUserToAddRows = False}
         Grid.Rows.Add(2, "1001", "TORNILLO", 10, 20, "GENERAL")
         Dim Pagos(10) As Double : Pagos(0) = 23.2
@@ -287,15 +278,8 @@ Public Class AdminTests
 
     <Fact>
     Public Sub ASurchargedSaleSendsEachItemLineToTheDigitalPlatformWithItsSurchargeAdded()
-        Dim carpeta As String = CarpetaDeDatos("digitalrecargo", "Servicios")
-        Dim libre As New TcpListener(IPAddress.Loopback, 0)
-        libre.Start() : Dim puerto As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port : libre.Stop()
-        Dim servidor As New Thread(Sub() Plataforma.Servir(puerto)) With {.IsBackground = True}
-        servidor.Start() : Thread.Sleep(500)
-        Dim campos(19) As String
-        campos(0) = "TOKEN1" : campos(1) = "J000000010" : campos(2) = "PRINCIPAL" : campos(3) = "Enviar Email al cliente" : campos(4) = "Enviar Items del documento"
-        campos(18) = "CARACAS" : campos(19) = "http://127.0.0.1:" & puerto & "/"
-        Assert.True(New FctDigital().SaveProfileConFact("Smart", String.Join("||", campos) & "||||"))
+        CarpetaDeDatos("digitalrecargo", "Servicios")
+        PlataformaSmart("J000000010")
         Dim Grid As New DataGridView With {.ColumnCount = 20, .AllowUserToAddRows = False}
         Grid.Rows.Add(2, "1001", "TORNILLO", 10, 20, "GENERAL")
         Dim Pagos(10) As Double : Pagos(0) = 25.52
@@ -312,6 +296,20 @@ Public Class AdminTests
         End Try
         Assert.True(emitida)
         Assert.Contains("""monto"":""22""", registro.ToString())
+    End Sub
+
+    ' The platform's stand-in on a free loopback port, and Configuración › Factura Digital Smart set up
+    ' for the issuer rif: token, RIF, branch, e-mail and items options; 18 the branch address, 19 the
+    ' service URL, which names the stand-in's port.
+    Private Shared Sub PlataformaSmart(rif As String)
+        Dim libre As New TcpListener(IPAddress.Loopback, 0)
+        libre.Start() : Dim puerto As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port : libre.Stop()
+        Dim servidor As New Thread(Sub() Plataforma.Servir(puerto)) With {.IsBackground = True}
+        servidor.Start() : Thread.Sleep(500)
+        Dim campos(19) As String
+        campos(0) = "TOKEN1" : campos(1) = rif : campos(2) = "PRINCIPAL" : campos(3) = "Enviar Email al cliente" : campos(4) = "Enviar Items del documento"
+        campos(18) = "CARACAS" : campos(19) = "http://127.0.0.1:" & puerto & "/"
+        Assert.True(New FctDigital().SaveProfileConFact("Smart", String.Join("||", campos) & "||||"))
     End Sub
 
     <Fact>
