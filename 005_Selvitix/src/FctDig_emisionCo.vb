@@ -113,6 +113,11 @@ Public Class FctDig_emisionCo
         Return cufedirchek
     End Function
 
+    Private Function JsonTexto(texto As String) As String
+        If texto Is Nothing Then Return ""
+        Return texto.Replace("\", "\\").Replace("""", "\""")
+    End Function
+
     Friend Function EnviarEmailInvoice(Nserie As String, IDTipoc As String, NroControl As String, emailstr As String, Nrodoc As String) As String
         Dim NxResultadoEnvio As String = "199|Error no Identificado"
         If TokenMainEmisionCO = "" Then AbrirConfLocal()
@@ -183,7 +188,8 @@ Public Class FctDig_emisionCo
             If errltexto = "" Then Return False
             ' The added pipe makes sure errl(1) exists even when the reply has no separator.
             ' PostComProcesar puts the status code at index 0 and the body after it.
-            Dim errl() As String = Split(errltexto & "|", "|")
+            Dim errl() As String = Split(errltexto & "|", "|", 2)
+            errl(1) = errl(1).Substring(0, Math.Max(0, errl(1).Length - 1))
             Dim Respuesta As New RespuestaDian
             Dim serializer As New System.Web.Script.Serialization.JavaScriptSerializer
             Respuesta = serializer.Deserialize(Of RespuestaDian)(errl(1))
@@ -306,8 +312,8 @@ Public Class FctDig_emisionCo
     End Sub
 
     ''' <summary>
-    ''' Returns "201|body" for HTTP 200, "status|body" for another status that does not throw, and
-    ''' "199|error" on any exception in the request.
+    ''' Returns "201|body" for HTTP 200, "status|body" for another status, and "199|error" on any
+    ''' other exception in the request.
     ''' </summary>
     Private Function PostComProcesar(EndPointR As String, DatosSTR As String, TokenBearer As String) As String
         Dim answerICHIN As String = ""
@@ -320,20 +326,20 @@ Public Class FctDig_emisionCo
             EndPointR = EndPointR.Remove(0, 1)
         End If
         Dim llinkk As String = UrlLink & EndPointR
-        Dim request As HttpWebRequest = HttpWebRequest.Create(llinkk)
-        request.Method = "POST"
-        request.ContentType = "application/json"
-        request.Accept = "application/json"
-        If TokenBearer <> "" Then
-            request.Headers.Add("Authorization", TokenBearer)
-        End If
-        Dim cadena2Proc As String = DatosSTR
-
-        Dim data As Byte() = System.Text.Encoding.UTF8.GetBytes(cadena2Proc)
-        ' The length is the UTF-8 byte count, not the character count. "Común" is 5 characters but
-        ' 6 bytes, so a string length would cut accented bodies short.
-        request.ContentLength = data.Length
         Try
+            Dim request As HttpWebRequest = HttpWebRequest.Create(llinkk)
+            request.Method = "POST"
+            request.ContentType = "application/json"
+            request.Accept = "application/json"
+            If TokenBearer <> "" Then
+                request.Headers.Add("Authorization", TokenBearer)
+            End If
+            Dim cadena2Proc As String = DatosSTR
+
+            Dim data As Byte() = System.Text.Encoding.UTF8.GetBytes(cadena2Proc)
+            ' The length is the UTF-8 byte count, not the character count. "Común" is 5 characters
+            ' but 6 bytes, so a string length would cut accented bodies short.
+            request.ContentLength = data.Length
             Using stream As Stream = request.GetRequestStream()
                 stream.Write(data, 0, data.Length)
             End Using
@@ -344,7 +350,7 @@ Public Class FctDig_emisionCo
                     Dim responseString As String = Reader.ReadToEnd()
                     ' Only HTTP 200 becomes the "201|" prefix that AdministraResultadoX accepts.
                     ' GetResponse throws WebException for error statuses, so those arrive through
-                    ' the Catch as "199|".
+                    ' the Catch as "status|body".
                     If statusCode = 200 Then
                         answerICHIN = "201|" & responseString
                     Else
@@ -354,6 +360,10 @@ Public Class FctDig_emisionCo
 
             End Using
             Return answerICHIN
+        Catch wex As WebException When wex.Response IsNot Nothing
+            Using Reader As New IO.StreamReader(wex.Response.GetResponseStream)
+                Return CInt(CType(wex.Response, HttpWebResponse).StatusCode) & "|" & Reader.ReadToEnd()
+            End Using
         Catch
             Return "199|" & Err.Number & " " & Err.Description
         End Try
@@ -443,7 +453,7 @@ Public Class FctDig_emisionCo
         Dim FechaEmite0 As String = FechaFormatedYMD(FechaEmite).Replace("/", "-")
         Dim FechaVence0 As String = FechaFormatedYMD(FechaVence).Replace("/", "-")
         If Fechaafect <> "" Then Fechaafect = FechaFormatedYMD(Fechaafect).Replace("/", "-")
-        Dim HoraEmit As String = Format(TimeOfDay, "hh:mm:ss")
+        Dim HoraEmit As String = Format(TimeOfDay, "HH:mm:ss")
 
         If Nemail = "" Then Nemail = NemailTrash
 
@@ -554,7 +564,7 @@ Public Class FctDig_emisionCo
         End If
 
         Dim Liabilty_type = """liability_type_code"":""" & Liabilty_typex & """"
-        psb2.Append("""customer"": {""identification_number"":" & Identifica & "," & dvstr & """name"":""" & clinti & """,""phone"":""" & Ntelefcliente & """,""address"":""" & Ndireccione & """,""email"":""" & Nemail & """,""merchant_registration"":""No tiene"",""identification_type_code"":""" & ntipoidemision & """,""language_code"":""es"",""organization_type_code"":""" & ntipopersonaNum & """,""country_code"":""CO"",""municipality_code"":""" & defaultOfficial & """,""regime_type_code"":""" & Ctermin & """,""tax_code"":""01""," & Liabilty_type & "},")
+        psb2.Append("""customer"": {""identification_number"":" & Identifica & "," & dvstr & """name"":""" & JsonTexto(clinti) & """,""phone"":""" & Ntelefcliente & """,""address"":""" & JsonTexto(Ndireccione) & """,""email"":""" & Nemail & """,""merchant_registration"":""No tiene"",""identification_type_code"":""" & ntipoidemision & """,""language_code"":""es"",""organization_type_code"":""" & ntipopersonaNum & """,""country_code"":""CO"",""municipality_code"":""" & defaultOfficial & """,""regime_type_code"":""" & Ctermin & """,""tax_code"":""01""," & Liabilty_type & "},")
         Dim PAymentMethod = "1"
         If Cond_pago Then PAymentMethod = "2"
         Dim ThirdPayType = "1"
@@ -760,7 +770,7 @@ Public Class FctDig_emisionCo
         Dim FechaEmite0 As String = FechaFormatedYMD(FechaEmite).Replace("/", "-")
         Dim FechaVence0 As String = FechaFormatedYMD(FechaVence).Replace("/", "-")
         If Fechaafect <> "" Then Fechaafect = FechaFormatedYMD(Fechaafect).Replace("/", "-")
-        Dim HoraEmit As String = Format(TimeOfDay, "hh:mm:ss")
+        Dim HoraEmit As String = Format(TimeOfDay, "HH:mm:ss")
 
         If Nemail = "" Then Nemail = NemailTrash
 
@@ -838,7 +848,7 @@ Public Class FctDig_emisionCo
         ' fill the register name and the cashier.
         psb1.Append("""cash_register"": {""name"":""" & EstacionDiarioTurno & """,""ubication"":""Almacen"",""cashier"":""" & OperadorDiariodeTurno & """,""type"":""Caja de Venta"",""sale_reference"":""" & PedNum & """,""subtotal"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, Nsubtotal, ISO4217Code), DecTot)) & """},")
         Dim ConsumerLoyalty = 20 'NumberOfLoyaltyPoints
-        psb1.Append("""customer_benefits"": {""identification_number"":""" & cii & """,""name"":""" & clinti & """,""points"":""" & ConsumerLoyalty & """},")
+        psb1.Append("""customer_benefits"": {""identification_number"":""" & cii & """,""name"":""" & JsonTexto(clinti) & """,""points"":""" & ConsumerLoyalty & """},")
         psb1.Append("""software_manufacturer"": {""software_developer"":""Sistemas DordaBex"",""registration_name"":""Sistemas DordaBex"",""software_name"":""Sistemas DordaBex - Selvitix ""},")
         Dim defaultOfficial As String = "05001"
         Dim treatergrups() As String = Split(codextras, "*")
@@ -867,7 +877,7 @@ Public Class FctDig_emisionCo
         End If
 
         Dim Liabilty_type = """liability_type_code"":""" & Liabilty_typex & """"
-        psb2.Append("""customer"": {""identification_number"":" & Identifica & "," & dvstr & """name"":""" & clinti & """,""phone"":""" & Ntelefcliente & """,""address"":""" & Ndireccione & """,""email"":""" & Nemail & """,""merchant_registration"":""No tiene"",""identification_type_code"":""" & DIgitoV & """,""language_code"":""es"",""organization_type_code"":""" & ntipopersonaNum & """,""country_code"":""CO"",""municipality_code"":""" & defaultOfficial & """,""regime_type_code"":""" & Ctermin & """,""tax_code"":""01""," & Liabilty_type & "},")
+        psb2.Append("""customer"": {""identification_number"":" & Identifica & "," & dvstr & """name"":""" & JsonTexto(clinti) & """,""phone"":""" & Ntelefcliente & """,""address"":""" & JsonTexto(Ndireccione) & """,""email"":""" & Nemail & """,""merchant_registration"":""No tiene"",""identification_type_code"":""" & DIgitoV & """,""language_code"":""es"",""organization_type_code"":""" & ntipopersonaNum & """,""country_code"":""CO"",""municipality_code"":""" & defaultOfficial & """,""regime_type_code"":""" & Ctermin & """,""tax_code"":""01""," & Liabilty_type & "},")
         Dim PAymentMethod = "1"
         If Cond_pago Then PAymentMethod = "2"
         Dim ThirdPayType = "1"
@@ -1011,7 +1021,7 @@ Public Class FctDig_emisionCo
 
         ' Same comma rule as the invoice body: each block ends with a comma and the lines come
         ' last.
-        sb4.Append("{" & psb1.ToString & psb2.ToString & psb3.ToString & psb4.ToString & psb6.ToString & ci.ToString & "}")
+        sb4.Append("{" & psb1.ToString & psb2.ToString & psb3.ToString & psbAllowanceCharge.ToString & psb4.ToString & psb6.ToString & ci.ToString & "}")
         Dim ResUltimo As String
         ResUltimo = PostComProcesar(EndPointSufix, sb4.ToString, "Bearer " & TokenMainEmisionCO)
         If AdministraResultadoX(ResUltimo) Then
