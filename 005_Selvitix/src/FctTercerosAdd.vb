@@ -57,7 +57,10 @@ Public Class FctTercerosAdd
                 If SujetoEpecial = 1 Then band = True
             End If
             Return band
-        Catch ex As Exception : Return False : End Try
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
+            Return False
+        End Try
     End Function
     Private Sub txtrif_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtrif.KeyPress
         If e.KeyChar = Chr(13) Then
