@@ -135,7 +135,7 @@ Public Class FiscalInf
             If printer.Get_DOC_FromMemoriaAuditoria(lblprinter.Text, txtfechaaudt1.Text, txtfechaaudt2.Text, cmbtipo.Text, 1) Then
                 txtresultado.Text += "Encontrado el documento satisfactoriamente ..." & vbCrLf
             Else
-                txtresultado.Text += "¡No se encuentra el Documento (" & txtndesde.Text & ")!" & vbCrLf
+                txtresultado.Text += "¡No se encuentra el Documento (" & txtfechaaudt1.Text & ")!" & vbCrLf
             End If
         ElseIf LblWhat.Text = "Ultimo Número de Documento" Then
             Dim r4 As String = printer.Get_UltimosSecuenciales(lblprinter.Text)
@@ -190,27 +190,27 @@ Public Class FiscalInf
     ''' CheckedChanged fires on uncheck as well as check, and radios on TabPage1, TabPage2 and
     ''' GroupBox2 form separate groups. LblWhat holds whatever the last handler wrote.
     ''' </summary>
-    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged
+    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged, RadioButton1.Click
         LblWhat.Text = "Estado de la Impresora"
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton2.CheckedChanged
+    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton2.CheckedChanged, RadioButton2.Click
         LblWhat.Text = "Reconectar Impresora"
     End Sub
 
-    Private Sub RadioButton3_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton3.CheckedChanged
+    Private Sub RadioButton3_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton3.CheckedChanged, RadioButton3.Click
         LblWhat.Text = "Realizar un Cierre X"
     End Sub
 
-    Private Sub RadioButton4_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton4.CheckedChanged
+    Private Sub RadioButton4_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton4.CheckedChanged, RadioButton4.Click
         LblWhat.Text = "Realizar un Cierre Z"
     End Sub
 
-    Private Sub RadioButton8_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton8.CheckedChanged
+    Private Sub RadioButton8_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton8.CheckedChanged, RadioButton8.Click
         LblWhat.Text = "Reporte Z por Numeros"
     End Sub
 
-    Private Sub RadioButton7_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton7.CheckedChanged
+    Private Sub RadioButton7_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton7.CheckedChanged, RadioButton7.Click
         LblWhat.Text = "Reporte Z por Fechas"
     End Sub
 
@@ -238,7 +238,7 @@ Public Class FiscalInf
         If e.KeyChar = Chr(13) And txtNzeta1.Text <> Nothing Then txtnzeta2.Focus()
     End Sub
 
-    Private Sub RadioButton9_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton9.CheckedChanged
+    Private Sub RadioButton9_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton9.CheckedChanged, RadioButton9.Click
         LblWhat.Text = "Documento en Memoria # Por Número"
     End Sub
 
@@ -300,31 +300,31 @@ Public Class FiscalInf
         If e.KeyChar = Chr(13) Then txtndesde.Focus()
     End Sub
 
-    Private Sub rbdoc_CheckedChanged(sender As Object, e As EventArgs) Handles rbdoc.CheckedChanged
+    Private Sub rbdoc_CheckedChanged(sender As Object, e As EventArgs) Handles rbdoc.CheckedChanged, rbdoc.Click
         LblWhat.Text = "Ultimo Número de Documento"
     End Sub
 
-    Private Sub RadioButton11_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton11.CheckedChanged
+    Private Sub RadioButton11_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton11.CheckedChanged, RadioButton11.Click
         LblWhat.Text = "Programación"
     End Sub
 
-    Private Sub RadioButton12_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton12.CheckedChanged
+    Private Sub RadioButton12_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton12.CheckedChanged, RadioButton12.Click
         LblWhat.Text = "Imprimir Prueba"
     End Sub
 
-    Private Sub RadioButton13_CheckedChanged_1(sender As Object, e As EventArgs) Handles RadioButton13.CheckedChanged
+    Private Sub RadioButton13_CheckedChanged_1(sender As Object, e As EventArgs) Handles RadioButton13.CheckedChanged, RadioButton13.Click
         LblWhat.Text = "Documento en Memoria # Por Fechas"
     End Sub
 
-    Private Sub RadioButton14_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton14.CheckedChanged
+    Private Sub RadioButton14_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton14.CheckedChanged, RadioButton14.Click
         LblWhat.Text = "Imprimir Documentos fiscales"
     End Sub
 
-    Private Sub radbi15_CheckedChanged(sender As Object, e As EventArgs) Handles radbi15.CheckedChanged
+    Private Sub radbi15_CheckedChanged(sender As Object, e As EventArgs) Handles radbi15.CheckedChanged, radbi15.Click
         LblWhat.Text = "Imprimir 10 Documentos fiscales continuos"
     End Sub
 
-    Private Sub RadioButton15_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton15.CheckedChanged
+    Private Sub RadioButton15_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton15.CheckedChanged, RadioButton15.Click
         LblWhat.Text = "Optener IP de Equipo"
     End Sub
 End Class
