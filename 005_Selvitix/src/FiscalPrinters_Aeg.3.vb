@@ -17,8 +17,7 @@ Partial Public Class FiscalPrinters_Aeg
 
             ' The text is placed straight inside a JSON string literal, so it is cleaned before
             ' the concatenation, not after.
-            Dim json As String = "{""cmd"":""comPoNC"",""data"":[""" & itemDescribe & """]}
-                }"
+            Dim json As String = "{""cmd"":""comPoNC"",""data"":[""" & itemDescribe & """]}"
 
             Dim enviado As Boolean = bEnviar_Mensaje(json)
             If Not enviado Then Return False
@@ -39,8 +38,7 @@ Partial Public Class FiscalPrinters_Aeg
 
             itemDescribe = ReemP(nx.CleanStringForUTF8(itemDescribe))
             'pieTiNC()ai{“data”:[<item01>,<item02>,.....]}
-            Dim json As String = "{""cmd"":""pieTiNC"",""data"":[""" & itemDescribe & """]}
-                }"
+            Dim json As String = "{""cmd"":""pieTiNC"",""data"":[""" & itemDescribe & """]}"
 
             Dim enviado As Boolean = bEnviar_Mensaje(json)
             If Not enviado Then Return False
@@ -227,8 +225,7 @@ Partial Public Class FiscalPrinters_Aeg
             'comPoND()ai{“data”:[<item01>,<item02>]}
             itemDescribe = ReemP(nx.CleanStringForUTF8(itemDescribe))
 
-            Dim json As String = "{""cmd"":""comPoND"",""data"":[""" & itemDescribe & """]}
-                }"
+            Dim json As String = "{""cmd"":""comPoND"",""data"":[""" & itemDescribe & """]}"
 
             Dim enviado As Boolean = bEnviar_Mensaje(json)
             If Not enviado Then Return False
@@ -249,8 +246,7 @@ Partial Public Class FiscalPrinters_Aeg
             'pieTiND()ai{“data”:[<item01>,<item02>]}
             itemDescribe = ReemP(nx.CleanStringForUTF8(itemDescribe))
 
-            Dim json As String = "{""cmd"":""pieTiND"",""data"":[""" & itemDescribe & """]}
-                }"
+            Dim json As String = "{""cmd"":""pieTiND"",""data"":[""" & itemDescribe & """]}"
 
             Dim enviado As Boolean = bEnviar_Mensaje(json)
             If Not enviado Then Return False
