@@ -25,7 +25,7 @@ Partial Public Class FiscalPrinters_Aeg
                 Return False
             End If
             ' The number is padded to six digits, so 42 becomes "000042".
-            Exito = AEG_OpenDocNofiscal(Left(BufferDatos.reciboNro & Format(Val(NreciboX), "000000"), isizes))
+            Exito = AEG_OpenDocNofiscal(Left(BufferDatos.reciboNro & Format(NroRecibo, "000000"), isizes))
             If Exito = False Then
                 AEG_Closeport()
                 Return False
@@ -80,15 +80,15 @@ Partial Public Class FiscalPrinters_Aeg
                         AEG_SendItemDocNofiscal("", Left(LineaCompleta, isizes))
                         If LineaCompleta.Length > isizes Then
                             For contdesc = isizes + 1 To LineaCompleta.Length
-                                If contdesc2 = isizes Or contdesc = LineaCompleta.Length Then
+                                If contdesc2 = isizes - 1 Or contdesc = LineaCompleta.Length Then
                                     needfeed = 1
-                                    contdesc2 = 0
                                 Else
                                     contdesc2 = contdesc2 + 1
                                 End If
                                 If needfeed = 1 Then
-                                    AEG_SendItemDocNofiscal("", Mid(LineaCompleta, isizes + 1, isizes))
+                                    AEG_SendItemDocNofiscal("", Mid(LineaCompleta, contdesc - contdesc2, isizes))
                                     needfeed = 0
+                                    contdesc2 = 0
                                 End If
                             Next
                         End If
@@ -174,8 +174,8 @@ Partial Public Class FiscalPrinters_Aeg
                         TipoDatoExento = "(E)"
                     End If
                     ' Locals declared with Dim inside a loop keep their value from the previous
-                    ' iteration in VB, so this is zero only on the first row.
-                    Dim tmpdsct As Double
+                    ' iteration in VB, so this is set to zero explicitly for every row.
+                    Dim tmpdsct As Double = 0
                     If IsNumeric(Cajita(16, Fila).Value) Then
                         tmpdsct = Cajita(16, Fila).Value
                     End If
@@ -223,7 +223,7 @@ Partial Public Class FiscalPrinters_Aeg
                     End If
                 Next
                 AEG_SendItemDocNofiscal("", StrDup(isizes, "-"))
-                Dim fgu As String = "800"
+                Dim fgu As String = ""
                 AEG_SendItemDocNofiscal("", fgu & Left("TOT** " & Space(isizes), isizes - 19) & "  " & Right(Space(17) & Mone.ToString & Format(TotalDoc, "#,##0.00"), 17))
                 AEG_SendItemDocNofiscal("", StrDup(isizes, "-"))
                 Exito = AEG_CloseDocNofiscal("   ")
@@ -413,7 +413,7 @@ Partial Public Class FiscalPrinters_Aeg
                     TipoDatoExento = 5
                 End If
                 Dim QtyItem As Double = Cajita(0, X).Value
-                Dim tmpdsct As Double
+                Dim tmpdsct As Double = 0
                 If IsNumeric(Cajita(16, X).Value) Then tmpdsct = Cajita(16, X).Value
                 PRUNI = Cajita(3, X).Value
                 uniT = PRUNI * QtyItem
