@@ -65,7 +65,7 @@ Partial Public Class FiscalPrinters_Aeg
 
             ' The name continues on a second line, uppercased. With isizes 40, the first line
             ' holds "CLIENTE: " plus 31 characters, and the second line starts at character 32.
-            If clinti <> Nothing And clinti.Length > isizes - 9 Then
+            If clinti <> Nothing AndAlso clinti.Length > isizes - 9 Then
                 AEG_SendItemDocNofiscal("", Mid(UCase(clinti), isizes - 9 + 1, isizes))
 
             End If
@@ -82,7 +82,7 @@ Partial Public Class FiscalPrinters_Aeg
 
             ' The address continues on a second line from character isizes+1. Anything past twice
             ' isizes is dropped.
-            If diri <> Nothing And diri.Length > isizes Then
+            If diri <> Nothing AndAlso diri.Length > isizes Then
                 AEG_SendItemDocNofiscal("", Mid(diri, isizes + 1, isizes))
             End If
 
@@ -170,6 +170,7 @@ Partial Public Class FiscalPrinters_Aeg
                 Else
                     TAX1 = "(E)"
                 End If
+                DESCP = 0
                 If IsNumeric(DAT.Item(16, POS).Value) Then
                     DESCP = DAT.Item(16, POS).Value
                 End If
@@ -220,7 +221,7 @@ Partial Public Class FiscalPrinters_Aeg
                     AEG_SendItemDocNofiscal("", Left(Lote, isizes))
                 End If
                 If Fis2 = True And DAT.Item(7, POS).Value <> Nothing Then
-                    AEG_SendItemDocNofiscal("", "Garantia: " & Left(DAT.Item(7, POS).Value, isizes))
+                    AEG_SendItemDocNofiscal("", "Garantia: " & Left(DAT.Item(7, POS).Value, isizes - 10))
                 End If
                 If DESCP > 0 Then
                     AEG_SendItemDocNofiscal("", "Descuento en Producto " & DESCP & "% ")
@@ -284,9 +285,8 @@ Partial Public Class FiscalPrinters_Aeg
 
             AEG_SendItemDocNofiscal("", StrDup(isizes, "-"))
             Dim comando As String
-            comando = "800"
-            ' After the prefix, the label of isizes-19, two spaces and the 17-character amount
-            ' fill exactly isizes.
+            comando = ""
+            ' The label of isizes-19, two spaces and the 17-character amount fill exactly isizes.
             AEG_SendItemDocNofiscal("", comando & Left("T*TAL " & Space(isizes), isizes - 19) & "  " & Right(Space(17) & Mone.ToString & Format(MontoApagar, "#,##0.00"), 17))
             AEG_SendItemDocNofiscal("", StrDup(isizes, "-"))
             ' A credit sale prints fixed text in place of the payment detail.
