@@ -384,12 +384,14 @@ Partial Public Class FiscalPrinters_Aeg
             If firstFRIF.Length > 2 Then FraudeRif.Append(firstFRIF.ToUpper)
             ' Next number is last plus one. A non-numeric reply makes Val return 0, so the next
             ' number becomes 1.
+            ' NControlft follows the document hp22 names: 0 an invoice, 1 a credit note, else a
+            ' debit note.
             NFacturaGeneral = Val(IFnumpr) + 1
-            NControlft = NFacturaGeneral
+            If hp22 = 0 Then NControlft = NFacturaGeneral
             NCreditoGeneral = Val(ICnumpr) + 1
-            NControlft = NCreditoGeneral
+            If hp22 = 1 Then NControlft = NCreditoGeneral
             NDebitogeneral = Val(nodepr) + 1
-            NControlft = NDebitogeneral
+            If hp22 > 1 Then NControlft = NDebitogeneral
             lAZz = Val(Ztpracu) + 1
             AEG_Closeport()
         Catch ex As Exception
