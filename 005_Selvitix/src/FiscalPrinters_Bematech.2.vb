@@ -34,7 +34,7 @@ Partial Public Class FiscalPrinters_Bematech
 
             Dim gg As Integer = 0, hh As Integer = 0
 
-            Dim Ifis As String = Strings.Left(DatosEmpresaRecibo.reciboNro + Format(Val(NreciboX), "000000"), isizes) & vbNewLine
+            Dim Ifis As String = Strings.Left(DatosEmpresaRecibo.reciboNro + Format(NroRecibo, "000000"), isizes) & vbNewLine
             Bematech_FI_InformeGerencial(Ifis)
 
             Ifis = Strings.Left(DatosEmpresaRecibo.nombre, isizes) & vbNewLine
@@ -111,15 +111,18 @@ Partial Public Class FiscalPrinters_Bematech
                         Bematech_FI_InformeGerencial(Ifis)
                         If SPT.Length > isizes Then
                             Dim ii As Integer
+                            Dim ini As Integer = isizes + 1
+                            gg = 0 : hh = 0
                             For ii = isizes + 1 To SPT.Length
-                                If gg = isizes Or ii = SPT.Length Then
+                                If gg = isizes - 1 Or ii = SPT.Length Then
                                     hh = 1 : gg = 0
                                 Else
                                     gg = gg + 1
                                 End If
                                 If hh = 1 Then
-                                    Ifis = Strings.Mid(SPT, isizes + 1, isizes) & vbNewLine
+                                    Ifis = Strings.Mid(SPT, ini, isizes) & vbNewLine
                                     Bematech_FI_InformeGerencial(Ifis)
+                                    ini = ii + 1
                                     hh = 0
                                 End If
                             Next
@@ -243,6 +246,7 @@ Partial Public Class FiscalPrinters_Bematech
                 If sepif <> 1 Then Return False
                 Return True
             Catch ex As Exception
+                Bematech_FI_CierraInformeGerencial()
                 Return False
             End Try
         End If
@@ -523,9 +527,9 @@ Partial Public Class FiscalPrinters_Bematech
             End If
             If MontosPagados(10) > 0 Then
                 Dim MontoPres7 = MontosPagados(10)
-                ' Same deduction as for index 4. Index 10 is also registered under the category 10
-                ' description.
-                If ElIGTF > 0 Then MontoPres7 = My_Formati(MontosPagados(10) - ElIGTF, DecTot, 0)
+                ' Same deduction as for index 4, of the part that index 4 did not take. Index 10 is
+                ' also registered under the category 10 description.
+                If ElIGTF > 0 AndAlso Not (MontosPagados(4) > ElIGTF) Then MontoPres7 = My_Formati(MontosPagados(10) - (ElIGTF - MontosPagados(4)), DecTot, 0)
                 If MontoPres7 > 0 Then
                     SDet = Strings.Left(Prod_det.DevCategoriaMedioPagoSTR(10), 15)
                     Dim PagPres = Format(MontoPres7, "0.00")
