@@ -203,6 +203,9 @@ Partial Public Class FiscalPrinters_Bematech
                         ctrc = CStr(0)
                         nRet = Bematech_FI_IniciaCierreCuponIGTF(ctrc)
                     End If
+                    If nRet <> 1 Then
+                        PFNerror = True
+                    End If
                 End If
 
             Catch ex As Exception
@@ -384,6 +387,7 @@ Partial Public Class FiscalPrinters_Bematech
                 End If
 
                 i = CDbl(Datagrid1.Item(3, renglon).Value)
+                If dcto1 > 0 Then nItemsDescount += 1
 
                 ItemUniMed = "I"
 
