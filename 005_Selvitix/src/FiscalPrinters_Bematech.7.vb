@@ -75,10 +75,13 @@ Partial Public Class FiscalPrinters_Bematech
                 Else
                     MiTasaIva = "II"
                 End If
-                ' dpp is not reset for each row, so a non-numeric cell keeps the previous row's
-                ' discount, or 0 on the first row.
+                ' dpp is reset for each row, so a non-numeric cell gives a discount of 0.
+                dpp = 0
                 If IsNumeric(GrdFactu.Item(16, Nitem).Value) Then
                     dpp = GrdFactu.Item(16, Nitem).Value
+                End If
+                If dpp > 0 Then
+                    fndesc = fndesc + 1
                 End If
 
                 cantart = CDbl(GrdFactu.Item(3, Nitem).Value)
