@@ -555,6 +555,7 @@ Partial Public Class FiscalPrinters_Bematech
             BM_Operador = True
 
         Catch ex As Exception
+            Bematech_FI_CierraInformeGerencial()
             BM_Operador = False
         Finally
 
@@ -640,6 +641,7 @@ Partial Public Class FiscalPrinters_Bematech
             BM_PrintCosas = True
 
         Catch ex As Exception
+            Bematech_FI_CierraInformeGerencial()
             BM_PrintCosas = False
         Finally
 
