@@ -30,13 +30,15 @@ Public Class FiscalPrinters_CorpEcrs
         Dim Sal As Boolean = False
         QUO_Iniciopts()
         Dim Minu = Dfiscal.ObtenerEstado
-        If Dfiscal.RetornoObtenerEstado.iEstado = 0 Then Sal = True
+        If Minu <= 0 AndAlso Dfiscal.RetornoObtenerEstado.iEstado = 0 Then Sal = True
         QUO_CerrarPuerto()
         Return Sal
     End Function
     Friend Function QUO_GetReadStatus() As Boolean
         Dim Minu = Dfiscal.ObtenerEstado
         If Minu > 0 Then
+            Return QUO_StatusErroR(Minu.ToString)
+        ElseIf Minu = 0 Then
             Dim nError As Integer = Dfiscal.RetornoObtenerEstado.iEstado
             Return QUO_StatusErroR(nError.ToString)
         End If
@@ -141,23 +143,25 @@ Public Class FiscalPrinters_CorpEcrs
     Friend Function QUO_CierreZ() As Boolean
         Try
             QUO_Iniciopts()
-            Dfiscal.ReporteZ()
+            Dim Minu As Integer = Dfiscal.ReporteZ()
             QUO_CerrarPuerto()
-            Return True
+            Return Minu = 0
         Catch ex As Exception
             MsgBox("Ocurrio un Error al realizar el cierre diario Z ", MsgBoxStyle.Critical, "Impresora Fiscal")
             QUO_GetReadStatus()
+            QUO_CerrarPuerto()
         End Try
     End Function
     Friend Function QUO_CierreX() As Boolean
         Try
             QUO_Iniciopts()
-            Dfiscal.ReporteX()
+            Dim Minu As Integer = Dfiscal.ReporteX()
             QUO_CerrarPuerto()
-            Return True
+            Return Minu = 0
         Catch ex As Exception
             MsgBox("Ocurrio un Error al realizar el cierre X ", MsgBoxStyle.Critical, "Impresora Fiscal")
             QUO_GetReadStatus()
+            QUO_CerrarPuerto()
         End Try
     End Function
     Private Function QUO_StatusErroR(ByVal nError As String) As Boolean
@@ -205,7 +209,7 @@ Public Class FiscalPrinters_CorpEcrs
         QUO_Iniciopts()
         Dim Sal = Dfiscal.AbrirCajonDinero(0)
         QUO_CerrarPuerto()
-        If Sal = 0 Then
+        If Sal <> 0 Then
             Return False
         End If
         Return True
@@ -294,6 +298,7 @@ Public Class FiscalPrinters_CorpEcrs
         Catch ex As Exception
             MsgBox("Ocurrió un Error en Impresión de documento", MsgBoxStyle.Critical, "Error al imprimir")
             QUO_CancelTR()
+            QUO_CerrarPuerto()
             Return False
         End Try
     End Function
@@ -465,7 +470,7 @@ Public Class FiscalPrinters_CorpEcrs
             Minu = Dfiscal.AbrirDNF()
             HeaderDocsPrint(isizes)
             Minu = Dfiscal.LineaDNF("   ")
-            If Minu > 0 Then Return False
+            If Minu > 0 Then Dfiscal.CerrarDNF() : QUO_CerrarPuerto() : Return False
             For i = 0 To UBound(carray) - 1
                 Minu = Dfiscal.LineaDNF(Left(carray(i), isizes))
                 If Minu > 0 Then
@@ -497,9 +502,9 @@ Public Class FiscalPrinters_CorpEcrs
             Minu = Dfiscal.AbrirDNF()
             Dim miRec As New ReciboDatos
             Dim InclDatos As ReciboDatosInlude = alldata
-            Impr_thfka.SendCmd("80*" + Left(miRec.reciboNro + Format(Val(NreciboX), "000000"), isizes))
+            Dfiscal.LineaDNF(Left(miRec.reciboNro + Format(NroRecibo, "000000"), isizes))
             Dfiscal.LineaDNF(Left(miRec.nombre, isizes))
-            Impr_thfka.SendCmd("80*" + Left(InclDatos.nombre, isizes))
+            Dfiscal.LineaDNF(Left(InclDatos.nombre, isizes))
             Dfiscal.LineaDNF(Left(miRec.rifCedula + " " + InclDatos.rifCedula, isizes))
 
             Dfiscal.LineaDNF(Left(miRec.concepto, isizes))
@@ -542,14 +547,14 @@ Public Class FiscalPrinters_CorpEcrs
                         If LadescriP.Length > isizes Then
                             Dim cont, jj, errs As Integer
                             For jj = isizes + 1 To LadescriP.Length
-                                If cont = isizes Or jj = LadescriP.Length Then
+                                If cont = isizes - 1 Or jj = LadescriP.Length Then
                                     errs = 1
                                     cont = 0
                                 Else
                                     cont = cont + 1
                                 End If
                                 If errs = 1 Then
-                                    Dfiscal.LineaDNF(Mid(LadescriP, isizes + 1, isizes))
+                                    Dfiscal.LineaDNF(Mid(LadescriP, ((jj - 1) \ isizes) * isizes + 1, isizes))
                                     errs = 0
                                 End If
                             Next
@@ -561,6 +566,7 @@ Public Class FiscalPrinters_CorpEcrs
 
             Dfiscal.LineaDNF(Left(InclDatos.totalRecibo, isizes))
             Dfiscal.LineaDNF(Left(NombreEmpresa.ToString + " - " + RifEmpresa.ToString, isizes))
+            Minu = Dfiscal.CerrarDNF()
             Dim Sal As Boolean = False
             If Minu > 0 Then
                 QUO_GetReadStatus()
@@ -582,7 +588,7 @@ Public Class FiscalPrinters_CorpEcrs
         Dim laspruebs As String = Replace(Format(t1, "000000.00"), ",", "")
         Minu = 0
         Dim Neue As Integer = Dfiscal.ConfigurarTasa(laspruebs)
-        Minu = Minu + 1
+        If Neue = 0 Then Minu = Minu + 1
         If Minu > 0 Then
             Return True
         Else
@@ -597,7 +603,7 @@ Public Class FiscalPrinters_CorpEcrs
             Minu = Dfiscal.AbrirDNF()
             HeaderDocsPrint(42)
             Minu = Dfiscal.LineaDNF("   ")
-            If Minu > 0 Then Return False
+            If Minu > 0 Then Dfiscal.CerrarDNF() : QUO_CerrarPuerto() : Return False
             Minu = Dfiscal.LineaDNF(textTest)
             Dfiscal.LineaDNF("     ")
             Minu = Dfiscal.CerrarDNF()
@@ -652,7 +658,7 @@ Public Class FiscalPrinters_CorpEcrs
             Neue = Dfiscal.ConfigurarLineasEncabezado(6, t6)
             Minu = Minu + 1
         End If
-        If Minu > 0 Then
+        If Neue = 0 Then
             Return True
         Else
             Return False
@@ -683,7 +689,7 @@ Public Class FiscalPrinters_CorpEcrs
             Neue = Dfiscal.ConfigurarLineasCola(6, t6)
             Minu = Minu + 1
         End If
-        If Minu > 0 Then
+        If Neue = 0 Then
             Return True
         Else
             Return False
@@ -818,7 +824,7 @@ Public Class FiscalPrinters_CorpEcrs
                     LaSumax = LaSumax + MontosPagados(10)
                 End If
             End If
-            If cerrs > 1 And LaSumax > 0 Then
+            If cerrs > 0 And LaSumax > 0 Then
                 Dim newLaSumax As String = Replace(My_Formati(LaSumax, DecTot, 0), ",", "")
                 Minu = Dfiscal.PagoCF(1, oProd_listados.DevCategoriaMedioPagoSTR(4), newLaSumax, False)
                 ccpago = ccpago + 1
@@ -938,6 +944,7 @@ Public Class FiscalPrinters_CorpEcrs
                 Else
                     t_Garrin = 5
                 End If
+                desma = 0
                 If IsNumeric(DtaLinez(16, Yu).Value) Then
                     desma = DtaLinez(16, Yu).Value
                 End If
@@ -970,9 +977,9 @@ Public Class FiscalPrinters_CorpEcrs
                     lprodc = ReemP(lprodc)
                     If lprodc.Length > 20 Then
                         Do While lprodc.Length > 20
-                            Minu = Dfiscal.LineaComentarioCF(Left(lprodc, sizet))
                             Dim NewLenn As Integer = sizet
-                            If lprodc.Length < sizet + 1 Then NewLenn = lprodc.Length
+                            If lprodc.Length < sizet + 1 Then NewLenn = lprodc.Length - 20
+                            Minu = Dfiscal.LineaComentarioCF(Left(lprodc, NewLenn))
                             lprodc = Mid(lprodc, NewLenn + 1)
                         Loop
                     End If
@@ -981,11 +988,12 @@ Public Class FiscalPrinters_CorpEcrs
                     If Minu > 0 Then
                         QUO_GetReadStatus()
                         QUO_CancelTR()
+                        Return False
                     End If
                 End If
                 If desma > 0 Then
                     Dim newporcentg As String = Format(CDbl(desma), "0.00")
-                    Dim liteme As String = Replace(My_Formati((ci * newporcentg / 100), DecTot, 0), ",", "")
+                    Dim liteme As String = Replace(My_Formati((ln * newporcentg / 100), DecTot, 0), ",", "")
                     Minu = Dfiscal.ItemFactura(2, Left(ReemP("***DESCUENTO X PRODUCTO***"), sizet), liteme, t_Garrin)
                     If Minu > 0 Then
                         QUO_CancelTR()
@@ -997,7 +1005,7 @@ Public Class FiscalPrinters_CorpEcrs
                     Minu = Dfiscal.LineaComentarioCF("@" + Left(lep, sizet))
                 End If
                 If Fis2 And DtaLinez(7, Yu).Value <> Nothing Then
-                    Minu = Dfiscal.LineaComentarioCF("@ Garantia: " + Left(DtaLinez(7, Yu).Value, sizet))
+                    Minu = Dfiscal.LineaComentarioCF("@ Garantia: " + Left(DtaLinez(7, Yu).Value, sizet - 11))
                 End If
                 If Not Trim(DtaLinez(10, Yu).Value) = "" And Not PREPARAsERIAL Then
                     Dim serialx() As String = Split(DtaLinez(10, Yu).Value, "#")
@@ -1021,7 +1029,7 @@ Public Class FiscalPrinters_CorpEcrs
                 Minu = Dfiscal.LineaComentarioCF("@" + Left("*** DCTO " + darrdesc(1) + " - " + darrdesc(2) + " ***", sizet))
             End If
             If prdes > 0 Then
-                Dim newporcentg As String = Replace(Format(prdes, "00.00"), ",", "")
+                Dim newporcentg As String = Replace(Replace(Format(prdes, "00.00"), ",", ""), ".", "")
                 Minu = Dfiscal.DescuentoGlobal("Descuento Gral", newporcentg)
                 If Minu > 0 Then
                     QUO_CancelTR()
@@ -1029,7 +1037,7 @@ Public Class FiscalPrinters_CorpEcrs
                 End If
             End If
             If prRec > 0 Then
-                Dim newporcentg As String = Replace(Format(prRec, "00.00"), ",", "")
+                Dim newporcentg As String = Replace(Replace(Format(prRec, "00.00"), ",", ""), ".", "")
                 Minu = Dfiscal.RecargoGlobal("Recargo Gral", newporcentg)
                 If Minu > 0 Then
                     QUO_CancelTR()
@@ -1069,7 +1077,7 @@ Public Class FiscalPrinters_CorpEcrs
                 Dim NewNum As String = Replace(My_Formati(Mipago1, DecTot, 0), ",", "")
                 Minu = Dfiscal.PagoCF(1, det_Pago, NewNum, False)
             Else
-                Minu = QUO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar)
+                Minu = If(QUO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar), 0, 1)
 
             End If
             If Minu > 0 Then
@@ -1168,6 +1176,7 @@ Public Class FiscalPrinters_CorpEcrs
                 Else
                     t_Garrin = 5
                 End If
+                desma = 0
                 If IsNumeric(DtaLinez(16, Yu).Value) Then
                     desma = DtaLinez(16, Yu).Value
                 End If
@@ -1201,9 +1210,9 @@ Public Class FiscalPrinters_CorpEcrs
                     lprodc = ReemP(lprodc)
                     If lprodc.Length > 20 Then
                         Do While lprodc.Length > 20
-                            Minu = Dfiscal.LineaComentarioCF(Left(lprodc, sizet))
                             Dim NewLenn As Integer = sizet
-                            If lprodc.Length < sizet + 1 Then NewLenn = lprodc.Length
+                            If lprodc.Length < sizet + 1 Then NewLenn = lprodc.Length - 20
+                            Minu = Dfiscal.LineaComentarioCF(Left(lprodc, NewLenn))
                             lprodc = Mid(lprodc, NewLenn + 1)
                         Loop
                     End If
@@ -1212,11 +1221,12 @@ Public Class FiscalPrinters_CorpEcrs
                     If Minu > 0 Then
                         QUO_GetReadStatus()
                         QUO_CancelTR()
+                        Return False
                     End If
                 End If
                 If desma > 0 Then
                     Dim newporcentg As String = Format(CDbl(desma), "0.00")
-                    Dim liteme As String = Replace(My_Formati((ci * newporcentg / 100), DecTot, 0), ",", "")
+                    Dim liteme As String = Replace(My_Formati((ln * newporcentg / 100), DecTot, 0), ",", "")
                     Minu = Dfiscal.ItemNotaCredito(2, Left(ReemP("***DESCUENTO X PRODUCTO***"), sizet), liteme, t_Garrin)
                     If Minu > 0 Then
                         QUO_CancelTR()
@@ -1228,7 +1238,7 @@ Public Class FiscalPrinters_CorpEcrs
                     Minu = Dfiscal.LineaComentarioCF("@" + Left(lep, sizet))
                 End If
                 If Fis2 And DtaLinez(7, Yu).Value <> Nothing Then
-                    Minu = Dfiscal.LineaComentarioCF("@ Garantia: " + Left(DtaLinez(7, Yu).Value, sizet))
+                    Minu = Dfiscal.LineaComentarioCF("@ Garantia: " + Left(DtaLinez(7, Yu).Value, sizet - 11))
                 End If
                 If Not Trim(DtaLinez(10, Yu).Value) = "" And Not PREPARAsERIAL Then
                     Dim serialx() As String = Split(DtaLinez(10, Yu).Value, "#")
@@ -1248,7 +1258,7 @@ Public Class FiscalPrinters_CorpEcrs
                 End If
             Next
             If prdes > 0 Then
-                Dim newporcentg As String = Replace(Format(prdes, "00.00"), ",", "")
+                Dim newporcentg As String = Replace(Replace(Format(prdes, "00.00"), ",", ""), ".", "")
                 Minu = Dfiscal.DescuentoGlobal("Descuento Gral", newporcentg)
                 If Minu > 0 Then
                     QUO_CancelTR()
@@ -1256,7 +1266,7 @@ Public Class FiscalPrinters_CorpEcrs
                 End If
             End If
             If prRec > 0 Then
-                Dim newporcentg As String = Replace(Format(prRec, "00.00"), ",", "")
+                Dim newporcentg As String = Replace(Replace(Format(prRec, "00.00"), ",", ""), ".", "")
                 Minu = Dfiscal.RecargoGlobal("Recargo Gral", newporcentg)
                 If Minu > 0 Then
                     QUO_CancelTR()
@@ -1293,7 +1303,7 @@ Public Class FiscalPrinters_CorpEcrs
                 Dim NewNum As String = Replace(My_Formati(Mipago1, DecTot, 0), ",", "")
                 Minu = Dfiscal.PagoCF(1, det_Pago, NewNum, False)
             Else
-                Minu = QUO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar)
+                Minu = If(QUO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar), 0, 1)
             End If
             If Minu > 0 Then
                 If QUO_GetReadStatus() Then QUO_CancelTR()
@@ -1330,12 +1340,12 @@ Public Class FiscalPrinters_CorpEcrs
             Minu = Dfiscal.AbrirDNF()
             HeaderDocsPrint(isizes)
             Minu = Dfiscal.LineaDNF("COPIA")
-            If Minu > 0 Then Return False
+            If Minu > 0 Then Dfiscal.CerrarDNF() : QUO_CerrarPuerto() : Return False
             If Not clinti = Nothing Then Dfiscal.LineaDNF("CLIENTE: " + Left(clinti, isizes - 9))
-            If Not clinti = Nothing And clinti.Length > isizes - 9 Then Dfiscal.LineaDNF(Mid(UCase(clinti), isizes - 9 + 1, isizes))
+            If Not clinti = Nothing AndAlso clinti.Length > isizes - 9 Then Dfiscal.LineaDNF(Mid(UCase(clinti), isizes - 9 + 1, isizes))
             If Not cii = Nothing Then Dfiscal.LineaDNF(Left(IDpais.ToString & ": " & cii, isizes))
             If Not diri = Nothing Then Dfiscal.LineaDNF(Left(diri, isizes))
-            If Not diri = Nothing And diri.Length > isizes Then Dfiscal.LineaDNF(Mid(diri, isizes + 1, isizes))
+            If Not diri = Nothing AndAlso diri.Length > isizes Then Dfiscal.LineaDNF(Mid(diri, isizes + 1, isizes))
             If Not tili = Nothing Then Dfiscal.LineaDNF(Left("Tlf: " & tili, isizes))
             Dim lacadhena As String = ""
             lacadhena = Left("Pedido: " & PedNum, 19) + "  "
@@ -1394,6 +1404,7 @@ Public Class FiscalPrinters_CorpEcrs
                 Else
                     ctax = "(E)"
                 End If
+                desma = 0
                 If IsNumeric(DtaLinez(16, Yu).Value) Then
                     desma = DtaLinez(16, Yu).Value
                 End If
@@ -1423,7 +1434,7 @@ Public Class FiscalPrinters_CorpEcrs
                     Dfiscal.LineaDNF(Left(lep, isizes))
                 End If
                 If Fis2 And DtaLinez(7, Yu).Value <> Nothing Then
-                    Dfiscal.LineaDNF("Garantia: " + Left(DtaLinez(7, Yu).Value, isizes))
+                    Dfiscal.LineaDNF("Garantia: " + Left(DtaLinez(7, Yu).Value, isizes - 10))
                 End If
                 If desma > 0 Then
                     Dfiscal.LineaDNF("Descuento en Producto " & desma & "% ")
@@ -1495,7 +1506,7 @@ Public Class FiscalPrinters_CorpEcrs
             HeaderDocsPrint(isizes)
             Dim arrlinhe() As String = Split(Detmon, "|")
             Minu = Dfiscal.LineaDNF("   ")
-            If Minu > 0 Then Return False
+            If Minu > 0 Then Dfiscal.CerrarDNF() : QUO_CerrarPuerto() : Return False
             Dfiscal.LineaDNF("CUPON")
             Dfiscal.LineaDNF(Left("CLIENTE: " + arrlinhe(2), isizes))
             Dfiscal.LineaDNF(Left(IDpais.ToString + ": " + arrlinhe(3), isizes))
@@ -1532,7 +1543,7 @@ Public Class FiscalPrinters_CorpEcrs
             Minu = Dfiscal.AbrirDNF()
             HeaderDocsPrint(isizes)
             Minu = Dfiscal.LineaDNF("PEDIDO #: " + npedido)
-            If Minu > 0 Then Return False
+            If Minu > 0 Then Dfiscal.CerrarDNF() : QUO_CerrarPuerto() : Return False
             Dfiscal.LineaDNF(StrDup(isizes, "-"))
             Dfiscal.LineaDNF(Left(IDpais.ToString + ": " + n2, isizes))
             Dfiscal.LineaDNF(Left("CLIENTE: " + n3, isizes))
@@ -1556,6 +1567,7 @@ Public Class FiscalPrinters_CorpEcrs
                 Else
                     ctax = "(E)"
                 End If
+                desma = 0
                 If IsNumeric(DtaLinez(16, Yu).Value) Then
                     desma = DtaLinez(16, Yu).Value
                 End If
@@ -1608,7 +1620,7 @@ Public Class FiscalPrinters_CorpEcrs
                 Dfiscal.LineaDNF(Left("IVA G (" + Format(Iva3, "00.00") + "%)" + Space(isizes), isizes - 18) + " " + Right(Space(17) + Mone.ToString + Format(i3, "#,##0.00"), 17))
             End If
             Dfiscal.LineaDNF(StrDup(isizes, "-"))
-            Dim newp1B As String = "800"
+            Dim newp1B As String = ""
             Dfiscal.LineaDNF(newp1B + Left("TOTAL " + Space(isizes), isizes - 19) + "  " + Right(Space(17) + Mone.ToString + Format(TotalDoc, "#,##0.00"), 17))
             Dfiscal.LineaDNF(StrDup(isizes, "-"))
             Minu = Dfiscal.CerrarDNF()
