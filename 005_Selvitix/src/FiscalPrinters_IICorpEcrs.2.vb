@@ -152,11 +152,12 @@ Partial Public Class FiscalPrinters_IICorpEcrs
         ' The Single argument is converted with CInt before it is passed to the printer.
         Dim Resp As Integer = DTPDfiscal.AbrirCajonDinero(CInt(elcmd))
         If Resp > 0 Then
-            nRta = QUO_StatusErroRCMD(CStr(Resp))
+            QUO_StatusErroRCMD(CStr(Resp))
+            QUO_CerrarPuerto()
         Else
             QUO_CerrarPuerto()
-            ' A Resp of 0 gives False, and a negative Resp gives True.
-            nRta = CBool(Resp)
+            ' A Resp of 0 or below opened the drawer.
+            nRta = True
         End If
         QUO_GavetaOpenIt = nRta
     End Function
@@ -204,11 +205,12 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             If Resp = 0 Then
                 QUO_RepMemAuditoriaNro = True
             Else
-                QUO_RepMemAuditoriaNro = QUO_StatusErroRCMD(CStr(Resp))
+                QUO_RepMemAuditoriaNro = Not QUO_StatusErroRCMD(CStr(Resp))
             End If
         Catch ex As Exception
             MsgBox("Ocurrio un Error al realizar el cierre X ", MsgBoxStyle.Critical, "Impresora Fiscal")
             QUO_GetReadStatus()
+            QUO_CerrarPuerto()
             QUO_RepMemAuditoriaNro = False
         End Try
     End Function
@@ -232,7 +234,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             ' A positive result is a printer error code. Zero or below is treated as success, and
             ' the address and SSID are read from the returned status.
             If Rango > 0 Then
-                If QUO_StatusErroRCMD(CStr(Rango)) Then resu = QUO_StatusErroRCMD(CStr(Rango))
+                QUO_StatusErroRCMD(CStr(Rango))
 
             Else
 
@@ -265,7 +267,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             ' A positive result is a printer error code and is reported through
             ' QUO_StatusErroRCMD.
             If Rango > 0 Then
-                If QUO_StatusErroRCMD(CStr(Rango)) Then resu = QUO_StatusErroRCMD(CStr(Rango))
+                QUO_StatusErroRCMD(CStr(Rango))
 
             Else
                 ' After a successful configuration, the resulting IP address and SSID are shown.
@@ -321,6 +323,8 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 If QUO_StatusErroRCMD(CStr(autorizacion)) Then
                     DTPDfiscal.CerrarDNF()
                 End If
+                QUO_CerrarPuerto()
+                Return False
             End If
             HeaderDocsPrint(isizes)
 
@@ -393,7 +397,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             ' is shown.
             If autorizacion > 0 Then
                 QUO_GetReadStatus()
-                dbRta = QUO_StatusErroRCMD(CStr(autorizacion))
+                dbRta = Not QUO_StatusErroRCMD(CStr(autorizacion))
             Else
                 dbRta = True
             End If
@@ -405,6 +409,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             MsgBox("Ocurrió un Error en Impresión de documento", MsgBoxStyle.Critical, "Error al imprimir")
             ' Any exception cancels the open fiscal transaction and the method returns False.
             QUO_CancelTR()
+            QUO_CerrarPuerto()
             QUO_PrintCosas = False
         End Try
     End Function
