@@ -28,7 +28,11 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             Dim X1 As String() = Split(parametros, "|")
             ' A nonzero result on the title stops the report here and returns False.
             ifp = DTPDfiscal.LineaDNF(Left("INFORME OPERADOR " + X1(1), isizes), 2, 1, 0)
-            If ifp > 0 Then Return False
+            If ifp > 0 Then
+                DTPDfiscal.CerrarDNF()
+                QUO_CerrarPuerto()
+                Return False
+            End If
 
             DTPDfiscal.LineaDNF("Fecha de Reporte: " + Main.LblFecaja.Text, 0, 0, 0)
             DTPDfiscal.LineaDNF(StrDup(isizes, "-"), 0, 0, 0)
@@ -111,13 +115,13 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             If (X1(11)) > 0 Then DTPDfiscal.LineaDNF(Left("Total cuadre " + Monex2.ToString + Space(isizes), isizes - 18) + " " + Right(Space(17) + " " + X1(11), 17), 0, 0, 0)
             DTPDfiscal.LineaDNF(Left("Totalizado todo en " + Mone.ToString + Space(isizes), isizes - 18) + " " + Right(Space(17) + " " + X1(12), 17), 0, 0, 0)
 
-            ' A zero close result counts as success. Otherwise the status is read and
-            ' QUO_StatusErroRCMD decides the return value.
+            ' A zero close result counts as success. Otherwise the status is read, the error is
+            ' shown and False is returned.
             ifp = DTPDfiscal.CerrarDNF()
             Dim sreturn As Boolean = False
             If ifp > 0 Then
                 QUO_GetReadStatus()
-                sreturn = QUO_StatusErroRCMD(ifp)
+                sreturn = Not QUO_StatusErroRCMD(ifp)
             Else
                 sreturn = True
             End If
@@ -189,7 +193,11 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             Dim ir As Integer
             ' Only this leading blank line's result can abort the receipt.
             ifp = DTPDfiscal.LineaDNF("   ", 0, 0, 0)
-            If ifp > 0 Then Return False
+            If ifp > 0 Then
+                DTPDfiscal.CerrarDNF()
+                QUO_CerrarPuerto()
+                Return False
+            End If
             For ix = 0 To UBound(X1) - 1
                 ' Each line is cut to isizes characters. A failed line is counted but does not
                 ' stop the remaining lines.
@@ -203,7 +211,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             Dim sreturn As Boolean = False
             If ifp > 0 Then
                 QUO_GetReadStatus()
-                sreturn = QUO_StatusErroRCMD(ifp)
+                sreturn = Not QUO_StatusErroRCMD(ifp)
             Else
                 sreturn = True
             End If
