@@ -23,10 +23,10 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             ' in the Catch below.
             Dim rdata As ReciboDatosInlude = alldata
 
-            Call Impr_thfka.SendCmd("80*" & Microsoft.VisualBasic.Left(gg.reciboNro & Format(Val(NreciboX), "000000"), isizes))
+            response = DTPDfiscal.LineaDNF(Microsoft.VisualBasic.Left(gg.reciboNro & Format(NroRecibo, "000000"), isizes), 0, 0, 0)
 
             response = DTPDfiscal.LineaDNF(Microsoft.VisualBasic.Left(gg.nombre, isizes), 0, 0, 0)
-            Call Impr_thfka.SendCmd("80*" & Microsoft.VisualBasic.Left(rdata.nombre, isizes))
+            response = DTPDfiscal.LineaDNF(Microsoft.VisualBasic.Left(rdata.nombre, isizes), 0, 0, 0)
 
             response = DTPDfiscal.LineaDNF(Microsoft.VisualBasic.Left(gg.rifCedula & " " & rdata.rifCedula, isizes), 0, 0, 0)
             response = DTPDfiscal.LineaDNF(Microsoft.VisualBasic.Left(gg.concepto, isizes), 0, 0, 0)
@@ -80,10 +80,10 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                             Dim xx As Integer
                             ' Continuation chunks of isizes characters follow the first printed
                             ' line. Example with isizes 40 and a 100-character lcod: Left prints
-                            ' characters 1-40, at xx = 81 Mid prints 41-80, and at xx = 100, the
+                            ' characters 1-40, at xx = 80 Mid prints 41-80, and at xx = 100, the
                             ' last character, Mid prints 81-100.
                             For xx = isizes + 1 To lcod.Length
-                                If crecont = isizes Or xx = lcod.Length Then
+                                If crecont = isizes - 1 Or xx = lcod.Length Then
                                     creco = 1
                                     crecont = 0
                                 Else
@@ -113,7 +113,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             ' the status and is passed to QUO_StatusErroRCMD.
             If response > 0 Then
                 QUO_GetReadStatus()
-                wError = QUO_StatusErroRCMD(response)
+                wError = Not QUO_StatusErroRCMD(response)
             Else
                 wError = True
             End If
@@ -145,8 +145,10 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             ' The header is always centered for 42 columns, not for the printer's carriage width.
             Call HeaderDocsPrint(42)
             response = DTPDfiscal.LineaDNF("   ", 0, 0, 0)
-            ' A failed first line returns False before CerrarDNF and QUO_CerrarPuerto run.
+            ' A failed first line closes the document and the port, then returns False.
             If response > 0 Then
+                response = DTPDfiscal.CerrarDNF()
+                QUO_CerrarPuerto()
                 Return False
             End If
             response = DTPDfiscal.LineaDNF(textTest, 0, 0, 0)
@@ -155,7 +157,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             Dim wError As Boolean = False
             If response > 0 Then
                 QUO_GetReadStatus()
-                wError = QUO_StatusErroRCMD(response)
+                wError = Not QUO_StatusErroRCMD(response)
             Else
                 wError = True
             End If
@@ -179,7 +181,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
         If response = 0 Then
             Return True
         Else
-            Return QUO_StatusErroRCMD(response)
+            Return Not QUO_StatusErroRCMD(response)
         End If
     End Function
 
@@ -214,9 +216,9 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             h = h + 1
         End If
         ' h is at least 1 once the first line is sent. The result therefore always comes from
-        ' QUO_StatusErroRCMD on the last response, including a zero one.
+        ' the last response: True when it is zero, False after showing its error.
         If h > 0 Then
-            Return QUO_StatusErroRCMD(response)
+            Return Not QUO_StatusErroRCMD(response)
         Else
             Return False
         End If
@@ -253,7 +255,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             h = h + 1
         End If
         If h > 0 Then
-            Return QUO_StatusErroRCMD(response)
+            Return Not QUO_StatusErroRCMD(response)
         Else
             Return False
         End If
@@ -465,10 +467,10 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 End If
             End If
         Else
-            QUO_StatusErroRCMD(response)
+            wError = response
         End If
         ' The result is the response of that closing payment, or 0. When the last payment call
-        ' fails, the status is reported through QUO_StatusErroRCMD and 0 is returned.
+        ' fails, its response is returned and the caller reports it.
         Return wError
     End Function
 
