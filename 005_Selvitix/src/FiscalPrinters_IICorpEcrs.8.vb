@@ -27,18 +27,18 @@ Partial Public Class FiscalPrinters_IICorpEcrs
 
             HeaderDocsPrint(isizes)
 
-            ' This is the only line whose result is checked; if it fails, the method returns False
-            ' at once.
-            i1z = DTPDfiscal.LineaDNF("COPIA", 0, 0, 0) : If i1z > 0 Then Return False
+            ' This is the only line whose result is checked; if it fails, the document and port are
+            ' closed and the method returns False.
+            i1z = DTPDfiscal.LineaDNF("COPIA", 0, 0, 0) : If i1z > 0 Then DTPDfiscal.CerrarDNF() : QUO_CerrarPuerto() : Return False
             If clinti <> Nothing Then DTPDfiscal.LineaDNF("CLIENTE: " & Left(clinti, isizes - 9), 0, 0, 0)
             ' "CLIENTE: " takes 9 columns, so the first line holds isizes-9 characters of the
             ' name. For isizes 40, 31 characters go on the first line and the rest, uppercased, on
             ' a second line.
-            If clinti <> Nothing And clinti.Length > (isizes - 9) Then DTPDfiscal.LineaDNF(Mid(UCase(clinti), (isizes - 9) + 1, isizes), 0, 0, 0)
+            If clinti <> Nothing AndAlso clinti.Length > (isizes - 9) Then DTPDfiscal.LineaDNF(Mid(UCase(clinti), (isizes - 9) + 1, isizes), 0, 0, 0)
 
             If cii <> Nothing Then DTPDfiscal.LineaDNF(Left(IDpais.ToString + ": " + cii, isizes), 0, 0, 0)
             If diri <> Nothing Then DTPDfiscal.LineaDNF(Left(diri, isizes), 0, 0, 0)
-            If diri <> Nothing And diri.Length > isizes Then DTPDfiscal.LineaDNF(Mid(diri, isizes + 1, isizes), 0, 0, 0)
+            If diri <> Nothing AndAlso diri.Length > isizes Then DTPDfiscal.LineaDNF(Mid(diri, isizes + 1, isizes), 0, 0, 0)
             If tili <> Nothing Then DTPDfiscal.LineaDNF(Left("Tlf: " + tili, isizes), 0, 0, 0)
             Dim ordencomp As String = ""
             ordencomp = Left("Pedido: " & CStr(PedNum), 19) & "  "
@@ -105,7 +105,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 Else
                     IvaSimb = "(E)"
                 End If
-                If IsNumeric(Dat.Item(16, fila).Value) Then poriva = CDbl(Dat.Item(16, fila).Value)
+                If IsNumeric(Dat.Item(16, fila).Value) Then poriva = CDbl(Dat.Item(16, fila).Value) Else poriva = 0
 
                 ' Unit price after the line discount. For a price of 100, a 10% discount and a
                 ' quantity of 3, pre is 90 and MontoGiro is 270.
@@ -140,7 +140,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                     N = "Lote # " & Dat.Item(18, fila).Value & "-" & Dat.Item(19, fila).Value
                     DTPDfiscal.LineaDNF(Left(N, isizes), 0, 0, 0)
                 End If
-                If (Fis2 And Dat.Item(7, fila).Value <> Nothing) Then DTPDfiscal.LineaDNF("Garantia: " & Left(CStr(Dat.Item(7, fila).Value), isizes), 0, 0, 0)
+                If (Fis2 And Dat.Item(7, fila).Value <> Nothing) Then DTPDfiscal.LineaDNF("Garantia: " & Left(CStr(Dat.Item(7, fila).Value), isizes - 10), 0, 0, 0)
                 If poriva > 0 Then DTPDfiscal.LineaDNF("Descuento en Producto " & CStr(poriva) & "% ", 0, 0, 0)
                 ' Serials are separated by "#", and each one prints on its own line.
                 If Trim(CStr(Dat.Item(10, fila).Value)) <> "" And Not PREPARAsERIAL Then
@@ -233,7 +233,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             Dim ss() As String = Split(Detmon, "|")
             ' Only the result of this blank first line is checked; if it fails, the method returns
             ' False.
-            i1z = DTPDfiscal.LineaDNF("   ", 0, 0, 0) : If i1z > 0 Then Return False
+            i1z = DTPDfiscal.LineaDNF("   ", 0, 0, 0) : If i1z > 0 Then DTPDfiscal.CerrarDNF() : QUO_CerrarPuerto() : Return False
             DTPDfiscal.LineaDNF("CUPON", 0, 0, 0)
             DTPDfiscal.LineaDNF(Left("CLIENTE: " + ss(2), isizes), 0, 0, 0)
             DTPDfiscal.LineaDNF(Left(IDpais.ToString + ": " + ss(3), isizes), 0, 0, 0)
