@@ -30,9 +30,12 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 End If
             End If
             HeaderDocsPrint(isizes)
-            ' This is the only line whose status is checked. On failure nothing further is sent.
+            ' This is the only line whose status is checked. On failure the document and port are
+            ' closed and no further lines are sent.
             st0 = DTPDfiscal.LineaDNF("PEDIDO #: " & npedido, 0, 0, 0)
             If st0 > 0 Then
+                DTPDfiscal.CerrarDNF()
+                QUO_CerrarPuerto()
                 Return False
             End If
 
@@ -118,7 +121,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             End If
             '****************FIN
             DTPDfiscal.LineaDNF(StrDup(isizes, "-"), 0, 0, 0)
-            Dim tOTAL As String = "800"
+            Dim tOTAL As String = ""
             DTPDfiscal.LineaDNF(tOTAL & Microsoft.VisualBasic.Left("TOT** " & Space(isizes), isizes - 19) & "  " & Right(Space(17) & Mone.ToString & Format(TotalDoc, "#,##0.00"), 17), 0, 0, 0)
             DTPDfiscal.LineaDNF(StrDup(isizes, "-"), 0, 0, 0)
 
