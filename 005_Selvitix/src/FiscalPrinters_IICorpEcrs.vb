@@ -56,9 +56,9 @@ Partial Public Class FiscalPrinters_IICorpEcrs
         QUO_Iniciopts()
         Dim Nstatus As Integer
         Nstatus = DTPDfiscal.ObtenerEstado()
-        ' Returns True when the printer state iEstado is 0. Otherwise the ObtenerEstado return
-        ' code, not iEstado, is passed on for the message.
-        If DTPDfiscal.RetornoObtenerEstado.iEstado = 0 Then
+        ' Returns True when the call gives no error code (zero or below) and the printer state
+        ' iEstado is 0. Otherwise the ObtenerEstado return code is passed on for the message.
+        If Nstatus <= 0 AndAlso DTPDfiscal.RetornoObtenerEstado.iEstado = 0 Then
             cError = True
         Else
             QUO_StatusErroR(CStr(Nstatus))
@@ -70,9 +70,11 @@ Partial Public Class FiscalPrinters_IICorpEcrs
     Friend Function QUO_GetReadStatus() As Boolean
         Dim Nstatus As Integer
         Nstatus = DTPDfiscal.ObtenerEstado()
-        ' Only a positive return code leads to reading iEstado. Zero or negative returns False
-        ' with no message.
+        ' A positive return code is passed on for the message. On success iEstado is passed on.
+        ' A negative return gives False with no message.
         If Nstatus > 0 Then
+            Return QUO_StatusErroR(CStr(Nstatus))
+        ElseIf Nstatus = 0 Then
             Nstatus = DTPDfiscal.RetornoObtenerEstado.iEstado
             Return QUO_StatusErroR(CStr(Nstatus))
         End If
@@ -200,7 +202,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             If Nstatus = 0 Then
                 Return True
             Else
-                Return (QUO_StatusErroRCMD(CStr(Nstatus)))
+                Return Not QUO_StatusErroRCMD(CStr(Nstatus))
             End If
         Catch ex As Exception
             ' Shows a status message, if any, before closing the port.
@@ -245,7 +247,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             If Nstatus = 0 Then
                 Return True
             Else
-                Return (QUO_StatusErroRCMD(CStr(Nstatus)))
+                Return Not QUO_StatusErroRCMD(CStr(Nstatus))
             End If
         Catch ex As Exception
             QUO_GetReadStatus()
@@ -263,7 +265,8 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             System.Threading.Thread.Sleep(500)
             Dim exito As Boolean = True
             If Nstatus > 0 Then
-                exito = QUO_StatusErroRCMD(CStr(Nstatus))
+                QUO_StatusErroRCMD(CStr(Nstatus))
+                exito = False
             Else
                 exito = True
             End If
@@ -271,8 +274,10 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             Return exito
         Catch ex As Exception
             MsgBox("Ocurrio un Error al realizar el cierre diario Z ", MsgBoxStyle.Critical, "Impresora Fiscal")
-            ' Returns True only when GetReadStatus finds a known error code.
-            Return QUO_GetReadStatus()
+            ' Shows a status message, if any, before closing the port.
+            QUO_GetReadStatus()
+            QUO_CerrarPuerto()
+            Return False
         End Try
     End Function
 
@@ -284,7 +289,8 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             System.Threading.Thread.Sleep(500)
             Dim exito As Boolean = True
             If Nstatus > 0 Then
-                exito = QUO_StatusErroRCMD(CStr(Nstatus))
+                QUO_StatusErroRCMD(CStr(Nstatus))
+                exito = False
             Else
                 exito = True
             End If
@@ -292,7 +298,9 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             Return exito
         Catch ex As Exception
             MsgBox("Ocurrio un Error al realizar el cierre diario Z ", MsgBoxStyle.Critical, "Impresora Fiscal")
-            Return QUO_GetReadStatus()
+            QUO_GetReadStatus()
+            QUO_CerrarPuerto()
+            Return False
         End Try
     End Function
 
