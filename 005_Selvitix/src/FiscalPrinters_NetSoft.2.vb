@@ -25,7 +25,6 @@ Partial Public Class FiscalPrinters_NetSoft
             RIGTextoNF(Left("INFORME OPERADOR " & itemsC(1), isizes))
             If RESP = False Then Return False
             RIGTextoNF("Fecha de Reporte: " & Main.LblFecaja.Text)
-            RIGTextoNF("Fecha de Reporte: " & Main.LblFecaja.Text)
 
             RIGTextoNF(StrDup(isizes, "-"))
 
@@ -210,7 +209,7 @@ Partial Public Class FiscalPrinters_NetSoft
             Return True
 
         Catch ex As Exception
-
+            RIGCerrarDNF()
             Return False
         End Try
 
@@ -234,8 +233,9 @@ Partial Public Class FiscalPrinters_NetSoft
 
             Dim itemsC(12) As String
             ' In Visual Basic an empty string also equals Nothing, so "" returns False here as
-            ' well. The document opened above stays as it is when this path returns.
+            ' well. The document opened above is closed before this path returns.
             If detmon = Nothing Then
+                RIGCerrarDNF()
                 Return False
             Else
                 ' Split replaces the array declared above, so its size does not limit the field
@@ -287,7 +287,7 @@ Partial Public Class FiscalPrinters_NetSoft
             Return True
 
         Catch ex As Exception
-
+            RIGCerrarDNF()
             Return False
         End Try
 
