@@ -675,7 +675,7 @@ Partial Public Class FiscalPrinters_NetSoft
 
             Dim campos() = Split(reader, Chr(&H1C))
             Dim rrest As String
-            Dim respuesta() = Split(ValidarRespuestas(campos(2)), "|")
+            Dim respuesta() = Split(ValidarRespuestas(campos(3)), "|")
             If respuesta(0) = "OK" Then
 
 
