@@ -221,7 +221,7 @@ Partial Public Class FiscalPrinters_NetSoft
             ' fields are then split only by SEP.
             Dim NitemF As Integer = UBound(NFecha)
             Dim NitemH As Integer = UBound(NHora)
-            Dim nsum(10 + NitemF + NitemH) As Byte
+            Dim nsum(9 + NitemF + NitemH) As Byte
             nsum(0) = STX
             nsum(1) = SEC
             nsum(2) = Nsecuencia
@@ -274,7 +274,7 @@ Partial Public Class FiscalPrinters_NetSoft
         Try
             Dim Nsecuencia As String
             Nsecuencia = System.Convert.ToDecimal(72)
-            Dim nsum(8) As Byte
+            Dim nsum(7) As Byte
             nsum(0) = STX
             nsum(1) = SEC
             nsum(2) = Nsecuencia
@@ -356,7 +356,7 @@ Partial Public Class FiscalPrinters_NetSoft
         Try
             Dim Nsecuencia As String
             Nsecuencia = System.Convert.ToDecimal(74)
-            Dim nsum(10) As Byte
+            Dim nsum(9) As Byte
             nsum(0) = STX
             nsum(1) = SEC
             nsum(2) = Nsecuencia
@@ -401,7 +401,7 @@ Partial Public Class FiscalPrinters_NetSoft
             Dim LargodatosN As Integer = UBound(NNombreF)
             Dim LargodatosR As Integer = UBound(NRifF)
             'STX.SEC.NS.SEP.NOMBRE.SEP.RIF.SEP.SEC.SEP.SEP.SEP.SEP.NROCAJA.SEP.IDENCAJERO.SEP.SEC.SEP.BCC.ETX
-            Dim nsum(20 + LargodatosN + LargodatosR) As Byte
+            Dim nsum(21 + Math.Max(LargodatosN, 1) + Math.Max(LargodatosR, 1)) As Byte
             nsum(0) = STX
             nsum(1) = SEC
             nsum(2) = Nsecuencia
@@ -517,7 +517,7 @@ Partial Public Class FiscalPrinters_NetSoft
             Dim LFF As Integer = UBound(Nfech)
             Dim ILOURF As Integer = UBound(Nhour)
             'STX.SEC.NS.SEP.NOMBRE.SEP.RIF.SEP.SEC.SEP.SEP.SEP.SEP.NROCAJA.SEP.IDENCAJERO.SEP.SEC.SEP.BCC.ETX
-            Dim nsum(21 + LargodatosN + LargodatosR + LFAC + LNS + LFF + ILOURF) As Byte
+            Dim nsum(19 + Math.Max(LargodatosN, 1) + Math.Max(LargodatosR, 1) + Math.Max(LFAC, 1) + LNS + LFF + ILOURF) As Byte
             nsum(0) = STX
             nsum(1) = SEC
             nsum(2) = Nsecuencia
