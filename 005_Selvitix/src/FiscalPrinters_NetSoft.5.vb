@@ -316,8 +316,8 @@ Partial Public Class FiscalPrinters_NetSoft
     ''' </summary>
     Private Function DescuentoX(ByVal Describelt As String, ByVal Nporcentaje As Double) As String
         Dim Cadenappp As String
-        ' Commas are removed from the formatted percentage before it becomes a field.
-        Cadenappp = Replace(My_Formati(Nporcentaje, 2, 0), ",", "")
+        ' The decimal separator, comma or dot, is removed before the percentage becomes a field.
+        Cadenappp = Replace(Replace(My_Formati(Nporcentaje, 2, 0), ",", ""), ".", "")
         Dim Campo4porcentaje As Byte() = DevolverTextoFormateado(Cadenappp)
         Dim Campo2 As Byte() = DevolverTextoFormateado(Describelt)
         Try
@@ -379,7 +379,7 @@ Partial Public Class FiscalPrinters_NetSoft
     End Function
     Private Function ImpuestoIGTF(ByVal Nporcentaje As Double) As String
         Dim Cadenappp As String
-        Cadenappp = Replace(My_Formati(Nporcentaje, 2, 0), ",", "")
+        Cadenappp = Replace(Replace(My_Formati(Nporcentaje, 2, 0), ",", ""), ".", "")
         Dim Campo4porcentaje As Byte() = DevolverTextoFormateado(Cadenappp)
         Try
             Dim NombreCmd As String = Convert.ToDecimal(&H44)
@@ -506,7 +506,7 @@ Partial Public Class FiscalPrinters_NetSoft
             Dim NombreCmd As String = Convert.ToDecimal(&H3B)
             Dim tamaño1 = UBound(Num1)
             Dim tamaño2 = UBound(Num2)
-            Dim ArrayMandar1Bytes As Byte() = New Byte(11 + tamaño1 + tamaño2 + 1) {}
+            Dim ArrayMandar1Bytes As Byte() = New Byte(11 + tamaño1 + tamaño2) {}
             ArrayMandar1Bytes(0) = STX
             ArrayMandar1Bytes(1) = SEC
             ArrayMandar1Bytes(2) = NombreCmd
@@ -570,7 +570,7 @@ Partial Public Class FiscalPrinters_NetSoft
             Dim NombreCmd As String = Convert.ToDecimal(&H3A)
             Dim tamaño1 = UBound(Num1)
             Dim tamaño2 = UBound(Num2)
-            Dim ArrayMandar1Bytes As Byte() = New Byte(11 + tamaño1 + tamaño2 + 1) {}
+            Dim ArrayMandar1Bytes As Byte() = New Byte(11 + tamaño1 + tamaño2) {}
             ArrayMandar1Bytes(0) = STX
             ArrayMandar1Bytes(1) = SEC
             ArrayMandar1Bytes(2) = NombreCmd
