@@ -15,7 +15,7 @@ Partial Public Class FiscalPrinters_NetSoft
             ' Frame layout: STX, 32, command byte, SEP, first value, SEP, second value, SEP, key
             ' character, ETX, four checksum bytes. The string constants and Nparam1 become bytes
             ' by numeric conversion, so "002" is sent as 2 and &H3D as 61.
-            ReDim ButferSalida(12 + CantCmp1 + CantCmp2) : ButferSalida(0) = STX : ButferSalida(1) = SEC : ButferSalida(2) = Nparam1
+            ReDim ButferSalida(11 + CantCmp1 + CantCmp2) : ButferSalida(0) = STX : ButferSalida(1) = SEC : ButferSalida(2) = Nparam1
             ButferSalida(3) = SEP : Posi = 4
             ' Only CantCmp1 bytes are copied, one fewer than Cbs1 holds, so the formatted value's
             ' last byte is never sent. For a 9-byte Cbs1, UBound is 8 and 8 bytes go out.
@@ -54,7 +54,7 @@ Partial Public Class FiscalPrinters_NetSoft
         Try
             ' Same frame as the report by number, with command byte 60 instead of 61.
             Nparam1 = Convert.ToDecimal(&H3C) : CantCmp1 = UBound(Cbs1) : CantCmp2 = UBound(Cbs2)
-            ReDim ButferSalida(12 + CantCmp1 + CantCmp2) : ButferSalida(0) = STX : ButferSalida(1) = SEC : ButferSalida(2) = Nparam1
+            ReDim ButferSalida(11 + CantCmp1 + CantCmp2) : ButferSalida(0) = STX : ButferSalida(1) = SEC : ButferSalida(2) = Nparam1
             ButferSalida(3) = SEP : Posi = 4
             For jk = 0 To CantCmp1 - 1 : ButferSalida(Posi) = Cbs1(jk) : Posi = Posi + 1 : Next
             ButferSalida(Posi) = SEP : Posi = Posi + 1
@@ -148,11 +148,10 @@ Partial Public Class FiscalPrinters_NetSoft
                     If (CDbl(dgvD.Item(0, i).Value) <= 0) Then
                         RIG_LineaEXFiscal(Left(ReemP(DscItem), AnchoCarac))
                     Else
-                        ' The format uses the current culture's decimal separator before commas
-                        ' are stripped. With a comma culture, 2.5 becomes 00002500; with a dot
-                        ' culture it stays 00002.500.
-                        Dim Mpro As String = Replace(Format(CDbl(dgvD.Item(0, i).Value), "00000.000"), ",", "")
-                        Dim NCos As String = Replace(My_Formati(MontoxItem, 2, 0), ",", "")
+                        ' The format uses an invariant dot separator, which is then stripped,
+                        ' so 2.5 becomes 00002500 on any culture.
+                        Dim Mpro As String = Replace(CDbl(dgvD.Item(0, i).Value).ToString("00000.000", System.Globalization.CultureInfo.InvariantCulture), ".", "")
+                        Dim NCos As String = Replace(Replace(My_Formati(MontoxItem, 2, 0), ",", ""), ".", "")
                         If Not (RIG_ItemProd(Left(ReemP(DscItem), AnchoCarac), Mpro, NCos, Taxss)) Then
                             Call RIGCancelDocFiscal() : PFNerror = True : Return False
                         End If
@@ -209,6 +208,7 @@ Partial Public Class FiscalPrinters_NetSoft
                 Else : Return False
                 End If
             Catch ex As Exception
+                Call RIGCancelDocFiscal() : PFNerror = True
                 MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", vbCritical, "Error al facturar") : Return False
             End Try
         End If
@@ -255,8 +255,8 @@ Partial Public Class FiscalPrinters_NetSoft
                     If (CDbl(dgvD.Item(0, i).Value) <= 0) Then
                         RIG_LineaEXFiscal(Left(ReemP(DscItem), AnchoCarac))
                     Else
-                        Dim Mpro As String = Replace(Format(CDbl(dgvD.Item(0, i).Value), "00000.000"), ",", "")
-                        Dim NCos As String = Replace(My_Formati(MontoxItem, 2, 0), ",", "")
+                        Dim Mpro As String = Replace(CDbl(dgvD.Item(0, i).Value).ToString("00000.000", System.Globalization.CultureInfo.InvariantCulture), ".", "")
+                        Dim NCos As String = Replace(Replace(My_Formati(MontoxItem, 2, 0), ",", ""), ".", "")
                         If Not (RIG_ItemProd(Left(ReemP(DscItem), AnchoCarac), Mpro, NCos, Taxss)) Then
                             Call RIGCancelDocFiscal() : PFNerror = True : Return False
                         End If
@@ -306,6 +306,7 @@ Partial Public Class FiscalPrinters_NetSoft
                 Else : Return False
                 End If
             Catch ex As Exception
+                Call RIGCancelDocFiscal() : PFNerror = True
                 MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", vbCritical, "Error al facturar") : Return False
             End Try
         End If
