@@ -24,7 +24,6 @@ Partial Public Class FiscalPrinters_Pnp
             PNPTextoNF(Left("INFORME OPERADOR " & xArr(1), isizes))
             PNPTextoNF("Fecha de Reporte: " & Selvitix.Main.LblFecaja.Text)
 
-            PNPTextoNF("Fecha de Reporte: " & Selvitix.Main.LblFecaja.Text)
             PNPTextoNF(StrDup(isizes, "-"))
             PNPTextoNF("Operador: " & xArr(1))
             PNPTextoNF("Inicio: " & xArr(2))
@@ -164,6 +163,7 @@ Partial Public Class FiscalPrinters_Pnp
             If PNPCerrarDNF() = False Then Return False
             Return True
         Catch ex As Exception
+            PNPCerrarDNF()
             Return False
         End Try
 
@@ -219,6 +219,7 @@ Partial Public Class FiscalPrinters_Pnp
             If PNPCerrarDNF() = False Then Return False
             Return True
         Catch ex As Exception
+            PNPCerrarDNF()
             Return False
         End Try
 
@@ -267,7 +268,9 @@ Partial Public Class FiscalPrinters_Pnp
                 If PNPCerrarDNF() = False Then Return False
                 Return True
             End If
+            PNPCerrarDNF()
         Catch ex As Exception
+            PNPCerrarDNF()
             Return False
         End Try
     End Function
@@ -327,9 +330,11 @@ Partial Public Class FiscalPrinters_Pnp
 
     Private Function PNP_ItemProd(ByVal nprod As String, ByVal ncanti As String, ByVal nprecio As String, ByVal niva As String) As Boolean
         Try
-            ' Both separators are removed, so the rate is sent as bare digits: "16.00" becomes
-            ' "1600". The caller must supply a fixed number of decimals, or the digit count
-            ' changes.
+            ' Both separators are removed, so the quantity, price and rate are sent as bare digits:
+            ' "16.00" becomes "1600". The caller must supply a fixed number of decimals, or the
+            ' digit count changes.
+            ncanti = Replace(Replace(ncanti, ",", ""), ".", "")
+            nprecio = Replace(Replace(nprecio, ",", ""), ".", "")
             niva = Replace(niva, ",", "")
             niva = Replace(niva, ".", "")
             Dim xText = ItemFiscaL(nprod, ncanti, nprecio, niva)
