@@ -31,9 +31,9 @@ Partial Public Class FiscalPrinters_Pnp
             '*********************PLANILLA CODIGO DE CONTROL
             PNPTextoNF(Space((isizes - "SENIAT".Length) / 2) & "SENIAT")
             PNPTextoNF(Space((isizes - RifEmpresa.ToString.Length) / 2) & RifEmpresa.ToString)
-            PNPTextoNF(Space((isizes - Left(NombreEmpresa.ToString, isizes).Length) / 2) & Left(NombreEmpresa.ToString, 78))
-            PNPTextoNF(Space((isizes - Left(DirEmpresa.ToString, isizes).Length) / 2) + Left(DirEmpresa.ToString, 78))
-            PNPTextoNF(Space((isizes - Left(TelEmpresa.ToString, isizes).Length) / 2) + Left(TelEmpresa.ToString, 78))
+            PNPTextoNF(Space((isizes - Left(NombreEmpresa.ToString, isizes).Length) / 2) & Left(NombreEmpresa.ToString, isizes))
+            PNPTextoNF(Space((isizes - Left(DirEmpresa.ToString, isizes).Length) / 2) + Left(DirEmpresa.ToString, isizes))
+            PNPTextoNF(Space((isizes - Left(TelEmpresa.ToString, isizes).Length) / 2) + Left(TelEmpresa.ToString, isizes))
             PNPTextoNF(" ")
 
             If itipo = 0 Then
@@ -122,6 +122,7 @@ Partial Public Class FiscalPrinters_Pnp
                     fc = "(E)"
                 End If
 
+                Dtoitm = 0
                 If IsNumeric(Grilla.Item(16, i).Value) Then Dtoitm = Grilla.Item(16, i).Value
 
                 ' This is the unit price less the item discount percent, then multiplied by the
@@ -301,6 +302,7 @@ Partial Public Class FiscalPrinters_Pnp
                     fc = "(E)"
                 End If
 
+                Dtoitm = 0
                 If IsNumeric(Grilla.Item(16, i).Value) Then Dtoitm = Grilla.Item(16, i).Value
 
                 preRec = CDbl(Grilla.Item(3, i).Value) - CDbl(Grilla.Item(3, i).Value) * Dtoitm / 100
@@ -348,6 +350,7 @@ Partial Public Class FiscalPrinters_Pnp
             PNPTextoNF(StrDup(isizes, "-"))
             resp = PNPCerrarDNF()
             If resp = False Then
+                PNPCancelDoc()
                 Return False
             End If
             Return True
@@ -392,6 +395,7 @@ Partial Public Class FiscalPrinters_Pnp
 
             Return True
         Catch ex As Exception
+            PNPCancelDoc()
             Return False
         End Try
 
