@@ -427,7 +427,7 @@ Partial Public Class FiscalPrinters_Pnp
             ' opened.
             Dim rcoWeb As ReciboDatosInlude = CType(alldata, ReciboDatosInlude)
             ' PNPTextoNF results are not checked, so a rejected line does not stop the receipt.
-            PNPTextoNF(Left(rcoPC.reciboNro & Format(Val(NreciboX), "000000"), isizes))
+            PNPTextoNF(Left(rcoPC.reciboNro & Format(NroRecibo, "000000"), isizes))
             PNPTextoNF(Left(rcoPC.nombre, isizes))
             PNPTextoNF(Left(rcoWeb.nombre, isizes))
             PNPTextoNF(Left(rcoPC.rifCedula & " " & rcoWeb.rifCedula, isizes))
@@ -476,15 +476,14 @@ Partial Public Class FiscalPrinters_Pnp
                         PNPTextoNF(Left(NtashG, isizes))
                         If NtashG.Length > isizes Then
                             For uxmxxox = isizes + 1 To NtashG.Length
+                                iosize += 1
                                 If iosize = isizes Or uxmxxox = NtashG.Length Then
                                     Tovolle = 1
-                                    iosize = 0
-                                Else
-                                    iosize += 1
                                 End If
                                 If Tovolle = 1 Then
-                                    PNPTextoNF(Mid(NtashG, isizes + 1, isizes))
+                                    PNPTextoNF(Mid(NtashG, uxmxxox - iosize + 1, isizes))
                                     Tovolle = 0
+                                    iosize = 0
                                 End If
                             Next
                         End If
