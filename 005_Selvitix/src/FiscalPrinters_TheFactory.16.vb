@@ -62,6 +62,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 PFNerror = False
             End If
 
+        Else
+            PFNerror = False
         End If
 
         If PFNerror Then
@@ -173,6 +175,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     strcobrodeiva = "0"
                 End If
 
+                r = 0
                 If IsNumeric(dvg_rec.Item(16, RowsCount).Value) Then r = CDbl(dvg_rec.Item(16, RowsCount).Value)
 
                 mpreciounit = CDbl(dvg_rec.Item(3, RowsCount).Value)
@@ -195,8 +198,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     ' Example: tax code 1, price 12.5 and quantity 2 give "GF+112.50||2.000||"
                     ' followed by the description.
-                    Dim price As String = Format(CDbl(mpreciounit), "0.00")
-                    Dim Qty As String = Format(CDbl(dvg_rec.Item(0, RowsCount).Value), "0.000")
+                    Dim price As String = CDbl(mpreciounit).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim Qty As String = CDbl(dvg_rec.Item(0, RowsCount).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     ln1 = "G" & SpaceCmd & strcobrodeiva & price & "||" & Qty & "||" & Left(ReemP(pdctoAUX), lenLinPrint)
                 End If
 
@@ -224,9 +227,9 @@ Partial Public Class FiscalPrinters_TheFactory
                 Loop
 
                 ' The row discount is sent straight after its item line, before the row's text
-                ' lines. A failed send cancels the document.
-                If r > 0 Then
-                    Dim desc As String = Format(CDbl(r), "0.00")
+                ' lines, and not for a text-only row. A failed send cancels the document.
+                If r > 0 And CDbl(dvg_rec.Item(0, RowsCount).Value) > 0 Then
+                    Dim desc As String = CDbl(r).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     Hecho = SendCmdToLast("GP" & "-*" & desc, 50)
                     Thread.Sleep(70)
                     If Not Hecho Then
@@ -249,7 +252,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
 
                 If Fis2 And dvg_rec.Item(7, RowsCount).Value <> Nothing Then
-                    Hecho = SendCmdToLast("@ " & "Garantia: " & Left(dvg_rec.Item(7, RowsCount).Value, lenLinPrint), 50)
+                    Hecho = SendCmdToLast("@ " & "Garantia: " & Left(dvg_rec.Item(7, RowsCount).Value, lenLinPrint - 11), 50)
                 End If
 
                 If Trim(dvg_rec.Item(10, RowsCount).Value) <> "" And Not PREPARAsERIAL Then
@@ -309,7 +312,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' prdes and prRec are sent as two-decimal values. Zero or negative skips each one.
             If prdes > 0 Then
 
-                Dim desc As String = Format(CDbl(prdes), "0.00")
+                Dim desc As String = CDbl(prdes).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Hecho = SendCmdToLast("GP-*" & desc, 50)
                 System.Threading.Thread.Sleep(100)
                 If Not Hecho Then
@@ -320,7 +323,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             If prRec > 0 Then
 
-                Dim prec As String = Format(CDbl(prRec), "0.00")
+                Dim prec As String = CDbl(prRec).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Hecho = SendCmdToLast("GP+*" & prec, 50)
                 System.Threading.Thread.Sleep(100)
                 If Not Hecho Then
@@ -374,11 +377,16 @@ Partial Public Class FiscalPrinters_TheFactory
                 Hecho = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 System.Threading.Thread.Sleep(100)
             End If
+            If Not Hecho Then
+                BIO_CancelTR()
+                Return False
+            End If
             If VlFlag50 = 1 Then Hecho = SendCmdToLast("199", 50)
+            If Not Hecho Then PFNerror = True
             Thread.Sleep(200)
 
 
-            ' The result depends only on PFNerror. A failed text, lot, serial or barcode line sets
+            ' The result depends on PFNerror. A failed text, lot, serial or barcode line sets
             ' only Hecho, so it does not make the method return False.
             If Not PFNerror Then
                 BIO_Closeport()
@@ -455,6 +463,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 PFNerror = False
             End If
 
+        Else
+            PFNerror = False
         End If
 
         If PFNerror Then
@@ -540,6 +550,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     strcobrodeiva = "0"
                 End If
 
+                r = 0
                 If IsNumeric(dvg_rec.Item(16, RowsCount).Value) Then r = CDbl(dvg_rec.Item(16, RowsCount).Value)
 
                 mpreciounit = CDbl(dvg_rec.Item(3, RowsCount).Value)
@@ -554,22 +565,23 @@ Partial Public Class FiscalPrinters_TheFactory
                 'DescItem
 
                 Dim ln1 As String = ""
-                ' A zero or negative quantity prints no item line here. The row's discount, lot,
+                ' A zero or negative quantity prints no item line or discount here. The row's lot,
                 ' warranty and serial lines are still sent.
                 If CDbl(dvg_rec.Item(0, RowsCount).Value) <= 0 Then
 
                 Else
-                    Dim price As String = Format(CDbl(mpreciounit), "0.00")
-                    Dim Qty As String = Format(CDbl(dvg_rec.Item(0, RowsCount).Value), "0.000")
+                    Dim price As String = CDbl(mpreciounit).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim Qty As String = CDbl(dvg_rec.Item(0, RowsCount).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     ln1 = "G" & SpaceCmd & strcobrodeiva & price & "||" & Qty & "||" & Left(ReemP(pdctoAUX), lenLinPrint)
 
-                    ' This sends once with no resend. The loop only waits 15 × 70 ms = 1.05 s when
-                    ' the send failed.
+                    ' After a failed send the line is sent again after each 70 ms pause, up to 15
+                    ' times.
                     Dim xxc As Integer = 0
                     Hecho = SendCmdToLast(ln1, 50)
                     Do
                         Thread.Sleep(70)
                         xxc = xxc + 1
+                        If Hecho = False Then Hecho = SendCmdToLast(ln1, 50)
                     Loop Until Hecho = True Or xxc = 15 'envio correcto o
 
                     If xxc = 15 And Hecho = False Then
@@ -577,11 +589,12 @@ Partial Public Class FiscalPrinters_TheFactory
 
                         Hecho = BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
                     End If
 
                 End If
-                If r > 0 Then
-                    Dim desc As String = Format(CDbl(r), "0.00")
+                If r > 0 And CDbl(dvg_rec.Item(0, RowsCount).Value) > 0 Then
+                    Dim desc As String = CDbl(r).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     Hecho = SendCmdToLast("GP" & "-*" & desc, 50)
                     System.Threading.Thread.Sleep(50)
                     If Not Hecho Then
@@ -600,7 +613,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 If Fis2 And dvg_rec.Item(7, RowsCount).Value <> Nothing Then
-                    Hecho = SendCmdToLast("@ " & "Garantia: " & Left(dvg_rec.Item(7, RowsCount).Value, lenLinPrint), 50)
+                    Hecho = SendCmdToLast("@ " & "Garantia: " & Left(dvg_rec.Item(7, RowsCount).Value, lenLinPrint - 11), 50)
                 End If
 
                 If Trim(dvg_rec.Item(10, RowsCount).Value) <> "" And Not PREPARAsERIAL Then
@@ -633,7 +646,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If prdes > 0 Then
 
-                Dim desc As String = Format(CDbl(prdes), "0.00")
+                Dim desc As String = CDbl(prdes).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Hecho = SendCmdToLast("GP-*" & desc, 50)
                 System.Threading.Thread.Sleep(50)
                 If Not Hecho Then
@@ -643,7 +656,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             If prRec > 0 Then
 
-                Dim prec As String = Format(CDbl(prRec), "0.00")
+                Dim prec As String = CDbl(prRec).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Hecho = SendCmdToLast("GP+*" & prec, 50)
                 System.Threading.Thread.Sleep(50)
                 If Not Hecho Then
@@ -673,9 +686,14 @@ Partial Public Class FiscalPrinters_TheFactory
                 Hecho = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 Thread.Sleep(50)
             End If
+            If Not Hecho Then
+                BIO_CancelTR()
+                Return False
+            End If
             If VlFlag50 = 1 Then Hecho = SendCmdToLast("199", 50)
+            If Not Hecho Then PFNerror = True
 
-            ' As in the invoice, only PFNerror decides the result.
+            ' As in the invoice, PFNerror decides the result.
             If Not PFNerror Then
                 BIO_Closeport()
                 Return True
