@@ -44,9 +44,9 @@ Partial Public Class FiscalPrinters_TheFactory
 
     Friend Function BIO_CambiarTasasIva(t1 As Double, t2 As Double, t3 As Double) As Boolean
         ' 10.00
-        Dim ct1 As String = Replace(Format(t1, "00.00"), ",", "")
-        Dim ct2 As String = Replace(Format(t2, "00.00"), ",", "")
-        Dim ct3 As String = Replace(Format(t3, "00.00"), ",", "")
+        Dim ct1 As String = Replace(Replace(Format(t1, "00.00"), ",", ""), ".", "")
+        Dim ct2 As String = Replace(Replace(Format(t2, "00.00"), ",", ""), ".", "")
+        Dim ct3 As String = Replace(Replace(Format(t3, "00.00"), ",", ""), ".", "")
 
         BIO_Iniciopts()
         ' Each rate is preceded by a 0: rates 16, 8 and 31 give "PT016000080003100".
@@ -576,9 +576,9 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If MontosPagados(10) > 0 Then 'Transferencia extranjera
                 Dim Mp10 As Double = MontosPagados(10)
-                If ElIGTF > 0 Then
-                    ' Same deduction of the transaction tax as for index 4.
-                    Mp10 = CDbl(My_Formati(MontosPagados(10) - ElIGTF, DecTot, 0))
+                If ElIGTF > 0 AndAlso Not (MontosPagados(4) > ElIGTF) Then
+                    ' Same deduction of the transaction tax as for index 4, of the part that index 4 did not take.
+                    Mp10 = CDbl(My_Formati(MontosPagados(10) - (ElIGTF - MontosPagados(4)), DecTot, 0))
                 End If
                 If Mp10 > 0 Then
                     cadena = "211" & Replace(Replace(Format$(Mp10, LaTasa), ",", ""), ".", "")
@@ -685,12 +685,17 @@ Partial Public Class FiscalPrinters_TheFactory
             ' warned and nothing is printed.
             If Val(S6Data.Bit_Slip) <> 1 Then
                 MsgBox("¡No esta Colocado el Cheque en el Slip de Impresión!", vbExclamation, "No esta el Cheque en el Slip")
+                BIO_Closeport()
                 Return False
             End If
 
             vABien = SendCmdToLast(":1", 50) 'Inicializa Slip
 
-            If Not vABien Then Return False
+            If Not vABien Then
+                SendCmdToLast(":0", 50)
+                BIO_Closeport()
+                Return False
+            End If
 
             Dim Total As String
             ' Commas are removed after formatting. The name and date below are each padded or cut
