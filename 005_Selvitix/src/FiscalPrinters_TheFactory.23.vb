@@ -37,10 +37,10 @@ Partial Public Class FiscalPrinters_TheFactory
 			' "CLIENTE: " takes 9 columns. With isizes 40, the first line holds 31 characters of
 			' the name and the rest goes on a second, uppercased line.
 			If clinti <> Nothing Then SendCmdToLast("800" & "CLIENTE: " & Left(clinti, isizes - 9), 50)
-			If clinti <> Nothing And clinti.Length > isizes - 9 Then SendCmdToLast("800" & Mid(UCase(clinti), isizes - 9 + 1, isizes), 50)
+			If clinti <> Nothing AndAlso clinti.Length > isizes - 9 Then SendCmdToLast("800" & Mid(UCase(clinti), isizes - 9 + 1, isizes), 50)
 			If cii <> Nothing Then SendCmdToLast("800" & Left(IDpais.ToString + ": " & cii, isizes), 50)
 			If diri <> Nothing Then SendCmdToLast("800" & Left(diri, isizes), 50)
-			If diri <> Nothing And diri.Length > isizes Then SendCmdToLast("800" & Mid(diri, isizes + 1, isizes), 50)
+			If diri <> Nothing AndAlso diri.Length > isizes Then SendCmdToLast("800" & Mid(diri, isizes + 1, isizes), 50)
 			If tili <> Nothing Then SendCmdToLast("800" & Left("Tlf: " & tili, isizes), 50)
 
 			Dim linetercera As String = ""
@@ -164,7 +164,7 @@ Partial Public Class FiscalPrinters_TheFactory
 					SendCmdToLast("800" & Left(cadlote, isizes), 50)
 				End If
 				If Fis2 And xgrid.Item(7, nitemL).Value <> Nothing Then
-					SendCmdToLast("800" & "Garantia: " & Left(xgrid.Item(7, nitemL).Value, isizes), 50)
+					SendCmdToLast("800" & "Garantia: " & Left(xgrid.Item(7, nitemL).Value, isizes - 10), 50)
 				End If
 				If prc_desc > 0 Then
 					SendCmdToLast("800" & "Descuento en Producto " & CStr(prc_desc) & "% ", 50)
