@@ -15,6 +15,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' A Bit_Slip value other than 1 stops the method before any slip command is sent.
             If Val(plComport.Bit_Slip) <> 1 Then
                 MsgBox("¡No esta Colocado el Cheque en el Slip de Impresión!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "No esta el Cheque en el Slip")
+                BIO_Closeport()
                 Return False
             End If
             ' The fields are sent only after ":1" succeeds; ":0" below is sent in every later path
@@ -22,6 +23,8 @@ Partial Public Class FiscalPrinters_TheFactory
             blstatus = SendCmdToLast(":1", 50)
             System.Threading.Thread.Sleep(50)
             If blstatus = False Then
+                SendCmdToLast(":0", 50)
+                BIO_Closeport()
                 Return False
             End If
             ' Each field is cut to 30 characters, and an empty field sends nothing for its line.
@@ -64,6 +67,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Dim plComport As TfhkaNet.IF.VE.S6PrinterData = Impr_thfka.GetS6PrinterData
         If Val(plComport.Bit_Slip) <> 1 Then
             MsgBox("¡No esta Colocado el Cheque en el Slip de Impresión!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "No esta el Cheque en el Slip")
+            BIO_Closeport()
             Return ""
         End If
 
@@ -187,7 +191,10 @@ Partial Public Class FiscalPrinters_TheFactory
             ' Only the result of this title line can stop the report early; the results of the
             ' body lines are not checked.
             blstatus = SendCmdToLast("80$" & Left("INFORME OPERADOR " & toperador(1), isizes), 50)
-            If blstatus = False Then Return False
+            If blstatus = False Then
+                BIO_Closeport()
+                Return False
+            End If
             SendCmdToLast("800" & "Fecha de Reporte: " & Main.LblFecaja.Text, 50)
             SendCmdToLast("800" & StrDup(isizes, "-"), 50)
             SendCmdToLast("800" & "Operador: " & toperador(1), 50)
@@ -300,7 +307,10 @@ Partial Public Class FiscalPrinters_TheFactory
         Try
             Dim tHeaders() As String = Split(HeadersSTR, "|")
             blstatus = SendCmdToLast("80$" & Left(TituloSTR, isizes), 50)
-            If blstatus = False Then Return False
+            If blstatus = False Then
+                BIO_Closeport()
+                Return False
+            End If
 
             Dim ib As Integer = UBound(tHeaders)
             For i = 0 To ib
