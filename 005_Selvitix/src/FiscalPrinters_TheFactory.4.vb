@@ -28,6 +28,7 @@ Partial Public Class FiscalPrinters_TheFactory
         ' Validando si existe el archivo a imprimir
         If detmon = Nothing Then
             ' Exit Function returns False, the default value of Boolean.
+            BIO_Closeport()
             Exit Function
         Else
 
@@ -36,6 +37,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim FirstSearchFile As String = detmon
 
                 If Not My.Computer.FileSystem.FileExists(FirstSearchFile) Then
+                    BIO_Closeport()
                     Return False
                 End If
 
@@ -62,6 +64,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 ' In Visual Basic an empty string compares equal to Nothing, so an empty file ends
                 ' here and returns False.
                 If ContentFile.ToString = Nothing Then
+                    BIO_Closeport()
                     Exit Function
                 End If
 
@@ -74,6 +77,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Resp = SendCmdToLast("80$" & "   ", 50)
 
                 If Not Resp Then
+                    BIO_Closeport()
                     Return False
                 End If
 
@@ -136,8 +140,9 @@ esNO:           If Not Resp Then
             ' DATOS
 
             ' Numero de Recibo
-            Resp = SendCmdToLast("80*" & Left(e.reciboNro & Format(Val(NreciboX), "000000"), isizes), 50)
+            Resp = SendCmdToLast("80*" & Left(e.reciboNro & Format(NroRecibo, "000000"), isizes), 50)
             If Not Resp Then
+                BIO_Closeport()
                 Return False
             End If
             SendCmdToLast("800" & Left(e.nombre, isizes), 50)
@@ -291,6 +296,7 @@ esNO:       If Not Resp Then
             If Not Resp Then
                 ' Exit Function returns False when the header line is refused, before any other
                 ' line is sent.
+                BIO_Closeport()
                 Exit Function
             End If
 
@@ -341,6 +347,7 @@ esNO:       If Not Resp Then
 
                 ' Cantidad
                 'Textos Items
+                siz = 0
                 If IsNumeric(VGrid.Item(16, x).Value) Then siz = VGrid.Item(16, x).Value
                 Precioi = VGrid.Item(3, x).Value - (VGrid.Item(3, x).Value * siz) / 100
                 ptot = Precioi * VGrid.Item(0, x).Value
@@ -426,6 +433,7 @@ esNO:       If Not Resp Then
             Resp = SendCmdToLast("80$" & "   ", 50)
 
             If Not Resp Then
+                BIO_Closeport()
                 Return False
             End If
 
@@ -468,6 +476,7 @@ esNO:       If Not Resp Then
 
         ' Validando si existe el archivo a imprimir
         If Detmon = Nothing Then
+            BIO_Closeport()
             Exit Function
         Else
             Try
@@ -478,6 +487,7 @@ esNO:       If Not Resp Then
                 Array_Imp = Split(Detmon, "|".ToString)
                 Resp = SendCmdToLast("80$" & "   ", 50)
                 If Not Resp Then
+                    BIO_Closeport()
                     Return False
                 End If
 
