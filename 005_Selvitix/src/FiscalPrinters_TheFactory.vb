@@ -155,12 +155,13 @@ Partial Public Class FiscalPrinters_TheFactory
             BIO_Iniciopts()
             okokk = SendCmdToLast(str1, 50)
             Threading.Thread.Sleep(50)
-            If okokk = True Then
+            If okokk = True And str2 <> "" Then
                 okokk = SendCmdToLast(str2, 50)
             End If
             BIO_Closeport()
             Return okokk
         Catch ex As Exception
+            BIO_Closeport()
             Return False
         End Try
     End Function
@@ -183,7 +184,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' which BIO_fechaPrinter compares against the program date.
             Pfdate.Append(Replace(Left(CStr(lastInvoices.CurrentPrinterDateTime.Date), 10), "/", ""))
             pftime.Length = 0
-            pftime.Append(lastInvoices.CurrentPrinterDateTime.Date.TimeOfDay)
+            pftime.Append(lastInvoices.CurrentPrinterDateTime.TimeOfDay)
             SerialMaquinaN.Length = 0
             SerialMaquinaN.Append(lastInvoices.RegisteredMachineNumber)
             FraudeRif.Length = 0
@@ -262,6 +263,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Return True
             Catch ex As Exception
                 BIO_GetReadStatus()
+                BIO_Closeport()
                 Return False
             End Try
         End If
@@ -277,6 +279,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 Return False
             End If
         Catch ex As Exception
+            BIO_GetReadStatus()
+            BIO_Closeport()
         End Try
         ' Reached only after an exception, and returns False.
         Return Nothing
@@ -294,6 +298,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Return True
             Catch ex As Exception
                 BIO_GetReadStatus()
+                BIO_Closeport()
                 Return False
             End Try
         End If
@@ -314,6 +319,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 Return False
             End If
         Catch ex As Exception
+            BIO_GetReadStatus()
+            BIO_Closeport()
         End Try
         Return Nothing
     End Function
@@ -329,6 +336,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Catch ex As Exception
             MsgBox("Ocurrio un Error al realizar el cierre diario Z ", MsgBoxStyle.Critical, "Impresora Fiscal")
             BIO_GetReadStatus()
+            BIO_Closeport()
             Exit Function
         End Try
     End Function
@@ -342,6 +350,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Catch ex As Exception
             MsgBox("Ocurrio un Error al realizar el cierre X ", MsgBoxStyle.Critical, "Impresora Fiscal")
             BIO_GetReadStatus()
+            BIO_Closeport()
             Exit Function
         End Try
     End Function
@@ -423,6 +432,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 MsgBox("¡El Buffer de la impresora esta lleno! ", MsgBoxStyle.Exclamation, "Buffer lleno (70)")
                 ' A full buffer is handled by printing an X report right away.
                 BIO_CierreX()
+                BIO_Iniciopts()
                 Return True
             Case "80"
                 MsgBox("Posibles Fallas" & vbNewLine & "1. Comando Invalido" & vbNewLine & "2. Error de Comunicación", MsgBoxStyle.Exclamation, "No hay respuesta Error(80)")
@@ -535,7 +545,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
     Friend Function BIO_RepMemAuditoriaNro(ByVal desde As String, ByVal hasta As String, ByVal tipa As String) As Boolean
         BIO_Iniciopts()
-        If desde > hasta Then
+        If Val(desde) > Val(hasta) Then
             BIO_Closeport()
             Return False
         End If
