@@ -30,6 +30,11 @@ Public Class FctDig_Serdimpre
         Return ObtenerTokenValid()
     End Function
 
+    Private Function JsonTexto(texto As String) As String
+        If texto Is Nothing Then Return ""
+        Return texto.Replace("\", "\\").Replace("""", "\""")
+    End Function
+
     ''' <summary>
     ''' Sends an authenticated GET and returns "201|body" for HTTP 200. WebRequest.GetResponse
     ''' raises for 4xx and 5xx statuses, so those land in the Catch and return an empty string
@@ -233,8 +238,12 @@ Public Class FctDig_Serdimpre
                 Dim serializer As New System.Web.Script.Serialization.JavaScriptSerializer()
                 Dim jsonConvert As Dictionary(Of String, Object) = serializer.Deserialize(Of Dictionary(Of String, Object))(jsonTexto)
                 Dim InformacTAg As ArrayList
-                If jsonConvert.ContainsKey("information") Then
-                    InformacTAg = jsonConvert("information")
+                Dim RespuestaTag As Dictionary(Of String, Object) = Nothing
+                If jsonConvert.ContainsKey("response") Then
+                    RespuestaTag = TryCast(jsonConvert("response"), Dictionary(Of String, Object))
+                End If
+                If RespuestaTag IsNot Nothing AndAlso RespuestaTag.ContainsKey("information") Then
+                    InformacTAg = RespuestaTag("information")
                     For Each meses As String In InformacTAg
                         ValorOpt = meses
                     Next
@@ -455,10 +464,10 @@ Public Class FctDig_Serdimpre
             End If
             Return Rspta_S
         Catch ex As Exception
-            ' The 401 test matches the exact localized framework message. When it matches, a new
-            ' token is fetched, but this request is not repeated, so the caller still receives
-            ' 199.
-            If Err.Description = "Error en el servidor remoto: (401) No autorizado." Then
+            ' The 401 test matches the exact localized framework message. When it matches on a
+            ' request that carries a token, a new token is fetched, but this request is not
+            ' repeated, so the caller still receives 199.
+            If TokenBearer <> "" AndAlso Err.Description = "Error en el servidor remoto: (401) No autorizado." Then
                 ObtenerTokenValid()
             End If
             Return "199|" & Err.Number & " " & (Err.Description)
@@ -781,7 +790,7 @@ Public Class FctDig_Serdimpre
                 Dim horalocal As DateTime = TimeOfDay
                 Dim nuevaFechaDoc As DateTime = New DateTime(fechaDoc.Year, fechaDoc.Month, fechaDoc.Day, horalocal.Hour, horalocal.Minute, horalocal.Second)
 
-                Dim stringFECH As String = nuevaFecha.ToString("yyyy-MM-ddTHH:mm:ss")
+                Dim stringFECH As String = nuevaFechaDoc.ToString("yyyy-MM-ddTHH:mm:ss")
             Else
                 Dim MontoBase As Double = principal1GRid.Item(9, FilCodI).Value
                 Dim MontoExento As Double = principal1GRid.Item(10, FilCodI).Value
@@ -804,7 +813,7 @@ Public Class FctDig_Serdimpre
                 Dim fechaDoc As DateTime = principal1GRid.Item(2, FilCodI).Value
                 Dim horalocal As DateTime = TimeOfDay
                 Dim nuevaFechaDoc As DateTime = New DateTime(fechaDoc.Year, fechaDoc.Month, fechaDoc.Day, horalocal.Hour, horalocal.Minute, horalocal.Second)
-                Dim stringFECH As String = nuevaFecha.ToString("yyyy-MM-ddTHH:mm:ss")
+                Dim stringFECH As String = nuevaFechaDoc.ToString("yyyy-MM-ddTHH:mm:ss")
 
                 sbPostLoc.Append("{""fecha"":""" & stringFECH & """,""numControl"":""" & principal1GRid.Item(5, FilCodI).Value & """,""numDocumento"":""" & principal1GRid.Item(4, FilCodI).Value &
                                  """,""numDocumentoAfectado"":""" & principal1GRid.Item(8, FilCodI).Value & """,""tipo"":""" & TipoOpera &
@@ -812,14 +821,14 @@ Public Class FctDig_Serdimpre
                                  ",""base"":" & PrepararMontosDBLparaDB(montRetenido) & ",""totalDoc"":" & PrepararMontosDBLparaDB(MontoBase) & ",""detailsAlicuotaDocumentos"": [")
                 sbPostLoc.Append("{""base"":" & PrepararMontosDBLparaDB(montRetenido) & ",""iva"":" & PrepararMontosDBLparaDB(montRetenido) & ",""tipoAlicuota"":" & PrepararMontosDBLparaDB(montRetenido) &
                                  ",""total"":" & PrepararMontosDBLparaDB(montRetenido) & "} ],")
-                sbPostLoc.Append("detailsCodeIslrDocumentos"":[{""codigo"":" & PrepararMontosDBLparaDB(montRetenido) & ",""baseISLR"":" & PrepararMontosDBLparaDB(montRetenido) &
+                sbPostLoc.Append("""detailsCodeIslrDocumentos"":[{""codigo"":" & PrepararMontosDBLparaDB(montRetenido) & ",""baseISLR"":" & PrepararMontosDBLparaDB(montRetenido) &
                                  ",""porcentaje"":" & PrepararMontosDBLparaDB(montRetenido) & ",""retenido"":" & PrepararMontosDBLparaDB(montRetenido) & ",""sustraendo"":" & PrepararMontosDBLparaDB(montRetenido) &
                                  ",""sujeto"":" & PrepararMontosDBLparaDB(montRetenido) & "} ],")
-                sbPostLoc.Append("exento"":" & PrepararMontosDBLparaDB(MontoExento) & ",""porcentajeIvaRetenido"":" & PrepararMontosDBLparaDB(montRetenido) &
-                                 ",""montoIvaRetenido"":" & PrepararMontosDBLparaDB(montRetenido) & "} ],")
-                sbPostLoc.Append("sustraendoJuridico"":true}")
+                sbPostLoc.Append("""exento"":" & PrepararMontosDBLparaDB(MontoExento) & ",""porcentajeIvaRetenido"":" & PrepararMontosDBLparaDB(montRetenido) &
+                                 ",""montoIvaRetenido"":" & PrepararMontosDBLparaDB(montRetenido) & "}")
             End If
         Next
+        sbPostLoc.Append("],""sustraendoJuridico"":true}")
 
         Dim adressStr As String = UrlLink & "API/EmitirDocumento"
         Dim ResultadoPost As String = PostComProcesar(adressStr, sbPostLoc.ToString, KeyTokenTemp)
@@ -969,8 +978,8 @@ Public Class FctDig_Serdimpre
         Next
         strFatura.Length = 0
         strFatura.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & tdoc & """,""Number"":""" & NnewNumber _
-                       & """,""EmissionDateAndTime"":""" & CDate(FechaEmite).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & """,""Name"":""" & clinti & """,""FiscalRegistry"":""" & cii _
-                       & """,""Address"":""" & Ndireccione & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """,""PaymentType"":""" & det_Pago _
+                       & """,""EmissionDateAndTime"":""" & CDate(FechaEmite).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & """,""Name"":""" & JsonTexto(clinti) & """,""FiscalRegistry"":""" & cii _
+                       & """,""Address"":""" & JsonTexto(Ndireccione) & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """,""PaymentType"":""" & det_Pago _
                        & """,""TemplateName"":""" & "SandboxGD" & """,""Currency"":""" & (SimbolMoneda) & """,""ExemptAmount"":" & 0 & ",""TaxBase"":" & (0) _
                        & ",""TaxAmount"":" & (0) & ",""TaxPercent"":" & PrepararMontosDBLparaDB(Iva1) & ",""Total"":" & (0) _
                        & ",""ConversionCurrency"":""VES"",""ExemptAmountVES"":" & (0) & ",""TaxBaseVES"":" & (0) & ",""TaxAmountVES"":" & (0) _
@@ -1212,7 +1221,7 @@ Public Class FctDig_Serdimpre
         Dim TotalDescuentoItems As Double = 0
 
         strFatura.Append("{""tipo_Doc"":" & tdoc & ",""num_Doc"":""" & NnewNumber & """,""num_Doc_Afec"":""" & NrofctAfectada & """,""fechaEmision"":""" & stringFECH & """,""fechaVencimiento"":" & FechVencimiento & ",""tipoPago"":" & (termPago) & ",""serie"":""" & Nserie & """,""sucursal"":""" & SucursalStr & """,""moneda"":""" & SimbolMoneda & """,""vendedor"":""" & vendedor & """,""factura_Terceros"":" & IsfacturTerceros & ",""comprador"":{""comprador_Ctrb"":" & "false" & ",""doc_NoDomiciliado"":" & ("false") & ",""cod_Comprador"":""0"",""comprador_Tipo_ID"":""" & CodTypeID _
-                   & """,""comprador_Num_ID"":""" & strRifCli & """,""razon_Social"":""" & clinti & """,""direccion"":""" & Ndireccione & """,""pais"":""" & "VEN" & """,""telefonos"": [""" & Ntelefcliente & """],""emails"": [" & ValorX1a & "]},")
+                   & """,""comprador_Num_ID"":""" & strRifCli & """,""razon_Social"":""" & JsonTexto(clinti) & """,""direccion"":""" & JsonTexto(Ndireccione) & """,""pais"":""" & "VEN" & """,""telefonos"": [""" & Ntelefcliente & """],""emails"": [" & ValorX1a & "]},")
 
         ' Bases 0 to 2 are taxed at Iva1, Iva2 and Iva3, and bases 3 and 4 are exempt. Example:
         ' bases {100, 50, 0, 0, 20} with Iva1 = 16 and Iva2 = 8 give monto_Gravado 150, total_IVA
@@ -1449,7 +1458,7 @@ Public Class FctDig_Serdimpre
                              & ",""prec_Item"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, PrecioNetoItm, NtipoMOnedaX)) _
                              & """,""cod_Imp"":" & TypeTax _
                              & ",""desc_Monto"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, PrecioFinalItm, NtipoMOnedaX)) _
-                             & """,""tasa_IVA"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, Tax_Perce, NtipoMOnedaX)) _
+                             & """,""tasa_IVA"":""" & PrepararMontosDBLparaDB(Tax_Perce) _
                              & """,""valor_IVA"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxItmActual, NtipoMOnedaX)) _
                              & """,""total_Item"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, LTotRowProd, NtipoMOnedaX)) _
                              & """,""arti_Terceros"":" & xTHIRDS)
