@@ -28,7 +28,7 @@ Partial Public Class FiscalPrinters_Aeg
             If ElIGTF > 0.0 Then
                 Dim eltot As Byte = 11
                 If Fis_PayWyAll(ndonde, eltot, ElIGTF) = False Then
-                    TotalPayw += MontosPagados(4)
+                    TotalPayw += ElIGTF
                 End If
             End If
             If MontosPagados(0) > 0.0 Then ' Efectivo BS
@@ -103,11 +103,12 @@ Partial Public Class FiscalPrinters_Aeg
                     TotalPayw += MontosPagados(9)
                 End If
             End If
-            ' Same IGTF subtraction as slot 4, also sent as method code 5.
+            ' Same IGTF subtraction as slot 4, of the part that slot 4 did not take, also sent as
+            ' method code 5.
             If MontosPagados(10) > 0.0 Then ' Tarjeta USD
                 nuevoMont = MontosPagados(10)
-                If ElIGTF > 0.0 Then
-                    nuevoMont = My_Formati(MontosPagados(10) - ElIGTF, DecTot, 0)
+                If ElIGTF > 0.0 AndAlso Not (MontosPagados(4) > ElIGTF) Then
+                    nuevoMont = My_Formati(MontosPagados(10) - (ElIGTF - MontosPagados(4)), DecTot, 0)
                 End If
                 If nuevoMont > 0.0 Then
                     Dim nmet As Byte = 5
@@ -455,8 +456,8 @@ Partial Public Class FiscalPrinters_Aeg
             Dim result As Boolean = False
             Dim SendResultsCommand As Boolean
             Dim DescVal As String = PrepararMontosDBLparaDB(My_Formati(nMOnto, DecTot, 0))
-            DescVal.Replace(".", "")
-            DescVal.Replace(",", "")
+            DescVal = DescVal.Replace(".", "")
+            DescVal = DescVal.Replace(",", "")
             Dim TipoFunDesc As String = "desPoF"
             If nTipeDesc = 1 Then : TipoFunDesc = "desMoF"
             End If
@@ -493,7 +494,7 @@ Partial Public Class FiscalPrinters_Aeg
             '*******************************CODE**********************************************************
             Dim SendResultsCommand As Boolean
             itemDescribe = ReemP(nx.CleanStringForUTF8(itemDescribe))
-            Dim ndFisico As String = "{""cmd"":""comPoF"",""data"":[""" & itemDescribe & """]}" & vbCrLf & "                }"
+            Dim ndFisico As String = "{""cmd"":""comPoF"",""data"":[""" & itemDescribe & """]}"
             SendResultsCommand = bEnviar_Mensaje(ndFisico)
             If SendResultsCommand = False Then
                 Return False
@@ -706,8 +707,8 @@ Partial Public Class FiscalPrinters_Aeg
             Dim result As Boolean = False
             Dim SendResultsCommand As Boolean
             Dim DescVal As String = PrepararMontosDBLparaDB(My_Formati(nMOnto, DecTot, 0))
-            DescVal.Replace(".", "")
-            DescVal.Replace(",", "")
+            DescVal = DescVal.Replace(".", "")
+            DescVal = DescVal.Replace(",", "")
             Dim TipoFunDesc As String = "desPoNC"
             If nTipeDesc = 1 Then : TipoFunDesc = "desMoNC"
             End If
