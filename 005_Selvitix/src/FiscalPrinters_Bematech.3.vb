@@ -204,19 +204,21 @@ Partial Public Class FiscalPrinters_Bematech
                 If PFNerr <> 1 Then PFNerror = True
             End If
 
-            ' The transaction tax call is always made, with 0 when there is none. Any exception
-            ' from it is caught and ignored, and its PFNerr is overwritten before payment.
+            ' The transaction tax call is always made, with 0 when there is none. When a tax is
+            ' due, a failed result or exception sets PFNerror, and the receipt is cancelled at the
+            ' check after payment.
             Try
                 If NmontoIGTF > 0 Then
                     s1 = Format(NmontoIGTF, "0.00")
                     PFNerr = Bematech_FI_IniciaCierreCuponIGTF(s1)
+                    If PFNerr <> 1 Then PFNerror = True
 
                 Else
                     s1 = 0
                     PFNerr = Bematech_FI_IniciaCierreCuponIGTF(s1)
                 End If
             Catch ex As Exception
-
+                If NmontoIGTF > 0 Then PFNerror = True
             End Try
 
             PFNerr = 0
@@ -513,13 +515,14 @@ Partial Public Class FiscalPrinters_Bematech
                 If NmontoIGTF > 0 Then
                     s7 = Format(NmontoIGTF, "0.00")
                     PFNerr = Bematech_FI_IniciaCierreCuponIGTF(s7)
+                    If PFNerr <> 1 Then PFNerror = True
 
                 Else
                     s7 = 0
                     PFNerr = Bematech_FI_IniciaCierreCuponIGTF(s7)
                 End If
             Catch ex As Exception
-
+                If NmontoIGTF > 0 Then PFNerror = True
             End Try
 
             PFNerr = 0
