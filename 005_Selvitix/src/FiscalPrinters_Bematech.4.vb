@@ -64,12 +64,12 @@ Partial Public Class FiscalPrinters_Bematech
 
             'INICIO DEL ENCABEZADO
             If clinti <> Nothing Then
-                Mistring = Microsoft.VisualBasic.Left("CLIENTE: " + Microsoft.VisualBasic.Left(clinti, 33), 38) & vbCrLf
+                Mistring = Microsoft.VisualBasic.Left("CLIENTE: " + Microsoft.VisualBasic.Left(clinti, 29), 38) & vbCrLf
                 Bematech_FI_InformeGerencial(Mistring)
             End If
             ' A name longer than the 29 characters the first line holds continues on a second,
             ' upper-cased line starting at character 30.
-            If clinti <> Nothing And clinti.Length > 29 Then
+            If clinti <> Nothing AndAlso clinti.Length > 29 Then
                 Mistring = Microsoft.VisualBasic.Mid(UCase(clinti), 30, 38) & vbCrLf
                 Bematech_FI_InformeGerencial(Mistring)
             End If
@@ -84,7 +84,7 @@ Partial Public Class FiscalPrinters_Bematech
             End If
             ' An address longer than 38 characters continues on a second line with the next 38.
             ' Anything past character 76 is not printed.
-            If diri <> Nothing And diri.Length > 38 Then
+            If diri <> Nothing AndAlso diri.Length > 38 Then
                 Mistring = Microsoft.VisualBasic.Mid(diri, 39, 38) + vbCrLf
                 Bematech_FI_InformeGerencial(Mistring)
             End If
@@ -177,7 +177,7 @@ Partial Public Class FiscalPrinters_Bematech
                 ' Column 16 holds the line discount percent, column 3 the unit price and column 0
                 ' the quantity. For example, price 200 with 10 % gives Pre_Desc 180, and quantity
                 ' 3 then gives renglon 540.
-                If IsNumeric(obj.Item(16, dj).Value) = True Then colDesc = obj.Item(16, dj).Value
+                If IsNumeric(obj.Item(16, dj).Value) = True Then colDesc = obj.Item(16, dj).Value Else colDesc = 0
                 Pre_Desc = CDbl(obj.Item(3, dj).Value) - ((CDbl(obj.Item(3, dj).Value) * colDesc) / 100)
                 renglon = CDbl(Pre_Desc * CDbl(obj.Item(0, dj).Value))
                 Mistring = StrDup(40, "-") & vbCrLf
@@ -216,7 +216,7 @@ Partial Public Class FiscalPrinters_Bematech
             Mistring = StrDup(40, "-") & vbCrLf
             Bematech_FI_InformeGerencial(Mistring)
 
-            Mistring = "SUBTTL   " & Space(20) & Microsoft.VisualBasic.Right(Space(9) + My_Formati(CDbl(Tot_Desc), 3, 0), 11) & vbCrLf
+            Mistring = "SUBTTL   " & Space(20) & Microsoft.VisualBasic.Right(Space(9) + My_Formati(CDbl(SubTotal), 3, 0), 11) & vbCrLf
             Bematech_FI_InformeGerencial(Mistring)
 
             Mistring = StrDup(40, "-") & vbCrLf
@@ -262,9 +262,9 @@ Partial Public Class FiscalPrinters_Bematech
                 Bematech_FI_InformeGerencial(Mistring)
             End If
             If b3 > 0 Then
-                Mistring = "BI G (" & Format(Iva3, "00.00") & "%)" & Space(12) & Microsoft.VisualBasic.Right(Space(9) + Format(b3, "#,##0.00"), 13)
+                Mistring = "BI G (" & Format(Iva3, "00.00") & "%)" & Space(12) & Microsoft.VisualBasic.Right(Space(9) + Format(b3, "#,##0.00"), 13) & vbCrLf
                 Bematech_FI_InformeGerencial(Mistring)
-                Mistring = "IVA G (" & Format(Iva3, "00.00") & "%)" & Space(12) & Microsoft.VisualBasic.Right(Space(9) + Format(i3, "#,##0.00"), 13)
+                Mistring = "IVA G (" & Format(Iva3, "00.00") & "%)" & Space(12) & Microsoft.VisualBasic.Right(Space(9) + Format(i3, "#,##0.00"), 13) & vbCrLf
                 Bematech_FI_InformeGerencial(Mistring)
             End If
             Mistring = StrDup(40, "-") & vbCrLf
@@ -328,6 +328,7 @@ Partial Public Class FiscalPrinters_Bematech
             Return False
 
         Catch ex As Exception
+            Bematech_FI_CierraInformeGerencial()
             Return False
         End Try
 
