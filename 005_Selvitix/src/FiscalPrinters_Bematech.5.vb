@@ -185,6 +185,9 @@ Partial Public Class FiscalPrinters_Bematech
                         Dim NmontoIGTF0 As String = 0
                         cod = Bematech_FI_IniciaCierreCuponIGTF(NmontoIGTF0)
                     End If
+                    If cod <> 1 Then
+                        PFNerror = True
+                    End If
 
                 End If
 
