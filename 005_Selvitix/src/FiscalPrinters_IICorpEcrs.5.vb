@@ -134,6 +134,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 End If
 
                 ' Column 16 holds the per-item discount percentage.
+                rec = 0
                 If IsNumeric(dataGridView1(16, i).Value) Then
                     rec = dataGridView1(16, i).Value
                 End If
@@ -159,7 +160,13 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                     Dim CantidadS As String = Replace(Replace(My_Formati(Cantidad, deci, 0), ",", ""), ".", "")
                     Dim TotItemS As String = Replace(Replace(My_Formati(Precio, DecTot, 0), ",", ""), ".", "")
                     int2 = DTPDfiscal.ItemCF(IiTYPE_Itemcf.IiVenta, Left(ReemP(Descripcion), nn), Codigo, CLng(CantidadS), Left(dataGridView1(6, i).Value, 3), CLng(TotItemS), CodTax, DecTot, deci)
-                    If int2 > 0 Then If QUO_StatusErroRCMD(int2) = True Then QUO_CancelTR()
+                    If int2 > 0 Then
+                        If QUO_StatusErroRCMD(int2) = True Then
+                            QUO_CancelTR()
+                            Return False
+                            Exit Function
+                        End If
+                    End If
                 End If
 
                 ' The discount is printed as a return line of quantity 1 carrying the whole
@@ -168,9 +175,9 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 If CDbl(rec) > 0 Then
                     Dim auxt As String = Format(CDbl(rec), "0.00")
                     Dim X2 As Double = My_Formati(Precio * CDbl(auxt) / 100, DecTot, 0)
-                    auxDet = Replace(My_Formati(X2 * Cantidad, DecTot, 0), ",", "")
+                    auxDet = Replace(Replace(My_Formati(X2 * Cantidad, DecTot, 0), ",", ""), ".", "")
 
-                    int2 = DTPDfiscal.ItemCF(IiTYPE_Itemcf.IiDevolucionAnulacion, Left(ReemP("***DESCUENTO X PRODUCTO***"), nn), dataGridView1(1, i).Value, 1,
+                    int2 = DTPDfiscal.ItemCF(IiTYPE_Itemcf.IiDevolucionAnulacion, Left(ReemP("***DESCUENTO X PRODUCTO***"), nn), dataGridView1(1, i).Value, CLng(10 ^ deci),
                                 "", CLng(auxDet), CodTax, DecTot, deci)
                     If int2 > 0 Then
                         If QUO_StatusErroRCMD(int2) = True Then
@@ -226,9 +233,9 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             End If
 
             If prdes > 0 Then
-                ' The percentage becomes hundredths only where the decimal separator is a comma:
-                ' 5.5 becomes "05,50", then "0550", then 550.
-                Dim Dxgensr As String = Replace(Format(prdes, "00.00"), ",", "")
+                ' The percentage becomes hundredths with either decimal separator:
+                ' 5.5 becomes "05,50" or "05.50", then "0550", then 550.
+                Dim Dxgensr As String = Replace(Replace(Format(prdes, "00.00"), ",", ""), ".", "")
                 int2 = DTPDfiscal.ModificacionGlobalCF(IiTYPE_ModificacionGlobalcf.IiModificacionDescuentoGeneral, "Descuento Gral", CInt(Dxgensr))
                 If int2 > 0 Then
                     If QUO_StatusErroRCMD(int2) = True Then
@@ -241,7 +248,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
 
             '   IMPRESION DEL SUB TOTAL y RECARGO Global
             If prRec > 0 Then
-                Dim recargoFac As String = Replace(Format(prRec, "00.00"), ",", "")
+                Dim recargoFac As String = Replace(Replace(Format(prRec, "00.00"), ",", ""), ".", "")
                 int2 = DTPDfiscal.ModificacionGlobalCF(IiTYPE_ModificacionGlobalcf.IiModificacionRecargoGeneral, "Recargo Gral", CInt(recargoFac))
                 If int2 > 0 Then
                     If QUO_StatusErroRCMD(int2) = True Then
