@@ -140,13 +140,13 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                     rcm = DTPDfiscal.LineaComentarioCF(Left(ReemP(nombreP), Letras), 0, 0, 0)
                 Else
                     Dim MontoP As Double = GridK.Item(3, i).Value, PrecioUI As Double = MontoP
-                    ' The item is sent at its price net of the per-product percentage. For
-                    ' example, 200 at 10% gives a discount of 20, so 180 is sent.
+                    ' The price net of the per-product percentage is worked out here, but the item
+                    ' is sent at its grid price; the discount follows as its own line below.
                     If TaxPro > 0 Then
                         Dim percIGV As Double = GridK.Item(16, i).Value
                         Dim MontosinI As Double = CDbl(My_Formati((MontoP * percIGV) / 100, DecTot, 0))
                         Dim NuevoP As Double = CDbl(My_Formati((MontoP) - MontosinI, DecTot, 0))
-                        PrecioUI = NuevoP
+                        PrecioUI = MontoP
                     End If
 
                     nombreP = ReemP(nombreP)
@@ -161,6 +161,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                     If rcm > 0 Then   'si Hubo error Regresarlo, Ya la Funcion RCMD lo reporto
                         If QUO_StatusErroRCMD(rcm) = True Then
                             QUO_CancelTR()
+                            Return False
                         End If
                     End If
                 End If
@@ -173,9 +174,9 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                     ' per unit and 60 in total.
                     Dim TaxProd1 As String = Format(TaxPro, "0.00") 'si nombra con punto "."
                     Dim MontoDesc As Double = My_Formati((precioU * CDbl(TaxProd1)) / 100, DecTot, 0)
-                    Dim MontoDscto As String = Replace(My_Formati(MontoDesc * Cti, DecTot, 0), ",", "")
+                    Dim MontoDscto As String = Replace(Replace(My_Formati(MontoDesc * Cti, DecTot, 0), ",", ""), ".", "")
 
-                    rcm = DTPDfiscal.ItemCF(2, Left(ReemP("***DESCUENTO X PRODUCTO***"), Letras), GridK.Item(1, i).Value, 1, "", MontoDscto, TipoImpto, DecTot, Ldc)
+                    rcm = DTPDfiscal.ItemCF(2, Left(ReemP("***DESCUENTO X PRODUCTO***"), Letras), GridK.Item(1, i).Value, CLng(10 ^ Ldc), "", MontoDscto, TipoImpto, DecTot, Ldc)
 
                     If rcm > 0 Then   'si Hubo error Regresarlo, Ya la Funcion RCMD lo reporto
                         If QUO_StatusErroRCMD(rcm) = True Then
@@ -224,9 +225,9 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             'DESCUENTO GLOBAL
 
             If prdes > 0 Then
-                ' The percentage uses the "00.00" format with commas removed. 5 becomes "05.00",
-                ' or "0500" where the decimal separator is a comma.
-                Dim MontoDesc As String = Replace(Format(prdes, "00.00"), ",", "")
+                ' The percentage uses the "00.00" format with commas and dots removed, so 5 becomes
+                ' "0500" with either decimal separator.
+                Dim MontoDesc As String = Replace(Replace(Format(prdes, "00.00"), ",", ""), ".", "")
                 rcm = DTPDfiscal.ModificacionGlobalCF(0, "Descuento Gral", MontoDesc)
                 If rcm > 0 Then   'si Hubo error Regresarlo, Ya la Funcion RCMD lo reporto
                     If QUO_StatusErroRCMD(rcm) = True Then
@@ -240,7 +241,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
 
             'Recargo GLOBAL
             If prRec > 0 Then
-                Dim MontoReco As String = Replace(Format(prRec, "00.00"), ",", "")
+                Dim MontoReco As String = Replace(Replace(Format(prRec, "00.00"), ",", ""), ".", "")
                 rcm = DTPDfiscal.ModificacionGlobalCF(2, "Recargo Gral", MontoReco)
                 If rcm > 0 Then   'si Hubo error Regresarlo, Ya la Funcion RCMD lo reporto
                     If QUO_StatusErroRCMD(rcm) = True Then
