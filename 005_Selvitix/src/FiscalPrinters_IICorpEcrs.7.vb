@@ -107,6 +107,8 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 End If
                 If IsNumeric(dg1.Item(16, r).Value) Then
                     Iva = dg1.Item(16, r).Value
+                Else
+                    Iva = 0
                 End If
                 PrecioConIva = CDbl(dg1.Item(3, r).Value) 'Precio1
                 totalpro = (PrecioConIva * CDbl(dg1.Item(0, r).Value)) 'CANTIDAD
@@ -128,12 +130,12 @@ Partial Public Class FiscalPrinters_IICorpEcrs
 
                     If Iva > 0 Then
                         Dim nPorcentajeIVA As Double = CDbl(dg1.Item(16, r).Value)
-                        ' The tax is taken as a percentage of the price and subtracted from it.
-                        ' Price 100 at 16 gives 16.00 tax and a base of 84.00, which is sent as
-                        ' the item price.
+                        ' Column 16 is the per-product discount percentage. The net price is
+                        ' worked out here, but the item is sent at its grid price; the discount
+                        ' follows as its own line below.
                         Dim nIvaCalculado As Double = My_Formati(Precio * nPorcentajeIVA / 100, DecTot, 0)
                         Dim PrecioSinIva As Double = My_Formati(Precio - nIvaCalculado, DecTot, 0)
-                        PrecioSdesc = PrecioSinIva
+                        PrecioSdesc = Precio
                     End If
 
                     descrip = ReemP(descrip)
@@ -146,6 +148,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                     If respu > 0 Then
                         If QUO_StatusErroRCMD(CStr(respu)) Then
                             QUO_CancelTR()
+                            Return False
                         End If
                     End If
                 End If
@@ -154,8 +157,8 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                     ' Price 50 at 16% gives 8.00 per unit; with quantity 3 the line amount is
                     ' 24.00.
                     Dim monotal As Double = My_Formati((PrecioConIva * CDbl(desc) / 100), DecTot, 0)
-                    Dim monodesp As String = Replace(My_Formati((monotal * Cantidad), DecTot, 0), ",", "")
-                    respu = DTPDfiscal.ItemCF(2, Microsoft.VisualBasic.Left(ReemP("***DESCUENTO X PRODUCTO***"), apl_des_rec), dg1.Item(1, r).Value, 1, "", monodesp, TaxRate, DecTot, Decimales)
+                    Dim monodesp As String = Replace(Replace(My_Formati((monotal * Cantidad), DecTot, 0), ",", ""), ".", "")
+                    respu = DTPDfiscal.ItemCF(2, Microsoft.VisualBasic.Left(ReemP("***DESCUENTO X PRODUCTO***"), apl_des_rec), dg1.Item(1, r).Value, CLng(10 ^ Decimales), "", monodesp, TaxRate, DecTot, Decimales)
                     If respu > 0 Then
                         If QUO_StatusErroRCMD(CStr(respu)) Then
                             QUO_CancelTR()
@@ -195,9 +198,9 @@ Partial Public Class FiscalPrinters_IICorpEcrs
 
             'Descuento Global 
             If prdes > 0 Then
-                ' Only commas are removed before CInt, so the value depends on the decimal
-                ' separator. With a comma separator, 5.5 becomes "05,50" and then 550.
-                Dim porCdes As String = Replace(Format(prdes, "00.00"), ",", "")
+                ' Commas and dots are removed before CInt, so the value does not depend on the
+                ' decimal separator. 5.5 becomes "05,50" or "05.50" and then 550.
+                Dim porCdes As String = Replace(Replace(Format(prdes, "00.00"), ",", ""), ".", "")
 
                 respu = DTPDfiscal.ModificacionGlobalCF(0, "Descuento Gral", CInt(porCdes))
                 If respu > 0 Then
@@ -210,7 +213,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
 
             'Recargos Globales
             If prRec > 0 Then
-                Dim porCrec As String = Replace(Format(prRec, "00.00"), ",", "")
+                Dim porCrec As String = Replace(Replace(Format(prRec, "00.00"), ",", ""), ".", "")
 
                 respu = DTPDfiscal.ModificacionGlobalCF(2, "Recargo Gral", CInt(porCrec))
 
