@@ -43,6 +43,7 @@ Partial Public Class FiscalPrinters_NetSoft
                 hXR = OpenPort(PFpuerto.ToString)
                 If hXR = "OK" Then
 
+                    Yesisopne = True
                     Return True
 
                 End If
@@ -642,7 +643,7 @@ Partial Public Class FiscalPrinters_NetSoft
 
                             For GL = (isizes + 1) To CADY.Length
 
-                                If nr = isizes Or GL = CADY.Length Then
+                                If GL Mod isizes = 0 Or GL = CADY.Length Then
 
                                     anular = 1
                                     nr = 0
@@ -652,7 +653,7 @@ Partial Public Class FiscalPrinters_NetSoft
 
                                 If anular = 1 Then
 
-                                    RIGTextoNF(Mid(CADY, isizes + 1, isizes))
+                                    RIGTextoNF(Mid(CADY, ((GL - 1) \ isizes) * isizes + 1, isizes))
                                     anular = 0
 
                                 End If
@@ -772,6 +773,7 @@ Partial Public Class FiscalPrinters_NetSoft
             Return True
 
         Catch ex As Exception
+            RIGCerrarDNF()
             Return False
 
         End Try
