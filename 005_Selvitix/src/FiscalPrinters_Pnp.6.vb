@@ -92,7 +92,7 @@ Partial Public Class FiscalPrinters_Pnp
             orden = CType(59, Decimal)
             Largo1 = UBound(Formato)
             largo2 = UBound(Format1)
-            Dim cabeceraTrama As Byte() = New Byte(12 + Largo1 + largo2) {}
+            Dim cabeceraTrama As Byte() = New Byte(11 + Largo1 + largo2) {}
             cabeceraTrama(0) = STX
             cabeceraTrama(1) = SEC
             cabeceraTrama(2) = orden
@@ -160,7 +160,7 @@ Partial Public Class FiscalPrinters_Pnp
             orden = CType(58, Decimal)
             Largo1 = UBound(Formato)
             largo2 = UBound(Format1)
-            Dim cabeceraTrama As Byte() = New Byte(12 + Largo1 + largo2) {}
+            Dim cabeceraTrama As Byte() = New Byte(11 + Largo1 + largo2) {}
             cabeceraTrama(0) = STX
             cabeceraTrama(1) = SEC
             cabeceraTrama(2) = orden
@@ -228,7 +228,7 @@ Partial Public Class FiscalPrinters_Pnp
             orden = CType(61, Decimal)
             Largo1 = UBound(Formato)
             largo2 = UBound(Format1)
-            Dim cabeceraTrama As Byte() = New Byte(12 + Largo1 + largo2) {}
+            Dim cabeceraTrama As Byte() = New Byte(11 + Largo1 + largo2) {}
             cabeceraTrama(0) = STX
             cabeceraTrama(1) = SEC
             cabeceraTrama(2) = orden
@@ -296,7 +296,7 @@ Partial Public Class FiscalPrinters_Pnp
             orden = CType(60, Decimal)
             Largo1 = UBound(Formato)
             largo2 = UBound(Format1)
-            Dim cabeceraTrama As Byte() = New Byte(12 + Largo1 + largo2) {}
+            Dim cabeceraTrama As Byte() = New Byte(11 + Largo1 + largo2) {}
             cabeceraTrama(0) = STX
             cabeceraTrama(1) = SEC
             cabeceraTrama(2) = orden
@@ -532,6 +532,7 @@ Partial Public Class FiscalPrinters_Pnp
             End If
         Catch ex As Exception
             MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
+            PNPCancelDocFiscal() : PFNerror = True
             Return False : Exit Function
         End Try
     End Function
