@@ -182,6 +182,7 @@ Partial Public Class FiscalPrinters_Pnp
                 Return False
             End If
         Catch ex As Exception
+            PNPCancelDocFiscal()
             MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
             Return False
         End Try
@@ -388,6 +389,7 @@ Partial Public Class FiscalPrinters_Pnp
                 Return False
             End If
         Catch ex As Exception
+            PNPCancelDocFiscal()
             MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
             Return False
         End Try
