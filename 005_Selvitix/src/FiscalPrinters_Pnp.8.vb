@@ -218,6 +218,8 @@ Partial Public Class FiscalPrinters_Pnp
 
         Catch ex As Exception
             MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
+            PNPCancelDocFiscal()
+            PFNerror = True
             Return False
         End Try
 
