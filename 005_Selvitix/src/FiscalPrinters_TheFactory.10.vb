@@ -11,7 +11,7 @@ Partial Public Class FiscalPrinters_TheFactory
         BIO_Iniciopts()
         ' A True status here sets PFNerror, and the document is cancelled before any header line
         ' is sent.
-        If BIO_GetReadStatus() Then PFNerror = True
+        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
         BIO_Checkflagf21()
         System.Threading.Thread.Sleep(10)
         If PFNerror Then
@@ -100,7 +100,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Case Else
                         taxc = "0"
                 End Select
-                If IsNumeric(dgv(16, lineas).Value) Then tasid = dgv(16, lineas).Value
+                If IsNumeric(dgv(16, lineas).Value) Then tasid = dgv(16, lineas).Value Else tasid = 0
                 MontoBs = dgv(3, lineas).Value
                 ' TotalLinea is only kept, in TotalWorkBs, when this line fails to send.
                 TotalLinea = (MontoBs * CDbl(dgv(0, lineas).Value))
@@ -109,7 +109,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim use_p As String = dgv(2, lineas).Value
                 If Fis1 Then use_p = dgv(1, lineas).Value.ToString & "-" & dgv(2, lineas).Value
 
-                ' Rows with quantity zero or below send no sale line, but the discount, lot,
+                ' Rows with quantity zero or below send no sale line or discount, but the lot,
                 ' warranty and serial commands below still run for them.
                 If CDbl(dgv(0, lineas).Value) <= 0 Then
                 Else
@@ -122,11 +122,12 @@ Partial Public Class FiscalPrinters_TheFactory
                     linea = cmd & taxc & ivaF & cantxm & Left(ReemP(use_p), ((j1)))
                     Dim Reenvio As Integer = Nothing
                     ConSN = SendCmdToLast(linea, 50)
-                    ' ConSN comes from the single send above. Success leaves after one 20 ms
-                    ' pause; failure waits 30 × 20 ms = 600 ms, then cancels.
+                    ' Success leaves after one 20 ms pause; after a failure the line is sent
+                    ' again after each 20 ms pause, up to 30 times, then cancels.
                     Do
                         System.Threading.Thread.Sleep(20)
                         Reenvio = Reenvio + 1
+                        If ConSN = False Then ConSN = SendCmdToLast(linea, 50)
                     Loop Until ConSN = True Or Reenvio = 30
 
                     If Reenvio >= 30 And ConSN = False Then
@@ -137,11 +138,11 @@ Partial Public Class FiscalPrinters_TheFactory
                     End If
                 End If
                 'Descuentos
-                If tasid > 0 Then
-                    ' Only commas are stripped. Where the decimal separator is a comma, 5.5 sends
-                    ' "p-0550". Values of 100 or more add a digit.
+                If tasid > 0 And CDbl(dgv(0, lineas).Value) > 0 Then
+                    ' Both separators are stripped, so 5.5 sends "p-0550" in any culture.
+                    ' Values of 100 or more add a digit.
                     Dim descTot As String = Format(CDbl(tasid), "00.00")
-                    ConSN = SendCmdToLast("p-" & Replace(descTot, ",", ""), 50)
+                    ConSN = SendCmdToLast("p-" & Replace(Replace(descTot, ",", ""), ".", ""), 50)
                     System.Threading.Thread.Sleep(50)
                     If ConSN = False Then
                         BIO_CancelTR()
@@ -160,7 +161,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     ConSN = SendCmdToLast("@" & Left(lote_cod, (j1)), 50)
                 End If
                 If Fis2 And dgv(7, lineas).Value <> Nothing Then
-                    ConSN = SendCmdToLast("@ Garantia: " & Left(dgv(7, lineas).Value, (j1)), 50)
+                    ConSN = SendCmdToLast("@ Garantia: " & Left(dgv(7, lineas).Value, (j1 - 11)), 50)
                 End If
 
                 If Trim(dgv(10, lineas).Value) <> "" And PREPARAsERIAL = False Then
@@ -198,7 +199,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If (prdes > 0) Then
                 '@p - (porcentaje de descuento)
                 Dim var_porcentaje As String = Format(CDbl(prdes), "00.00")
-                ConSN = SendCmdToLast("p-" & Replace(var_porcentaje, ",", ""), 50)
+                ConSN = SendCmdToLast("p-" & Replace(Replace(var_porcentaje, ",", ""), ".", ""), 50)
                 System.Threading.Thread.Sleep(50)
                 If ConSN = False Then
                     BIO_CancelTR()
@@ -209,7 +210,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If prRec > 0 Then
                 '@p+ (porcentaje de recargo)
                 Dim var_porcentaje As String = Format(CDbl(prRec), "00.00")
-                ConSN = SendCmdToLast("p+" & Replace(var_porcentaje, ",", ""), 50)
+                ConSN = SendCmdToLast("p+" & Replace(Replace(var_porcentaje, ",", ""), ".", ""), 50)
                 System.Threading.Thread.Sleep(50)
                 If ConSN = False Then
                     BIO_CancelTR()
@@ -281,7 +282,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Dim cmd As String = ""
         '***********************
         BIO_Iniciopts()
-        If BIO_GetReadStatus() Then PFNerror = True
+        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
         BIO_Checkflagf21()
         System.Threading.Thread.Sleep(10)
         If PFNerror Then
@@ -311,7 +312,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Return False
                 End If
 
-                ' Name characters 40–77 go, uppercased, on a text line numbered "00".
+                ' Name characters 39–76 go, uppercased, on a text line numbered "00".
                 If clinti.Length > u_l Then
                     ConSN = SendCmdToLast("i" & "00" & Mid(UCase(clinti), (u_l + 1), u_l), 50)
                 End If
@@ -354,7 +355,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Case Else
                         taxc = " "
                 End Select
-                If IsNumeric(dgv(16, lineas).Value) Then tasid = dgv(16, lineas).Value
+                If IsNumeric(dgv(16, lineas).Value) Then tasid = dgv(16, lineas).Value Else tasid = 0
                 MontoBs = dgv(3, lineas).Value
                 TotalLinea = (MontoBs * CDbl(dgv(0, lineas).Value))
 
@@ -375,6 +376,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Do
                         System.Threading.Thread.Sleep(20)
                         Reenvio = Reenvio + 1
+                        If ConSN = False Then ConSN = SendCmdToLast(linea, 50)
                     Loop Until ConSN = True Or Reenvio = 30
 
                     If Reenvio >= 30 And ConSN = False Then
@@ -385,9 +387,9 @@ Partial Public Class FiscalPrinters_TheFactory
                     End If
                 End If
                 'Descuentos
-                If tasid > 0 Then
+                If tasid > 0 And CDbl(dgv(0, lineas).Value) > 0 Then
                     Dim descTot As String = Format(CDbl(tasid), "00.00")
-                    ConSN = SendCmdToLast("p-" & Replace(descTot, ",", ""), 50)
+                    ConSN = SendCmdToLast("p-" & Replace(Replace(descTot, ",", ""), ".", ""), 50)
                     System.Threading.Thread.Sleep(50)
                     If ConSN = False Then
                         BIO_CancelTR()
@@ -404,7 +406,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     ConSN = SendCmdToLast("@" & Left(lote_cod, (j1)), 50)
                 End If
                 If Fis2 And dgv(7, lineas).Value <> Nothing Then
-                    ConSN = SendCmdToLast("@ Garantia: " & Left(dgv(7, lineas).Value, (j1)), 50)
+                    ConSN = SendCmdToLast("@ Garantia: " & Left(dgv(7, lineas).Value, (j1 - 11)), 50)
                 End If
                 'SERIAL
                 If Trim(dgv(10, lineas).Value) <> "" And PREPARAsERIAL = False Then
@@ -440,7 +442,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If (prdes > 0) Then
                 '@p - (porcentaje de descuento)
                 Dim var_porcentaje As String = Format(CDbl(prdes), "00.00")
-                ConSN = SendCmdToLast("p-" & Replace(var_porcentaje, ",", ""), 50)
+                ConSN = SendCmdToLast("p-" & Replace(Replace(var_porcentaje, ",", ""), ".", ""), 50)
                 System.Threading.Thread.Sleep(50)
                 If ConSN = False Then
                     BIO_CancelTR()
@@ -451,7 +453,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If prRec > 0 Then
                 '@p+ (porcentaje de recargo)
                 Dim var_porcentaje As String = Format(CDbl(prRec), "00.00")
-                ConSN = SendCmdToLast("p+" & Replace(var_porcentaje, ",", ""), 50)
+                ConSN = SendCmdToLast("p+" & Replace(Replace(var_porcentaje, ",", ""), ".", ""), 50)
                 System.Threading.Thread.Sleep(50)
                 If ConSN = False Then
                     BIO_CancelTR()
@@ -483,8 +485,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     ConSN = SendCmdToLast("i" & Format(count7, "00") & Mid(FisMsgDynamic.ToString(), (u_l + 1), u_l), 50)
                 End If
             End If
-            ' The credit or payment result lands in ConSN but is never checked. Only PFNerror
-            ' decides the outcome.
+            ' The credit or payment result lands in ConSN, and a False result cancels the
+            ' document.
             If Cond_pago Then
                 'A CREDITO
                 ConSN = SendCmdToLast("109", 50)
@@ -493,6 +495,10 @@ Partial Public Class FiscalPrinters_TheFactory
                 'PAGO EN EFECTIVO
                 ConSN = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, 0)
                 System.Threading.Thread.Sleep(50)
+            End If
+            If ConSN = False Then
+                BIO_CancelTR()
+                Return False
             End If
             If Not PFNerror Then
                 'FINALIZANDO
