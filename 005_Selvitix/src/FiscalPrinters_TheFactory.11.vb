@@ -39,7 +39,7 @@ Partial Public Class FiscalPrinters_TheFactory
         ' A True status read before anything is printed marks the error, so the receipt is
         ' cancelled before any header command is sent.
         BIO_Iniciopts()
-        If BIO_GetReadStatus() Then PFNerror = True
+        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
         BIO_Checkflagf21()
         Thread.Sleep(10)
 
@@ -112,10 +112,11 @@ Partial Public Class FiscalPrinters_TheFactory
                     codigo = "0"
                 End If
 
-                ' valiva is not reset per row. A row whose column 16 is not numeric reuses the
-                ' rate from the previous row.
+                ' A row whose column 16 is not numeric has no rate.
                 If IsNumeric(grd.Item(16, j).Value) Then
                     valiva = grd.Item(16, j).Value
+                Else
+                    valiva = 0
                 End If
 
                 subtotw = grd.Item(3, j).Value
@@ -123,8 +124,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 Dim despro As String = (grd.Item(2, j).Value)
                 If Fis1 Then despro = grd.Item(1, j).Value.ToString & "-" & grd.Item(2, j).Value
 
-                ' Rows with zero or negative quantity send no item command here, but their tax,
-                ' lot, warranty and serial lines are still sent.
+                ' Rows with zero or negative quantity send no item command or tax line here, but
+                ' their lot, warranty and serial lines are still sent.
                 If CDbl(grd.Item(0, j).Value) <= 0 Then
 
                 Else
@@ -135,13 +136,14 @@ Partial Public Class FiscalPrinters_TheFactory
                     Dim cleanOut2 As String = Replace(Replace(Format(CDbl(grd.Item(0, j).Value), "00000.000"), ",", ""), ".", "")
                     Dim comandito As String = idBill & codigo & cleanOur1 & cleanOut2 & Left(ReemP(despro), lonxLinea)
 
-                    ' The command is sent once. The loop only waits, up to 30 × 20 ms, before the
-                    ' receipt is cancelled.
+                    ' A failed command is sent again after each 20 ms pause, up to 30 times, before
+                    ' the receipt is cancelled.
                     Dim cicloz As Integer = 0
                     resp = SendCmdToLast(comandito, 50)
                     Do
                         Thread.Sleep(20)
                         cicloz += 1
+                        If Not resp Then resp = SendCmdToLast(comandito, 50)
                     Loop Until resp Or cicloz = 30
                     If cicloz >= 30 And Not resp Then
                         ' TotalWorkBs is only assigned on this failure path.
@@ -152,12 +154,11 @@ Partial Public Class FiscalPrinters_TheFactory
                     End If
                 End If
 
-                If valiva > 0 Then
+                If valiva > 0 And CDbl(grd.Item(0, j).Value) > 0 Then
 
                     Dim impi As String = Format(valiva, "00.00")
-                    ' Only commas are removed. Under a comma-decimal culture 12.5 becomes "12,50"
-                    ' and is sent as "1250".
-                    resp = SendCmdToLast("p-" & Replace(impi, ",", ""), 50)
+                    ' Both separators are removed, so 12.5 is sent as "1250" in any culture.
+                    resp = SendCmdToLast("p-" & Replace(Replace(impi, ",", ""), ".", ""), 50)
                     Thread.Sleep(50)
                     If Not resp Then BIO_CancelTR() : Return False
 
@@ -175,7 +176,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 If Fis2 And grd.Item(7, j).Value <> Nothing Then
-                    resp = SendCmdToLast("@ Garantia: " & Left(grd.Item(7, j).Value, lonxLinea), 50)
+                    resp = SendCmdToLast("@ Garantia: " & Left(grd.Item(7, j).Value, lonxLinea - 11), 50)
                 End If
 
                 If Trim(grd.Item(10, j).Value) <> "" And Not PREPARAsERIAL Then
@@ -205,14 +206,14 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If prdes > 0 Then
                 Dim impd As String = Format(prdes, "00.00")
-                resp = SendCmdToLast("p-" & Replace(impd, ",", ""), 50)
+                resp = SendCmdToLast("p-" & Replace(Replace(impd, ",", ""), ".", ""), 50)
                 Thread.Sleep(50)
                 If Not resp Then BIO_CancelTR() : Return False
             End If
 
             If prRec > 0 Then
                 Dim impr As String = Format(prRec, "00.00")
-                resp = SendCmdToLast("p+" & Replace(impr, ",", ""), 50)
+                resp = SendCmdToLast("p+" & Replace(Replace(impr, ",", ""), ".", ""), 50)
                 Thread.Sleep(50)
                 If Not resp Then BIO_CancelTR() : Return False
             End If
@@ -291,7 +292,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Dim contlineaDINAMICOl As Short
 
         BIO_Iniciopts()
-        If BIO_GetReadStatus() Then PFNerror = True
+        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
         BIO_Checkflagf21()
         Thread.Sleep(20)
 
@@ -406,6 +407,8 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 If IsNumeric(grd.Item(16, j).Value) Then
                     valiva = grd.Item(16, j).Value
+                Else
+                    valiva = 0
                 End If
 
                 subtotw = grd.Item(3, j).Value
@@ -425,8 +428,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' Amounts are sent with decimals and "||" separators. A price of 12.5 with
                     ' quantity 2 and code "1" gives "GF+112.50||2.000||" followed by the
                     ' description.
-                    Dim subtotA As String = Format(subtotw, "0.00")
-                    Dim Canticad As String = Format(CDbl(grd.Item(0, j).Value), "0.000")
+                    Dim subtotA As String = subtotw.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim Canticad As String = CDbl(grd.Item(0, j).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
 
                     comandito = "G" & idBill & codigo & subtotA & "||" & Canticad & "||" & Left(ReemP(despro), lonxLinea)
 
@@ -449,8 +452,8 @@ IntentoNum:
                     If cicloyu = 1 Then GoTo IntentoNum Else BIO_CancelTR() : Return False
                 End If
 
-                If valiva > 0 Then
-                    Dim impi As String = Format(valiva, "0.00")
+                If valiva > 0 And CDbl(grd.Item(0, j).Value) > 0 Then
+                    Dim impi As String = valiva.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     resp = SendCmdToLast("GP-*" & impi, 50)
                     Thread.Sleep(50)
                     If Not resp Then BIO_CancelTR() : Return False
@@ -464,7 +467,7 @@ IntentoNum:
                 End If
 
                 If Fis2 And grd.Item(7, j).Value <> Nothing Then
-                    resp = SendCmdToLast("@ Garantia: " & Left(grd.Item(7, j).Value, lonxLinea), 50)
+                    resp = SendCmdToLast("@ Garantia: " & Left(grd.Item(7, j).Value, lonxLinea - 11), 50)
                 End If
 
                 If Trim(grd.Item(10, j).Value) <> "" And Not PREPARAsERIAL Then
@@ -505,14 +508,14 @@ IntentoNum:
 
 
             If prdes > 0 Then
-                Dim impd As String = Format(prdes, "0.00")
+                Dim impd As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 resp = SendCmdToLast("GP-*" & impd, 50)
                 Thread.Sleep(10)
                 If Not resp Then BIO_CancelTR() : Return False
             End If
 
             If prRec > 0 Then
-                Dim impr As String = Format(prRec, "0.00")
+                Dim impr As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 resp = SendCmdToLast("GP+*" & impr, 50)
                 Thread.Sleep(10)
                 If Not resp Then BIO_CancelTR() : Return False
@@ -557,7 +560,9 @@ IntentoNum:
                 resp = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 Thread.Sleep(50)
             End If
+            If Not resp Then BIO_CancelTR() : Return False
             If VlFlag50 = 1 Then resp = SendCmdToLast("199", 50)
+            If Not resp Then PFNerror = True
 
             ' On failure the receipt is cancelled only when the status read returns True, the same
             ' result that flags an error at the start.
