@@ -37,7 +37,7 @@ Partial Public Class FiscalPrinters_TheFactory
         '++++++++++++ Si el equipo fiscal esta ocupado no se realizara otra factura----
         BIO_Iniciopts()
         ' A busy status gets one more chance: wait 100 ms, force the ports open again, and read
-        ' again. Only the second reading decides PFNerror.
+        ' again. Only the second reading decides PFNerror; a clean first reading clears it.
         If BIO_GetReadStatus() Then
             PFNerror = True
 
@@ -50,6 +50,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 PFNerror = False
             End If
 
+        Else
+            PFNerror = False
         End If
 
         BIO_Checkflagf21()
@@ -198,17 +200,18 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 End If
 
-                ' Column 16 is the per-item percentage. A non-numeric cell leaves the previous
-                ' value in place.
+                ' Column 16 is the per-item percentage. A non-numeric cell means no percentage
+                ' for this item.
                 Dim valDG As Boolean = IsNumeric(Dg.Item(16, i).Value)
 
                 If valDG = True Then
                     PorcIGTFarticulo = CDbl(Dg.Item(16, i).Value)
                 Else
+                    PorcIGTFarticulo = 0
                 End If
 
-                ' Column 3 is sent with two decimals, column 0 with three. Format follows the
-                ' current culture, so a comma decimal separator gives "12,50" instead of "12.50".
+                ' Column 3 is sent with two decimals, column 0 with three, always with a dot as
+                ' decimal separator, e.g. "12.50".
                 Dim CantidadEmp As Double = CDbl(Dg.Item(3, i).Value)
 
                 Dim Cantidad As Double = CantidadEmp * CDbl(Dg.Item(0, i).Value)
@@ -221,14 +224,14 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                 End If
 
-                ' Rows whose column 0 is zero or negative send no item command. Their percentage,
+                ' Rows whose column 0 is zero or negative send no item command or percentage. Their
                 ' lot, warranty and serial lines are still sent.
                 If CDbl(Dg.Item(0, i).Value) <= 0 Then
                 Else
                     Dim mistrPr As String
                     Dim mistrCantUni As String
-                    mistrPr = Format(CantidadEmp, "0.00")
-                    mistrCantUni = Format(CDbl(Dg.Item(0, i).Value), "0.000")
+                    mistrPr = CantidadEmp.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    mistrCantUni = CDbl(Dg.Item(0, i).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
 
                     Dim sCmd As String = "G" & TipoFlagNC & IDtipotax & mistrPr & "||" & mistrCantUni & "||" & Microsoft.VisualBasic.Left(ReemP(DesArt2), LenDesArt)
                     Dim tries As Integer = 0
@@ -236,6 +239,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Do
 
                         System.Threading.Thread.Sleep(20)
+                        If sendOK = False Then sendOK = SendCmdToLast(sCmd, 50)
                         tries += 1
                     Loop Until sendOK = True Or tries = 30
 
@@ -250,9 +254,9 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 ' This per-item percentage is sent right after its item. The global discount and
                 ' surcharge are sent only after the subtotal.
-                If PorcIGTFarticulo > 0 Then
+                If PorcIGTFarticulo > 0 And CDbl(Dg.Item(0, i).Value) > 0 Then
                     Dim STRporcIGTFarticulo As String
-                    STRporcIGTFarticulo = Format(PorcIGTFarticulo, "0.00")
+                    STRporcIGTFarticulo = PorcIGTFarticulo.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     sendOK = SendCmdToLast("GP-*" & STRporcIGTFarticulo, 50)
                     System.Threading.Thread.Sleep(50)
 
@@ -277,7 +281,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 If Fis2 = True And Dg.Item(7, i).Value <> Nothing Then
-                    sendOK = SendCmdToLast("@ " & "Garantia: " & Microsoft.VisualBasic.Left(Dg.Item(7, i).Value, LenDesArt), 50)
+                    sendOK = SendCmdToLast("@ " & "Garantia: " & Microsoft.VisualBasic.Left(Dg.Item(7, i).Value, LenDesArt - 11), 50)
                 End If
 
                 ' Serials are '#'-separated. The part after the last '#' is not printed: "A1#B2#"
@@ -321,7 +325,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If prdes > 0 Then
                 Dim STRprdes As String
 
-                STRprdes = Format(prdes, "0.00")
+                STRprdes = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 sendOK = SendCmdToLast("GP-*" & STRprdes, 50)
                 System.Threading.Thread.Sleep(50)
 
@@ -336,7 +340,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If prRec > 0 Then
                 Dim STRprRec As String
-                STRprRec = Format(prRec, "0.00")
+                STRprRec = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 sendOK = SendCmdToLast("GP+*" & STRprRec, 50)
                 System.Threading.Thread.Sleep(50)
 
@@ -376,13 +380,19 @@ Partial Public Class FiscalPrinters_TheFactory
 
             End If
 
+            If sendOK = False Then
+                PFNerror = True
+            End If
+
             '-------------------------------------------------------
             If VlFlag50 = 1 Then
                 sendOK = SendCmdToLast("199", 50)
+                If sendOK = False Then
+                    PFNerror = True
+                End If
             End If
 
-            ' Success depends only on PFNerror. The result of the payment step does not change the
-            ' return value.
+            ' Success depends only on PFNerror. A failed payment or closing step sets PFNerror.
             If PFNerror = False Then
                 BIO_Closeport()
                 Return True
@@ -441,6 +451,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 PFNerror = False
             End If
 
+        Else
+            PFNerror = False
         End If
 
         BIO_Checkflagf21()
@@ -584,6 +596,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 If valDG = True Then
                     PorcIGTFarticulo = CDbl(Dg.Item(16, i).Value)
                 Else
+                    PorcIGTFarticulo = 0
                 End If
 
                 Dim CantidadEmp As Double = CDbl(Dg.Item(3, i).Value)
@@ -600,8 +613,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     Dim mistrPr As String
                     Dim mistrCantUni As String
-                    mistrPr = Format(CantidadEmp, "0.00")
-                    mistrCantUni = Format(CDbl(Dg.Item(0, i).Value), "0.000")
+                    mistrPr = CantidadEmp.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    mistrCantUni = CDbl(Dg.Item(0, i).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
 
                     Dim sCmd As String = "G" & TipoFlagNC & IDtipotax & mistrPr & "||" & mistrCantUni & "||" & Microsoft.VisualBasic.Left(ReemP(DesArt2), LenDesArt)
                     Dim tries As Integer = 0
@@ -609,6 +622,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Do
 
                         System.Threading.Thread.Sleep(20)
+                        If sendOK = False Then sendOK = SendCmdToLast(sCmd, 50)
                         tries += 1
                     Loop Until sendOK = True Or tries = 30
 
@@ -621,9 +635,9 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 End If
 
-                If PorcIGTFarticulo > 0 Then
+                If PorcIGTFarticulo > 0 And CDbl(Dg.Item(0, i).Value) > 0 Then
                     Dim STRporcIGTFarticulo As String
-                    STRporcIGTFarticulo = Format(PorcIGTFarticulo, "0.00")
+                    STRporcIGTFarticulo = PorcIGTFarticulo.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     sendOK = SendCmdToLast("GP-*" & STRporcIGTFarticulo, 50)
                     System.Threading.Thread.Sleep(50)
 
@@ -646,7 +660,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 If Fis2 = True And Dg.Item(7, i).Value <> Nothing Then
-                    sendOK = SendCmdToLast("@ " & "Garantia: " & Microsoft.VisualBasic.Left(Dg.Item(7, i).Value, LenDesArt), 50)
+                    sendOK = SendCmdToLast("@ " & "Garantia: " & Microsoft.VisualBasic.Left(Dg.Item(7, i).Value, LenDesArt - 11), 50)
                 End If
 
                 ' Only serials followed by a '#' are printed. The text after the last '#' is
@@ -688,7 +702,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If prdes > 0 Then
                 Dim STRprdes As String
 
-                STRprdes = Format(prdes, "0.00")
+                STRprdes = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 sendOK = SendCmdToLast("GP-*" & STRprdes, 50)
                 System.Threading.Thread.Sleep(50)
 
@@ -703,7 +717,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If prRec > 0 Then
                 Dim STRprRec As String
-                STRprRec = Format(prRec, "0.00")
+                STRprRec = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 sendOK = SendCmdToLast("GP+*" & STRprRec, 50)
                 System.Threading.Thread.Sleep(50)
 
@@ -740,9 +754,16 @@ Partial Public Class FiscalPrinters_TheFactory
                 System.Threading.Thread.Sleep(50)
             End If
 
+            If sendOK = False Then
+                PFNerror = True
+            End If
+
             '-------------------------------------------------------
             If VlFlag50 = 1 Then
                 sendOK = SendCmdToLast("199", 50)
+                If sendOK = False Then
+                    PFNerror = True
+                End If
             End If
 
             If PFNerror = False Then
