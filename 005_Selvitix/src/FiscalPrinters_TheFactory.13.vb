@@ -30,7 +30,7 @@ Partial Public Class FiscalPrinters_TheFactory
         BIO_Iniciopts()
         ' Any status problem at start cancels at once; unlike HKA20_LegNotaCr, there is no second
         ' attempt with the ports forced open.
-        If BIO_GetReadStatus() Then PFNerror = True
+        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
         BIO_Checkflagf21()
         Thread.Sleep(20)
         If PFNerror Then
@@ -137,7 +137,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     impuestow = "0"
                 End If
-                If IsNumeric(Grid1.Item(16, i).Value) Then montreca = Grid1.Item(16, i).Value
+                If IsNumeric(Grid1.Item(16, i).Value) Then montreca = Grid1.Item(16, i).Value Else montreca = 0
                 'precio del item con descuento
                 PrecioItem = Grid1.Item(3, i).Value
                 totfila = PrecioItem * CDbl(Grid1.Item(0, i).Value)
@@ -151,8 +151,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 If CDbl(Grid1.Item(0, i).Value) <= 0 Then
                     cadha = "@" & Microsoft.VisualBasic.Left(ReemP(textsl), err)
                 Else
-                    Dim mntpar As String = Format(PrecioItem, "0.00")
-                    Dim tsql As String = Format(CDbl(Grid1.Item(0, i).Value), "0.000")
+                    Dim mntpar As String = PrecioItem.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim tsql As String = CDbl(Grid1.Item(0, i).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     ' Item command layout: "G", the document type ("F+" invoice, "C+" credit
                     ' note), the tax code, price and quantity. Example: price 12.5, quantity 2,
                     ' tax code 1 gives "GF+112.50||2.000||" followed by at most 120 description
@@ -176,8 +176,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     End If
                 End If
                 'esto es para darle descuento a un item
-                If montreca > 0 Then
-                    Dim ValorRec As String = Format(montreca, "0.00")
+                If montreca > 0 And CDbl(Grid1.Item(0, i).Value) > 0 Then
+                    Dim ValorRec As String = montreca.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     ImpInsc = SendCmdToLast("GP-*" & ValorRec, 50)
                     System.Threading.Thread.Sleep(50)
                     If (Not ImpInsc) Then
@@ -195,7 +195,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     ImpInsc = SendCmdToLast("@" & Microsoft.VisualBasic.Left(ninfo, err), 50)
                 End If
                 If Fis2 And Grid1.Item(7, i).Value <> Nothing Then  'Emite Informacion Garantia
-                    ImpInsc = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(Grid1.Item(7, i).Value, err), 50)
+                    ImpInsc = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(Grid1.Item(7, i).Value, err - 11), 50)
                 End If
                 If Trim(Grid1.Item(10, i).Value) <> "" And PREPARAsERIAL = False Then 'Emite Informacion Seriales
                     Dim seription As String() = Split(Grid1.Item(10, i).Value, "#")
@@ -250,7 +250,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             ' 5 linea Total Factura      
             If prdes > 0 Then
-                Dim ValorDesc As String = Format(prdes, "0.00")
+                Dim ValorDesc As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 ImpInsc = SendCmdToLast("GP-*" & ValorDesc, 50) 'Descuento
                 System.Threading.Thread.Sleep(10)
                 If Not ImpInsc Then
@@ -259,7 +259,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prRec > 0 Then
-                Dim ValorRec As String = Format(prRec, "0.00")
+                Dim ValorRec As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 ImpInsc = SendCmdToLast("GP+*" & ValorRec, 50) ' Recargo
                 System.Threading.Thread.Sleep(10)
                 If Not ImpInsc Then
@@ -304,9 +304,14 @@ Partial Public Class FiscalPrinters_TheFactory
                 System.Threading.Thread.Sleep(100)
             End If
             System.Threading.Thread.Sleep(200)
+            If Not ImpInsc Then
+                BIO_CancelTR()
+                Return False
+            End If
 
             If VlFlag50 = 1 Then ImpInsc = SendCmdToLast("199", 50)
-            ' Success depends only on PFNerror; the port is closed and a 2 s pause follows before
+            If Not ImpInsc Then PFNerror = True
+            ' Success then depends on PFNerror; the port is closed and a 2 s pause follows before
             ' returning.
             If Not PFNerror Then
                 BIO_Closeport()
@@ -341,7 +346,7 @@ Partial Public Class FiscalPrinters_TheFactory
         '                                   NOTAS DE PEDIDO
         BIO_Iniciopts()
         ' One retry: after a failed status read the ports are forced open again and PFNerror is
-        ' taken from the second read alone.
+        ' taken from the second read alone. A clean first read clears PFNerror.
         If BIO_GetReadStatus() Then
             PFNerror = True
             System.Threading.Thread.Sleep(100)
@@ -351,6 +356,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = False
             End If
+        Else
+            PFNerror = False
         End If
         BIO_Checkflagf21()
         If PFNerror Then
@@ -430,23 +437,24 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     impuestow = "0"
                 End If
-                If IsNumeric(Grid1.Item(16, i).Value) Then montreca = Grid1.Item(16, i).Value
+                If IsNumeric(Grid1.Item(16, i).Value) Then montreca = Grid1.Item(16, i).Value Else montreca = 0
                 'precio del item con descuento
                 PrecioItem = Grid1.Item(3, i).Value
                 totfila = PrecioItem * CDbl(Grid1.Item(0, i).Value)
                 Dim textsl As String = Grid1.Item(2, i).Value
                 If Fis1 Then textsl = "|" & Grid1.Item(1, i).Value.ToString() & "|" & Grid1.Item(2, i).Value
-                ' Rows with a quantity of zero or less send no item line here, yet the per-row
-                ' discount, extra text, lot, warranty and serial lines below still run for them.
+                ' Rows with a quantity of zero or less send no item line or per-row discount here,
+                ' yet the extra text, lot, warranty and serial lines below still run for them.
                 If CDbl(Grid1.Item(0, i).Value) <= 0 Then
                 Else
-                    Dim mntpar As String = Format(PrecioItem, "0.00")
-                    Dim tsql As String = Format(CDbl(Grid1.Item(0, i).Value), "0.000")
+                    Dim mntpar As String = PrecioItem.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim tsql As String = CDbl(Grid1.Item(0, i).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     Dim cadha As String = "G" & sstatus & impuestow & mntpar & "||" & tsql & "||" & Microsoft.VisualBasic.Left(ReemP(textsl), err) 'Descripcion
                     Dim ind As Integer = 0
                     ImpInsc = SendCmdToLast(cadha, 50) 'Impresion item
 30:                 System.Threading.Thread.Sleep(20)
                     ind = ind + 1
+                    If Not ImpInsc Then ImpInsc = SendCmdToLast(cadha, 50)
                     If Not (ImpInsc Or ind = 30) Then GoTo 30
                     If ind >= 30 And ImpInsc = False Then ' verifica envio de lineas de productos
                         TotalWorkBs = totfila
@@ -455,8 +463,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     End If
                 End If
                 'esto es para darle descuento a un item
-                If montreca > 0 Then
-                    Dim ValorRec As String = Format(montreca, "0.00")
+                If montreca > 0 And CDbl(Grid1.Item(0, i).Value) > 0 Then
+                    Dim ValorRec As String = montreca.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     ImpInsc = SendCmdToLast("GP-*" & ValorRec, 50)
                     System.Threading.Thread.Sleep(50)
                     If Not ImpInsc Then
@@ -472,7 +480,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     ImpInsc = SendCmdToLast("@" & Left(ninfo, err), 50)
                 End If
                 If Fis2 And Grid1.Item(7, i).Value <> Nothing Then  'Emite Informacion Garantia
-                    ImpInsc = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(Grid1.Item(7, i).Value, err), 50)
+                    ImpInsc = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(Grid1.Item(7, i).Value, err - 11), 50)
                 End If
                 If Trim(Grid1.Item(10, i).Value) <> "" And PREPARAsERIAL = False Then  'Emite Informacion Seriales
                     Dim seription As String() = Split(Grid1.Item(10, i).Value, "#")
@@ -507,7 +515,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             ' 5 linea Total Factura       'GP-*2000
             If prdes > 0 Then
-                Dim ValorDesc As String = Format(prdes, "0.00")
+                Dim ValorDesc As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 ImpInsc = SendCmdToLast("GP-*" & ValorDesc, 50) 'Descuento
                 System.Threading.Thread.Sleep(50)
                 If Not ImpInsc Then
@@ -517,7 +525,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
 
             If prRec > 0 Then
-                Dim ValorRec As String = Format(prRec, "0.00")
+                Dim ValorRec As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 ImpInsc = SendCmdToLast("GP+*" & ValorRec, 50) ' Recargo
                 System.Threading.Thread.Sleep(50)
                 If Not ImpInsc Then
@@ -544,7 +552,12 @@ Partial Public Class FiscalPrinters_TheFactory
                 ImpInsc = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 System.Threading.Thread.Sleep(50)
             End If
+            If Not ImpInsc Then
+                BIO_CancelTR()
+                Return False
+            End If
             If VlFlag50 = 1 Then ImpInsc = SendCmdToLast("199", 50)
+            If Not ImpInsc Then PFNerror = True
             ' Unlike the invoice, no pause follows closing the port.
             If Not PFNerror Then
                 BIO_Closeport()
