@@ -41,8 +41,8 @@ Partial Public Class FiscalPrinters_TheFactory
         BIO_Iniciopts()
 
         ' If the first status read reports a problem, the ports are opened again after 100 ms.
-        ' Only a clean second read clears PFNerror. A clean first read leaves PFNerror as it was,
-        ' so a True left over from an earlier call still makes this return False.
+        ' A clean first or second read clears PFNerror, so a True left over from an earlier call
+        ' does not by itself make this return False.
         If BIO_GetReadStatus() Then
             PFNerror = True
 
@@ -55,7 +55,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = False
             End If
-
+        Else
+            PFNerror = False
         End If
         BIO_Checkflagf21()
         If PFNerror Then
@@ -161,11 +162,12 @@ Partial Public Class FiscalPrinters_TheFactory
                         tasa = "0"
                     End If
 
-                    ' IVA is declared outside the loop and only assigned when column 16 is
+                    ' IVA is declared outside the loop and is reset to 0 when column 16 is not
                     ' numeric.
                     If IsNumeric(PV(16, i).Value) Then
                         IVA = CDbl(PV(16, i).Value)
-
+                    Else
+                        IVA = 0
                     End If
 
 
@@ -178,24 +180,24 @@ Partial Public Class FiscalPrinters_TheFactory
                         producto = "|" & PV(1, i).Value.ToString & "|" & PV(2, i).Value
                     End If
 
-                    ' Rows with quantity 0 or less get no item line here. Their extra lines
-                    ' (amount, lot, warranty, serials) are still sent.
+                    ' Rows with quantity 0 or less get no item line or amount here. Their extra
+                    ' lines (lot, warranty, serials) are still sent.
                     If CDbl(PV(0, i).Value) > 0 Then
-                        Dim MONTO1 As String = Format(Monto, "0.00")
-                        Dim CANT1 As String = Format(CDbl(PV(0, i).Value), "0.000")
+                        Dim MONTO1 As String = Monto.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                        Dim CANT1 As String = CDbl(PV(0, i).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                         ' For price 12.5, quantity 2 and rate "1": "GD+112.50||2.000||" plus up to
-                        ' 120 description characters. Format follows the current culture's decimal
-                        ' separator.
+                        ' 120 description characters, always with a dot as decimal separator.
                         Dim LinTos As String = "G" & gdescr & tasa & MONTO1 & "||" & CANT1 & "||" & Left(ReemP(producto), Canticar)
 
                         Dim cpar As Integer = 0
                         fcp = SendCmdToLast(LinTos, 50)
-                        ' fcp is not re-read inside this loop. A True result leaves after one 20
-                        ' ms pause, and a False one waits 30 × 20 ms = 600 ms before the cancel
+                        ' A True result leaves after one 20 ms pause. After a False one the line
+                        ' is sent again after each 20 ms pause, up to 30 times, before the cancel
                         ' below.
                         Do
                             Threading.Thread.Sleep(20)
                             cpar += 1
+                            If fcp = False Then fcp = SendCmdToLast(LinTos, 50)
                         Loop Until fcp = True Or cpar = 30
                         If cpar >= 30 And fcp = False Then
 
@@ -210,8 +212,8 @@ Partial Public Class FiscalPrinters_TheFactory
                         End If
                     End If
 
-                    If IVA > 0 Then
-                        Dim IVA1 As String = Format(IVA, "0.00")
+                    If IVA > 0 And CDbl(PV(0, i).Value) > 0 Then
+                        Dim IVA1 As String = IVA.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                         fcp = SendCmdToLast("GP-*" & IVA1, 50)
                         Threading.Thread.Sleep(50)
 
@@ -234,7 +236,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     End If
 
                     If Fis2 And PV(7, i).Value <> Nothing Then
-                        fcp = SendCmdToLast("@ Garantia: " & Left(PV(7, i).Value, Canticar), 50)
+                        fcp = SendCmdToLast("@ Garantia: " & Left(PV(7, i).Value, Canticar - 11), 50)
                     End If
 
                     If Trim(PV(10, i).Value) <> "" And PREPARAsERIAL = False Then
@@ -273,7 +275,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 If prdes > 0 Then
                     ' Discount and surcharge go as "GP-*" and "GP+*" with two decimals. Zero or
                     ' negative values send nothing.
-                    Dim totdescuentoGravable As String = Format(prdes, "0.00")
+                    Dim totdescuentoGravable As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     fcp = SendCmdToLast("GP-*" & totdescuentoGravable, 50)
                     Threading.Thread.Sleep(50)
                     If Not fcp Then
@@ -286,7 +288,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 If prRec > 0 Then
-                    Dim totrecargoGravable As String = Format(prRec, "0.00")
+                    Dim totrecargoGravable As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     fcp = SendCmdToLast("GP+*" & totrecargoGravable, 50)
                     Threading.Thread.Sleep(50)
                     If Not fcp Then
@@ -324,13 +326,18 @@ Partial Public Class FiscalPrinters_TheFactory
 
                     Threading.Thread.Sleep(50)
                 End If
+                If Not fcp Then
+                    BIO_CancelTR()
+                    Return False
+                End If
 
 
                 If VlFlag50 = 1 Then 'esperar la impresion de formas depago'''''CONFIRMAR
                     fcp = SendCmdToLast("199", 50)
+                    If Not fcp Then PFNerror = True
                 End If
 
-                ' A False from SendCmdToLast alone does not fail the receipt. Only PFNerror
+                ' A failed payment cancels the receipt and a failed close sets PFNerror. PFNerror
                 ' decides the result, and the cancel is sent only if the status read reports a
                 ' problem.
                 If Not PFNerror Then
@@ -400,7 +407,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = False
             End If
-
+        Else
+            PFNerror = False
         End If
 
         If PFNerror Then
@@ -526,6 +534,8 @@ Partial Public Class FiscalPrinters_TheFactory
 
                     If IsNumeric(PV(16, i).Value) Then
                         IVA = CDbl(PV(16, i).Value)
+                    Else
+                        IVA = 0
                     End If
 
 
@@ -546,8 +556,8 @@ Partial Public Class FiscalPrinters_TheFactory
 
                     Else ' PARA PRODUCTO CON PRECIO Y CANTIDAD. no incluir columnas de desc total recargo total, por separado revisarlo
 
-                        Dim MONTO1 As String = Format(Monto, "0.00")
-                        Dim CANT1 As String = Format(CDbl(PV(0, i).Value), "0.000")
+                        Dim MONTO1 As String = Monto.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                        Dim CANT1 As String = CDbl(PV(0, i).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                         LinTos = "G" & gdescr & tasa & MONTO1 & "||" & CANT1 & "||" & Left(ReemP(producto), Canticar)
 
                     End If
@@ -576,8 +586,8 @@ Partial Public Class FiscalPrinters_TheFactory
                         Exit Do
                     Loop
 
-                    If IVA > 0 Then
-                        Dim IVA1 As String = Format(IVA, "0.00")
+                    If IVA > 0 And CDbl(PV(0, i).Value) > 0 Then
+                        Dim IVA1 As String = IVA.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                         fcp = SendCmdToLast("GP-*" & IVA1, 50)
                         Threading.Thread.Sleep(60)
                         If Not fcp Then
@@ -595,7 +605,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     End If
 
                     If Fis2 And PV(7, i).Value <> Nothing Then
-                        fcp = SendCmdToLast("@ Garantia: " & Left(PV(7, i).Value, Canticar), 50)
+                        fcp = SendCmdToLast("@ Garantia: " & Left(PV(7, i).Value, Canticar - 11), 50)
 
                     End If
 
@@ -668,7 +678,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
 
                 If prdes > 0 Then
-                    Dim totdescuentoGravable As String = Format(prdes, "0.00")
+                    Dim totdescuentoGravable As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     fcp = SendCmdToLast("GP-*" & totdescuentoGravable, 50)
                     Threading.Thread.Sleep(50)
                     If Not fcp Then
@@ -679,7 +689,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 If prRec > 0 Then
-                    Dim totrecargoGravable As String = Format(prRec, "0.00")
+                    Dim totrecargoGravable As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     fcp = SendCmdToLast("GP+*" & totrecargoGravable, 50)
                     Threading.Thread.Sleep(50)
                     If Not fcp Then
@@ -727,10 +737,15 @@ Partial Public Class FiscalPrinters_TheFactory
                     fcp = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                     Threading.Thread.Sleep(100)
                 End If
+                If Not fcp Then
+                    BIO_CancelTR()
+                    Return False
+                End If
 
 
                 If VlFlag50 = 1 Then 'esperar la impresion de formas depago'''''CONFIRMAR
                     fcp = SendCmdToLast("199", 50)
+                    If Not fcp Then PFNerror = True
                 End If
 
                 Threading.Thread.Sleep(100)
