@@ -40,7 +40,7 @@ Partial Public Class FiscalPrinters_TheFactory
         dgvDetHistorialFacturas = Obji
 
         ' If the status read reports true, the ports are reopened once after 100 ms and only the
-        ' second read decides. When the first read is false, this block leaves PFNerror as it was.
+        ' second read decides. When the first read is false, PFNerror is cleared.
         BIO_Iniciopts()
 
         If BIO_GetReadStatus() Then
@@ -53,6 +53,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = False
             End If
+        Else
+            PFNerror = False
         End If
 
         If PFNerror = True Then
@@ -160,6 +162,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     IvaArt = "0"
                 End If
+                auxNSerie = 0
                 If IsNumeric(dgvDetHistorialFacturas.Item(16, x).Value) Then auxNSerie = CDbl(dgvDetHistorialFacturas.Item(16, x).Value)
 
                 MontoItem = CDbl(dgvDetHistorialFacturas.Item(3, x).Value)
@@ -171,29 +174,31 @@ Partial Public Class FiscalPrinters_TheFactory
                 If Fis1 = True Then
                     DescuItem = "|" & dgvDetHistorialFacturas.Item(1, x).Value.ToString & "|" & dgvDetHistorialFacturas.Item(2, x).Value
                 End If
-                ' Only the item line is skipped for a quantity of zero or less. The discount, lot,
-                ' warranty and serial lines below still run for that row.
+                ' The item line and its discount are skipped for a quantity of zero or less. The
+                ' lot, warranty and serial lines below still run for that row.
                 If CDbl(dgvDetHistorialFacturas.Item(0, x).Value) <= 0 Then
                 Else
-                    DatoEnviar = Format(MontoItem, "0.00")
-                    Dim DatoEnviarP As String = Format(CDbl(dgvDetHistorialFacturas.Item(0, x).Value), "0.000")
+                    DatoEnviar = MontoItem.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim DatoEnviarP As String = CDbl(dgvDetHistorialFacturas.Item(0, x).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     DatoEnviar = digitosDesc + CStr(IvaArt) + DatoEnviar + "||" + DatoEnviarP + "||" + Left(ReemP(DescuItem), longLineItem)
                     Dim cuenta_envio As Integer = 0
                     response = SendCmdToLast(DatoEnviar, 50)
                     Do
                         System.Threading.Thread.Sleep(60)
                         cuenta_envio = cuenta_envio + 1
+                        If response = False Then response = SendCmdToLast(DatoEnviar, 50)
                     Loop Until response = True Or cuenta_envio = 15
                     If cuenta_envio = 15 And response = False Then
                         TotalWorkBs = ivaitem
                         BIO_GetReadStatus()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
                 ' The column 16 value goes with the same "GP-*" command as the overall discount,
                 ' right after its item line.
-                If auxNSerie > 0 Then
-                    Dim DatoEnviarDes As String = Format(auxNSerie, "0.00")
+                If auxNSerie > 0 And CDbl(dgvDetHistorialFacturas.Item(0, x).Value) > 0 Then
+                    Dim DatoEnviarDes As String = auxNSerie.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     response = SendCmdToLast("GP-*" + DatoEnviarDes, 50)
                     System.Threading.Thread.Sleep(50)
                     If response = False Then
@@ -207,7 +212,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Dim Lote As String = "Lote # " & dgvDetHistorialFacturas.Item(18, x).Value & "-" & dgvDetHistorialFacturas.Item(19, x).Value
                     response = SendCmdToLast("@" + Left(Lote, longLineItem), 50)
                 End If
-                If Fis2 And dgvDetHistorialFacturas.Item(7, x).Value <> Nothing Then response = SendCmdToLast("@ Garantia: " + Left(CStr(dgvDetHistorialFacturas.Item(7, x).Value), longLineItem), 50)
+                If Fis2 And dgvDetHistorialFacturas.Item(7, x).Value <> Nothing Then response = SendCmdToLast("@ Garantia: " + Left(CStr(dgvDetHistorialFacturas.Item(7, x).Value), longLineItem - 11), 50)
                 ' Serial numbers are split on "#", and the loop stops one short of the last piece.
                 ' So "S1#S2#" prints S1 and S2, and text after the final "#" is never printed.
                 ' Nothing is printed when PREPARAsERIAL is True.
@@ -243,7 +248,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' The overall discount goes before the surcharge, and each only when positive.
             ' Example: 10 sends "GP-*10.00".
             If prdes > 0 Then
-                Dim DatoEnviarDes As String = Format(prdes, "0.00")
+                Dim DatoEnviarDes As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 response = SendCmdToLast("GP-*" + DatoEnviarDes, 50)
                 System.Threading.Thread.Sleep(50)
                 If response = False Then
@@ -252,7 +257,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prRec > 0 Then
-                Dim DatoEnviarRec As String = Format(prRec, "0.00")
+                Dim DatoEnviarRec As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 response = SendCmdToLast("GP+*" + DatoEnviarRec, 50)
                 System.Threading.Thread.Sleep(50)
                 If response = False Then
@@ -267,7 +272,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 responseTwo = SendCmdToLast("i" + Format(indexMsg, "00") + Left(mensajeNuevo, longLineClientName), 50)
             End If
             ' A cash payment with no IGTF amount sends "109" alone. Every other case goes through
-            ' BIO_MediosdePagos. Its response is not checked; PFNerror alone decides the result.
+            ' BIO_MediosdePagos. A failed payment cancels the document.
             If Cond_pago = True Then
                 '---pago contado
                 If NmontoIGTF > 0 Then '''control de igtf
@@ -283,10 +288,15 @@ Partial Public Class FiscalPrinters_TheFactory
                 response = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 System.Threading.Thread.Sleep(50)
             End If
+            If response = False Then
+                BIO_CancelTR()
+                Return False
+            End If
 
             '' Cierre de las Facturas
             If VlFlag50 = 1 Then
                 response = SendCmdToLast("199", 50)
+                If response = False Then PFNerror = True
             End If
 
             ' The port is closed only on success. On failure the transaction is cancelled only if
@@ -312,8 +322,7 @@ Partial Public Class FiscalPrinters_TheFactory
         End Try
     End Function
     ''' <summary>
-    ''' Prints a debit note. The steps are the same as the credit note, but with "GD+" item lines
-    ''' and an item failure that stops the method.
+    ''' Prints a debit note. The steps are the same as the credit note, but with "GD+" item lines.
     ''' </summary>
     Friend Function BIO_LegNotaDebito(det_Pago As String, Obji As Object, ByVal MontoApagar As Double _
     , ByVal prdes As Double, ByVal Tot_Desc As Double, ByVal prRec As Double _
@@ -352,6 +361,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = False
             End If
+        Else
+            PFNerror = False
         End If
 
         If PFNerror = True Then
@@ -452,6 +463,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     IvaArt = "0"
                 End If
+                auxNSerie = 0
                 If IsNumeric(dgvDetHistorialFacturas.Item(16, x).Value) Then auxNSerie = CDbl(dgvDetHistorialFacturas.Item(16, x).Value)
 
                 MontoItem = CDbl(dgvDetHistorialFacturas.Item(3, x).Value)
@@ -461,18 +473,19 @@ Partial Public Class FiscalPrinters_TheFactory
                 If Fis1 = True Then
                     DescuItem = "|" & dgvDetHistorialFacturas.Item(1, x).Value.ToString & "|" & dgvDetHistorialFacturas.Item(2, x).Value
                 End If
-                ' Rows with a quantity of zero or less send no item line, but their comment lines
-                ' are still sent.
+                ' Rows with a quantity of zero or less send no item line or discount, but their
+                ' comment lines are still sent.
                 If CDbl(dgvDetHistorialFacturas.Item(0, x).Value) <= 0 Then
                 Else
-                    DatoEnviar = Format(MontoItem, "0.00")
-                    Dim DatoEnviarP As String = Format(CDbl(dgvDetHistorialFacturas.Item(0, x).Value), "0.000")
+                    DatoEnviar = MontoItem.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim DatoEnviarP As String = CDbl(dgvDetHistorialFacturas.Item(0, x).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     DatoEnviar = "G" + digitosDesc + CStr(IvaArt) + DatoEnviar + "||" + DatoEnviarP + "||" + Left(ReemP(DescuItem), longLineItem)
                     Dim cuenta_envio As Integer = 0
                     response = SendCmdToLast(DatoEnviar, 50)
                     Do
                         System.Threading.Thread.Sleep(20)
                         cuenta_envio = cuenta_envio + 1
+                        If response = False Then response = SendCmdToLast(DatoEnviar, 50)
                     Loop Until response = True Or cuenta_envio = 30
                     ' After a failed item, the row total is stored in TotalWorkBs, the document is
                     ' cancelled and the method returns False. No later row is sent.
@@ -483,8 +496,8 @@ Partial Public Class FiscalPrinters_TheFactory
                         Return False
                     End If
                 End If
-                If auxNSerie > 0 Then
-                    Dim DatoEnviarDes As String = Format(auxNSerie, "0.00")
+                If auxNSerie > 0 And CDbl(dgvDetHistorialFacturas.Item(0, x).Value) > 0 Then
+                    Dim DatoEnviarDes As String = auxNSerie.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     response = SendCmdToLast("GP-*" + DatoEnviarDes, 50)
                     System.Threading.Thread.Sleep(50)
                     If response = False Then
@@ -497,7 +510,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Dim Lote As String = "Lote # " & dgvDetHistorialFacturas.Item(18, x).Value & "-" & dgvDetHistorialFacturas.Item(19, x).Value
                     response = SendCmdToLast("@" + Left(Lote, longLineItem), 50)
                 End If
-                If Fis2 And dgvDetHistorialFacturas.Item(7, x).Value <> Nothing Then response = SendCmdToLast("@ Garantia: " + Left(CStr(dgvDetHistorialFacturas.Item(7, x).Value), longLineItem), 50)
+                If Fis2 And dgvDetHistorialFacturas.Item(7, x).Value <> Nothing Then response = SendCmdToLast("@ Garantia: " + Left(CStr(dgvDetHistorialFacturas.Item(7, x).Value), longLineItem - 11), 50)
                 ' Serials need a trailing "#": "S1#S2#" prints two lines, and the piece after the
                 ' last "#" is not printed.
                 If Not Trim(dgvDetHistorialFacturas.Item(10, x).Value) = "" And PREPARAsERIAL = False Then
@@ -527,7 +540,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prdes > 0 Then
-                Dim DatoEnviarDes As String = Format(prdes, "0.00")
+                Dim DatoEnviarDes As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 response = SendCmdToLast("GP-*" + DatoEnviarDes, 50)
                 System.Threading.Thread.Sleep(50)
                 If response = False Then
@@ -536,7 +549,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prRec > 0 Then
-                Dim DatoEnviarRec As String = Format(prRec, "0.00")
+                Dim DatoEnviarRec As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 response = SendCmdToLast("GP+*" + DatoEnviarRec, 50)
                 System.Threading.Thread.Sleep(50)
                 If response = False Then
@@ -565,13 +578,18 @@ Partial Public Class FiscalPrinters_TheFactory
                 response = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 System.Threading.Thread.Sleep(50)
             End If
+            If response = False Then
+                BIO_CancelTR()
+                Return False
+            End If
 
             '' Cierre de las Facturas
             If VlFlag50 = 1 Then
                 response = SendCmdToLast("199", 50)
+                If response = False Then PFNerror = True
             End If
 
-            ' Only PFNerror decides the return. The port is closed only on success.
+            ' PFNerror then decides the return. The port is closed only on success.
             If PFNerror = False Then
                 BIO_Closeport()
                 Return True
