@@ -11,7 +11,7 @@ Partial Public Class FiscalPrinters_TheFactory
     ''' <summary>
     ''' Prints one sales document from the grid passed in Obji and returns True only when PFNerror
     ''' is still False at the end. Grid columns used: 0 quantity, 2 description, 3 unit price, 5 tax
-    ''' name, 7 warranty, 10 serials, 16 per-item surcharge, 18 and 19 lot. The cast and port setup
+    ''' name, 7 warranty, 10 serials, 16 per-item discount, 18 and 19 lot. The cast and port setup
     ''' run before the Try, so a non-grid Obji throws to the caller instead of cancelling.
     ''' </summary>
     Friend Function BIO_LegNotaDebito812(det_Pago As String, Obji As Object, MontoApagar As Double, prdes As Double, Tot_Desc As Double, prRec As Double, Tot_Recargo As Double, Cond_pago As Boolean, clinti As String, cii As String, diri As String, tili As String, FechaEmite As String, FechaVence As String, vendedor As String, Transporte As String, CajasBul As String, MontosPagados() As Double, MontosPagadosDet() As String, Mipago1 As Double, mensajeNuevo As String, PedNum As Integer, nota1 As String, nota2 As String, serialprt1 As String, NmontoIGTF As Double) As Boolean
@@ -24,8 +24,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Dim carsE As Short = 0, carsPie As Short = 0
         BIO_Iniciopts()
         ' One retry: if the status read returns True, the port is forced open again after 100 ms
-        ' and read once more. PFNerror is only reassigned inside this block, so otherwise it keeps
-        ' its earlier value.
+        ' and read once more. A clean first read clears PFNerror.
         If BIO_GetReadStatus() Then
             PFNerror = True
             Threading.Thread.Sleep(100)
@@ -35,6 +34,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = False
             End If
+        Else
+            PFNerror = False
         End If
         If PFNerror Then
             BIO_CancelTR()
@@ -68,7 +69,7 @@ Partial Public Class FiscalPrinters_TheFactory
             RespuestasP = SendCmdToLast("iI*" & Left(serialprt1, 32), 50)
             If RespuestasP = False Then PFNerror = True
             ' Keeps the first six and last two characters, e.g. "0123456789" becomes "01234589".
-            RespuestasP = SendCmdToLast("iD*" & Left(nota2, 6) & Right(nota2, 2), 50) 'D220612
+            RespuestasP = SendCmdToLast("iD*" & If(Len(nota2) > 8, Left(nota2, 6) & Right(nota2, 2), nota2), 50) 'D220612
             If RespuestasP = False Then PFNerror = True
             ' Header lines are numbered by carsE: "01", "02", and so on in send order.
             If diri <> Nothing Then
@@ -115,10 +116,11 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     VlTipoIva = "0"
                 End If
-                ' vlRecargo is declared outside the loop, so a row whose column 16 is not numeric
-                ' reuses the last numeric value seen.
+                ' A row whose column 16 is not numeric gets no item discount.
                 If IsNumeric(Mipas.Item(16, m).Value) = True Then
                     vlRecargo = Mipas.Item(16, m).Value
+                Else
+                    vlRecargo = 0
                 End If
                 vlunitar = Mipas.Item(3, m).Value
                 vlPrint = vlunitar * CDbl(Mipas.Item(0, m).Value)
@@ -128,24 +130,25 @@ Partial Public Class FiscalPrinters_TheFactory
                     Art_Desc = "|" & Mipas.Item(1, m).Value.ToString & "|" & Mipas.Item(2, m).Value
                 End If
 
-                ' Rows with quantity 0 or less send no item command, but their note lines below
-                ' are still sent.
+                ' Rows with quantity 0 or less send no item command or discount, but their note
+                ' lines below are still sent.
                 If CDbl(Mipas.Item(0, m).Value) <= 0 Then
                 Else
 
-                    ' Format follows the current culture's decimal separator. Price 12.5, quantity
-                    ' 2 and tax "1" give "GD+112.50||2.000||" followed by the description.
-                    Dim vlunitarInv As String = Format(vlunitar, "0.00")
-                    Dim vlCantidadesInv As String = Format(CDbl(Mipas.Item(0, m).Value), "0.000")
+                    ' The decimal separator is always a dot. Price 12.5, quantity 2 and tax "1"
+                    ' give "GD+112.50||2.000||" followed by the description.
+                    Dim vlunitarInv As String = vlunitar.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim vlCantidadesInv As String = CDbl(Mipas.Item(0, m).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     Dim cmdArticulo As String = "G" & comodin & VlTipoIva & vlunitarInv & "||" & vlCantidadesInv _
                         & "||" & Left(ReemP(Art_Desc), CanDigitosLinea)
                     Dim vlcontalimit As Integer = 0
                     RespuestasP = SendCmdToLast(cmdArticulo, 50)
-                    ' The command is not resent inside this loop. A success exits after 60 ms,
-                    ' while a failure waits 30 × 60 ms = 1.8 s and then cancels.
+                    ' A success exits after 60 ms. After a failure the command is sent again after
+                    ' each 60 ms pause, up to 30 times, and then cancels.
                     Do
                         Threading.Thread.Sleep(60)
                         vlcontalimit = vlcontalimit + 1
+                        If RespuestasP = False Then RespuestasP = SendCmdToLast(cmdArticulo, 50)
                     Loop Until RespuestasP = True Or vlcontalimit = 30
 
                     If vlcontalimit >= 30 And RespuestasP = False Then
@@ -160,8 +163,8 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 ' The column 16 value goes out with the "GP-*" prefix, the same one used for the
                 ' document discount prdes.
-                If vlRecargo > 0 Then
-                    Dim prcRecInv As String = Format(vlRecargo, "0.00")
+                If vlRecargo > 0 And CDbl(Mipas.Item(0, m).Value) > 0 Then
+                    Dim prcRecInv As String = vlRecargo.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     RespuestasP = SendCmdToLast("GP-*" & prcRecInv, 50)
                     Threading.Thread.Sleep(50)
                     If RespuestasP = False Then
@@ -179,7 +182,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     RespuestasP = SendCmdToLast("@" & Left(MensajexL, CanDigitosLinea), 50)
                 End If
                 If Fis2 And Mipas.Item(7, m).Value <> Nothing Then
-                    RespuestasP = SendCmdToLast("@ Garantia: " & Left(Mipas.Item(7, m).Value, CanDigitosLinea), 50)
+                    RespuestasP = SendCmdToLast("@ Garantia: " & Left(Mipas.Item(7, m).Value, CanDigitosLinea - 11), 50)
                 End If
                 ' Serials are split on "#", and the loop stops one element before the end. "A#B#"
                 ' prints A and B, while "A#B" prints only A.
@@ -209,7 +212,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prdes > 0 Then
-                Dim prcdesInv As String = Format(prdes, "0.00")
+                Dim prcdesInv As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 RespuestasP = SendCmdToLast("GP-*" & prcdesInv, 50)
                 Threading.Thread.Sleep(50)
                 If RespuestasP = False Then
@@ -218,7 +221,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prRec > 0 Then   'Recargo
-                Dim prcdesInv As String = Format(prRec, "0.00")
+                Dim prcdesInv As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 RespuestasP = SendCmdToLast("GP+*" & prcdesInv, 50)
                 Threading.Thread.Sleep(50)
                 If RespuestasP = False Then
@@ -246,9 +249,14 @@ Partial Public Class FiscalPrinters_TheFactory
                 RespuestasP = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 Threading.Thread.Sleep(50)
             End If
+            If RespuestasP = False Then
+                BIO_CancelTR()
+                Return False
+            End If
             'Flag F50=1
             If VlFlag50 = 1 Then
                 RespuestasP = SendCmdToLast("199", 50)
+                If RespuestasP = False Then PFNerror = True
             End If
             If PFNerror = False Then
                 BIO_Closeport()
@@ -292,6 +300,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = False
             End If
+        Else
+            PFNerror = False
         End If
         If PFNerror Then
             BIO_CancelTR()
@@ -365,6 +375,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
                 If IsNumeric(Mipas.Item(16, m).Value) = True Then
                     vlRecargo = Mipas.Item(16, m).Value
+                Else
+                    vlRecargo = 0
                 End If
 
                 vlunitar = Mipas.Item(3, m).Value
@@ -381,8 +393,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' sale.
                     CmdArti = "@" & Left(ReemP(Art_Desc), CanDigitosLinea)
                 Else
-                    Dim vlunitarInv As String = Format(vlunitar, "0.00")
-                    Dim vlCantidadesInv As String = Format(CDbl(Mipas.Item(0, m).Value), "0.000")
+                    Dim vlunitarInv As String = vlunitar.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim vlCantidadesInv As String = CDbl(Mipas.Item(0, m).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     CmdArti = "G" & comodin & VlTipoIva & vlunitarInv & "||" & vlCantidadesInv _
                                 & "||" & Left(ReemP(Art_Desc), CanDigitosLinea)
 
@@ -410,8 +422,8 @@ BuclArti:
                     End If
                 End If
 
-                If vlRecargo > 0 Then
-                    Dim prcRecInv As String = Format(vlRecargo, "0.00")
+                If vlRecargo > 0 And CDbl(Mipas.Item(0, m).Value) > 0 Then
+                    Dim prcRecInv As String = vlRecargo.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     RespuestasP = SendCmdToLast("GP-*" & prcRecInv, 50)
                     Threading.Thread.Sleep(50)
                     If RespuestasP = False Then
@@ -427,7 +439,7 @@ BuclArti:
                     RespuestasP = SendCmdToLast("@" & Left(MensajexL, CanDigitosLinea), 50)
                 End If
                 If Fis2 And Mipas.Item(7, m).Value <> Nothing Then
-                    RespuestasP = SendCmdToLast("@ Garantia: " & Left(Mipas.Item(7, m).Value, CanDigitosLinea), 50)
+                    RespuestasP = SendCmdToLast("@ Garantia: " & Left(Mipas.Item(7, m).Value, CanDigitosLinea - 11), 50)
                 End If
 
                 If Trim(Mipas.Item(10, m).Value) <> "" And PREPARAsERIAL = False Then
@@ -467,7 +479,7 @@ BuclArti:
             End If
 
             If prdes > 0 Then
-                Dim prcdesInv As String = Format(prdes, "0.00")
+                Dim prcdesInv As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 RespuestasP = SendCmdToLast("GP-*" & prcdesInv, 50)
                 Threading.Thread.Sleep(50)
                 If RespuestasP = False Then
@@ -477,7 +489,7 @@ BuclArti:
 
             End If
             If prRec > 0 Then   'Recargo
-                Dim prcdesInv As String = Format(prRec, "0.00")
+                Dim prcdesInv As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 RespuestasP = SendCmdToLast("GP+*" & prcdesInv, 50)
                 Threading.Thread.Sleep(50)
                 If RespuestasP = False Then
@@ -562,9 +574,14 @@ BuclArti:
                 RespuestasP = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 Threading.Thread.Sleep(50)
             End If
+            If RespuestasP = False Then
+                BIO_CancelTR()
+                Return False
+            End If
             'Flag F50=1
             If VlFlag50 = 1 Then
                 RespuestasP = SendCmdToLast("199", 50)
+                If RespuestasP = False Then PFNerror = True
             End If
             If PFNerror = False Then
                 BIO_Closeport()
