@@ -47,7 +47,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Dim Operador1 As String = "C+"
 
         ' When the first status read returns True, this waits 100 ms, forces the ports open and
-        ' reads again. PFNerror is cleared only if that second read returns False.
+        ' reads again. A clean first or second read clears PFNerror.
         BIO_Iniciopts()
         If BIO_GetReadStatus() Then
             PFNerror = True
@@ -58,6 +58,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = False
             End If
+        Else
+            PFNerror = False
         End If
         BIO_Checkflagf21()
         System.Threading.Thread.Sleep(10)
@@ -98,7 +100,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             ' Keeps the first 6 and the last 2 characters of nota2, so "ABCDEFGHIJ" is sent as
             ' "ABCDEFIJ".
-            Result = SendCmdToLast("iD*" & Left(nota2, 6) & Right(nota2, 2), 50)
+            Result = SendCmdToLast("iD*" & If(Len(nota2) > 8, Left(nota2, 6) & Right(nota2, 2), nota2), 50)
             If Result = False Then
                 PFNerror = True
             End If
@@ -139,7 +141,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         Else If DGV(5, c).Value = DevTaxNameSTR(5) Then PorcIva1 = "4" _
                         Else PorcIva1 = "0"
 
-                If IsNumeric(DGV(16, c).Value) Then dLive = DGV(16, c).Value
+                If IsNumeric(DGV(16, c).Value) Then dLive = DGV(16, c).Value Else dLive = 0
 
                 PrecioNeto = DGV(3, c).Value
                 subt = PrecioNeto * CDbl(DGV(0, c).Value)
@@ -157,8 +159,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     Dim prr As String
                     Dim CantidadL As String
-                    prr = Format(PrecioNeto, "0.00")
-                    CantidadL = Format(CDbl(DGV(0, c).Value), "0.000")
+                    prr = PrecioNeto.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    CantidadL = CDbl(DGV(0, c).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     ' Example: price 12.5, quantity 2 and tax code 1 give
                     ' "GC+112.50||2.000||name". The debit note sends "GD+" instead.
                     item = "G" & Operador1 & PorcIva1 & prr & "||" & CantidadL & "||" & Left(ReemP(prd), ComSize)
@@ -188,9 +190,9 @@ loopfac:        If item <> "" Then
 
                 ' The line discount is sent right after its item so the printer applies it to that
                 ' item. It must stay after the item send.
-                If dLive > 0 Then
+                If dLive > 0 And CDbl(DGV(0, c).Value) > 0 Then
                     Dim liv As String
-                    liv = Format(dLive, "0.00")
+                    liv = dLive.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     Result = SendCmdToLast("GP-*" & liv, 50)
                     System.Threading.Thread.Sleep(50)
                     If Not Result Then
@@ -211,7 +213,7 @@ loopfac:        If item <> "" Then
                 End If
 
                 If Fis2 And DGV(7, c).Value <> Nothing Then
-                    Result = SendCmdToLast("@ Garantia: " & Left(DGV(7, c).Value, ComSize), 50)
+                    Result = SendCmdToLast("@ Garantia: " & Left(DGV(7, c).Value, ComSize - 11), 50)
                 End If
 
                 ' Serials are separated by "#" and the last split element is skipped. So "A1#B2#"
@@ -243,7 +245,7 @@ loopfac:        If item <> "" Then
             ' act on the subtotal and not on the last item.
             If prdes > 0 Then
                 Dim liva As String
-                liva = Format(prdes, "0.00")
+                liva = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Result = SendCmdToLast("GP-*" & liva, 50)
                 System.Threading.Thread.Sleep(50)
                 If Not Result Then
@@ -254,7 +256,7 @@ loopfac:        If item <> "" Then
 
             If prRec > 0 Then
                 Dim livv As String
-                livv = Format(prRec, "0.00")
+                livv = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Result = SendCmdToLast("GP+*" & livv, 50)
                 System.Threading.Thread.Sleep(50)
                 If Not Result Then
@@ -311,9 +313,14 @@ loopfac:        If item <> "" Then
                 Result = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 System.Threading.Thread.Sleep(50)
             End If
+            If Not Result Then
+                BIO_CancelTR()
+                Return False
+            End If
             If VlFlag50 = 1 Then Result = SendCmdToLast("199", 50)
-            ' Success depends only on PFNerror. The Result of the footer, payment and 199 sends is
-            ' not checked here. The port is closed only on success.
+            If Not Result Then PFNerror = True
+            ' A failed payment cancels the note and a failed 199 sets PFNerror; the footer sends
+            ' are not checked. Success depends on PFNerror, and the port is closed only on success.
             If Not PFNerror Then
                 BIO_Closeport()
                 Return True
@@ -377,6 +384,8 @@ loopfac:        If item <> "" Then
             Else
                 PFNerror = False
             End If
+        Else
+            PFNerror = False
         End If
         BIO_Checkflagf21()
         System.Threading.Thread.Sleep(10)
@@ -411,7 +420,7 @@ loopfac:        If item <> "" Then
             If Result = False Then
                 PFNerror = True
             End If
-            Result = SendCmdToLast("iD*" & Left(nota2, 6) & Right(nota2, 2), 50)
+            Result = SendCmdToLast("iD*" & If(Len(nota2) > 8, Left(nota2, 6) & Right(nota2, 2), nota2), 50)
             If Result = False Then
                 PFNerror = True
             End If
@@ -447,7 +456,7 @@ loopfac:        If item <> "" Then
                         Else If DGV(5, c).Value = DevTaxNameSTR(5) Then PorcIva1 = "4" _
                         Else PorcIva1 = "0"
 
-                If IsNumeric(DGV(16, c).Value) Then dLive = DGV(16, c).Value
+                If IsNumeric(DGV(16, c).Value) Then dLive = DGV(16, c).Value Else dLive = 0
 
                 PrecioNeto = DGV(3, c).Value
                 subt = PrecioNeto * CDbl(DGV(0, c).Value)
@@ -463,8 +472,8 @@ loopfac:        If item <> "" Then
                 Else
                     Dim prr As String
                     Dim CantidadL As String
-                    prr = Format(PrecioNeto, "0.00")
-                    CantidadL = Format(CDbl(DGV(0, c).Value), "0.000")
+                    prr = PrecioNeto.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    CantidadL = CDbl(DGV(0, c).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     item = "G" & Operador1 & PorcIva1 & prr & "||" & CantidadL & "||" & Left(ReemP(prd), ComSize)
                 End If
                 Dim tc As Integer = 0
@@ -489,9 +498,9 @@ loopfac:        If item <> "" Then
                     End If
                 End If
 
-                If dLive > 0 Then
+                If dLive > 0 And CDbl(DGV(0, c).Value) > 0 Then
                     Dim liv As String
-                    liv = Format(dLive, "0.00")
+                    liv = dLive.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     Result = SendCmdToLast("GP-*" & liv, 50)
                     System.Threading.Thread.Sleep(50)
                     If Not Result Then
@@ -512,7 +521,7 @@ loopfac:        If item <> "" Then
                 End If
 
                 If Fis2 And DGV(7, c).Value <> Nothing Then
-                    Result = SendCmdToLast("@ Garantia: " & Left(DGV(7, c).Value, ComSize), 50)
+                    Result = SendCmdToLast("@ Garantia: " & Left(DGV(7, c).Value, ComSize - 11), 50)
                 End If
 
                 ' As in the credit note, the last "#"-separated element is not printed.
@@ -541,7 +550,7 @@ loopfac:        If item <> "" Then
             End If
             If prdes > 0 Then
                 Dim liva As String
-                liva = Format(prdes, "0.00")
+                liva = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Result = SendCmdToLast("GP-*" & liva, 50)
                 System.Threading.Thread.Sleep(50)
                 If Not Result Then
@@ -552,7 +561,7 @@ loopfac:        If item <> "" Then
 
             If prRec > 0 Then
                 Dim livv As String
-                livv = Format(prRec, "0.00")
+                livv = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Result = SendCmdToLast("GP+*" & livv, 50)
                 System.Threading.Thread.Sleep(50)
                 If Not Result Then
@@ -606,7 +615,12 @@ loopfac:        If item <> "" Then
                 Result = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 System.Threading.Thread.Sleep(50)
             End If
+            If Not Result Then
+                BIO_CancelTR()
+                Return False
+            End If
             If VlFlag50 = 1 Then Result = SendCmdToLast("199", 50)
+            If Not Result Then PFNerror = True
             If Not PFNerror Then
                 BIO_Closeport()
                 Return True
