@@ -31,6 +31,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = True
             End If
+        Else
+            PFNerror = False
         End If
         If PFNerror Then
             BIO_CancelTR()
@@ -121,6 +123,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
 
             For r As Integer = 0 To datos.Rows.Count - 1 Step 1
+                Para = 0
                 ' The tax name in column 5 selects the rate code. DevTaxNameSTR(5) maps to "4",
                 ' index 4 is not checked, and any unmatched name falls back to "0".
                 If datos.Item(5, r).Value = DevTaxNameSTR(0) Then
@@ -154,11 +157,11 @@ Partial Public Class FiscalPrinters_TheFactory
                 If CDbl(datos.Item(0, r).Value) <= 0 Then
                     CMD = "@" & Left(ReemP(prLabel1), Lar2)
                 Else
-                    ' Quantity goes with two decimals and price with three, in the current
-                    ' culture's format. Rate "1", quantity 2 and price 15.5 give
+                    ' Quantity goes with two decimals and price with three, always with a dot as
+                    ' decimal separator. Rate "1", quantity 2 and price 15.5 give
                     ' "GF+12.00||15.500||" followed by the label.
-                    Dim aswOrd As String = Format(cantidad, "0.00")
-                    Dim aswOrd2 As String = Format(CDbl(datos.Item(0, r).Value), "0.000")
+                    Dim aswOrd As String = cantidad.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim aswOrd2 As String = CDbl(datos.Item(0, r).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     CMD = "G" & (Uniddad) & TipoTaza + aswOrd + "||" & aswOrd2 & "||" & Left(ReemP(prLabel1), Lar2)
                 End If
                 Dim vcount As Integer = 0
@@ -190,8 +193,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 Loop Until SendCmd = True OrElse iCloop = 3
                 ' The item discount is sent right after its own item line succeeds; a failure
                 ' cancels the receipt.
-                If Para > 0 Then
-                    Dim aswOrd3 As String = Format(Para, "0.00")
+                If Para > 0 And CDbl(datos.Item(0, r).Value) > 0 Then
+                    Dim aswOrd3 As String = Para.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     SendCmd = SendCmdToLast("GP-*" & aswOrd3, 50)
                     System.Threading.Thread.Sleep(10)
                     If Not SendCmd Then
@@ -210,7 +213,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     SendCmd = SendCmdToLast("@" & Left(str, Lar2), 50)
                 End If
                 If Fis2 = True And datos.Item(7, r).Value <> Nothing Then
-                    SendCmd = SendCmdToLast("@ Garantia: " & Left(datos.Item(7, r).Value, Lar2), 50)
+                    SendCmd = SendCmdToLast("@ Garantia: " & Left(datos.Item(7, r).Value, Lar2 - 11), 50)
                 End If
                 If Trim(datos.Item(10, r).Value) <> "" And PREPARAsERIAL = False Then
                     Dim dim1Array = Split(datos.Item(10, r).Value, "#")
@@ -255,7 +258,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prdes > 0 Then
-                Dim Fnum1 As String = Format(prdes, "0.00")
+                Dim Fnum1 As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 SendCmd = SendCmdToLast("GP-*" & Fnum1, 50)
                 Threading.Thread.Sleep(10)
                 If SendCmd = False Then
@@ -264,7 +267,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prRec > 0 Then
-                Dim Fnum1 As String = Format(prRec, "0.00")
+                Dim Fnum1 As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 SendCmd = SendCmdToLast("GP+*" & Fnum1, 50)
                 Threading.Thread.Sleep(10)
                 If SendCmd = False Then
@@ -297,8 +300,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 SendCmd = SendCmdToLast("i" & Format(code2, "00") & Mid(Coletilla, 31), 50)
             End If
             ' A credit sale with no IGTF amount closes with "109". With an IGTF amount, or on a
-            ' cash sale, payments are recorded through BIO_MediosdePagos. Neither result is
-            ' checked here.
+            ' cash sale, payments are recorded through BIO_MediosdePagos. A failure cancels the
+            ' receipt.
             If (Cond_pago) Then
                 If NmontoIGTF > 0 Then
                     SendCmd = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
@@ -311,10 +314,15 @@ Partial Public Class FiscalPrinters_TheFactory
                 SendCmd = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 Threading.Thread.Sleep(50)
             End If
+            If Not SendCmd Then
+                BIO_CancelTR()
+                Return False
+            End If
             If VlFlag50 = 1 Then SendCmd = SendCmdToLast("199", 50)
-            ' Success is decided by PFNerror, not by the last SendCmd, since most header, note and
-            ' payment sends are not checked. The port is closed only on success. On failure the
-            ' receipt is cancelled only if the status read reports True.
+            If Not SendCmd Then PFNerror = True
+            ' Success is decided by PFNerror, not by the last SendCmd, since most header and note
+            ' sends are not checked; a failed 199 sets it. The port is closed only on success. On
+            ' failure the receipt is cancelled only if the status read reports True.
             If PFNerror = False Then
                 BIO_Closeport()
                 Return True
@@ -355,6 +363,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = True
             End If
+        Else
+            PFNerror = False
         End If
         BIO_Checkflagf21()
         System.Threading.Thread.Sleep(10)
@@ -393,7 +403,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             ' Keeps the first six and last two characters, so a 10-character value loses
             ' characters 7 and 8.
-            SendCmd = SendCmdToLast("iD*" & Left(nota2, 6) & Right(nota2, 2), 50)
+            SendCmd = SendCmdToLast("iD*" & If(Len(nota2) > 8, Left(nota2, 6) & Right(nota2, 2), nota2), 50)
             If Not SendCmd Then
                 PFNerror = True
             End If
@@ -418,6 +428,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Return False
             End If
             For r As Integer = 0 To datos.Rows.Count - 1 Step 1
+                Para = 0
                 If datos.Item(5, r).Value = DevTaxNameSTR(0) Then
                     TipoTaza = "0"
                 ElseIf datos.Item(5, r).Value = DevTaxNameSTR(1) Then
@@ -447,8 +458,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 If CDbl(datos.Item(0, r).Value) <= 0 Then
                     CMD = "@" & Left(ReemP(prLabel1), Lar2)
                 Else
-                    Dim aswOrd As String = Format(cantidad, "0.00")
-                    Dim aswOrd2 As String = Format(CDbl(datos.Item(0, r).Value), "0.000")
+                    Dim aswOrd As String = cantidad.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim aswOrd2 As String = CDbl(datos.Item(0, r).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     CMD = "G" & (Uniddad) & TipoTaza + aswOrd + "||" & aswOrd2 & "||" & Left(ReemP(prLabel1), Lar2)
                 End If
                 Dim vcount As Integer = 0
@@ -475,8 +486,8 @@ Partial Public Class FiscalPrinters_TheFactory
                         End If
                     End If
                 Loop Until SendCmd = True OrElse iCloop = 3
-                If Para > 0 Then
-                    Dim aswOrd3 As String = Format(Para, "0.00")
+                If Para > 0 And CDbl(datos.Item(0, r).Value) > 0 Then
+                    Dim aswOrd3 As String = Para.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     SendCmd = SendCmdToLast("GP-*" & aswOrd3, 50)
                     System.Threading.Thread.Sleep(50)
                     If Not SendCmd Then
@@ -492,7 +503,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     SendCmd = SendCmdToLast("@" & Left(str, Lar2), 50)
                 End If
                 If Fis2 = True And datos.Item(7, r).Value <> Nothing Then
-                    SendCmd = SendCmdToLast("@ Garantia: " & Left(datos.Item(7, r).Value, Lar2), 50)
+                    SendCmd = SendCmdToLast("@ Garantia: " & Left(datos.Item(7, r).Value, Lar2 - 11), 50)
                 End If
                 If Trim(datos.Item(10, r).Value) <> "" And PREPARAsERIAL = False Then
                     Dim dim1Array = Split(datos.Item(10, r).Value, "#")
@@ -518,7 +529,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prdes > 0 Then
-                Dim Fnum1 As String = Format(prdes, "0.00")
+                Dim Fnum1 As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 SendCmd = SendCmdToLast("GP-*" & Fnum1, 50)
                 System.Threading.Thread.Sleep(50)
                 If SendCmd = False Then
@@ -527,7 +538,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prRec > 0 Then
-                Dim Fnum1 As String = Format(prRec, "0.00")
+                Dim Fnum1 As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 SendCmd = SendCmdToLast("GP+*" & Fnum1, 50)
                 System.Threading.Thread.Sleep(50)
                 If SendCmd = False Then
@@ -551,7 +562,12 @@ Partial Public Class FiscalPrinters_TheFactory
                 SendCmd = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 Threading.Thread.Sleep(50)
             End If
+            If Not SendCmd Then
+                BIO_CancelTR()
+                Return False
+            End If
             If VlFlag50 = 1 Then SendCmd = SendCmdToLast("199", 50)
+            If Not SendCmd Then PFNerror = True
             If PFNerror = False Then
                 BIO_Closeport()
                 Return True
