@@ -28,6 +28,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 PFNerror = True
             Else : PFNerror = False
             End If
+        Else : PFNerror = False
         End If
         BIO_Checkflagf21()
         System.Threading.Thread.Sleep(10)
@@ -63,7 +64,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If flag50 = False Then PFNerror = True
             ' Keeps the first 6 and the last 2 characters. Example: "ABCDEFGHIJ" is sent as
             ' "ABCDEFIJ".
-            flag50 = SendCmdToLast("iD*" & Microsoft.VisualBasic.Left(nota2, 6) & Microsoft.VisualBasic.Right(nota2, 2), 50)
+            flag50 = SendCmdToLast("iD*" & If(Len(nota2) > 8, Microsoft.VisualBasic.Left(nota2, 6) & Microsoft.VisualBasic.Right(nota2, 2), nota2), 50)
             If flag50 = False Then PFNerror = True
             If diri <> Nothing Then
                 cliygravados = cliygravados + 1
@@ -107,7 +108,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else : CodIva = "0"
                 End If
 
-                If IsNumeric(d.Item(16, ii).Value) Then MynSend = CDbl(d.Item(16, ii).Value)
+                MynSend = If(IsNumeric(d.Item(16, ii).Value), CDbl(d.Item(16, ii).Value), 0)
                 I = CDbl(d.Item(3, ii).Value)
                 Iva = CDbl(I * CDbl(d.Item(0, ii).Value))
                 Dim PP As String = CStr(d.Item(2, ii).Value)
@@ -118,8 +119,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 If CDbl(d.Item(0, ii).Value) <= 0 Then
                     StandProd = "@" & Microsoft.VisualBasic.Left(ReemP(PP), Escritos)
                 Else
-                    Dim Cantid As String = Format(I, "0.00")
-                    Dim PPPp As String = Format(CDbl(d.Item(0, ii).Value), "0.000")
+                    Dim Cantid As String = I.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim PPPp As String = CDbl(d.Item(0, ii).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     ' Example: PP2 "D+", tax code "1", quantity 2 and price 10.5 give
                     ' "GD+12.00||10.500||" followed by the description, cut to Escritos
                     ' characters.
@@ -146,8 +147,8 @@ WaiF21:             System.Threading.Thread.Sleep(40)
 Fra:
                 ' The amount from column 16 is sent as a "GP-*" line right after the item line. A
                 ' failure cancels the document.
-                If MynSend > 0 Then
-                    Dim Recargo As String = Format(CDbl(MynSend), "0.00")
+                If MynSend > 0 And CDbl(d.Item(0, ii).Value) > 0 Then
+                    Dim Recargo As String = MynSend.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     flag50 = SendCmdToLast("GP-*" & Recargo, 50) : System.Threading.Thread.Sleep(50)
                     If flag50 = False Then BIO_CancelTR() : Return False
                 End If
@@ -159,7 +160,7 @@ Fra:
                     flag50 = SendCmdToLast("@" & Microsoft.VisualBasic.Left(loteser, Escritos), 50)
                 End If
                 If Fis2 And d.Item(7, ii).Value <> Nothing Then
-                    flag50 = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(CStr(d.Item(7, ii).Value), Escritos), 50)
+                    flag50 = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(CStr(d.Item(7, ii).Value), Escritos - 11), 50)
                 End If
                 If Trim(CStr(d.Item(10, ii).Value)) <> "" And PREPARAsERIAL = False Then
                     Dim iSerial As Integer, SeriAlesLs As String
@@ -189,12 +190,12 @@ Fra:
             End If
 
             If prdes > 0 Then
-                Dim DescuMonta As String = Format(CDbl(prdes), "0.00")
+                Dim DescuMonta As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 flag50 = SendCmdToLast("GP-*" & DescuMonta, 50) : System.Threading.Thread.Sleep(50)
                 If flag50 = False Then BIO_CancelTR() : Return False
             End If
             If prRec > 0 Then
-                Dim RecargoMonta As String = Format(CDbl(prRec), "0.00")
+                Dim RecargoMonta As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 flag50 = SendCmdToLast("GP+*" & RecargoMonta, 50) : System.Threading.Thread.Sleep(50)
                 If flag50 = False Then BIO_CancelTR() : Return False
             End If
@@ -218,8 +219,10 @@ Fra:
                 flag50 = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, NmontoIGTF)
                 System.Threading.Thread.Sleep(50)
             End If
+            If flag50 = False Then BIO_CancelTR() : Return False
             ' VlFlag50 is a class field. When it equals 1, "199" is sent after the payment.
             If VlFlag50 = 1 Then flag50 = SendCmdToLast("199", 50)
+            If flag50 = False Then PFNerror = True
 
             ' Only a clean run closes the port and returns True. Otherwise the document is
             ' cancelled only if the read status reports a problem.
@@ -262,6 +265,7 @@ Fra:
                 PFNerror = True
             Else : PFNerror = False
             End If
+        Else : PFNerror = False
         End If
         ' In this method the port check comes before BIO_Checkflagf21, so a port failure returns
         ' without running it.
@@ -327,7 +331,7 @@ Fra:
                 Else : CodIva = "0"
                 End If
 
-                If IsNumeric(d.Item(16, ii).Value) Then MynSend = CDbl(d.Item(16, ii).Value)
+                MynSend = If(IsNumeric(d.Item(16, ii).Value), CDbl(d.Item(16, ii).Value), 0)
                 I = CDbl(d.Item(3, ii).Value)
                 Iva = CDbl(I * CDbl(d.Item(0, ii).Value))
                 Dim PP As String = CStr(d.Item(2, ii).Value)
@@ -338,8 +342,8 @@ Fra:
                 If CDbl(d.Item(0, ii).Value) <= 0 Then
                     StandProd = "@" & Microsoft.VisualBasic.Left(ReemP(PP), Escritos)
                 Else
-                    Dim Cantid As String = Format(I, "0.00")
-                    Dim PPPp As String = Format(CDbl(d.Item(0, ii).Value), "0.000")
+                    Dim Cantid As String = I.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim PPPp As String = CDbl(d.Item(0, ii).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     StandProd = "G" & PP2 & CodIva & Cantid & "||" & PPPp & "||" & Microsoft.VisualBasic.Left(ReemP(PP), Escritos)
                 End If
                 CanReng = 0 : mcv = 0
@@ -362,8 +366,8 @@ WaiF21:             System.Threading.Thread.Sleep(40)
 Fra:
                 ' The amount from column 16 is sent as a "GP-*" line after the item line. A
                 ' failure cancels the document.
-                If MynSend > 0 Then
-                    Dim Recargo As String = Format(CDbl(MynSend), "0.00")
+                If MynSend > 0 And CDbl(d.Item(0, ii).Value) > 0 Then
+                    Dim Recargo As String = MynSend.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     flag50 = SendCmdToLast("GP-*" & Recargo, 50) : System.Threading.Thread.Sleep(50)
                     If flag50 = False Then BIO_CancelTR() : Return False
                 End If
@@ -373,7 +377,7 @@ Fra:
                     flag50 = SendCmdToLast("@" & Microsoft.VisualBasic.Left(loteser, Escritos), 50)
                 End If
                 If Fis2 And d.Item(7, ii).Value <> Nothing Then
-                    flag50 = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(CStr(d.Item(7, ii).Value), Escritos), 50)
+                    flag50 = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(CStr(d.Item(7, ii).Value), Escritos - 11), 50)
                 End If
                 If Trim(CStr(d.Item(10, ii).Value)) <> "" And PREPARAsERIAL = False Then
                     Dim iSerial As Integer, SeriAlesLs As String
@@ -402,12 +406,12 @@ Fra:
             End If
 
             If prdes > 0 Then
-                Dim DescuMonta As String = Format(CDbl(prdes), "0.00")
+                Dim DescuMonta As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 flag50 = SendCmdToLast("GP-*" & DescuMonta, 50) : System.Threading.Thread.Sleep(50)
                 If flag50 = False Then BIO_CancelTR() : Return False
             End If
             If prRec > 0 Then
-                Dim RecargoMonta As String = Format(CDbl(prRec), "0.00")
+                Dim RecargoMonta As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 flag50 = SendCmdToLast("GP+*" & RecargoMonta, 50) : System.Threading.Thread.Sleep(50)
                 If flag50 = False Then BIO_CancelTR() : Return False
             End If
@@ -467,6 +471,7 @@ Fra:
                 flag50 = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, 0)
                 System.Threading.Thread.Sleep(50)
             End If
+            If flag50 = False Then BIO_CancelTR() : Return False
             If PFNerror = False Then BIO_Closeport() : Return True
 
             ' When the read status is clear, execution falls through to the final Return False
