@@ -32,6 +32,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = False 'Si se comunica y está bien. con otro puerto
             End If
+        Else
+            PFNerror = False
         End If
         BIO_Checkflagf21()
 
@@ -63,7 +65,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' These failures only set PFNerror, which is checked once all header lines are sent.
             If Not sta Then PFNerror = True
             ' Only the first 6 and last 2 characters of nota2 are sent.
-            sta = SendCmdToLast("iD*" & Microsoft.VisualBasic.Left(nota2, 6) & Microsoft.VisualBasic.Right(nota2, 2), 50)
+            sta = SendCmdToLast("iD*" & If(Len(nota2) > 8, Microsoft.VisualBasic.Left(nota2, 6) & Microsoft.VisualBasic.Right(nota2, 2), nota2), 50)
             If Not sta Then PFNerror = True
             sta = SendCmdToLast("iI*" & Microsoft.VisualBasic.Left(serialprt1, 32), 50)
             If Not sta Then PFNerror = True
@@ -112,7 +114,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     TaxCode = "0"
                 End If
-                Dim PorcDescuent As Double
+                Dim PorcDescuent As Double = 0
                 If IsNumeric(Obj.Item(16, row).Value) Then PorcDescuent = Obj.Item(16, row).Value
 
                 unis = Obj.Item(3, row).Value
@@ -126,8 +128,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 If CDbl(Obj.Item(0, row).Value) <= 0 Then
                     comando = "@" & Left(ReemP(newstr), maxch1)
                 Else
-                    Dim A1precio As String = Format(unis, "0.00")
-                    Dim A1unis As String = Format(CDbl(Obj.Item(0, row).Value), "0.000")
+                    Dim A1precio As String = unis.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim A1unis As String = CDbl(Obj.Item(0, row).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     ' Example: tax code 1, price 12.5 and quantity 2 give "GC+112.50||2.000||"
                     ' followed by the description.
                     comando = "G" & Art_TaxSel & TaxCode & A1precio & "||" & A1unis & "||" & Left(ReemP(newstr), maxch1)
@@ -161,8 +163,8 @@ Partial Public Class FiscalPrinters_TheFactory
                 Loop
 
                 'DESCUENTO INDIVIDUAL
-                If PorcDescuent > 0 Then
-                    Dim A1precio As String = Format(PorcDescuent, "0.00")
+                If PorcDescuent > 0 And CDbl(Obj.Item(0, row).Value) > 0 Then
+                    Dim A1precio As String = PorcDescuent.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     ' The per-item discount percentage is sent right after its item command.
                     sta = SendCmdToLast("GP-*" & A1precio, 50)
                     Threading.Thread.Sleep(50)
@@ -183,7 +185,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 If Fis2 And Obj.Item(7, row).Value <> Nothing Then
-                    sta = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(CStr(Obj.Item(7, row).Value), maxch1), 50)
+                    sta = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(CStr(Obj.Item(7, row).Value), maxch1 - 11), 50)
                 End If
 
                 ' Serials are split on "#" and the last piece is skipped, so each serial must end
@@ -220,7 +222,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' The global discount and surcharge use the same command as the item discount, sent
             ' after "3".
             If prdes > 0 Then
-                Dim A1precio As String = Format(prdes, "0.00")
+                Dim A1precio As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 sta = SendCmdToLast("GP-*" & A1precio, 50)
                 Threading.Thread.Sleep(50)
                 If Not sta Then
@@ -229,7 +231,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prRec > 0 Then
-                Dim A1precio As String = Format(prRec, "0.00")
+                Dim A1precio As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 sta = SendCmdToLast("GP+*" & A1precio, 50)
                 Threading.Thread.Sleep(50)
                 If Not sta Then
