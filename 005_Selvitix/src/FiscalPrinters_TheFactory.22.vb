@@ -42,6 +42,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = False
             End If
+        Else
+            PFNerror = False
         End If
 
         If PFNerror = True Then
@@ -163,7 +165,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     taxP = "0"
                 End If
 
-                Dim MontoDescuentodeItem As Double
+                Dim MontoDescuentodeItem As Double = 0
                 ' A non-numeric discount cell is not converted, so the Catch is not reached for
                 ' it.
                 If IsNumeric(Grilla(16, i).Value) = True Then
@@ -183,13 +185,12 @@ Partial Public Class FiscalPrinters_TheFactory
                     cadenaF = "@" & Microsoft.VisualBasic.Left(ReemP(Comando), LargoRenglones)
                 Else
 
-                    Dim Price As String = Format(TasaItem, "0.00")
+                    Dim Price As String = TasaItem.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
 
-                    Dim cant As String = Format(CDbl(Grilla(0, i).Value), "0.000")
+                    Dim cant As String = CDbl(Grilla(0, i).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
 
                     ' Example: tax code 1, price 12.5, quantity 2 and text "Tornillo" give
-                    ' "GF+112.50||2.000||Tornillo". Format uses the current culture's decimal
-                    ' separator.
+                    ' "GF+112.50||2.000||Tornillo", always with a dot as decimal separator.
                     cadenaF = "G" & FtorTSl & CStr(taxP) & (Price & "||" & cant & "||" & Microsoft.VisualBasic.Left(ReemP(Comando), LargoRenglones))
                 End If
 
@@ -223,8 +224,8 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 ' The item discount must follow its own item line. A failed send cancels the
                 ' document.
-                If MontoDescuentodeItem > 0 Then
-                    Dim MontCMPD As String = Format(CDbl(MontoDescuentodeItem), "0.00")
+                If MontoDescuentodeItem > 0 And CDbl(Grilla(0, i).Value) > 0 Then
+                    Dim MontCMPD As String = MontoDescuentodeItem.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     FLAGi = SendCmdToLast("GP-*" & MontCMPD, 50)
                     Threading.Thread.Sleep(50)
                     If FLAGi = False Then
@@ -241,7 +242,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     FLAGi = SendCmdToLast("@" & Left(Lotece, LargoRenglones), 50)
                 End If
                 If Fis2 = True And Grilla(7, i).Value <> Nothing Then
-                    FLAGi = SendCmdToLast("@ Garantia: " & Left(CStr(Grilla(7, i).Value), LargoRenglones), 50)
+                    FLAGi = SendCmdToLast("@ Garantia: " & Left(CStr(Grilla(7, i).Value), LargoRenglones - 11), 50)
                 End If
 
                 'IMPRIME LAS SERIALES
@@ -295,7 +296,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
 
             If prdes > 0 Then
-                Dim MontCMPD As String = Format(CDbl(prdes), "0.00")
+                Dim MontCMPD As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 FLAGi = SendCmdToLast("GP-*" & MontCMPD, 50)
 
                 Threading.Thread.Sleep(50)
@@ -306,7 +307,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
 
             If prRec > 0 Then
-                Dim MontCMPD As String = Format(CDbl(prRec), "0.00")
+                Dim MontCMPD As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 FLAGi = SendCmdToLast("GP+*" & MontCMPD, 50)
 
                 Threading.Thread.Sleep(50)
@@ -347,7 +348,11 @@ Partial Public Class FiscalPrinters_TheFactory
                 FLAGi = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, 0)
                 Threading.Thread.Sleep(50)
             End If
-            ' The result depends on PFNerror, not on FLAGi from the payment step above.
+            ' A failed payment step cancels the document; otherwise PFNerror decides the result.
+            If FLAGi = False Then
+                BIO_CancelTR()
+                Return False
+            End If
             If PFNerror = False Then
                 BIO_Closeport()
                 Return True
@@ -397,6 +402,8 @@ Partial Public Class FiscalPrinters_TheFactory
             Else
                 PFNerror = False
             End If
+        Else
+            PFNerror = False
         End If
 
         BIO_Checkflagf21()
@@ -439,7 +446,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If FLAGi = False Then
                 PFNerror = True
             End If
-            FLAGi = SendCmdToLast("iD*" & Microsoft.VisualBasic.Left(nota2, 6) & Microsoft.VisualBasic.Right(nota2, 2), 50)
+            FLAGi = SendCmdToLast("iD*" & If(Len(nota2) > 8, Microsoft.VisualBasic.Left(nota2, 6) & Microsoft.VisualBasic.Right(nota2, 2), nota2), 50)
             If FLAGi = False Then
                 PFNerror = True
             End If
@@ -487,7 +494,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     taxP = "0"
                 End If
 
-                Dim MontoDescuentodeItem As Double
+                Dim MontoDescuentodeItem As Double = 0
                 If IsNumeric(Grilla(16, i).Value) = True Then
                     MontoDescuentodeItem = CDbl(Grilla(16, i).Value)
                 End If
@@ -502,9 +509,9 @@ Partial Public Class FiscalPrinters_TheFactory
                     cadenaF = "@" & Microsoft.VisualBasic.Left(ReemP(Comando), LargoRenglones)
                 Else
 
-                    Dim Price As String = Format(TasaItem, "0.00")
+                    Dim Price As String = TasaItem.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
 
-                    Dim cant As String = Format(CDbl(Grilla(0, i).Value), "0.000")
+                    Dim cant As String = CDbl(Grilla(0, i).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
 
                     ' Same layout with the "C+" prefix, for example "GC+112.50||2.000||Tornillo".
                     cadenaF = "G" & FtorTSl & CStr(taxP) & (Price & "||" & cant & "||" & Microsoft.VisualBasic.Left(ReemP(Comando), LargoRenglones))
@@ -537,8 +544,8 @@ Partial Public Class FiscalPrinters_TheFactory
                     Exit Do
                 Loop
 
-                If MontoDescuentodeItem > 0 Then
-                    Dim MontCMPD As String = Format(CDbl(MontoDescuentodeItem), "0.00")
+                If MontoDescuentodeItem > 0 And CDbl(Grilla(0, i).Value) > 0 Then
+                    Dim MontCMPD As String = MontoDescuentodeItem.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     FLAGi = SendCmdToLast("GP-*" & MontCMPD, 50)
 
                     Threading.Thread.Sleep(50)
@@ -555,7 +562,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     FLAGi = SendCmdToLast("@" & Left(Lotece, LargoRenglones), 50)
                 End If
                 If Fis2 = True And Grilla(7, i).Value <> Nothing Then
-                    FLAGi = SendCmdToLast("@ Garantia: " & Left(CStr(Grilla(7, i).Value), LargoRenglones), 50)
+                    FLAGi = SendCmdToLast("@ Garantia: " & Left(CStr(Grilla(7, i).Value), LargoRenglones - 11), 50)
                 End If
 
                 'IMPRIME LAS SERIALES
@@ -587,7 +594,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             End If
             If prdes > 0 Then
-                Dim MontCMPD As String = Format(CDbl(prdes), "0.00")
+                Dim MontCMPD As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 FLAGi = SendCmdToLast("GP-*" & MontCMPD, 50)
 
                 Threading.Thread.Sleep(50)
@@ -598,7 +605,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
 
             If prRec > 0 Then
-                Dim MontCMPD As String = Format(CDbl(prRec), "0.00")
+                Dim MontCMPD As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 FLAGi = SendCmdToLast("GP+*" & MontCMPD, 50)
 
                 Threading.Thread.Sleep(50)
