@@ -15,9 +15,9 @@ Partial Public Class FiscalPrinters_TheFactory
         Dim cantMsgLines As Short
         Dim tasacambioF As Double
         BIO_Iniciopts()
-        ' A pending printer error, whether read here or already set in PFNerror, cancels before
-        ' anything is printed.
-        If BIO_GetReadStatus() Then PFNerror = True
+        ' A pending printer error read here cancels before anything is printed; a clean read
+        ' clears PFNerror left from an earlier document.
+        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
         BIO_Checkflagf21()
         Threading.Thread.Sleep(20)
         If PFNerror Then
@@ -124,9 +124,9 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     siva = " "
                 End If
-                ' When the cell isn't numeric, tasaiva keeps the previous row's value (0 on the
-                ' first row), so that row gets the same percentage sent after it.
-                If IsNumeric(Grid1.Item(16, fila1).Value) Then tasaiva = CDbl(Grid1.Item(16, fila1).Value)
+                ' When the cell isn't numeric, tasaiva is 0 and no percentage is sent for that
+                ' row.
+                If IsNumeric(Grid1.Item(16, fila1).Value) Then tasaiva = CDbl(Grid1.Item(16, fila1).Value) Else tasaiva = 0
 
                 Dim Cando As Double = CDbl(Grid1.Item(3, fila1).Value)
                 ' Line amount is price times quantity, e.g. 3 × 2.5 = 7.5; it is kept in
@@ -151,6 +151,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Do
                         Threading.Thread.Sleep(20)
                         intentos += 1
+                        If GrabarFS = False Then GrabarFS = SendCmdToLast(Txcad, 50)
                     Loop Until GrabarFS Or intentos = 30
                     If intentos >= 30 And GrabarFS = False Then
                         TotalWorkBs = CDbl(i)
@@ -161,10 +162,11 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 ' Column 16 is sent as a percentage discount ("p-") on the item just printed; 5
-                ' goes out as "05.00", or "0550" for 5.5 where the culture writes "05,50".
-                If tasaiva > 0 Then
+                ' goes out as "0500" and 5.5 as "0550", whatever the culture's separator. A text
+                ' row sends none.
+                If tasaiva > 0 And CDbl(Grid1.Item(0, fila1).Value) > 0 Then
                     Dim impciva As String = Format(CDbl(tasaiva), "00.00")
-                    GrabarFS = SendCmdToLast("p-" & Replace(impciva, ",", ""), 50)
+                    GrabarFS = SendCmdToLast("p-" & Replace(Replace(impciva, ",", ""), ".", ""), 50)
                     Threading.Thread.Sleep(50)
                     If GrabarFS = False Then
                         BIO_CancelTR()
@@ -182,7 +184,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     GrabarFS = SendCmdToLast("@" & Left(LoteTxto, longDesc), 50)
                 End If
                 If Fis2 And Grid1.Item(7, fila1).Value <> Nothing Then
-                    GrabarFS = SendCmdToLast("@ " & ("Garantia: " & Left(Grid1.Item(7, fila1).Value, longDesc)), 50)
+                    GrabarFS = SendCmdToLast("@ " & ("Garantia: " & Left(Grid1.Item(7, fila1).Value, longDesc - 11)), 50)
                 End If
 
                 If Trim(Grid1.Item(10, fila1).Value) <> "" And PREPARAsERIAL = False Then
@@ -229,7 +231,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' These "p-"/"p+" percentages come after "3", not after an item line.
             If prdes > 0 Then
                 Dim impcivailrdes As String = Format(CDbl(prdes), "00.00")
-                GrabarFS = SendCmdToLast("p-" & Replace(impcivailrdes, ",", ""), 50)
+                GrabarFS = SendCmdToLast("p-" & Replace(Replace(impcivailrdes, ",", ""), ".", ""), 50)
                 Threading.Thread.Sleep(50)
                 If GrabarFS = False Then
                     BIO_CancelTR()
@@ -238,7 +240,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             If prRec > 0 Then
                 Dim impcivailrRec As String = Format(CDbl(prRec), "00.00")
-                GrabarFS = SendCmdToLast("p+" & Replace(impcivailrRec, ",", ""), 50)
+                GrabarFS = SendCmdToLast("p+" & Replace(Replace(impcivailrRec, ",", ""), ".", ""), 50)
                 Threading.Thread.Sleep(50)
                 If GrabarFS = False Then
                     BIO_CancelTR()
@@ -272,10 +274,13 @@ Partial Public Class FiscalPrinters_TheFactory
                 GrabarFS = SendCmdToLast("109", 50)
                 Threading.Thread.Sleep(50)
             Else
-                ' A failed payment here is not checked directly; only PFNerror decides the outcome
-                ' below.
+                ' A failed payment, like a failed "109", cancels the receipt.
                 GrabarFS = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, 0)
                 Threading.Thread.Sleep(50)
+            End If
+            If GrabarFS = False Then
+                BIO_CancelTR()
+                Return False
             End If
             ' PFNerror may be set by any of the sends above; only when it stays False is the port
             ' closed and True returned.
@@ -312,7 +317,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Dim longDesc As Integer = 37, sCmdd As String = "d"
 
         BIO_Iniciopts()
-        If BIO_GetReadStatus() Then PFNerror = True
+        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
         BIO_Checkflagf21()
         Threading.Thread.Sleep(20)
         If PFNerror Then
@@ -370,7 +375,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             For fila1 As Integer = 0 To Grid1.Rows.Count - 1
                 ' Credit-note items use "d" plus a digit instead; a name matching none of indexes
-                ' 0, 1, 2, 3 or 5 gets "0".
+                ' 0 to 5 gets "0".
                 If Grid1.Item(5, fila1).Value = DevTaxNameSTR(0) Then
                     siva = "0"
                 ElseIf Grid1.Item(5, fila1).Value = DevTaxNameSTR(1) Then
@@ -381,19 +386,22 @@ Partial Public Class FiscalPrinters_TheFactory
                 ElseIf Grid1.Item(5, fila1).Value = DevTaxNameSTR(3) Then
                     siva = "3"
 
+                ElseIf Grid1.Item(5, fila1).Value = DevTaxNameSTR(4) Then
+                    siva = "3"
+
                 ElseIf Grid1.Item(5, fila1).Value = DevTaxNameSTR(5) Then
                     siva = "3"
                 Else
                     siva = "0"
                 End If
-                If IsNumeric(Grid1.Item(16, fila1).Value) Then tasaiva = CDbl(Grid1.Item(16, fila1).Value)
+                If IsNumeric(Grid1.Item(16, fila1).Value) Then tasaiva = CDbl(Grid1.Item(16, fila1).Value) Else tasaiva = 0
 
                 Dim Cando As Double = CDbl(Grid1.Item(3, fila1).Value)
                 i = CDbl(Cando * CDbl(Grid1.Item(0, fila1).Value))
 
                 Dim Nombre1 As String = Grid1.Item(2, fila1).Value
                 If Fis1 Then Nombre1 = Grid1.Item(1, fila1).Value.ToString & "-" & Grid1.Item(2, fila1).Value
-                ' Rows with quantity zero or less send no item line, but their discount, lot,
+                ' Rows with quantity zero or less send no item line or discount, but their lot,
                 ' warranty and serial lines still follow.
                 If CDbl(Grid1.Item(0, fila1).Value) <= 0 Then
                 Else
@@ -405,6 +413,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Do
                         Threading.Thread.Sleep(20)
                         intentos += 1
+                        If GrabarFS = False Then GrabarFS = SendCmdToLast(Txcad, 50)
                     Loop Until GrabarFS Or intentos = 30
                     If intentos >= 30 And GrabarFS = False Then
                         TotalWorkBs = CDbl(i)
@@ -413,9 +422,9 @@ Partial Public Class FiscalPrinters_TheFactory
                         Return False
                     End If
                 End If
-                If tasaiva > 0 Then
+                If tasaiva > 0 And CDbl(Grid1.Item(0, fila1).Value) > 0 Then
                     Dim impciva As String = Format(CDbl(tasaiva), "00.00")
-                    GrabarFS = SendCmdToLast("p-" & Replace(impciva, ",", ""), 50)
+                    GrabarFS = SendCmdToLast("p-" & Replace(Replace(impciva, ",", ""), ".", ""), 50)
                     Threading.Thread.Sleep(50)
                     If GrabarFS = False Then
                         BIO_CancelTR()
@@ -431,7 +440,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     GrabarFS = SendCmdToLast("@" & Left(LoteTxto, longDesc), 50)
                 End If
                 If Fis2 And Grid1.Item(7, fila1).Value <> Nothing Then
-                    GrabarFS = SendCmdToLast("@ " & ("Garantia: " & Left(Grid1.Item(7, fila1).Value, longDesc)), 50)
+                    GrabarFS = SendCmdToLast("@ " & ("Garantia: " & Left(Grid1.Item(7, fila1).Value, longDesc - 11)), 50)
                 End If
 
                 If Trim(Grid1.Item(10, fila1).Value) <> "" And PREPARAsERIAL = False Then
@@ -460,7 +469,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If prdes > 0 Then
                 Dim impcivailrdes As String = Format(CDbl(prdes), "00.00")
-                GrabarFS = SendCmdToLast("p-" & Replace(impcivailrdes, ",", ""), 50)
+                GrabarFS = SendCmdToLast("p-" & Replace(Replace(impcivailrdes, ",", ""), ".", ""), 50)
                 Threading.Thread.Sleep(50)
                 If GrabarFS = False Then
                     BIO_CancelTR()
@@ -469,7 +478,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             If prRec > 0 Then
                 Dim impcivailrRec As String = Format(CDbl(prRec), "00.00")
-                GrabarFS = SendCmdToLast("p+" & Replace(impcivailrRec, ",", ""), 50)
+                GrabarFS = SendCmdToLast("p+" & Replace(Replace(impcivailrRec, ",", ""), ".", ""), 50)
                 Threading.Thread.Sleep(50)
                 If GrabarFS = False Then
                     BIO_CancelTR()
@@ -489,7 +498,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Return False
                 End If
             Else
-                ' Unlike the invoice, a failed payment cancels the credit note immediately.
+                ' As in the invoice, a failed payment cancels the credit note immediately.
                 Dim yaPago As Boolean = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, 0)
                 If yaPago = False Then
                     BIO_CancelTR()
