@@ -42,7 +42,7 @@ Partial Public Class FiscalPrinters_TheFactory
         ' The printer status is checked before anything is sent. A pending error cancels the
         ' receipt with no lines printed.
         BIO_Iniciopts()
-        If BIO_GetReadStatus() = True Then PFNerror = True
+        If BIO_GetReadStatus() = True Then PFNerror = True Else PFNerror = False
         BIO_Checkflagf21()
         Threading.Thread.Sleep(10)
         If PFNerror = True Then
@@ -112,7 +112,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     tasimp = " "
                 End If
-                If IsNumeric(GDW.Item(16, r).Value) = True Then prres1 = GDW.Item(16, r).Value
+                If IsNumeric(GDW.Item(16, r).Value) = True Then prres1 = GDW.Item(16, r).Value Else prres1 = 0
                 mjj = GDW.Item(3, r).Value
                 my1 = mjj * CDbl(GDW.Item(0, r).Value)
                 Dim msg7 As String = GDW.Item(2, r).Value
@@ -133,12 +133,13 @@ Partial Public Class FiscalPrinters_TheFactory
                     Dim msg9 As String = tasimp & m1 & m2 & Microsoft.VisualBasic.Left(ReemP(msg7), Col_MedPag)
                     Dim intictem As Integer = 0
                     rr2 = SendCmdToLast(msg9, 50)
-                    ' The result rr2 is set once before this loop. A successful send waits one 20
-                    ' ms pause. A failed send waits 30 x 20 ms = 600 ms, then the receipt is
-                    ' cancelled and the line total is kept in TotalWorkBs.
+                    ' A successful send waits one 20 ms pause. A failed send is sent again after
+                    ' each 20 ms pause, up to 30 times; then the receipt is cancelled and the line
+                    ' total is kept in TotalWorkBs.
                     Do
                         Threading.Thread.Sleep(20)
                         intictem += 1
+                        If rr2 = False Then rr2 = SendCmdToLast(msg9, 50)
                     Loop Until rr2 = "True" Or intictem = 30
                     If intictem >= 30 And rr2 = False Then
                         TotalWorkBs = my1
@@ -148,12 +149,12 @@ Partial Public Class FiscalPrinters_TheFactory
                     End If
                 End If
 
-                If prres1 > 0 Then
+                If prres1 > 0 And CDbl(GDW.Item(0, r).Value) > 0 Then
                     Dim ss1 As String = Format(prres1, "00.00")
-                    ' Only the comma is stripped, so the text sent depends on the current culture.
+                    ' Both separators are stripped, so the text sent does not depend on the culture.
                     ' With a comma separator 5.5 becomes "05,50" and is sent as "p-0550". With a
-                    ' period separator it is sent as "p-05.50".
-                    rr2 = SendCmdToLast("p-" & Replace(ss1, ",", ""), 50)
+                    ' period separator it is also sent as "p-0550".
+                    rr2 = SendCmdToLast("p-" & Replace(Replace(ss1, ",", ""), ".", ""), 50)
                     Threading.Thread.Sleep(50)
                     If rr2 = False Then BIO_CancelTR() : Return False
                 End If
@@ -168,7 +169,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 If Fis2 And GDW.Item(7, r).Value <> Nothing Then
-                    rr2 = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(GDW.Item(7, r).Value, Col_MedPag), 50)
+                    rr2 = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(GDW.Item(7, r).Value, Col_MedPag - 11), 50)
                 End If
 
                 If Trim(GDW.Item(10, r).Value) <> "" And (Not PREPARAsERIAL) Then
@@ -203,14 +204,14 @@ Partial Public Class FiscalPrinters_TheFactory
             ' Either one failing cancels the receipt.
             If prdes > 0 Then
                 Dim ss1 As String = Format(prdes, "00.00")
-                rr2 = SendCmdToLast("p-" & Replace(ss1, ",", ""), 50)
+                rr2 = SendCmdToLast("p-" & Replace(Replace(ss1, ",", ""), ".", ""), 50)
                 Threading.Thread.Sleep(50)
                 If rr2 = False Then BIO_CancelTR() : Return False
             End If
 
             If prRec > 0 Then
                 Dim ss1 As String = Format(prRec, "00.00")
-                rr2 = SendCmdToLast("p+" & Replace(ss1, ",", ""), 50)
+                rr2 = SendCmdToLast("p+" & Replace(Replace(ss1, ",", ""), ".", ""), 50)
                 Threading.Thread.Sleep(50)
                 If rr2 = False Then BIO_CancelTR() : Return False
             End If
@@ -228,8 +229,8 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If Fis8 Then cp2 += 1 : rr2 = SendCmdToLast("i" & Format(cp2, "00") & Microsoft.VisualBasic.Left(ColetillaTasaCambioFiscal(MontoApagar, 0), mxcar), 50)
 
-            ' A credit sale sends "109" instead of the payment breakdown. Here neither result is
-            ' checked directly; only PFNerror decides the outcome below.
+            ' A credit sale sends "109" instead of the payment breakdown. Either one failing
+            ' cancels the receipt.
             If Cond_pago = True Then
                 rr2 = SendCmdToLast("109", 50)
                 Threading.Thread.Sleep(50)
@@ -237,10 +238,10 @@ Partial Public Class FiscalPrinters_TheFactory
                 rr2 = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, 0)
                 Threading.Thread.Sleep(50)
             End If
+            If rr2 = False Then BIO_CancelTR() : Return False
 
 
-            ' Success depends on PFNerror, not on the last rr2. The port is closed only on this
-            ' path.
+            ' Success then depends on PFNerror. The port is closed only on this path.
             If PFNerror = False Then BIO_Closeport() : Return True
             If BIO_GetReadStatus() = True Then BIO_CancelTR()
             Return False
@@ -274,7 +275,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Dim nota_cred11 As String = "d"
 
         BIO_Iniciopts()
-        If BIO_GetReadStatus() = True Then PFNerror = True
+        If BIO_GetReadStatus() = True Then PFNerror = True Else PFNerror = False
         BIO_Checkflagf21()
         Threading.Thread.Sleep(10)
         If PFNerror = True Then
@@ -324,13 +325,13 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     tasimp = "0"
                 End If
-                If IsNumeric(GDW.Item(16, r).Value) = True Then prres1 = GDW.Item(16, r).Value
+                If IsNumeric(GDW.Item(16, r).Value) = True Then prres1 = GDW.Item(16, r).Value Else prres1 = 0
                 mjj = GDW.Item(3, r).Value
                 my1 = mjj * CDbl(GDW.Item(0, r).Value)
                 Dim msg7 As String = GDW.Item(2, r).Value
                 If Fis1 Then msg7 = GDW.Item(1, r).Value.ToString & "-" & GDW.Item(2, r).Value
 
-                ' Rows with quantity zero or less send no item line, but their discount, lot,
+                ' Rows with quantity zero or less send no item line or discount, but their lot,
                 ' warranty and serial lines are still sent.
                 If CDbl(GDW.Item(0, r).Value) <= 0 Then
                 Else
@@ -344,6 +345,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Do
                         Threading.Thread.Sleep(20)
                         intictem += 1
+                        If rr2 = False Then rr2 = SendCmdToLast(msg6, 50)
                     Loop Until rr2 = "True" Or intictem = 30
                     If intictem >= 30 And rr2 = False Then
                         TotalWorkBs = my1
@@ -353,9 +355,9 @@ Partial Public Class FiscalPrinters_TheFactory
                     End If
                 End If
 
-                If prres1 > 0 Then
+                If prres1 > 0 And CDbl(GDW.Item(0, r).Value) > 0 Then
                     Dim ss1 As String = Format(prres1, "00.00")
-                    rr2 = SendCmdToLast("p-" & Replace(ss1, ",", ""), 50)
+                    rr2 = SendCmdToLast("p-" & Replace(Replace(ss1, ",", ""), ".", ""), 50)
                     Threading.Thread.Sleep(50)
                     If rr2 = False Then BIO_CancelTR() : Return False
                 End If
@@ -368,7 +370,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 If Fis2 And GDW.Item(7, r).Value <> Nothing Then
-                    rr2 = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(GDW.Item(7, r).Value, Col_MedPag), 50)
+                    rr2 = SendCmdToLast("@ Garantia: " & Microsoft.VisualBasic.Left(GDW.Item(7, r).Value, Col_MedPag - 11), 50)
                 End If
 
                 If Trim(GDW.Item(10, r).Value) <> "" And (Not PREPARAsERIAL) Then
@@ -390,14 +392,14 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If prdes > 0 Then
                 Dim ss1 As String = Format(prdes, "00.00")
-                rr2 = SendCmdToLast("p-" & Replace(ss1, ",", ""), 50)
+                rr2 = SendCmdToLast("p-" & Replace(Replace(ss1, ",", ""), ".", ""), 50)
                 Threading.Thread.Sleep(50)
                 If rr2 = False Then BIO_CancelTR() : Return False
             End If
 
             If prRec > 0 Then
                 Dim ss1 As String = Format(prRec, "00.00")
-                rr2 = SendCmdToLast("p+" & Replace(ss1, ",", ""), 50)
+                rr2 = SendCmdToLast("p+" & Replace(Replace(ss1, ",", ""), ".", ""), 50)
                 Threading.Thread.Sleep(50)
                 If rr2 = False Then BIO_CancelTR() : Return False
             End If
@@ -406,7 +408,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 cp2 += 1 : rr2 = SendCmdToLast("i" & Format(cp2, "00") & Microsoft.VisualBasic.Left(mensajeNuevo, mxcar), 50)
             End If
 
-            ' Unlike the invoice, a failed "109" or payment step cancels the credit note at once.
+            ' As in the invoice, a failed "109" or payment step cancels the credit note at once.
             If Cond_pago = True Then
                 rr2 = SendCmdToLast("109", 50)
                 Threading.Thread.Sleep(50)
