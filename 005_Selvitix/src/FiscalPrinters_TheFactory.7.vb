@@ -36,7 +36,7 @@ Partial Public Class FiscalPrinters_TheFactory
         BIO_Iniciopts()
         ' A True result from the status read is treated as an error, so a printer that is already
         ' in a bad state cancels before anything is sent.
-        If BIO_GetReadStatus() Then PFNerror = True
+        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
         BIO_Checkflagf21()
         Sleep(10)
 
@@ -144,7 +144,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 'creamos variables para datos de los productos
                 Dim det_prod, det_codPr As String
-                Dim det_precio As Double, Det_tasaimp As Double, det_deslinea As Double
+                Dim det_precio As Double, Det_tasaimp As Double, det_deslinea As Double = 0
                 Dim det_iva, det_cant As Double
                 'definimos la tasa para facturacion venezolana
 
@@ -197,6 +197,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Do
                         Sleep(20)
                         coND = coND + 1
+                        If s = False Then s = SendCmdToLast(datoEnv, spaceP)
                     Loop Until s = True Or coND = 30
 
                     'Si la orden no fue cumplida regresamos y liberamos el puerto
@@ -211,11 +212,11 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 'Procedemos a imprimir el descuento asociado al item
-                If det_deslinea > 0.0 Then
-                    ' Only the comma is removed. Example: with a comma decimal culture, 12.5
-                    ' formats as "12,50" and is sent as "p-1250".
+                If det_deslinea > 0.0 And CDbl(g(0, i).Value) > 0 Then
+                    ' Both separators are removed. Example: 12.5 formats as "12,50" or "12.50"
+                    ' and is sent as "p-1250".
                     Dim precioDs As String = Format(CDbl(det_deslinea), "00.00")
-                    s = SendCmdToLast("p-" & Replace(precioDs, ",", ""), spaceP)
+                    s = SendCmdToLast("p-" & Replace(Replace(precioDs, ",", ""), ".", ""), spaceP)
                     Sleep(150)
                     If s = False Then
                         BIO_CancelTR()
@@ -240,7 +241,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 'Si el producto requeire garantia lo imprimimos
                 If Fis2 And g(7, i).Value <> Nothing Then
-                    s = SendCmdToLast("@ Garantia: " & Left(g(7, i).Value, (u)), spaceP)
+                    s = SendCmdToLast("@ Garantia: " & Left(g(7, i).Value, (u - 11)), spaceP)
                 End If
 
                 'IMPRIMIMOS SI POSEE SERIAL 
@@ -273,7 +274,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             Dim conta As Integer
             Do
-                ' s is not read again here either. A False result waits 50 × 50 ms (2.5 s) before
+                ' s is not read again here. A False result waits 50 × 50 ms (2.5 s) before
                 ' cancelling.
                 Sleep(50)
                 conta = conta + 1
@@ -297,10 +298,10 @@ Partial Public Class FiscalPrinters_TheFactory
 
             'Procedemos a imprimir el descuento global de la factura
             If prdes > 0.0 Then
-                ' Same format as the line discount: the value is formatted as "00.00" and only the
-                ' comma is dropped.
+                ' Same format as the line discount: the value is formatted as "00.00" and the
+                ' separator is dropped.
                 Dim precioDs As String = Format(CDbl(prdes), "00.00")
-                s = SendCmdToLast("p-" & Replace(precioDs, ",", ""), spaceP)
+                s = SendCmdToLast("p-" & Replace(Replace(precioDs, ",", ""), ".", ""), spaceP)
                 Sleep(150)
                 If s = False Then
                     BIO_CancelTR()
@@ -311,7 +312,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If prRec > 0.0 Then
                 Dim precioDs As String = Format(prRec, "00.00")
-                s = SendCmdToLast("p+" & Replace(precioDs, ",", ""), spaceP)
+                s = SendCmdToLast("p+" & Replace(Replace(precioDs, ",", ""), ".", ""), spaceP)
                 Sleep(150)
                 If s = False Then
                     BIO_CancelTR()
@@ -345,14 +346,19 @@ Partial Public Class FiscalPrinters_TheFactory
                 s = SendCmdToLast("i" & Format(by, "00") & Left(Selvitix.ColetillaTasaCambioFiscal(MontoApagar, 0), spaceP), spaceP)
             End If
 
-            ' A credit sale sends "109" instead of payment lines. From here on, success is decided
-            ' by PFNerror, not by s.
+            ' A credit sale sends "109" instead of payment lines. Either one failing cancels the
+            ' receipt; after that, success is decided by PFNerror.
             If Cond_pago Then
                 s = SendCmdToLast("109", spaceP)
                 Sleep(200)
             Else
                 s = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, 0)
                 Sleep(200)
+            End If
+            If s = False Then
+                BIO_CancelTR()
+                BIO_112Legal = False
+                Exit Function
             End If
 
             ' The port is closed only on success. On an error flag, the receipt is cancelled only
@@ -384,9 +390,8 @@ Partial Public Class FiscalPrinters_TheFactory
     ''' <summary>
     ''' Prints a credit note. It differs from BIO_112Legal in four ways. Item commands start with
     ''' "d" and use digit tax codes. The header adds the affected invoice and the printer serial.
-    ''' Rows with zero or negative quantity send no item command, but their discount, lot, warranty
-    ''' and serial lines are still sent. A failure in the "109" command or in the payments cancels
-    ''' the receipt.
+    ''' Rows with zero or negative quantity send no item command or discount, but their lot,
+    ''' warranty and serial lines are still sent. It waits longer after the "109" command.
     ''' </summary>
     Friend Function BIO_112LegNotaCr(ByVal det_Pago As String, ByVal Obji As Object, ByVal MontoApagar As Double, ByVal prdes As Double, ByVal Tot_Desc As Double, ByVal prRec As Double, ByVal Tot_Recargo As Double, ByVal Cond_pago As Boolean, ByVal clinti As String, ByVal cii As String, _
                             ByVal diri As String, ByVal tili As String, ByVal FechaEmite As String, ByVal FechaVence As String, ByVal vendedor As String, ByVal Transporte As String, ByVal CajasBul As String, ByVal MontosPagados() As Double, ByVal MontosPagadosDet() As String, ByVal Mipago1 As Double, _
@@ -402,7 +407,7 @@ Partial Public Class FiscalPrinters_TheFactory
         g = Obji
         'Inicio de las Propiedades de la clase
         BIO_Iniciopts()
-        If BIO_GetReadStatus() Then PFNerror = True
+        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
         BIO_Checkflagf21()
         Sleep(10)
 
@@ -494,6 +499,8 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 If IsNumeric(g(16, i).Value) Then
                     det_deslinea = g(16, i).Value
+                Else
+                    det_deslinea = 0
                 End If
                 det_precio = g(3, i).Value
                 det_cant = det_precio * CDbl(g(0, i).Value)
@@ -522,6 +529,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Do
                         Sleep(20)
                         coND = coND + 1
+                        If s = False Then s = SendCmdToLast(datoEnv, spaceP)
                     Loop Until s = True Or coND = 30
 
                     'Si la orden no fue cumplida regresamos y liberamos el puerto
@@ -535,9 +543,9 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 'Procedemos a imprimir el descuento asociado al item
-                If det_deslinea > 0.0 Then
+                If det_deslinea > 0.0 And CDbl(g(0, i).Value) > 0 Then
                     Dim precioDs As String = Format(CDbl(det_deslinea), "00.00")
-                    s = SendCmdToLast("p-" & Replace(precioDs, ",", ""), spaceP)
+                    s = SendCmdToLast("p-" & Replace(Replace(precioDs, ",", ""), ".", ""), spaceP)
                     Sleep(50)
                     If s = False Then
                         BIO_CancelTR()
@@ -561,7 +569,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 'Si el producto requeire garantia lo imprimimos
                 If Fis2 And g(7, i).Value <> Nothing Then
-                    s = SendCmdToLast("@ Garantia: " & Left(g(7, i).Value, (u)), spaceP)
+                    s = SendCmdToLast("@ Garantia: " & Left(g(7, i).Value, (u - 11)), spaceP)
                 End If
 
                 'IMPRIMIMOS SI POSEE SERIAL 
@@ -606,7 +614,7 @@ Partial Public Class FiscalPrinters_TheFactory
             'Procedemos a imprimir el descuento global de la factura
             If prdes > 0.0 Then
                 Dim precioDs As String = Format(CDbl(prdes), "00.00")
-                s = SendCmdToLast("p-" & Replace(precioDs, ",", ""), spaceP)
+                s = SendCmdToLast("p-" & Replace(Replace(precioDs, ",", ""), ".", ""), spaceP)
                 Sleep(150)
                 If s = False Then
                     BIO_CancelTR()
@@ -617,7 +625,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If prRec > 0.0 Then
                 Dim precioDs As String = Format(prRec, "00.00")
-                s = SendCmdToLast("p+" & Replace(precioDs, ",", ""), spaceP)
+                s = SendCmdToLast("p+" & Replace(Replace(precioDs, ",", ""), ".", ""), spaceP)
                 Sleep(150)
                 If s = False Then
                     BIO_CancelTR()
@@ -645,7 +653,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Exit Function
                 End If
             Else
-                ' Unlike the invoice, a payment failure cancels the credit note immediately.
+                ' As in the invoice, a payment failure cancels the credit note immediately.
                 If BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, 0) Then
                 Else
                     BIO_CancelTR()
