@@ -13,11 +13,12 @@ Partial Public Class FiscalPrinters_TheFactory
         BIO_Iniciopts()
         If BIO_GetReadStatus() = True Then
             PFNerror = True
+        Else
+            PFNerror = False
         End If
         BIO_Checkflagf21()
         Sleep(10)
-        ' Stops before anything is printed if the status read flagged an error or PFNerror was
-        ' already True.
+        ' Stops before anything is printed if the status read flagged an error.
         If PFNerror = True Then
             BIO_CancelTR()
             Oki_Legal = False
@@ -128,7 +129,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     Coldesc = " "
                 End If
-                Dim DisVal As Double
+                Dim DisVal As Double = 0
                 If IsNumeric(GV.Item(16, C11).Value) Then DisVal = CDbl(GV.Item(16, C11).Value)
                 Vtasa = GV.Item(3, C11).Value
                 ' The line total is used only when the item send fails, where it is kept in
@@ -144,11 +145,12 @@ Partial Public Class FiscalPrinters_TheFactory
                     Dim comandoPLu As String = Coldesc & PrecioV & cant & Left(ReemP(codigo), LenNameItem)
                     Dim intentos As Integer = 0
                     RT = SendCmdToLast(comandoPLu, 50)
-                    ' The loop does not resend. After a failed send it waits 30 × 20 ms (600 ms),
-                    ' then reads the status and cancels.
+                    ' After a failed send the line is sent again after each 20 ms pause, up to 30
+                    ' times, then the status is read and the invoice cancelled.
                     Do
                         Sleep(20)
                         intentos += 1
+                        If RT = False Then RT = SendCmdToLast(comandoPLu, 50)
                     Loop Until RT = True Or intentos = 30
                     If intentos >= 30 And RT = False Then
                         TotalWorkBs = totalitem
@@ -160,11 +162,11 @@ Partial Public Class FiscalPrinters_TheFactory
                     ' A zero or negative quantity prints the code as a text line, not as a sale.
                     RT = SendCmdToLast("@" & Left(codigo, LenNameItem), 50)
                 End If
-                If DisVal > 0 Then
-                    ' Only commas are stripped. With a comma decimal separator, 5.5 becomes
-                    ' "05,50" and is sent as "p-0550".
+                If DisVal > 0 And CDbl(GV.Item(0, C11).Value) > 0 Then
+                    ' Separators are stripped. 5.5 becomes "05,50" or "05.50" and is sent as
+                    ' "p-0550".
                     Dim PrcDesc = Format(CDbl(DisVal), "00.00")
-                    RT = SendCmdToLast("p-" & Replace(PrcDesc, ",", "", 1, -1, CompareMethod.Binary), 50)
+                    RT = SendCmdToLast("p-" & Replace(Replace(PrcDesc, ",", "", 1, -1, CompareMethod.Binary), ".", "", 1, -1, CompareMethod.Binary), 50)
                     Sleep(50)
                     If RT = False Then
                         BIO_CancelTR()
@@ -178,7 +180,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     RT = SendCmdToLast("@" & Left(stringLote, LenNameItem), 50)
                 End If
                 If Fis2 And GV.Item(7, C11).Value <> Nothing Then
-                    RT = SendCmdToLast("@ Garantia: " & Left(GV.Item(7, C11).Value, LenNameItem), 50)
+                    RT = SendCmdToLast("@ Garantia: " & Left(GV.Item(7, C11).Value, LenNameItem - 11), 50)
                 End If
                 ' Serials are "#"-separated. The text after the last "#" is not printed, so "A#B#"
                 ' prints A and B.
@@ -205,7 +207,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' prefix.
             If prdes > 0 Then
                 Dim PrcDesc = Format(CDbl(prdes), "00.00")
-                RT = SendCmdToLast("p-" & Replace(PrcDesc, ",", "", 1, -1, CompareMethod.Binary), 50)
+                RT = SendCmdToLast("p-" & Replace(Replace(PrcDesc, ",", "", 1, -1, CompareMethod.Binary), ".", "", 1, -1, CompareMethod.Binary), 50)
                 Sleep(50)
                 If RT = False Then
                     BIO_CancelTR()
@@ -215,7 +217,7 @@ Partial Public Class FiscalPrinters_TheFactory
             'Recargo global %
             If prRec > 0 Then
                 Dim PrcRec = Format(CDbl(prRec), "00.00")
-                RT = SendCmdToLast("p+" & Replace(PrcRec, ",", "", 1, -1, CompareMethod.Binary), 50)
+                RT = SendCmdToLast("p+" & Replace(Replace(PrcRec, ",", "", 1, -1, CompareMethod.Binary), ".", "", 1, -1, CompareMethod.Binary), 50)
                 Sleep(50)
                 If RT = False Then
                     BIO_CancelTR()
@@ -255,7 +257,11 @@ Partial Public Class FiscalPrinters_TheFactory
                 RT = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, 0)
                 Sleep(50)
             End If
-            ' Success depends on PFNerror, not on RT from the last command.
+            If RT = False Then
+                BIO_CancelTR()
+                Return False
+            End If
+            ' Success then depends on PFNerror.
             If PFNerror = False Then
                 BIO_Closeport()
                 Return True
@@ -265,7 +271,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             Return False
         Catch ex As Exception
-            ' Setting PFNerror here also makes the next call stop at the initial status check.
+            ' PFNerror is left set; the next call clears it on a clean status read.
             MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
             BIO_CancelTR()
             PFNerror = True
