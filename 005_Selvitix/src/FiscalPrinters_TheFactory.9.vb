@@ -16,11 +16,10 @@ Partial Public Class FiscalPrinters_TheFactory
 
         BIO_Iniciopts()
         '   **** CONSULTAR  ESTASTUS DE IMPRESORA  ****
-        If BIO_GetReadStatus() Then PFNerror = True
+        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
         '   **** VERIFICAR SI FISCAL ESTA COMO FACTOR DE IVA ****
         BIO_Checkflagf21()
-        ' PFNerror is only ever set to True here. A flag left from an earlier call also cancels
-        ' before anything is printed.
+        ' A clean status read clears a flag left from an earlier call.
         System.Threading.Thread.Sleep(10)
         If PFNerror Then
             BIO_CancelTR()
@@ -165,6 +164,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 ' PRECIO DE RECARGO '''
+                frecargo = 0
                 If IsNumeric(e.Item(16, i1).Value) Then
                     frecargo = e.Item(16, i1).Value
                 End If
@@ -179,7 +179,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     descri = e.Item(1, i1).Value.ToString & "-" & e.Item(2, i1).Value
                 End If
 
-                ' Rows with zero or negative quantity send no item line, but their surcharge,
+                ' Rows with zero or negative quantity send no item line or discount, but their
                 ' continuation and lot lines are still sent.
                 If CDbl(e.Item(0, i1).Value) > 0 Then
                     Dim Strpu As String
@@ -194,11 +194,12 @@ Partial Public Class FiscalPrinters_TheFactory
 
                     Dim ct As Integer = 0
                     R = SendCmdToLast(STRX, 50)
-                    ' R is not changed inside this loop. A failed send therefore waits 30 × 20 ms
-                    ' = 600 ms before the check below cancels the document.
+                    ' A failed send is sent again after each 20 ms pause, up to 30 times, before
+                    ' the check below cancels the document.
                     Do
                         System.Threading.Thread.Sleep(20)
                         ct += 1
+                        If R = False Then R = SendCmdToLast(STRX, 50)
                     Loop Until R = True Or ct = 30
 
                     If ct >= 30 And R = False Then
@@ -213,13 +214,12 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 End If
                 ' Proceso de PRECIO DE RECARGO
-                If frecargo > 0 Then
+                If frecargo > 0 And CDbl(e.Item(0, i1).Value) > 0 Then
                     Dim Strpu As String
-                    ' Only commas are removed; dots are kept. For example, 5 formats as "05.00",
-                    ' or as "05,00" and is sent as "0500" where the decimal separator is a comma.
-                    ' Values of 100 or more give three integer digits.
+                    ' Both separators are removed. For example, 5 formats as "05.00" or "05,00"
+                    ' and is sent as "0500". Values of 100 or more give three integer digits.
                     Strpu = Format(CDbl(frecargo), "00.00")
-                    R = SendCmdToLast("p-" & Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), 50)
+                    R = SendCmdToLast("p-" & Replace(Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), ".", "", 1, -1, vbBinaryCompare), 50)
 
                     System.Threading.Thread.Sleep(50)
 
@@ -262,7 +262,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If prdes > 0 Then
                 Dim Strpu As String
                 Strpu = Format(CDbl(prdes), "00.00")
-                R = SendCmdToLast("p-" & Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), 50)
+                R = SendCmdToLast("p-" & Replace(Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), ".", "", 1, -1, vbBinaryCompare), 50)
 
                 System.Threading.Thread.Sleep(50)
 
@@ -277,7 +277,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If prRec > 0 Then
                 Dim Strpu As String
                 Strpu = Format(CDbl(prRec), "00.00")
-                R = SendCmdToLast("p+" & Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), 50)
+                R = SendCmdToLast("p+" & Replace(Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), ".", "", 1, -1, vbBinaryCompare), 50)
 
                 System.Threading.Thread.Sleep(50)
 
@@ -375,7 +375,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
         BIO_Iniciopts()
         '   **** CONSULTAR  ESTASTUS DE IMPRESORA  ****
-        If BIO_GetReadStatus() Then PFNerror = True
+        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
         '   **** VERIFICAR SI FISCAL ESTA COMO FACTOR DE IVA ****
         BIO_Checkflagf21()
         System.Threading.Thread.Sleep(10)
@@ -512,6 +512,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 ' PRECIO DE RECARGO '''
+                frecargo = 0
                 If IsNumeric(e.Item(16, i1).Value) Then
                     frecargo = e.Item(16, i1).Value
                 End If
@@ -544,6 +545,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Do
                         System.Threading.Thread.Sleep(20)
                         ct += 1
+                        If R = False Then R = SendCmdToLast(STRX, 50)
                     Loop Until R = True Or ct = 30
 
                     If ct >= 30 And R = False Then
@@ -560,10 +562,10 @@ Partial Public Class FiscalPrinters_TheFactory
 
 
                 ' Proceso de PRECIO DE RECARGO
-                If frecargo > 0 Then
+                If frecargo > 0 And CDbl(e.Item(0, i1).Value) > 0 Then
                     Dim Strpu As String
                     Strpu = Format(CDbl(frecargo), "00.00")
-                    R = SendCmdToLast("p-" & Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), 50)
+                    R = SendCmdToLast("p-" & Replace(Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), ".", "", 1, -1, vbBinaryCompare), 50)
 
                     System.Threading.Thread.Sleep(50)
 
@@ -590,7 +592,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
 
                 If (Fis2 And e.Item(7, i1).Value <> Nothing) Then
-                    R = SendCmdToLast("@" & " Garantia: " & Left(e.Item(7, i1).Value, C40), 50)
+                    R = SendCmdToLast("@" & " Garantia: " & Left(e.Item(7, i1).Value, C40 - 11), 50)
                 End If
 
                 'Imprimir Serial
@@ -654,7 +656,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If prdes > 0 Then
                 Dim Strpu As String
                 Strpu = Format(CDbl(prdes), "00.00")
-                R = SendCmdToLast("p-" & Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), 50)
+                R = SendCmdToLast("p-" & Replace(Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), ".", "", 1, -1, vbBinaryCompare), 50)
 
                 System.Threading.Thread.Sleep(50)
 
@@ -670,7 +672,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If prRec > 0 Then
                 Dim Strpu As String
                 Strpu = Format(CDbl(prRec), "00.00")
-                R = SendCmdToLast("p+" & Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), 50)
+                R = SendCmdToLast("p+" & Replace(Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), ".", "", 1, -1, vbBinaryCompare), 50)
 
                 System.Threading.Thread.Sleep(50)
 
@@ -718,10 +720,13 @@ Partial Public Class FiscalPrinters_TheFactory
                 R = SendCmdToLast("109", 50)
                 System.Threading.Thread.Sleep(50)
             Else
-                ' Unlike Oki_LegNotaCr, a failed payment send does not cancel here. Only PFNerror
-                ' decides the outcome below.
+                ' As in Oki_LegNotaCr, a failed payment send cancels the document.
                 R = BIO_MediosdePagos(det_Pago, MontosPagados, MontosPagadosDet, Mipago1, MontoApagar, 0)
                 System.Threading.Thread.Sleep(50)
+            End If
+            If R = False Then
+                BIO_CancelTR()
+                Return False
             End If
 
             If PFNerror = False Then
