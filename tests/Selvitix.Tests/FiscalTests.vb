@@ -90,4 +90,15 @@ Public Class FiscalTests
         ' Field 7 of the line is the code format: 2, "Código + Cantidad".
         Assert.Equal("2", File.ReadAllLines(carpeta & "Center/PF.ini")(0).Split("|"c)(7))
     End Sub
+
+    <Fact>
+    Public Sub TheFactoryCopyPrintsWithNoCustomerNameOrAddress()
+        Dim tf As New Selvitix.FiscalPrinters_TheFactory
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM3") : ModMain.KeepPortFPOpen = False
+        Dim hecho As Boolean
+        ' A copy of invoice 1 with no items, no name (Nothing) and no address, 40 columns wide.
+        Responder(DialogResult.OK, Sub() hecho = tf.BIO_CopiaFull(1, "EFECTIVO", New DataGridView, 10, 10, 0, 0, 0, 0, False, Nothing, "", Nothing, "", "01/12/2026", "01/12/2026", "", "", "",
+            {10.0}, {"EFECTIVO"}, 10, "", 1, 0, 0, 0, 0, 10, 0, 0, 0, 40, 0, "", "", "", 0))
+        Assert.True(hecho)
+    End Sub
 End Class
