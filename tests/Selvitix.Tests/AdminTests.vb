@@ -355,4 +355,60 @@ Public Class AdminTests
         ' Paying is for one seller at a time.
         Assert.False(f.TlPagar.Enabled)
     End Sub
+
+    <Fact>
+    Public Sub AnEmisionReplyWithAPipeInItsTextStillCountsAsIssued()
+        ' The platform's own description of an accepted document may hold a "|".
+        Dim Respuesta = "201|{""status"":""success"",""message"":""ok"",""document"":{""statusCode"":""00"",""statusDescription"":""Procesado | Validado"",""number"":""SETP990000001"",""uuid"":""CUFE1""}}"
+        Assert.True(New FctDig_emisionCo().AdministraResultadoX(Respuesta))
+    End Sub
+
+    <Fact>
+    Public Sub AWithholdingVoucherOfTwoDocumentsIsAcceptedBySerdimpre()
+        Dim carpeta As String = CarpetaDeDatos("serdimpre", "Servicios")
+        ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(carpeta)
+        Selvitix.My.MyProject.Forms.Main.lblhora.Text = "10:30:00"
+        ' A platform on a free loopback port: it logs in anyone and refuses a voucher that is not JSON.
+        Dim libre As New TcpListener(IPAddress.Loopback, 0)
+        libre.Start() : Dim puerto As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port : libre.Stop()
+        Dim oyente As New HttpListener : oyente.Prefixes.Add("http://127.0.0.1:" & puerto & "/") : oyente.Start()
+        Dim servidor As New Thread(Sub()
+                                       Try
+                                           Do
+                                               Dim ctx = oyente.GetContext()
+                                               Dim texto = Text.Encoding.UTF8.GetBytes(New StreamReader(ctx.Request.InputStream).ReadToEnd())
+                                               Dim respuesta = "{""success"":true,""token"":""T1""}"
+                                               If ctx.Request.Url.AbsolutePath.EndsWith("EmitirDocumento") Then
+                                                   Try
+                                                       Dim lector = Runtime.Serialization.Json.JsonReaderWriterFactory.CreateJsonReader(texto, Xml.XmlDictionaryReaderQuotas.Max)
+                                                       Do While lector.Read() : Loop
+                                                       respuesta = "{""status"":true,""resultado"":{""nroControl"":""00000051""}}"
+                                                   Catch ex As Xml.XmlException
+                                                       ctx.Response.StatusCode = 400
+                                                   End Try
+                                               End If
+                                               Dim b = Text.Encoding.UTF8.GetBytes(respuesta)
+                                               ctx.Response.OutputStream.Write(b, 0, b.Length) : ctx.Response.Close()
+                                           Loop
+                                       Catch ex As HttpListenerException
+                                       End Try
+                                   End Sub) With {.IsBackground = True}
+        servidor.Start()
+        ' Configuración › Factura Digital Serdimpre: user, password, series; 17 the branch, 19 the service URL.
+        Dim campos(19) As String
+        campos(0) = "USUARIO" : campos(1) = "CLAVE" : campos(2) = "1" : campos(17) = "PRINCIPAL" : campos(19) = "http://127.0.0.1:" & puerto & "/"
+        Assert.True(New FctDigital().SaveProfileConFact("Serdimpre", String.Join("||", campos)))
+        Dim Grid As New DataGridView With {.ColumnCount = 16, .AllowUserToAddRows = False}
+        Grid.Rows.Add(Nothing, Nothing, New Date(2026, 12, 10), Nothing, "01", "00-000101", Nothing, Nothing, "", 100, 0, 12, 0, 16, 12, 0)
+        Grid.Rows.Add(Nothing, Nothing, New Date(2026, 12, 11), Nothing, "01", "00-000102", Nothing, Nothing, "", 50, 0, 6, 0, 8, 6, 0)
+        Dim hecha As String = ""
+        Try
+            Responder(DialogResult.OK, Sub() hecha = New FctDigital().RealizarRetencioncDig("Factura Digital Serdimpre", 2, 174, 0, 0, 150, 24, 18, "J123456789", "PROVEEDOR, C.A.", "CARACAS", "0212-5551234",
+                                                                                        "pagos@example.com", "20261200000001", "14/12/2026", "14/12/2026", "12", "2026", 1, Grid))
+        Finally
+            oyente.Stop()
+        End Try
+        Assert.Equal("True", hecha)
+        Assert.Equal("00000051", ModMain.NControlft)
+    End Sub
 End Class

@@ -101,4 +101,15 @@ Public Class FiscalTests
             {10.0}, {"EFECTIVO"}, 10, "", 1, 0, 0, 0, 0, 10, 0, 0, 0, 40, 0, "", "", "", 0))
         Assert.True(hecho)
     End Sub
+
+    <Fact>
+    Public Sub ClickingTheStillCheckedZClosingAgainMakesItTheChosenAction()
+        Using f As New Selvitix.FiscalInf
+            ' The Z closing on the first tab, then the audit memory search on the second.
+            f.RadioButton4.Checked = True
+            f.RadioButton9.Checked = True
+            f.RadioButton4.PerformClick()
+            Assert.Equal("Realizar un Cierre Z", f.LblWhat.Text)
+        End Using
+    End Sub
 End Class
