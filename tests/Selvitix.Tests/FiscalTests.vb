@@ -112,4 +112,36 @@ Public Class FiscalTests
             Assert.Equal("Realizar un Cierre Z", f.LblWhat.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TheFactoryItemDiscountTakesOnlyItsOwnItemInADotCulture()
+        ' A country whose amounts read "1500.15": the 5 % of the first item goes out as "p-0500".
+        Dim cultura As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+        Try
+            ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM3")
+            ModMain.ImpFact.Length = 0 : ModMain.ImpFact.Append("Impresora Fiscal BIXOLON SRP-280")
+            ModMain.KeepPortFPOpen = False : ModMain.PFNerror = False : ModMain.FisMsgDynamic.Length = 0
+            ModMain.Fis1 = False : ModMain.Fis2 = False : ModMain.Fis3 = False : ModMain.Fis5 = False
+            ModMain.Fis7 = False : ModMain.Fis8 = False : ModMain.SIcodigobarra = False
+            Dim g As New DataGridView With {.ColumnCount = 20, .AllowUserToAddRows = False}
+            g.Rows.Add(1, "A1", "PRODUCTO", 10, Nothing, "EXENTO") : g.Item(16, 0).Value = 5
+            g.Rows.Add(1, "A2", "OTRO", 10, Nothing, "EXENTO")
+            ModMain.Impr_thfka.OpenFpCtrl("COM3")
+            Dim antes As Double = ModMain.Impr_thfka.GetS1PrinterData().TotalDailySales
+            ' "109" closes it as a credit sale.
+            Assert.True(New Selvitix.FiscalPrinters_TheFactory().BIO_280_Legal("", g, 19.5, 0, 0, 0, 0, True, "", "", "", "", "", "", "", "", "", {}, {}, 0, "", 1))
+            ModMain.Impr_thfka.OpenFpCtrl("COM3")
+            Assert.Equal(19.5, ModMain.Impr_thfka.GetS1PrinterData().TotalDailySales - antes, 2)
+        Finally
+            Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheFactoryAuditReportTakesTheRangeNineToTen()
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM3")
+        ModMain.KeepPortFPOpen = False
+        Assert.True(New Selvitix.FiscalPrinters_TheFactory().BIO_RepMemAuditoriaNro("9", "10", "Z"))
+    End Sub
 End Class
