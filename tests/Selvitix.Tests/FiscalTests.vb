@@ -144,4 +144,34 @@ Public Class FiscalTests
         ModMain.KeepPortFPOpen = False
         Assert.True(New Selvitix.FiscalPrinters_TheFactory().BIO_RepMemAuditoriaNro("9", "10", "Z"))
     End Sub
+
+    <Fact>
+    Public Sub AegInvoiceTakesTheInvoiceNumberAsItsControlNumber()
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM3")
+        ModMain.KeepPortFPOpen = False : ModMain.DecTot = 2 : ModMain.FisMsgDynamic.Length = 0
+        ModMain.Fis1 = False : ModMain.Fis2 = False : ModMain.Fis5 = False : ModMain.Fis7 = False : ModMain.Fis8 = False : ModMain.PREPARAsERIAL = False
+        Dim aeg As New Selvitix.FiscalPrinters_Aeg
+        aeg.AEG_func(0)
+        Dim factura As String = ModMain.NFacturaGeneral
+        ' One exempt item of 12.34 paid in cash.
+        Dim grid As New DataGridView With {.AllowUserToAddRows = False}
+        For c = 0 To 19 : grid.Columns.Add("c" & c, "") : Next
+        grid.Rows.Add(1, "P1", "PRODUCTO", 12.34, "", ModMain.DevTaxNameSTR(0), "UNI", "", "", "", "")
+        Dim pagos(10) As Double : pagos(0) = 12.34
+        Assert.True(aeg.AEG_Legal("", grid, 12.34, 0, 0, 0, 0, False, "CLIENTE", "V12345678", "CALLE 1", "0212", "", "", "", "", "", pagos, New String(10) {}, 12.34, "", 1))
+        ' The next invoice's control number is the invoice number, not the next debit note's.
+        aeg.AEG_func(0)
+        Assert.Equal(CStr(Val(factura) + 1), ModMain.NFacturaGeneral)
+        Assert.Equal(ModMain.NFacturaGeneral, ModMain.NControlft)
+    End Sub
+
+    <Fact>
+    Public Sub BematechXReportPrintsAfterAFailedOperatorReport()
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Dim fiscal As New Selvitix.Fiscales
+        Const modelo As String = "Impresora Fiscal Bematech MP-4000"
+        ' A blank amount (the float in the second currency) stops the report; the report must be closed.
+        Assert.False(fiscal.Set_CierreOperador(modelo, "CAJA 1|ANA|08:00|17:00||||100||", New DataGridView, New DataGridView))
+        Assert.True(fiscal.Set_CierreX(modelo))
+    End Sub
 End Class
