@@ -174,4 +174,39 @@ Public Class FiscalTests
         Assert.False(fiscal.Set_CierreOperador(modelo, "CAJA 1|ANA|08:00|17:00||||100||", New DataGridView, New DataGridView))
         Assert.True(fiscal.Set_CierreX(modelo))
     End Sub
+
+    ' A credit note of the BIXOLON SRP-280 driver, closed on credit ("109"), against the stand-in:
+    ' gives how much it took off the day's sales. Each row is "quantity;price;column 16", the row's
+    ' discount in percent.
+    Private Function NotaDeCredito280(cultura As String, ParamArray filas() As String) As Double
+        Dim antesCultura As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo(cultura)
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM3")
+        ModMain.KeepPortFPOpen = False : ModMain.PFNerror = False
+        ModMain.Fis1 = False : ModMain.Fis2 = False : ModMain.Fis3 = False : ModMain.Fis5 = False : ModMain.Fis7 = False
+        Dim grilla As New DataGridView With {.AllowUserToAddRows = False, .ColumnCount = 20}
+        For Each fila As String In filas
+            Dim c() As String = fila.Split(";"c)
+            grilla.Rows.Add(CDbl(c(0)), "P1", "PRODUCTO", CDbl(c(1)), 1, ModMain.DevTaxNameSTR(1), "", "", "", "", "", "", "", "", "", "", c(2), "", "", "")
+        Next
+        ModMain.Impr_thfka.OpenFpCtrl("COM3")
+        Dim antes As Double = ModMain.Impr_thfka.GetS1PrinterData().TotalDailySales
+        Assert.True(New Selvitix.FiscalPrinters_TheFactory().BIO_280_LegNotaCr("", grilla, 0, 0, 0, 0, 0, True, "CLIENTE", "V1", "", "", "", "", "", "", "", New Double(11) {}, New String(11) {}, 0, "", 1, "", "", ""))
+        ModMain.Impr_thfka.OpenFpCtrl("COM3")
+        Thread.CurrentThread.CurrentCulture = antesCultura
+        Return antes - ModMain.Impr_thfka.GetS1PrinterData().TotalDailySales
+    End Function
+
+    <Fact>
+    Public Sub TheFactoryRowDiscountGoesOnlyToItsOwnItem()
+        ' 100 less 10 %, then 50 with an empty discount cell.
+        Assert.Equal(140.0, NotaDeCredito280("es-VE", "1;100;10", "1;50;"), 2)
+        ' A text row of quantity 0 takes no discount from the item before it.
+        Assert.Equal(100.0, NotaDeCredito280("es-VE", "1;100;", "0;0;10"), 2)
+    End Sub
+
+    <Fact>
+    Public Sub TheFactoryRowDiscountIsSentWholeWhereTheDecimalSeparatorIsADot()
+        Assert.Equal(94.5, NotaDeCredito280("en-US", "1;100;5.5"), 2)
+    End Sub
 End Class
