@@ -209,4 +209,30 @@ Public Class FiscalTests
     Public Sub TheFactoryRowDiscountIsSentWholeWhereTheDecimalSeparatorIsADot()
         Assert.Equal(94.5, NotaDeCredito280("en-US", "1;100;5.5"), 2)
     End Sub
+
+    <Fact>
+    Public Sub SewooInvoiceTakesTheLineDiscountOnTheWholeQuantity()
+        ' 2 x 10.00 at 10 % off is 18.00: paid 18.00, the receipt closes only when the discount is 2.00.
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-VE")
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM3")
+        ModMain.KeepPortFPOpen = False : ModMain.PFNerror = False : ModMain.DecTot = 2
+        ModMain.Fis1 = False : ModMain.Fis2 = False : ModMain.Fis5 = False : ModMain.Fis7 = False : ModMain.Fis8 = False
+        ModMain.SIcodigobarra = False : ModMain.FisMsgDynamic.Length = 0
+        Dim grid As New DataGridView With {.ColumnCount = 20, .AllowUserToAddRows = False}
+        grid.Rows.Add(2, "P1", "PRODUCTO", 10, Nothing, "GENERAL")
+        grid(16, 0).Value = 10
+        Dim pagos(10) As Double
+        Assert.True(New Selvitix.FiscalPrinters_CorpEcrs().QUOLegal("Efectivo", grid, 18, 0, 0, 0, 0, False, "CLIENTE", "V1", "", "", "", "", "", "", "", pagos, New String(10) {}, 18, "", 1))
+    End Sub
+
+    <Fact>
+    Public Sub DevtechXAndZReportsFailWhenNoPrinterAnswers()
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM0")
+        ModMain.KeepPortFPOpen = False
+        Dim dtp As New Selvitix.FiscalPrinters_IICorpEcrs
+        Responder(DialogResult.OK, Sub()
+                                      Assert.False(dtp.QUO_CierreZ())
+                                      Assert.False(dtp.QUO_CierreX())
+                                  End Sub)
+    End Sub
 End Class
