@@ -19,9 +19,9 @@ Partial Public Class FiscalPrinters_NetSoft
         Try
             RIGTextoNF(Space((isizes - "SENIAT".Length) / 2) & "SENIAT")
             RIGTextoNF(Space((isizes - RifEmpresa.ToString.Length) / 2) & RifEmpresa.ToString)
-            RIGTextoNF(Space((isizes - Left(NombreEmpresa.ToString, isizes).Length) / 2) & Left(NombreEmpresa.ToString, 78))
-            RIGTextoNF(Space((isizes - Left(DirEmpresa.ToString, isizes).Length) / 2) + Left(DirEmpresa.ToString, 78))
-            RIGTextoNF(Space((isizes - Left(TelEmpresa.ToString, isizes).Length) / 2) + Left(TelEmpresa.ToString, 78))
+            RIGTextoNF(Space((isizes - Left(NombreEmpresa.ToString, isizes).Length) / 2) & Left(NombreEmpresa.ToString, isizes))
+            RIGTextoNF(Space((isizes - Left(DirEmpresa.ToString, isizes).Length) / 2) + Left(DirEmpresa.ToString, isizes))
+            RIGTextoNF(Space((isizes - Left(TelEmpresa.ToString, isizes).Length) / 2) + Left(TelEmpresa.ToString, isizes))
             RIGTextoNF(" ")
 
             If itipo = 0 Then
@@ -94,6 +94,7 @@ Partial Public Class FiscalPrinters_NetSoft
                     fc = "(E)"
                 End If
 
+                Dtoitm = 0
                 If IsNumeric(Grilla.Item(16, i).Value) Then Dtoitm = Grilla.Item(16, i).Value
 
                 preRec = CDbl(Grilla.Item(3, i).Value) - CDbl(Grilla.Item(3, i).Value) * Dtoitm / 100
@@ -243,6 +244,7 @@ Partial Public Class FiscalPrinters_NetSoft
                     fc = "(E)"
                 End If
 
+                Dtoitm = 0
                 If IsNumeric(Grilla.Item(16, i).Value) Then Dtoitm = Grilla.Item(16, i).Value
 
                 preRec = CDbl(Grilla.Item(3, i).Value) - CDbl(Grilla.Item(3, i).Value) * Dtoitm / 100
@@ -284,6 +286,7 @@ Partial Public Class FiscalPrinters_NetSoft
             RIGTextoNF(StrDup(isizes, "-"))
             resp = RIGCerrarDNF()
             If resp = False Then
+                RIGCancelDoc()
                 Return False
             End If
             Return True
