@@ -362,10 +362,10 @@ Public Class FiscalPrinters_Vmax
         Vx_OpenPort()
 
         ' Both drawers are opened. The result returned reflects only the second one.
-        Dim RESOUT As Boolean = VmaxHere.AbrirCajonDinero(0)
+        Dim RESOUT As UInteger = VmaxHere.AbrirCajonDinero(0)
         RESOUT = VmaxHere.AbrirCajonDinero(1)
         Vx_Closeport()
-        Return RESOUT
+        Return RESOUT = 0
     End Function
     ''-----------------------------------------------------------------
     ''-----------------------------------------------------------------
@@ -479,6 +479,7 @@ Public Class FiscalPrinters_Vmax
             End If
             Return True
         Catch ex As Exception
+            VmaxHere.CerrarDNF()
             Vx_Closeport()
             Return False
         End Try
@@ -521,7 +522,7 @@ Public Class FiscalPrinters_Vmax
             End If
 
             ' Comparing the text with 0 converts it to a number. Text that is not numeric throws,
-            ' and the catch closes the port and returns False.
+            ' and the catch closes the document and the port and returns False.
             If MMi(4) > 0 Then
                 VmaxHere.TextoNoFiscal(Left("Fondo de Caja en " + Mone.ToString() + Strings.Space(isizes), isizes - 18) + " " + Right(Space(17) + " " + MMi(4), 17))
             End If
@@ -640,6 +641,7 @@ Public Class FiscalPrinters_Vmax
             End If
             Return True
         Catch ex As Exception
+            VmaxHere.CerrarDNF()
             Vx_Closeport()
             Return False
         End Try
@@ -657,7 +659,7 @@ Public Class FiscalPrinters_Vmax
             Dim nombres As New ReciboDatos
             Dim data As ReciboDatosInlude
             data = alldata
-            VmaxHere.TextoNoFiscal(Left(nombres.reciboNro + Format(Val(NreciboX), "000000"), isizes))
+            VmaxHere.TextoNoFiscal(Left(nombres.reciboNro + Format(NroRecibo, "000000"), isizes))
             VmaxHere.TextoNoFiscal(Left(nombres.nombre, isizes))
             VmaxHere.TextoNoFiscal(Left(data.nombre, isizes))
             VmaxHere.TextoNoFiscal(Left(nombres.rifCedula + " " + data.rifCedula, isizes))
@@ -709,15 +711,14 @@ Public Class FiscalPrinters_Vmax
                         If LineFi.Length > isizes Then
                             Dim z, SaltoLine, Imprimir As Integer
                             For z = isizes + 1 To LineFi.Length
+                                SaltoLine = SaltoLine + 1
                                 If SaltoLine = isizes Or z = LineFi.Length Then
                                     Imprimir = 1
-                                    SaltoLine = 0
-                                Else
-                                    SaltoLine = SaltoLine + 1
                                 End If
                                 If Imprimir = 1 Then
-                                    VmaxHere.TextoNoFiscal(Mid(LineFi, isizes + 1, isizes))
+                                    VmaxHere.TextoNoFiscal(Mid(LineFi, z - SaltoLine + 1, isizes))
                                     Imprimir = 0
+                                    SaltoLine = 0
                                 End If
                             Next
                         End If
@@ -736,6 +737,8 @@ Public Class FiscalPrinters_Vmax
 
             Return True
         Catch ex As Exception
+            VmaxHere.CerrarDNF()
+            Vx_Closeport()
             Return False
         End Try
     End Function
@@ -759,8 +762,8 @@ Public Class FiscalPrinters_Vmax
         End If
 
         Try
-            ' An empty path or an empty file jumps to Ultimo, which returns False, the default
-            ' Boolean.
+            ' An empty path, a missing file or an empty file jumps to Ultimo, which closes the
+            ' document and the port and returns False, the default Boolean.
             If detmon = vbNullString Then
                 GoTo Ultimo
             End If
@@ -769,7 +772,7 @@ Public Class FiscalPrinters_Vmax
             ' detmon is a file path. If the file is missing, the method returns False without
             ' printing.
             If My.Computer.FileSystem.FileExists(ArchFis) = False Then
-                Return False
+                GoTo Ultimo
             End If
 
             LineChk = ""
@@ -817,10 +820,14 @@ Public Class FiscalPrinters_Vmax
 
             Return True
         Catch ex As Exception
+            VmaxHere.CerrarDNF()
+            Vx_Closeport()
             Return False
         End Try
 
 Ultimo:
+        VmaxHere.CerrarDNF()
+        Vx_Closeport()
     End Function
     ''-----------------------------------------------------------------------------------
     ''-----------------------------------------------------------------------------------
@@ -868,6 +875,7 @@ Ultimo:
                     rate = "(E)"
                 End If
 
+                discprod = 0
                 If IsNumeric(Dseek.Item(16, i).Value) Then
                     discprod = Dseek.Item(16, i).Value
                 End If
@@ -919,6 +927,8 @@ Ultimo:
             End If
             Return True
         Catch ex As Exception
+            VmaxHere.CerrarDNF()
+            Vx_Closeport()
             Return False
         End Try
     End Function
@@ -984,15 +994,16 @@ Ultimo:
     Friend Function Vx_CambiarEncabezados(ByVal t1 As String, ByVal t2 As String, ByVal t3 As String, ByVal t4 As String, ByVal t5 As String, ByVal t6 As String, ByVal t7 As String, ByVal t8 As String, ByVal isizes As Short) As Boolean
         Vx_Inicia()
         Dim Resout As Integer = VmaxHere.ConfigurarLineasEncabezado(1, Left(t1, isizes))
-        Vx_Closeport()
         If Resout = 0 Then
             Resout = VmaxHere.ConfigurarLineasEncabezado(2, Left(t2, isizes))
             Resout = VmaxHere.ConfigurarLineasEncabezado(3, Left(t3, isizes))
             Resout = VmaxHere.ConfigurarLineasEncabezado(4, Left(t4, isizes))
             Resout = VmaxHere.ConfigurarLineasEncabezado(5, Left(t5, isizes))
             Resout = VmaxHere.ConfigurarLineasEncabezado(6, Left(t6, isizes))
+            Vx_Closeport()
             Return True
         Else
+            Vx_Closeport()
             Return False
         End If
     End Function
@@ -1000,13 +1011,14 @@ Ultimo:
     Friend Function Vx_CambiarPiedePagina(ByVal t1 As String, ByVal t2 As String, ByVal t3 As String, ByVal t4 As String, ByVal t5 As String, ByVal t6 As String, ByVal t7 As String, ByVal t8 As String, ByVal isizes As Short) As Boolean
         Vx_Inicia()
         Dim Resout As Integer = VmaxHere.ConfigurarLineasCola(1, Left(t1, isizes))
-        Vx_Closeport()
         If Resout = 0 Then
             Resout = VmaxHere.ConfigurarLineasCola(2, Left(t2, isizes))
             Resout = VmaxHere.ConfigurarLineasCola(3, Left(t3, isizes))
             Resout = VmaxHere.ConfigurarLineasCola(4, Left(t4, isizes))
+            Vx_Closeport()
             Return True
         Else
+            Vx_Closeport()
             Return False
         End If
     End Function
@@ -1026,6 +1038,7 @@ Ultimo:
             End If
             Return True
         Catch ex As Exception
+            VmaxHere.CerrarDNF()
             Vx_Closeport()
             Return False
         End Try
@@ -1124,6 +1137,7 @@ Ultimo:
         Try
             Dim i As Integer
             For i = 0 To Dseek.Rows.Count - 1
+                discprod = 0
                 If IsNumeric(Dseek.Item(16, i).Value) Then
                     discprod = Dseek.Item(16, i).Value
                 End If
@@ -1423,6 +1437,7 @@ ultimo:
         Try
             Dim i As Integer
             For i = 0 To Dseek.Rows.Count - 1
+                discprod = 0
                 If IsNumeric(Dseek.Item(16, i).Value) Then
                     discprod = Dseek.Item(16, i).Value
                 End If
@@ -1596,6 +1611,7 @@ ultimo:
 
         Catch ex As Exception
             MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
+            Vx_CancelDF()
             PFNerror = True
             Return False
         End Try
@@ -1622,9 +1638,9 @@ ultimo:
             ' 6-character title give 17 leading spaces.
             VmaxHere.TextoNoFiscal(Space(CInt((isizes - "SENIAT".Length) / 2)) & "SENIAT")
             VmaxHere.TextoNoFiscal(Space(CInt((isizes - RifEmpresa.ToString.Length) / 2)) & RifEmpresa.ToString)
-            VmaxHere.TextoNoFiscal(Space(CInt((isizes - Left(NombreEmpresa.ToString, isizes).Length) / 2)) & Left(NombreEmpresa.ToString, 78))
-            VmaxHere.TextoNoFiscal(Space(CInt((isizes - Left(DirEmpresa.ToString, isizes).Length) / 2)) & Left(DirEmpresa.ToString, 78))
-            VmaxHere.TextoNoFiscal(Space(CInt((isizes - Left(TelEmpresa.ToString, isizes).Length) / 2)) & Left(TelEmpresa.ToString, 78))
+            VmaxHere.TextoNoFiscal(Space(CInt((isizes - Left(NombreEmpresa.ToString, isizes).Length) / 2)) & Left(NombreEmpresa.ToString, isizes))
+            VmaxHere.TextoNoFiscal(Space(CInt((isizes - Left(DirEmpresa.ToString, isizes).Length) / 2)) & Left(DirEmpresa.ToString, isizes))
+            VmaxHere.TextoNoFiscal(Space(CInt((isizes - Left(TelEmpresa.ToString, isizes).Length) / 2)) & Left(TelEmpresa.ToString, isizes))
             VmaxHere.TextoNoFiscal(" ")
 
             ' itipo 0 is an invoice and 1 a credit note. Any other value prints as a debit note.
@@ -1658,7 +1674,7 @@ ultimo:
             If clinti <> vbNullString Then
                 VmaxHere.TextoNoFiscal("CLIENTE: " + Left(clinti, isizes - 9))
             End If
-            If clinti <> vbNullString And clinti.Length > isizes - 9 Then
+            If clinti <> vbNullString AndAlso clinti.Length > isizes - 9 Then
                 VmaxHere.TextoNoFiscal(Mid(UCase(clinti), isizes - 9 + 1, isizes))
             End If
 
@@ -1668,7 +1684,7 @@ ultimo:
             If diri <> vbNullString Then
                 VmaxHere.TextoNoFiscal(Left(diri, isizes))
             End If
-            If diri <> vbNullString And diri.Length > isizes Then
+            If diri <> vbNullString AndAlso diri.Length > isizes Then
                 VmaxHere.TextoNoFiscal(Mid(diri, isizes + 1, isizes))
             End If
             If tili <> vbNullString Then
@@ -1722,6 +1738,7 @@ ultimo:
                     rate = "(E)"
                 End If
 
+                discprod = 0
                 If IsNumeric(Dseek.Item(16, i).Value) Then
                     discprod = Dseek.Item(16, i).Value
                 End If
@@ -1828,6 +1845,8 @@ ultimo:
 
             Return True
         Catch ex As Exception
+            VmaxHere.CerrarDNF()
+            Vx_Closeport()
             MsgBox("Ocurrió un Error en Impresión de documento", MsgBoxStyle.Critical, "Error al imprimir")
             Return False
         End Try
@@ -1853,7 +1872,7 @@ ultimo:
         Try
             ' Fields by position: 0 invoice, 1 amount, 2 client, 3 id, 4 address, 5 phone, 6 date,
             ' 7 printer serial. At least 8 are needed, and field 1 must convert with CDbl.
-            ' Otherwise the catch returns False.
+            ' Otherwise the catch closes the document and returns False.
             Dim detmm3() As String = Split(Detmon, "|")
 
             VmaxHere.TextoNoFiscal("CUPON")
@@ -1877,6 +1896,8 @@ ultimo:
 
             Return True
         Catch ex As Exception
+            VmaxHere.CerrarDNF()
+            Vx_Closeport()
             Return False
         End Try
     End Function
