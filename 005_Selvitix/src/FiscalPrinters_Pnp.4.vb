@@ -60,7 +60,7 @@ Partial Public Class FiscalPrinters_Pnp
             PuertoFiscalPrinter.Write(bufferX, 0, bufferX.Length - 1)
             Dim nres As String = RecibirComando()
             Dim ArrRes() As String = Split(nres, Chr(28))
-            Dim Ares() As String = Split(ValidarRespuestas(ArrRes(2)), "|")
+            Dim Ares() As String = Split(ValidarRespuestas(ArrRes(3)), "|")
             If Ares(0) = "OK" Then
                 Return "OK||"
             Else
@@ -287,7 +287,7 @@ Partial Public Class FiscalPrinters_Pnp
             Dim ni As Integer = UBound(FechaXArr)
             Dim nj As Integer = UBound(HoraXArr)
 
-            Dim bufferX(10 + ni + nj) As Byte
+            Dim bufferX(9 + ni + nj) As Byte
             Dim Nsum() As Byte
 
             bufferX(0) = STX
@@ -338,7 +338,7 @@ Partial Public Class FiscalPrinters_Pnp
         Try
             Dim nCommand As String = Convert.ToDecimal(72)
 
-            Dim bufferX(8) As Byte
+            Dim bufferX(7) As Byte
             Dim Nsum() As Byte
 
             bufferX(0) = STX
@@ -419,7 +419,7 @@ Partial Public Class FiscalPrinters_Pnp
         Try
             Dim nCommand As String = Convert.ToDecimal(74)
 
-            Dim bufferX(10) As Byte
+            Dim bufferX(9) As Byte
             Dim Nsum() As Byte
 
             bufferX(0) = STX
