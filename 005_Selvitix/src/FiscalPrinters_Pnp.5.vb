@@ -14,7 +14,7 @@ Partial Public Class FiscalPrinters_Pnp
             Dim largonserialprinter As Integer = UBound(txtserial)
             Dim largonfechadoc As Integer = UBound(txtfecha)
             Dim largoradoc As Integer = UBound(txthoradoc)
-            Dim Comando(21 + largofactura + largorif + largodocfactura + largonserialprinter + largonfechadoc + largoradoc) As Byte
+            Dim Comando(19 + Math.Max(largofactura, 1) + Math.Max(largorif, 1) + Math.Max(largodocfactura, 1) + largonserialprinter + largonfechadoc + largoradoc) As Byte
 
             Comando(0) = STX
             Comando(1) = SEC
@@ -287,7 +287,7 @@ Partial Public Class FiscalPrinters_Pnp
         Try
             Dim NumeroComando As String = Convert.ToDecimal(&H45)
             Dim Largonpago As Integer = UBound(bsnumpago)
-            Dim Comando(11 + Largonpago) As Byte
+            Dim Comando(10 + Largonpago) As Byte
             Comando(0) = STX
             Comando(1) = SEC
             Comando(2) = NumeroComando
@@ -355,7 +355,7 @@ Partial Public Class FiscalPrinters_Pnp
         Try
             Dim NumeroComando As String = Convert.ToDecimal(&H45)
             Dim Largonpago As Integer = UBound(bsnumpago)
-            Dim Comando(11 + Largonpago) As Byte
+            Dim Comando(10 + Largonpago) As Byte
             Comando(0) = STX
             Comando(1) = SEC
             Comando(2) = NumeroComando
