@@ -130,6 +130,7 @@ Partial Public Class Emisiones
         ' A row that fails to restock is counted and the loop moves on. If any row fails, the
         ' money, sale record and invoice update below are all skipped.
         For i = 0 To Db2.Rows.Count - 1
+            DescuentoItem1 = 0
             If IsNumeric(Db2.Item(16, i).Value) = True Then
                 DescuentoItem1 = Db2.Item(16, i).Value
             End If
