@@ -244,6 +244,11 @@ Public Class FctDig_smart
         End Try
     End Function
 
+    ' Text as it goes between the quotes of a JSON string: He said "hi" becomes He said \"hi\".
+    Private Function JsonTexto(valor As String) As String
+        Dim texto As String = New Web.Script.Serialization.JavaScriptSerializer().Serialize(If(valor, ""))
+        Return texto.Substring(1, texto.Length - 2)
+    End Function
 
     Private Function ObtenerIPaction(ByVal Noption As Byte) As String
         Dim laaction = "facturacion"
@@ -404,9 +409,9 @@ Public Class FctDig_smart
         Dim postData As New StringBuilder
         postData.Clear()
         postData.Append("{" + Chr(34) + "rif" + Chr(34) + ":" + Chr(34) + RifEmisor + Chr(34) + "," + Chr(34) + "numerocomprobante" + Chr(34) + ":" + Chr(34) + nroComprobanteRetencionX + Chr(34) + "," +
-                        Chr(34) + "nombrecliente" + Chr(34) + ":" + Chr(34) + nameProveedor + Chr(34) + "," + Chr(34) + "rifcedulacliente" + Chr(34) + ":" + Chr(34) + RifificfX + Chr(34) + "," +
+                        Chr(34) + "nombrecliente" + Chr(34) + ":" + Chr(34) + JsonTexto(nameProveedor) + Chr(34) + "," + Chr(34) + "rifcedulacliente" + Chr(34) + ":" + Chr(34) + RifificfX + Chr(34) + "," +
                         Chr(34) + "emailcliente" + Chr(34) + ":" + Chr(34) + Nemail + Chr(34) + "," +
-                        Chr(34) + "idtipocedulacliente" + Chr(34) + ":" & NTipoCedula & "," + Chr(34) + "idtipocomprobante" + Chr(34) + ":" & Ntipodoc & "," + Chr(34) + "direccioncliente" + Chr(34) + ":" + Chr(34) + Ndireccione + Chr(34) + "," + Chr(34) +
+                        Chr(34) + "idtipocedulacliente" + Chr(34) + ":" & NTipoCedula & "," + Chr(34) + "idtipocomprobante" + Chr(34) + ":" & Ntipodoc & "," + Chr(34) + "direccioncliente" + Chr(34) + ":" + Chr(34) + JsonTexto(Ndireccione) + Chr(34) + "," + Chr(34) +
                         "telefonocliente" + Chr(34) + ":" + Chr(34) + Ntelef + Chr(34) + "," + Chr(34) + "total" + Chr(34) + ":" + PrepararMontosDBLparaDB(TotalMontoGlobalDoc) + "," + Chr(34) + "exento" + Chr(34) + ":" + PrepararMontosDBLparaDB(TotalExentoDoc + TotalPercibidoDoc) + "," + Chr(34) + "base" + Chr(34) + ":" + PrepararMontosDBLparaDB(TotalBaseImpoDoc) + "," +
                         Chr(34) + "impuesto" + Chr(34) + ":" + PrepararMontosDBLparaDB(TotalTaxDoc) + "," + Chr(34) + "montoretenido" + Chr(34) + ":" + PrepararMontosDBLparaDB(TotalTaxRetenidoDoc) + "," + Chr(34) + "sendmail" + Chr(34) + ":" + Chr(34) & EnviarEmailconFct & Chr(34) + "," + Chr(34) + "fechaemision" + Chr(34) + ":" + Chr(34) + FechaFormatedYMD(FechaComprobante) + Chr(34) + "," +
                         Chr(34) + "fechaentrega" + Chr(34) + ":" + Chr(34) + FechaFormatedYMD(FechaEmite) + Chr(34) + "," + Chr(34) + "mesfiscal" + Chr(34) + ":" + Chr(34) + MesFiscal.ToUpper + Chr(34) + "," + Chr(34) + "anniofiscal" + Chr(34) + ":" + Chr(34) +
@@ -803,8 +808,8 @@ Public Class FctDig_smart
         postData.Length = 0
         ' The branch name is cut to 10 characters and its address to 500. relacionado is filled
         ' only for credit and debit notes.
-        postData.Append("{" + Chr(34) + "rif" + Chr(34) + ":" + Chr(34) + RifEmisor + Chr(34) + "," + Chr(34) + "trackingid" + Chr(34) + ":" + Chr(34) & PedNum & Chr(34) + "," + Chr(34) + "nombrecliente" + Chr(34) + ":" + Chr(34) + clinti + Chr(34) + "," + Chr(34) + "rifcedulacliente" + Chr(34) + ":" + Chr(34) + RifificfX + Chr(34) + "," +
-                        Chr(34) + "emailcliente" + Chr(34) + ":" + Chr(34) + Nemail + Chr(34) + "," + Chr(34) + "idtipocedulacliente" + Chr(34) + ":" + Chr(34) & NTipoCedula & Chr(34) + "," + Chr(34) + "idtipodocumento" + Chr(34) + ":" + Chr(34) & Ntipodoc & Chr(34) + "," + Chr(34) + "direccioncliente" + Chr(34) + ":" + Chr(34) + Ndireccione + Chr(34) + "," + Chr(34) +
+        postData.Append("{" + Chr(34) + "rif" + Chr(34) + ":" + Chr(34) + RifEmisor + Chr(34) + "," + Chr(34) + "trackingid" + Chr(34) + ":" + Chr(34) & PedNum & Chr(34) + "," + Chr(34) + "nombrecliente" + Chr(34) + ":" + Chr(34) + JsonTexto(clinti) + Chr(34) + "," + Chr(34) + "rifcedulacliente" + Chr(34) + ":" + Chr(34) + RifificfX + Chr(34) + "," +
+                        Chr(34) + "emailcliente" + Chr(34) + ":" + Chr(34) + Nemail + Chr(34) + "," + Chr(34) + "idtipocedulacliente" + Chr(34) + ":" + Chr(34) & NTipoCedula & Chr(34) + "," + Chr(34) + "idtipodocumento" + Chr(34) + ":" + Chr(34) & Ntipodoc & Chr(34) + "," + Chr(34) + "direccioncliente" + Chr(34) + ":" + Chr(34) + JsonTexto(Ndireccione) + Chr(34) + "," + Chr(34) +
                         "telefonocliente" + Chr(34) + ":" + Chr(34) + Ntelefcliente + Chr(34) + "," + Chr(34) + "subtotal" + Chr(34) + ":" + Chr(34) + PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(ntasaCambioMoneda, Nsubtotal - TotalDevoluciones, NtipoMOnedaX), ToMultiplicarCent)) + Chr(34) + "," +
                         Chr(34) + "exento" + Chr(34) + ":" + Chr(34) + PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, basesexentas, NtipoMOnedaX)) + Chr(34) + "," + Chr(34) + "tasag" + Chr(34) + ":" + Chr(34) + PrepararMontosDBLparaDB(Iva1) + Chr(34) + "," +
                         Chr(34) + "baseg" + Chr(34) + ":" + Chr(34) + PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(0), NtipoMOnedaX)) + Chr(34) + "," + Chr(34) + "impuestog" + Chr(34) + ":" + Chr(34) + PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, ImporteTotal_Gr1, NtipoMOnedaX)) + Chr(34) + "," +
