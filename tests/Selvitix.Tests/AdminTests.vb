@@ -411,4 +411,18 @@ Public Class AdminTests
         Assert.Equal("True", hecha)
         Assert.Equal("00000051", ModMain.NControlft)
     End Sub
+
+    <Fact>
+    Public Sub ACustomerNameWithQuotesIsInvoicedOnTheDigitalPlatform()
+        CarpetaDeDatos("digitalcomillas", "Servicios")
+        PlataformaSmart("J000000020")
+        Dim Grid As New DataGridView With {.ColumnCount = 20, .AllowUserToAddRows = False}
+        Grid.Rows.Add(2, "1001", "TORNILLO", 10, 20, "GENERAL")
+        Dim Pagos(10) As Double : Pagos(0) = 23.2
+        Dim Ceros() As Double = {0, 0, 0, 0, 0, 0}
+        Dim emitida As Boolean
+        Responder(DialogResult.OK, Sub() emitida = ModMain.StarInvoiceService(0, False, "Factura Digital Smart", "0", "", "", "", Grid, 20, 23.2, 0, 0, 0, 0, 0, False, "FERRETERIA ""EL TORNILLO""", "J123456789", "AV. ""B"", CARACAS", "", "ventas@example.com", 1, "", "", "", "", "", "", "14/12/2026", "14/12/2026", "10:00",
+                                                     "", "", "", "", Pagos, Enumerable.Repeat("", 11).ToArray(), 23.2, "", 7, {20.0, 0, 0, 0, 0, 0}, {3.2, 0, 0}, Ceros, Ceros, "Bs", 1, 0, 0, "", "", "", "", "", "", "", 0, 0, 0, False))
+        Assert.True(emitida)
+    End Sub
 End Class
