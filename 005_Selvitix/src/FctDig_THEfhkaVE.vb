@@ -178,8 +178,9 @@ Public Class FctDig_TheFhkaVE
 			Dim Puri As String = UrlLink & "DescargaArchivo"
 			Dim resultpost As String = PostComProcesar(Puri, elJsonDatos.ToString, "Bearer " & TfhTokenMain)
 			' Appending "|" guarantees at least two elements, so valordeta(1) exists even when the
-			' response had no separator. A "|" inside the body would cut the JSON at that point.
-			Dim valordeta() As String = Split(resultpost & "|", "|")
+			' response had no separator. The whole body, pipes included, is parsed as JSON.
+			Dim valordeta() As String = Split(resultpost & "|", "|", 2)
+			valordeta(1) = valordeta(1).TrimEnd("|"c)
 			'valordeta0= 201 afirmativo, numero de generacion del id de la notas de debito
 			'valordeta1= Json Recibido de la Fiscal
 			Dim serializerJ As New Script.Serialization.JavaScriptSerializer()
@@ -252,7 +253,8 @@ Public Class FctDig_TheFhkaVE
 			Return (False)
 		End If
 		Try
-			Dim valordeta() As String = Split(errltexto & "|", "|")
+			Dim valordeta() As String = Split(errltexto & "|", "|", 2)
+			valordeta(1) = valordeta(1).TrimEnd("|"c)
 			Dim Isok As String = valordeta(1)
 			' The 401 case is recognized by the exact exception text that PostComProcesar puts
 			' after "199|". It only matches when .NET reports the error in this wording.
@@ -336,7 +338,8 @@ Public Class FctDig_TheFhkaVE
 			Return (False)
 		End If
 		Try
-			Dim valordeta() As String = Split(errltexto & "|", "|")
+			Dim valordeta() As String = Split(errltexto & "|", "|", 2)
+			valordeta(1) = valordeta(1).TrimEnd("|"c)
 			Dim Isok As String = valordeta(1)
 			If Isok = "Error en el servidor remoto: (401) No autorizado." Then
 				LocalAnswer = "199|" & Isok & "|0|0|0|0|0|0|0"
@@ -452,6 +455,12 @@ Public Class FctDig_TheFhkaVE
 			DevStrSecond = ""
 		End Try
 
+	End Function
+
+	' Text as it goes between the quotes of a JSON string: He said "hi" becomes He said \"hi\".
+	Private Function JsonTexto(ByVal valor As String) As String
+		Dim texto As String = New Script.Serialization.JavaScriptSerializer().Serialize(If(valor, ""))
+		Return texto.Substring(1, texto.Length - 2)
 	End Function
 
 	''' <summary>
@@ -700,7 +709,7 @@ Public Class FctDig_TheFhkaVE
 		End If
 		Dim sujetoRetenido As New StringBuilder
 		'proveedor
-		sujetoRetenido.Append("""SujetoRetenido"": {""TipoPerceptor"":null,""TipoIdentificacion"":""" & tipoCedulaProveedor & """,""NumeroIdentificacion"":""" & NumeroDocumentoCustomer & """,""RazonSocial"":""" & nameProveedor & """,""Direccion"":""" & Ndireccione & """,""Ubigeo"":null,""Pais"":""" & "VE" & """,""Notificar"":""" & seNotifica & """,""Telefono"":null,""correo"":[" & correosxEnvio & "],""OtrosEnvios"": null},")
+		sujetoRetenido.Append("""SujetoRetenido"": {""TipoPerceptor"":null,""TipoIdentificacion"":""" & tipoCedulaProveedor & """,""NumeroIdentificacion"":""" & NumeroDocumentoCustomer & """,""RazonSocial"":""" & JsonTexto(nameProveedor) & """,""Direccion"":""" & JsonTexto(Ndireccione) & """,""Ubigeo"":null,""Pais"":""" & "VE" & """,""Notificar"":""" & seNotifica & """,""Telefono"":null,""correo"":[" & correosxEnvio & "],""OtrosEnvios"": null},")
 		sujetoRetenido.Append("""Tercero"": null,")
 		Dim Totales As New StringBuilder
 		Totales.Clear()
@@ -1209,14 +1218,14 @@ Public Class FctDig_TheFhkaVE
 		Comprador.Length = 0
 		' The name is cut to 100 characters. The address is cut to 255 and then its commas are
 		' removed. ";" is changed to "," first, so those semicolons are removed as well.
-		Comprador.Append("""comprador"": {""tipoIdentificacion"":""" & tipoCedula & """,""numeroIdentificacion""" & ":" & """" & NumeroDocumentoCustomer & """,""razonSocial"":""" & Left(clinti.Replace(";", ","), 100) & """,""direccion"":""" & Replace(Left(Ndireccione.Replace(";", ","), 255), ",", "") & """,""pais"":""" & "VE" & """,""notificar"":""" & seNotifica & """,""telefono"":[""" & Ntelefcliente.Replace(";", ",") & """],""correo"":[" & correosxEnvio & "],""otrosEnvios"":[{""tipo"":""" & "" & """,""destino"":""" & "" & """}]},")
+		Comprador.Append("""comprador"": {""tipoIdentificacion"":""" & tipoCedula & """,""numeroIdentificacion""" & ":" & """" & NumeroDocumentoCustomer & """,""razonSocial"":""" & JsonTexto(Left(clinti.Replace(";", ","), 100)) & """,""direccion"":""" & JsonTexto(Replace(Left(Ndireccione.Replace(";", ","), 255), ",", "")) & """,""pais"":""" & "VE" & """,""notificar"":""" & seNotifica & """,""telefono"":[""" & Ntelefcliente.Replace(";", ",") & """],""correo"":[" & correosxEnvio & "],""otrosEnvios"":[{""tipo"":""" & "" & """,""destino"":""" & "" & """}]},")
 
 		Dim aplicaasujetoRetendi As Boolean = False 'sujeto a retencion del comprador
 		Dim sujetoRetenidoApply As New StringBuilder 'sujeto a retencion del comprador
 		sujetoRetenidoApply.Length = 0
 		If aplicaasujetoRetendi Then
 			'proveedor
-			sujetoRetenidoApply.Append("""sujetoRetenido"": {""tipoIdentificacion"":""" & "" & """,""numeroIdentificacion"":""" & "" & """,""razonSocial"":""" & clinti & """,""direccion"":""" & Ndireccione & """,""pais"":""" & "VE" & """,""notificar"":""" & "" & """,""telefono"": [""" & Ntelefcliente & """],""correo"": [""" & Nemail & """],""otrosEnvios"":[{""tipo"":""" & "" & """,""destino"":""" & "" & """}]},")
+			sujetoRetenidoApply.Append("""sujetoRetenido"": {""tipoIdentificacion"":""" & "" & """,""numeroIdentificacion"":""" & "" & """,""razonSocial"":""" & JsonTexto(clinti) & """,""direccion"":""" & JsonTexto(Ndireccione) & """,""pais"":""" & "VE" & """,""notificar"":""" & "" & """,""telefono"": [""" & Ntelefcliente & """],""correo"": [""" & Nemail & """],""otrosEnvios"":[{""tipo"":""" & "" & """,""destino"":""" & "" & """}]},")
 		End If
 		'Terceros
 		Dim Tercero As New StringBuilder
