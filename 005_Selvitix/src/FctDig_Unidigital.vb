@@ -60,9 +60,9 @@ Public Class FctDig_Unidigital
         Dim PostorGet As String = PostComProcesar(CompleteUrl, "", UniToken)
         Dim Nrocontrol As String = ""
         ' The appended "|" makes res(1) exist even when the reply has no separator. res(1) holds
-        ' only the body up to its first "|", so a body containing "|" is cut short before it is
-        ' parsed.
-        Dim res() As String = Split(PostorGet & "|", "|")
+        ' the whole body, pipes included.
+        Dim res() As String = Split(PostorGet & "|", "|", 2)
+        res(1) = res(1).TrimEnd("|"c)
         Try
             ' "201" here is the marker PostComProcesar puts in front of an HTTP 200 body, not the
             ' status the server sent. Other success codes come back with their own number and are
@@ -318,7 +318,8 @@ Public Class FctDig_Unidigital
     Friend Function AdministraResultadoLoc(errltexto As String) As Boolean
         LocalAnswer = "199|Sin datos recibidos|0|0|0|0|0|0|0"
         If errltexto = "" Then Return False
-        Dim res() As String = Split(errltexto & "|", "|")
+        Dim res() As String = Split(errltexto & "|", "|", 2)
+        res(1) = res(1).TrimEnd("|"c)
         Dim answer() As String = Split(Replace(Replace((res(1) & StrDup(8, ",")), "{", ""), "}", ""), ",")
         Dim LLresult As Boolean = True
         If res(0) = "201" Then
@@ -375,6 +376,12 @@ Public Class FctDig_Unidigital
         End Try
     End Function
 
+    ' Text as it goes between the quotes of a JSON string: He said "hi" becomes He said \"hi\".
+    Private Function JsonTexto(valor As String) As String
+        Dim texto As String = New JavaScriptSerializer().Serialize(If(valor, ""))
+        Return texto.Substring(1, texto.Length - 2)
+    End Function
+
     ''' <summary>
     ''' Returns "201|body" for HTTP 200 and "status|body" for any other success status. Any
     ''' exception, including the WebException raised for 4xx and 5xx replies, gives "199|" followed
@@ -414,8 +421,8 @@ Public Class FctDig_Unidigital
             ' when the runtime reports that message in this language. The token refresh does not
             ' retry the request; the caller still gets the "199|" result. ObtenerTokenValid logs
             ' in again only once DateExpireToken has passed, so a 401 that arrives before the
-            ' local expiry keeps the same token.
-            If Err.Description = "Error en el servidor remoto: (401) No autorizado." Then ObtenerTokenValid()
+            ' local expiry keeps the same token. A refused login itself (no token) logs in no more.
+            If TokenBearer <> "" AndAlso Err.Description = "Error en el servidor remoto: (401) No autorizado." Then ObtenerTokenValid()
             Return "199|" & Err.Number & " " & (Err.Description)
         End Try
     End Function
@@ -999,7 +1006,7 @@ Public Class FctDig_Unidigital
         jsonBodyEnc.Length = 0
         ' The non-VES fields are converted with LTmonedaCH, while the VES fields below send the
         ' raw amounts. GrandTotal comes from MontoTotalPropio, not from the sum of the parts.
-        jsonBodyEnc.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & ardcTIPO & """,""Number"":""" & MySerie & """,""EmissionDateAndTime"":""" & CDate(FechaEmite).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & """,""Name"":""" & clinti & """,""FiscalRegistryCode"":""" & tipoDocumentoCustomer & """,""FiscalRegistry"":""" & ciiCustomert & """,""Address"":""" & Ndireccione & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """,""PaymentType"":""" & det_Pago & """,""Currency"":""" & tiponame & """,""PreviousBalance"":" & 0 & ",""Discount"":0,""SubtotalPlusDiscount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, bImpo0 + BasesImpo(4), NtipoMOnedaX)) & ",""ExemptAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(4), NtipoMOnedaX)) & ",""TaxBase"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(0), NtipoMOnedaX)) & ",""TaxAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(0), NtipoMOnedaX)) & ",""TaxPercent"":" & PrepararMontosDBLparaDB(Iva1) & ",""TaxPercentReduced"":" & PrepararMontosDBLparaDB(Iva2) & ",""TaxPercentSumptuary"":" & PrepararMontosDBLparaDB(Iva3) & ",""TaxBaseReduced"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(1), NtipoMOnedaX)) & ",""TaxAmountReduced"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(1), NtipoMOnedaX)) & ",""TaxBaseSumptuary"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(2), NtipoMOnedaX)) & ",""TaxAmountSumptuary"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(2), NtipoMOnedaX)) & ",""Subtotal"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, bImpo0 + BasesImpo(4), NtipoMOnedaX)) & ",""Total"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, bImpo0 + BasesImpo(4) + bImpoX, NtipoMOnedaX)) & ",""IGTFBaseAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, NmontoIGTF, NtipoMOnedaX)) & ",""IGTFAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, montoIgtf, NtipoMOnedaX)) & ",""IGTFPercentage"":" & PrepararMontosDBLparaDB(PorcIgtf) & ",""GrandTotal"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & ",""AmountLetters"":""" & Num2Text(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & """,")
+        jsonBodyEnc.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & ardcTIPO & """,""Number"":""" & MySerie & """,""EmissionDateAndTime"":""" & CDate(FechaEmite).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & """,""Name"":""" & JsonTexto(clinti) & """,""FiscalRegistryCode"":""" & tipoDocumentoCustomer & """,""FiscalRegistry"":""" & ciiCustomert & """,""Address"":""" & JsonTexto(Ndireccione) & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """,""PaymentType"":""" & det_Pago & """,""Currency"":""" & tiponame & """,""PreviousBalance"":" & 0 & ",""Discount"":0,""SubtotalPlusDiscount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, bImpo0 + BasesImpo(4), NtipoMOnedaX)) & ",""ExemptAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(4), NtipoMOnedaX)) & ",""TaxBase"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(0), NtipoMOnedaX)) & ",""TaxAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(0), NtipoMOnedaX)) & ",""TaxPercent"":" & PrepararMontosDBLparaDB(Iva1) & ",""TaxPercentReduced"":" & PrepararMontosDBLparaDB(Iva2) & ",""TaxPercentSumptuary"":" & PrepararMontosDBLparaDB(Iva3) & ",""TaxBaseReduced"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(1), NtipoMOnedaX)) & ",""TaxAmountReduced"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(1), NtipoMOnedaX)) & ",""TaxBaseSumptuary"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(2), NtipoMOnedaX)) & ",""TaxAmountSumptuary"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(2), NtipoMOnedaX)) & ",""Subtotal"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, bImpo0 + BasesImpo(4), NtipoMOnedaX)) & ",""Total"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, bImpo0 + BasesImpo(4) + bImpoX, NtipoMOnedaX)) & ",""IGTFBaseAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, NmontoIGTF, NtipoMOnedaX)) & ",""IGTFAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, montoIgtf, NtipoMOnedaX)) & ",""IGTFPercentage"":" & PrepararMontosDBLparaDB(PorcIgtf) & ",""GrandTotal"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & ",""AmountLetters"":""" & Num2Text(LTmonedaCH(ntasaCambioMoneda, MontoTotalPropio, NtipoMOnedaX)) & """,")
         jsonBodyEnc.Append("""ConversionCurrency"":""VES""," &
                     """" & "ExemptAmountVES" & """" & ":" & PrepararMontosDBLparaDB(BasesImpo(4)) & "," &
                         """" & "TaxBaseVES" & """" & ":" & PrepararMontosDBLparaDB(BasesImpo(0)) & "," &
@@ -1189,7 +1196,7 @@ Public Class FctDig_Unidigital
         jsonBodyEnc.Length = 0
         ' FiscalRegistry carries cii unchanged, letter included, and no FiscalRegistryCode is
         ' sent, unlike on invoices.
-        jsonBodyEnc.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & ardcTIPO & """,""Number"":""" & MySerie & """,""EmissionDateAndTime"":""" & CDate(FechaEmite).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & """,""Name"":""" & clinti & """,""FiscalRegistry"":""" & cii & """,""Address"":""" & Ndireccione & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """,""PaymentType"":""" & det_Pago & """,""TemplateName"":""" & "SandboxGD" & """,""Currency"":""" & tiponame & """,""ExemptAmount"":" & 0 & ",""TaxBase"":" & 0 & ",""TaxAmount"":" & 0 & ",""TaxPercent"":" & PrepararMontosDBLparaDB(Iva1) & ",""Total"":" & 0 & ",""ConversionCurrency"":" & """" & "VES" & """" & ",""ExemptAmountVES"":" & 0 & ",""TaxBaseVES"":" & 0 & ",""TaxAmountVES"":" & 0 & ",""TaxPercentVES"":" & PrepararMontosDBLparaDB(Iva1) & ",""TotalVES"":" & 0 & ",""GrandTotalVES"":" & 0 & ",""ExchangeRate"":" & 1 & ",""Extra"":{" & """OriginWarehouse""" & ":{" & """Name""" & ":""" & norigen & """," & """Address""" & ":""" & norigenAddress & """},""ReceivingWarehouse""" & ":{" & """Name""" & ":""" & ndestino & """," & """Address""" & ":""" & ndestinoAddress & """},""Reason""" & ":""" & nMotivo & """},""Details""" & ":[" & jsonBodyDet.ToString & "]}")
+        jsonBodyEnc.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & ardcTIPO & """,""Number"":""" & MySerie & """,""EmissionDateAndTime"":""" & CDate(FechaEmite).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & """,""Name"":""" & JsonTexto(clinti) & """,""FiscalRegistry"":""" & cii & """,""Address"":""" & JsonTexto(Ndireccione) & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """,""PaymentType"":""" & det_Pago & """,""TemplateName"":""" & "SandboxGD" & """,""Currency"":""" & tiponame & """,""ExemptAmount"":" & 0 & ",""TaxBase"":" & 0 & ",""TaxAmount"":" & 0 & ",""TaxPercent"":" & PrepararMontosDBLparaDB(Iva1) & ",""Total"":" & 0 & ",""ConversionCurrency"":" & """" & "VES" & """" & ",""ExemptAmountVES"":" & 0 & ",""TaxBaseVES"":" & 0 & ",""TaxAmountVES"":" & 0 & ",""TaxPercentVES"":" & PrepararMontosDBLparaDB(Iva1) & ",""TotalVES"":" & 0 & ",""GrandTotalVES"":" & 0 & ",""ExchangeRate"":" & 1 & ",""Extra"":{" & """OriginWarehouse""" & ":{" & """Name""" & ":""" & norigen & """," & """Address""" & ":""" & norigenAddress & """},""ReceivingWarehouse""" & ":{" & """Name""" & ":""" & ndestino & """," & """Address""" & ":""" & ndestinoAddress & """},""Reason""" & ":""" & nMotivo & """},""Details""" & ":[" & jsonBodyDet.ToString & "]}")
         Dim CompleteUrl As String = UrlLink & "documents/createandapprove"
         Dim PostorGet As String = PostComProcesar(CompleteUrl, jsonBodyEnc.ToString(), UniToken)
 
@@ -1235,7 +1242,7 @@ Public Class FctDig_Unidigital
         Dim jsonBodyEnc As New StringBuilder()
         jsonBodyEnc.Clear()
         ' sendmail carries the configuration flag as the text "0" or "1".
-        jsonBodyEnc.Append("{""rif"":""" & RifEmisor & """," & """numerocomprobante"":""" & mynumero & """,""nombrecliente"":""" & nameProveedor & """,""rifcedulacliente"":""" & ciiproveedor & """,""emailcliente"":""" & Nemail & """,""idtipocedulacliente"":" & nDerechoa & ",""idtipocomprobante"":" & TipoComprobante & ",""direccioncliente"":""" & Ndireccione & """,""telefonocliente"":""" & Ntelef & """,""total"":" & PrepararMontosDBLparaDB(TotalMontoGlobalDoc) & ",""exento"":" & PrepararMontosDBLparaDB(TotalExentoDoc + TotalPercibidoDoc) & ",""base"":" & PrepararMontosDBLparaDB(TotalBaseImpoDoc) & ",""impuesto"":" & PrepararMontosDBLparaDB(TotalTaxDoc) & ",""montoretenido"":" & PrepararMontosDBLparaDB(TotalTaxRetenidoDoc) & ",""sendmail"":""" & EnviarEmailconFct & """,""fechaemision"":""" & FechaFormatedYMD(FechaComprobante) & """,""fechaentrega"":""" & FechaFormatedYMD(FechaEmite) & """,""mesfiscal"":""" & MesFiscal.ToUpper & """,""anniofiscal"":""" & AnnioFiscal & """,""cuerporetencion"": [")
+        jsonBodyEnc.Append("{""rif"":""" & RifEmisor & """," & """numerocomprobante"":""" & mynumero & """,""nombrecliente"":""" & JsonTexto(nameProveedor) & """,""rifcedulacliente"":""" & ciiproveedor & """,""emailcliente"":""" & Nemail & """,""idtipocedulacliente"":" & nDerechoa & ",""idtipocomprobante"":" & TipoComprobante & ",""direccioncliente"":""" & JsonTexto(Ndireccione) & """,""telefonocliente"":""" & Ntelef & """,""total"":" & PrepararMontosDBLparaDB(TotalMontoGlobalDoc) & ",""exento"":" & PrepararMontosDBLparaDB(TotalExentoDoc + TotalPercibidoDoc) & ",""base"":" & PrepararMontosDBLparaDB(TotalBaseImpoDoc) & ",""impuesto"":" & PrepararMontosDBLparaDB(TotalTaxDoc) & ",""montoretenido"":" & PrepararMontosDBLparaDB(TotalTaxRetenidoDoc) & ",""sendmail"":""" & EnviarEmailconFct & """,""fechaemision"":""" & FechaFormatedYMD(FechaComprobante) & """,""fechaentrega"":""" & FechaFormatedYMD(FechaEmite) & """,""mesfiscal"":""" & MesFiscal.ToUpper & """,""anniofiscal"":""" & AnnioFiscal & """,""cuerporetencion"": [")
         Dim OBjrECIBIDO As DataGridView = CType(Obji, System.Windows.Forms.DataGridView)
         Dim kRowIndex As Integer
         For kRowIndex = 0 To OBjrECIBIDO.Rows.Count - 1
