@@ -235,4 +235,15 @@ Public Class FiscalTests
                                       Assert.False(dtp.QUO_CierreX())
                                   End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AnEmptyCardReceiptOnTheVmaxLeavesThePrinterFreeForTheNextDocument()
+        Dim vacio As String = CarpetaDeDatos("vmaxpos") & "voucher.txt"
+        File.WriteAllText(vacio, "")
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM3")
+        Dim vx As New Selvitix.FiscalPrinters_Vmax
+        Assert.False(vx.Vx_ReciboPos(vacio, 40))
+        ' The non-fiscal document the receipt opened is closed again, so the next one opens.
+        Assert.True(vx.Vx_PrintText("PRUEBA"))
+    End Sub
 End Class
