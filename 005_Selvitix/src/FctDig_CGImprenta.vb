@@ -55,9 +55,10 @@ Public Class FctDig_CGImprenta
         Dim laApi As String = UrlLink & "documents/serie/" & strongIdTemp & "/type/" & ntipoDoc & "/number/" & ndoc & "/anulled/false"
         Dim rest As String = PostComProcesar(laApi, "", KeyTokenTemp)
         Dim NroControlTemp As String = ""
-        ' The extra "|" makes sure arr(1) exists even when rest is "". Only the text up to the
-        ' first "|" of the body is parsed as JSON.
-        Dim arr() As String = Split(rest & "|", "|")
+        ' The extra "|" makes sure arr(1) exists even when rest is "". The whole body, pipes
+        ' included, is parsed as JSON.
+        Dim arr() As String = Split(rest & "|", "|", 2)
+        arr(1) = arr(1).TrimEnd("|"c)
         Try
             If arr(0) = "201" Then
                 Dim jsonString As String = arr(1)
@@ -336,7 +337,8 @@ C:      Return Resultado
         ' An empty input returns False and leaves the default "199|Sin datos recibidos..." text in
         ' LocalAnswer.
         If errltexto = "" Then Return False
-        Dim arr() As String = Split(errltexto & "|", "|")
+        Dim arr() As String = Split(errltexto & "|", "|", 2)
+        arr(1) = arr(1).TrimEnd("|"c)
 
         Dim ResultadoLocal As Boolean  'Respuesta del Servicio
         Dim ProcesamientoLocal As Boolean = True
