@@ -246,4 +246,21 @@ Public Class FiscalTests
         ' The non-fiscal document the receipt opened is closed again, so the next one opens.
         Assert.True(vx.Vx_PrintText("PRUEBA"))
     End Sub
+
+    <Fact>
+    Public Sub TheFactoryInvoicePrintsAfterAnEarlierFailureWithThePortKeptOpen()
+        ' An earlier document failed and left PFNerror set; the printer now reads clean.
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM3")
+        ModMain.KeepPortFPOpen = True : ModMain.PFNerror = True : ModMain.FisMsgDynamic.Length = 0
+        ModMain.Fis1 = False : ModMain.Fis2 = False : ModMain.Fis3 = False : ModMain.Fis5 = False
+        ModMain.Fis7 = False : ModMain.Fis8 = False : ModMain.SIcodigobarra = False
+        Dim g As New DataGridView With {.ColumnCount = 20, .AllowUserToAddRows = False}
+        g.Rows.Add(1, "A1", "PRODUCTO", 10, Nothing, "EXENTO")
+        ModMain.Impr_thfka.OpenFpCtrl("COM3")
+        Try
+            Assert.True(New Selvitix.FiscalPrinters_TheFactory().BIO_280_Legal("", g, 10, 0, 0, 0, 0, True, "", "", "", "", "", "", "", "", "", {}, {}, 0, "", 1))
+        Finally
+            ModMain.KeepPortFPOpen = False : ModMain.Impr_thfka.CloseFpCtrl()
+        End Try
+    End Sub
 End Class
