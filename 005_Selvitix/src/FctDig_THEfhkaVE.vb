@@ -457,12 +457,6 @@ Public Class FctDig_TheFhkaVE
 
 	End Function
 
-	' Text as it goes between the quotes of a JSON string: He said "hi" becomes He said \"hi\".
-	Private Function JsonTexto(ByVal valor As String) As String
-		Dim texto As String = New Script.Serialization.JavaScriptSerializer().Serialize(If(valor, ""))
-		Return texto.Substring(1, texto.Length - 2)
-	End Function
-
 	''' <summary>
 	''' POSTs paramSTR as UTF-8 JSON. HTTP 200 gives "201|body". Any other status that does not
 	''' throw gives "&lt;status&gt;|body", so HTTP 201 also yields "201|body". GetResponse throws on

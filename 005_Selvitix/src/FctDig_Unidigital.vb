@@ -376,12 +376,6 @@ Public Class FctDig_Unidigital
         End Try
     End Function
 
-    ' Text as it goes between the quotes of a JSON string: He said "hi" becomes He said \"hi\".
-    Private Function JsonTexto(valor As String) As String
-        Dim texto As String = New JavaScriptSerializer().Serialize(If(valor, ""))
-        Return texto.Substring(1, texto.Length - 2)
-    End Function
-
     ''' <summary>
     ''' Returns "201|body" for HTTP 200 and "status|body" for any other success status. Any
     ''' exception, including the WebException raised for 4xx and 5xx replies, gives "199|" followed

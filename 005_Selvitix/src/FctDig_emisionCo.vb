@@ -113,11 +113,6 @@ Public Class FctDig_emisionCo
         Return cufedirchek
     End Function
 
-    Private Function JsonTexto(texto As String) As String
-        If texto Is Nothing Then Return ""
-        Return texto.Replace("\", "\\").Replace("""", "\""")
-    End Function
-
     Friend Function EnviarEmailInvoice(Nserie As String, IDTipoc As String, NroControl As String, emailstr As String, Nrodoc As String) As String
         Dim NxResultadoEnvio As String = "199|Error no Identificado"
         If TokenMainEmisionCO = "" Then AbrirConfLocal()

@@ -30,11 +30,6 @@ Public Class FctDig_Serdimpre
         Return ObtenerTokenValid()
     End Function
 
-    Private Function JsonTexto(texto As String) As String
-        If texto Is Nothing Then Return ""
-        Return texto.Replace("\", "\\").Replace("""", "\""")
-    End Function
-
     ''' <summary>
     ''' Sends an authenticated GET and returns "201|body" for HTTP 200. WebRequest.GetResponse
     ''' raises for 4xx and 5xx statuses, so those land in the Catch and return an empty string

@@ -244,12 +244,6 @@ Public Class FctDig_smart
         End Try
     End Function
 
-    ' Text as it goes between the quotes of a JSON string: He said "hi" becomes He said \"hi\".
-    Private Function JsonTexto(valor As String) As String
-        Dim texto As String = New Web.Script.Serialization.JavaScriptSerializer().Serialize(If(valor, ""))
-        Return texto.Substring(1, texto.Length - 2)
-    End Function
-
     Private Function ObtenerIPaction(ByVal Noption As Byte) As String
         Dim laaction = "facturacion"
         Select Case Noption

@@ -85,4 +85,10 @@ Partial Module ModMain
             delista.Items.Add(DevTaxNameSTR(ntax))
         Next
     End Sub
+
+    ' Text as it goes between the quotes of a JSON string: He said "hi" becomes He said \"hi\".
+    Friend Function JsonTexto(valor As String) As String
+        Dim texto As String = New System.Web.Script.Serialization.JavaScriptSerializer().Serialize(If(valor, ""))
+        Return texto.Substring(1, texto.Length - 2)
+    End Function
 End Module
