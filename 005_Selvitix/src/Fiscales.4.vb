@@ -73,7 +73,7 @@ Partial Public Class Fiscales
                 Return function_1.BM_Report_NuZeta(zeta1, zeta2)
             End If
 
-        ElseIf ModelodeImpresionDoc = "Impresora Fiscal Vmax 280" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 223/224" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 580" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax ISC-880" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax Toshiba 6145" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 801" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 300" Then
+        ElseIf ModelodeImpresionDoc = "Impresora Fiscal Vmax 280" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 223/224" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 580" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax ISC-880" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax Toshiba 6145" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 801" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 300" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 223/224 OLD" Then
 
             Dim function_1 As FiscalPrinters_Vmax = New FiscalPrinters_Vmax()
             ' On Vmax, cmdorden 0 and 1 both send "DIA". Only other values send "MES".
@@ -124,8 +124,7 @@ Partial Public Class Fiscales
     ''' <summary>
     ''' Same dispatch as the report by number, but zeta1 and zeta2 are a date range. Each supported
     ''' model appears in the list for each method it supports, so a new model must be added to every
-    ''' method separately. "Vmax 223/224 OLD" is listed only here, so the number and audit reports
-    ''' return False for it.
+    ''' method separately.
     ''' </summary>
     Public Function Get_ReporteZporFechasMF(ByVal ModelodeImpresionDoc As String, ByVal zeta1 As String, ByVal zeta2 As String, ByVal cmdorden As Short) As Boolean
         If ModelodeImpresionDoc = "Impresora Fiscal BIXOLON SRP-280" Or ModelodeImpresionDoc = "Impresora Fiscal BIXOLON SRP-350" Or ModelodeImpresionDoc = "Impresora Fiscal BIXOLON SRP-812" Or ModelodeImpresionDoc = "Impresora Fiscal ACLAS PP9" Or ModelodeImpresionDoc = "Impresora Fiscal ACLAS PP9 PLUS" Or ModelodeImpresionDoc = "Impresora Fiscal OKI" Or ModelodeImpresionDoc = "Impresora Fiscal Dascom Tally 1125" Or ModelodeImpresionDoc = "Impresora Fiscal Dascom Tally 1140" Or ModelodeImpresionDoc = "Impresora Fiscal Dascom Tally 1125_OLD" Or ModelodeImpresionDoc = "Impresora Fiscal Dascom DT230" Or ModelodeImpresionDoc = "Impresora Fiscal Custom Kube" Or ModelodeImpresionDoc = "Impresora Fiscal HKA 112" Or ModelodeImpresionDoc = "Impresora Fiscal HKA 80" Or ModelodeImpresionDoc = "Impresora Fiscal HKA 20" Or ModelodeImpresionDoc = "Impresora Fiscal Pantum 3100DL" Or ModelodeImpresionDoc = "Impresora Fiscal STAR HSP7000" Then
@@ -169,15 +168,16 @@ Partial Public Class Fiscales
         ElseIf ModelodeImpresionDoc = "Impresora Fiscal Bematech MP-2100" Or ModelodeImpresionDoc = "Impresora Fiscal Bematech MP-4000" Or ModelodeImpresionDoc = "Impresora Fiscal Solux SX-MP-4200" Then ''''bematech
 
             Dim function_1 As FiscalPrinters_Bematech = New FiscalPrinters_Bematech()
+            Dim Rs As Boolean
             ' As in the number report, cmdorden does not change the Bematech call.
             If cmdorden = 0 Then
-                function_1.BM_ReportFechas(zeta1, zeta2)
+                Rs = function_1.BM_ReportFechas(zeta1, zeta2)
             ElseIf cmdorden = 1 Then
-                function_1.BM_ReportFechas(zeta1, zeta2)
+                Rs = function_1.BM_ReportFechas(zeta1, zeta2)
             Else
-                function_1.BM_ReportFechas(zeta1, zeta2)
+                Rs = function_1.BM_ReportFechas(zeta1, zeta2)
             End If
-            Return False
+            Return Rs
 
         ElseIf ModelodeImpresionDoc = "Impresora Fiscal Vmax 280" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 223/224" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 580" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax ISC-880" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax Toshiba 6145" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 801" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 300" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 223/224" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 223/224 OLD" Then
 
@@ -365,13 +365,13 @@ Partial Public Class Fiscales
             ' number modes, so ntipoFechaoNum is not passed.
             Return function_1.BM_Auditoria(desde, hasta, N_Init_Type_Doc)
 
-        ElseIf ModelodeImpresionDoc = "Impresora Fiscal Vmax 280" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 580" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax ISC-880" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax Toshiba 6145" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 801" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 300" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 223/224" Then
+        ElseIf ModelodeImpresionDoc = "Impresora Fiscal Vmax 280" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 580" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax ISC-880" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax Toshiba 6145" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 801" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 300" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 223/224" Or ModelodeImpresionDoc = "Impresora Fiscal Vmax 223/224 OLD" Then
             'VmaxRepMemAuditoria
             Dim function_1 As FiscalPrinters_Vmax = New FiscalPrinters_Vmax()
             ' Only desde and the type number reach the Vmax call. hasta and ntipoFechaoNum are not
             ' passed.
             If function_1.Vx_Auditoria(desde, N_Init_Type_Doc) Then
-
+                Return True
             Else
 
                 ' A False result from the Vmax driver is shown to the user as an unsupported
@@ -408,7 +408,7 @@ Partial Public Class Fiscales
             End If
 
         End If
-        ' Reached by any model not listed above, and by the Vmax branch after its call.
+        ' Reached by any model not listed above.
         Return False
     End Function
 
