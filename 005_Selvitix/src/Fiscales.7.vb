@@ -107,6 +107,7 @@ Partial Public Class Fiscales
 
         ElseIf ModelodeImpresionDoc = "Impresora Fiscal Vmax 280" Or
                ModelodeImpresionDoc = "Impresora Fiscal Vmax 223/224" Or
+               ModelodeImpresionDoc = "Impresora Fiscal Vmax 223/224 OLD" Or
                ModelodeImpresionDoc = "Impresora Fiscal Vmax 580" Or
                ModelodeImpresionDoc = "Impresora Fiscal Vmax ISC-880" Or
                ModelodeImpresionDoc = "Impresora Fiscal Vmax Toshiba 6145" Or
