@@ -10,11 +10,11 @@ Public Class FrmProveedor
     Private Sub FrmProveedor_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Builds the eight grid columns without querying, because the id is 0. Local_inicia and
         ' AbrirDatosLista both need the columns to exist already.
+        Lblmoneda.Text = Mone.ToString
         FindProductosFromdistribuidor(0)
         Label7.Text = IDpais.ToString & " a Buscar"
 
         tlmonea.Text = Mone.ToString
-        Lblmoneda.Text = Mone.ToString
         tlmoneb.Text = Monex1.ToString
         tlmonec.Text = Monex2.ToString
         LblIdProveedor.Text = 0
@@ -844,10 +844,10 @@ Public Class FrmProveedor
         End If
 
         Font2 = New Font("Arial", 7, FontStyle.Bold)
-        ' The footer is drawn only once every row is out. With 60 rows MaximoTotal is 59 and
-        ' ItemsImpresos ends at 60. Otherwise the Else branch prints the continuation note and
-        ' asks for another page.
-        If ItemsImpresos >= MaximoTotal Then
+        ' The footer is drawn once every row is out, or on the incidence sheet. With 60 rows
+        ' MaximoTotal is 59 and ItemsImpresos ends at 60. Otherwise the Else branch prints the
+        ' continuation note and asks for another page.
+        If ItemsImpresos > MaximoTotal Or CapnIndi = True Then
             Dim alturdescrip As Integer = Font2.GetHeight(ev.Graphics) + 1
             ' Pads down to where a full page would end, so the footer always sits at the same
             ' height. With 8 rows on the last page this adds 44 blank row heights.
@@ -1180,8 +1180,9 @@ Public Class FrmProveedor
                     TxtRifProveedor.Text = Arreglodatos(1)
                     Lblmoneda.Text = Arreglodatos(2)
                     If Lblmoneda.Text = "" Then Lblmoneda.Text = Mone.ToString
+                    Db1.Columns(2).HeaderText = "Precio Costo s/" & IVApais.ToString & " " & Lblmoneda.Text
                     If TxtRifProveedor.Text <> "" Then
-                        FindProvee(TxtRifProveedor.Text)
+                        FindProvee(Replace(TxtRifProveedor.Text, "-", ""))
                     End If
 
                 ElseIf Microsoft.VisualBasic.Left(datoentrada, 1) = "ƒ" Then
