@@ -244,10 +244,11 @@ Partial Public Class Gastos
                     pb1.Value = row
                 Next row
                 pb1.Value = 0
-                CN_Close(CoN)
             End If
+            CN_Close(CoN)
 
             Historico_Suma()
+            Return True
         Catch ex As Exception
             CN_Close(CoN)
             ' "Unknown column " is 15 characters, so Mid from 16 puts just the rest of the
@@ -341,7 +342,7 @@ Partial Public Class Gastos
         LblTotalMoneda2.Text = My_Formati(Total2, DecTot, 1)
         ' Tag holds the plain average of the column 34 rates over the counted rows, local-currency
         ' rows included. For example, rates 1 and 36 on two rows give 18.5.
-        LblTotalMoneda2.Tag = My_Formati(Contados / ncount, DecTot, 1)
+        LblTotalMoneda2.Tag = My_Formati(If(ncount > 0, Contados / ncount, 0), DecTot, 1)
         Me.lblitemsall.Text = Dbcompra.RowCount
     End Sub
 
@@ -372,7 +373,7 @@ Partial Public Class Gastos
         Next ni1
         LblTotalMoneda1.Text = My_Formati(Total1, DecTot, 1)
         LblTotalMoneda2.Text = My_Formati(Total2, DecTot, 1)
-        LblTotalMoneda2.Tag = My_Formati(Contados / ncount, DecTot, 1)
+        LblTotalMoneda2.Tag = My_Formati(If(ncount > 0, Contados / ncount, 0), DecTot, 1)
         Me.lblitemsall.Text = ncount
     End Sub
 
