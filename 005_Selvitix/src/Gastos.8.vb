@@ -269,6 +269,7 @@ Partial Public Class Gastos
             If Myfaltantes > 0 Then MsgBox("¡Se ajustaron " & Myfaltantes & " Satisfactoriamente!", MsgBoxStyle.Information, "Gastos y Servicios")
         Catch myerror As Exception
             CN_Close(CoN)
+            MsgBox("¡Error al ajustar las referencias: " & myerror.Message & "!", MsgBoxStyle.Critical, "Gastos y Servicios")
         End Try
 
     End Sub
