@@ -29,7 +29,7 @@ Partial Public Class Gastos
         DBPrepara.Columns.Add(8, "Total " + Monex1.ToString)
         DBPrepara.Columns.Add(9, "T. Cambio " + Mone.ToString)
         ' Alinear
-        DBPrepara.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomLeft
+        DBPrepara.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DBPrepara.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DBPrepara.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         ' Adecuar la condición
@@ -130,9 +130,8 @@ Partial Public Class Gastos
                         MsgClientLast = TipoActuales
                         DBPrepara.Rows.Add(New Object() {"", "", "", "<Bfont=5>" & MsgClientLast, "", "", "", "", "", ""})
                     End If
-                    ' A status change, except on the last row, closes the previous group before
-                    ' the current row is added.
-                    If Not MsgClientLast = TipoActuales And NumRow < MyData.Rows.Count - 1 Then
+                    ' A status change closes the previous group before the current row is added.
+                    If Not MsgClientLast = TipoActuales Then
                         ' Average rate of the group, for example rates 10 and 12 give 11.
                         ' intvalor4 is at least 1 here, because the previous group had a row.
                         Dim xp As Double = intvalor3 / intvalor4
@@ -140,9 +139,7 @@ Partial Public Class Gastos
                         DBPrepara.Rows.Add(New Object() {"", "", "", "<Bfont=1>Totales " & MsgClientLast, "", "", "", My_Formati(intvalor1, DecTot, 1), My_Formati(xp2, DecTot, 1), My_Formati(xp, DecTot, 1)})
                         DBPrepara.Rows.Add(New Object() {"", "", "", "", "", "", "", "", "", ""})
                         MsgClientLast = TipoActuales
-                        If Not NumRow = MyData.Rows.Count - 1 Then
-                            DBPrepara.Rows.Add(New Object() {"", "", "", "<Bfont=5>" & MsgClientLast, "", "", "", "", "", ""})
-                        End If
+                        DBPrepara.Rows.Add(New Object() {"", "", "", "<Bfont=5>" & MsgClientLast, "", "", "", "", "", ""})
                         intvalor2 += intvalor1
                         ' Reset before accumulating the current row, so that row opens the new
                         ' group.
@@ -173,6 +170,9 @@ Partial Public Class Gastos
                 HistoricoB_Suma()
                 Return True 'Retorna verdadero si no hubo errores
             End If
+            'Cierra la conexión
+            CN_Close(CoN)
+            Return False
         Catch ex As Exception
             'Cierra la conexión
             CN_Close(CoN)
@@ -209,6 +209,7 @@ Partial Public Class Gastos
                 End If
             End If
         Catch ex As Exception
+            MsgBox("¡No se pudo exportar la lista de gastos!", vbExclamation, "Exportar")
         End Try
     End Sub
     Private Sub ToolStripButton12_Click(sender As Object, e As EventArgs) Handles ToolStripButton12.Click
