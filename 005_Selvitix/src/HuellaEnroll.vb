@@ -115,8 +115,12 @@ Public Class HuellaEnroll
     End Sub
 
     Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Stops the reader so it no longer sends samples to a closing form.
+        ' Stops the reader so it no longer sends samples to a closing form, then releases it.
         DetenerCaptura()
+        If Not Captura Is Nothing Then
+            Captura.Dispose()
+            Captura = Nothing
+        End If
         Me.Dispose()
     End Sub
     Protected Function ConvertirMuestraaImagen(ByVal Sample As DPFP.Sample) As Bitmap
@@ -181,6 +185,10 @@ Public Class HuellaEnroll
     End Sub
 
     Private Sub MostrarImagen(Bmp As Object)
+        If (PicHuella.InvokeRequired) Then
+            Me.Invoke(New Action(Of Object)(AddressOf MostrarImagen), Bmp)
+            Return
+        End If
         PicHuella.Image = Bmp
     End Sub
 
@@ -216,7 +224,6 @@ Public Class HuellaEnroll
         ' Stops the reader first so no new scan changes the enroller while saving.
         DetenerCaptura()
         If ProcederSalvar() Then
-            Captura.Dispose()
             Me.Close()
             Me.Dispose()
             MessageBox.Show("¡Registro de huella almacenado satisfactoriamente!", "Proceso completado", MessageBoxButtons.OK, MessageBoxIcon.Information)
