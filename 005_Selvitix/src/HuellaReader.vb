@@ -56,8 +56,14 @@ Public Class HuellaReader
         Init() : IniciarCaptura()
     End Sub
     Private Sub HuellaReader_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Stopping capture here prevents further reader callbacks into a closing form.
-        DetenerCaptura() : Me.Dispose()
+        ' Stopping capture here prevents further reader callbacks into a closing form, and the
+        ' reader is then released.
+        DetenerCaptura()
+        If Not Captura Is Nothing Then
+            Captura.Dispose()
+            Captura = Nothing
+        End If
+        Me.Dispose()
     End Sub
 
     Protected Function ConvertirMuestraaImagen(ByVal Sample As DPFP.Sample) As Bitmap
@@ -84,7 +90,18 @@ Public Class HuellaReader
         End If
     End Function
     Private Sub MostrarImagen(ByVal Bmp As Object)
-        PictureBox1.Image = Bmp
+        If PictureBox1.InvokeRequired Then
+            PictureBox1.Invoke(New Action(Of Object)(AddressOf MostrarImagen), New Object() {Bmp})
+        Else
+            PictureBox1.Image = Bmp
+        End If
+    End Sub
+    Private Sub MostrarIcono(ByVal Img As Object)
+        If pict1.InvokeRequired Then
+            pict1.Invoke(New Action(Of Object)(AddressOf MostrarIcono), New Object() {Img})
+        Else
+            pict1.Image = Img
+        End If
     End Sub
 
     Public Sub OnComplete(ByVal Capture As Object, ByVal ReaderSerialNumber As String, ByVal Sample As DPFP.Sample) Implements DPFP.Capture.EventHandler.OnComplete
@@ -102,26 +119,26 @@ Public Class HuellaReader
             Comando4 = CoN.CreateCommand()
             Comando4.CommandText = "select * from usuarios where lhuella is not null"
             Try
-                Dim reader4 As MySqlDataReader = Comando4.ExecuteReader
-                Do While reader4.Read
-                    ' Every stored template is deserialized into the same UTemplate, overwriting
-                    ' the previous row's, and the first row that verifies wins.
-                    Dim MS As New MemoryStream(CType(reader4("lhuella"), Byte()))
-                    UTemplate.DeSerialize(MS.ToArray)
-                    Verificador.Verify(features, UTemplate, result)
-                    If result.Verified Then
-                        Nombre1 = reader4("user")
-                        ' Quien_es is the concatenation of logsg and permisos, with no separator.
-                        Quien_es = reader4("logsg") & reader4("permisos")
-                        Exit Do
-                    End If
-                Loop
-                reader4.Dispose()
-                CN_Close(CoN)
+                Using reader4 As MySqlDataReader = Comando4.ExecuteReader
+                    Do While reader4.Read
+                        ' Every stored template is deserialized into the same UTemplate, overwriting
+                        ' the previous row's, and the first row that verifies wins.
+                        Dim MS As New MemoryStream(CType(reader4("lhuella"), Byte()))
+                        UTemplate.DeSerialize(MS.ToArray)
+                        Verificador.Verify(features, UTemplate, result)
+                        If result.Verified Then
+                            Nombre1 = reader4("user")
+                            ' Quien_es is the concatenation of logsg and permisos, with no separator.
+                            Quien_es = reader4("logsg") & reader4("permisos")
+                            Exit Do
+                        End If
+                    Loop
+                End Using
             Catch mENOR As MySqlException
                 ' A database error ends the attempt without counting it as a success or a failure.
-                CN_Close(CoN)
                 Exit Sub
+            Finally
+                CN_Close(CoN)
             End Try
             Dim sb As New Text.StringBuilder
             ' A non-empty Nombre1 is the only sign that some template matched.
@@ -132,15 +149,16 @@ Public Class HuellaReader
                 ' so names longer than 34 characters are shortened.
                 sb.AppendFormat(Microsoft.VisualBasic.Left("Hola: " & Nombre1, 40) & "...")
                 MostrarVeces(sb.ToString)
-                pict1.Image = My.Resources.Resources.accept
+                MostrarIcono(My.Resources.Resources.accept)
                 ModificarLosControles()
             Else
                 ProcesadoOk = False
-                pict1.Image = My.Resources.Resources.cross
+                MostrarIcono(My.Resources.Resources.cross)
                 ContadordeFallas += 1
                 ' The controls switch to Salir only when the count reaches exactly 3. The counter
                 ' lives in this form instance.
                 If ContadordeFallas = 3 Then
+                    DetenerCaptura()
                     sb.AppendFormat("Intentos agotados, pulsa Salir")
                     MostrarVeces(sb.ToString)
                     ModificarLosControles()
