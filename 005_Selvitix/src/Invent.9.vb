@@ -616,9 +616,11 @@ Partial Public Class invent
                         End If
                     Loop
                 Catch ex As Exception
-                    ' Finally still closes file 1 before the jump. Rows already added stay in the
-                    ' grid, database rows are not appended, and the print and export buttons keep
+                    ' Finally still closes file 1 before the jump. Rows already added are removed
+                    ' from the grid, database rows are not appended, and the print and export buttons keep
                     ' the disabled state set at the start.
+                    dbhistoric.Rows.Clear()
+                    MsgBox("¡No se pudo leer el historial del producto!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Historial")
                     VerHistoricMovsOLD = False
                     GoTo lalabel
                 Finally
