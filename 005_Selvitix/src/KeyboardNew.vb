@@ -59,17 +59,21 @@ Public Class KeyboardNew
     End Sub
     Private Sub bt_Assing(sender As Object, e As EventArgs)
         Dim btn As Button = TryCast(sender, Button)
-        ' The key text is lower-cased before sending, so the letter sent does not depend on the
-        ' case shown on the button.
-        SendCommand(btn.Text.ToLower)
+        ' The key text is sent as shown on the button, so the letter case follows the caps and
+        ' shift keys.
+        SendCommand(btn.Text)
+        If ShiftOn Then
+            ShiftOn = False
+            ConvertirMayus()
+        End If
     End Sub
     Dim Mayus1 As Boolean = False
     Dim ShiftOn As Boolean = False
     Friend Sub PrepararKeyBoard(ByVal KeyOrNumPad As Boolean, ByVal NombreFormRecibe As String)
         SoyumpadNow = KeyOrNumPad
+        ' The settings file is read in both modes.
+        LocalIniciaConf()
         If KeyOrNumPad = True Then
-            ' The settings file is read only in numpad mode.
-            LocalIniciaConf()
             Me.Width = TlNUmPad.Width
             ' A zero-width first column hides the full keyboard and leaves only the numpad
             ' visible.
@@ -271,7 +275,7 @@ Public Class KeyboardNew
 
 
     Private Sub BtShifLeft_Click(sender As Object, e As EventArgs) Handles BtShifLeft.Click
-        ShiftOn = True
+        ShiftOn = Not ShiftOn
         ConvertirMayus()
     End Sub
 
