@@ -95,7 +95,7 @@ Public Class ListOc
             MyCommand.Parameters.AddWithValue("@bfind", bfind & "%")
         ElseIf opcbuscas = "Por fecha" Then
             condicion = " and odate=@bfind ORDER BY odate asc"
-            MyCommand.Parameters.AddWithValue("@bfind", FechaFormatedYMD(bfind) & "%")
+            MyCommand.Parameters.AddWithValue("@bfind", FechaFormatedYMD(bfind))
         ElseIf opcbuscas = "Por ID proveedor" Then
             condicion = " and oidprov like @bfind ORDER BY onombreprov asc"
             MyCommand.Parameters.AddWithValue("@bfind", bfind & "%")
@@ -123,7 +123,7 @@ Public Class ListOc
                     Dim nstatus As Int16 = Val(MyData.Rows(i).Item("ostatus").ToString)
                     ' The values must follow the column order added above. hacer reads the
                     ' document number from column 1, and the status code lands in column 5.
-                    dbhistoric.Rows.Add(FechaFormatedCustomFromYMD(MyData.Rows(i).Item("odate").ToString), MyData.Rows(i).Item("oidlist").ToString.ToUpper, MyData.Rows(i).Item("onombreprov").ToString.ToUpper, Replace(MyData.Rows(i).Item("orifprov").ToString, "-", ""), MyData.Rows(i).Item("oidprov").ToString, MyData.Rows(i).Item("omoneda").ToString, nstatus, MyData.Rows(i).Item("oidea").ToString)
+                    dbhistoric.Rows.Add(FechaFormatedCustomFromYMD(MyData.Rows(i).Item("odate").ToString), MyData.Rows(i).Item("oidlist").ToString.ToUpper, MyData.Rows(i).Item("onombreprov").ToString.ToUpper, Replace(MyData.Rows(i).Item("orifprov").ToString, "-", ""), MyData.Rows(i).Item("oidprov").ToString, nstatus, MyData.Rows(i).Item("omoneda").ToString, MyData.Rows(i).Item("oidea").ToString)
                     ' These colours match the legend in the status strip: 2 green, 3 yellow, 4
                     ' blue. Status 0 and any other code keep the default background.
                     If nstatus = 2 Then
@@ -143,6 +143,7 @@ Public Class ListOc
             Return regresar
         Catch myerror As Exception
             CN_Close(CoN)
+            MsgBox(myerror.Message, MsgBoxStyle.Exclamation, "Error")
             Return False
         End Try
     End Function
@@ -165,6 +166,7 @@ Public Class ListOc
             End If
         Catch ex As Exception
         End Try
+        nsave.Dispose()
     End Sub
 
     Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs) Handles ToolStripButton6.Click
