@@ -377,13 +377,15 @@ Public Class LotesFull
         If CDbl(lblmaxexiste.Text) + CDbl(lbltodos.Text) > CDbl(lblquanty.Text) Then
             MsgBox("¡No puede agregar cantidades superiores a las previamente especificadas en el Producto = " & lblquanty.Text & "!", vbExclamation, "Cantidades incorrectas")
         Else
-            If loedita = 0 Then
-                ' The duplicate check runs only for new lots.
+            ' The duplicate check runs for new lots and for lots whose number was changed.
+            If loedita = 0 OrElse Not String.Equals(txtlote.Text, CStr(txtlote.Tag), StringComparison.OrdinalIgnoreCase) Then
                 If aValidarLote(lblidfull.Text, txtlote.Text) Then
                     MsgBox("¡Ya existe ese numero de Lote vinculado a este Producto!", MsgBoxStyle.Information, "Lote Duplicado")
                     txtlote.Focus()
                     Exit Sub
                 End If
+            End If
+            If loedita = 0 Then
                 ' The lot number is upper-cased and cut to 20 characters. The date is written from
                 ' the first 10 characters of the picker value's string form.
                 If CrearVarios("INSERT INTO lotes(lpcode, lpcombo, lpvence,lexiste,lexiste1,lexiste2,lexiste3,lexiste4,lexiste5,lexiste6,lexiste7,lexiste8,lexiste9,lexiste10,lpprecio) VALUES('" & MySqlHelper.EscapeString(lblidfull.Text) & "','" & MySqlHelper.EscapeString(Strings.Left(txtlote.Text.ToUpper, 20)) & "','" & FechaFormatedYMD(Strings.Left(txtdate.Value, 10)) & "'," & PrepararMontosDBLparaDB(CDbl(txtexistencia.Text)) & "," & PrepararMontosDBLparaDB(CDbl(txtdeposito1.Text)) & "," & PrepararMontosDBLparaDB(CDbl(txtdeposito2.Text)) & "," & PrepararMontosDBLparaDB(CDbl(txtdeposito3.Text)) & "," & PrepararMontosDBLparaDB(CDbl(txtdeposito4.Text)) & "," & PrepararMontosDBLparaDB(CDbl(txtdeposito5.Text)) & "," & PrepararMontosDBLparaDB(CDbl(txtdeposito6.Text)) & "," & PrepararMontosDBLparaDB(CDbl(txtdeposito7.Text)) & "," & PrepararMontosDBLparaDB(CDbl(txtdeposito8.Text)) & "," & PrepararMontosDBLparaDB(CDbl(txtdeposito9.Text)) & "," & PrepararMontosDBLparaDB(CDbl(txtdeposito10.Text)) & "," & PrepararMontosDBLparaDB(CDbl(txtpreciolote.Text)) & ");", 0) Then MsgBox("Lote # " & txtlote.Text & " Creado Satisfactoriamente", vbInformation, "Lote Creado")
