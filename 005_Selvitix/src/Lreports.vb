@@ -565,7 +565,7 @@ Public Class Lreports
                             ' values are dbhResult columns 15 and 16, already turned into
                             ' "#,##0.00" text. A non-numeric value there throws at this line and
                             ' the Catch below returns False.
-                            HolePlay.Rows.Add(dbhResult(0, Ie).Value, dbhResult(1, Ie).Value, dbhResult(2, Ie).Value, dbhResult(3, Ie).Value, dbhResult(4, Ie).Value, dbhResult(5, Ie).Value, dbhResult(6, Ie).Value, dbhResult(7, Ie).Value, dbhResult(8, Ie).Value, dbhResult(9, Ie).Value, dbhResult(10, Ie).Value, dbhResult(11, Ie).Value, dbhResult(12, Ie).Value, dbhResult(13, Ie).Value, dbhResult(14, Ie).Value, Format(CDbl(dbhResult(15, Ie).Value), "#,##0.00"), Format(CDbl(dbhResult(16, Ie).Value), "#,##0.00"), dbhResult(17, Ie).Value, dbhResult(2, Ie).Value, dbhResult(18, Ie).Value, dbhResult(19, Ie).Value, dbhResult(20, Ie).Value, dbhResult(21, Ie).Value, dbhResult(22, Ie).Value, dbhResult(23, Ie).Value, dbhResult(24, Ie).Value, dbhResult(25, Ie).Value, dbhResult(26, Ie).Value)
+                            HolePlay.Rows.Add(dbhResult(0, Ie).Value, dbhResult(1, Ie).Value, dbhResult(2, Ie).Value, dbhResult(3, Ie).Value, dbhResult(4, Ie).Value, dbhResult(5, Ie).Value, dbhResult(6, Ie).Value, dbhResult(7, Ie).Value, dbhResult(8, Ie).Value, dbhResult(9, Ie).Value, dbhResult(10, Ie).Value, dbhResult(11, Ie).Value, dbhResult(12, Ie).Value, dbhResult(13, Ie).Value, dbhResult(14, Ie).Value, Format(CDbl(dbhResult(15, Ie).Value), "#,##0.00"), Format(CDbl(dbhResult(16, Ie).Value), "#,##0.00"), dbhResult(17, Ie).Value, dbhResult(18, Ie).Value, dbhResult(19, Ie).Value, dbhResult(20, Ie).Value, dbhResult(21, Ie).Value, dbhResult(22, Ie).Value, dbhResult(23, Ie).Value, dbhResult(24, Ie).Value, dbhResult(25, Ie).Value, dbhResult(26, Ie).Value)
                             ' The sums use the raw cell values, not the formatted text just placed
                             ' in the row, so the group separators never have to be parsed back.
                             totales_ventas(0) += dbhResult(11, Ie).Value 'Cantidades Totales
@@ -790,8 +790,8 @@ Public Class Lreports
         Dim Explot2 As New SaveFileDialog()
         Explot2.Title = "Exportar Reporte o Informe Simplificado"
         Explot2.Filter = "Archivo de texto delimitado por Pipeline (*.txt) |*.txt"
-        ' The Try covers both the dialog and the export; an exception ends the action with no
-        ' message.
+        ' The Try covers both the dialog and the export; an exception ends the action with an
+        ' error message.
         Try
             If Explot2.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' This is the pipe-delimited version, with no title and no totals block, unlike
@@ -803,7 +803,7 @@ Public Class Lreports
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Exportar")
         End Try
 
     End Sub
@@ -814,7 +814,7 @@ Public Class Lreports
         ' Both filter choices get the same tab-delimited export; the chosen extension only changes
         ' the file name.
         Exploter.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
-        ' An exception in the dialog or the export ends the action with no message.
+        ' An exception in the dialog or the export ends the action with an error message.
         Try
             If Exploter.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' Same totals block as the send button: captions and values 1 to 18, values
@@ -826,7 +826,7 @@ Public Class Lreports
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Exportar")
         End Try
 
     End Sub
