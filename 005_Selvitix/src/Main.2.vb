@@ -347,7 +347,7 @@ Partial Public Class Main
             Try
                 ' If the font cannot be built, the label is hidden and the animation stops rather
                 ' than retrying on the next tick.
-                Dim fontnew As New Font(lblconfiguration.Font.ToString, CInt(TMRENVOCA.Tag), FontStyle.Bold)
+                Dim fontnew As New Font(lblconfiguration.Font.FontFamily, CInt(TMRENVOCA.Tag), FontStyle.Bold)
                 lblconfiguration.Font = fontnew
                 If Not lblconfiguration.Visible Then
                     lblconfiguration.Visible = True
