@@ -1214,7 +1214,7 @@ Public Class MchSePotocols
             Dim ra As New Merchan_LatinPagos
             Return ""
         End If
-        Return False
+        Return ""
     End Function
     ''' <summary>
     ''' Each provider answers for itself, and an unknown lxprot gives False.
@@ -1973,7 +1973,7 @@ Public Class MchSePotocols
                     mjTexto = ""
                     ' Joins the time and its suffix with no space between them.
                     Hora = fchs(1) & fchs(2)
-                ElseIf nsubfuncion = 3 Or nsubfuncion = 4 Then
+                ElseIf nsubfuncion = 3 Or nsubfuncion = 4 Or nsubfuncion = 5 Then
                     ' In this layout the date is day/month/year, so the parts are taken in the
                     ' order 2, 1, 0.
                     Dim fchs2 = Split(resp(13), "/")
@@ -1989,7 +1989,7 @@ Public Class MchSePotocols
                     mjTexto = resp(11)
                     ' The reply carries no time here, so the main form's clock label supplies it.
                     Hora = My.Forms.Main.lblhora.Text
-                ElseIf nsubfuncion = 7 Then
+                ElseIf nsubfuncion = 7 Or nsubfuncion = 8 Then
                     Dim fchs2 = Split(resp(13), "/")
                     Dim montov = resp(12).Replace(",", "").Replace(".", "")
                     montov = Left(montov, montov.Length - 2) & "," & Right(montov, 2)
