@@ -137,7 +137,11 @@ Public Class MediosPagosAdd
             xIsNegado = " where mpemiteorecibe<>1"
         End If
         If IsAutoPagoDone Then
-            xIsNegado = xIsNegado + " and mautopago=true"
+            If xIsNegado = "" Then
+                xIsNegado = " where mautopago=true"
+            Else
+                xIsNegado = xIsNegado + " and mautopago=true"
+            End If
         End If
         MyCommand.CommandText = "select * from fmediospagos" + xIsNegado + " order by mpposicion asc"
 
@@ -757,6 +761,7 @@ Public Class MediosPagosAdd
                 Dim aa As Integer
                 For aa = 0 To Db1.RowCount - 1
                     If Db1.Item(3, aa).Value = Esther.DevCategoriaMedioPagoSTR(1) Then 'efectivo moneda base
+                        Db1.CurrentCell = Db1.Item(1, aa)
                         Db1.Rows(aa).Selected = True
                         slrow = aa
                         Refresh()
