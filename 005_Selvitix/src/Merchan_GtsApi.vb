@@ -20,9 +20,9 @@ Public Class Merchan_GtsApi
         ' Dashes and dots are removed so only the ID characters reach the tool.
         Dim nMDocId As String = Replace(Replace(Ncedula, "-", ""), ".", "")
         Dim confmran = GenerarNumeroAleatorioEntre(1, 1000).ToString
-        Dim nHora As String = Replace(Replace(Format(TimeOfDay(), "hh:mm:ss"), ":", ""), "/", "")
+        Dim nHora As String = Replace(Replace(Format(TimeOfDay(), "HH:mm:ss"), ":", ""), "/", "")
         ' The reference is a random 1 to 1000 number, then day, month and year (not zero-padded),
-        ' then hhmmss. "hh" is the 12-hour hour. The result is at most 4+2+2+4+6 = 18 characters,
+        ' then HHmmss. "HH" is the 24-hour hour. The result is at most 4+2+2+4+6 = 18 characters,
         ' under the 30 limit.
         Dim NroReferencia As String = Left(confmran & Today.Date.Day & Today.Date.Month & Today.Date.Year & nHora, 30)
 
@@ -54,7 +54,7 @@ Public Class Merchan_GtsApi
         Dim nPrecio As String = Replace(Replace(My_Formati(Nmonto, DecTot, 0), ",", ""), ".", "")
         Dim nMDocId As String = Replace(Replace(Ncedula, "-", ""), ".", "")
         Dim confmran = GenerarNumeroAleatorioEntre(1, 1000).ToString
-        Dim nHora As String = Replace(Replace(Format(TimeOfDay(), "hh:mm:ss"), ":", ""), "/", "")
+        Dim nHora As String = Replace(Replace(Format(TimeOfDay(), "HH:mm:ss"), ":", ""), "/", "")
         Dim NroReferencia As String = Left(confmran & Today.Date.Day & Today.Date.Month & Today.Date.Year & nHora, 30)
 
         ValidarDatosInfParam()
@@ -81,7 +81,7 @@ Public Class Merchan_GtsApi
         Dim nPrecio As String = Replace(Replace(My_Formati(Nmonto, DecTot, 0), ",", ""), ".", "")
         Dim nMDocId As String = Replace(Replace(Ncedula, "-", ""), ".", "")
         Dim confmran = GenerarNumeroAleatorioEntre(1, 1000).ToString
-        Dim nHora As String = Replace(Replace(Format(TimeOfDay(), "hh:mm:ss"), ":", ""), "/", "")
+        Dim nHora As String = Replace(Replace(Format(TimeOfDay(), "HH:mm:ss"), ":", ""), "/", "")
         Dim NroReferencia As String = Left(confmran & Today.Date.Day & Today.Date.Month & Today.Date.Year & nHora, 30)
 
         ValidarDatosInfParam()
@@ -108,7 +108,7 @@ Public Class Merchan_GtsApi
         Dim nPrecio As String = Replace(Replace(My_Formati(Nmonto, DecTot, 0), ",", ""), ".", "")
         Dim nMDocId As String = Replace(Replace(Ncedula, "-", ""), ".", "")
         Dim confmran = GenerarNumeroAleatorioEntre(1, 1000).ToString
-        Dim nHora As String = Replace(Replace(Format(TimeOfDay(), "hh:mm:ss"), ":", ""), "/", "")
+        Dim nHora As String = Replace(Replace(Format(TimeOfDay(), "HH:mm:ss"), ":", ""), "/", "")
         Dim NroReferencia As String = Left(confmran & Today.Date.Day & Today.Date.Month & Today.Date.Year & nHora, 30)
 
         ValidarDatosInfParam()
@@ -309,7 +309,9 @@ Public Class Merchan_GtsApi
         Dim splposer() As String = Split(posesr, "|")
         If UBound(splposer) > 0 Then
             Me.RutaGTSApiLocal = splposer(1)
-            Me.RutaBouchers = splposer(2)
+            If UBound(splposer) > 1 Then
+                Me.RutaBouchers = splposer(2)
+            End If
         End If
     End Sub
     Private Sub PreparaVariablesDatos()
@@ -432,8 +434,9 @@ Public Class Merchan_GtsApi
             ' WaitForExit has no timeout, so the caller's thread blocks until the tool exits. The
             ' result file can only be read after that. The exit code is not checked: True means
             ' only that the process started.
-            Dim proceso As System.Diagnostics.Process = Process.Start(start)
-            proceso.WaitForExit()
+            Using proceso As System.Diagnostics.Process = Process.Start(start)
+                proceso.WaitForExit()
+            End Using
             Return True
         Catch ex As Exception
             Return False
