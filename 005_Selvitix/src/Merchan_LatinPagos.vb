@@ -234,16 +234,17 @@ Public Class Merchan_LatinPagos
             Using StreamEsctritura As Stream = LaWeb.GetRequestStream()
                 StreamEsctritura.Write(datosLeerWEB, 0, datosLeerWEB.Length)
             End Using
-            Dim LarespuestaLatinPago As WebResponse = LaWeb.GetResponse()
-            tokenLP = ""
-            Dim cdStatix As Integer = CType(LarespuestaLatinPago, HttpWebResponse).StatusCode
-            If cdStatix = 200 Then
+            Using LarespuestaLatinPago As WebResponse = LaWeb.GetResponse()
+                tokenLP = ""
+                Dim cdStatix As Integer = CType(LarespuestaLatinPago, HttpWebResponse).StatusCode
+                If cdStatix = 200 Then
 
-                Dim subStream As Stream = LarespuestaLatinPago.GetResponseStream()
-                Dim SreaderArch As New StreamReader(subStream)
-                tokenLP = SreaderArch.ReadToEnd()
+                    Dim subStream As Stream = LarespuestaLatinPago.GetResponseStream()
+                    Dim SreaderArch As New StreamReader(subStream)
+                    tokenLP = SreaderArch.ReadToEnd()
 
-            End If
+                End If
+            End Using
             ' Twenty commas are appended so that indexes 0 and 3 exist even for a short or empty
             ' reply. Braces are removed and the text is cut at every comma, so a value containing
             ' a comma splits apart. Example: {"code":200,"a":1,"b":2,"t":"xyz"} gives element 0
@@ -255,7 +256,8 @@ Public Class Merchan_LatinPagos
                 If codigorespuestas = 200 Then
 
                     tokenLP = Replace(DevStrSecond(llermensajenuevo(3), 1), """", "")
-
+                Else
+                    tokenLP = ""
                 End If
             End If
             Return tokenLP
@@ -515,10 +517,11 @@ Public Class Merchan_LatinPagos
         Dim recibo = ""
 
         Dim stbfoperac As String = ""
-        ' With recibo empty, the 28 line feeds become 28 pipes, so nreci is never empty here.
+        ' With recibo empty, the 28 line feeds become 28 pipes, so nreci is never empty and the
+        ' test is made on recibo.
         Dim nreci As String = Replace(recibo & StrDup(6 * 2 + 16, vbLf), vbLf, "|")
         LocalAnswer = nreci
-        If nreci <> "" Then
+        If recibo <> "" Then
             ' Nnametemp = 1 writes to temp1.txt, replacing the previous copy, and draws no voucher
             ' number.
             Dim nameArch As String = Save_TiquetePos(nreci, 1)
@@ -546,7 +549,7 @@ Public Class Merchan_LatinPagos
         Try
             Dim nlecturas$
             Dim stblotememo As String = ""
-            ' The inner Catch swallows read errors, so partial text can still come back with code
+            ' A read error returns code 199, so partial text never comes back with code
             ' 201.
             Try
 
@@ -563,7 +566,7 @@ Public Class Merchan_LatinPagos
 
 
             Catch ex As Exception
-
+                Return PreparaErrAnswer(199, "No se encontraron los Datos")
             Finally
                 FileClose(1)
             End Try
@@ -657,6 +660,7 @@ Public Class Merchan_LatinPagos
                     'string	Número de factura
                     PAuthorizationCode = dataContainerObj.data.transaction_c2p_response("authorization_code")
                     'string	Código de Autorización
+                    If Ptrx_status = "verified" Then Ptrx_status = "approved"
 
                 End If
 
@@ -769,11 +773,15 @@ Public Class Merchan_LatinPagos
                 StreamEsctritura.Write(byteJamDatin, 0, byteJamDatin.Length)
             End Using
 
-            Dim LarespuestaWEB As WebResponse = LaWeb.GetResponse()
-            Dim Estatuscode As Integer = CType(LarespuestaWEB, HttpWebResponse).StatusCode
+            Dim Estatuscode As Integer
+            Dim resultado As String
+            Using LarespuestaWEB As WebResponse = LaWeb.GetResponse()
+                Estatuscode = CType(LarespuestaWEB, HttpWebResponse).StatusCode
 
-            Dim EsperaEnvio As StreamReader = New StreamReader(LarespuestaWEB.GetResponseStream())
-            Dim resultado As String = EsperaEnvio.ReadToEnd()
+                Using EsperaEnvio As StreamReader = New StreamReader(LarespuestaWEB.GetResponseStream())
+                    resultado = EsperaEnvio.ReadToEnd()
+                End Using
+            End Using
             ' HTTP 200 is returned with the prefix "201" and any other status with its own number.
             ' WebRequest.GetResponse throws for error statuses, so those usually arrive through
             ' the Catch as "199|".
@@ -832,25 +840,27 @@ Public Class Merchan_LatinPagos
                 StreamEsctritura.Write(byteJamDatin, 0, byteJamDatin.Length)
             End Using
 
-            Dim LarespuestaWEB As WebResponse = LaWeb.GetResponse()
-            Dim Strree As String = "Ninguna"
+            Using LarespuestaWEB As WebResponse = LaWeb.GetResponse()
+                Dim Strree As String = "Ninguna"
 
-            Dim Estatuscode As Integer = CType(LarespuestaWEB, HttpWebResponse).StatusCode
-            If Estatuscode = 200 Then
+                Dim Estatuscode As Integer = CType(LarespuestaWEB, HttpWebResponse).StatusCode
+                If Estatuscode = 200 Then
 
-                Dim EsperaEnvio As StreamReader = New StreamReader(LarespuestaWEB.GetResponseStream())
-                Dim resultado As String = EsperaEnvio.ReadToEnd()
-                Strree = resultado
-            ElseIf Estatuscode = 102 Then
+                    Using EsperaEnvio As StreamReader = New StreamReader(LarespuestaWEB.GetResponseStream())
+                        Dim resultado As String = EsperaEnvio.ReadToEnd()
+                        Strree = resultado
+                    End Using
+                ElseIf Estatuscode = 102 Then
 
-                PreparaErrorJasonA(1, " // Post " & Estatuscode & " ERR_CONNECTION_REFUSED")
-            ElseIf Estatuscode = 403 Then
-                PreparaErrorJasonA(1, " // Post " & Estatuscode & " Datos Invalidos")
-            Else
+                    PreparaErrorJasonA(1, " // Post " & Estatuscode & " ERR_CONNECTION_REFUSED")
+                ElseIf Estatuscode = 403 Then
+                    PreparaErrorJasonA(1, " // Post " & Estatuscode & " Datos Invalidos")
+                Else
 
 
-            End If
-            Return Strree
+                End If
+                Return Strree
+            End Using
         Catch ex As Exception
 
             Return PreparaErrorJasonA(Err.Number, Err.Description)
@@ -1047,6 +1057,7 @@ Public Class Merchan_LatinPagos
     Friend Function Save_TiquetePos(ento As String, Optional Nnametemp As Byte = 0) As String
         If ento = "" Then Return ""
         Dim nretobar As String = ""
+        Dim numtomado As Boolean = False
         If Left(ento, 16) = "COMPRA|Sin Datos" Then Return ""
         Try
 
@@ -1062,6 +1073,7 @@ Public Class Merchan_LatinPagos
             ' reuses temp1.txt, overwriting it.
             If Nnametemp = 0 Then
                 Dim ll1 As Integer = AumentarNumbers("k"c)
+                numtomado = True
                 rarch2$ = ll1.ToString
                 nlecturas2 &= Left("     NRO. DORDABEX:" & ll1, 30) & vbCrLf
             End If
@@ -1080,8 +1092,8 @@ Public Class Merchan_LatinPagos
             Return nretobar
         Catch ex As Exception
             FileClose(1)
-            ' Returns the number drawn above to the counter, so a failed write does not use it up.
-            DisminuirNumbers("k"c)
+            ' Returns the number drawn above, if any, to the counter, so a failed write does not use it up.
+            If numtomado Then DisminuirNumbers("k"c)
             Return ""
         End Try
     End Function
