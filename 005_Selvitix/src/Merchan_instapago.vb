@@ -167,6 +167,7 @@ Public Class Merchan_instapago
         Dim Nmerchantid As String = Replace(Replace(Ncedula, "-", ""), ".", "")
         If Not IsNumeric(Nmerchantid) Then Nmerchantid = ""
         '********
+        ValidarDatosInfParam()
         NMerchantParam.Length = 0
         Tpay_GetDatosCard.PrepararEspacios(TiPoCard, Ncedula, Nmonto, 0, DirWebLonmin, LuKeyID, LuPublicKeyID, "", "",
                                            OrderNumber, NrumeroPasarellaInterna, 1)
@@ -203,6 +204,7 @@ Public Class Merchan_instapago
         ' The third argument differs per method: 0 here, 1 in Validar_PagoMovil, 4 in both
         ' received-transfer methods, 3 in RealizarCobro, 2 in EnviarCambio, 5 in
         ' EnviarTransferencia and 6 in Validar_TransferenciaEmitida.
+        NMerchantParam.Length = 0
         Tpay_GetdatosPmovil.PrepararEspacio(Ncedula, Nmonto, 0, DirWebLonmin, LuKeyID, LuPublicKeyID,
                                             PhoneNumberVinculed, "", BancosReciben, NrumeroPasarellaInterna)
         Tpay_GetdatosPmovil.ShowDialog()
@@ -237,6 +239,7 @@ Public Class Merchan_instapago
             Dim objSerial As New Script.Serialization.JavaScriptSerializer()
             InstapagoReceiptData = objSerial.Deserialize(Of MyInstapagoQrData)(datoJason)
             MyMessage = InstapagoReceiptData.message
+            estatuspago = True
             If estatuspago Then
                 Try
                     nQr = InstapagoReceiptData.qrCode
@@ -387,7 +390,8 @@ Public Class Merchan_instapago
             ResultTraORes = False
         End If
         Dim arT1() As String = Split(LocalAnswer, "|")
-        Dim LimitR As Integer = CInt(Val(arT1(7)))
+        Dim LimitR As Integer = 0
+        If UBound(arT1) >= 7 Then LimitR = CInt(Val(arT1(7)))
         If ResultTraORes Then
             ' On success the receipt is saved, and LocalAnswer becomes the voucher path, then the
             ' title, then the old fields. Each original field therefore moves two places to the
@@ -438,9 +442,9 @@ Public Class Merchan_instapago
         End If
         '*****
         ValidarDatosInfParam()
-        Dim HoraLocal As String = Replace(Replace(Format(TimeOfDay, "hh:mm:ss"), ":", ""), "/", "")
+        Dim HoraLocal As String = Replace(Replace(Format(TimeOfDay, "HH:mm:ss"), ":", ""), "/", "")
         ' Day and month are not zero-padded, so the length varies: day 5 and month 3 give "53"
-        ' before the four-digit year. The time uses hh, a 12-hour clock. The whole stays under 20
+        ' before the four-digit year. The time uses HH, a 24-hour clock. The whole stays under 20
         ' characters.
         Dim IDFechaOK As String = Left(Today.Date.Day & Today.Date.Month & Today.Date.Year & HoraLocal, 20)
         If Nropedidofactura = "empty" Then
@@ -476,8 +480,8 @@ Public Class Merchan_instapago
         End If
         '*****
         ValidarDatosInfParam()
-        Dim HoraLocal As String = Replace(Replace(Format(TimeOfDay, "hh:mm:ss"), ":", ""), "/", "")
-        ' Same order-number scheme as EnviarCambio: unpadded date, 12-hour time, random five
+        Dim HoraLocal As String = Replace(Replace(Format(TimeOfDay, "HH:mm:ss"), ":", ""), "/", "")
+        ' Same order-number scheme as EnviarCambio: unpadded date, 24-hour time, random five
         ' digits for "empty", then cut to 12.
         Dim IDFechaOK As String = Left(Today.Date.Day & Today.Date.Month & Today.Date.Year & HoraLocal, 20)
         If Nropedidofactura = "empty" Then
@@ -624,6 +628,7 @@ Public Class Merchan_instapago
                 Loop 'Keep reading until the End Of File.
                 FileClose(1)
             Catch ef As Exception
+                Return PreparaErrAnswer(199, "No se encontraron los Datos")
             Finally
                 FileClose(1)
             End Try
@@ -659,9 +664,8 @@ Public Class Merchan_instapago
         Dim myCliente As New MerchantPOS.POS.Cliente
         Dim myRes As Object = myCliente.ObtenerSerial()
         If myRes.Exito Then Return myRes.Mensaje
-        ' A failed read returns the Boolean False, which converts to the string "False", so
-        ' callers must test for that text.
-        Return False
+        ' A failed read returns "", which the caller takes as failure.
+        Return ""
     End Function
 
     Public Function GetCommVpos(ByVal laadressStr As String, ByVal paramSTR As String) As String
@@ -671,11 +675,13 @@ Public Class Merchan_instapago
             Dim fullurlGet As String = laadressStr & paramSTR
             Dim objRequestPost As System.Net.WebRequest = System.Net.WebRequest.Create(fullurlGet)
             objRequestPost.ContentType = "application/x-www-form-urlencoded"
-            Dim objResponsePost As System.Net.WebResponse = objRequestPost.GetResponse()
-            Dim objStNew As System.IO.Stream = objResponsePost.GetResponseStream()
-            Dim objReadStream As New System.IO.StreamReader(objStNew)
-            Dim EndProsTrans As String = objReadStream.ReadToEnd()
-            Return EndProsTrans
+            Using objResponsePost As System.Net.WebResponse = objRequestPost.GetResponse()
+                Dim objStNew As System.IO.Stream = objResponsePost.GetResponseStream()
+                Using objReadStream As New System.IO.StreamReader(objStNew)
+                    Dim EndProsTrans As String = objReadStream.ReadToEnd()
+                    Return EndProsTrans
+                End Using
+            End Using
         Catch ex As Exception
             ' Errors come back as JSON with codRespuesta "ErrCom" (code 1). AdministraResultados
             ' recognises this and shows the communication-error message instead of treating it as
@@ -698,21 +704,23 @@ Public Class Merchan_instapago
             Using datastream As Stream = objRequestPost.GetRequestStream()
                 datastream.Write(bytes, 0, bytes.Length)
             End Using
-            Dim objResponsePost As System.Net.WebResponse = objRequestPost.GetResponse
-            Dim EndProsTrans As String = "Ninguna"
-            ' Only a 200 response returns the body. Any other status that does not throw returns
-            ' "Ninguna".
-            Dim estatus As Integer = CType(objResponsePost, System.Net.HttpWebResponse).StatusCode
-            If estatus = 200 Then
-                Dim objStNew As New System.IO.StreamReader(objResponsePost.GetResponseStream())
-                Dim EndPros As String = objStNew.ReadToEnd()
-                EndProsTrans = EndPros
-            ElseIf estatus = 102 Then
-                PreparaErrorJasonA(1, " // Post " & estatus.ToString & " ERR_CONNECTION_REFUSED")
-            ElseIf estatus = 403 Then
-                PreparaErrorJasonA(1, " // Post " & estatus.ToString & " Datos Invalidos")
-            End If
-            Return EndProsTrans
+            Using objResponsePost As System.Net.WebResponse = objRequestPost.GetResponse
+                Dim EndProsTrans As String = "Ninguna"
+                ' Only a 200 response returns the body. Any other status that does not throw returns
+                ' "Ninguna".
+                Dim estatus As Integer = CType(objResponsePost, System.Net.HttpWebResponse).StatusCode
+                If estatus = 200 Then
+                    Using objStNew As New System.IO.StreamReader(objResponsePost.GetResponseStream())
+                        Dim EndPros As String = objStNew.ReadToEnd()
+                        EndProsTrans = EndPros
+                    End Using
+                ElseIf estatus = 102 Then
+                    PreparaErrorJasonA(1, " // Post " & estatus.ToString & " ERR_CONNECTION_REFUSED")
+                ElseIf estatus = 403 Then
+                    PreparaErrorJasonA(1, " // Post " & estatus.ToString & " Datos Invalidos")
+                End If
+                Return EndProsTrans
+            End Using
         Catch ex As Exception
             ' Unless Err.Number is 1, codRespuesta carries the numeric error code rather than
             ' "ErrCom", so AdministraResultados does not show the communication message for it.
@@ -768,19 +776,21 @@ Public Class Merchan_instapago
             Using datastream As Stream = objRequestPost.GetRequestStream()
                 datastream.Write(bytes, 0, bytes.Length)
             End Using
-            Dim objResponsePost As System.Net.WebResponse = objRequestPost.GetResponse
-            Dim EndProsTrans As String = "Ninguna"
-            Dim estatus As Integer = CType(objResponsePost, System.Net.HttpWebResponse).StatusCode
-            If estatus = 200 Then
-                Dim objStNew As New System.IO.StreamReader(objResponsePost.GetResponseStream())
-                Dim EndPros As String = objStNew.ReadToEnd()
-                EndProsTrans = EndPros
-            ElseIf estatus = 102 Then
-                PreparaErrorJasonA(1, " // Delete " & estatus.ToString & " ERR_CONNECTION_REFUSED")
-            ElseIf estatus = 403 Then
-                PreparaErrorJasonA(1, " // Post " & estatus.ToString & " Datos Invalidos")
-            End If
-            Return EndProsTrans
+            Using objResponsePost As System.Net.WebResponse = objRequestPost.GetResponse
+                Dim EndProsTrans As String = "Ninguna"
+                Dim estatus As Integer = CType(objResponsePost, System.Net.HttpWebResponse).StatusCode
+                If estatus = 200 Then
+                    Using objStNew As New System.IO.StreamReader(objResponsePost.GetResponseStream())
+                        Dim EndPros As String = objStNew.ReadToEnd()
+                        EndProsTrans = EndPros
+                    End Using
+                ElseIf estatus = 102 Then
+                    PreparaErrorJasonA(1, " // Delete " & estatus.ToString & " ERR_CONNECTION_REFUSED")
+                ElseIf estatus = 403 Then
+                    PreparaErrorJasonA(1, " // Post " & estatus.ToString & " Datos Invalidos")
+                End If
+                Return EndProsTrans
+            End Using
         Catch ex As Exception
             Return PreparaErrorJasonA(Err.Number, Err.Description)
         End Try
@@ -1142,6 +1152,7 @@ Public Class Merchan_instapago
     Friend Function Save_TiquetePos(ByVal ento As String) As String
         Dim DirAlmacen As String
         Dim NuevoPath As String = ""
+        Dim NumeroTomado As Boolean = False
         ' Empty input writes nothing and returns "", the same as a failed save.
         If ento = "" Then Return ""
         '*****
@@ -1165,6 +1176,7 @@ Public Class Merchan_instapago
             ' Takes the next voucher number. It names the file and is printed on the receipt, and
             ' Imprime_Voucher and Muestra_Voucher find the file by it.
             Dim NumeroDelayacion As Integer = AumentarNumbers("k"c)
+            NumeroTomado = True
             If arr_1(0) = "COMPRA" Then
                 Nistoxero += Left("TER:" & arr_1(16) & " LOTE:" & arr_1(9) & " REF:" & arr_1(4), nAncho) & vbNewLine
                 Nistoxero += Left("NRO.CTA:" & arr_1(23), nAncho) & vbNewLine
@@ -1213,7 +1225,7 @@ Public Class Merchan_instapago
         Catch ex As Exception
             FileClose(1)
             ' Gives back the number taken by AumentarNumbers, since no file was written under it.
-            DisminuirNumbers("k"c)
+            If NumeroTomado Then DisminuirNumbers("k"c)
             Return ""
         End Try
 
