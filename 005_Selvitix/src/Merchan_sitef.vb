@@ -421,13 +421,16 @@ Public Class Merchan_sitef
             ' without a body.
             Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(linx)
             request.ContentType = "application/x-www-form-urlencoded"
-            Dim response As System.Net.WebResponse = request.GetResponse()
-            Dim dataStream As System.IO.Stream = response.GetResponseStream()
-            Dim reader As New System.IO.StreamReader(dataStream)
-            ' The reply is split on spaces and its third word must be exactly "CONECTADO.", with
-            ' the period. "PINPAD ESTA CONECTADO." passes. Any exception, including the local
-            ' service being down, gives False.
-            Dim nPartes() As String = Split(reader.ReadToEnd(), " ")
+            Dim nPartes() As String
+            Using response As System.Net.WebResponse = request.GetResponse()
+                Dim dataStream As System.IO.Stream = response.GetResponseStream()
+                Using reader As New System.IO.StreamReader(dataStream)
+                    ' The reply is split on spaces and its third word must be exactly "CONECTADO.", with
+                    ' the period. "PINPAD ESTA CONECTADO." passes. Any exception, including the local
+                    ' service being down, gives False.
+                    nPartes = Split(reader.ReadToEnd(), " ")
+                End Using
+            End Using
             Dim conectado As Boolean = False
             If UBound(nPartes) > 1 Then
                 If nPartes(2) = "CONECTADO." Then conectado = True
@@ -470,7 +473,7 @@ Public Class Merchan_sitef
         ' always has at least 29 fields.
         Dim nTicket As String = Replace(vRespuesta & StrDup(28, vbLf), vbLf, "|")
         LocalAnswer = nTicket
-        If nTicket <> "" Then
+        If vRespuesta <> "" And vRespuesta <> "Ninguna" And Not vRespuesta.StartsWith("{""codRespuesta"":") Then
             ' Nnametemp 1 writes the fixed temp1.txt and takes no voucher number.
             Dim NameaTemp As String = Save_TiquetePos(nTicket, 1)
             ReciboAllPos("****" & NameaTemp & "|")
@@ -501,8 +504,9 @@ Public Class Merchan_sitef
                 End While
                 FileClose(1)
             Catch exLectura As Exception
+                Return PreparaErrAnswer(199, "No se encontraron los Datos")
             Finally
-                ' Read errors are swallowed, so a partly read voucher is still returned with 201.
+                ' A read error returns 199, so a partly read voucher is not returned with 201.
                 FileClose(1)
             End Try
             Return PreparaErrAnswer(201, contenido)
@@ -766,15 +770,17 @@ Public Class Merchan_sitef
             Using stream As System.IO.Stream = request.GetRequestStream()
                 stream.Write(datos, 0, datos.Length)
             End Using
-            Dim response As System.Net.WebResponse = request.GetResponse()
             Dim respuesta As String = ""
-            ' A 4xx or 5xx reply throws and ends in the Catch with "". Another non-200 status
-            ' leaves the body empty, and the parse below then yields "".
-            Dim codEstado As Int32 = CType(response, System.Net.HttpWebResponse).StatusCode
-            If codEstado = 200 Then
-                Dim reader As New System.IO.StreamReader(response.GetResponseStream())
-                respuesta = reader.ReadToEnd()
-            End If
+            Using response As System.Net.WebResponse = request.GetResponse()
+                ' A 4xx or 5xx reply throws and ends in the Catch with "". Another non-200 status
+                ' leaves the body empty, and the parse below then yields "".
+                Dim codEstado As Int32 = CType(response, System.Net.HttpWebResponse).StatusCode
+                If codEstado = 200 Then
+                    Using reader As New System.IO.StreamReader(response.GetResponseStream())
+                        respuesta = reader.ReadToEnd()
+                    End Using
+                End If
+            End Using
             ' Braces are stripped and the body is split on commas, so the gateway's JSON is read
             ' by position. The first pair must hold the status code and the fourth pair holds the
             ' token. The 20 extra commas make index 3 exist even for a short or empty body. A
@@ -783,8 +789,12 @@ Public Class Merchan_sitef
             If UBound(subsalArray) > 0 Then
                 Dim CodeResp As Int32 = Val(Replace(DevStrSecond(subsalArray(0), 1), """", ""))
                 ' For {"a":200,"b":1,"c":2,"d":"xyz"}, pair 0 gives 200 and pair 3 gives xyz. When
-                ' the code is anything other than 200, the raw body is returned unchanged.
-                If CodeResp = 200 Then respuesta = Replace(DevStrSecond(subsalArray(3), 1), """", "")
+                ' the code is anything other than 200, "" is returned.
+                If CodeResp = 200 Then
+                    respuesta = Replace(DevStrSecond(subsalArray(3), 1), """", "")
+                Else
+                    respuesta = ""
+                End If
             End If
             Return respuesta
         Catch ex As Exception
@@ -1058,9 +1068,9 @@ Public Class Merchan_sitef
         Dim nloRecibo As String = ""
         Dim nChekError As Boolean = False
 
-        ' "Cons" plus a 12-hour hhmmss time plus the register date without slashes. Time 03:25:09
-        ' gives "Cons032509…", and 3 a.m. and 3 p.m. produce the same digits.
-        Dim Idcomprodu As String = "Cons" & Replace(Format(TimeOfDay(), "hh:mm:ss"), ":", "") & Replace(Main.LblFecaja.Text, "/", "")
+        ' "Cons" plus a 24-hour HHmmss time plus the register date without slashes. Time 03:25:09
+        ' gives "Cons032509…", and 15:25:09 gives "Cons152509…".
+        Dim Idcomprodu As String = "Cons" & Replace(Format(TimeOfDay(), "HH:mm:ss"), ":", "") & Replace(Main.LblFecaja.Text, "/", "")
 
         ' "0" means no order number was given, and the generated one is used.
         If nropedidofactura = "0" Then nropedidofactura = Idcomprodu
@@ -1213,8 +1223,8 @@ Public Class Merchan_sitef
         ' The buffer is cleared so the bank selection is not later read as a payment result.
         NMerchantParam.Length = 0
         LocalAnswer = ""
-        ' An empty or cancelled selection still reaches this point, and the close request is sent
-        ' with adquiriente "0".
+        ' An empty or cancelled selection gives 0 and stops here without sending the close request.
+        If nselect = 0 Then Return PreparaErrAnswer(199, "Operación Cancelada")
         Dim visu As String = ConectarP2P_Sitef()
         If visu = "" Then
             MsgBox("¡Imposible validar las credenciales de conexión!", MsgBoxStyle.Exclamation, "Error de credenciales")
@@ -2060,6 +2070,7 @@ Public Class Merchan_sitef
             Return ""
         End If
 
+        Dim numeroTomado As Boolean = False
         Try
 
             Dim pyu As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\vc_i5\"
@@ -2077,6 +2088,7 @@ Public Class Merchan_sitef
                 ' The number from AumentarNumbers is the file name and is printed on the ticket.
                 ' It is taken only when Nnametemp is 0.
                 Dim imurp As Int32 = AumentarNumbers("k"c)
+                numeroTomado = True
                 namx = imurp
                 ' The 19-character label plus the number is cut to 30 characters, leaving room for
                 ' 11 digits.
@@ -2098,9 +2110,8 @@ Public Class Merchan_sitef
         Catch ex As Exception
             FileClose(1)
 
-            ' Runs for any failure in the Try, including failures that happen after the number was
-            ' taken.
-            DisminuirNumbers("k"c)
+            ' Runs only for failures that happen after the number was taken.
+            If numeroTomado Then DisminuirNumbers("k"c)
 
             Return ""
         End Try
