@@ -44,6 +44,7 @@ Partial Public Class MerchantOtp
         Dim respsn As String = amores.AbreConfIniciaVposN(NroPosPlat)
         If Not amores.ChecK_Status_RunN(NroPosPlat) Then
             MsgBox("Error al inicializar comunicación con Plataforma de Enlace", MsgBoxStyle.Exclamation, "Error de comunicación")
+            grpacciones.Enabled = False
         Else
             ' The action group is enabled only when the status check succeeds.
             grpacciones.Enabled = True
