@@ -171,10 +171,10 @@ Partial Public Class MerchantOtp
             End If
 
         ElseIf lblfuncion.Text = "Cambio" Then
-            ' The reference is built before the amount is validated. "hh" is the 12-hour clock, so
-            ' 15:25:09 gives "032509". The date comes from Main.LblFecaja with its slashes
+            ' The reference is built before the amount is validated. "HH" is the 24-hour clock, so
+            ' 15:25:09 gives "152509". The date comes from Main.LblFecaja with its slashes
             ' removed.
-            Dim reffff As String = "Cons" & Replace(Format(TimeOfDay, "hh:mm:ss"), ":", "") & Replace(Main.LblFecaja.Text, "/", "")
+            Dim reffff As String = "Cons" & Replace(Format(TimeOfDay, "HH:mm:ss"), ":", "") & Replace(Main.LblFecaja.Text, "/", "")
             If Not IsNumeric(txtmontovalor1.Text) Then
                 MsgBox("Valor en " & Mone.ToString & " incorrecto", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Valor incorrecto")
             ElseIf CDbl(txtmontovalor1.Text) <= 0 Then
@@ -321,8 +321,11 @@ Partial Public Class MerchantOtp
 
         ElseIf lblfuncion.Text = "Imprimir Voucher por Nro. DordaBex" Then
             ' Val reads the leading digits of the voucher number, so "12abc" gives 12. Text with
-            ' no leading digits gives 0.
-            Dim ressitef = Split(amores.Imprime_Voucher_NRO(NroPosPlat, Val(txtotroparametro.Text)), "|")
+            ' no leading digits gives 0, and so does a number past the Integer range; the platform
+            ' refuses 0 as an incorrect voucher number.
+            Dim nroVoucher As Double = Val(txtotroparametro.Text)
+            If nroVoucher > Integer.MaxValue Then nroVoucher = 0
+            Dim ressitef = Split(amores.Imprime_Voucher_NRO(NroPosPlat, nroVoucher), "|")
             If ressitef(0) = "201" Then
                 Anssino(True)
             Else : Anssino(False) : End If
@@ -330,8 +333,10 @@ Partial Public Class MerchantOtp
 
         ElseIf lblfuncion.Text = "Mostrar Voucher por Nro. DordaBex" Then
             ' This is the only branch that replaces the platform reply with a fixed message on
-            ' failure.
-            Dim ressitef = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, Val(txtotroparametro.Text)), "|")
+            ' failure. A number past the Integer range is sent as 0, which is not found either.
+            Dim nroVoucher As Double = Val(txtotroparametro.Text)
+            If nroVoucher > Integer.MaxValue Then nroVoucher = 0
+            Dim ressitef = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, nroVoucher), "|")
             If ressitef(0) = "201" Then
                 Anssino(True)
                 txtanswer.Text = DevolverRespuestasAnsw(ressitef)
