@@ -38,10 +38,10 @@ Partial Public Class MerchantOtp
         ElseIf lblfuncion.Text = "Validar C2P" Then
 
 
-            ' The reference is "Cons", then the time as hhmmss, then the Main.LblFecaja text with
-            ' slashes removed. "hh" is a 12-hour clock, so 02:05:07 and 14:05:07 both give 020507.
+            ' The reference is "Cons", then the time as HHmmss, then the Main.LblFecaja text with
+            ' slashes removed. "HH" is a 24-hour clock, so 02:05:07 gives 020507 and 14:05:07 gives 140507.
             ' Two operations in the same second on the same date get the same reference.
-            Dim RefLocal As String = ("Cons" & Replace((Format(TimeOfDay, "hh:mm:ss")), ":", "") + Replace(Main.LblFecaja.Text, "/", ""))
+            Dim RefLocal As String = ("Cons" & Replace((Format(TimeOfDay, "HH:mm:ss")), ":", "") + Replace(Main.LblFecaja.Text, "/", ""))
 
             If Not IsNumeric(txtmontovalor1.Text) Then
                 MsgBox("Valor en " & Mone.ToString & " incorrecto", MsgBoxStyle.Exclamation, "Valor incorrecto")
@@ -67,7 +67,7 @@ Partial Public Class MerchantOtp
         ElseIf lblfuncion.Text = "Enviar Pago Movil P2P" Then
 
 
-            Dim RefLocal As String = ("Cons" & Replace((Format(TimeOfDay, "hh:mm:ss")), ":", "") + Replace(Main.LblFecaja.Text, "/", ""))
+            Dim RefLocal As String = ("Cons" & Replace((Format(TimeOfDay, "HH:mm:ss")), ":", "") + Replace(Main.LblFecaja.Text, "/", ""))
 
             If Not IsNumeric(txtmontovalor1.Text) Then
                 MsgBox("Valor en " & Mone.ToString & " incorrecto", MsgBoxStyle.Exclamation, "Valor incorrecto")
@@ -93,7 +93,7 @@ Partial Public Class MerchantOtp
         ElseIf lblfuncion.Text = "Enviar Vuelto Digital P2P" Then
 
 
-            Dim RefLocal As String = ("Cons" & Replace((Format(TimeOfDay, "hh:mm:ss")), ":", "") + Replace(Main.LblFecaja.Text, "/", ""))
+            Dim RefLocal As String = ("Cons" & Replace((Format(TimeOfDay, "HH:mm:ss")), ":", "") + Replace(Main.LblFecaja.Text, "/", ""))
 
             If Not IsNumeric(txtmontovalor1.Text) Then
                 MsgBox("Valor en " & Mone.ToString & " incorrecto", MsgBoxStyle.Exclamation, "Valor incorrecto")
@@ -150,7 +150,14 @@ Partial Public Class MerchantOtp
         ElseIf lblfuncion.Text = "Imprimir Voucher por Nro. DordaBex" Then
             ' Val reads leading digits only, so "12a" gives 12 and an empty box gives 0. CInt
             ' throws an OverflowException for values outside the Integer range.
-            Dim asdefga As String() = Split(amores.Imprime_Voucher_NRO(NroPosPlat, CInt(Val(txtotroparametro.Text))), "|")
+            Dim nroVoucher As Integer
+            Try
+                nroVoucher = CInt(Val(txtotroparametro.Text))
+            Catch ex As OverflowException
+                MsgBox("Número de voucher incorrecto", MsgBoxStyle.Exclamation, "Valor incorrecto")
+                Exit Sub
+            End Try
+            Dim asdefga As String() = Split(amores.Imprime_Voucher_NRO(NroPosPlat, nroVoucher), "|")
             If asdefga(0) = "201" Then
                 Anssino(True)
             Else
@@ -158,7 +165,15 @@ Partial Public Class MerchantOtp
             End If
             txtanswer.Text = DevolverRespuestasAnsw(asdefga)
         ElseIf lblfuncion.Text = "Mostrar Voucher por Nro. DordaBex" Then
-            Dim asdefga As String() = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, CInt(Val(txtotroparametro.Text))), "|")
+            Dim nroVoucher As Integer
+            Try
+                nroVoucher = CInt(Val(txtotroparametro.Text))
+            Catch ex As OverflowException
+                txtanswer.Text = "Resultado No encontrado"
+                Anssino(False)
+                Exit Sub
+            End Try
+            Dim asdefga As String() = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, nroVoucher), "|")
             If asdefga(0) = "201" Then
 
                 Anssino(True)
