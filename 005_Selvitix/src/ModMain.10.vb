@@ -26,9 +26,9 @@ Partial Module ModMain
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select pcode, preferencia, pdescribe, pdepaid, pdepartamento, plinid, psublinea, pmarid, pmarca, pproid, pproveedor, pcosto, pexiste, pdeposito1, pdeposito2, pdeposito3,pdeposito4,pdeposito5,pdeposito6,pdeposito7,pdeposito8,pdeposito9,pdeposito10, phoy, piva, ptotalhoy, pden, pcomision,pmedida,pmoneydif,ptasac FROM productos where phoy > 0 order by pdescribe ASC"
-        MyAdapter.SelectCommand = MyCommand
-        MyAdapter.Fill(MyData)
         Try
+            MyAdapter.SelectCommand = MyCommand
+            MyAdapter.Fill(MyData)
             ImprimeRe = False
             Dim iva As Double
             Dim cant As Double
@@ -41,8 +41,8 @@ Partial Module ModMain
             If MyData.Rows.Count > 0 Then
 
                 ' All four report functions use file number 1, so they must run one after another.
-                ' Output mode truncates an existing file. When no rows qualify, the file is not
-                ' opened, and a file left from an earlier run with the same nfile stays as it was.
+                ' Output mode truncates an existing file. When no rows qualify, an empty file
+                ' replaces one left from an earlier run with the same nfile.
                 FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write)
 
                 For i = 0 To MyData.Rows.Count - 1
@@ -109,6 +109,9 @@ Partial Module ModMain
                 ' Set only after every row has been written. An empty result leaves the function
                 ' returning False.
                 ImprimeRe = True
+                FileClose(1)
+            Else
+                FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write)
                 FileClose(1)
             End If
 
@@ -180,6 +183,8 @@ Partial Module ModMain
                     PrintLine(1, strline.ToString)
                 Next
                 ImprimeRe = True
+            Else
+                FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write)
             End If
             CN_Close(CoN)
             FileClose(1)
@@ -217,9 +222,9 @@ Partial Module ModMain
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select pcode, preferencia, pdescribe, pdepaid, pdepartamento, plinid, psublinea, pmarid, pmarca, pproid, pproveedor, pcosto, pexiste, pdeposito1, pdeposito2, pdeposito3, pcomprometido, papartado, pehoy, piva, petotalhoy, pden, pcomision FROM productos where pehoy > 0 order by pdescribe ASC"
-        MyAdapter.SelectCommand = MyCommand
-        MyAdapter.Fill(MyData)
         Try
+            MyAdapter.SelectCommand = MyCommand
+            MyAdapter.Fill(MyData)
 
             If MyData.Rows.Count > 0 Then
 
@@ -268,7 +273,7 @@ Partial Module ModMain
                 FileClose(1)
                 ReporteDevueltos_ProductosVendidosDiario = True
             Else
-
+                FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
                 CN_Close(CoN)
                 ReporteDevueltos_ProductosVendidosDiario = False
             End If
@@ -305,9 +310,9 @@ Partial Module ModMain
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select scode, sdescribe, sdepartamento, sextras, scosto, setotalhoy, sehoy, scomision, siva FROM servicios where sehoy > 0 order by sdescribe ASC"
-        MyAdapter.SelectCommand = MyCommand
-        MyAdapter.Fill(MyData)
         Try
+            MyAdapter.SelectCommand = MyCommand
+            MyAdapter.Fill(MyData)
 
             If MyData.Rows.Count > 0 Then
                 FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
@@ -340,7 +345,7 @@ Partial Module ModMain
                 ReporteDevueltos_ServiciosVendidosDiario = True
 
             Else
-
+                FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
                 CN_Close(CoN)
                 ReporteDevueltos_ServiciosVendidosDiario = False
             End If
