@@ -106,6 +106,9 @@ Partial Module ModMain
             If PvpEnOtraMOneda Then
                 grilla.Columns(34).Visible = True
                 grilla.Columns(35).Visible = True
+            Else
+                grilla.Columns(34).Visible = False
+                grilla.Columns(35).Visible = False
             End If
             grilla.Columns(6).Visible = False
             grilla.Columns(7).Visible = False
