@@ -66,13 +66,13 @@ Partial Module ModMain
     End Function
 
     ''' <summary>
-    ''' True when any payment in paysinvoice points at this order. False also comes back when
-    ''' the connection or query fails, so False alone does not prove there are no links.
+    ''' True when any payment in paysinvoice points at this order. A failed connection or query
+    ''' also returns True.
     ''' </summary>
     Friend Function VerificarSiHayPagosVinculadosaReferencia(ByVal Nrefe As Integer) As Boolean
         'Verifica que no haya pagos vinculados a este documento para poder eliminarlo
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
-            Return False
+            Return True
         Else
             ' MyData, MyCommand, MyAdapter and CoN are shared module objects, and each call
             ' replaces their contents. CN_Close runs on both the success and the error path.
@@ -90,7 +90,7 @@ Partial Module ModMain
                 Return ExisteRegistro
             Catch ex As Exception
                 CN_Close(CoN)
-                Return False
+                Return True
             End Try
         End If
     End Function
@@ -98,7 +98,7 @@ Partial Module ModMain
     ''' <summary>
     ''' Counts withholding rows in peislr, pivva and retmcpal tied to the document, using one
     ''' connection for all three. An id of 0 or less skips every query and returns False, and
-    ''' any exception also returns False.
+    ''' any exception returns True.
     ''' </summary>
     Friend Function VerificarSiHayRetencionesVinculadosaReferencia(ByVal iddocmento As Integer) As Boolean
         'declarando mis variables de uso general
@@ -164,7 +164,7 @@ Partial Module ModMain
 
             Return nExiste
         Catch ex As Exception
-            Return False
+            Return True
         End Try
     End Function
 
