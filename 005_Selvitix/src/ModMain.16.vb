@@ -32,14 +32,6 @@ Partial Module ModMain
             Dim signo As Char = "+"c
             ' MasMenos True subtracts from btotal, and the same sign is written into the line.
             If MasMenos Then signo = "-"c
-            If SiModificaelBanco Then
-                ' Runs before the file append, so if the append later fails the balance change
-                ' stays in place and the function still returns False.
-                If Not Module1.CrearVarios("UPDATE banco SET btotal=btotal" & signo & PrepararMontosDBLparaDB(CStr(valorToTal)) & " where bid=" & IDBanco, 0) Then
-                    Set_Bancos_FeedLine = False
-                    Exit Function
-                End If
-            End If
             ' Tabs and line breaks are removed so each record stays on one line and the tab before
             ' the trailing 0 is the only one.
             concept = LimpiarCaracterStrangeSTR(ReemP(concept.Replace(vbTab, "").Replace(vbCrLf, "")))
@@ -54,6 +46,15 @@ Partial Module ModMain
             Dim numArchivo As Object = FreeFile()
             Try
                 FileOpen(numArchivo, ruta, OpenMode.Append)
+                If SiModificaelBanco Then
+                    ' Runs after the date is parsed and the file is opened, so a date or file
+                    ' that fails leaves the balance as it was.
+                    If Not Module1.CrearVarios("UPDATE banco SET btotal=btotal" & signo & PrepararMontosDBLparaDB(CStr(valorToTal)) & " where bid=" & IDBanco, 0) Then
+                        FileClose(numArchivo)
+                        Set_Bancos_FeedLine = False
+                        Exit Function
+                    End If
+                End If
                 PrintLine(numArchivo, linea & vbTab & 0)
                 FileClose(numArchivo)
                 Set_Bancos_FeedLine = True
