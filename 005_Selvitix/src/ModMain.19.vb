@@ -6,7 +6,7 @@ Imports System.Security.Cryptography
 Partial Module ModMain
     Friend Function RevisarinComb(ByVal bfind As String, ByVal strexcluir As String) As Boolean
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
-            RevisarinComb = False
+            RevisarinComb = True
             Exit Function
         End If
         MyData = New DataTable
@@ -27,6 +27,7 @@ Partial Module ModMain
             End If
         Catch ex As Exception
             CN_Close(CoN)
+            RevisarinComb = True
         End Try
     End Function
     Friend Function FindInvalidCharacters(ncadena As String) As Integer
