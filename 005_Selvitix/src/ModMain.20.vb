@@ -145,7 +145,7 @@ Partial Module ModMain
         TrabajaSucursal.lblparametros.Text = Parametras
         TrabajaSucursal.lblsentencias.Text = sentencia
         TrabajaSucursal.lblall.Text = IdSucursal
-        TrabajaSucursal.ShowDialog()
+        If Not Nomostrar Then TrabajaSucursal.ShowDialog()
     End Sub
     Friend Function PriceInDifMoneyUPS(elprecio As Double, VTASA As Double) As Double
         ' The price is returned unchanged when prices in another currency are off, or when the
@@ -255,7 +255,7 @@ Partial Module ModMain
                         suma1 = False
                         ' The comparison is strict, so a debt whose due date equals the cash date
                         ' in Main.LblFecaja is not counted yet. If either text fails to parse as a
-                        ' date, the exception returns 0, which looks like "no overdue debts".
+                        ' date, the exception is passed on to the caller.
                         If CDate(Main.LblFecaja.Text) > CDate(MyData.Rows(ic).Item("lfechavence").ToString) Then
                             suma1 = True
                         End If
@@ -271,7 +271,7 @@ Partial Module ModMain
             Return quecant
         Catch ex As Exception
             CN_Close(CoN)
-            Return 0
+            Throw
         End Try
     End Function
 
@@ -309,12 +309,12 @@ Partial Module ModMain
                     con.Close()
                 End Using
             End Using
-            ' A database error also returns False, which reads the same as "invoice not in the
-            ' ledger".
+            ' A database error returns True, so the caller deletes the entry by its reference
+            ' and writes it again rather than adding it twice.
             Return srow
         Catch ex As Exception
 
-            Return False
+            Return True
         End Try
     End Function
     Friend Function ChrInStrQty(etext As String, ncaract As String) As Integer
