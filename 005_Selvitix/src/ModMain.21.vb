@@ -166,7 +166,7 @@ Partial Module ModMain
         End If
     End Function
 
-    Public Sub ReCargarTasasdeCambio()
+    Public Sub ReCargarTasasdeCambio(Optional ByVal Avisar As Boolean = True)
         Dim MyConexion As New MySql.Data.MySqlClient.MySqlConnectionStringBuilder
         With MyConexion
             .Server = Ser_localHost
@@ -202,7 +202,8 @@ Partial Module ModMain
         Vmonexb3 = 0
         Vmonexb4 = 0
         Vmonexb5 = 0
-        ' Errors are swallowed, and the globals then keep the reset values.
+        ' Errors are shown to the user unless Avisar is False, and the globals then keep the
+        ' reset values.
         Try
             Using CON As New MySql.Data.MySqlClient.MySqlConnection(MyConexion.ToString)
                 CON.Open()
@@ -235,6 +236,7 @@ Partial Module ModMain
                 End Using
             End Using
         Catch ex As Exception
+            If Avisar Then MsgBox("No se pudieron cargar las tasas de cambio: " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 

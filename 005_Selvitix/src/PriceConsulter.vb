@@ -838,7 +838,7 @@ Public Class PriceConsulter
         ' Timer2 ticks every 10,000 ms and lcosa counts 0 to 6, so rates reload on every seventh
         ' tick, about every 70 s.
         If lcosa = 6 Then
-            ReCargarTasasdeCambio()
+            ReCargarTasasdeCambio(False)
             Label1.Text = "Actualizado " & Main.Lblfecat.Text & "  -  " & Format(TimeOfDay, "hh:mm tt")
             lcosa = 0
         Else
