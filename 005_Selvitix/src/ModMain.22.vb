@@ -32,9 +32,14 @@ Partial Module ModMain
         ' does not affect any total.
         MyCommand.CommandText = "select pcode, pventa1, pventa2, pmedida, pexiste, pdeposito1, pdeposito2, pdeposito3, pdeposito4, pdeposito5, pdeposito6, pdeposito7, pdeposito8, pdeposito9, pdeposito10, pcomprometido, pproduce, pcostoinventi, papartado, pentradasx, psalidasx, pajustadox, ptotalentradas, ptotalsalidas, ptotalajustado, pinventarioinicial, pcosto, pinproduce, ptotinproduce, pproducido, ptotalproducido, pmoneydif, piva FROM productos WHERE pden <> 1 order By pdescribe ASC"
         MyAdapter.SelectCommand = MyCommand
-        ' The fill runs before the Try, so an exception from the query reaches the caller instead
-        ' of returning False.
-        MyAdapter.Fill(MyData)
+        ' The fill runs before the main Try, so an exception from the query closes the connection
+        ' and reaches the caller instead of returning False.
+        Try
+            MyAdapter.Fill(MyData)
+        Catch
+            CN_Close(CoN)
+            Throw
+        End Try
         Try
             ' OpenMode.Output truncates the file. With no product rows the file stays empty and
             ' the function still returns True. An exception after this point leaves a partly
@@ -383,7 +388,7 @@ Partial Module ModMain
                 TotalSalProd = SumLts(21) + SumMts(21) + SumKgs(21) + SumUnd(21)
                 TotalAjuste = SumLts(20) + SumMts(20) + SumKgs(20) + SumUnd(20)
                 TotalExAct = SumLts(7) + SumMts(7) + SumKgs(7) + SumUnd(7)
-                strtmp.Append("TODAS|" & My_Formati(TotalExIni, 3, 1) & "|" & My_Formati(TotalEnt, 3, 1) & "|" & My_Formati(TotalEntProd, 3, 1) & "|" & My_Formati(TotalSal, 3, 1) & "|" & My_Formati(TotalSalProd, 3, 1) & "|" & My_Formati(TotalAjuste, 3, 1) & "|" & My_Formati(TotalExAct, DecTot, 3))
+                strtmp.Append("TODAS|" & My_Formati(TotalExIni, 3, 1) & "|" & My_Formati(TotalEnt, 3, 1) & "|" & My_Formati(TotalEntProd, 3, 1) & "|" & My_Formati(TotalSal, 3, 1) & "|" & My_Formati(TotalSalProd, 3, 1) & "|" & My_Formati(TotalAjuste, 3, 1) & "|" & My_Formati(TotalExAct, 3, 1))
                 PrintLine(1, strtmp.ToString)
 
                 strtmp.Length = 0
@@ -442,12 +447,11 @@ Partial Module ModMain
                 strtmp.Append("LITROS|" & My_Formati(SumLts(17), DecTot, 1) & "|" & My_Formati(PriceInDifMoneyDownS(SumLts(17), DevMonedaValorcambioInternaDBL(Monex1.ToString)), DecTot, 1) & "|" & My_Formati(PriceInDifMoneyDownS(SumLts(17), DevMonedaValorcambioInternaDBL(Monex2.ToString)), DecTot, 1) & vbNewLine)
                 TotalCostoActual = SumLts(17) + SumMts(17) + SumKgs(17) + SumUnd(17)
                 strtmp.Append("TODOS|" & My_Formati(TotalCostoActual, DecTot, 1) & "|" & My_Formati(PriceInDifMoneyDownS(TotalCostoActual, DevMonedaValorcambioInternaDBL(Monex1.ToString)), DecTot, 1) & "|" & My_Formati(PriceInDifMoneyDownS(TotalCostoActual, DevMonedaValorcambioInternaDBL(Monex2.ToString)), DecTot, 1) & vbNewLine)
-                ' The explanatory message replaces the default only when the difference is
-                ' positive. A negative difference keeps the "no differences" text while the
-                ' printed value is negative.
+                ' The explanatory message replaces the default whenever the difference is
+                ' nonzero, whether positive or negative.
                 DifCosto = TotalCostoActual - CostoCalculado
                 utilidadmensaje = "No Hay diferencias en costos de Invetarios."
-                If DifCosto > 0 Then utilidadmensaje = "Diferencia en Costos de inventario ocasionada por cambiar los precios de Costo de forma manual (No por compras)."
+                If Math.Round(DifCosto, DecTot) <> 0 Then utilidadmensaje = "Diferencia en Costos de inventario ocasionada por cambiar los precios de Costo de forma manual (No por compras)."
                 strtmp.Append(utilidadmensaje & "|" & My_Formati(DifCosto, DecTot, 1))
                 PrintLine(1, strtmp.ToString)
 
