@@ -327,6 +327,8 @@ Partial Module ModMain
             Dim Mdec As String = Tmp1(1)
             If Mdec = "000" Then
                 FormatearTotalesenCantidades = Tmp1(0)
+            ElseIf Mdec = "" Then
+                FormatearTotalesenCantidades = Anmonto
             Else
                 FormatearTotalesenCantidades = Tmp1(0) & eComa & Mdec
             End If
@@ -486,8 +488,17 @@ Partial Module ModMain
                 .ToolTipIcon = ToolTipIcon.Info
                 .Show(Lmsg, aktobjt, Ntime)
             End With
+            If Ntime > 0 Then
+                Dim tmrMSG As New System.Windows.Forms.Timer With {.Interval = Ntime}
+                AddHandler tmrMSG.Tick, Sub(s As Object, e As EventArgs)
+                                            tmrMSG.Stop()
+                                            tmrMSG.Dispose()
+                                            toolMSG.Dispose()
+                                        End Sub
+                tmrMSG.Start()
+            End If
         Catch ex As Exception
-
+            toolMSG.Dispose()
         End Try
     End Sub
     ''' <summary>
