@@ -34,7 +34,7 @@ Partial Module ModMain
                         Dim opt As Integer = 0
                         If Monedax = Monex1.ToString Then opt = 1
                         If Monedax = Monex2.ToString Then opt = 2
-                        If Monedax = Monex2.ToString Then opt = 3
+                        If Monedax = Monex3.ToString Then opt = 3
                         valmonedapvp = DevMonedaValorcambioDeCobroDBL(DevMonedaSTR(opt))
                         Pvp = PriceInDifMoneyDownS(Pvp, valmonedapvp)
                     End If
