@@ -145,7 +145,10 @@ Partial Module ModMain
 
         FileOpen(1, DireccionDEST, OpenMode.Output)
 
-        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
+            FileClose(1)
+            Return False
+        End If
         MyData = New DataTable
         MyCommand.Connection = CoN
         Dim linea As Integer
@@ -169,8 +172,8 @@ Partial Module ModMain
                         For linea = 0 To MyData.Rows.Count - 1
                             If IsNumeric(MyData.Rows(linea).Item("psalidasx").ToString) Then A1 += CDbl(Reemplazardecimales(MyData.Rows(linea).Item("psalidasx").ToString))
 
-                            If IsNumeric(MyData.Rows(linea).Item("ptotalsalidas").ToString) Then EA3 = CDbl(Reemplazardecimales(MyData.Rows(linea).Item("ptotalsalidas").ToString))
-                            If IsNumeric(MyData.Rows(linea).Item("pcosto").ToString) Then EA4 = My_Formati(CDbl(Reemplazardecimales(MyData.Rows(linea).Item("psalidasx").ToString)) * CDbl(Reemplazardecimales(MyData.Rows(linea).Item("pcosto").ToString)), DecTot, 0)
+                            If IsNumeric(MyData.Rows(linea).Item("ptotalsalidas").ToString) Then EA3 = CDbl(Reemplazardecimales(MyData.Rows(linea).Item("ptotalsalidas").ToString)) Else EA3 = 0
+                            If IsNumeric(MyData.Rows(linea).Item("pcosto").ToString) Then EA4 = My_Formati(CDbl(Reemplazardecimales(MyData.Rows(linea).Item("psalidasx").ToString)) * CDbl(Reemplazardecimales(MyData.Rows(linea).Item("pcosto").ToString)), DecTot, 0) Else EA4 = 0
                             ' Products with pden = 1 add nothing to the cost column, whatever
                             ' their unit cost is.
                             If Val(MyData.Rows(linea).Item("pden").ToString) = 1 Then EA4 = 0
@@ -195,6 +198,11 @@ Partial Module ModMain
                         A4 = 0
                     End If
                 Catch ex As Exception
+                    MyData.Rows.Clear()
+                    A1 = 0
+                    A2 = 0
+                    A3 = 0
+                    A4 = 0
                 End Try
             Next
             CN_Close(CoN)
@@ -221,7 +229,7 @@ Partial Module ModMain
                                 If IsNumeric(MyData.Rows(a).Item("ssalidasx").ToString) Then Convert1 = CDbl(Reemplazardecimales(MyData.Rows(a).Item("ssalidasx").ToString))
                                 If IsNumeric(MyData.Rows(a).Item("stotalsalidas").ToString) Then Convert2 = CDbl(Reemplazardecimales(MyData.Rows(a).Item("stotalsalidas").ToString))
                                 A1 += Convert1
-                                a1Cost = Convert1 * CDbl(Reemplazardecimales(MyData.Rows(a).Item("scosto").ToString))
+                                If IsNumeric(MyData.Rows(a).Item("scosto").ToString) Then a1Cost = Convert1 * CDbl(Reemplazardecimales(MyData.Rows(a).Item("scosto").ToString))
                                 a1miva = DevTaxNowValorDbl(DevTaxNameSTR(CInt(Val(MyData.Rows(a).Item("siva").ToString))))
                                 A2 += Convert2
                                 A3 += a1Cost
