@@ -62,8 +62,8 @@ Partial Module ModMain
 
                     Dim Iniciales_UnidadMWD As Double = 0
                     ' Unit cost of the opening stock, e.g. 250 / 10 = 25. It stays 0 when no
-                    ' opening cost is recorded, and it is written without My_Formati.
-                    If Iniciales_Merc > 0 Then Iniciales_UnidadMWD = Iniciales_Merc / Iniciales
+                    ' opening cost or no opening units are recorded, and it is written without My_Formati.
+                    If Iniciales_Merc > 0 AndAlso Iniciales <> 0 Then Iniciales_UnidadMWD = Iniciales_Merc / Iniciales
 
                     lineabuild.Append(My_Formati(Iniciales, DevFormatoUnidadINT(iMedida), 1) & vbTab & My_Formati(Iniciales_Merc, DecTot, 1) & vbTab & Iniciales_UnidadMWD & vbTab)
                     iInventarioInicialUni = iInventarioInicialUni + Iniciales
@@ -185,8 +185,8 @@ Partial Module ModMain
         Try
             MyAdapter.Fill(MyData)
             If MyData.Rows.Count > 0 Then
-                ' The file is opened only when rows exist. With no rows, a report from an earlier
-                ' run is left as it was.
+                ' The file is opened here when rows exist. With no rows, an empty file replaces
+                ' any report from an earlier run.
                 FileOpen(1, NRe, OpenMode.Output)
                 Dim lineaBuild As New System.Text.StringBuilder
                 Dim i As Integer
@@ -207,6 +207,9 @@ Partial Module ModMain
                 Next
                 ' FileClose is reached here only when the file was opened. The error path closes
                 ' it as well.
+                FileClose(1)
+            Else
+                FileOpen(1, NRe, OpenMode.Output)
                 FileClose(1)
             End If
             CN_Close(CoN)
