@@ -136,12 +136,10 @@ Partial Module ModMain
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select scode, sdescribe, sextras, scosto, ssalidasx, stotalsalidas, scomision, siva, smoneydif FROM servicios order by sdescribe ASC"
         MyAdapter.SelectCommand = MyCommand
-        ' Fill runs before the Try, so a query error is not logged by Errores_locales and reaches
-        ' the caller.
-        MyAdapter.Fill(MyData)
         Dim Ventatotal As Double = 0
         Dim ValorIva As Double = 0
         Try
+            MyAdapter.Fill(MyData)
             FileOpen(1, FileRes, OpenMode.Output)
 
             If MyData.Rows.Count > 0 Then
@@ -269,6 +267,7 @@ Partial Module ModMain
         FileOpen(1, FileRes, OpenMode.Output)
 
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
+            FileClose(1)
             Return False
         End If
 
@@ -310,10 +309,14 @@ Partial Module ModMain
 
                             If IsNumeric(MyData.Rows(y).Item("ptotalhoy").ToString) Then
                                 TotalIhoy = My_Formati(Reemplazardecimales(MyData.Rows(y).Item("ptotalhoy").ToString), DecTot)
+                            Else
+                                TotalIhoy = 0
                             End If
 
                             If IsNumeric(MyData.Rows(y).Item("pcosto").ToString) Then
                                 CostoTotalhoy = My_Formati(Reemplazardecimales(MyData.Rows(y).Item("phoy").ToString) * Reemplazardecimales(MyData.Rows(y).Item("pcosto").ToString), DecTot)
+                            Else
+                                CostoTotalhoy = 0
                             End If
                             ' Products with pden = 1 count in quantity and sales but add no cost.
                             If Val(MyData.Rows(y).Item("pden").ToString) = 1 Then
@@ -341,6 +344,11 @@ Partial Module ModMain
                         ValorIvaSHoy = 0
                     End If
                 Catch ex As Exception
+                    MyData.Rows.Clear()
+                    phoys = 0
+                    VentaTotalSHoy = 0
+                    CostoTotalSHoy = 0
+                    ValorIvaSHoy = 0
                 End Try
             Next Xs
             ' Cleared so the services command below carries no @codigo.
@@ -372,6 +380,8 @@ Partial Module ModMain
 
                                 If IsNumeric(MyData.Rows(y).Item("stotalhoy").ToString) Then
                                     TotalShoy = My_Formati(Reemplazardecimales(MyData.Rows(y).Item("stotalhoy").ToString), DecTot)
+                                Else
+                                    TotalShoy = 0
                                 End If
                                 VentaTotalSHoy += TotalShoy
 
