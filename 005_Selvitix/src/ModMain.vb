@@ -319,7 +319,7 @@ Partial Module ModMain
             ' PATH3, 10 PATH4, 11 PATH5, 12 PATH6, 13 TASK, 14 UDBMN, 15 PSDBM, 16 PDFRE. Only
             ' PASSDB, UDBMN and PSDBM go through DesEncriptarCadena. A non-numeric TASK or TYPE
             ' becomes 0 through Val.
-            If UBound(campos) > 13 Then
+            If UBound(campos) > 15 Then
                 AsiggDats(Replace(campos(1), "NAME=", ""), Replace(campos(3), "SERVER=", ""), Replace(campos(4), "DBASE=", ""), Replace(campos(10), "PATH4=", ""), cripto.DesEncriptarCadena(Replace(campos(5), "PASSDB=", "")), Replace(campos(6), "PATH1=", ""), Replace(campos(11), "PATH5=", ""), Replace(campos(7), "PATH2=", ""), Replace(campos(8), "PATH3=", ""), Replace(campos(12), "PATH6=", ""), CShort(Val(Replace(campos(13), "TASK=", ""))), CShort(Val(Replace(campos(2), "TYPE=", ""))), cripto.DesEncriptarCadena(Replace(campos(14), "UDBMN=", "")), cripto.DesEncriptarCadena(Replace(campos(15), "PSDBM=", "")), Replace(campos(16), "PDFRE=", ""))
             End If
             Return True
