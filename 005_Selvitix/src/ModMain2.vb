@@ -15,9 +15,15 @@ Partial Module ModMain
         Try
             If My.Computer.FileSystem.FileExists(rutaca & icode & eformat) Then
                 Dim elf As New FileStream(rutaca & icode & eformat, FileMode.Open, FileAccess.Read)
-                ReturnImage = Image.FromStream(elf)
-                elf.Close()
-                elf.Dispose()
+                Try
+                    Dim ims As New MemoryStream
+                    elf.CopyTo(ims)
+                    ims.Position = 0
+                    ReturnImage = Image.FromStream(ims)
+                Finally
+                    elf.Close()
+                    elf.Dispose()
+                End Try
             Else
                 ReturnImage = Nothing
             End If
@@ -305,6 +311,8 @@ Partial Module ModMain
                 End If
 
                 mRes = CrearVarios("Update clientes Set " & FinSQL & "=" & PrepararMontosDBLparaDB(CStr(Cia_favor)) & qlimeta, 0)
+            Else
+                CN_Close(CoN)
             End If
             Return mRes
         Catch ex As Exception
