@@ -46,6 +46,8 @@ Partial Module Module1
                     Arreglado = True
                     CrearVarios("ALTER TABLE lista_compras CHANGE buy_codigo buy_codigo INT", 1)
                 End If
+            Else
+                CN_Close(CoN)
             End If
             Return Arreglado
         Catch ex As Exception
