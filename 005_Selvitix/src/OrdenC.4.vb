@@ -210,8 +210,8 @@ Partial Public Class OrdenC
                 Try
                     MyCommand.Connection = CoN
                     ' otipo=0 limits the update to purchase-order rows. Saving always resets
-                    ' ostatus to 1 and oidea to 0. A failed update is ignored and the order file
-                    ' is still written.
+                    ' ostatus to 1 and oidea to 0. A failed connection or update returns False
+                    ' and the order file is not written.
                     MyCommand.CommandText = "update ordencyr Set odate=@odate,oidprov=@oidprov,orifprov=@orifprov,onombreprov=@onombreprov,omoneda=@omoneda,ostatus=1,oidea=0 where otipo=0 and oidlist=@oidlist;"
                     MyCommand.Parameters.Clear()
                     MyCommand.Parameters.AddWithValue("@odate", FechaFormatedYMD(lbldate.Text))
@@ -224,8 +224,12 @@ Partial Public Class OrdenC
                     MyCommand.Parameters.AddWithValue("@oidlist", Val(lblordennro.Text))
                     MyCommand.ExecuteNonQuery()
                 Catch ex As Exception
+                    CN_Close(CoN)
+                    Return False
                 End Try
                 CN_Close(CoN)
+            Else
+                Return False
             End If
         End If
 
@@ -312,8 +316,8 @@ Partial Public Class OrdenC
         End If
         If Not My.Computer.FileSystem.FileExists(Lapat & enfile & ".Ddo") Then Return False
         Try
-            ' On an exception the file is closed and False returned, but fields already loaded
-            ' stay on the form.
+            ' On an exception the file is closed, the error shown and False returned, but fields
+            ' already loaded stay on the form.
             LimpiarTodo()
             db1.Rows.Clear()
             Dim numeraux As String = ""
@@ -392,6 +396,7 @@ Partial Public Class OrdenC
             Return True
         Catch ex As Exception
             FileClose(1)
+            MsgBox(ex.Message)
             Return False
         End Try
     End Function
