@@ -30,11 +30,13 @@ Partial Public Class OrdenC
                     Else
                         If MyPagina_PDF(op1.FileName) Then flagg = True
                     End If
+                    If Not flagg Then MsgBox("¡No se pudo exportar el archivo!", MsgBoxStyle.Exclamation, "Error al exportar")
                 End If
                 If flagg Then MsgBox("Archivo Exportado Satisfactoriamente", MsgBoxStyle.Information, "Proceso Satisfactorio")
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error al exportar")
             End Try
+            op1.Dispose()
         End If
     End Sub
     Private Sub ExportarAExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportarAExcelToolStripMenuItem.Click
