@@ -15,7 +15,7 @@ Partial Public Class OrderServices
                 MsgBox("¡Ya esta abierto el módulo de Clientes!", vbExclamation + vbOKOnly, "Clientes")
             End If
         Else
-            If FormIsOpenYet("porveedor") = False Then
+            If FormIsOpenYet("proveedor") = False Then
                 proveedor.lblaccion.Text = 9
                 proveedor.ShowDialog()
             Else
@@ -187,10 +187,12 @@ Partial Public Class OrderServices
                 End If
                 If GuardaOrdenCompraAqui() Then
                     MsgBox("¡Orden Guardada Satisfactoriamente!", vbInformation + vbOKOnly, "Orden en Proceso almacenada")
+                Else
+                    Exit Sub
                 End If
             End If
         End If
-        ' From here on the form is reset for a new order, whether or not the save above ran.
+        ' From here on the form is reset for a new order, unless a save above was tried and failed.
         EsMuyNuevo = 1
         Me.lblordennro.Text = 0
         Me.Txtordensita.Text = 0
@@ -244,11 +246,11 @@ Partial Public Class OrderServices
         xHTM.PrintHTM("Fecha de Orden " & Me.lbldate.Text, "span", 2, False, "<br /><br />")
         xHTM.PrintHTM("Datos del " & Me.cmbsujeto.Text, "span", 1, True, "<br />")
         xHTM.PrintHTM(IDpais.ToString & " ", "span", 4, False, "")
-        xHTM.PrintHTM(Me.txtrifprov.Text, "span", 3, False, "<br />")
+        xHTM.PrintHTM(HttpUtility.HtmlEncode(Me.txtrifprov.Text), "span", 3, False, "<br />")
         xHTM.PrintHTM("Nombre ", "span", 4, False, "")
-        xHTM.PrintHTM(Me.txtprov.Text, "span", 3, False, "<br />")
+        xHTM.PrintHTM(HttpUtility.HtmlEncode(Me.txtprov.Text), "span", 3, False, "<br />")
         xHTM.PrintHTM("Direcci&oacute;n ", "span", 4, False, "")
-        xHTM.PrintHTM(Me.txtdir.Text, "span", 3, False, "<br />")
+        xHTM.PrintHTM(HttpUtility.HtmlEncode(Me.txtdir.Text), "span", 3, False, "<br />")
         xHTM.PrintHTM("Telefonos ", "span", 4, False, "")
         xHTM.PrintHTM(Me.txttelef.Text, "span", 3, False, "<br />")
         xHTM.PrintHTM("E-mail ", "span", 4, False, "")
@@ -283,7 +285,7 @@ Partial Public Class OrderServices
             Newline.Append("<tr>")
             ' The columns print in the order description, cost (column 2), then currency (column
             ' 1), which differs from the grid order.
-            Newline.Append("<td>" & slinea + 1 & "</td><td>" & Me.db1.Item(0, slinea).Value & "</td>")
+            Newline.Append("<td>" & slinea + 1 & "</td><td>" & HttpUtility.HtmlEncode(Convert.ToString(Me.db1.Item(0, slinea).Value)) & "</td>")
             Newline.Append("<td align='right'>" & Me.db1.Item(2, slinea).Value & "</td>")
             Newline.Append("<td>" & Me.db1.Item(1, slinea).Value & "</td>")
             Newline.Append("</tr>")
@@ -301,14 +303,18 @@ Partial Public Class OrderServices
 
     Friend Function LocalProveedores(ByVal bfind As String) As Boolean
         If bfind = "" Then Return False
-        ' If the connection fails, False is returned before the form is touched.
-        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
+        ' If the connection fails, the party fields are cleared, the typed id is kept and False is returned.
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
+            Me.LimpiarCliente()
+            Me.txtrifprov.Text = bfind
+            Return False
+        End If
         MyData = New DataTable
         MyCommand.Connection = CoN
         MyCommand.CommandText = _
         "select sproid, snombre, srif, stelefono, sdireccion, scorreo from proveedores where replace(srif,'-','') = @bfind;"
         MyCommand.Parameters.Clear()
-        MyCommand.Parameters.AddWithValue("@bfind", bfind)
+        MyCommand.Parameters.AddWithValue("@bfind", Replace(bfind, "-", ""))
         MyAdapter.SelectCommand = MyCommand
         Dim toReturn As Boolean
         Try
