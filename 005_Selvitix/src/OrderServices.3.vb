@@ -227,6 +227,7 @@ Partial Public Class OrderServices
             Return True
         Catch ex As Exception
             FileClose(1)
+            MsgBox(ex.Message)
             Return False
         End Try
     End Function
@@ -375,15 +376,16 @@ Partial Public Class OrderServices
                 Else
                     If MyPagina_PDF(exp.FileName) = True Then itest = True
                 End If
+                If itest = False Then MsgBox("¡No se pudo exportar el archivo!", MsgBoxStyle.Exclamation, "Error al exportar")
             End If
-            ' Exceptions are swallowed, so a failed export shows no message.
+            ' An exception skips this message and shows its own text instead.
             If itest = True Then MsgBox("Archivo Exportado Satisfactoriamente", MsgBoxStyle.Information, "Proceso Satisfactorio")
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
-
+        exp.Dispose()
     End Sub
 
     Private Sub ExportarAExcelToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExportarAExcelToolStripMenuItem.Click
@@ -423,7 +425,7 @@ Partial Public Class OrderServices
         Try
             FileOpen(1, enfile, OpenMode.Input)
             Do While EOF(1) = False
-                SubT.Length = 0
+                If SubT.Length > 0 Then SubT.Append(vbCrLf)
                 SubT.Append(LineInput(1))
             Loop
             FileClose(1)
@@ -590,6 +592,7 @@ Partial Public Class OrderServices
 
         Dim rr As Boolean
         rr = GuardarPlantillaX()
+        Return rr
     End Function
 
 End Class
