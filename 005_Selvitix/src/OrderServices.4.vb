@@ -90,6 +90,7 @@ Partial Public Class OrderServices
         Catch ex As Exception
             FileClose(1)
             Errores_locales(CStr(Err.Number), ex.Message, "Guardando Ordenes de Servicio")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Plantillas")
             Return False
         End Try
     End Function
@@ -240,8 +241,9 @@ Partial Public Class OrderServices
                 Exit For
             End If
         Next
-        GuardarPlantillaX()
-        MsgBox("¡Cambios Satisfactorios!", MsgBoxStyle.Information, "Cambios procesados")
+        If GuardarPlantillaX() Then
+            MsgBox("¡Cambios Satisfactorios!", MsgBoxStyle.Information, "Cambios procesados")
+        End If
         LockOtres(True)
         ' Reloading from the file repopulates both combos from what was just saved.
         AbrirPlantillaX()
@@ -327,7 +329,17 @@ Partial Public Class OrderServices
                 End If
             Next
         End If
-        GuardarPlantillaX()
+        If Not GuardarPlantillaX() Then
+            If siotronuevo = 0 Then
+                For nn = dbplant.Rows.Count - 1 To 0 Step -1
+                    If UCase(tlcmbbox.Text) = UCase(dbplant.Item(0, nn).Value) Then
+                        dbplant.Rows.RemoveAt(nn)
+                        Exit For
+                    End If
+                Next
+            End If
+            Exit Sub
+        End If
         MsgBox("¡Cambios Satisfactorios!", MsgBoxStyle.Information, "Cambios procesados")
         LockOtres(True)
         LLenarelTipoordenParametro(tlcmbbox.Text)
