@@ -24,8 +24,9 @@ Partial Public Class PagoNew
             End If
             CN_Close(CoN)
         Catch ex As Exception
-            ' The error is dropped, but the connection still closes.
+            ' The error is shown to the user, and the connection still closes.
             CN_Close(CoN)
+            MsgBox("No se pudieron cargar los vendedores: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
