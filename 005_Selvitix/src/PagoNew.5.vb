@@ -357,7 +357,7 @@ Partial Public Class PagoNew
                     ' Failures are appended to one log file per day, named with the date as
                     ' day-month-year.
                     Dim rutafile As String = RutaMain.ToString & EmpFolder & "Errores\InvoiceService_Log" & Today.Date.ToString("dd-MM-yyyy") & ".txt"
-                    Dim TextDentro As String = "Medio Print: " & ImpFact.ToString & "; Metodo:" & tipoFact.ToString & "; Total Invoice:" & CDbl(LblFinal.Text) & "; Forma:" & deContadoOaCRedito & "; Cliente:" & LblNcliente.Text.ToUpper & "; " & IDpais.ToString & ": " & TxtRif.Text.ToUpper & "; Dirección; " & TxtDirv.Text.ToUpper & "; Telef:" & TxtTelV.Text.ToUpper & "; Fecha: " & lblfechae.Text & " - " & lblfechavence.Text & " - Hora:" & PrepararFormatoTimeFree(Main.lblhora.Text)
+                    Dim TextDentro As String = "Medio Print: " & ImprimirEnMedio & "; Metodo:" & tipoFacturarMedio & "; Total Invoice:" & CDbl(LblFinal.Text) & "; Forma:" & deContadoOaCRedito & "; Cliente:" & LblNcliente.Text.ToUpper & "; " & IDpais.ToString & ": " & TxtRif.Text.ToUpper & "; Dirección; " & TxtDirv.Text.ToUpper & "; Telef:" & TxtTelV.Text.ToUpper & "; Fecha: " & lblfechae.Text & " - " & lblfechavence.Text & " - Hora:" & PrepararFormatoTimeFree(Main.lblhora.Text)
                     GuardarCualquierDato_Append(rutafile, TextDentro)
                 End If
 
