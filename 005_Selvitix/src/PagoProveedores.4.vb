@@ -488,12 +488,12 @@ Partial Public Class PagoProveedores
                         Dim Retpercibido As Double = 0
                         Dim TotalGeneral As String = Referencia
                         Dim tipoRelacion As Byte = 2
-                        ' Column 21 gets the iddocmento argument, not the piempty value read from
-                        ' the row. YaExistRetencion compares against column 21, and column 1 holds
-                        ' "RET-IVA".
+                        ' Column 21 gets the piempty value read from the row, which equals the
+                        ' iddocmento argument when one is given. YaExistRetencion compares against
+                        ' column 21, and column 1 holds "RET-IVA".
                         Dbh1.Rows.Add({Ndate, ntipodoc, Referencia, nMoneexter, vctoDate, My_Formati(RetTotal, DecTot, 1), My_Formati(InPayTotal, DecTot, 1), My_Formati(0, DecTot, 1), My_Formati(0, DecTot, 1), My_Formati(ntasacambio, DecTot, 1), NMoneStr,
                                        My_Formati(gv1, DecTot, 1), My_Formati(IVAbaseRed, DecTot, 1), My_Formati(gv2, DecTot, 1), My_Formati(ivaTotal, DecTot, 1), My_Formati(IvaInGr, DecTot, 1),
-                                       My_Formati(Iva3, DecTot, 1), My_Formati(IvaBaseImpAdic, DecTot, 1), My_Formati(Retpercibido, DecTot, 1), My_Formati(RetTotal, DecTot, 1), "", iddocmento, 0, 0, My_Formati(0, DecTot, 1), My_Formati(0, DecTot, 1)})
+                                       My_Formati(Iva3, DecTot, 1), My_Formati(IvaBaseImpAdic, DecTot, 1), My_Formati(Retpercibido, DecTot, 1), My_Formati(RetTotal, DecTot, 1), "", nnrodoc, 0, 0, My_Formati(0, DecTot, 1), My_Formati(0, DecTot, 1)})
                         RetTotal = 0
                     End While
                     LoadRetencion = True
