@@ -80,7 +80,7 @@ Partial Public Class PagoProveedores
                             My_Formati(rpercibidoDiv, DecTot, 1),
                             My_Formati(ramount, DecTot, 1),
                             "",
-                            iddocmento, 0, 0,
+                            ridpedi, 0, 0,
                             My_Formati(0, DecTot, 1),
                             My_Formati(0, DecTot, 1)
                         )
@@ -164,7 +164,7 @@ Partial Public Class PagoProveedores
                             My_Formati(rpercibidoDiv, DecTot, 1),
                             My_Formati(ramount, DecTot, 1),
                             "",
-                            iddocmento, 0, 0,
+                            READER235.GetInt32("pesite"), 0, 0,
                             My_Formati(0, DecTot, 1),
                             My_Formati(0, DecTot, 1)
                         )
@@ -292,6 +292,7 @@ Partial Public Class PagoProveedores
         lblTotalRetDiv.Text = ""
         lbltotalRemanenteDiv.Text = ""
         lblSaldoafavorDIV.Text = ""
+        LblTotPagoPrevioDiv.Text = ""
 
         lbl6.Text = "Total Pendiente"
         lblTotalRemanenteMain.Text = My_Formati(ttlrt, DecTot, 1)
