@@ -130,7 +130,7 @@ Partial Public Class PagoProveedores
         MyData = New DataTable
 
         MyCommand.Connection = CoN
-        MyCommand.CommandText = "select * from paysinvoice where pays_vinculoidpay=" & idpay & " and pays_vinculoidpay=" & Nrefe
+        MyCommand.CommandText = "select * from paysinvoice where pays_vinculoidpay=" & idpay & " and pays_idpedidodoc=" & Nrefe
 
         Try
 
