@@ -204,6 +204,7 @@ Partial Public Class PagoProveedores
         Next
         If NobjectBuscadas > 0 Then
             MsgBox("¡No se puede eliminar pagos cuando algunos de ellos está certificado!", MsgBoxStyle.Exclamation, "Existen " & NobjectBuscadas & " Pagos certificados")
+            Resultado = True
         Else
             Resultado = success
         End If
