@@ -16,6 +16,7 @@ Partial Public Class PagoProveedores
                 If Not ExportarReporteS(DbHisPay, DialogoExport2.Title, DialogoExport2.FileName, "", ";", False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, DialogoExport2.Title)
             End If
         Catch ea As Exception
+            MsgBox(ea.Message, MsgBoxStyle.Exclamation, DialogoExport2.Title)
         End Try
     End Sub
     Private Sub TlPrint2_Click(sender As Object, e As EventArgs) Handles TlPrint2.Click
@@ -115,39 +116,39 @@ Partial Public Class PagoProveedores
         ev.Graphics.DrawLine(Pens.Gray, xPos + 505, yPos, xPos + 505, yPos + 120) 'segunda linea a la derecha
         '''finalmente cierro esta fila con lo del nombre del proveedor y su rif o codigo de pais y id
 
-        FontA = New Font("Arial", 8, FontStyle.Regular)
+        FontA.Dispose() : FontA = New Font("Arial", 8, FontStyle.Regular)
         ev.Graphics.DrawString("Nombre del Proveedor", FontA, Brushes.Black, xPos + 150, yPos, descripcionA)
-        FontA = New Font("Arial", 10, FontStyle.Bold)
+        FontA.Dispose() : FontA = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(lblProveedor.Text.ToUpper, FontA, Brushes.Black, xPos + 160, yPos)
         yPos = yPos + FontA.GetHeight(ev.Graphics) + 5
         'nombre aqui las condiciones que en la tabla no estan representadas desde que tengo el objeto enum pais 0 1 2 b3 
-        FontA = New Font("Arial", 8, FontStyle.Regular)
+        FontA.Dispose() : FontA = New Font("Arial", 8, FontStyle.Regular)
         ev.Graphics.DrawString(IDpais.ToString & " de Proveedor", FontA, Brushes.Black, xPos + 150, yPos, descripcionA)
-        FontA = New Font("Arial", 10, FontStyle.Bold)
+        FontA.Dispose() : FontA = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(LblRifProvee.Text.ToUpper, FontA, Brushes.Black, xPos + 160, yPos)
-        FontA = New Font("Arial", 8, FontStyle.Regular)
+        FontA.Dispose() : FontA = New Font("Arial", 8, FontStyle.Regular)
         ev.Graphics.DrawString("ID", FontA, Brushes.Black, xPos + 500, yPos, descripcionA)
-        FontA = New Font("Arial", 10, FontStyle.Bold)
+        FontA.Dispose() : FontA = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(lblIdProvee.Text.ToUpper, FontA, Brushes.Black, xPos + 510, yPos)
         yPos = yPos + FontA.GetHeight(ev.Graphics) + 5
         'nombre
-        FontA = New Font("Arial", 8, FontStyle.Regular)
+        FontA.Dispose() : FontA = New Font("Arial", 8, FontStyle.Regular)
         ev.Graphics.DrawString(lbl1.Text, FontA, Brushes.Black, xPos + 150, yPos, descripcionA)
-        FontA = New Font("Arial", 10, FontStyle.Bold)
+        FontA.Dispose() : FontA = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(lblNroDocs.Text, FontA, Brushes.Black, xPos + 160, yPos)
-        FontA = New Font("Arial", 8, FontStyle.Regular)
+        FontA.Dispose() : FontA = New Font("Arial", 8, FontStyle.Regular)
         ev.Graphics.DrawString(lbl2.Text, FontA, Brushes.Black, xPos + 500, yPos, descripcionA)
-        FontA = New Font("Arial", 10, FontStyle.Bold)
+        FontA.Dispose() : FontA = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(lblNroRet.Text, FontA, Brushes.Black, xPos + 510, yPos)
         yPos = yPos + FontA.GetHeight(ev.Graphics) + 20
         'saldo pendiente y total de pago
-        FontA = New Font("Arial", 8, FontStyle.Regular)
+        FontA.Dispose() : FontA = New Font("Arial", 8, FontStyle.Regular)
         ev.Graphics.DrawString(lbl3.Text, FontA, Brushes.Black, xPos + 150, yPos, descripcionA)
-        FontA = New Font("Arial", 10, FontStyle.Bold)
+        FontA.Dispose() : FontA = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(lblTotalDoc.Text, FontA, Brushes.Black, xPos + 160, yPos)
-        FontA = New Font("Arial", 8, FontStyle.Regular)
+        FontA.Dispose() : FontA = New Font("Arial", 8, FontStyle.Regular)
         ev.Graphics.DrawString(lbl4.Text, FontA, Brushes.Black, xPos + 500, yPos, descripcionA)
-        FontA = New Font("Arial", 10, FontStyle.Bold)
+        FontA.Dispose() : FontA = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(lblTotalRet.Text, FontA, Brushes.Black, xPos + 510, yPos)
         yPos = yPos + FontA.GetHeight(ev.Graphics) + 5
         'Saldos Principales en divisa
@@ -155,9 +156,9 @@ Partial Public Class PagoProveedores
         ev.Graphics.DrawString(lblTotalRetDiv.Text, FontA, Brushes.Black, xPos + 510, yPos)
         yPos = yPos + FontA.GetHeight(ev.Graphics) + 20
         'Saldos Principales en Bs
-        FontA = New Font("Arial", 10, FontStyle.Bold)
+        FontA.Dispose() : FontA = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(lbl5.Text, FontA, Brushes.Black, xPos + 150, yPos, descripcionA)
-        FontA = New Font("Arial", 12, FontStyle.Bold)
+        FontA.Dispose() : FontA = New Font("Arial", 12, FontStyle.Bold)
         ev.Graphics.DrawString(lblTotPagado.Text, FontA, Brushes.Black, xPos + 160, yPos)
         yPos = yPos + FontA.GetHeight(ev.Graphics) + 5
         'Saldos Principales en divisa
@@ -169,7 +170,7 @@ Partial Public Class PagoProveedores
         Dim AreaI As New Rectangle(xPos, yPos, ev.MarginBounds.Width + 160, 20)
         ev.Graphics.DrawString("Detalles de Documentos", Font, Brushes.Blue, AreaI, centrarA)
         yPos = yPos + Font.GetHeight(ev.Graphics) * 3
-        FontA = New Font("Arial", 8, FontStyle.Regular)
+        FontA.Dispose() : FontA = New Font("Arial", 8, FontStyle.Regular)
         yPos = yPos + FontA.GetHeight(ev.Graphics) + 2
 
         Do
@@ -185,7 +186,7 @@ Partial Public Class PagoProveedores
                 ' printed. Continuation pages get no header row.
                 If ItemsImpresos = 0 Then
 
-                    FontA = New Font("Arial", 7, FontStyle.Bold)
+                    FontA.Dispose() : FontA = New Font("Arial", 7, FontStyle.Bold)
                     ev.Graphics.DrawString(Dbh1.Columns(0).HeaderText, FontA, Brushes.Black, xPos, yPos)
                     xPos = xPos + 90
                     ev.Graphics.DrawString(Dbh1.Columns(1).HeaderText, FontA, Brushes.Black, xPos, yPos)
@@ -211,7 +212,7 @@ Partial Public Class PagoProveedores
                     xPos = ev.MarginBounds.Left - 70
 
                 End If
-                FontA = New Font("Arial", 7, FontStyle.Regular)
+                FontA.Dispose() : FontA = New Font("Arial", 7, FontStyle.Regular)
                 ev.Graphics.DrawString(Dbh1.Item(0, ItemsImpresos).Value, FontA, Brushes.Black, xPos, yPos)
                 xPos = xPos + 90
                 ev.Graphics.DrawString(Dbh1.Item(1, ItemsImpresos).Value, FontA, Brushes.Black, xPos, yPos)
@@ -246,7 +247,7 @@ Partial Public Class PagoProveedores
                     ev.Graphics.DrawString("Datos de los Pagos", Font, Brushes.Blue, AreaB, centrarA)
                     yPos = yPos + Font.GetHeight(ev.Graphics) + 20
 
-                    FontA = New Font("Arial", 7, FontStyle.Bold)
+                    FontA.Dispose() : FontA = New Font("Arial", 7, FontStyle.Bold)
                     ev.Graphics.DrawString(DbPagos.Columns(1).HeaderText, FontA, Brushes.Black, xPos, yPos)
                     xPos = xPos + 200
                     ev.Graphics.DrawString(DbPagos.Columns(2).HeaderText, FontA, Brushes.Black, xPos, yPos)
@@ -270,7 +271,7 @@ Partial Public Class PagoProveedores
 
                 End If
 
-                FontA = New Font("Arial", 7, FontStyle.Regular)
+                FontA.Dispose() : FontA = New Font("Arial", 7, FontStyle.Regular)
                 ' Subtracting Dbh1.RowCount turns the combined index into a DbPagos row index. The
                 ' column order here must stay in step with the header row above.
                 ev.Graphics.DrawString(DbPagos.Item(1, ItemsImpresos - Dbh1.RowCount).Value, FontA, Brushes.Black, xPos, yPos)
@@ -305,19 +306,25 @@ Partial Public Class PagoProveedores
             yPos = yPos + FontA.GetHeight(ev.Graphics)
             ' The footer is drawn below MarginBounds.Bottom, outside the area that the loop fills
             ' with rows.
-            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, xPos, ev.MarginBounds.Bottom + 20)
+            Using FontPie As New Font("Arial", 6, FontStyle.Regular)
+                ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", FontPie, Brushes.Black, xPos, ev.MarginBounds.Bottom + 20)
+            End Using
             ItemsImpresos = 0
             ev.HasMorePages = False
         Else
             yPos = yPos + FontA.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Continua en la siguiente pagina ... ", FontA, Brushes.Black, xPos, yPos)
             yPos = yPos + FontA.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, xPos, ev.MarginBounds.Bottom + 20)
+            Using FontPie As New Font("Arial", 6, FontStyle.Regular)
+                ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", FontPie, Brushes.Black, xPos, ev.MarginBounds.Bottom + 20)
+            End Using
             Page1 += 1
             ' Setting HasMorePages to True makes the print system call Reporte_Propio again for
             ' another page, and that call resumes at ItemsImpresos.
             ev.HasMorePages = True
         End If
+        FontA.Dispose()
+        Font.Dispose()
     End Sub
     Private Sub EliminarElPagoCompletoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EliminarElPagoCompletoToolStripMenuItem.Click
         If Val(lblIdPay.Text) = 0 Then Exit Sub
