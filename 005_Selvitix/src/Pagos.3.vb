@@ -127,6 +127,8 @@ Partial Friend Class Pagos
             End If
         Catch ex As Exception
             LimpiarClientes()
+            LockClientesAqui(False)
+            lblinforma.Text = ex.Message
         End Try
     End Sub
     ''' <summary>
