@@ -37,9 +37,10 @@ Partial Class Pagos
 
                 CN_Close(CoN)
             Catch ex As Exception
-                ' A failed query only closes the connection. No message is shown, and the combo
-                ' keeps its previous items because Clear has not run yet.
+                ' A failed query closes the connection and shows the error. The combo keeps its
+                ' previous items because Clear has not run yet.
                 CN_Close(CoN)
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
         End If
     End Sub
@@ -340,9 +341,10 @@ Partial Class Pagos
     Private Sub rbexacto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbexacto.CheckedChanged
         ' Only a change made by the user counts. Programmatic changes, such as the ones made by
         ' the menu toggle, do not clear anything here.
-        If rbexacto.Focused = False Then Exit Sub
+        If rbexacto.Focused = False Or rbexacto.Checked = False Then Exit Sub
         If AlertadePagoPrevio = 1 Then
             MsgBox("¡Existe un pago previo aprovado no se pueden cambiar las formas de pago!", MsgBoxStyle.Exclamation, "Medios de pagos aprobados parcialmente")
+            rbmultiple.Checked = True
             Exit Sub
         End If
         'Primero hay que limpiar todo
@@ -368,10 +370,14 @@ Partial Class Pagos
     End Sub
 
     ''' <summary>
-    ''' This toggle does not check AlertadePagoPrevio and does not call ClearParametros. Its own
+    ''' This toggle stops when AlertadePagoPrevio is 1 and does not call ClearParametros. Its own
     ''' ClearPagos runs after the radio change, whatever the radio handlers did.
     ''' </summary>
     Private Sub AlternarPagoExactoPagoMultipleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlternarPagoExactoPagoMultipleToolStripMenuItem.Click
+        If AlertadePagoPrevio = 1 Then
+            MsgBox("¡Existe un pago previo aprovado no se pueden cambiar las formas de pago!", MsgBoxStyle.Exclamation, "Medios de pagos aprobados parcialmente")
+            Exit Sub
+        End If
         If rbexacto.Checked = True Then
             rbmultiple.Checked = True
         Else
