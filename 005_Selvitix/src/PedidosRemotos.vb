@@ -179,6 +179,7 @@ Public Class PedidosRemotos
         If Db2.Rows.Count = 0 Then Exit Sub
         ' lblpedido is 0 after a refresh, so an order must be opened again before processing.
         If Val(lblpedido.Text) = 0 Then Exit Sub
+        If Val(Tl2.Text) <> Db2.Rows.Count Then Exit Sub
         If VerificarOperadoresEnTurno() = False Then Exit Sub
         Main.UpdateHeres()
         If Main.lblestado.Text = "Finalizado" Then
@@ -207,12 +208,12 @@ Public Class PedidosRemotos
         ' lines, the web order is refused rather than merged.
         If FormIsOpenYet("Ventas") And Val(ventas.lblpedido.Text) > 0 Then
             qutip = CInt(Val(ventas.lblpedido.Text))
-            ActualizarPedidosTodos(qutip,
-                                  0, Main.LblFecaja.Text, 0.0, YoSoy.ToUpper, 0, "", "", "", "", "", idvendedor, 0, 0, "", "", ventas.lblmoneda.Text, "", "", "", "", "", 0)
             If ventas.db1.RowCount > 0 Then
                 MsgBox("¡Existe un pedido en Proceso en este momento!", MsgBoxStyle.Exclamation, "¡Pedido en Proceso por Otro Equipo!")
                 Exit Sub
             End If
+            ActualizarPedidosTodos(qutip,
+                                  0, Main.LblFecaja.Text, 0.0, YoSoy.ToUpper, 0, "", "", "", "", "", idvendedor, 0, 0, "", "", ventas.lblmoneda.Text, "", "", "", "", "", 0)
         End If
 
         ' A new number is taken only when none was reused. A 0 from AumentarNumbers means the
@@ -336,7 +337,7 @@ Public Class PedidosRemotos
         Tl2.Text = 0
         pb1.Maximum = Db2.Rows.Count
         pb1.Value = 0
-        ' Any exception ends the loop silently. Tl1 and Tl2 then stay 0, while the item count and
+        ' Any exception ends the loop with a message. Tl1 and Tl2 then stay 0, while the item count and
         ' total keep their previous text.
         Try
             For i = 0 To Db2.Rows.Count - 1
@@ -393,7 +394,7 @@ Public Class PedidosRemotos
             Tl1.Text = n
             Tl2.Text = MyCansec
         Catch ex As Exception
-
+            MsgBox("¡Error al calcular existencias y totales del pedido! " & ex.Message, MsgBoxStyle.Exclamation, "Error en el pedido")
         End Try
 
     End Sub
@@ -554,8 +555,8 @@ Public Class PedidosRemotos
                                  ByVal EmpQtyCuantos As Double) As Boolean
         ' Returns False without touching stock on a failed connection, an empty code, an unknown
         ' product, or an exception while reading the product.
-        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         If PPcodigoR = "" Then Return False
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         MyData = New DataTable
         Dim NC5 As Double
         MyCommand.Connection = CoN
@@ -677,6 +678,12 @@ Public Class PedidosRemotos
                         laventa4 = My_Formati(laventa4 / Val("1." & Replace(Replace(Format(lporcent, "00.00"), ",", ""), ".", "")), DecTot)
                     End If
                     If elprecioactual = laventa4 Then DoSprice = laventa4 : DoExiste = True
+                End If
+                If laventa5 > 0 Then 'se comparan los precios multiples
+                    If YesIva = True Then
+                        laventa5 = My_Formati(laventa5 / Val("1." & Replace(Replace(Format(lporcent, "00.00"), ",", ""), ".", "")), DecTot)
+                    End If
+                    If elprecioactual = laventa5 Then DoSprice = laventa5 : DoExiste = True
                 End If
                 ' When no tier matched exactly, the line takes the higher of the shop price and
                 ' tier 1, so it never sells below tier 1. For example, a shop price of 90 against
@@ -809,8 +816,8 @@ Public Class PedidosRemotos
         Dim MyAdapter1 As New MySqlDataAdapter
         Mycommand1 = CoNsus.CreateCommand()
         Try
-            ' Only MySqlException is caught. Any other error, such as a configured column missing
-            ' from the result, reaches the caller. Rows are appended to the grid, not replaced.
+            ' Any error, such as a configured column missing from the result, closes the
+            ' connection and returns 0. Rows are appended to the grid, not replaced.
             Mycommand1.CommandText = "select * FROM " & EN_TABLA & " order by " & EN_CAMPO & " asc;"
             MyAdapter1.SelectCommand = Mycommand1
             MyAdapter1.Fill(MyData1)
@@ -834,7 +841,7 @@ Public Class PedidosRemotos
             End If
             CN_Close(CoNsus)
             Return Nothing
-        Catch ex As MySqlException
+        Catch ex As Exception
             CN_Close(CoNsus)
             Return False
         End Try
@@ -862,7 +869,7 @@ Public Class PedidosRemotos
 
                 For i1 = 0 To MyData1.Rows.Count - 1
                     ' Price and quantity text convert to Double under the current culture. A value
-                    ' that does not convert throws outside the MySqlException catch.
+                    ' that does not convert throws, and the catch below closes the connection.
                     Dim Monyprecio As Double = MyData1.Rows(i1).Item(nN3).ToString
                     Dim Monycant As Double = MyData1.Rows(i1).Item(nN2).ToString
                     ' Description and department are left empty here. SumarPedidos fills them from
@@ -872,7 +879,7 @@ Public Class PedidosRemotos
             End If
             CN_Close(CoNsus)
             Return Nothing
-        Catch ex As MySqlException
+        Catch ex As Exception
             CN_Close(CoNsus)
             Return False
         End Try
