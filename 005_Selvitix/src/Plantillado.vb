@@ -13,8 +13,8 @@ Partial Public Class Plantillado
         ' The file name is the result of DevolverAl for the document type followed by the model
         ' label, so each type and model pair has its own template file.
         Dim r As String = DevolverAl(lbltipo.Text)
-        ' 64 shows the information icon with only an OK button. Nothing is shown when the save
-        ' fails, because the function then just returns False.
+        ' 64 shows the information icon with only an OK button. When the save fails, the
+        ' function shows the error itself and returns False.
         If Guarda_Conf_Doc(r + lblmodel.Text) Then MsgBox("¡Plantilla almacenada satisfactoriamente!", 64 + 0, "Plantilla de documento")
 
     End Sub
@@ -142,8 +142,9 @@ Partial Public Class Plantillado
 
         Catch ex As Exception
             ' Any failure while opening or writing ends up here. File number 1 is closed so the
-            ' next save can open it again, and the caller gets False.
+            ' next save can open it again, the error is shown, and the caller gets False.
             FileClose(1)
+            MsgBox("No se pudo almacenar la plantilla: " + ex.Message, 16 + 0, "Plantilla de documento")
             Return False
         End Try
 
