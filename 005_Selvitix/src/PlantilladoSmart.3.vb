@@ -59,6 +59,7 @@ Partial Public Class PlantilladoSmart
                 End Try
             End If
         Next
+        Return True
     End Function
 
     ''' <summary>
