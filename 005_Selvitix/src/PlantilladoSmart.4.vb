@@ -227,7 +227,8 @@ Partial Public Class PlantilladoSmart
             End If
 
             If isResizing Then
-                ' The start point is also in the control's coordinates and is set once per press.
+                ' The start point is also in the control's coordinates and is set on each press.
+                ' Right and bottom resizes then move it along with the cursor.
                 resizeStartPoint = e.Location
                 resizedObject = objeto ' Captura el objeto que se está redimensionando
                 resizedObject.BringToFront() ' Asegura que el objeto pase al frente
@@ -325,6 +326,26 @@ Partial Public Class PlantilladoSmart
 
                         End If
 
+
+                    Case "Right"
+
+                        ' Redimensionar desde la derecha
+                        If resizedObject.Width + deltaX > 10 Then
+                            resizedObject.Width += deltaX ' Aumentar el ancho
+                        Else
+                            resizedObject.Width = 10 ' Evitar un ancho negativo
+                        End If
+                        resizeStartPoint = New Point(e.X, resizeStartPoint.Y)
+
+                    Case "Bottom"
+
+                        ' Redimensionar desde la parte inferior
+                        If resizedObject.Height + deltaY > 10 Then
+                            resizedObject.Height += deltaY ' Aumentar la altura
+                        Else
+                            resizedObject.Height = 10 ' Evitar una altura negativa
+                        End If
+                        resizeStartPoint = New Point(resizeStartPoint.X, e.Y)
 
                 End Select
 
