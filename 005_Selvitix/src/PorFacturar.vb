@@ -51,6 +51,7 @@ Public Class PorFacturar
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Documentos por Facturar")
         End Try
     End Sub
 
