@@ -201,7 +201,8 @@ Partial Public Class Presupuestos
             Dim dlgs As New SaveFileDialog
             dlgs.Title = "Exportar Presupuesto"
             dlgs.Filter = "Archivo PDF(*.pdf) |*.pdf| Archivo WEB (*.htm) |*.htm"
-            ' Any exception from the dialog or either export is discarded without a message.
+            ' A failed export, or any exception from the dialog or either export, is reported to
+            ' the user.
             Try
                 If dlgs.ShowDialog = DialogResult.OK Then
                     ' Only a name ending in "htm" produces HTML. Every other name, whatever its
@@ -209,13 +210,17 @@ Partial Public Class Presupuestos
                     If Strings.Right(dlgs.FileName, 3) = "htm" Then
                         If My_Pagina_webPr(dlgs.FileName, CmbTipoMoneda.Text) Then
                             MsgBox("Archivo Exportado Satisfactoriamente", MsgBoxStyle.Information, "Proceso Satisfactorio")
+                        Else
+                            MsgBox("¡No se pudo exportar el archivo!", MsgBoxStyle.Exclamation, "Error al exportar")
                         End If
                     Else
-                        If MyPagina_PDF(dlgs.FileName) Then MsgBox("Archivo Exportado Satisfactoriamente", MsgBoxStyle.Information, "Proceso Satisfactorio")
+                        If MyPagina_PDF(dlgs.FileName) Then MsgBox("Archivo Exportado Satisfactoriamente", MsgBoxStyle.Information, "Proceso Satisfactorio") Else MsgBox("¡No se pudo exportar el archivo!", MsgBoxStyle.Exclamation, "Error al exportar")
                     End If
                 End If
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error al exportar")
             End Try
+            dlgs.Dispose()
         End If
     End Sub
     Private Function MyPagina_PDF(ByVal domnde As String) As Boolean
@@ -367,7 +372,7 @@ Partial Public Class Presupuestos
                         idservice = Val(futuro(21))
                         kodigi = futuro(18)
                         sikit = futuro(19)
-                        costom = futuro(16)
+                        If IsNumeric(futuro(16)) Then costom = futuro(16)
                         tipomone = Val(futuro(15))
                     Else
                         If IsNumeric(futuro(3)) Then PrecioBase = futuro(3)
@@ -382,7 +387,7 @@ Partial Public Class Presupuestos
                         idservice = Val(futuro(13))
                         kodigi = futuro(14)
                         sikit = futuro(15)
-                        costom = futuro(16)
+                        If IsNumeric(futuro(16)) Then costom = futuro(16)
                         tipomone = Val(futuro(17))
                     End If
                     ' The saved line total is not read back. It is recomputed from unit price and
