@@ -18,6 +18,7 @@ Partial Public Class Presupuestos
     Private Function IncluirInProductos(localpedido As Integer, PPcodigoR As String, precioDelItem As Double, cuantos As Double, pdescuenta As Double, Nempaque As String, nQtyEmpaque As Double, strLote As String, StrFechaLote As String, Ncolor As Integer, ntalla As Integer, NubicaExist As Byte) As Boolean
         If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         If PPcodigoR = "" Then
+            CN_Close(CoN)
             Return False
         End If
         Dim Prec As Double
@@ -81,7 +82,7 @@ Partial Public Class Presupuestos
             Dim piExistThisUb As String = "pexiste"
             ' Locations 1 to 10 read the depot stock column. 0 and values above 10 read "pexiste".
             If NubicaExist > 0 And NubicaExist < 11 Then
-                piExistThisUb = "pdeposito" + piExistThisUb
+                piExistThisUb = "pdeposito" & NubicaExist.ToString
             End If
             pexistenciab = Reemplazardecimales(My_Formati(MyData.Rows(0).Item(piExistThisUb).ToString, 3, 0))
             pextras = MyData.Rows(0).Item("pextras").ToString
@@ -277,6 +278,7 @@ Partial Public Class Presupuestos
     Private Function IncluirInServicios(localpedido As Integer, PPcodigoR As String, precioDelItem As Double, cuantos As Double, pdescuenta As Double) As Boolean
         If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         If PPcodigoR = "" Then
+            CN_Close(CoN)
             Return False
         End If
         Dim Prec As Double
