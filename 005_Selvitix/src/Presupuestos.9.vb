@@ -219,7 +219,7 @@ Partial Public Class Presupuestos
         If lblsearch.Text = "" Then Exit Sub
         ' Images are looked up as <code>.jpg under the company's Data folder.
         If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\" & lblsearch.Text & ".jpg") = True Then
-            invImagenB.pb1.Image = System.Drawing.Bitmap.FromFile(RutaMain.ToString & EmpFolder & "Data\" & lblsearch.Text & ".jpg")
+            PonerImagenB(RutaMain.ToString & EmpFolder & "Data\" & lblsearch.Text & ".jpg")
             invImagenB.Text = UCase(lblsearch.Text)
             invImagenB.Show()
         Else
@@ -236,12 +236,23 @@ Partial Public Class Presupuestos
         If DBItems.Item(1, Slrow).Value = "" Then Exit Sub
         Dim lossears As String = DBItems.Item(1, Slrow).Value
         If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\" & lossears & ".jpg") = True Then
-            invImagenB.pb1.Image = System.Drawing.Bitmap.FromFile(RutaMain.ToString & EmpFolder & "Data\" & lossears & ".jpg")
+            PonerImagenB(RutaMain.ToString & EmpFolder & "Data\" & lossears & ".jpg")
             invImagenB.Text = UCase(lossears)
             invImagenB.Show()
         Else
             MsgBox("¡No existe ninguna imagen asociada a este producto!", MsgBoxStyle.Exclamation, "Sin imagen asociada")
         End If
+    End Sub
+
+    Private ImagenB As System.Drawing.Image
+    Private Sub PonerImagenB(ruta As String)
+        ' The file is copied into memory so it is not kept open, and the image this form showed
+        ' before is released. One that another form put in the viewer stays with that form.
+        Using ImgFile As System.Drawing.Image = System.Drawing.Image.FromFile(ruta)
+            invImagenB.pb1.Image = New System.Drawing.Bitmap(ImgFile)
+        End Using
+        If ImagenB IsNot Nothing Then ImagenB.Dispose()
+        ImagenB = invImagenB.pb1.Image
     End Sub
 
     Private Sub chkagente_CheckedChanged(sender As Object, e As EventArgs) Handles chkagente.CheckedChanged
