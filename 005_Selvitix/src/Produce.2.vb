@@ -175,7 +175,7 @@ Partial Public Class Produce
         ' The tab delimiter is passed for both file types, so a .csv file also gets tab-separated
         ' fields.
         SaveFile.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
-        ' Any exception during the dialog or the export ends the handler with no message.
+        ' Any exception during the dialog or the export ends the handler with its message shown.
         Try
 
             If SaveFile.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
@@ -187,6 +187,7 @@ Partial Public Class Produce
             End If
 
         Catch ex As Exception
+            MsgBox("Imposible Exportar: " & ex.Message, MsgBoxStyle.Exclamation, "Exportar")
 
         End Try
 
@@ -211,13 +212,14 @@ Partial Public Class Produce
             End If
 
         Catch ex As Exception
+            MsgBox("Imposible Exportar: " & ex.Message, MsgBoxStyle.Exclamation, "Exportar")
 
         End Try
 
     End Sub
     ''' <summary>
     ''' Rebuilds the columns of the active grid, then fills it. Runs with plstatus below 4 count as
-    ''' active. The finished list is loaded next, always by year.
+    ''' active. The finished list is loaded next, always by current month.
     ''' </summary>
     Private Sub ListarProduccionesActivas()
 
@@ -283,8 +285,8 @@ Partial Public Class Produce
 
             lbltotprodlist.Text = My_Formati(LoTot, DecTot, 1)
 
-            ' Mode 3 filters finished runs by the year of the cash date.
-            ListarProduccionesHistoricas(Main.LblFecaja.Text, 3)
+            ' Mode 0 filters finished runs by the month of the cash date.
+            ListarProduccionesHistoricas(Main.LblFecaja.Text, 0)
 
             CN_Close(CoN)
         Catch ex As Exception
