@@ -247,7 +247,7 @@ Partial Public Class Produce
         MyCommand.CommandText = "select plid from produce_list where plfinalprod=@plfinalprod and plformula=" & Val(lblidreceta.Text) & " and plnrolote=@plnrolote;"
         MyCommand.Parameters.Clear()
         MyCommand.Parameters.AddWithValue("@plfinalprod", lblcodprodfinal.Text)
-        MyCommand.Parameters.AddWithValue("@plnrolote", txtlote.Text)
+        MyCommand.Parameters.AddWithValue("@plnrolote", Replace(txtlote.Text, "'", ""))
         MyAdapter.SelectCommand = MyCommand
         Try
             Dim aac As Integer = 0
