@@ -31,6 +31,7 @@ Partial Public Class Produce
         lbllistar.Text = "Sin componentes"
         lblmedidas.Text = "Sin Cantidades"
         lblmedidas.Tag = 0
+        lblcostosactuales.Text = My_Formati(0, DecTot, 1)
         If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Exit Sub
         Try
             Dim qty As Double
@@ -42,11 +43,14 @@ Partial Public Class Produce
             MyAdapter.Fill(MyData)
             If MyData.Rows.Count > 0 Then
                 For i As Integer = 0 To MyData.Rows.Count - 1
-                    qty = qty + Reemplazardecimales(MyData.Rows(i)("pxqty").ToString)
+                    Dim cantidad As Double = 0
+                    ' A non-numeric quantity is counted as 0 instead of raising an error.
+                    If IsNumeric(Reemplazardecimales(MyData.Rows(i)("pxqty").ToString)) Then cantidad = Reemplazardecimales(MyData.Rows(i)("pxqty").ToString)
+                    qty = qty + cantidad
                     Monto = Monto + Reemplazardecimales(MyData.Rows(i)("pxtotal").ToString)
                     ' Cell values must follow the column order added above; a reordered header
                     ' would show values under the wrong title.
-                    dbcomproduce.Rows.Add(MyData.Rows(i)("pxcode").ToString, MyData.Rows(i)("pxproducto").ToString.ToUpper, CDbl(Reemplazardecimales(MyData.Rows(i)("pxqty").ToString)), DevUniMedidaStr(Val(MyData.Rows(i)("pxunidad").ToString)), My_Formati(Reemplazardecimales(MyData.Rows(i)("pxcostouni").ToString), DecTot, 1), My_Formati(Reemplazardecimales(MyData.Rows(i)("pxtotal").ToString), DecTot, 1), DevProdoServStr(Val(MyData.Rows(i)("pxtipoprod").ToString.ToUpper)), DevTipoProdSTR(CInt(MyData.Rows(i)("pxcheck").ToString)))
+                    dbcomproduce.Rows.Add(MyData.Rows(i)("pxcode").ToString, MyData.Rows(i)("pxproducto").ToString.ToUpper, cantidad, DevUniMedidaStr(Val(MyData.Rows(i)("pxunidad").ToString)), My_Formati(Reemplazardecimales(MyData.Rows(i)("pxcostouni").ToString), DecTot, 1), My_Formati(Reemplazardecimales(MyData.Rows(i)("pxtotal").ToString), DecTot, 1), DevProdoServStr(Val(MyData.Rows(i)("pxtipoprod").ToString.ToUpper)), DevTipoProdSTR(CInt(Val(MyData.Rows(i)("pxcheck").ToString))))
                 Next
             End If
             lbllistar.Text = "Componentes " & MyData.Rows.Count
@@ -92,9 +96,11 @@ Partial Public Class Produce
             MyAdapter.Fill(MyData)
             If MyData.Rows.Count > 0 Then
                 For i As Integer = 0 To MyData.Rows.Count - 1
-                    qty = qty + Reemplazardecimales(MyData.Rows(i)("pxqty").ToString)
+                    Dim cantidad As Double = 0
+                    If IsNumeric(Reemplazardecimales(MyData.Rows(i)("pxqty").ToString)) Then cantidad = Reemplazardecimales(MyData.Rows(i)("pxqty").ToString)
+                    qty = qty + cantidad
                     Monto = Monto + Reemplazardecimales(MyData.Rows(i)("pxtotal").ToString)
-                    dbfinalpr.Rows.Add(MyData.Rows(i)("pxcode").ToString, MyData.Rows(i)("pxproducto").ToString.ToUpper, CDbl(Reemplazardecimales(MyData.Rows(i)("pxqty").ToString)), DevUniMedidaStr(Val(MyData.Rows(i)("pxunidad").ToString)), My_Formati(Reemplazardecimales(MyData.Rows(i)("pxcostouni").ToString), DecTot, 1), My_Formati(Reemplazardecimales(MyData.Rows(i)("pxtotal").ToString), DecTot, 1), DevProdoServStr(Val(MyData.Rows(i)("pxtipoprod").ToString.ToUpper)), DevTipoProdSTR(CInt(MyData.Rows(i)("pxcheck").ToString)), MyData.Rows(i)("pxidlist").ToString)
+                    dbfinalpr.Rows.Add(MyData.Rows(i)("pxcode").ToString, MyData.Rows(i)("pxproducto").ToString.ToUpper, cantidad, DevUniMedidaStr(Val(MyData.Rows(i)("pxunidad").ToString)), My_Formati(Reemplazardecimales(MyData.Rows(i)("pxcostouni").ToString), DecTot, 1), My_Formati(Reemplazardecimales(MyData.Rows(i)("pxtotal").ToString), DecTot, 1), DevProdoServStr(Val(MyData.Rows(i)("pxtipoprod").ToString.ToUpper)), DevTipoProdSTR(CInt(Val(MyData.Rows(i)("pxcheck").ToString))), MyData.Rows(i)("pxidlist").ToString)
                 Next
             End If
             lblprodprocc.Text = MyData.Rows.Count & " Producto bajo proceso"
