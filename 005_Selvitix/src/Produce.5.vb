@@ -70,8 +70,8 @@ Partial Public Class Produce
     End Function
     ''' <summary>
     ''' Takes each component out of the start location and records it in produce_prd. The loop keeps
-    ''' going after a failure so every row is tried. Services move no stock and always count as
-    ''' successes.
+    ''' going after a failure so every row is tried. Services move no stock, so their stock step
+    ''' always succeeds.
     ''' </summary>
     Function SET_IniciaProduceNew(ByVal qtyprep As Double, ByVal ubica As String) As Boolean
         If dbformulal.RowCount = 0 Then Return False
@@ -104,7 +104,17 @@ Partial Public Class Produce
                 ' The total is cost × quantity rounded to DecTot decimals. For example, 1.25 × 20
                 ' gives 25.
                 Dim ptot As Double = My_Formati(precito * cntpreq, DecTot, 0)
-                AddProductInProd(Val(lblidproduce.Text), dbformulal.Item(0, i).Value, dbformulal.Item(1, i).Value, cntpreq, Val(dbformulal.Item(3, i).Value), precito, ptot, Val(dbformulal.Item(4, i).Value), Val(dbformulal.Item(5, i).Value))
+                If AddProductInProd(Val(lblidproduce.Text), dbformulal.Item(0, i).Value, dbformulal.Item(1, i).Value, cntpreq, Val(dbformulal.Item(3, i).Value), precito, ptot, Val(dbformulal.Item(4, i).Value), Val(dbformulal.Item(5, i).Value)) = False Then
+                    ' The row was not recorded, so its stock goes back to the start location.
+                    If Val(dbformulal.Item(4, i).Value) = 0 Then
+                        If Val(dbformulal.Item(5, i).Value) = 1 Then
+                            dts.Des_ComBO_ProducirINI(dbformulal.Item(0, i).Value, cntpreq, DevUbicaInt(ubica), False)
+                        Else
+                            dts.Des_ProducirINI(dbformulal.Item(0, i).Value, cntpreq, DevUbicaInt(ubica))
+                        End If
+                    End If
+                    fallos += 1
+                End If
             Else
                 fallos += 1
             End If
@@ -112,12 +122,22 @@ Partial Public Class Produce
             Me.Refresh()
         Next
         pb1.Value = pb1.Maximum
-        ' After any failure, every component row listed for this run is deleted from produce_prd,
-        ' including rows that succeeded. The message shows only if at least one delete worked.
+        ' After any failure, every component row listed for this run has its stock returned to the
+        ' start location and is then deleted from produce_prd, including rows that succeeded. The
+        ' message shows only if at least one delete worked.
         If fallos > 0 Then
             Dim lvt As Integer = 0
             ListarProductsInProcess(Val(lblidproduce.Text))
             For i = 0 To dbcomproduce.RowCount - 1
+                Dim retdev As Int16 = 1
+                If dbcomproduce.Item(6, i).Value = "Producto" Then 'No es un servicio
+                    If dbcomproduce.Item(7, i).Value = "Compuesto" Then
+                        retdev = dts.Des_ComBO_ProducirINI(dbcomproduce.Item(0, i).Value, dbcomproduce.Item(2, i).Value, DevUbicaInt(ubica), False)
+                    Else
+                        retdev = dts.Des_ProducirINI(dbcomproduce.Item(0, i).Value, dbcomproduce.Item(2, i).Value, DevUbicaInt(ubica))
+                    End If
+                End If
+                If retdev <> 1 Then Continue For
                 Dim salx As Boolean = RemoveProductsInProd(Val(lblidproduce.Text), dbcomproduce.Item(0, i).Value, dbcomproduce.Item(2, i).Value, DevTipoProdINT(dbcomproduce.Item(7, i).Value))
                 If salx = True Then lvt += 1
             Next
