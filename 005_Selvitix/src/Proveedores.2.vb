@@ -92,9 +92,9 @@ Partial Public Class proveedor
         savefile.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
 
         Try
-            If savefile.ShowDialog() = DialogResult.OK Then ExportarReporteS(DbFact, "Exportar Documentos por Pagar ", savefile.FileName, "", vbTab, False)
+            If savefile.ShowDialog() = DialogResult.OK AndAlso Not ExportarReporteS(DbFact, "Exportar Documentos por Pagar ", savefile.FileName, "", vbTab, False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, savefile.Title)
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error al exportar")
         End Try
     End Sub
 
@@ -351,6 +351,7 @@ Partial Public Class proveedor
                 End If
             Catch ex As Exception
                 CargarProtocols = False
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Error al cargar retenciones")
             End Try
             '********************ISLR*****************************'
         ElseIf lblWhat.Text = "ISLR" Then
@@ -397,6 +398,7 @@ Partial Public Class proveedor
                 End If
             Catch ex As Exception
                 CargarProtocols = False
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Error al cargar retenciones")
             End Try
         Else
             '********************MCpal******************************
@@ -432,8 +434,10 @@ Partial Public Class proveedor
                 End If
             Catch ex As Exception
                 CargarProtocols = False
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Error al cargar retenciones")
             End Try
         End If
+        CN_Close(CoN)
         ' This leaves no @rif behind for the next query run on the shared command.
         MyCommand.Parameters.Clear()
     End Function
