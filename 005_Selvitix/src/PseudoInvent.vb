@@ -140,7 +140,7 @@ Public Class PseudoInvent
         jq = MsgBox("¿Desea crear este código y asociarlo con el principal?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Crear nuevo código asociado")
         If jq = vbNo Then Exit Sub
         CleanCtrls()
-        LblCodeAsoc.Text = Txtsearch.Text
+        LblCodeAsoc.Text = NoCodel
         LockCtrls(False)
 
         Tlcancel.Enabled = True
@@ -282,8 +282,7 @@ Public Class PseudoInvent
     End Sub
 
     Private Sub CmbPriceLink_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CmbPriceLink.KeyPress
-        If e.KeyChar = Chr(13) Then CmbPriceLink.Focus()
-        ToolStrip1.Focus()
+        If e.KeyChar = Chr(13) Then ToolStrip1.Focus()
     End Sub
 
     Private Sub TabPage2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage2.Enter
