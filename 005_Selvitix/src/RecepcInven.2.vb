@@ -8,7 +8,7 @@ Partial Public Class RecepcInven
     ''' Opens the supplier form modally, and only if the check reports it is not already open.
     ''' </summary>
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
-        If FormIsOpenYet("porveedor") = False Then
+        If FormIsOpenYet("proveedor") = False Then
             proveedor.lblaccion.Text = 10
             proveedor.ShowDialog()
         Else
@@ -168,7 +168,7 @@ Partial Public Class RecepcInven
         Subhacer()
     End Sub
     Private Sub db1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles db1.KeyPress
-        If dbhistoric.Rows.Count = 0 Then Exit Sub
+        If db1.Rows.Count = 0 Then Exit Sub
         If e.KeyChar = Chr(13) Then Subhacer()
     End Sub
     ''' <summary>
@@ -513,11 +513,11 @@ Partial Public Class RecepcInven
 
         MyData = New DataTable
         MyCommand.Connection = CoN
-        ' Dashes are stripped only from the stored value. The argument is compared as given, so an
-        ' ID typed with dashes will not match.
+        ' Dashes are stripped from both the stored value and the argument, so an ID typed with or
+        ' without dashes matches.
         MyCommand.CommandText = "select sproid, snombre, srif from proveedores where replace(srif,'-','') = @rif;"
         MyCommand.Parameters.Clear()
-        MyCommand.Parameters.AddWithValue("@rif", bfind)
+        MyCommand.Parameters.AddWithValue("@rif", Replace(bfind, "-", ""))
 
         MyAdapter.SelectCommand = MyCommand
         Try
