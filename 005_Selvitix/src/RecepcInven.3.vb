@@ -338,10 +338,10 @@ Partial Public Class RecepcInven
     Private Sub Tledit_Click(sender As Object, e As EventArgs) Handles tledit.Click
         If EsMuyNuevo = 1 Then Exit Sub
         If Val(lblrecepnro.Text) = 0 Then Exit Sub
-        If lblstatusret.Text = LoStatusOrdenCompraSTR(2) Then tledit.Enabled = False
+        If lblstatusret.Text = LoStatusOrdenCompraSTR(2) Then tledit.Enabled = False : Exit Sub
 
-        ' A receipt with status 0 opens for editing directly. Any other status needs a
-        ' confirmation and the Seguro check (HrespA) first.
+        ' An applied receipt (status 2) cannot be edited. A receipt with status 0 opens for
+        ' editing directly. Any other status needs a confirmation and the Seguro check (HrespA) first.
         If lblstatusret.Text <> LoStatusOrdenCompraSTR(0) Then
             Dim respare As Short = MsgBox("¿Desea Modificar la información de esta Recepción de Compra?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Editar Recepción de Compra")
             If respare = MsgBoxResult.No Then Exit Sub
@@ -374,10 +374,13 @@ Partial Public Class RecepcInven
                 If ExportarReporteS(db1, "Recepción de Compra " & lblrecepnro.Text, SaveFileDialog1.FileName,
                                     Me.lbltotalarticulos.Text & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9), Chr(9), False) Then
                     efecto = True
+                Else
+                    MsgBox("Imposible Exportar", MsgBoxStyle.Exclamation, "Error al Exportar")
                 End If
             End If
             If efecto Then MsgBox("Archivo Exportado Satisfactoriamente", MsgBoxStyle.Information, "Proceso Satisfactorio")
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error al Exportar")
         End Try
     End Sub
     Private Sub Txtcant_MouseHover(sender As Object, e As EventArgs) Handles txtcant.MouseHover
@@ -456,7 +459,7 @@ Partial Public Class RecepcInven
                 Dim i As Integer
                 For i = 0 To MyData.Rows.Count - 1
                     Dim nstat As Short = CShort(Val(MyData.Rows(i)("ostatus").ToString))
-                    dbhistoric.Rows.Add(FechaFormatedCustomFromYMD(MyData.Rows(i)("odate").ToString), MyData.Rows(i)("oidlist").ToString.ToUpper, MyData.Rows(i)("onombreprov").ToString.ToUpper, Replace(MyData.Rows(i)("orifprov").ToString, "-", ""), MyData.Rows(i)("oidprov").ToString, MyData.Rows(i)("omoneda").ToString, nstat, MyData.Rows(i)("oidea").ToString)
+                    dbhistoric.Rows.Add(FechaFormatedCustomFromYMD(MyData.Rows(i)("odate").ToString), MyData.Rows(i)("oidlist").ToString.ToUpper, MyData.Rows(i)("onombreprov").ToString.ToUpper, Replace(MyData.Rows(i)("orifprov").ToString, "-", ""), MyData.Rows(i)("oidprov").ToString, nstat, MyData.Rows(i)("omoneda").ToString, MyData.Rows(i)("oidea").ToString)
                     ' Status colours: 2 is light green, 3 is light yellow and 4 is light blue.
                     ' Status 0 stays uncoloured.
                     If nstat = 2 Then
