@@ -161,9 +161,8 @@ Public Class RepFPagos
             End If
             tot += cash
             n += 1
-            Dim pot As Double
-            pot = ndatas(n)
-            If pot = 0 Then n += 1
+            ' The slot after cash is skipped; retention is the one after it.
+            n += 1
             'Reten
             Dim ret As Double
             ret = ndatas(n)
@@ -208,7 +207,7 @@ Public Class RepFPagos
             End If
             tot += dp
             n += 1
-            ' The total covers only the slots added to tot above. The pot slot is never added.
+            ' The total covers only the slots added to tot above. The slot after cash is never added.
             tltotal.Text = My_Formati(tot, DecTot, 1)
             PrepararEspacio = True
         Catch ex As Exception
@@ -329,6 +328,7 @@ Public Class RepFPagos
         yAxis = yAxis + FontCliNomb.GetHeight(ev.Graphics) + 10
         For n As Integer = 0 To db1.Rows.Count - 1
             Dim wdt As Integer = 50
+            FontCliData.Dispose()
             ' Cash has ID 0, so its row prints in the smaller detail style.
             If Val(db1.Item(0, n).Value) > 0 Then
                 xAxis = 50
@@ -348,6 +348,8 @@ Public Class RepFPagos
         yAxis = yAxis + FontCliData.GetHeight + 10
         ' No second page is requested, so rows below the page bottom are not printed.
         ev.HasMorePages = False
+        FontCliData.Dispose()
+        FontCliNomb.Dispose()
     End Sub
 
 End Class
