@@ -144,7 +144,7 @@ dv_iddeparta,dv_costo,dv_dctos,dv_cce,dv_globaldesc,dv_tasac1,dv_tasac2,dv_ndocs
 
                     ' Rows are grouped by product code and product type together, so one code sold
                     ' under two dv_cce values gives two report lines.
-                    psearchfila = Virtualtable.Select("ncode='" & acode & "' and ntipoproducto='" & ntipoprod & "'")
+                    psearchfila = Virtualtable.Select("ncode='" & acode.Replace("'", "''") & "' and ntipoproducto='" & ntipoprod & "'")
                     If psearchfila.Length > 0 Then
                         esta = True
                         indexOn = userefesh
@@ -379,7 +379,7 @@ dv_iddeparta,dv_costo,dv_dctos,dv_cce,dv_globaldesc,dv_tasac1,dv_tasac2,dv_ndocs
                     strfi(2) = MyData.Rows(Roi)("dv_details").ToString
                     Dim ValorUnidad As Double = Sig + Reemplazardecimales(MyData.Rows(Roi)("dv_priceunit").ToString)
                     ' The subtotal is rounded to DecTot before display formatting.
-                    Dim SubT As Double = Sig + My_Formati(ValorUnidad * strCanti, DecTot, 0)
+                    Dim SubT As Double = My_Formati(ValorUnidad * strCanti, DecTot, 0)
                     strfi(3) = My_Formati(ValorUnidad, DecTot, 1)
                     strfi(4) = My_Formati(SubT, DecTot, 1)
 
