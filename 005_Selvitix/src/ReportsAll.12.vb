@@ -40,6 +40,7 @@ Partial Public Class ReportsAll
         Lreports.Dbh.Columns.Add(19, "Cliente")
         Lreports.Dbh.Columns.Add(20, IDpais.ToString)
         Lreports.Dbh.Columns.Add(21, "Vendedor")
+        Lreports.Dbh.Columns.Add(22, "Precio Costo " & Mone.ToString)
 
         Lreports.Dbh.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Lreports.Dbh.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -81,15 +82,15 @@ Partial Public Class ReportsAll
         End If
         ' Annulled documents are excluded. Newest documents come first, and report lines follow
         ' that order.
-        MyCommand.CommandText = "select fpedid, fdate, ftipo, fpdesc,fche,fameri from ventas where " & sqD & Fcliente & " and fclienten<>'Anulado' Order By fdate Desc;"
+        MyCommand.CommandText = "select fpedid, fdate, ftipo, fpdesc,fche,fameri,fclienterif,fvende,fclienten from ventas where " & sqD & Fcliente & " and fclienten<>'Anulado' Order By fdate Desc;"
         Try
             MyAdapter.SelectCommand = MyCommand
             MyAdapter.Fill(MyData)
             If MyData.Rows.Count > 0 Then
                 For i = 0 To MyData.Rows.Count - 1
                     ' The scratch columns are 0 date, 1 ftipo, 2 order number, 3 global discount,
-                    ' 4 and 5 rates.
-                    DbH.Rows.Add(CDate(FechaFormatedCustomFromYMD(MyData.Rows(i).Item("fdate").ToString)), MyData.Rows(i).Item("ftipo").ToString, MyData.Rows(i).Item("fpedid").ToString, CDbl(Reemplazardecimales(MyData.Rows(i).Item("fpdesc").ToString)), CDbl(Reemplazardecimales(MyData.Rows(i).Item("fche").ToString)), CDbl(Reemplazardecimales(MyData.Rows(i).Item("fameri").ToString)))
+                    ' 4 and 5 rates, 6 seller, 7 client tax id, 8 client name.
+                    DbH.Rows.Add(CDate(FechaFormatedCustomFromYMD(MyData.Rows(i).Item("fdate").ToString)), MyData.Rows(i).Item("ftipo").ToString, MyData.Rows(i).Item("fpedid").ToString, CDbl(Reemplazardecimales(MyData.Rows(i).Item("fpdesc").ToString)), CDbl(Reemplazardecimales(MyData.Rows(i).Item("fche").ToString)), CDbl(Reemplazardecimales(MyData.Rows(i).Item("fameri").ToString)), MyData.Rows(i).Item("fvende").ToString, MyData.Rows(i).Item("fclienterif").ToString, MyData.Rows(i).Item("fclienten").ToString)
                 Next
             End If
             ' The connection is closed here because each per-document call below opens its own.
@@ -105,15 +106,14 @@ Partial Public Class ReportsAll
         For i = 0 To DbH.Rows.Count - 1
             Dim NPedido As Integer = Val(DbH.Item(2, i).Value)
             Dim Ndate As String = DbH.Item(0, i).Value
-            Dim nCliente As String = DbH.Item(1, i).Value
+            Dim nCliente As String = DbH.Item(8, i).Value
             Dim GlobalDescuento As Double = DbH.Item(3, i).Value
             Dim NtasaA As Double = DbH.Item(4, i).Value
             Dim NtasaB As Double = DbH.Item(5, i).Value
-            Dim Ntasax As String = DbH.Item(5, i).Value
             Dim Nrepresentate As String = DbH.Item(6, i).Value
-            Dim nRifcliente As String = DbH.Item(25, i).Value
+            Dim nRifcliente As String = DbH.Item(7, i).Value
             ' The count of lines added across documents decides the result below.
-            nRepet = nRepet + Inf_ProductosAndServiciosVendidosInDoc(NPedido, GlobalDescuento, NtasaA, NtasaB, Nmoneda, Ndate, Ntasax, nRifcliente, Nrepresentate)
+            nRepet = nRepet + Inf_ProductosAndServiciosVendidosInDoc(NPedido, GlobalDescuento, NtasaA, NtasaB, Nmoneda, Ndate, nCliente, Nrepresentate, nRifcliente)
         Next i
         Call Suma_Inf_ProdVendidosEnRangoX2(Nmoneda)
         ' True only if at least one document line was listed.
@@ -163,10 +163,10 @@ Partial Public Class ReportsAll
                             nTasaUso = DevMonedaValorcambioInternaDBL(Nmoneda)
                         End If
                         If nTasaUso = 0.0 Then nTasaUso = NtasaA
-                        ' The line price is divided by the rate passed for its document, e.g. 400
+                        ' The line price is divided by the rate chosen for the currency, e.g. 400
                         ' at a rate of 40 gives 10. A zero rate gives Infinity in Double division,
                         ' not an error.
-                        NPriceUnix = NPriceUnix / NtasaA
+                        NPriceUnix = NPriceUnix / nTasaUso
                     End If
                     ' A free line ("-" prefix) turns the price negative when the text converts
                     ' back to Double, so every amount derived from it is negative too. For
@@ -290,9 +290,9 @@ Partial Public Class ReportsAll
                             nTasaA = DevMonedaValorcambioInternaDBL(Nmoneda)
                         End If
                         If nTasaA = 0.0 Then nTasaA = nTasac1
-                        ' This uses the rate stored on the line itself (dv_tasac1), not one taken
-                        ' from the sales document.
-                        nPriceUnit = nPriceUnit / nTasac1
+                        ' The first alternate currency uses the rate stored on the line itself
+                        ' (dv_tasac1), not one taken from the sales document.
+                        nPriceUnit = nPriceUnit / nTasaA
                     End If
 
                     Dim DevXPpago As Double = sig & nPriceUnit
@@ -307,7 +307,7 @@ Partial Public Class ReportsAll
                     Dim regEncontrado As Boolean = False
                     ' Lines are grouped by product code. The first line seen fixes details,
                     ' department and unit, and later lines only add quantity and subtotal.
-                    dr1 = dTabla.Select("ncode='" & ncode & "'")
+                    dr1 = dTabla.Select("ncode='" & ncode.Replace("'", "''") & "'")
                     If dr1.Length > 0 Then regEncontrado = True
                     If regEncontrado Then
                         Dim NcantiX As Double = dr1(0).Item(5)
