@@ -112,7 +112,7 @@ Partial Public Class ReportsAll
                 ' negative field leaves it at 0.
                 If IsNumeric(hregs(27)) And IsNumeric(hregs(15)) Then
                     If CDbl(hregs(27)) > 0 And CDbl(hregs(15)) > 0 Then
-                        TotalComisio = My_Formati(CDbl(hregs(27)) * CDbl(hregs(15)), DecTot, 0)
+                        TotalComisio = My_Formati(CDbl(hregs(27)) * CDbl(hregs(15)) / 100, DecTot, 0)
                     End If
                 End If
 
