@@ -210,9 +210,9 @@ Partial Public Class ReportsAll
                     ' before it is parsed back to a number.
                     Proex = CDbl(Reemplazardecimales(MyData.Rows(i)("pexiste").ToString)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito1").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito2").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) +
                 Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito3").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito4").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) +
-                Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito5").ToString, 5, 0)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito6").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) +
+                Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito5").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito6").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) +
                 Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito7").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito8").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) +
-                Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito9").ToString, 5, 0)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito10").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0))
+                Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito9").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0)) + Reemplazardecimales(My_Formati(MyData.Rows(i)("pdeposito10").ToString, DevFormatoUnidadINT(MyData.Rows(i)("pmedida").ToString), 0))
                     ' Products whose summed stock is zero or negative are left out. The argument
                     ' order matches VirtualGrid columns 0 to 10 as read when copying into
                     ' Lreports.
