@@ -45,8 +45,8 @@ Partial Public Class ReportsAll
                     Dbhgc.Rows.Add(MyData.Rows(i1)("tcftalla").ToString, MyData.Rows(i1)("tfccolor").ToString, Talla)
                 Next
 
-                CN_Close(CoN)
             End If
+            CN_Close(CoN)
             Dim i2 As Integer
             For i2 = 0 To Dbhgc.Rows.Count - 1
                 Dbhgc.Item(0, i2).Value = DevTallaName(Dbhgc.Item(0, i2).Value)
@@ -251,12 +251,12 @@ Partial Public Class ReportsAll
                 End Select
 
                 Dim xEx As Double = 0
-                ' This is the product of fields 17 and 8, computed only when both are numeric and
-                ' positive; otherwise it stays 0. For example, 2.5 and 40 give 100 before
+                ' This is field 17 percent of field 8, computed only when both are numeric and
+                ' positive; otherwise it stays 0. For example, 2.5 and 40 give 1 before
                 ' My_Formati rounding.
                 If IsNumeric(Linext(17)) And IsNumeric(Linext(8)) Then
                     If Linext(17) > 0 And Linext(8) > 0 Then
-                        xEx = My_Formati(Linext(17) * Linext(8), DecTot, 0)
+                        xEx = My_Formati(Linext(17) * Linext(8) / 100, DecTot, 0)
                     End If
                 End If
                 Lreports.Dbh.Rows.Add(Linext(0), Linext(1), Linext(2), Linext(3), Linext(4), Linext(5), Linext(6), Linext(7), My_Formati(Linext(8), DecTot, 1), My_Formati(Linext(9), DecTot, 1), Linext(10), Linext(11), Linext(12), Linext(13), Linext(14), Linext(15), Linext(16), Linext(17), My_Formati(xEx, DecTot, 1), My_Formati(Linext(18), DecTot, 1))
