@@ -65,11 +65,11 @@ Partial Public Class ReportsAll
                 End Select
                 Dim CalculoComision As Double = 0
                 ' The commission is computed only when fields 17 and 8 are both numeric and
-                ' positive; otherwise it stays 0. For example, 5 and 200 give 1000, which is then
+                ' positive; otherwise it stays 0. For example, 5 and 200 give 10, which is then
                 ' rounded to DecTot decimals.
                 If IsNumeric(vector(17)) And IsNumeric(vector(8)) Then
                     If CDbl(vector(17)) > 0 And CDbl(vector(8)) > 0 Then
-                        CalculoComision = My_Formati(CDbl(vector(17)) * CDbl(vector(8)), DecTot, 0)
+                        CalculoComision = My_Formati(CDbl(vector(17)) / 100 * CDbl(vector(8)), DecTot, 0)
                     End If
                 End If
                 Lreports.Dbh.Rows.Add(vector(0), vector(1), vector(2), vector(3), vector(4), vector(5), vector(6), vector(7),
