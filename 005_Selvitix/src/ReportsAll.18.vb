@@ -187,8 +187,8 @@ Partial Public Class ReportsAll
                         If fechaexacta <> Cs(0) Then nadd = False
                     End If
                     If nadd = True Then
-                        ' If any amount field does not convert with CDbl, the Catch returns False,
-                        ' but the rows already added stay in the grid.
+                        ' If any amount field does not convert with CDbl, the Catch clears the
+                        ' rows already added and returns False.
                         Lreports.Dbh.Rows.Add(
                               Cs(0),
                               Cs(1),
@@ -221,6 +221,7 @@ Partial Public Class ReportsAll
             End If
         Catch ex As Exception
             FileClose(1)
+            Lreports.Dbh.Rows.Clear()
             Return False
         End Try
     End Function
@@ -310,6 +311,7 @@ Partial Public Class ReportsAll
             End If
         Catch ex As Exception
             FileClose(1)
+            Lreports.Dbh.Rows.Clear()
             Return False
         End Try
     End Function
