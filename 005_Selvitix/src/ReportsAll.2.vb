@@ -116,12 +116,12 @@ Partial Public Class ReportsAll
 
                 'Calculos del reporte
                 Dim TotalImpuestoxcomision As Double = 0
-                ' The commission is column 27 times column 15, for example 2 * 50 = 100. It stays
+                ' Column 27 percent of column 15 is the commission, e.g. 2 and 50 give 1. It stays
                 ' 0 unless both values are numeric and positive. The nested If keeps CDbl from
                 ' seeing text.
                 If IsNumeric(SQLp(27)) And IsNumeric(SQLp(15)) Then
                     If CDbl(SQLp(27)) > 0 And CDbl(SQLp(15)) > 0 Then
-                        TotalImpuestoxcomision = My_Formati(CDbl(SQLp(27)) * CDbl(SQLp(15)), DecTot, 0) 'Calculo Normal
+                        TotalImpuestoxcomision = My_Formati(CDbl(SQLp(27)) * CDbl(SQLp(15)) / 100, DecTot, 0) 'Calculo Normal
                     End If
                 End If
 
@@ -265,6 +265,7 @@ Partial Public Class ReportsAll
 
                 ' Lines with 31 or fewer fields are skipped without being counted.
                 If UBound(SQLp) > 30 Then
+                    If UBound(SQLp) < 45 Then ReDim Preserve SQLp(45)
 
                     ' File fields 6, 12-16 and 21-32 are not shown. Grid column i takes MSQLp(i).
                     Dim MSQLp() As String = New String(30) {}
