@@ -53,8 +53,8 @@ Partial Public Class ReportsAll
                             ' without being added to either total.
                             Case "FCT", "NCD", "NDB"
                                 ' These implicit string-to-Double conversions throw on an empty or
-                                ' non-numeric field. The catch below then drops the whole sales
-                                ' summary.
+                                ' non-numeric field. The catch below then shows the error instead
+                                ' of the sales summary.
                                 Dim dExento As Double = MyData.Rows(x).Item("fexento").ToString,
                                     dBase1 As Double = MyData.Rows(x).Item("fbase1").ToString,
                                     dBase2 As Double = MyData.Rows(x).Item("fbase2").ToString,
@@ -62,7 +62,7 @@ Partial Public Class ReportsAll
                                     dBase4 As Double = MyData.Rows(x).Item("fbase4").ToString,
                                     dref As Double = 0,
                                     dReferen As Double = MyData.Rows(x).Item("fameri").ToString,
-                                    ndevt As Double = (dBase1 + dBase2 + dBase3 + dBase4 + dref)
+                                    ndevt As Double = (dExento + dBase1 + dBase2 + dBase3 + dBase4 + dref)
                                 ' Any condition other than exactly "CONTADO" is counted as credit.
                                 If MyData.Rows(x).Item("fcondicion").ToString = "CONTADO" Then
                                     itempoB += ndevt
@@ -86,9 +86,11 @@ Partial Public Class ReportsAll
                 CN_Close(CoN)
             Catch ex As Exception
                 CN_Close(CoN)
+                Lreports.Dbh.Rows.Add("Error al leer las ventas: " & ex.Message, "", "")
             End Try
         End If
         Dim ifindsauto As Boolean = False
+        Dim inverror As Boolean = False
         Lreports.Dbh.Rows.Add("INVENTARIOS", "", "")
         ColorearUnaLinea(Lreports.Dbh, Lreports.Dbh.RowCount - 1, Color.LightGray)
         Dim istartautoM As Double = 0, istartautoQ As Double = 0, ifinalautoM As Double = 0, ifinalautoQ As Double = 0,
@@ -102,8 +104,9 @@ Partial Public Class ReportsAll
             MyData = New DataTable
             MyCommand.Connection = CoN
             Dim ndates As String = " idate BETWEEN @fdesde and @fhasta"
-            ' Rows come newest first and each one overwrites the previous values. Every figure,
-            ' including the rate, ends up taken from the earliest-dated row in the range.
+            ' Rows come newest first. The starting inventory and the rate end up taken from the
+            ' earliest-dated row. Each row holds the month's movements so far, so the final
+            ' inventory and the movements are taken from the newest row.
             MyCommand.CommandText = "select * from iestainvent where" & ndates & " Order By idate Desc;"
             MyCommand.Parameters.Clear()
             MyCommand.Parameters.AddWithValue("@fdesde", FechaFormatedYMD(ndat_Des))
@@ -119,26 +122,29 @@ Partial Public Class ReportsAll
                         ntasacomp = MyData.Rows(i).Item("itasacambio").ToString()
                         istartautoM = MyData.Rows(i).Item("istarinv").ToString()
                         istartautoQ = MyData.Rows(i).Item("istarinv_qty").ToString()
-                        ifinalautoM = MyData.Rows(i).Item("ifinalinv").ToString()
-                        ifinalautoQ = MyData.Rows(i).Item("ifinalinv_qty").ToString()
-                        ininventM = MyData.Rows(i).Item("iininv").ToString()
-                        ininventQ = MyData.Rows(i).Item("iininv_qty").ToString()
-                        outvenM = MyData.Rows(i).Item("ioutvinv").ToString()
-                        outvenQ = MyData.Rows(i).Item("ioutvinv_qty").ToString()
-                        ajustesM = MyData.Rows(i).Item("ioutajinv").ToString()
-                        ajustesQ = MyData.Rows(i).Item("ioutajinv_qty").ToString()
-                        iinprodM = MyData.Rows(i).Item("iinprodinv").ToString()
-                        iinprodQ = MyData.Rows(i).Item("iinprodinv_qty").ToString()
-                        ioutprodM = MyData.Rows(i).Item("ioutprodinv").ToString()
-                        ioutprodQ = MyData.Rows(i).Item("ioutprodinv_qty").ToString()
-                        isendsucM = MyData.Rows(i).Item("isendsuc").ToString()
-                        isendsucQ = MyData.Rows(i).Item("isendsuc_qty").ToString()
+                        If i = 0 Then ifinalautoM = MyData.Rows(i).Item("ifinalinv").ToString()
+                        If i = 0 Then ifinalautoQ = MyData.Rows(i).Item("ifinalinv_qty").ToString()
+                        If i = 0 Then ininventM = MyData.Rows(i).Item("iininv").ToString()
+                        If i = 0 Then ininventQ = MyData.Rows(i).Item("iininv_qty").ToString()
+                        If i = 0 Then outvenM = MyData.Rows(i).Item("ioutvinv").ToString()
+                        If i = 0 Then outvenQ = MyData.Rows(i).Item("ioutvinv_qty").ToString()
+                        If i = 0 Then ajustesM = MyData.Rows(i).Item("ioutajinv").ToString()
+                        If i = 0 Then ajustesQ = MyData.Rows(i).Item("ioutajinv_qty").ToString()
+                        If i = 0 Then iinprodM = MyData.Rows(i).Item("iinprodinv").ToString()
+                        If i = 0 Then iinprodQ = MyData.Rows(i).Item("iinprodinv_qty").ToString()
+                        If i = 0 Then ioutprodM = MyData.Rows(i).Item("ioutprodinv").ToString()
+                        If i = 0 Then ioutprodQ = MyData.Rows(i).Item("ioutprodinv_qty").ToString()
+                        If i = 0 Then isendsucM = MyData.Rows(i).Item("isendsuc").ToString()
+                        If i = 0 Then isendsucQ = MyData.Rows(i).Item("isendsuc_qty").ToString()
                     Next
                     ifindsauto = True
                 End If
                 CN_Close(CoN)
             Catch ex As Exception
                 CN_Close(CoN)
+                ntasacomp = DevMonedaValorcambioDeCobroDBL(Monex1.ToString)
+                Lreports.Dbh.Rows.Add("Error al leer el reporte de inventarios: " & ex.Message, "", "")
+                inverror = True
             End Try
         End If
         ' Inventory figures are only computed on the spot when the range starts on the LblFecaja
@@ -205,12 +211,12 @@ Partial Public Class ReportsAll
             ni = isendsucM
             If ni > 0 Then
                 ni2 = PriceInDifMoneyDownS(ni, ntasacomp)
-                If ntipo = 0 Then Lreports.Dbh.Rows.Add("Costo de Salidas por Producción", My_Formati(ni, DecTot, 1), My_Formati(ni2, DecTot, 1))
+                If ntipo = 0 Then Lreports.Dbh.Rows.Add("Costo de Salidas por Envíos a Sucursales", My_Formati(ni, DecTot, 1), My_Formati(ni2, DecTot, 1))
             End If
             ni = ifinalautoM
             ni2 = PriceInDifMoneyDownS(ni, ntasacomp)
             Lreports.Dbh.Rows.Add("Costo de Inventario Final", My_Formati(ni, DecTot, 1), My_Formati(ni2, DecTot, 1))
-        Else
+        ElseIf Not inverror Then
             Lreports.Dbh.Rows.Add("No encontrado el reporte de inventarios", "", "")
         End If
         Lreports.Dbh.Rows.Add("GASTOS", "", "")
@@ -244,6 +250,8 @@ Partial Public Class ReportsAll
                 CN_Close(CoN)
             Catch ex As Exception
                 CN_Close(CoN)
+                Lreports.Dbh.Rows.Add("Error al leer los gastos: " & ex.Message, "", "")
+                ifindsauto = True
             End Try
         End If
         If Not ifindsauto Then
