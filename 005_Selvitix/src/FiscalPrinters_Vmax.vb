@@ -995,13 +995,13 @@ Ultimo:
         Vx_Inicia()
         Dim Resout As Integer = VmaxHere.ConfigurarLineasEncabezado(1, Left(t1, isizes))
         If Resout = 0 Then
-            Resout = VmaxHere.ConfigurarLineasEncabezado(2, Left(t2, isizes))
-            Resout = VmaxHere.ConfigurarLineasEncabezado(3, Left(t3, isizes))
-            Resout = VmaxHere.ConfigurarLineasEncabezado(4, Left(t4, isizes))
-            Resout = VmaxHere.ConfigurarLineasEncabezado(5, Left(t5, isizes))
-            Resout = VmaxHere.ConfigurarLineasEncabezado(6, Left(t6, isizes))
+            Resout = Resout Or VmaxHere.ConfigurarLineasEncabezado(2, Left(t2, isizes))
+            Resout = Resout Or VmaxHere.ConfigurarLineasEncabezado(3, Left(t3, isizes))
+            Resout = Resout Or VmaxHere.ConfigurarLineasEncabezado(4, Left(t4, isizes))
+            Resout = Resout Or VmaxHere.ConfigurarLineasEncabezado(5, Left(t5, isizes))
+            Resout = Resout Or VmaxHere.ConfigurarLineasEncabezado(6, Left(t6, isizes))
             Vx_Closeport()
-            Return True
+            Return Resout = 0
         Else
             Vx_Closeport()
             Return False
@@ -1012,11 +1012,11 @@ Ultimo:
         Vx_Inicia()
         Dim Resout As Integer = VmaxHere.ConfigurarLineasCola(1, Left(t1, isizes))
         If Resout = 0 Then
-            Resout = VmaxHere.ConfigurarLineasCola(2, Left(t2, isizes))
-            Resout = VmaxHere.ConfigurarLineasCola(3, Left(t3, isizes))
-            Resout = VmaxHere.ConfigurarLineasCola(4, Left(t4, isizes))
+            Resout = Resout Or VmaxHere.ConfigurarLineasCola(2, Left(t2, isizes))
+            Resout = Resout Or VmaxHere.ConfigurarLineasCola(3, Left(t3, isizes))
+            Resout = Resout Or VmaxHere.ConfigurarLineasCola(4, Left(t4, isizes))
             Vx_Closeport()
-            Return True
+            Return Resout = 0
         Else
             Vx_Closeport()
             Return False
@@ -1199,6 +1199,9 @@ Ultimo:
                     If discprod > 0 Then
                         ''Descuento 35.00 %      xxxxxxxxx.yy
                         samet = VmaxHere.ItemDesc(Left("Descuento " & discprod & " %" + Space(20), 20), "1000", Replace(Format(DescuesProd, "0.00"), ",", "."), iva, "0", 40)
+                        If samet > 0 Then
+                            PFNerror = True
+                        End If
                     End If
                 End If
                 If Trim(Dseek.Item(10, i).Value) <> "" And PREPARAsERIAL = False Then
@@ -1385,7 +1388,7 @@ ultimo:
         End If
 
         ''Abrir Factura Fiscal -- Datos del Cliente
-        samet = VmaxHere.AbrirCF(Left(clinti, 120), Left(cii, 12), "2", nota1, serialprt1, Replace(nota2, "/", ""), "12:00", 40)
+        samet = VmaxHere.AbrirCF(Left(clinti, 120), Left(cii, 12), "2", nota1, serialprt1, Replace(nota2, "/", ""), "12:00", isizes)
         NCreditoGeneral = VmaxHere.RetornoAbrirFactura.uiNumeroFactura
         If samet > 0 Then
             Vx_CancelDF()
@@ -1490,6 +1493,9 @@ ultimo:
                     If discprod > 0 Then
                         ''Descuento 35.00 %      xxxxxxxxx.yy
                         samet = VmaxHere.ItemDesc(Left("Descuento " & discprod & " %" + Space(20), 20), "1000", Replace(Format(DescuesProd, "0.00"), ",", "."), iva, "0", 40)
+                        If samet > 0 Then
+                            PFNerror = True
+                        End If
                     End If
                 End If
                 ' As in the invoice, the text after the last "#" is skipped.
