@@ -324,7 +324,7 @@ Partial Module ModMain
 
                 Emisiones.lblmoneda.Text = CStr(MyData.Rows(0).Item("fmoneda").ToString()) '-Si se grabo con moneda Vacio, es porque no se selecciono moneda
 
-                Emisiones.lbltasacambio1.Text = CDbl(MyData.Rows(0).Item("fameri").ToString()) '-Tasa de Cambio
+                Emisiones.lbltasacambio1.Text = MyData.Rows(0).Item("fameri").ToString() '-Tasa de Cambio
 
                 ' A document saved without a currency shows the default currency in Mone.
                 If MyData.Rows(0).Item("fmoneda").ToString = "" Then Emisiones.lblmoneda.Text = Mone.ToString
@@ -455,10 +455,10 @@ Partial Module ModMain
                 ' The receipt always shows the total as positive. For example, -150 shows as 150.
                 EmiteRecibos.LblTotalRecibo.Text = My_Formati(Math.Abs(LotoCantidad), DecTot, 1) '-Total de la Factura
                 EmiteRecibos.LblMoneda.Text = MyData.Rows(0).Item("fmoneda").ToString '-tipo de Moneda
-                EmiteRecibos.LblTasaCambio.Text = CDbl(MyData.Rows(0).Item("fameri").ToString()) '-Tasa de Cambio
+                EmiteRecibos.LblTasaCambio.Text = MyData.Rows(0).Item("fameri").ToString() '-Tasa de Cambio
 
                 If EmiteRecibos.LblMoneda.Text = "" Then EmiteRecibos.LblMoneda.Text = Mone.ToString
-                EmiteRecibos.LblTasaCambio.Text = CDbl(MyData.Rows(0).Item("fameri").ToString()) '-Tasa de Cambio
+                EmiteRecibos.LblTasaCambio.Text = MyData.Rows(0).Item("fameri").ToString() '-Tasa de Cambio
 
                 If IsNumeric(EmiteRecibos.LblTasaCambio.Text) = False Then
                     EmiteRecibos.LblTasaCambio.Text = CStr(0)
