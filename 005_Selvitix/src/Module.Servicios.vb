@@ -91,7 +91,7 @@ Partial Public Class iServicios
             End Try
 
         Catch ex As Exception
-
+            MsgBox("No se puede cargar el listado, Error: " & ex.Message, MsgBoxStyle.Critical, "Error")
             CN_Close(CoN)
 
         Finally
@@ -204,7 +204,7 @@ Partial Public Class iServicios
         End If
         Dim esMalo As Boolean = False
         'Revisando caracteres extraños
-        Dim invalidChars() As String = {"\", "/", "*", "?", "'", Chr(34), "<", ">", "|", ":", ";", "?", "#", "$", "&"}
+        Dim invalidChars() As String = {"\", "/", "*", "?", "'", Chr(34), "<", ">", "|", ":", ";", "!", "#", "$", "&"}
         Dim caracter As Integer
         For caracter = 0 To invalidChars.Length() - 1
             Dim existe As Integer = Bfind.IndexOf(invalidChars(caracter))
@@ -288,6 +288,7 @@ Partial Public Class iServicios
             ' customer name stays blank.
             BUscarClienteThird()
         Catch ex As Exception
+            MsgBox("No se puede cargar el servicio, Error: " & ex.Message, MsgBoxStyle.Critical, "Error")
             CN_Close(CoN)
 
         End Try
