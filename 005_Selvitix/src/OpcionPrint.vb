@@ -233,6 +233,7 @@ Public Class OpcionPrint
                     corex += mcurrent(i)
                     rec = New Rectangle(corex, corey, msizes(i), hFont.GetHeight(ev.Graphics))
                     cubicle = False
+                    Dim vtext As Object = Objjt.Item(matrices(i), ItemsImpresos).Value
                     ' A cell may begin with a marker "<Bfont=N>" that sets the style for that cell
                     ' only: 1 bold, 2 italic, 3 underline, 4 regular two points larger, 5 bold two
                     ' points larger. Any other N keeps the regular font, but the marker is still
@@ -244,10 +245,9 @@ Public Class OpcionPrint
                         ' up to the next ">". Example: "<Bfont=1>Total" gives "<Bfont=1" and
                         ' "Total"; "<Bfont=1>a>b" keeps only "a".
                         Dim data = Split(Objjt.Item(matrices(i), ItemsImpresos).Value & ">", ">")
-                        ' The stripped text is written back into the grid, so the marker is used
-                        ' up. Rendering the same grid again, as when the preview's print button
-                        ' prints, draws that cell in the regular font.
-                        Objjt.Item(matrices(i), ItemsImpresos).Value = data(1)
+                        ' The stripped text is kept only for drawing; the grid cell keeps its
+                        ' marker, so rendering the same grid again draws that cell with its style.
+                        vtext = data(1)
                         Dim mask As String = data(0)
                         If mask = "<Bfont=1" Then
                             hFont = New Font("Arial", nfontsize1, FontStyle.Bold)
@@ -264,9 +264,9 @@ Public Class OpcionPrint
                     End If
 
                     If maligment(i) = 0 Then
-                        ev.Graphics.DrawString(Objjt.Item(matrices(i), ItemsImpresos).Value, hFont, Brushes.Black, rec, iformat)
+                        ev.Graphics.DrawString(vtext, hFont, Brushes.Black, rec, iformat)
                     Else
-                        ev.Graphics.DrawString(Objjt.Item(matrices(i), ItemsImpresos).Value, hFont, Brushes.Black, rec, myformat)
+                        ev.Graphics.DrawString(vtext, hFont, Brushes.Black, rec, myformat)
                     End If
                     ' Restores the regular font so the next column is not affected. The row height
                     ' taken after the loop is therefore always the regular font's, even when a
@@ -655,6 +655,8 @@ Public Class OpcionPrint
                 End If
 
             ElseIf i = 5 Then 'Reporte Municipal
+                ItemsImpresos = 0
+                maximoTotal = 0
                 AdocRete.DefaultPageSettings.Landscape = True
                 If iNorma = True Then
                     Dim dr = objDialogoMr.ShowDialog()
@@ -1442,7 +1444,7 @@ Public Class OpcionPrint
             corey += hFont.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Continua en la siguiente pagina ... ", hFont, Brushes.Black, corex, corey)
             hFont = New Font("Arial", 6, FontStyle.Regular)
-            ev.Graphics.DrawLine(Pens.Gray, corex, ev.MarginBounds.Bottom + 25, lenghx, ev.MarginBounds.Bottom + 25)
+            ev.Graphics.DrawLine(Pens.Gray, corex, ev.MarginBounds.Bottom + 10, lenghx, ev.MarginBounds.Bottom + 10)
             ev.Graphics.DrawString(Law_ret_prov, hFont, Brushes.Black, corex, ev.MarginBounds.Bottom + 13)
             ev.Graphics.DrawLine(Pens.Gray, corex, ev.MarginBounds.Bottom + 25, lenghx, ev.MarginBounds.Bottom + 25)
             hFont = New Font("Arial", 6, FontStyle.Regular)
@@ -2135,7 +2137,7 @@ Public Class OpcionPrint
         corex += 120
         ev.Graphics.DrawString(tvector(7), hFont, Brushes.Blue, corex, corey)
         corex += 120
-        ev.Graphics.DrawString(My_Formati((Local_ImpuestosTot - Local_ImpTotal), DecTot, 1), hFont, Brushes.Blue, corex, corey)
+        ev.Graphics.DrawString(My_Formati(Local_ImpuestosTot, DecTot, 1), hFont, Brushes.Blue, corex, corey)
         '-------------------
         hFont = New Font("Arial", 6, FontStyle.Bold)
         corey += hFont.GetHeight + 5
