@@ -99,12 +99,13 @@ Partial Public Class PagoCtrlNew
             MyAdapter.Fill(MyData)
             ' The grid is cleared before the row check, so an empty result leaves no rows from an
             ' earlier load.
+            LiberarImagenesPagos()
             DbPagos.Rows.Clear()
             If MyData.Rows.Count > 0 Then
                 Dim i As Integer
                 For i = 0 To MyData.Rows.Count - 1
                     ' Val returns a Double, and assigning it to a Byte fails outside 0–255. The
-                    ' outer Catch then ends the load with only the rows added so far.
+                    ' outer Catch then ends the load, reports the error and removes the rows added so far.
                     Dim IDpay As Byte = Val(MyData.Rows(i).Item("sidvinccpay").ToString)
                     Dim detalle As String = MyData.Rows(i).Item("sdeta").ToString
                     Dim mondes As String = DevMonedaSTR(CInt(MyData.Rows(i).Item("smoneda").ToString))
@@ -148,13 +149,25 @@ Partial Public Class PagoCtrlNew
                     End Try
                 Next
             End If
-            ' The connection is closed on both success and failure. On failure the error is not
-            ' shown, and the grid keeps any rows already added.
+            ' The connection is closed on both success and failure. On failure the error is
+            ' shown, and the rows already added are removed.
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
+            LiberarImagenesPagos()
+            DbPagos.Rows.Clear()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
+    End Sub
+
+    Private Sub LiberarImagenesPagos()
+        For Each fila As DataGridViewRow In DbPagos.Rows
+            If TypeOf fila.Cells(0).Value Is Image Then
+                CType(fila.Cells(0).Value, Image).Dispose()
+                fila.Cells(0).Value = Nothing
+            End If
+        Next
     End Sub
 
     Private Sub PagoCtrlNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
