@@ -3,11 +3,12 @@ Partial Public Class PagoNew
 
     Private Sub RegresarAVentasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RegresarAVentasToolStripMenuItem.Click
         TrazasLogs("Retrocediendo del proceso de Facturación|Pedido: " & LblPedidoE.Tag & "|Regresa a ventas desde proceso de Facturación x Monto Total " & LblfinalE.Text)
-        ' Close below raises FormClosing, so the fully-paid warning and the supervisor approval
+        ' Close raises FormClosing, so the fully-paid warning and the supervisor approval
         ' also apply when returning through this menu.
+        Me.Close()
+        If Not Me.IsDisposed Then Exit Sub
         ventas.lbligtf.Text = 0
         ventas.AutosumaFac()
-        Me.Close()
         Me.Dispose()
     End Sub
 
@@ -113,7 +114,7 @@ Partial Public Class PagoNew
             If MyData.Rows.Count > 0 Then
                 For x0 = 0 To MyData.Rows.Count - 1
                     ' idpago2, idrelation and NumIgtf are Byte. A value above 255 throws, the
-                    ' outer Catch ends the load, and rows added before it stay in the grid.
+                    ' outer Catch ends the load, clears the grid and reports the error.
                     idpago2 = Val(MyData.Rows(x0).Item("sidvinccpay").ToString())
                     medio = MyData.Rows(x0).Item("sdeta").ToString()
                     moneda = DevMonedaSTR(MyData.Rows(x0).Item("smoneda").ToString())
@@ -171,6 +172,8 @@ Partial Public Class PagoNew
 
         Catch ex As Exception
             CN_Close(CoN)
+            DbPagos.Rows.Clear()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Pagos")
         End Try
     End Sub
 
@@ -279,12 +282,6 @@ Partial Public Class PagoNew
     End Sub
 
     Private Sub Pagos_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' An IGTF amount applied here was also written to the sales screen. It is reset there and
-        ' the totals recomputed, so leaving does not carry the tax back to ventas.
-        If CDbl(lbltotigtf.Text) <> 0 Then
-            ventas.lbligtf.Text = 0
-            ventas.AutosumaFac()
-        End If
         ' Reached only while PlugDoneExit is False, so the warning and approval are asked once per
         ' form. Once approved, PlugDoneExit stays True and a later close goes through without
         ' asking again.
@@ -302,6 +299,12 @@ Partial Public Class PagoNew
                 PlugDoneExit = True
                 e.Cancel = False
             End If
+        End If
+        ' An IGTF amount applied here was also written to the sales screen. It is reset there and
+        ' the totals recomputed, so leaving does not carry the tax back to ventas.
+        If CDbl(lbltotigtf.Text) <> 0 Then
+            ventas.lbligtf.Text = 0
+            ventas.AutosumaFac()
         End If
         TxtSearch.Text = ""
         LblNcliente.Text = ""
