@@ -13,6 +13,13 @@ Partial Public Class PagoProveedores
         MyAdapter.SelectCommand = MyCommand
         Try
             MyAdapter.Fill(MyData)
+            For Each filaimg As DataGridViewRow In DbPagos.Rows
+                If Not filaimg.IsNewRow Then
+                    Dim imgvieja As Image = TryCast(filaimg.Cells(0).Value, Image)
+                    filaimg.Cells(0).Value = Nothing
+                    If imgvieja IsNot Nothing Then imgvieja.Dispose()
+                End If
+            Next
             DbPagos.Rows.Clear()
             If MyData.Rows.Count > 0 Then
 
@@ -224,8 +231,8 @@ Partial Public Class PagoProveedores
                         If ntipo = 1 Then
                             Dim moneda As Byte = reader.GetInt32("buy_moneda")
                             Dim tasacambio As Double = reader.GetDouble("buy_tasacambio")
-                            busco(0) = reader.GetString("buy_ncontrol")
-                            busco(1) = reader.GetString("buy_numeroafec")
+                            If Not reader.IsDBNull(reader.GetOrdinal("buy_ncontrol")) Then busco(0) = reader.GetString("buy_ncontrol")
+                            If Not reader.IsDBNull(reader.GetOrdinal("buy_numeroafec")) Then busco(1) = reader.GetString("buy_numeroafec")
 
                             Dim bimponible1n As Double = reader.GetDouble("buyb1")
                             Dim bimponible2n As Double = reader.GetDouble("buyb2")
@@ -251,8 +258,8 @@ Partial Public Class PagoProveedores
                         Else
                             Dim moneda As Byte = reader.GetInt32("gmoneda")
                             Dim tasacambio As Double = reader.GetDouble("gtasacambio")
-                            busco(0) = reader.GetString("gncontrol")
-                            busco(1) = reader.GetString("gnafect")
+                            If Not reader.IsDBNull(reader.GetOrdinal("gncontrol")) Then busco(0) = reader.GetString("gncontrol")
+                            If Not reader.IsDBNull(reader.GetOrdinal("gnafect")) Then busco(1) = reader.GetString("gnafect")
 
                             Dim bimponible1n As Double = reader.GetDouble("gb1")
                             Dim bimponible2n As Double = reader.GetDouble("gb2")
@@ -313,7 +320,7 @@ Partial Public Class PagoProveedores
             Return busco
         Catch ex As Exception
 
-            ' Any failure, including a NULL read by GetString, returns the same defaults as "no
+            ' Any failure returns the same defaults as "no
             ' match". The debt row is then still shown, with empty documents and zero amounts.
             Return {"vacio", "vacio", 0, 0, 0, 0, 0, 0, 0, 0, 0} ' nada
         End Try
@@ -410,7 +417,7 @@ Partial Public Class PagoProveedores
             Dim sown As String = ""
             If oka = 1 Then sown = "-"
             If Dbh1(1, i).Value = "RET-IVA" Or Dbh1(1, i).Value = "RET-MCPAL" Or Dbh1(1, i).Value = "RET-ISLR" Then
-                Dim condir As Boolean = True
+                Dim condir As Boolean = (nrecibo <= 0)
                 If nrecibo > 0 Then
                     If nrecibo = Val(Dbh1(21, i).Value) Then condir = True
                 End If
@@ -419,7 +426,7 @@ Partial Public Class PagoProveedores
                 End If
 
             Else
-                Dim condir As Boolean = True
+                Dim condir As Boolean = (nrecibo <= 0)
                 If nrecibo > 0 Then
                     If nrecibo = Val(Dbh1(21, i).Value) Then condir = True
                 End If
