@@ -114,6 +114,12 @@ Partial Public Class Presupuestos
             Xae = CDbl(My_Formati(Xae + MerGanancia(3), DecTot))
             lbldesc.Text = My_Formati(Merdiscount(0) + Merdiscount(1) + Merdiscount(2) + Merdiscount(3) + Merdiscount(4), DecTot, 1)
             lblrecarga.Text = My_Formati(MerGanancia(0) + MerGanancia(1) + MerGanancia(2) + MerGanancia(3) + MerGanancia(4), DecTot, 1)
+            ' Builds the rate as a fraction from its two-digit format. Iva1 = 16 formats as
+            ' "16.00" or "16,00" and both yield 0.16, so rates must stay below 100 to fit the two
+            ' digits.
+            iva1p = CDbl(My_Formati(Xr * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), DecTot))
+            iva2p = CDbl(My_Formati(Xrr * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), DecTot))
+            iva3p = CDbl(My_Formati(Xrrr * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), DecTot))
             lbliva.Text = ""
             If IsContribuyente Then
                 If iva1p = 0 And iva2p = 0 And iva3p = 0 Then
@@ -128,12 +134,6 @@ Partial Public Class Presupuestos
                     lbliva.Text = "Var. %"
                 End If
             End If
-            ' Builds the rate as a fraction from its two-digit format. Iva1 = 16 formats as
-            ' "16.00" or "16,00" and both yield 0.16, so rates must stay below 100 to fit the two
-            ' digits.
-            iva1p = CDbl(My_Formati(Xr * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), DecTot))
-            iva2p = CDbl(My_Formati(Xrr * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), DecTot))
-            iva3p = CDbl(My_Formati(Xrrr * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), DecTot))
             lblb1.Text = Xr
             lblb2.Text = Xrr
             lblb3.Text = Xrrr
@@ -151,6 +151,8 @@ Partial Public Class Presupuestos
             If chkagente.CheckState = CheckState.Checked And MyCodeCountry = 862 Then
                 lblivaret.Text = My_Formati(CDbl(lblimpuestos.Text) * MeRetienenIVA / 100, DecTot)
                 lblislr.Text = 0
+            Else
+                lblivaret.Text = 0
             End If
             Dim AnyIngre As Double = 0
             ' The sale total is the adjusted bases plus tax, and it does not subtract the
