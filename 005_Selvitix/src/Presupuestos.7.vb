@@ -115,20 +115,20 @@ Partial Public Class Presupuestos
             trecibo.Append("<table border=""1"" cellspacing=""1"" width=""75%"" id=""AutoNumber2"" style=""border-right-width:0; border-top-width:0; border-bottom-width:0"" height=""85"">")
             trecibo.Append("<tr>")
             trecibo.Append(" <td width=""71%"" style=""border-left-style:solid; border-left-width:1; border-right-style:solid; border-right-width:1; border-top-style:solid; border-top-width:1; border-bottom-style:none; border-bottom-width:medium"" height=""33"" align=""left"">")
-            trecibo.Append("<p><b><font face=""Arial"" size=""2"">" & UCase(TxtNombreCliente.Text) & "</font></b></td>")
+            trecibo.Append("<p><b><font face=""Arial"" size=""2"">" & HtmlTexto(UCase(TxtNombreCliente.Text)) & "</font></b></td>")
             trecibo.Append("<td width=""29%"" style=""border-right-style:none; border-right-width:medium; border-top-style:none; border-top-width:medium; border-bottom-style:none; border-bottom-width:medium"" height=""33"" align=""right"">")
             trecibo.Append(lbldate.Text & "</td>")
             trecibo.Append("</tr>")
             trecibo.Append("<tr>")
             trecibo.Append("<td width=""71%"" style=""border-left-style:solid; border-left-width:1; border-right-style:solid; border-right-width:1; border-top-style:none; border-top-width:medium; border-bottom-style:none; border-bottom-width:medium"" align=""left"" height=""17"">")
-            trecibo.Append("<font face=""Arial"" size=""1"">" & UCase(TxtRif.Text) & "</font></td>")
+            trecibo.Append("<font face=""Arial"" size=""1"">" & HtmlTexto(UCase(TxtRif.Text)) & "</font></td>")
             trecibo.Append("<td width=""29%"" style=""border-right-style:none; border-right-width:medium; border-top-style:none; border-top-width:medium; border-bottom-style:none; border-bottom-width:medium"" align=""right"" height=""17"">")
             trecibo.Append(" Web Format DordaBex </td>")
             trecibo.Append("</tr>")
             trecibo.Append("<tr>")
             trecibo.Append(" <td width=""71%"" style=""border-left-style:solid; border-left-width:1; border-right-style:solid; border-right-width:1; border-top-style:none; border-top-width:medium; border-bottom-style:solid; border-bottom-width:1"" align=""left"" height=""20"">")
             ' The client address is cut to 80 characters to keep the header cell short.
-            trecibo.Append(" <b><font face=""Arial"" size=""1"">" & Microsoft.VisualBasic.Left(TxtDir.Text, 80) & "</font></b></td>")
+            trecibo.Append(" <b><font face=""Arial"" size=""1"">" & HtmlTexto(Microsoft.VisualBasic.Left(TxtDir.Text, 80)) & "</font></b></td>")
             trecibo.Append("<td width=""29%"" style=""border-right-style:none; border-right-width:medium; border-top-style:none; border-top-width:medium; border-bottom-style:none; border-bottom-width:medium"" align=""right"" height=""20"">")
             trecibo.Append("<b><font face=""Arial"" size=""4"">Presupuesto N " & lblpresupuestonro.Text & "</font></b></td>")
             trecibo.Append("</tr>")
@@ -176,7 +176,7 @@ Partial Public Class Presupuestos
                     trecibo.Append("<td width=""14%"" style=""border-style: none; border-width: medium"">")
                     trecibo.Append("<font face=""Arial"" size=""2"">" & .Item(1, x).Value & "</font></td>")
                     trecibo.Append("<td width=""43%"" style=""border-style: none; border-width: medium"">")
-                    trecibo.Append("<font face=""Arial"" size=""2"">" & .Item(2, x).Value & "</font></td>")
+                    trecibo.Append("<font face=""Arial"" size=""2"">" & HtmlTexto(.Item(2, x).Value) & "</font></td>")
                     Dim Pra As Double = CDbl(.Item(4, x).Value)
 
                     trecibo.Append("<td width=""15%"" style=""border-style: none; border-width: medium"" align=""right"">")
@@ -237,10 +237,16 @@ Partial Public Class Presupuestos
 
             Return True
         Catch ex As Exception
+            FileClose(1)
             Return False
         End Try
 
 
+    End Function
+
+    Private Function HtmlTexto(ByVal valor As Object) As String
+        Dim s As String = Convert.ToString(valor)
+        Return s.Replace("&", "&amp;").Replace("<", "&lt;").Replace(">", "&gt;").Replace("""", "&quot;")
     End Function
 
     Private Sub EnviarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnviarToolStripMenuItem.Click
