@@ -180,7 +180,7 @@ Public Class PriceConsulter
                 Label7.Text = IVApais.ToString & " " & ivat & " " & lblmonedamain.Text
                 If lbleiva.Text = DevTaxNameSTR(5) Then
                     Label7.Text = DevTaxNameSTR(5) & " " & lblmonedamain.Text
-                ElseIf lbliva.Text = DevTaxNameSTR(0) Then
+                ElseIf lbleiva.Text = DevTaxNameSTR(0) Then
                     Label7.Text = DevTaxNameSTR(0) & " " & lblmonedamain.Text
                 End If
                 lblpvp.Text = My_Formati(mpriIva, DecTot, 1)
@@ -209,7 +209,7 @@ Public Class PriceConsulter
                     lblsiniva.Text = My_Formati(ivapricexd, DecTot, 1)
                     lbliva.Text = My_Formati(ivapricexd2, DecTot, 1)
                 End If
-                If Label7.Text = DevTaxNameSTR(0) Then
+                If lbleiva.Text = DevTaxNameSTR(0) Then
                     lblsiniva.Text = ""
                     lbliva.Text = ""
                 End If
@@ -314,7 +314,7 @@ Public Class PriceConsulter
                 Label7.Text = IVApais.ToString & " " & ivat & " " & lblmonedamain.Text
                 If lbleiva.Text = DevTaxNameSTR(5) Then
                     Label7.Text = DevTaxNameSTR(5) & " " & lblmonedamain.Text
-                ElseIf lbliva.Text = DevTaxNameSTR(0) Then
+                ElseIf lbleiva.Text = DevTaxNameSTR(0) Then
                     Label7.Text = DevTaxNameSTR(0) & " " & lblmonedamain.Text
                 End If
                 lblpvp.Text = My_Formati(mpriIva, DecTot, 1)
@@ -338,7 +338,7 @@ Public Class PriceConsulter
                     lblsiniva.Text = My_Formati(ivapricexd, DecTot, 1)
                     lbliva.Text = My_Formati(ivapricexd2, DecTot, 1)
                 End If
-                If Label7.Text = DevTaxNameSTR(0) Then
+                If lbleiva.Text = DevTaxNameSTR(0) Then
                     lblsiniva.Text = ""
                     lbliva.Text = ""
                 End If
@@ -366,6 +366,7 @@ Public Class PriceConsulter
         pesofind = Mid(bfind, PesoDesde, PesoHasta)
         ' The last three weight digits are the fraction. "01250" becomes "01,250" with the
         ' culture's decimal separator, which reads as 1.25.
+        If Len(pesofind) < 3 Then Exit Sub
         pesofind = Strings.Left(pesofind, Val(pesofind.Length) - 3) & System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator & Strings.Right(pesofind, 3)
 
         ' A non-numeric weight leaves the screen as it is.
@@ -494,6 +495,7 @@ Public Class PriceConsulter
         If ncool = "" Then
             If lbltitulodeprice.Tag <> "" Then
                 LocalFindTicketQR(lbltitulodeprice.Tag)
+                lbltitulodeprice.Tag = ""
             Else
                 lbltitulodeprice.Tag = ""
             End If
@@ -507,11 +509,12 @@ Public Class PriceConsulter
         Dim pesofind2 As String = pesofind
         ' The last three digits of the quantity are the fraction, so "01500" becomes "01.500",
         ' i.e. 1.5, before Reemplazardecimales.
+        If Len(pesofind2) < 3 Then Exit Sub
         pesofind2 = Reemplazardecimales(Strings.Left(pesofind2, Len(pesofind2) - 3) & "." & Strings.Right(pesofind2, 3))
 
         If IsNumeric(pesofind2) Then cant = CDbl(pesofind2)
         Dim cantidadxd As String = My_Formati(cant, 3, 1)
-        lbltitulodeprice.Tag &= codefind & "|" & CDbl(pesofind2) & "£"
+        lbltitulodeprice.Tag &= codefind & "|" & cant & "£"
     End Sub
     Public Sub LocalFindTicketQR(bfind As String)
         ' The closing "£" leaves an empty last entry. Empty entries and entries without "|" are
@@ -608,7 +611,9 @@ Public Class PriceConsulter
         End If
         lblcodigo.Text = ""
         lblref.Text = ""
+        Dim oldpb As Image = pb1.Image
         pb1.Image = Nothing
+        If oldpb IsNot Nothing Then oldpb.Dispose()
         ' Width 0 collapses the image column, and Showpicture2 reopens it at 200.
         tlp1.ColumnStyles(0).Width = 0
         Label5.Text = ""
@@ -642,7 +647,9 @@ Public Class PriceConsulter
             ' while the image is in use.
             If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\" & bfind & ".jpg") Then
                 tlp1.ColumnStyles(0).Width = 200
+                Dim oldimg As Image = pb1.Image
                 pb1.Image = Image.FromFile(RutaMain.ToString & EmpFolder & "Data\" & bfind & ".jpg")
+                If oldimg IsNot Nothing Then oldimg.Dispose()
             Else
                 ' Collapsing the column also hides any image left in pb1 from an earlier lookup.
                 tlp1.ColumnStyles(0).Width = 0
@@ -843,8 +850,8 @@ Public Class PriceConsulter
             lcosa = 0
         Else
             lcosa += 1
+            Label1.Text = Main.Lblfecat.Text & "  -  " & Format(TimeOfDay, "hh:mm tt")
         End If
-        Label1.Text = Main.Lblfecat.Text & "  -  " & Format(TimeOfDay, "hh:mm tt")
 
         If MostrarPublicidadToolStripMenuItem.CheckState = CheckState.Checked Then
             iniciaimgen += 1
@@ -865,7 +872,7 @@ Public Class PriceConsulter
         ' fichaMaxima is the last index, so at least two listed files are needed.
         If fichaMaxima <= 0 Then Exit Sub
         Try
-            If ficha1 = fichaMaxima Then ficha1 = 0
+            If ficha1 > fichaMaxima Then ficha1 = 0
             Dim mff As String = ListBox1.Items(ficha1).ToString
             Dim retval As String = myruta
             If myruta = "" Then retval = RutaMain.ToString & "Pub\"
@@ -918,10 +925,10 @@ Public Class PriceConsulter
                 mcont += 1
             End While
             myruta = myconfigpub(3)
-            Dim nrux As Integer = 2000
+            Dim nrux As Integer = 1
             If IsNumeric(myconfigpub(2)) Then nrux = Val(myconfigpub(2))
             ' The configured value is multiplied by 2000 ms, so 5 gives a 10,000 ms hold per
-            ' image. A non-numeric entry leaves nrux at 2000, which is 4,000,000 ms. A 0, or a
+            ' image. A non-numeric entry leaves nrux at 1, which is 2000 ms. A 0, or a
             ' value that overflows the Integer product, throws, and the catch falls back to 2000
             ' ms and the Pub folder.
             Timer4.Interval = nrux * 2000
@@ -1156,6 +1163,9 @@ Public Class PriceConsulter
                         If IsNumeric(nckhex) Then
                             If Val(nckhex) = HValorcheckBalC Then
                                 LocalFindCodigoPeso(txtsearch.Text)
+                                iniciaimgen = 0
+                                LosEfectos(False)
+                                txtsearch.Text = ""
                                 Exit Sub
                             End If
                         End If
