@@ -54,6 +54,7 @@ Partial Public Class proveedor
                 If Not ExportarReporteS(dbhistoric, "Listado de Retenciones de " & lblWhat.Text, g.FileName, "", vbTab, False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, g.Title)
             End If
         Catch ex As Exception
+            MsgBox("¡No se pudo exportar el listado! " & ex.Message, MsgBoxStyle.Exclamation, "Error al exportar")
         End Try
     End Sub
 
