@@ -200,4 +200,39 @@ Public Class SalesTests
             Assert.Equal(1, f.db1.Rows.Count)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ACustomerSearchOnThePaymentScreenThatFindsNothingKeepsNoIDOfTheCustomerBefore()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Ejecutar("INSERT INTO clientes(cnombre,crif,cestado) VALUES('MARIA PEREZ','V12345678',1)")
+        Using f As New PagoNew
+            Assert.True(f.LocalCliente("V12345678", 1))
+            Assert.Equal("V12345678", f.TxtRif.Text)
+            ' Payments and the sales form then take the ID shown here.
+            Assert.False(f.LocalCliente("V87654321", 1))
+            Assert.Equal("", f.TxtRif.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnsweringNoToLeavingAFullyPaidSaleKeepsThePaymentScreenAndTheTaxOnTheSale()
+        Dim carpeta As String = CarpetaDeDatos("pagonew")
+        ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(carpeta)
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Dim venta As ventas = Selvitix.My.MyProject.Forms.ventas
+        Using f As New PagoNew
+            f.Show()
+            ' Paid in full, with an IGTF of 0,30 that is also on the sales screen.
+            f.LblFinal.Text = "10" : f.LblPagado.Text = "10" : f.lbltotigtf.Text = "0,3"
+            venta.lbligtf.Text = "0,3"
+            ' Ventas › Regresar a ventas, and No to "¿Desea de igual forma salir ...?".
+            Responder(System.Windows.Forms.DialogResult.No, Sub() f.RegresarAVentasToolStripMenuItem.PerformClick())
+            Assert.False(f.IsDisposed)
+            Assert.True(f.Visible)
+            Assert.Equal("0,3", venta.lbligtf.Text)
+        End Using
+        venta.lbligtf.Text = "0"
+    End Sub
 End Class
