@@ -487,4 +487,32 @@ Public Class InventoryTests
         Assert.Equal("A1", f.db1.Item(0, 0).Value)
         f.Close()
     End Sub
+    <Fact>
+    Public Sub AStartRefusedOnARepeatedMaterialGivesItsStockBack()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("PF", 0, 0) : UnProducto("M1", 10, 2)
+        Dim fo As Produceformula = Selvitix.My.MyProject.Forms.Produceformula
+        fo.lblaccion.Text = "Inicio"
+        fo.Show()
+        fo.txtnombre.Text = "Pan" : fo.txtcodfinal.Text = "PF" : fo.txtqtyfinal.Text = "1"
+        fo.txtcodigo.Text = "M1" : fo.txtcant.Text = "2" : fo.btnagregar.PerformClick()
+        fo.txtcodigo.Text = "M1" : fo.txtcant.Text = "1" : fo.btnagregar.PerformClick()
+        fo.btnguardar.PerformClick()
+        fo.Close()
+        Dim p As Produce = Selvitix.My.MyProject.Forms.Produce
+        CarpetaDeDatos("produce", "Data")
+        p.Show()
+        p.ToolStripButton5.PerformClick()
+        p.txtnameproduce.Text = "Lote de pan" : p.txtcant.Text = "3" : p.txtlote.Text = "L1"
+        p.cmdsalvar.PerformClick()
+        ' The second M1 line is refused as already in the run: the start fails and all 9 taken go back.
+        p.btniniciarproceso.PerformClick()
+        p.Close()
+        Assert.Contains("Producto existente en producción", Mensajes)
+        Assert.Equal(10.0, CDbl(Valor("select pexiste from productos where pcode='M1'")))
+        Assert.Equal(0, CInt(Valor("select count(*) from produce_prd")))
+        Assert.Equal(1, CInt(Valor("select plstatus from produce_list")))
+    End Sub
 End Class
