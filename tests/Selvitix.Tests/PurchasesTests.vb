@@ -491,4 +491,13 @@ Public Class PurchasesTests
             Return MyBase.GetValue(rowIndex)
         End Function
     End Class
+
+    <Fact>
+    Public Sub AReceptionFindsItsSupplierByATaxIdTypedWithDashes()
+        CrearBase()
+        Using r As New RecepcInven
+            Assert.True(r.LocalProveedores("J-1"))
+            Assert.Equal("ALFA", r.txtprov.Text)
+        End Using
+    End Sub
 End Class
