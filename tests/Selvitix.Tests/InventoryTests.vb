@@ -515,4 +515,31 @@ Public Class InventoryTests
         Assert.Equal(0, CInt(Valor("select count(*) from produce_prd")))
         Assert.Equal(1, CInt(Valor("select plstatus from produce_list")))
     End Sub
+    <Fact>
+    Public Sub ALotRenamedToTheNumberOfAnotherLotIsRefused()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        CarpetaDeDatos("lotes", "Data")
+        UnProducto("L1", 10, 5)
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into lotes(lpcode,lpcombo,lpvence,lexiste,lpprecio) values('L1','A','2026-06-01',4,5),('L1','B','2026-06-01',6,5)")
+        End Using
+        Selvitix.My.MyProject.Forms.invent.FindProduct("L1")
+        Dim f As New LotesFull
+        f.Show()
+        Assert.True(f.LOADED(0, "L1", "", 10, 0, 0))
+        f.dblote.CurrentCell = f.dblote.Item(0, 0)
+        GetType(LotesFull).GetMethod("dblote_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.dblote, EventArgs.Empty})
+        ' Lot A is edited and given lot B's number.
+        f.btnedit.PerformClick()
+        f.txtlote.Text = "B"
+        f.cmdsalvar.PerformClick()
+        f.cmdcancel.PerformClick()
+        f.Close()
+        Selvitix.My.MyProject.Forms.invent.Dispose()
+        Assert.Contains("Lote Duplicado", Mensajes)
+        Assert.Equal(1, CInt(Valor("select count(*) from lotes where lpcombo='A'")))
+    End Sub
 End Class
