@@ -472,4 +472,31 @@ Public Class MiscTests
         l.Stop()
         Return p
     End Function
+
+    <Fact>
+    Public Sub TheSiTefLastVoucherIsRefusedWhenTheBridgeGivesNoVoucher()
+        Dim carpeta As String = CarpetaDeDatos("sitef_voucher")
+        ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(carpeta)
+        ModMain.Ndatamerchant.Length = 0
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "14/12/2026"
+        ' The bridge on this machine gives no voucher (nothing listens for it, or it refuses the menu):
+        ' no voucher is printed and the print is not reported done.
+        Assert.StartsWith("199|", New Merchan_sitef().Imprime_VoucherUltimo())
+    End Sub
+
+    <Fact>
+    Public Sub AMerchantReportThatCannotBeSavedGivesBackNoVoucherNumber()
+        Ejecutar("INSERT INTO correlos(corre11) VALUES(7)")
+        ' The SiTef report's temp1.txt cannot be written: a folder stands in its place.
+        Dim temporal As String = Path.Combine(Path.GetTempPath(), "vc_i5", "temp1.txt")
+        If File.Exists(temporal) Then File.Delete(temporal)
+        Directory.CreateDirectory(temporal)
+        Try
+            Assert.Equal("", New Merchan_sitef().Save_TiquetePos("LOTE CERRADO", 1))
+        Finally
+            Directory.Delete(temporal)
+        End Try
+        ' Voucher 7 stays the last one taken, so the next voucher is 8 and 7.txt is not overwritten.
+        Assert.Equal(7, CInt(Ejecutar("select corre11 from correlos")))
+    End Sub
 End Class
