@@ -263,4 +263,16 @@ Public Class FiscalTests
             ModMain.KeepPortFPOpen = False : ModMain.Impr_thfka.CloseFpCtrl()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub PrintedClosingAndAuditReportsAreReportedAsDone()
+        ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM3")
+        ModMain.KeepPortFPOpen = False
+        Dim fiscal As New Selvitix.Fiscales
+        ' The Bematech's Z reports between two dates, and invoice 1 from the Vmax's audit memory.
+        Responder(DialogResult.OK, Sub()
+                                      Assert.True(fiscal.Get_ReporteZporFechasMF("Impresora Fiscal Bematech MP-4000", "010326", "050326", 0))
+                                      Assert.True(fiscal.Get_DOC_FromMemoriaAuditoria("Impresora Fiscal Vmax 280", "1", "1", "Factura", 0))
+                                  End Sub)
+    End Sub
 End Class
