@@ -499,4 +499,53 @@ Public Class MiscTests
         ' Voucher 7 stays the last one taken, so the next voucher is 8 and 7.txt is not overwritten.
         Assert.Equal(7, CInt(Ejecutar("select corre11 from correlos")))
     End Sub
+
+    ' The price checker's product 7591 at 116 and its label layouts.
+    Private Shared Sub PrepararConsultor()
+        Sembrar()
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pventa1,piva) VALUES('7591','ACEITE 1L',116,1)")
+        NuevaCarpeta()
+        ModMain.CargarSetupValues()
+        ' Code at 1 (4 digits), then the weight or quantity at 5 (5 digits, the last 3 decimals).
+        ModMain.codiDesde = 1 : ModMain.CodiHasta = 4 : ModMain.PesoDesde = 5 : ModMain.PesoHasta = 5
+        ModMain.codiDesdeQR = 1 : ModMain.CodiHastaQR = 4 : ModMain.PesoDesdeQR = 5 : ModMain.PesoHastaQR = 5
+    End Sub
+
+    <Fact>
+    Public Sub AWeightLabelTooShortForItsWeightLeavesThePriceCheckerAsItIs()
+        Dim decimales = ModMain.DecTot
+        PrepararConsultor()
+        Using f As New PriceConsulter
+            Responder(Sub() f.Show())
+            f.EtiquetasCodiToolStripMenuItem.PerformClick()
+            f.txtsearch.Text = "75"
+            Pulsar(f, "Txtsearch_KeyPress", f.txtsearch)
+            Assert.Equal("", f.txtsearch.Text)
+            f.txtsearch.Text = "759101500"
+            Pulsar(f, "Txtsearch_KeyPress", f.txtsearch)
+            Assert.StartsWith("ACEITE 1L Peso: 01,500 x ", f.lbldetalle.Text)
+        End Using
+        ModMain.DecTot = decimales
+    End Sub
+
+    <Fact>
+    Public Sub AQrTicketTotalCountsOnlyTheCodesScannedSinceTheLastTotal()
+        Dim decimales = ModMain.DecTot
+        PrepararConsultor()
+        Using f As New PriceConsulter
+            Responder(Sub() f.Show())
+            f.mnuticketqr.PerformClick()
+            Dim total As String = ""
+            For vez As Integer = 1 To 2
+                For Each entrada As String In {"759101000", ""}
+                    f.txtsearch.Text = entrada
+                    Pulsar(f, "Txtsearch_KeyPress", f.txtsearch)
+                Next
+                Assert.Equal("Ticket QR con 1 productos", f.lbldetalle.Text)
+                If vez = 1 Then total = f.lblpvp.Text
+            Next
+            Assert.Equal(total, f.lblpvp.Text)
+        End Using
+        ModMain.DecTot = decimales
+    End Sub
 End Class
