@@ -500,4 +500,27 @@ Public Class PurchasesTests
             Assert.Equal("ALFA", r.txtprov.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ASupplierOrderListPrintsItsLastRowAndALongListsIncidenceSheetEnds()
+        CarpetaDeDatos("listaproveedor")
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        ModMain.DecTot = 2
+        Using f As New FrmProveedor
+            f.FindProductosFromdistribuidor(0)
+            f.LblIdProveedor.Text = "1"
+            ' A page holds 52 rows: a list of 53 puts its last row on a second page.
+            For i As Integer = 1 To 53
+                f.Db1.Rows.Add("P" & i, "ARROZ", "10", "1", "0", "1", "", "2")
+            Next
+            Responder(DialogResult.Cancel, Sub() GetType(FrmProveedor).GetMethod("ImprimirListaDePedidosToolStripMenuItem_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty}))
+            Assert.Equal({52, -1}, PaginasImpresas(f, "Imprime_Detalle"))
+            ' "Hoja de incidencias" alone, for a list of 104: one page.
+            For i As Integer = 54 To 104
+                f.Db1.Rows.Add("P" & i, "ARROZ", "10", "1", "0", "1", "", "2")
+            Next
+            Responder(DialogResult.Cancel, Sub() GetType(FrmProveedor).GetMethod("ToolStripMenuItem1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty}))
+            Assert.Equal({-1}, PaginasImpresas(f, "Imprime_Detalle"))
+        End Using
+    End Sub
 End Class
