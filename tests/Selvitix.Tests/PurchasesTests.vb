@@ -523,4 +523,40 @@ Public Class PurchasesTests
             Assert.Equal({-1}, PaginasImpresas(f, "Imprime_Detalle"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ASupplierOrderListReopensOnItsSupplierWhoseIDHasHyphens()
+        CrearBase()
+        ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(CarpetaDeDatos("listaproveedor", "Cuentas"))
+        ModMain.Mone.Length = 0 : ModMain.Mone.Append("Bs")
+        ' The supplier's ID typed without hyphens and Enter, one row, then the screen closed: the list is kept.
+        Using f As New FrmProveedor
+            f.Show()
+            f.TxtRifProveedor.Text = "J1"
+            GetType(FrmProveedor).GetMethod("TxtRifProveedor_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.TxtRifProveedor, New KeyPressEventArgs(ChrW(13))})
+            Assert.Equal("J-1", f.TxtRifProveedor.Text)
+            f.Db1.Rows.Add("P001", "ARROZ", "10", "5", "0", "5", "", "2")
+            f.Close()
+        End Using
+        ' Opened again: the list comes back on its supplier, its cost column in the local currency.
+        Using f As New FrmProveedor
+            f.Show()
+            Assert.Equal({"1", "ALFA", "J-1"}, {f.LblIdProveedor.Text, f.LblProveedorName.Text, f.TxtRifProveedor.Text})
+            Assert.Equal(1, f.Db1.Rows.Count)
+            Assert.EndsWith(" Bs", f.Db1.Columns(2).HeaderText)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnExpenseListTotalledByCategoryGivesTheLastRowsCategoryItsOwnTotal()
+        CrearBase()
+        ModMain.Mone.Length = 0 : ModMain.Mone.Append("Bs")
+        Consultar("insert into lista_gastos(gref,gfecha,gfechaa,gstatus,gbtotal,gtasacambio) values(1,'2026-03-02','2026-03-02','3 - ALQUILER',100,1),(2,'2026-03-03','2026-03-03','3 - ALQUILER',50,1),(3,'2026-03-04','2026-03-04','5 - LUZ',20,1)")
+        Using f As New Gastos
+            Assert.True(f.PreparaCosas("01/03/2026", "31/03/2026", "POR RANGO"))
+            Dim lineas = f.DBPrepara.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells(3).Value).StartsWith("<")).Select(Function(r) CStr(r.Cells(3).Value) & " " & CStr(r.Cells(7).Value))
+            Assert.Equal({"<Bfont=5>3 - ALQUILER ", "<Bfont=1>Totales 3 - ALQUILER 150,00", "<Bfont=5>5 - LUZ ", "<Bfont=1>Totales 5 - LUZ 20,00"}, lineas)
+        End Using
+    End Sub
 End Class
