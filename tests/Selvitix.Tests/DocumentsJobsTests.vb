@@ -329,4 +329,32 @@ Public Class DocumentsJobsTests
         End Using
         Return Avisos
     End Function
+
+    <Fact>
+    Public Sub AQuoteLineTakenFromADepotGoesOntoItsOrderAndLeavesThatDepot()
+        ' The screws stand in depot 1; two of them, quoted from there, go onto order 7.
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "update productos set pdeposito1=50 where pcode='1001'")
+        End Using
+        Using f As New Presupuestos
+            Assert.True(CBool(Llamar(f, "IncluirInProductos", 7, "1001", 10.0, 2.0, 0.0, "", 1.0, "", "", 0, 0, CByte(1))))
+        End Using
+        Assert.Equal(1L, CLng(Leer("select count(*) from pedidos where jid=7 and jcode='1001'")))
+        Assert.Equal(48.0, CDbl(Leer("select pdeposito1 from productos where pcode='1001'")))
+    End Sub
+
+    <Fact>
+    Public Sub AWebOrderLineAtTheFifthPriceKeepsThatPrice()
+        ' The screw's prices are 10 and, fifth, 7, both without tax; a web order line at 7 stays at 7.
+        ModMain.YesIva = False : ModMain.PvpEnOtraMOneda = False : ModMain.DecTot = 2
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "update productos set pventa5=7 where pcode='1001'")
+        End Using
+        Using f As New PedidosRemotos
+            Assert.True(CBool(Llamar(f, "Add_productos", 8, "1001", 7.0, 1.0, 0, 1, "", 1.0)))
+        End Using
+        Assert.Equal(7.0, CDbl(Leer("select jprecio from pedidos where jid=8")))
+    End Sub
 End Class

@@ -559,4 +559,22 @@ Public Class PurchasesTests
             Assert.Equal({"<Bfont=5>3 - ALQUILER ", "<Bfont=1>Totales 3 - ALQUILER 150,00", "<Bfont=5>5 - LUZ ", "<Bfont=1>Totales 5 - LUZ 20,00"}, lineas)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub APurchaseOrderFoundByItsDateShowsItsStatusUnderStatus()
+        CrearBase()
+        Consultar("insert into ordencyr(otipo,oidlist,odate,oidprov,orifprov,onombreprov,omoneda,ostatus,oidea) values(0,1,curdate(),1,'J-1','ALFA',0,1,0)")
+        Dim t As Timer = Contestador()
+        Try
+            Using l As New ListOc
+                ' The filter "Por fecha", today's date and Enter: the order, status 1 and currency 0.
+                l.lblque.Text = "Por fecha" : l.txtbuscar.Text = Today.ToString("dd/MM/yyyy")
+                l.nbuscar()
+                Assert.Equal(1, l.dbhistoric.Rows.Count)
+                Assert.Equal({"1", "0"}, {CStr(l.dbhistoric.Item(5, 0).Value), CStr(l.dbhistoric.Item(6, 0).Value)})
+            End Using
+        Finally
+            t.Stop() : t.Dispose()
+        End Try
+    End Sub
 End Class
