@@ -351,6 +351,7 @@ Public Class Merchant_TheFactoryHka
 
                 FileClose(1)
             Catch ex As Exception
+                Return PreparaErrAnswer(199, "No se encontraron los Datos")
             Finally
                 FileClose(1)
             End Try
@@ -572,6 +573,7 @@ Public Class Merchant_TheFactoryHka
         ' "COMPRA|Sin Datos" is exactly 16 characters, so only that prefix skips saving.
         If Left(ento, 16) = "COMPRA|Sin Datos" Then Return ""
 
+        Dim numeroTomado As Boolean = False
         Try
 
             Dim rutavoucher As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\vc_i6\"
@@ -585,6 +587,7 @@ Public Class Merchant_TheFactoryHka
             ' value writes the fixed "temp1.txt", which is overwritten every time.
             If Nnametemp = 0 Then
                 Dim nrN6 = AumentarNumbers("k"c)
+                numeroTomado = True
                 Numvoucher = nrN6
                 ' The footer label is 19 characters and the line is cut at 30, so only 11 digits
                 ' of the number fit.
@@ -607,9 +610,9 @@ Public Class Merchant_TheFactoryHka
 
         Catch ex As Exception
             FileClose(1)
-            ' Calls DisminuirNumbers on the same "k" counter AumentarNumbers advanced, so a failed
-            ' save does not consume a number.
-            DisminuirNumbers("k"c)
+            ' Calls DisminuirNumbers on the same "k" counter AumentarNumbers advanced, only when a
+            ' number was taken, so a failed save does not consume a number.
+            If numeroTomado Then DisminuirNumbers("k"c)
             Return ""
         End Try
     End Function
