@@ -178,9 +178,9 @@ Public Class Merchan_novared
         Dim Montorz As String = "000000000" & Replace(My_Formati(Namount, DecTot, 0), ",", "")
         Dim Nowamt12 As String = Right(Montorz, 12)
         Dim L_params As New List(Of ParametroRestApi)
-        ' In .NET format strings "hh" is the 12-hour hour, so a morning time and the matching
-        ' evening time give the same six digits.
-        Dim HoraCnt As String = Replace(Replace(Format(TimeOfDay, "hh:mm:ss"), ":", ""), "/", "")
+        ' In .NET format strings "HH" is the 24-hour hour, so a morning time and the matching
+        ' evening time give different six digits.
+        Dim HoraCnt As String = Replace(Replace(Format(TimeOfDay, "HH:mm:ss"), ":", ""), "/", "")
         ' The value is the last six MID characters, then day, month and year without zero padding,
         ' then six time digits. That is 6 + 6 to 8 + 6, so 18 to 20 characters, and the Left cut
         ' never removes anything.
@@ -584,6 +584,7 @@ Public Class Merchan_novared
 
     Friend Function Save_TiquetePos(ByVal ento As String) As String
         Dim Nreturn As String = ""
+        Dim numeroTomado As Boolean = False
         If ento = "" Then Return ""
         Try
             Dim nFoldertemp As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\vc_i1\"
@@ -605,6 +606,7 @@ Public Class Merchan_novared
                 Basestext = "No se encontraron los datos del Ticket"
             End Try
             Dim Mk As Integer = AumentarNumbers("k"c)
+            numeroTomado = True
             ' The footer with the voucher number is cut to DefinerSize, 40 characters.
             Dim Drealtext As String = Left("SEC: NRO. DORDABEX:" & Mk, DefinerSize) & vbCrLf
             Basestext = Basestext & vbCrLf & Drealtext
@@ -619,10 +621,10 @@ Public Class Merchan_novared
             Nreturn = Left(nLtexforw, 1) & Mid(nLtexforw, 3)
             Return Nreturn
         Catch ex As Exception
-            ' Any failure, including a reply with fewer than 11 fields, returns "" and calls
-            ' DisminuirNumbers for counter "k".
+            ' Any failure, including a reply with fewer than 11 fields, returns "". DisminuirNumbers
+            ' gives back counter "k" only when a number was taken.
             FileClose(1)
-            DisminuirNumbers("k"c)
+            If numeroTomado Then DisminuirNumbers("k"c)
             Return ""
         End Try
     End Function
@@ -863,8 +865,7 @@ Public Class Merchan_novared
         If My.Computer.FileSystem.FileExists(nFoldertemp) = False Then Return PreparaErrAnswer(199, "No Existe el Número de Voucher")
         Try
             Dim ndatrx As String = ""
-            ' A read error is swallowed here, so the answer is still 201 with whatever lines were
-            ' read, possibly none.
+            ' A read error returns 199, so a partly read voucher is not returned with 201.
             Try
                 FileOpen(1, nFoldertemp.ToString, OpenMode.Input)
                 Dim strdatax(6) As String
@@ -873,6 +874,7 @@ Public Class Merchan_novared
                 Loop
                 FileClose(1)
             Catch ex As Exception
+                Return PreparaErrAnswer(199, "No se encontraron los Datos")
             Finally
                 FileClose(1)
             End Try
