@@ -266,8 +266,11 @@ Partial Public Class MerchantOtp
         ElseIf lblfuncion.Text = "Imprimir Voucher por Nro. DordaBex" Then
             ' Val reads only the leading numeric part and gives 0 for text that does not start
             ' with a number. So "12ab" sends 12 and an empty box sends 0. CInt then rounds halves
-            ' to even, so "2.5" sends 2, and it throws on values beyond Integer range.
-            Dim ImpriV() As String = Split(amores.Imprime_Voucher_NRO(NroPosPlat, CInt(Val(txtotroparametro.Text))), "|")
+            ' to even, so "2.5" sends 2. A number past the Integer range is sent as 0, which the
+            ' platform refuses as an incorrect voucher number.
+            Dim nroVoucher As Double = Val(txtotroparametro.Text)
+            If nroVoucher > Integer.MaxValue Then nroVoucher = 0
+            Dim ImpriV() As String = Split(amores.Imprime_Voucher_NRO(NroPosPlat, CInt(nroVoucher)), "|")
             If ImpriV(0) = "201" Then
                 Anssino(True)
             Else
@@ -275,7 +278,9 @@ Partial Public Class MerchantOtp
             End If
             txtanswer.Text = DevolverRespuestasAnsw(ImpriV)
         ElseIf lblfuncion.Text = "Mostrar Voucher por Nro. DordaBex" Then
-            Dim ImpriV() As String = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, CInt(Val(txtotroparametro.Text))), "|")
+            Dim nroVoucher As Double = Val(txtotroparametro.Text)
+            If nroVoucher > Integer.MaxValue Then nroVoucher = 0
+            Dim ImpriV() As String = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, CInt(nroVoucher)), "|")
             If ImpriV(0) = "201" Then
                 Anssino(True)
                 txtanswer.Text = DevolverRespuestasAnsw(ImpriV)
