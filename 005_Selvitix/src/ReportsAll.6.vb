@@ -134,7 +134,7 @@ Partial Public Class ReportsAll
                     ' The amount stays 0 unless both the percentage and the amount are numeric and
                     ' positive, so blank or negative rows add nothing.
                     If IsNumeric(param1(17)) And IsNumeric(param1(8)) Then
-                        If CDbl(param1(17)) > 0 And CDbl(param1(8)) > 0 Then Total_Total = My_Formati(CDbl(param1(17)) * CDbl(param1(8)), DecTot, 0)
+                        If CDbl(param1(17)) > 0 And CDbl(param1(8)) > 0 Then Total_Total = My_Formati(CDbl(param1(17)) * CDbl(param1(8)) / 100, DecTot, 0)
                     End If
 
                     ' CDbl throws on a non-numeric field 8, 9 or 18. That ends the whole report
@@ -256,7 +256,7 @@ Partial Public Class ReportsAll
 
                 Dim calctotal As Double = 0.0
                 If IsNumeric(param1(17)) And IsNumeric(param1(8)) Then
-                    If CDbl(param1(17)) > 0 And CDbl(param1(8)) > 0 Then calctotal = My_Formati(CDbl(param1(17)) * CDbl(param1(8)), DecTot, 0)
+                    If CDbl(param1(17)) > 0 And CDbl(param1(8)) > 0 Then calctotal = My_Formati(CDbl(param1(17)) * CDbl(param1(8)) / 100, DecTot, 0)
                 End If
 
                 Lreports.Dbh.Rows.Add(param1(0), param1(1), param1(2), param1(3), param1(4), param1(5), param1(6), _
