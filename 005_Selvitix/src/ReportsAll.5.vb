@@ -201,12 +201,11 @@ Partial Public Class ReportsAll
 
                 Dim TotalComi As Double
                 TotalComi = 0
-                ' The commission is the field 31 value multiplied by the field 20 total, as
-                ' stored. For example, 2 and 150 give 300. It stays 0 unless both values are
-                ' numeric and greater than zero.
+                ' The commission is field 31 percent of the field 20 total. For example, 2 and
+                ' 150 give 3. It stays 0 unless both values are numeric and greater than zero.
                 If IsNumeric(campos(31)) And IsNumeric(campos(20)) Then
                     If CDbl(campos(31)) > 0 And CDbl(campos(20)) > 0 Then
-                        TotalComi = CDbl(My_Formati(((CDbl(campos(31)) * CDbl(campos(20)))), DecTot, 0))
+                        TotalComi = CDbl(My_Formati(((CDbl(campos(31)) * CDbl(campos(20)) / 100)), DecTot, 0))
                     End If
                 End If
                 Lreports.Dbh.Rows.Add(campos(0), campos(1), campos(2), campos(3), campos(4), campos(5), campos(6), campos(7),
