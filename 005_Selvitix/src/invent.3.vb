@@ -65,7 +65,7 @@ Partial Public Class invent
         otros(8) = "|"
         otros(9) = ":"
         otros(10) = ";"
-        otros(11) = "?"
+        otros(11) = "!"
         otros(12) = "#"
         otros(13) = "$"
         otros(14) = "&"
