@@ -5,7 +5,7 @@ Partial Public Class OrdenC
     Inherits System.Windows.Forms.Form
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        If Not FormIsOpenYet("porveedor") Then
+        If Not FormIsOpenYet("proveedor") Then
             proveedor.lblaccion.Text = 6
             proveedor.ShowDialog()
         Else
