@@ -105,10 +105,9 @@ Partial Public Class OrdenC
 
 
     ''' <summary>
-    ''' Fills the supplier fields from the first row in proveedores whose srif, with hyphens
-    ''' removed, equals bfind. Hyphens are removed only from the stored value, so a bfind that
-    ''' contains hyphens does not match. An empty bfind, a failed connection or an error returns
-    ''' False.
+    ''' Fills the supplier fields from the first row in proveedores whose srif equals bfind,
+    ''' hyphens removed from both, so an ID typed with or without hyphens matches. An empty bfind,
+    ''' a failed connection or an error returns False.
     ''' </summary>
     Friend Function LocalProveedores(ByVal bfind As String) As Boolean
 
@@ -130,7 +129,7 @@ Partial Public Class OrdenC
         ' bfind is sent as a parameter and is never joined into the SQL text.
         MyCommand.CommandText = "select sproid, snombre, srif, stelefono, sdireccion, scorreo from proveedores where replace(srif,'-','') = @bfind;"
         MyCommand.Parameters.Clear()
-        MyCommand.Parameters.AddWithValue("@bfind", bfind)
+        MyCommand.Parameters.AddWithValue("@bfind", Replace(bfind, "-", ""))
 
         MyAdapter.SelectCommand = MyCommand
         Try
