@@ -85,8 +85,9 @@ Partial Public Class AutoPagoPedido
         Dim LParamProdID As String = Mid(Me.TxtSearch.Text, codiDesde, CodiHasta)
         Dim LParamProdPeso As String = Mid(Me.TxtSearch.Text, PesoDesde, PesoHasta)
         ' The last three digits of the weight field become decimals, so "01250" turns into
-        ' "01,250" where the decimal separator is a comma. The field needs at least three
-        ' characters, because Left is given its length minus 3.
+        ' "01,250" where the decimal separator is a comma. A field shorter than three characters
+        ' is ignored.
+        If Len(LParamProdPeso) < 3 Then Exit Sub
         LParamProdPeso = Microsoft.VisualBasic.Left(LParamProdPeso, Microsoft.VisualBasic.Val(LParamProdPeso.Length) - 3) + System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator + Microsoft.VisualBasic.Right(LParamProdPeso, 3)
 
         ' The separator inserted is the current culture's decimal separator, so the weight
