@@ -120,8 +120,8 @@ Partial Public Class ventas
         Dim cldesde As String = Mid(txtsearch.Text, codiDesde, CodiHasta)
         Dim clpeso As String = Mid(txtsearch.Text, PesoDesde, PesoHasta)
         ' The last three digits become decimals: "01250" gives "01,250" (the culture's decimal
-        ' separator), which is 1.25. The weight field must be at least three characters long, or
-        ' Strings.Left gets a negative length.
+        ' separator), which is 1.25. A weight field shorter than three characters is ignored.
+        If Len(clpeso) < 3 Then Exit Sub
         clpeso = Strings.Left(clpeso, Val(clpeso.Length) - 3) + System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator + Strings.Right(clpeso, 3)
         If IsNumeric(clpeso) = True Then
             txtsearch.Text = cldesde
