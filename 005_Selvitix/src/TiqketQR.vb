@@ -23,13 +23,14 @@ Public Class TiqketQR
         nPeso = 0
         Dim ncprrs As String = wpesokode
         ' The weight field's last three digits are the decimals, so "001250" becomes "001.250", or
-        ' 1.25. The field needs at least three characters.
+        ' 1.25. A field shorter than three characters is ignored.
+        If Len(ncprrs) < 3 Then Exit Sub
         ncprrs = Reemplazardecimales(Microsoft.VisualBasic.Left(ncprrs, Len(ncprrs) - 3) & "." & Microsoft.VisualBasic.Right(ncprrs, 3))
         If IsNumeric(ncprrs) Then nPeso = CDbl(ncprrs)
         '*********************************** 
         Dim wpescosmall As String = My_Formati(nPeso, 3)
         'Codigo valores.---------------------------
-        db1.Rows.Add(wcodikode, CDbl(ncprrs))
+        db1.Rows.Add(wcodikode, nPeso)
         lbltoread.Text &= ncool
         lblque.Text = "Incluyendo " & wcodikode & " x " & wpescosmall
         Me.Refresh()
