@@ -298,8 +298,9 @@ Partial Public Class proveedor
         Exp1.Title = "Exportar Listado Histórico " & LblInforma.Text
         Exp1.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
-            If Exp1.ShowDialog = Windows.Forms.DialogResult.OK Then ExportarReporteS(dbhistoricpay, "Exportar Listado Histórico " & LblInforma.Text, Exp1.FileName, "", vbTab, False)
+            If Exp1.ShowDialog = Windows.Forms.DialogResult.OK AndAlso Not ExportarReporteS(dbhistoricpay, "Exportar Listado Histórico " & LblInforma.Text, Exp1.FileName, "", vbTab, False) Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, Exp1.Title)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error al exportar")
         End Try
     End Sub
 
