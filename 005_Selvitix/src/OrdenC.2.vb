@@ -403,8 +403,8 @@ Partial Public Class OrdenC
             Dim sinoo As Short
             sinoo = MsgBox("¿Desea guardar los cambios en la Orden Actual?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Orden en proceso")
             If sinoo = 6 Then
-                ' A failed check leaves the current order untouched. Answering No or a failed save
-                ' still goes on to start a new order.
+                ' A failed check or a failed save leaves the current order untouched. Answering No
+                ' goes on to start a new order.
                 If Val(txtidprov.Text) = 0 Then
                     MsgBox("No puede almacenar una Orden sin definir un proveedor existente", MsgBoxStyle.Exclamation, "El proveedor no existe")
                     txtprov.Focus()
@@ -420,6 +420,8 @@ Partial Public Class OrdenC
                 If Not IsNumeric(txtislr.Text) Then txtislr.Text = 0
                 If GuardaOrdenCompraAqui() Then
                     MsgBox("¡Orden Guardada Satisfactoriamente!", MsgBoxStyle.Information, "Orden en Proceso almacenada")
+                Else
+                    Exit Sub
                 End If
             End If
         End If
