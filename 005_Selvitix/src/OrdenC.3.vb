@@ -51,7 +51,7 @@ Partial Public Class OrdenC
                 ' joined. This gives 1-based item numbers: row 0 prints as 1.
                 cabezera.Append("<td>" & c + 1 & "</td><td align='right'>" & db1.Item(0, c).Value & "</td>")
                 cabezera.Append("<td>" & db1.Item(1, c).Value & "</td>")
-                cabezera.Append("<td>" & db1.Item(2, c).Value & "</td>")
+                cabezera.Append("<td>" & System.Web.HttpUtility.HtmlEncode(Convert.ToString(db1.Item(2, c).Value)) & "</td>")
                 cabezera.Append("<td>" & db1.Item(4, c).Value & "</td>")
                 cabezera.Append("<td align='right'>" & db1.Item(5, c).Value & "</td>")
                 cabezera.Append("<td align='right'>" & db1.Item(6, c).Value & "</td>")
