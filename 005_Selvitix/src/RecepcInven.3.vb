@@ -476,6 +476,7 @@ Partial Public Class RecepcInven
             Return nfind
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
             Return False
         End Try
     End Function
