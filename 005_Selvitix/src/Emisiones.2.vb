@@ -258,15 +258,15 @@ Partial Public Class Emisiones
         Dim totRecarT As Double = prrTdevxivaa1 + prrTdevxivaa2 + prrTdevxivaa3 + preExenDevxIva + aExcDevxIva
 
 
-        ' Turns the rate into a fraction: 16 formats as "16,00" or "16.00", giving "0.1600" or
-        ' "0.16.00", and Val reads both as 0.16. Only slots 1-3 are taxed; the other buckets carry
-        ' no tax.
-        Dim ivcal1 As Double = My_Formati(dev1 * (Val("0." & Replace(Format(Iva1, "00.00"), ",", ""))), DecTot, 0)
-        Dim ivcal2 As Double = My_Formati(dev2 * (Val("0." & Replace(Format(Iva2, "00.00"), ",", ""))), DecTot, 0)
-        Dim ivcal3 As Double = My_Formati(dev3 * (Val("0." & Replace(Format(Iva3, "00.00"), ",", ""))), DecTot, 0)
-        Dim ivaExa1 As Double = My_Formati(ivana1 * (Val("0." & Replace(Format(Iva1, "00.00"), ",", ""))), DecTot, 0)
-        Dim ivaExa2 As Double = My_Formati(ivana2 * (Val("0." & Replace(Format(Iva2, "00.00"), ",", ""))), DecTot, 0)
-        Dim ivaExa3 As Double = My_Formati(ivana3 * (Val("0." & Replace(Format(Iva3, "00.00"), ",", ""))), DecTot, 0)
+        ' Turns the rate into a fraction: 16 formats as "16,00" or "16.00", and with the separator
+        ' stripped either gives "0.1600", which Val reads as 0.16. Only slots 1-3 are taxed; the
+        ' other buckets carry no tax.
+        Dim ivcal1 As Double = My_Formati(dev1 * (Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", ""))), DecTot, 0)
+        Dim ivcal2 As Double = My_Formati(dev2 * (Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", ""))), DecTot, 0)
+        Dim ivcal3 As Double = My_Formati(dev3 * (Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", ""))), DecTot, 0)
+        Dim ivaExa1 As Double = My_Formati(ivana1 * (Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", ""))), DecTot, 0)
+        Dim ivaExa2 As Double = My_Formati(ivana2 * (Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", ""))), DecTot, 0)
+        Dim ivaExa3 As Double = My_Formati(ivana3 * (Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", ""))), DecTot, 0)
 
         Dim NetoD As Double = dev1 + dev2 + dev3 + dev4 + dev6 + dev5
         Dim NetoDev As Double = ivana1 + ivana2 + ivana3 + DColiva1 + DexNoivas
