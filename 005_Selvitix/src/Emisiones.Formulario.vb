@@ -209,16 +209,15 @@ Partial Public Class Emisiones
         IVADescBsT = DesproM1T + DesproM2T + DesproM3T + DesproM4T + DesproM5T
 
         ' The rate is turned into a fraction through text so it works whichever decimal separator
-        ' Format uses. With Iva1 = 16, a comma culture gives "16,00" → "0.1600" → 0.16, and a
-        ' period culture gives "0.16.00", where Val stops at the second period → 0.16. A rate of 8
-        ' gives "08.00" → 0.08.
-        imp1 = My_Formati(Base1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot, 0)
-        imp2 = My_Formati(Base2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot, 0)
-        imp3 = My_Formati(Base3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot, 0)
+        ' Format uses. With Iva1 = 16, "16,00" or "16.00" loses its separator → "0.1600" → 0.16.
+        ' A rate of 8 gives "08.00" → 0.08.
+        imp1 = My_Formati(Base1 * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), DecTot, 0)
+        imp2 = My_Formati(Base2 * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), DecTot, 0)
+        imp3 = My_Formati(Base3 * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), DecTot, 0)
 
-        imp1t = My_Formati(base1t * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot, 0)
-        imp2t = My_Formati(Base2t * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot, 0)
-        imp3t = My_Formati(Base3t * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot, 0)
+        imp1t = My_Formati(base1t * Val("0." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", "")), DecTot, 0)
+        imp2t = My_Formati(Base2t * Val("0." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", "")), DecTot, 0)
+        imp3t = My_Formati(Base3t * Val("0." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", "")), DecTot, 0)
 
 
         'Totales en Divisa
