@@ -119,13 +119,7 @@ Partial Public Class AutoPagoPedido
             Dim Adp As New MySqlDataAdapter(Cmd)
             Adp.Fill(LaData)
             CN_Close(CoN)
-            For Each filaimg As DataGridViewRow In DbPagos.Rows
-                If Not filaimg.IsNewRow Then
-                    Dim imgvieja As Image = TryCast(filaimg.Cells(0).Value, Image)
-                    filaimg.Cells(0).Value = Nothing
-                    If imgvieja IsNot Nothing Then imgvieja.Dispose()
-                End If
-            Next
+            LiberarImagenesPagos(DbPagos)
             DbPagos.Rows.Clear()
             For Each Fila As DataRow In LaData.Rows
                 Dim nsidvinccpay As Integer = Val(Fila("sidvinccpay").ToString)

@@ -138,13 +138,7 @@ Partial Public Class Emisiones
             MyAdapter.Fill(MyData)
             ' The grid is cleared only after Fill succeeds. If the query fails, the previous rows
             ' stay.
-            For Each filaimg As DataGridViewRow In DbPagos.Rows
-                If Not filaimg.IsNewRow Then
-                    Dim imgvieja As Image = TryCast(filaimg.Cells(0).Value, Image)
-                    filaimg.Cells(0).Value = Nothing
-                    If imgvieja IsNot Nothing Then imgvieja.Dispose()
-                End If
-            Next
+            LiberarImagenesPagos(DbPagos)
             DbPagos.Rows.Clear()
             If MyData.Rows.Count > 0 Then
                 For nfila = 0 To MyData.Rows.Count - 1

@@ -91,4 +91,15 @@ Partial Module ModMain
         Dim texto As String = New System.Web.Script.Serialization.JavaScriptSerializer().Serialize(If(valor, ""))
         Return texto.Substring(1, texto.Length - 2)
     End Function
+
+    ' Disposes the payment images in column 0 of a payments grid, before its rows are cleared.
+    Friend Sub LiberarImagenesPagos(grid As DataGridView)
+        For Each fila As DataGridViewRow In grid.Rows
+            Dim imagen As Image = TryCast(fila.Cells(0).Value, Image)
+            If imagen IsNot Nothing Then
+                fila.Cells(0).Value = Nothing
+                imagen.Dispose()
+            End If
+        Next
+    End Sub
 End Module

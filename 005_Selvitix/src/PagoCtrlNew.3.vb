@@ -99,7 +99,7 @@ Partial Public Class PagoCtrlNew
             MyAdapter.Fill(MyData)
             ' The grid is cleared before the row check, so an empty result leaves no rows from an
             ' earlier load.
-            LiberarImagenesPagos()
+            LiberarImagenesPagos(DbPagos)
             DbPagos.Rows.Clear()
             If MyData.Rows.Count > 0 Then
                 Dim i As Integer
@@ -154,20 +154,11 @@ Partial Public Class PagoCtrlNew
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
-            LiberarImagenesPagos()
+            LiberarImagenesPagos(DbPagos)
             DbPagos.Rows.Clear()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
-    End Sub
-
-    Private Sub LiberarImagenesPagos()
-        For Each fila As DataGridViewRow In DbPagos.Rows
-            If TypeOf fila.Cells(0).Value Is Image Then
-                CType(fila.Cells(0).Value, Image).Dispose()
-                fila.Cells(0).Value = Nothing
-            End If
-        Next
     End Sub
 
     Private Sub PagoCtrlNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load

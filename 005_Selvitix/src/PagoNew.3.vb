@@ -90,6 +90,7 @@ Partial Public Class PagoNew
 
         Try
             MyAdapter.Fill(MyData)
+            LiberarImagenesPagos(DbPagos)
             DbPagos.Rows.Clear()
             Dim medio As String
             Dim moneda As String
@@ -172,6 +173,7 @@ Partial Public Class PagoNew
 
         Catch ex As Exception
             CN_Close(CoN)
+            LiberarImagenesPagos(DbPagos)
             DbPagos.Rows.Clear()
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Pagos")
         End Try

@@ -362,15 +362,8 @@ Partial Public Class PagoNew
 
     Private Sub CargarLineadeCredito(ByVal nMontoPay As Double, ByVal nMonedaStr As String, ByVal siigtf As Byte, VencimientoStr As String)
         ' All existing payments are dropped and replaced by one credit row for the full total.
-        Dim oldImgs As New List(Of Image)
-        For Each r As DataGridViewRow In DbPagos.Rows
-            Dim oldImg As Image = TryCast(r.Cells(0).Value, Image)
-            If oldImg IsNot Nothing Then oldImgs.Add(oldImg)
-        Next
+        LiberarImagenesPagos(DbPagos)
         DbPagos.Rows.Clear()
-        For Each oldImg As Image In oldImgs
-            oldImg.Dispose()
-        Next
 
 
         Dim nImagen As Byte = 0

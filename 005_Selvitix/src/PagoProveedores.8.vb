@@ -13,13 +13,7 @@ Partial Public Class PagoProveedores
         MyAdapter.SelectCommand = MyCommand
         Try
             MyAdapter.Fill(MyData)
-            For Each filaimg As DataGridViewRow In DbPagos.Rows
-                If Not filaimg.IsNewRow Then
-                    Dim imgvieja As Image = TryCast(filaimg.Cells(0).Value, Image)
-                    filaimg.Cells(0).Value = Nothing
-                    If imgvieja IsNot Nothing Then imgvieja.Dispose()
-                End If
-            Next
+            LiberarImagenesPagos(DbPagos)
             DbPagos.Rows.Clear()
             If MyData.Rows.Count > 0 Then
 
