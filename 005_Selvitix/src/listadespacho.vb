@@ -509,10 +509,10 @@ Public Class listadespacho
                 lbltelefono.Text = MyData.Rows(0).Item("fclientetele").ToString
                 lblvende.Text = MyData.Rows(0).Item("fvende").ToString
                 lblcondicion.Text = MyData.Rows(0).Item("fcondicion").ToString
-                ' A non-numeric ftotal or fameri throws here, and the catch shows the message and
-                ' returns False.
+                ' A non-numeric ftotal throws here, and the catch shows the message and returns
+                ' False. An empty fameri is kept, and Suma_TotalProds reads it as rate 0.
                 lbltotal.Text = CDbl(MyData.Rows(0).Item("ftotal").ToString)
-                LblTasaCambio.Text = CDbl(MyData.Rows(0).Item("fameri").ToString)
+                LblTasaCambio.Text = MyData.Rows(0).Item("fameri").ToString
                 condfc = True
             End If
             CN_Close(CoN)
