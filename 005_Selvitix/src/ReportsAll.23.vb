@@ -164,7 +164,7 @@ Partial Public Class ReportsAll
                                              MyData.Rows(i).Item("fclienten").ToString, _
                                              MyData.Rows(i).Item("fclienterif").ToString, _
                                              My_Formati(sumtot, DecTot, 1), _
-                                             My_Formati(CDbl(Reemplazardecimales(MyData.Rows(i).Item("fameri").ToString)), DecTot, 1), _
+                                             My_Formati(If(IsNumeric(MyData.Rows(i).Item("fameri").ToString), CDbl(Reemplazardecimales(MyData.Rows(i).Item("fameri").ToString)), 0), DecTot, 1), _
                                              My_Formati(0, DecTot, 1) _
                                              )
                     End If
@@ -366,8 +366,10 @@ Partial Public Class ReportsAll
                     Dim fespec As Double = CDbl(MyData.Rows(ks).Item("fespec").ToString)
                     Dim INSTANC As Double
                     If Nmoneda <> Mone.ToString Then 'Si no es Bs. 
-                        Dim fameri As Double = CDbl(MyData.Rows(ks).Item("fameri").ToString)
-                        Dim fempty2 As Double = CDbl(MyData.Rows(ks).Item("fempty2").ToString)
+                        Dim fameri As Double = 0
+                        Dim fempty2 As Double = 0
+                        If IsNumeric(MyData.Rows(ks).Item("fameri").ToString) Then fameri = CDbl(MyData.Rows(ks).Item("fameri").ToString)
+                        If IsNumeric(MyData.Rows(ks).Item("fempty2").ToString) Then fempty2 = CDbl(MyData.Rows(ks).Item("fempty2").ToString)
                         Dim talca As Double = fameri
                         If Nmoneda = Monex2.ToString Then
                             talca = fempty2
@@ -377,8 +379,8 @@ Partial Public Class ReportsAll
                         End If
 
                         ' Foreign amounts are divided by the rate stored on the row: fempty2 for
-                        ' Monex2, fameri otherwise. A stored rate of 0 falls back to the current
-                        ' internal rate. Example: 4000 at rate 40 gives 100.
+                        ' Monex2, fameri otherwise. A stored rate of 0, or none, falls back to the
+                        ' current internal rate. Example: 4000 at rate 40 gives 100.
                         If Not fespec = 0 Then fespec = My_Formati(fespec / talca, DecTot, 0)
                     End If
                     INSTANC = 0
