@@ -62,9 +62,13 @@ Partial Module ModMain
         Return Val(Tabla.Rows(0).Item("scosto").ToString)
     End Function
 
-    ''' <summary>True when the product is a component of a production formula (formula_prd).</summary>
+    ''' <summary>
+    ''' True when the product is a component of a production formula (formula_prd). A failed
+    ''' connection or query gives no row at all, and the product then counts as in use.
+    ''' </summary>
     Friend Function RevisarInProduce(ByVal Ncodigo As String) As Boolean
-        Return LeerConParametros("SELECT fpcode FROM formula_prd WHERE fpcode=@p0 LIMIT 1", If(Ncodigo, "")).Rows.Count > 0
+        Dim Tabla As DataTable = LeerConParametros("SELECT COUNT(*) FROM formula_prd WHERE fpcode=@p0", If(Ncodigo, ""))
+        Return Tabla.Rows.Count = 0 OrElse Val(Tabla.Rows(0).Item(0).ToString) > 0
     End Function
 
     ''' <summary>
