@@ -243,6 +243,8 @@ Partial Public Class Accmore
                 If dd.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     If ExportarReporteS(Me.dbchargue, "Listado de Productos Clasificados en/por " & Me.lblavise.Text, dd.FileName, "", vbTab, False) Then
                         MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio")
+                    Else
+                        MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, dd.Title)
                     End If
                 End If
             Catch ex As Exception
