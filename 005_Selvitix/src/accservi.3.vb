@@ -65,7 +65,7 @@ Partial Public Class accservi
             If exprep.ShowDialog = DialogResult.OK Then
                 ' The success message appears only when ExportarReporteS returns True.
                 If ExportarReporteS(dbchargue, "Listado de Servicios Clasificados en/por " & lblavise.Text,
-                                 exprep.FileName, "", vbTab, False) Then MsgBox("¡Reporte Exportado Satisfactoriamente!", vbInformation, "Reporte Satisfactorio")
+                                 exprep.FileName, "", vbTab, False) Then MsgBox("¡Reporte Exportado Satisfactoriamente!", vbInformation, "Reporte Satisfactorio") Else MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, exprep.Title)
             End If
         Catch ex As Exception
 
