@@ -375,10 +375,10 @@ Partial Public Class compraspro
         ' Both filter choices are written with a tab delimiter, because vbTab is passed to the
         ' export.
         sfdlg.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
-        ' Any exception from the dialog or the export ends this with no message.
+        ' Any exception from the dialog ends this with no message.
         Try
             If sfdlg.ShowDialog = DialogResult.OK Then
-                If ExportarReporteS(Me.DbProductos, "Productos Incluidos en Documento " + Me.lblfact1.Text + " de fecha " + Me.lblfecha1.Text, sfdlg.FileName, "", vbTab, False) Then MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio")
+                If ExportarReporteS(Me.DbProductos, "Productos Incluidos en Documento " + Me.lblfact1.Text + " de fecha " + Me.lblfecha1.Text, sfdlg.FileName, "", vbTab, False) Then MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio") Else MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, sfdlg.Title)
             End If
         Catch ex As Exception
         End Try
@@ -397,7 +397,7 @@ Partial Public Class compraspro
             If sfdlg.ShowDialog = DialogResult.OK Then
                 ' Sixteen tabs after "Totales" put the grand total in the seventeenth column of
                 ' the footer row.
-                If ExportarReporteS(Me.Dbcompra, "Listado Historico de Compras " + Me.cmbmoving.Text + ",desde " + CStr(Me.date1.Value) + " hasta " + CStr(Me.date2.Value), sfdlg.FileName, "Totales" + StrDup(16, vbTab) + Me.lbtotalg.Text, vbTab, False) Then MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio")
+                If ExportarReporteS(Me.Dbcompra, "Listado Historico de Compras " + Me.cmbmoving.Text + ",desde " + CStr(Me.date1.Value) + " hasta " + CStr(Me.date2.Value), sfdlg.FileName, "Totales" + StrDup(16, vbTab) + Me.lbtotalg.Text, vbTab, False) Then MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio") Else MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, sfdlg.Title)
             End If
         Catch ex As Exception
         End Try
