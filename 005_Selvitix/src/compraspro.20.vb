@@ -108,7 +108,7 @@ Partial Public Class compraspro
                 If SaveTo.ShowDialog = Windows.Forms.DialogResult.OK Then
                     If ExportarReporteS(Fin,
                                         "Productos Incluidos en Historico de Compras (" & cmbmoving.Text & ")",
-                                         SaveTo.FileName, "", vbTab, False) = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", vbInformation + vbOKOnly, "Reporte Satisfactorio")
+                                         SaveTo.FileName, "", vbTab, False) = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", vbInformation + vbOKOnly, "Reporte Satisfactorio") Else MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, SaveTo.Title)
                 End If
             Catch ex As Exception
 
