@@ -552,6 +552,8 @@ Partial Public Class RetMcpalEmite
                            vbTab, False) Then
 
                     MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio")
+                Else
+                    MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, dlga.Title)
                 End If
             End If
 
