@@ -98,7 +98,7 @@ Partial Public Class RetMcpalEmite
         m1.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If m1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                If ExportarReporteS(db2, Replace(datedesde1.Text, "/", "-") & " - " & Replace(datedesde2.Text, "/", "-"), m1.FileName, Label21.Text & vbTab & Label24.Text & vbTab & Label23.Text & vbTab & Label25.Text, vbTab, False) = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", 64, "Reporte Satisfactorio")
+                If ExportarReporteS(db2, Replace(datedesde1.Text, "/", "-") & " - " & Replace(datedesde2.Text, "/", "-"), m1.FileName, Label21.Text & vbTab & Label24.Text & vbTab & Label23.Text & vbTab & Label25.Text, vbTab, False) = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", 64, "Reporte Satisfactorio") Else MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, m1.Title)
             End If
         Catch ex As Exception
         End Try
