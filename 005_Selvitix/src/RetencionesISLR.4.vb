@@ -409,7 +409,7 @@ Partial Public Class RetencionesISLR
                 tit = Replace(datedesde1.Text, "/", "-") & " - " & Replace(datedesde2.Text, "/", "-")
                 ' Columns are always separated by tabs, whichever extension the user chose. Any
                 ' exception is ignored without a message.
-                If ExportarReporteS(db2, tit, m1.FileName, Label21.Text & vbTab & Label24.Text & vbTab & Label23.Text & vbTab & Label25.Text, vbTab, False) = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", 64 + 0, "Reporte Satisfactorio")
+                If ExportarReporteS(db2, tit, m1.FileName, Label21.Text & vbTab & Label24.Text & vbTab & Label23.Text & vbTab & Label25.Text, vbTab, False) = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", 64 + 0, "Reporte Satisfactorio") Else MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, m1.Title)
             End If
         Catch ex As Exception
         End Try
