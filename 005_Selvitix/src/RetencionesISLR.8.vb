@@ -231,6 +231,8 @@ Partial Public Class RetencionesISLR
                 ' four label texts joined by tabs.
                 If ExportarReporteS(db1, Replace(datePeriodoDesde.Text, "/", "-") & " - " & Replace(datePeriodoHasta.Text, "/", "-"), abrir.FileName, Label4.Text & vbTab & Label11.Text & vbTab & Label10.Text & vbTab & Label12.Text, vbTab, False) Then
                     MsgBox("¡Reporte Exportado Satisfactoriamente!", 64, "Reporte Satisfactorio")
+                Else
+                    MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, abrir.Title)
                 End If
             End If
         Catch ex As Exception
