@@ -500,6 +500,8 @@ Partial Public Class RetencionesIVA
                 If ExportarReporteS(Grid, "Relación de Retenciones de " & IVApais.ToString & ", Periodo Desde " & Desde & ", Hasta " & Hasta, ok.FileName,
                             Totales, vbTab, False) = True Then
                     MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio")
+                Else
+                    MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, ok.Title)
                 End If
             End If
 
