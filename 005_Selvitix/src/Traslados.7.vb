@@ -206,12 +206,13 @@ Partial Public Class Traslados
         Dim h As New SaveFileDialog
         h.Title = "Exportar Listado de Traslados con sus soportes"
         h.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
-        ' A failure in the dialog or the export is swallowed, and no message is shown.
+        ' A failure in the dialog is swallowed, and no message is shown.
         Try
             If h.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 If ModMain.ExportarReporteS(DbKArdes, "Listado de Traslados y sus Productos Incluidos (" & LblOpciones.Text & ")", h.FileName, "", vbTab, True) Then
                     MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Reporte Satisfactorio")
-
+                Else
+                    MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, h.Title)
                 End If
             End If
         Catch ex As Exception
