@@ -131,10 +131,12 @@ Partial Module ModMain
 
     ''' <summary>
     ''' True when a sales document already carries this control number (ventas.fnfact2, where
-    ''' Inst_int_Ventas stores it), so the pre-printed form is not used twice.
+    ''' Inst_int_Ventas stores it), so the pre-printed form is not used twice. A failed
+    ''' connection or query gives no row at all, and the number then counts as used.
     ''' </summary>
     Friend Function CheckNroControlNoRepeat(ByVal NControl As String) As Boolean
         If Trim(NControl) = "" Then Return False
-        Return LeerConParametros("SELECT fpedid FROM ventas WHERE fnfact2=@p0 LIMIT 1", Trim(NControl)).Rows.Count > 0
+        Dim Tabla As DataTable = LeerConParametros("SELECT COUNT(*) FROM ventas WHERE fnfact2=@p0", Trim(NControl))
+        Return Tabla.Rows.Count = 0 OrElse Val(Tabla.Rows(0).Item(0).ToString) > 0
     End Function
 End Module
