@@ -262,8 +262,10 @@ Partial Public Class Clientes
             If MyData.Rows.Count > 0 Then
                 For Rcont = 0 To MyData.Rows.Count - 1
                     Dim LaTotalREF As Double = MyData.Rows(Rcont).Item("ftotal").ToString
-                    Dim Monedaff1 As Double = MyData.Rows(Rcont).Item("fameri").ToString
-                    Dim Monedaff2 As Double = MyData.Rows(Rcont).Item("fempty2").ToString
+                    Dim Monedaff1 As Double = 0
+                    Dim Monedaff2 As Double = 0
+                    If IsNumeric(MyData.Rows(Rcont).Item("fameri").ToString) Then Monedaff1 = MyData.Rows(Rcont).Item("fameri").ToString
+                    If IsNumeric(MyData.Rows(Rcont).Item("fempty2").ToString) Then Monedaff2 = MyData.Rows(Rcont).Item("fempty2").ToString
                     Dim Mondxff As Double = Monedaff1
                     ' For another currency the total is divided by the row's stored rate (fameri,
                     ' or fempty2 for Monex2), falling back to the current internal rate when that
