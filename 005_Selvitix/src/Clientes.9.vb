@@ -141,8 +141,10 @@ Partial Public Class Clientes
                     ' False.
                     Dim D6 As Double = MyData.Rows(c)("ftotal").ToString
                     Dim D11 As Double = MyData.Rows(c)("fcobros").ToString
-                    Dim D12 As Double = MyData.Rows(c)("fameri").ToString
-                    Dim D13 As Double = MyData.Rows(c)("fempty2").ToString
+                    Dim D12 As Double = 0
+                    Dim D13 As Double = 0
+                    If IsNumeric(MyData.Rows(c)("fameri").ToString) Then D12 = MyData.Rows(c)("fameri").ToString
+                    If IsNumeric(MyData.Rows(c)("fempty2").ToString) Then D13 = MyData.Rows(c)("fempty2").ToString
                     ' Amounts are stored in the base currency Mone. For any other currency, ftotal
                     ' and fcobros are divided by the rate saved on the document. For example, 1000
                     ' at a rate of 40 shows as 25.
