@@ -90,7 +90,9 @@ Partial Public Class ReportsAll
                 For i = 0 To MyData.Rows.Count - 1
                     ' The scratch columns are 0 date, 1 ftipo, 2 order number, 3 global discount,
                     ' 4 and 5 rates, 6 seller, 7 client tax id, 8 client name.
-                    DbH.Rows.Add(CDate(FechaFormatedCustomFromYMD(MyData.Rows(i).Item("fdate").ToString)), MyData.Rows(i).Item("ftipo").ToString, MyData.Rows(i).Item("fpedid").ToString, CDbl(Reemplazardecimales(MyData.Rows(i).Item("fpdesc").ToString)), CDbl(Reemplazardecimales(MyData.Rows(i).Item("fche").ToString)), CDbl(Reemplazardecimales(MyData.Rows(i).Item("fameri").ToString)), MyData.Rows(i).Item("fvende").ToString, MyData.Rows(i).Item("fclienterif").ToString, MyData.Rows(i).Item("fclienten").ToString)
+                    Dim NtasaAmeri As Double = 0
+                    If IsNumeric(MyData.Rows(i).Item("fameri").ToString) Then NtasaAmeri = CDbl(Reemplazardecimales(MyData.Rows(i).Item("fameri").ToString))
+                    DbH.Rows.Add(CDate(FechaFormatedCustomFromYMD(MyData.Rows(i).Item("fdate").ToString)), MyData.Rows(i).Item("ftipo").ToString, MyData.Rows(i).Item("fpedid").ToString, CDbl(Reemplazardecimales(MyData.Rows(i).Item("fpdesc").ToString)), CDbl(Reemplazardecimales(MyData.Rows(i).Item("fche").ToString)), NtasaAmeri, MyData.Rows(i).Item("fvende").ToString, MyData.Rows(i).Item("fclienterif").ToString, MyData.Rows(i).Item("fclienten").ToString)
                 Next
             End If
             ' The connection is closed here because each per-document call below opens its own.
