@@ -54,15 +54,16 @@ Partial Public Class ReportsAll
                             Case "FCT", "NCD", "NDB"
                                 ' These implicit string-to-Double conversions throw on an empty or
                                 ' non-numeric field. The catch below then shows the error instead
-                                ' of the sales summary.
+                                ' of the sales summary. An empty fameri counts as rate 0.
                                 Dim dExento As Double = MyData.Rows(x).Item("fexento").ToString,
                                     dBase1 As Double = MyData.Rows(x).Item("fbase1").ToString,
                                     dBase2 As Double = MyData.Rows(x).Item("fbase2").ToString,
                                     dBase3 As Double = MyData.Rows(x).Item("fbase3").ToString,
                                     dBase4 As Double = MyData.Rows(x).Item("fbase4").ToString,
                                     dref As Double = 0,
-                                    dReferen As Double = MyData.Rows(x).Item("fameri").ToString,
+                                    dReferen As Double = 0,
                                     ndevt As Double = (dExento + dBase1 + dBase2 + dBase3 + dBase4 + dref)
+                                If IsNumeric(MyData.Rows(x).Item("fameri").ToString) Then dReferen = MyData.Rows(x).Item("fameri").ToString
                                 ' Any condition other than exactly "CONTADO" is counted as credit.
                                 If MyData.Rows(x).Item("fcondicion").ToString = "CONTADO" Then
                                     itempoB += ndevt
