@@ -1093,22 +1093,22 @@ Public Class Rfinanciero
                 Dim K As Integer
                 For K = 0 To MyData.Rows.Count - 1
                     Dim Mymonto1 As Double = MyData.Rows(K).Item("ftotal").ToString
-                    Dim Mymonto1x As Double = MyData.Rows(K).Item("fameri").ToString
+                    Dim Mymonto1x As Double = 0
+                    If IsNumeric(MyData.Rows(K).Item("fameri").ToString) Then Mymonto1x = MyData.Rows(K).Item("fameri").ToString : Dveces += 1
                     Dtotal += Mymonto1
                     DTotaldolar += Mymonto1x
-                    Dveces += 1
                 Next
             End If
             ' The connection is closed before the grid row is built, so the row uses only local
             ' values.
             CN_Close(CoN)
             ' A row is added only when the summed total is positive. A zero or negative total adds
-            ' nothing, and the function returns False. A positive total also means at least one
-            ' row was read, so Dveces is never zero in the division.
+            ' nothing, and the function returns False. Dveces counts only the sales with a rate;
+            ' with none the rate is 0.
             If Dtotal > 0 Then
                 ' This is the average of fameri over the credit sales, shown in the rate column.
                 ' For example, 36 and 38 give 37.
-                Dim mytcambio As Double = DTotaldolar / Dveces
+                Dim mytcambio As Double = If(Dveces > 0, DTotaldolar / Dveces, 0)
 
                 ' This is a synthetic line for pending credit. Its medio id is 0 and its status is
                 ' True, so it is never colored as unlinked and cannot be linked. Its expense flag
