@@ -252,7 +252,7 @@ Partial Public Class RventasNew
                         End If
                         ' Each field goes through its string form into a Double. An empty or
                         ' non-numeric value raises, and the Catch below returns False, keeping any
-                        ' rows already added.
+                        ' rows already added. An empty fameri or fempty2 rate counts as 0 instead.
                         Dim Total As Double = MyData.Rows(I)("ftotal").ToString()
                         Dim Texento As Double = MyData.Rows(I)("fexento").ToString()
                         Dim Tbase1 As Double = MyData.Rows(I)("fbase1").ToString()
@@ -280,8 +280,10 @@ Partial Public Class RventasNew
                         Dim tdsctos As Double = MyData.Rows(I)("fdescuento").ToString()
 
                         Dim fespec As Double = MyData.Rows(I)("fespec").ToString()
-                        Dim fameri As Double = MyData.Rows(I)("fameri").ToString()
-                        Dim fempty2 As Double = MyData.Rows(I)("fempty2").ToString()
+                        Dim fameri As Double = 0
+                        Dim fempty2 As Double = 0
+                        If IsNumeric(MyData.Rows(I)("fameri").ToString()) Then fameri = MyData.Rows(I)("fameri").ToString()
+                        If IsNumeric(MyData.Rows(I)("fempty2").ToString()) Then fempty2 = MyData.Rows(I)("fempty2").ToString()
                         Dim fpdesc As Double = MyData.Rows(I)("fpdesc").ToString()
 
                         ' Amounts are divided by the exchange rate only when another currency is
