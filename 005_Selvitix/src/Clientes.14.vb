@@ -136,7 +136,8 @@ Partial Public Class Clientes
                 Using MDRDR As MySqlDataReader = MyCMD.ExecuteReader
                     While MDRDR.Read
                         Dim totaldeota As Double = MDRDR.GetDouble("ftotal")
-                        Dim tasadeventa As Double = MDRDR.GetDouble("fameri")
+                        Dim tasadeventa As Double = 0
+                        If Not MDRDR.IsDBNull(MDRDR.GetOrdinal("fameri")) Then tasadeventa = MDRDR.GetDouble("fameri")
                         Dim lamonedelaventa As String = MDRDR.GetString("fmoneda")
                         Intactexistentes(0) = totaldeota
                         Intactexistentes(1) = tasadeventa
