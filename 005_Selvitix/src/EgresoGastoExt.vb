@@ -342,8 +342,10 @@ Public Class EgresoGastoExt
                         ' Payouts are stored as negative totals, so the absolute value is shown
                         ' and summed.
                         Dim MontoX As Double = Math.Abs(reader.GetDouble("ftotal"))
-                        Dim factorcambio As Double = reader.GetDouble("fameri")
-                        Dim factorcambio2 As Double = reader.GetDouble("fempty2")
+                        Dim factorcambio As Double = 0
+                        Dim factorcambio2 As Double = 0
+                        If Not reader.IsDBNull(reader.GetOrdinal("fameri")) Then factorcambio = reader.GetDouble("fameri")
+                        If Not reader.IsDBNull(reader.GetOrdinal("fempty2")) Then factorcambio2 = reader.GetDouble("fempty2")
                         ' fameri is the rate used for the base currency and for Monex1. fempty2 is
                         ' used only for Monex2. If the stored rate is 0, the current internal rate
                         ' is used instead. For example, a 500 payout viewed at a stored rate of 25
