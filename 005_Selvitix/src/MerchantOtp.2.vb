@@ -150,6 +150,16 @@ Partial Public Class MerchantOtp
 
         Return Devu
     End Function
+    ''' <summary>
+    ''' The voucher number typed in txtotroparametro. Val reads only its leading digits, so "12ab"
+    ''' gives 12 and an empty box 0. A number past the Integer range gives 0 too, which the
+    ''' platforms refuse as an incorrect voucher number.
+    ''' </summary>
+    Private Function NroVoucherDigitado() As Double
+        Dim nroVoucher As Double = Val(txtotroparametro.Text)
+        If nroVoucher > Integer.MaxValue Then nroVoucher = 0
+        Return nroVoucher
+    End Function
     Private Sub Tlexecute_Click(sender As Object, e As EventArgs) Handles tlexecute.Click
         If CmbPasarella.Text = "" Or CmbPasarella.Text = "" Then Exit Sub
 

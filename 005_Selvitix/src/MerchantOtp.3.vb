@@ -268,9 +268,7 @@ Partial Public Class MerchantOtp
             ' with a number. So "12ab" sends 12 and an empty box sends 0. CInt then rounds halves
             ' to even, so "2.5" sends 2. A number past the Integer range is sent as 0, which the
             ' platform refuses as an incorrect voucher number.
-            Dim nroVoucher As Double = Val(txtotroparametro.Text)
-            If nroVoucher > Integer.MaxValue Then nroVoucher = 0
-            Dim ImpriV() As String = Split(amores.Imprime_Voucher_NRO(NroPosPlat, CInt(nroVoucher)), "|")
+            Dim ImpriV() As String = Split(amores.Imprime_Voucher_NRO(NroPosPlat, CInt(NroVoucherDigitado())), "|")
             If ImpriV(0) = "201" Then
                 Anssino(True)
             Else
@@ -278,9 +276,7 @@ Partial Public Class MerchantOtp
             End If
             txtanswer.Text = DevolverRespuestasAnsw(ImpriV)
         ElseIf lblfuncion.Text = "Mostrar Voucher por Nro. DordaBex" Then
-            Dim nroVoucher As Double = Val(txtotroparametro.Text)
-            If nroVoucher > Integer.MaxValue Then nroVoucher = 0
-            Dim ImpriV() As String = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, CInt(nroVoucher)), "|")
+            Dim ImpriV() As String = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, CInt(NroVoucherDigitado())), "|")
             If ImpriV(0) = "201" Then
                 Anssino(True)
                 txtanswer.Text = DevolverRespuestasAnsw(ImpriV)

@@ -323,9 +323,7 @@ Partial Public Class MerchantOtp
             ' Val reads the leading digits of the voucher number, so "12abc" gives 12. Text with
             ' no leading digits gives 0, and so does a number past the Integer range; the platform
             ' refuses 0 as an incorrect voucher number.
-            Dim nroVoucher As Double = Val(txtotroparametro.Text)
-            If nroVoucher > Integer.MaxValue Then nroVoucher = 0
-            Dim ressitef = Split(amores.Imprime_Voucher_NRO(NroPosPlat, nroVoucher), "|")
+            Dim ressitef = Split(amores.Imprime_Voucher_NRO(NroPosPlat, NroVoucherDigitado()), "|")
             If ressitef(0) = "201" Then
                 Anssino(True)
             Else : Anssino(False) : End If
@@ -334,9 +332,7 @@ Partial Public Class MerchantOtp
         ElseIf lblfuncion.Text = "Mostrar Voucher por Nro. DordaBex" Then
             ' This is the only branch that replaces the platform reply with a fixed message on
             ' failure. A number past the Integer range is sent as 0, which is not found either.
-            Dim nroVoucher As Double = Val(txtotroparametro.Text)
-            If nroVoucher > Integer.MaxValue Then nroVoucher = 0
-            Dim ressitef = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, nroVoucher), "|")
+            Dim ressitef = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, NroVoucherDigitado()), "|")
             If ressitef(0) = "201" Then
                 Anssino(True)
                 txtanswer.Text = DevolverRespuestasAnsw(ressitef)

@@ -206,9 +206,7 @@ Partial Public Class MerchantOtp
             ' Val reads only the leading digits and returns 0 for empty or non-numeric text. So
             ' "12ab" sends 12 and an empty box sends 0, which the platform refuses as an incorrect
             ' voucher number. A number past the Integer range is sent as 0 too.
-            Dim nroVoucher As Double = Val(txtotroparametro.Text)
-            If nroVoucher > Integer.MaxValue Then nroVoucher = 0
-            Dim B1 As String = amores.Imprime_Voucher_NRO(NroPosPlat, nroVoucher)
+            Dim B1 As String = amores.Imprime_Voucher_NRO(NroPosPlat, NroVoucherDigitado())
             Dim B2() As String
             B2 = Split(B1, "|")
             If B2(0) = "201" Then
@@ -221,9 +219,7 @@ Partial Public Class MerchantOtp
 
         ElseIf lblfuncion.Text = "Mostrar Voucher por Nro. DordaBex" Then
 
-            Dim nroVoucher As Double = Val(txtotroparametro.Text)
-            If nroVoucher > Integer.MaxValue Then nroVoucher = 0
-            Dim B1 As String = amores.Mostrar_Voucher_NRO(NroPosPlat, nroVoucher)
+            Dim B1 As String = amores.Mostrar_Voucher_NRO(NroPosPlat, NroVoucherDigitado())
             Dim B2() As String
             B2 = Split(B1, "|")
             If B2(0) = "201" Then

@@ -186,9 +186,7 @@ Partial Public Class MerchantOtp
             ' gives 12 and empty text gives 0. CInt then rounds half to even, so "2.5" becomes 2
             ' and "3.5" becomes 4. A number past the Integer range is sent as 0, which the platform
             ' refuses as an incorrect voucher number.
-            Dim nroVoucher As Double = Val(txtotroparametro.Text)
-            If nroVoucher > Integer.MaxValue Then nroVoucher = 0
-            cadena = Split(amores.Imprime_Voucher_NRO(NroPosPlat, CInt(nroVoucher)), "|")
+            cadena = Split(amores.Imprime_Voucher_NRO(NroPosPlat, CInt(NroVoucherDigitado())), "|")
             If cadena(0) = "201" Then
                 Anssino(True)
             Else
@@ -223,9 +221,7 @@ Partial Public Class MerchantOtp
         ElseIf lblfuncion.Text = "Mostrar Voucher por Nro. DordaBex" Then
             Dim cadena() As String
             ' Same number parsing as the print branch.
-            Dim nroVoucher As Double = Val(txtotroparametro.Text)
-            If nroVoucher > Integer.MaxValue Then nroVoucher = 0
-            cadena = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, CInt(nroVoucher)), "|")
+            cadena = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, CInt(NroVoucherDigitado())), "|")
             If cadena(0) = "201" Then
                 Anssino(True)
                 txtanswer.Text = DevolverRespuestasAnsw(cadena)
