@@ -125,7 +125,7 @@ Partial Public Class ReportsAll
         MyData = New DataTable
         MyCommand.Connection = CoN
 
-        sqlQy = "select Fpedid, fnumero, fdate, ftipo, fclienten, fclienterif, fbase1, fbase2, fbase3, fbase4, fexento,fbase4t,fameri,fncd,fidvende, fvende, fcondicion, fpdesc" _
+        sqlQy = "select Fpedid, fnumero, fdate, ftipo, fclienten, fclienterif, fbase1, fbase2, fbase3, fbase4, fexento,fbase4t,fameri,fncd,fidvende, fvende, fcondicion, fpdesc, fempty2" _
             & " from ventas where" & SqlWhere _
             & " Order By fdate ASC;"
 
@@ -156,7 +156,7 @@ Partial Public Class ReportsAll
 
                     If aceptada Then
                         ' Column order here is what _DctsoComisionesxProductos reads back by
-                        ' index: 6 total, 7 fameri, 8 a fixed 0.
+                        ' index: 6 total, 7 fameri, 8 fempty2.
                         VirtualGrid.Rows.Add(FechaFormatedCustomFromYMD(MyData.Rows(i).Item("fdate").ToString), _
                                              MyData.Rows(i).Item("fpedid").ToString, _
                                              MyData.Rows(i).Item("fnumero").ToString, _
@@ -165,7 +165,7 @@ Partial Public Class ReportsAll
                                              MyData.Rows(i).Item("fclienterif").ToString, _
                                              My_Formati(sumtot, DecTot, 1), _
                                              My_Formati(If(IsNumeric(MyData.Rows(i).Item("fameri").ToString), CDbl(Reemplazardecimales(MyData.Rows(i).Item("fameri").ToString)), 0), DecTot, 1), _
-                                             My_Formati(0, DecTot, 1) _
+                                             My_Formati(CDbl(Reemplazardecimales(MyData.Rows(i).Item("fempty2").ToString)), DecTot, 1) _
                                              )
                     End If
 
