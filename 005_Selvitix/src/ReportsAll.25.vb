@@ -441,9 +441,9 @@ Partial Public Class ReportsAll
                 ElseIf Left(nreg, 1) = "Ü" Then
 
                     ' These records are split on "ø" and re-emitted as "x21|" followed by fields
-                    ' 0-15 joined with "|". Lines with 11 or fewer fields are skipped.
+                    ' 0-15 joined with "|". Lines with 15 or fewer fields are skipped.
                     Dim npartx() As String = Split(Mid(nreg, 2), "ø")
-                    If UBound(npartx) > 10 Then
+                    If UBound(npartx) > 14 Then
                         nregtot = nregtot &
                                     "x21" & "|" &
                                   npartx(0) & "|" &
