@@ -193,7 +193,7 @@ Partial Public Class ReportsAll
         Lreports.lblp10.Text = morfi(2) + morfi(5)
         Lreports.lblp11.Text = My_Formati(morfi(0) - morfi(3), DecTot, 1)
         Lreports.lblp12.Text = My_Formati(morfi(1) - morfi(4), DecTot, 1)
-        tab = (morfi(1) + morfi(4)) / (morfi(0) - morfi(3))
+        tab = (morfi(1) + morfi(4)) / (morfi(0) + morfi(3))
         Lreports.lblp13.Text = My_Formati(tab, DecTot, 1)
 
     End Sub
