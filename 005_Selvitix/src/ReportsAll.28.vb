@@ -241,20 +241,20 @@ Partial Public Class ReportsAll
             'Listas ordenadas   1,2   ó  1,2,3,4
             If numeroPar = 0 Then
                 If y < 2 Then
-                    med = Lreports.Dbh.Item(5, 0).Value
+                    If IsNumeric(Lreports.Dbh.Item(5, 0).Value) Then med = Lreports.Dbh.Item(5, 0).Value
                 Else
                     ' With y = 20 this averages zero-based rows 9 and 10. y is even here, so y / 2
                     ' is exact.
                     posClave = y / 2
-                    Dim pos2 As Double = Lreports.Dbh.Item(5, posClave - 1).Value
-                    Dim pos3 As Double = Lreports.Dbh.Item(5, posClave).Value
+                    Dim pos2 As Double = If(IsNumeric(Lreports.Dbh.Item(5, posClave - 1).Value), CDbl(Lreports.Dbh.Item(5, posClave - 1).Value), 0.0)
+                    Dim pos3 As Double = If(IsNumeric(Lreports.Dbh.Item(5, posClave).Value), CDbl(Lreports.Dbh.Item(5, posClave).Value), 0.0)
                     Dim sumaAuxiliar As Double = (pos2 + pos3) / 2
                     med = sumaAuxiliar
                 End If
             Else    'Si no es par, está ordenada  1,2,3  ó 1,2,3,4,5
                 ' With y = 5 this reads zero-based row 2.
                 posClave = (y - 1) / 2  'Posición central
-                med = Lreports.Dbh.Item(5, posClave).Value
+                If IsNumeric(Lreports.Dbh.Item(5, posClave).Value) Then med = Lreports.Dbh.Item(5, posClave).Value
             End If
             ' When no quantity repeats, every count is 1 and the mode is shown as 0.
             If modaCont <= 1 Then moda = 0
