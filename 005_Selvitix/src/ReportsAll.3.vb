@@ -101,7 +101,7 @@ Partial Public Class ReportsAll
                 If CDbl(aVector(2)) > 0 Then
                     ' Column 3 is not forced to 0 like 2, 4 and 5, so it must be numeric.
                     ' Otherwise CDbl throws and the whole report returns False.
-                    Lreports.Dbh.Rows.Add(aVector(0), aVector(1), aVector(2), FormatearTotalesenCantidades(My_Formati(CDbl(aVector(3)), DecTot, 1)), My_Formati(CDbl(aVector(4)), DecTot, 1), My_Formati(CDbl(aVector(5)), DecTot, 1))
+                    Lreports.Dbh.Rows.Add(aVector(0), aVector(1), FormatearTotalesenCantidades(aVector(2)), My_Formati(CDbl(aVector(3)), DecTot, 1), My_Formati(CDbl(aVector(4)), DecTot, 1), My_Formati(CDbl(aVector(5)), DecTot, 1))
                 End If
             Loop
             suma_DepMarProv_mensual()
@@ -174,7 +174,7 @@ Partial Public Class ReportsAll
             FileOpen(1, ui, OpenMode.Input)
             Do While EOF(1) = False
                 StrLn.Length = 0
-                StrLn.Append(LineInput(1) & vbCrLf)
+                StrLn.Append(LineInput(1))
                 If StrLn.ToString <> vbNullString Then
                     Dim aVector(8) As String
                     ' The appended 0 fills column 5 when the line has only five fields, so
@@ -279,7 +279,7 @@ Partial Public Class ReportsAll
             Lreports.Dbh.Columns.Add(CType(8, String), "Salidas")
             Dim tot As String
             If YesIva Then tot = "Total Salidas C/" & IVApais.ToString & " " & Mone.ToString Else tot = "Total Salidas S/" & IVApais.ToString & " " & Mone.ToString
-            Lreports.Dbh.Columns.Add(CType(9, String), tot & Mone.ToString)
+            Lreports.Dbh.Columns.Add(CType(9, String), tot)
             Lreports.Dbh.Columns.Add(CType(10, String), "Costo Salidas" & Mone.ToString)
 
             Lreports.Dbh.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
