@@ -107,15 +107,15 @@ Partial Public Class ReportsAll
         Dim i As Integer
         Dim vec(6) As Double
         Dim t As String
-        ' These columns are not checked with IsNumeric, so every cell must convert to Double or
-        ' CDbl throws. Columns 6-7 are in Mone, 10-11 in Monex1 and 12-13 in Monex2.
+        ' These columns are checked with IsNumeric, so a non-numeric cell adds nothing to the
+        ' sum. Columns 6-7 are in Mone, 10-11 in Monex1 and 12-13 in Monex2.
         For i = 0 To Lreports.Dbh.Rows.Count - 1
-            vec(0) += CDbl(Lreports.Dbh.Item(6, i).Value)
-            vec(1) += CDbl(Lreports.Dbh.Item(7, i).Value)
-            vec(2) += CDbl(Lreports.Dbh.Item(10, i).Value)
-            vec(3) += CDbl(Lreports.Dbh.Item(11, i).Value)
-            vec(4) += CDbl(Lreports.Dbh.Item(12, i).Value)
-            vec(5) += CDbl(Lreports.Dbh.Item(13, i).Value)
+            If IsNumeric(Lreports.Dbh.Item(6, i).Value) Then vec(0) += CDbl(Lreports.Dbh.Item(6, i).Value)
+            If IsNumeric(Lreports.Dbh.Item(7, i).Value) Then vec(1) += CDbl(Lreports.Dbh.Item(7, i).Value)
+            If IsNumeric(Lreports.Dbh.Item(10, i).Value) Then vec(2) += CDbl(Lreports.Dbh.Item(10, i).Value)
+            If IsNumeric(Lreports.Dbh.Item(11, i).Value) Then vec(3) += CDbl(Lreports.Dbh.Item(11, i).Value)
+            If IsNumeric(Lreports.Dbh.Item(12, i).Value) Then vec(4) += CDbl(Lreports.Dbh.Item(12, i).Value)
+            If IsNumeric(Lreports.Dbh.Item(13, i).Value) Then vec(5) += CDbl(Lreports.Dbh.Item(13, i).Value)
         Next
         Lreports.lbl1.Text = "Documentos"
         Lreports.lbl2.Text = "Total Documentos " & Mone.ToString
