@@ -33,6 +33,7 @@ Partial Public Class ReportsAll
             ' With no rows the function returns before the grid is cleared, so the grid keeps
             ' whatever it showed before.
             If MyData.Rows.Count = 0 Then
+                CN_Close(CoN)
                 Return False
             End If
             Lreports.Dbh.Columns.Clear()
@@ -207,7 +208,7 @@ Partial Public Class ReportsAll
             Else
                 cabeza1 = "Total Salidas S/" & IVApais.ToString & " " & Mone.ToString
             End If
-            Lreports.Dbh.Columns.Add(9, cabeza1 & Mone.ToString)
+            Lreports.Dbh.Columns.Add(9, cabeza1)
             Lreports.Dbh.Columns.Add(10, "Costo Salidas" & Mone.ToString)
 
             Lreports.Dbh.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -221,7 +222,7 @@ Partial Public Class ReportsAll
             ' (indexes 0 to 80), taken from the top of the descending sort.
             If sf1 > 80 Then sf1 = 80
             For cr = 0 To sf1
-                If IsNumeric(Lreports.dbhResult.Item(9, cr).Value) Then
+                If IsNumeric(Lreports.dbhResult.Item(9, cr).Value) AndAlso CDbl(Lreports.dbhResult.Item(7, cr).Value) <> 0 Then
                     ' Average cost is total cost divided by Salidas. For example, a total cost
                     ' of 150 over 30 units gives 5.
                     ncostom = CDbl(Lreports.dbhResult.Item(9, cr).Value) / CDbl(Lreports.dbhResult.Item(7, cr).Value)
