@@ -93,11 +93,11 @@ Partial Public Class ReportsAll
                                                     CDbl(Reemplazardecimales(My_Formati(MyData.Rows(i).Item("pdeposito2").ToString, DevFormatoUnidadINT(MyData.Rows(i).Item("pmedida").ToString), 0))) +
                                                     CDbl(Reemplazardecimales(My_Formati(MyData.Rows(i).Item("pdeposito3").ToString, DevFormatoUnidadINT(MyData.Rows(i).Item("pmedida").ToString), 0))) +
                                                     CDbl(Reemplazardecimales(My_Formati(MyData.Rows(i).Item("pdeposito4").ToString, DevFormatoUnidadINT(MyData.Rows(i).Item("pmedida").ToString), 0))) +
-                                                    CDbl(Reemplazardecimales(My_Formati(MyData.Rows(i).Item("pdeposito5").ToString, 5, 0))) +
+                                                    CDbl(Reemplazardecimales(My_Formati(MyData.Rows(i).Item("pdeposito5").ToString, DevFormatoUnidadINT(MyData.Rows(i).Item("pmedida").ToString), 0))) +
                                                     CDbl(Reemplazardecimales(My_Formati(MyData.Rows(i).Item("pdeposito6").ToString, DevFormatoUnidadINT(MyData.Rows(i).Item("pmedida").ToString), 0))) +
                                                     CDbl(Reemplazardecimales(My_Formati(MyData.Rows(i).Item("pdeposito7").ToString, DevFormatoUnidadINT(MyData.Rows(i).Item("pmedida").ToString), 0))) +
                                                     CDbl(Reemplazardecimales(My_Formati(MyData.Rows(i).Item("pdeposito8").ToString, DevFormatoUnidadINT(MyData.Rows(i).Item("pmedida").ToString), 0))) +
-                                                    CDbl(Reemplazardecimales(My_Formati(MyData.Rows(i).Item("pdeposito9").ToString, 5, 0))) +
+                                                    CDbl(Reemplazardecimales(My_Formati(MyData.Rows(i).Item("pdeposito9").ToString, DevFormatoUnidadINT(MyData.Rows(i).Item("pmedida").ToString), 0))) +
                                                     CDbl(Reemplazardecimales(My_Formati(MyData.Rows(i).Item("pdeposito10").ToString, DevFormatoUnidadINT(MyData.Rows(i).Item("pmedida").ToString), 0)))
 
                     ' Recorded stock is pexiste, pcomprometido, papartado and pproduce, plus the
@@ -115,9 +115,9 @@ Partial Public Class ReportsAll
                     Dim Tot_Exis As Double = Ventas + INGRESOSX - SALIDASXAJU
                     Dim Res_Exis As Double = Total_Exis - Tot_Exis
                     Dim Res_Audi_Exis As String = "Okey"
-                    ' The comparison is exact, so any nonzero difference, however small, marks the
-                    ' product as Falla.
-                    If Res_Exis > 0 Or Res_Exis < 0 Then
+                    ' The difference is rounded to three decimals, the finest precision shown, so
+                    ' any difference that remains nonzero marks the product as Falla.
+                    If Math.Round(Res_Exis, 3) > 0 Or Math.Round(Res_Exis, 3) < 0 Then
                         Res_Audi_Exis = "Falla"
                     End If
 

@@ -542,4 +542,17 @@ Public Class InventoryTests
         Assert.Contains("Lote Duplicado", Mensajes)
         Assert.Equal(1, CInt(Valor("select count(*) from lotes where lpcombo='A'")))
     End Sub
+    <Fact>
+    Public Sub TheStockAuditPassesAProductWhoseDecimalQuantitiesBalance()
+        ModMain.DecTot = 2
+        ModMain.eDec = False
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            ' 0.1 kg at the start and 0.2 kg bought make the 0.3 kg in stock.
+            Ejecutar(cn, "insert into productos(pcode,pdescribe,pmedida,pinventarioinicial,pentradasx,pexiste) values('K1','AZUCAR','KG',0.1,0.2,0.3)")
+        End Using
+        Assert.True(New ReportsAll().Rep_Product_AuditoriaEXT())
+        Dim fila = Selvitix.My.MyProject.Forms.Lreports.Dbh.Rows.Cast(Of System.Windows.Forms.DataGridViewRow).First(Function(r) Not r.IsNewRow AndAlso r.Cells(0).Value.ToString = "K1")
+        Assert.Equal("Okey", fila.Cells(21).Value.ToString)
+    End Sub
 End Class
