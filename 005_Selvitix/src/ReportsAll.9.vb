@@ -243,9 +243,9 @@ Partial Public Class ReportsAll
         End If
         Dim balanceCRC As New DataSet("TestOne") 'ahora hay que insertar para el balance
         Dim rowa As DataTable = balanceCRC.Tables.Add("Temp")
-        ' These columns are added without a type, so each holds its value as a String, including
-        ' the date and the discount.
-        rowa.Columns.Add("ndate")
+        ' These columns, except ndate which holds a Date, are added without a type, so each holds
+        ' its value as a String, including the discount.
+        rowa.Columns.Add("ndate", GetType(Date))
         rowa.Columns.Add("ntipo")
         rowa.Columns.Add("npedid")
         rowa.Columns.Add("npdesc")
@@ -298,6 +298,7 @@ Partial Public Class ReportsAll
             If rowa.Rows.Count > 0 Then Okdat = True
         Catch ex As Exception
             CN_Close(CoN)
+            ReportPreparing.Terminar()
             Inf_EPrepareRangoFullEditado = False
             Exit Function
         End Try
