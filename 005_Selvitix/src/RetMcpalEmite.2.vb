@@ -33,7 +33,7 @@ Partial Public Class RetMcpalEmite
 
     Private Sub CargarConfiGLocal()
         ' If the connection or the query fails, lbldesde and lblhasta keep their existing text,
-        ' and Periolocal will still try to parse it.
+        ' and Periolocal will still try to parse it; a failed query is shown in a message.
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, ModMain.DBGlobal) Then
             MyData = New DataTable
             MyCommand.Connection = CoN
@@ -56,6 +56,7 @@ Partial Public Class RetMcpalEmite
                 CN_Close(CoN)
             Catch ex As Exception
                 CN_Close(CoN)
+                MsgBox("¡No se pudo cargar la configuración del Periodo de Impuestos!" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Error de configuración")
             End Try
         End If
 
@@ -86,7 +87,7 @@ Partial Public Class RetMcpalEmite
     Friend Function OpenRelacionesMCples(ByVal sss1 As String) As Boolean
         sss1 = Replace(sss1, "-", "")
         ' The columns are rebuilt on every call, so their indexes are fixed here. SumarHere reads
-        ' columns 10 and 12 by position.
+        ' columns 9 and 12 by position.
         db1.Rows.Clear()
         db1.Columns.Clear()
         db1.Rows.Clear()
@@ -153,6 +154,7 @@ Partial Public Class RetMcpalEmite
                     Return False
                 End If
             Catch ex As Exception
+                CN_Close(CoN)
                 Return False
             End Try
         End If
@@ -208,6 +210,7 @@ Partial Public Class RetMcpalEmite
                 MeSumar()
                 Return Recibo
             Catch ex As Exception
+                CN_Close(CoN)
                 Return False
             End Try
         End If
@@ -234,13 +237,13 @@ Partial Public Class RetMcpalEmite
             If Strings.Left(db1.Item(12, Nv).Value, 2) = "0" Then
                 cantEm = cantEm + 1
                 ' Non-numeric cells are still counted but add nothing to the total.
-                If IsNumeric(db1.Item(10, Nv).Value) Then
-                    acumEmitido = acumEmitido + CDbl(db1.Item(10, Nv).Value)
+                If IsNumeric(db1.Item(9, Nv).Value) Then
+                    acumEmitido = acumEmitido + CDbl(db1.Item(9, Nv).Value)
                 End If
             Else
                 cantRe = cantRe + 1
-                If IsNumeric(db1.Item(10, Nv).Value) Then
-                    AcumRecibido = AcumRecibido + CDbl(db1.Item(10, Nv).Value)
+                If IsNumeric(db1.Item(9, Nv).Value) Then
+                    AcumRecibido = AcumRecibido + CDbl(db1.Item(9, Nv).Value)
                 End If
             End If
         Next
@@ -259,13 +262,13 @@ Partial Public Class RetMcpalEmite
         For Nv = 0 To db2.Rows.Count - 1
             If Strings.Left(db2.Item(12, Nv).Value, 2) = "0" Then
                 cantEm = cantEm + 1
-                If IsNumeric(db2.Item(10, Nv).Value) Then
-                    acumEmitido = acumEmitido + CDbl(db2.Item(10, Nv).Value)
+                If IsNumeric(db2.Item(9, Nv).Value) Then
+                    acumEmitido = acumEmitido + CDbl(db2.Item(9, Nv).Value)
                 End If
             Else
                 cantRe = cantRe + 1
-                If IsNumeric(db2.Item(10, Nv).Value) Then
-                    AcumRecibido = AcumRecibido + CDbl(db2.Item(10, Nv).Value)
+                If IsNumeric(db2.Item(9, Nv).Value) Then
+                    AcumRecibido = AcumRecibido + CDbl(db2.Item(9, Nv).Value)
                 End If
             End If
         Next
@@ -328,7 +331,7 @@ Partial Public Class RetMcpalEmite
                     CN_Close(CoN)
                     Grid_Autoscrolling(db2)
                     ColorearInterFilas(db2, Color.LightGray)
-                    SumarHere()
+                    SumarHere2()
                     db2.Sort(db2.Columns.Item(0), System.ComponentModel.ListSortDirection.Ascending)
                     Return True
                 Else
@@ -336,6 +339,7 @@ Partial Public Class RetMcpalEmite
                     Return False
                 End If
             Catch ex As Exception
+                CN_Close(CoN)
                 Return False
             End Try
         End If

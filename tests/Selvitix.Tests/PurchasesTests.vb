@@ -577,4 +577,23 @@ Public Class PurchasesTests
             t.Stop() : t.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TheMunicipalWithholdingListsTotalTheWithheldAmountsOfThePeriodAndOfItsHistory()
+        CrearBase()
+        Consultar("insert into retmcpal(pendice,peperiodo,perecibo,perif,pename,pefecha,pefechret,petotope,peprreten,petotret,pensujeto) values " &
+                  "('0111202630112026','202611','1','J-1','ALFA','2026-11-05','2026-11-05',1160,1000,3,30),('0111202630112026','202611','2','J-1','ALFA','2026-11-06','2026-11-06',580,500,4,20)")
+        Dim t As Timer = Contestador()
+        Try
+            Using f As New RetMcpalEmite
+                ' The period's list and the same period read as history: each totals its "Total Retenido", 30 + 20.
+                Assert.True(f.OpenRelacionesMCples("0111202630112026"))
+                Assert.Equal(50.0, CDbl(f.Label12.Text))
+                Assert.True(CBool(GetType(RetMcpalEmite).GetMethod("OpenRelacionesMCplesHist", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {"0111202630112026"})))
+                Assert.Equal(50.0, CDbl(f.Label25.Text))
+            End Using
+        Finally
+            t.Stop() : t.Dispose()
+        End Try
+    End Sub
 End Class
