@@ -114,7 +114,7 @@ WHERE
                     Dim date2val As Date = date2.Value
 
                     If UCase(MyData.Rows(I)("ftipo").ToString) = "NCD" Or UCase(MyData.Rows(I)("ftipo").ToString) = "NDB" Then
-                        fact = ""
+                        fact = MyData.Rows(I)("fnumero").ToString
                         ncd = MyData.Rows(I)("fnumero").ToString
                     Else
                         fact = MyData.Rows(I)("fnumero").ToString
