@@ -160,6 +160,7 @@ Partial Public Class RetencionesISLR
                 CN_Close(CoN)
             Catch ex As Exception
                 CN_Close(CoN)
+                MsgBox("¡No se pudo cargar la configuración del periodo de ISLR!" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Error de configuración")
             End Try
 
         End If
