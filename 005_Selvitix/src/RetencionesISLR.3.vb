@@ -123,7 +123,7 @@ Partial Public Class RetencionesISLR
             End If
 
         Catch ex As Exception
-
+            CN_Close(CoN)
             Return False
         End Try
 
@@ -131,8 +131,8 @@ Partial Public Class RetencionesISLR
 
     Friend Function FindrelacionesISLR(ByVal peri2 As String, ByVal bfind As String, ByVal whereis As String, ByVal whyis As Double, ByVal u As Integer) As Boolean
 
-        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         If bfind = "" Or whereis = "" Then Return False
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         MyData = New DataTable
         MyCommand.Connection = CoN
         Dim sqql As String = ""
@@ -175,8 +175,8 @@ Partial Public Class RetencionesISLR
     End Function
 
     Friend Function FindRetISLRAllperiodos(ByVal nrif As String, ByVal ndoc As String, ByVal nbase As Double, ByVal nfecha As String) As Boolean
-        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         If nrif = "" Or ndoc = "" Then Return False
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         MyData = New DataTable
         MyCommand.Connection = CoN
         ' No pendice filter here, so a duplicate is found in any period; date, RIF, document and
@@ -368,6 +368,7 @@ Partial Public Class RetencionesISLR
             End If
 
         Catch ex As Exception
+            CN_Close(CoN)
             Return False
         End Try
 
