@@ -133,12 +133,13 @@ Partial Public Class RetencionesISLR
     End Sub
 
     Private Sub TlAplicar_Click(sender As System.Object, e As System.EventArgs) Handles TlAplicar.Click
-        ' The new start must come after both the start and the end of the current period. Both
+        ' Unless the current period is being modified, the new start must come after both the
+        ' start and the end of the current period. Both
         ' dates must fall in the same year and month, the end must follow the start, and the span
         ' must be under 32 days.
         Dim dias As Date = CDate(datePeriodoDesde.Text)
         Dim dias1 As Date = CDate(datePeriodoHasta.Text)
-        If dias < CDate(lbldesde.Text) Or dias = CDate(lbldesde.Text) Then
+        If TlAplicar.Text <> "Modificar Periodo ISLR" AndAlso (dias < CDate(lbldesde.Text) Or dias = CDate(lbldesde.Text)) Then
             MsgBox("¡Las Fecha del Nuevo Periodo debe ser mayor a la del Periodo pasado!", 48 + 0, "Error de Fechas")
             Exit Sub
         End If
@@ -150,7 +151,7 @@ Partial Public Class RetencionesISLR
             MsgBox("¡Las fechas desde - hasta Deben ser del mismo Mes!", 48 + 0, "Error de Fechas")
             Exit Sub
         End If
-        If dias < CDate(lblhasta.Text) Or dias = CDate(lblhasta.Text) Then
+        If TlAplicar.Text <> "Modificar Periodo ISLR" AndAlso (dias < CDate(lblhasta.Text) Or dias = CDate(lblhasta.Text)) Then
             MsgBox("¡Las Fecha del Nuevo Periodo debe ser mayor a la del Periodo pasado!", 48 + 0, "Error de Fechas")
             Exit Sub
         End If
