@@ -42,7 +42,7 @@ Partial Public Class RetencionesISLR
         sss1 = Replace(sss1, "-", "")
         'Open Movimientos
         If bfind = "" Then Return ""
-        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return ""
 
         MyData = New DataTable
         MyCommand.Connection = CoN
@@ -167,11 +167,11 @@ Partial Public Class RetencionesISLR
         MyCommand.Parameters.AddWithValue("@pendoc", nDoc)
         MyCommand.Parameters.AddWithValue("@penctrl", nCtrl)
         Try
-            ' The affected-row count is not read, so the function returns True even when no row
-            ' matched; it returns False only when the command throws.
-            MyCommand.ExecuteNonQuery()
+            ' The function returns True only when at least one row was deleted; it returns False
+            ' when no row matched or when the command throws.
+            Dim nFilas As Integer = MyCommand.ExecuteNonQuery()
             CN_Close(CoN)
-            Return True
+            Return nFilas > 0
         Catch ex As Exception
             CN_Close(CoN)
             Return False
@@ -259,8 +259,8 @@ Partial Public Class RetencionesISLR
                     Else
                         ' Only concepts whose code starts with "001" may keep a zero percentage,
                         ' and only after the user confirms. The prompt appears for these concepts
-                        ' whatever the percentage is.
-                        If Microsoft.VisualBasic.Left(cmConceptpReten.Text, 3) = "001" Then
+                        ' only when the percentage is zero.
+                        If Microsoft.VisualBasic.Left(cmConceptpReten.Text, 3) = "001" AndAlso CDbl(TxtPorcent.Text) = 0 Then
                             Dim k As Short = MsgBox("El porcentaje de Retención es " + "Igual a Cero" + ", ¿Desea permitir este valor?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Porcentaje No establecido")
                             If k = MsgBoxResult.No Then
                                 TxtPorcent.Focus()

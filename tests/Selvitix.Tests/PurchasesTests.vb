@@ -596,4 +596,19 @@ Public Class PurchasesTests
             t.Stop() : t.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AnIslrWithholdingIsAnnulledOnlyWhenItsRowIsDeleted()
+        CrearBase()
+        Consultar("insert into peislr(pendice,perecibo,peperiodo,perif,pendoc,penctrl,petotret,peempty) values('0111202630112026','7','202611','J-1','F1','C1',30,5)")
+        Dim eliminar As Reflection.MethodInfo = GetType(RetencionesISLR).GetMethod("EliminarRetencionISLR", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using f As New RetencionesISLR
+            ' What "Anular" deletes before it credits the supplier: a total other than the stored one deletes nothing and
+            ' is refused; the stored total deletes the row.
+            Assert.False(CBool(eliminar.Invoke(f, {"202611", "J-1", "F1", "5", "C1", "40"})))
+            Assert.Equal(1L, CLng(Consultar("select count(*) from peislr")))
+            Assert.True(CBool(eliminar.Invoke(f, {"202611", "J-1", "F1", "5", "C1", "30"})))
+            Assert.Equal(0L, CLng(Consultar("select count(*) from peislr")))
+        End Using
+    End Sub
 End Class
