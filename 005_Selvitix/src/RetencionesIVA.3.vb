@@ -174,6 +174,7 @@ Partial Public Class RetencionesIVA
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox("¡No se pudo cargar la configuración del Periodo de " & IVApais.ToString & "!" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Error de configuración")
         End Try
     End Sub
 
@@ -265,6 +266,7 @@ MyData.Rows(d).Item("pctrldig").ToString)
             CN_Close(CoN)
             Return False
         Catch ex As Exception
+            CN_Close(CoN)
             Return False
         End Try
     End Function
@@ -275,6 +277,7 @@ MyData.Rows(d).Item("pctrldig").ToString)
         End If
         ' An empty RIF or document is reported as not found.
         If bfind = "" Or whereis = "" Then
+            CN_Close(CoN)
             Return False
         End If
         MyData = New DataTable
@@ -320,6 +323,7 @@ MyData.Rows(d).Item("pctrldig").ToString)
             Return False
         End If
         If nrif = "" Or ndoc = "" Then
+            CN_Close(CoN)
             Return False
         End If
         MyData = New DataTable
@@ -357,6 +361,7 @@ MyData.Rows(d).Item("pctrldig").ToString)
             Return 0
         End If
         If nrorecibo = "" Then
+            CN_Close(CoN)
             Return 0
         End If
         MyData = New DataTable
@@ -461,6 +466,7 @@ MyData.Rows(d).Item("pctrldig").ToString)
             CN_Close(CoN)
             Return False
         Catch ex As Exception
+            CN_Close(CoN)
             Return False
         End Try
     End Function
