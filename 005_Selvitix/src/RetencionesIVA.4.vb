@@ -271,7 +271,6 @@ Partial Public Class RetencionesIVA
         cmboperacion.Text = db2.Item(3, slrow1).Value
         cmbtipo.Text = db2.Item(4, slrow1).Value
         txtex.Text = db2.Item(10, slrow1).Value
-        txtb1.Text = db2.Item(11, slrow1).Value
         Select Case CDbl(db2.Item(12, slrow1).Value)
             Case Iva3
                 txtB3.Text = db2.Item(11, slrow1).Value

@@ -555,4 +555,24 @@ Public Class InventoryTests
         Dim fila = Selvitix.My.MyProject.Forms.Lreports.Dbh.Rows.Cast(Of System.Windows.Forms.DataGridViewRow).First(Function(r) Not r.IsNewRow AndAlso r.Cells(0).Value.ToString = "K1")
         Assert.Equal("Okey", fila.Cells(21).Value.ToString)
     End Sub
+    <Fact>
+    Public Sub AHistoricIvaVoucherAtTheSecondRateShowsItsBaseOnce()
+        CerrarMensajes()
+        ModMain.DecTot = 2 : ModMain.Iva1 = 16 : ModMain.Iva2 = 8 : ModMain.Iva3 = 31
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into pivva(pindice,pirif,pirecibo,pifecha,pifecharet,pitipdoc,pitotaltodo,pitotbase,pipralicu,pitotiva,piprreten,pitotret,piname) " &
+                     "values('H','J1','9','2026-02-05','2026-02-05',1,540,500,8,40,75,30,'PROV')")
+        End Using
+        Using f As New RetencionesIVA
+            ' The history of the period and its voucher opened, as a double click on its row opens it.
+            GetType(RetencionesIVA).GetMethod("OpenRelacion_Older", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {"H"})
+            f.ClearT()
+            f.lblprac.Text = "75"
+            GetType(RetencionesIVA).GetMethod("LLenarDatosEnFichaHistoric", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+            Assert.Equal(500.0, CDbl(f.lbltotalBases.Text))
+            Assert.Equal(540.0, CDbl(f.lblTotalDoc.Text))
+        End Using
+    End Sub
 End Class
