@@ -450,7 +450,7 @@ Public Class Rfinanciero
                 End Using
             End Using
         Catch ex As Exception
-
+            MsgBox("¡Imposible cargar la lista de usuarios!" & vbNewLine & ex.Message, vbExclamation, "Error de Datos")
         End Try
     End Sub
 
