@@ -148,7 +148,7 @@ Public Class Rimport
         Dim myfieldkey As String = cdd1(1, slrow).Value & cdd1(2, slrow).Value & cdd1(3, slrow).Value & cdd1(4, slrow).Value & cdd1(5, slrow).Value & cdd1(6, slrow).Value & cdd1(10, slrow).Value & cdd1(12, slrow).Value
 
         ' The supplier RIF is passed without hyphens and cut to at most 10 characters.
-        RetencionesIVA.PrepararEntornoRetIVA(Strings.Left(Replace(CStr(cdd1(4, slrow).Value), "-", ""), 10), "", CStr(cdd1(1, slrow).Value), CStr(cdd1(5, slrow).Value), CStr(cdd1(6, slrow).Value), CStr(cdd1(7, slrow).Value), CStr(cdd1(2, slrow).Value), CStr(cdd1(3, slrow).Value), CDbl(cdd1(9, slrow).Value), 0, CDbl(cdd1(10, slrow).Value), CDbl(cdd1(11, slrow).Value), CDbl(cdd1(12, slrow).Value), CDbl(cdd1(13, slrow).Value), CDbl(cdd1(14, slrow).Value), CDbl(cdd1(15, slrow).Value), CStr(cdd1(17, slrow).Value), CStr(cdd1(20, slrow).Value), 0)
+        RetencionesIVA.PrepararEntornoRetIVA(Strings.Left(Replace(CStr(cdd1(4, slrow).Value), "-", ""), 10), "", CStr(cdd1(1, slrow).Value), CStr(cdd1(5, slrow).Value), CStr(cdd1(6, slrow).Value), CStr(cdd1(7, slrow).Value), CStr(cdd1(2, slrow).Value), CStr(cdd1(3, slrow).Value), If(IsNumeric(cdd1(9, slrow).Value), CDbl(cdd1(9, slrow).Value), 0), 0, CDbl(cdd1(10, slrow).Value), CDbl(cdd1(11, slrow).Value), CDbl(cdd1(12, slrow).Value), CDbl(cdd1(13, slrow).Value), CDbl(cdd1(14, slrow).Value), CDbl(cdd1(15, slrow).Value), CStr(cdd1(17, slrow).Value), CStr(cdd1(20, slrow).Value), 0)
         RetencionesIVA.Tag = "1" : RetencionesIVA.lblloelimina.Text = myfieldkey
         BtnOpen.Enabled = False : BtnKill.Enabled = False : Close() : MyBase.Dispose()
     End Sub
@@ -159,6 +159,8 @@ Public Class Rimport
         If ImportRSave(mysls & Trim(Replace(RifEmpresa.ToString, "-", "")) & ".sls") Then
             ' Reloads from the rewritten file. If no rows remain, the now-empty file is deleted.
             OpenI() : If cdd1.RowCount = 0 Then Avkill()
+        Else
+            OpenI()
         End If
         BtnOpen.Enabled = False : BtnKill.Enabled = False
 
@@ -195,6 +197,7 @@ Public Class Rimport
             FileClose(1)
             Return True
         Catch ex As Exception
+            Errores_locales(Err.Number, ex.Message, "Guardando Relación")
             Return False
         Finally
             FileClose(1)
