@@ -261,7 +261,7 @@ Partial Public Class RventasNew
                     TotEnt += zproducto.NTotalSalidas
                     TotSal += Convert.ToDouble(zproducto.NPrecioVenta)
                     Tot_ExisActual += xDbl1
-                    Totinv += xDbl6
+                    Totinv += xDbl7
                     TotCosto += Total_PCostos
                     ' Only rows with a code count toward Total Items.
                     If RelativeCode <> "" Then Totcants += 1
