@@ -10,7 +10,7 @@ Partial Public Class RventasNew
     '----------------------------------------------
     Public Sub Sumar_R1()
         ' This walks every row of Db1 once, adding each document type to its own totals, then
-        ' fills both label grids. Any exception ends it silently. Labels already written keep
+        ' fills both label grids. Any exception ends it with a message. Labels already written keep
         ' their values and the rest stay blank.
         Try
             ' Clearing first means a failed run shows blanks instead of the previous run's
@@ -449,7 +449,7 @@ Partial Public Class RventasNew
             'INTEGRIDAD-ADMINISTRATIVAS
             If MVADM > 0 Then MsgBox("¡Existen " & MVADM & " Registros alterados por intrusión en la Base de Datos!", MsgBoxStyle.Exclamation, "Intrusión reconocida en la Base de Datos")
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
 
