@@ -240,7 +240,7 @@ Partial Public Class RventasNew
 
             Dim i, ii As Integer
             For i = 0 To Data1.Rows.Count - 1
-                Dim Det As String = Db1.Item(5, i).Value
+                Dim Det As String = Data1.Item(5, i).Value
                 Dim Eesarevocado As Boolean = False
                 ' A row whose column 5 reads ANULADO in any case is passed on as revoked. A null
                 ' in that cell ends the export through the Catch and returns False.
