@@ -14,7 +14,7 @@ Partial Public Class RventasNew
             Lreports.Label1.Text = "24"
             Lreports.Show()
         Else
-            MsgBox("¡No existe información para la fecha solicitada!", MsgBoxStyle.Exclamation, "Reportes")
+            MsgBox("¡Imposible generar el reporte!", MsgBoxStyle.Exclamation, "Reportes")
         End If
     End Sub
 
@@ -25,7 +25,7 @@ Partial Public Class RventasNew
     ''' <summary>
     ''' Rebuilds Lreports.Dbh from Db1: one highlighted row per document, followed by one row per
     ''' recorded payment, a credit row, or a "not available" row. Returns False only when an
-    ''' exception is thrown, which can leave the grid partly filled. An empty Db1 still returns
+    ''' exception is thrown, after clearing the grid rows. An empty Db1 still returns
     ''' True, with zero totals.
     ''' </summary>
     Friend Function Otr_ReporteMediosPagos() As Boolean
@@ -161,6 +161,7 @@ Partial Public Class RventasNew
 
 
         Catch ex As Exception
+            Lreports.Dbh.Rows.Clear()
             Otr_ReporteMediosPagos = False
         End Try
 
@@ -180,8 +181,8 @@ Partial Public Class RventasNew
 
 
             If Esc.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' The semicolon separator is passed for both file types offered by the dialog.
-                If ExportarReporteConMediosdePagos(Db1, lblOpcione.Text, Esc.FileName, "", ";", False) Then
+                ' The semicolon separator is passed for the csv type and a tab for the text type.
+                If ExportarReporteConMediosdePagos(Db1, lblOpcione.Text, Esc.FileName, "", If(Esc.FilterIndex = 2, ControlChars.Tab, ";"), False) Then
                     MsgBox("¡Exportado satisfactoriamente!", MsgBoxStyle.Information, "Exportar")
                 Else
                     MsgBox("¡Imposible exportar información!", MsgBoxStyle.Exclamation, "Exportar")
@@ -276,10 +277,10 @@ Partial Public Class RventasNew
 
 
                             Dim fckt As Double = dbc(8, I).Value
-                            Dim RW As String = Separador & Separador & "Medio de Pago " & (conb + 1) & Separador & "CREDITO" & Separador & My_Formati(fckt, DecTot, 1) & Separador
+                            Dim RW As String = Separador & Separador & "Medio de Pago 1" & Separador & "CREDITO" & Separador & My_Formati(fckt, DecTot, 1) & Separador
                             sw.WriteLine(RW)
                         Else
-                            Dim RW As String = Separador & Separador & "Medio de Pago " & (conb + 1) & Separador & "Información No disponible ... " & Separador
+                            Dim RW As String = Separador & Separador & "Medio de Pago 1" & Separador & "Información No disponible ... " & Separador
 
                             sw.WriteLine(RW)
                         End If
