@@ -74,6 +74,10 @@ Partial Public Class RventasNew
             ' Errors raised while building the dialogs or during Print, including unreadable
             ' amounts in the labels, end the job with only a message box.
             MessageBox.Show(Exc.Message)
+        Finally
+            iPrintPreviewDialog.Dispose()
+            iPrintDialog.Dispose()
+            iprint_Document.Dispose()
         End Try
         '
     End Sub
@@ -110,6 +114,7 @@ Partial Public Class RventasNew
         '
         ' DOCUMENTOS CONTADO 
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 12, FontStyle.Regular)
         xLeft = 20
         Rect = New Rectangle(CInt(xLeft), CInt(topMargin), ev.MarginBounds.Width + 160, 20)
@@ -117,17 +122,22 @@ Partial Public Class RventasNew
         topMargin = topMargin + Font.GetHeight(ev.Graphics) + 2
         '
         xLeft = 300
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL CONTADO documentos fiscales", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(Lblmoneda.Text & " " & LblCampo9.Text, Font, Brushes.Black, xLeft + 20, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL CONTADO Notas de Entrega", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(Lblmoneda.Text & " " & LblCampo11.Text, Font, Brushes.Black, xLeft + 20, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics) + 4
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 12, FontStyle.Bold)
         ev.Graphics.DrawString("SUMA TOTAL CONTADO", Font, Brushes.Black, xLeft, topMargin, StringFormat)
         ' CDbl needs both labels to hold numbers it can read in the current culture. Empty or
@@ -138,6 +148,7 @@ Partial Public Class RventasNew
         '
         ' DOCUMENTOS CREDITO 
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 12, FontStyle.Regular)
         xLeft = 20
         Rect = New Rectangle(CInt(xLeft), CInt(topMargin), ev.MarginBounds.Width + 160, 20)
@@ -145,17 +156,22 @@ Partial Public Class RventasNew
         topMargin = topMargin + Font.GetHeight(ev.Graphics) + 2
         '
         xLeft = 300
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL CREDITO documentos fiscales", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(Lblmoneda.Text & " " & LblCampo10.Text, Font, Brushes.Black, xLeft + 20, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL CREDITO Notas de Entrega", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(Lblmoneda.Text & " " & LblCampo12.Text, Font, Brushes.Black, xLeft + 20, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics) + 4
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 12, FontStyle.Bold)
         ev.Graphics.DrawString("SUMA TOTAL CREDITO", Font, Brushes.Black, xLeft, topMargin, StringFormat)
         ' Credit fiscal documents plus credit delivery notes. Both labels must hold numbers
@@ -165,6 +181,7 @@ Partial Public Class RventasNew
         '
         ' OTROS DATOS GENERALES 
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 12, FontStyle.Regular)
         xLeft = 20
         Rect = New Rectangle(CInt(xLeft), CInt(topMargin), ev.MarginBounds.Width + 160, 20)
@@ -172,61 +189,81 @@ Partial Public Class RventasNew
         topMargin = topMargin + Font.GetHeight(ev.Graphics) + 2
         '
         xLeft = 300
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("Cantidad de Documentos fiscales", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ' Counts come from lte1.Text and from the Tag of LblCampo4, 5 and 7. The amounts further
         ' down come from the Text of those same labels.
         ev.Graphics.DrawString(lte1.Text, Font, Brushes.Black, xLeft + 20, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("Cantidad de Notas de entrega", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(CStr(LblCampo4.Tag), Font, Brushes.Black, xLeft + 20, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("Cantidad de Ingresos por Cobros", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(CStr(LblCampo5.Tag), Font, Brushes.Black, xLeft + 20, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("Cantidad de Salidas por Documentos", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(CStr(LblCampo7.Tag), Font, Brushes.Black, xLeft + 20, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         'IGTF
         If Val(lte14.Text) > 0 Then
+            Font.Dispose()
             Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
             ev.Graphics.DrawString("Cantidad de Documentos con IGTF", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+            Font.Dispose()
             Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
             ev.Graphics.DrawString(lte14.Text, Font, Brushes.Black, xLeft + 20, topMargin)
             topMargin = topMargin + Font.GetHeight(ev.Graphics)
         End If
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL documentos fiscales", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString(Lblmoneda.Text & " " & lte16.Text, Font, Brushes.Black, xLeft + 20, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL Notas de Entrega", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 9, FontStyle.Bold)
         ev.Graphics.DrawString(Lblmoneda.Text & " " & LblCampo4.Text, Font, Brushes.Black, xLeft + 20, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL INGRESOS por cobros", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 9, FontStyle.Bold)
         ev.Graphics.DrawString(Lblmoneda.Text & " " & LblCampo5.Text, Font, Brushes.Black, xLeft + 20, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL SALIDAS por documentos", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 9, FontStyle.Bold)
         ev.Graphics.DrawString(Lblmoneda.Text & " " & LblCampo7.Text, Font, Brushes.Black, xLeft + 20, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         'IGTF
         If Val(lte14.Text) > 0 Then
+            Font.Dispose()
             Font = New System.Drawing.Font("Arial", 9, FontStyle.Regular)
             ev.Graphics.DrawString("TOTAL IGTF percibido", Font, Brushes.Black, xLeft, topMargin, StringFormat)
+            Font.Dispose()
             Font = New System.Drawing.Font("Arial", 9, FontStyle.Bold)
             ev.Graphics.DrawString(Lblmoneda.Text & " " & LblCampo17.Text, Font, Brushes.Black, xLeft + 20, topMargin)
             topMargin = topMargin + Font.GetHeight(ev.Graphics)
@@ -236,10 +273,15 @@ Partial Public Class RventasNew
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
 
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 7, FontStyle.Regular)
         ' The footer sits at a fixed 20 units below the bottom margin, however far the body
         ' reached.
-        ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New System.Drawing.Font("Arial", 6, FontStyle.Regular), Brushes.Black, xLeft, ev.MarginBounds.Bottom + 20)
+        Using pieFont As New System.Drawing.Font("Arial", 6, FontStyle.Regular)
+            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", pieFont, Brushes.Black, xLeft, ev.MarginBounds.Bottom + 20)
+        End Using
+        Font.Dispose()
+        FontTitulo.Dispose()
 
         '
         ev.HasMorePages = False
@@ -275,6 +317,7 @@ Partial Public Class RventasNew
         ' begins.
         topMargin = iFact.TituloReportesTicket_Best(ev, topMargin, xLeft, x, y, 1) + 10
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ' y, which is 190, is the rectangle width here, so the title wraps within the ticket. The
         ' height of two lines leaves room for one wrap.
@@ -289,11 +332,13 @@ Partial Public Class RventasNew
         ' DOCUMENTOS CONTADO 
         '
         topMargin += Font.GetHeight(ev.Graphics)
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         aRect = New Rectangle(CInt(xLeft), CInt(topMargin), y, CInt(Font.GetHeight(ev.Graphics)))
         ev.Graphics.DrawString("DOCUMENTOS CONTADO", Font, Brushes.Red, aRect, stringForm2)
         topMargin += Font.GetHeight(ev.Graphics) + 2
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL Documentos fiscales", Font, Brushes.Black, xLeft, topMargin)
         topMargin += Font.GetHeight(ev.Graphics)
@@ -304,6 +349,7 @@ Partial Public Class RventasNew
         ev.Graphics.DrawString(Lblmoneda.Text & " " & LblCampo11.Text, Font, Brushes.Black, xLeft, topMargin)
         topMargin += Font.GetHeight(ev.Graphics) + 4
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString("SUMA TOTAL CONTADO", Font, Brushes.Black, xLeft, topMargin)
         topMargin += Font.GetHeight(ev.Graphics)
@@ -317,6 +363,7 @@ Partial Public Class RventasNew
         ev.Graphics.DrawString("DOCUMENTOS CREDITO", Font, Brushes.Red, aRect, stringForm2)
         topMargin = topMargin + Font.GetHeight(ev.Graphics) + 2
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL documentos fiscales", Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
@@ -327,6 +374,7 @@ Partial Public Class RventasNew
         ev.Graphics.DrawString(Lblmoneda.Text & " " & LblCampo12.Text, Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics) + 4
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString("SUMA TOTAL CREDITO", Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
@@ -339,24 +387,28 @@ Partial Public Class RventasNew
         ev.Graphics.DrawString("DATOS GENERALES", Font, Brushes.Red, aRect, stringForm2)
         topMargin = topMargin + Font.GetHeight(ev.Graphics) + 2
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("Cantidad de Documentos fiscales", Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         ev.Graphics.DrawString(lte1.Text, Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("Cantidad de Notas de entrega", Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         ev.Graphics.DrawString(CStr(LblCampo4.Tag), Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("Cantidad de Ingresos por Cobros", Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         ev.Graphics.DrawString(CStr(LblCampo5.Tag), Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("Cantidad de Salidas por Documentos", Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
@@ -364,6 +416,7 @@ Partial Public Class RventasNew
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         'IGTF
         If Val(lte14.Text) > 0 Then
+            Font.Dispose()
             Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
             ev.Graphics.DrawString("Cantidad de Documentos con IGTF", Font, Brushes.Black, xLeft, topMargin)
             topMargin = topMargin + Font.GetHeight(ev.Graphics)
@@ -371,24 +424,28 @@ Partial Public Class RventasNew
             topMargin = topMargin + Font.GetHeight(ev.Graphics)
         End If
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL documentos fiscales", Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         ev.Graphics.DrawString(Lblmoneda.Text & " " & lte16.Text, Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL Notas de Entrega", Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         ev.Graphics.DrawString(Lblmoneda.Text & " " & LblCampo4.Text, Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL INGRESOS por cobros", Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         ev.Graphics.DrawString(Lblmoneda.Text & " " & LblCampo5.Text, Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 9, FontStyle.Regular)
         ev.Graphics.DrawString("TOTAL SALIDAS por documentos", Font, Brushes.Black, xLeft, topMargin)
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
@@ -396,6 +453,7 @@ Partial Public Class RventasNew
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         'IGTF
         If Val(lte14.Text) > 0 Then
+            Font.Dispose()
             Font = New System.Drawing.Font("Arial", 9, FontStyle.Regular)
             ev.Graphics.DrawString("TOTAL IGTF percibido", Font, Brushes.Black, xLeft, topMargin)
             topMargin = topMargin + Font.GetHeight(ev.Graphics)
@@ -406,10 +464,14 @@ Partial Public Class RventasNew
         'Pie de Pagina
         topMargin = topMargin + Font.GetHeight(ev.Graphics)
         '
+        Font.Dispose()
         Font = New System.Drawing.Font("Arial", 7, FontStyle.Regular)
         ' The footer is fixed at MarginBounds.Bottom + 20 from x = 0, whatever height the ticket
         ' body reached.
-        ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New System.Drawing.Font("Arial", 6, FontStyle.Regular), Brushes.Black, xLeft, ev.MarginBounds.Bottom + 20)
+        Using pieFont As New System.Drawing.Font("Arial", 6, FontStyle.Regular)
+            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", pieFont, Brushes.Black, xLeft, ev.MarginBounds.Bottom + 20)
+        End Using
+        Font.Dispose()
 
         ev.HasMorePages = False
     End Sub
