@@ -448,7 +448,7 @@ Partial Public Class RventasNew
         End If
 
         'Campo 18
-        If LblCampo19.Text > 0 Then
+        If LblCampo18.Text > 0 OrElse LblCampo19.Text > 0 Then
             fuente = New Drawing.Font("Arial", 9, FontStyle.Regular)
             ev.Graphics.DrawString(LblTit18.Text, fuente, Brushes.Black, intColumnaX, intLinea, FormatoRight)
             fuente = New Drawing.Font("Arial", 9, FontStyle.Bold)
