@@ -33,7 +33,7 @@ Partial Public Class RventasNew
         Dim T5 As Integer, T6 As Double
         Dim str1 As New System.Text.StringBuilder
         str1.Length = 0
-        EncontrarProdutsEn = False
+        EncontrarProdutsEn = ""
         Exis2 = ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)
         If Exis2 = False Then
             Exit Function
