@@ -71,7 +71,7 @@ Partial Public Class RventasNew
         Lreports.Dbh.Columns.Item(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Lreports.BorrarAqui()
         Try
-            Dim i As Integer, Tot As Double
+            Dim i As Integer, j As Integer, Tot As Double
             Tot = 0
             For i = 0 To Db1.Rows.Count - 1
                 If Db1.Item(7, i).Value = "CREDITO" Then
@@ -79,10 +79,11 @@ Partial Public Class RventasNew
                     If IsNumeric(Db1.Item(8, i).Value) Then Tot_IVa = Db1.Item(8, i).Value
                     Lreports.Dbh.Rows.Add(Db1.Item(0, i).Value, Db1.Item(1, i).Value, Db1.Item(3, i).Value, Db1.Item(5, i).Value, Db1.Item(6, i).Value, Db1.Item(7, i).Value, Db1.Item(0, i).Value, My_Formati(Tot_IVa, DecTot, 1))
                     Tot += Tot_IVa
+                    j += 1
                 End If
             Next
             Lreports.lbl1.Text = "Documentos a Crédito"
-            Lreports.lblp1.Text = My_Formati(Db1.Rows.Count, 0, 1)
+            Lreports.lblp1.Text = My_Formati(j, 0, 1)
             Lreports.lbl2.Text = "Total Creditos" + Lblmoneda.Text
             Lreports.lblp2.Text = My_Formati(Tot, DecTot, 1)
             Return True
