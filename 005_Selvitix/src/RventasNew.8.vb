@@ -228,8 +228,8 @@ Partial Public Class RventasNew
                     vPrecioCosto = miStock.Get_ExistenceTotal(vplacodigo)
                     Investment = DevPcostoProducto(vplacodigo)
                 End If
-                ' This is computed before Investment is converted below, so the stock cost column
-                ' holds the unconverted cost times existence.
+                ' This is recomputed after Investment is converted below, so the stock cost column
+                ' holds the cost times existence in the chosen currency.
                 Dim Vprecio As Double = Investment * vPrecioCosto
 
                 ' Se tiene que hacer los cambios de moneda necesario
@@ -237,6 +237,7 @@ Partial Public Class RventasNew
                 If Nmoneda <> Mone.ToString Then
                     Dim tMoneda As Double = DevMonedaValorcambioInternaDBL(Nmoneda)
                     Investment = My_Formati((Investment / tMoneda), DecTot, 0)
+                    Vprecio = Investment * vPrecioCosto
                 End If
                 Dim vNTotalSalidas As Double = Xproducto.NTotalSalidas
                 Dim vNPreciocosto As Double = Xproducto.NPreciocosto
@@ -268,8 +269,7 @@ Partial Public Class RventasNew
                 TotalVentasOper += Xproducto.NTotalSalidas
                 TotalVentas1 += Xproducto.NPrecioVenta
                 TotalCantidadOper += vPrecioCosto
-                ' This total adds one unit cost per row, not unit cost times existence.
-                TextFiltro1 += Investment
+                TextFiltro1 += Vprecio
                 TextFiltro += vNPreciocosto
                 ' Rows with an empty code are not counted in Total Items.
                 If vplacodigo <> "" Then
