@@ -307,7 +307,7 @@ Partial Public Class RventasNew
                 GranTotalSalidas += xproduct.NTotalSalidas
                 GranTotalVentas += CDbl(xproduct.NPrecioVenta)
                 GranTotalExistencias += xproduct_enExistence
-                GranTotalCostoActual += xproducto_vcost
+                GranTotalCostoActual += PcostTOT
                 ntotalCosto += NewCostoTotal
                 ' Products with an empty code are not counted in the item total.
                 If xproduct_Ncodigo <> "" Then xfilas = xfilas + 1
