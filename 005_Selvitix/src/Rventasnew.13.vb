@@ -47,6 +47,7 @@ Partial Class RventasNew
 
 
         Catch ex As Exception
+            MsgBox("¡Imposible cargar la lista de usuarios!" & vbNewLine & ex.Message, vbExclamation, "Error de Datos")
 
         End Try
 
@@ -255,15 +256,13 @@ Partial Class RventasNew
     End Sub
 
     ''' <summary>
-    ''' Clears the changed flag first, then checks that the chosen criterion has usable text. A
-    ''' rejected criterion exits with the flag already False, so VerificarConten will not rerun the
-    ''' query until a parameter changes again.
+    ''' Checks that the chosen criterion has usable text, then clears the changed flag. A
+    ''' rejected criterion exits with the flag still set, so VerificarConten will rerun the
+    ''' query on the next report or export.
     ''' </summary>
     Private Sub TlConsultar_Click(sender As Object, e As EventArgs) Handles TlConsultar.Click
 
         ''''''''''''''''''''''''''''''''comprobar que todo este como se quiere para la consulta
-
-        ContenidofueCambiado = False
 
         '''''''''''''''''''''''''''''''''revisar contenido
         If lblCriterio.Text = "Cliente" And TxtCriterio.Text = "" Then MsgBox("¡Especifique el " & IDpais.ToString & " del Cliente!", vbExclamation, "Falta Criterio de Busqueda") : TxtCriterio.Focus() : Exit Sub
@@ -287,6 +286,8 @@ Partial Class RventasNew
         End If
 
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+
+        ContenidofueCambiado = False
 
         Dim tpd As Byte = 0
         '''''''''''''''''''''''''''''''
@@ -513,6 +514,7 @@ Partial Class RventasNew
     End Sub
 
     Private Sub ClasificaciónToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClasificaciónToolStripMenuItem.Click
+        VerificarConten()
         If Otr_ReportedeMovtoProdMarcasClasffi(Lblmoneda.Text, 1) = True Then Call Seleccionar(True) : Lreports.lbltitulor.Text = "Reporte de Movimiento de Productos y Servicios por Clasificación " & lblOpcione.Text.ToUpper : Lreports.MdiParent = Main : Lreports.Label1.Text = 42 : Lreports.Show() Else MsgBox("¡No existe información para la fecha solicitada!", vbExclamation, "Reportes")
 
 
