@@ -160,7 +160,7 @@ Partial Public Class RventasNew
                 If IsNumeric(TxtCriterio.Text) Then
                     mtt = TxtCriterio.Text
                 End If
-                MySQL_CriteriaDoc = " and ftotal>=" & mtt
+                MySQL_CriteriaDoc = " and ftotal>=" & mtt.ToString(System.Globalization.CultureInfo.InvariantCulture)
             Case Else
                 MySQL_CriteriaDoc = ""
         End Select
