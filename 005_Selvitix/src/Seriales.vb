@@ -130,6 +130,7 @@ Public Class Seriales
             FileClose(1)
         Catch ex As Exception
             FileClose(1)
+            MsgBox("No se pudieron guardar los seriales: " & ex.Message, MsgBoxStyle.Exclamation, "Seriales de productos")
         Finally
             FileClose(1)
         End Try
@@ -149,6 +150,7 @@ Public Class Seriales
             FileClose(1)
         Catch ex As Exception
             FileClose(1)
+            MsgBox("No se pudieron guardar los seriales: " & ex.Message, MsgBoxStyle.Exclamation, "Seriales de productos")
         End Try
     End Sub
     Private Sub Textbox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles textbox1.KeyPress
@@ -160,6 +162,7 @@ Public Class Seriales
             ' Apostrophes are stripped before any check. '#' is stripped before the duplicate
             ' check and before adding, since it separates serials in stored lists.
             textbox1.Text = Replace(textbox1.Text, "'", "")
+            If Me.Text = "Devolver Seriales Seleccionados" Then textbox1.Text = textbox1.Text.ToUpper
             If Autenticooo(Replace(textbox1.Text, "#", "")) = True Then
                 MsgBox("¡Ya existe este serial!", MsgBoxStyle.Exclamation, "Serial existente")
                 Exit Sub
@@ -171,7 +174,7 @@ Public Class Seriales
                     mnufile.Enabled = True
                     Exit Sub
                 Else
-                    ' The match is made on the upper-cased text, but the serial is added as typed.
+                    ' The match is made on the upper-cased text, and the serial is added upper-cased.
                     If Checkinlist(textbox1.Tag, textbox1.Text.ToUpper) = True Then
                         lserial.Items.Add(Replace(textbox1.Text, "#", ""))
                     Else
@@ -282,19 +285,23 @@ Public Class Seriales
     End Sub
 
     Private Sub RemoverTodosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoverTodosToolStripMenuItem.Click
-        For i = 0 To lserial.Items.Count - 1
-            textbox1.Items.Add(lserial.Items(i).Text)
-        Next
+        If Me.Text <> "Incluir Seriales" Then
+            For i = 0 To lserial.Items.Count - 1
+                textbox1.Items.Add(lserial.Items(i).Text)
+            Next
+        End If
         lserial.Items.Clear()
+        lbltotalser.Text = lserial.Items.Count
         textbox1.Enabled = True
     End Sub
 
     Private Sub RemoverToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoverToolStripMenuItem.Click
-        If SerIn = True Then
+        If SerIn = True And Me.Text <> "Incluir Seriales" Then
             textbox1.Items.Add(lserial.FocusedItem.Text)
         End If
 
         lserial.Items.RemoveAt(lserial.FocusedItem.Index)
+        lbltotalser.Text = lserial.Items.Count
         textbox1.Enabled = True
     End Sub
 
@@ -493,8 +500,8 @@ Public Class Seriales
                 End If
             Loop
             lbltotalser.Text = lserial.Items.Count
-            ' With 0 or 1 serials after the import, entry and Accept stay disabled.
-            If lserial.Items.Count > 1 Then
+            ' With no serials after the import, entry and Accept stay disabled.
+            If lserial.Items.Count >= 1 Then
                 textbox1.Enabled = True
                 Btnaccetp.Enabled = True
                 Btnaccetp.Focus()
@@ -527,7 +534,7 @@ Public Class Seriales
                     Lreports.lblp1.Text = kk
                     Lreports.Show()
                     Me.Close() : Me.Dispose()
-                Else
+                ElseIf kk = 0 Then
                     MsgBox("No se encontraron diferencias", MsgBoxStyle.Information, "No encontradas diferencias")
                 End If
             End If
@@ -537,8 +544,7 @@ Public Class Seriales
     End Sub
     ''' <summary>
     ''' Lists only file serials missing from the current list, not the reverse, and a serial
-    ''' repeated in the file is listed each time. Any error returns 0, which the caller reports as
-    ''' no differences.
+    ''' repeated in the file is listed each time. Any error is shown to the user and returns -1.
     ''' </summary>
     Public Function CompararListado(ByVal nfile As String) As Integer
         Try
@@ -577,7 +583,8 @@ Public Class Seriales
         Catch ex As Exception
             FileClose(1)
             pbs1.Visible = False
-            Return 0
+            MsgBox("No se pudo leer el archivo: " & ex.Message, MsgBoxStyle.Exclamation, "Imposible Comparar")
+            Return -1
         End Try
     End Function
 

@@ -357,4 +357,20 @@ Public Class DocumentsJobsTests
         End Using
         Assert.Equal(7.0, CDbl(Leer("select jprecio from pedidos where jid=8")))
     End Sub
+
+    <Fact>
+    Public Sub ASerialTypedInLowerCaseOnAReturnLeavesOnlyTheOthersUnreturned()
+        Dim Emite = Global.Selvitix.My.MyProject.Forms.Emisiones
+        Using f As New Seriales
+            ' As Emisiones opens it for a returned line of one unit whose sale listed two serials.
+            f.Text = "Devolver Seriales Seleccionados"
+            f.lblcuantoss.Text = "1"
+            f.textbox1.Tag = "SN001#SN002#"
+            f.textbox1.Text = "sn001"
+            Llamar(f, "Textbox1_KeyPress", f.textbox1, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+            Llamar(f, "Btnaccetp_Click", f.Btnaccetp, EventArgs.Empty)
+        End Using
+        Assert.Equal("SN001#", Emite.lblbucleserial.Tag)
+        Assert.Equal("SN002#", Emite.lblbucleserial.Text)
+    End Sub
 End Class
