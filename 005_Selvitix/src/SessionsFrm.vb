@@ -208,6 +208,7 @@ Public Class SessionsFrm
         ' Reloads the session id and status from the database so the action uses current state,
         ' not what was shown when the form opened.
         CheckSession()
+        If BtnStart.Enabled = False Then Exit Sub
         ' HrespA is read after Seguridad. It is cleared first so a True left over from an earlier
         ' check cannot let this one through.
         HrespA = False

@@ -235,4 +235,21 @@ Public Class SalesTests
         End Using
         venta.lbligtf.Text = "0"
     End Sub
+
+    <Fact>
+    Public Sub AStationTakenByAnotherOperatorAfterTheSessionScreenOpenedStartsNoSecondSession()
+        Ejecutar("INSERT INTO stations(nequipo,nidcaja) VALUES('CAJA1',1)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        ModMain.UsarBiometricFingerKey = 0 : ModMain.WhitoutSafe = False : ModMain.NoBiometricHere = False
+        Using f As New SessionsFrm
+            f.PredefinirParametros("admin", "CAJA1", 0)
+            Assert.True(f.BtnStart.Enabled)
+            ' Another operator starts on the same station before Iniciar is clicked.
+            Assert.True(f.CrearSesionOperadorEstacion("otro", "CAJA1", 0, 0, 0, 1, "2026-03-05 08:00:00", "", 0))
+            f.TxtPaswword.Text = "0000"
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() GetType(SessionsFrm).GetMethod("BtnStart_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {f.BtnStart, EventArgs.Empty}))
+            Assert.Equal("Estación en Uso otro Operador", f.LblStatus.Text)
+        End Using
+        Assert.Equal(1L, CLng(Ejecutar("SELECT count(*) FROM sesions WHERE sestacion='CAJA1' AND sstatus=1")))
+    End Sub
 End Class
