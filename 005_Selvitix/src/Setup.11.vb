@@ -190,7 +190,7 @@ Partial Public Class Setup
                 Exit Sub
             End If
         Catch ex As Exception
-
+            Errores_locales(Err.Number, ex.Message, "Preparando archivo de productos")
         End Try
     End Sub
 
