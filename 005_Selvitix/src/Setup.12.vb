@@ -210,7 +210,9 @@ Partial Public Class Setup
             Dim mstream As New IO.MemoryStream()
             Dim im As New Bitmap(Destino)
             im.Save(mstream, Imaging.ImageFormat.Png)
-            Pbsello.Image = Image.FromStream(mstream)
+            Using fromMem As Image = Image.FromStream(mstream)
+                Pbsello.Image = New Bitmap(fromMem)
+            End Using
             mstream.Dispose()
             im.Dispose()
         Catch ex As Exception
@@ -250,7 +252,9 @@ Partial Public Class Setup
             Dim mstream As New IO.MemoryStream()
             Dim im As New Bitmap(Destino)
             im.Save(mstream, Imaging.ImageFormat.Png)
-            pboxlogo.Image = Image.FromStream(mstream)
+            Using fromMem As Image = Image.FromStream(mstream)
+                pboxlogo.Image = New Bitmap(fromMem)
+            End Using
             mstream.Dispose()
             im.Dispose()
         Catch ex As Exception
@@ -265,12 +269,15 @@ Partial Public Class Setup
         Try
             If opl1.ShowDialog() = DialogResult.OK Then
                 pbfondo.Image = Nothing
-                pbfondo.Image = Image.FromFile(opl1.FileName)
+                Using picked As Image = Image.FromFile(opl1.FileName)
+                    pbfondo.Image = New Bitmap(picked)
+                End Using
 
-                Dim im As New Bitmap(Image.FromFile(opl1.FileName))
-                ' The picked image is saved as PNG under Servicios with a fixed name, replacing
-                ' any earlier pick; it is not applied to Main here.
-                im.Save(RutaMain.ToString & EmpFolder & "Servicios\pctitemp.png", Imaging.ImageFormat.Png)
+                Using im As New Bitmap(pbfondo.Image)
+                    ' The picked image is saved as PNG under Servicios with a fixed name, replacing
+                    ' any earlier pick; it is not applied to Main here.
+                    im.Save(RutaMain.ToString & EmpFolder & "Servicios\pctitemp.png", Imaging.ImageFormat.Png)
+                End Using
             End If
 
         Catch ex As Exception
