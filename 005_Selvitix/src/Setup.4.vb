@@ -52,15 +52,18 @@ Partial Public Class Setup
                 cmbpedido.Items.Add("Carta I")
 
 
+                CmbpresuModelo.Items.Clear()
                 CmbpresuModelo.Items.Add("Estandar")
                 CmbpresuModelo.Items.Add("Completo")
                 CmbpresuModelo.Items.Add("Ticket")
                 CmbpresuModelo.Items.Add("Ticket Mini")
 
+                CmbOrdenesServicio.Items.Clear()
                 CmbOrdenesServicio.Items.Add("Estandar")
                 CmbOrdenesServicio.Items.Add("Ticket")
                 CmbOrdenesServicio.Items.Add("Ticket Mini")
 
+                CmbOrdenCompra.Items.Clear()
                 CmbOrdenCompra.Items.Add("Estandar")
                 CmbOrdenCompra.Items.Add("Ticket")
                 CmbOrdenCompra.Items.Add("Ticket Mini")
@@ -172,8 +175,9 @@ Partial Public Class Setup
 
         Catch ex As Exception
             ' Any exception, including one from the steps after the If, ends the load with only
-            ' the connection closed and no message shown.
+            ' the connection closed and the error message shown.
             Call CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
