@@ -284,7 +284,7 @@ Partial Public Class Setup
             CN_Close(CoN)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Correlativos")
             CN_Close(CoN)
         End Try
     End Sub
