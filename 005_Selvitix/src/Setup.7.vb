@@ -96,7 +96,7 @@ Partial Public Class Setup
             e.KeyChar = Chr(0)
         End If
         If e.KeyChar = Chr(13) Then
-            txtrecibefn.Focus()
+            butsavec.Focus()
         End If
     End Sub
     ''' <summary>
