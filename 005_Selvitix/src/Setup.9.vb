@@ -293,6 +293,7 @@ Partial Public Class Setup
             FileClose(nFiled)
         Catch ex As Exception
             FileClose(nFiled)
+            MsgBox("¡No se pudo cargar toda la configuración! " & ex.Message, MsgBoxStyle.Exclamation, "Error de configuración")
             Exit Sub
         End Try
 
