@@ -167,6 +167,9 @@ Public Class SmsProfile
         TlSaved.Enabled = False
         tlCancle.Enabled = False
         tlEdit.Enabled = True
+        lblnkeyUser.Text = ""
+        Limpiar()
+        ReiniciarDatosNuevos()
     End Sub
 
     Private Sub TlSaved_Click(sender As Object, e As EventArgs) Handles TlSaved.Click
@@ -408,6 +411,7 @@ Public Class SmsProfile
             Return proces
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox("¡Error al consultar la lista de clientes!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Error de consulta")
             Return False
         End Try
     End Function
