@@ -22,7 +22,7 @@ Public Class SmsSMsg
             ParamsLink.Clear()
             ' Commas and semicolons are stripped from the phone, so "555,123;4" becomes "5551234".
             ' Line breaks in the text become spaces.
-            ParamsLink.Append("phonenumber=" & PhoneNumber.Replace(",", "").Replace(";", "") & "&Text=" & ns.CleanStringHtml(ElMensajeToSend.Replace(",", "").Replace(vbCrLf, " ")) & "&user=" & NuserSms & "&password=" & NpassSms)
+            ParamsLink.Append("phonenumber=" & Uri.EscapeDataString(PhoneNumber.Replace(",", "").Replace(";", "")) & "&Text=" & ns.CleanStringHtml(ElMensajeToSend.Replace(",", "").Replace(vbCrLf, " ")) & "&user=" & Uri.EscapeDataString(NuserSms) & "&password=" & Uri.EscapeDataString(NpassSms))
             Ulrlsync = UrlLinkSms & "?"
             result = PostComProcesar(Ulrlsync, ParamsLink.ToString)
         End If
@@ -87,16 +87,18 @@ Public Class SmsSMsg
             End Using
             ' GetResponse throws on 4xx and 5xx statuses, so those end in the Catch and return
             ' False.
-            Dim response As WebResponse = request.GetResponse()
-            Dim evaluaresult As Boolean = False
-            Dim statusCode As Integer = DirectCast(response, System.Net.HttpWebResponse).StatusCode
-            Dim objStream As Stream = response.GetResponseStream()
-            Dim objReader As New StreamReader(objStream)
-            Dim sLine As String = objReader.ReadToEnd()
-            If statusCode = 200 Then
-                evaluaresult = AdmnistraResultado(sLine)
-            End If
-            Return evaluaresult
+            Using response As WebResponse = request.GetResponse()
+                Dim evaluaresult As Boolean = False
+                Dim statusCode As Integer = DirectCast(response, System.Net.HttpWebResponse).StatusCode
+                Dim objStream As Stream = response.GetResponseStream()
+                Using objReader As New StreamReader(objStream)
+                    Dim sLine As String = objReader.ReadToEnd()
+                    If statusCode = 200 Then
+                        evaluaresult = AdmnistraResultado(sLine)
+                    End If
+                    Return evaluaresult
+                End Using
+            End Using
         Catch ex As Exception
             Return False
         End Try
