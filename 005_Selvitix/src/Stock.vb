@@ -190,6 +190,7 @@ Public Class Stock
 
         Dim cantidadvar As Double = 0
         Dim toTalR As Integer = 0
+        Dim sinStock As Integer = 0
         For i As Integer = 0 To dtgCombos.RowCount - 1 Step 1
             cantidadvar = dtgCombos.Item(0, i).Value * Lacantidad
 
@@ -248,11 +249,15 @@ Public Class Stock
 
             If newe = 1 Then
                 toTalR += 1
+            ElseIf newe = 2 Then
+                sinStock += 1
             End If
         Next
 
         If toTalR = dtgCombos.RowCount Then
             Return 1
+        ElseIf toTalR + sinStock = dtgCombos.RowCount Then
+            Return 2
         Else
             Return 3
         End If
@@ -418,6 +423,7 @@ Public Class Stock
         End If
 
         '------------------------debo modificar el estado de las unidades------------------- solo etiqueta
+        other = Left(other.ToUpper, 20)
         If Get_SearchLote(bfind, other) = False Then
             Dim cambold As String = ""
             Dim cambnew As String = ""
@@ -1408,6 +1414,7 @@ Public Class Stock
                             Dim elDepaid As Integer = reader.GetInt32("pdepaid")
                             Dim Cantidadvar As Double = itsqty * Lacantidad
                             Dim WheGArs As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
+                            Dim cargado As Boolean = elDepaid <> 4 AndAlso Set_RellenarExistenciasLocales(itscode)
                             hayque = Lexist
                             If FromWhere = 1 Then
                                 hayque = Ldep1
@@ -1431,7 +1438,7 @@ Public Class Stock
                                 hayque = Ldep10
                             End If
                             If elDepaid <> 4 Then
-                                If Set_RellenarExistenciasLocales(itscode) Then
+                                If cargado Then
                                     If Cantidadvar > hayque Then
                                         elloop += 1
                                     End If
@@ -1616,7 +1623,7 @@ Public Class Stock
                                     elcontrol = True
                                 End If
                             Else
-                                If CrearVarios("UPDATE productos SET pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(Cantidadvar) & ",psalidasx=psalidasx+" & PrepararMontosDBLparaDB(Cantidadvar) & ",pfechav='" & FechaFormatedYMD(Main.LblFecaja.Text) & "',phoy=phoy+" & PrepararMontosDBLparaDB(Cantidadvar) & " WHERE pcode='" & itscode & "'", 0) Then
+                                If CrearVarios("UPDATE productos SET papartado=papartado-" & PrepararMontosDBLparaDB(Cantidadvar) & ",psalidasx=psalidasx+" & PrepararMontosDBLparaDB(Cantidadvar) & ",pfechav='" & FechaFormatedYMD(Main.LblFecaja.Text) & "',phoy=phoy+" & PrepararMontosDBLparaDB(Cantidadvar) & " WHERE pcode='" & itscode & "'", 0) Then
                                     HistoricoMovimientosProductosDiarioLocaL(Main.LblFecaja.Text, itscode, "Venta en Documento (Compuesto)", ndoc1, My_Formati(Cantidadvar, 3, 0), 0, 1, Npedido)
                                     elcontrol = True
                                 End If

@@ -575,4 +575,23 @@ Public Class InventoryTests
             Assert.Equal(540.0, CDbl(f.lblTotalDoc.Text))
         End Using
     End Sub
+    <Fact>
+    Public Sub AComboReservedAndThenSoldLeavesNoUnitOfItsComponentsReserved()
+        CerrarMensajes()
+        ModMain.DecTot = 2 : ModMain.VenderSinExiste = False
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("K2", 0, 0) : UnProducto("C3", 5, 2) : UnProducto("C4", 5, 3)
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into comboss(ccode1,ccode2,cporc1,ccosto,cventa1,pdepaid) values('K2','C3',1,2,4,0),('K2','C4',1,3,6,0)")
+        End Using
+        ' The sale commits the combo, the layaway reserves it and paying it off sells it, each on its own screen.
+        Assert.Equal(1, New Stock().Set_Combos_Compromete("K2", 1, 0, False))
+        Assert.Equal(1, New Stock().Set_Combo_Apartar("K2", 1, 0))
+        Assert.Equal(1, New Stock().Set_Combo_VenderDEaPART("K2", 1, 10, "7", 1, 0))
+        For Each codigo In {"C3", "C4"}
+            Assert.Equal(0.0, CDbl(Valor("select papartado from productos where pcode='" & codigo & "'")))
+            Assert.Equal(0.0, CDbl(Valor("select pcomprometido from productos where pcode='" & codigo & "'")))
+        Next
+    End Sub
 End Class
