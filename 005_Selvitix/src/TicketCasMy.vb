@@ -141,10 +141,10 @@ Public Class TicketCasMy
 
             ' The table is created through the application user, not root, so this step depends on
             ' the user and grant above having succeeded.
-            If PNDBAccess_CrearSome("CREATE TABLE REPORT_REALTIME(REPORT_REALTIME_TICKET_NUMBER INT, REPORT_REALTIME_STATUS_VOID INT, REPORT_REALTIME_WEIGHT INT, REPORT_REALTIME_ITEM_CODE VARCHAR(15), REPORT_REALTIME_DATE DATE, REPORT_REALTIME_CLERK INT, REPORT_REALTIME_UNITPRICE INT);") Then Conta += 1
+            If PNDBAccess_CrearSome("CREATE TABLE REPORT_REALTIME(REPORT_REALTIME_TICKET_NUMBER INT, REPORT_REALTIME_STATUS_VOID INT, REPORT_REALTIME_WEIGHT INT, REPORT_REALTIME_ITEM_CODE VARCHAR(15), REPORT_REALTIME_DATE DATE, REPORT_REALTIME_CLERK INT, REPORT_REALTIME_UNITPRICE INT);") Then Conta += 1 Else Return False
 
-            ' Returns True whenever the database itself was created, whatever happened with the
-            ' user, grant and table steps.
+            ' Returns True only when the database and the table were created; the table step
+            ' needs a working user and grant.
             Return True
         End If
 
@@ -256,9 +256,8 @@ tryagain:
 
     Friend Function PNDBAccess_DELETE_ALLTickets() As Boolean
         'BORRAR TODAS LAS COMPRAS DE LA MEMORIA MySql para que no se dupliquen
-        Save_HistoricListTicketsLives()
-        ' The archive runs first, but its result is ignored, so the rows are deleted even if
-        ' archiving failed.
+        If Not Save_HistoricListTicketsLives() Then Return False
+        ' The archive runs first, and the rows are deleted only if archiving succeeded.
         If PNDBAccess_CrearSome("DELETE FROM REPORT_REALTIME") Then
             Return True
         Else
