@@ -280,8 +280,8 @@ Partial Public Class TiendaVirtualForm
                 If cmbtipodeprecio.Text = "Precio 4" Then Prix1 = ren5
 
                 ' Stock is pexiste plus the ten deposit columns, e.g. 5 + 3 + 0 × 9 = 8. A
-                ' non-numeric value in any of them throws, and the Catch below then returns 0 for
-                ' the whole run.
+                ' non-numeric value in any of them throws, and the Catch below then reports the
+                ' error and returns the rows already sent.
                 Dim cantTotal1 As Double = CDbl(Reemplazardecimales(CDbl(MyData.Rows(fila).Item("pexiste").ToString))) + CDbl(Reemplazardecimales(CDbl(MyData.Rows(fila).Item("pdeposito1").ToString))) + CDbl(Reemplazardecimales(CDbl(MyData.Rows(fila).Item("pdeposito2").ToString))) + CDbl(Reemplazardecimales(CDbl(MyData.Rows(fila).Item("pdeposito3").ToString))) + CDbl(Reemplazardecimales(CDbl(MyData.Rows(fila).Item("pdeposito4").ToString))) + CDbl(Reemplazardecimales(CDbl(MyData.Rows(fila).Item("pdeposito5").ToString))) + CDbl(Reemplazardecimales(CDbl(MyData.Rows(fila).Item("pdeposito6").ToString))) + CDbl(Reemplazardecimales(CDbl(MyData.Rows(fila).Item("pdeposito7").ToString))) + CDbl(Reemplazardecimales(CDbl(MyData.Rows(fila).Item("pdeposito8").ToString))) + CDbl(Reemplazardecimales(CDbl(MyData.Rows(fila).Item("pdeposito9").ToString))) + CDbl(Reemplazardecimales(CDbl(MyData.Rows(fila).Item("pdeposito10").ToString)))
                 Dim codep As String = MyData.Rows(fila).Item("pcode").ToString
                 Dim strq2 As String = ""
@@ -342,7 +342,9 @@ Partial Public Class TiendaVirtualForm
             Return ActualizaProductos
         Catch ex As Exception
             CN_Close(CoN)
-            Return 0
+            lblstatusprod.Text = "Actualización incompleta"
+            MsgBox("Actualización de productos incompleta: " & ex.Message, MsgBoxStyle.Exclamation, "Error al actualizar")
+            Return ActualizaProductos
         End Try
     End Function
 End Class
