@@ -169,11 +169,11 @@ Public Class Tpay_CardsAll
             ' The list built in mnuisok_Click ends every record with "|", so the last element
             ' after Split is empty and is skipped by stopping at UBound - 1.
             For i = LBound(s1) To UBound(s1) - 1
-                ' The "*****" padding guarantees at least seven fields, so s(0) to s(6) exist even
-                ' for a short record. For example, "Visa*100" becomes "Visa*100*****" and splits
-                ' into seven items. Only those seven fields are loaded into the grid.
-                Dim s() As String = Split(s1(i) & "*****", "*", , CompareMethod.Binary)
-                db1.Rows.Add(s(0), s(1), s(2), s(3), s(4), s(5), s(6))
+                ' The "********" padding guarantees at least nine fields, so s(0) to s(8) exist even
+                ' for a short record. For example, "Visa*100" becomes "Visa*100********" and splits
+                ' into ten items. All nine fields are loaded into the grid.
+                Dim s() As String = Split(s1(i) & "********", "*", , CompareMethod.Binary)
+                db1.Rows.Add(s(0), s(1), s(2), s(3), s(4), s(5), s(6), s(7), s(8))
             Next
             SumaTrans()
         Catch ex As Exception
@@ -411,7 +411,8 @@ Public Class Tpay_CardsAll
             txtc1.Text = mbase
         Else
             ' This converts the base amount into the selected currency by dividing by the rate.
-            ' For example, 700 / 35 = 20. Every non-base currency uses the same rate, MaintasaA.
+            ' For example, 700 / 35 = 20. Monex1 uses MaintasaA; any other currency uses its own
+            ' collection rate.
             txtc1.Text = mbase / GetCambioTasaAqui(cmbmoneda.Text)
         End If
         RechargData()
@@ -469,6 +470,7 @@ Public Class Tpay_CardsAll
             ' branch's counterpart, so it never divides by it.
             Return Nothing
         End If
+        If ltx <> ModMain.Monex1.ToString Then Return DevMonedaValorcambioDeCobroDBL(ltx)
         Return MaintasaA
     End Function
     Private Sub mnuadd_Click(sender As Object, e As EventArgs) Handles mnuadd.Click
