@@ -289,7 +289,7 @@ Public Class Tpay_Cashea
 
     Private Sub Cashea_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ToolHead.BackColor = MyColorDordaBex
-        LblMonedaDiv.Text = Mone.ToString
+        LblMonedaDiv.Text = Monex1.ToString
 
         Dim PrvMerchan As New Prod_listados()
         Dim merchanProvS As String = PrvMerchan.DevMerchanProvidersSTR(DondeEstoy)
