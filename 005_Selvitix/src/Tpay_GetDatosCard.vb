@@ -281,6 +281,7 @@ Public Class Tpay_GetDatosCard
         Dim eltransid As Integer
         Dim Pay52 As String
         Dim ReintentoCVV As Byte
+        eltransid = 0
         ' Loops only when the gateway returns code 81 and IniciarConf succeeds. Each pass rebuilds
         ' the card data block from scratch; every other outcome leaves through Exit While.
         While True
@@ -325,7 +326,6 @@ Public Class Tpay_GetDatosCard
             If OrderNumber = "Pago - Compra desde consola" Then
                 OrderNumber = GenerarNumeroAleatorioEntre(100, 1000)
             End If
-            eltransid = 0
 
 
             Pay52 = myApi.PreparaErrAnswer(199, "Error No definido")
@@ -500,6 +500,7 @@ Public Class Tpay_GetDatosCard
         Dim eltransid As Integer
         Dim Pay52 As String
         Dim ReintentoCVV As Byte
+        eltransid = 0
         While True
             If TipoCta <> 3 Then
                 System.Threading.Thread.Sleep(200)
@@ -535,7 +536,6 @@ Public Class Tpay_GetDatosCard
             End If
 
 
-            eltransid = 0
 
 
             Pay52 = myApi.PreparaErrAnswer(199, "Error No definido")
@@ -640,8 +640,7 @@ Public Class Tpay_GetDatosCard
                 If myApi.IniciarConf = False Then
                     Exit While
                 Else
-                    Lblshow.Text = "¡Error al realizar Proceso!"
-                    Me.Refresh()
+                    MostrarInformacion("¡Error al realizar Proceso!")
                 End If
                 eltransid = eltransid + 1
 
