@@ -1279,9 +1279,9 @@ Public Class Tpay_GetdatosPmovil
             ParamsEndPoint.Append("""" + "idBranch" + """:""" + mainidbra + """,")
             ParamsEndPoint.Append("""" + "codeStall" + """:""" + mainidstall + """,")
             ParamsEndPoint.Append("""" + "amount" + """:""" + PrepararMontosDBLparaDB(nMont) + """,")
-            ' Only the first character of the bank text goes through Val here, not the first four
-            ' as in the other requests.
-            ParamsEndPoint.Append("""" + "destinationbank" + """:""" & Val(Strings.Left(cmbBancoEmisor.Text, 1)) & """,")
+            ' The first four characters of the bank text go through Val here, as in the other
+            ' requests.
+            ParamsEndPoint.Append("""" + "destinationbank" + """:""" & Val(Strings.Left(cmbBancoEmisor.Text, 4)) & """,")
             ParamsEndPoint.Append("""" + "authorizationcode" + """:""" + txtref.Text & """,")
             ParamsEndPoint.Append("""" + "phonenumber" + """:""" + "58" + cphone & """,")
             ParamsEndPoint.Append("""" + "receivingBank" + """:""" & Val(Strings.Left(CmbBankReceive.Text, 4)) & """,")
