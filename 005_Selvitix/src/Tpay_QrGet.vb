@@ -29,8 +29,9 @@ Public Class Tpay_QrGet
         Try
             Dim imageBytes As Byte() = Convert.FromBase64String(base64String)
             Using ms = New IO.MemoryStream(imageBytes, 0, imageBytes.Length)
-                Dim image As Image = Image.FromStream(ms, True)
-                Return image
+                Using image As Image = Image.FromStream(ms, True)
+                    Return New Bitmap(image)
+                End Using
             End Using
         Catch ex As Exception
             Return Nothing
