@@ -264,7 +264,7 @@ Public Class Tpay_pmovil
     'sicambio fila
     Private Sub btnremove_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tlremove.Click
         If DbOne.Rows.Count = 0 Then Exit Sub
-        If DbOne.Item(3, Slrow).Value = "Aprobado" And Val(LblMerchant.Tag) = 1 Then
+        If DbOne.Item(3, Slrow).Value = "Aprobado" And Val(DbOne.Item(13, Slrow).Value) = 1 Then
             MsgBox("¡No puede eliminar un registro previamente Aprobado!", MsgBoxStyle.Exclamation, "Imposible modificar registro")
             Exit Sub
         End If
@@ -290,11 +290,11 @@ Public Class Tpay_pmovil
         txtc1.Tag = CDbl(DbOne.Item(1, Slrow).Value)
         lblelmontobs.Text = CDbl(DbOne.Item(1, Slrow).Value)
         lblidbanco1.Text = Val(DbOne.Item(7, Slrow).Value)
-        lblbanco1.Text = Val(DbOne.Item(8, Slrow).Value)
+        lblbanco1.Text = DbOne.Item(8, Slrow).Value
         txtphonenumber.Text = DbOne.Item(9, Slrow).Value
         date1.Text = DbOne.Item(10, Slrow).Value
         lblidbanco1.Tag = Val(DbOne.Item(11, Slrow).Value)
-        lblbanco1.Tag = Val(DbOne.Item(12, Slrow).Value)
+        lblbanco1.Tag = DbOne.Item(12, Slrow).Value
         LblMerchant.Tag = Val(DbOne.Item(13, Slrow).Value)
 
         If DbOne.Rows.Count = 1 Then
@@ -520,7 +520,7 @@ Public Class Tpay_pmovil
             For i As Integer = 0 To DbOne.RowCount - 1
                 totToSend = totToSend & DbOne.Item(0, i).Value & "*" & DbOne.Item(1, i).Value & "*" & DbOne.Item(2, i).Value _
                     & "*" & DbOne.Item(3, i).Value & "*" & DbOne.Item(4, i).Value & "*" & DbOne.Item(5, i).Value & "*" _
-                     & DbOne.Item(6, i).Value & "*" & DbOne.Item(7, i).Value & "*" & ModMain.DevMonedaValorcambioDeCobroDBL(DbOne.Item(8, i).Value) & "*" & DbOne.Item(9, i).Value & "*" & DbOne.Item(10, i).Value & "*" & DbOne.Item(11, i).Value & "*" & DbOne.Item(12, i).Value _
+                     & DbOne.Item(6, i).Value & "*" & DbOne.Item(7, i).Value & "*" & DbOne.Item(8, i).Value & "*" & DbOne.Item(9, i).Value & "*" & DbOne.Item(10, i).Value & "*" & DbOne.Item(11, i).Value & "*" & DbOne.Item(12, i).Value _
                      & "*" & DbOne.Item(13, i).Value & "|"
 
                 cad2 = cad2 & DbOne.Item(5, i).Value & " " & DbOne.Item(1, i).Value & " " & DbOne.Item(4, i).Value & "/"
