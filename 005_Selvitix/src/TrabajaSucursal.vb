@@ -51,6 +51,7 @@ Public Class TrabajaSucursal
                 End If
             Catch ex As Exception
                 CN_Close(CoN)
+                MsgBox("No se pudieron cargar las Sucursales: " & ex.Message, MsgBoxStyle.Critical)
             End Try
         End If
     End Sub
@@ -170,10 +171,12 @@ Public Class TrabajaSucursal
                         ElseIf r = 2 Then
                             Me.txtinforma.Text &= "!!! ERROR: No se pudo verificar el Producto (" & Me.lblparametros.Text & ") Creado." & vbCrLf
                             Me.txtinforma.Text &= "... Intentando Crearlo" & vbCrLf
+                            errort += 1
                             Me.Refresh()
                         Else
                             Me.txtinforma.Text &= "!!! ERROR: (No hay comunicación con la Sucursal)!!!" & vbCrLf
                             Me.txtinforma.Text &= "*** (" & Snombre & " - " & SmyHost & ")***" & vbCrLf
+                            errort += 1
                         End If
                     Else
                         Me.txtinforma.Text &= "!!! ERROR: Producto (" & Me.lblparametros.Text & ") No Creado." & vbCrLf
@@ -629,16 +632,22 @@ Public Class TrabajaSucursal
                         Else
                             Me.txtinforma.Text &= "!!! ERROR: (No hay comunicación con la Sucursal)!!!" & vbCrLf
                             Me.txtinforma.Text &= "*** (" & Snombre & " - " & SmyHost & ")***" & vbCrLf
+                            errort += 1
                         End If
                     Else
                         Me.txtinforma.Text &= "!!! ERROR: Producto (" & Me.lblparametros.Text & ") No Creado." & vbCrLf
                         Me.Refresh()
                         errort += 1
                     End If
+                Else
+                    Me.txtinforma.Text &= "!!! ERROR: Producto (" & Me.lblparametros.Text & ") No Creado." & vbCrLf
+                    Me.Refresh()
+                    errort += 1
                 End If
             Else
                 Me.txtinforma.Text &= "!!! ERROR: (No hay comunicación con la Sucursal)!!!" & vbCrLf
                 Me.txtinforma.Text &= "*** (" & Snombre & " - " & SmyHost & ")***" & vbCrLf
+                errort += 1
             End If
 
             Me.txtinforma.Text &= "-----------------------" & vbCrLf
@@ -795,6 +804,10 @@ Public Class TrabajaSucursal
                             If Module1.CrearVariosSuc(SmyHost, UserDordaBexRoot, PassDordaBexRoot, SMyGlobal, csql, 0) Then
                                 Me.txtinforma.Text &= "(*) " & Me.lblparametros.Text & " Cambios Satisfactorios." & vbCrLf
                                 Me.Refresh()
+                            Else
+                                Me.txtinforma.Text &= "!!! ERROR: En (" & Me.lblparametros.Text & ") No Modificado." & vbCrLf
+                                Me.Refresh()
+                                errort += 1
                             End If
                         ElseIf r = 2 Then
                             Me.txtinforma.Text &= "-¡El (" & Me.lblparametros.Text & ") No existe!" & vbCrLf
@@ -816,6 +829,7 @@ Public Class TrabajaSucursal
                                 Else
                                     Me.txtinforma.Text &= "!!! ERROR: (No hay comunicación con la Sucursal)!!!" & vbCrLf
                                     Me.txtinforma.Text &= "*** (" & Snombre & " - " & SmyHost & ")***" & vbCrLf
+                                    errort += 1
                                 End If
                             Else
                                 Me.txtinforma.Text &= "!!! ERROR: En (" & Me.lblparametros.Text & ") No Creado." & vbCrLf
@@ -831,6 +845,8 @@ Public Class TrabajaSucursal
                     CN_Close(CoN)
                 Catch ex As Exception
                     CN_Close(CoN)
+                    Me.txtinforma.Text &= "!!! ERROR: " & ex.Message & vbCrLf
+                    errort += 1
                 End Try
                 Me.txtinforma.Text &= "-----------------------" & vbCrLf
                 Me.Refresh()
