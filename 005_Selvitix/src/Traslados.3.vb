@@ -139,8 +139,10 @@ Partial Public Class Traslados
                 Next
             End If
             CN_Close(CoN)
+            Return True
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox("¡Error al cargar los traslados!" + vbNewLine + ex.Message, MsgBoxStyle.Exclamation, "Traslados")
         End Try
 
     End Function
@@ -306,6 +308,7 @@ Partial Public Class Traslados
             ' On an exception the progress window is closed and the function returns 0, the
             ' Integer default.
             ReportPreparing.Terminar()
+            MsgBox("¡Error al aplicar el traslado, algunas líneas pueden haberse aplicado! Revise el inventario." + vbNewLine + ex.Message, MsgBoxStyle.Exclamation, "Traslado Incompleto")
         End Try
     End Function
 
