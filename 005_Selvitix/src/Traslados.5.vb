@@ -56,7 +56,9 @@ Partial Public Class Traslados
             ' Arguments are positional. The receiver and branch are joined by "//": receiver
             ' "Deposito" and branch "Centro" is stored as "Deposito//Centro". Local transfers add
             ' nothing.
-            CrearTrasladoNuevo(Eltraslado, txtfecha.Text, TipoTraslado, cmbmotivotr.Text, txtextrastr.Text, txtemisor.Text, txtreceptor.Text & EsunaSucursal, "Origen Local", "Multiples destinos", txtdeparttr.Text, LblCantidades.Text, LblCostostrasladar.Text, 0, 0, txtbultosttr.Text, YoSoy, txtfirmatraslados.Text, txttransporttr.Text, txtpesotr.Text, 0)
+            If CrearTrasladoNuevo(Eltraslado, txtfecha.Text, TipoTraslado, cmbmotivotr.Text, txtextrastr.Text, txtemisor.Text, txtreceptor.Text & EsunaSucursal, "Origen Local", "Multiples destinos", txtdeparttr.Text, LblCantidades.Text, LblCostostrasladar.Text, 0, 0, txtbultosttr.Text, YoSoy, txtfirmatraslados.Text, txttransporttr.Text, txtpesotr.Text, 0) = False Then
+                MsgBox("¡Los productos fueron trasladados, pero no se pudo registrar el " & LblFinalDestino.Text & " Nro. " & Eltraslado & "!", 16, "Error al registrar " & LblFinalDestino.Text)
+            End If
             ' Rows still in DbTrasl are the ones that were not transferred. An empty grid means
             ' everything moved, so both saved lists are deleted and the form is reset. Otherwise
             ' the remaining rows are saved under YoSoy.
@@ -68,7 +70,7 @@ Partial Public Class Traslados
                 If chkorden.CheckState = CheckState.Checked Then ImprimirOrdenes(0)
                 LimpiarDatosTRaslado() : AutoprotecT(False) : cmdnewtr.Enabled = True : LimpiarDatosSucursal() : LimpiarTraslados() : cmdsaves.Enabled = False : tlkill2.Enabled = False
             Else
-                MsgBox("¡" & LblFinalDestino.Text & ", Realizado de " & REsultadotraslado & " de " & DbTrasl.RowCount & " Productos, pero quedaron algunos productos que no se pudieron trasladar!", 64, LblFinalDestino.Text & " con Errores")
+                MsgBox("¡" & LblFinalDestino.Text & ", Realizado de " & REsultadotraslado & " de " & (REsultadotraslado + DbTrasl.RowCount) & " Productos, pero quedaron algunos productos que no se pudieron trasladar!", 64, LblFinalDestino.Text & " con Errores")
                 GuardarDatosLista(YoSoy)
                 If chkorden.CheckState = CheckState.Checked Then ImprimirOrdenes(0)
             End If
