@@ -8,6 +8,8 @@ Imports ZXing.Aztec
 Partial Public Class Traslados
     Inherits System.Windows.Forms.Form
 
+    Private GuardadoListaOk As Boolean = False
+
     ''' <summary>
     ''' Expands bundle laIdenti into its parts by driving the same search-and-add controls a user
     ''' would, once per part. The result is 1 when all parts were added and 3 on connection, query
@@ -271,6 +273,7 @@ Partial Public Class Traslados
         ' The empty suffix writes the main pending file, and the YoSoy copy made on open is then
         ' removed.
         GuardarDatosLista("")
+        If Not GuardadoListaOk Then MsgBox("¡No se pudo guardar el " + LblFinalDestino.Text + "!", MsgBoxStyle.Exclamation, "Traslado de Productos en Proceso") : Exit Sub
         Killguardado(YoSoy)
         MsgBox("¡" + LblFinalDestino.Text + " Guardado pendiente por Procesar!", MsgBoxStyle.Information, LblFinalDestino.Text + " Almacenado")
 
@@ -301,6 +304,7 @@ Partial Public Class Traslados
         Dim NrutaSal As String = RutaMain.ToString() & EmpFolder & "Cuentas\MAGxsByOwn" & otp & ".dat"
         ' Must match the key in AbrirHere, or saved files can't be read back.
         Const pas As String = "4789"
+        GuardadoListaOk = False
         Try
             ' File number 1 is also used by AbrirHere, so the two must not run at the same time.
             FileOpen(1, NrutaSal, OpenMode.Output)
@@ -333,6 +337,7 @@ Partial Public Class Traslados
                 PrintLine(1, "ƒ" & EncryptStr(str1.ToString, pas))
             Next
             FileClose(1)
+            GuardadoListaOk = True
         Catch ex As Exception
             Errores_locales(CStr(Err.Number), ex.Message, "Guardando Productos para Ajustes")
             FileClose(1)
@@ -399,6 +404,7 @@ Partial Public Class Traslados
             End If
         Catch ex As Exception
             FileClose(1)
+            MsgBox("¡No se pudo leer el traslado almacenado! " + ex.Message, MsgBoxStyle.Exclamation, "Traslado de Productos en Proceso")
             Return False
         End Try
     End Function
