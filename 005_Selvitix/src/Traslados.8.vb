@@ -25,8 +25,8 @@ Partial Public Class Traslados
             Dbprepara.Columns.Add("3", "Destino")
 
             Dbprepara.Rows.Clear()
-            ' Files ending in lowercase "txt" are tab-separated. All others use ";".
-            If Microsoft.VisualBasic.Right(nfile, 3) = "txt" Then nsep = vbTab
+            ' Files ending in "txt", in any letter case, are tab-separated. All others use ";".
+            If LCase(Microsoft.VisualBasic.Right(nfile, 3)) = "txt" Then nsep = vbTab
             Dim iscont As Integer
             Do While Not EOF(1)
                 linestr.Length = 0
