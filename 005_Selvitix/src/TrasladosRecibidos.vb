@@ -160,6 +160,7 @@ Public Class TrasladosRecibidos
                 Dim cyaplicar As Integer = 0
                 Dim Qty_1 As Double = 0
                 Dim Qty_2 As Double = 0
+                Dim Qty_3 As Double = 0
                 If MyData.Rows.Count > 0 Then
                     Dim ro As Integer
                     For ro = 0 To MyData.Rows.Count - 1
@@ -167,11 +168,11 @@ Public Class TrasladosRecibidos
                         Dim ntipodocto As Int16 = Val(MyData.Rows(ro).Item("ts_tipodoc").ToString)
                         Dim qty As Double = MyData.Rows(ro).Item("ts_quanty").ToString
                         Dim nfall As Double = MyData.Rows(ro).Item("ts_fail").ToString
-                        ' Totals cover every listed row, applied or not, so LblFaltante also
-                        ' counts shortfalls of rows already applied. Example: shortfalls of 2 and
-                        ' 0 give 2.
+                        ' Totals cover every listed row, applied or not. LblFaltante.Tag keeps
+                        ' only the shortfall of pending rows, the one an apply run consumes.
                         Qty_1 += qty
                         Qty_2 += nfall
+                        If frompase <> 1 And frompase <> 2 Then Qty_3 += nfall
                         ' The argument order must match the column order above one to one. Column
                         ' 3 gets ts_tipotras, column 12 gets ts_tipodoc, column 13 is left empty
                         ' and column 35 holds the shortfall.
@@ -194,6 +195,7 @@ Public Class TrasladosRecibidos
                 LblQuantyToAplic.Text = cyaplicar
                 LblTotQuanty.Text = Qty_1
                 LblFaltante.Text = Qty_2
+                LblFaltante.Tag = Qty_3
                 ' Aplicar is enabled only when at least one listed row is pending.
                 If Val(LblQuantyToAplic.Text) > 0 Then
                     TlAplicar.Enabled = True
@@ -312,17 +314,20 @@ Public Class TrasladosRecibidos
         Db1.Enabled = False
         ' HrespA is cleared before Seguro runs, so only a granted authorization lets the apply go
         ' on. Otherwise it stops here.
-        If LblFaltante.Text > 0 Then
-            MessageBox.Show("Para poder aplicar la recepción de inventario es necesario ajustar el faltante declarado de " & CDbl(LblFaltante.Text) & " Items", "Validación de ajuste de faltantes", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        If CDbl(LblFaltante.Tag) > 0 Then
+            MessageBox.Show("Para poder aplicar la recepción de inventario es necesario ajustar el faltante declarado de " & CDbl(LblFaltante.Tag) & " Items", "Validación de ajuste de faltantes", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             HrespA = False
             Seguro(11, "Ajuste automatico por recepción imconpleta " & LblNroTrasladoOK.Text)
             If HrespA = False Then
+                TlOpciones.Enabled = True
+                TlStstus.Enabled = True
+                Db1.Enabled = True
                 Exit Sub
             End If
         End If
-        ' The total shortfall is passed so that rows with Cant. Faltante produce the
+        ' The pending rows' shortfall is passed so that rows with Cant. Faltante produce the
         ' auto-consumption adjustment.
-        Dim m_recbido As Int32 = AplicarTrasladoRecibido(LblFaltante.Text)
+        Dim m_recbido As Int32 = AplicarTrasladoRecibido(CDbl(LblFaltante.Tag))
         If m_recbido > 0 Then
             MessageBox.Show("Aplicados satisfactoriamente " & m_recbido, "Traslados aplicados", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -334,21 +339,22 @@ Public Class TrasladosRecibidos
     ''' Applies every pending grid row to inventory. For each row it records daily history, lots,
     ''' size/color and the inventory log, and consumes declared shortfalls under one
     ''' auto-adjustment. It returns how many rows were applied. DebitaryAjustar is the total
-    ''' shortfall of the listed rows, and only a value above zero enables adjustment generation.
+    ''' shortfall of the listed pending rows, and only a value above zero enables adjustment
+    ''' generation.
     ''' </summary>
     Public Function AplicarTrasladoRecibido(DebitaryAjustar As Double) As Integer
         Dim e As Integer
         Dim stk1 As New Stock
         Dim rqItem As Integer = 0
+        Dim elendocs As Integer = 0
+        Dim consumtoPropio As Integer = 0
         Label157.Text = "Preparando Traslados recibidos"
         ReportPreparing.PreparaEntornoBar(Db1.Rows.Count, "Aplicando los productos al inventario")
         ReportPreparing.Show()
         LockHeretips(False)
         Try
             Dim GenerarAutoreportAjustes As Boolean = False
-            Dim elendocs As Integer = 0
             If DebitaryAjustar > 0 Then GenerarAutoreportAjustes = True
-            Dim consumtoPropio As Integer = 0
             For e = 0 To Db1.Rows.Count - 1
                 Dim elndoce As Integer = Val(Db1.Item(1, e).Value)
                 Dim Val3 As Integer = Val(Db1.Item(3, e).Value)
@@ -396,6 +402,7 @@ Public Class TrasladosRecibidos
                             If elendocs = 0 Then elendocs = AumentarNumbers("m"c)
                             If EjercePrecion(elendocs, "EX", Db1.Item(4, e).Value, Db1.Item(5, e).Value, Db1.Item(35, e).Value * 1, Db1.Item(8, e).Value, Val(Db1.Item(3, e).Value), Db1.Item(14, e).Value, Db1.Item(15, e).Value, Val(Db1.Item(16, e).Value), Val(Db1.Item(17, e).Value)) = True Then
                                 consumtoPropio += 1
+                                Db1.Rows(e).Tag = elendocs
                             End If
                         End If
                     Else
@@ -408,11 +415,11 @@ Public Class TrasladosRecibidos
                 ReportPreparing.ProgresoBar(e)
             Next
             ReportPreparing.Terminar()
-            ' The grid is reloaded before AutOreporteAjustes runs. The adjustment file is
-            ' therefore built from the rows of this fresh query, under the current status and
-            ' reference filters.
-            CargarTrasLadosRecibidos(Val(LblStatus.Tag), LblNroTrasladoOK.Text)
+            ' AutOreporteAjustes runs before the grid is reloaded, so the adjustment file is
+            ' built from the rows whose shortfall was consumed in this run.
             If consumtoPropio > 0 Then
+                ' Cleared so the handler below does not attempt the same adjustment again.
+                consumtoPropio = 0
                 If elendocs > 0 Then
                     Dim elmotivoas As String = "Ajuste por Diferencia en traslado recibido Nro. " & LblNroTrasladoOK.Text
                     If AutOreporteAjustes(elendocs, elmotivoas, "Recepción del día " & Main.LblFecaja.Text, UsuarioEnMemoriaTemporal) = True Then
@@ -420,12 +427,14 @@ Public Class TrasladosRecibidos
                     End If
                 End If
             End If
+            CargarTrasLadosRecibidos(Val(LblStatus.Tag), LblNroTrasladoOK.Text)
             LockHeretips(True)
             Return rqItem
         Catch ex As Exception
             ReportPreparing.Terminar()
+            If consumtoPropio > 0 And elendocs > 0 Then Call AutOreporteAjustes(elendocs, "Ajuste por Diferencia en traslado recibido Nro. " & LblNroTrasladoOK.Text, "Recepción del día " & Main.LblFecaja.Text, UsuarioEnMemoriaTemporal)
             LockHeretips(True)
-            Return 0
+            Return rqItem
         End Try
     End Function
     ''' <summary>
@@ -459,9 +468,8 @@ Public Class TrasladosRecibidos
                 End If
                 If nlote <> "" Then Call stk1.SET_Remover_lote(ecodajuste, nlote, NCantidad_Neta, PT)
                 If ntalla > 0 Or ncolores > 0 Then Call stk1.SET_Remove_TallaColor(ecodajuste, ntalla, ncolores, NCantidad_Neta, PT)
-                ' The logged price is nprices divided by the quantity, e.g. 50 / 2 = 25. The
-                ' caller only gets here with a shortfall above zero.
-                Call InformaAlModificarInventario(Main.LblFecaja.Text, 2, ecodajuste, edescribe, NCantidad_Neta, 0, My_Formati(nprices / NCantidad_Neta, DecTot, 0), Main.LblFecaja.Text, PrepararFormatoTimeFree(Main.lblhora.Text), "Salida por Consumo Propio " & elndoc, UsuarioEnMemoriaTemporal, YoSoy, False, DevMonedaID(Mone.ToString))
+                ' The logged price is the unit cost nprices.
+                Call InformaAlModificarInventario(Main.LblFecaja.Text, 2, ecodajuste, edescribe, NCantidad_Neta, 0, My_Formati(nprices, DecTot, 0), Main.LblFecaja.Text, PrepararFormatoTimeFree(Main.lblhora.Text), "Salida por Consumo Propio " & elndoc, UsuarioEnMemoriaTemporal, YoSoy, False, DevMonedaID(Mone.ToString))
             End If
         End If
         Threading.Thread.Sleep(20)
@@ -473,8 +481,8 @@ Public Class TrasladosRecibidos
     End Function
     ''' <summary>
     ''' Writes the adjustment detail file Ar&lt;number&gt;.dat with one tab-separated line per grid
-    ''' row that has a shortfall, then creates the adjustment header. Returns True only when both
-    ''' the file and the header succeeded.
+    ''' row whose shortfall was consumed under elndoc, then creates the adjustment header. Returns
+    ''' True only when both the file and the header succeeded.
     ''' </summary>
     Private Function AutOreporteAjustes(elndoc As Integer, nmotivo As String, ndondepasa As String, nautoriza As String) As Boolean
         Dim xarchivo As String = RutaMain.ToString & EmpFolder & "Cuentas\" & "Ar" & elndoc & ".dat"
@@ -484,7 +492,7 @@ Public Class TrasladosRecibidos
         Try
             FileOpen(1, xarchivo, OpenMode.Output)
             For i = 0 To Db1.Rows.Count - 1
-                If Db1.Item(35, i).Value > 0 Then
+                If Db1.Item(35, i).Value > 0 AndAlso Object.Equals(Db1.Rows(i).Tag, elndoc) Then
                     Dim qtyrecf As Double = Db1.Item(35, i).Value
                     ' reQC totals the shortfall and is passed to the header.
                     reQC += qtyrecf
@@ -496,11 +504,12 @@ Public Class TrasladosRecibidos
             cy += 1
         Catch ex As Exception
             FileClose(1)
+            MsgBox("¡No se pudo crear el detalle del ajuste # (" & elndoc & ")!", MsgBoxStyle.Exclamation, "Ajustes propios")
         End Try
         Dim nbloqu As String = "1"
-        ' The header is attempted even when writing the file failed. In that case cy stays below 2
+        ' The header is created only when the file was written. Otherwise cy stays below 2
         ' and the result is False.
-        If Inst_CrearEditarAjusteAuto(elndoc, Main.LblFecaja.Text, nmotivo, ndondepasa, nautoriza, "admin", nbloqu, "", "admin", exRec, reQC, 0, 0, "", YoSoy, nautoriza, "", 0) = True Then
+        If cy > 0 AndAlso Inst_CrearEditarAjusteAuto(elndoc, Main.LblFecaja.Text, nmotivo, ndondepasa, nautoriza, "admin", nbloqu, "", "admin", exRec, reQC, 0, 0, "", YoSoy, nautoriza, "", 0) = True Then
             cy += 1
         End If
         If cy > 1 Then
@@ -911,6 +920,7 @@ Public Class TrasladosRecibidos
                     End If
                 End If
             Catch ex As Exception
+                MsgBox("¡Imposible exportar información!", MsgBoxStyle.Exclamation, "Exportar")
             End Try
         End If
     End Sub

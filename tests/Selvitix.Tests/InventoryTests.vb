@@ -594,4 +594,39 @@ Public Class InventoryTests
             Assert.Equal(0.0, CDbl(Valor("select pcomprometido from productos where pcode='" & codigo & "'")))
         Next
     End Sub
+    <Fact>
+    Public Sub AReceivedTransferAdjustsOnlyTheShortfallOfItsPendingRows()
+        CerrarMensajes()
+        ElAdministrador()
+        ModMain.DecTot = 2 : ModMain.YoSoy = "CAJA3"
+        Dim ruta = CarpetaDeDatos("recibidos", "Cuentas")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("R3", 1, 10) : UnProducto("R4", 2, 10) : UnProducto("R5", 0, 10)
+        ' R3 was applied on an earlier day with 2 short; R4 waits with nothing short.
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into correlos() values()")
+            Ejecutar(cn, "insert into trasladomain(ts_idorder,ts_dateorder,ts_tipotras,ts_code,ts_describe,ts_quanty,ts_costofct,ts_costofull,ts_d0,ts_fail) values " &
+                     "(8,'2026-03-04',1,'R3','PRODUCTO R3',5,10,10,3,2),(9,'2026-03-05',0,'R4','PRODUCTO R4',4,10,10,4,0)")
+        End Using
+        Dim f As New TrasladosRecibidos
+        f.Show()
+        f.TlAplicar.PerformClick()
+        Assert.DoesNotContain("Validación de ajuste de faltantes", Mensajes)
+        Assert.Equal(6.0, CDbl(Valor("select pexiste from productos where pcode='R4'")))
+        ' R5 then comes with 3, 1 of them short: its adjustment holds R5 alone.
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into trasladomain(ts_idorder,ts_dateorder,ts_tipotras,ts_code,ts_describe,ts_quanty,ts_costofct,ts_costofull,ts_d0,ts_fail) values " &
+                     "(10,'2026-03-05',0,'R5','PRODUCTO R5',3,10,10,2,1)")
+        End Using
+        f.TodosToolStripMenuItem.PerformClick()
+        f.TlAplicar.PerformClick()
+        f.Close()
+        Assert.Contains("Validación de ajuste de faltantes", Mensajes)
+        Assert.Equal(2.0, CDbl(Valor("select pexiste from productos where pcode='R5'")))
+        Dim detalle = File.ReadAllLines(Directory.GetFiles(ruta & "Base/Cuentas", "Ar*.dat").Single())
+        Assert.Single(detalle)
+        Assert.StartsWith("R5" & vbTab, detalle(0))
+    End Sub
 End Class
