@@ -115,6 +115,10 @@ Public Class ValidadorDocumentos
             FindCode = YaVerificado
         Catch ex As Exception
             CN_Close(CoN)
+            LblDiga.Text = "Error: " & ex.Message
+            Pb1.Image = My.Resources.check1
+            Panelmain.BackColor = Color.Red
+            TrMain.Enabled = True
             FindCode = False
         End Try
 
@@ -160,7 +164,7 @@ Public Class ValidadorDocumentos
             Return VerifData
         Catch ex As Exception
             CN_Close(CoN)
-            Return False
+            Throw
         End Try
     End Function
 
