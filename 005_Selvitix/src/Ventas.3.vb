@@ -234,9 +234,9 @@ Partial Public Class ventas
                 End If
             Next
 
-            ' After the loop Cuantoc equals isvalues. The external ticket is deleted only when
-            ' every processed line was added, and lines without the marker count against this.
-            If Ikond = Cuantoc Then
+            ' The external ticket is deleted only when every product line was added; lines
+            ' without the marker are ignored.
+            If Cuantosoknok = 0 Then
                 Call ClassTk.PNDBAccess_DELETE_SOME(Ticketnums)
             Else
                 MsgBox("¡Error al Agregar Productos, " & Cuantosoknok & " Sin Agregar!", MsgBoxStyle.Exclamation, "No se Agregaron Todos los productos")
