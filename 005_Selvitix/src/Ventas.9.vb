@@ -55,6 +55,7 @@ Partial Public Class ventas
                 If imp.ShowDialog() = DialogResult.OK Then
                     UsaImp = imp.PrinterSettings.PrinterName
                     imp.Reset()
+                    imp.Dispose()
                 Else
                     imp.Dispose()
                     Exit Sub
@@ -237,7 +238,7 @@ Partial Public Class ventas
         ' same ID with a name present skips the lookup.
         If TxtRif.Text = TxtRif.Tag And LblNcliente.Text <> "" Then txtsearch.Focus() : Exit Sub
         ' The local lookup is tried first; the client dialog opens only when it finds nothing.
-        If LocalCliente(TxtRif.Text, 1) = True Then txtsearch.Focus() : Exit Sub
+        If LocalCliente(TxtRif.Text, 1) = True Then TxtRif.Tag = TxtRif.Text : txtsearch.Focus() : Exit Sub
 
         ClienteSet.PreparoEntorno(1, TxtRif.Text, Val(lblidcl.Text), LblNcliente.Text, TxtDirv.Text, TxtTelV.Text, LblEmail.Text, Val(LblIdentifica.Text), Val(LblContribuyente.Text), Val(LblJuridico.Text), lblextradatos.Text)
         ClienteSet.ShowDialog()
@@ -315,7 +316,7 @@ Partial Public Class ventas
     End Sub
 
     Private Sub predefinirPrServicio_Click(sender As Object, e As EventArgs) Handles predefinirPrServicio.Click
-        If lblfind.Text <> Nothing Then MsgBox("¡No puede cambiar de tipo de datos mientras tenga un producto ubicado!", vbInformation, "Alternar Tipos") : If predefinirPrServicio.CheckState = CheckState.Checked Then predefinirPrServicio.CheckState = CheckState.Checked : Exit Sub Else predefinirPrServicio.CheckState = CheckState.Checked : Exit Sub
+        If lblfind.Text <> Nothing Then MsgBox("¡No puede cambiar de tipo de datos mientras tenga un producto ubicado!", vbInformation, "Alternar Tipos") : If predefinirPrServicio.CheckState = CheckState.Checked Then predefinirPrServicio.CheckState = CheckState.Checked : Exit Sub Else predefinirPrServicio.CheckState = CheckState.Unchecked : Exit Sub
         If predefinirPrServicio.CheckState = CheckState.Checked Then
             predefinirPrServicio.CheckState = CheckState.Unchecked : lbltipe1.Text = "Productos"
         Else
