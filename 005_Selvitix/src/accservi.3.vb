@@ -213,8 +213,8 @@ Partial Public Class accservi
         Try
             MyAdapter.SelectCommand = MyCommand
             MyAdapter.Fill(MyData)
-            ' The grid is cleared only after Fill succeeds. If Fill throws, the Catch returns 0
-            ' and rows already shown stay.
+            ' The grid is cleared only after Fill succeeds. If Fill throws, the Catch clears the
+            ' grid, shows the error and returns 0.
             dbchargue.Rows.Clear()
             pb1.Maximum = MyData.Rows.Count
             pb1.Value = 0
@@ -225,7 +225,7 @@ Partial Public Class accservi
                 ' its margin, Qty Empaque and Ext. Agotada take fixed values rather than database
                 ' fields.
                 dbchargue.Rows.Add({True, MyData.Rows(wi)("scode").ToString, MyData.Rows(wi)("sdescribe").ToString, DevMonedaSTR(Val(MyData.Rows(wi)("smoneydif").ToString)),
-                                   DevMonedaSTR(Val(MyData.Rows(wi)("siva").ToString)), My_Formati(Reemplazardecimales(MyData.Rows(wi)("scostoreal").ToString), DecTot, 1),
+                                   DevTaxNameSTR(Val(MyData.Rows(wi)("siva").ToString)), My_Formati(Reemplazardecimales(MyData.Rows(wi)("scostoreal").ToString), DecTot, 1),
                                    Reemplazardecimales(MyData.Rows(wi)("sgastos").ToString), Reemplazardecimales(MyData.Rows(wi)("sdesc1").ToString),
                                    My_Formati(MyData.Rows(wi)("scosto").ToString, DecTot, 1), My_Formati(MyData.Rows(wi)("sventa1").ToString, DecTot, 1),
                                    Reemplazardecimales(MyData.Rows(wi)("sporc1").ToString), My_Formati(MyData.Rows(wi)("sventa2").ToString, DecTot, 1),
@@ -239,6 +239,8 @@ Partial Public Class accservi
             Me.Refresh() : CN_Close(CoN) : pb1.Value = pb1.Maximum : Return dbchargue.RowCount
         Catch ex As Exception
             CN_Close(CoN)
+            dbchargue.Rows.Clear()
+            MsgBox("No se pudo consultar los servicios: " & ex.Message, vbCritical, "Error de Consulta")
             Return 0
         Finally
             CN_Close(CoN)

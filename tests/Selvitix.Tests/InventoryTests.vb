@@ -629,4 +629,33 @@ Public Class InventoryTests
         Assert.Single(detalle)
         Assert.StartsWith("R5" & vbTab, detalle(0))
     End Sub
+    <Fact>
+    Public Sub AServicesRiseInTheBulkEditorKeepsItsTaxAndTakesTheMarginBeforeTax()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Dim iva As Boolean = ModMain.YesIva, tasa As Double = ModMain.Iva1
+        ModMain.YesIva = True : ModMain.Iva1 = 16
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into servicios(scode,sdescribe,sdepartamento,scosto,scostoreal,sventa1,siva) values('SV1','REVISION','TALLER',100,100,116,1)")
+        End Using
+        Try
+            Dim f As New accservi
+            f.Show()
+            f.DepartamentoToolStripMenuItem.PerformClick()
+            Assert.True(f.Linkdeacciones("TALLER"))
+            f.PorcentajeSobrePreciosDeVentaToolStripMenuItem.PerformClick()
+            f.txtfilt1.Text = "10"
+            f.tlcheck.PerformClick()
+            f.tlapplic.PerformClick()
+            f.Close()
+        Finally
+            ModMain.YesIva = iva : ModMain.Iva1 = tasa
+        End Try
+        ' The tax column holds the service's tax (GENERAL): the rise keeps it, and the margin of
+        ' 127,60 is taken on 110 before tax, over a cost of 100.
+        Assert.Equal(1, CInt(Valor("select siva from servicios where scode='SV1'")))
+        Assert.Equal(127.6, CDbl(Valor("select sventa1 from servicios where scode='SV1'")))
+        Assert.Equal(10.0, CDbl(Valor("select sporc1 from servicios where scode='SV1'")))
+    End Sub
 End Class
