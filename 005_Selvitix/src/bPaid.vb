@@ -588,7 +588,7 @@ Public Class bPaid
 
     ''' <summary>
     ''' alum 1 exports Sell Out, 2 exports Stock, and any other value exports Customers. Exceptions
-    ''' are caught without a message, so a failed export shows nothing.
+    ''' are caught and reported through Errores_locales.
     ''' </summary>
     Private Sub ExportarFiles(ByVal alum As Short)
         Dim nombref As String
@@ -621,7 +621,7 @@ Public Class bPaid
                 End If
             End If
         Catch ex As Exception
-
+            Errores_locales(Err.Number, ex.Message, "Exportar Archivo " & nombref)
         End Try
     End Sub
 
