@@ -86,6 +86,7 @@ Public Class completardatos
         If cmbdeparta.Text = "" Then Exit Sub
 
         lblcoddeparta.Text = TraerelDepartamento(cmbdeparta.Text)
+        lblcodmunicp.Text = CStr(0)
         If Val(lblcoddeparta.Text) > 0 Then
             Call ListarMunicipios(CInt(Val(lblcoddeparta.Text)))
             cmbmunicip.Enabled = True
