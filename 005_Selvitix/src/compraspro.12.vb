@@ -82,8 +82,9 @@ Partial Public Class compraspro
         ' The grid is cleared only after the file is found, so a missing file leaves the current
         ' rows untouched. A failure while reading leaves the rows added so far.
         DbProductos.Rows.Clear()
+        Dim lector As StreamReader = Nothing
         Try
-            Dim lector As New StreamReader(ruta, System.Text.Encoding.UTF8)
+            lector = New StreamReader(ruta, System.Text.Encoding.Default)
 
             Dim linea As String = ""
 
@@ -306,6 +307,9 @@ Partial Public Class compraspro
 
             Return True
         Catch ex As Exception
+            If lector IsNot Nothing Then
+                lector.Close()
+            End If
 
             Return False
         End Try
