@@ -57,6 +57,10 @@ Partial Public Class compraspro
                             If DbProductos.Item(56, i).Value <> "OK" Then
                                 If Cstk.Set_IncluirExcluirExistProducts(DbProductos.Item(2, i).Value, CDbl(DbProductos.Item(1, i).Value), CDbl(DbProductos.Item(35, i).Value), CDbl(DbProductos.Item(6, i).Value), CDbl(DbProductos.Item(28, i).Value), CDbl(DbProductos.Item(29, i).Value), CDbl(DbProductos.Item(30, i).Value), CDbl(DbProductos.Item(31, i).Value), CDbl(DbProductos.Item(48, i).Value), CDbl(DbProductos.Item(49, i).Value), CDbl(DbProductos.Item(50, i).Value), CDbl(DbProductos.Item(51, i).Value), CDbl(DbProductos.Item(52, i).Value), CDbl(DbProductos.Item(53, i).Value), CDbl(DbProductos.Item(54, i).Value), "Compra a: " & Microsoft.VisualBasic.Left(txtprov.Text, 40), txtnumfac.Text, 0, Val(lblcompran.Text)) = True Then
 
+                                    ' The line is marked "OK" as soon as the stock movement
+                                    ' succeeds, so a later step that throws does not leave it
+                                    ' pending and a retry never repeats the movement.
+                                    DbProductos.Item(56, i).Value = "OK"
                                     'cfg lotes
                                     System.Threading.Thread.Sleep(50)
                                     ' Lots are added only when both lot fields, 37 and 38, are
@@ -81,10 +85,6 @@ Partial Public Class compraspro
 
                                     InformaAlModificarInventario(Main.LblFecaja.Text, 0, DbProductos.Item(2, i).Value, DbProductos.Item(3, i).Value, CDbl(DbProductos.Item(1, i).Value) * CDbl(DbProductos.Item(35, i).Value), CDbl(DbProductos.Item(10, i).Value), CDbl(DbProductos.Item(6, i).Value), Main.LblFecaja.Text, PrepararFormatoTimeFree(Main.lblhora.Text), "Compra Factura " & txtnumfac.Text & " " & Microsoft.VisualBasic.Left(txtprov.Text, 20), UsuarioEnMemoriaTemporal, YoSoy, False, DevMonedaID(DbProductos.Item(20, i).Value))
 
-                                    ' Set "OK" only after the stock movement, lots, label and log
-                                    ' have all run. If a step throws before this line, the line
-                                    ' stays pending.
-                                    DbProductos.Item(56, i).Value = "OK"
                                 Else
                                     DbProductos.Item(56, i).Value = "NO"
                                     ContouError += 1
@@ -102,6 +102,7 @@ Partial Public Class compraspro
                             ' Movement type 1 here mirrors type 0 in the purchase branch. It is
                             ' logged below with code 2.
                             If Cstk.Set_IncluirExcluirExistProducts(DbProductos.Item(2, i).Value, CDbl(DbProductos.Item(1, i).Value), CDbl(DbProductos.Item(35, i).Value), CDbl(DbProductos.Item(6, i).Value), CDbl(DbProductos.Item(28, i).Value), CDbl(DbProductos.Item(29, i).Value), CDbl(DbProductos.Item(30, i).Value), CDbl(DbProductos.Item(31, i).Value), CDbl(DbProductos.Item(48, i).Value), CDbl(DbProductos.Item(49, i).Value), CDbl(DbProductos.Item(50, i).Value), CDbl(DbProductos.Item(51, i).Value), CDbl(DbProductos.Item(52, i).Value), CDbl(DbProductos.Item(53, i).Value), CDbl(DbProductos.Item(54, i).Value), "Nota de Credito: " & Microsoft.VisualBasic.Left(txtprov.Text, 40), txtnumfac.Text, 1, Val(lblcompran.Text)) = True Then
+                                DbProductos.Item(56, i).Value = "OK"
                                 'aqui se aplica la compra
                                 'pcode, ext1=lotnum, ext1gf = fechvencim
                                 If DbProductos.Item(37, i).Value <> "" And DbProductos.Item(38, i).Value <> "" Then
@@ -113,8 +114,6 @@ Partial Public Class compraspro
                                 End If
 
                                 InformaAlModificarInventario(Main.LblFecaja.Text, 2, DbProductos.Item(2, i).Value, DbProductos.Item(3, i).Value, CDbl(DbProductos.Item(1, i).Value) * CDbl(DbProductos.Item(35, i).Value), CDbl(DbProductos.Item(10, i).Value), CDbl(DbProductos.Item(6, i).Value), Main.LblFecaja.Text, PrepararFormatoTimeFree(Main.lblhora.Text), "Compra Nota de Crédito # " & txtnumfac.Text & " " & Microsoft.VisualBasic.Left(txtprov.Text, 20), UsuarioEnMemoriaTemporal, YoSoy, False, DevMonedaID(DbProductos.Item(20, i).Value))
-
-                                DbProductos.Item(56, i).Value = "OK"
                             Else
                                 'error
                                 ContouError += 1
