@@ -37,6 +37,9 @@ Partial Public Class compraspro
                                                                       CDbl(DbProductos.Item(53, recorrido).Value),
                                                                       CDbl(DbProductos.Item(54, recorrido).Value),
                                                                       "Anular Compra a: " & Strings.Left(txtprov.Text, 30), txtnumfac.Text, 1, 0) Then
+                            ' The row is marked reversed as soon as its stock is, so a later step
+                            ' that throws does not leave it to be reversed again.
+                            DbProductos.Item(57, recorrido).Value = "OK"
 
                             'Las compras de lotes se quitan y si los lotes estan establecidos en la compra se remueven tambien.
                             If DbProductos.Item(37, recorrido).Value <> "" And DbProductos.Item(38, recorrido).Value <> "" Then
@@ -50,7 +53,6 @@ Partial Public Class compraspro
                             ' The quantity reported is column 1 times column 35, e.g. 3 and 12
                             ' give 36.
                             InformaAlModificarInventario(Main.LblFecaja.Text, 2, DbProductos.Item(2, recorrido).Value, DbProductos.Item(3, recorrido).Value, CDbl(DbProductos.Item(1, recorrido).Value) * CDbl(DbProductos.Item(35, recorrido).Value), CDbl(DbProductos.Item(10, recorrido).Value), DbProductos.Item(6, recorrido).Value, Main.LblFecaja.Text, PrepararFormatoTimeFree(Main.lblhora.Text), "Anulación de Compra # " & txtnumfac.Text & " " & Strings.Left(txtprov.Text, 20), UsuarioEnMemoriaTemporal, YoSoy, False, CShort(DevMonedaID(DbProductos.Item(20, recorrido).Value)))
-                            DbProductos.Item(57, recorrido).Value = "OK"
                         Else
                             ' A failed row does not stop the loop; the rows after it are still
                             ' reversed, and only the count decides the result.
@@ -78,6 +80,7 @@ Partial Public Class compraspro
                                                                       CDbl(DbProductos.Item(53, recorrido).Value),
                                                                       CDbl(DbProductos.Item(54, recorrido).Value),
                                                                       "Anular Nota de Credito Anterior: " & Strings.Left(txtprov.Text, 30), txtnumfac.Text, 0, CInt(Val(lblcompran.Text))) Then
+                            DbProductos.Item(57, recorrido).Value = "OK"
 
                             'Las Notas de Credito de lotes se quitan y si los lotes estan establecidos en la compra se remueven tambien.
                             If DbProductos.Item(37, recorrido).Value <> "" And DbProductos.Item(38, recorrido).Value <> "" Then
@@ -88,7 +91,6 @@ Partial Public Class compraspro
                                                              CDbl(DbProductos.Item(48, recorrido).Value), CDbl(DbProductos.Item(49, recorrido).Value), CDbl(DbProductos.Item(50, recorrido).Value), CDbl(DbProductos.Item(51, recorrido).Value), CDbl(DbProductos.Item(52, recorrido).Value), CDbl(DbProductos.Item(53, recorrido).Value), CDbl(DbProductos.Item(54, recorrido).Value))
                             End If
                             InformaAlModificarInventario(Main.LblFecaja.Text, 0, DbProductos.Item(2, recorrido).Value, DbProductos.Item(3, recorrido).Value, CDbl(DbProductos.Item(1, recorrido).Value) * CDbl(DbProductos.Item(35, recorrido).Value), CDbl(DbProductos.Item(10, recorrido).Value), DbProductos.Item(6, recorrido).Value, Main.LblFecaja.Text, PrepararFormatoTimeFree(Main.lblhora.Text), "Anulación de Nota de Crédito # " & txtnumfac.Text & " " & Strings.Left(txtprov.Text, 20), UsuarioEnMemoriaTemporal, YoSoy, False, CShort(DevMonedaID(DbProductos.Item(20, recorrido).Value)))
-                            DbProductos.Item(57, recorrido).Value = "OK"
                         Else
                             erroressilencianoscopion = erroressilencianoscopion + 1
                             DbProductos.Item(57, recorrido).Value = "NO"
@@ -100,8 +102,6 @@ Partial Public Class compraspro
                 ' This blocks the UI thread for 100 ms per row, so 50 rows take at least five
                 ' seconds.
                 Thread.Sleep(100)
-                ' Column 56 is set to "OK" for every row visited, whether or not it was reversed.
-                DbProductos.Item(56, recorrido).Value = "OK"
             Next
             Dim CuandoPasa As Boolean = False
             If erroressilencianoscopion > 0 Then

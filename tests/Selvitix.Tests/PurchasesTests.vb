@@ -611,4 +611,43 @@ Public Class PurchasesTests
             Assert.Equal(0L, CLng(Consultar("select count(*) from peislr")))
         End Using
     End Sub
+
+    ' A new purchase of 3 of P001 at 10 on the 16% rate, its line added as "add" does.
+    Private Shared Function CompraDeTres() As compraspro
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
+        CarpetaDeDatos("compras", "Servicios")
+        Dim f As New compraspro
+        f.Show()
+        f.tlnueva.PerformClick()
+        f.txtidprov.Text = "1" : f.txtprov.Text = "ALFA" : f.txtrifprov.Text = "J-1" : f.txtnumfac.Text = "F400" : f.txtcontrol.Text = "C400"
+        f.TabControl1.SelectTab(1)
+        f.LlamaListas() : f.Siloca()
+        Assert.True(f.Buscar_producto_enCompras("P001", 0))
+        f.txtexistencia.Text = "3" : f.txtcosto.Text = "10" : f.txtprecio1.Text = "20"
+        f.AplicarFormula() : f.CalculoPreciosVenta()
+        f.PulsarBotondeAgregar()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub AVoidRunAgainAfterAFailureTakesNothingFromALineThatWasNeverApplied()
+        CrearBase()
+        Consultar("insert into productos(pcode,pdescribe,pexiste,pcosto,pventa1,pporc1,piva) values('P002','AZUCAR',7,5,8,60,1)")
+        Dim f As compraspro = CompraDeTres()
+        Try
+            Assert.True(f.Buscar_producto_enCompras("P002", 0))
+            f.txtexistencia.Text = "2" : f.txtcosto.Text = "5" : f.txtprecio1.Text = "8"
+            f.AplicarFormula() : f.CalculoPreciosVenta()
+            f.PulsarBotondeAgregar()
+            ' The 3 of P001 were applied, the apply of the 2 of P002 failed. The void is run, then run
+            ' again, as after a void that failed on another line: P001 loses its 3 once, P002 nothing.
+            f.DbProductos.Item(56, 0).Value = "OK" : f.DbProductos.Item(56, 1).Value = "NO"
+            f.Des_aplicarTe()
+            f.Des_aplicarTe()
+            Assert.Equal(2.0, CDbl(Consultar("select pexiste from productos where pcode='P001'")))
+            Assert.Equal(7.0, CDbl(Consultar("select pexiste from productos where pcode='P002'")))
+        Finally
+            f.Close() : f.Dispose()
+        End Try
+    End Sub
 End Class
