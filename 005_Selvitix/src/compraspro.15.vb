@@ -47,8 +47,8 @@ Partial Public Class compraspro
             Label102.Text = "EXENTO DE " & IVApais.ToString
         End If
 
-        ' Whether this label is rewritten depends on its own current text.
-        If Label102.Text <> "EXENTO DE " & IVApais.ToString Then
+        ' The rate caption is written only when one of the listed tax options is chosen.
+        If cmbivaImporta1.Text = DevTaxNameSTR(1) OrElse cmbivaImporta1.Text = DevTaxNameSTR(2) OrElse cmbivaImporta1.Text = DevTaxNameSTR(3) Then
             Label102.Text = IVApais.ToString & " a " & My_Formati(coef, DecTot, 0)
         End If
 
