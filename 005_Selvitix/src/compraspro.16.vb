@@ -157,7 +157,7 @@ Partial Public Class compraspro
         Iva1 = Iva1 - DescuentosX1
         DescuentosX2 = DescuentosX2 + DescuentosX1
 
-        DescuentosX1 = My_Formati((Iva1 * CDbl(txtrec.Text)) / 100, DecTot, 0)
+        AjustLinea = My_Formati((Iva1 * CDbl(txtrec.Text)) / 100, DecTot, 0)
         Iva1 = Iva1 + AjustLinea
         RecargosX3 = RecargosX3 + AjustLinea
 
@@ -174,7 +174,7 @@ Partial Public Class compraspro
         Iva2 = Iva2 - DescuentosX1
         DescuentosX2 = DescuentosX2 + DescuentosX1
 
-        DescuentosX1 = My_Formati((Iva2 * CDbl(txtrec.Text)) / 100, DecTot, 0)
+        AjustLinea = My_Formati((Iva2 * CDbl(txtrec.Text)) / 100, DecTot, 0)
         Iva2 = Iva2 + AjustLinea
         RecargosX3 = RecargosX3 + AjustLinea
 
@@ -191,7 +191,7 @@ Partial Public Class compraspro
         Iva3 = Iva3 - DescuentosX1
         DescuentosX2 = DescuentosX2 + DescuentosX1
 
-        DescuentosX1 = My_Formati((Iva3 * CDbl(txtrec.Text)) / 100, DecTot, 0)
+        AjustLinea = My_Formati((Iva3 * CDbl(txtrec.Text)) / 100, DecTot, 0)
         Iva3 = Iva3 + AjustLinea
         RecargosX3 = RecargosX3 + AjustLinea
 
@@ -208,7 +208,7 @@ Partial Public Class compraspro
         Iva4 = Iva4 - DescuentosX1
         DescuentosX2 = DescuentosX2 + DescuentosX1
 
-        DescuentosX1 = My_Formati((Iva4 * CDbl(txtrec.Text)) / 100, DecTot, 0)
+        AjustLinea = My_Formati((Iva4 * CDbl(txtrec.Text)) / 100, DecTot, 0)
         Iva4 = Iva4 + AjustLinea
         RecargosX3 = RecargosX3 + AjustLinea
 
@@ -225,7 +225,7 @@ Partial Public Class compraspro
         Iva5 = Iva5 - DescuentosX1
         DescuentosX2 = DescuentosX2 + DescuentosX1
 
-        DescuentosX1 = My_Formati((Iva5 * CDbl(txtrec.Text)) / 100, DecTot, 0)
+        AjustLinea = My_Formati((Iva5 * CDbl(txtrec.Text)) / 100, DecTot, 0)
         Iva5 = Iva5 + AjustLinea
         RecargosX3 = RecargosX3 + AjustLinea
 
@@ -242,7 +242,7 @@ Partial Public Class compraspro
         Ivaex = Ivaex - DescuentosX1
         DescuentosX2 = DescuentosX2 + DescuentosX1
 
-        DescuentosX1 = My_Formati((Ivaex * CDbl(txtrec.Text)) / 100, DecTot, 0)
+        AjustLinea = My_Formati((Ivaex * CDbl(txtrec.Text)) / 100, DecTot, 0)
         Ivaex = Ivaex + AjustLinea
         RecargosX3 = RecargosX3 + AjustLinea
 

@@ -650,4 +650,19 @@ Public Class PurchasesTests
             f.Close() : f.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ASurchargeTypedOnAPurchaseIsAddedToItsBaseAndTotal()
+        CrearBase()
+        Dim f As compraspro = CompraDeTres()
+        Try
+            ' A 10% surcharge: 30 of base and 3 of surcharge, and 16% of tax on the 33.
+            f.txtrec.Text = "10"
+            f.SumarCompra()
+            Assert.Equal(3.0, CDbl(f.LblRecGlobal.Text))
+            Assert.Equal(38.28, CDbl(f.lbltotalfinal.Text), 2)
+        Finally
+            f.Close() : f.Dispose()
+        End Try
+    End Sub
 End Class
