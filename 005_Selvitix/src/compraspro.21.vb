@@ -107,7 +107,7 @@ Partial Public Class compraspro
         TableLayoutPanel6.RowStyles(5).Height = 24
         TableLayoutPanel6.RowStyles(6).Height = 24
         TableLayoutPanel6.RowStyles(7).Height = 190
-        TableLayoutPanel6.Height = TableLayoutPanel6.Height - 582
+        TableLayoutPanel6.Height = 582
     End Sub
 
     Private Sub Txtnaci_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtnaci.KeyPress
@@ -519,10 +519,10 @@ Partial Public Class compraspro
         linklabelcostos.ForeColor = MyColorDordaBex
     End Sub
 
-    Private Sub linklabelimporta_MouseHover(sender As Object, e As System.EventArgs) Handles linklabelbase.MouseHover
+    Private Sub linklabelimporta_MouseHover(sender As Object, e As System.EventArgs) Handles linklabelimporta.MouseHover
         linklabelimporta.ForeColor = Color.Red
     End Sub
-    Private Sub linklabelimporta_MouseLeave(sender As Object, e As System.EventArgs) Handles linklabelbase.MouseLeave
+    Private Sub linklabelimporta_MouseLeave(sender As Object, e As System.EventArgs) Handles linklabelimporta.MouseLeave
         linklabelimporta.ForeColor = MyColorDordaBex
     End Sub
 
