@@ -293,6 +293,7 @@ Partial Public Class compraspro
         txtfixbase2.Text = CDbl(lbl2.Text)
         txtfixbase3.Text = CDbl(lbl3.Text)
         txtfixbase4.Text = CDbl(lbl4.Text)
+        txtfixbase5.Text = CDbl(lbl5.Text)
 
         Dim desc(5) As Double
         desc(0) = CDbl(txtdescuentogex.Text)
@@ -307,6 +308,7 @@ Partial Public Class compraspro
         txtdescuentog2.Text = 0
         txtdescuentog3.Text = 0
         txtdescuentog4.Text = 0
+        txtdescuentog5.Text = 0
         SumarCompra()
         Ajustarfixes()
         flp.Left = 70
@@ -341,7 +343,7 @@ Partial Public Class compraspro
         txtdescuentog2.Text = My_Formati(CDbl(lbl2.Text) - Ajustbase2, DecTot, 1)
         txtdescuentog3.Text = My_Formati(CDbl(lbl3.Text) - Ajustbase3, DecTot, 1)
         txtdescuentog4.Text = My_Formati(CDbl(lbl4.Text) - Ajustbase4, DecTot, 1)
-        txtdescuentog5.Text = My_Formati(CDbl(lbl5.Text) - Ajustbase4, DecTot, 1)
+        txtdescuentog5.Text = My_Formati(CDbl(lbl5.Text) - newAjsutbase, DecTot, 1)
         txtdescuentogex.Text = My_Formati(CDbl(lblex.Text) - AjustExento, DecTot, 1)
 
         ' The new total adds every typed base, the exempt amount, the four tax amounts and freight
