@@ -258,7 +258,7 @@ Partial Public Class compraspro
             Exit Sub
         End If
         Dim otra As Short
-        otra = MsgBox("Codigo # " & DbProductos(1, slrow1).Value & vbCrLf & "¿Confirme que desea eliminar este producto?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Compras")
+        otra = MsgBox("Codigo # " & DbProductos(2, slrow1).Value & vbCrLf & "¿Confirme que desea eliminar este producto?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Compras")
         If otra = 7 Then Exit Sub 'no
         DbProductos.Rows.RemoveAt(slrow1)
         tlremoveitem.Enabled = False
