@@ -96,7 +96,7 @@ Partial Public Class compraspro
         End If
         If FecAplicacion > Fecotizacion Then
             MsgBox("¡La fecha de aplicación es mayor a la actual!", 48, "Compras")
-            txtdateemite.Focus()
+            txtdateaplica.Focus()
             Exit Sub
         End If
 
@@ -107,7 +107,7 @@ Partial Public Class compraspro
         End If
         ' Asks for confirmation when the application month is earlier than the emission month,
         ' e.g. emission in March and application in February of the same year.
-        If FecAplicacion.Month < Fecemision.Month And FecAplicacion.Year <= Fecemision.Year Then
+        If FecAplicacion.Year * 12 + FecAplicacion.Month < Fecemision.Year * 12 + Fecemision.Month Then
             Dim resdates As Short : Dim aclaradatesTXT As String
             MsgBox("¡El Mes (Fecha)de Aplicación de esta compra es menor al mes(Periodo) en curso!", 48, "Fecha de Registro: " & txtdateaplica.Value & " Fecha de Hoy: " & Main.LblFecaja.Text)
             aclaradatesTXT = "Fecha de Emisión: " & txtdateemite.Value & ",Fecha de Aplicación: " & txtdateaplica.Text & ControlChars.NewLine & "¿Desea Permitir este Cambio? "
