@@ -66,7 +66,7 @@ Partial Public Class compraspro
                     lbltotalfinal.Text = My_Formati(CDbl(MyData.Rows(0).Item("Buy_total").ToString), DecTot, 1)
                     cmbtipodoc.Text = TipoDocCompraGastosSTR(Val(MyData.Rows(0).Item("Buy_doc").ToString))
                     If txtna.Text = "" And (TipoDocCompraGastosINT(cmbtipodoc.Text) = 1) Then
-                        cmbtipodoc.Text = TipoDocCompraGastosINT(0)
+                        cmbtipodoc.Text = TipoDocCompraGastosSTR(0)
                     End If
                     cmbDefinitionDeuda.Text = DevMonedaSTR(Val(MyData.Rows(0).Item("buy_define").ToString))
                     ' Runs only after cmbtipodoc holds its final value for this row.
