@@ -182,10 +182,6 @@ Partial Public Class compraspro
             If Not txtprecio4.Text = "" Then
                 txtprecio4.SelectionStart = 0
                 txtprecio4.SelectionLength = Len(txtprecio4.Text)
-            Else
-                ' Unlike the other boxes, an empty box here leaves before the highlight is set. It
-                ' keeps its normal colour while focused, and LostFocus still resets it to Window.
-                Exit Sub
             End If
             txtprecio4.BackColor = System.Drawing.Color.LightGreen
         End If
