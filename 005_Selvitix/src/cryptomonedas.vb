@@ -43,6 +43,7 @@ Public Class cryptomonedas
 
                 FileClose(1)
             Catch ex As Exception
+                Return PreparaErrAnswer(199, "No se encontraron los Datos")
             Finally
                 FileClose(1)
             End Try
@@ -97,12 +98,13 @@ Public Class cryptomonedas
 
             Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(Parameter) 'crea la pichea de solicitud
             request.ContentType = "application/x-www-form-urlencoded"
-            Dim response As System.Net.WebResponse = request.GetResponse()
+            Using response As System.Net.WebResponse = request.GetResponse()
             Dim datastream As IO.Stream = response.GetResponseStream()
             Dim reader As New IO.StreamReader(datastream)
-            Dim respuesta() As String = Split(reader.ReadToEnd(), " ")
+            Dim respuesta As String = reader.ReadToEnd()
 
-            Return respuesta(0)
+            Return respuesta
+            End Using
         Catch ex As Exception
             Return PreparaErrorJasonA(1, " // Get PR-" & Err.Number & " " + ex.Message)
         End Try
@@ -118,7 +120,7 @@ Public Class cryptomonedas
 
         Dim postData As String = New String(paramSTR.ToCharArray())
 
-        Dim encoding As System.Text.ASCIIEncoding = New System.Text.ASCIIEncoding()
+        Dim encoding As System.Text.UTF8Encoding = New System.Text.UTF8Encoding()
         Dim byteData As Byte() = encoding.GetBytes(postData)
 
         Try
@@ -129,7 +131,7 @@ Public Class cryptomonedas
 
             End Using
 
-            Dim response As System.Net.WebResponse = request.GetResponse()
+            Using response As System.Net.WebResponse = request.GetResponse()
             Dim resultforResp As String = "Ninguna"
 
             Select Case CType(response, System.Net.HttpWebResponse).StatusCode
@@ -149,6 +151,7 @@ Public Class cryptomonedas
             End Select
 
             Return resultforResp
+            End Using
 
         Catch ex As Exception
             Return PreparaErrorJasonA(Err.Number, Err.Description)
@@ -180,7 +183,7 @@ Public Class cryptomonedas
 
             End Using
 
-            Dim response As System.Net.WebResponse = request.GetResponse()
+            Using response As System.Net.WebResponse = request.GetResponse()
             Dim resultforResp As String = "Ninguna"
             Dim Respuest As Int32 = CType(response, System.Net.HttpWebResponse).StatusCode
 
@@ -200,6 +203,7 @@ Public Class cryptomonedas
             End Select
 
             Return resultforResp
+            End Using
 
         Catch ex As Exception
             Return PreparaErrorJasonA(Err.Number, Err.Description)
