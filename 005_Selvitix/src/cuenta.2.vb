@@ -264,12 +264,11 @@ Partial Public Class Cuenta
                     ' the loop; rows added before it stay in the grid.
                     nFav = MyData.Rows(i)("ciafavor").ToString
                     nFav1 = MyData.Rows(i)("ciafavor1").ToString
-                    ' Example with rate 40, ciafavor 400 and ciafavor1 10: ciafavor1 becomes 400.
-                    ' If the display currency is not Mone, all three are then divided by 40,
-                    ' giving 10 and 10.
-                    nFav1 = nFav1 * NvVel
+                    ' Each extra balance is scaled by the rate of its own currency. If the display
+                    ' currency is not Mone, all three are then divided by the display rate.
+                    nFav1 = nFav1 * ModMain.DevMonedaValorcambioInternaDBL(Monex1.ToString)
                     nFav2 = MyData.Rows(i)("ciafavor2").ToString
-                    nFav2 = nFav2 * NvVel
+                    nFav2 = nFav2 * ModMain.DevMonedaValorcambioInternaDBL(Monex2.ToString)
                     If Not Nmoneda = Mone.ToString Then 'Sólo en Proveedores y en clientes no aplica!!!!
                         nFav = My_Formati(CDbl(nFav / NvVel), DecTot, 0)
                         nFav1 = My_Formati(CDbl(nFav1 / NvVel), DecTot, 0)
@@ -285,6 +284,8 @@ Partial Public Class Cuenta
         Catch ex As Exception
             ' Also closes the connection when a row fails, so it is never left open.
             CN_Close(CoN)
+            SumarClientesCtasporPagar()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
