@@ -152,9 +152,9 @@ Partial Public Class Cuenta
             lWhere1 = " where " & lFechaFormat & "='" & FechaFormatedYMD(fecha1) & "'"
         End If
 
-        ' The supplier condition is added whenever nidProveeOrCustomer is positive. Its text comes
+        ' The supplier condition is added when nidProveeOrCustomer is positive and sWhere is set. Its text comes
         ' from sWhere, which only the "Por proveedor" criterion fills.
-        If nidProveeOrCustomer > 0 Then
+        If nidProveeOrCustomer > 0 AndAlso sWhere <> "" Then
             If lWhere1 = "" Then
                 lWhere1 = " where " & sWhere
             Else
@@ -284,6 +284,7 @@ Partial Public Class Cuenta
             SumarProveedoresCtasporPagar_new()
         Catch ex As Exception
             CN_Close(CoN)
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
