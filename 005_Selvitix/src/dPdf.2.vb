@@ -146,7 +146,7 @@ Partial Public Class dPdf
                 cb.SetFontAndSize(bf_helv_bold, 8)
                 cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "Vendedor:", calcularmed(FM.Plt_Opciones(22) + 250), y, 0)
                 cb.SetFontAndSize(bf_helv_normal, 9)
-                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, vendedor, calcularmed(FM.Plt_Opciones(22) + 205), y, 0)
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, vendedor, calcularmed(FM.Plt_Opciones(22) + 255), y, 0)
             End If
 
             y = y - 10
@@ -275,7 +275,7 @@ Partial Public Class dPdf
                 End If
                 If moned = Mone.ToString Then
                     Dim Mon1 As Double = LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex1.ToString), Xpr, Monex1.ToString)
-                    Dim Mon2 As Double = LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex1.ToString), Xpr, Monex2.ToString)
+                    Dim Mon2 As Double = LTmonedaCH(DevMonedaValorcambioDeCobroDBL(Monex2.ToString), Xpr, Monex2.ToString)
 
                     If FM.Plt_Opciones(12) = 1 Then
                         cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, My_Formati(Mon1, DecTot, 1), calcularmed(FM.Plt_Opciones(14)), y, 0)
@@ -386,6 +386,14 @@ Partial Public Class dPdf
                     End If
                     If FM.Plt_Opciones(30) = 1 Then
                         cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "Precio " & moned, calcularmed(FM.Plt_Opciones(37)), y, 0)
+                    End If
+                    If moned = Mone.ToString Then
+                        If FM.Plt_Opciones(12) = 1 Then
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "Precio " & Monex1.ToString, calcularmed(FM.Plt_Opciones(14)), y, 0)
+                        End If
+                        If FM.Plt_Opciones(13) = 1 Then
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "Precio " & Monex2.ToString, calcularmed(FM.Plt_Opciones(15)), y, 0)
+                        End If
                     End If
                     If FM.Plt_Opciones(31) = 1 Then
                         cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "Sub Total " & moned, calcularmed(FM.Plt_Opciones(38)), y, 0)
@@ -577,7 +585,16 @@ Partial Public Class dPdf
             ' partial file is removed.
             If IO.File.Exists(NombreArchivo) Then
                 If doc.IsOpen Then
-                    doc.Close()
+                    Try
+                        If cb IsNot Nothing Then cb.EndText()
+                    Catch ex3 As Exception
+
+                    End Try
+                    Try
+                        doc.Close()
+                    Catch ex4 As Exception
+
+                    End Try
                 End If
                 If Archivo IsNot Nothing Then Archivo.Close()
                 Try
