@@ -186,7 +186,7 @@ Partial Public Class dPdf
                 cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "Vendedor:", calcularmed(DgGen.Plt_Opciones(22) + 250), cy, 0)
 
                 cb.SetFontAndSize(Courier, 9)
-                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, vendedor, calcularmed(DgGen.Plt_Opciones(22) + 213), cy, 0)
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, vendedor, calcularmed(DgGen.Plt_Opciones(22) + 255), cy, 0)
 
             End If
 
@@ -339,7 +339,7 @@ Partial Public Class dPdf
                             ' The discount text is printed at size 5. Size 7 must be restored
                             ' afterwards because the rest of the row uses it.
                             cb.SetFontAndSize(Courier, 5)
-                            dcto = Selvitix.ModMain.My_Formati(iu_fin * oGrid(0, cuenta).Value, Selvitix.ModMain.DecTot, 0)
+                            dcto = Selvitix.ModMain.My_Formati((iu - y1) * oGrid(0, cuenta).Value, Selvitix.ModMain.DecTot, 0)
                             cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, x1, calcularmed(DgGen.Plt_Opciones(51)), cy, 0)
                             cb.SetFontAndSize(Courier, 7)
                         End If
@@ -508,7 +508,7 @@ Partial Public Class dPdf
                         cb.SetFontAndSize(Courier_Bold, 8)
                         cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "Vendedor:", calcularmed(DgGen.Plt_Opciones(22) + 250), cy, 0)
                         cb.SetFontAndSize(Courier, 9)
-                        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, vendedor, calcularmed(DgGen.Plt_Opciones(22) + 213), cy, 0)
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, vendedor, calcularmed(DgGen.Plt_Opciones(22) + 255), cy, 0)
                     End If
 
                     cy = cy - 10
@@ -901,6 +901,10 @@ Partial Public Class dPdf
         Catch ex As Exception
             If File.Exists(NombreArchivo) Then
                 If documento.IsOpen() Then
+                    Try
+                        If cb IsNot Nothing Then cb.EndText()
+                    Catch exText As Exception
+                    End Try
                     documento.Close()
                 End If
                 If Archivo IsNot Nothing Then Archivo.Close()
