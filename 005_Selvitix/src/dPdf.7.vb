@@ -121,7 +121,7 @@ Partial Public Class dPdf
             Oblo(67) = Val(Lns(69))
             Oblo(68) = Val(Lns(70))
             Oblo1(1) = Lns(13)
-            Oblo1(2) = ""
+            If Oblo1.Length > 2 Then Oblo1(2) = ""
 
             CargarConfDoc = True
 
