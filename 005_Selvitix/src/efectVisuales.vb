@@ -6,7 +6,9 @@ Public Class efectVisuales
             ' The folder needs its trailing separator.
             fs = New System.IO.FileStream(nrutatal + nfile1, IO.FileMode.Open, IO.FileAccess.Read)
             Try
-                pbpic.Image = System.Drawing.Image.FromStream(fs)
+                Using tmpImg As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+                    pbpic.Image = New System.Drawing.Bitmap(tmpImg)
+                End Using
                 fs.Close()
                 fs.Dispose()
             Catch ex As Exception
@@ -20,7 +22,7 @@ Public Class efectVisuales
     End Sub
 
     Friend Function Lighter(ByVal imgLight As System.Drawing.Image, ByVal level As Integer, ByVal nRed As Integer, ByVal nGreen As Integer, ByVal nBlue As Integer) As Image
-        Dim gr As Graphics
+        Dim gr As Graphics = Nothing
         Dim scale As Integer
 
         Try
@@ -33,11 +35,13 @@ Public Class efectVisuales
             temp_pen = New Pen(Color.FromArgb(scale, nRed, nGreen, nBlue), imgLight.Width * 2)
 
             gr.DrawLine(temp_pen, -1, -1, imgLight.Width, imgLight.Height)
+            temp_pen.Dispose()
             gr.Save()
             gr.Dispose()
 
             Lighter = imgLight
         Catch ex As Exception
+            If gr IsNot Nothing Then gr.Dispose()
             Lighter = Nothing
         End Try
     End Function
