@@ -517,7 +517,8 @@ Partial Public Class Etiquet
         Dim ac As Integer
         Dim elprecio As Double = 0
         For ac = 0 To Db1.RowCount - 1
-            If IsNumeric(Db1.Item(2, ac).Value) Then elprecio = Db1.Item(2, ac).Value
+            If Not IsNumeric(Db1.Item(2, ac).Value) Then Continue For
+            elprecio = Db1.Item(2, ac).Value
             Dim Li1 As Integer = 0
             ' Li1 is 1 when the old currency is Monex1 and 0 otherwise. It selects which currency
             ' DevMonedaSTR names for the upward step.
