@@ -154,16 +154,16 @@ Partial Public Class Gastos
             Exit Sub
         ElseIf DateAplica > DateCaja Then
             MsgBox("¡La fecha de aplicación es mayor a la actual!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Gastos")
-            txtdateemite.Focus()
+            txtdateaplica.Focus()
             Exit Sub
         ElseIf DateAplica > DateCaja Then
             MsgBox("¡No puede Registrar una compra con fecha de Aplicación superior a la actual!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fecha de Registro: " & txtdateaplica.Text & " -  Fecha de Hoy: " & Main.LblFecaja.Text)
             txtdateaplica.Focus()
             Exit Sub
         End If
-        ' Only months are compared, within the same or an earlier year. For example, emission in
+        ' Months are compared within the same year, and any earlier year also asks. For example, emission in
         ' month 5 and application in month 4 of the same year ask for confirmation.
-        If DateAplica.Month < FechaEmisionDocumento.Month And DateAplica.Year <= FechaEmisionDocumento.Year Then
+        If DateAplica.Year < FechaEmisionDocumento.Year Or (DateAplica.Month < FechaEmisionDocumento.Month And DateAplica.Year = FechaEmisionDocumento.Year) Then
             MsgBox("¡El Mes (Fecha)de Aplicación de esta compra es menor al mes(Periodo) en curso!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fecha de Registro: " & txtdateaplica.Value & " Fecha de Hoy: " & Main.LblFecaja.Text)
             Dim regreso As Int16 = MsgBox("Fecha de Emisión: " & txtdateemite.Value & ",Fecha de Aplicación: " & txtdateaplica.Text & vbCrLf & "¿Desea Permitir este Cambio? ", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Fecha de Aplicación distinta a Emisión")
             If regreso = MsgBoxResult.No Then
@@ -267,10 +267,10 @@ Partial Public Class Gastos
                            "gb2=" & Replace(CDbl(txtbase2.Text), ",", ".") & ",gb3=" & PrepararMontosDBLparaDB(CDbl(txtbase3.Text)) & ",gb4=" & PrepararMontosDBLparaDB(0) & ",gbex=" & PrepararMontosDBLparaDB(CDbl(txtexento.Text)) & ",gbiva1=" & PrepararMontosDBLparaDB(CDbl(lbli1.Text)) & ",gbiva2=" & PrepararMontosDBLparaDB(CDbl(lbli2.Text)) & ",gbiva3=" & PrepararMontosDBLparaDB(CDbl(lbli3.Text)) & "," &
                            "gbiva4=" & 0 & ",gvaliv1=" & PrepararMontosDBLparaDB(LocalIva(0)) & ",gvaliv2=" & PrepararMontosDBLparaDB(LocalIva(1)) & ",gvaliv3=" & PrepararMontosDBLparaDB(LocalIva(2)) & ",gvaliv4=0,gbtotal=" & PrepararMontosDBLparaDB(TotBs) & ",gotrsaldoajustado=" & PrepararMontosDBLparaDB(TotBsAju) & ",gtipo=" & LoDevConditionINT(cmbcondicion.Text) & ",gintro=" & DevolverCaracteristicasINT(cmbcaracteristicas.Text) & ",gfiscal=" & Val(chkentra.CheckState) & ",gusuario='" & MySqlHelper.EscapeString(UsuarioEnMemoriaTemporal) & "',gequipo='" & MySqlHelper.EscapeString(YoSoy) & "',gnota=" & ModMain.TipoDocCompraGastosINT(cmbtipodoc.Text) &
                            ",gtasacambio=" & PrepararMontosDBLparaDB(CDbl(txttasacambio.Text)) & ",gmoneda=" & ModMain.DevMonedaID(cmbtipomenda.Text) & ",g_flete2=" & Val(chknodeducible.CheckState) & ",gdefine=0,gpercibido=" & PrepararMontosDBLparaDB(CDbl(txtpercibido.Text)) & ",gigtf=" & PrepararMontosDBLparaDB(CDbl(txtigtf.Text)) & ",bpagoscode=" & Val(LblPedidoE.Text) & " where gref='" & NumeroEditar & "'", 0) = True Then
+                ' Ledger rows of this reference are deleted first, so the new post replaces
+                ' the earlier one instead of adding a second.
+                CrearVarios("delete from lbcompras where lbref=" & NumeroEditar, 1)
                 If chkentra.CheckState = CheckState.Checked Then
-                    ' Ledger rows of this reference are deleted first, so the new post replaces
-                    ' the earlier one instead of adding a second.
-                    CrearVarios("delete from lbcompras where lbref=" & NumeroEditar, 1)
                     EntradaControl = True
                 End If
             Else
