@@ -25,7 +25,7 @@ Partial Public Class iServicios
         End If
         ' An empty department is saved as SERVICIO.
         If txtdepartamento.Text = "" Then txtdepartamento.Text = "SERVICIO"
-        ' Non-numeric entries become 0 so the CDbl calls in the comparisons and the UPDATE below
+        ' Non-numeric entries become 0 so the CDbl calls in the comparisons and the save below
         ' do not throw on these fields.
         If Not IsNumeric(txtpr1.Text) Then txtpr1.Text = 0
         If Not IsNumeric(txtpr2.Text) Then txtpr2.Text = 0
@@ -35,6 +35,13 @@ Partial Public Class iServicios
         If Not IsNumeric(txtmaxdesc.Text) Then txtmaxdesc.Text = 0
         If Not IsNumeric(lblCostoOtrMoney.Text) Then lblCostoOtrMoney.Text = 0
         If Not IsNumeric(lblcostohistoric.Text) Then lblcostohistoric.Text = 0
+        If Not IsNumeric(txtcostfact.Text) Then txtcostfact.Text = 0
+        If Not IsNumeric(txtprcosto1.Text) Then txtprcosto1.Text = 0
+        If Not IsNumeric(txtprcosto2.Text) Then txtprcosto2.Text = 0
+        If Not IsNumeric(txtprecio1.Text) Then txtprecio1.Text = 0
+        If Not IsNumeric(txtprecio2.Text) Then txtprecio2.Text = 0
+        If Not IsNumeric(txtprecio3.Text) Then txtprecio3.Text = 0
+        If Not IsNumeric(txtprecio4.Text) Then txtprecio4.Text = 0
         'ahora verificar que el precio no sea menor al costo 
         If CDbl(lblpreciop1.Text) < CDbl(lblcostofullMain.Text) Or CDbl(lblpreciop2.Text) > 0 And CDbl(lblpreciop2.Text) < CDbl(lblcostofullMain.Text) Or CDbl(lblpreciop3.Text) > 0 And CDbl(lblpreciop3.Text) < CDbl(lblcostofullMain.Text) Or CDbl(lblpreciop4.Text) > 0 And CDbl(lblpreciop4.Text) < CDbl(lblcostofullMain.Text) Then
             ' This is only a warning and saving continues. Tier 1 is always compared with cost,

@@ -658,4 +658,23 @@ Public Class InventoryTests
         Assert.Equal(127.6, CDbl(Valor("select sventa1 from servicios where scode='SV1'")))
         Assert.Equal(10.0, CDbl(Valor("select sporc1 from servicios where scode='SV1'")))
     End Sub
+    <Fact>
+    Public Sub AServiceEditedWithAnEmptyPriceBoxIsSavedWithThatPriceAtZero()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        Dim f As New iServicios
+        f.Show()
+        f.txtsearch.Text = "s2"
+        GetType(iServicios).GetMethod("Txtsearch_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.txtsearch, New System.Windows.Forms.KeyPressEventArgs(ChrW(13))})
+        f.txtdescribe.Text = "Soporte" : f.txtprecio1.Text = "50" : f.txtprecio2.Text = "30"
+        f.GuardarToolStripMenuItem.PerformClick()
+        Assert.Equal(30.0, CDbl(Valor("select sventa2 from servicios where scode='S2'")))
+        ' With no cost the prices are not worked out again, so the emptied box stays empty.
+        f.ModificarYAgregarToolStripMenuItem.PerformClick()
+        f.txtprecio2.Text = ""
+        f.GuardarToolStripMenuItem.PerformClick()
+        f.Close()
+        Assert.Equal(0.0, CDbl(Valor("select sventa2 from servicios where scode='S2'")))
+    End Sub
 End Class
