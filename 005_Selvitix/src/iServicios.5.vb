@@ -97,7 +97,7 @@ Partial Public Class iServicios
         End If
         ' Normalises the new code: uppercased, apostrophes and slashes dropped, dots turned into
         ' commas, so "ab.1/x" becomes "AB,1X".
-        nvocod = Replace(Replace(Replace(Replace(nvocod.ToUpper, "'", ""), "/", ""), "\", ""), ".", ",")
+        nvocod = Trim(Strings.Left(Replace(Replace(Replace(Replace(nvocod.ToUpper, "'", ""), "/", ""), "\", ""), ".", ","), 15))
         ' Tag holds the previous code for the WHERE clauses below, and it is cleared once the
         ' change is done.
         txtcode.Tag = txtcode.Text
@@ -128,6 +128,7 @@ Partial Public Class iServicios
                     Counter = Counter + 1
                 Loop While Counter <= 10
             Catch ex As Exception
+                MsgBox("¡No se pudieron renombrar los archivos asociados al servicio!" & vbNewLine & ex.Message, vbExclamation, "Modificar Código")
             End Try
             ' Reload only after the renames, because they build the old file names from
             ' txtcode.Text.
@@ -404,10 +405,10 @@ Partial Public Class iServicios
             ' currency labels and sale prices are recalculated.
             If CDbl(txtcostfact.Text) = 0 And CDbl(lblCostoOtrMoney.Text) = 0 Then Exit Sub
             CostoTotal = CDbl(txtcostfact.Text) + CDbl(lblprcosto1.Text) + CDbl(lblprcosto2.Text)
-            If CDbl(lblCostoOtrMoney.Text) > 0 And CostoTotal = 0 Then txtcostfact.Text = lblCostoOtrMoney.Text
+            If CDbl(lblCostoOtrMoney.Text) > 0 And CostoTotal = 0 Then txtcostfact.Text = lblCostoOtrMoney.Text : CostoTotal = CDbl(lblCostoOtrMoney.Text)
             lblCostoOtrMoney.Text = My_Formati(CostoTotal, DecTot, 1)
         Else
-            CostoTotal = CDbl(txtcostfact.Text) + CDbl(lblprcosto1.Text) + CDbl(lblprcosto2.Text)
+            CostoTotal = CDbl(txtcostfact.Text) + CDbl(lblprcosto1.Text)
             lblprcosto2.Text = Format((CDbl(lblCostoOtrMoney.Text) - CostoTotal), "0.00")
         End If
         Dim iDp As Integer = DevMonedaID(cmbmonedappal.Text)
