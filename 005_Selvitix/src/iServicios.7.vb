@@ -56,7 +56,7 @@ Partial Public Class iServicios
                                        Reemplazardecimales(MyData.Rows(i)("sporc3").ToString), _
                                        Reemplazardecimales(MyData.Rows(i)("sventa4").ToString), _
                                        Reemplazardecimales(MyData.Rows(i)("sporc4").ToString), _
-                                       DevMonedaSTR(Val(MyData.Rows(i)("siva").ToString)), _
+                                       DevTaxNameSTR(Val(MyData.Rows(i)("siva").ToString)), _
                                        Reemplazardecimales(MyData.Rows(i)("scostoreal").ToString), _
                                        Reemplazardecimales(MyData.Rows(i)("sgastos").ToString), _
                                        Reemplazardecimales(MyData.Rows(i)("sdesc1").ToString), _
