@@ -73,8 +73,8 @@ SELECT dv_code,dv_dateseals,dv_freenow,0,dv_qty,dv_idpedido,'Salida' FROM docven
                         myrowa(1) = "Venta Documento FCT"
                     ElseIf myrowa(1) = "1" Then
                         myrowa(1) = "Devolución NCD"
-                        Salida = ENtrada
-                        ENtrada = 0
+                        ENtrada = Salida
+                        Salida = 0
                     End If
                     ' Val turns a missing or non-numeric order id into 0.
                     myrowa(2) = Val((MyData.Rows.Item(K).Item("Pedido")).ToString)
