@@ -65,7 +65,7 @@ Partial Public Class invent
                     ' Negative commitments are reset to zero directly. Positive ones are released
                     ' through Stock so the combo or product logic runs.
                     If actcomprometido < 0 Then
-                        If CrearVarios("update productos set pcomprometido=0 where pcode='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(actcode) & "'", False) Then rubricontinua = 1
+                        If CrearVarios("update productos set pcomprometido=0 where pcode='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(actcode) & "'", False) Then rubricontinua = 1 Else rubricontinua = 0
                     Else
                         If actId = 1 Then 'Un combo 
                             rubricontinua = h.Des_Combos_Compromete(actcode, actcomprometido, False)
@@ -190,7 +190,7 @@ Partial Public Class invent
     End Function
 
     Private Function Get_ListProductosinPedidos(ByVal Ecode As String, ByVal Idtipo As Integer) As Integer
-        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Exit Function
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return -1
         If Idtipo = 1 Then
             Idtipo = 2
         Else
@@ -218,11 +218,11 @@ Partial Public Class invent
 
         Catch ex As Exception
             CN_Close(CoN)
-            Return 0
+            Return -1
         End Try
     End Function
     Private Function GetChekIncombos(ByVal Ecode As String) As Integer
-        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return 0
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return -1
         MyData = New DataTable
         MyCommand.Connection = CoN
         ' In comboss, ccode2 is the component and ccode1 is the combo that contains it.
@@ -250,12 +250,14 @@ Partial Public Class invent
             For Each eprod As String In Escodes
                 ' Passing 1 maps to type 2, which returns without looking up combos again, so this
                 ' lookup goes only one level deep.
-                stotal = stotal + Get_ListProductosinPedidos(eprod, 1)
+                Dim eres As Integer = Get_ListProductosinPedidos(eprod, 1)
+                If eres < 0 Then Return eres
+                stotal = stotal + eres
             Next
             Return stotal
         Catch ex As Exception
             CN_Close(CoN)
-            Return 0
+            Return -1
         End Try
     End Function
 End Class

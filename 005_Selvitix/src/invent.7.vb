@@ -92,7 +92,9 @@ Partial Public Class invent
         If CDbl(txtcomprometido.Text) = 0 Then Exit Sub
         Dim bII As Integer = Get_ListProductosinPedidos(txtcode.Text, DevTipoProdINT(cmbtipoA.Text))
         Dim DaRespuesta As Short
-        If bII = 0 Then
+        If bII < 0 Then
+            MsgBox("¡Imposible realizar esta operación!", MsgBoxStyle.Exclamation, "Error de Datos")
+        ElseIf bII = 0 Then
             DaRespuesta = MsgBox("¿Seguro que desea Descomprometer este producto?" & vbNewLine & txtcode.Text & " - " & Strings.Left(txtdescribe.Text, 70), MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Corregir existencias")
             If DaRespuesta = 7 Then Exit Sub
             HrespA = False
