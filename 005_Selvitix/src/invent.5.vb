@@ -289,10 +289,6 @@ Partial Public Class invent
             DbEstadistics.Item(0, DbEstadistics.RowCount - 1).Style.BackColor = Color.DarkGray
             DbEstadistics.Item(0, DbEstadistics.RowCount - 1).Style.ForeColor = Color.Yellow
 
-            ' <- Costo Salidas Ajustado->
-            Sumtotalcosfi = Sumtotalcosfi + Sumuntac
-            Sumuntotaldefi = Sumuntotaldefi + Sumuntaun
-
             ' Balance is initial plus entries minus outgoings, for quantity and for cost. Example:
             ' initial 40, entries 100 and outgoings 90 give a balance of 50 units.
             DbEstadistics.Rows.Add(New Object() {"   Total Saldos", Sumuntotal + Sumuntotalde - Sumuntotaldefi, "", My_Formati(Sumtotalcos + Sumtotalcosde - Sumtotalcosfi, DecTot, 1)})
