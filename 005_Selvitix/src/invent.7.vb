@@ -37,6 +37,7 @@ Partial Public Class invent
             Exit Sub
         End If
         NuevoCod = Replace(Replace(Replace(Replace(NuevoCod.ToUpper, "'", ""), "/", ""), "\", ""), ".", ",")
+        NuevoCod = Trim(Strings.Left(NuevoCod, 15))
         txtcode.Tag = txtcode.Text
         If CrearVarios("update productos set pcode='" & Trim(Strings.Left(NuevoCod, 15)) & "' where pcode='" & txtcode.Tag & "'", 0) = True Then
             CrearVarios("update moveproducts set mcode='" & Trim(Strings.Left(NuevoCod, 15)) & "' where mcode='" & txtcode.Tag & "' and mprser=0;", 0)
@@ -55,6 +56,7 @@ Partial Public Class invent
                     My.Computer.FileSystem.RenameFile(RutaMain.ToString & EmpFolder & "Data\" & txtcode.Text & ".jpg", NuevoCod & ".jpg")
                 End If
             Catch ex As Exception
+                MsgBox("¡No se pudieron renombrar los archivos asociados al producto!" & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, "Modificar Código")
             End Try
             If Val(DevTipoProdINT(cmbtipoA.Text)) = 1 Then
                 'verificar si hay un codigo en comboS y renombrarlo
