@@ -56,9 +56,9 @@ Partial Module ModMain
             Case "verde oliva" ' verde oscuro apagado
                 Return RGB(107, 142, 35)
             Case "azul claro" ' azul claro
-                Return RGB(53, 94, 59)
-            Case "verde cazador" ' azul claro apagado
                 Return RGB(176, 196, 222)
+            Case "verde cazador" ' verde oscuro apagado
+                Return RGB(53, 94, 59)
             Case "azul cobalto" ' azul fuerte
                 Return RGB(0, 71, 171)
             Case "azul marino" ' azul grisaceo
