@@ -3,7 +3,7 @@ Partial Public Class proveedor
 
     Private Sub SalirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click
         Me.Close()
-        Me.Dispose()
+        If Not TlSave.Enabled Then Me.Dispose()
     End Sub
 
     Private Sub proveedor_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
