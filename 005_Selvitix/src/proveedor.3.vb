@@ -268,6 +268,7 @@ Partial Public Class proveedor
 
         Catch ex As Exception
             CN_Close(CoN)
+            MessageBox.Show("¡Ha ocurrido un Error al buscar el proveedor! " & ex.Message)
             Return False
         End Try
     End Function
