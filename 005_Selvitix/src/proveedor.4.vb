@@ -256,6 +256,7 @@ b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_gastos 
             Label25.Text = s
             Label30.Text = My_Formati(deudabs, DecTot, 1)
             Label27.Text = My_Formati(pagabs, DecTot, 1)
+            Return True
         Catch ex As Exception
             MyCommand.Parameters.Clear()
             CN_Close(CoN)
@@ -581,7 +582,7 @@ b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_gastos 
         End Select
 
         If e.KeyChar = Chr(13) Then
-            txtbanco2.Focus()
+            Me.SelectNextControl(txtcuenta2, True, True, True, True)
         End If
 
     End Sub
