@@ -336,6 +336,7 @@ Partial Public Class RetencionesISLR
         txtrif.Text = Replace(txtrif.Text.ToUpper, ".", "")
         If txtrif.Text = "" Then
             MsgBox("¡Debe escribir un Numero de Rif o Cédula!", MsgBoxStyle.Exclamation, "Ejemplo JXXXXXXXXX")
+            Exit Sub
         End If
         If TxtNombre.ReadOnly = False Then
             TxtNombre.ReadOnly = True
