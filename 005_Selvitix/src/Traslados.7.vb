@@ -95,7 +95,7 @@ Partial Public Class Traslados
                         Dim Cadena(37) As String
                         Cadena(0) = DATICOS(0)
                         Cadena(1) = DATICOS(1)
-                        Dim SoloProducto As Boolean = True
+                        Dim SoloProducto As Boolean = False
                         If DATICOS(34) = "Y" Then SoloProducto = True
 
                         If SoloProducto Then
