@@ -83,6 +83,7 @@ Public Class grupos
                     TxtNombreGrupo.Text = UCase(MyData.Rows(0).Item("gnombre").ToString)
                     TxtObserva.Text = MyData.Rows(0).Item("gobservaciones").ToString
                     lblFechaEdit.Text = FechaFormatedCustomFromYMD(MyData.Rows(0).Item("gdate").ToString)
+                    CmbCategoria.Text = MyData.Rows(0).Item("gestado").ToString
 
 
                     tldelete.Enabled = True
@@ -124,7 +125,7 @@ Public Class grupos
         locaLA = Db1.CurrentRow.Index
     End Sub
     ''' <summary>
-    ''' This is the row index last recorded by a cell click or key release in Db1. It starts at 0
+    ''' This is the row index last recorded by a cell click, key release or open in Db1. It starts at 0
     ''' and is not reset when the list is reloaded.
     ''' </summary>
     Dim locaLA As Integer
@@ -136,6 +137,7 @@ Public Class grupos
     ''' </summary>
     Private Sub acctuarEn()
         If Db1.Rows.Count = 0 Then Exit Sub
+        If Db1.CurrentRow IsNot Nothing Then locaLA = Db1.CurrentRow.Index
         If FindElGrupo(Val(Db1.Item(0, locaLA).Value)) = True Then
             If Me.Text = "Grupo de clientes" Then
                 TabControl1.SelectTab(1)
@@ -285,7 +287,10 @@ Public Class grupos
             FindGrupos("")
         Else
             MsgBox("¡Petición no realizada!", MsgBoxStyle.Information, "Error al Eliminar")
+            tledit.Enabled = True
+            tldelete.Enabled = True
         End If
+        tlnuevo.Enabled = True
     End Sub
 
     Private Sub button2_Click(sender As Object, e As EventArgs) Handles tlnuevo.Click
@@ -346,7 +351,7 @@ Public Class grupos
             ' Single quotes and tabs are removed, not escaped, so L'ESTE is stored as LESTE. The
             ' name is uppercased and gdate is set to the cash date. gestado takes Val of the
             ' category, 0 to 4.
-            If CrearVarios("insert into gruposcl(gnombre, gobservaciones, gestado, gdate) values('" & Replace(Replace(UCase(TxtNombreGrupo.Text), "'", ""), vbTab, "") & "','" & Replace(Replace(TxtObserva.Text, "'", ""), vbTab, "") & "'," & Val(CmbCategoria.Text) & ",'" & FechaFormatedYMD(Main.LblFecaja.Text) & "')", 0) = True Then
+            If CrearVarios("insert into gruposcl(gnombre, gobservaciones, gestado, gdate) values('" & Replace(Replace(Replace(UCase(TxtNombreGrupo.Text), "\", "\\"), "'", ""), vbTab, "") & "','" & Replace(Replace(Replace(TxtObserva.Text, "\", "\\"), "'", ""), vbTab, "") & "'," & Val(CmbCategoria.Text) & ",'" & FechaFormatedYMD(Main.LblFecaja.Text) & "')", 0) = True Then
                 MsgBox("¡Grupo o Zona Creada satisfactoriamente!", MsgBoxStyle.Information, "Grupos")
                 txtid.Text = GetLasInsertID("gruposcl")
             Else
@@ -354,16 +359,17 @@ Public Class grupos
                 Exit Sub
             End If
         ElseIf toacc = False Then
-            If CrearVarios("Update gruposcl Set gnombre='" & Replace(Replace(TxtNombreGrupo.Text.ToUpper, "'", ""), vbTab, "") & "',gobservaciones='" & Replace(Replace(TxtObserva.Text, "'", ""), vbTab, "") & "',gestado=" & Val(CmbCategoria.Text) & ",gdate='" & FechaFormatedYMD(Main.LblFecaja.Text) & "' where gid=" & Val(txtid.Text), 0) = True Then
+            If CrearVarios("Update gruposcl Set gnombre='" & Replace(Replace(Replace(TxtNombreGrupo.Text.ToUpper, "\", "\\"), "'", ""), vbTab, "") & "',gobservaciones='" & Replace(Replace(Replace(TxtObserva.Text, "\", "\\"), "'", ""), vbTab, "") & "',gestado=" & Val(CmbCategoria.Text) & ",gdate='" & FechaFormatedYMD(Main.LblFecaja.Text) & "' where gid=" & Val(txtid.Text), 0) = True Then
                 MsgBox("¡Grupo o Zona Almacenada satisfactoriamente!", MsgBoxStyle.Information, "Grupos")
             Else
                 MsgBox("¡No se puede Procesar la solicitud de ceración o edicion de Zonas o Grupos!", MsgBoxStyle.Exclamation, "Grupos o Zonas error")
                 Exit Sub
             End If
         End If
+        Dim idGuardado As Integer = Val(txtid.Text)
         Call Bloquera(False)
         Call Limpiar()
-        If Val(txtid.Text) > 0 Then FindElGrupo(Val(txtid.Text))
+        If idGuardado > 0 Then FindElGrupo(idGuardado)
         FindGrupos("")
         tlnuevo.Enabled = True
         tledit.Enabled = True
