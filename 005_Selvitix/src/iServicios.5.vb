@@ -71,6 +71,7 @@ Partial Public Class iServicios
             MsgBox("¡Exportado satisfactoriamente!", vbInformation, "Exportar")
         Catch ex As Exception
             Errores_locales(Err.Number, ex.Message, "Exportar informe de servicios")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Exportar informe de servicios")
         Finally
             CN_Close(CoN)
             FileClose(1)

@@ -428,7 +428,7 @@ Partial Public Class iServicios
         sfdg.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If sfdg.ShowDialog() = DialogResult.OK Then
-                ' Errors from the dialog or the export are caught and not reported to the user.
+                ' Errors from the dialog are caught and not reported; the export reports its own.
                 ExportarReporteSS(sfdg.FileName)
             End If
         Catch ex As Exception
