@@ -117,9 +117,9 @@ Public Class Merchan_novared
 
     Private Sub AsignarVariables()
         Dim sll As String() = Split(Ndatamerchant.ToString, "|", -1)
-        ' This needs the label plus six fields, seven parts in all. Unlike PreparaVariablesDatos,
-        ' nothing here catches a shorter string.
-        If UBound(sll) > 0 Then
+        ' This needs the label plus six fields, seven parts in all. A shorter string leaves the
+        ' fields as they are.
+        If UBound(sll) >= 6 Then
             NovaURL = sll(1)
             NovaToken = sll(2)
             NovaMID = sll(3)
@@ -181,10 +181,10 @@ Public Class Merchan_novared
         ' In .NET format strings "HH" is the 24-hour hour, so a morning time and the matching
         ' evening time give different six digits.
         Dim HoraCnt As String = Replace(Replace(Format(TimeOfDay, "HH:mm:ss"), ":", ""), "/", "")
-        ' The value is the last six MID characters, then day, month and year without zero padding,
-        ' then six time digits. That is 6 + 6 to 8 + 6, so 18 to 20 characters, and the Left cut
+        ' The value is the last six MID characters, then two-digit day, two-digit month and year,
+        ' then six time digits. That is at most 6 + 8 + 6, so 20 characters, and the Left cut
         ' never removes anything.
-        Dim NovaCnt As String = Left(Right(NovaMID, 6) & Today.Date.Day & Today.Date.Month & Today.Date.Year & HoraCnt, 20)
+        Dim NovaCnt As String = Left(Right(NovaMID, 6) & Format(Today.Date.Day, "00") & Format(Today.Date.Month, "00") & Today.Date.Year & HoraCnt, 20)
         Dim NovaCurr As String = "VES"
         ' Nmoneda 1 selects USD, 2 selects EUR, and any other value selects VES.
         If Nmoneda = 1 Then
@@ -229,8 +229,19 @@ Public Class Merchan_novared
     ''' <returns></returns>
     Friend Function PostRestApi(Nmethod As String, Lurl As String, Lheaders As List(Of ParametroRestApi), Lparametros As List(Of ParametroRestApi)) As String
         Dim AnswerPostXX As String = ""
-        ' The request is created before the Try, so a malformed NovaURL raises to the caller
-        ' instead of becoming a 199 answer.
+        '-----------------
+        If Lparametros.Count > 0 Then
+            Dim Query As String = ""
+            For Each item In Lparametros
+                Dim str2add As String = String.Format("{0}={1}", WebUtility.UrlEncode(item.CLaveX), WebUtility.UrlEncode(item.ValorX))
+                If Query <> "" Then Query += "&"
+                Query += str2add
+            Next
+            If Query <> "" Then Lurl = String.Format("{0}?{1}", Lurl, Query)
+        End If
+        '-----------------
+        ' The request is created inside the Try, so a malformed NovaURL becomes a 199 answer.
+        Try
         Dim requestPostX = DirectCast(System.Net.WebRequest.Create(Lurl), System.Net.HttpWebRequest)
 
         If Nmethod = "put" Then
@@ -247,19 +258,12 @@ Public Class Merchan_novared
 
         'añadimos los headers
         For Each tutag In Lheaders
-            requestPostX.Headers.Add(tutag.CLaveX, tutag.ValorX)
+            If String.Equals(tutag.CLaveX, "Content-Type", StringComparison.OrdinalIgnoreCase) Then
+                requestPostX.ContentType = tutag.ValorX
+            Else
+                requestPostX.Headers.Add(tutag.CLaveX, tutag.ValorX)
+            End If
         Next
-        '-----------------
-        If Lparametros.Count > 0 Then
-            Dim Query As String = ""
-            For Each item In Lparametros
-                Dim str2add As String = String.Join("&", String.Format("{0}={1}", WebUtility.UrlEncode(item.CLaveX), WebUtility.UrlEncode(item.ValorX)))
-                Query += str2add
-            Next
-            If Query <> "" Then Lurl = String.Format("{0}?{1}", Lurl, Query)
-        End If
-        '-----------------
-        Try
             Using respuesta = DirectCast(requestPostX.GetResponse(), HttpWebResponse)
                 Dim statusCode = CInt(respuesta.StatusCode) '
                 Using sr = New StreamReader(respuesta.GetResponseStream())

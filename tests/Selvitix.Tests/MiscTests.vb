@@ -548,4 +548,45 @@ Public Class MiscTests
         End Using
         ModMain.DecTot = decimales
     End Sub
+
+    <Fact>
+    Public Sub ANovaredPaymentCheckSendsTheOrderAndThenItsVerificationWithTheirFields()
+        Dim carpeta As String = CarpetaDeDatos("novared")
+        ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(carpeta)
+        ModMain.Ndatamerchant.Length = 0
+        Dim gateway As New TcpListener(IPAddress.Loopback, 0)
+        gateway.Start()
+        Dim puerto As Integer = CType(gateway.LocalEndpoint, IPEndPoint).Port
+        ' The gateway's settings line as the merchant setup stores it: URL, token, MID, RQU, phone, RQP.
+        Assert.True(New Merchan_novared().CierraConfVpos("http://127.0.0.1:" & puerto & "/nova/|tk1|MID123456|rq1|04141234567|rq2"))
+        ' The gateway's stand-in notes each request line, opens the order as E77 and answers its verification.
+        Dim pedidos As New List(Of String)
+        Dim atiende As New Thread(Sub()
+                                      Try
+                                          For vez As Integer = 1 To 2
+                                              Using cliente = gateway.AcceptTcpClient(), flujo = cliente.GetStream()
+                                                  Dim lector As New StreamReader(flujo)
+                                                  pedidos.Add(lector.ReadLine())
+                                                  Do Until lector.ReadLine() = ""
+                                                  Loop
+                                                  Dim cuerpo = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: 3" & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & "E77")
+                                                  flujo.Write(cuerpo, 0, cuerpo.Length)
+                                              End Using
+                                          Next
+                                      Catch ex As Exception
+                                      End Try
+                                  End Sub) With {.IsBackground = True}
+        atiende.Start()
+        Dim respuesta As String = New Merchan_novared().VerificarPagosMain(58, 0, "pm", "REF9", "OP1", "00584141234567", "", "", "")
+        atiende.Join(5000)
+        gateway.Stop()
+        Assert.Equal(2, pedidos.Count)
+        ' The order carries its fields in the query, joined by "&".
+        Assert.StartsWith("POST /nova/e/compose?mid=MID123456&men=", pedidos(0))
+        Assert.Contains("&rqu=rq1&rqp=rq2&amt=", pedidos(0))
+        Assert.Contains("&curr=VES&cnt=", pedidos(0))
+        ' The verification, sent with its content-type header, names the order it checks.
+        Assert.StartsWith("PUT /nova/it/entry?entry=E77&type=pm&ref=REF9&", pedidos(1))
+        Assert.StartsWith("201|E77", respuesta)
+    End Sub
 End Class
