@@ -52,32 +52,32 @@ Partial Public Class ReportsAll
                 ' The grid has three columns; rows given fewer values leave the rest empty.
                 Lreports.Dbh.Rows.Add("Total de Operaciones", RventasNew.Db1.RowCount)
 
-                ' Val reads only a leading number, so a payment type whose total label is empty,
-                ' zero or non-numeric is left out of the summary.
-                If Val(RventasNew.LblCampo1.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit1.Text, RventasNew.LblCampo1.Text) : End If
-                If Val(RventasNew.LblCampo2.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit2.Text, RventasNew.LblCampo2.Text) : End If
-                If Val(RventasNew.LblCampo3.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit3.Text, RventasNew.LblCampo3.Text) : End If
-                If Val(RventasNew.LblCampo4.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit4.Text, RventasNew.LblCampo4.Text) : End If
-                If Val(RventasNew.LblCampo5.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit5.Text, RventasNew.LblCampo5.Text) : End If
-                If Val(RventasNew.LblCampo6.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit6.Text, RventasNew.LblCampo6.Text) : End If
-                If Val(RventasNew.LblCampo7.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit7.Text, RventasNew.LblCampo7.Text) : End If
-                If Val(RventasNew.LblCampo8.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit8.Text, RventasNew.LblCampo8.Text) : End If
-                If Val(RventasNew.LblCampo9.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit9.Text, RventasNew.LblCampo9.Text) : End If
-                If Val(RventasNew.LblCampo10.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit10.Text, RventasNew.LblCampo10.Text) : End If
-                If Val(RventasNew.LblCampo11.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit11.Text, RventasNew.LblCampo11.Text) : End If
-                If Val(RventasNew.LblCampo12.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit12.Text, RventasNew.LblCampo12.Text) : End If
-                If Val(RventasNew.LblCampo13.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit13.Text, RventasNew.LblCampo13.Text) : End If
-                If Val(RventasNew.LblCampo14.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit14.Text, RventasNew.LblCampo14.Text) : End If
-                If Val(RventasNew.LblCampo15.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit15.Text, RventasNew.LblCampo15.Text) : End If
-                If Val(RventasNew.LblCampo16.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit16.Text, RventasNew.LblCampo16.Text) : End If
-                If Val(RventasNew.LblCampo17.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit17.Text, RventasNew.LblCampo17.Text) : End If
-                If Val(RventasNew.LblCampo18.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit18.Text, RventasNew.LblCampo18.Text) : End If
-                If Val(RventasNew.LblCampo19.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit19.Text, RventasNew.LblCampo19.Text) : End If
-                If Val(RventasNew.LblCampo20.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit20.Text, RventasNew.LblCampo20.Text) : End If
-                If Val(RventasNew.LblCampo21.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit21.Text, RventasNew.LblCampo21.Text) : End If
-                If Val(RventasNew.LblCampo22.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit22.Text, RventasNew.LblCampo22.Text) : End If
-                If Val(RventasNew.LblCampo23.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit23.Text, RventasNew.LblCampo23.Text) : End If
-                If Val(RventasNew.LblCampo24.Text) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit24.Text, RventasNew.LblCampo24.Text) : End If
+                ' Commas are read as decimal points before Val, so a total shown as "0,75" counts as
+                ' 0.75; a payment type whose total label is empty, zero or non-numeric is left out.
+                If Val(Replace(RventasNew.LblCampo1.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit1.Text, RventasNew.LblCampo1.Text) : End If
+                If Val(Replace(RventasNew.LblCampo2.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit2.Text, RventasNew.LblCampo2.Text) : End If
+                If Val(Replace(RventasNew.LblCampo3.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit3.Text, RventasNew.LblCampo3.Text) : End If
+                If Val(Replace(RventasNew.LblCampo4.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit4.Text, RventasNew.LblCampo4.Text) : End If
+                If Val(Replace(RventasNew.LblCampo5.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit5.Text, RventasNew.LblCampo5.Text) : End If
+                If Val(Replace(RventasNew.LblCampo6.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit6.Text, RventasNew.LblCampo6.Text) : End If
+                If Val(Replace(RventasNew.LblCampo7.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit7.Text, RventasNew.LblCampo7.Text) : End If
+                If Val(Replace(RventasNew.LblCampo8.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit8.Text, RventasNew.LblCampo8.Text) : End If
+                If Val(Replace(RventasNew.LblCampo9.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit9.Text, RventasNew.LblCampo9.Text) : End If
+                If Val(Replace(RventasNew.LblCampo10.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit10.Text, RventasNew.LblCampo10.Text) : End If
+                If Val(Replace(RventasNew.LblCampo11.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit11.Text, RventasNew.LblCampo11.Text) : End If
+                If Val(Replace(RventasNew.LblCampo12.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit12.Text, RventasNew.LblCampo12.Text) : End If
+                If Val(Replace(RventasNew.LblCampo13.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit13.Text, RventasNew.LblCampo13.Text) : End If
+                If Val(Replace(RventasNew.LblCampo14.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit14.Text, RventasNew.LblCampo14.Text) : End If
+                If Val(Replace(RventasNew.LblCampo15.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit15.Text, RventasNew.LblCampo15.Text) : End If
+                If Val(Replace(RventasNew.LblCampo16.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit16.Text, RventasNew.LblCampo16.Text) : End If
+                If Val(Replace(RventasNew.LblCampo17.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit17.Text, RventasNew.LblCampo17.Text) : End If
+                If Val(Replace(RventasNew.LblCampo18.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit18.Text, RventasNew.LblCampo18.Text) : End If
+                If Val(Replace(RventasNew.LblCampo19.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit19.Text, RventasNew.LblCampo19.Text) : End If
+                If Val(Replace(RventasNew.LblCampo20.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit20.Text, RventasNew.LblCampo20.Text) : End If
+                If Val(Replace(RventasNew.LblCampo21.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit21.Text, RventasNew.LblCampo21.Text) : End If
+                If Val(Replace(RventasNew.LblCampo22.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit22.Text, RventasNew.LblCampo22.Text) : End If
+                If Val(Replace(RventasNew.LblCampo23.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit23.Text, RventasNew.LblCampo23.Text) : End If
+                If Val(Replace(RventasNew.LblCampo24.Text, ",", ".")) > 0 Then : Lreports.Dbh.Rows.Add(RventasNew.LblTit24.Text, RventasNew.LblCampo24.Text) : End If
 
 
                 ' RventasNew is closed only after every label has been copied into the grid.
