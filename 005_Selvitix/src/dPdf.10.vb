@@ -270,6 +270,10 @@ Partial Public Class dPdf
             ' delete is ignored and the caller still gets False.
             If File.Exists(NombreArchivo) Then
                 If mipdf.IsOpen Then
+                    Try
+                        If cb IsNot Nothing Then cb.EndText()
+                    Catch exText As Exception
+                    End Try
                     mipdf.Close()
                 End If
                 If Archivo IsNot Nothing Then Archivo.Close()
