@@ -298,6 +298,10 @@ Partial Public Class dPdf
             ' and the caller only sees False.
             If File.Exists(NombreArchivo) Then
                 If Mydoc.IsOpen Then
+                    Try
+                        If cb IsNot Nothing Then cb.EndText()
+                    Catch exText As Exception
+                    End Try
                     Mydoc.Close()
                 End If
                 If Archivo IsNot Nothing Then Archivo.Close()
@@ -635,6 +639,10 @@ Partial Public Class dPdf
 
             If File.Exists(NombreArchivo) Then
                 If Mydoc.IsOpen Then
+                    Try
+                        If cb IsNot Nothing Then cb.EndText()
+                    Catch exText As Exception
+                    End Try
                     Mydoc.Close()
                 End If
                 If Archivo IsNot Nothing Then Archivo.Close()
