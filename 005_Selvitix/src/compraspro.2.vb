@@ -89,7 +89,7 @@ Partial Public Class compraspro
             txtdescuentog3.Text = 0
             txtdescuentogex.Text = 0
             cmbDefinitionDeuda.Text = DevMonedaSTR(CuentasEnDivisasShort)
-            cmbtipodoc.Text = TipoDocCompraGastosINT(0)
+            cmbtipodoc.Text = TipoDocCompraGastosSTR(0)
             ' Index 0 gives "Contado" and "Nacional", the same values the INT converters return 0
             ' for.
             cmbcondicion.Text = LoDevConditionSTR(0)
