@@ -69,7 +69,7 @@ Partial Public Class Gastos
         lblpagadodeuda.Text = 0
         lblDefinition.Text = DevMonedaSTR(CuentasEnDivisasShort)
 
-        cmbtipodoc.Text = TipoDocCompraGastosINT(0)
+        cmbtipodoc.Text = TipoDocCompraGastosSTR(0)
         cmbcondicion.Text = LoDevConditionSTR(0)
         LblSaldoFavProveedor.Text = 0
         cmbtipomenda.Text = Mone.ToString
