@@ -151,9 +151,9 @@ Public Class Ajlistados
             Dim cont As Integer = 0
             Dim N As String = ";"
             Dim ColumnOK As Boolean = False
-            ' Only a lowercase "txt" ending selects tab separation; any other name, ".TXT"
-            ' included, is split on semicolons.
-            If Strings.Right(nfile, 3) = "txt" Then N = vbTab
+            ' A "txt" ending, in any letter case, selects tab separation; any other name is
+            ' split on semicolons.
+            If LCase(Strings.Right(nfile, 3)) = "txt" Then N = vbTab
             Do While Not EOF(1)
                 SB.Length = 0
                 ' Single and double quotes are removed from every line before splitting, so a
