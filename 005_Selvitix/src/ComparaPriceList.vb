@@ -53,9 +53,9 @@ Public Class ComparaPriceList
             Dim nuitem As Integer = 0
             Dim deliant As String = ";"
             Dim NCrea As Boolean = False
-            ' Semicolon is the default delimiter; only names ending in "txt" are read as
-            ' tab-delimited.
-            If Microsoft.VisualBasic.Right(nfile, 3) = "txt" Then deliant = Chr(9)
+            ' Semicolon is the default delimiter; only names ending in "txt", in any letter case,
+            ' are read as tab-delimited.
+            If LCase(Microsoft.VisualBasic.Right(nfile, 3)) = "txt" Then deliant = Chr(9)
             While (Not EOF(1))
                 Temporal.Length = 0
                 ' Quotes are removed rather than parsed, so a quoted field that contains the
