@@ -61,7 +61,7 @@ Partial Public Class RetMcpalEmite
 
         ' The delete matches receipt, RIF, site, document, control number and the rounded withheld
         ' total. The supplier's debt is credited back only if the delete succeeds.
-        If CrearVarios("DELETE FROM retmcpal where perecibo='" & MySqlHelper.EscapeString(lblNroComprobante.Text) & "' and perif='" & MySqlHelper.EscapeString(txtrif.Text.ToUpper) & "' and pesite=" & Val(lblRefDoc.Text) & " and pendoc='" & MySqlHelper.EscapeString(txtnum.Text) & "' and penctrl='" & MySqlHelper.EscapeString(txtctrl.Text) & "' and round(petotret,2)=" & PrepararMontosDBLparaDB(CDbl(lblTotaRetiene.Text)), 0) = True Then
+        If CrearVarios("DELETE FROM retmcpal where perecibo='" & MySqlHelper.EscapeString(lblNroComprobante.Text) & "' and perif='" & MySqlHelper.EscapeString(txtrif.Text.ToUpper) & "' and pesite=" & Val(lblRefDoc.Text) & " and pendoc='" & MySqlHelper.EscapeString(txtnum.Text) & "' and penctrl='" & MySqlHelper.EscapeString(txtctrl.Text) & "' and round(pensujeto,2)=" & PrepararMontosDBLparaDB(CDbl(lblTotaRetiene.Text)), 0) = True Then
             AbonarDeudaSupplierSinNroLyo(Val(lblIdProveedor.Text), Val(lblRefDoc.Text), CDbl(lblTotaRetiene.Text), 0, False)
             OpenRelacionesMCples(Replace(lbldesde.Text & lblhasta.Text, "/", ""))
             MsgBox("¡Retención Eliminada Satisfactoriamente!", MsgBoxStyle.Information, "Cambios Procesados")
