@@ -376,7 +376,9 @@ Public Class ConfMediosPagos
             ' lets pbpict_Click overwrite the same file later.
             Dim bmp = New Bitmap(RutaImg)
             bmp.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
-            pbpict.Image = Image.FromStream(ms)
+            Using fromMem As Image = Image.FromStream(ms)
+                pbpict.Image = New Bitmap(fromMem)
+            End Using
             ms.Dispose()
             bmp.Dispose()
         Catch ex As Exception
