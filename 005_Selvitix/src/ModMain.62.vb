@@ -52,14 +52,14 @@ Partial Module ModMain
     Friend Function DevPcostoProducto(ByVal Ncodigo As String) As Double
         Dim Tabla As DataTable = LeerConParametros("SELECT pcosto FROM productos WHERE pcode=@p0", If(Ncodigo, ""))
         If Tabla.Rows.Count = 0 Then Return 0
-        Return Val(Tabla.Rows(0).Item("pcosto").ToString)
+        Return Val(Replace(Tabla.Rows(0).Item("pcosto").ToString, ",", "."))
     End Function
 
     ''' <summary>The cost (scosto) of a service, 0 when the code is not there.</summary>
     Friend Function DevPcostoServicio(ByVal Ncodigo As String) As Double
         Dim Tabla As DataTable = LeerConParametros("SELECT scosto FROM servicios WHERE scode=@p0", If(Ncodigo, ""))
         If Tabla.Rows.Count = 0 Then Return 0
-        Return Val(Tabla.Rows(0).Item("scosto").ToString)
+        Return Val(Replace(Tabla.Rows(0).Item("scosto").ToString, ",", "."))
     End Function
 
     ''' <summary>
@@ -86,7 +86,7 @@ Partial Module ModMain
         Dim Eleccion As New Text.StringBuilder
         For Each Lote As DataRow In Tabla.Rows
             If Falta <= 0 Then Exit For
-            Dim Toma As Double = Math.Min(Falta, Val(Lote.Item("disponible").ToString))
+            Dim Toma As Double = Math.Min(Falta, Val(Replace(Lote.Item("disponible").ToString, ",", ".")))
             Falta -= Toma
             Dim Vence As String = ""
             If IsDate(Lote.Item("lpvence").ToString) Then Vence = CDate(Lote.Item("lpvence")).ToString("dd/MM/yyyy")
