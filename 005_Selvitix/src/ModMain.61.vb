@@ -111,7 +111,7 @@ Partial Module ModMain
         If Fondo.Rows.Count = 0 Then
             If EjecutarConParametros("INSERT INTO fondocajachican(vdecovi) VALUES(10)") = False Then Return False
         ElseIf Nverificar = 1 And Nsigno = "-" Then
-            If Val(Fondo.Rows(0).Item("vcash1").ToString) < Monto1 Or Val(Fondo.Rows(0).Item("vcash2").ToString) < Monto2 Or Val(Fondo.Rows(0).Item("vcash3").ToString) < Monto3 Then
+            If Val(Replace(Fondo.Rows(0).Item("vcash1").ToString, ",", ".")) < Monto1 Or Val(Replace(Fondo.Rows(0).Item("vcash2").ToString, ",", ".")) < Monto2 Or Val(Replace(Fondo.Rows(0).Item("vcash3").ToString, ",", ".")) < Monto3 Then
                 MsgBox("¡El fondo de Caja Chica no alcanza para esta disminución!", MsgBoxStyle.Exclamation, "Caja Chica")
                 Return False
             End If
