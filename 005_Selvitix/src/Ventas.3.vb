@@ -194,7 +194,6 @@ Partial Public Class ventas
         Else
 
             Dim Cuantosoknok As Integer = 0
-            Dim Ikond As Integer = 0
             Dim Cuantoc As Integer = 0
             Dim Layer As String(), Dcodi As String
             ' The element at index UBound is not processed.
@@ -224,8 +223,6 @@ Partial Public Class ventas
 
                             ticketinf.lblmensaje.Text = "¡Fallo al cargar Productos " & Dcodi & "!"
                             Cuantosoknok = Cuantosoknok + 1
-                        Else
-                            Ikond = Ikond + 1
                         End If
                     Else
                         ticketinf.lblmensaje.Text = "¡Fallo al cargar el Producto " & Dcodi & "!"
