@@ -102,12 +102,14 @@ Public Class TraslaLocal
                 ABodeco = A1.Set_TRasladosEnviadosLocal(CodiProd, TxtCantidad.Text, SourceIndex) : If ABodeco = 1 Then ACentra = A1.Set_TRasladosRecibidos(CodiProd, TxtCantidad.Text, DestIndex)
             End If
         End If
-        If ABodeco = 1 AndAlso ACentra = 1 Then
-            MsgBox("¡Actualizado satisfactoriamente", MsgBoxStyle.Information, "Aplicado")
-            invent.FindProduct(Trim(CodiProd)) : Me.Close()
-        ElseIf ABodeco = 1 Then
-            ' The stock already left the source, so the form closes and the transfer is not repeated.
-            MsgBox("¡Las existencias salieron de " & cmborigenA.Text & " pero no se pudieron agregar a " & cmbdestino.Text & "!", MsgBoxStyle.Critical, "Traslado incompleto")
+        If ABodeco = 1 Then
+            ' When the destination was not credited, the stock already left the source, so the form
+            ' closes all the same and the transfer is not repeated.
+            If ACentra = 1 Then
+                MsgBox("¡Actualizado satisfactoriamente", MsgBoxStyle.Information, "Aplicado")
+            Else
+                MsgBox("¡Las existencias salieron de " & cmborigenA.Text & " pero no se pudieron agregar a " & cmbdestino.Text & "!", MsgBoxStyle.Critical, "Traslado incompleto")
+            End If
             invent.FindProduct(Trim(CodiProd)) : Me.Close()
         Else
             MsgBox("¡No se encuentra el producto!", MsgBoxStyle.Critical, "Existencia=0")
