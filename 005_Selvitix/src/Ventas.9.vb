@@ -316,7 +316,7 @@ Partial Public Class ventas
     End Sub
 
     Private Sub predefinirPrServicio_Click(sender As Object, e As EventArgs) Handles predefinirPrServicio.Click
-        If lblfind.Text <> Nothing Then MsgBox("¡No puede cambiar de tipo de datos mientras tenga un producto ubicado!", vbInformation, "Alternar Tipos") : If predefinirPrServicio.CheckState = CheckState.Checked Then predefinirPrServicio.CheckState = CheckState.Checked : Exit Sub Else predefinirPrServicio.CheckState = CheckState.Unchecked : Exit Sub
+        If lblfind.Text <> Nothing Then MsgBox("¡No puede cambiar de tipo de datos mientras tenga un producto ubicado!", vbInformation, "Alternar Tipos") : Exit Sub
         If predefinirPrServicio.CheckState = CheckState.Checked Then
             predefinirPrServicio.CheckState = CheckState.Unchecked : lbltipe1.Text = "Productos"
         Else
