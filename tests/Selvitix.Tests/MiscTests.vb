@@ -475,8 +475,7 @@ Public Class MiscTests
 
     <Fact>
     Public Sub TheSiTefLastVoucherIsRefusedWhenTheBridgeGivesNoVoucher()
-        Dim carpeta As String = CarpetaDeDatos("sitef_voucher")
-        ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(carpeta)
+        NuevaCarpeta()
         ModMain.Ndatamerchant.Length = 0
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "14/12/2026"
         ' The bridge on this machine gives no voucher (nothing listens for it, or it refuses the menu):
@@ -551,8 +550,7 @@ Public Class MiscTests
 
     <Fact>
     Public Sub ANovaredPaymentCheckSendsTheOrderAndThenItsVerificationWithTheirFields()
-        Dim carpeta As String = CarpetaDeDatos("novared")
-        ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(carpeta)
+        NuevaCarpeta()
         ModMain.Ndatamerchant.Length = 0
         Dim gateway As New TcpListener(IPAddress.Loopback, 0)
         gateway.Start()
