@@ -16,11 +16,10 @@ Partial Public Class Presupuestos
     ''' the code is empty, no row matches, the reservation is refused or an exception occurs.
     ''' </summary>
     Private Function IncluirInProductos(localpedido As Integer, PPcodigoR As String, precioDelItem As Double, cuantos As Double, pdescuenta As Double, Nempaque As String, nQtyEmpaque As Double, strLote As String, StrFechaLote As String, Ncolor As Integer, ntalla As Integer, NubicaExist As Byte) As Boolean
-        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         If PPcodigoR = "" Then
-            CN_Close(CoN)
             Return False
         End If
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Dim Prec As Double
         MyData = New DataTable
         MyCommand.Connection = CoN
@@ -276,11 +275,10 @@ Partial Public Class Presupuestos
     ''' unit is always unit name 0.
     ''' </summary>
     Private Function IncluirInServicios(localpedido As Integer, PPcodigoR As String, precioDelItem As Double, cuantos As Double, pdescuenta As Double) As Boolean
-        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         If PPcodigoR = "" Then
-            CN_Close(CoN)
             Return False
         End If
+        If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Dim Prec As Double
         MyData = New DataTable
         MyCommand.Connection = CoN

@@ -272,12 +272,11 @@ MyData.Rows(d).Item("pctrldig").ToString)
     End Function
 
     Friend Function FindRetenINPeriodo(periodol As String, bfind As String, whereis As String, NAlicuota As Double, u As Integer) As Boolean
-        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
-            Return False
-        End If
         ' An empty RIF or document is reported as not found.
         If bfind = "" Or whereis = "" Then
-            CN_Close(CoN)
+            Return False
+        End If
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return False
         End If
         MyData = New DataTable
@@ -319,11 +318,10 @@ MyData.Rows(d).Item("pctrldig").ToString)
     ''' message box as a side effect.
     ''' </summary>
     Friend Function FindRetAllperiodos(nrif As String, ndoc As String, nbase As Double, nfecha As String) As Boolean
-        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
+        If nrif = "" Or ndoc = "" Then
             Return False
         End If
-        If nrif = "" Or ndoc = "" Then
-            CN_Close(CoN)
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return False
         End If
         MyData = New DataTable
@@ -357,11 +355,10 @@ MyData.Rows(d).Item("pctrldig").ToString)
     ''' empty number, a failed connection or a query error, so 0 does not prove the number is free.
     ''' </summary>
     Friend Function FindRetNumerDuplicate(nrorecibo As String) As Integer
-        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
+        If nrorecibo = "" Then
             Return 0
         End If
-        If nrorecibo = "" Then
-            CN_Close(CoN)
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then
             Return 0
         End If
         MyData = New DataTable
