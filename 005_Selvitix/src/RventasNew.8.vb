@@ -228,17 +228,15 @@ Partial Public Class RventasNew
                     vPrecioCosto = miStock.Get_ExistenceTotal(vplacodigo)
                     Investment = DevPcostoProducto(vplacodigo)
                 End If
-                ' This is recomputed after Investment is converted below, so the stock cost column
-                ' holds the cost times existence in the chosen currency.
-                Dim Vprecio As Double = Investment * vPrecioCosto
-
                 ' Se tiene que hacer los cambios de moneda necesario
                 ' Tipo de cambio a la moneda local
                 If Nmoneda <> Mone.ToString Then
                     Dim tMoneda As Double = DevMonedaValorcambioInternaDBL(Nmoneda)
                     Investment = My_Formati((Investment / tMoneda), DecTot, 0)
-                    Vprecio = Investment * vPrecioCosto
                 End If
+                ' Computed after Investment is converted, so the stock cost column holds the cost
+                ' times existence in the chosen currency.
+                Dim Vprecio As Double = Investment * vPrecioCosto
                 Dim vNTotalSalidas As Double = Xproducto.NTotalSalidas
                 Dim vNPreciocosto As Double = Xproducto.NPreciocosto
 
