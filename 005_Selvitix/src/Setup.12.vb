@@ -273,11 +273,9 @@ Partial Public Class Setup
                     pbfondo.Image = New Bitmap(picked)
                 End Using
 
-                Using im As New Bitmap(pbfondo.Image)
-                    ' The picked image is saved as PNG under Servicios with a fixed name, replacing
-                    ' any earlier pick; it is not applied to Main here.
-                    im.Save(RutaMain.ToString & EmpFolder & "Servicios\pctitemp.png", Imaging.ImageFormat.Png)
-                End Using
+                ' The picked image is saved as PNG under Servicios with a fixed name, replacing
+                ' any earlier pick; it is not applied to Main here.
+                pbfondo.Image.Save(RutaMain.ToString & EmpFolder & "Servicios\pctitemp.png", Imaging.ImageFormat.Png)
             End If
 
         Catch ex As Exception
