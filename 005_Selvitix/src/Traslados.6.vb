@@ -8,8 +8,6 @@ Imports ZXing.Aztec
 Partial Public Class Traslados
     Inherits System.Windows.Forms.Form
 
-    Private GuardadoListaOk As Boolean = False
-
     ''' <summary>
     ''' Expands bundle laIdenti into its parts by driving the same search-and-add controls a user
     ''' would, once per part. The result is 1 when all parts were added and 3 on connection, query
@@ -272,8 +270,7 @@ Partial Public Class Traslados
 
         ' The empty suffix writes the main pending file, and the YoSoy copy made on open is then
         ' removed.
-        GuardarDatosLista("")
-        If Not GuardadoListaOk Then MsgBox("¡No se pudo guardar el " + LblFinalDestino.Text + "!", MsgBoxStyle.Exclamation, "Traslado de Productos en Proceso") : Exit Sub
+        If Not GuardarDatosLista("") Then MsgBox("¡No se pudo guardar el " + LblFinalDestino.Text + "!", MsgBoxStyle.Exclamation, "Traslado de Productos en Proceso") : Exit Sub
         Killguardado(YoSoy)
         MsgBox("¡" + LblFinalDestino.Text + " Guardado pendiente por Procesar!", MsgBoxStyle.Information, LblFinalDestino.Text + " Almacenado")
 
@@ -299,12 +296,11 @@ Partial Public Class Traslados
     ''' pas. AbrirHere reads header fields by position, so field order here must match the indices
     ''' used there.
     ''' </summary>
-    Private Sub GuardarDatosLista(ByVal otp As String)
+    Private Function GuardarDatosLista(ByVal otp As String) As Boolean
 
         Dim NrutaSal As String = RutaMain.ToString() & EmpFolder & "Cuentas\MAGxsByOwn" & otp & ".dat"
         ' Must match the key in AbrirHere, or saved files can't be read back.
         Const pas As String = "4789"
-        GuardadoListaOk = False
         Try
             ' File number 1 is also used by AbrirHere, so the two must not run at the same time.
             FileOpen(1, NrutaSal, OpenMode.Output)
@@ -337,12 +333,13 @@ Partial Public Class Traslados
                 PrintLine(1, "ƒ" & EncryptStr(str1.ToString, pas))
             Next
             FileClose(1)
-            GuardadoListaOk = True
+            Return True
         Catch ex As Exception
             Errores_locales(CStr(Err.Number), ex.Message, "Guardando Productos para Ajustes")
             FileClose(1)
+            Return False
         End Try
-    End Sub
+    End Function
 
     Private Function AbrirAutoguardado(ByVal Otp As String) As Boolean
         Dim NrutaSal As String = RutaMain.ToString() & EmpFolder & "Cuentas\MAGxsByOwn" & Otp & ".dat"
