@@ -11,7 +11,7 @@ Partial Public Class FiscalPrinters_TheFactory
         BIO_Iniciopts()
         ' A True status here sets PFNerror, and the document is cancelled before any header line
         ' is sent.
-        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
+        PFNerror = BIO_GetReadStatus()
         BIO_Checkflagf21()
         System.Threading.Thread.Sleep(10)
         If PFNerror Then
@@ -282,7 +282,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Dim cmd As String = ""
         '***********************
         BIO_Iniciopts()
-        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
+        PFNerror = BIO_GetReadStatus()
         BIO_Checkflagf21()
         System.Threading.Thread.Sleep(10)
         If PFNerror Then

@@ -39,7 +39,7 @@ Partial Public Class FiscalPrinters_TheFactory
         ' A True status read before anything is printed marks the error, so the receipt is
         ' cancelled before any header command is sent.
         BIO_Iniciopts()
-        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
+        PFNerror = BIO_GetReadStatus()
         BIO_Checkflagf21()
         Thread.Sleep(10)
 
@@ -292,7 +292,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Dim contlineaDINAMICOl As Short
 
         BIO_Iniciopts()
-        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
+        PFNerror = BIO_GetReadStatus()
         BIO_Checkflagf21()
         Thread.Sleep(20)
 

@@ -30,7 +30,7 @@ Partial Public Class FiscalPrinters_TheFactory
         BIO_Iniciopts()
         ' Any status problem at start cancels at once; unlike HKA20_LegNotaCr, there is no second
         ' attempt with the ports forced open.
-        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
+        PFNerror = BIO_GetReadStatus()
         BIO_Checkflagf21()
         Thread.Sleep(20)
         If PFNerror Then

@@ -17,7 +17,7 @@ Partial Public Class FiscalPrinters_TheFactory
         BIO_Iniciopts()
         ' A pending printer error read here cancels before anything is printed; a clean read
         ' clears PFNerror left from an earlier document.
-        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
+        PFNerror = BIO_GetReadStatus()
         BIO_Checkflagf21()
         Threading.Thread.Sleep(20)
         If PFNerror Then
@@ -317,7 +317,7 @@ Partial Public Class FiscalPrinters_TheFactory
         Dim longDesc As Integer = 37, sCmdd As String = "d"
 
         BIO_Iniciopts()
-        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
+        PFNerror = BIO_GetReadStatus()
         BIO_Checkflagf21()
         Threading.Thread.Sleep(20)
         If PFNerror Then

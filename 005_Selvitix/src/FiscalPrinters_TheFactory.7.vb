@@ -36,7 +36,7 @@ Partial Public Class FiscalPrinters_TheFactory
         BIO_Iniciopts()
         ' A True result from the status read is treated as an error, so a printer that is already
         ' in a bad state cancels before anything is sent.
-        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
+        PFNerror = BIO_GetReadStatus()
         BIO_Checkflagf21()
         Sleep(10)
 
@@ -407,7 +407,7 @@ Partial Public Class FiscalPrinters_TheFactory
         g = Obji
         'Inicio de las Propiedades de la clase
         BIO_Iniciopts()
-        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
+        PFNerror = BIO_GetReadStatus()
         BIO_Checkflagf21()
         Sleep(10)
 

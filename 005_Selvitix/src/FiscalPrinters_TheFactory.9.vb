@@ -16,7 +16,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
         BIO_Iniciopts()
         '   **** CONSULTAR  ESTASTUS DE IMPRESORA  ****
-        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
+        PFNerror = BIO_GetReadStatus()
         '   **** VERIFICAR SI FISCAL ESTA COMO FACTOR DE IVA ****
         BIO_Checkflagf21()
         ' A clean status read clears a flag left from an earlier call.
@@ -375,7 +375,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
         BIO_Iniciopts()
         '   **** CONSULTAR  ESTASTUS DE IMPRESORA  ****
-        If BIO_GetReadStatus() Then PFNerror = True Else PFNerror = False
+        PFNerror = BIO_GetReadStatus()
         '   **** VERIFICAR SI FISCAL ESTA COMO FACTOR DE IVA ****
         BIO_Checkflagf21()
         System.Threading.Thread.Sleep(10)
