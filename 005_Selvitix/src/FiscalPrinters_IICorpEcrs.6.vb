@@ -140,14 +140,8 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                     rcm = DTPDfiscal.LineaComentarioCF(Left(ReemP(nombreP), Letras), 0, 0, 0)
                 Else
                     Dim MontoP As Double = GridK.Item(3, i).Value, PrecioUI As Double = MontoP
-                    ' The price net of the per-product percentage is worked out here, but the item
-                    ' is sent at its grid price; the discount follows as its own line below.
-                    If TaxPro > 0 Then
-                        Dim percIGV As Double = GridK.Item(16, i).Value
-                        Dim MontosinI As Double = CDbl(My_Formati((MontoP * percIGV) / 100, DecTot, 0))
-                        Dim NuevoP As Double = CDbl(My_Formati((MontoP) - MontosinI, DecTot, 0))
-                        PrecioUI = MontoP
-                    End If
+                    ' The item is sent at its grid price; the per-product discount follows as its
+                    ' own line below.
 
                     nombreP = ReemP(nombreP)
                     ' Quantity and price are sent as digits only, with separators removed. The

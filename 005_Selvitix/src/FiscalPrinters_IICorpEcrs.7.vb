@@ -128,15 +128,8 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                     Dim Precio As Double = CDbl(dg1.Item(3, r).Value)
                     Dim PrecioSdesc As Double = Precio
 
-                    If Iva > 0 Then
-                        Dim nPorcentajeIVA As Double = CDbl(dg1.Item(16, r).Value)
-                        ' Column 16 is the per-product discount percentage. The net price is
-                        ' worked out here, but the item is sent at its grid price; the discount
-                        ' follows as its own line below.
-                        Dim nIvaCalculado As Double = My_Formati(Precio * nPorcentajeIVA / 100, DecTot, 0)
-                        Dim PrecioSinIva As Double = My_Formati(Precio - nIvaCalculado, DecTot, 0)
-                        PrecioSdesc = Precio
-                    End If
+                    ' Column 16 is the per-product discount percentage. The item is sent at its
+                    ' grid price; the discount follows as its own line below.
 
                     descrip = ReemP(descrip)
                     Dim Precio_Unitario As String = My_Formati(Cantidad, Decimales, 0)
