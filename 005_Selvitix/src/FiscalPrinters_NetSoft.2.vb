@@ -398,6 +398,9 @@ Partial Public Class FiscalPrinters_NetSoft
         Dim rr1 As String = ""
 
         Try
+            ' Quantity and price are sent as bare digits, whichever decimal separator they carry.
+            ncanti = Replace(Replace(ncanti, ",", ""), ".", "")
+            nprecio = Replace(Replace(nprecio, ",", ""), ".", "")
             rr1 = ItemFiscaL(nprod, ncanti, nprecio, niva)
             Dim rp() As String
             rp = Split(rr1, "|")

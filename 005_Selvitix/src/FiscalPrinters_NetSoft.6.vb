@@ -148,10 +148,10 @@ Partial Public Class FiscalPrinters_NetSoft
                     If (CDbl(dgvD.Item(0, i).Value) <= 0) Then
                         RIG_LineaEXFiscal(Left(ReemP(DscItem), AnchoCarac))
                     Else
-                        ' The format uses an invariant dot separator, which is then stripped,
-                        ' so 2.5 becomes 00002500 on any culture.
-                        Dim Mpro As String = Replace(CDbl(dgvD.Item(0, i).Value).ToString("00000.000", System.Globalization.CultureInfo.InvariantCulture), ".", "")
-                        Dim NCos As String = Replace(Replace(My_Formati(MontoxItem, 2, 0), ",", ""), ".", "")
+                        ' The format uses the current culture's decimal separator, and RIG_ItemProd
+                        ' strips both separators, so 2.5 is sent as 00002500 on any culture.
+                        Dim Mpro As String = Replace(Format(CDbl(dgvD.Item(0, i).Value), "00000.000"), ",", "")
+                        Dim NCos As String = Replace(My_Formati(MontoxItem, 2, 0), ",", "")
                         If Not (RIG_ItemProd(Left(ReemP(DscItem), AnchoCarac), Mpro, NCos, Taxss)) Then
                             Call RIGCancelDocFiscal() : PFNerror = True : Return False
                         End If
@@ -255,8 +255,8 @@ Partial Public Class FiscalPrinters_NetSoft
                     If (CDbl(dgvD.Item(0, i).Value) <= 0) Then
                         RIG_LineaEXFiscal(Left(ReemP(DscItem), AnchoCarac))
                     Else
-                        Dim Mpro As String = Replace(CDbl(dgvD.Item(0, i).Value).ToString("00000.000", System.Globalization.CultureInfo.InvariantCulture), ".", "")
-                        Dim NCos As String = Replace(Replace(My_Formati(MontoxItem, 2, 0), ",", ""), ".", "")
+                        Dim Mpro As String = Replace(Format(CDbl(dgvD.Item(0, i).Value), "00000.000"), ",", "")
+                        Dim NCos As String = Replace(My_Formati(MontoxItem, 2, 0), ",", "")
                         If Not (RIG_ItemProd(Left(ReemP(DscItem), AnchoCarac), Mpro, NCos, Taxss)) Then
                             Call RIGCancelDocFiscal() : PFNerror = True : Return False
                         End If
