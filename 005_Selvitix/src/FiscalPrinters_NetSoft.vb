@@ -568,7 +568,6 @@ Partial Public Class FiscalPrinters_NetSoft
             Dim def2 = CType(alldata, ReciboDatosInlude)
 
 
-            Dim nr = 0
             Dim salto = 0
             Dim anular = 0
 
@@ -646,9 +645,6 @@ Partial Public Class FiscalPrinters_NetSoft
                                 If GL Mod isizes = 0 Or GL = CADY.Length Then
 
                                     anular = 1
-                                    nr = 0
-                                Else
-                                    nr = nr + 1
                                 End If
 
                                 If anular = 1 Then
