@@ -270,10 +270,7 @@ Partial Public Class dPdf
             ' delete is ignored and the caller still gets False.
             If File.Exists(NombreArchivo) Then
                 If mipdf.IsOpen Then
-                    Try
-                        If cb IsNot Nothing Then cb.EndText()
-                    Catch exText As Exception
-                    End Try
+                    CerrarTexto(cb)
                     mipdf.Close()
                 End If
                 If Archivo IsNot Nothing Then Archivo.Close()

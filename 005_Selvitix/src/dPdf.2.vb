@@ -585,11 +585,7 @@ Partial Public Class dPdf
             ' partial file is removed.
             If IO.File.Exists(NombreArchivo) Then
                 If doc.IsOpen Then
-                    Try
-                        If cb IsNot Nothing Then cb.EndText()
-                    Catch ex3 As Exception
-
-                    End Try
+                    CerrarTexto(cb)
                     Try
                         doc.Close()
                     Catch ex4 As Exception

@@ -901,10 +901,7 @@ Partial Public Class dPdf
         Catch ex As Exception
             If File.Exists(NombreArchivo) Then
                 If documento.IsOpen() Then
-                    Try
-                        If cb IsNot Nothing Then cb.EndText()
-                    Catch exText As Exception
-                    End Try
+                    CerrarTexto(cb)
                     documento.Close()
                 End If
                 If Archivo IsNot Nothing Then Archivo.Close()

@@ -298,10 +298,7 @@ Partial Public Class dPdf
             ' and the caller only sees False.
             If File.Exists(NombreArchivo) Then
                 If Mydoc.IsOpen Then
-                    Try
-                        If cb IsNot Nothing Then cb.EndText()
-                    Catch exText As Exception
-                    End Try
+                    CerrarTexto(cb)
                     Mydoc.Close()
                 End If
                 If Archivo IsNot Nothing Then Archivo.Close()
@@ -639,10 +636,7 @@ Partial Public Class dPdf
 
             If File.Exists(NombreArchivo) Then
                 If Mydoc.IsOpen Then
-                    Try
-                        If cb IsNot Nothing Then cb.EndText()
-                    Catch exText As Exception
-                    End Try
+                    CerrarTexto(cb)
                     Mydoc.Close()
                 End If
                 If Archivo IsNot Nothing Then Archivo.Close()

@@ -494,10 +494,7 @@ Partial Public Class dPdf
             ' deleted. Cleanup errors are swallowed, and the result is False either way.
             If System.IO.File.Exists(NombreArchivo) Then
                 Try
-                    Try
-                        If cb IsNot Nothing Then cb.EndText()
-                    Catch exText As Exception
-                    End Try
+                    CerrarTexto(cb)
                     If document.IsOpen Then document.Close()
                     If Archivo IsNot Nothing Then Archivo.Close()
                     System.IO.File.Delete(NombreArchivo)

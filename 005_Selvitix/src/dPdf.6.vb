@@ -397,10 +397,7 @@ Partial Public Class dPdf
             ' swallowed and the method still returns False.
             If IO.File.Exists(NombreArchivo) Then
                 Try
-                    Try
-                        If CDoc IsNot Nothing Then CDoc.EndText()
-                    Catch exText As Exception
-                    End Try
+                    CerrarTexto(CDoc)
                     If DDoc.IsOpen Then DDoc.Close()
                     If Archivo IsNot Nothing Then Archivo.Close()
                     IO.File.Delete(NombreArchivo)
@@ -586,10 +583,7 @@ Partial Public Class dPdf
             If IO.File.Exists(NombreArchivo) Then
                 ' Here Close sits outside the inner Try, so an error while closing reaches the
                 ' caller instead of returning False.
-                Try
-                    If CDoc IsNot Nothing Then CDoc.EndText()
-                Catch exText As Exception
-                End Try
+                CerrarTexto(CDoc)
                 If DDoc.IsOpen Then DDoc.Close()
                 If Archivo IsNot Nothing Then Archivo.Close()
                 Try

@@ -293,10 +293,7 @@ Partial Public Class dPdf
             ' The writer holds the file with FileShare.None, so the document is closed before the
             ' delete. A failed delete is ignored, and the result is still False.
             If File.Exists(NombreArchivo) Then
-                Try
-                    If cb IsNot Nothing Then cb.EndText()
-                Catch exText As Exception
-                End Try
+                CerrarTexto(cb)
                 If doc.IsOpen() Then doc.Close()
                 If Archivo IsNot Nothing Then Archivo.Close()
                 Try

@@ -387,10 +387,7 @@ Partial Public Class dPdf
             ' Delete errors are swallowed so the caller still gets False.
             If File.Exists(NombreArchivo) Then
                 If oDocumento.IsOpen Then
-                    Try
-                        If ocb IsNot Nothing Then ocb.EndText()
-                    Catch exText As Exception
-                    End Try
+                    CerrarTexto(ocb)
                     oDocumento.Close()
                 End If
                 Try
