@@ -14,16 +14,8 @@ Partial Module ModMain
     Public Function ReturnImage(ByVal icode As String, ByVal rutaca As String, ByVal eformat As String) As Image
         Try
             If My.Computer.FileSystem.FileExists(rutaca & icode & eformat) Then
-                Dim elf As New FileStream(rutaca & icode & eformat, FileMode.Open, FileAccess.Read)
-                Try
-                    Dim ims As New MemoryStream
-                    elf.CopyTo(ims)
-                    ims.Position = 0
-                    ReturnImage = Image.FromStream(ims)
-                Finally
-                    elf.Close()
-                    elf.Dispose()
-                End Try
+                ' The image reads from its own copy of the bytes, so the file is not held open.
+                ReturnImage = Image.FromStream(New MemoryStream(File.ReadAllBytes(rutaca & icode & eformat)))
             Else
                 ReturnImage = Nothing
             End If
