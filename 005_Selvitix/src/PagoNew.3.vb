@@ -9,7 +9,6 @@ Partial Public Class PagoNew
         If Not Me.IsDisposed Then Exit Sub
         ventas.lbligtf.Text = 0
         ventas.AutosumaFac()
-        Me.Dispose()
     End Sub
 
     ''' <summary>
