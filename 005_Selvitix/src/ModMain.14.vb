@@ -103,13 +103,8 @@ Partial Module ModMain
         ' Touch mode hides the detail columns. The second-currency price columns 34 and 35 are
         ' shown only in touch mode with PvpEnOtraMOneda; outside touch mode they are hidden.
         If PermitirMenuTactil Then
-            If PvpEnOtraMOneda Then
-                grilla.Columns(34).Visible = True
-                grilla.Columns(35).Visible = True
-            Else
-                grilla.Columns(34).Visible = False
-                grilla.Columns(35).Visible = False
-            End If
+            grilla.Columns(34).Visible = PvpEnOtraMOneda
+            grilla.Columns(35).Visible = PvpEnOtraMOneda
             grilla.Columns(6).Visible = False
             grilla.Columns(7).Visible = False
             grilla.Columns(8).Visible = False
