@@ -1000,12 +1000,9 @@ Ultimo:
             Resout = Resout Or VmaxHere.ConfigurarLineasEncabezado(4, Left(t4, isizes))
             Resout = Resout Or VmaxHere.ConfigurarLineasEncabezado(5, Left(t5, isizes))
             Resout = Resout Or VmaxHere.ConfigurarLineasEncabezado(6, Left(t6, isizes))
-            Vx_Closeport()
-            Return Resout = 0
-        Else
-            Vx_Closeport()
-            Return False
         End If
+        Vx_Closeport()
+        Return Resout = 0
     End Function
     ''----------------------------------------------------------------
     Friend Function Vx_CambiarPiedePagina(ByVal t1 As String, ByVal t2 As String, ByVal t3 As String, ByVal t4 As String, ByVal t5 As String, ByVal t6 As String, ByVal t7 As String, ByVal t8 As String, ByVal isizes As Short) As Boolean
@@ -1015,12 +1012,9 @@ Ultimo:
             Resout = Resout Or VmaxHere.ConfigurarLineasCola(2, Left(t2, isizes))
             Resout = Resout Or VmaxHere.ConfigurarLineasCola(3, Left(t3, isizes))
             Resout = Resout Or VmaxHere.ConfigurarLineasCola(4, Left(t4, isizes))
-            Vx_Closeport()
-            Return Resout = 0
-        Else
-            Vx_Closeport()
-            Return False
         End If
+        Vx_Closeport()
+        Return Resout = 0
     End Function
     ''----------------------------------------------------------------
     Friend Function Vx_PrintText(ByVal textTest As String) As Boolean
