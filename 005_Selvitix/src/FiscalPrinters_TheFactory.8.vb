@@ -11,11 +11,7 @@ Partial Public Class FiscalPrinters_TheFactory
         GV = Obji
 
         BIO_Iniciopts()
-        If BIO_GetReadStatus() = True Then
-            PFNerror = True
-        Else
-            PFNerror = False
-        End If
+        PFNerror = BIO_GetReadStatus()
         BIO_Checkflagf21()
         Sleep(10)
         ' Stops before anything is printed if the status read flagged an error.
