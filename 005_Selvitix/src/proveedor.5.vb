@@ -149,6 +149,7 @@ Partial Public Class proveedor
         Catch ex As Exception
             SumaDeudas()
             CN_Close(CoN)
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -348,99 +349,99 @@ Partial Public Class proveedor
         topmargin += font.GetHeight(ev.Graphics) + 10
 
         ev.Graphics.DrawLine(Pens.Gray, leftmargin + 155, topmargin, leftmargin + 155, topmargin + 110)
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         ev.Graphics.DrawString("Nombre del Proveedor", font2, Brushes.Black, leftmargin + 150, topmargin, dcha1)
-        font2 = New Font("Arial", 10, FontStyle.Bold)
+        font2 = CambiarFuente(font2, 10, FontStyle.Bold)
         ev.Graphics.DrawString(txtproveedor.Text.ToUpper, font2, Brushes.Black, leftmargin + 160, topmargin)
 
         topmargin += font2.GetHeight(ev.Graphics) + 5
 
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         ev.Graphics.DrawString(IDpais.ToString & " de Proveedor", font2, Brushes.Black, leftmargin + 150, topmargin, dcha1)
-        font2 = New Font("Arial", 10, FontStyle.Bold)
+        font2 = CambiarFuente(font2, 10, FontStyle.Bold)
         ev.Graphics.DrawString(txtrif.Text.ToUpper, font2, Brushes.Black, leftmargin + 160, topmargin)
 
         'ID
         ev.Graphics.DrawLine(Pens.Gray, leftmargin + 505, topmargin, leftmargin + 505, topmargin + 30)
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         ev.Graphics.DrawString("ID", font2, Brushes.Black, leftmargin + 500, topmargin, dcha1)
-        font2 = New Font("Arial", 10, FontStyle.Bold)
+        font2 = CambiarFuente(font2, 10, FontStyle.Bold)
         ev.Graphics.DrawString(lblIdProveedor.Text.ToUpper, font2, Brushes.Black, leftmargin + 510, topmargin)
 
         topmargin += font2.GetHeight(ev.Graphics) + 5
         'Correo
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         ev.Graphics.DrawString("Correo Electrónico", font2, Brushes.Black, leftmargin + 150, topmargin, dcha1)
-        font2 = New Font("Arial", 9, FontStyle.Bold)
+        font2 = CambiarFuente(font2, 9, FontStyle.Bold)
         ev.Graphics.DrawString(txtcorreo.Text, font2, Brushes.Black, leftmargin + 160, topmargin)
 
         'Telefono
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         ev.Graphics.DrawString("Teléfono", font2, Brushes.Black, leftmargin + 500, topmargin, dcha1)
-        font2 = New Font("Arial", 9, FontStyle.Bold)
+        font2 = CambiarFuente(font2, 9, FontStyle.Bold)
         ev.Graphics.DrawString(txttel.Text, font2, Brushes.Black, leftmargin + 510, topmargin)
         topmargin += font2.GetHeight(ev.Graphics) + 5
         'Direccion
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         ev.Graphics.DrawString("Dirección", font2, Brushes.Black, leftmargin + 150, topmargin, dcha1)
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         ev.Graphics.DrawString(txtdir.Text, font2, Brushes.Black, leftmargin + 160, topmargin)
         topmargin += font2.GetHeight(ev.Graphics) + 5
         'Vendedor
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         ev.Graphics.DrawString("Vendedor", font2, Brushes.Black, leftmargin + 150, topmargin, dcha1)
-        font2 = New Font("Arial", 9, FontStyle.Bold)
+        font2 = CambiarFuente(font2, 9, FontStyle.Bold)
         ev.Graphics.DrawString(txtvendedor.Text, font2, Brushes.Black, leftmargin + 160, topmargin)
 
         'Pagina Web
         ev.Graphics.DrawLine(Pens.Gray, leftmargin + 505, topmargin, leftmargin + 505, topmargin + 50)
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         ev.Graphics.DrawString("Pagina Web", font2, Brushes.Black, leftmargin + 500, topmargin, dcha1)
-        font2 = New Font("Arial", 9, FontStyle.Bold)
+        font2 = CambiarFuente(font2, 9, FontStyle.Bold)
         ev.Graphics.DrawString(txtweb.Text, font2, Brushes.Black, leftmargin + 510, topmargin)
         topmargin += font2.GetHeight(ev.Graphics) + 5
 
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         ev.Graphics.DrawString("Importante", font2, Brushes.Black, leftmargin + 150, topmargin, dcha1)
-        font2 = New Font("Arial", 9, FontStyle.Bold)
+        font2 = CambiarFuente(font2, 9, FontStyle.Bold)
         ev.Graphics.DrawString(txtimport.Text, font2, Brushes.Black, leftmargin + 160, topmargin)
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         ev.Graphics.DrawString("Otros", font2, Brushes.Black, leftmargin + 500, topmargin, dcha1)
-        font2 = New Font("Arial", 9, FontStyle.Bold)
+        font2 = CambiarFuente(font2, 9, FontStyle.Bold)
         ev.Graphics.DrawString(txtotros.Text, font2, Brushes.Black, leftmargin + 510, topmargin)
         topmargin += font2.GetHeight(ev.Graphics) + 5
 
-        font2 = New Font("Arial", 9, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 9, FontStyle.Regular)
         ev.Graphics.DrawString("Total Deuda " & Mone.ToString, font2, Brushes.Black, leftmargin + 150, topmargin, dcha1)
-        font2 = New Font("Arial", 10, FontStyle.Bold)
+        font2 = CambiarFuente(font2, 10, FontStyle.Bold)
         ev.Graphics.DrawString(lblDeuda.Text.ToUpper, font2, Brushes.Black, leftmargin + 160, topmargin)
 
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         ev.Graphics.DrawString("Saldo a Favor " & Mone.ToString, font2, Brushes.Black, leftmargin + 500, topmargin, dcha1)
-        font2 = New Font("Arial", 10, FontStyle.Bold)
+        font2 = CambiarFuente(font2, 10, FontStyle.Bold)
         ev.Graphics.DrawString(lblafavor.Text, font2, Brushes.Black, leftmargin + 510, topmargin)
         topmargin += font2.GetHeight(ev.Graphics) + 5
 
         'DIBUJAMOS UNA LINEA HORIZONTAL
         ev.Graphics.DrawLine(Pens.Gray, leftmargin, topmargin, ev.MarginBounds.Width + 160, topmargin)
-        font2 = New Font("Arial", 8, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 8, FontStyle.Regular)
         topmargin += font2.GetHeight(ev.Graphics)
         Dim rect40 As New Rectangle(leftmargin, topmargin, ev.MarginBounds.Width + 160, 20)
         ev.Graphics.DrawString("Detalles de Documentos", font, Brushes.Blue, rect40, cntr)
         topmargin += font.GetHeight(ev.Graphics) + 20
 
-        font2 = New Font("Arial", 7, FontStyle.Bold)
-        ev.Graphics.DrawString("Fecha", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, leftmargin, topmargin)
-        ev.Graphics.DrawString("Referencia", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, leftmargin + 70, topmargin)
-        ev.Graphics.DrawString("Documento", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, leftmargin + 170, topmargin)
-        ev.Graphics.DrawString("Control", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, leftmargin + 270, topmargin)
-        ev.Graphics.DrawString("Vencimiento", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, leftmargin + 370, topmargin)
-        ev.Graphics.DrawString("Total " & Mone.ToString, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width - 80, topmargin, dcha1)
-        ev.Graphics.DrawString("Pagado " & Mone.ToString, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width, topmargin, dcha1)
-        ev.Graphics.DrawString("Por Pagar " & Mone.ToString, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width + 80, topmargin, dcha1)
-        ev.Graphics.DrawString("Origen ", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width + 140, topmargin, dcha1)
+        font2 = CambiarFuente(font2, 7, FontStyle.Bold)
+        ev.Graphics.DrawString("Fecha", font2, Brushes.Black, leftmargin, topmargin)
+        ev.Graphics.DrawString("Referencia", font2, Brushes.Black, leftmargin + 70, topmargin)
+        ev.Graphics.DrawString("Documento", font2, Brushes.Black, leftmargin + 170, topmargin)
+        ev.Graphics.DrawString("Control", font2, Brushes.Black, leftmargin + 270, topmargin)
+        ev.Graphics.DrawString("Vencimiento", font2, Brushes.Black, leftmargin + 370, topmargin)
+        ev.Graphics.DrawString("Total " & Mone.ToString, font2, Brushes.Black, ev.MarginBounds.Width - 80, topmargin, dcha1)
+        ev.Graphics.DrawString("Pagado " & Mone.ToString, font2, Brushes.Black, ev.MarginBounds.Width, topmargin, dcha1)
+        ev.Graphics.DrawString("Por Pagar " & Mone.ToString, font2, Brushes.Black, ev.MarginBounds.Width + 80, topmargin, dcha1)
+        ev.Graphics.DrawString("Origen ", font2, Brushes.Black, ev.MarginBounds.Width + 140, topmargin, dcha1)
         topmargin += font2.GetHeight(ev.Graphics) + 2
-        font2 = New Font("Arial", 7, FontStyle.Regular)
+        font2 = CambiarFuente(font2, 7, FontStyle.Regular)
 
         ' The loop body always runs at least once, so at least one row is drawn per page. It stops
         ' at the bottom margin or after row maximoTotal.
@@ -453,9 +454,9 @@ Partial Public Class proveedor
             ev.Graphics.DrawString(DbFact.Item(4, ItemsImpresos).Value, font2, Brushes.Black, leftmargin + 270, topmargin)
             ev.Graphics.DrawString(DbFact.Item(5, ItemsImpresos).Value, font2, Brushes.Black, leftmargin + 370, topmargin)
             ev.Graphics.DrawString(DbFact.Item(6, ItemsImpresos).Value, font2, Brushes.Black, ev.MarginBounds.Width - 80, topmargin, dcha1)
-            ev.Graphics.DrawString(DbFact.Item(7, ItemsImpresos).Value, font2, Brushes.Black, ev.MarginBounds.Width, topmargin, dcha1)
-            ev.Graphics.DrawString(DbFact.Item(8, ItemsImpresos).Value, font2, Brushes.Black, ev.MarginBounds.Width + 80, topmargin, dcha1)
-            ev.Graphics.DrawString(Strings.Left(DbFact.Item(9, ItemsImpresos).Value, 15), font2, Brushes.Black, ev.MarginBounds.Width + 140, topmargin, dcha1)
+            ev.Graphics.DrawString(DbFact.Item(8, ItemsImpresos).Value, font2, Brushes.Black, ev.MarginBounds.Width, topmargin, dcha1)
+            ev.Graphics.DrawString(DbFact.Item(9, ItemsImpresos).Value, font2, Brushes.Black, ev.MarginBounds.Width + 80, topmargin, dcha1)
+            ev.Graphics.DrawString(Strings.Left(DbFact.Item(18, ItemsImpresos).Value, 15), font2, Brushes.Black, ev.MarginBounds.Width + 140, topmargin, dcha1)
             ItemsImpresos += 1
             topmargin += font2.GetHeight(ev.Graphics)
 
@@ -464,19 +465,28 @@ Partial Public Class proveedor
         ' row.
         If ItemsImpresos > maximoTotal Then
             topmargin += font2.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, leftmargin, ev.MarginBounds.Bottom() + 20)
+            font2 = CambiarFuente(font2, 6, FontStyle.Regular)
+            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", font2, Brushes.Black, leftmargin, ev.MarginBounds.Bottom() + 20)
             ItemsImpresos = 0
             ev.HasMorePages = False
         Else
             topmargin += font2.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Continua en la siguiente pagina ... ", font2, Brushes.Black, leftmargin, topmargin)
             topmargin += font2.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, leftmargin, ev.MarginBounds.Bottom() + 20)
+            font2 = CambiarFuente(font2, 6, FontStyle.Regular)
+            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", font2, Brushes.Black, leftmargin, ev.MarginBounds.Bottom() + 20)
 
             ' HasMorePages makes the print engine call this handler again. That next call
             ' continues from ItemsImpresos with a new header.
             page1 += 1
             ev.HasMorePages = True
         End If
+        font2.Dispose()
+        font.Dispose()
     End Sub
+
+    Private Function CambiarFuente(ByVal anterior As Font, ByVal tamano As Single, ByVal estilo As FontStyle) As Font
+        If anterior IsNot Nothing Then anterior.Dispose()
+        Return New Font("Arial", tamano, estilo)
+    End Function
 End Class
