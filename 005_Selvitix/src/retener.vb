@@ -158,6 +158,12 @@ Public Class retener
                         Me.txtaplica.Text = Trim(FechaFormatedCustomFromYMD(MyData.Rows(0).Item("fdatea").ToString))
                     End If
                     btndel.Enabled = True
+                Else
+                    Me.txtctrl.Text = ""
+                    Me.txtmonto.Text = ""
+                    Me.date1.Text = Trim(Main.LblFecaja.Text)
+                    Me.txtaplica.Text = Trim(Main.LblFecaja.Text)
+                    btndel.Enabled = False
                 End If
 
                 Me.gp4.Enabled = True
@@ -183,10 +189,11 @@ Public Class retener
             End If
 
             ' The connection is closed on both paths. An exception leaves the form as it was and
-            ' shows no message.
+            ' shows the error message.
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Buscar documentos")
         End Try
     End Sub
 
@@ -438,8 +445,8 @@ Public Class retener
             Exit Sub
         End If
 
-        ' Only the month numbers are compared here, not the years.
-        If MiFR.Month < MiFP.Month Then
+        ' The months are compared together with their years.
+        If MiFR.Year * 12 + MiFR.Month < MiFP.Year * 12 + MiFP.Month Then
             MsgBox("¡El Mes (Fecha)de Aplicación de esta Retención es menor a la fecha del Comprobante!", MsgBoxStyle.Exclamation, "Fecha de Registro: " + CStr(Me.txtaplica.Value) + " Fecha de Retención: " + Me.date1.Text)
             Exit Sub
         End If
@@ -459,9 +466,9 @@ Public Class retener
         End If
 
         ' Cancelling resets the amount to 0, both dates to '1999-01-01' and fnumret to ''. The
-        ' match has no fpedid, so every row with this type, number and date is reset. With fnumret
+        ' row is matched on type, number, fpedid and date. With fnumret
         ' empty, a later search no longer offers cancel.
-        If CrearVarios("UPDATE VENTAS set fretiva = 0, fretisrl='1999-01-01', fnumret ='', fdatea='1999-01-01'  where Ftipo ='" + SqlLiteral(lbltipo.Text) + "' and fnumero = '" + SqlLiteral(lbldoc.Text) + "' and fdate='" + SqlLiteral(FechaFormatedYMD(Me.lblfecha.Text)) + "'; ", 0) = True Then
+        If CrearVarios("UPDATE VENTAS set fretiva = 0, fretisrl='1999-01-01', fnumret ='', fdatea='1999-01-01'  where Ftipo ='" + SqlLiteral(lbltipo.Text) + "' and fnumero = '" + SqlLiteral(lbldoc.Text) + "' and fpedid='" + SqlLiteral(lblpedido.Text) + "' and fdate='" + SqlLiteral(FechaFormatedYMD(Me.lblfecha.Text)) + "'; ", 0) = True Then
             MsgBox("¡Retención Eliminada Satisfactoriamente!", MsgBoxStyle.Information, "Retención Aplicada")
             clearTx()
             Me.txtnum.Text = ""

@@ -677,4 +677,24 @@ Public Class InventoryTests
         f.Close()
         Assert.Equal(0.0, CDbl(Valor("select sventa2 from servicios where scode='S2'")))
     End Sub
+    <Fact>
+    Public Sub AVoucherRegisteredInTheNextYearIsCancelledOnItsOwnDocumentOnly()
+        CerrarMensajes()
+        ModMain.DecTot = 2
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        ' Two invoices 100 of the same day, each of its own serial, each with its voucher; the first dated in December, registered in January.
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into ventas(fpedid,fdate,ftipo,fnumero,ffctcontrol,ftotal,fbase1,fiva1,fretiva,fretisrl,fnumret,fdatea) values " &
+                     "(1,'2025-12-05','FCT','100','Z1',116,100,16,12,'2025-12-10','R1','2026-01-05'),(2,'2025-12-05','FCT','100','Z2',116,100,16,12,'2025-12-10','R2','2025-12-10')")
+        End Using
+        Using f As New retener
+            f.Show()
+            f.cmboperacion.Text = "01 Factura" : f.txtnum.Text = "100" : f.datefecha1.Text = "05/12/2025" : f.txtserial.Text = "Z1"
+            f.Button4.PerformClick()
+            f.btndel.PerformClick()
+        End Using
+        Assert.Equal("", Valor("select fnumret from ventas where fpedid=1"))
+        Assert.Equal("R2", Valor("select fnumret from ventas where fpedid=2"))
+    End Sub
 End Class
