@@ -170,7 +170,8 @@ Partial Public Class scanpalm
             lblfilesgetis.Text = CStr(list1.Items.Count)
          lblfuncion.Text = "Encontrados " & lblfilesgetis.Text & " Archivos de Recolección para procesar..... "
       Catch ex As Exception
-
+         lblfilesgetis.Text = "0"
+         lblfuncion.Text = "No se pudo leer la carpeta de recolección: " & ex.Message
       End Try
    End Sub
 
@@ -180,6 +181,7 @@ Partial Public Class scanpalm
 
     Private Sub list1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles list1.SelectedIndexChanged
         ' The file name is joined to TempRuta without a separator, so TempRuta must end with one.
+        lblubicac.Text = "Sin Ubicación"
         If CargarDattaFiles(TempRuta & list1.SelectedItem) = True Then
             lblnfilet.Text = CStr(list1.SelectedItem)
             Me.TabControl1.SelectTab(1)
