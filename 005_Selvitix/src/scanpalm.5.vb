@@ -93,7 +93,7 @@ Partial Public Class scanpalm
         Dim cosot As Double
         Dim ilines As Integer
         For i As Integer = 0 To db1.Rows.Count - 1
-            If CDbl(db1.Item(7, i).Value) > 0 And Val(db1.Item(7, i).Value) = 200 Then
+            If CDbl(db1.Item(7, i).Value) > 0 And Val(db1.Item(22, i).Value) = 200 Then
                 excs += CDbl(db1.Item(7, i).Value)
                 cosot += CDbl(db1.Item(8, i).Value)
             End If
@@ -103,7 +103,7 @@ Partial Public Class scanpalm
         ' The same number names the Ar .dat file and identifies the automatic adjustment, so the
         ' file is written before the adjustment record is created.
         ilines = AumentarNumbers("m"c)
-        GuardaAutoConsumo(ilines)
+        If Not GuardaAutoConsumo(ilines) Then Exit Sub
 
         Dim x As String = "1"
         If Inst_CrearEditarAjusteAuto(ilines, Main.LblFecaja.Text, "Ajuste por Recolección", "Realización fisica de Inventario ", NombreEmpresa.ToString, "admin", x, "Ajuste", "Dpto", 0, excs, 0, cosot, "", YoSoy, UsuarioEnMemoriaTemporal, "", 0) Then
@@ -150,7 +150,7 @@ Partial Public Class scanpalm
             Next
             Return True
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Autoconsumo")
             Return False
         Finally
             FileClose(1)

@@ -697,4 +697,25 @@ Public Class InventoryTests
         Assert.Equal("", Valor("select fnumret from ventas where fpedid=1"))
         Assert.Equal("R2", Valor("select fnumret from ventas where fpedid=2"))
     End Sub
+    <Fact>
+    Public Sub ACollectedCountShortOfTheStockMakesItsAutomaticAdjustment()
+        CerrarMensajes()
+        ModMain.DecTot = 2 : ModMain.YoSoy = "CAJA3"
+        Dim ruta = CarpetaDeDatos("recoleccion", "Cuentas", "Servicios/DTColect")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        UnProducto("P1", 10, 2)
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "insert into correlos() values()")
+        End Using
+        ' A data collector's file of the shop (location 0) counts 7 of the 10 in stock.
+        File.WriteAllText(ruta & "Base/Servicios/DTColect/Pro1.csa", "P1;PRODUCTO P1;7;0;0;0;x" & vbCrLf)
+        Dim f As New scanpalm
+        f.Show()
+        f.tlstar.PerformClick()
+        f.tlaplicar.PerformClick()
+        f.Close()
+        Assert.Equal(7.0, CDbl(Valor("select pexiste from productos where pcode='P1'")))
+        Assert.Equal("Ajuste por Recolección", Valor("select trmotivo from trajustes"))
+    End Sub
 End Class
