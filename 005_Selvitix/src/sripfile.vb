@@ -21,14 +21,13 @@ Public Class sripfile
         DbScrpit.Columns.Add(2, "Departamento")
         DbScrpit.Columns.Add(3, "Precio")
         DbScrpit.Columns.Add(4, "Existencia")
-        Using col As New DataGridViewCheckBoxColumn
+        Dim col As New DataGridViewCheckBoxColumn
             With col
                 'agrega columna chkeckBox
                 .Name = "5"
                 .HeaderText = "Animación"
                 DbScrpit.Columns.Add(col)
             End With
-        End Using
         DbScrpit.Columns.Add(6, "Moneda")
         ' Existencia stays hidden but is still saved and reset to 0 on refresh.
         DbScrpit.Columns(4).Visible = False
@@ -161,7 +160,7 @@ Public Class sripfile
                 MsgBox("¡Scrip Eliminado!", MsgBoxStyle.Information, "Archivo de Scrip")
             End If
         Catch ex As Exception
-
+            MsgBox("¡Imposible Eliminar el Scrip!", MsgBoxStyle.Exclamation, "Archivo de Scrip")
         End Try
     End Sub
 
