@@ -360,9 +360,9 @@ Public Class tpay_cheque
         If cmbcuenta.Text = "" Then
             Exit Sub
         End If
-        ' Splitting on "-" leaves the spaces from the " - " separator on each piece. The third
-        ' piece holds only the text up to any further hyphen.
-        Dim datoselect = Split(cmbcuenta.Text, "-")
+        ' Splitting on the " - " separator into at most three pieces keeps any further hyphen
+        ' inside the account number.
+        Dim datoselect = Split(cmbcuenta.Text, " - ", 3)
         lblidbanco.Text = datoselect(0)
         lblbanco.Text = datoselect(1)
         lblcta.Text = datoselect(2)
