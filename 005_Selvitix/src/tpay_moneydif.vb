@@ -211,6 +211,8 @@ Public Class tpay_moneydif
         If db1.Rows.Count = 1 Then
             db1.Rows.Clear()
             lbltotalotros.Text = 0
+            lblFull1.Text = 0
+            lblFull2.Text = 0
         Else
             db1.Rows.RemoveAt(slrow)
             SumaTrans()
