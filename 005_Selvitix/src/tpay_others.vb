@@ -137,8 +137,10 @@ Public Class tpay_others
         ' NnacionalTRansf = 1 marks an international transfer. The currency defaults to Monex1,
         ' and terminal payment types load only when the link is on and YesVpos = 3.
         If NnacionalTRansf = 1 Then
-            cmbmoneda.Text = Monex1.ToString
-            cmbmoneda.Enabled = True
+            If Val(lblidbanco1.Text) = 0 Then
+                cmbmoneda.Text = Monex1.ToString
+                cmbmoneda.Enabled = True
+            End If
             If Val(LblMerchant.Tag) = 1 Then
                 If YesVpos = 3 Then
                     Dim CamPagosTipo As New MchSePotocols
@@ -268,7 +270,7 @@ Public Class tpay_others
                 Dim n As Integer
                 For n = 0 To MyData.Rows.Count - 1
                     ' Item layout is "bid - bank - account -currency-i1-i2-i3-i4".
-                    ' cmbcuenta1_SelectedIndexChanged splits on "-" by position, and btnedit_Click
+                    ' cmbcuenta1_SelectedIndexChanged splits on these separators, and btnedit_Click
                     ' reads the id from the first four characters. A change here must be mirrored
                     ' in both places.
                     winsBan.Items.Add(MyData.Rows(n)("bid").ToString + " - " + Strings.Left(MyData.Rows(n)("bbanco").ToString, 7) + " - " + MyData.Rows(n)("bcuenta").ToString + " -" + DevMonedaSTR(Val(MyData.Rows(n)("bmoneid").ToString)) + "-" & Val(MyData.Rows(n)("instru1").ToString) & "-" & Val(MyData.Rows(n)("instru2").ToString) & "-" & Val(MyData.Rows(n)("instru3").ToString) & "-" & Val(MyData.Rows(n)("instru4").ToString))
@@ -335,21 +337,23 @@ Public Class tpay_others
         End If
     End Sub
     ''' <summary>
-    ''' Split positions: 0 id, 1 bank, 2 account, 3 currency, 4 to 7 instru1 to instru4.
+    ''' Split on " - " into id, bank and the rest, which " -" parts into account and currency-i1-i2-i3-i4.
     ''' </summary>
     Private Sub cmbcuenta1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbcuenta1.SelectedIndexChanged
         If cmbcuenta1.Text <> "" Then
-            Dim elemt() As String = Split(cmbcuenta1.Text, "-")
+            Dim elemt() As String = Split(cmbcuenta1.Text, " - ", 3)
+            Dim cuenta() As String = Split(elemt(2), " -", 2)
+            Dim datos() As String = Split(cuenta(1), "-")
             lblidbanco1.Text = elemt(0)
             lblbanco1.Text = elemt(1)
-            lblcta1.Text = elemt(2)
+            lblcta1.Text = cuenta(0)
             ' The account's currency drives cmbmoneda, which stays disabled while accounts are
             ' listed.
-            lblmonedacuenta.Text = Trim(elemt(3))
-            lblins1.Text = Val(Trim(elemt(4)))
-            lblins2.Text = Val(Trim(elemt(5)))
-            lblins3.Text = Val(Trim(elemt(6)))
-            lblins4.Text = Val(Trim(elemt(7)))
+            lblmonedacuenta.Text = Trim(datos(0))
+            lblins1.Text = Val(Trim(datos(1)))
+            lblins2.Text = Val(Trim(datos(2)))
+            lblins3.Text = Val(Trim(datos(3)))
+            lblins4.Text = Val(Trim(datos(4)))
             cmbmoneda.Text = lblmonedacuenta.Text
             RellenarMedios()
             If Val(lblins4.Text) = 1 Then cmbmedio.Items.Add("Huella digital") 'Ins4
@@ -479,11 +483,16 @@ Public Class tpay_others
                 End If
             Catch ex As Exception
             End Try
+            lbltotalmonto.Text = Db1.Item(4, slrow).Value
+            cmbmedio.Text = Db1.Item(5, slrow).Value
+            cmbmoneda.Text = Db1.Item(6, slrow).Value
+            txtc1.Text = Db1.Item(7, slrow).Value
+            txttasacambio.Text = Db1.Item(8, slrow).Value
 
         End If
-        ' A lone row is cleared rather than removed by index, and the total is reset directly.
+        ' A lone row is cleared rather than removed by index, and the totals are summed again.
         If Db1.Rows.Count = 1 Then
-            Db1.Rows.Clear() : lbltotalotros.Text = 0
+            Db1.Rows.Clear() : SumaTrans()
         Else
             Db1.Rows.RemoveAt(slrow) : SumaTrans()
         End If
