@@ -98,6 +98,10 @@ Public Class tset_cheques
             lblenletras.Text = Nothing
         End If
     End Sub
+    Private Sub DatosCheque_Changed(sender As Object, e As EventArgs) Handles txtmontocheq.TextChanged, txtnombre.TextChanged, date1.ValueChanged
+        ' A new amount, payee or date after printing requires printing again before saving.
+        cmdinforma.Enabled = False
+    End Sub
     Private Sub Txtnombre_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtnombre.KeyPress
         If e.KeyChar = Chr(13) Then
             date1.Focus()
@@ -151,6 +155,7 @@ Public Class tset_cheques
                 FileOpen(1, RutaMain.ToString & EmpFolder & "Servicios\lst_cheq.fic", OpenMode.Append)
                 PrintLine(1, h1)
                 FileClose(1)
+                txtnombre.Items.Add(h1.ToUpper)
                 Return True
             Catch ex As Exception
                 FileClose(1)
