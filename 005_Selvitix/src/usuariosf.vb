@@ -45,6 +45,7 @@ Public Class usuariosf
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Usuarios")
         End Try
     End Sub
 
@@ -324,7 +325,7 @@ Public Class usuariosf
             MsgBox("Usuario Eliminado Satisfactoriamente", MsgBoxStyle.Information, "Usuarios")
         End If
         CargarUsers()
-        If LVw1.Items.Count > 1 Then
+        If LVw1.Items.Count > 0 Then
             Label4.Text = LCase(LVw1.Items(0).Text)
             Text1.Text = LCase(LVw1.Items(0).Text)
             cmbmasteR.Text = LVw1.Items(0).SubItems(1).Text

@@ -425,4 +425,14 @@ Public Class AdminTests
                                                      "", "", "", "", Pagos, Enumerable.Repeat("", 11).ToArray(), 23.2, "", 7, {20.0, 0, 0, 0, 0, 0}, {3.2, 0, 0}, Ceros, Ceros, "Bs", 1, 0, 0, "", "", "", "", "", "", "", 0, 0, 0, False))
         Assert.True(emitida)
     End Sub
+    <Fact>
+    Public Sub DeletingOneOfTwoUsersShowsTheOneThatRemains()
+        Dim u As New usuariosf
+        Assert.True(u.CreateUser("Cajero2", "1234", StrDup(200, "0"), 21, 0))
+        u.Show()
+        u.Label4.Text = "cajero2" : u.Text1.Text = "cajero2"
+        Responder(DialogResult.Yes, Sub() u.Cddelete.PerformClick())
+        u.Close()
+        Assert.Equal("admin", u.Text1.Text)
+    End Sub
 End Class
