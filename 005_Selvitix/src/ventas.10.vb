@@ -195,6 +195,7 @@ Partial Public Class ventas
             cprecio += 1
         Catch ex As Exception
             FileClose(1)
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Ajustes propios")
         End Try
         ' New automatic adjustments are always created with status "1".
         Dim nstatux As String = "1"

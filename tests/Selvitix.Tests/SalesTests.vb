@@ -252,4 +252,27 @@ Public Class SalesTests
         End Using
         Assert.Equal(1L, CLng(Ejecutar("SELECT count(*) FROM sesions WHERE sestacion='CAJA1' AND sstatus=1")))
     End Sub
+
+    <Fact>
+    Public Sub AnOwnConsumptionWhoseAdjustmentFileCannotBeWrittenSaysSo()
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pventa1,piva,pden) VALUES('100','CABLE UTP CAT6',10,5.5,1,0)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        ' A data folder without its Cuentas folder, where the adjustment's file goes.
+        CarpetaDeDatos("autoconsumo", "Data")
+        Dim Mensajes As New List(Of String)
+        Using f As New ventas, t As New System.Windows.Forms.Timer With {.Interval = 100}
+            f.Show()
+            f.txtsearch.Text = "100"
+            Assert.True(f.BuscaPorProductos("100"))
+            f.ProMaked()
+            AddHandler t.Tick, Sub()
+                                   For Each v As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                                       If v.Modal Then Mensajes.Add(v.Text) : v.DialogResult = System.Windows.Forms.DialogResult.OK
+                                   Next
+                               End Sub
+            t.Start()
+            f.ProcesarUnAutoconsumoPorLaTotalidad("ANA", "PRUEBA", "admin")
+        End Using
+        Assert.Equal({"Ajustes propios"}, Mensajes)
+    End Sub
 End Class
