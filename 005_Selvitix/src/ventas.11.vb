@@ -164,9 +164,9 @@ Partial Public Class ventas
         VendeEn = "Total precio del producto por " & measage & " en " & Mone.ToString & " " & My_Formati(PrecioSinIVa, DecTot, 1) & vbCrLf
         SBmens.Append(VendeEn)
         If PvpEnOtraMOneda Then
-            VendeEn = "Total precio del producto por " & measage & " en " & My_Formati(PriceInDifMoneyDownS(PrecioSinIVa, DevMonedaValorcambioDeCobroDBL(Monex1.ToString)), DecTot, 1) & vbCrLf
+            VendeEn = "Total precio del producto por " & measage & " en " & Monex1.ToString & " " & My_Formati(PriceInDifMoneyDownS(PrecioSinIVa, DevMonedaValorcambioDeCobroDBL(Monex1.ToString)), DecTot, 1) & vbCrLf
             SBmens.Append(VendeEn)
-            VendeEn = "Total precio del producto por " & measage & " en " & My_Formati(PriceInDifMoneyDownS(PrecioSinIVa, DevMonedaValorcambioDeCobroDBL(Monex2.ToString)), DecTot, 1) & vbCrLf
+            VendeEn = "Total precio del producto por " & measage & " en " & Monex2.ToString & " " & My_Formati(PriceInDifMoneyDownS(PrecioSinIVa, DevMonedaValorcambioDeCobroDBL(Monex2.ToString)), DecTot, 1) & vbCrLf
             SBmens.Append(VendeEn)
         End If
         VendeEn = vbCrLf & "Total precio final del producto en " & Mone.ToString & " " & My_Formati(PrecioSiniva2, DecTot, 1) & vbCrLf
