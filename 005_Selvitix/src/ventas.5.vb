@@ -123,7 +123,7 @@ Partial Public Class ventas
                 txtprecio.Text = My_Formati(IPrecio1, DecTot, 1)
 
                 If PredBs2 And IPrecio2 > 0 Then
-                    txtprecio.Text = (IPrecio2)
+                    txtprecio.Text = My_Formati(IPrecio2, DecTot, 1)
                 End If
 
                 If Val(TodosLosPreciosToolStripMenuItem.Tag) = 2 Then
@@ -284,7 +284,7 @@ Partial Public Class ventas
         ' converted up to Mone. Otherwise the local price is converted down to both other
         ' currencies.
         If MonedaAlgoritmo > 0 Then
-            msg = "Precio en " & Mone.ToString & " " & My_Formati(PriceInDifMoneyUPS(dAmount, DevMonedaValorcambioDeCobroDBL(Monex1.ToString)), DecTot, 1) & vbCrLf
+            msg = "Precio en " & Mone.ToString & " " & My_Formati(PriceInDifMoneyUPS(dAmount, DevMonedaValorcambioDeCobroDBL(DevMonedaSTR(MonedaAlgoritmo))), DecTot, 1) & vbCrLf
         Else
             msg = "Precio en " & Monex1.ToString & " " & My_Formati(PriceInDifMoneyDownS(dAmount, DevMonedaValorcambioDeCobroDBL(Monex1.ToString)), DecTot, 1) & vbCrLf
             msg = msg & "Precio en " & Monex2.ToString & " " & My_Formati(PriceInDifMoneyDownS(dAmount, DevMonedaValorcambioDeCobroDBL(Monex2.ToString)), DecTot, 1) & vbCrLf

@@ -275,4 +275,22 @@ Public Class SalesTests
         End Using
         Assert.Equal({"Ajustes propios"}, Mensajes)
     End Sub
+
+    <Fact>
+    Public Sub AServiceSoldAtLevelTwoShowsItsPriceWithTheDecimalsOfTheTotals()
+        Ejecutar("INSERT INTO servicios(scode,sdescribe,sventa1,sventa2,siva) VALUES('S1','INSTALACION',10,8.3333,1)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
+        ModMain.DecTot = 2
+        Using f As New ventas
+            f.Show()
+            ' The setting that sells at level 2 by default.
+            ModMain.PredBs2 = True
+            Try
+                Assert.True(f.BuscaPorinServicios("S1"))
+                Assert.Equal("8,33", f.txtprecio.Text)
+            Finally
+                ModMain.PredBs2 = False
+            End Try
+        End Using
+    End Sub
 End Class
