@@ -28,18 +28,22 @@ Partial Public Class proveedor
         ev.Graphics.DrawString("Correo", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 530, posY)
         ev.Graphics.DrawString("Dirección", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 700, posY)
         posY += 15
+        Dim Font6r As New Font("Arial", 6, FontStyle.Regular)
+        Dim Font7r As New Font("Arial", 7, FontStyle.Regular)
         Do
             'imprimiendo un productos de la grilla  
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(0, ItemsImpresos).Value, 12), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 20, posY)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(1, ItemsImpresos).Value, 50), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 70, posY)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(2, ItemsImpresos).Value, 15), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 310, posY)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(3, ItemsImpresos).Value, 22), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 400, posY)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(6, ItemsImpresos).Value, 30), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 530, posY)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(4, ItemsImpresos).Value, 120), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 700, posY)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(0, ItemsImpresos).Value, 12), Font6r, Brushes.Black, 20, posY)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(1, ItemsImpresos).Value, 50), Font6r, Brushes.Black, 70, posY)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(2, ItemsImpresos).Value, 15), Font7r, Brushes.Black, 310, posY)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(3, ItemsImpresos).Value, 22), Font6r, Brushes.Black, 400, posY)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(6, ItemsImpresos).Value, 30), Font6r, Brushes.Black, 530, posY)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(4, ItemsImpresos).Value, 120), Font6r, Brushes.Black, 700, posY)
             ItemsImpresos += 1
             posY += Font7b.GetHeight(ev.Graphics)
             'si supera el margen inferior, no se dibuja mas nada  
         Loop While (posY < ev.MarginBounds.Bottom) AndAlso ItemsImpresos <= maximoTotal
+        Font6r.Dispose()
+        Font7r.Dispose()
         If ItemsImpresos > maximoTotal Then
             posY += Font7b.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, margenIzquierdo, ev.MarginBounds.Bottom + 20)
