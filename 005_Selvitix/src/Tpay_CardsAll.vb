@@ -66,8 +66,8 @@ Public Class Tpay_CardsAll
                 Dim i As Integer
                 For i = 0 To MyData.Rows.Count - 1
                     ' Each item reads "bid - first 7 chars of bbanco - bcuenta -currency".
-                    ' cmbcuenta1_SelectedIndexChanged takes the fields back by position after
-                    ' splitting on "-".
+                    ' cmbcuenta1_SelectedIndexChanged takes the fields back after splitting on
+                    ' " - " and then " -".
                     ftel1.Items.Add(MyData.Rows(i).Item("bid").ToString & " - " & Strings.Left(MyData.Rows(i).Item("bbanco").ToString, 7) & " - " & MyData.Rows(i).Item("bcuenta").ToString & " -" & DevMonedaSTR(Val(MyData.Rows(i).Item("bmoneid").ToString)))
                 Next
                 ' The connection is closed on every path after it opens, including the empty
@@ -647,11 +647,10 @@ Public Class Tpay_CardsAll
 
     Private Sub cmbcuenta1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbcuenta1.SelectedIndexChanged
         If cmbcuenta1.Text <> "" Then
-            Dim ddx() As String = Split(cmbcuenta1.Text, "-", , CompareMethod.Binary)
-            ' ddx(0) keeps a trailing space. Val in mnuadd_Click still reads the number.
+            Dim ddx() As String = Split(cmbcuenta1.Text, " - ", 3, CompareMethod.Binary)
             lblidbanco1.Text = ddx(0)
             lblbanco1.Text = ddx(1)
-            lblcta1.Text = ddx(2)
+            lblcta1.Text = Split(ddx(2), " -")(0)
             txtc1.Focus()
         End If
     End Sub
