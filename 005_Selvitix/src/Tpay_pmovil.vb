@@ -568,10 +568,10 @@ Public Class Tpay_pmovil
     'BANCO
     Private Sub cmbcuenta1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbbcoemite.SelectedIndexChanged
         If cmbbcoemite.Text = "" Then Exit Sub
-        Dim ptr() As String = Split(cmbbcoemite.Text + "-", "-")
+        Dim ptr() As String = Split(cmbbcoemite.Text, " - ", 3)
         lblidbanco1.Text = ptr(0)
         lblbanco1.Text = ptr(1)
-        lblcta1.Text = ptr(2)
+        lblcta1.Text = Split(ptr(2), " -")(0)
         txtc1.Focus()
     End Sub
     Private Sub cmbcuenta1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbbcoemite.KeyPress
@@ -589,10 +589,10 @@ Public Class Tpay_pmovil
 
     Private Sub cmbbcorecibe_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbbcorecibe.SelectedIndexChanged
         If cmbbcorecibe.Text = "" Then Exit Sub
-        Dim ptr() As String = Split(cmbbcorecibe.Text + "--", "-")
+        Dim ptr() As String = Split(cmbbcorecibe.Text, " - ", 3)
         lblidbanco1.Tag = ptr(0)
         lblbanco1.Tag = ptr(1)
-        lblcta1.Tag = ptr(2)
+        lblcta1.Tag = Split(ptr(2), " -")(0)
         txtc1.Focus()
     End Sub
     Private Sub cmbbcorecibe_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbbcorecibe.KeyPress
