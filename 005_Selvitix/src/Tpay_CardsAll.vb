@@ -293,7 +293,7 @@ Public Class Tpay_CardsAll
         lblbanco1.Text = db1.Item(8, slrow).Value
         If db1.Rows.Count = 1 Then
             db1.Rows.Clear()
-            lbltotalTarjetas.Text = 0
+            SumaTrans()
         Else
             db1.Rows.RemoveAt(slrow)
             SumaTrans()
