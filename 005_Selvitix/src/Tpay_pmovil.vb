@@ -299,7 +299,7 @@ Public Class Tpay_pmovil
 
         If DbOne.Rows.Count = 1 Then
             DbOne.Rows.Clear()
-            lbltotalPagoMovil.Text = 0
+            SumaTrans()
         Else
             DbOne.Rows.RemoveAt(Slrow)
             SumaTrans()
