@@ -89,23 +89,16 @@ Public Class HuellaReader
             Return Nothing
         End If
     End Function
-    Private Sub MostrarImagen(ByVal Bmp As Object)
-        If PictureBox1.InvokeRequired Then
-            PictureBox1.Invoke(New Action(Of Object)(AddressOf MostrarImagen), New Object() {Bmp})
+    Private Sub MostrarImagen(ByVal Caja As PictureBox, ByVal Bmp As Object)
+        If Caja.InvokeRequired Then
+            Caja.Invoke(New Action(Of PictureBox, Object)(AddressOf MostrarImagen), New Object() {Caja, Bmp})
         Else
-            PictureBox1.Image = Bmp
-        End If
-    End Sub
-    Private Sub MostrarIcono(ByVal Img As Object)
-        If pict1.InvokeRequired Then
-            pict1.Invoke(New Action(Of Object)(AddressOf MostrarIcono), New Object() {Img})
-        Else
-            pict1.Image = Img
+            Caja.Image = Bmp
         End If
     End Sub
 
     Public Sub OnComplete(ByVal Capture As Object, ByVal ReaderSerialNumber As String, ByVal Sample As DPFP.Sample) Implements DPFP.Capture.EventHandler.OnComplete
-        MostrarImagen(ConvertirMuestraaImagen(Sample))
+        MostrarImagen(PictureBox1, ConvertirMuestraaImagen(Sample))
         Dim features As DPFP.FeatureSet = ExtraerCaracteristicas(Sample, DPFP.Processing.DataPurpose.Verification)
         If Not features Is Nothing Then
             Dim result As DPFP.Verification.Verification.Result = New DPFP.Verification.Verification.Result()
@@ -149,11 +142,11 @@ Public Class HuellaReader
                 ' so names longer than 34 characters are shortened.
                 sb.AppendFormat(Microsoft.VisualBasic.Left("Hola: " & Nombre1, 40) & "...")
                 MostrarVeces(sb.ToString)
-                MostrarIcono(My.Resources.Resources.accept)
+                MostrarImagen(pict1, My.Resources.Resources.accept)
                 ModificarLosControles()
             Else
                 ProcesadoOk = False
-                MostrarIcono(My.Resources.Resources.cross)
+                MostrarImagen(pict1, My.Resources.Resources.cross)
                 ContadordeFallas += 1
                 ' The controls switch to Salir only when the count reaches exactly 3. The counter
                 ' lives in this form instance.
