@@ -457,12 +457,6 @@ Public Class tpay_others
         txtref1.Text = Db1.Item(1, slrow).Value
 
         lblidbanco1.Text = Db1.Item(2, slrow).Value
-        lbltotalmonto.Text = Db1.Item(4, slrow).Value
-
-        cmbmedio.Text = Db1.Item(5, slrow).Value
-        cmbmoneda.Text = Db1.Item(6, slrow).Value
-        txtc1.Text = Db1.Item(7, slrow).Value
-        txttasacambio.Text = Db1.Item(8, slrow).Value
         ' Restores the row's merchant flag so that re-adding keeps its terminal status.
         LblMerchant.Tag = Val(Db1.Item(10, slrow).Value)
         If Val(lblidbanco1.Text) > 0 And cmbcuenta1.Enabled Then
@@ -483,13 +477,15 @@ Public Class tpay_others
                 End If
             Catch ex As Exception
             End Try
-            lbltotalmonto.Text = Db1.Item(4, slrow).Value
-            cmbmedio.Text = Db1.Item(5, slrow).Value
-            cmbmoneda.Text = Db1.Item(6, slrow).Value
-            txtc1.Text = Db1.Item(7, slrow).Value
-            txttasacambio.Text = Db1.Item(8, slrow).Value
 
         End If
+        ' The row's amount, instrument, currency and rate are set after the account is selected
+        ' again, which would otherwise overwrite them.
+        lbltotalmonto.Text = Db1.Item(4, slrow).Value
+        cmbmedio.Text = Db1.Item(5, slrow).Value
+        cmbmoneda.Text = Db1.Item(6, slrow).Value
+        txtc1.Text = Db1.Item(7, slrow).Value
+        txttasacambio.Text = Db1.Item(8, slrow).Value
         ' A lone row is cleared rather than removed by index, and the totals are summed again.
         If Db1.Rows.Count = 1 Then
             Db1.Rows.Clear() : SumaTrans()
