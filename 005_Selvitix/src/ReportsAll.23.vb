@@ -165,7 +165,7 @@ Partial Public Class ReportsAll
                                              MyData.Rows(i).Item("fclienterif").ToString, _
                                              My_Formati(sumtot, DecTot, 1), _
                                              My_Formati(If(IsNumeric(MyData.Rows(i).Item("fameri").ToString), CDbl(Reemplazardecimales(MyData.Rows(i).Item("fameri").ToString)), 0), DecTot, 1), _
-                                             My_Formati(CDbl(Reemplazardecimales(MyData.Rows(i).Item("fempty2").ToString)), DecTot, 1) _
+                                             My_Formati(If(IsNumeric(MyData.Rows(i).Item("fempty2").ToString), CDbl(Reemplazardecimales(MyData.Rows(i).Item("fempty2").ToString)), 0), DecTot, 1) _
                                              )
                     End If
 
