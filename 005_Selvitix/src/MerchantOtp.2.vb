@@ -157,7 +157,7 @@ Partial Public Class MerchantOtp
     ''' </summary>
     Private Function NroVoucherDigitado() As Double
         Dim nroVoucher As Double = Val(txtotroparametro.Text)
-        If nroVoucher > Integer.MaxValue Then nroVoucher = 0
+        If nroVoucher > Integer.MaxValue Or nroVoucher < Integer.MinValue Then nroVoucher = 0
         Return nroVoucher
     End Function
     Private Sub Tlexecute_Click(sender As Object, e As EventArgs) Handles tlexecute.Click
