@@ -155,10 +155,10 @@ Partial Public Class MerchantOtp
     ''' gives 12 and an empty box 0. A number past the Integer range gives 0 too, which the
     ''' platforms refuse as an incorrect voucher number.
     ''' </summary>
-    Private Function NroVoucherDigitado() As Double
+    Private Function NroVoucherDigitado() As Integer
         Dim nroVoucher As Double = Val(txtotroparametro.Text)
         If nroVoucher > Integer.MaxValue Or nroVoucher < Integer.MinValue Then nroVoucher = 0
-        Return nroVoucher
+        Return CInt(nroVoucher)
     End Function
     Private Sub Tlexecute_Click(sender As Object, e As EventArgs) Handles tlexecute.Click
         If CmbPasarella.Text = "" Or CmbPasarella.Text = "" Then Exit Sub

@@ -268,7 +268,7 @@ Partial Public Class MerchantOtp
             ' with a number. So "12ab" sends 12 and an empty box sends 0. CInt then rounds halves
             ' to even, so "2.5" sends 2. A number past the Integer range is sent as 0, which the
             ' platform refuses as an incorrect voucher number.
-            Dim ImpriV() As String = Split(amores.Imprime_Voucher_NRO(NroPosPlat, CInt(NroVoucherDigitado())), "|")
+            Dim ImpriV() As String = Split(amores.Imprime_Voucher_NRO(NroPosPlat, NroVoucherDigitado()), "|")
             If ImpriV(0) = "201" Then
                 Anssino(True)
             Else
@@ -276,7 +276,7 @@ Partial Public Class MerchantOtp
             End If
             txtanswer.Text = DevolverRespuestasAnsw(ImpriV)
         ElseIf lblfuncion.Text = "Mostrar Voucher por Nro. DordaBex" Then
-            Dim ImpriV() As String = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, CInt(NroVoucherDigitado())), "|")
+            Dim ImpriV() As String = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, NroVoucherDigitado()), "|")
             If ImpriV(0) = "201" Then
                 Anssino(True)
                 txtanswer.Text = DevolverRespuestasAnsw(ImpriV)

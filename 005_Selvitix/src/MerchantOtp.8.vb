@@ -186,7 +186,7 @@ Partial Public Class MerchantOtp
             ' gives 12 and empty text gives 0. CInt then rounds half to even, so "2.5" becomes 2
             ' and "3.5" becomes 4. A number past the Integer range is sent as 0, which the platform
             ' refuses as an incorrect voucher number.
-            cadena = Split(amores.Imprime_Voucher_NRO(NroPosPlat, CInt(NroVoucherDigitado())), "|")
+            cadena = Split(amores.Imprime_Voucher_NRO(NroPosPlat, NroVoucherDigitado()), "|")
             If cadena(0) = "201" Then
                 Anssino(True)
             Else
@@ -221,7 +221,7 @@ Partial Public Class MerchantOtp
         ElseIf lblfuncion.Text = "Mostrar Voucher por Nro. DordaBex" Then
             Dim cadena() As String
             ' Same number parsing as the print branch.
-            cadena = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, CInt(NroVoucherDigitado())), "|")
+            cadena = Split(amores.Mostrar_Voucher_NRO(NroPosPlat, NroVoucherDigitado()), "|")
             If cadena(0) = "201" Then
                 Anssino(True)
                 txtanswer.Text = DevolverRespuestasAnsw(cadena)
