@@ -139,7 +139,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 If Cti <= 0 Then
                     rcm = DTPDfiscal.LineaComentarioCF(Left(ReemP(nombreP), Letras), 0, 0, 0)
                 Else
-                    Dim MontoP As Double = GridK.Item(3, i).Value, PrecioUI As Double = MontoP
+                    Dim PrecioUI As Double = GridK.Item(3, i).Value
                     ' The item is sent at its grid price; the per-product discount follows as its
                     ' own line below.
 

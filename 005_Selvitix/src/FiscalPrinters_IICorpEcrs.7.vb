@@ -125,8 +125,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 If Cantidad <= 0 Then
                     respu = DTPDfiscal.LineaComentarioCF(Microsoft.VisualBasic.Left(ReemP(descrip), apl_des_rec), 0, 0, 0)
                 Else
-                    Dim Precio As Double = CDbl(dg1.Item(3, r).Value)
-                    Dim PrecioSdesc As Double = Precio
+                    Dim PrecioSdesc As Double = CDbl(dg1.Item(3, r).Value)
 
                     ' Column 16 is the per-product discount percentage. The item is sent at its
                     ' grid price; the discount follows as its own line below.
