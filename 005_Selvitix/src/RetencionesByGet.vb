@@ -113,12 +113,9 @@ WHERE
                     Dim date1val As Date = date1.Value
                     Dim date2val As Date = date2.Value
 
+                    fact = MyData.Rows(I)("fnumero").ToString
                     If UCase(MyData.Rows(I)("ftipo").ToString) = "NCD" Or UCase(MyData.Rows(I)("ftipo").ToString) = "NDB" Then
-                        fact = MyData.Rows(I)("fnumero").ToString
                         ncd = MyData.Rows(I)("fnumero").ToString
-                    Else
-                        fact = MyData.Rows(I)("fnumero").ToString
-                        ncd = ""
                     End If
 
 
