@@ -1437,11 +1437,9 @@ Public Class Stock
                             ElseIf FromWhere = 10 Then
                                 hayque = Ldep10
                             End If
-                            If elDepaid <> 4 Then
-                                If cargado Then
-                                    If Cantidadvar > hayque Then
-                                        elloop += 1
-                                    End If
+                            If cargado Then
+                                If Cantidadvar > hayque Then
+                                    elloop += 1
                                 End If
                             End If
                         End While
