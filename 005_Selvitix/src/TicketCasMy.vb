@@ -140,12 +140,9 @@ Public Class TicketCasMy
             If CrearConFullAqui("FLUSH PRIVILEGES", DesgloseMainSer_bal.ToString, DesgloseMainPassRoot_bal.ToString) Then Conta += 1
 
             ' The table is created through the application user, not root, so this step depends on
-            ' the user and grant above having succeeded.
-            If PNDBAccess_CrearSome("CREATE TABLE REPORT_REALTIME(REPORT_REALTIME_TICKET_NUMBER INT, REPORT_REALTIME_STATUS_VOID INT, REPORT_REALTIME_WEIGHT INT, REPORT_REALTIME_ITEM_CODE VARCHAR(15), REPORT_REALTIME_DATE DATE, REPORT_REALTIME_CLERK INT, REPORT_REALTIME_UNITPRICE INT);") Then Conta += 1 Else Return False
-
-            ' Returns True only when the database and the table were created; the table step
-            ' needs a working user and grant.
-            Return True
+            ' the user and grant above having succeeded. Its result is the function's, so True
+            ' means both the database and the table were created.
+            Return PNDBAccess_CrearSome("CREATE TABLE REPORT_REALTIME(REPORT_REALTIME_TICKET_NUMBER INT, REPORT_REALTIME_STATUS_VOID INT, REPORT_REALTIME_WEIGHT INT, REPORT_REALTIME_ITEM_CODE VARCHAR(15), REPORT_REALTIME_DATE DATE, REPORT_REALTIME_CLERK INT, REPORT_REALTIME_UNITPRICE INT);")
         End If
 
         Return False
