@@ -293,11 +293,10 @@ Public Class Tpay_CardsAll
         lblbanco1.Text = db1.Item(8, slrow).Value
         If db1.Rows.Count = 1 Then
             db1.Rows.Clear()
-            SumaTrans()
         Else
             db1.Rows.RemoveAt(slrow)
-            SumaTrans()
         End If
+        SumaTrans()
         tledit.Enabled = False
         tlremove.Enabled = False
 

@@ -299,11 +299,10 @@ Public Class Tpay_pmovil
 
         If DbOne.Rows.Count = 1 Then
             DbOne.Rows.Clear()
-            SumaTrans()
         Else
             DbOne.Rows.RemoveAt(Slrow)
-            SumaTrans()
         End If
+        SumaTrans()
         tledit.Enabled = False
         tlremove.Enabled = False
         txtc1.Focus()

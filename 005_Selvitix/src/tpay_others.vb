@@ -488,11 +488,11 @@ Public Class tpay_others
         txttasacambio.Text = Db1.Item(8, slrow).Value
         ' A lone row is cleared rather than removed by index, and the totals are summed again.
         If Db1.Rows.Count = 1 Then
-            Db1.Rows.Clear() : SumaTrans()
+            Db1.Rows.Clear()
         Else
-            Db1.Rows.RemoveAt(slrow) : SumaTrans()
+            Db1.Rows.RemoveAt(slrow)
         End If
-        btnedit.Enabled = False : btnremove.Enabled = False
+        SumaTrans() : btnedit.Enabled = False : btnremove.Enabled = False
         Istok()
     End Sub
     ''' <summary>
