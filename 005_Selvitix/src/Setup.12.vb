@@ -205,15 +205,10 @@ Partial Public Class Setup
 
             ' A missing file leaves the box empty without raising an error.
             If My.Computer.FileSystem.FileExists(Destino) = False Then Exit Sub
-            ' Copying through a MemoryStream lets the file-based Bitmap be disposed below, which
-            ' releases the lock GDI+ holds on selloyfirma.png so a later pick can overwrite it.
-            Dim mstream As New IO.MemoryStream()
+            ' Copying into a new Bitmap lets the file-based one be disposed below, which releases
+            ' the lock GDI+ holds on selloyfirma.png so a later pick can overwrite it.
             Dim im As New Bitmap(Destino)
-            im.Save(mstream, Imaging.ImageFormat.Png)
-            Using fromMem As Image = Image.FromStream(mstream)
-                Pbsello.Image = New Bitmap(fromMem)
-            End Using
-            mstream.Dispose()
+            Pbsello.Image = New Bitmap(im)
             im.Dispose()
         Catch ex As Exception
             ' Any load error leaves the box empty instead of reaching the user.
@@ -249,13 +244,8 @@ Partial Public Class Setup
 
             ' Loaded through a copy for the same reason as the stamp: disposing the file-based
             ' Bitmap releases logo.png for the next overwrite.
-            Dim mstream As New IO.MemoryStream()
             Dim im As New Bitmap(Destino)
-            im.Save(mstream, Imaging.ImageFormat.Png)
-            Using fromMem As Image = Image.FromStream(mstream)
-                pboxlogo.Image = New Bitmap(fromMem)
-            End Using
-            mstream.Dispose()
+            pboxlogo.Image = New Bitmap(im)
             im.Dispose()
         Catch ex As Exception
             ' Any load error leaves the logo box empty.
