@@ -185,25 +185,19 @@ Partial Module ModMain
                             A4 += My_Formati(EA3 * CDbl(Format(miva, "00.00")) / 100, DecTot, 0)
                         Next
 
-                        ' Fill appends to the rows already in MyData, so the table has to be
-                        ' emptied here or the next group would count this group's products again.
-                        MyData.Rows.Clear()
-
                         ' Each output line has the id, name, quantity with 3 decimals, total, cost
                         ' and tax, separated by tabs. Groups with no sold products write no line.
                         PrintLine(1, LineaDEpa(a, 0) & vbTab & LineaDEpa(a, 1) & vbTab & My_Formati(A1, 3, 0) & vbTab & My_Formati(A2, DecTot, 0) & vbTab & My_Formati(A3, DecTot, 0) & vbTab & My_Formati(A4, DecTot, 0))
-                        A1 = 0
-                        A2 = 0
-                        A3 = 0
-                        A4 = 0
                     End If
                 Catch ex As Exception
-                    MyData.Rows.Clear()
-                    A1 = 0
-                    A2 = 0
-                    A3 = 0
-                    A4 = 0
                 End Try
+                ' Fill appends to the rows already in MyData, so the table has to be emptied here,
+                ' after an error too, or the next group would count this group's products again.
+                MyData.Rows.Clear()
+                A1 = 0
+                A2 = 0
+                A3 = 0
+                A4 = 0
             Next
             CN_Close(CoN)
             ' Only the department report appends the services line and the Ctrl+S services line.

@@ -332,24 +332,19 @@ Partial Module ModMain
                             ValorIvaSHoy += My_Formati((TotalIhoy * Format(ValorIva, "00.00") / 100), DecTot)
                         Next y
                         '    ******
-                        MyData.Rows.Clear()
                         ' One line per group that sold today: code, name, quantity to 3 decimals,
                         ' sales, cost, tax. Groups with no matching products print nothing.
                         PrintLine(1, VtAMxI(Xs, 0) & vbTab & VtAMxI(Xs, 1) & vbTab & My_Formati(phoys, 3) & vbTab & My_Formati(VentaTotalSHoy, DecTot) & vbTab & My_Formati(CostoTotalSHoy, DecTot) & vbTab & My_Formati(ValorIvaSHoy, DecTot))
-
-                        ' *************
-                        phoys = 0
-                        VentaTotalSHoy = 0
-                        CostoTotalSHoy = 0
-                        ValorIvaSHoy = 0
                     End If
                 Catch ex As Exception
-                    MyData.Rows.Clear()
-                    phoys = 0
-                    VentaTotalSHoy = 0
-                    CostoTotalSHoy = 0
-                    ValorIvaSHoy = 0
                 End Try
+                ' *************
+                ' The group's rows and totals are cleared after an error too.
+                MyData.Rows.Clear()
+                phoys = 0
+                VentaTotalSHoy = 0
+                CostoTotalSHoy = 0
+                ValorIvaSHoy = 0
             Next Xs
             ' Cleared so the services command below carries no @codigo.
             MyCommand.Parameters.Clear()
