@@ -38,12 +38,11 @@ Partial Module ModMain
             Dim _tasaDolar As Double
             Dim _tasaprod As Double
             ' ver tasa de cambio
+            ' All four report functions use file number 1, so they must run one after another.
+            ' Output mode truncates an existing file. When no rows qualify, an empty file
+            ' replaces one left from an earlier run with the same nfile.
+            FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write)
             If MyData.Rows.Count > 0 Then
-
-                ' All four report functions use file number 1, so they must run one after another.
-                ' Output mode truncates an existing file. When no rows qualify, an empty file
-                ' replaces one left from an earlier run with the same nfile.
-                FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write)
 
                 For i = 0 To MyData.Rows.Count - 1
                     ' The builder is reused, so it is cleared before each row.
@@ -109,11 +108,8 @@ Partial Module ModMain
                 ' Set only after every row has been written. An empty result leaves the function
                 ' returning False.
                 ImprimeRe = True
-                FileClose(1)
-            Else
-                FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write)
-                FileClose(1)
             End If
+            FileClose(1)
 
             CN_Close(CoN)
             ReportedeProductosVendidosDiario = ImprimeRe
@@ -155,9 +151,8 @@ Partial Module ModMain
             MyAdapter.SelectCommand = MyCommand
             MyAdapter.Fill(MyData)
             ImprimeRe = False
+            FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write)
             If MyData.Rows.Count > 0 Then
-
-                FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write)
 
                 For i = 0 To MyData.Rows.Count - 1
                     strline.Length = 0
@@ -183,8 +178,6 @@ Partial Module ModMain
                     PrintLine(1, strline.ToString)
                 Next
                 ImprimeRe = True
-            Else
-                FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write)
             End If
             CN_Close(CoN)
             FileClose(1)
@@ -226,11 +219,10 @@ Partial Module ModMain
             MyAdapter.SelectCommand = MyCommand
             MyAdapter.Fill(MyData)
 
+            ' Opened shared, unlike the sales reports, so other processes are not locked out
+            ' of the file while it is written.
+            FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
             If MyData.Rows.Count > 0 Then
-
-                ' Opened shared, unlike the sales reports, so other processes are not locked out
-                ' of the file while it is written.
-                FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
 
                 For i = 0 To MyData.Rows.Count - 1
                     strline.Length = 0
@@ -273,7 +265,6 @@ Partial Module ModMain
                 FileClose(1)
                 ReporteDevueltos_ProductosVendidosDiario = True
             Else
-                FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
                 CN_Close(CoN)
                 ReporteDevueltos_ProductosVendidosDiario = False
             End If
@@ -314,8 +305,8 @@ Partial Module ModMain
             MyAdapter.SelectCommand = MyCommand
             MyAdapter.Fill(MyData)
 
+            FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
             If MyData.Rows.Count > 0 Then
-                FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
 
                 For i = 0 To MyData.Rows.Count - 1
                     strline.Length = 0
@@ -345,7 +336,6 @@ Partial Module ModMain
                 ReporteDevueltos_ServiciosVendidosDiario = True
 
             Else
-                FileOpen(1, archivo, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
                 CN_Close(CoN)
                 ReporteDevueltos_ServiciosVendidosDiario = False
             End If

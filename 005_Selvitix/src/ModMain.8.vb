@@ -184,10 +184,9 @@ Partial Module ModMain
         MyAdapter.SelectCommand = MyCommand
         Try
             MyAdapter.Fill(MyData)
+            ' With no rows, an empty file replaces any report from an earlier run.
+            FileOpen(1, NRe, OpenMode.Output)
             If MyData.Rows.Count > 0 Then
-                ' The file is opened here when rows exist. With no rows, an empty file replaces
-                ' any report from an earlier run.
-                FileOpen(1, NRe, OpenMode.Output)
                 Dim lineaBuild As New System.Text.StringBuilder
                 Dim i As Integer
                 For i = 0 To MyData.Rows.Count - 1
@@ -205,13 +204,9 @@ Partial Module ModMain
                     lineaBuild.Append("|" & CStr(Val(MyData.Rows(i).Item("ts_lotes").ToString)) & "|" & MyData.Rows(i).Item("ts_fechalote").ToString & "|" & CStr(Val(MyData.Rows(i).Item("ts_talla").ToString)) & "|" & CStr(Val(MyData.Rows(i).Item("ts_color").ToString)) & "|" & MyData.Rows(i).Item("ts_userfrom").ToString & "|" & MyData.Rows(i).Item("ts_pcfrom").ToString & "|" & MyData.Rows(i).Item("ts_userlocal").ToString & "|" & MyData.Rows(i).Item("ts_pclocal").ToString & "|" & My_Formati(MyData.Rows(i).Item("ts_costodirecto").ToString, DecTot, 1) & "|" & My_Formati(MyData.Rows(i).Item("ts_costoindirecto").ToString, DecTot, 1) & "|" & My_Formati(MyData.Rows(i).Item("ts_pv1").ToString, DecTot, 1) & "|" & My_Formati(MyData.Rows(i).Item("ts_pr1").ToString, DecTot, 1) & "|" & My_Formati(MyData.Rows(i).Item("ts_pv2").ToString, DecTot, 1) & "|" & My_Formati(MyData.Rows(i).Item("ts_pr2").ToString, DecTot, 1) & "|" & My_Formati(MyData.Rows(i).Item("ts_pv3").ToString, DecTot, 1) & "|" & My_Formati(MyData.Rows(i).Item("ts_pr3").ToString, DecTot, 1) & "|" & My_Formati(MyData.Rows(i).Item("ts_pv4").ToString, DecTot, 1) & "|" & My_Formati(MyData.Rows(i).Item("ts_pr4").ToString, DecTot, 1) & "|" & My_Formati(MyData.Rows(i).Item("ts_pv5").ToString, DecTot, 1) & "|" & My_Formati(MyData.Rows(i).Item("ts_pr5").ToString, DecTot, 1) & "|" & FechaFormatedCustomFromYMD(MyData.Rows(i).Item("ts_dateprocess").ToString) & "|" & My_Formati(iCantidadF, ts_tipodoc, 0) & "|" & My_Formati(MyData.Rows(i).Item("ts_d0").ToString, ts_tipodoc, 0) & "|" & My_Formati(MyData.Rows(i).Item("ts_d1").ToString, ts_tipodoc, 0) & "|" & My_Formati(MyData.Rows(i).Item("ts_d2").ToString, ts_tipodoc, 0) & "|" & My_Formati(MyData.Rows(i).Item("ts_d3").ToString, ts_tipodoc, 0) & "|" & My_Formati(MyData.Rows(i).Item("ts_d4").ToString, ts_tipodoc, 0) & "|" & My_Formati(MyData.Rows(i).Item("ts_d5").ToString, ts_tipodoc, 0) & "|" & My_Formati(MyData.Rows(i).Item("ts_d6").ToString, ts_tipodoc, 0) & "|" & My_Formati(MyData.Rows(i).Item("ts_d7").ToString, ts_tipodoc, 0) & "|" & My_Formati(MyData.Rows(i).Item("ts_d8").ToString, ts_tipodoc, 0) & "|" & My_Formati(MyData.Rows(i).Item("ts_d9").ToString, ts_tipodoc, 0) & "|" & My_Formati(MyData.Rows(i).Item("ts_d10").ToString, ts_tipodoc, 0) & "|" & CStr(Val(MyData.Rows(i).Item("ts_moneda").ToString)))
                     PrintLine(1, lineaBuild.ToString)
                 Next
-                ' FileClose is reached here only when the file was opened. The error path closes
-                ' it as well.
-                FileClose(1)
-            Else
-                FileOpen(1, NRe, OpenMode.Output)
-                FileClose(1)
             End If
+            ' The error path closes the file as well.
+            FileClose(1)
             CN_Close(CoN)
             Return True
         Catch ex As Exception
