@@ -291,10 +291,10 @@ Partial Module ModMain
         Dim mRes As Boolean = False
         Try
             MyAdapter.Fill(MyData)
+            CN_Close(CoN)
             Dim Cia_favor As Double = 0
             If MyData.Rows.Count > 0 Then
                 If IsNumeric(MyData.Rows(0)(FinSQL).ToString) Then Cia_favor = CDbl(Reemplazardecimales(MyData.Rows(0)(FinSQL).ToString))
-                CN_Close(CoN)
 
                 If chr1 = "+" Then
                     Cia_favor = Cia_favor + por_montoA
@@ -303,8 +303,6 @@ Partial Module ModMain
                 End If
 
                 mRes = CrearVarios("Update clientes Set " & FinSQL & "=" & PrepararMontosDBLparaDB(CStr(Cia_favor)) & qlimeta, 0)
-            Else
-                CN_Close(CoN)
             End If
             Return mRes
         Catch ex As Exception
