@@ -493,12 +493,8 @@ Public Class PriceConsulter
     ''' </summary>
     Private Sub Addi(ncool As String)
         If ncool = "" Then
-            If lbltitulodeprice.Tag <> "" Then
-                LocalFindTicketQR(lbltitulodeprice.Tag)
-                lbltitulodeprice.Tag = ""
-            Else
-                lbltitulodeprice.Tag = ""
-            End If
+            If lbltitulodeprice.Tag <> "" Then LocalFindTicketQR(lbltitulodeprice.Tag)
+            lbltitulodeprice.Tag = ""
             Exit Sub
         End If
         Dim codefind As String
