@@ -42,22 +42,22 @@ Partial Public Class proveedor
             posY += Font7b.GetHeight(ev.Graphics)
             'si supera el margen inferior, no se dibuja mas nada  
         Loop While (posY < ev.MarginBounds.Bottom) AndAlso ItemsImpresos <= maximoTotal
-        Font6r.Dispose()
         Font7r.Dispose()
         If ItemsImpresos > maximoTotal Then
             posY += Font7b.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, margenIzquierdo, ev.MarginBounds.Bottom + 20)
+            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", Font6r, Brushes.Black, margenIzquierdo, ev.MarginBounds.Bottom + 20)
             ItemsImpresos = 0
             ev.HasMorePages = False
         Else
             posY += Font7b.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Continua en la siguiente pagina ... ", Font7b, Brushes.Black, margenIzquierdo, posY)
             posY += Font7b.GetHeight(ev.Graphics)    'calculando el tamaño vertical de la hoja de impresion  
-            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, margenIzquierdo, ev.MarginBounds.Bottom + 20)
+            ev.Graphics.DrawString("Sistemas DordaBex - Selvitix  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", Font6r, Brushes.Black, margenIzquierdo, ev.MarginBounds.Bottom + 20)
             page1 += 1
             'porque le debera el cambio de pagina, hay mas paginas para imprimir    
             ev.HasMorePages = True
         End If
+        Font6r.Dispose()
     End Sub
 
     Private Sub ProveedorActualToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProveedorActualToolStripMenuItem.Click
