@@ -19,9 +19,6 @@ Partial Public Class Traslados
             ' RowT only ever turns True, so the result is True if any row matches code, size and
             ' colour together, and False for an empty grid.
             If a.Item(0, i).Value = cod And a.Item(columnad, i).Value = ltalla And a.Item(columnad + 1, i).Value = lcolor Then RowT = True
-            If a.Item(0, i).Value = cod And Len(CStr(a.Item(columnad, i).Value)) > 1 And Len(CStr(a.Item(columnad, i).Value)) > 1 Then
-
-            End If
         Next
         lbltotaltyc.Text = total
         Return RowT
