@@ -10,8 +10,8 @@ export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD/stubs/lib${LD_LIBRARY_PATH:+:$LD_LIB
 # The native stand-ins of the fiscal printers' DLLs (Mono loads lib<name>.so for <name>.dll).
 mkdir -p stubs/lib
 for c in stubs/*/*.c; do gcc -shared -fPIC -o "stubs/lib/lib$(basename "$c" .c).so" "$c"; done
-dotnet build 005_Selvitix/src/Selvitix.vbproj -nologo -clp:ErrorsOnly
-out=005_Selvitix/src/bin/Debug/net48
+dotnet build Selvitix/Selvitix.vbproj -nologo -clp:ErrorsOnly
+out=Selvitix/bin/Debug/net48
 db="mysql -uroot_admin -psecret -h127.0.0.1"
 if ! $db -e "use dordabex_dbase" 2>/dev/null; then
   $db -e "create database dordabex_dbase character set utf8mb4"

@@ -36,13 +36,13 @@ Public Class StartTests
         End Using
     End Function
 
-    ' 005_Selvitix/src, found upwards from the test's folder.
+    ' Selvitix, the program's folder, found upwards from the test's folder.
     Private Shared Function Fuente() As String
         Dim carpeta As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until Directory.Exists(Path.Combine(carpeta.FullName, "005_Selvitix", "src"))
+        Do Until File.Exists(Path.Combine(carpeta.FullName, "Selvitix", "Selvitix.vbproj"))
             carpeta = carpeta.Parent
         Loop
-        Return Path.Combine(carpeta.FullName, "005_Selvitix", "src")
+        Return Path.Combine(carpeta.FullName, "Selvitix")
     End Function
 
     <Fact>
