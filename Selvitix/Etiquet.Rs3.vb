@@ -55,17 +55,17 @@ Partial Public Class Etiquet
                         ' The divisor is one plus the rate over 100, so 8% gives 1.08 and 16%
                         ' gives 1.16 whatever the decimal separator. A stored price of 116 then
                         ' splits into 100 base, 16 tax and 116 total.
-                        IvaPrice = (My_Formati(CDbl(Db1.Item(2, linea).Value) / (1 + CDbl(ivat) / 100), DecTot))
-                        IvaTax = (My_Formati(IvaPrice * CDbl(Microsoft.VisualBasic.Format(CDbl(ivat), "00.00")) / 100, DecTot))
+                        IvaPrice = (My_Formati(CDbl(Db1.Item(2, linea).Value) / (1 + ivat / 100), DecTot))
+                        IvaTax = (My_Formati(IvaPrice * CDbl(Microsoft.VisualBasic.Format(ivat, "00.00")) / 100, DecTot))
                         IvaTot = CDbl(My_Formati(CDbl(Db1.Item(2, linea).Value), DecTot))
                     Else
                         IvaPrice = My_Formati(CDbl(Db1.Item(2, linea).Value), DecTot)
-                        IvaTax = My_Formati(IvaPrice * CDbl(Microsoft.VisualBasic.Format(CDbl(ivat), "00.00")) / 100, DecTot)
+                        IvaTax = My_Formati(IvaPrice * CDbl(Microsoft.VisualBasic.Format(ivat, "00.00")) / 100, DecTot)
                         IvaTot = My_Formati(IvaPrice + IvaTax, DecTot)
                     End If
                     ' Guardo, the tax line, and SinBoni, the total line, are printed under the
                     ' price only when a line shows "Precio".
-                    Guardo = " " & IVApais.ToString & " " & Microsoft.VisualBasic.Format(CDbl(ivat), "0.00") & "% " & lblhidemoneda.Text & " " & IvaTax
+                    Guardo = " " & IVApais.ToString & " " & Microsoft.VisualBasic.Format(ivat, "0.00") & "% " & lblhidemoneda.Text & " " & IvaTax
                     Riff = txtprex.Text & " " & lblhidemoneda.Text & " " & My_Formati(IvaPrice, DecTot, 1)
                     ConIVAdoble = (nx & " " & Microsoft.VisualBasic.Format(IvaTot, "#,##0.00"))
                 End If
