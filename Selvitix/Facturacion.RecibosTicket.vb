@@ -279,99 +279,99 @@ Partial Public Class Facturacion
         Dim Rutinas As New ReciboDatos
 
         ev.Graphics.DrawString(Rutinas.reciboNro + Format(Val(NreciboX), "000000"), mifuente, Brushes.Black, CorX, Cory)
-        Cory = Cory + CInt(AspectoY)
+        Cory = Cory + AspectoY
         Dim CalculoCorX As Integer = 0
 
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Regular)
         ev.Graphics.DrawString(Rutinas.nombre, mifuente, Brushes.Black, CalculoCorX, Cory)
-        Cory = Cory + CInt(AspectoY)
+        Cory = Cory + AspectoY
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
         ev.Graphics.DrawString(TemporalObject.nombre, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
-        Cory = Cory + CInt(AspectoY)
+        Cory = Cory + AspectoY
 
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Regular)
         ev.Graphics.DrawString(Rutinas.rifCedula, mifuente, Brushes.Black, CalculoCorX, Cory)
-        Cory = Cory + CInt(AspectoY)
+        Cory = Cory + AspectoY
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
         ev.Graphics.DrawString(TemporalObject.rifCedula, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
-        Cory = Cory + CInt(AspectoY) + 5
+        Cory = Cory + AspectoY + 5
 
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Regular)
         ev.Graphics.DrawString(Rutinas.concepto, mifuente, Brushes.Black, CalculoCorX, Cory)
-        Cory = Cory + CInt(AspectoY)
+        Cory = Cory + AspectoY
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
         ev.Graphics.DrawString(TemporalObject.concepto, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
-        Cory = Cory + CInt(AspectoY) + 5
+        Cory = Cory + AspectoY + 5
 
 
         CalculoCorX = 0
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
 
         ev.Graphics.DrawString(Rutinas.fechaEmite + " " + TemporalObject.fechaEmite, mifuente, Brushes.Black, CalculoCorX, Cory)
-        Cory = Cory + CInt(AspectoY) + 5
+        Cory = Cory + AspectoY + 5
 
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
         ev.Graphics.DrawString(Rutinas.horaEmite + " " + TemporalObject.horaEmite, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
-        Cory = Cory + CInt(AspectoY) + 5
+        Cory = Cory + AspectoY + 5
 
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
         ev.Graphics.DrawString(Rutinas.ambitoDocumento, mifuente, Brushes.Black, CorX, Cory)
-        Cory = Cory + CInt(AspectoY)
+        Cory = Cory + AspectoY
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Regular)
         ev.Graphics.DrawString(TemporalObject.ambitoDocumentos, mifuente, Brushes.Black, 20, Cory)
-        Cory = Cory + CInt(AspectoY) + 5
+        Cory = Cory + AspectoY + 5
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
         ev.Graphics.DrawString(Rutinas.numeroDocumento, mifuente, Brushes.Black, CorX, Cory)
-        Cory = Cory + CInt(AspectoY)
+        Cory = Cory + AspectoY
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Regular)
         ev.Graphics.DrawString(TemporalObject.numeroDocumento, mifuente, Brushes.Black, 20, Cory)
-        Cory = Cory + CInt(AspectoY) + 5
+        Cory = Cory + AspectoY + 5
 
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
         ev.Graphics.DrawString(Rutinas.monedaDoc + " " + TemporalObject.monedaDoc, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
-        Cory = Cory + CInt(AspectoY) + 5
+        Cory = Cory + AspectoY + 5
 
         mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
         ev.Graphics.DrawString(Rutinas.tasaCambioMoneda + " " + TemporalObject.tasaCambioMoneda, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
-        Cory = Cory + CInt(AspectoY) + 5
+        Cory = Cory + AspectoY + 5
 
 
         If TemporalObject.fechaInicio <> "" Then
             mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
             ev.Graphics.DrawString(Rutinas.fechaInicio + " " + TemporalObject.fechaInicio, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
-            Cory = Cory + CInt(AspectoY) + 5
+            Cory = Cory + AspectoY + 5
         End If
 
 
         If TemporalObject.totalDeudaInicial <> "" Then
             mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
             ev.Graphics.DrawString(Rutinas.totalDeudaInicial + " " + TemporalObject.totalDeudaInicial, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
-            Cory = Cory + CInt(AspectoY) + 5
+            Cory = Cory + AspectoY + 5
         End If
 
 
         If TemporalObject.totalPagosPrevios <> "" Then
             mifuente = New Drawing.Font(miletra, 8, FontStyle.Bold)
             ev.Graphics.DrawString(Rutinas.totalPagosPrevios + " " + TemporalObject.totalPagosPrevios, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
-            Cory = Cory + CInt(AspectoY) + 5
+            Cory = Cory + AspectoY + 5
         End If
         If TemporalObject.totalRecibo <> "" Then
             mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
             ev.Graphics.DrawString(Rutinas.totalRecibo + " " + TemporalObject.totalRecibo, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
-            Cory = Cory + CInt(AspectoY) + 5
+            Cory = Cory + AspectoY + 5
         End If
 
         If TemporalObject.totalDeuda <> "" Then
             mifuente = New Drawing.Font(miletra, 8, FontStyle.Bold)
             ev.Graphics.DrawString(Rutinas.totalDeuda + " " + TemporalObject.totalDeuda, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
-            Cory = Cory + CInt(AspectoY) + 5
+            Cory = Cory + AspectoY + 5
         End If
 
 
         If TemporalObject.listadoPagosCodif <> "" Then
             mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
             ev.Graphics.DrawString(Rutinas.titulodeMediosPagosCobros, mifuente, Brushes.Black, CorX, Cory)
-            Cory = Cory + CInt(AspectoY) + 5
+            Cory = Cory + AspectoY + 5
             mifuente = New Drawing.Font(miletra, 10, FontStyle.Bold)
             Dim TmpCadMedioLineaRes() As String
             TmpCadMedioLineaRes = Split(TemporalObject.listadoPagosCodif, " -!>")
@@ -433,15 +433,15 @@ Partial Public Class Facturacion
 
         mifuente = New Drawing.Font(miletra, 14, FontStyle.Regular)
         ev.Graphics.DrawString(Rutinas.totalRecibo, mifuente, Brushes.Black, CalculoCorX, Cory)
-        Cory = Cory + CInt(AspectoY)
+        Cory = Cory + AspectoY
         mifuente = New Drawing.Font(miletra, 14, FontStyle.Bold)
         ev.Graphics.DrawString(TemporalObject.totalRecibo, mifuente, Brushes.Black, (CalculoCorX + 10), Cory)
-        Cory = Cory + CInt(AspectoY) * 2
+        Cory = Cory + AspectoY * 2
 
 
         mifuente = New Drawing.Font(miletra, 6, FontStyle.Regular)
 
-        Cory = Cory + CInt(AspectoY)
+        Cory = Cory + AspectoY
         ev.Graphics.DrawString(NombreEmpresa.ToString + " - " + RifEmpresa.ToString, mifuente, Brushes.Gray, CorX, Cory)
         Cory = 20
         ev.HasMorePages = False
