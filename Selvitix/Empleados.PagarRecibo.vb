@@ -127,7 +127,7 @@ Partial Public Class Empleados
             Dim guardar_en_nom As String = Main.LblFecaja.Text & vbTab & deldate.Text & "-" & aldate.Text & vbTab & txtnombre.Text & vbTab & txtrif.Text & vbTab &
                     txtsueldo.Text & vbTab & cmbperiodo.Text & vbTab & txtquincena.Text & vbTab &
                     CStr(nhorasextrasf.Value + nhorasextrasad.Value) & vbTab & CStr(CDbl(lbltothorasestrasf.Text) +
-                                                                                    CDbl(lbltothorasadic.Text)) & vbTab & CStr(nhorasextrasadnoche.Value) & vbTab & CStr(lbltothorasadicnoche.Text) & vbTab & CStr(ndiasferi.Value) & vbTab & CStr(lbltotdiasfer.Text) &
+                                                                                    CDbl(lbltothorasadic.Text)) & vbTab & CStr(nhorasextrasadnoche.Value) & vbTab & lbltothorasadicnoche.Text & vbTab & CStr(ndiasferi.Value) & vbTab & lbltotdiasfer.Text &
                                                 vbTab & "D (" & CStr(ndiasbonoA.Value) & ") H(" & CStr(nhorasbonoA.Value) & ")" & vbTab & CStr(CDbl(lbltotdiasbonoa.Text) +
                                                                                                         CDbl(lbltothorasbonoa.Text)) & vbTab & txtcomisionesAll.Text & vbTab & txtbonificacionA.Text & vbTab & txtbonificacionB.Text & vbTab &
                                                 lbltotalcargosr.Text & vbTab & txtdescuentadeuda.Text & vbTab & "D (" & CStr(ndiasfaltados.Value) & ") H(" & CStr(nhorasfaltadas.Value) & ")" & vbTab & CStr(CDbl(lbltotdiasfalta.Text) +
