@@ -248,7 +248,7 @@ Partial Public Class Etiquet
             ' The line order here (template name, then one width per column in index order) is
             ' what Local_inicia reads back. Write errors are swallowed.
             FileOpen(1, RutaLocal.ToString + "B8Tet8LI.DAT", OpenMode.Output)
-            PrintLine(1, CType(lblplantilla.Text, String))
+            PrintLine(1, lblplantilla.Text)
             For ac As Integer = 0 To Db1.Columns.Count - 1
                 PrintLine(1, CType(Db1.Columns.Item(ac).Width, Integer))
             Next
