@@ -338,7 +338,7 @@ Partial Public Class Facturacion
 
 
                     font = New Font(fuente, 7, FontStyle.Bold)
-                    ev.Graphics.DrawString(IVApais.ToString.ToString & " " & Iva1 & " % " & MonedaSe.ToString, font, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(IVApais.ToString & " " & Iva1 & " % " & MonedaSe.ToString, font, Brushes.Black, 0, Cory)
                     font = New Font(fuente, 8, FontStyle.Regular)
                     ev.Graphics.DrawString(My_Formati(I1, DecTot), font, Brushes.Black, AnchoTotal, Cory, drawFormatRight)
                     Cory += font.GetHeight(ev.Graphics)
@@ -351,7 +351,7 @@ Partial Public Class Facturacion
                     Cory += font.GetHeight(ev.Graphics)
 
                     font = New Font(fuente, 7, FontStyle.Bold)
-                    ev.Graphics.DrawString(IVApais.ToString.ToString & " " & Iva2 & " % " & MonedaSe.ToString, font, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(IVApais.ToString & " " & Iva2 & " % " & MonedaSe.ToString, font, Brushes.Black, 0, Cory)
                     font = New Font(fuente, 8, FontStyle.Regular)
                     ev.Graphics.DrawString(My_Formati(I2, DecTot), font, Brushes.Black, AnchoTotal, Cory, drawFormatRight)
                     Cory += font.GetHeight(ev.Graphics)
@@ -364,7 +364,7 @@ Partial Public Class Facturacion
                     Cory += font.GetHeight(ev.Graphics)
 
                     font = New Font(fuente, 7, FontStyle.Bold)
-                    ev.Graphics.DrawString(IVApais.ToString.ToString & " " & Iva3 & " % " & MonedaSe.ToString, font, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(IVApais.ToString & " " & Iva3 & " % " & MonedaSe.ToString, font, Brushes.Black, 0, Cory)
                     font = New Font(fuente, 8, FontStyle.Regular)
                     ev.Graphics.DrawString(My_Formati(I3, DecTot), font, Brushes.Black, AnchoTotal, Cory, drawFormatRight)
                     Cory += font.GetHeight(ev.Graphics)

@@ -183,7 +183,7 @@ Partial Public Class Facturacion
             ' The extra-currency price columns appear only when MonedaSe equals Mone.
             If MonedaSe.ToString = Mone.ToString Then
                 If Plt_Opciones(12) = 1 Then ev.Graphics.DrawString("Precio " & Monex1.ToString, fontILCce, System.Drawing.Brushes.Black, Plt_Opciones(14), Cory, strFmtR)
-                If Plt_Opciones(13) = 1 Then ev.Graphics.DrawString("Precio " & Monex2.ToString.ToString, fontILCce, System.Drawing.Brushes.Black, Plt_Opciones(15), Cory, strFmtR)
+                If Plt_Opciones(13) = 1 Then ev.Graphics.DrawString("Precio " & Monex2.ToString, fontILCce, System.Drawing.Brushes.Black, Plt_Opciones(15), Cory, strFmtR)
             End If
             If Plt_Opciones(31) = 1 Then ev.Graphics.DrawString("Sub Total " & MonedaSe.ToString, fontILCce, System.Drawing.Brushes.Black, Plt_Opciones(38), Cory, strFmtR)
             If Plt_Opciones(50) = 1 Then ev.Graphics.DrawString("Dcto", New Font("Arial", Plt_Opciones(48), FontStyle.Bold), System.Drawing.Brushes.Black, Plt_Opciones(51), Cory)

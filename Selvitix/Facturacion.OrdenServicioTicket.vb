@@ -95,7 +95,7 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString("Persona de Contacto", fuente, Brushes.Black, CorX, Cory)
             Cory += fuente.GetHeight(ev.Graphics)
             fuente = New Font("Arial", 10, FontStyle.Bold)
-            ev.Graphics.DrawString(CajasBulticos1.ToString.ToString(), fuente, Brushes.Black, CorX, Cory)
+            ev.Graphics.DrawString(CajasBulticos1.ToString(), fuente, Brushes.Black, CorX, Cory)
             Cory += fuente.GetHeight(ev.Graphics) + 3
         End If
         If mensajeNuevo1.ToString.Length > 0 Then

@@ -279,7 +279,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString("Persona de Contacto", ImpFont, Brushes.Black, CorX, Cory)
         Cory += ImpFont.GetHeight(ev.Graphics)
         ImpFont = New Font("Arial", 10, FontStyle.Bold)
-        ev.Graphics.DrawString(CajasBulticos1.ToString.ToString() & "  ///  Referencia: " & mensajeNuevo1.ToString(), ImpFont, Brushes.Black, CorX, Cory)
+        ev.Graphics.DrawString(CajasBulticos1.ToString() & "  ///  Referencia: " & mensajeNuevo1.ToString(), ImpFont, Brushes.Black, CorX, Cory)
         Cory += ImpFont.GetHeight(ev.Graphics) + 10
         ImpFont = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawRectangle(Pens.Black, CorX, Cory, ev.MarginBounds.Width + 150, ImpFont.GetHeight(ev.Graphics) + 2)
