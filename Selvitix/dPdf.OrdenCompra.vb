@@ -87,7 +87,7 @@ Partial Public Class dPdf
             ' The logo is drawn only when ImpPres is not "Tipo 1" and the file exists. anchologo
             ' then moves the right-aligned header text from Ancho - 20 to Ancho - 90, so it clears
             ' the 70-point logo.
-            If ImpPres.ToString.ToString <> "Tipo 1" Then
+            If ImpPres.ToString <> "Tipo 1" Then
                 If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") = True Then
                     ico = Image.GetInstance(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
                     ' With Ancho = 595 the logo covers x 510 to 580, and its top edge sits 10
@@ -237,7 +237,7 @@ Partial Public Class dPdf
                     cb.SetFontAndSize(bf9, 14)
                     cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, NombreEmpresa.ToString, minX, maxY, 0)
                     anchologo = 20
-                    If ImpPres.ToString.ToString <> "Tipo 1" Then
+                    If ImpPres.ToString <> "Tipo 1" Then
                         If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") = True Then
                             Dim ico2 As Image
                             ico2 = Image.GetInstance(RutaMain.ToString & EmpFolder & "Servicios\logo.png")

@@ -61,7 +61,7 @@ Partial Public Class dPdf
             ' The logo is drawn only when ImpPres is not "Tipo 1" and the file exists. When it is
             ' drawn, movIzq becomes 90, so right-aligned text ends at x=505, left of the logo's
             ' area from 510 to 580.
-            If ImpPres.ToString.ToString <> "Tipo 1" Then
+            If ImpPres.ToString <> "Tipo 1" Then
                 If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") Then
                     Dim gif As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
 
@@ -239,7 +239,7 @@ Partial Public Class dPdf
                     movIzq = 20
                     CDoc.SetFontAndSize(FontT, 14)
                     CDoc.ShowTextAligned(0, NombreEmpresa.ToString(), MenosP, Epos, 0)
-                    If ImpPres.ToString.ToString <> "Tipo 1" Then
+                    If ImpPres.ToString <> "Tipo 1" Then
                         If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") Then
                             Dim gif2 As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
                             gif2.SetAbsolutePosition(AnPagH - 85, Epos - 60)
@@ -450,7 +450,7 @@ Partial Public Class dPdf
             CDoc.SetFontAndSize(FontT, 14)
             CDoc.ShowTextAligned(PdfContentByte.ALIGN_LEFT, NombreEmpresa.ToString(), MenosP, Epos, 0)
             Dim movIzq As Integer = 20
-            If ImpPres.ToString.ToString <> "Tipo 1" Then
+            If ImpPres.ToString <> "Tipo 1" Then
                 If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") Then
                     Dim gif As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(RutaMain.ToString & EmpFolder & "Servicios\logo.png")
 

@@ -69,7 +69,7 @@ Partial Public Class dPdf
             Dim margenDer As Integer = 20
             ' "Tipo 1" never prints a logo, so margenDer stays 20 and right-aligned header text
             ' ends at x 575.
-            If ImpPres.ToString.ToString = "Tipo 1" Then
+            If ImpPres.ToString = "Tipo 1" Then
             Else
 
                 If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Servicios\logo.png") Then
