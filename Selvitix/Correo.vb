@@ -290,8 +290,7 @@ Public Class Correo
         If inputString = "" Then Return ""
         Try
             ' Utilizamos System.Web.HttpUtility para codificar HTML
-            Dim encodedString As String = System.Web.HttpUtility.HtmlEncode(inputString)
-            Return encodedString
+            Return System.Web.HttpUtility.HtmlEncode(inputString)
         Catch ex As Exception
             Return inputString
         End Try
@@ -301,8 +300,7 @@ Public Class Correo
         Try
             Dim utf8Encoding As New System.Text.UTF8Encoding(False, True)
             Dim utf8Bytes As Byte() = utf8Encoding.GetBytes(inputString)
-            Dim cleanedString As String = utf8Encoding.GetString(utf8Bytes)
-            Return cleanedString
+            Return utf8Encoding.GetString(utf8Bytes)
         Catch ex As Exception
             Console.WriteLine("Error al limpiar la cadena: " & ex.Message)
             Return inputString
