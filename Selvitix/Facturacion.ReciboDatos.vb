@@ -93,8 +93,7 @@ Partial Public Class Facturacion
     Friend Function ObtenerSiUsaLotes(ModelodeImpresionDoc As String) As Integer
         CargarConfDoc("LE" + ModelodeImpresionDoc) 'Cargo las opciones de la plantilla
         ' Unlike the item limit, an unset or non-numeric value is returned as 0 with no default.
-        Dim iniX As Integer = CInt(Microsoft.VisualBasic.Val(Plt_Opciones(10)))
-        Return iniX
+        Return CInt(Microsoft.VisualBasic.Val(Plt_Opciones(10)))
     End Function
     Private Function DevolverLeyendaformlIbreVzla() As String
         Dim teLi As String = ""
