@@ -23,7 +23,7 @@ Partial Public Class Empleados
             ' Salary times 12/52 turns a monthly salary into its weekly equivalent. That is taken
             ' at EFACT percent and multiplied by the Monday-starting weeks. For example, 5200 * 12
             ' / 52 = 1200 a week, 4% of that is 48, and 48 times 4 weeks is 192.
-            iv = My_Formati(CDbl(txtsueldo.Text) * 12 / 52 * (EFACT / 100) * QUANTYmONDAY(deldate.Text), DecTot, 0)
+            iv = My_Formati(CDbl(txtsueldo.Text) * 12 / 52 * (EFACT / 100) * CantidadLunes(deldate.Text), DecTot, 0)
         ElseIf ETIPE = 4 Then
             ' ETIPE 4 ignores the salary, and bflag makes the branches below use the charges total
             ' in lbltotalcargosr as the base.
@@ -49,7 +49,7 @@ Partial Public Class Empleados
                     btotal = My_Formati(iv, DecTot, 0)
                 ElseIf cmbperiodo.Text = "Semanal" Then
                     Dim ibase, acumula As Double
-                    ibase = My_Formati(CDbl(txtsueldo.Text) / (QUANTYmONDAY(deldate.Text)), DecTot, 0)
+                    ibase = My_Formati(CDbl(txtsueldo.Text) / (CantidadLunes(deldate.Text)), DecTot, 0)
                     ' As in the fortnightly case, ibase cancels out and the base is the charges
                     ' total. Here ibase is the salary divided by the Monday weeks.
                     acumula = My_Formati(CDbl(lbltotalcargosr.Text) - ibase, DecTot, 0)
@@ -62,7 +62,7 @@ Partial Public Class Empleados
                 ElseIf cmbperiodo.Text = "Quincenal" Then
                     btotal = My_Formati(iv / 2, DecTot, 0)
                 ElseIf cmbperiodo.Text = "Semanal" Then
-                    btotal = My_Formati(iv / (QUANTYmONDAY(deldate.Text)), DecTot, 0)
+                    btotal = My_Formati(iv / (CantidadLunes(deldate.Text)), DecTot, 0)
                 End If 'Mensual
             End If
         Else '// Obligar el Pago
@@ -104,7 +104,7 @@ Partial Public Class Empleados
     ''' starting on Monday has Mondays on 1, 8, 15, 22 and 29, giving 5. A 30-day month whose first
     ''' Monday is the 7th has 7, 14, 21 and 28, giving 4.
     ''' </summary>
-    Private Shared Function QUANTYmONDAY(ByVal mideldat As String) As Integer
+    Private Shared Function CantidadLunes(ByVal mideldat As String) As Integer
         'Permite saber la cantidad de semanas que empiezan con lunes en elmes...
         'Esto es fundamental porque si el mes tiene 30 o 31 días 
         'y a partir de un dia todos los meses son multiplos de
