@@ -277,11 +277,11 @@ Partial Public Class Emisiones
             LblPgoNC.Tag = 0
 
         End If
-        JorungarParPago()
+        HabilitarMediosPago()
         btnAplicar.Enabled = True
     End Sub
 
-    Public Sub JorungarParPago()
+    Public Sub HabilitarMediosPago()
         ' The credit currency resets to option 0 on each call.
         lblMOnedaFavorSaldo.Text = 0
         BtnAddMedios.Enabled = False

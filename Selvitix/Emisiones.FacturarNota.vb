@@ -200,7 +200,7 @@ Partial Public Class Emisiones
         ' Reacts only to a user's change. Selections made by code while the combo lacks focus are
         ' ignored.
         If CmbPayDestino.Focused = False Then Exit Sub
-        JorungarParPago()
+        HabilitarMediosPago()
     End Sub
 
     Private Sub Tlfacturar_Click(sender As Object, e As EventArgs) Handles tlfacturar.Click

@@ -117,7 +117,7 @@ Partial Public Class Emisiones
         ' it, so the payment view reflects what the note recorded.
         NotaAjust.ShowDialog()
 
-        JorungarParPago()
+        HabilitarMediosPago()
 
         ' Val gives 0 for a blank or non-numeric order label.
         CargarPagos(Val(LblPedidoE.Text), DevTipoDocumentoSoloPagosByte(ltipo.Text))
