@@ -167,12 +167,12 @@ Partial Public Class Egresosmultip
             SgenerisValues(i, 0) = ""
             SgenerisValues(i, 1) = ""
         Next
-        ' Labels are zeroed before Alidarcositas so it formats zero instead of the previous
+        ' Labels are zeroed before MostrarMontoAplicado so it formats zero instead of the previous
         ' amounts.
         lblsaldoMain.Text = 0
         lblsaldoenbs.Text = 0
         lblmontoaplicado.Text = 0
-        Alidarcositas()
+        MostrarMontoAplicado()
         btnadd.Enabled = False
     End Sub
     Public Sub AddFondosInList()
@@ -220,7 +220,7 @@ Partial Public Class Egresosmultip
             CN_Close(CoN)
         End Try
     End Sub
-    Public Sub Alidarcositas()
+    Public Sub MostrarMontoAplicado()
         ' The applied amount is held in the base currency. For Monex1 or Monex2 the shown amount
         ' is swapped for lblotr1 or lblotr2, while lblsaldoenbs keeps the base value. With 100
         ' applied, Monex1 current and lblotr1 at 2.5, lblmontoaplicado shows 2.5 and lblsaldoenbs
@@ -273,7 +273,7 @@ Partial Public Class Egresosmultip
                 lblmonedaenCurso.Text = Mone.ToString
             End If
         End If
-        Alidarcositas()
+        MostrarMontoAplicado()
     End Sub
     Public Sub SumaPagos()
         Dim Cocount As Integer = 0
@@ -352,7 +352,7 @@ Partial Public Class Egresosmultip
         lblotr1.Text = 0
         lblotr2.Text = 0
         lblmontoaplicado.Text = 0
-        Alidarcositas()
+        MostrarMontoAplicado()
         If cmborigenaldo.Text = "No Determinado" Then
             If lblmonedaenCurso.Text = Monex1.ToString Then
                 InformarPago(1)
@@ -437,7 +437,7 @@ Partial Public Class Egresosmultip
             End If
         End If
         ' Re-run so lblsaldoenbs and lblmontoaplicado reflect the amounts set by InformarPago.
-        Alidarcositas()
+        MostrarMontoAplicado()
         ' A zero amount means nothing was entered, so no line is added and no balance check runs.
         If lblmontoaplicado.Text = 0 Then Return
         If IsInsuficienteSaldo(cmborigenaldo.Text, cmbdetallelist.Text, lblmontoaplicado.Text) Then
