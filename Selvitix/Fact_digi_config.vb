@@ -127,14 +127,14 @@ Public Class Fact_digi_config
         Me.tledit.Enabled = True
         If Save_ConfDfacture() Then
             MsgBox("Almacenado Satisfactoriamente", MsgBoxStyle.Information, "Configuración Satsfactoria")
-            Call Lubki(True)
+            Call BloquearCampos(True)
         Else
             MsgBox("No se Almacenaron los cambios", MsgBoxStyle.Exclamation, "Configuración Incompleta")
         End If
     End Sub
 
     Private Sub Tledit_Click(sender As Object, e As EventArgs) Handles tledit.Click
-        Call Lubki(False)
+        Call BloquearCampos(False)
         Me.tldsave.Enabled = True
         Me.tledit.Enabled = False
         Me.TxtTokenEmpresa.Focus()
@@ -144,7 +144,7 @@ Public Class Fact_digi_config
     ''' activa o desactiva ReadOnly dewpebdo del entorno,
     ''' </summary>
     ''' <param name="trueo"></param>
-    Sub Lubki(trueo As Boolean)
+    Sub BloquearCampos(trueo As Boolean)
         Me.TxtRefer1.ReadOnly = trueo
         Me.TxtTokenEmpresa.ReadOnly = trueo
         Me.Txtprofile.ReadOnly = trueo
