@@ -58,7 +58,7 @@ Public Class CuponOferta
             Return False
         End Try
     End Function
-    Sub Llock(ick As Boolean)
+    Sub BloquearCampos(ick As Boolean)
 
         txtnamepr.ReadOnly = ick
         txtcodig.ReadOnly = ick
@@ -85,7 +85,7 @@ Public Class CuponOferta
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnuevo.Click
         If btnsave.Enabled = True Then Exit Sub
-        Llock(False)
+        BloquearCampos(False)
         Lclear()
         ihace = 0
         btnnuevo.Enabled = False
@@ -101,7 +101,7 @@ Public Class CuponOferta
     Private Sub btnedit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnedit.Click
         If btnsave.Enabled = True Then Exit Sub
         If Val(lblidpro.Text) = 0 Then Exit Sub
-        Llock(False)
+        BloquearCampos(False)
 
         btnnuevo.Enabled = False
         btnedit.Enabled = False
@@ -213,7 +213,7 @@ Public Class CuponOferta
         Call FindPromoting(lblidpro.Text, 0)
         RadioButton1.Checked = True
         Call ListarCupones(1)
-        Call Llock(True)
+        Call BloquearCampos(True)
         btnnuevo.Enabled = True
         btnsave.Enabled = False
         btncancel.Enabled = False
@@ -221,7 +221,7 @@ Public Class CuponOferta
 
     Private Sub btncancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncancel.Click
         Call FindPromoting(lblidpro.Text, 0)
-        Call Llock(True)
+        Call BloquearCampos(True)
         btnnuevo.Enabled = True
         btnsave.Enabled = False
         btncancel.Enabled = False
