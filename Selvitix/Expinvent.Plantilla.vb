@@ -25,7 +25,7 @@ Partial Public Class Expinvent
         db1.Columns.Clear()
         listresult.Focus()
         lblinformar.Text = "Sin Resultados"
-        Loadtada()
+        CargarCampos()
         ' b stays True unless a saved template was read. When it is False, the saved columns are
         ' kept and the default column list is skipped.
         Dim b As Boolean = True

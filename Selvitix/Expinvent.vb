@@ -41,7 +41,7 @@ Partial Public Class Expinvent
     ''' loadSeleccionar, which only moves names it finds here. These labels must match the strings
     ''' tested in PrepaleGrid and IChecklist exactly, accents included.
     ''' </summary>
-    Private Sub Loadtada()
+    Private Sub CargarCampos()
 
         listinicia.Items.Clear()
 
