@@ -52,7 +52,7 @@ Partial Public Class Consignac
                 End If
             End If
         Else
-            MsgBox("¡Imposible realizar esta operación!", 48, "Error de Datos")
+            MsgBox("¡Imposible realizar esta operación!", MsgBoxStyle.Exclamation, "Error de Datos")
         End If
     End Sub
 
@@ -168,7 +168,7 @@ Partial Public Class Consignac
         Dim i As Integer
         Dim op As Short
         ' 36 is Yes/No buttons (4) plus the question icon (32).
-        op = MsgBox("¿Desea Devolver todos los Productos al Inventario?", 36, "Confirmar Devolución de Consignación")
+        op = MsgBox("¿Desea Devolver todos los Productos al Inventario?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar Devolución de Consignación")
         If op = vbNo Then Exit Sub
         'Bloque del Inventario 
         Dim nerr As Integer
@@ -191,7 +191,7 @@ Partial Public Class Consignac
 
         Dim activoerr As Boolean = False
         If nerr > 0 Then
-            MsgBox("Existen errores en la devolución de los items, se ajustará el listado", 16, "Errores " & nerr)
+            MsgBox("Existen errores en la devolución de los items, se ajustará el listado", MsgBoxStyle.Critical, "Errores " & nerr)
             Call RecargarItemsError()
             activoerr = True
             Call GuardaAquiProductos(Db1, Val(lblpedidoid.Text))
@@ -220,7 +220,7 @@ Partial Public Class Consignac
         If lblcambiar.Text <> "En Edición" Then Exit Sub
         If db2.Rows.Count = 0 Then Exit Sub
         Dim op As Short
-        op = MsgBox("¿Desea enviar estos productos de Consignación a un pedido de Venta?", 36, "Confirmar creación de Pedido de Venta")
+        op = MsgBox("¿Desea enviar estos productos de Consignación a un pedido de Venta?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar creación de Pedido de Venta")
         If op = vbNo Then Exit Sub
         Dim IDnuevo As Integer
         'If Pedido varios en cola suspendidos otra vez vuelvo y lo lanzó a la cola
@@ -247,12 +247,12 @@ Partial Public Class Consignac
                         'error. Hay que sacar el ID y crear o sobre escribir el pedido
                         IDnuevo = AumentarNumbers("i")
                         If CheckIndicePedido(IDnuevo) Then
-                            MsgBox("¡Error grave al crear Pedido (" & IDnuevo & ")! ", 48, "Aparecen como ya Creados los pedidos")
+                            MsgBox("¡Error grave al crear Pedido (" & IDnuevo & ")! ", MsgBoxStyle.Exclamation, "Aparecen como ya Creados los pedidos")
                             Exit Sub
                         End If
                     End If
                 Else
-                    MsgBox("¡Imposible preparar el pedido de venta!", 48, "Pedido de venta")
+                    MsgBox("¡Imposible preparar el pedido de venta!", MsgBoxStyle.Exclamation, "Pedido de venta")
                     Exit Sub
                 End If
             End If
@@ -311,7 +311,7 @@ Partial Public Class Consignac
             tab2.SelectTab(0)
             tabctas.SelectTab(0)
         Else
-            MsgBox("¡Error grave al crear Pedido (" & lblpedidoid.Text & ")! ", 48, "Error desconocido")
+            MsgBox("¡Error grave al crear Pedido (" & lblpedidoid.Text & ")! ", MsgBoxStyle.Exclamation, "Error desconocido")
         End If
     End Sub
 
