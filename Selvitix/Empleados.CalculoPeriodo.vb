@@ -65,25 +65,25 @@ Partial Public Class Empleados
 
     Private Sub cmdsalvar_Click(sender As System.Object, e As System.EventArgs) Handles tlsalvar.Click
         If txtnombre.Text = "" Then
-            MsgBox("¡Falta el Nombre del Empleado!", 48, "Datos incompletos")
+            MsgBox("¡Falta el Nombre del Empleado!", MsgBoxStyle.Exclamation, "Datos incompletos")
             txtnombre.Focus()
         ElseIf txtrif.Text = "" Then
-            MsgBox("¡Falta el " & IDpais.ToString() & " del Empleado!", 48, "Datos incompletos")
+            MsgBox("¡Falta el " & IDpais.ToString() & " del Empleado!", MsgBoxStyle.Exclamation, "Datos incompletos")
             txtrif.Focus()
         ElseIf txtdir.Text = "" Then
-            MsgBox("¡Falta la Dirección del Empleado!", 48, "Datos incompletos")
+            MsgBox("¡Falta la Dirección del Empleado!", MsgBoxStyle.Exclamation, "Datos incompletos")
             txtdir.Focus()
         ElseIf Not IsNumeric(txtsueldo.Text) Then
-            MsgBox("¡Falta el Monto del Salario Mensual!", 48, "Datos incompletos")
+            MsgBox("¡Falta el Monto del Salario Mensual!", MsgBoxStyle.Exclamation, "Datos incompletos")
             cmbsueldo.Focus()
         ElseIf txtsueldo.Text <= 0 Then
-            MsgBox("¡Falta el Monto del Salario Mensual!", 48, "Datos incompletos")
+            MsgBox("¡Falta el Monto del Salario Mensual!", MsgBoxStyle.Exclamation, "Datos incompletos")
             cmbsueldo.Focus()
         ElseIf Not IsNumeric(txtquincena.Text) Then
-            MsgBox("¡Falta Especificar el Periodo de Trabajo!", 48, "Datos incompletos")
+            MsgBox("¡Falta Especificar el Periodo de Trabajo!", MsgBoxStyle.Exclamation, "Datos incompletos")
             cmbperiodo.Focus()
         ElseIf txtquincena.Text <= 0 Then
-            MsgBox("¡Falta Especificar el Periodo de Trabajo!", 48, "Datos incompletos")
+            MsgBox("¡Falta Especificar el Periodo de Trabajo!", MsgBoxStyle.Exclamation, "Datos incompletos")
             cmbperiodo.Focus()
         Else
             ' A blank or non-numeric ISLR becomes 0, so the comparison and the CDbl calls below
@@ -91,7 +91,7 @@ Partial Public Class Empleados
             If Not IsNumeric(txtislr.Text) Then txtislr.Text = 0
             ' CheckState 1 means Checked, and a checked ISLR flag needs a percentage above zero.
             If chkprv9.CheckState = 1 And txtislr.Text <= 0 Then
-                MsgBox("¡Debe especificar un porcentaje de ISLR!", 48, "Datos incompletos")
+                MsgBox("¡Debe especificar un porcentaje de ISLR!", MsgBoxStyle.Exclamation, "Datos incompletos")
                 chkprv9.Focus()
                 Exit Sub
             End If
