@@ -170,7 +170,7 @@ Partial Public Class Emisiones
         If Legaliza() = False Then Exit Sub
         Dim Preg As Short = MsgBox("¿Confirme la Anulación del Documento (" & ltipo.Text & ") " & ldoc.Text & " en el Sistema?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Anular Documento Nro. " & ldoc.Text)
         ' 7 is MsgBoxResult.No; with a Yes/No box every other answer is Yes.
-        If Preg = 7 Then Exit Sub
+        If Preg = vbNo Then Exit Sub
 
         Seguro(59, "Anular Documento (" & ltipo.Text & ") " & ldoc.Text & " " & lblcliente.Text)
         ' Nothing is prepared unless HrespA is True after Seguro runs.

@@ -237,7 +237,7 @@ Partial Public Class Emisiones
         Dim xllevon As Integer
         ' 6 is MsgBoxResult.Yes, which reuses the last guide number. No passes 0, which the prompt
         ' offers as creating a new number.
-        If resdispa1 = 6 Then
+        If resdispa1 = vbYes Then
             xllevon = NGuiaDespacho
         Else
             xllevon = 0

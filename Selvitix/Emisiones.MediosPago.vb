@@ -214,7 +214,7 @@ Partial Public Class Emisiones
         End If
         Dim ans As Byte = MsgBox("¿Desea eliminar el Pago " & DbPagos.Item(1, Slrow3).Value & "?", MsgBoxStyle.Question + vbYesNo, "Eliminar pago seleccionado")
         ' 7 is the No answer of the Yes/No message box.
-        If ans = 7 Then Exit Sub
+        If ans = vbNo Then Exit Sub
         Dim removiosatisfactorio As Boolean = False
         ' A row with payment id 0 exists only in the grid, so it is removed without touching the
         ' database.
