@@ -545,7 +545,7 @@ Partial Public Class Emisiones
 
         ' The total is shown as the label text, without reformatting.
         ss.Append("Total en " & Mone.ToString & " " & lblTotalVenta.Text & vbCrLf)
-        If PvpEnOtraMOneda Then ss.Append("Total en " & Monex1.ToString & " " & My_Formati(CDbl(PriceInDifMoneyDownS(CDbl(lblTotalVenta.Text), CDbl(lbltasacambio1.Text))), DecTot, 1) & vbCrLf)
+        If PvpEnOtraMOneda Then ss.Append("Total en " & Monex1.ToString & " " & My_Formati(PriceInDifMoneyDownS(CDbl(lblTotalVenta.Text), CDbl(lbltasacambio1.Text)), DecTot, 1) & vbCrLf)
         ' Shown only when the billing currency differs from the base currency. The converted total
         ' comes from lblhidemone and appears only for Monex1.
         If lblmoneda.Text <> Mone.ToString Then
