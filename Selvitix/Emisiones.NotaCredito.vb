@@ -24,7 +24,7 @@ Partial Public Class Emisiones
 
             ' Digital invoicing needs an email. Answering Yes only opens the field for editing,
             ' and the note is still not issued, so the user must start again.
-            If UsingDigInvoice = True And lblemail.Text = "" Then 'A.7.16
+            If UsingDigInvoice = True And lblemail.Text = "" Then
                 MsgBox("¡El Cliente no tiene un correo válido para la facturación Digital!", MsgBoxStyle.Exclamation + 0, "Sin correo especificado")
                 Dim Fd3457 As Short = MsgBox("¿Desea especificar un correo ahora para continuar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton1, "Falta correo para facturar")
                 If Fd3457 = vbYes Then
