@@ -26,8 +26,8 @@ Partial Public Class Emisiones
             ' and the note is still not issued, so the user must start again.
             If UsingDigInvoice = True And lblemail.Text = "" Then
                 MsgBox("¡El Cliente no tiene un correo válido para la facturación Digital!", MsgBoxStyle.Exclamation + 0, "Sin correo especificado")
-                Dim Fd3457 As Short = MsgBox("¿Desea especificar un correo ahora para continuar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton1, "Falta correo para facturar")
-                If Fd3457 = vbYes Then
+                Dim respuesta As Short = MsgBox("¿Desea especificar un correo ahora para continuar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton1, "Falta correo para facturar")
+                If respuesta = vbYes Then
                     TabControl1.SelectTab(0)
                     lblemail.ReadOnly = False
                     lblemail.Focus()

@@ -67,8 +67,8 @@ Partial Public Class Emisiones
                  lblvendedor.Text, lbltransporte.Text, lblbultos.Text, "", ElValorMontosDBL, ElValorPagoDetallesSTR, 0, lblmensaje.Text, Val(lblpedido.Text),
                  arraybaseimp, arrayivabaseimp, arraybaseexentas, arrayivabaseexentas, lblmoneda.Text, lblvtasaCambioX.Text, 0, 0, "", "", "", lafec.Text, ldateafec.Text, lserial.Text, "", CDbl(lblTotalVenta.Text), CDbl(lbligtf.Text), 0, False)
         ElseIf eltipo = "NTE" Then
-            Dim aaaa As New Facturacion
-            Emitido = aaaa.NTEMake(Val(ldoc.Text), ModMain.ImpOrde.ToString, ModMain.tipoOrde.ToString(), "", "", _
+            Dim newDoc As New Facturacion
+            Emitido = newDoc.NTEMake(Val(ldoc.Text), ModMain.ImpOrde.ToString, ModMain.tipoOrde.ToString(), "", "", _
                                    db1, CDbl(LBLSUBtotal.Text), CDbl(lblTotalVenta.Text), CDbl(lblPorcenDescGlogalFCT.Text), CDbl(lbldesc.Text), _
                                    CDbl(lblprr.Text), CDbl(lblrecarga.Text), EsCredito, lblcliente.Text, lblrif.Text, lbldir.Text,
                                    lbltel.Text, lfecha.Text, lvence.Text, lblvendedor.Text, lbltransporte.Text, lblbultos.Text, _
@@ -313,11 +313,11 @@ Partial Public Class Emisiones
     ''' Returns True when any row has a serial in column 10, and False for an empty grid.
     ''' </summary>
     Private Function CheckSeriales(obji As Object) As Boolean
-        Dim ugh As DataGridView = obji
-        If ugh.Rows.Count = 0 Then Return False
+        Dim dgv As DataGridView = obji
+        If dgv.Rows.Count = 0 Then Return False
         Dim i As Integer, n As Integer = 0
-        For i = 0 To ugh.Rows.Count - 1
-            If ugh.Item(10, i).Value <> "" Then
+        For i = 0 To dgv.Rows.Count - 1
+            If dgv.Item(10, i).Value <> "" Then
                 n = n + 1
             End If
         Next
