@@ -38,7 +38,7 @@ Partial Public Class Facturacion
         Dim ancF As Integer
         Dim rec As Rectangle
         Dim checkitemfp As Boolean
-        Dim Yggg As Single
+        Dim TopeItems As Single
         Dim figura As String
         Dim imprimeCantidad As Boolean
         Dim l_dfrecuencia As String
@@ -264,7 +264,7 @@ Partial Public Class Facturacion
             Cory += FontItemsGrande.GetHeight(ev.Graphics)
         End If
         ' Marks the top of the item area, used for its border at 345.
-        Yggg = Cory
+        TopeItems = Cory
         FontItemsGrande = New System.Drawing.Font("Arial", Plt_Opciones(48), FontStyle.Regular)
         ' The item step is fixed for the whole page and stored as an Integer, so the font
         ' height is rounded (12.6 → 13). Every item, wrap, lot and serial line moves by this
@@ -442,7 +442,7 @@ Partial Public Class Facturacion
             Cory += lineasacumula
             FontItemsGrande = New System.Drawing.Font("Arial", 8, FontStyle.Bold)
             If Plt_Opciones(58) = 1 Then
-                RecatnguloBorder(ev, Color.Gray, 1, CorX - 2, Yggg, Plt_Opciones(23), Cory - Yggg, 5, 2, 15)
+                RecatnguloBorder(ev, Color.Gray, 1, CorX - 2, TopeItems, Plt_Opciones(23), Cory - TopeItems, 5, 2, 15)
             End If
             Cory += 2
             cypublicario = Cory - 1

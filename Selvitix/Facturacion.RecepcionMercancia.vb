@@ -19,7 +19,7 @@ Partial Public Class Facturacion
 
         '---------------------------
         Clinti1.Length = 0
-        Dim ijh As Boolean
+        Dim impreso As Boolean
         Dim vfh As String = ""
         Clinti1.Append(vfh + clinti.ToUpper)
         Cii1.Length = 0
@@ -91,12 +91,12 @@ Partial Public Class Facturacion
                     ' controller shows.
                     Doct.PrintController = New StandardPrintController
                     Doct.Print()
-                    ijh = True
+                    impreso = True
                 End If
 
             Catch ex As Exception
-                ' Errors are reported here and not rethrown. The caller receives the value of ijh.
-                MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora") : ijh = False
+                ' Errors are reported here and not rethrown. The caller receives the value of impreso.
+                MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora") : impreso = False
             End Try
         Else
             Try
@@ -110,12 +110,12 @@ Partial Public Class Facturacion
                 ' whose Landscape was changed one line earlier.
                 cuadrodial.Document.DefaultPageSettings.Landscape = False
                 cuadrodial.ShowDialog()
-                ijh = True
+                impreso = True
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
         End If
-        Return ijh
+        Return impreso
     End Function
 
     ''' <summary>
