@@ -134,9 +134,9 @@ Partial Public Class Egresosmultip
             ' changes made while the combo is unfocused. That is why the balances are loaded
             ' directly on the next line.
             cmborigenaldo.Text = "Pago Movil"
-            Dim Filvvv As Boolean = LlenarPagoMovil()
+            Dim hayPagoMovil As Boolean = LlenarPagoMovil()
             Dim PRes As Boolean = False
-            If Filvvv = True Then
+            If hayPagoMovil = True Then
                 ' LlenarPagoMovil returns True whenever a mobile-payment account exists, even if
                 ' every total is zero or less. The item count is the real check that a balance is
                 ' available.
