@@ -31,7 +31,7 @@ Partial Public Class Etiquet
         Dim str_1 = txtprex.Text & " " & lblhidemoneda.Text
         Dim starty As Integer = 50
         Dim Totalprice, Precio, taxmod As Double
-        Dim strrrrrr, lafrase, nufrase, otramone As String
+        Dim textoPrecio, lafrase, nufrase, otramone As String
         Dim lieneas As Text.StringBuilder
         Dim fosi As FontStyle
         Dim tis As Int16
@@ -81,7 +81,7 @@ Partial Public Class Etiquet
                     Precio = Db1(2, linea).Value
                     taxmod = 0
                     Totalprice = Precio
-                    strrrrrr = lblhidemoneda.Text & " " & My_Formati(Precio, DecTot, 1)
+                    textoPrecio = lblhidemoneda.Text & " " & My_Formati(Precio, DecTot, 1)
                 Else
                     If YesIva Then
                         ' Strips tax from a tax-inclusive price. The divisor is 1 plus the rate
@@ -102,7 +102,7 @@ Partial Public Class Etiquet
 
                     otramone = " " & IVApais.ToString & " " & Format(podi, "0.00") & "% " & lblhidemoneda.Text & " " & taxmod
 
-                    strrrrrr = txtprex.Text & " " & lblhidemoneda.Text & " " & My_Formati(Precio, DecTot, 1)
+                    textoPrecio = txtprex.Text & " " & lblhidemoneda.Text & " " & My_Formati(Precio, DecTot, 1)
                 End If
                 ' The tax-inclusive total is printed under the price row, using the prefix and
                 ' currency in str_1.
@@ -118,7 +118,7 @@ Partial Public Class Etiquet
 
             Else
                 Precio = My_Formati(CDbl(Db1(2, linea).Value), DecTot, 0)
-                strrrrrr = str_1 & " " & My_Formati(Precio, DecTot, 1)
+                textoPrecio = str_1 & " " & My_Formati(Precio, DecTot, 1)
                 otramone = ""
                 lafrase = ""
                 nufrase = ""
@@ -169,7 +169,7 @@ Partial Public Class Etiquet
                         fosi = FontStyle.Regular
                     ElseIf Srow(aa) = "Precio" Then
                         lieneas.Length = 0
-                        lieneas.Append(strrrrrr)
+                        lieneas.Append(textoPrecio)
                         fosi = FontStyle.Bold
                         ' Extras are reset for every row, so the tax, total and currency lines
                         ' only follow the Precio row.
