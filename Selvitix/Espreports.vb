@@ -99,10 +99,10 @@ Partial Public Class Espreports
         End If
 
         ' Only a count is returned, so this section lists no individual orders.
-        Dim dxd As Integer = BuscarPedidosConProductos()
-        If dxd > 0 Then
+        Dim cantPedidos As Integer = BuscarPedidosConProductos()
+        If cantPedidos > 0 Then
             Vweb.PrintHTM("<br />Pedidos Almacenados con productos comprometidos", "span", 3, True, "<br />")
-            Vweb.PrintHTM("Existen " & dxd & " Pedidos que contienen productos o servicios comprometidos del inventario, es necesario abrir esos pedidos y delvolverlos o facturarlos!", "span", 2, True, "<br />")
+            Vweb.PrintHTM("Existen " & cantPedidos & " Pedidos que contienen productos o servicios comprometidos del inventario, es necesario abrir esos pedidos y delvolverlos o facturarlos!", "span", 2, True, "<br />")
         End If
 
         ' Each report call that returns True leaves its rows in Lreports.Dbh; the count and the
