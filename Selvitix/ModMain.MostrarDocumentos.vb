@@ -306,9 +306,9 @@ Partial Module ModMain
                 Emisiones.lblrif.Text = MyData.Rows(0).Item("fclienterif").ToString()
                 Emisiones.lbldir.Text = MyData.Rows(0).Item("fclientedir").ToString()
                 Emisiones.lbltel.Text = MyData.Rows(0).Item("fclientetele").ToString()
-                Emisiones.lbltel.Tag = CStr(Emisiones.lbltel.Text)
+                Emisiones.lbltel.Tag = Emisiones.lbltel.Text
                 Emisiones.lblidvende.Text = Val(MyData.Rows(0).Item("fidvende").ToString)
-                Emisiones.lblvendedor.Text = CStr(MyData.Rows(0).Item("fvende").ToString)
+                Emisiones.lblvendedor.Text = MyData.Rows(0).Item("fvende").ToString
                 Emisiones.lblmensaje.Text = MyData.Rows(0).Item("fmensaje").ToString()
                 Emisiones.lbltransporte.Text = MyData.Rows(0).Item("ftransporte").ToString()
                 Emisiones.lblbultos.Text = MyData.Rows(0).Item("fcajas").ToString()
@@ -322,7 +322,7 @@ Partial Module ModMain
 
                 Emisiones.lblidterceros.Text = Val(MyData.Rows(0).Item("idnamethirds").ToString)
 
-                Emisiones.lblmoneda.Text = CStr(MyData.Rows(0).Item("fmoneda").ToString()) '-Si se grabo con moneda Vacio, es porque no se selecciono moneda
+                Emisiones.lblmoneda.Text = MyData.Rows(0).Item("fmoneda").ToString() '-Si se grabo con moneda Vacio, es porque no se selecciono moneda
 
                 Emisiones.lbltasacambio1.Text = MyData.Rows(0).Item("fameri").ToString() '-Tasa de Cambio
 
@@ -447,7 +447,7 @@ Partial Module ModMain
 
                 EmiteRecibos.LblRifCliente.Text = MyData.Rows(0).Item("fclienterif").ToString()
                 EmiteRecibos.LblNClientes.Text = MyData.Rows(0).Item("fclienten").ToString()
-                EmiteRecibos.LblNroDoc.Text = CStr(MyData.Rows(0).Item("fnumero").ToString())
+                EmiteRecibos.LblNroDoc.Text = MyData.Rows(0).Item("fnumero").ToString()
                 EmiteRecibos.LblIdCliente.Text = Val(MyData.Rows(0).Item("fclienteid").ToString)
 
                 Dim LotoCantidad As Double = CDbl(MyData.Rows(0).Item("ftotal").ToString)
