@@ -452,7 +452,7 @@ Partial Public Class PagoCtrlNew
                 End If
 
                 ' "-" makes AddFondoValor lower the petty-cash fund.
-                Dim Dip As String = CStr("-")
+                Dim Dip As String = "-"
                 Dim MotivoAjuste As String = "Disminución de fondo de Caja Chica en " & DevMonedaSTR(MonNum)
 
                 If AddFondoValor(Dip, cama1, cama2, cama3, 0, MotivoAjuste, 1) Then
