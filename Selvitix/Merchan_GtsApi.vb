@@ -178,7 +178,7 @@ Public Class Merchan_GtsApi
         Dim MNotCont As String = "MNotCont"
         Dim Vmensaje As String = "nmensaje"
         MNotCont = CStr(ulo)
-        Vmensaje = CStr(nmensaje)
+        Vmensaje = nmensaje
         ' The error answer is the code, an empty field, "TRANSACC", the message, two zeros, then
         ' empty fields ending in 0.
         Return MNotCont & "|" & "|" & "TRANSACC" & "|" & Vmensaje & "|0|0|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & "|" & 0 & "|"
