@@ -59,7 +59,7 @@ Public Class Merchan_sitef
     Friend Function AbreConfInicial() As Boolean
         ' This path must match the one in CierraConfVpos, or the file written there is not the one
         ' read here.
-        Dim niloRut As String = RutaLocal.ToString() & "clmalm11" & CByte(NrumeroPasarellaInterna) & ".dat"
+        Dim niloRut As String = RutaLocal.ToString() & "clmalm11" & NrumeroPasarellaInterna & ".dat"
         ' A missing file returns False without touching the current credentials.
         If My.Computer.FileSystem.FileExists(niloRut) = False Then Return False
         Try
@@ -93,7 +93,7 @@ Public Class Merchan_sitef
     ''' <returns></returns>
     ''' <remarks></remarks>
     Friend Function CierraConfVpos(ByVal nptovpos As String) As Boolean
-        Dim niloRut As String = RutaLocal.ToString() & "clmalm11" & CByte(NrumeroPasarellaInterna) & ".dat"
+        Dim niloRut As String = RutaLocal.ToString() & "clmalm11" & NrumeroPasarellaInterna & ".dat"
         Try
             ' Output mode truncates the file before writing.
             FileOpen(1, niloRut, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
