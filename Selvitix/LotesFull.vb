@@ -690,7 +690,7 @@ Public Class LotesFull
         If cmdsalvar.Enabled Then Exit Sub
         Dim respuesta As String = MsgBox("¿Desea Eliminar el lote " & txtlote.Text & "?", vbQuestion + vbYesNo, "Eliminar Lote")
         ' 7 is the No answer.
-        If CDbl(respuesta) = CDbl(7) Then Exit Sub
+        If CDbl(respuesta) = vbNo Then Exit Sub
         ' HrespA is cleared before Seguro so that a True left over from an earlier call cannot let
         ' the delete through. Only a True set during this call continues.
         HrespA = False
