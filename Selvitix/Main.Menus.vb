@@ -90,7 +90,7 @@ Partial Public Class Main
             If RventasNew.CargarRepDocs("Todos", "", LblFecaja.Text, LblFecaja.Text, "HOY", "Todos", True, False, Mone.ToString(), 0) Then RventasNew.ReporteDeTotalGeneralYFiscalToolStripMenuItem.PerformClick()
         End If
         ' Passing the same date twice limits the check to the day being closed.
-        ChcekMark_Abuse(LblFecaja.Text, LblFecaja.Text) 'Verificando marcas registrando usuarios que han excedido el limite de burlas con las marcas registradas.
+        CheckMark_Abuse(LblFecaja.Text, LblFecaja.Text) 'Verificando marcas registrando usuarios que han excedido el limite de burlas con las marcas registradas.
         'Finalizacion de dia en forma local.
         If CrearVarios("UPDATE dailydat SET destadodia=1 where ddecovi=10;", 0) Then
             UpdateHeres()

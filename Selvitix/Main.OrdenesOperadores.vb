@@ -42,7 +42,7 @@ Partial Class Main
     ''' HuellaReader write to the month's log between the two dates, and records each user that
     ''' has any in nauditoria, where the audit report lists them.
     ''' </summary>
-    Friend Sub ChcekMark_Abuse(ByVal Nfecha1 As String, ByVal Nfecha2 As String)
+    Friend Sub CheckMark_Abuse(ByVal Nfecha1 As String, ByVal Nfecha2 As String)
         Dim LArch As String = RutaMain.ToString & EmpFolder & "Cuentas\Log" & Replace(Mid(Nfecha1, 4), "/", "") & ".log"
         If My.Computer.FileSystem.FileExists(LArch) = False Then Exit Sub
         Dim Desde As Date = CDate(Nfecha1), Hasta As Date = CDate(Nfecha2)
