@@ -45,7 +45,7 @@ Partial Public Class PagoCtrl
         lblpagado.Text = 0
         CargarProfilePagos(lblpagoperfil.Text)
         ClearPagos()
-        ClearParemtros()
+        ClearParametros()
         ' SienlaceVpos stays 0 unless YesVpos is positive. The payment dialogs receive it as the
         ' terminal-link flag.
         If YesVpos > 0 Then SienlaceVpos = 1
@@ -290,7 +290,7 @@ Partial Public Class PagoCtrl
     ''' Emptying the detail texts makes the length check in CobrarConTarjetas skip every terminal
     ''' charge until a dialog fills them again.
     ''' </summary>
-    Public Sub ClearParemtros()
+    Public Sub ClearParametros()
         lbldet_especial.Text = ""
         lbldet_otrnacional.Text = ""
         lbldet_internacional.Text = ""
