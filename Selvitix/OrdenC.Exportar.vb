@@ -185,7 +185,7 @@ Partial Public Class OrdenC
             ' Column 8 equal to 1 marks a service line. Any other value is treated as a product.
             If Val(db1(8, slrow).Value) = 1 Then
                 Cmbtipoproducto.Text = "Servicios"
-                shiwchopcion()
+                ShowOpcion()
 
                 If lblsearch.Text = "" Then
                     chkexiste.CheckState = CheckState.Unchecked
@@ -194,7 +194,7 @@ Partial Public Class OrdenC
                 End If
             Else
                 Cmbtipoproducto.Text = "Productos"
-                shiwchopcion()
+                ShowOpcion()
                 BuscarPorProductosOC(txtsearch.Text)
                 If chkexiste.CheckState = CheckState.Unchecked Then chkexiste.CheckState = CheckState.Checked
             End If

@@ -392,7 +392,7 @@ Partial Public Class OrdenC
             Me.ToolStrip1.Focus()
         End If
     End Sub
-    Private Sub shiwchopcion()
+    Private Sub ShowOpcion()
 
         If Me.Cmbtipoproducto.Text = "Productos" Then
 
@@ -651,7 +651,7 @@ Partial Public Class OrdenC
 
         If Me.Cmbtipoproducto.Focused = True Then
 
-            shiwchopcion()
+            ShowOpcion()
 
         Else
 
