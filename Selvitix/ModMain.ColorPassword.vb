@@ -13,7 +13,7 @@ Partial Module ModMain
     ''' Token "02" of fijos.holddbname: passwords still kept as "%" & Correo.EncriptarCadena(clave)
     ''' are stored the way usuariosf writes them, SHA2(clave, 256).
     ''' </summary>
-    Friend Sub MigrarPassswordSettings()
+    Friend Sub MigrarPasswordSettings()
         If Not Module1.ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Exit Sub
         Dim cripto As New Correo
         Dim MyDataU As New DataTable
@@ -30,7 +30,7 @@ Partial Module ModMain
                 Actualiza.ExecuteNonQuery()
             Next
         Catch ex As MySqlException
-            Errores_locales(ex.Number, ex.Message, "MigrarPassswordSettings")
+            Errores_locales(ex.Number, ex.Message, "MigrarPasswordSettings")
         End Try
         CN_Close(CoN)
     End Sub

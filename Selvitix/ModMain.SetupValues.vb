@@ -440,7 +440,7 @@ ProcesoD3:
 
 
                 Case "02"
-                    MigrarPassswordSettings()
+                    MigrarPasswordSettings()
 
             End Select
         Next
