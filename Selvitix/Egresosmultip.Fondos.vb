@@ -321,7 +321,7 @@ Partial Public Class Egresosmultip
         Else
             lblpgo.Text = DevMedioPagoSTR(10)
         End If
-        lblpgo.Tag = DevMedioPagpINT(lblpgo.Text)
+        lblpgo.Tag = DevMedioPagoINT(lblpgo.Text)
         InformaCambioOtrasMonedas()
     End Sub
     Private Sub InformaCambioOtrasMonedas()

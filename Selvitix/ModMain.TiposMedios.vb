@@ -10,8 +10,8 @@ Partial Module ModMain
         Return Listados.DevMedioPagoSTR(ncode)
     End Function
 
-    Friend Function DevMedioPagpINT(ByVal nname As String) As Integer
-        Return Listados.DevMedioPagpINT(nname)
+    Friend Function DevMedioPagoINT(ByVal nname As String) As Integer
+        Return Listados.DevMedioPagoINT(nname)
     End Function
 
     Friend Function DevCategoriaMedioPagoSTR(ByVal ncode As Integer) As String

@@ -229,8 +229,8 @@ Partial Public Class PagoCtrl
             If ilo > 1 Then lblpgo.Text = esther.DevMedioPagoSTR(10)
         End If
         ' The Tag is looked up from the displayed name, so the names from DevMedioPagoSTR must be
-        ' ones DevMedioPagpINT recognises.
-        lblpgo.Tag = esther.DevMedioPagpINT(lblpgo.Text)
+        ' ones DevMedioPagoINT recognises.
+        lblpgo.Tag = esther.DevMedioPagoINT(lblpgo.Text)
         Dim pus As Double
 
         ' The used credit balance (lblutilizado) is counted, not the available balance

@@ -164,7 +164,7 @@ Partial Friend Class Pagos
         End If
         ' The tag is looked up from the displayed text, so lblpgo.Text must be a value
         ' DevMedioPagoSTR returns.
-        lblpgo.Tag = Esther.DevMedioPagpINT(lblpgo.Text)
+        lblpgo.Tag = Esther.DevMedioPagoINT(lblpgo.Text)
         Dim valor As Double
         ' Only the main label of each method is summed. The 0/1/2 breakdown labels, lblafav1-3 and
         ' lbltotigtf are left out. Example: cash 50 + debit 30 gives 80 paid; against a total of

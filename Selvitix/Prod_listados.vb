@@ -61,7 +61,7 @@ Public Class Prod_listados
     ''' <summary>
     ''' Unknown text gives 20, the code of nothing paid.
     ''' </summary>
-    Friend Function DevMedioPagpINT(ByVal nname As String) As Integer
+    Friend Function DevMedioPagoINT(ByVal nname As String) As Integer
         For Each par In MediosPago
             If par.Value = nname Then Return par.Key
         Next

@@ -105,7 +105,7 @@ Public Class AmountsTests
         For Each codigo As Integer In {0, 1, 4, 9, 10, 11, 20}
             Assert.Equal(CByte(codigo), listados.DevCategoriaMedioPagoBYTE(listados.DevCategoriaMedioPagoSTR(codigo)))
         Next
-        Assert.Equal(12, ModMain.DevMedioPagpINT(ModMain.DevMedioPagoSTR(12)))
+        Assert.Equal(12, ModMain.DevMedioPagoINT(ModMain.DevMedioPagoSTR(12)))
         Assert.Equal(170, listados.Dev_Code_Countries_IntegratedINT("colombia"))
         Assert.Equal("Colombia", listados.Dev_Data_Integrated_Countries(170).nombrPaisSTR)
         Assert.Equal("862", listados.Dev_Data_Integrated_Countries(999).codigoNumPaisSTR)
