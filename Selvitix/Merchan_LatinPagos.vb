@@ -274,8 +274,7 @@ Public Class Merchan_LatinPagos
     Friend Function Set_PreparaEndPointLatinPagos(params As Dictionary(Of String, String), BearerTokenstr As String, ParameytroExtra As String) As String
         Dim metodoenviarup As String
         metodoenviarup = linkApi & ParameytroExtra
-        Dim resultadoLogin As String = PostComEnviar(metodoenviarup, params, "Bearer " & BearerTokenstr)
-        Return resultadoLogin
+        Return PostComEnviar(metodoenviarup, params, "Bearer " & BearerTokenstr)
 
     End Function
 
