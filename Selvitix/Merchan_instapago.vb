@@ -580,23 +580,20 @@ Public Class Merchan_instapago
         ValidarDatosInfParam()
 
         '************
-        Dim DirAlmacen As String = PostCommVpos(DirWebLonmin & Complementar, aldata)
-        Return DirAlmacen
+        Return PostCommVpos(DirWebLonmin & Complementar, aldata)
     End Function
 
     Friend Function Set_GetStaff(ByVal aldata As String) As String
         ValidarDatosInfParam()
 
         '************
-        Dim DirAlmacen As String = GetCommVpos(DirWebLonmin, aldata)
-        Return DirAlmacen
+        Return GetCommVpos(DirWebLonmin, aldata)
     End Function
 
     Friend Function Set_Delette(ByVal aldata As String) As String
         ValidarDatosInfParam()
         '************
-        Dim DirAlmacen As String = DeleteCommVpos("https://merchant.instapago.com/services/api/pos", aldata)
-        Return DirAlmacen
+        Return DeleteCommVpos("https://merchant.instapago.com/services/api/pos", aldata)
     End Function
 
     Friend Function Imprime_Voucher(ByVal d3xdnro As Integer) As String
@@ -678,8 +675,7 @@ Public Class Merchan_instapago
             Using objResponsePost As System.Net.WebResponse = objRequestPost.GetResponse()
                 Dim objStNew As System.IO.Stream = objResponsePost.GetResponseStream()
                 Using objReadStream As New System.IO.StreamReader(objStNew)
-                    Dim EndProsTrans As String = objReadStream.ReadToEnd()
-                    Return EndProsTrans
+                    Return objReadStream.ReadToEnd()
                 End Using
             End Using
         Catch ex As Exception
