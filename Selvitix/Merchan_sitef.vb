@@ -319,8 +319,7 @@ Public Class Merchan_sitef
 
         ValidarDatosInfParam()
         ' An empty token means no Authorization header is added.
-        Dim aun As String = PostComEnviar(linx, aldata, "")
-        Return aun
+        Return PostComEnviar(linx, aldata, "")
     End Function
 
     ''' <summary>
@@ -368,8 +367,7 @@ Public Class Merchan_sitef
 
         ' An option outside 0 to 10 posts an empty body.
         ValidarDatosInfParam()
-        Dim aun As String = PostComEnviar(linx, sdxb.ToString(), "")
-        Return aun
+        Return PostComEnviar(linx, sdxb.ToString(), "")
     End Function
 
 
@@ -919,8 +917,7 @@ Public Class Merchan_sitef
         ' ParameytroExtra is a path relative to linkApi, such as "sitefAuth/getBusqueda".
         Dim linx As String = linkApi & ParameytroExtra
 
-        Dim aun As String = PostComEnviar(linx, aldata, BearerTokenstr)
-        Return aun
+        Return PostComEnviar(linx, aldata, BearerTokenstr)
     End Function
 
 
