@@ -604,8 +604,7 @@ ProcesoD3:
         folda1 = folda2 * dctogloal / 100
         Dim fokdo As Double = folda2 - folda1
 
-        Dim folda3 As Double = CDbl(My_Formati((fokdo * tprcom / 100), DecTot, 0))
-        Return folda3
+        Return CDbl(My_Formati((fokdo * tprcom / 100), DecTot, 0))
     End Function
 
 End Module

@@ -60,8 +60,7 @@ Partial Module ModMain
         ' CrearVarios reports.
         Str = "delete from deudasupplierlist where lyo=" & iddeudaRegitro
 
-        Dim Resultado As Boolean = CrearVarios(Str, 1)
-        Return Resultado
+        Return CrearVarios(Str, 1)
 
     End Function
 
