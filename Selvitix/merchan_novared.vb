@@ -283,8 +283,7 @@ Public Class Merchan_novared
             ' GetResponse throws WebException for error status codes. A 4xx or 5xx reply therefore
             ' also ends here and is reported as 199 with the exception text, not with its own
             ' status code.
-            Dim nlerror As String = "199|" & Err.Number & " " & Err.Description
-            Return nlerror
+            Return "199|" & Err.Number & " " & Err.Description
         End Try
     End Function
 
@@ -306,8 +305,7 @@ Public Class Merchan_novared
         ' Any code other than 200 or 201, including 199 from a failed request, stops here with a
         ' PreparaErrAnswer record.
         If nman = False Then
-            Dim NAnser As String = PreparaErrAnswer(getMulti, AdministraListadeErrores(getMulti))
-            Return NAnser
+            Return PreparaErrAnswer(getMulti, AdministraListadeErrores(getMulti))
         End If
         '------AHORA VERIFICAMOS EL PAGO PRINT
         Dim NovaGServices As String = "it/entry"
@@ -331,8 +329,7 @@ Public Class Merchan_novared
             New ParametroRestApi("Authorization", NovaToken),
             New ParametroRestApi("Content-Type", "application/x-www-form-urlencoded")
         }
-        Dim Methos1 As String = PostRestApi("put", Burl, L_headers, L_params)
-        Return Methos1
+        Return PostRestApi("put", Burl, L_headers, L_params)
     End Function
     ''' <summary>
     '''  VERDADERA FUNCIÓN DE INICIAR UNA CONEXION CON PAGO MOVIL
@@ -368,8 +365,7 @@ Public Class Merchan_novared
         End If
 
         If nman = False Then
-            Dim NAnser As String = PreparaErrAnswer(getMulti, AdministraListadeErrores(getMulti))
-            Return NAnser
+            Return PreparaErrAnswer(getMulti, AdministraListadeErrores(getMulti))
         End If
 
         '------AHORA VERIFICAMOS EL PAGO PRINT
@@ -389,8 +385,7 @@ Public Class Merchan_novared
             New ParametroRestApi("Authorization", NovaToken),
             New ParametroRestApi("Content-Type", "application/x-www-form-urlencoded")
         }
-        Dim Methos1 As String = PostRestApi("post", Burl, L_headers, L_params)
-        Return Methos1
+        Return PostRestApi("post", Burl, L_headers, L_params)
     End Function
 
     Friend Function PreparaErrAnswer(ByVal ulo As Integer, ByVal nmensaje As String) As String
@@ -635,8 +630,7 @@ Public Class Merchan_novared
 
     Friend Function ChecK_Status_Run() As Boolean
         ValidarDatosInfParam()
-        Dim NansXC As Boolean = VerificarConexion()
-        Return NansXC
+        Return VerificarConexion()
     End Function
 
     Friend Function ChecK_Status_legal(ByVal rifinfo As String) As Boolean
