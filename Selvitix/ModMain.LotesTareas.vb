@@ -480,7 +480,7 @@ Partial Module ModMain
     ''' is swallowed and nothing is shown.
     ''' </summary>
     Friend Sub MensajeEmergenteTopText(ByVal Lmsg As String, ByVal Nobjet As System.Object, ByVal Ntime As Integer)
-        Dim aktobjt As Object = CType(Nobjet, Object)
+        Dim aktobjt As Object = Nobjet
         Dim toolMSG As New ToolTip
         Try
             With toolMSG
