@@ -174,13 +174,13 @@ Partial Public Class PagoCtrlNew
         ConfiguraGridPagos()
         CargarPagos(Val(LblPedidoE.Text), DevTipoDocumentoSoloPagosByte(LblTipoDoc.Text))
         SumaPagos()
-        If CType(My.Forms.ventas, ventas).EnMonedaAToolStripMenuItem.Checked = True Then
+        If My.Forms.ventas.EnMonedaAToolStripMenuItem.Checked = True Then
             LaTipoMone = 1
         End If
 
         ' If both menu items are checked, currency B wins. If neither is checked, LaTipoMone stays
         ' at its default of 0.
-        If CType(My.Forms.ventas, ventas).EnMonedaBToolStripMenuItem.Checked = True Then
+        If My.Forms.ventas.EnMonedaBToolStripMenuItem.Checked = True Then
             LaTipoMone = 2
         End If
         lblmonedaNTE.Text = DevMonedaSTR(LaTipoMone)
