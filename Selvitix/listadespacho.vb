@@ -524,7 +524,7 @@ Public Class listadespacho
         End Try
     End Function
     Private Sub TxtpedidoNro_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtpedidoNro.KeyPress
-        Dim Key As Char = CType(e.KeyChar, Char)
+        Dim Key As Char = e.KeyChar
         ' Only digits, Backspace and Enter get through; any other key is swallowed by replacing it
         ' with Chr(0).
         If (Key < Chr(48) OrElse Key > Chr(57)) AndAlso Key <> Chr(8) AndAlso Key <> Chr(13) Then
@@ -719,7 +719,7 @@ Public Class listadespacho
         End If
     End Sub
     Private Sub TxtDespacho_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtDespacho.KeyPress
-        Dim Key As Char = CType(e.KeyChar, Char)
+        Dim Key As Char = e.KeyChar
         If (Key < Chr(48) OrElse Key > Chr(57)) AndAlso Key <> Chr(8) AndAlso Key <> Chr(13) Then
             e.KeyChar = Chr(0)
         End If
