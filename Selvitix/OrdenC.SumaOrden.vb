@@ -402,7 +402,7 @@ Partial Public Class OrdenC
         If EsMuyNuevo = 1 And db1.RowCount > 0 And Val(lblordennro.Text) = 0 Then
             Dim sinoo As Short
             sinoo = MsgBox("¿Desea guardar los cambios en la Orden Actual?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Orden en proceso")
-            If sinoo = 6 Then
+            If sinoo = MsgBoxResult.Yes Then
                 ' A failed check or a failed save leaves the current order untouched. Answering No
                 ' goes on to start a new order.
                 If Val(txtidprov.Text) = 0 Then
