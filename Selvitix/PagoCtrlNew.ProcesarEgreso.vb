@@ -135,11 +135,11 @@ Partial Public Class PagoCtrlNew
                     Dim Respuesta As Byte = MsgBox("¿Desea dejar la diferencia de " & My_Formati(SaldoaFavor, DecTot, 1) & " como anticipo de pago al Proveedor?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Determinar Saldo a Favor")
                     ' 7 is the No answer; declining the advance cancels the whole payment before
                     ' anything is written.
-                    If Respuesta = 7 Then Exit Sub
+                    If Respuesta = MsgBoxResult.No Then Exit Sub
                     ' Yes keeps the advance in Mone (SaldoenMone 0). No stores it in Monex1
                     ' (SaldoenMone 1), so the amount is converted with LocalTasaCambio.
                     Respuesta = MsgBox("¿El anticipo se registrará en Moneda " & Mone.ToString & " o en Moneda " & Monex1.ToString & "?" & vbCrLf & "Para " & Mone.ToString & " Pulse Si" & vbCrLf & "Para " & Monex1.ToString & " Pulse No", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Determinar anticipo proveedor en tipo Moneda")
-                    If Respuesta = 7 Then
+                    If Respuesta = MsgBoxResult.No Then
                         SaldoenMone = 1
                         SaldoaFavor = PriceInDifMoneyDownS(SaldoaFavor, LocalTasaCambio)
                     Else

@@ -31,13 +31,13 @@ Partial Public Class PagoCtrlNew
                     Dim hay As Byte = MsgBox("¿Desea dejar la diferencia de " & My_Formati(ResSal, DecTot, 1) & " como saldo a favor?", vbQuestion + vbYesNo, "Determinar Saldo a Favor")
                     ' MsgBox returns 7 for No. Declining the credit leaves the method before
                     ' anything is written, so the drawer stays shut and the form stays open.
-                    If hay = 7 Then
+                    If hay = vbNo Then
                         Exit Sub
                     Else
                         hay = MsgBox("¿El saldo a favor se registrará en Moneda " & Mone.ToString & " o en Moneda " & Monex1.ToString & "?" & vbCrLf & "Para " & Mone.ToString & " Pulse Si" & vbCrLf & "Para " & Monex1.ToString & " Pulse No", vbQuestion + vbYesNo, "Determinar Saldo a Favor en tipo Moneda")
                         ' No stores the credit in Monex1, converted with LocalTasaCambio. Yes
                         ' keeps it in the local currency.
-                        If (hay = 7) Then
+                        If (hay = vbNo) Then
                             oMon = 1
                             ResSal = PriceInDifMoneyDownS(ResSal, LocalTasaCambio)
                         Else
