@@ -462,7 +462,7 @@ Public Class listadespacho
         ' so it can be saved first, and No discards it.
         If Dbdocus.Rows.Count > 0 And lblnumdespacho.Text = 0 Then
             Respdx = MsgBox("¿Desea Almacenar los Cambios del Listado Actual?", vbQuestion + vbYesNo, "Listado sin Almacenar")
-            If Respdx = 6 Then Exit Sub
+            If Respdx = vbYes Then Exit Sub
         End If
         Enabledo(True)
         cmbdestino.Focus()
