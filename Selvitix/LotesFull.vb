@@ -363,7 +363,7 @@ Public Class LotesFull
             MsgBox("¡Las Existencias del Producto a modificar han Cambiado antes de aplicar este cambio!", vbExclamation, "Existencias Modificadas")
             Dim ccc As Short = MsgBox("¿Desea continuar de todas formas?", vbQuestion + vbYesNo, "Existencias cambiadas")
             ' 7 is the No answer; declining closes the window without saving.
-            If ccc = 7 Then
+            If ccc = vbNo Then
                 Me.Close()
                 Me.Dispose()
                 Exit Sub
