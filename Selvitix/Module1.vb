@@ -27,7 +27,7 @@ Partial Module Module1
             Dim Resmensa As Short = MsgBox("¿Desea continuar con la actualización de la Base de Datos desde este Equipo aunque no es el servidor principal?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Actualización de Base de Datos")
             ' A return of 7 is No. End then stops the whole process immediately, before any backup
             ' or change is made.
-            If Resmensa = 7 Then
+            If Resmensa = MsgBoxResult.No Then
                 MsgBox("¡El programa se cerrará!", MsgBoxStyle.Exclamation, "Proceso No Autorizado")
                 End
                 Exit Function
