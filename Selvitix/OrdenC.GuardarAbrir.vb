@@ -419,7 +419,7 @@ Partial Public Class OrdenC
         If Val(lblordennro.Text) = 0 Then Exit Sub
         Dim engresp As Short = MsgBox("¿Desea Modificar la información de esta Orden de Compra?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Editar Orden de Compra")
         ' 7 is the No result of a Yes/No box.
-        If engresp = 7 Then Exit Sub
+        If engresp = MsgBoxResult.No Then Exit Sub
         ' Editing continues only when HrespA is set after this call.
         Seguro(117, "Editando Orden de Compra #" & lblordennro.Text)
         If Not HrespA Then Exit Sub
