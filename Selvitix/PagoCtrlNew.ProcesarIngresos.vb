@@ -400,7 +400,7 @@ Partial Public Class PagoCtrlNew
                 MsgBox("Hay documentos que vinculados por aplicar", vbInformation, "Aplicación de Documentos")
                 Dim RespEstado As Short = MsgBox("¿Desea aplicar esta retención de " & IVApais.ToString & " sobre el libro de Ventas?", vbQuestion + vbYesNo, "Registrar Retenciones de " & IVApais.ToString)
                 ' MsgBox returns 6 for Yes.
-                If RespEstado = 6 Then
+                If RespEstado = vbYes Then
                     retener.txtnum.Text = LblNrodoc.Text
                     ' The retention amount starts at 0 for the user to enter.
                     retener.txtmonto.Text = 0
