@@ -313,7 +313,7 @@ Partial Public Class PagoNew
         If YesCupon Then
             Dim RESsss As Int16 = MsgBox("¿Desea Aplicar un Cupón de Descuento?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "Cupones de Descuentos")
             ' 6 is the Yes result. The coupon path returns without summing again after its dialog.
-            If RESsss = 6 Then
+            If RESsss = MsgBoxResult.Yes Then
                 SumaPagos()
                 CuponOferAction.ShowDialog()
                 Exit Sub
@@ -412,7 +412,7 @@ Partial Public Class PagoNew
         If PermiteNTE = False Then Exit Sub
         Dim RESsss As Int16 = MsgBox("¿Desea Emitir una Orden de Entrega y postergar la facturación?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "Facturación Postergada")
         ' 7 is the No result.
-        If RESsss = 7 Then Exit Sub
+        If RESsss = MsgBoxResult.No Then Exit Sub
         FacturarLegal(2)
     End Sub
     ''' <summary>
