@@ -84,7 +84,7 @@ Partial Public Class iServicios
                     If SucurYes = 1 Then
                         Dim q As Short = MsgBox("¿Desea crear este producto en las sucursales vinculadas?", vbQuestion + vbYesNo, "Crear Producto en Sucursales")
                         ' A MsgBox result of 6 is Yes.
-                        If q = 6 Then
+                        If q = vbYes Then
                             EntornoSucursalPrepara(3, txtcode.Text.ToUpper, "", 0, False)
                         End If
                     Else
@@ -109,7 +109,7 @@ Partial Public Class iServicios
                     If SucurYes = 1 Then
                         Dim a As Short = MsgBox("¿Desea Modificar este producto en las sucursales vinculadas?", vbQuestion + vbYesNo, "Modificar Producto en Sucursales")
                         ' A MsgBox result of 6 is Yes.
-                        If a = 6 Then
+                        If a = vbYes Then
                             ' The same UPDATE text built above is handed on for the linked
                             ' branches.
                             EntornoSucursalPrepara(4, txtcode.Text, strSQL, 0, False)
@@ -410,7 +410,7 @@ Partial Public Class iServicios
         If txtcode.Text = "" Then Exit Sub
         Dim aku As String = MsgBox("¿Desea Eliminar este Servicio?" & vbNewLine & "#" & txtcode.Text & ", " & Microsoft.VisualBasic.Left(txtdescribe.Text, 30) & "...", vbQuestion + vbYesNo, "Eliminar producto")
         ' A MsgBox result of 7 is No, which cancels the delete.
-        If CDbl(aku) = 7 Then Exit Sub
+        If CDbl(aku) = vbNo Then Exit Sub
         ' The flag is cleared first so an earlier True cannot let this delete through. Seguro
         ' decides whether it becomes True.
         HrespA = False
