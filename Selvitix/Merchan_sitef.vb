@@ -1875,17 +1875,17 @@ Public Class Merchan_sitef
 
             ' Leer la respuesta de la solicitud
             Dim respuesta As String = "Ninguna"
-            Dim toooponus As Int32 = CType(response, System.Net.HttpWebResponse).StatusCode
+            Dim codEstado As Int32 = CType(response, System.Net.HttpWebResponse).StatusCode
 
-            If toooponus = 200 Then
+            If codEstado = 200 Then
                 Using reader As New System.IO.StreamReader(response.GetResponseStream())
                     Dim jsonRespuesta As String = reader.ReadToEnd()
                     respuesta = jsonRespuesta
                 End Using
-            ElseIf toooponus = 102 Then
-                PreparaErrorJasonA(1, " // Post " & toooponus & " ERR_CONNECTION_REFUSED")
-            ElseIf toooponus = 403 Then
-                PreparaErrorJasonA(1, " // Post " & toooponus & " Datos Invalidos")
+            ElseIf codEstado = 102 Then
+                PreparaErrorJasonA(1, " // Post " & codEstado & " ERR_CONNECTION_REFUSED")
+            ElseIf codEstado = 403 Then
+                PreparaErrorJasonA(1, " // Post " & codEstado & " Datos Invalidos")
             End If
             Return respuesta
 
