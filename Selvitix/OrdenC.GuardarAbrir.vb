@@ -48,24 +48,24 @@ Partial Public Class OrdenC
                     lblqtyempaque.Text = CStr(0)
                 End If
 
-                Dim sss As Double = 0
+                Dim costoReal As Double = 0
                 Dim sscodterm As Short = Val(MyData.Rows(0).Item("pmoneydif").ToString)
                 ' A non-numeric stored cost leaves the cost at 0 before conversion.
                 If IsNumeric(MyData.Rows(0).Item("pcostoreal").ToString) Then
-                    sss = Reemplazardecimales(MyData.Rows(0).Item("pcostoreal").ToString)
+                    costoReal = Reemplazardecimales(MyData.Rows(0).Item("pcostoreal").ToString)
                 End If
-                Dim sssr As Double = 0
+                Dim costoEnMoneda As Double = 0
                 ' The stored cost is first converted with the rate of the item's own currency
                 ' (pmoneydif). It is converted again only when the order currency is Monex1 or
                 ' Monex2; for any other order currency the first result is kept.
-                sssr = PriceInDifMoneyUPS(sss, DevMonedaValorcambioInternaDBL(DevMonedaSTR(sscodterm)))
+                costoEnMoneda = PriceInDifMoneyUPS(costoReal, DevMonedaValorcambioInternaDBL(DevMonedaSTR(sscodterm)))
 
                 If cmbtipomenda.Text = Monex1.ToString Then
-                    sssr = PriceInDifMoneyDownS(sssr, DevMonedaValorcambioInternaDBL(Monex1.ToString))
+                    costoEnMoneda = PriceInDifMoneyDownS(costoEnMoneda, DevMonedaValorcambioInternaDBL(Monex1.ToString))
                 ElseIf cmbtipomenda.Text = Monex2.ToString Then
-                    sssr = PriceInDifMoneyDownS(sssr, DevMonedaValorcambioInternaDBL(Monex2.ToString))
+                    costoEnMoneda = PriceInDifMoneyDownS(costoEnMoneda, DevMonedaValorcambioInternaDBL(Monex2.ToString))
                 End If
-                txtcosto.Text = sssr
+                txtcosto.Text = costoEnMoneda
                 txtcosto.Tag = txtcosto.Text
                 txtsearch.Tag = txtsearch.Text
                 res = True
@@ -121,20 +121,20 @@ Partial Public Class OrdenC
                     lblqtyempaque.Text = CStr(0)
                 End If
 
-                Dim sss As Double = 0
+                Dim costoReal As Double = 0
                 Dim sscodterm As Short = Val(MyData.Rows(0).Item("smoneydif").ToString)
                 If IsNumeric(MyData.Rows(0).Item("scostoreal").ToString) Then
-                    sss = Reemplazardecimales(MyData.Rows(0).Item("scostoreal").ToString)
+                    costoReal = Reemplazardecimales(MyData.Rows(0).Item("scostoreal").ToString)
                 End If
-                Dim sssr As Double = 0
-                sssr = PriceInDifMoneyUPS(sss, DevMonedaValorcambioInternaDBL(DevMonedaSTR(sscodterm)))
+                Dim costoEnMoneda As Double = 0
+                costoEnMoneda = PriceInDifMoneyUPS(costoReal, DevMonedaValorcambioInternaDBL(DevMonedaSTR(sscodterm)))
 
                 If cmbtipomenda.Text = Monex1.ToString Then
-                    sssr = PriceInDifMoneyDownS(sssr, DevMonedaValorcambioInternaDBL(Monex1.ToString))
+                    costoEnMoneda = PriceInDifMoneyDownS(costoEnMoneda, DevMonedaValorcambioInternaDBL(Monex1.ToString))
                 ElseIf cmbtipomenda.Text = Monex2.ToString Then
-                    sssr = PriceInDifMoneyDownS(sssr, DevMonedaValorcambioInternaDBL(Monex2.ToString))
+                    costoEnMoneda = PriceInDifMoneyDownS(costoEnMoneda, DevMonedaValorcambioInternaDBL(Monex2.ToString))
                 End If
-                txtcosto.Text = sssr
+                txtcosto.Text = costoEnMoneda
                 txtcosto.Tag = txtcosto.Text
                 txtsearch.Tag = txtsearch.Text
                 res = True
