@@ -6,8 +6,8 @@ Partial Public Class OrderServices
     Inherits System.Windows.Forms.Form
 
     Private Sub Button10_Click(sender As System.Object, e As System.EventArgs) Handles Button10.Click
-        Dim tableee As String = Me.cmbsujeto.Text
-        If tableee = "Cliente" Then
+        Dim sujeto As String = Me.cmbsujeto.Text
+        If sujeto = "Cliente" Then
             If FormIsOpenYet("listaClientes") = False Then
                 listaClientes.chkopcion.Text = "Agregar Resultados a Ordenes de Servicio"
                 listaClientes.ShowDialog()
