@@ -874,9 +874,9 @@ Public Class Merchan_megasoft
         End Try
     End Function
 
-    Private Function DIdentificaAnswer(ByVal elll As String) As String
+    Private Function DIdentificaAnswer(ByVal codigo As String) As String
         Dim n_texto As String = "No registrado"
-        Select Case elll
+        Select Case codigo
             Case "00"
                 n_texto = "APROBADA"
             Case "01"
