@@ -174,13 +174,13 @@ Partial Public Class MerchantOtp
             ' The reference is built before the amount is validated. "HH" is the 24-hour clock, so
             ' 15:25:09 gives "152509". The date comes from Main.LblFecaja with its slashes
             ' removed.
-            Dim reffff As String = "Cons" & Replace(Format(TimeOfDay, "HH:mm:ss"), ":", "") & Replace(Main.LblFecaja.Text, "/", "")
+            Dim referencia As String = "Cons" & Replace(Format(TimeOfDay, "HH:mm:ss"), ":", "") & Replace(Main.LblFecaja.Text, "/", "")
             If Not IsNumeric(txtmontovalor1.Text) Then
                 MsgBox("Valor en " & Mone.ToString & " incorrecto", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Valor incorrecto")
             ElseIf CDbl(txtmontovalor1.Text) <= 0 Then
                 MsgBox("Valor en  " & Mone.ToString & " incorrecto", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Valor incorrecto")
             Else
-                Dim ressitef = Split(amores.Cambio_Cliente(NroPosPlat, txtmontovalor1.Text, txtotroparametro.Text, 0, reffff), "|")
+                Dim ressitef = Split(amores.Cambio_Cliente(NroPosPlat, txtmontovalor1.Text, txtotroparametro.Text, 0, referencia), "|")
                 If ressitef(0) = "201" Then
                     Anssino(True)
                     Dim resupos = ressitef(1)
