@@ -311,9 +311,9 @@ Partial Public Class PagoNew
 
 
         If YesCupon Then
-            Dim RESsss As Int16 = MsgBox("¿Desea Aplicar un Cupón de Descuento?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "Cupones de Descuentos")
+            Dim Respuesta As Int16 = MsgBox("¿Desea Aplicar un Cupón de Descuento?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "Cupones de Descuentos")
             ' 6 is the Yes result. The coupon path returns without summing again after its dialog.
-            If RESsss = MsgBoxResult.Yes Then
+            If Respuesta = MsgBoxResult.Yes Then
                 SumaPagos()
                 CuponOferAction.ShowDialog()
                 Exit Sub
@@ -410,9 +410,9 @@ Partial Public Class PagoNew
 
     Private Sub Mnuntesi_Click(sender As Object, e As EventArgs) Handles mnuntesi.Click
         If PermiteNTE = False Then Exit Sub
-        Dim RESsss As Int16 = MsgBox("¿Desea Emitir una Orden de Entrega y postergar la facturación?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "Facturación Postergada")
+        Dim Respuesta As Int16 = MsgBox("¿Desea Emitir una Orden de Entrega y postergar la facturación?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "Facturación Postergada")
         ' 7 is the No result.
-        If RESsss = MsgBoxResult.No Then Exit Sub
+        If Respuesta = MsgBoxResult.No Then Exit Sub
         FacturarLegal(2)
     End Sub
     ''' <summary>
