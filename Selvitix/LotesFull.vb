@@ -361,9 +361,9 @@ Public Class LotesFull
 
         If invent.HaveChagenProduct() Then
             MsgBox("¡Las Existencias del Producto a modificar han Cambiado antes de aplicar este cambio!", vbExclamation, "Existencias Modificadas")
-            Dim ccc As Short = MsgBox("¿Desea continuar de todas formas?", vbQuestion + vbYesNo, "Existencias cambiadas")
+            Dim respuesta As Short = MsgBox("¿Desea continuar de todas formas?", vbQuestion + vbYesNo, "Existencias cambiadas")
             ' 7 is the No answer; declining closes the window without saving.
-            If ccc = vbNo Then
+            If respuesta = vbNo Then
                 Me.Close()
                 Me.Dispose()
                 Exit Sub
