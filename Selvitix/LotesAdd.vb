@@ -284,8 +284,7 @@ Public Class LotesAdd
                 Presupuestos.txtcant.Text = txtexist.Text
                 If CDbl(lblpreciolote.Text) > 0 Then
                     Dim dprecio As Double = CDbl(lblpreciolote.Text)
-                    Dim dprecioOUT As Double = dprecio
-                    Presupuestos.txtprecio.Text = My_Formati(dprecioOUT, DecTot, 1)
+                    Presupuestos.txtprecio.Text = My_Formati(dprecio, DecTot, 1)
                 End If
                 Close()
                 Dispose()
