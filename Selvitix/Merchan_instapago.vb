@@ -707,8 +707,7 @@ Public Class Merchan_instapago
                 Dim estatus As Integer = CType(objResponsePost, System.Net.HttpWebResponse).StatusCode
                 If estatus = 200 Then
                     Using objStNew As New System.IO.StreamReader(objResponsePost.GetResponseStream())
-                        Dim EndPros As String = objStNew.ReadToEnd()
-                        EndProsTrans = EndPros
+                        EndProsTrans = objStNew.ReadToEnd()
                     End Using
                 ElseIf estatus = 102 Then
                     PreparaErrorJasonA(1, " // Post " & estatus.ToString & " ERR_CONNECTION_REFUSED")
@@ -777,8 +776,7 @@ Public Class Merchan_instapago
                 Dim estatus As Integer = CType(objResponsePost, System.Net.HttpWebResponse).StatusCode
                 If estatus = 200 Then
                     Using objStNew As New System.IO.StreamReader(objResponsePost.GetResponseStream())
-                        Dim EndPros As String = objStNew.ReadToEnd()
-                        EndProsTrans = EndPros
+                        EndProsTrans = objStNew.ReadToEnd()
                     End Using
                 ElseIf estatus = 102 Then
                     PreparaErrorJasonA(1, " // Delete " & estatus.ToString & " ERR_CONNECTION_REFUSED")
