@@ -687,8 +687,7 @@ Public Class Merchan_instapago
     End Function
 
     Private Function PostCommVpos(ByVal laadressStr As String, ByVal paramSTR As String) As String
-        Dim fullurlGet As String = laadressStr
-        Dim objRequestPost As System.Net.WebRequest = System.Net.WebRequest.Create(fullurlGet)
+        Dim objRequestPost As System.Net.WebRequest = System.Net.WebRequest.Create(laadressStr)
         objRequestPost.Method = "POST"
         objRequestPost.ContentType = "application/x-www-form-urlencoded"
         Dim stringData As New String(paramSTR)
@@ -731,9 +730,8 @@ Public Class Merchan_instapago
         ' When the device address is still empty after the reload, the request target is just "/"
         ' plus npoint.
         Dim laadressStr As String = DataIpDeviceWireless & "/" & npoint
-        Dim fullurlGet As String = laadressStr
         Try
-            Dim request As System.Net.HttpWebRequest = System.Net.WebRequest.Create(fullurlGet)
+            Dim request As System.Net.HttpWebRequest = System.Net.WebRequest.Create(laadressStr)
             request.Method = "POST"
             request.ContentType = "application/json"
 
@@ -759,8 +757,7 @@ Public Class Merchan_instapago
 
 
     Private Function DeleteCommVpos(ByVal laadressStr As String, ByVal paramSTR As String) As String
-        Dim fullurlGet As String = laadressStr
-        Dim objRequestPost As System.Net.WebRequest = System.Net.WebRequest.Create(fullurlGet)
+        Dim objRequestPost As System.Net.WebRequest = System.Net.WebRequest.Create(laadressStr)
         objRequestPost.Method = "DELETE"
         objRequestPost.ContentType = "application/x-www-form-urlencoded"
         Dim stringData As New String(paramSTR)
