@@ -683,8 +683,7 @@ Public Class Merchan_megasoft
             Select Case DirectCast(response, HttpWebResponse).StatusCode
                 Case HttpStatusCode.OK
                     Dim dataStream As New StreamReader(response.GetResponseStream)
-                    Dim responseFromServer As String = dataStream.ReadToEnd()
-                    lafinal = responseFromServer
+                    lafinal = dataStream.ReadToEnd()
                 Case 102 ' Protocol error
                     PreparaErrorXY(3)
                 Case 403 'Forbidden
@@ -720,8 +719,7 @@ Public Class Merchan_megasoft
             Select Case DirectCast(response, HttpWebResponse).StatusCode
                 Case HttpStatusCode.OK
                     Dim dataStream As New StreamReader(response.GetResponseStream)
-                    Dim responseFromServer As String = dataStream.ReadToEnd()
-                    lafinal = responseFromServer
+                    lafinal = dataStream.ReadToEnd()
                 Case 102 ' Protocol error
                     PreparaErrorXY(3)
                 Case 403 'Forbidden
