@@ -846,8 +846,7 @@ Public Class Merchan_LatinPagos
                 If Estatuscode = 200 Then
 
                     Using EsperaEnvio As StreamReader = New StreamReader(LarespuestaWEB.GetResponseStream())
-                        Dim resultado As String = EsperaEnvio.ReadToEnd()
-                        Strree = resultado
+                        Strree = EsperaEnvio.ReadToEnd()
                     End Using
                 ElseIf Estatuscode = 102 Then
 
