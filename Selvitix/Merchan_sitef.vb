@@ -1879,8 +1879,7 @@ Public Class Merchan_sitef
 
             If codEstado = 200 Then
                 Using reader As New System.IO.StreamReader(response.GetResponseStream())
-                    Dim jsonRespuesta As String = reader.ReadToEnd()
-                    respuesta = jsonRespuesta
+                    respuesta = reader.ReadToEnd()
                 End Using
             ElseIf codEstado = 102 Then
                 PreparaErrorJasonA(1, " // Post " & codEstado & " ERR_CONNECTION_REFUSED")
