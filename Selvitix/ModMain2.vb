@@ -130,8 +130,7 @@ Partial Module ModMain
                 EformatTime = chip
             End If
         Catch ex As Exception
-            Dim snd As String = Mid(chip, 4, 2) & "/" & Left(chip, 2) & "/" & Mid(chip, 7, 4)
-            EformatTime = snd
+            EformatTime = Mid(chip, 4, 2) & "/" & Left(chip, 2) & "/" & Mid(chip, 7, 4)
         End Try
     End Function
 
