@@ -320,7 +320,7 @@ Partial Module ModMain
             ' PASSDB, UDBMN and PSDBM go through DesEncriptarCadena. A non-numeric TASK or TYPE
             ' becomes 0 through Val.
             If UBound(campos) > 15 Then
-                AsiggDats(Replace(campos(1), "NAME=", ""), Replace(campos(3), "SERVER=", ""), Replace(campos(4), "DBASE=", ""), Replace(campos(10), "PATH4=", ""), cripto.DesEncriptarCadena(Replace(campos(5), "PASSDB=", "")), Replace(campos(6), "PATH1=", ""), Replace(campos(11), "PATH5=", ""), Replace(campos(7), "PATH2=", ""), Replace(campos(8), "PATH3=", ""), Replace(campos(12), "PATH6=", ""), CShort(Val(Replace(campos(13), "TASK=", ""))), CShort(Val(Replace(campos(2), "TYPE=", ""))), cripto.DesEncriptarCadena(Replace(campos(14), "UDBMN=", "")), cripto.DesEncriptarCadena(Replace(campos(15), "PSDBM=", "")), Replace(campos(16), "PDFRE=", ""))
+                AsignarDatos(Replace(campos(1), "NAME=", ""), Replace(campos(3), "SERVER=", ""), Replace(campos(4), "DBASE=", ""), Replace(campos(10), "PATH4=", ""), cripto.DesEncriptarCadena(Replace(campos(5), "PASSDB=", "")), Replace(campos(6), "PATH1=", ""), Replace(campos(11), "PATH5=", ""), Replace(campos(7), "PATH2=", ""), Replace(campos(8), "PATH3=", ""), Replace(campos(12), "PATH6=", ""), CShort(Val(Replace(campos(13), "TASK=", ""))), CShort(Val(Replace(campos(2), "TYPE=", ""))), cripto.DesEncriptarCadena(Replace(campos(14), "UDBMN=", "")), cripto.DesEncriptarCadena(Replace(campos(15), "PSDBM=", "")), Replace(campos(16), "PDFRE=", ""))
             End If
             Return True
         End If
@@ -330,7 +330,7 @@ Partial Module ModMain
     ''' Copies one company profile into the globals. The parameters follow this signature, not file
     ''' order; for example, Nnumdb1 is PATH4 and NrmainFolerNUm is PATH5.
     ''' </summary>
-    Private Sub AsiggDats(Nfantasi1 As String, Nserver1 As String, Ndb1 As String, Nnumdb1 As String, Npass1 As String, NrMain As String, NrmainFolerNUm As String, Nrbackup1 As String, Nrmsyql1 As String, Nrcloudd1 As String, Nmtask1 As Short, Nwhereser1 As Short, Nusermain As String, NpassMain As String, Nfreenow As String)
+    Private Sub AsignarDatos(Nfantasi1 As String, Nserver1 As String, Ndb1 As String, Nnumdb1 As String, Npass1 As String, NrMain As String, NrmainFolerNUm As String, Nrbackup1 As String, Nrmsyql1 As String, Nrcloudd1 As String, Nmtask1 As Short, Nwhereser1 As Short, Nusermain As String, NpassMain As String, Nfreenow As String)
         Fantasia.Length = 0
         Fantasia.Append(Nfantasi1)
         Ser_localHost = Nserver1
