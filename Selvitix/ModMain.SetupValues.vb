@@ -194,7 +194,7 @@ Partial Module ModMain
             Dim mostrar As Boolean = False
             Dim vdb As Integer = 0
             Dim nvie As Short = 0
-' On the first connection failure, TestConecctions runs and the whole read is retried once; a
+' On the first connection failure, TestConnections runs and the whole read is retried once; a
 ' second failure returns False.
 ProcesoD3:
             Try
@@ -212,7 +212,7 @@ ProcesoD3:
                 End Using
             Catch ex As Exception
                 If nvie = 0 Then
-                    TestConecctions()
+                    TestConnections()
                     nvie += 1
                     GoTo ProcesoD3
                 End If

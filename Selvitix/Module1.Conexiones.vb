@@ -160,7 +160,7 @@ Partial Module Module1
     ''' Tells the user why the database cannot be reached: server missing, access denied or
     ''' database missing. Runs on the start path after the first failed read.
     ''' </summary>
-    Friend Sub TestConecctions()
+    Friend Sub TestConnections()
         Dim conSB As New MySqlConnectionStringBuilder
         conSB.Server = Ser_localHost
         conSB.UserID = UserDordaBexRoot
