@@ -898,15 +898,15 @@ Public Class FctDig_Serdimpre
         ' Default is VES with 2 decimals. A document in Monex1 or Monex2 uses the first three
         ' characters of that currency's name.
         Dim SimbolMoneda As String = "VES"
-        Dim hhdsSbx2DieglasTVs As Integer = 2
+        Dim DecimalesMoneda As Integer = 2
         Dim BandeMonesx As Integer = 1
         If NtipoMOnedaX = Monex1.ToString Then
             BandeMonesx = 2
-            hhdsSbx2DieglasTVs = 4
+            DecimalesMoneda = 4
             SimbolMoneda = Microsoft.VisualBasic.Left(Monex1.ToString, 3)
         ElseIf NtipoMOnedaX = Monex2.ToString Then
             BandeMonesx = 3
-            hhdsSbx2DieglasTVs = 4
+            DecimalesMoneda = 4
             SimbolMoneda = Microsoft.VisualBasic.Left(Monex2.ToString, 3)
         End If
         Dim Respuesta_Internaw = "199|Error no Identificado"
@@ -1113,15 +1113,15 @@ Public Class FctDig_Serdimpre
 
 
         Dim SimbolMoneda As String = "VES"
-        Dim hhdsSbx2DieglasTVs As Integer = 2
+        Dim DecimalesMoneda As Integer = 2
         Dim BandeMonesx As Integer = 1
         If NtipoMOnedaX = Monex1.ToString Then
             BandeMonesx = 2
-            hhdsSbx2DieglasTVs = 4
+            DecimalesMoneda = 4
             SimbolMoneda = Microsoft.VisualBasic.Left(Monex1.ToString, 3)
         ElseIf NtipoMOnedaX = Monex2.ToString Then
             BandeMonesx = 3
-            hhdsSbx2DieglasTVs = 4
+            DecimalesMoneda = 4
             SimbolMoneda = Microsoft.VisualBasic.Left(Monex2.ToString, 3)
         End If
 
