@@ -565,7 +565,7 @@ Public Class FctDig_Novus
         sbFPAGO.Length = 0
 
         Dim MyLcat As New Prod_listados
-        Dim brururoadel As Double = 0
+        Dim TotalDescuentoGlobal As Double = 0
         '-----------------------------------------------------------------------
         '------------- Detalles de Formas de Pago --------------------------------------------------
         Dim Tcont2 As Boolean = False
@@ -689,7 +689,7 @@ Public Class FctDig_Novus
             Dim DescuemtimpuestoX As Double = My_Formati(Montodesc + Descuento1 - Descuento2, DecTot, 0)
             ' This sums Descuento1 over all rows and is subtracted from Nsubtotal for the
             ' "subtotal" field.
-            brururoadel += Descuento1
+            TotalDescuentoGlobal += Descuento1
             Dim ImpuestoperItem As Double = 0
             '-- Si el art tiene impuesto adicional.. aplicar..
             Dim ExentoSend As String = "true"
@@ -736,7 +736,7 @@ Public Class FctDig_Novus
                 """idtipodocumento"":""" & tipodocSelvitix & """," &
                 """direccioncliente"":""" & JsonTexto(Ndireccione) & """," &
                 """telefonocliente"":""" & JsonTexto(Ntelefcliente) & """," &
-                """subtotal"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(ntasaCambioMoneda, (Nsubtotal - brururoadel), NtipoMOnedaX), dectot, 0)) & """," &
+                """subtotal"":""" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(ntasaCambioMoneda, (Nsubtotal - TotalDescuentoGlobal), NtipoMOnedaX), dectot, 0)) & """," &
                 """exento"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(4), NtipoMOnedaX)) & """," &
                 """tasag"":""" & PrepararMontosDBLparaDB(Iva1) & """," &
                 """baseg"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(0), NtipoMOnedaX)) & """," &
