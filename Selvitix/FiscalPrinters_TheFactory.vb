@@ -141,7 +141,7 @@ Partial Public Class FiscalPrinters_TheFactory
     ''' </summary>
     Friend Function BIO_Visor(ByVal linea1str As String, ByVal Linea2str As String, Optional opt As Integer = 4) As Boolean 'modo=4 prende modo=1 borra modo=2 mIniciamensaje modo3 Mensaje Final. limpia todo
         Dim str1, str2 As String
-        Dim okokk As Boolean
+        Dim enviado As Boolean
         str1 = ""
         str2 = ""
         If opt = 1 Then str1 = "a"
@@ -153,13 +153,13 @@ Partial Public Class FiscalPrinters_TheFactory
         End If
         Try
             BIO_Iniciopts()
-            okokk = SendCmdToLast(str1, 50)
+            enviado = SendCmdToLast(str1, 50)
             Threading.Thread.Sleep(50)
-            If okokk = True And str2 <> "" Then
-                okokk = SendCmdToLast(str2, 50)
+            If enviado = True And str2 <> "" Then
+                enviado = SendCmdToLast(str2, 50)
             End If
             BIO_Closeport()
-            Return okokk
+            Return enviado
         Catch ex As Exception
             BIO_Closeport()
             Return False
@@ -235,13 +235,13 @@ Partial Public Class FiscalPrinters_TheFactory
         Hoyes.Append(Replace(Replace(Main.LblFecaja.Text, "/", ""), "-", ""))
         AhoraEs.Length = 0
         AhoraEs.Append(CStr(TimeOfDay))
-        Dim fchaeseeee As String
-        fchaeseeee = Left(Pfdate.ToString, 2) & "/" & Mid(Pfdate.ToString, 3, 2) & "/" & Mid(Pfdate.ToString, 5, 4)
+        Dim fechaImpresora As String
+        fechaImpresora = Left(Pfdate.ToString, 2) & "/" & Mid(Pfdate.ToString, 3, 2) & "/" & Mid(Pfdate.ToString, 5, 4)
         If Pfdate.ToString <> Hoyes.ToString Then
-            If Left(fchaeseeee, 2) = "//" Then
+            If Left(fechaImpresora, 2) = "//" Then
                 MsgBox("¡No Existe comunicación con la Impresora Fiscal!" & vbNewLine & "¡Verifique que este encendida y Correctamente conectada!", MsgBoxStyle.Critical, "Error de Comunicación " & Pfdate.ToString)
             Else
-                MsgBox("La Fecha de la Impresora fiscal no coincide con la fecha del programa" & vbNewLine & "Impresora fiscal: " & fchaeseeee & vbNewLine & "Fecha de Programa: " & Main.LblFecaja.Text & vbNewLine & "Deben coincidir las fechas para facturar", MsgBoxStyle.Critical, "Error de Fecha " & Pfdate.ToString)
+                MsgBox("La Fecha de la Impresora fiscal no coincide con la fecha del programa" & vbNewLine & "Impresora fiscal: " & fechaImpresora & vbNewLine & "Fecha de Programa: " & Main.LblFecaja.Text & vbNewLine & "Deben coincidir las fechas para facturar", MsgBoxStyle.Critical, "Error de Fecha " & Pfdate.ToString)
             End If
             Return False
         End If
@@ -519,11 +519,11 @@ Partial Public Class FiscalPrinters_TheFactory
     ''' </summary>
     Public Function BIO_AsignarMensaje(ByVal elMensajel As String) As Boolean
         BIO_Iniciopts()
-        Dim KOKOK As Boolean = SendCmdToLast("PH92" & Left(elMensajel, 40), 50)
+        Dim mensajeOK As Boolean = SendCmdToLast("PH92" & Left(elMensajel, 40), 50)
         Threading.Thread.Sleep(50)
-        If KOKOK = True Then
+        If mensajeOK = True Then
             If elMensajel.Length > 40 Then
-                KOKOK = SendCmdToLast("PH93" & Mid(MensajeEnFacturayNotas.ToString, 41, 40), 50)
+                mensajeOK = SendCmdToLast("PH93" & Mid(MensajeEnFacturayNotas.ToString, 41, 40), 50)
             End If
             BIO_Closeport()
             Return True
