@@ -10,7 +10,7 @@ Partial Public Class FiscalPrinters_NetSoft
     Private Const SEP As String = "028"
 
     Private SerialesAdd As New System.Text.StringBuilder
-    Private Yesisopne As Boolean = False
+    Private PuertoAbierto As Boolean = False
 
 
     Function RIGOpenPort() As Boolean
@@ -26,15 +26,15 @@ Partial Public Class FiscalPrinters_NetSoft
         Dim hXR As String
 
         Try
-            ' Yesisopne short-circuits repeated opens while the port is held open.
-            If Yesisopne = True Then Return True
+            ' PuertoAbierto short-circuits repeated opens while the port is held open.
+            If PuertoAbierto = True Then Return True
 
 
             hXR = OpenPort(PFpuerto.ToString)
 
-            If hXR = "OK" Then Yesisopne = True : Return True
+            If hXR = "OK" Then PuertoAbierto = True : Return True
 
-            Yesisopne = False
+            PuertoAbierto = False
             If hXR = "ER" Then
 
             ElseIf hXR = "NP" Then
@@ -43,7 +43,7 @@ Partial Public Class FiscalPrinters_NetSoft
                 hXR = OpenPort(PFpuerto.ToString)
                 If hXR = "OK" Then
 
-                    Yesisopne = True
+                    PuertoAbierto = True
                     Return True
 
                 End If
@@ -59,7 +59,7 @@ Partial Public Class FiscalPrinters_NetSoft
 
 
         Catch ex As Exception
-            Yesisopne = False
+            PuertoAbierto = False
             Return False
         End Try
 
@@ -72,12 +72,12 @@ Partial Public Class FiscalPrinters_NetSoft
         Dim hXR As String
 
         Try
-            If Yesisopne = True Then Return True
+            If PuertoAbierto = True Then Return True
 
             ' The port number is passed as text together with the address from NdataPrintIPFollow.
             hXR = OpenPortWifi(IPRigadaFollow, "5000")
 
-            If hXR = "OK" Then Yesisopne = True : Return True
+            If hXR = "OK" Then PuertoAbierto = True : Return True
 
 
             If hXR = "ER" Then
@@ -86,18 +86,18 @@ Partial Public Class FiscalPrinters_NetSoft
 
                 hXR = OpenPortWifi(IPRigadaFollow, "5000")
 
-                If hXR = "OK" Then Yesisopne = True : Return True
+                If hXR = "OK" Then PuertoAbierto = True : Return True
 
 
             ElseIf hXR = "TO" Then
 
             End If
-            Yesisopne = False
+            PuertoAbierto = False
             Return False
 
 
         Catch ex As Exception
-            Yesisopne = False
+            PuertoAbierto = False
             Return False
         End Try
 
@@ -106,7 +106,7 @@ Partial Public Class FiscalPrinters_NetSoft
     Friend Function RIGCierraPuerto() As Boolean
 
         Try
-            ' When KeepPortFPOpen is set, nothing is closed and Yesisopne stays True, so the port
+            ' When KeepPortFPOpen is set, nothing is closed and PuertoAbierto stays True, so the port
             ' is reused across documents.
             If KeepPortFPOpen = True Then Return True
 
@@ -114,7 +114,7 @@ Partial Public Class FiscalPrinters_NetSoft
             hXR = ClosePort()
             ' The flag is cleared whatever ClosePort answers, so the next RIGOpenPort always tries
             ' a real open.
-            Yesisopne = False
+            PuertoAbierto = False
 
             If hXR = "OK" Then Return True
 
@@ -717,12 +717,12 @@ Partial Public Class FiscalPrinters_NetSoft
             ' MatricesDatos holds the grid column index for each printed column. MsizesDatos is
             ' read at the same positions and must be at least as long.
             Dim tid = UBound(MatricesDatos)
-            Dim ThratongeObj(tid) As String
+            Dim celdas(tid) As String
             Dim j1 As Integer
 
             For j1 = 0 To OdTObj.Rows.Count - 1
                 Dim k2 As Integer
-                Dim MonkeO As String = ""
+                Dim lineaTexto As String = ""
                 For k2 = 0 To tid
                     Dim targetL As Integer = MsizesDatos(k2)
                     Dim sc As Integer = MatricesDatos(k2)
@@ -743,17 +743,17 @@ Partial Public Class FiscalPrinters_NetSoft
                     ' space follows every cell, so a row can be longer than isizes.
                     If IsNumeric(OdTObj.Item(sc, j1).Value) Then
 
-                        ThratongeObj(k2) = (Right(Space(nt) & OdTObj.Item(sc, j1).Value, nt))
+                        celdas(k2) = (Right(Space(nt) & OdTObj.Item(sc, j1).Value, nt))
 
                     Else
-                        ThratongeObj(k2) = (Left(OdTObj.Item(sc, j1).Value & Space(nt), nt))
+                        celdas(k2) = (Left(OdTObj.Item(sc, j1).Value & Space(nt), nt))
 
                     End If
 
-                    MonkeO = MonkeO & ThratongeObj(k2) & Space(1)
+                    lineaTexto = lineaTexto & celdas(k2) & Space(1)
 
                 Next
-                RIGTextoNF(MonkeO)
+                RIGTextoNF(lineaTexto)
 
             Next
 
