@@ -612,7 +612,7 @@ WHERE D.lfecha BETWEEN " & filtFECHAS & " AND (D.ltotaldeuda - D.ltotalpagado) >
                 Dim I As Integer
                 For I = 0 To MyData.Rows.Count - 1
 
-                    Dim pintapija As Boolean = False
+                    Dim CambioGrupo As Boolean = False
                     ' Each group gets a blue header row, then its document rows, then a total row.
                     ' The total row is written when the name changes or at the last row. Rows A,
                     ' A, B produce: header A, two rows, total A, header B, one row, total B.
@@ -628,7 +628,7 @@ WHERE D.lfecha BETWEEN " & filtFECHAS & " AND (D.ltotaldeuda - D.ltotalpagado) >
                             ColorearUnaLinea(DbReport, DbReport.RowCount - 1, Color.LightBlue)
                             totalx0 = 0
                             totalx1 = 0
-                            pintapija = True
+                            CambioGrupo = True
                         End If
                     End If
                     Dim fecha As String = "A Tiempo"
@@ -822,7 +822,7 @@ WHERE D.fdate BETWEEN " & filtFECHAS & " and D.ftipo<>'ADM' and D.ftipo<>'COB' a
                 Dim I As Integer
                 For I = 0 To MyData.Rows.Count - 1
 
-                    Dim pintapija As Boolean = False
+                    Dim CambioGrupo As Boolean = False
                     If GrupoANT = "" Then
                         GrupoANT = MyData.Rows(I).Item("NombreGrupo").ToString
                         DbReport.Rows.Add(New Object() {"", GrupoANT})
@@ -845,7 +845,7 @@ WHERE D.fdate BETWEEN " & filtFECHAS & " and D.ftipo<>'ADM' and D.ftipo<>'COB' a
                             SaldoActual1 = 0
                             CostoBs = 0
                             CostoDol = 0
-                            pintapija = True
+                            CambioGrupo = True
                         End If
                     End If
 
