@@ -593,9 +593,9 @@ Partial Public Class invent
                             IsAll(5) = Splinea(5) 'Cantidad Salida
                             IsAll(6) = Splinea(6) 'Costo Total Salida
 
-                            Dim Buhos As Double = 0
-                            If IsNumeric(Splinea(7)) Then Buhos = Splinea(7)
-                            IsAll(7) = My_Formati(Buhos, DevFormatoUnidadINT(cmbuni.Text), 1) 'Existencia Actual
+                            Dim ExistenciaActual As Double = 0
+                            If IsNumeric(Splinea(7)) Then ExistenciaActual = Splinea(7)
+                            IsAll(7) = My_Formati(ExistenciaActual, DevFormatoUnidadINT(cmbuni.Text), 1) 'Existencia Actual
 
 
                             IsAll(8) = 0
