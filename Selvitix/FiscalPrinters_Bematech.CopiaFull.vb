@@ -227,14 +227,14 @@ Partial Public Class FiscalPrinters_Bematech
                 Dim ndeg As String
                 ' The percent is printed with two integer and two decimal digits, so 5 prints as
                 ' "05.00".
-                ndeg = CStr(Format(prdes, "00.00"))
+                ndeg = Format(prdes, "00.00")
                 Mistring = "DESCUENTO " & ndeg & Space(14) & Microsoft.VisualBasic.Right(Space(9) + My_Formati(CDbl(Tot_Desc), 3, 0), 11) & vbCrLf
                 Bematech_FI_InformeGerencial(Mistring)
             End If
             'LINEA DE RECARGOS
             If prRec > 0 Then
                 Dim ndeg As String
-                ndeg = CStr(Format(prRec, "00.00"))
+                ndeg = Format(prRec, "00.00")
                 Mistring = "RECARGO   " & ndeg & Space(14) & Microsoft.VisualBasic.Right(Space(9) + My_Formati(CDbl(Tot_Recargo), 3, 0), 11) & vbCrLf
                 Bematech_FI_InformeGerencial(Mistring)
             End If
