@@ -268,7 +268,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 ' Type 0 accepts numbers only, zero-padded to 12 digits, so "123" becomes
                 ' "000000000123". A longer number keeps its first 12 digits. Non-numeric input,
                 ' and any type other than 0 to 5, yields "".
-                codBar = cmd & Microsoft.VisualBasic.Left(CStr(Format(Val(inuma), "000000000000")), 12)
+                codBar = cmd & Microsoft.VisualBasic.Left(Format(Val(inuma), "000000000000"), 12)
             Else
                 codBar = ""
             End If
