@@ -432,10 +432,10 @@ Partial Public Class FiscalPrinters_Pnp
         ElseIf CodPartfis = 4 Then
             ' Rnd is below 1, so the suffix runs from 00000 to 10000 and is always five digits.
             ' The six-digit suffix below works the same way.
-            Dim randomnum As String = CStr(Format(Val(10000 * Rnd), "00000"))
+            Dim randomnum As String = Format(Val(10000 * Rnd), "00000")
             numerotal = ecode & elpedid & elitem & randomnum
         ElseIf CodPartfis = 5 Then
-            Dim randomnum As String = CStr(Format(Val(100000 * Rnd), "000000"))
+            Dim randomnum As String = Format(Val(100000 * Rnd), "000000")
             numerotal = ecode & elitem & randomnum
         End If
 
