@@ -133,13 +133,11 @@ Partial Public Class FiscalPrinters_Aeg
             Dim serializer As New Web.Script.Serialization.JavaScriptSerializer()
             Dim valoresSerial As Dictionary(Of String, Object) = serializer.Deserialize(Of Dictionary(Of String, Object))(errltexto)
 
-            Dim respOK As Boolean = False
             ' Acceder a los valores
             Dim code As String = valoresSerial("code")
             Dim cmdtipo As String = valoresSerial("cmd")
             Dim dataD As String = valoresSerial("dataD")
-            respOK = AEG_StatusErroR(code)
-            Return respOK
+            Return AEG_StatusErroR(code)
         Catch ex As Exception
             Return False
         End Try
