@@ -350,8 +350,7 @@ Partial Public Class FiscalPrinters_NetSoft
 
 
     Private Function OpenPortWifi(ByVal NIP As String, ByVal Nremoteport As String) As String
-        Dim rretest As String = "ER"
-        Return rretest
+        Return "ER"
     End Function
 
     Private Function OpenPort(ByVal Nport As String) As String
