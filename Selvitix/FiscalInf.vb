@@ -76,7 +76,7 @@ Public Class FiscalInf
         ElseIf LblWhat.Text = "Realizar un Cierre Z" Then
             x = MsgBox("CIERRE Z: (Finaliza la jornada fiscal del dia)" & vbCrLf & " La impresión innecesaria de un Cierre Z puede Reducir la vida de la Impresora Fiscal" & vbCrLf & "¿Seguro que desea continuar?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Cierre Fiscal Z")
             ' 7 is MsgBoxResult.No. Any other answer goes on to the closing.
-            If x = 7 Then Exit Sub
+            If x = vbNo Then Exit Sub
             txtresultado.Text = "Solicitando un Cierre Fiscal Z" & vbCrLf
             If printer.Set_CierreZ(lblprinter.Text) Then
                 txtresultado.Text += "Cierre Z, satisfactorio" & vbCrLf
@@ -165,7 +165,7 @@ Public Class FiscalInf
 
             ' 7 is MsgBoxResult.No, as in the Z closing.
             x = MsgBox("Esta opción generará 10 Facturas con sus Notas de Crédito y no quedarán registradas en el sistema, sino en la maquina fiscal!" & vbCrLf & "¿Seguro que desea continuar?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Realizar 10 documentos de prueba")
-            If x = 7 Then Exit Sub
+            If x = vbNo Then Exit Sub
             ' This runs on the UI thread, so the window does not respond for at least 10 s (10 ×
             ' 1000 ms) plus printing time. N runs 0 to 9 in the messages.
             For N As Integer = 0 To 9
