@@ -254,7 +254,7 @@ Partial Public Class Gastos
             ' "Unknown column " is 15 characters, so Mid from 16 puts just the rest of the
             ' message, starting with the column name, into the title.
             If Microsoft.VisualBasic.Left(ex.Message, 14) = "Unknown column" Then
-                MsgBox("¡Existe un problema con la estructura de tabla Reportes, Se intentara realizar un soporte de Reparación!", 48, "Error en Tabla (" & Mid(ex.Message, 16) & ")")
+                MsgBox("¡Existe un problema con la estructura de tabla Reportes, Se intentara realizar un soporte de Reparación!", MsgBoxStyle.Exclamation, "Error en Tabla (" & Mid(ex.Message, 16) & ")")
                 Return False
             Else
                 CN_Close(CoN)
@@ -419,7 +419,7 @@ Partial Public Class Gastos
     ''' </summary>
     Private Sub LAccion1()
         If btnfin.Enabled Then
-            MsgBox("¡Se esta ejecutando una compra en este momento!", 48, "Compras")
+            MsgBox("¡Se esta ejecutando una compra en este momento!", MsgBoxStyle.Exclamation, "Compras")
             Exit Sub
         End If
 

@@ -121,7 +121,7 @@ Partial Public Class Gastos
         Dim x As Integer = MsgBox("¿Seguro que desea cancelar esta Gasto?", MsgBoxStyle.Question + vbYesNo, "Gastos y Servicios")
 
         ' 7 is the No reply. Any other answer cancels the expense.
-        If x = 7 Then : Exit Sub : End If
+        If x = vbNo Then : Exit Sub : End If
 
         Call LIMPIAR_tODOS() : TabControl1.SelectTab(0) : btnaplica.Enabled = False : btnfin.Enabled = False
         LblCompran.Text = "" : tledit.Enabled = False : tlkill.Enabled = False : TlSeePayWay.Enabled = False

@@ -95,7 +95,7 @@ Partial Public Class Gastos
         ' reference in LblCompran.
         Dim mymsg As Short = MsgBox("¿Desea eliminar este Gasto / Servicio? " & vbCrLf & "Referencia: " & Me.Dbcompra.Item(0, Slrow).Value & " - Numero # " & Me.Dbcompra.Item(2, Slrow).Value, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Eliminar registro")
         ' A MsgBox result of 7 is No.
-        If mymsg = 7 Then Exit Sub
+        If mymsg = vbNo Then Exit Sub
         ' Linked withholdings are checked before payments. Either one blocks the delete.
         If VerificarSiHayRetencionesVinculadosaReferencia(Val(LblCompran.Text)) = True Then
             MsgBox("¡Este documento tiene Retenciones vinculadas, para editar el mismo primero debe eliminar todas las retenciones vinculadas!", MsgBoxStyle.Exclamation, "Documento con Pagos Realizados")
@@ -216,7 +216,7 @@ Partial Public Class Gastos
     Private Sub EjecutarUnaVerificaciónDeReferenciasToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles EjecutarUnaVerificaciónDeReferenciasToolStripMenuItem.Click
         If btnaplica.Enabled = True Then Exit Sub
         Dim mymsg As Short = MsgBox("¿Desea ejecutar esta función de ajuste Referencias incorrectas?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Ajustar registros")
-        If mymsg = 7 Then Exit Sub
+        If mymsg = vbNo Then Exit Sub
 
         HrespA = False
         Seguro(107, "Ajuste de registro de referencias")
@@ -373,7 +373,7 @@ Partial Public Class Gastos
                 Exit Sub
             Else
                 Dim mymsg As Short = MsgBox("Los gastos de Contado o Credito pudiesen tener pagos y abonos previos, si modifica este gasto no se modificaran los pagos o movimientos previos del mismo, ¿desea continuar a pesar de la advertencia?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Gasto a eliminar con posible pago previo")
-                If mymsg = 7 Then Exit Sub
+                If mymsg = vbNo Then Exit Sub
             End If
         End If
         TabControl1.SelectTab(1)
