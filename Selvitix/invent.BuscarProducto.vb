@@ -120,7 +120,7 @@ Partial Public Class invent
                 If KeepLock = False Then
                     Dim rest As Short = MsgBox("¿Desea crear este producto?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Crear Producto Nuevo")
                     ' 6 is the Yes result of a YesNo message box.
-                    If rest = 6 Then
+                    If rest = vbYes Then
                         ' This checks the raw text box value, not the apostrophe-stripped Bfind.
                         If FindInvalidCharacters(txtsearch.Text) > 0 Then
                             MsgBox("No estan Permitidos los Siguientes Caracteres especiales /\*" & Chr(34) & "¿?:<>|", MsgBoxStyle.Exclamation, "Código Incorrecto")

@@ -98,7 +98,7 @@ Partial Public Class invent
             MsgBox("¡Imposible realizar esta operación!", MsgBoxStyle.Exclamation, "Error de Datos")
         ElseIf bII = 0 Then
             DaRespuesta = MsgBox("¿Seguro que desea Descomprometer este producto?" & vbNewLine & txtcode.Text & " - " & Strings.Left(txtdescribe.Text, 70), MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Corregir existencias")
-            If DaRespuesta = 7 Then Exit Sub
+            If DaRespuesta = vbNo Then Exit Sub
             HrespA = False
             Seguro(56, "")
             If HrespA = False Then Exit Sub
@@ -119,7 +119,7 @@ Partial Public Class invent
         Else
             MsgBox("¡Este producto aparece en comprometido mas " & bII & " veces, No es posible Descomprometer por este módulo, Abra los pedidos o Consignaciones existentes y devuelva los productos comprometidos", MsgBoxStyle.Exclamation, "Descomprometer producto")
             DaRespuesta = MsgBox("¿Desea ver en que pedidos se encuentra comprometido este producto?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Listado de pedidos vinculados")
-            If DaRespuesta = 7 Then Exit Sub
+            If DaRespuesta = vbNo Then Exit Sub
             Dim GListaped As String = EListadoProductsInPedidos(txtcode.Text, DevTipoProdINT(cmbtipoA.Text))
             MsgBox("Producto comprometido en " & bII & " Pedidos" & vbNewLine & GListaped, MsgBoxStyle.Exclamation, "Listado Copiado en el portapapeles")
         End If
@@ -140,7 +140,7 @@ Partial Public Class invent
         If txtcode.Text = "" Then Exit Sub
         If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\" & txtcode.Text & ".jpg") = True Then
             Dim respuesta As Short = MsgBox("¿Desea eliminar la Imagen Asociada al Producto: " & txtcode.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Eliminar Imagen")
-            If respuesta = 7 Then Exit Sub
+            If respuesta = vbNo Then Exit Sub
             If EliminarImagen() = True Then
                 MsgBox("¡Imagen Eliminada satisfactoriamente!", MsgBoxStyle.Information, "Eliminar Imagen Asociada")
             End If

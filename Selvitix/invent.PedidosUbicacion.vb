@@ -47,7 +47,7 @@ Partial Public Class invent
             Dim error2corrigue As Boolean = False
             Hp = MsgBox("¿Seguro que desea Descomprometer todos los productos con posibles errores de vinculo?", MsgBoxStyle.Question + vbYesNo, "Corregir existencias sin vinculo a pedidos")
             ' 7 is the No answer of a Yes/No MsgBox.
-            If Hp = 7 Then Exit Sub
+            If Hp = vbNo Then Exit Sub
             Seguro(56, "Descomprometer productos masivamente")
             If HrespA = False Then Exit Sub
             Dim h As New Stock
