@@ -290,7 +290,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
 
             ' Any exception shows the message, cancels the document and sets PFNerror, so later
             ' checks see the failure.
-            MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", 0 + 16, "Error al facturar")
+            MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
 
             QUO_CancelTR()
             PFNerror = True
