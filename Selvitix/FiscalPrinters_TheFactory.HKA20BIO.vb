@@ -231,8 +231,8 @@ Partial Public Class FiscalPrinters_TheFactory
                         fcp = SendCmdToLast("@" & Mid(producto, Canticar + 1, Canticar), 50)
                     End If
                     If Fis7 And CStr(PV(18, i).Value) <> "" And CStr(PV(19, i).Value) <> "" Then
-                        Dim bkj As String = "Lote # " & PV(18, i).Value & "-" & PV(19, i).Value
-                        fcp = SendCmdToLast("@" & Left(bkj, Canticar), 50)
+                        Dim Lote As String = "Lote # " & PV(18, i).Value & "-" & PV(19, i).Value
+                        fcp = SendCmdToLast("@" & Left(Lote, Canticar), 50)
                     End If
 
                     If Fis2 And PV(7, i).Value <> Nothing Then
@@ -600,8 +600,8 @@ Partial Public Class FiscalPrinters_TheFactory
                         fcp = SendCmdToLast("@" & Mid(producto, Canticar + 1, Canticar), 50)
                     End If
                     If Fis7 And CStr(PV(18, i).Value) <> "" And CStr(PV(19, i).Value) <> "" Then
-                        Dim bkj As String = "Lote # " & PV(18, i).Value & "-" & PV(19, i).Value
-                        fcp = SendCmdToLast("@" & Left(bkj, Canticar), 50)
+                        Dim Lote As String = "Lote # " & PV(18, i).Value & "-" & PV(19, i).Value
+                        fcp = SendCmdToLast("@" & Left(Lote, Canticar), 50)
                     End If
 
                     If Fis2 And PV(7, i).Value <> Nothing Then

@@ -191,10 +191,10 @@ Partial Public Class FiscalPrinters_TheFactory
                 ' Serials are split on "#" and the last piece is skipped, so each serial must end
                 ' with "#". For example, "A1#B2#" prints A1 and B2.
                 If Trim(CStr(Obj.Item(10, row).Value)) <> "" And PREPARAsERIAL = False Then
-                    Dim Plituar() As String = Split(CStr(Obj.Item(10, row).Value), "#")
+                    Dim Seriales() As String = Split(CStr(Obj.Item(10, row).Value), "#")
                     Dim obt1 As Integer
-                    For obt1 = LBound(Plituar) To UBound(Plituar) - 1
-                        sta = SendCmdToLast("@" & Microsoft.VisualBasic.Left("S/N: " & Plituar(obt1), maxch1), 50)
+                    For obt1 = LBound(Seriales) To UBound(Seriales) - 1
+                        sta = SendCmdToLast("@" & Microsoft.VisualBasic.Left("S/N: " & Seriales(obt1), maxch1), 50)
                         Threading.Thread.Sleep(20)
                     Next
                 End If

@@ -466,11 +466,11 @@ Partial Public Class FiscalPrinters_TheFactory
         End If
         Dim kcmd As String = CStr(0)
         BIO_Iniciopts()
-        Dim kvcat As Boolean
-        kvcat = SendCmdToLast(kcmd, 50)
+        Dim enviado As Boolean
+        enviado = SendCmdToLast(kcmd, 50)
         Threading.Thread.Sleep(50)
         BIO_Closeport()
-        Return kvcat
+        Return enviado
     End Function
 
     ''' <summary>
@@ -551,10 +551,10 @@ Partial Public Class FiscalPrinters_TheFactory
         End If
         ' Both bounds are padded to seven digits. For example, 12 and 15 give "R" & tipa &
         ' "0000012" & "0000015".
-        Dim KOKOKK As Boolean = SendCmdToLast("R" & tipa & Format((Val(desde)), "0000000") & Format((Val(hasta)), "0000000"), 50)
+        Dim enviado As Boolean = SendCmdToLast("R" & tipa & Format((Val(desde)), "0000000") & Format((Val(hasta)), "0000000"), 50)
         Threading.Thread.Sleep(50)
         BIO_Closeport()
-        Return KOKOKK
+        Return enviado
     End Function
 
 End Class
