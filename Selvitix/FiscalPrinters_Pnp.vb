@@ -416,7 +416,7 @@ Partial Public Class FiscalPrinters_Pnp
         Else
         End If
 
-        Dim Tovolle As Integer
+        Dim imprimeTramo As Integer
         Dim Respu As Boolean = PNPAbrirDNF()
         If Respu = False Then
             Return False
@@ -466,23 +466,23 @@ Partial Public Class FiscalPrinters_Pnp
                 Dim ArrayOFPayments() As String = Split(rcoWeb.listadoPagosCodif, " -!>")
                 For iIemPayment = 0 To UBound(ArrayOFPayments)
                     Dim sPagoinflito() As String = Split(ArrayOFPayments(iIemPayment), "|")
-                    Dim iP, uxmxxox As Integer
-                    Dim NtashG As String = ""
+                    Dim iP, posicion As Integer
+                    Dim lineaPago As String = ""
                     For iP = 0 To UBound(sPagoinflito)
-                        NtashG += sPagoinflito(iP) + "-"
+                        lineaPago += sPagoinflito(iP) + "-"
                     Next
-                    If NtashG = "" Then
+                    If lineaPago = "" Then
                     Else
-                        PNPTextoNF(Left(NtashG, isizes))
-                        If NtashG.Length > isizes Then
-                            For uxmxxox = isizes + 1 To NtashG.Length
+                        PNPTextoNF(Left(lineaPago, isizes))
+                        If lineaPago.Length > isizes Then
+                            For posicion = isizes + 1 To lineaPago.Length
                                 iosize += 1
-                                If iosize = isizes Or uxmxxox = NtashG.Length Then
-                                    Tovolle = 1
+                                If iosize = isizes Or posicion = lineaPago.Length Then
+                                    imprimeTramo = 1
                                 End If
-                                If Tovolle = 1 Then
-                                    PNPTextoNF(Mid(NtashG, uxmxxox - iosize + 1, isizes))
-                                    Tovolle = 0
+                                If imprimeTramo = 1 Then
+                                    PNPTextoNF(Mid(lineaPago, posicion - iosize + 1, isizes))
+                                    imprimeTramo = 0
                                     iosize = 0
                                 End If
                             Next
