@@ -57,44 +57,44 @@ Partial Public Class invent
             FindProduct(txtcode.Text)
         End If
 
-        Dim Vergasa As Int16 = 0
+        Dim cambios As Int16 = 0
         If Not Listme(0) = CDbl(txtexistencia.Text) Then
-            Vergasa = Vergasa + 1
+            cambios = cambios + 1
         End If
         If Not Listme(1) = CDbl(txtdeposito1.Text) Then
-            Vergasa = Vergasa + 1
+            cambios = cambios + 1
         End If
         If Not Listme(2) = CDbl(txtdeposito2.Text) Then
-            Vergasa = Vergasa + 1
+            cambios = cambios + 1
         End If
         If Not Listme(3) = CDbl(txtdeposito3.Text) Then
-            Vergasa = Vergasa + 1
+            cambios = cambios + 1
         End If
         If Not Listme(4) = CDbl(txtdeposito4.Text) Then
-            Vergasa = Vergasa + 1
+            cambios = cambios + 1
         End If
         If Not Listme(5) = CDbl(txtdeposito5.Text) Then
-            Vergasa = Vergasa + 1
+            cambios = cambios + 1
         End If
         If Not Listme(6) = CDbl(txtdeposito6.Text) Then
-            Vergasa = Vergasa + 1
+            cambios = cambios + 1
         End If
         If Not Listme(7) = CDbl(txtdeposito7.Text) Then
-            Vergasa = Vergasa + 1
+            cambios = cambios + 1
         End If
         If Not Listme(8) = CDbl(txtdeposito8.Text) Then
-            Vergasa = Vergasa + 1
+            cambios = cambios + 1
         End If
         If Not Listme(9) = CDbl(txtdeposito9.Text) Then
-            Vergasa = Vergasa + 1
+            cambios = cambios + 1
         End If
         If Not Listme(10) = CDbl(txtdeposito10.Text) Then
-            Vergasa = Vergasa + 1
+            cambios = cambios + 1
         End If
 
         ' Falling through returns the Boolean default, False. A True call also leaves the form
         ' showing the reloaded data.
-        If Vergasa > 0 Then
+        If cambios > 0 Then
             Return True
         End If
 
@@ -307,17 +307,17 @@ Partial Public Class invent
         calcularempaque()
     End Sub
     Sub calcularempaque()
-        Dim buhos As Integer
-        If Not IsNumeric(cmbqtyempaque.Text) Then buhos = 0
+        Dim cantidadEmpaque As Integer
+        If Not IsNumeric(cmbqtyempaque.Text) Then cantidadEmpaque = 0
         ' Val reads up to the first invalid character and gives 0 for text with no number, and the
         ' result is rounded into an Integer. "12" gives the label "Precio Caja de (12) Unidad"
         ' when the packaging is Caja and the unit is Unidad.
-        buhos = Val(cmbqtyempaque.Text)
+        cantidadEmpaque = Val(cmbqtyempaque.Text)
 
-        If buhos = 0 Then
+        If cantidadEmpaque = 0 Then
             Label63.Text = "Precio total por Empaque"
         Else
-            Label63.Text = "Precio " & cmbempaque.Text & " de (" & buhos & ") " & cmbuni.Text
+            Label63.Text = "Precio " & cmbempaque.Text & " de (" & cantidadEmpaque & ") " & cmbuni.Text
         End If
         CalculoPreciosVenta()
     End Sub
