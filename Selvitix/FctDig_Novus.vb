@@ -671,12 +671,12 @@ Public Class FctDig_Novus
             If IsNumeric(dg.Item(16, rec).Value) Then DgTblIva = dg.Item(16, rec).Value
 
             Dim Cantods As Double = My_Formati(dg.Item(0, rec).Value, 3, 0)
-            Dim Cu1ods As Double = My_Formati(dg.Item(3, rec).Value, DecTot, 0)
+            Dim PrecioUnitario As Double = My_Formati(dg.Item(3, rec).Value, DecTot, 0)
 
             ' Worked line: quantity 2 and price 10 give 20. A 10% line discount takes off 2,
             ' leaving 18. With prdes 5 and prRec 0, Descuento1 is 0.90 and Neto is 17.10. The
             ' reported discount is 2.90, and a 16% tax gives 2.736 before My_Formati.
-            Dim monto As Double = My_Formati(Cu1ods * Cantods, DecTot, 0)
+            Dim monto As Double = My_Formati(PrecioUnitario * Cantods, DecTot, 0)
 
             Dim Montodesc As Double = My_Formati(monto * DgTblIva / 100, DecTot, 0)
             Dim Neto As Double = My_Formati(monto - Montodesc, DecTot, 0)
@@ -721,7 +721,7 @@ Public Class FctDig_Novus
                 Next
             End If
 
-            sb2.Append("{""codigo"":""" & ReemP(dg.Item(1, rec).Value) & """,""descripcion"":""" & ReemP(dg.Item(2, rec).Value) & """,""comentario"":""" & JsonTexto(memo1) & """,""precio"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, Cu1ods, NtipoMOnedaX)) & """,""cantidad"":""" & PrepararMontosDBLparaDB(Cantods) & """,""tasa"":""" & Tax1STR & """,""impuesto"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, ImpuestoperItem, NtipoMOnedaX)) & """,""descuento"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, DescuemtimpuestoX, NtipoMOnedaX)) & """,""exento"":""" & ExentoSend & """,""monto"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, Neto, NtipoMOnedaX)) & """}")
+            sb2.Append("{""codigo"":""" & ReemP(dg.Item(1, rec).Value) & """,""descripcion"":""" & ReemP(dg.Item(2, rec).Value) & """,""comentario"":""" & JsonTexto(memo1) & """,""precio"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, PrecioUnitario, NtipoMOnedaX)) & """,""cantidad"":""" & PrepararMontosDBLparaDB(Cantods) & """,""tasa"":""" & Tax1STR & """,""impuesto"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, ImpuestoperItem, NtipoMOnedaX)) & """,""descuento"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, DescuemtimpuestoX, NtipoMOnedaX)) & """,""exento"":""" & ExentoSend & """,""monto"":""" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, Neto, NtipoMOnedaX)) & """}")
 
         Next
 
