@@ -64,7 +64,7 @@ Partial Public Class FiscalPrinters_Bematech
             Dim renglon As Integer
             Dim art As String = ""
             Dim rif As String = ""
-            Dim lineahhh1 As String
+            Dim marcaDescuento As String
             ' Grid columns used: 0 quantity, 1 code, 2 description, 3 unit price, 5 tax name, 6
             ' unit of measure, 10 serials, 16 line discount percent.
             For renglon = 0 To Datagrid1.Rows.Count - 1
@@ -117,16 +117,16 @@ Partial Public Class FiscalPrinters_Bematech
                     ItemUniMed = "F"
                     ctrc = My_Formati(Datagrid1.Item(0, renglon).Value, 3, 0)
                 End If
-                lineahhh1 = ""
+                marcaDescuento = ""
                 If dcto1 > 0 Then
-                    lineahhh1 = " (-dcto) "
+                    marcaDescuento = " (-dcto) "
                     nItemsDescount += 1
                 End If
                 nRet = 0
 
                 ' The suffix is added after the name and the result is cut to 29 characters, so a
                 ' long name pushes the suffix off.
-                ctra = Microsoft.VisualBasic.Left((art + lineahhh1), ctrd)
+                ctra = Microsoft.VisualBasic.Left((art + marcaDescuento), ctrd)
                 ctrd = DecTot
                 ' The price always goes with two decimals and a comma as decimal mark.
                 ctrb = Replace(My_Formati(i, 2, 0), ".", ",")
