@@ -515,9 +515,9 @@ Partial Public Class FiscalPrinters_NetSoft
             Dim LFAC As Integer = UBound(NdocFF)
             Dim LNS As Integer = UBound(Nser)
             Dim LFF As Integer = UBound(Nfech)
-            Dim ILOURF As Integer = UBound(Nhour)
+            Dim LargoHora As Integer = UBound(Nhour)
             'STX.SEC.NS.SEP.NOMBRE.SEP.RIF.SEP.SEC.SEP.SEP.SEP.SEP.NROCAJA.SEP.IDENCAJERO.SEP.SEC.SEP.BCC.ETX
-            Dim nsum(19 + Math.Max(LargodatosN, 1) + Math.Max(LargodatosR, 1) + Math.Max(LFAC, 1) + LNS + LFF + ILOURF) As Byte
+            Dim nsum(19 + Math.Max(LargodatosN, 1) + Math.Max(LargodatosR, 1) + Math.Max(LFAC, 1) + LNS + LFF + LargoHora) As Byte
             nsum(0) = STX
             nsum(1) = SEC
             nsum(2) = Nsecuencia
@@ -589,9 +589,9 @@ Partial Public Class FiscalPrinters_NetSoft
             nsum(Total) = SEP
             Total += 1
             'Transfiriendo la hora de la factura
-            If ILOURF > 0 Then
+            If LargoHora > 0 Then
                 Dim ihf As Integer
-                For ihf = 0 To ILOURF - 1
+                For ihf = 0 To LargoHora - 1
                     nsum(Total) = Nhour(ihf)
                     Total = Total + 1
                 Next
