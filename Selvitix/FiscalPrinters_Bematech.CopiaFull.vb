@@ -216,7 +216,7 @@ Partial Public Class FiscalPrinters_Bematech
             Mistring = StrDup(40, "-") & vbCrLf
             Bematech_FI_InformeGerencial(Mistring)
 
-            Mistring = "SUBTTL   " & Space(20) & Microsoft.VisualBasic.Right(Space(9) + My_Formati(CDbl(SubTotal), 3, 0), 11) & vbCrLf
+            Mistring = "SUBTTL   " & Space(20) & Microsoft.VisualBasic.Right(Space(9) + My_Formati(SubTotal, 3, 0), 11) & vbCrLf
             Bematech_FI_InformeGerencial(Mistring)
 
             Mistring = StrDup(40, "-") & vbCrLf
@@ -228,14 +228,14 @@ Partial Public Class FiscalPrinters_Bematech
                 ' The percent is printed with two integer and two decimal digits, so 5 prints as
                 ' "05.00".
                 ndeg = Format(prdes, "00.00")
-                Mistring = "DESCUENTO " & ndeg & Space(14) & Microsoft.VisualBasic.Right(Space(9) + My_Formati(CDbl(Tot_Desc), 3, 0), 11) & vbCrLf
+                Mistring = "DESCUENTO " & ndeg & Space(14) & Microsoft.VisualBasic.Right(Space(9) + My_Formati(Tot_Desc, 3, 0), 11) & vbCrLf
                 Bematech_FI_InformeGerencial(Mistring)
             End If
             'LINEA DE RECARGOS
             If prRec > 0 Then
                 Dim ndeg As String
                 ndeg = Format(prRec, "00.00")
-                Mistring = "RECARGO   " & ndeg & Space(14) & Microsoft.VisualBasic.Right(Space(9) + My_Formati(CDbl(Tot_Recargo), 3, 0), 11) & vbCrLf
+                Mistring = "RECARGO   " & ndeg & Space(14) & Microsoft.VisualBasic.Right(Space(9) + My_Formati(Tot_Recargo, 3, 0), 11) & vbCrLf
                 Bematech_FI_InformeGerencial(Mistring)
             End If
 
@@ -269,7 +269,7 @@ Partial Public Class FiscalPrinters_Bematech
             End If
             Mistring = StrDup(40, "-") & vbCrLf
             Bematech_FI_InformeGerencial(Mistring)
-            Mistring = "TOTAL    " & Space(20) & Microsoft.VisualBasic.Right(Space(9) + My_Formati(CDbl(MontoApagar), 3, 0), 11) & vbCrLf
+            Mistring = "TOTAL    " & Space(20) & Microsoft.VisualBasic.Right(Space(9) + My_Formati(MontoApagar, 3, 0), 11) & vbCrLf
             Bematech_FI_InformeGerencial(Mistring)
             ' A credit sale always prints as credit, whatever det_Pago holds.
             If Cond_pago = True Then

@@ -155,7 +155,7 @@ Partial Public Class FiscalPrinters_Bematech
             If prdes > 0 Then
 
 
-                Dim bmPorde As String = Format(CDbl(prdes), "00.00")
+                Dim bmPorde As String = Format(prdes, "00.00")
                 bmTipDes = "D"
                 bmtipo = "%"
                 bmDescu = Replace(bmPorde, ",", "")
@@ -171,7 +171,7 @@ Partial Public Class FiscalPrinters_Bematech
             End If
             If prRec > 0 Then
 
-                Dim bmPorre As String = Format(CDbl(prRec), "00.00")
+                Dim bmPorre As String = Format(prRec, "00.00")
 
                 ' The flag and the value are held in swapped variables, but the call order matches
                 ' the discount call: "A", "%", then the value.

@@ -183,7 +183,7 @@ Partial Public Class FiscalPrinters_Bematech
             If prdes > 0 Then
                 ' A percent of 5 formats as 05.00. A comma decimal separator is removed, giving
                 ' 0500.
-                s4 = Format(CDbl(prdes), "00.00")
+                s4 = Format(prdes, "00.00")
                 s1 = "D"
                 s3 = "%"
                 s2 = Replace(s4, ",", "")
@@ -194,7 +194,7 @@ Partial Public Class FiscalPrinters_Bematech
             End If
 
             If prRec > 0 Then
-                s4 = Format(CDbl(prRec), "00.00")
+                s4 = Format(prRec, "00.00")
                 ' The names are swapped compared with the discount block, but the call order is
                 ' the same: "A", "%", then the percent.
                 s2 = "A"
@@ -237,7 +237,7 @@ Partial Public Class FiscalPrinters_Bematech
 
 
                         PagoForma = "CREDITO"
-                        s1 = Format(CDbl(Mipago1), "0.00")
+                        s1 = Format(Mipago1, "0.00")
                         s2 = "Vence " & FechaVence
                         PFNerr = Bematech_FI_EfectuaFormaPagoDescripcionForma(PagoForma, s1, s2)
                         Threading.Thread.Sleep(50)
@@ -494,7 +494,7 @@ Partial Public Class FiscalPrinters_Bematech
             Dim s7 As String
 
             If prdes > 0 Then
-                s4 = Format(CDbl(prdes), "00.00")
+                s4 = Format(prdes, "00.00")
                 s7 = "D"
                 s3 = "%"
                 s2 = Replace(s4, ",", "")
@@ -503,7 +503,7 @@ Partial Public Class FiscalPrinters_Bematech
             End If
 
             If prRec > 0 Then
-                s4 = Format(CDbl(prRec), "00.00")
+                s4 = Format(prRec, "00.00")
                 s2 = "A"
                 s3 = "%"
                 s7 = Replace(s4, ",", "")
@@ -542,7 +542,7 @@ Partial Public Class FiscalPrinters_Bematech
 
 
                     PagoForma = "CREDITO"
-                    s1 = Format(CDbl(Mipago1), "0.00")
+                    s1 = Format(Mipago1, "0.00")
                     s2 = "Vence " & FechaVence
                     PFNerr = Bematech_FI_EfectuaFormaPagoDescripcionForma(PagoForma, s1, s2)
                     Threading.Thread.Sleep(50)

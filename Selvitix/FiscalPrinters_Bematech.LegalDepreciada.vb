@@ -245,12 +245,12 @@ Partial Public Class FiscalPrinters_Bematech
             End If
 
             If prdes > 0 Then
-                Dim MiDes As String = Format(CDbl(prdes), "00.00")
+                Dim MiDes As String = Format(prdes, "00.00")
                 detalle.Append(Left("Descuento Global: % " & MiDes & " - " & Tot_Desc, 38) & vbCrLf)
             End If
 
             If prRec > 0 Then
-                Dim MiRec As String = Format(CDbl(prRec), "00.00")
+                Dim MiRec As String = Format(prRec, "00.00")
                 detalle.Append(Left("Recargo Global: % " & MiRec & " - " & Tot_Recargo, 38) & vbCrLf)
             End If
 

@@ -256,13 +256,13 @@ Partial Public Class FiscalPrinters_Bematech
             End If
             If prdes > 0 Then
                 'coletilla descuento
-                Dim prdescuent As String = Format(CDbl(prdes), "00.00")
+                Dim prdescuent As String = Format(prdes, "00.00")
                 ' The cut applies to the whole text, so a long amount can lose its last digits.
                 coli1.Append(Strings.Left("Descuento Global: % " & prdescuent & " - " & Tot_Desc, 38) & vbNewLine)
             End If
             If prRec > 0 Then
                 'coletilla descuento
-                Dim prrecargo As String = Format(CDbl(prRec), "00.00")
+                Dim prrecargo As String = Format(prRec, "00.00")
                 coli1.Append(Strings.Left("Recargo Global: % " & prrecargo & " - " & Tot_Recargo, 38) & vbNewLine)
             End If
             'coleetilla Tasa de Cambio
@@ -444,7 +444,7 @@ Partial Public Class FiscalPrinters_Bematech
 
             ' The discount step is always sent, as "00.00" when prdes is 0. The surcharge step "A"
             ' is sent only when prRec is above 0.
-            ctrb = Format(CDbl(prdes), "00.00")
+            ctrb = Format(prdes, "00.00")
             ctra = "D" ' d descuento %,2
             ctrd = "%"
             ctrc = Replace(ctrb, ",", "")
@@ -455,7 +455,7 @@ Partial Public Class FiscalPrinters_Bematech
             End If
 
             If prRec > 0 Then
-                ctrb = Format(CDbl(prRec), "00.00")
+                ctrb = Format(prRec, "00.00")
                 ctrc = "A"
                 ctrd = "%"
                 ctra = Replace(ctrb, ",", "")
