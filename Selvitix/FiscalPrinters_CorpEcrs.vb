@@ -992,7 +992,7 @@ Public Class FiscalPrinters_CorpEcrs
                     End If
                 End If
                 If desma > 0 Then
-                    Dim newporcentg As String = Format(CDbl(desma), "0.00")
+                    Dim newporcentg As String = Format(desma, "0.00")
                     Dim liteme As String = Replace(My_Formati((ln * newporcentg / 100), DecTot, 0), ",", "")
                     Minu = Dfiscal.ItemFactura(2, Left(ReemP("***DESCUENTO X PRODUCTO***"), sizet), liteme, t_Garrin)
                     If Minu > 0 Then
@@ -1225,7 +1225,7 @@ Public Class FiscalPrinters_CorpEcrs
                     End If
                 End If
                 If desma > 0 Then
-                    Dim newporcentg As String = Format(CDbl(desma), "0.00")
+                    Dim newporcentg As String = Format(desma, "0.00")
                     Dim liteme As String = Replace(My_Formati((ln * newporcentg / 100), DecTot, 0), ",", "")
                     Minu = Dfiscal.ItemNotaCredito(2, Left(ReemP("***DESCUENTO X PRODUCTO***"), sizet), liteme, t_Garrin)
                     If Minu > 0 Then
@@ -1451,11 +1451,11 @@ Public Class FiscalPrinters_CorpEcrs
             Dfiscal.LineaDNF(Left("SUBTTL " + Space(isizes), isizes - 18) + " " + Right(Space(17) + Mone.ToString + Format(SubTotal, "#,##0.00"), 17))
             Dfiscal.LineaDNF(StrDup(isizes, "-"))
             If prdes > 0 Then
-                Dim newporcentg As String = Format(CDbl(prdes), "00.00")
+                Dim newporcentg As String = Format(prdes, "00.00")
                 Dfiscal.LineaDNF(Left("DESCUENTO " + newporcentg + Space(isizes), isizes - 18) + " " + Right(Space(17) + Mone.ToString + Format(Tot_Desc, "#,##0.00"), 17))
             End If
             If prRec > 0 Then
-                Dim newporcentg As String = Format(CDbl(prRec), "00.00")
+                Dim newporcentg As String = Format(prRec, "00.00")
                 Dfiscal.LineaDNF(Left("RECARGO " + newporcentg + Space(isizes), isizes - 18) + " " + Right(Space(17) + Mone.ToString + Format(Tot_Recargo, "#,##0.00"), 17))
             End If
             If be > 0 Then Dfiscal.LineaDNF(Left("TOTAL EXENTO " + Space(isizes), isizes - 18) + " " + Right(Space(17) + Mone.ToString + Format(be, "#,##0.00"), 17))
@@ -1599,11 +1599,11 @@ Public Class FiscalPrinters_CorpEcrs
             Dfiscal.LineaDNF(Left("SUBTTL " + Space(isizes), isizes - 18) + " " + Right(Space(17) + Mone.ToString + Format(SubTotal, "#,##0.00"), 17))
             Dfiscal.LineaDNF(StrDup(isizes, "-"))
             If prdes > 0 Then
-                Dim newporcentg As String = Format(CDbl(prdes), "00.00")
+                Dim newporcentg As String = Format(prdes, "00.00")
                 Dfiscal.LineaDNF(Left("DESCUENTO " + newporcentg + Space(isizes), isizes - 18) + " " + Right(Space(17) + Mone.ToString + Format(Tot_Desc, "#,##0.00"), 17))
             End If
             If prRec > 0 Then
-                Dim newporcentg As String = Format(CDbl(prRec), "00.00")
+                Dim newporcentg As String = Format(prRec, "00.00")
                 Dfiscal.LineaDNF(Left("RECARGO " + newporcentg + Space(isizes), isizes - 18) + " " + Right(Space(17) + Mone.ToString + Format(Tot_Recargo, "#,##0.00"), 17))
             End If
             If be > 0 Then Dfiscal.LineaDNF(Left("TOTAL EXENTO " + Space(isizes), isizes - 18) + " " + Right(Space(17) + Mone.ToString + Format(be, "#,##0.00"), 17))
