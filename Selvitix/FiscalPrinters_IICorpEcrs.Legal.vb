@@ -172,8 +172,8 @@ Partial Public Class FiscalPrinters_IICorpEcrs
                 ' The discount is printed as a return line of quantity 1 carrying the whole
                 ' amount. For example, a price of 10, rec 15 and quantity 2 give 1.50 per unit and
                 ' 3.00 in total.
-                If CDbl(rec) > 0 Then
-                    Dim auxt As String = Format(CDbl(rec), "0.00")
+                If rec > 0 Then
+                    Dim auxt As String = Format(rec, "0.00")
                     Dim X2 As Double = My_Formati(Precio * CDbl(auxt) / 100, DecTot, 0)
                     auxDet = Replace(Replace(My_Formati(X2 * Cantidad, DecTot, 0), ",", ""), ".", "")
 

@@ -116,7 +116,7 @@ Partial Public Class FiscalPrinters_IICorpEcrs
             '**************DESCUENTOS
             If prdes > 0D Then
                 ' Example: 5 prints as "05.00".
-                Dim sup As String = Format(CDbl(prdes), "00.00")
+                Dim sup As String = Format(prdes, "00.00")
                 DTPDfiscal.LineaDNF(Microsoft.VisualBasic.Left("DESCUENTO " & sup & Space(isizes), isizes - 18) & " " & Right(Space(17) & Mone.ToString & Format(Tot_Desc, "#,##0.00"), 17), 0, 0, 0)
             End If
             '****************FIN
