@@ -215,7 +215,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 If det_deslinea > 0.0 And CDbl(g(0, i).Value) > 0 Then
                     ' Both separators are removed. Example: 12.5 formats as "12,50" or "12.50"
                     ' and is sent as "p-1250".
-                    Dim precioDs As String = Format(CDbl(det_deslinea), "00.00")
+                    Dim precioDs As String = Format(det_deslinea, "00.00")
                     s = SendCmdToLast("p-" & Replace(Replace(precioDs, ",", ""), ".", ""), spaceP)
                     Sleep(150)
                     If s = False Then
@@ -300,7 +300,7 @@ Partial Public Class FiscalPrinters_TheFactory
             If prdes > 0.0 Then
                 ' Same format as the line discount: the value is formatted as "00.00" and the
                 ' separator is dropped.
-                Dim precioDs As String = Format(CDbl(prdes), "00.00")
+                Dim precioDs As String = Format(prdes, "00.00")
                 s = SendCmdToLast("p-" & Replace(Replace(precioDs, ",", ""), ".", ""), spaceP)
                 Sleep(150)
                 If s = False Then
@@ -544,7 +544,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 'Procedemos a imprimir el descuento asociado al item
                 If det_deslinea > 0.0 And CDbl(g(0, i).Value) > 0 Then
-                    Dim precioDs As String = Format(CDbl(det_deslinea), "00.00")
+                    Dim precioDs As String = Format(det_deslinea, "00.00")
                     s = SendCmdToLast("p-" & Replace(Replace(precioDs, ",", ""), ".", ""), spaceP)
                     Sleep(50)
                     If s = False Then
@@ -613,7 +613,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             'Procedemos a imprimir el descuento global de la factura
             If prdes > 0.0 Then
-                Dim precioDs As String = Format(CDbl(prdes), "00.00")
+                Dim precioDs As String = Format(prdes, "00.00")
                 s = SendCmdToLast("p-" & Replace(Replace(precioDs, ",", ""), ".", ""), spaceP)
                 Sleep(150)
                 If s = False Then

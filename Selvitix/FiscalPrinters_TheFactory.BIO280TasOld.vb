@@ -141,7 +141,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 If tasid > 0 And CDbl(dgv(0, lineas).Value) > 0 Then
                     ' Both separators are stripped, so 5.5 sends "p-0550" in any culture.
                     ' Values of 100 or more add a digit.
-                    Dim descTot As String = Format(CDbl(tasid), "00.00")
+                    Dim descTot As String = Format(tasid, "00.00")
                     ConSN = SendCmdToLast("p-" & Replace(Replace(descTot, ",", ""), ".", ""), 50)
                     System.Threading.Thread.Sleep(50)
                     If ConSN = False Then
@@ -198,7 +198,7 @@ Partial Public Class FiscalPrinters_TheFactory
             '**********
             If (prdes > 0) Then
                 '@p - (porcentaje de descuento)
-                Dim var_porcentaje As String = Format(CDbl(prdes), "00.00")
+                Dim var_porcentaje As String = Format(prdes, "00.00")
                 ConSN = SendCmdToLast("p-" & Replace(Replace(var_porcentaje, ",", ""), ".", ""), 50)
                 System.Threading.Thread.Sleep(50)
                 If ConSN = False Then
@@ -209,7 +209,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If prRec > 0 Then
                 '@p+ (porcentaje de recargo)
-                Dim var_porcentaje As String = Format(CDbl(prRec), "00.00")
+                Dim var_porcentaje As String = Format(prRec, "00.00")
                 ConSN = SendCmdToLast("p+" & Replace(Replace(var_porcentaje, ",", ""), ".", ""), 50)
                 System.Threading.Thread.Sleep(50)
                 If ConSN = False Then
@@ -388,7 +388,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
                 'Descuentos
                 If tasid > 0 And CDbl(dgv(0, lineas).Value) > 0 Then
-                    Dim descTot As String = Format(CDbl(tasid), "00.00")
+                    Dim descTot As String = Format(tasid, "00.00")
                     ConSN = SendCmdToLast("p-" & Replace(Replace(descTot, ",", ""), ".", ""), 50)
                     System.Threading.Thread.Sleep(50)
                     If ConSN = False Then
@@ -441,7 +441,7 @@ Partial Public Class FiscalPrinters_TheFactory
             '**********
             If (prdes > 0) Then
                 '@p - (porcentaje de descuento)
-                Dim var_porcentaje As String = Format(CDbl(prdes), "00.00")
+                Dim var_porcentaje As String = Format(prdes, "00.00")
                 ConSN = SendCmdToLast("p-" & Replace(Replace(var_porcentaje, ",", ""), ".", ""), 50)
                 System.Threading.Thread.Sleep(50)
                 If ConSN = False Then
@@ -452,7 +452,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If prRec > 0 Then
                 '@p+ (porcentaje de recargo)
-                Dim var_porcentaje As String = Format(CDbl(prRec), "00.00")
+                Dim var_porcentaje As String = Format(prRec, "00.00")
                 ConSN = SendCmdToLast("p+" & Replace(Replace(var_porcentaje, ",", ""), ".", ""), 50)
                 System.Threading.Thread.Sleep(50)
                 If ConSN = False Then

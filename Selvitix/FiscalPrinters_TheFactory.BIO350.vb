@@ -154,7 +154,7 @@ Partial Public Class FiscalPrinters_TheFactory
                         If GrabarFS = False Then GrabarFS = SendCmdToLast(Txcad, 50)
                     Loop Until GrabarFS Or intentos = 30
                     If intentos >= 30 And GrabarFS = False Then
-                        TotalWorkBs = CDbl(i)
+                        TotalWorkBs = i
                         BIO_GetReadStatus()
                         BIO_CancelTR()
                         Return False
@@ -165,7 +165,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 ' goes out as "0500" and 5.5 as "0550", whatever the culture's separator. A text
                 ' row sends none.
                 If tasaiva > 0 And CDbl(Grid1.Item(0, fila1).Value) > 0 Then
-                    Dim impciva As String = Format(CDbl(tasaiva), "00.00")
+                    Dim impciva As String = Format(tasaiva, "00.00")
                     GrabarFS = SendCmdToLast("p-" & Replace(Replace(impciva, ",", ""), ".", ""), 50)
                     Threading.Thread.Sleep(50)
                     If GrabarFS = False Then
@@ -230,7 +230,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             ' These "p-"/"p+" percentages come after "3", not after an item line.
             If prdes > 0 Then
-                Dim impcivailrdes As String = Format(CDbl(prdes), "00.00")
+                Dim impcivailrdes As String = Format(prdes, "00.00")
                 GrabarFS = SendCmdToLast("p-" & Replace(Replace(impcivailrdes, ",", ""), ".", ""), 50)
                 Threading.Thread.Sleep(50)
                 If GrabarFS = False Then
@@ -239,7 +239,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prRec > 0 Then
-                Dim impcivailrRec As String = Format(CDbl(prRec), "00.00")
+                Dim impcivailrRec As String = Format(prRec, "00.00")
                 GrabarFS = SendCmdToLast("p+" & Replace(Replace(impcivailrRec, ",", ""), ".", ""), 50)
                 Threading.Thread.Sleep(50)
                 If GrabarFS = False Then
@@ -416,14 +416,14 @@ Partial Public Class FiscalPrinters_TheFactory
                         If GrabarFS = False Then GrabarFS = SendCmdToLast(Txcad, 50)
                     Loop Until GrabarFS Or intentos = 30
                     If intentos >= 30 And GrabarFS = False Then
-                        TotalWorkBs = CDbl(i)
+                        TotalWorkBs = i
                         BIO_GetReadStatus()
                         BIO_CancelTR()
                         Return False
                     End If
                 End If
                 If tasaiva > 0 And CDbl(Grid1.Item(0, fila1).Value) > 0 Then
-                    Dim impciva As String = Format(CDbl(tasaiva), "00.00")
+                    Dim impciva As String = Format(tasaiva, "00.00")
                     GrabarFS = SendCmdToLast("p-" & Replace(Replace(impciva, ",", ""), ".", ""), 50)
                     Threading.Thread.Sleep(50)
                     If GrabarFS = False Then
@@ -468,7 +468,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
 
             If prdes > 0 Then
-                Dim impcivailrdes As String = Format(CDbl(prdes), "00.00")
+                Dim impcivailrdes As String = Format(prdes, "00.00")
                 GrabarFS = SendCmdToLast("p-" & Replace(Replace(impcivailrdes, ",", ""), ".", ""), 50)
                 Threading.Thread.Sleep(50)
                 If GrabarFS = False Then
@@ -477,7 +477,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 End If
             End If
             If prRec > 0 Then
-                Dim impcivailrRec As String = Format(CDbl(prRec), "00.00")
+                Dim impcivailrRec As String = Format(prRec, "00.00")
                 GrabarFS = SendCmdToLast("p+" & Replace(Replace(impcivailrRec, ",", ""), ".", ""), 50)
                 Threading.Thread.Sleep(50)
                 If GrabarFS = False Then

@@ -198,7 +198,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 Else
                     ' Example: tax code 1, price 12.5 and quantity 2 give "GF+112.50||2.000||"
                     ' followed by the description.
-                    Dim price As String = CDbl(mpreciounit).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim price As String = mpreciounit.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     Dim Qty As String = CDbl(dvg_rec.Item(0, RowsCount).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     ln1 = "G" & SpaceCmd & strcobrodeiva & price & "||" & Qty & "||" & Left(ReemP(pdctoAUX), lenLinPrint)
                 End If
@@ -229,7 +229,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 ' The row discount is sent straight after its item line, before the row's text
                 ' lines, and not for a text-only row. A failed send cancels the document.
                 If r > 0 And CDbl(dvg_rec.Item(0, RowsCount).Value) > 0 Then
-                    Dim desc As String = CDbl(r).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim desc As String = r.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     Hecho = SendCmdToLast("GP" & "-*" & desc, 50)
                     Thread.Sleep(70)
                     If Not Hecho Then
@@ -312,7 +312,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' prdes and prRec are sent as two-decimal values. Zero or negative skips each one.
             If prdes > 0 Then
 
-                Dim desc As String = CDbl(prdes).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                Dim desc As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Hecho = SendCmdToLast("GP-*" & desc, 50)
                 System.Threading.Thread.Sleep(100)
                 If Not Hecho Then
@@ -323,7 +323,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             If prRec > 0 Then
 
-                Dim prec As String = CDbl(prRec).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                Dim prec As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Hecho = SendCmdToLast("GP+*" & prec, 50)
                 System.Threading.Thread.Sleep(100)
                 If Not Hecho Then
@@ -570,7 +570,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 If CDbl(dvg_rec.Item(0, RowsCount).Value) <= 0 Then
 
                 Else
-                    Dim price As String = CDbl(mpreciounit).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim price As String = mpreciounit.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     Dim Qty As String = CDbl(dvg_rec.Item(0, RowsCount).Value).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture)
                     ln1 = "G" & SpaceCmd & strcobrodeiva & price & "||" & Qty & "||" & Left(ReemP(pdctoAUX), lenLinPrint)
 
@@ -594,7 +594,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
                 End If
                 If r > 0 And CDbl(dvg_rec.Item(0, RowsCount).Value) > 0 Then
-                    Dim desc As String = CDbl(r).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim desc As String = r.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                     Hecho = SendCmdToLast("GP" & "-*" & desc, 50)
                     System.Threading.Thread.Sleep(50)
                     If Not Hecho Then
@@ -646,7 +646,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If prdes > 0 Then
 
-                Dim desc As String = CDbl(prdes).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                Dim desc As String = prdes.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Hecho = SendCmdToLast("GP-*" & desc, 50)
                 System.Threading.Thread.Sleep(50)
                 If Not Hecho Then
@@ -656,7 +656,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             If prRec > 0 Then
 
-                Dim prec As String = CDbl(prRec).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
+                Dim prec As String = prRec.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
                 Hecho = SendCmdToLast("GP+*" & prec, 50)
                 System.Threading.Thread.Sleep(50)
                 If Not Hecho Then

@@ -185,11 +185,11 @@ Partial Public Class FiscalPrinters_TheFactory
 			SendCmdToLast("800" & StrDup(isizes, "-"), 50)
 
 			If prdes > 0 Then
-				Dim elporc As String = Format(CDbl(prdes), "00.00")
+				Dim elporc As String = Format(prdes, "00.00")
 				SendCmdToLast("800" & Left("DESCUENTO " & elporc & Space(isizes), isizes - 18) & " " + Right(Space(17) + Mone.ToString + Format(Tot_Desc, "#,##0.00"), 17), 50)
 			End If
 			If prRec > 0 Then
-				Dim elporc As String = Format(CDbl(prRec), "00.00")
+				Dim elporc As String = Format(prRec, "00.00")
 				SendCmdToLast("800" & Left("RECARGO " & elporc & Space(isizes), isizes - 18) & " " + Right(Space(17) + Mone.ToString + Format(Tot_Recargo, "#,##0.00"), 17), 50)
 			End If
 

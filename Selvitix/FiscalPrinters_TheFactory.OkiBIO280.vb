@@ -218,7 +218,7 @@ Partial Public Class FiscalPrinters_TheFactory
                     Dim Strpu As String
                     ' Both separators are removed. For example, 5 formats as "05.00" or "05,00"
                     ' and is sent as "0500". Values of 100 or more give three integer digits.
-                    Strpu = Format(CDbl(frecargo), "00.00")
+                    Strpu = Format(frecargo, "00.00")
                     R = SendCmdToLast("p-" & Replace(Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), ".", "", 1, -1, vbBinaryCompare), 50)
 
                     System.Threading.Thread.Sleep(50)
@@ -261,7 +261,7 @@ Partial Public Class FiscalPrinters_TheFactory
             'Descuento   
             If prdes > 0 Then
                 Dim Strpu As String
-                Strpu = Format(CDbl(prdes), "00.00")
+                Strpu = Format(prdes, "00.00")
                 R = SendCmdToLast("p-" & Replace(Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), ".", "", 1, -1, vbBinaryCompare), 50)
 
                 System.Threading.Thread.Sleep(50)
@@ -276,7 +276,7 @@ Partial Public Class FiscalPrinters_TheFactory
             'aumento    
             If prRec > 0 Then
                 Dim Strpu As String
-                Strpu = Format(CDbl(prRec), "00.00")
+                Strpu = Format(prRec, "00.00")
                 R = SendCmdToLast("p+" & Replace(Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), ".", "", 1, -1, vbBinaryCompare), 50)
 
                 System.Threading.Thread.Sleep(50)
@@ -564,7 +564,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 ' Proceso de PRECIO DE RECARGO
                 If frecargo > 0 And CDbl(e.Item(0, i1).Value) > 0 Then
                     Dim Strpu As String
-                    Strpu = Format(CDbl(frecargo), "00.00")
+                    Strpu = Format(frecargo, "00.00")
                     R = SendCmdToLast("p-" & Replace(Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), ".", "", 1, -1, vbBinaryCompare), 50)
 
                     System.Threading.Thread.Sleep(50)
@@ -655,7 +655,7 @@ Partial Public Class FiscalPrinters_TheFactory
             'Descuento   
             If prdes > 0 Then
                 Dim Strpu As String
-                Strpu = Format(CDbl(prdes), "00.00")
+                Strpu = Format(prdes, "00.00")
                 R = SendCmdToLast("p-" & Replace(Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), ".", "", 1, -1, vbBinaryCompare), 50)
 
                 System.Threading.Thread.Sleep(50)
@@ -671,7 +671,7 @@ Partial Public Class FiscalPrinters_TheFactory
 
             If prRec > 0 Then
                 Dim Strpu As String
-                Strpu = Format(CDbl(prRec), "00.00")
+                Strpu = Format(prRec, "00.00")
                 R = SendCmdToLast("p+" & Replace(Replace(Strpu, ",", "", 1, -1, vbBinaryCompare), ".", "", 1, -1, vbBinaryCompare), 50)
 
                 System.Threading.Thread.Sleep(50)

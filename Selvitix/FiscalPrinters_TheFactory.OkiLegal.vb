@@ -161,7 +161,7 @@ Partial Public Class FiscalPrinters_TheFactory
                 If DisVal > 0 And CDbl(GV.Item(0, C11).Value) > 0 Then
                     ' Separators are stripped. 5.5 becomes "05,50" or "05.50" and is sent as
                     ' "p-0550".
-                    Dim PrcDesc = Format(CDbl(DisVal), "00.00")
+                    Dim PrcDesc = Format(DisVal, "00.00")
                     RT = SendCmdToLast("p-" & Replace(Replace(PrcDesc, ",", "", 1, -1, CompareMethod.Binary), ".", "", 1, -1, CompareMethod.Binary), 50)
                     Sleep(50)
                     If RT = False Then
@@ -202,7 +202,7 @@ Partial Public Class FiscalPrinters_TheFactory
             ' The global discount uses the same encoding as the item discount, with the "p-"
             ' prefix.
             If prdes > 0 Then
-                Dim PrcDesc = Format(CDbl(prdes), "00.00")
+                Dim PrcDesc = Format(prdes, "00.00")
                 RT = SendCmdToLast("p-" & Replace(Replace(PrcDesc, ",", "", 1, -1, CompareMethod.Binary), ".", "", 1, -1, CompareMethod.Binary), 50)
                 Sleep(50)
                 If RT = False Then
@@ -212,7 +212,7 @@ Partial Public Class FiscalPrinters_TheFactory
             End If
             'Recargo global %
             If prRec > 0 Then
-                Dim PrcRec = Format(CDbl(prRec), "00.00")
+                Dim PrcRec = Format(prRec, "00.00")
                 RT = SendCmdToLast("p+" & Replace(Replace(PrcRec, ",", "", 1, -1, CompareMethod.Binary), ".", "", 1, -1, CompareMethod.Binary), 50)
                 Sleep(50)
                 If RT = False Then
