@@ -211,15 +211,15 @@ Partial Public Class Accmore
                 ' the comma or dot is removed, so 16 gives "1.1600", read as 1.16, 5 gives 1.05
                 ' and 12.5 gives 1.125. A rate of 100 or more would give the wrong
                 ' divisor, so liva must stay below 100.
-                lporimp = lprecio / Val("1." & Replace(Replace(Format(CDbl(liva), "00.00"), ",", ""), ".", ""))
+                lporimp = lprecio / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(10, i).Value = My_Formati(DevPorcent(lprecio4, lporimp), DecTot, 1)
-                lporimp = lprecio_2 / Val("1." & Replace(Replace(Format(CDbl(liva), "00.00"), ",", ""), ".", ""))
+                lporimp = lprecio_2 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(12, i).Value = My_Formati(DevPorcent(lprecio4, lporimp), DecTot, 1)
-                lporimp = lprecio_3 / Val("1." & Replace(Replace(Format(CDbl(liva), "00.00"), ",", ""), ".", ""))
+                lporimp = lprecio_3 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(14, i).Value = My_Formati(DevPorcent(lprecio4, lporimp), DecTot, 1)
-                lporimp = lprecio_4 / Val("1." & Replace(Replace(Format(CDbl(liva), "00.00"), ",", ""), ".", ""))
+                lporimp = lprecio_4 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(16, i).Value = My_Formati(DevPorcent(lprecio4, lporimp), DecTot, 1)
-                lporimp = lprecio_5 / Val("1." & Replace(Replace(Format(CDbl(liva), "00.00"), ",", ""), ".", ""))
+                lporimp = lprecio_5 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 ' Unlike the other four, price 5 is measured against lpuntomedio instead of
                 ' lprecio4.
                 dbchargue.Item(18, i).Value = My_Formati(DevPorcent(lpuntomedio, lporimp), DecTot, 1)
@@ -361,15 +361,15 @@ Partial Public Class Accmore
                 Dim lporimp As Double
                 ' Each sale price is taken net of tax before its percentage is worked out. With a
                 ' price of 116 and a tax of 16, lporimp is 100.
-                lporimp = lprecio1 / Val("1." & Replace(Replace(Format(CDbl(liva), "00.00"), ",", ""), ".", ""))
+                lporimp = lprecio1 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(10, i).Value = My_Formati(DevPorcent(lprecio4, lporimp), DecTot, 1)
-                lporimp = lprecio2 / Val("1." & Replace(Replace(Format(CDbl(liva), "00.00"), ",", ""), ".", ""))
+                lporimp = lprecio2 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(12, i).Value = My_Formati(DevPorcent(lprecio4, lporimp), DecTot, 1)
-                lporimp = lprecio3 / Val("1." & Replace(Replace(Format(CDbl(liva), "00.00"), ",", ""), ".", ""))
+                lporimp = lprecio3 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(14, i).Value = My_Formati(DevPorcent(lprecio4, lporimp), DecTot, 1)
-                lporimp = lprecio_4 / Val("1." & Replace(Replace(Format(CDbl(liva), "00.00"), ",", ""), ".", ""))
+                lporimp = lprecio_4 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(16, i).Value = My_Formati(DevPorcent(lprecio4, lporimp), DecTot, 1)
-                lporimp = lprecio_5 / Val("1." & Replace(Replace(Format(CDbl(liva), "00.00"), ",", ""), ".", ""))
+                lporimp = lprecio_5 / Val("1." & Replace(Replace(Format(liva, "00.00"), ",", ""), ".", ""))
                 dbchargue.Item(18, i).Value = My_Formati(DevPorcent(lpuntomedio, lporimp), DecTot, 1)
                 ' Percentages below zero are stored as 0.
                 If dbchargue.Item(10, i).Value < 0 Then

@@ -142,20 +142,20 @@ Partial Public Class Accmore
                         PrecioyTasa = My_Formati(CDbl(imp1 + ImporteDiv + ImporteMonto), DecTot, 0)
                         ' The level 5 cost is scaled by column 23. Example: 115 × 12 = 1380.
                         MontoyTasa = PrecioyTasa * CDbl(Rw.Cells(23).Value)
-                        Rw.Cells(5).Value = My_Formati(CDbl(imp1), DecTot, 1)
-                        Rw.Cells(8).Value = My_Formati(CDbl(PrecioyTasa), DecTot, 1)
+                        Rw.Cells(5).Value = My_Formati(imp1, DecTot, 1)
+                        Rw.Cells(8).Value = My_Formati(PrecioyTasa, DecTot, 1)
                         ' The divisor is built as text from the tax rate. For a rate of 16, "16.00"
                         ' or "16,00" loses its dot or comma, and "1." and "1600" give 1.16 under
                         ' either separator; 12.5 gives 1.125, and a rate of 0 gives 1.
-                        Dim ValoreG As Double = pp1 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
+                        Dim ValoreG As Double = pp1 / Val("1." & Replace(Replace(Format(valoriva, "00.00"), ",", ""), ".", ""))
                         Rw.Cells(10).Value = My_Formati(DevPorcent(PrecioyTasa, ValoreG), DecTot, 1)
-                        ValoreG = pp2 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
+                        ValoreG = pp2 / Val("1." & Replace(Replace(Format(valoriva, "00.00"), ",", ""), ".", ""))
                         Rw.Cells(12).Value = My_Formati(DevPorcent(PrecioyTasa, ValoreG), DecTot, 1)
-                        ValoreG = pp3 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
+                        ValoreG = pp3 / Val("1." & Replace(Replace(Format(valoriva, "00.00"), ",", ""), ".", ""))
                         Rw.Cells(14).Value = My_Formati(DevPorcent(PrecioyTasa, ValoreG), DecTot, 1)
-                        ValoreG = pp4 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
+                        ValoreG = pp4 / Val("1." & Replace(Replace(Format(valoriva, "00.00"), ",", ""), ".", ""))
                         Rw.Cells(16).Value = My_Formati(DevPorcent(PrecioyTasa, ValoreG), DecTot, 1)
-                        ValoreG = pp5 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
+                        ValoreG = pp5 / Val("1." & Replace(Replace(Format(valoriva, "00.00"), ",", ""), ".", ""))
                         ' Price 5 is measured against the column 23 scaled cost, not the unit
                         ' cost.
                         Rw.Cells(18).Value = My_Formati(DevPorcent(MontoyTasa, ValoreG), DecTot, 1)
@@ -328,21 +328,21 @@ Partial Public Class Accmore
                 ' All five prices are written back and all margins are recomputed even when Epr1
                 ' or Epr2 is outside 1 to 5. In that case only the rounding to DecTot changes the
                 ' prices.
-                Rw.Cells(9).Value = My_Formati(CDbl(pp1), DecTot, 1)
-                Rw.Cells(11).Value = My_Formati(CDbl(pp2), DecTot, 1)
-                Rw.Cells(13).Value = My_Formati(CDbl(pp3), DecTot, 1)
-                Rw.Cells(15).Value = My_Formati(CDbl(pp4), DecTot, 1)
-                Rw.Cells(17).Value = My_Formati(CDbl(pp5), DecTot, 1)
+                Rw.Cells(9).Value = My_Formati(pp1, DecTot, 1)
+                Rw.Cells(11).Value = My_Formati(pp2, DecTot, 1)
+                Rw.Cells(13).Value = My_Formati(pp3, DecTot, 1)
+                Rw.Cells(15).Value = My_Formati(pp4, DecTot, 1)
+                Rw.Cells(17).Value = My_Formati(pp5, DecTot, 1)
                 '======================================================
-                ValoreGs = pp1 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
+                ValoreGs = pp1 / Val("1." & Replace(Replace(Format(valoriva, "00.00"), ",", ""), ".", ""))
                 Rw.Cells(10).Value = My_Formati(DevPorcent(PrecioMonto, ValoreGs), DecTot, 1)
-                ValoreGs = pp2 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
+                ValoreGs = pp2 / Val("1." & Replace(Replace(Format(valoriva, "00.00"), ",", ""), ".", ""))
                 Rw.Cells(12).Value = My_Formati(DevPorcent(PrecioMonto, ValoreGs), DecTot, 1)
-                ValoreGs = pp3 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
+                ValoreGs = pp3 / Val("1." & Replace(Replace(Format(valoriva, "00.00"), ",", ""), ".", ""))
                 Rw.Cells(14).Value = My_Formati(DevPorcent(PrecioMonto, ValoreGs), DecTot, 1)
-                ValoreGs = pp4 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
+                ValoreGs = pp4 / Val("1." & Replace(Replace(Format(valoriva, "00.00"), ",", ""), ".", ""))
                 Rw.Cells(16).Value = My_Formati(DevPorcent(PrecioMonto, ValoreGs), DecTot, 1)
-                ValoreGs = pp5 / Val("1." & Replace(Replace(Format(CDbl(valoriva), "00.00"), ",", ""), ".", ""))
+                ValoreGs = pp5 / Val("1." & Replace(Replace(Format(valoriva, "00.00"), ",", ""), ".", ""))
                 ' The level 5 margin uses the scaled cost pmonto, to match its scaled price.
                 Rw.Cells(18).Value = My_Formati(DevPorcent(pmonto, ValoreGs), DecTot, 1)
 
