@@ -191,7 +191,7 @@ Partial Public Class AjustesAll
 
     Sub Dedondeagarro()
         ' When txttip is 1, "~" is shown instead of a stock figure.
-        If CDbl(Val(txttip.Text)) = 1 Then
+        If Val(txttip.Text) = 1 Then
             lblpexiste.Text = "~"
         Else
             ' These texts must match the "Deposito n" names built by DevNombreDepsito. Any other
