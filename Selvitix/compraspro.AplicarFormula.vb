@@ -238,7 +238,7 @@ Partial Public Class compraspro
         Dim vindirectos As Double
         Dim eprice As Double
 
-        eprice = CDbl(eultimo)
+        eprice = eultimo
         ' precio primero y sus descuentos
         eprice = eprice - ((eprice * edescuenticos) / 100)
         eprice = eprice - ((eprice * edescuenticos2) / 100)

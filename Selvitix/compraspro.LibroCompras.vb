@@ -241,7 +241,7 @@ Partial Public Class compraspro
                 Dim strCase As Byte = 1
                 Dim MaXU As Byte = 1
                 Dim Condx As Integer = LoDevConditionINT(cmbcondicion.Text)
-                PagoProveedores.PrepararEntorno(MaXU, Val(txtidprov.Text), Val(lblcompran.Text), CByte(strCase), CByte(Condx), Main.LblFecaja.Text)
+                PagoProveedores.PrepararEntorno(MaXU, Val(txtidprov.Text), Val(lblcompran.Text), strCase, CByte(Condx), Main.LblFecaja.Text)
                 PagoProveedores.ShowDialog()
             End If
             ' After applying, the screen returns to browse state and the list is reloaded for the
