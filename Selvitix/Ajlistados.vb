@@ -757,14 +757,12 @@ Public Class Ajlistados
                 Dim oUpStock As New Stock
                 Dim cosprod As Double = DevPcostoProducto(Ncode)
                 If NAntes(i) < Nahora(i) Then
-                    Dim NdiferE As Double = Nahora(i) - NAntes(i)
-                    Centra = NdiferE
+                    Centra = Nahora(i) - NAntes(i)
                     Nentro += Centra
                     CtotEntra = cosprod * Centra
                     NtotalEntro += CtotEntra
                 Else
-                    Dim NdiferS As Double = NAntes(i) - Nahora(i)
-                    Csale = NdiferS
+                    Csale = NAntes(i) - Nahora(i)
                     Nsalio += Csale
                     CtotSale = cosprod * Csale
                     NtotalSalio += CtotSale
