@@ -398,8 +398,7 @@ Partial Public Class AutoPagoPedido
                 AddItem(CDbl(Me.txtcant.Text))
             End If
 
-            Dim Resket As Boolean = True
-            Return Resket
+            Return True
         ElseIf Compromiso = 2 Then
             MsgBox("¡No hay existencia suficiente para cubrir esta cantidad!", MsgBoxStyle.Exclamation, "Existencia insuficiente")
             Return False
