@@ -33,8 +33,7 @@ Partial Public Class Clientes
             ' Field order must match the parser in Tlanularpago_Click: position 0 is the document
             ' key and position 6 the amount returned to its debt, here the row total in the
             ' displayed currency. Percret is 0 since this scheme carries no retention.
-            Dim EsquemaKey As String = ElPedid & "|*|" & ELIGVs & "|*|" & IntDecs & "|*|" & Tsf & "|*|" & Psdpm & "|*|" & Cedul & "|*|" & ElMont1 & "|*|" & Percret & "~"
-            Return EsquemaKey
+            Return ElPedid & "|*|" & ELIGVs & "|*|" & IntDecs & "|*|" & Tsf & "|*|" & Psdpm & "|*|" & Cedul & "|*|" & ElMont1 & "|*|" & Percret & "~"
         Catch ex As Exception : Return ""
         End Try
     End Function
