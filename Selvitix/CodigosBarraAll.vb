@@ -10,8 +10,7 @@ Public Class CodigosBarraAll
             barwriter.Format = BarcodeFormat.QR_CODE
             ' Write throws on null or on text the format cannot encode. The Catch turns every
             ' failure into Nothing, so callers must check for Nothing before drawing.
-            Dim imagen As Image = barwriter.Write(elcode)
-            Return imagen
+            Return barwriter.Write(elcode)
         Catch ex As Exception
             Return Nothing
         End Try
@@ -28,8 +27,7 @@ Public Class CodigosBarraAll
                 x.PureBarcode = True
                 barwriter.Options = x
             End If
-            Dim imagen As Image = barwriter.Write(elcode)
-            Return imagen
+            Return barwriter.Write(elcode)
         Catch ex As Exception
             Return Nothing
         End Try
@@ -40,8 +38,7 @@ Public Class CodigosBarraAll
             barwriter.Format = BarcodeFormat.EAN_13
             ' EAN-13 takes only digits with a valid check digit. Anything else throws and returns
             ' Nothing.
-            Dim imagen As Image = barwriter.Write(elcode)
-            Return imagen
+            Return barwriter.Write(elcode)
         Catch ex As Exception
             Return Nothing
         End Try
@@ -56,8 +53,7 @@ Public Class CodigosBarraAll
                 barwriter.Options = x
             End If
 
-            Dim imagen As Image = barwriter.Write(elcode)
-            Return imagen
+            Return barwriter.Write(elcode)
         Catch ex As Exception
             Return Nothing
         End Try
