@@ -342,8 +342,7 @@ Public Class backup
     Private Function GetDirSize(ByVal nfold As String) As Long
         Try
             Dim w() As String = System.IO.Directory.GetFiles(nfold, "*", IO.SearchOption.AllDirectories)
-            Dim tSize As Int64 = Convert.ToInt64(w.Length)
-            Return tSize
+            Return Convert.ToInt64(w.Length)
         Catch ex As Exception
             Return 1204
         End Try
