@@ -407,8 +407,7 @@ Partial Public Class compraspro
         ' 1.16. A rate of 5 gives 1.05.
         Dim elval As Double = Val("1." & Replace(Replace(Format(ivav, "00.00"), ",", ""), ".", ""))
         ' Takes the tax back out of the typed cost: 116 / 1.16 = 100.
-        Dim VNet As Double = (Doit / elval)
-        TNewcost = VNet
+        TNewcost = (Doit / elval)
         txtcosto.Text = My_Formati(TNewcost, DecTot, 0)
 
     End Sub
