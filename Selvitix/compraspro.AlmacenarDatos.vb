@@ -5,7 +5,6 @@ Partial Public Class compraspro
 
 #Region "PROCESO PARA GRABAR COMPRAS EN SI, EN TODAS SUS FACETAS"
     Public Function AlmacenarDatosCompra(ByVal nudatosId As Integer, ByVal nstatus As Boolean) As Boolean
-        Dim buttonChange As Boolean
         Dim estaSiendoCreada As Boolean = True
         If nudatosId > 0 Then estaSiendoCreada = False
         'Almacenar los datos generales de la compra de Viveres            
@@ -72,8 +71,7 @@ Partial Public Class compraspro
                 MsgBox("¡No se puede almacenar esta compra en la Ruta Principal!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Error de Ruta Principal")
             End If
         End If
-        buttonChange = siHayCambios
-        Return (buttonChange)
+        Return siHayCambios
     End Function
 #End Region
 End Class
