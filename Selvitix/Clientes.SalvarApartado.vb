@@ -200,7 +200,7 @@ Partial Public Class Clientes
 
             Dim enCant As Double = CDbl(Db2.Rows(IndiceRow).Cells(0).Value)
             Db2.Rows(IndiceRow).Cells(3).Value = My_Formati(TotalPagado, DecTot, 1)
-            Dim Acumular As Double = CDbl(TotalPagado * enCant)
+            Dim Acumular As Double = TotalPagado * enCant
             Db2.Rows(IndiceRow).Cells(4).Value = My_Formati(Acumular, DecTot, 1)
 
             If GuardaApartadoProds(Val(lblrefaparta.Text)) = False Then
