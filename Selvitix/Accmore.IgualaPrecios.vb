@@ -135,11 +135,11 @@ Partial Public Class Accmore
                     ' keep their values.
                     If imp1 > pp1 Then
                         imp1 = PriceInDifMoneyDownS(imp1, DevMonedaValorcambioInternaDBL(ab))
-                        ImporteDiv = My_Formati(CDbl(imp1 * PrecioyTasa / 100), DecTot, 0)
-                        ImporteMonto = My_Formati(CDbl(imp1 * MontoyTasa / 100), DecTot, 0)
+                        ImporteDiv = My_Formati(imp1 * PrecioyTasa / 100, DecTot, 0)
+                        ImporteMonto = My_Formati(imp1 * MontoyTasa / 100, DecTot, 0)
                         ' The two amounts come from the percentages in columns 6 and 7. Example:
                         ' cost 100 with 10 and 5 gives 100 + 10 + 5 = 115, rounded to DecTot.
-                        PrecioyTasa = My_Formati(CDbl(imp1 + ImporteDiv + ImporteMonto), DecTot, 0)
+                        PrecioyTasa = My_Formati(imp1 + ImporteDiv + ImporteMonto, DecTot, 0)
                         ' The level 5 cost is scaled by column 23. Example: 115 × 12 = 1380.
                         MontoyTasa = PrecioyTasa * CDbl(Rw.Cells(23).Value)
                         Rw.Cells(5).Value = My_Formati(imp1, DecTot, 1)
