@@ -249,7 +249,7 @@ Partial Public Class Clientes
                 End If
                 ' The line total is recomputed from the converted price times the quantity. It is
                 ' not taken from column 4.
-                Aplicaacumula = My_Formati(CDbl(fijapre * fijacant), DecTot, 0)
+                Aplicaacumula = My_Formati(fijapre * fijacant, DecTot, 0)
                 Regresiva = 0
                 If IsNumeric(Db2(23, Contador).Value) Then
                     Regresiva = Val(Db2(23, Contador).Value)
