@@ -214,18 +214,18 @@ Partial Public Class Accmore
                 ' Prices include tax, so each tier price is divided by the same 1-plus-rate factor
                 ' to get the pre-tax amount. The percentage is then worked back from that amount
                 ' against the recomputed total.
-                Dim xxx As Double = (LeCosto / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
-                dbchargue.Item(10, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                xxx = (LeCosto2 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
-                dbchargue.Item(12, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                xxx = (LeCosto3 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
-                dbchargue.Item(14, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                xxx = (LeCosto4 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
-                dbchargue.Item(16, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                xxx = (LeCosto5 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
+                Dim PrecioSinImpuesto As Double = (LeCosto / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
+                dbchargue.Item(10, k).Value = My_Formati(DevPorcent(LeTotal, PrecioSinImpuesto), DecTot, 1)
+                PrecioSinImpuesto = (LeCosto2 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
+                dbchargue.Item(12, k).Value = My_Formati(DevPorcent(LeTotal, PrecioSinImpuesto), DecTot, 1)
+                PrecioSinImpuesto = (LeCosto3 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
+                dbchargue.Item(14, k).Value = My_Formati(DevPorcent(LeTotal, PrecioSinImpuesto), DecTot, 1)
+                PrecioSinImpuesto = (LeCosto4 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
+                dbchargue.Item(16, k).Value = My_Formati(DevPorcent(LeTotal, PrecioSinImpuesto), DecTot, 1)
+                PrecioSinImpuesto = (LeCosto5 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
                 ' The fifth tier is measured against the total scaled by column 23, matching how
                 ' it is priced.
-                dbchargue.Item(18, k).Value = My_Formati(DevPorcent(LetotalCUN, xxx), DecTot, 1)
+                dbchargue.Item(18, k).Value = My_Formati(DevPorcent(LetotalCUN, PrecioSinImpuesto), DecTot, 1)
 
                 ' A tier priced below the total would give a negative percentage. Such values are
                 ' stored as zero.
@@ -357,17 +357,17 @@ Partial Public Class Accmore
                     End If
 
 
-                    Dim xxx As Double = (LeCosto / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
-                    dbchargue.Item(10, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                    xxx = (LeCosto2 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
-                    dbchargue.Item(12, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                    xxx = (LeCosto3 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
-                    dbchargue.Item(14, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                    xxx = (LeCosto4 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
-                    dbchargue.Item(16, k).Value = My_Formati(DevPorcent(LeTotal, xxx), DecTot, 1)
-                    xxx = (LeCosto5 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
+                    Dim PrecioSinImpuesto As Double = (LeCosto / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
+                    dbchargue.Item(10, k).Value = My_Formati(DevPorcent(LeTotal, PrecioSinImpuesto), DecTot, 1)
+                    PrecioSinImpuesto = (LeCosto2 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
+                    dbchargue.Item(12, k).Value = My_Formati(DevPorcent(LeTotal, PrecioSinImpuesto), DecTot, 1)
+                    PrecioSinImpuesto = (LeCosto3 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
+                    dbchargue.Item(14, k).Value = My_Formati(DevPorcent(LeTotal, PrecioSinImpuesto), DecTot, 1)
+                    PrecioSinImpuesto = (LeCosto4 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
+                    dbchargue.Item(16, k).Value = My_Formati(DevPorcent(LeTotal, PrecioSinImpuesto), DecTot, 1)
+                    PrecioSinImpuesto = (LeCosto5 / Val("1." & Replace(Replace(Format(LeImpuesto, "00.00"), ",", ""), ".", "")))
                     ' The fifth tier uses the column 23 scaled total, as in the other routines.
-                    dbchargue.Item(18, k).Value = My_Formati(DevPorcent(ltotalCUN, xxx), DecTot, 1)
+                    dbchargue.Item(18, k).Value = My_Formati(DevPorcent(ltotalCUN, PrecioSinImpuesto), DecTot, 1)
 
 
                     If CDbl(dbchargue.Item(10, k).Value) < 0 Then
