@@ -354,13 +354,13 @@ Partial Public Class AjustesAll
 
             fuente2.Dispose() : fuente2 = New Font("Arial", 7, FontStyle.Regular)
             Y = ev.MarginBounds.Left - 70
-            Dim xx As String = ""
+            Dim LineaLote As String = ""
             ' The lot line is printed only when both column 13 and column 14 are non-empty, and it
             ' takes an extra line of height.
             If dbajuste.Item(13, ItemsImpresos).Value <> "" And dbajuste.Item(14, ItemsImpresos).Value <> "" Then
-                xx = " Lote # " & dbajuste.Item(13, ItemsImpresos).Value & "-" & dbajuste.Item(14, ItemsImpresos).Value
+                LineaLote = " Lote # " & dbajuste.Item(13, ItemsImpresos).Value & "-" & dbajuste.Item(14, ItemsImpresos).Value
                 X = X + fuente2.GetHeight(ev.Graphics) + 2
-                ev.Graphics.DrawString(xx, fuente2, Brushes.Black, Y + 100, X)
+                ev.Graphics.DrawString(LineaLote, fuente2, Brushes.Black, Y + 100, X)
             End If
 
             ItemsImpresos += 1
