@@ -270,7 +270,7 @@ Public Class backup
             pb1.Value = 0
             If erango = 0 Then ' Ejecutar el generador
                 If My.Computer.FileSystem.DirectoryExists(Tx2.Text & "Base") Then
-                    NoArchivos = GetDirSize(Tx2.Text & "Base")
+                    NoArchivos = ContarArchivos(Tx2.Text & "Base")
                     lblinforma.Text = "Preparando " & NoArchivos & " Archivos - Espere por favor..."
                     TextBox3.Text = (TextBox3.Text & "-> Archivos Totales " & NoArchivos & "..." & vbNewLine)
                     If My.Computer.FileSystem.DirectoryExists(RutaMain.ToString & EmpFolder) = False Then My.Computer.FileSystem.CreateDirectory(RutaMain.ToString & EmpFolder)
@@ -307,7 +307,7 @@ Public Class backup
             If erango = 0 Then ' Ejecutar el generador
                 TextBox3.Text = (TextBox3.Text & "-> Respaldando Archivos Soporte Completos..." & vbNewLine)
                 If My.Computer.FileSystem.DirectoryExists(RutaMain.ToString & EmpFolder) Then
-                    NoArchivos = GetDirSize(RutaMain.ToString & EmpFolder)
+                    NoArchivos = ContarArchivos(RutaMain.ToString & EmpFolder)
                     lblinforma.Text = ("Preparando " & NoArchivos & " Archivos - Espere por favor...")
                     TextBox3.Text = (TextBox3.Text & "-> Archivos Totales " & NoArchivos & "..." & vbNewLine)
                     Me.Refresh()
@@ -339,7 +339,7 @@ Public Class backup
         End If
     End Function
 
-    Private Function GetDirSize(ByVal nfold As String) As Long
+    Private Function ContarArchivos(ByVal nfold As String) As Long
         Try
             Dim w() As String = System.IO.Directory.GetFiles(nfold, "*", IO.SearchOption.AllDirectories)
             Return Convert.ToInt64(w.Length)
