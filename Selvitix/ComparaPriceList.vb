@@ -771,7 +771,7 @@ Public Class ComparaPriceList
             Dim xans As Short
             xans = MsgBox("¿Confirme que desea preparar un nuevo proceso de comparación?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Nuevo proceso de Comparación")
             ' 7 is MsgBoxResult.No.
-            If xans = 7 Then Exit Sub
+            If xans = vbNo Then Exit Sub
         End If
         dbmain.Rows.Clear()
         dbprevio.Rows.Clear()
