@@ -69,7 +69,7 @@ Partial Public Class BalStreCon
         Dim op As Short
         op = MsgBox("¿Desea crear una Nueva Lista de Accesos (HotKey)?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Nuevo Listado")
         ' 7 is MsgBoxResult.No. Any other answer clears the hotkey list.
-        If op = 7 Then
+        If op = vbNo Then
             Exit Sub
         Else
             Dbhotkey.Rows.Clear()
@@ -298,7 +298,7 @@ Partial Public Class BalStreCon
 
         Dim op As Short
         op = MsgBox("¿Seguro que desea Obtener los Accesos Directos Registrados en la Balanza?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Obtener Accesos desde Balanza")
-        If op = 7 Then
+        If op = vbNo Then
             Exit Sub
         End If
 
@@ -359,7 +359,7 @@ Partial Public Class BalStreCon
 
         Dim op As Short
         op = MsgBox("¿Seguro que desea Crear un archivo con los PLU Registrados en la Balanza?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Obtener Lista de PLU desde balanza")
-        If op = 7 Then
+        If op = vbNo Then
             Exit Sub
         End If
 
@@ -451,7 +451,7 @@ Partial Public Class BalStreCon
 
         Dim op As Integer
         op = MsgBox("¿Desea eliminar el listado de balanzas?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Eliminar listados")
-        If op = 7 Then
+        If op = vbNo Then
             Exit Sub
         End If
 
