@@ -469,7 +469,7 @@ Partial Public Class Bancos
         If modifyhistorico = False Then
             ' The comma is replaced so the SQL literal uses a dot, turning 12,5 into 12.5.
             If CrearVarios("update banco set btotal = btotal " & keeox & Replace(montolin, ",", ".") & " where bid ='" & Val(lblidcuenta.Text) & "';", 0) = False Then
-                MsgBox("Imposible Modificar este Registro", 48, "Error al Modificar")
+                MsgBox("Imposible Modificar este Registro", vbExclamation, "Error al Modificar")
                 ' If the update fails, the grid and the file are left as they were.
                 Exit Sub
             End If
