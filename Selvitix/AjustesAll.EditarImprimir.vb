@@ -14,7 +14,7 @@ Partial Public Class AjustesAll
 
         ' MsgBox returns 7 (vbNo) when the user declines; any other answer continues.
         Dim sn As Int16 = MsgBox("¿Confirme que desea Modificar este Item: " & dbajuste.Item(0, slrow1).Value & " - " & dbajuste.Item(1, slrow1).Value & "?", vbQuestion + vbYesNo, "Editar Item del listado")
-        If sn = 7 Then Exit Sub
+        If sn = vbNo Then Exit Sub
 
         ' Serials must be returned while the row still exists, because column 12 and the code in
         ' column 0 are read from it.
@@ -72,7 +72,7 @@ Partial Public Class AjustesAll
         If dbajuste.Rows.Count = 0 Then Exit Sub
         Dim sn As Int16 = MsgBox("¿Confirme que desea remover el Item: " & dbajuste.Item(0, slrow1).Value & " - " & dbajuste.Item(1, slrow1).Value & "?", vbQuestion + vbYesNo, "Remover el item seleccionado")
 
-        If sn = 7 Then Exit Sub
+        If sn = vbNo Then Exit Sub
         ' Same order as editing: serials first, then the row removal that invalidates slrow1.
         If SerIn And Trim(dbajuste.Item(12, slrow1).Value) <> "" Then
             Call DevolverSeriales(Trim(dbajuste.Item(12, slrow1).Value), dbajuste.Item(0, slrow1).Value)
@@ -95,7 +95,7 @@ Partial Public Class AjustesAll
     Private Sub Tlkill2_Click(sender As System.Object, e As System.EventArgs) Handles tlkill2.Click
         If dbajuste.Rows.Count = 0 Then Exit Sub
         Dim sn As Int16 = MsgBox("¿Confirme que desea Remover todos los items del listado?", vbQuestion + vbYesNo, "Remover todos del listado")
-        If sn = 7 Then Exit Sub
+        If sn = vbNo Then Exit Sub
 
         ' Serials are returned for every row before Clear, since the loop reads columns 0 and 12
         ' from the rows being cleared.

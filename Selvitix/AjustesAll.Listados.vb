@@ -10,9 +10,9 @@ Partial Public Class AjustesAll
         Try
             If Deposf.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If ExportarReporteS(Me.db1, "Exportar Listado Histórico de Ajustes", Deposf.FileName, "", vbTab, False) Then
-                    MsgBox("¡Exportado satisfactoriamente!", 64, "Exportar")
+                    MsgBox("¡Exportado satisfactoriamente!", vbInformation, "Exportar")
                 Else
-                    MsgBox("¡Imposible exportar información!", 48, "Exportar")
+                    MsgBox("¡Imposible exportar información!", vbExclamation, "Exportar")
                 End If
             End If
         Catch ex As Exception
@@ -24,9 +24,9 @@ Partial Public Class AjustesAll
         ' The import uses the responsible person already entered on the form, so it cannot
         ' start without one.
         If Me.txtresponsable.Text = "" Then
-            MsgBox("¡Faltan Detalles por definir antes de intentar una Importación de Archivo de ajustes!", 48, "Datos imcompletos") : Exit Sub
+            MsgBox("¡Faltan Detalles por definir antes de intentar una Importación de Archivo de ajustes!", vbExclamation, "Datos imcompletos") : Exit Sub
         Else
-            MsgBox("¡Este modulo permite preparar un ajuste de un archivo de cuatro columnas: Código,Cantidad,Parametros y Ubicación!" + vbNewLine + "Si es una Salida la columna Parametros debe tener un 0" + vbNewLine + "Si es una entrada la columna Parametros debe tener un 1" & vbNewLine & "Para Existencia Local coloque 0, para depositos defina el numero. 1,2,3..10", 64, "Ajuste de productos mediante archivo parametrizado")
+            MsgBox("¡Este modulo permite preparar un ajuste de un archivo de cuatro columnas: Código,Cantidad,Parametros y Ubicación!" + vbNewLine + "Si es una Salida la columna Parametros debe tener un 0" + vbNewLine + "Si es una entrada la columna Parametros debe tener un 1" & vbNewLine & "Para Existencia Local coloque 0, para depositos defina el numero. 1,2,3..10", vbInformation, "Ajuste de productos mediante archivo parametrizado")
         End If
         Dim opFile As New OpenFileDialog
         opFile.Title = "Abrir Archivo de datos a Ajuste de 4 columnas"
@@ -34,7 +34,7 @@ Partial Public Class AjustesAll
         Try
             If opFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If AbrirArchivo(opFile.FileName) Then
-                    MsgBox("¡Se Importó un listado de Ajustes Satisfactoriamente!", 48, "Listado satisfactorio")
+                    MsgBox("¡Se Importó un listado de Ajustes Satisfactoriamente!", vbExclamation, "Listado satisfactorio")
                 End If
             End If
         Catch ex As Exception
@@ -45,16 +45,16 @@ Partial Public Class AjustesAll
     Private Sub MedianteCódigoQRDeBalanzaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MedianteCódigoQRDeBalanzaToolStripMenuItem.Click
         ' The ticket import requires hCodiBoolQR; without it the dialog is never opened.
         If Not hCodiBoolQR Then
-            MsgBox("¡No existe configuración para Tickets QR, verifique la configuración!", 48, "Ticket QR") : Exit Sub
+            MsgBox("¡No existe configuración para Tickets QR, verifique la configuración!", vbExclamation, "Ticket QR") : Exit Sub
         End If
         Agiliza()
         ' QR lines do not set a location, so one must already be chosen in cmborigena.
         If Me.txtresponsable.Text = "" Then
-            MsgBox("¡Faltan Detalles por definir antes de intentar una Importación de Archivo de ajustes!", 48, "Datos imcompletos") : Exit Sub
+            MsgBox("¡Faltan Detalles por definir antes de intentar una Importación de Archivo de ajustes!", vbExclamation, "Datos imcompletos") : Exit Sub
         ElseIf Me.cmborigena.Text = "" Then
-            MsgBox("¡Faltan seleccionar la ubicación de los productos!", 48, "Datos imcompletos") : Exit Sub
+            MsgBox("¡Faltan seleccionar la ubicación de los productos!", vbExclamation, "Datos imcompletos") : Exit Sub
         Else
-            MsgBox("¡Este modulo permite preparar un ajuste mediante un Ticket QR de productos", 64, "Ajuste de productos mediante ticket QR")
+            MsgBox("¡Este modulo permite preparar un ajuste mediante un Ticket QR de productos", vbInformation, "Ajuste de productos mediante ticket QR")
         End If
         TiqketQR.PreparaEntorno(1)
         TiqketQR.ShowDialog()
@@ -100,7 +100,7 @@ Partial Public Class AjustesAll
         If Fallaron > 0 Then
             nmoo = vbNewLine & CStr(Fallaron) & " Productos con Errores."
             If ncount = 0 Then
-                MsgBox("¡Ocurrieron " & CStr(Fallaron) & " Errores al leer los productos incluidos en el ticket QR!", 48, "Lectura de Tickets QR con errores")
+                MsgBox("¡Ocurrieron " & CStr(Fallaron) & " Errores al leer los productos incluidos en el ticket QR!", vbExclamation, "Lectura de Tickets QR con errores")
             End If
         End If
         ' 64 shows the information icon. It changes to 48, the exclamation icon, when nothing
@@ -268,7 +268,7 @@ Partial Public Class AjustesAll
         ' A single missing support cancels the whole export, so the marker rows added above
         ' are never written to a file.
         If dbex.Rows.Count = 0 Or votar > 0 Then
-            MsgBox("¡No se pudo encontrar toda la información relacionada con el Ajuste!" & vbNewLine & "Faltaron " & CStr(votar) & " Soportes de Documentos", 48, "Error de Soporte de Archivos")
+            MsgBox("¡No se pudo encontrar toda la información relacionada con el Ajuste!" & vbNewLine & "Faltaron " & CStr(votar) & " Soportes de Documentos", vbExclamation, "Error de Soporte de Archivos")
             Exit Sub
         End If
         Dim Deposf As New SaveFileDialog
@@ -277,13 +277,13 @@ Partial Public Class AjustesAll
         Try
             If Deposf.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If ExportarReporteS(dbex, "Listado de Ajustes y Productos Incluidos (" & LblOpciones.Text & ")", Deposf.FileName, "", vbTab, True) Then
-                    MsgBox("¡Reporte Exportado Satisfactoriamente!", 64, "Reporte Satisfactorio")
+                    MsgBox("¡Reporte Exportado Satisfactoriamente!", vbInformation, "Reporte Satisfactorio")
                 Else
-                    MsgBox("¡Imposible exportar información!", 48, "Exportar")
+                    MsgBox("¡Imposible exportar información!", vbExclamation, "Exportar")
                 End If
             End If
         Catch ex As Exception
-            MsgBox(ex.Message, 48, "Exportar")
+            MsgBox(ex.Message, vbExclamation, "Exportar")
         End Try
     End Sub
 
