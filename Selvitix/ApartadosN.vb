@@ -142,10 +142,10 @@ Public Class ApartadosN
                 ' retry.
                 Clientes.Close()
                 Clientes.Dispose()
-                MsgBox("Intente la Operación de Nuevo", 48, "Recopilando Información")
+                MsgBox("Intente la Operación de Nuevo", vbExclamation, "Recopilando Información")
             End Try
         Else
-            MsgBox("¡Registros No encontrados!", 48, "Datos inconsistentes")
+            MsgBox("¡Registros No encontrados!", vbExclamation, "Datos inconsistentes")
         End If
     End Sub
     Private Sub Imprimir_Simple(sender As Object, ev As System.Drawing.Printing.PrintPageEventArgs)
