@@ -370,9 +370,9 @@ Public Class BalanceEmpresa
                 ' The footer line is separated by tabs, the same delimiter passed for the rows.
                 Exportado = ExportarReporteS(db1, "BALANCE ADMINISTRATIVO AL " & LFECHA.Text, Export.FileName, vbCrLf & "Totales " + Mone.ToString + vbTab + lbla.Text + vbTab + lblb.Text + vbTab + lblc.Text + vbTab + lbld.Text, vbTab, False)
                 If Exportado = True Then
-                    MsgBox("¡Exportado satisfactoriamente!", 64, "Exportar")
+                    MsgBox("¡Exportado satisfactoriamente!", vbInformation, "Exportar")
                 Else
-                    MsgBox("Imposible Exportar archivo", 48, "No Encontrado")
+                    MsgBox("Imposible Exportar archivo", vbExclamation, "No Encontrado")
                 End If
             End If
         Catch ex As Exception
