@@ -70,7 +70,7 @@ Partial Public Class compraspro
             devx = MsgBox("¡El precio de venta (1) es menor O Igual al precio de costo!" + vbNewLine + "¿Desea Permitir esta exepción en Precio(1)?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Compras")
             ' A return value of 7 is No in the message box result. It sends focus back to the
             ' offending price and nothing is added.
-            If devx = 7 Then
+            If devx = vbNo Then
                 txtprecio1.Focus()
                 Exit Sub
             Else
@@ -82,7 +82,7 @@ Partial Public Class compraspro
         If lblpreciop2.Text > 0 And lblpreciop2.Text < CDbl(lblcostofullMain.Text) And ExpePreciomenor = False Then
             Dim devx As Int16
             devx = MsgBox("¡El precio de venta (2) es menor que el precio de costo!" + vbNewLine + "¿Desea Permitir esta exepción en Precio(2)?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Compras")
-            If devx = 7 Then
+            If devx = vbNo Then
                 txtprecio2.Focus()
                 Exit Sub
             Else
@@ -92,7 +92,7 @@ Partial Public Class compraspro
         If lblpreciop3.Text > 0 And lblpreciop3.Text < CDbl(lblcostofullMain.Text) And ExpePreciomenor = False Then
             Dim devx As Int16
             devx = MsgBox("¡El precio de venta (3) es menor que el precio de costo!" + vbNewLine + "¿Desea Permitir esta exepción en Precio(3)?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Compras")
-            If devx = 7 Then
+            If devx = vbNo Then
                 txtprecio3.Focus()
                 Exit Sub
             Else
@@ -102,7 +102,7 @@ Partial Public Class compraspro
         If lblpreciop4.Text > 0 And lblpreciop4.Text < CDbl(lblcostofullMain.Text) And ExpePreciomenor = False Then
             Dim devx As Int16
             devx = MsgBox("¡El precio de venta (4) es menor que el precio de costo!" + vbNewLine + "¿Desea Permitir esta exepción en Precio(4)?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Compras")
-            If devx = 7 Then
+            If devx = vbNo Then
                 txtprecio4.Focus()
                 Exit Sub
             Else
@@ -145,7 +145,7 @@ Partial Public Class compraspro
 
             MsgBox("¡Ya existe este producto (" & Me.lbloldcode.Text & ") en la lista de Compras!", MsgBoxStyle.Exclamation, "Producto ya existente en la Compra")
             Dim deva As Int16 = MsgBox("¿Desea agregarlo nuevamente en el mismo documento?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Producto ya existente en la Compra")
-            If deva = 7 Then Exit Sub
+            If deva = vbNo Then Exit Sub
         End If
 
         Dim loteelegido As String = "", fechaloteelegido As String = "", lokerstr As String = "", autoimpo As String = ""
@@ -298,7 +298,7 @@ Partial Public Class compraspro
                     If KeepLock = False Then
                         Dim option1 As Integer = MsgBox("¿Desea crear este producto?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Crear Producto Nuevo")
                         ' A return value of 6 is Yes.
-                        If option1 = 6 Then
+                        If option1 = vbYes Then
                             ' The invent form is set up before CrearFromCompras and Show. The
                             ' supplier id and name travel in the Tag properties, and its own
                             ' search is disabled so it stays on the code being created.

@@ -131,7 +131,7 @@ Partial Public Class compraspro
             If ContouError > 0 Then
                 ' Only the failed lines need attention. A retry skips every line already marked
                 ' "OK".
-                MsgBox("¡Surgieron " & ContouError & " errores al incluir los productos de la compra, por favor verifique la integridad de la misma e intente de nuevo, solo se incluiran los productos pendientes", 48, "Errores al aplicar la compra")
+                MsgBox("¡Surgieron " & ContouError & " errores al incluir los productos de la compra, por favor verifique la integridad de la misma e intente de nuevo, solo se incluiran los productos pendientes", vbExclamation, "Errores al aplicar la compra")
                 SiaplicaronUnaCompra = False
             Else
                 SiaplicaronUnaCompra = True

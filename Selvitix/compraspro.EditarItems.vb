@@ -20,7 +20,7 @@ Partial Public Class compraspro
             Dim otra As Short
             otra = MsgBox("¿Confirme que desea editar los datos básicos de esta compra Nro. " & lblcompran.Text & " previamente aplicada y anular las entradas al inventario de los productos?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Editar compra Aplicada y sus items aplicados")
             ' MsgBox returns 7 for No.
-            If otra = 7 Then Exit Sub 'no
+            If otra = vbNo Then Exit Sub 'no
             Dim rstx As Boolean
             Dim lbvalitx As Integer
             ' Val turns non-numeric text into 0, so an empty purchase number is checked as 0.
@@ -61,7 +61,7 @@ Partial Public Class compraspro
         Else
             Dim otra As Short
             otra = MsgBox("¿Confirme que desea editar esta compra Nro. " & lblcompran.Text & " Sin Aplicar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Editar compra sin Aplicar")
-            If otra = 7 Then Exit Sub ' no
+            If otra = vbNo Then Exit Sub ' no
             ' HrespA is cleared first so a value left from an earlier check cannot let this edit
             ' through.
             HrespA = False
@@ -259,7 +259,7 @@ Partial Public Class compraspro
         End If
         Dim otra As Short
         otra = MsgBox("Codigo # " & DbProductos(2, slrow1).Value & vbCrLf & "¿Confirme que desea eliminar este producto?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Compras")
-        If otra = 7 Then Exit Sub 'no
+        If otra = vbNo Then Exit Sub 'no
         DbProductos.Rows.RemoveAt(slrow1)
         tlremoveitem.Enabled = False
         GuardaCompraDatos(lblcompran.Text)
@@ -279,7 +279,7 @@ Partial Public Class compraspro
         End If
         Dim otra As Short
         otra = MsgBox("¿Confirme que desea eliminar todos los productos de la compra?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Eliminar todos los productos de la Compra")
-        If otra = 7 Then Exit Sub 'no
+        If otra = vbNo Then Exit Sub 'no
         DbProductos.Rows.Clear()
         tlremoveall.Enabled = False
         GuardaCompraDatos(lblcompran.Text)

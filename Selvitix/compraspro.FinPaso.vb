@@ -8,29 +8,29 @@ Partial Public Class compraspro
 #Region "IMportar"
     Private Sub btnfinpaso1_Click(sender As Object, e As EventArgs) Handles btnfinpaso1.Click
         If txtprov.Text = "" Or txtrifprov.Text = "" Then
-            MsgBox("¡Debe seleccionar un proveedor!", 48, "Compras")
+            MsgBox("¡Debe seleccionar un proveedor!", vbExclamation, "Compras")
             Exit Sub
         End If
         ' Val of an id that is empty or not a number gives 0, so a supplier typed by name without
         ' an id is rejected.
         If Val(txtidprov.Text) = 0 Then
-            MsgBox("¡Debe seleccionar un proveedor existente!", 48, "Proveedores")
+            MsgBox("¡Debe seleccionar un proveedor existente!", vbExclamation, "Proveedores")
             Exit Sub
         End If
         If txtnumfac.Text = "" Then
-            MsgBox("¡Debe especificar el numero de factura!", 48, "Compras")
+            MsgBox("¡Debe especificar el numero de factura!", vbExclamation, "Compras")
             txtnumfac.Focus()
             Exit Sub
         End If
         If txtcontrol.Text = "" Then
-            MsgBox("¡Debe especificar el numero de control!", 48, "Compras")
+            MsgBox("¡Debe especificar el numero de control!", vbExclamation, "Compras")
             txtcontrol.Focus()
             Exit Sub
         End If
 
         ' Document type 1 needs the number of the document it affects.
         If TipoDocCompraGastosINT(cmbtipodoc.Text) = 1 And txtna.Text = "" Then
-            MsgBox("¡Debe especificar el Numero de factura afectada!", 48, "Compras")
+            MsgBox("¡Debe especificar el Numero de factura afectada!", vbExclamation, "Compras")
             txtna.Focus() : Exit Sub
         End If
 
@@ -50,7 +50,7 @@ Partial Public Class compraspro
         End If
         If LoDevConditionINT(cmbcondicion.Text) = 1 Then
             If Val(txtidprov.Text) = 0 Then
-                MsgBox("¡Debe seleccionar un proveedor para agregar una compra a credito!", 48, "Compras")
+                MsgBox("¡Debe seleccionar un proveedor para agregar una compra a credito!", vbExclamation, "Compras")
                 Exit Sub
             End If
         End If
@@ -60,21 +60,21 @@ Partial Public Class compraspro
         If LoDevAmbitoINT(cmbambito.Text) = 1 Then
             If CDbl(Label118.Text) > 0 Then
                 If Val(txtfobi.Text) = 0 Then
-                    MsgBox("¡Debe especificar el total F.O.B. (Total Productos)!", 48, "Datos Incompletos")
+                    MsgBox("¡Debe especificar el total F.O.B. (Total Productos)!", vbExclamation, "Datos Incompletos")
                     txtfobi.Focus() : Exit Sub
                 End If
                 If Val(txtvcifi.Text) = 0 Then
-                    MsgBox("¡Debe especificar los valores para obtener el Valor C.F.I.!", 48, "Datos Incompletos")
+                    MsgBox("¡Debe especificar los valores para obtener el Valor C.F.I.!", vbExclamation, "Datos Incompletos")
                     ' Focus goes to TextBox4 rather than txtvcifi when the CIF value is 0.
                     TextBox4.Focus() : Exit Sub
                 End If
 
                 If txtPLanillaImport.Text = "" Then
-                    MsgBox("¡Debe especificar el Número de Planilla de Importación!", 48, "Datos Incompletos")
+                    MsgBox("¡Debe especificar el Número de Planilla de Importación!", vbExclamation, "Datos Incompletos")
                     txtPLanillaImport.Focus() : Exit Sub
                 End If
                 If txtExpediente.Text = "" Then
-                    MsgBox("¡Debe especificar el Número de Expediente de Importación!", 48, "Datos Incompletos")
+                    MsgBox("¡Debe especificar el Número de Expediente de Importación!", vbExclamation, "Datos Incompletos")
                     txtExpediente.Focus() : Exit Sub
 
                 End If
@@ -90,12 +90,12 @@ Partial Public Class compraspro
         Dim Fecemision As Date = txtdateemite.Value
         Dim Fechaposiblevenci As Date
         If EformatTime(txtdateemite.Text) > Fecotizacion Then
-            MsgBox("¡La fecha seleccionada es mayor a la actual!", 48, "Compras")
+            MsgBox("¡La fecha seleccionada es mayor a la actual!", vbExclamation, "Compras")
             txtdateemite.Focus()
             Exit Sub
         End If
         If FecAplicacion > Fecotizacion Then
-            MsgBox("¡La fecha de aplicación es mayor a la actual!", 48, "Compras")
+            MsgBox("¡La fecha de aplicación es mayor a la actual!", vbExclamation, "Compras")
             txtdateaplica.Focus()
             Exit Sub
         End If
@@ -162,7 +162,7 @@ Partial Public Class compraspro
         If cmbtipodoc.Text = TipoDocCompraGastosSTR(1) Then
             If VerificarSiExisteoNoDoc(Trim(txtna.Text), CInt(Val(txtidprov.Text))) = False Then
                 Dim result As Short
-                MsgBox("¡No existe el numero de Documento afectado " & txtna.Text & ",del proveedor " & txtprov.Text & "!", 48, "Documento afectado no encontrado")
+                MsgBox("¡No existe el numero de Documento afectado " & txtna.Text & ",del proveedor " & txtprov.Text & "!", vbExclamation, "Documento afectado no encontrado")
                 result = MsgBox("¿Desea continuar con la Nota de Crédito de Igual manera?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Procesar Nota de Crédito")
                 If result = MsgBoxResult.No Then Exit Sub
             End If
@@ -171,7 +171,7 @@ Partial Public Class compraspro
         ' AlmacenarDatosCompra with True.
         If lblcompran.Text = "" Then
             If VerificarSiExisteoNoCompra(CInt(Val(txtidprov.Text)), Trim(txtnumfac.Text), Trim(txtcontrol.Text)) Then
-                MsgBox("¡Ya existe una compra previa con estos mismos datos!", 48, "Existe una posible dualidad con esta compra")
+                MsgBox("¡Ya existe una compra previa con estos mismos datos!", vbExclamation, "Existe una posible dualidad con esta compra")
                 Exit Sub
             End If
 
@@ -185,7 +185,7 @@ Partial Public Class compraspro
                     Dim resimporta As Short
                     resimporta = MsgBox("¿Desea Importar los productos desde la " & cmbprotocolo.Text & " " & txtnrordene.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Importar Items desde Orden de Compra")
                     ' 6 is MsgBoxResult.Yes.
-                    If resimporta = 6 Then
+                    If resimporta = vbYes Then
                         siloimporta = True
                     End If
                 End If
@@ -290,14 +290,14 @@ Partial Public Class compraspro
                     kgood = kgood + 1
                     txtcosto.Focus()
                 Else
-                    MsgBox("¡No existe el codigo " & dbocitems.Item(1, inid).Value & "!", 48, "Código no registrado")
+                    MsgBox("¡No existe el codigo " & dbocitems.Item(1, inid).Value & "!", vbExclamation, "Código no registrado")
                     kbad = kbad + 1
 
                 End If
 
             Else
                 If dbocitems.Rows.Count = 0 Then
-                    MsgBox("¡No hay Items sin procesar en el documento, quizas no tiene items o ya fueron procesados en otra compra!", 48, "Sin Items para Incluir")
+                    MsgBox("¡No hay Items sin procesar en el documento, quizas no tiene items o ya fueron procesados en otra compra!", vbExclamation, "Sin Items para Incluir")
                 End If
 
 

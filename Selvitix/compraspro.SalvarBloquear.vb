@@ -16,7 +16,7 @@ Partial Public Class compraspro
             x = MsgBox("¿Seguro que desea guardar esta compra Sin aplicar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Compras")
             ' MsgBox returns 7 for No, so declining the prompt cancels the save. When LimitarEdit
             ' is True the prompt is skipped and the save runs straight away.
-            If x = 7 Then Exit Sub
+            If x = vbNo Then Exit Sub
         End If
 
         Dim result As Boolean
