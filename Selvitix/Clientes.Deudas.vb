@@ -114,7 +114,7 @@ Partial Public Class Clientes
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btngrupo.Click
         ' Stops a second groups dialog from opening while one is already open.
-        If FormIsOpenYet("grupos") Then MsgBox("Ya esta abierto el grupo de Clientes", 48, "Grupo de Clientes abierto") : Exit Sub
+        If FormIsOpenYet("grupos") Then MsgBox("Ya esta abierto el grupo de Clientes", vbExclamation, "Grupo de Clientes abierto") : Exit Sub
         grupos.Text = "Seleccionar grupo de clientes"
         grupos.ShowDialog()
     End Sub
@@ -248,7 +248,7 @@ Partial Public Class Clientes
             Sumadeudas()
             Dbpagohis.Rows.Clear()
             CN_Close(CoN)
-            MsgBox("Error al cargar los documentos del cliente: " & ex.Message, 16, "Error de datos")
+            MsgBox("Error al cargar los documentos del cliente: " & ex.Message, vbCritical, "Error de datos")
         End Try
     End Sub
     Private Function SeleccionarDocs() As Integer
@@ -333,18 +333,18 @@ Partial Public Class Clientes
         If cmdsalvar.Enabled Then Exit Sub
         If DbFact.RowCount = 0 Then Exit Sub
         If Val(lblsele.Text) = 0 Then
-            MsgBox("¡No se ha seleccionado ningun Registro!", 48, "Sin selección activa") : Exit Sub
+            MsgBox("¡No se ha seleccionado ningun Registro!", vbExclamation, "Sin selección activa") : Exit Sub
         End If
         If Val(lblsele.Text) > 1 Then
-            MsgBox("¡Debe seleccionar solo un documento para modificar!", 48, "Multiple selección") : Exit Sub
+            MsgBox("¡Debe seleccionar solo un documento para modificar!", vbExclamation, "Multiple selección") : Exit Sub
         End If
         ' slrow is the last clicked row, so this ensures that row is the checked one.
         If CBool(DbFact.Item(0, slrow).Value) = False Then Exit Sub
         If VerificarOperadoresEnTurno() = False Then Exit Sub
-        MsgBox("¡Esta opción ajusta el saldo del documento seleccionado!", 64, "Redefinir saldo de documentos")
+        MsgBox("¡Esta opción ajusta el saldo del documento seleccionado!", vbInformation, "Redefinir saldo de documentos")
         ' 36 is Question plus YesNo, and 7 is the No result.
-        Dim rresp As Int16 = MsgBox("¿Desea Ajustar el Saldo del Documento seleccionado?", 36, "Ajusta el saldo de un Registro")
-        If rresp = 7 Then Exit Sub
+        Dim rresp As Int16 = MsgBox("¿Desea Ajustar el Saldo del Documento seleccionado?", vbQuestion + vbYesNo, "Ajusta el saldo de un Registro")
+        If rresp = vbNo Then Exit Sub
         HrespA = False
         Seguro(105, "Ajustar saldos en DOCUMENTO de Cliente " & txtnombre.Text & "," & txtrif.Text)
         ' Continues only if Seguro left HrespA True.
@@ -365,7 +365,7 @@ Partial Public Class Clientes
         If cmdsalvar.Enabled Then Exit Sub
         If DbFact.RowCount = 0 Then Exit Sub
         If Val(lblsele.Text) = 0 Then
-            MsgBox("¡No se ha seleccionado ningun Registro!", 48, "Sin selección activa") : Exit Sub
+            MsgBox("¡No se ha seleccionado ningun Registro!", vbExclamation, "Sin selección activa") : Exit Sub
         End If
         If Val(lblsele.Text) > 1 Then Exit Sub
         If CBool(DbFact.Item(0, slrow).Value) = False Then Exit Sub
@@ -386,7 +386,7 @@ Partial Public Class Clientes
         If okey Then
             Emisiones.ShowDialog()
         Else
-            MsgBox("¡Imposible mostrar el Documento seleccionado!", 48, "Datos no encontrados")
+            MsgBox("¡Imposible mostrar el Documento seleccionado!", vbExclamation, "Datos no encontrados")
         End If
         ' The list is refreshed whether or not the document could be shown.
         ActualizarToolStripMenuItem.PerformClick()

@@ -38,7 +38,7 @@ Partial Public Class Clientes
         End If
         ' The label text is converted to Double implicitly, and non-numeric text throws.
         If LblTsaldoApartadoN.Text <= 0 Then
-            MsgBox("¡No hay deuda de Apartados para pagar!", 48, "Abono a deuda de Apartados")
+            MsgBox("¡No hay deuda de Apartados para pagar!", vbExclamation, "Abono a deuda de Apartados")
         Else
             Dim restaparta As Double = LblTsaldoApartadoN.Text
             Dim abonaraparta As Double = lblabonoaparta.Text
@@ -77,12 +77,12 @@ Partial Public Class Clientes
         End If
         ' A layaway can be closed only when no debt remains on it.
         If LblDeudaTotalApartados.Text > 0 Then
-            MsgBox("¡Imposible facturar si existe deuda actual!", 48, "Facturar apartado")
+            MsgBox("¡Imposible facturar si existe deuda actual!", vbExclamation, "Facturar apartado")
             Exit Sub
         End If
         ' Invoicing goes on only when prohibirfact is True.
         If prohibirfact = False Then
-            MsgBox("¡La Facturación desde este equipo esta Deshabilitada!", 48, "Configuración de Seguridad al facturar")
+            MsgBox("¡La Facturación desde este equipo esta Deshabilitada!", vbExclamation, "Configuración de Seguridad al facturar")
             Exit Sub
         End If
         ' Always False here and passed unchanged to both document calls.
@@ -115,7 +115,7 @@ Partial Public Class Clientes
             ' Checked after the dialog because the list may close or fail without a vendor set. An
             ' empty vendor name always aborts.
             If lblvende1.Text = "" Then
-                MsgBox("¡Debe seleccionar un vendedor para Procesar la Factura!", 48, "Vendedores")
+                MsgBox("¡Debe seleccionar un vendedor para Procesar la Factura!", vbExclamation, "Vendedores")
                 Exit Sub
             End If
             ' Vendor id and name joined by a hyphen, e.g. "3" and "CAJA" give "3-CAJA". It stays

@@ -43,8 +43,8 @@ Partial Public Class Clientes
         If VerificarOperadoresEnTurno() = False Then Exit Sub
         Dim respuesta As Short
         ' 36 is Yes/No with a question icon; 7 is the No answer.
-        respuesta = MsgBox("¿Desea anular el Cobro seleccionado?", 36, "¡Eliminar Registros!")
-        If respuesta = 7 Then Exit Sub
+        respuesta = MsgBox("¿Desea anular el Cobro seleccionado?", vbQuestion + vbYesNo, "¡Eliminar Registros!")
+        If respuesta = vbNo Then Exit Sub
         ' The stored scheme is looked up by the hidden key column; the manual rebuild is tried
         ' only when none exists and the N.Doc. cell is not "0".
         Dim Seqques_Done As String = EsquemadeAnulado(Val(dbpagohis.Item(8, slrow2).Value))

@@ -265,7 +265,7 @@ Partial Public Class Clientes
         Dim rasa As Short
         rasa = MsgBox("¿Desea implementar estos cambios sobre todas las cuentas por cobrar no pagadas?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Actualización de cuentas por cobrar en todos los clientes")
         ' 7 is the No result of a Yes/No message box.
-        If rasa = 7 Then Exit Sub
+        If rasa = vbNo Then Exit Sub
         ' Seguro sets HrespA. The reset runs only when that confirmation succeeds.
         Seguro(5, "Actualización de cuentas por cobrar al documento original")
         If Not HrespA = True Then Exit Sub
