@@ -139,7 +139,7 @@ Public Class Conffiscal
         MsgBox("¡Esta función requiere que se realize un Reporte Zeta antes de Iniciar los cambios!", MsgBoxStyle.Information, "Reporte Zeta Requerido")
         resp = MsgBox("¿Desea Continuar con esta operación?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Establecer parametros")
         ' 7 is the No answer of a Yes/No box.
-        If resp = 7 Then Exit Sub
+        If resp = vbNo Then Exit Sub
         Dim puf As New Fiscales
         ' "HH" is a 24-hour format, so 15:30:00 is sent as "15:30:00".
         If puf.SET_CambiarFechaHora(Label2.Text, Today.Date, Format(TimeOfDay, "HH:mm:ss")) Then
@@ -164,7 +164,7 @@ Public Class Conffiscal
         End If
         MsgBox("¡Esta función requiere que se realize un Reporte Zeta antes de Iniciar los cambios!", MsgBoxStyle.Information, "Reporte Zeta Requerido")
         resp = MsgBox("¿Desea Continuar con esta operación?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Establecer parametros")
-        If resp = 7 Then Exit Sub
+        If resp = vbNo Then Exit Sub
         Dim puf As New Fiscales
         If puf.SET_CambiarTasaIva(Label2.Text, tres(0), tres(1), tres(2)) Then
             MsgBox("¡Cambio realizado satisfactoriamente!", MsgBoxStyle.Information, "Parametro Establecido")
@@ -177,7 +177,7 @@ Public Class Conffiscal
         Dim resp As Short
         MsgBox("¡Esta función requiere que se realize un Reporte Zeta antes de Iniciar los cambios!", MsgBoxStyle.Information, "Reporte Zeta Requerido")
         resp = MsgBox("¿Desea Continuar con esta operación?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Establecer parametros")
-        If resp = 7 Then Exit Sub
+        If resp = vbNo Then Exit Sub
         Panel1.Visible = True
         Panel1.Top = 27
         Panel1.Left = 0
@@ -259,7 +259,7 @@ Public Class Conffiscal
         Dim resp As Short
         MsgBox("Esta función no esta disponible para todas las impresoras fiscales a exepción de algunos modelos", MsgBoxStyle.Exclamation, "Configurar WiFi")
         resp = MsgBox("¿Desea Continuar con esta operación?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Configurar WiFi")
-        If resp = 7 Then Exit Sub
+        If resp = vbNo Then Exit Sub
         Panel1.Visible = True
         Panel1.Top = 27
         Panel1.Left = 0
