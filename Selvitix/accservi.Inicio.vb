@@ -11,7 +11,7 @@ Partial Public Class accservi
     ''' While TipTon is True the close is cancelled, so a running operation is never interrupted by
     ''' closing the form.
     ''' </summary>
-    Private Sub Accmore_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub accservi_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If TipTon = True Then
             MsgBox("¡No puede cerrar, hasta finalizar la operación!", MsgBoxStyle.Exclamation, "Salir de funciones")
             e.Cancel = True
@@ -26,7 +26,7 @@ Partial Public Class accservi
     ''' The load sets the label colour, the columns, the screen position and the three currency menu
     ''' captions.
     ''' </summary>
-    Private Sub Accmore_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub accservi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.lblacciones.BackColor = MyColorDordaBex
         LocalColumns()
         ' This places the form 4 pixels right and 5 pixels down from the top-left corner.
