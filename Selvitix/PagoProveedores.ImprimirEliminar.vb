@@ -339,11 +339,11 @@ Partial Public Class PagoProveedores
             If ChanStatusDicHistByte(lblmostrarEstaus.Text) = 1 Then
                 Dim rpt1 As Int16 = MsgBox("¿Desea anular el Pago Aplicado según ID " & lblIdPay.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Eliminar Pago Aplicado")
                 ' A MsgBox return of 7 is No, which cancels the deletion.
-                If rpt1 = 7 Then Exit Sub
+                If rpt1 = vbNo Then Exit Sub
                 bAplicated = True
             Else
                 Dim rpt As Int16 = MsgBox("¿Desea anular el Pago sin aplicar según ID " & lblIdPay.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Eliminar Pago sin Aplicar")
-                If rpt = 7 Then Exit Sub
+                If rpt = vbNo Then Exit Sub
             End If
             'CONTROL DE FUNCION CONTABLE AQUI 
             If BuscarPagoCertificado() Then Exit Sub
@@ -401,7 +401,7 @@ Partial Public Class PagoProveedores
         Else
             MsgBox("Si elimina el medio de pago de un Proceso Aplicado previamente, el estatus del mismo cambiara a (Pago en Proceso)!", MsgBoxStyle.Exclamation, "Cambio de Estatus a Pagos en Proceso")
             Dim rpt1 As Int16 = MsgBox("¿Desea remover los Medios de Pago del Proceso ya Aplicado según ID " & lblIdPay.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Eliminar solo los Medios de Pago Aplicados")
-            If rpt1 = 7 Then Exit Sub
+            If rpt1 = vbNo Then Exit Sub
             Seguro(29, "Anular Medios de Pago del documento del Proveedor" & " " & lblProveedor.Text & ", " & LblRifProvee.Text)
             If HrespA Then
                 Dim MedT As Byte = 0
@@ -459,7 +459,7 @@ Partial Public Class PagoProveedores
             iop = MsgBox("¿Desea salir sin aplicar los pagos correspondientes al Documento de Contado?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Cerrar sin aplicar Pagos")
             ' A MsgBox return of 6 is Yes. The form closes and the unpaid balance stays as a
             ' pending debt.
-            If iop = 6 Then
+            If iop = vbYes Then
                 MsgBox("¡Quedará el saldo no pagado como una Deuda pendiente por Pagar!", MsgBoxStyle.Exclamation, "Saldo pendiente por Pagar")
                 e.Cancel = False
             Else
