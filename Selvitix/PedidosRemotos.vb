@@ -193,7 +193,7 @@ Public Class PedidosRemotos
             Dim Mborr As Short
             Mborr = MsgBox("¿Desea procesar este pedido por la existencia disponible?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Procesar pedido de todas formas")
             ' 7 is the MsgBox result for No.
-            If Mborr = 7 Then Exit Sub
+            If Mborr = vbNo Then Exit Sub
         End If
 
         Dim qutip As Integer
