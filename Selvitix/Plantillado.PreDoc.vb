@@ -123,7 +123,7 @@ Partial Public Class Plantillado
     Private Sub ToolStripButton5_Click(sender As Object, e As EventArgs) Handles ToolStripButton5.Click
         ' 7 is the No result of MsgBox; any other answer loads the defaults.
         Dim UserQuiere As Int16 = MsgBox("¿Desea cargar los valores por defecto e ignorar esta configuración?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Plantilla por Defecto")
-        If UserQuiere = 7 Then Exit Sub
+        If UserQuiere = vbNo Then Exit Sub
         Dim scant As String = "LE"
         scant = DevolverAl(lbltipo.Text)
         CargarLocalConfDefault(scant)
