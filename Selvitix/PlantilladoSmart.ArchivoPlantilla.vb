@@ -51,7 +51,7 @@ Partial Public Class PlantilladoSmart
     ''' </summary>
     Private Sub RestaurarPorDefectoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RestaurarPorDefectoToolStripMenuItem.Click
         Dim UserQuiere As Int16 = MsgBox("¿Desea cargar los valores por defecto e ignorar esta configuración?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Plantilla por Defecto")
-        If UserQuiere = 7 Then Exit Sub
+        If UserQuiere = vbNo Then Exit Sub
         System.IO.File.Delete(ArchivoPlantilla())
         Me.Close()
     End Sub
