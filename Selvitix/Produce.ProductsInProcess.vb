@@ -253,7 +253,7 @@ Partial Public Class Produce
         If Not lblstatusprod.Text = "Iniciada la producción" Then MsgBox("¡No puede finalizar una producción que no está en proceso!", MsgBoxStyle.Exclamation, lblstatusprod.Text) : Exit Sub
         Dim giv As Integer = MsgBox("¿Desea finalizar el proceso de Producción de (" & lblproduceqtyfinal.Text & ") " & Microsoft.VisualBasic.Left(lbldescribefinal.Text, 30) & "... ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Finalizar producción")
         ' 7 is the No answer of a Yes/No message box.
-        If giv = 7 Then Exit Sub
+        If giv = vbNo Then Exit Sub
         ' The component side is settled first from the initial location. If it fails, no product
         ' stock or run record has been touched yet.
         If SET_FinishProduceNew(cmbubicaini.Text) = False Then MsgBox("¡No se pudo finalizar el proceso de producción!", MsgBoxStyle.Exclamation, "Incosistencia en el proceso") : Exit Sub
@@ -355,7 +355,7 @@ Partial Public Class Produce
         ' text.
         If Not lblstatusprod.Text = "Iniciada la producción" Then MsgBox("¡No puede cancelar ni anular una producción que no está en proceso!", MsgBoxStyle.Exclamation, lblstatusprod.Text) : Exit Sub
         Dim giv As Integer = MsgBox("¿Desea cancelar el proceso de Producción de (" & lblproduceqtyfinal.Text & ") " & Microsoft.VisualBasic.Left(lbldescribefinal.Text, 30) & "... ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Finalizar producción")
-        If giv = 7 Then Exit Sub
+        If giv = vbNo Then Exit Sub
         If SET_CancelaProduceNew(cmbubicaini.Text) = False Then MsgBox("¡No se pudo iniciar el proceso de producción, hay errores en los componentes de la formula!", MsgBoxStyle.Exclamation, "Incosistencia en el proceso") : Exit Sub
         ' Cancelling returns the run to status 1 and zeroes its cost and used quantity. This
         ' happens only after the component movement has been reversed.
