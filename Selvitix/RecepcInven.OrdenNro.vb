@@ -293,14 +293,14 @@ Partial Public Class RecepcInven
         If CDbl(lblquanty1.Text) = CDbl(lblqtyOK.Text) Then
             Dim Manito As Short = MsgBox("¿Desea dar por terminada la Recepción de Mercancia y prepararla para la compras?", MsgBoxStyle.Question + vbYesNo, "Terminar proceso Sin aplicar al inventario")
             ' 7 is the MsgBox result for No.
-            If Manito = 7 Then Exit Sub
+            If Manito = vbNo Then Exit Sub
         Else
             Dim Cuantos As Integer = 0
             If CDbl(lblqtyOK.Text) > CDbl(lblquanty1.Text) Then MsgBox("¡No coinciden las existencias declaradas con las existencias recibidas!", MsgBoxStyle.Exclamation, "Proceso incompleto") : Cuantos += 1
             If lblqtyfail.Text > 0 Then MsgBox("¡El proceso no esta culminado aun, hay " & lblqtyfail.Text & " existencias fallidas" & vbCrLf & "Contacte a un supervisor con permisos para modificar la Orden de compra o solicite la edición de la misma!", MsgBoxStyle.Exclamation, "Proceso incompleto") : Cuantos += 1
             If Cuantos > 0 Then
                 Dim Manito2 As Short = MsgBox("¿Desea dar por terminada la Recepción de Mercancia (Sin aplicar al inventario) de igual manera aunque las cantidades no estan exactas?", MsgBoxStyle.Question + vbYesNo, "Terminar proceso sin aplicar de todos modos")
-                If Manito2 = 7 Then Exit Sub
+                If Manito2 = vbNo Then Exit Sub
                 Seguro(117, "Terminar Recepción de Mercancia de manera incompleta en Orden " & lblordencompra.Text)
                 ' HrespA is read right after Seguro, and False cancels.
                 If HrespA = False Then Exit Sub
@@ -410,7 +410,7 @@ Partial Public Class RecepcInven
         Dim tol As String = ""
         If Cuantos > 0 Then tol = " aunque las cantidades recibidas son superiores a las esperadas"
         Dim Manito As Short = MsgBox("¿Desea dar por terminada la Recepción de Mercancia y aplicar cantidades en Existencia local del inventario" + tol + "?", MsgBoxStyle.Question + vbYesNo, "Terminar proceso y aplicar existencias al inventario")
-        If Manito = 7 Then Exit Sub
+        If Manito = vbNo Then Exit Sub
         Seguro(117, "Terminar Recepción Y aplicar las existencias al inventario en Orden " & lblordencompra.Text)
         If HrespA = False Then Exit Sub
         Preparar(4)
