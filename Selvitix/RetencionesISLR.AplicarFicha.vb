@@ -88,7 +88,7 @@ Partial Public Class RetencionesISLR
     Private Sub btninicia_Click(sender As System.Object, e As System.EventArgs) Handles btninicia.Click
         Dim esd As Int16 = MsgBox("¿Confirme que desea Iniciar un Nuevo Periodo para las Retenciones de ISLR?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Iniciar Periodo de ISLR")
         ' 7 is the No result of MsgBox.
-        If esd = 7 Then Exit Sub
+        If esd = vbNo Then Exit Sub
         datePeriodoDesde.Enabled = True
         TlAplicar.Enabled = True
         btninicia.Enabled = False
@@ -100,7 +100,7 @@ Partial Public Class RetencionesISLR
         MsgBox("Esta opción Finaliza el Periodo Actual de ISLR y preparará" & vbNewLine & _
                "los reportes correspondientes del Periodo finalizado.", MsgBoxStyle.Information, "Finalizar Periodo ISLR")
         Dim esd As Int16 = MsgBox("¿Confirme que desea Finalizar el Periodo de ISLR " & lbldesde.Text & " - " & lblhasta.Text, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Finalizar Periodo de retenciones ISLR")
-        If esd = 7 Then Exit Sub
+        If esd = vbNo Then Exit Sub
         If Quien_es = "usuario" Then Seguro(92, "ISLR " & lbldesde.Text & " - " & lblhasta.Text)
         ' Isrlestadodia=0 marks the period as closed. Both files are offered only when this update
         ' succeeds. The period stays closed whatever the two save calls return, including a
@@ -344,7 +344,7 @@ Partial Public Class RetencionesISLR
     Private Sub PictureBox1_Click(sender As Object, e As System.EventArgs) Handles PictureBox1.Click
         If lblestado.Text = "Finalizado" Then Exit Sub
         Dim esd As Int16 = MsgBox("¿Desea modificar la fecha final del Periodo actual?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Modificar termino del Periodo actual")
-        If esd = 7 Then Exit Sub
+        If esd = vbNo Then Exit Sub
         ' The change goes ahead only if Seguro leaves HrespA True.
         Seguro(88, "Modificar Periodo ISLR " & lbldesde.Text & " - " & lblhasta.Text)
         If HrespA = False Then Exit Sub

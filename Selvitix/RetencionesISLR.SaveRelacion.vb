@@ -126,7 +126,7 @@ Partial Public Class RetencionesISLR
             MsgBox("¡Este documento No se encuentra en la relación del Periodo actual!" & vbNewLine & "¡No puede modificarse una retención fuera del Periodo actual!", 16, "Retención fuera de Periodo") : Exit Sub
         End If
         Dim resp As Int16 = MsgBox("¿Desea Modificar este comprobante de retención?", 36, "Comprobante " & lblComprobanteNro.Text)
-        If resp = 7 Then Exit Sub
+        If resp = vbNo Then Exit Sub
         ' These Tags hold the pre-edit document number, control number, base and withheld amount.
         ' The UPDATE in SaveRelacionISLR and the first debt call depend on them, so they must be
         ' set before Nnuevo switches to editing.
