@@ -368,7 +368,7 @@ Partial Public Class Presupuestos
                 If tme = 1 Then
                     If Not IncluirInServicios(NUMER, CodeP, TempPre, CantTemp, LoteP) Then nocontrol += 1
                 ElseIf tme = 5 Then
-                    If Not IncluirInServiciosF5(NUMER, CodeP, CStr(CStr(.Item(2, I).Value)), TempPre, CStr(.Item(6, I).Value), CStr(CStr(.Item(7, I).Value)), CStr(CStr(.Item(11, I).Value)), CantTemp, LoteP) Then nocontrol += 1
+                    If Not IncluirInServiciosF5(NUMER, CodeP, CStr(.Item(2, I).Value), TempPre, CStr(.Item(6, I).Value), CStr(.Item(7, I).Value), CStr(.Item(11, I).Value), CantTemp, LoteP) Then nocontrol += 1
                 Else
                     If Not IncluirInProductos(NUMER, CodeP, TempPre, CantTemp, LoteP, VenceP, TpresioP, DeposP, LocalP, SdepsP, AlmaP, TipoP) Then nocontrol += 1
                 End If
