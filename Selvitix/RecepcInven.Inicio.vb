@@ -178,12 +178,12 @@ Partial Public Class RecepcInven
     ''' </summary>
     Friend Sub SumaRecepción()
         Dim jj As Integer, cuantas As Integer, cuantasfaltan As Integer, cuantasokey As Integer
-        Dim olasalguworry As Double, olasfalt As Double
+        Dim cantidadRecibidaOk As Double, olasfalt As Double
         Dim esquefalta As Double
 
         tlterminar.Enabled = False
 
-        cuantas = 0 : cuantasfaltan = 0 : cuantasokey = 0 : olasalguworry = 0 : olasfalt = 0 : esquefalta = 0
+        cuantas = 0 : cuantasfaltan = 0 : cuantasokey = 0 : cantidadRecibidaOk = 0 : olasfalt = 0 : esquefalta = 0
 
         For jj = 0 To db1.Rows.Count - 1
             ' A blank or non-numeric received value is stored as 0, so the comparisons below never
@@ -193,7 +193,7 @@ Partial Public Class RecepcInven
             If CDbl(db1.Item(14, jj).Value) >= CDbl(db1.Item(0, jj).Value) Then
                 ColorearUnaLinea(db1, jj, Color.LightGreen)
                 cuantasokey += 1
-                olasalguworry += CDbl(db1.Item(14, jj).Value)
+                cantidadRecibidaOk += CDbl(db1.Item(14, jj).Value)
             Else
                 ColorearUnaLinea(db1, jj, Color.LightPink)
                 cuantasfaltan += 1
@@ -215,7 +215,7 @@ Partial Public Class RecepcInven
 
         ' This overwrites the count assigned above, so the label ends up showing the summed
         ' received quantity.
-        lblqtyOK.Text = olasalguworry
+        lblqtyOK.Text = cantidadRecibidaOk
 
         ' Finishing is allowed only when at least one line is fully received and the status is the
         ' first status value.
