@@ -8,7 +8,7 @@ Partial Public Class ReportsAll
         End If
         ' BETWEEN includes both ends, so sales dated on fecha1 and on fecha2 are both counted. The
         ' dates are sent as year-month-day text.
-        Dim foo1 As String = "dv.dv_dateseals BETWEEN '" & FechaFormatedYMD(fecha1) & "' and '" & FechaFormatedYMD(fecha2) & "' and dv.dv_cce IN(0,2,3)" '(0,2,3) para venta normal a mostradores y al publico en general
+        Dim CondicionFechas As String = "dv.dv_dateseals BETWEEN '" & FechaFormatedYMD(fecha1) & "' and '" & FechaFormatedYMD(fecha2) & "' and dv.dv_cce IN(0,2,3)" '(0,2,3) para venta normal a mostradores y al publico en general
         MyData = New DataTable
         MyCommand.Connection = CoN
         ' A line's taxed price is the unit price plus its tax percentage. For example, 100 at 16
@@ -26,7 +26,7 @@ Partial Public Class ReportsAll
     dv.dv_utcode AS CodigoInterno From docventas AS dv
 LEFT JOIN mlinea AS dpto ON dv.dv_iddeparta = dpto.lcodigo AND dpto.ltipolinea = 0
 LEFT JOIN mlinea AS subdpto ON dv.dv_idsupdep = subdpto.lcodigo AND subdpto.ltipolinea = 1
-WHERE " & foo1 & " GROUP BY
+WHERE " & CondicionFechas & " GROUP BY
     dv.dv_code,
     dv.dv_details,
     dpto.lcodigo,
@@ -248,23 +248,23 @@ WHERE " & foo1 & " GROUP BY
         End If
         MyData = New DataTable
         MyCommand.Connection = CoN
-        Dim foo As String = ""
+        Dim CondicionWhere As String = ""
         If todos = 1 Then
             ' Rounding to 2 decimals stops sub-cent leftovers from counting as debt. For example,
             ' 100.004 owed against 100.001 paid both round to 100.00, so it is not debt. Filtering
             ' on d columns drops customers with no documents at all.
-            foo = "WHERE round(d.ltotaldeuda,2) > round(d.ltotalpagado,2)  AND d.lidtipodeuda = 0 AND d.lstatus = 0"
+            CondicionWhere = "WHERE round(d.ltotaldeuda,2) > round(d.ltotalpagado,2)  AND d.lidtipodeuda = 0 AND d.lstatus = 0"
         ElseIf todos = 2 Then
             ' Here the debt sum takes in every document of the customer, whatever its type or
             ' status.
-            foo = "WHERE (c.ciafavor + c.ciafavor1 + c.ciafavor2) > 0"
+            CondicionWhere = "WHERE (c.ciafavor + c.ciafavor1 + c.ciafavor2) > 0"
         ElseIf todos = 3 Then
-            foo = "WHERE round(d.ltotaldeuda,2) > round(d.ltotalpagado,2)  AND d.lidtipodeuda = 0 AND d.lstatus = 0 and (c.ciafavor + c.ciafavor1 + c.ciafavor2) > 0"
+            CondicionWhere = "WHERE round(d.ltotaldeuda,2) > round(d.ltotalpagado,2)  AND d.lidtipodeuda = 0 AND d.lstatus = 0 and (c.ciafavor + c.ciafavor1 + c.ciafavor2) > 0"
         End If
         ' A customer with no documents gets one joined row of NULLs. The CASE then falls to 0, so
         ' totaldeuda is 0, not NULL.
         Dim fosearch As String = "SELECT c.cid,c.crif,c.cnombre,c.cdireccion,c.ctelefono,SUM(CASE WHEN round(d.ltotaldeuda,2) > round(d.ltotalpagado,2) THEN d.ltotaldeuda - d.ltotalpagado ELSE 0 END) AS totaldeuda,
-    c.ciafavor,c.ciafavor1,c.ciafavor2,c.cigrupo FROM clientes AS c LEFT JOIN deudacustomerlist AS d ON c.cid = d.lidcliente " & foo & " GROUP BY c.cid,c.crif,c.cnombre,c.cdireccion,c.ctelefono,c.ciafavor,c.ciafavor1,c.ciafavor2,c.cigrupo"
+    c.ciafavor,c.ciafavor1,c.ciafavor2,c.cigrupo FROM clientes AS c LEFT JOIN deudacustomerlist AS d ON c.cid = d.lidcliente " & CondicionWhere & " GROUP BY c.cid,c.crif,c.cnombre,c.cdireccion,c.ctelefono,c.ciafavor,c.ciafavor1,c.ciafavor2,c.cigrupo"
 
         Dim resp As Boolean = False
         Try

@@ -284,7 +284,7 @@ Partial Public Class ReportsAll
                 For Each dtr As DataRow In MyData.Rows
                     Dim producCode As String = dtr.Item("dv_code").ToString
                     Dim producName As String = dtr.Item("dv_details").ToString
-                    Dim deta67 As String = DevTaxNameSTR(Val(dtr.Item("dv_taxid").ToString))
+                    Dim NombreImpuesto As String = DevTaxNameSTR(Val(dtr.Item("dv_taxid").ToString))
 
                     Dim Tcostuni As Double = 0
                     ' These conversions use the current culture. A value that will not convert
@@ -329,13 +329,13 @@ Partial Public Class ReportsAll
 
                     ' The tax rate comes from the name looked up by dv_taxid, not from the stored
                     ' dv_taxvalue. For example, 85 at 16 gives 13.6.
-                    Dim IvaTotal As Double = (PrecioTotalD * DevTaxNowValorDbl(deta67) / 100)
+                    Dim IvaTotal As Double = (PrecioTotalD * DevTaxNowValorDbl(NombreImpuesto) / 100)
                     Dim Medi As Integer = Val(dtr.Item("dv_medida").ToString)
                     Dim IdDeparta As Integer = Val(dtr.Item("dv_iddeparta").ToString)
                     Dim Dctos As Integer = Val(dtr.Item("dv_cce").ToString)
                     Dim deptaSTR As String = DevolverDepartayMarcaSTR(0, IdDeparta)
 
-                    Lreports.Dbh.Rows.Add(producCode, producName, deptaSTR, Tcostuni, deta67, canti, PrecioTotalD, CostoTotal, IvaTotal, DevUniMedidaStr(Medi), Dctos)
+                    Lreports.Dbh.Rows.Add(producCode, producName, deptaSTR, Tcostuni, NombreImpuesto, canti, PrecioTotalD, CostoTotal, IvaTotal, DevUniMedidaStr(Medi), Dctos)
                 Next
                 Suma_Inf_ProdVendidosEnRango()
             End If

@@ -11,7 +11,7 @@ Partial Public Class ReportsAll
 
         ' Each slot holds the sum of grid column (slot + 7) for columns 7 to 24. Column 9 is never
         ' read, so slot 2 stays zero.
-        Dim morfi(20) As Double
+        Dim sumaColumnas(20) As Double
         Dim r As Integer
         Lreports.BorrarAqui()
 
@@ -20,64 +20,64 @@ Partial Public Class ReportsAll
             ' Cells that are not numeric, such as blanks, are skipped, so they count as zero
             ' rather than throwing in CDbl.
             If IsNumeric(Lreports.Dbh.Item(7, r).Value) Then
-                morfi(0) += CDbl(Lreports.Dbh.Item(7, r).Value)
+                sumaColumnas(0) += CDbl(Lreports.Dbh.Item(7, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(8, r).Value) Then
-                morfi(1) += CDbl(Lreports.Dbh.Item(8, r).Value)
+                sumaColumnas(1) += CDbl(Lreports.Dbh.Item(8, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(10, r).Value) Then
-                morfi(3) += CDbl(Lreports.Dbh.Item(10, r).Value)
+                sumaColumnas(3) += CDbl(Lreports.Dbh.Item(10, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(11, r).Value) Then
-                morfi(4) += CDbl(Lreports.Dbh.Item(11, r).Value)
+                sumaColumnas(4) += CDbl(Lreports.Dbh.Item(11, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(12, r).Value) Then
-                morfi(5) += CDbl(Lreports.Dbh.Item(12, r).Value)
+                sumaColumnas(5) += CDbl(Lreports.Dbh.Item(12, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(13, r).Value) Then
-                morfi(6) += CDbl(Lreports.Dbh.Item(13, r).Value)
+                sumaColumnas(6) += CDbl(Lreports.Dbh.Item(13, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(14, r).Value) Then
-                morfi(7) += CDbl(Lreports.Dbh.Item(14, r).Value)
+                sumaColumnas(7) += CDbl(Lreports.Dbh.Item(14, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(15, r).Value) Then
-                morfi(8) += CDbl(Lreports.Dbh.Item(15, r).Value)
+                sumaColumnas(8) += CDbl(Lreports.Dbh.Item(15, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(16, r).Value) Then
-                morfi(9) += CDbl(Lreports.Dbh.Item(16, r).Value)
+                sumaColumnas(9) += CDbl(Lreports.Dbh.Item(16, r).Value)
             End If
 
             If IsNumeric(Lreports.Dbh.Item(17, r).Value) Then
-                morfi(10) += CDbl(Lreports.Dbh.Item(17, r).Value)
+                sumaColumnas(10) += CDbl(Lreports.Dbh.Item(17, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(18, r).Value) Then
-                morfi(11) += CDbl(Lreports.Dbh.Item(18, r).Value)
+                sumaColumnas(11) += CDbl(Lreports.Dbh.Item(18, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(19, r).Value) Then
-                morfi(12) += CDbl(Lreports.Dbh.Item(19, r).Value)
+                sumaColumnas(12) += CDbl(Lreports.Dbh.Item(19, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(20, r).Value) Then
-                morfi(13) += CDbl(Lreports.Dbh.Item(20, r).Value)
+                sumaColumnas(13) += CDbl(Lreports.Dbh.Item(20, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(21, r).Value) Then
-                morfi(14) += CDbl(Lreports.Dbh.Item(21, r).Value)
+                sumaColumnas(14) += CDbl(Lreports.Dbh.Item(21, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(22, r).Value) Then
-                morfi(15) += CDbl(Lreports.Dbh.Item(22, r).Value)
+                sumaColumnas(15) += CDbl(Lreports.Dbh.Item(22, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(23, r).Value) Then
-                morfi(16) += CDbl(Lreports.Dbh.Item(23, r).Value)
+                sumaColumnas(16) += CDbl(Lreports.Dbh.Item(23, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(24, r).Value) Then
-                morfi(17) += CDbl(Lreports.Dbh.Item(24, r).Value)
+                sumaColumnas(17) += CDbl(Lreports.Dbh.Item(24, r).Value)
             End If
             ' Columns 32 and 33 fill slots 18 and 19. Slots 0 to 17 are the ones written to the
             ' labels.
             If IsNumeric(Lreports.Dbh.Item(32, r).Value) Then
-                morfi(18) += CDbl(Lreports.Dbh.Item(32, r).Value)
+                sumaColumnas(18) += CDbl(Lreports.Dbh.Item(32, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(33, r).Value) Then
-                morfi(19) += CDbl(Lreports.Dbh.Item(33, r).Value)
+                sumaColumnas(19) += CDbl(Lreports.Dbh.Item(33, r).Value)
             End If
 
         Next
@@ -102,25 +102,25 @@ Partial Public Class ReportsAll
 
         ' Quantity labels pass mode 0 and go through FormatearTotalesenCantidades. Money labels
         ' pass mode 1 with DecTot decimals.
-        Lreports.lblp1.Text = FormatearTotalesenCantidades(My_Formati(morfi(0), 3, 0))
-        Lreports.lblp2.Text = My_Formati(morfi(1), DecTot, 1)
-        Lreports.lblp3.Text = FormatearTotalesenCantidades(My_Formati(morfi(3), 3, 0))
-        Lreports.lblp4.Text = My_Formati(morfi(4), DecTot, 1)
-        Lreports.lblp5.Text = FormatearTotalesenCantidades(My_Formati(morfi(5), 3, 0))
-        Lreports.lblp6.Text = My_Formati(morfi(6), DecTot, 1)
-        Lreports.lblp7.Text = FormatearTotalesenCantidades(My_Formati(morfi(7), 3, 0))
-        Lreports.lblp8.Text = My_Formati(morfi(8), DecTot, 1)
-        Lreports.lblp9.Text = FormatearTotalesenCantidades(My_Formati(morfi(9), 3, 0))
-        Lreports.lblp10.Text = My_Formati(morfi(10), DecTot, 1)
+        Lreports.lblp1.Text = FormatearTotalesenCantidades(My_Formati(sumaColumnas(0), 3, 0))
+        Lreports.lblp2.Text = My_Formati(sumaColumnas(1), DecTot, 1)
+        Lreports.lblp3.Text = FormatearTotalesenCantidades(My_Formati(sumaColumnas(3), 3, 0))
+        Lreports.lblp4.Text = My_Formati(sumaColumnas(4), DecTot, 1)
+        Lreports.lblp5.Text = FormatearTotalesenCantidades(My_Formati(sumaColumnas(5), 3, 0))
+        Lreports.lblp6.Text = My_Formati(sumaColumnas(6), DecTot, 1)
+        Lreports.lblp7.Text = FormatearTotalesenCantidades(My_Formati(sumaColumnas(7), 3, 0))
+        Lreports.lblp8.Text = My_Formati(sumaColumnas(8), DecTot, 1)
+        Lreports.lblp9.Text = FormatearTotalesenCantidades(My_Formati(sumaColumnas(9), 3, 0))
+        Lreports.lblp10.Text = My_Formati(sumaColumnas(10), DecTot, 1)
 
-        Lreports.lblp11.Text = FormatearTotalesenCantidades(My_Formati(morfi(11), 3, 0))
-        Lreports.lblp12.Text = My_Formati(morfi(12), DecTot, 1)
-        Lreports.lblp13.Text = My_Formati(morfi(13), DecTot, 1)
+        Lreports.lblp11.Text = FormatearTotalesenCantidades(My_Formati(sumaColumnas(11), 3, 0))
+        Lreports.lblp12.Text = My_Formati(sumaColumnas(12), DecTot, 1)
+        Lreports.lblp13.Text = My_Formati(sumaColumnas(13), DecTot, 1)
 
-        Lreports.lblp14.Text = FormatearTotalesenCantidades(My_Formati(morfi(14), 3, 0))
-        Lreports.lblp15.Text = My_Formati(morfi(15), DecTot, 1)
-        Lreports.lblp16.Text = FormatearTotalesenCantidades(My_Formati(morfi(16), 3, 0))
-        Lreports.lblp17.Text = My_Formati(morfi(17), DecTot, 1)
+        Lreports.lblp14.Text = FormatearTotalesenCantidades(My_Formati(sumaColumnas(14), 3, 0))
+        Lreports.lblp15.Text = My_Formati(sumaColumnas(15), DecTot, 1)
+        Lreports.lblp16.Text = FormatearTotalesenCantidades(My_Formati(sumaColumnas(16), 3, 0))
+        Lreports.lblp17.Text = My_Formati(sumaColumnas(17), DecTot, 1)
     End Sub
     ''' <summary>
     ''' Sums currency operations, split by the sign in column 5, into income, expense and net totals
@@ -131,7 +131,7 @@ Partial Public Class ReportsAll
         Dim r As Integer
 
         If Lreports.Dbh.RowCount = 0 Then Exit Sub
-        Dim morfi(7) As Double
+        Dim sumaColumnas(7) As Double
         Dim Tmon, Tcam, tab As Double
         Lreports.BorrarAqui()
 
@@ -149,14 +149,14 @@ Partial Public Class ReportsAll
             ' Only an exact "+" counts as income. Any other value, including an empty cell, falls
             ' into the expense totals.
             If Lreports.Dbh.Item(5, r).Value = "+" Then
-                morfi(0) += Tmon
-                morfi(1) += Tcam
+                sumaColumnas(0) += Tmon
+                sumaColumnas(1) += Tcam
                 ' Slots 2 and 5 count operations, not amounts.
-                morfi(2) += 1
+                sumaColumnas(2) += 1
             Else
-                morfi(3) += Tmon
-                morfi(4) += Tcam
-                morfi(5) += 1
+                sumaColumnas(3) += Tmon
+                sumaColumnas(4) += Tcam
+                sumaColumnas(5) += 1
             End If
         Next
         Lreports.lbl1.Text = "Ingresos"
@@ -175,25 +175,25 @@ Partial Public Class ReportsAll
         Lreports.lbl13.Text = "Cambio Promedio " + Mone.ToString
 
         ' The count is a Double and is converted to text implicitly, without My_Formati.
-        Lreports.lblp1.Text = morfi(2)
-        Lreports.lblp2.Text = My_Formati(morfi(0), DecTot, 1)
-        Lreports.lblp3.Text = My_Formati(morfi(1), DecTot, 1)
+        Lreports.lblp1.Text = sumaColumnas(2)
+        Lreports.lblp2.Text = My_Formati(sumaColumnas(0), DecTot, 1)
+        Lreports.lblp3.Text = My_Formati(sumaColumnas(1), DecTot, 1)
         ' Average rate is the converted total divided by the currency total, e.g. 3650 / 100 =
         ' 36.5. A zero currency total is Double division, so it gives Infinity or NaN instead of
         ' throwing.
-        tab = morfi(1) / morfi(0)
+        tab = sumaColumnas(1) / sumaColumnas(0)
         Lreports.lblp4.Text = My_Formati(tab, DecTot, 1)
 
-        Lreports.lblp6.Text = morfi(5)
-        Lreports.lblp7.Text = My_Formati(morfi(3), DecTot, 1)
-        Lreports.lblp8.Text = My_Formati(morfi(4), DecTot, 1)
-        tab = morfi(4) / morfi(3)
+        Lreports.lblp6.Text = sumaColumnas(5)
+        Lreports.lblp7.Text = My_Formati(sumaColumnas(3), DecTot, 1)
+        Lreports.lblp8.Text = My_Formati(sumaColumnas(4), DecTot, 1)
+        tab = sumaColumnas(4) / sumaColumnas(3)
         Lreports.lblp9.Text = My_Formati(tab, DecTot, 1)
 
-        Lreports.lblp10.Text = morfi(2) + morfi(5)
-        Lreports.lblp11.Text = My_Formati(morfi(0) - morfi(3), DecTot, 1)
-        Lreports.lblp12.Text = My_Formati(morfi(1) - morfi(4), DecTot, 1)
-        tab = (morfi(1) + morfi(4)) / (morfi(0) + morfi(3))
+        Lreports.lblp10.Text = sumaColumnas(2) + sumaColumnas(5)
+        Lreports.lblp11.Text = My_Formati(sumaColumnas(0) - sumaColumnas(3), DecTot, 1)
+        Lreports.lblp12.Text = My_Formati(sumaColumnas(1) - sumaColumnas(4), DecTot, 1)
+        tab = (sumaColumnas(1) + sumaColumnas(4)) / (sumaColumnas(0) + sumaColumnas(3))
         Lreports.lblp13.Text = My_Formati(tab, DecTot, 1)
 
     End Sub
@@ -203,26 +203,26 @@ Partial Public Class ReportsAll
     Private Sub SumaProductosvendidos()
         If Lreports.Dbh.RowCount = 0 Then Exit Sub
 
-        Dim morfi(18) As Double
+        Dim sumaColumnas(18) As Double
         Dim r As Integer
         Lreports.BorrarAqui()
 
         For r = 0 To Lreports.Dbh.Rows.Count - 1
             If IsNumeric(Lreports.Dbh.Item(7, r).Value) Then
-                morfi(0) += CDbl(Lreports.Dbh.Item(7, r).Value)
+                sumaColumnas(0) += CDbl(Lreports.Dbh.Item(7, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(8, r).Value) Then
-                morfi(1) += CDbl(Lreports.Dbh.Item(8, r).Value)
+                sumaColumnas(1) += CDbl(Lreports.Dbh.Item(8, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(9, r).Value) Then
-                morfi(2) += CDbl(Lreports.Dbh.Item(9, r).Value)
+                sumaColumnas(2) += CDbl(Lreports.Dbh.Item(9, r).Value)
             End If
             '----- de 10 a 17
             If IsNumeric(Lreports.Dbh.Item(18, r).Value) Then
-                morfi(4) += CDbl(Lreports.Dbh.Item(18, r).Value)
+                sumaColumnas(4) += CDbl(Lreports.Dbh.Item(18, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(19, r).Value) Then
-                morfi(5) += CDbl(Lreports.Dbh.Item(19, r).Value)
+                sumaColumnas(5) += CDbl(Lreports.Dbh.Item(19, r).Value)
             End If
         Next
 
@@ -236,16 +236,16 @@ Partial Public Class ReportsAll
 
         ' This quantity uses 3 decimals but skips FormatearTotalesenCantidades, unlike the other
         ' routines.
-        Lreports.lblp1.Text = My_Formati(morfi(0), 3, 0)
+        Lreports.lblp1.Text = My_Formati(sumaColumnas(0), 3, 0)
         Lreports.lblp2.Text = ""
         ' Cost comes from column 9 and sales before tax from column 8, so the label order differs
         ' from the column order.
-        Lreports.lblp3.Text = My_Formati(morfi(2), DecTot, 1)
-        Lreports.lblp4.Text = My_Formati(morfi(1), DecTot, 1)
-        Lreports.lblp5.Text = My_Formati(morfi(5), DecTot, 1)
+        Lreports.lblp3.Text = My_Formati(sumaColumnas(2), DecTot, 1)
+        Lreports.lblp4.Text = My_Formati(sumaColumnas(1), DecTot, 1)
+        Lreports.lblp5.Text = My_Formati(sumaColumnas(5), DecTot, 1)
         ' Sales including tax is the pre-tax total plus the tax total, e.g. 1000 + 160 = 1160.
-        Lreports.lblp6.Text = My_Formati(morfi(1) + morfi(5), DecTot, 1)
-        Lreports.lblp7.Text = My_Formati(morfi(4), DecTot, 1)
+        Lreports.lblp6.Text = My_Formati(sumaColumnas(1) + sumaColumnas(5), DecTot, 1)
+        Lreports.lblp7.Text = My_Formati(sumaColumnas(4), DecTot, 1)
     End Sub
     ''' <summary>
     ''' Sums sales grouped by department or supplier from columns 2 to 5.
@@ -253,22 +253,22 @@ Partial Public Class ReportsAll
     Private Sub suma_DepMarProv_mensual()
         If Lreports.Dbh.RowCount = 0 Then Exit Sub
 
-        Dim morfi(18) As Double
+        Dim sumaColumnas(18) As Double
         Dim r As Integer
         Lreports.BorrarAqui()
 
         For r = 0 To Lreports.Dbh.Rows.Count - 1
             If IsNumeric(Lreports.Dbh.Item(2, r).Value) Then
-                morfi(0) += CDbl(Lreports.Dbh.Item(2, r).Value)
+                sumaColumnas(0) += CDbl(Lreports.Dbh.Item(2, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(3, r).Value) Then
-                morfi(1) += CDbl(Lreports.Dbh.Item(3, r).Value)
+                sumaColumnas(1) += CDbl(Lreports.Dbh.Item(3, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(4, r).Value) Then
-                morfi(2) += CDbl(Lreports.Dbh.Item(4, r).Value)
+                sumaColumnas(2) += CDbl(Lreports.Dbh.Item(4, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(5, r).Value) Then
-                morfi(3) += CDbl(Lreports.Dbh.Item(5, r).Value)
+                sumaColumnas(3) += CDbl(Lreports.Dbh.Item(5, r).Value)
             End If
 
         Next
@@ -281,38 +281,38 @@ Partial Public Class ReportsAll
 
         ' The quantity here is formatted with mode 1, while the other routines use mode 0 for
         ' quantities.
-        Lreports.lblp1.Text = FormatearTotalesenCantidades(My_Formati(morfi(0), 3, 1))
-        Lreports.lblp2.Text = My_Formati(morfi(1), DecTot, 1)
-        Lreports.lblp3.Text = My_Formati(morfi(2), DecTot, 1)
-        Lreports.lblp4.Text = My_Formati(morfi(3), DecTot, 1)
+        Lreports.lblp1.Text = FormatearTotalesenCantidades(My_Formati(sumaColumnas(0), 3, 1))
+        Lreports.lblp2.Text = My_Formati(sumaColumnas(1), DecTot, 1)
+        Lreports.lblp3.Text = My_Formati(sumaColumnas(2), DecTot, 1)
+        Lreports.lblp4.Text = My_Formati(sumaColumnas(3), DecTot, 1)
         ' Pre-tax sales (column 3) plus tax (column 5).
-        Lreports.lblp5.Text = My_Formati(morfi(1) + morfi(3), DecTot, 1)
+        Lreports.lblp5.Text = My_Formati(sumaColumnas(1) + sumaColumnas(3), DecTot, 1)
     End Sub
     ''' <summary>
     ''' Sums quantity, sales and cost of the best-selling items from columns 8 to 10.
     ''' </summary>
     Private Sub SumaMostSealed()
         If Lreports.Dbh.RowCount = 0 Then Exit Sub
-        Dim morfi(4) As Double
+        Dim sumaColumnas(4) As Double
         Dim r As Integer
         Lreports.BorrarAqui()
         For r = 0 To Lreports.Dbh.Rows.Count - 1
             If IsNumeric(Lreports.Dbh.Item(8, r).Value) Then
-                morfi(0) += CDbl(Lreports.Dbh.Item(8, r).Value)
+                sumaColumnas(0) += CDbl(Lreports.Dbh.Item(8, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(9, r).Value) Then
-                morfi(1) += CDbl(Lreports.Dbh.Item(9, r).Value)
+                sumaColumnas(1) += CDbl(Lreports.Dbh.Item(9, r).Value)
             End If
             If IsNumeric(Lreports.Dbh.Item(10, r).Value) Then
-                morfi(2) += CDbl(Lreports.Dbh.Item(10, r).Value)
+                sumaColumnas(2) += CDbl(Lreports.Dbh.Item(10, r).Value)
             End If
         Next
         Lreports.lbl1.Text = "T. Salidas"
         Lreports.lbl2.Text = "Total Salidas " + Mone.ToString
         Lreports.lbl3.Text = "Total Costo Sal. " + Mone.ToString
-        Lreports.lblp1.Text = FormatearTotalesenCantidades(My_Formati(morfi(0), 3, 0))
-        Lreports.lblp2.Text = My_Formati(morfi(1), DecTot, 1)
-        Lreports.lblp3.Text = My_Formati(morfi(2), DecTot, 1)
+        Lreports.lblp1.Text = FormatearTotalesenCantidades(My_Formati(sumaColumnas(0), 3, 0))
+        Lreports.lblp2.Text = My_Formati(sumaColumnas(1), DecTot, 1)
+        Lreports.lblp3.Text = My_Formati(sumaColumnas(2), DecTot, 1)
     End Sub
 
 End Class
