@@ -32,11 +32,11 @@ Partial Public Class PagoProveedores
             Dim arr As Int32() = New Int32() {0, 1, 2, 3, 4}
             Dim wid As Int32() = New Int32() {60, 200, 200, 100, 100}
             Dim wiAll As Int32() = New Int32() {0, 60, 200, 200, 100}
-            Dim aliii As Int32() = New Int32() {0, 1, 1, 1, 0}
+            Dim alineacion As Int32() = New Int32() {0, 1, 1, 1, 0}
             Dim sumatorias As String() = New String(4) {"", "", "", "", ""}
             Dim aWin As Int32() = New Int32() {60, 200, 200, 100, 100}
             ' The row count is passed as the last row index, RowCount - 1.
-            OpreportM.MadeReportPrinted(iNorma, DbHisPay, DbHisPay.RowCount - 1, "Lista de Pagos de Proveedores", lblProveedor.Text & " " & lblrifdescribe.Text, 6, 7, False, arr, wid, wiAll, aliii, sumatorias, aWin, 0, True)
+            OpreportM.MadeReportPrinted(iNorma, DbHisPay, DbHisPay.RowCount - 1, "Lista de Pagos de Proveedores", lblProveedor.Text & " " & lblrifdescribe.Text, 6, 7, False, arr, wid, wiAll, alineacion, sumatorias, aWin, 0, True)
         End If
     End Sub
     Private Sub TlPrint_Click(sender As Object, e As EventArgs) Handles TlPrint.Click
