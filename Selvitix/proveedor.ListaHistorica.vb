@@ -424,8 +424,8 @@ b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_gastos 
         If CDbl(lblaccion.Text) = 0 Then
             ' Action 0 is the only one that keeps this form open. It switches to the detail tab
             ' only when FindProvee finds the supplier.
-            Dim execipnde As Boolean = FindProvee(db1(0, slrow).Value, 0)
-            If execipnde = True Then
+            Dim encontrado As Boolean = FindProvee(db1(0, slrow).Value, 0)
+            If encontrado = True Then
                 TabControl1.SelectTab(1)
             End If
             Exit Sub
