@@ -1210,18 +1210,18 @@ Partial Public Class Reportes
                 Return False
             End If
         ElseIf key1 = 80 Then
-            ' jum becomes False only when the list was shown and nothing was picked. If
-            ' PrepararListados returns False, jum stays True and the report runs with an empty
+            ' seleccionValida becomes False only when the list was shown and nothing was picked. If
+            ' PrepararListados returns False, seleccionValida stays True and the report runs with an empty
             ' Yumanyitemp. Keys 81 and 84 follow the same rule.
-            Dim jum As Boolean = True
+            Dim seleccionValida As Boolean = True
             Yumanyitemp = ""
             If Listasimple.PrepararListados(12) = True Then
                 Listasimple.ShowDialog()
                 If Yumanyitemp = "" Then
-                    jum = False
+                    seleccionValida = False
                 End If
             End If
-            If jum = True Then
+            If seleccionValida = True Then
                 Dim dt As String = Format(fecha1.Day, "00") & "-" & Format(fecha1.Month, "00") & "-" & fecha1.Year
                 If Aloma.Inf_RepVitacoPorCajasUserMoneyI(dt, Yumanyitemp, 0) = True Then
                     Lreports.lbltitulor.Text = lbltitulo.Text & " " & Yumanyitemp
@@ -1238,15 +1238,15 @@ Partial Public Class Reportes
                 Return False
             End If
         ElseIf key1 = 81 Then
-            Dim jum As Boolean = True
+            Dim seleccionValida As Boolean = True
             Yumanyitemp = ""
             If Listasimple.PrepararListados(9) = True Then
                 Listasimple.ShowDialog()
                 If Yumanyitemp = "" Then
-                    jum = False
+                    seleccionValida = False
                 End If
             End If
-            If jum = True Then
+            If seleccionValida = True Then
                 Dim dt As String = Format(fecha1.Day, "00") & "-" & Format(fecha1.Month, "00") & "-" & fecha1.Year
                 If Aloma.Inf_RepVitacoPorCajasUserMoneyI(dt, Yumanyitemp, 1) = True Then
                     Lreports.lbltitulor.Text = lbltitulo.Text & " " & Yumanyitemp
@@ -1307,15 +1307,15 @@ Partial Public Class Reportes
                 Return False
             End If
         ElseIf key1 = 84 Then
-            Dim jum As Boolean = True
+            Dim seleccionValida As Boolean = True
             Yumanyitemp = ""
             If Listasimple.PrepararListados(12) = True Then
                 Listasimple.ShowDialog()
                 If Yumanyitemp = "" Then
-                    jum = False
+                    seleccionValida = False
                 End If
             End If
-            If jum = True Then
+            If seleccionValida = True Then
                 Dim vo As New Espreports
                 Dim dt As String = Format(fecha1.Day, "00") & "-" & Format(fecha1.Month, "00") & "-" & fecha1.Year
                 If Aloma.Inf_RepVitacoPorCajasUserMoneyI(dt, Yumanyitemp, 0) = True Then

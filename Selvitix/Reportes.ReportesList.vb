@@ -65,53 +65,53 @@ Partial Public Class Reportes
 
         LvReportes.Columns.Add("Reportes Principales", LvReportes.Width, HorizontalAlignment.Left)
 
-        ' Items(loeye) must point at the item just added, so loeye goes up by one after each
+        ' Items(indice) must point at the item just added, so indice goes up by one after each
         ' group.
-        Dim loeye As Integer = 0
+        Dim indice As Integer = 0
 
         LvReportes.Items.Add("Productos", 3)
         ' Subitem 1 is the group number passed to AReportes_List as worepor, subitem 2 the
         ' description, subitem 3 always 0.
-        LvReportes.Items(loeye).SubItems.Add(1)
-        LvReportes.Items(loeye).SubItems.Add("Muestra todos los reportes referente a productos")
-        LvReportes.Items(loeye).SubItems.Add(0)
+        LvReportes.Items(indice).SubItems.Add(1)
+        LvReportes.Items(indice).SubItems.Add("Muestra todos los reportes referente a productos")
+        LvReportes.Items(indice).SubItems.Add(0)
 
-        loeye += 1
+        indice += 1
 
         LvReportes.Items.Add("Servicios", 6)
-        LvReportes.Items(loeye).SubItems.Add(2)
-        LvReportes.Items(loeye).SubItems.Add("Muestra todos los reportes referente a servicios")
-        LvReportes.Items(loeye).SubItems.Add(0)
+        LvReportes.Items(indice).SubItems.Add(2)
+        LvReportes.Items(indice).SubItems.Add("Muestra todos los reportes referente a servicios")
+        LvReportes.Items(indice).SubItems.Add(0)
 
-        loeye += 1
+        indice += 1
         LvReportes.Items.Add("Libros", 0)
-        LvReportes.Items(loeye).SubItems.Add(3)
-        LvReportes.Items(loeye).SubItems.Add("Muestra todos los reportes referente a libros legales")
-        LvReportes.Items(loeye).SubItems.Add(0)
-        loeye += 1
+        LvReportes.Items(indice).SubItems.Add(3)
+        LvReportes.Items(indice).SubItems.Add("Muestra todos los reportes referente a libros legales")
+        LvReportes.Items(indice).SubItems.Add(0)
+        indice += 1
         LvReportes.Items.Add("Seguridad", 4)
-        LvReportes.Items(loeye).SubItems.Add(4)
-        LvReportes.Items(loeye).SubItems.Add("Muestra todos los reportes referente a Seguridad")
-        LvReportes.Items(loeye).SubItems.Add(0)
-        loeye += 1
+        LvReportes.Items(indice).SubItems.Add(4)
+        LvReportes.Items(indice).SubItems.Add("Muestra todos los reportes referente a Seguridad")
+        LvReportes.Items(indice).SubItems.Add(0)
+        indice += 1
         LvReportes.Items.Add("Gerencial", 7)
-        LvReportes.Items(loeye).SubItems.Add(5)
-        LvReportes.Items(loeye).SubItems.Add("Muestra todos los reportes gerenciales")
-        LvReportes.Items(loeye).SubItems.Add(0)
-        loeye += 1
+        LvReportes.Items(indice).SubItems.Add(5)
+        LvReportes.Items(indice).SubItems.Add("Muestra todos los reportes gerenciales")
+        LvReportes.Items(indice).SubItems.Add(0)
+        indice += 1
         LvReportes.Items.Add("Pagos y Cobros", 1)
-        LvReportes.Items(loeye).SubItems.Add(6)
-        LvReportes.Items(loeye).SubItems.Add("Muestra todos los reportes referente a movimientos de dinero")
-        LvReportes.Items(loeye).SubItems.Add(0)
-        loeye += 1
+        LvReportes.Items(indice).SubItems.Add(6)
+        LvReportes.Items(indice).SubItems.Add("Muestra todos los reportes referente a movimientos de dinero")
+        LvReportes.Items(indice).SubItems.Add(0)
+        indice += 1
 
         ' The Licores group, number 7, is listed only when ManejaLicores is set.
         If ManejaLicores = True Then
             LvReportes.Items.Add("Licores", 8)
-            LvReportes.Items(loeye).SubItems.Add(7)
-            LvReportes.Items(loeye).SubItems.Add("Muestra todos los reportes vinculados a licores")
-            LvReportes.Items(loeye).SubItems.Add(0)
-            loeye += 1
+            LvReportes.Items(indice).SubItems.Add(7)
+            LvReportes.Items(indice).SubItems.Add("Muestra todos los reportes vinculados a licores")
+            LvReportes.Items(indice).SubItems.Add(0)
+            indice += 1
         End If
     End Sub
 
