@@ -84,10 +84,10 @@ Partial Public Class RecepcInven
             ' Single quotes are removed before the search runs.
             txtsearch.Text = Replace(txtsearch.Text, "'", "")  '***** sanea el searco
             If txtsearch.Text = "" Then Exit Sub
-            Majoni()
+            ValidarCodigoOC()
         End If
     End Sub
-    Public Sub Majoni()
+    Public Sub ValidarCodigoOC()
         Dim ecode As Short = 0
         txtcant.Enabled = False
         mnuincluirpeso.Enabled = False

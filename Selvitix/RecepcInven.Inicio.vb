@@ -149,12 +149,12 @@ Partial Public Class RecepcInven
         Slrow = db1.CurrentRow.Index
     End Sub
     ''' <summary>
-    ''' Loads the product code from column 1 of the stored row into the search box and runs Majoni.
+    ''' Loads the product code from column 1 of the stored row into the search box and runs ValidarCodigoOC.
     ''' </summary>
     Private Sub Subhacer()
         If db1.Rows.Count = 0 Then Exit Sub
         txtsearch.Text = db1.Item(1, Slrow).Value
-        Majoni()
+        ValidarCodigoOC()
     End Sub
     Private Sub db1_Click(sender As Object, e As EventArgs) Handles db1.Click
         Hacer()

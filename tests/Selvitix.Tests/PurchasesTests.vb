@@ -161,7 +161,7 @@ Public Class PurchasesTests
             r.ConOrdenDeCompraToolStripMenuItem.PerformClick()
             Assert.Equal(orden, Val(r.lblordencompra.Text))
             r.txtsearch.Text = "P001"
-            r.Majoni()
+            r.ValidarCodigoOC()
             r.txtcant.Text = "3"
             GetType(RecepcInven).GetMethod("Txtcant_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(r, {r.txtcant, New KeyPressEventArgs(ChrW(13))})
             r.YPrepararParaCargaPorComprasToolStripMenuItem.PerformClick()
