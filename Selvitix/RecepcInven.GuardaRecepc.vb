@@ -122,18 +122,18 @@ Partial Public Class RecepcInven
     Public Function EncontrarEnOC(ncode As String) As Boolean
         Dim i As Integer
 
-        Dim fonic As Boolean = False
+        Dim encontrado As Boolean = False
         For i = 0 To db1.RowCount - 1
             ' Only the search text is trimmed, so a grid code with surrounding spaces never
             ' matches. The first matching row wins, and its index is left in Slselect for Yesadd.
             If Trim(UCase(ncode)) = UCase(db1.Item(1, i).Value) Then
-                fonic = True
+                encontrado = True
                 Slselect = i
                 Exit For
             End If
         Next
 
-        Return fonic
+        Return encontrado
     End Function
     Friend Function BuscarPorProductosOC(bfind As String) As Boolean
         If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
