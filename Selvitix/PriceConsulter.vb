@@ -621,7 +621,7 @@ Public Class PriceConsulter
         ' Focus goes back to the search box so the next scan is typed into it.
         txtsearch.Focus()
     End Sub
-    Public Sub Shrga()
+    Public Sub CargarDatosEmpresa()
         lblname.Text = NombreEmpresa.ToString
         lblrif.Text = RifEmpresa.ToString
         lbldir.Text = DirEmpresa.ToString
@@ -670,7 +670,7 @@ Public Class PriceConsulter
 
     Private Sub priceconsulter_Load(sender As Object, e As EventArgs) Handles Me.Load
         UnClear()
-        Shrga()
+        CargarDatosEmpresa()
         ' The panel is collapsed to zero size instead of hidden, so txtsearch can still take focus
         ' and receive input unseen.
         Panel4.Height = 0
