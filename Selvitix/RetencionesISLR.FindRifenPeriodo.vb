@@ -292,14 +292,14 @@ Partial Public Class RetencionesISLR
         End If
     End Sub
 
-    Private Function Bque(ByVal ntemp As String) As Integer
+    Private Function BuscarFilaRecibo(ByVal ntemp As String) As Integer
         Dim i As Integer
 
         ' Returns the index of the last row whose column 16 (Numero Recibo) equals ntemp, or -1
         ' when there is none or the grid is empty.
-        Bque = -1
+        BuscarFilaRecibo = -1
         For i = 0 To DbDocsVinc.RowCount - 1
-            If ntemp = DbDocsVinc.Item(16, i).Value Then Bque = i
+            If ntemp = DbDocsVinc.Item(16, i).Value Then BuscarFilaRecibo = i
         Next
 
     End Function
@@ -311,7 +311,7 @@ Partial Public Class RetencionesISLR
     End Sub
     ''' <summary>
     ''' There are 26 columns, indexed 0 to 25. OpenRelacionesXVinc adds its values in this exact
-    ''' order, and Bque reads column 16 by index, so inserting or moving a column shifts both.
+    ''' order, and BuscarFilaRecibo reads column 16 by index, so inserting or moving a column shifts both.
     ''' </summary>
     Private Sub InicaColumnasVinculedAll()
 
