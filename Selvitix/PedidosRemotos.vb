@@ -147,16 +147,16 @@ Public Class PedidosRemotos
     Private Sub Db1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Db1.KeyPress
         If e.KeyChar = Chr(13) Then
             If Db1.RowCount = 0 Then Exit Sub
-            SuperMono()
+            SeleccionarPedido()
         End If
     End Sub
 
     Private Sub Db1_DoubleClick(sender As Object, e As EventArgs) Handles Db1.DoubleClick
         If Db1.Rows.Count = 0 Then Exit Sub
-        SuperMono()
+        SeleccionarPedido()
     End Sub
 
-    Private Sub SuperMono()
+    Private Sub SeleccionarPedido()
         If Db1.Rows.Count = 0 Then Exit Sub
         ' Processing stays disabled unless the chosen order has at least one item. Slrow comes
         ' from the last click or key release on Db1.
