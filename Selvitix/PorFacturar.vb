@@ -58,14 +58,14 @@ Public Class PorFacturar
     Private Sub db1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles db1.Click
         If db1.Rows.Count = 0 Then Exit Sub
         slrow = db1.CurrentRow.Index
-        superMono()
+        SeleccionarDocumento()
     End Sub
 
     Private Sub db1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles db1.KeyUp
         If db1.Rows.Count = 0 Then Exit Sub
         ' Runs on key release so arrow-key moves update the selection just as clicks do.
         slrow = db1.CurrentRow.Index
-        superMono()
+        SeleccionarDocumento()
     End Sub
 
     Private Sub db1_DoubleClick(sender As Object, e As EventArgs) Handles db1.DoubleClick
@@ -80,7 +80,7 @@ Public Class PorFacturar
         End If
     End Sub
 
-    Private Sub superMono()
+    Private Sub SeleccionarDocumento()
         If db1.Rows.Count = 0 Then Exit Sub
         tlfct.Enabled = True
         ' Indexes 0 and 5 are the Fecha and Pedido columns, in the order CargarDocLocal adds them.
