@@ -513,12 +513,9 @@ Partial Public Class Presupuestos
 
         Ivaimp = My_Formati(0, DecTot, 0)
 
-        Dim describerey As Double = edcto
         Dim delmananeno As Integer = 5
-        Dim Mps As Double = Mprec
-        Dim Mpb As Double = subto2
         AddGridItem(cant1, "SERVICIO", LimpiarCaracterStrangeSTR(describe), My_Formati(MMprec, DecTot, 1),
-                   My_Formati(Mps, DecTot, 1), My_Formati(Mpb, DecTot, 1), Loiva, TipoMedida, delmananeno, "UNI", 1, logarantia, 0, 0, "", "", describerey, 0)
+                   My_Formati(Mprec, DecTot, 1), My_Formati(subto2, DecTot, 1), Loiva, TipoMedida, delmananeno, "UNI", 1, logarantia, 0, 0, "", "", edcto, 0)
         AutosumaFac()
     End Sub
 
