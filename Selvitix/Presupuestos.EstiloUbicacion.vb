@@ -513,9 +513,9 @@ Partial Public Class Presupuestos
 
         Ivaimp = My_Formati(0, DecTot, 0)
 
-        Dim delmananeno As Integer = 5
+        Dim subtipo As Integer = 5
         AddGridItem(cant1, "SERVICIO", LimpiarCaracterStrangeSTR(describe), My_Formati(MMprec, DecTot, 1),
-                   My_Formati(Mprec, DecTot, 1), My_Formati(subto2, DecTot, 1), Loiva, TipoMedida, delmananeno, "UNI", 1, logarantia, 0, 0, "", "", edcto, 0)
+                   My_Formati(Mprec, DecTot, 1), My_Formati(subto2, DecTot, 1), Loiva, TipoMedida, subtipo, "UNI", 1, logarantia, 0, 0, "", "", edcto, 0)
         AutosumaFac()
     End Sub
 
