@@ -278,7 +278,7 @@ Partial Public Class ventas
                         txtsearch.Text = iDdeprod
 
                         If BuscaPorProductos(iDdeprod) = True Then
-                            txtcant.Text = My_Formati(CDbl(CantIdeprod), 3, 0)
+                            txtcant.Text = My_Formati(CantIdeprod, 3, 0)
 
                             If EmularQuanty() = False Then
                                 Cuantosokn = Cuantosokn + 1

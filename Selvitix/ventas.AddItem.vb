@@ -222,12 +222,12 @@ Partial Public Class ventas
             dbscpre = ModMain.My_Formati(dbscpre / Val("1." & Replace(Replace(Format(IVAcalculo, "00.00"), ",", ""), ".", "")), DecTot, 0)
         End If
 
-        X2 = ModMain.My_Formati(CDbl(dbscpre) * cant1, DecTot, 0)
+        X2 = ModMain.My_Formati(dbscpre * cant1, DecTot, 0)
 
         Dim costos As Double = ModMain.My_Formati(0.0, DecTot, 0)
 
-        Dim comis As Double = CDbl(ecomis)
-        Dim dctos As Double = CDbl(edcto)
+        Dim comis As Double = ecomis
+        Dim dctos As Double = edcto
 
 
         Dim multiseller As String = ""
@@ -257,14 +257,14 @@ Partial Public Class ventas
         ' The store keeps at most 200 characters of description and 70 of warranty, while the grid
         ' gets the full text. If storing fails, an incident is reported but the grid row is still
         ' added.
-        If ModMain.AddItemInPedido(Val(lblpedido.Text), Trim(Main.LblFecaja.Text), cant1, "SERVICIO", CStr(Microsoft.VisualBasic.Left(describe, 200)), CDbl(dbscpre), CDbl(X2), CStr(Loiva), TipoMedida, CStr(Strings.Left(logarantia, 70)), CStr("SERVICIOS"),
-                    CStr(""), CStr(""), CStr(""), CStr(""), CDbl(costos), CDbl(dctos), CDbl(comis), CStr(lblidcl.Text), CStr(Val(lblvendId.Text)), CStr(ModMain.YoSoy), 0, CInt(0), ldevmultiseller, CStr(""), CStr(lblmultiseller.Text), Val(lblubica.Text), Val(0),
-                    Val(0), CStr(""), 0.0, lblutcode.Text, "", 0.0, CShort(0), "", 0, Val(lblFacturacaTercerosPro.Text), itemsig, 0.0) = False Then
+        If ModMain.AddItemInPedido(Val(lblpedido.Text), Trim(Main.LblFecaja.Text), cant1, "SERVICIO", Microsoft.VisualBasic.Left(describe, 200), dbscpre, X2, Loiva, TipoMedida, Strings.Left(logarantia, 70), "SERVICIOS",
+                    "", "", "", "", costos, dctos, comis, lblidcl.Text, CStr(Val(lblvendId.Text)), ModMain.YoSoy, 0, 0, ldevmultiseller, "", lblmultiseller.Text, Val(lblubica.Text), Val(0),
+                    Val(0), "", 0.0, lblutcode.Text, "", 0.0, CShort(0), "", 0, Val(lblFacturacaTercerosPro.Text), itemsig, 0.0) = False Then
             ReportarInicidencia()
         End If
 
-        AddItemInRows(cant1, "SERVICIO", describe, ModMain.My_Formati(dbscpre, DecTot, 1), ModMain.My_Formati(X2, DecTot, 1), CStr(Loiva), TipoMedida, CStr(logarantia), "SERVICIO",
-                     "", "", costos, CInt(0), ldevmultiseller, "", Val(lblubica.Text), CDbl(dctos), CDbl(comis), multiseller, CStr(0), 0, 0, CStr(""), 1.0, CStr(""), 0.0, CInt(0), Val(lblFacturacaTercerosPro.Text), CStr(""), CStr(""), 0.0, CDbl(0.0), CInt(0), CStr(""), ModMain.My_Formati(lbscprecioOtraMoneda, DecTot, 1), ModMain.My_Formati(x2SubTotalOtraMoneda, DecTot, 1), 0, itemsig, 0.0)
+        AddItemInRows(cant1, "SERVICIO", describe, ModMain.My_Formati(dbscpre, DecTot, 1), ModMain.My_Formati(X2, DecTot, 1), Loiva, TipoMedida, logarantia, "SERVICIO",
+                     "", "", costos, 0, ldevmultiseller, "", Val(lblubica.Text), dctos, comis, multiseller, CStr(0), 0, 0, "", 1.0, "", 0.0, 0, Val(lblFacturacaTercerosPro.Text), "", "", 0.0, 0.0, 0, "", ModMain.My_Formati(lbscprecioOtraMoneda, DecTot, 1), ModMain.My_Formati(x2SubTotalOtraMoneda, DecTot, 1), 0, itemsig, 0.0)
 
         TrazasLogs("Inclusión de Item de Servicio" & "|" & "Pedido: " & lblpedido.Text & "|" & CStr(cant1) & " x " & LBLCODE.Text & " " & describe & " x " & ModMain.My_Formati(dbscpre, DecTot, 1))
         AutosumaFac()
@@ -293,7 +293,7 @@ ByVal ValorTax As Double, ByVal idmultiselling As Integer, ByVal naterceros As I
         ' shift.
         db1.Rows.Add(ModMain.My_Formati(nqtycant, mida4s4fact, 0), ncodido, Desccomp & ndescribe, ModMain.My_Formati(npreciox, DecTot, 1), My_Formati(nsubtotal, DecTot, 1), niva, nTipoMedida, ngarantia, ndeparament,
                           nOtros, nseriales,
-                          CDbl(ncostounitairo), CInt(nobligaSeriral), CInt(nsenalCCE), CStr(nvenceLote), CInt(nubica), CDbl(ndctosxuni), CDbl(ncomis), nlote, nfechaLote, CInt(ntalla), CInt(ncolor), npresentacionEmpaque, nqyempaque, utCode,
+                          ncostounitairo, nobligaSeriral, nsenalCCE, nvenceLote, nubica, ndctosxuni, ncomis, nlote, nfechaLote, ntalla, ncolor, npresentacionEmpaque, nqyempaque, utCode,
      ValorTax, idmultiselling, naterceros, nreferencia, nsubdeprta, ndevuelto, nlitros, ngrados, nespecie, ModMain.My_Formati(nPrecioDiviUni, DecTot, 1), ModMain.My_Formati(NprecioDiviTotal, DecTot, 1), nmonedapartaconsigna, nidcodeunico, nqtypiezas)
 
 
@@ -475,7 +475,7 @@ ByVal ValorTax As Double, ByVal idmultiselling As Integer, ByVal naterceros As I
         Dim empaque As String = ""
         If usomultiempaque = True Then
 
-            cantfactoramiento = CStr(lblqtyempaque.Text)
+            cantfactoramiento = lblqtyempaque.Text
             ' With a box of 12 units this appends " (Caja x 12 Unidad)" to the description.
             empaque = " (" & cmbempaque.Text & " x " & cantfactoramiento & " " & lbltipounidad.Text & ")"
 
@@ -529,8 +529,8 @@ ByVal ValorTax As Double, ByVal idmultiselling As Integer, ByVal naterceros As I
         Dim itemsig As String = ModMain.ItemCodeSignatureUnique()
 
         'la llamdora a la captura de cantidad de piezas solo aplica en la rutina addquanty y quanty2
-        If ModMain.AddItemInPedido(Val(lblpedido.Text), Trim(Main.LblFecaja.Text), Cuantos, LBLCODE.Text.ToUpper, CStr(mlblfind), CDbl(Dcatorcepre), CDbl(N1), CStr(lblivatipo.Text), CStr(lbltipounidad.Text), Strings.Left(lblgarantia.Text, 70), Strings.Left(lbldepartament.Text, 70), Strings.Left(lblsubdep.Text, 70), lblref.Text, CStr(lblextrax.Text), "",
-                            CDbl(N2), CDbl(Dcatorce2), CDbl(Dcatorce), CStr(Val(lblidcl.Text)), CStr(Val(lblvendId.Text)), ModMain.YoSoy, 0, Val(lblseriales.Text), ntipolote, Trim(lblnlote.Text), Trim(lblfechalote.Text), Val(lblubica.Text),
+        If ModMain.AddItemInPedido(Val(lblpedido.Text), Trim(Main.LblFecaja.Text), Cuantos, LBLCODE.Text.ToUpper, mlblfind, Dcatorcepre, N1, lblivatipo.Text, lbltipounidad.Text, Strings.Left(lblgarantia.Text, 70), Strings.Left(lbldepartament.Text, 70), Strings.Left(lblsubdep.Text, 70), lblref.Text, lblextrax.Text, "",
+                            N2, Dcatorce2, Dcatorce, CStr(Val(lblidcl.Text)), CStr(Val(lblvendId.Text)), ModMain.YoSoy, 0, Val(lblseriales.Text), ntipolote, Trim(lblnlote.Text), Trim(lblfechalote.Text), Val(lblubica.Text),
                             Val(lbllatalla.Text), Val(lblelcolor.Text), cmbempaque.Text, cantfactoramiento, lblutcode.Text, lblmultiseller.Text, CDbl(lbllitros.Text), Val(lblgrados.Text), lblespecie.Text, 0, Val(lblFacturacaTercerosPro.Text), itemsig, ntqtyPiezas) = False Then
             ' The grid row is still added after this message.
             MsgBox("Error al registrar producto en Pedido, Informe a su gerente acerca de este error", MsgBoxStyle.Exclamation, "Error al generar Pedido")
@@ -551,8 +551,8 @@ ByVal ValorTax As Double, ByVal idmultiselling As Integer, ByVal naterceros As I
             End If
             x2SubTotalOtraMoneda = ModMain.My_Formati(CDbl(lbscprecioOtraMoneda) * Cuantos, DecTot, 0)
         End If
-        AddItemInRows(Cuantos, LBLCODE.Text, CStr(mlblfind), ModMain.My_Formati(Dcatorcepre, DecTot, 1), ModMain.My_Formati(N1, DecTot, 1), CStr(lblivatipo.Text), CStr(lbltipounidad.Text), CStr(lblgarantia.Text), CStr(lbldepartament.Text),
-                      CStr(lblextrax.Text), "", N2, CInt(lblseriales.Text), ntipolote, "", Val(lblubica.Text), CDbl(Dcatorce2), CDbl(Dcatorce), Trim(lblnlote.Text), Trim(lblfechalote.Text), Val(lbllatalla.Text), Val(lblelcolor.Text), cmbempaque.Text, cantfactoramiento, lblutcode.Text, 0.0, Val(lblmultiseller.Text), Val(lblFacturacaTercerosPro.Text),
+        AddItemInRows(Cuantos, LBLCODE.Text, mlblfind, ModMain.My_Formati(Dcatorcepre, DecTot, 1), ModMain.My_Formati(N1, DecTot, 1), lblivatipo.Text, lbltipounidad.Text, lblgarantia.Text, lbldepartament.Text,
+                      lblextrax.Text, "", N2, CInt(lblseriales.Text), ntipolote, "", Val(lblubica.Text), Dcatorce2, Dcatorce, Trim(lblnlote.Text), Trim(lblfechalote.Text), Val(lbllatalla.Text), Val(lblelcolor.Text), cmbempaque.Text, cantfactoramiento, lblutcode.Text, 0.0, Val(lblmultiseller.Text), Val(lblFacturacaTercerosPro.Text),
                       lblref.Text, lblsubdep.Text, 0.0, CDbl(lbllitros.Text), Val(lblgrados.Text), lblespecie.Text, ModMain.My_Formati(lbscprecioOtraMoneda, DecTot, 1), ModMain.My_Formati(x2SubTotalOtraMoneda, DecTot, 1), 0, itemsig, ntqtyPiezas)
 
         TrazasLogs("Inclusión de Item Producto" & "|" & "Pedido: " & lblpedido.Text & "|" & CStr(Cuantos) & " x " & LBLCODE.Text & " " & mlblfind & " x " & ModMain.My_Formati(Dcatorcepre, DecTot, 1))
