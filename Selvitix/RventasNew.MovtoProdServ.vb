@@ -262,7 +262,7 @@ Partial Public Class RventasNew
                 Lreports.Dbh.Rows.Add(vplacodigo,
                                       Xproducto.NDescripcion,
                                       tDepartamentoMostrar,
-                                      My_Formati(CDbl(vNTotalSalidas), DevFormatoUnidadINT(Xproducto.Nmedida), 1), My_Formati(CDbl(tPrecioVenta), DecTot, 1), My_Formati(Xproducto.NPrecioVenta, DecTot, 1), My_Formati(vPrecioCosto, DevFormatoUnidadINT(Xproducto.Nmedida), 1), My_Formati(Vprecio, DecTot, 1), Xproducto.NtipoProducto, Xproducto.Nmedida, My_Formati(tPrecioreal, DecTot, 1), My_Formati(vNPreciocosto, DecTot, 1))
+                                      My_Formati(vNTotalSalidas, DevFormatoUnidadINT(Xproducto.Nmedida), 1), My_Formati(tPrecioVenta, DecTot, 1), My_Formati(Xproducto.NPrecioVenta, DecTot, 1), My_Formati(vPrecioCosto, DevFormatoUnidadINT(Xproducto.Nmedida), 1), My_Formati(Vprecio, DecTot, 1), Xproducto.NtipoProducto, Xproducto.Nmedida, My_Formati(tPrecioreal, DecTot, 1), My_Formati(vNPreciocosto, DecTot, 1))
 
                 TotalVentasOper += Xproducto.NTotalSalidas
                 TotalVentas1 += Xproducto.NPrecioVenta
