@@ -282,8 +282,8 @@ Public Class Rfinanciero
             Date1.Focus()
         ElseIf CmbMoving.Text = "MES ACTUAL" Then
             e1 = Inicio_del_Mes(Main.LblFecaja.Text)
-            Dim asdf = CDate(Main.LblFecaja.Text)
-            e2 = DateSerial(asdf.Year, asdf.Month, asdf.Day)
+            Dim FechaCaja = CDate(Main.LblFecaja.Text)
+            e2 = DateSerial(FechaCaja.Year, FechaCaja.Month, FechaCaja.Day)
         ElseIf CmbMoving.Text = "MES ANTERIOR" Then
             e1 = CDate(DateAdd(DateInterval.Month, -1, CDate(Main.LblFecaja.Text)).ToString)
             e1 = Inicio_del_Mes(e1)
