@@ -79,28 +79,28 @@ Public Class Tallysell
             retMisDatos = False
 
             If MyData.Rows.Count > 0 Then
-                Dim uuu, ncant As Integer
+                Dim fila, ncant As Integer
                 ncant = MyData.Rows.Count
                 Dim aTallas(ncant) As Integer
 
                 Dim anTEx As Integer
                 anTEx = 0
-                For uuu = 0 To ncant - 1 Step 1
+                For fila = 0 To ncant - 1 Step 1
                     ' The text is converted to Integer. A non-numeric size throws, and the Catch
                     ' returns False.
-                    aTallas(uuu) = MyData.Rows(uuu).Item("tcftalla").ToString
+                    aTallas(fila) = MyData.Rows(fila).Item("tcftalla").ToString
                 Next
                 CN_Close(CoN)
 
 
-                For uuu = 0 To ncant - 1 Step 1
+                For fila = 0 To ncant - 1 Step 1
                     ' Because the rows are sorted, skipping a value equal to the previous one
                     ' drops repeats (3, 3, 5 lists 3 and 5). anTEx starts at 0, so a size id of 0
                     ' is never listed.
-                    If anTEx <> aTallas(uuu) Then
-                        cmbtalla.Items.Add(DevTallaName(aTallas(uuu)))
+                    If anTEx <> aTallas(fila) Then
+                        cmbtalla.Items.Add(DevTallaName(aTallas(fila)))
                     End If
-                    anTEx = aTallas(uuu)
+                    anTEx = aTallas(fila)
                 Next
 
                 retMisDatos = True
@@ -195,20 +195,20 @@ Public Class Tallysell
 
             If MyData.Rows.Count > 0 Then
                 Dim auColores(MyData.Rows.Count - 1) As Integer
-                Dim uuu, alColor As Integer
-                For uuu = 0 To MyData.Rows.Count - 1 Step 1
-                    alColor = MyData.Rows(uuu).Item("tfccolor").ToString
+                Dim fila, alColor As Integer
+                For fila = 0 To MyData.Rows.Count - 1 Step 1
+                    alColor = MyData.Rows(fila).Item("tfccolor").ToString
 
-                    auColores(uuu) = alColor
+                    auColores(fila) = alColor
 
 
                 Next
 
                 CN_Close(CoN)
 
-                For uuu = 0 To UBound(auColores)
+                For fila = 0 To UBound(auColores)
                     Dim otColor As Integer
-                    otColor = Val(auColores(uuu))
+                    otColor = Val(auColores(fila))
                     cmbcolor1.Items.Add(DevColorName(otColor))
                 Next
 
