@@ -186,17 +186,17 @@ Partial Public Class TiendaVirtualForm
         If cmbtipodeprecio.Text = "Precio 2" Then Prix(0) = Prix(1)
         If cmbtipodeprecio.Text = "Precio 3" Then Prix(0) = Prix(2)
         If cmbtipodeprecio.Text = "Precio 4" Then Prix(0) = Prix(3)
-        Dim Ryid2yu As Double = DevMonedaValorcambioInternaDBL(DevMonedaSTR(Val(Prod.Item("pmoneydif").ToString)))
+        Dim ValorCambio As Double = DevMonedaValorcambioInternaDBL(DevMonedaSTR(Val(Prod.Item("pmoneydif").ToString)))
         For n As Integer = 0 To 3
-            Prix(n) = PriceInDifMoneyUPS(Prix(n), Ryid2yu)
+            Prix(n) = PriceInDifMoneyUPS(Prix(n), ValorCambio)
         Next
         If cmbmonedainweb.Text <> Mone.ToString Then
             Dim IDMonexs As Integer = 0
             If cmbmonedainweb.Text = Monex1.ToString Then IDMonexs = 1
             If cmbmonedainweb.Text = Monex2.ToString Then IDMonexs = 2
-            Ryid2yu = DevMonedaValorcambioDeCobroDBL(DevMonedaSTR(IDMonexs))
+            ValorCambio = DevMonedaValorcambioDeCobroDBL(DevMonedaSTR(IDMonexs))
             For n As Integer = 0 To 3
-                Prix(n) = PriceInDifMoneyDownS(Prix(n), Ryid2yu)
+                Prix(n) = PriceInDifMoneyDownS(Prix(n), ValorCambio)
             Next
         End If
         Return Prix

@@ -288,22 +288,22 @@ Partial Public Class TiendaVirtualForm
                 Dim dtco As Integer = Val(MyData.Rows(fila).Item("pmoneydif").ToString)
                 ' Prices are first converted with the internal rate of the currency that pmoneydif
                 ' names for this product.
-                Dim Ryid2yu As Double = DevMonedaValorcambioInternaDBL(DevMonedaSTR(dtco))
-                Prix1 = PriceInDifMoneyUPS(Prix1, Ryid2yu)
-                Prix2 = PriceInDifMoneyUPS(ren3, Ryid2yu)
-                Prix3 = PriceInDifMoneyUPS(ren4, Ryid2yu)
-                Prix4 = PriceInDifMoneyUPS(ren5, Ryid2yu)
+                Dim ValorCambio As Double = DevMonedaValorcambioInternaDBL(DevMonedaSTR(dtco))
+                Prix1 = PriceInDifMoneyUPS(Prix1, ValorCambio)
+                Prix2 = PriceInDifMoneyUPS(ren3, ValorCambio)
+                Prix3 = PriceInDifMoneyUPS(ren4, ValorCambio)
+                Prix4 = PriceInDifMoneyUPS(ren5, ValorCambio)
                 ' A second conversion uses the collection rate, and only when the web currency is
                 ' not Mone. If the combo text matches neither Monex1 nor Monex2, IDMonexs stays 0.
                 If cmbmonedainweb.Text <> Mone.ToString Then
                     Dim IDMonexs As Integer = 0
                     If cmbmonedainweb.Text = Monex1.ToString Then IDMonexs = 1
                     If cmbmonedainweb.Text = Monex2.ToString Then IDMonexs = 2
-                    Ryid2yu = DevMonedaValorcambioDeCobroDBL(DevMonedaSTR(IDMonexs))
-                    Prix1 = PriceInDifMoneyDownS(Prix1, Ryid2yu)
-                    Prix2 = PriceInDifMoneyDownS(Prix2, Ryid2yu)
-                    Prix3 = PriceInDifMoneyDownS(Prix3, Ryid2yu)
-                    Prix4 = PriceInDifMoneyDownS(Prix4, Ryid2yu)
+                    ValorCambio = DevMonedaValorcambioDeCobroDBL(DevMonedaSTR(IDMonexs))
+                    Prix1 = PriceInDifMoneyDownS(Prix1, ValorCambio)
+                    Prix2 = PriceInDifMoneyDownS(Prix2, ValorCambio)
+                    Prix3 = PriceInDifMoneyDownS(Prix3, ValorCambio)
+                    Prix4 = PriceInDifMoneyDownS(Prix4, ValorCambio)
                 End If
                 Dim der As Integer = 0
                 'revisar primero si el producto existe , viendo si esta borrado se actualiza caso contrario se inserta
