@@ -955,7 +955,7 @@ Public Class Tpay_GetDatosCard
 
         End If
 
-        Dim capppp As Decimal = Decimal.Parse(My_Formati(eMonto, DecTot, 0))
+        Dim MontoDecimal As Decimal = Decimal.Parse(My_Formati(eMonto, DecTot, 0))
 
         Dim nrotask As Integer = 0
 
@@ -967,7 +967,7 @@ Public Class Tpay_GetDatosCard
         Dim capuralMontoS As String
 
 
-        capuralMontoS = PrepararMontosDBLparaDB(capppp)
+        capuralMontoS = PrepararMontosDBLparaDB(MontoDecimal)
 
         ' CType from String parses with the current culture and throws InvalidCastException if the
         ' label text is not a date. The worker then reports e.Error.
