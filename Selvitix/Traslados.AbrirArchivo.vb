@@ -220,9 +220,9 @@ Partial Public Class Traslados
                         Exit Sub
                     Else
                         MsgBox("¡El producto a trasladar es Compuesto, para trasladarse deben separarse sus componentes", MsgBoxStyle.Information, "Trasladar producto compuesto")
-                        Dim huh As Int16
-                        huh = MsgBox("¿Desea separar el compuesto para ser trasladado?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Trasladar producto compuesto")
-                        If huh = vbNo Then Exit Sub
+                        Dim Respuesta As Int16
+                        Respuesta = MsgBox("¿Desea separar el compuesto para ser trasladado?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Trasladar producto compuesto")
+                        If Respuesta = vbNo Then Exit Sub
                         Dim EnCN As Int16 = Add_CombosINSeparate(lblcodigo.Text, CDbl(Txtcant.Text), Stab)
                         If EnCN <> 1 Then
                             MsgBox("¡No se pudo incluir todos los productos del compuesto!", MsgBoxStyle.Exclamation, "fallo al separar los producto del compuesto")
