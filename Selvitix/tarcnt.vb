@@ -39,7 +39,7 @@ Public Class tarcnt
     Friend Function SerieAccionesLocales(etipo1 As Int16) As Boolean
         DondeEstoy = etipo1
         Butok.Enabled = True
-        Dim raaa As Boolean
+        Dim Resultado As Boolean
         Dim Imenu As Boolean = False
         If etipo1 = 0 Then
             Me.Text = "Crear o Editar Tarjetas de Cuenta"
@@ -54,7 +54,7 @@ Public Class tarcnt
             Imenu = True
         End If
         ListarTarjetasd(Imenu)
-        Return raaa
+        Return Resultado
     End Function
 
     Private Sub Butok_Click(sender As System.Object, e As System.EventArgs) Handles Butok.Click
