@@ -228,7 +228,7 @@ Public Class tpay_others
         Dim acunaciona0 As Double = 0
         Dim acunaciona1 As Double = 0
         Dim acunaciona2 As Double = 0
-        Dim trigoentotak As Double = 0
+        Dim TotalAplica As Double = 0
         For f = 0 To Db1.Rows.Count - 1
             If IsNumeric(Db1.Item(4, f).Value) Then acumularNacionales += Db1.Item(4, f).Value
             If Db1.Item(6, f).Value = Monex1.ToString Then acunaciona0 += Db1.Item(7, f).Value
@@ -240,7 +240,7 @@ Public Class tpay_others
             If Val(LblMerchant.Tag) = 1 Then
                 Dim CamPagosTipo As New MchSePotocols
                 If CamPagosTipo.CompararInstrumentos(YesVpos, Db1.Item(5, f).Value) Then
-                    trigoentotak += Db1.Item(7, f).Value
+                    TotalAplica += Db1.Item(7, f).Value
                 End If
             End If
         Next
@@ -249,7 +249,7 @@ Public Class tpay_others
         lblFull1.Text = My_Formati(acunaciona0, DecTot, 0)
         lblFull2.Text = My_Formati(acunaciona1, DecTot, 0)
 
-        lblsubaplica1.Text = My_Formati(trigoentotak, DecTot, 0)
+        lblsubaplica1.Text = My_Formati(TotalAplica, DecTot, 0)
     End Sub
 
     Friend Function CArgaLosBancoseInstr(ByVal slo As Object) As Boolean
@@ -656,8 +656,8 @@ Public Class tpay_others
                 ' Closes automatically once listed plus previously paid reach the amount due.
                 ' Example: 100 due, 40 paid and 60 listed closes the dialog. With 50 listed, 10 is
                 ' prefilled instead.
-                Dim jkl As Double = lbltotalotros.Text + PagadoTot
-                If jkl >= masmount Then
+                Dim TotalPagado As Double = lbltotalotros.Text + PagadoTot
+                If TotalPagado >= masmount Then
                     Button1.PerformClick()
                 Else
                     Dim tvrs As Double = My_Formati(masmount - (lbltotalotros.Text + PagadoTot), DecTot, 0)
