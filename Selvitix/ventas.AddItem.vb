@@ -279,9 +279,9 @@ Partial Public Class ventas
 ByVal ncostounitairo As Double, ByVal nobligaSeriral As Integer, ByVal nsenalCCE As Integer, ByVal nvenceLote As String, ByVal nubica As Integer, ByVal ndctosxuni As Double, ByVal ncomis As Double, ByVal nlote As String, ByVal nfechaLote As String, ByVal ntalla As Integer, ByVal ncolor As Integer, ByVal npresentacionEmpaque As String, ByVal nqyempaque As Double, ByVal utCode As String,
 ByVal ValorTax As Double, ByVal idmultiselling As Integer, ByVal naterceros As Integer, ByVal nreferencia As String, ByVal nsubdeprta As String, ByVal ndevuelto As Double, ByVal nlitros As Double, ByVal ngrados As Integer, ByVal nespecie As String, ByVal nPrecioDiviUni As Double, ByVal NprecioDiviTotal As Double, ByVal nmonedapartaconsigna As Integer, ByVal nidcodeunico As String, ByVal nqtypiezas As Double)
 
-        Dim mida4s4fact As Short
+        Dim DecimalesUnidad As Short
         ' The quantity is shown with the number of decimals of its unit of measure.
-        mida4s4fact = CInt(ModMain.DevFormatoUnidadINT(nTipoMedida))
+        DecimalesUnidad = CInt(ModMain.DevFormatoUnidadINT(nTipoMedida))
 
         Dim Desccomp As String = ""
         ' The prefix goes only to the grid text, not to the stored order.
@@ -291,7 +291,7 @@ ByVal ValorTax As Double, ByVal idmultiselling As Integer, ByVal naterceros As I
         ' Column 0 holds the quantity, column 1 the code and column 13 nsenalCCE. ComprobarCodigo
         ' and VerificarRestriccionSimple read those indexes, so the argument order here must not
         ' shift.
-        db1.Rows.Add(ModMain.My_Formati(nqtycant, mida4s4fact, 0), ncodido, Desccomp & ndescribe, ModMain.My_Formati(npreciox, DecTot, 1), My_Formati(nsubtotal, DecTot, 1), niva, nTipoMedida, ngarantia, ndeparament,
+        db1.Rows.Add(ModMain.My_Formati(nqtycant, DecimalesUnidad, 0), ncodido, Desccomp & ndescribe, ModMain.My_Formati(npreciox, DecTot, 1), My_Formati(nsubtotal, DecTot, 1), niva, nTipoMedida, ngarantia, ndeparament,
                           nOtros, nseriales,
                           ncostounitairo, nobligaSeriral, nsenalCCE, nvenceLote, nubica, ndctosxuni, ncomis, nlote, nfechaLote, ntalla, ncolor, npresentacionEmpaque, nqyempaque, utCode,
      ValorTax, idmultiselling, naterceros, nreferencia, nsubdeprta, ndevuelto, nlitros, ngrados, nespecie, ModMain.My_Formati(nPrecioDiviUni, DecTot, 1), ModMain.My_Formati(NprecioDiviTotal, DecTot, 1), nmonedapartaconsigna, nidcodeunico, nqtypiezas)

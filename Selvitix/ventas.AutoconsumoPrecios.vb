@@ -50,24 +50,24 @@ Partial Public Class ventas
 
     Friend Function ProcesarUnAutoconsumoPorLaTotalidad(ByVal nname As String, ByVal nnexplica As String, ByVal nautoriza As String) As Boolean
         '
-        Dim iju As Integer
+        Dim fila As Integer
         Dim cprecio As Integer = 0
         Dim cerr As Integer = 0
         Dim sumtotprice, sumtotnewprice As Double
-        For iju = 0 To db1.RowCount - 1
+        For fila = 0 To db1.RowCount - 1
             Dim nnfac As Double = 1
             ' The factor from column 23 is applied only when it is above 1; 0, 1 or less counts as
             ' 1. Example: quantity 3 with factor 12 takes 36 units out of stock.
-            If CDbl(db1.Item(23, iju).Value) > 1 Then nnfac = CDbl(db1.Item(23, iju).Value)
-            Dim etipoprod As Integer = Val(db1.Item(13, iju).Value)
-            Dim nnquant As Double = db1.Item(0, iju).Value
-            Dim nnprice As Double = CDbl(My_Formati(db1.Item(11, iju).Value, DecTot, 0))
+            If CDbl(db1.Item(23, fila).Value) > 1 Then nnfac = CDbl(db1.Item(23, fila).Value)
+            Dim etipoprod As Integer = Val(db1.Item(13, fila).Value)
+            Dim nnquant As Double = db1.Item(0, fila).Value
+            Dim nnprice As Double = CDbl(My_Formati(db1.Item(11, fila).Value, DecTot, 0))
             ' Line total rounded to 3 decimals. Example: price 2.50 times 36 units gives 90.000.
             Dim nnewprice As Double = CDbl(My_Formati((nnprice * (nnquant * nnfac)), 3, 0))
             Dim ndonde As String = "EX"
             ' The location is "EX" for local stock, or "D" plus the deposit number from column 15.
             ' Example: 3 gives "D3".
-            If Val(db1.Item(15, iju).Value) > 0 Then ndonde = "D" & Val(db1.Item(15, iju).Value)
+            If Val(db1.Item(15, fila).Value) > 0 Then ndonde = "D" & Val(db1.Item(15, fila).Value)
             Select Case etipoprod
                 ' Types 1, 4 and 5 take nothing out of stock, but they are still reported below as
                 ' own consumption.
@@ -75,11 +75,11 @@ Partial Public Class ventas
                 Case Else
                     If etipoprod = 2 Then
                         'ejerce los descuentos en los productos dentro de un combo
-                        Pro.Des_Combos_Compromete(db1.Item(1, iju).Value, (nnquant * nnfac), Val(db1.Item(15, iju).Value))
+                        Pro.Des_Combos_Compromete(db1.Item(1, fila).Value, (nnquant * nnfac), Val(db1.Item(15, fila).Value))
                     Else
-                        Pro.Des_ComprometeProducts(db1.Item(1, iju).Value, (nnquant * nnfac), Val(db1.Item(15, iju).Value))
+                        Pro.Des_ComprometeProducts(db1.Item(1, fila).Value, (nnquant * nnfac), Val(db1.Item(15, fila).Value))
                     End If
-                    sumtotprice += db1.Item(0, iju).Value
+                    sumtotprice += db1.Item(0, fila).Value
                     sumtotnewprice += nnewprice
                     ' One adjustment number is drawn, on the first row that touches stock, and it
                     ' is shared by every later row. If every row is type 1, 4 or 5, it stays 0 and
@@ -88,12 +88,12 @@ Partial Public Class ventas
                     ' cerr counts rows for which EjercePrecion returned True, which means the
                     ' stock update succeeded. The adjustment file at the end is written only when
                     ' at least one row got this far.
-                    If EjercePrecion(cprecio, ndonde, db1.Item(1, iju).Value, db1.Item(2, iju).Value, (nnquant * nnfac), nnewprice, etipoprod, db1.Item(18, iju).Value, db1.Item(19, iju).Value, Val(db1.Item(20, iju).Value), Val(db1.Item(21, iju).Value)) Then cerr += 1
+                    If EjercePrecion(cprecio, ndonde, db1.Item(1, fila).Value, db1.Item(2, fila).Value, (nnquant * nnfac), nnewprice, etipoprod, db1.Item(18, fila).Value, db1.Item(19, fila).Value, Val(db1.Item(20, fila).Value), Val(db1.Item(21, fila).Value)) Then cerr += 1
             End Select
             '
-            Reportar_ConsumoPropio(db1, iju, db1.Item(0, iju).Value, nname, nnexplica, 0, "Pedido", Val(lblpedido.Text), nautoriza)
+            Reportar_ConsumoPropio(db1, fila, db1.Item(0, fila).Value, nname, nnexplica, 0, "Pedido", Val(lblpedido.Text), nautoriza)
 
-        Next iju
+        Next fila
         '
         'finalmente
         CrearVarios("delete from pedidos where jid=" & Val(lblpedido.Text) & "", 0)
@@ -171,26 +171,26 @@ Partial Public Class ventas
         Dim cprecio As Integer = 0
         Try
             FileOpen(1, archivo, OpenMode.Output)
-            Dim iju As Integer
-            For iju = 0 To db1.Rows.Count - 1
+            Dim fila As Integer
+            For fila = 0 To db1.Rows.Count - 1
                 ' Here column 23 multiplies the quantity as it stands, with no floor of 1. A
                 ' factor of 0 writes a quantity of 0.
-                Dim nnquant As Double = db1.Item(0, iju).Value * db1.Item(23, iju).Value
+                Dim nnquant As Double = db1.Item(0, fila).Value * db1.Item(23, fila).Value
                 prventas += nnquant
                 Dim ndonde As String = "Existencia Local"
-                If Val(db1.Item(15, iju).Value) > 0 Then ndonde = "Deposito " & Val(db1.Item(15, iju).Value)
-                Dim nnprice As Double = db1.Item(11, iju).Value * nnquant
+                If Val(db1.Item(15, fila).Value) > 0 Then ndonde = "Deposito " & Val(db1.Item(15, fila).Value)
+                Dim nnprice As Double = db1.Item(11, fila).Value * nnquant
                 ' Each grid row becomes one tab-separated line. The field positions are the record
                 ' layout, so adding or moving a field shifts every field after it.
                 PrintLine(1,
-                          db1.Item(1, iju).Value & vbTab & db1.Item(2, iju).Value & vbTab & 0 & vbTab &
+                          db1.Item(1, fila).Value & vbTab & db1.Item(2, fila).Value & vbTab & 0 & vbTab &
                           nnquant & vbTab &
                           My_Formati(0, DecTot, 1) &
                           vbTab & My_Formati(nnprice, DecTot, 1) & vbTab & Mone.ToString & vbTab &
-                          ndonde & vbTab & nmotivo & vbTab & Main.LblFecaja.Text & vbTab & db1.Item(6, iju).Value & vbTab & db1.Item(10, iju).Value & vbTab & db1.Item(10, iju).Value & vbTab &
-                          db1.Item(18, iju).Value & vbTab & db1.Item(19, iju).Value & vbTab & db1.Item(20, iju).Value & vbTab & db1.Item(21, iju).Value & vbTab & Val(db1.Item(13, iju).Value) & vbTab &
+                          ndonde & vbTab & nmotivo & vbTab & Main.LblFecaja.Text & vbTab & db1.Item(6, fila).Value & vbTab & db1.Item(10, fila).Value & vbTab & db1.Item(10, fila).Value & vbTab &
+                          db1.Item(18, fila).Value & vbTab & db1.Item(19, fila).Value & vbTab & db1.Item(20, fila).Value & vbTab & db1.Item(21, fila).Value & vbTab & Val(db1.Item(13, fila).Value) & vbTab &
                           My_Formati(0, DecTot, 1) & vbTab & My_Formati(0, DecTot, 1) & vbTab & My_Formati(0, DecTot, 1) & vbTab & My_Formati(0, DecTot, 1) & vbTab & ndondepasa & vbTab & DevTaxNowValorDbl(Monex1.ToString))
-            Next iju
+            Next fila
             FileClose(1)
             cprecio += 1
         Catch ex As Exception

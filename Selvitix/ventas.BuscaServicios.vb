@@ -407,11 +407,11 @@ Partial Public Class ventas
                 End If
             End If
             If NlimiteItems > 0 Then
-                Dim itextvaine As String = ""
-                If NlimiteconLotes Then itextvaine = " incluyendo la linea de Lotes"
+                Dim TextoLotes As String = ""
+                If NlimiteconLotes Then TextoLotes = " incluyendo la linea de Lotes"
                 ' True here means the document has already reached NlimiteItems.
                 If ComprobarItemsMaximosOnDoc(0) Then
-                    MsgBox("¡La items incluidos superan o igualan el maximo de Items para facturar" & itextvaine & "!", MsgBoxStyle.Exclamation, "Items supera el maximo permitido de " & NlimiteItems)
+                    MsgBox("¡La items incluidos superan o igualan el maximo de Items para facturar" & TextoLotes & "!", MsgBoxStyle.Exclamation, "Items supera el maximo permitido de " & NlimiteItems)
                     Return False
                 End If
             End If
