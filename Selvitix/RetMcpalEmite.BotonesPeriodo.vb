@@ -28,13 +28,13 @@ Partial Public Class RetMcpalEmite
         Dim dias As Date = CDate(datePeriodoDesde.Text)
         Dim dias1 As Date = CDate(datePeriodoHasta.Text)
         If TlAplicar.Text <> "Modificar Periodo" AndAlso (dias <= CDate(lbldesde.Text) Or dias <= CDate(lblhasta.Text)) Then
-            MsgBox("¡Las Fecha del Nuevo Periodo debe ser mayor a la del Periodo pasado!", 48, "Error de Fechas") : Exit Sub
+            MsgBox("¡Las Fecha del Nuevo Periodo debe ser mayor a la del Periodo pasado!", MsgBoxStyle.Exclamation, "Error de Fechas") : Exit Sub
         End If
         If dias1 <= dias Then
-            MsgBox("¡Las Fecha final del Nuevo Periodo debe ser mayor a la fecha de inicio!", 48, "Error de Fechas") : Exit Sub
+            MsgBox("¡Las Fecha final del Nuevo Periodo debe ser mayor a la fecha de inicio!", MsgBoxStyle.Exclamation, "Error de Fechas") : Exit Sub
         End If
         If dias1 >= DateAdd(DateInterval.Day, 32, dias) Then
-            MsgBox("¡No puede crear un Periodo mayor a un mes!", 48, "Error de Fechas") : Exit Sub
+            MsgBox("¡No puede crear un Periodo mayor a un mes!", MsgBoxStyle.Exclamation, "Error de Fechas") : Exit Sub
         End If
         If MsgBox("Confirme el Periodo de Impuestos (" & datePeriodoDesde.Text & " - " & datePeriodoHasta.Text & ")", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Periodo de Impuestos") = 7 Then Exit Sub
         If EjecutarConParametros("UPDATE preten SET imcplestadodia=1, imcplfecha1=@p0, imcplfecha2=@p1", FechaFormatedYMD(dias), FechaFormatedYMD(dias1)) = True Then
@@ -85,7 +85,7 @@ Partial Public Class RetMcpalEmite
 
     Private Sub TlConsultarHist_Click(sender As Object, e As EventArgs) Handles TlConsultarHist.Click
         If datedesde2.Value <= datedesde1.Value Or datedesde2.Value >= datePeriodoDesde.Value Then
-            MsgBox("¡No puede consultar el Periodo Actual!", 48, "Error de Fechas") : Exit Sub
+            MsgBox("¡No puede consultar el Periodo Actual!", MsgBoxStyle.Exclamation, "Error de Fechas") : Exit Sub
         End If
         OpenRelacionesMCplesHist(Replace(Strings.Left(datedesde1.Value, 10) + Strings.Left(datedesde2.Value, 10), "/", ""))
         SumarHere2()
@@ -98,7 +98,7 @@ Partial Public Class RetMcpalEmite
         m1.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If m1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                If ExportarReporteS(db2, Replace(datedesde1.Text, "/", "-") & " - " & Replace(datedesde2.Text, "/", "-"), m1.FileName, Label21.Text & vbTab & Label24.Text & vbTab & Label23.Text & vbTab & Label25.Text, vbTab, False) = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", 64, "Reporte Satisfactorio") Else MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, m1.Title)
+                If ExportarReporteS(db2, Replace(datedesde1.Text, "/", "-") & " - " & Replace(datedesde2.Text, "/", "-"), m1.FileName, Label21.Text & vbTab & Label24.Text & vbTab & Label23.Text & vbTab & Label25.Text, vbTab, False) = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio") Else MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, m1.Title)
             End If
         Catch ex As Exception
         End Try
