@@ -202,12 +202,12 @@ Partial Public Class RetencionesIVA
     Private Sub TlEditarComprobante_Click(sender As Object, e As EventArgs) Handles TlEditarComprobante.Click
         If lblcomprobante.Text = "" Then Exit Sub
         If lblestado.Text = "Finalizado" Then
-            MsgBox("¡Periodo finalizado!", 48, "Periodo Finalizado") : Exit Sub
+            MsgBox("¡Periodo finalizado!", MsgBoxStyle.Exclamation, "Periodo Finalizado") : Exit Sub
         End If
         If FindRetenINPeriodo(ClavePeriodo(), txtrif.Text, txtnum.Text, 0, 1) = False Then
-            MsgBox("¡Este documento No se encuentra en la relación del Periodo actual!" & vbNewLine & "¡No puede modificarse una retención fuera del Periodo actual!", 16, "Retención fuera de Periodo") : Exit Sub
+            MsgBox("¡Este documento No se encuentra en la relación del Periodo actual!" & vbNewLine & "¡No puede modificarse una retención fuera del Periodo actual!", MsgBoxStyle.Critical, "Retención fuera de Periodo") : Exit Sub
         End If
-        If MsgBox("¿Desea Modificar este comprobante de retención?", 36, "Comprobante " & lblcomprobante.Text) = 7 Then Exit Sub
+        If MsgBox("¿Desea Modificar este comprobante de retención?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Comprobante " & lblcomprobante.Text) = MsgBoxResult.No Then Exit Sub
         ' Lo ya retenido y el número de documento de antes: al guardar se devuelven y se reemplazan.
         txtnum.Tag = txtnum.Text : lblSumaRetenciones.Tag = CDbl(lblSumaRetenciones.Text)
         Mofica_aqui = True : lblcheck.Text = ""
@@ -274,26 +274,26 @@ Partial Public Class RetencionesIVA
         Try
             If openF1.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim cpdf1 As New dPdf
-                If cpdf1.RetencionIVA_PDF(openF1.FileName, MontarDatosReten(), TotalesReten(), DbDocsVinc) = True Then MsgBox("¡Exportado satisfactoriamente!", 64, "Archivo Exportado en PDF")
+                If cpdf1.RetencionIVA_PDF(openF1.FileName, MontarDatosReten(), TotalesReten(), DbDocsVinc) = True Then MsgBox("¡Exportado satisfactoriamente!", MsgBoxStyle.Information, "Archivo Exportado en PDF")
             End If
         Catch ex As Exception
-            MsgBox("¡Error al Exportar!", 48, "Error en PDF")
+            MsgBox("¡Error al Exportar!", MsgBoxStyle.Exclamation, "Error en PDF")
         End Try
     End Sub
 
     Private Sub btnenviar_Click(sender As Object, e As EventArgs) Handles btnenviar.Click
         If lblcomprobante.Text = "" Or Mofica_aqui Then Exit Sub
         If lblmail.Text = "" Then
-            MsgBox("¡El Sujeto a Retener No posee Ningún Correo Válido!" & vbNewLine & "Debe asignarle un correo valido en su perfil", 48, "Falta el Correo a Enviar") : Exit Sub
+            MsgBox("¡El Sujeto a Retener No posee Ningún Correo Válido!" & vbNewLine & "Debe asignarle un correo valido en su perfil", MsgBoxStyle.Exclamation, "Falta el Correo a Enviar") : Exit Sub
         End If
         Dim archivo As String = RutaLocal.ToString & "Retención " & IVApais.ToString & " " & lblcomprobante.Text & ".pdf"
         Dim cpdf2 As New dPdf
         If cpdf2.RetencionIVA_PDF(archivo, MontarDatosReten(), TotalesReten(), DbDocsVinc) Then
             Dim m1 As New Correo
             If m1.Enviar_correo(lblmail.Text, "Retención de " & IVApais.ToString & " " & lblcomprobante.Text, "Envío de Retención " & IVApais.ToString & " " & lblcomprobante.Text & vbNewLine & "Empresa: " & NombreEmpresa.ToString, archivo, "") Then
-                MsgBox("¡Retención Enviada Satisfactoriamente!", 64, "Envio de Retenciones")
+                MsgBox("¡Retención Enviada Satisfactoriamente!", MsgBoxStyle.Information, "Envio de Retenciones")
             Else
-                MsgBox("¡No se puede enviar el correo!", 48, "Envío de Retenciones")
+                MsgBox("¡No se puede enviar el correo!", MsgBoxStyle.Exclamation, "Envío de Retenciones")
             End If
         End If
     End Sub
@@ -310,21 +310,21 @@ Partial Public Class RetencionesIVA
 
     Private Sub DocumentosImportadosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DocumentosImportadosToolStripMenuItem.Click
         If OpenImports() = False Then
-            MsgBox("¡No existen Documentos Importados!", 64, "Documentos Importados") : Exit Sub
+            MsgBox("¡No existen Documentos Importados!", MsgBoxStyle.Information, "Documentos Importados") : Exit Sub
         End If
         Rimport.ShowDialog()
     End Sub
 
     Private Sub CorregirErroresEnLaFechaDelPeriodoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CorregirErroresEnLaFechaDelPeriodoToolStripMenuItem.Click
-        MsgBox("Esta opción Reestablece el Periodo de " & IVApais.ToString & " al Periodo anterior al actual", 64, "Modificar Periodo " & IVApais.ToString)
-        If MsgBox("¿Confirme que desea Cambiar el Periodo (" & lbldesde.Text & " - " & lblhasta.Text & ")" & vbNewLine & "¡El Periodo se reiniciará al anterior (" & datedesde1.Text & " - " & datedesde2.Text & ")!", 36, "Reiniciar Periodo") = 7 Then Exit Sub
+        MsgBox("Esta opción Reestablece el Periodo de " & IVApais.ToString & " al Periodo anterior al actual", MsgBoxStyle.Information, "Modificar Periodo " & IVApais.ToString)
+        If MsgBox("¿Confirme que desea Cambiar el Periodo (" & lbldesde.Text & " - " & lblhasta.Text & ")" & vbNewLine & "¡El Periodo se reiniciará al anterior (" & datedesde1.Text & " - " & datedesde2.Text & ")!", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Reiniciar Periodo") = MsgBoxResult.No Then Exit Sub
         Quien_es = "usuario"
         Seguro(88, "Forzar cierre de Periodo de IVA")
         If HrespA = False Then Exit Sub
         If EjecutarConParametros("UPDATE preten SET destadodia=1, fecha1=@p0, fecha2=@p1", FechaFormatedYMD(datedesde1.Text), FechaFormatedYMD(datedesde2.Text)) Then
             CargarConfiGLocal() : Periolocal()
             OpenRelaciones(ClavePeriodo())
-            MsgBox("¡Periodo Modificado satisfactoriamente!", 64, "Periodo Corregido")
+            MsgBox("¡Periodo Modificado satisfactoriamente!", MsgBoxStyle.Information, "Periodo Corregido")
         End If
     End Sub
 
@@ -364,7 +364,7 @@ Partial Public Class RetencionesIVA
                     Format(CDbl(spp(12, i).Value), "0.00") & vbTab & If(spp(17, i).Value = "", "0", spp(17, i).Value))
             Next
             FileClose(1)
-            MsgBox("¡Archivo generado satisfactoriamente!", 64, "Archivo de Retenciones")
+            MsgBox("¡Archivo generado satisfactoriamente!", MsgBoxStyle.Information, "Archivo de Retenciones")
             Return True
         Catch ex As Exception
             Errores_locales(Err.Number, ex.Message, "Archivo de Retenciones IVA")
