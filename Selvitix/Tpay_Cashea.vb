@@ -104,10 +104,10 @@ Public Class Tpay_Cashea
                         ' Any status other than SCAN_NOW leaves Verhecho False, so the form
                         ' closes.
                         If nc(1) = "SCAN_NOW" Then
-                            MsgBox("¡El cliente debe Escanear el Código QR ahora para continuar con el proceso!", 64, "Nueva Orden Creada")
+                            MsgBox("¡El cliente debe Escanear el Código QR ahora para continuar con el proceso!", MsgBoxStyle.Information, "Nueva Orden Creada")
                             ' 52 is Yes/No with an exclamation icon; 6 is Yes. Answering No leaves
                             ' Verhecho False and the form closes when shown.
-                            Dim resp As Int16 = MsgBox("Si ya escaneó el código QR Pulse SI para confirmar y continuar, de lo contrario pulse NO para salir", 52, "Esperando confirmación")
+                            Dim resp As Int16 = MsgBox("Si ya escaneó el código QR Pulse SI para confirmar y continuar, de lo contrario pulse NO para salir", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Esperando confirmación")
                             If resp = 6 Then
                                 uData = ncliente.CasheaConfirmarOrden(LblCedulaCliente.Text, CInt(Val(LblOrdenId.Text)))
                                 Dim nc1() As String = Split(uData, "|")
@@ -311,7 +311,7 @@ Public Class Tpay_Cashea
         ' Any other action text, including none selected, takes the cancel path.
         If cmbAcciones.Text = "Confirmar Orden" Then
             ' 36 is Yes/No with a question icon; 7 is No.
-            Dim ok As Short = MsgBox("¿Desea Confirmar la Operación con un Pago de incial de: " & CmbInstrumentoPay.Text & "?", 36, "Confirmar Pago y procesamiento de Orden por " & LblInicial.Text)
+            Dim ok As Short = MsgBox("¿Desea Confirmar la Operación con un Pago de incial de: " & CmbInstrumentoPay.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar Pago y procesamiento de Orden por " & LblInicial.Text)
             If ok = 7 Then Exit Sub
             ' PagiLosto is set only when the down payment was charged and recorded, so if approval
             ' fails and the user presses Aceptar again, the card is not charged a second time.
@@ -328,7 +328,7 @@ Public Class Tpay_Cashea
                 Exit Sub
             End If
         Else
-            Dim ok As Short = MsgBox("¿Desea Cancelar y anular esta orden?", 36, "Confirmar petición de anulación")
+            Dim ok As Short = MsgBox("¿Desea Cancelar y anular esta orden?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar petición de anulación")
             If ok = 7 Then Exit Sub
             If CancelarProceso() Then
                 MsgBox("Orden anulada Satisfactoriamente", MsgBoxStyle.Information, "Orden Nro. " & LblOrdenId.Text)
