@@ -4,13 +4,13 @@ Partial Public Class Traslados
 
     Private Sub cmdpr_Click(sender As Object, e As EventArgs) Handles cmdpr.Click
         If DbTrasl.Rows.Count = 0 Then Exit Sub
-        If comprobar_serialesT(DbTrasl) = True Then MsgBox("¡Debe especificar los seriales de los productos correspondientes!", 48, "Faltan seriales") : Exit Sub
+        If comprobar_serialesT(DbTrasl) = True Then MsgBox("¡Debe especificar los seriales de los productos correspondientes!", MsgBoxStyle.Exclamation, "Faltan seriales") : Exit Sub
         Dim donde As Short
         ' Style 36 is Yes/No with a question icon. A result of 7 is No.
-        donde = MsgBox("¿Desea ejecutar este " & LblFinalDestino.Text & "?", 36, "Trasladar productos")
+        donde = MsgBox("¿Desea ejecutar este " & LblFinalDestino.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Trasladar productos")
         If donde = 7 Then Exit Sub
         Main.UpdateHeres()
-        MsgBox("Importante: Si el producto a trasladar no tiene existencias al momento del traslado no se ejecutará el traslado de ese producto en específico!", 48, "Traslados sin existencia pueden dar error")
+        MsgBox("Importante: Si el producto a trasladar no tiene existencias al momento del traslado no se ejecutará el traslado de ese producto en específico!", MsgBoxStyle.Exclamation, "Traslados sin existencia pueden dar error")
         ' "//" is reserved as the receiver/branch separator stored below, so it is replaced in the
         ' receiver text first.
         txtreceptor.Text = Replace(txtreceptor.Text, "//", "-")
@@ -21,14 +21,14 @@ Partial Public Class Traslados
         ' Linea", and VerificarEtapa3. Local transfers use VerificarEtapa2.
         If NtipodeTraslado = 1 Then
             'Vamos con las verificaciones de traslado a sucursales
-            If LblIpaddersuc.Text = "" Then MsgBox("¡Faltan los datos de la Sucursal!", 48, "Traslados") : TabControl1.SelectTab(1) : Exit Sub
+            If LblIpaddersuc.Text = "" Then MsgBox("¡Faltan los datos de la Sucursal!", MsgBoxStyle.Exclamation, "Traslados") : TabControl1.SelectTab(1) : Exit Sub
             If LblModoSuc.Text <> "En Linea" Then
-                donde = MsgBox("¿Esta seguro de realizar un " & LblFinalDestino.Text & " en la modalidad <Sin Conexión>", 36, "Modalidad detectada Sin Conexión")
+                donde = MsgBox("¿Esta seguro de realizar un " & LblFinalDestino.Text & " en la modalidad <Sin Conexión>", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Modalidad detectada Sin Conexión")
                 If donde = 7 Then Exit Sub
             End If
-            If VerificarEtapa3() = False Then MsgBox("¡Fallo al verificar productos localmente", 48, "Error en validación") : Exit Sub
+            If VerificarEtapa3() = False Then MsgBox("¡Fallo al verificar productos localmente", MsgBoxStyle.Exclamation, "Error en validación") : Exit Sub
         Else
-            If VerificarEtapa2() = False Then MsgBox("¡Fallo al verificar productos localmente", 48, "Error en validación") : Exit Sub
+            If VerificarEtapa2() = False Then MsgBox("¡Fallo al verificar productos localmente", MsgBoxStyle.Exclamation, "Error en validación") : Exit Sub
         End If
 
         ' The transfer number is taken before applying, because both apply routines need it. It is
@@ -46,7 +46,7 @@ Partial Public Class Traslados
         ' moved, so the number is released and nothing is recorded.
         If REsultadotraslado = 0 Then
             DisminuirNumbers("l"c)
-            MsgBox("¡No se pudo Trasladar ningún Producto por Errores en traslado", 48, "Errores al " & LblFinalDestino.Text) : LblNroTrasladoOK.Text = "" : Exit Sub
+            MsgBox("¡No se pudo Trasladar ningún Producto por Errores en traslado", MsgBoxStyle.Exclamation, "Errores al " & LblFinalDestino.Text) : LblNroTrasladoOK.Text = "" : Exit Sub
         Else
             ' With transfer number 57 the results grid is saved as "...Cuentas\Tr57.dat".
             GuardarDatosGrid(DbResultadoTR, RutaMain.ToString & EmpFolder & "Cuentas\Tr" & Eltraslado & ".dat")
@@ -57,7 +57,7 @@ Partial Public Class Traslados
             ' "Deposito" and branch "Centro" is stored as "Deposito//Centro". Local transfers add
             ' nothing.
             If CrearTrasladoNuevo(Eltraslado, txtfecha.Text, TipoTraslado, cmbmotivotr.Text, txtextrastr.Text, txtemisor.Text, txtreceptor.Text & EsunaSucursal, "Origen Local", "Multiples destinos", txtdeparttr.Text, LblCantidades.Text, LblCostostrasladar.Text, 0, 0, txtbultosttr.Text, YoSoy, txtfirmatraslados.Text, txttransporttr.Text, txtpesotr.Text, 0) = False Then
-                MsgBox("¡Los productos fueron trasladados, pero no se pudo registrar el " & LblFinalDestino.Text & " Nro. " & Eltraslado & "!", 16, "Error al registrar " & LblFinalDestino.Text)
+                MsgBox("¡Los productos fueron trasladados, pero no se pudo registrar el " & LblFinalDestino.Text & " Nro. " & Eltraslado & "!", MsgBoxStyle.Critical, "Error al registrar " & LblFinalDestino.Text)
             End If
             ' Rows still in DbTrasl are the ones that were not transferred. An empty grid means
             ' everything moved, so both saved lists are deleted and the form is reset. Otherwise
@@ -251,10 +251,10 @@ Partial Public Class Traslados
         Quevamosaexportar = "Lista de Traslados en Proceso"
         ' Only tab state 1 exports the successful list. States 0 and 2 export the list in process.
         If NTabDonde = 1 Then
-            If DbResultadoTR.Rows.Count = 0 Then MsgBox("¡El listado de traslados satisfactorios no tiene registros!", 48, "Exportar") : Exit Sub
+            If DbResultadoTR.Rows.Count = 0 Then MsgBox("¡El listado de traslados satisfactorios no tiene registros!", MsgBoxStyle.Exclamation, "Exportar") : Exit Sub
             Quevamosaexportar = "Lista de Traslados Satisfactorios"
         Else
-            If DbTrasl.Rows.Count = 0 Then MsgBox("¡El listado de traslados en proceso no tiene registros!", 48, "Exportar") : Exit Sub
+            If DbTrasl.Rows.Count = 0 Then MsgBox("¡El listado de traslados en proceso no tiene registros!", MsgBoxStyle.Exclamation, "Exportar") : Exit Sub
         End If
 
         Dim RUTAF As New SaveFileDialog
@@ -274,9 +274,9 @@ Partial Public Class Traslados
                 End If
 
                 If REs = True Then
-                    MsgBox("¡Listado exportado satisfactoriamente!", 64, "Exportar")
+                    MsgBox("¡Listado exportado satisfactoriamente!", MsgBoxStyle.Information, "Exportar")
                 Else
-                    MsgBox("¡Imposible exportar información!", 48, "Exportar")
+                    MsgBox("¡Imposible exportar información!", MsgBoxStyle.Exclamation, "Exportar")
                 End If
             End If
         Catch ex As Exception
