@@ -312,9 +312,9 @@ Partial Public Class Vendedores
         Deposf.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         If Deposf.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If ExportarReporteS(Grid, If(Grid Is Db2, "Comisiones " & LblNombreVende.Text & " " & LblOpcione.Text, "Listado de Vendedores"), Deposf.FileName, "", vbTab, False) Then
-            MsgBox("¡Exportado satisfactoriamente!", 64, "Exportar")
+            MsgBox("¡Exportado satisfactoriamente!", MsgBoxStyle.Information, "Exportar")
         Else
-            MsgBox("¡Imposible exportar información!", 48, "Exportar")
+            MsgBox("¡Imposible exportar información!", MsgBoxStyle.Exclamation, "Exportar")
         End If
     End Sub
 
