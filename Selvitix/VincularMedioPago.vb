@@ -37,20 +37,20 @@ Public Class VincularMedioPago
         Else
 
             If Txtpedido.Text = "" Then
-                MsgBox("¡Debe definir un numero de pedido para vincular el medio de pago!", 48, "Falta el numero de pedido")
+                MsgBox("¡Debe definir un numero de pedido para vincular el medio de pago!", MsgBoxStyle.Exclamation, "Falta el numero de pedido")
                 Exit Sub
             End If
 
             ' Pasted text skips the KeyPress filter, so the order number is checked again here.
             If IsNumeric(Txtpedido.Text) = False Then
-                MsgBox("¡El un numero de pedido a vincular es incorrecto!", 48, "Numero de pedido incorrecto")
+                MsgBox("¡El un numero de pedido a vincular es incorrecto!", MsgBoxStyle.Exclamation, "Numero de pedido incorrecto")
                 Exit Sub
             End If
             iopcion = 0
 
         End If
         ' Style 36 is Yes/No with a question icon; a result of 7 means No, so nothing is changed.
-        Dim op As Short = MsgBox(Msg, 36, "Proceso de afectación de medio")
+        Dim op As Short = MsgBox(Msg, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Proceso de afectación de medio")
         If op = 7 Then Exit Sub
         Dim idmedio As Integer = Val(lblIDMedio.Text)
 
