@@ -134,7 +134,7 @@ Partial Public Class scanpalm
    Private Sub scanpalm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
       ' While inpross is set the close is cancelled so an adjustment cannot be cut off midway.
       If inpross = True Then
-          MsgBox("¡No puede cerrar, hasta finalizar la operación!", 48, "Salir del Módulo")
+          MsgBox("¡No puede cerrar, hasta finalizar la operación!", MsgBoxStyle.Exclamation, "Salir del Módulo")
           e.Cancel = True
 
       Else
@@ -187,7 +187,7 @@ Partial Public Class scanpalm
             Me.TabControl1.SelectTab(1)
 
         Else
-            MsgBox("¡Archivo no encontrado!", 48, "Error al recuperar archivo")
+            MsgBox("¡Archivo no encontrado!", MsgBoxStyle.Exclamation, "Error al recuperar archivo")
         End If
     End Sub
 
