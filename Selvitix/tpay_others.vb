@@ -92,7 +92,7 @@ Public Class tpay_others
             End If
         ElseIf ikey = "Egresosmultip" Then
             If cmbcuenta1.Items.Count = 0 Then
-                MsgBox("¡No hay cuentas bancarias registradas!", 48, "Sin cuentas definidas") : cmbcuenta1.Enabled = False
+                MsgBox("¡No hay cuentas bancarias registradas!", MsgBoxStyle.Exclamation, "Sin cuentas definidas") : cmbcuenta1.Enabled = False
             End If
             If LaUbica = "EGRESO" Or LaUbica = "EGRESO PA" Or LaUbica = "INGRESO SALDO PROVEEDOR" Or LaUbica = "PAGO DOCUMENTO" Or LaUbica = "PRESTAMO A EMPLEADO" Or LaUbica = "DEVOLUCIONES - NOTA DE CREDITO" Or LaUbica = "PAGO DOCUMENTO CONTADO" Or LaUbica = "PAGO DOCUMENTO GASTO CONTADO" Then
                 Me.Text = "RETIRAR, TRANSFERIR O DESCONTAR"
@@ -433,7 +433,7 @@ Public Class tpay_others
         ' Only rows approved through the terminal (status "Aprobado" with merchant flag 1) are
         ' locked. Manually added rows carry flag 0 and stay editable.
         If Db1.Item(9, slrow).Value = "Aprobado" And Val(Db1.Item(10, slrow).Value) = 1 Then
-            MsgBox("¡No puede editar un registro previamente Aprobado!", 48, "Imposible modificar registro") : Exit Sub
+            MsgBox("¡No puede editar un registro previamente Aprobado!", MsgBoxStyle.Exclamation, "Imposible modificar registro") : Exit Sub
         End If
         If Db1.Rows.Count = 1 Then
             Db1.Rows.Clear()
@@ -450,7 +450,7 @@ Public Class tpay_others
     Private Sub btnedit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnedit.Click
         If Db1.Rows.Count = 0 Then Exit Sub
         If Db1.Item(9, slrow).Value = "Aprobado" And Val(Db1.Item(10, slrow).Value) = 1 Then
-            MsgBox("¡No puede editar un registro previamente Aprobado!", 48, "Imposible modificar registro") : Exit Sub
+            MsgBox("¡No puede editar un registro previamente Aprobado!", MsgBoxStyle.Exclamation, "Imposible modificar registro") : Exit Sub
         End If
 
         date1.Text = Db1.Item(0, slrow).Value
@@ -618,22 +618,22 @@ Public Class tpay_others
         End If
         If Not IsNumeric(txtc1.Text) Then Exit Sub
         If cmbmoneda.Text = "" Then
-            MsgBox("Debe especificar una moneda válida", 48, "Datos incompletos")
+            MsgBox("Debe especificar una moneda válida", MsgBoxStyle.Exclamation, "Datos incompletos")
         ElseIf NnacionalTRansf = 1 And cmbmoneda.Text = Mone.ToString Then
-            MsgBox("Debe especificar una moneda distinta a " & Mone.ToString, 48, "Error en moneda por tipo de transacción")
+            MsgBox("Debe especificar una moneda distinta a " & Mone.ToString, MsgBoxStyle.Exclamation, "Error en moneda por tipo de transacción")
         ElseIf txtref1.Text = "" Then
-            MsgBox("Debe especificar el Número de Referencia", 48, "Datos incompletos")
+            MsgBox("Debe especificar el Número de Referencia", MsgBoxStyle.Exclamation, "Datos incompletos")
         Else
             ' A zero or negative amount is ignored without a message.
             If txtc1.Text <= 0 Then
             Else
                 If cmbmedio.Text = "Deposito en Cuenta" Or cmbmedio.Text = "Transferencia a Cuenta" Then
                     If cmbcuenta1.Text = "" Then
-                        MsgBox("¡Debe seleccionar la cuenta donde se realizó el abono!", 48, "Cuenta Incorrecta")
+                        MsgBox("¡Debe seleccionar la cuenta donde se realizó el abono!", MsgBoxStyle.Exclamation, "Cuenta Incorrecta")
                         Exit Sub
                     Else
                         If Val(lblidbanco1.Text) = 0 Then
-                            MsgBox("¡No hay ninguna cuenta valida seleccionada!", 48, "Cuenta inexistente") : Exit Sub
+                            MsgBox("¡No hay ninguna cuenta valida seleccionada!", MsgBoxStyle.Exclamation, "Cuenta inexistente") : Exit Sub
                         End If
                     End If
                 End If
@@ -679,7 +679,7 @@ Public Class tpay_others
         ' at 0, still closes.
         If CerrarsiFalta = 1 Then
             If lbltotalotros.Text > 0 And lbltotalotros.Text < masmount Then
-                MsgBox("El Valor total en " & cmbmedio.Text & " debe ser igual a " & My_Formati(masmount, DecTot, 1), 48, "Valor inferior al Total") : Exit Sub
+                MsgBox("El Valor total en " & cmbmedio.Text & " debe ser igual a " & My_Formati(masmount, DecTot, 1), MsgBoxStyle.Exclamation, "Valor inferior al Total") : Exit Sub
             End If
         End If
         ' A total above the amount due is refused only when CerrarsiFalta = 1, except for PagoCtrl
@@ -697,7 +697,7 @@ Public Class tpay_others
             End If
         End If
         If kiera = False Then
-            MsgBox("El Valor total en " & cmbmedio.Text & " No puede ser Mayor a " & My_Formati(masmount, DecTot, 1), 48, "Valor superior al total") : Exit Sub
+            MsgBox("El Valor total en " & cmbmedio.Text & " No puede ser Mayor a " & My_Formati(masmount, DecTot, 1), MsgBoxStyle.Exclamation, "Valor superior al total") : Exit Sub
         End If
 
         Dim dtsp As String = "" : Dim dtsp2 As String = ""
