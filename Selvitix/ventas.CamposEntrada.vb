@@ -17,18 +17,18 @@ Partial Public Class ventas
             ' In any mode other than plain "Ventas", closing is refused while the grid still has
             ' rows.
             If Text <> "Ventas" Then
-                MsgBox("¡Actualmente se está realizando un(a) " & Text & ", Devuelva todos los productos si desea salir!", 48, "Función deshabilitada")
+                MsgBox("¡Actualmente se está realizando un(a) " & Text & ", Devuelva todos los productos si desea salir!", MsgBoxStyle.Exclamation, "Función deshabilitada")
                 e.Cancel = True
                 Return
             End If
 
             Dim i As String
-            i = MsgBox("¿Desea guardar el pedido actual?", 36, "Pedidos")
+            i = MsgBox("¿Desea guardar el pedido actual?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Pedidos")
             ' And binds tighter than Or, so this reads as (required And no RIF) Or (required And
             ' no name). It runs after the question, so a missing customer blocks closing whatever
             ' the answer was.
             If exigeClienteVentas And TxtRif.Text = "" Or exigeClienteVentas And LblNcliente.Text = "" Then
-                MsgBox("¡Debe especificar un Cliente para continuar!", 48, "Datos imcompletos")
+                MsgBox("¡Debe especificar un Cliente para continuar!", MsgBoxStyle.Exclamation, "Datos imcompletos")
                 TxtRif.Focus()
                 e.Cancel = True
                 Return
@@ -114,7 +114,7 @@ Partial Public Class ventas
                 ' Codes shorter than 12 characters are rejected before the scale routine parses
                 ' them.
                 If Len(txtsearch.Text) < 12 Then
-                    MsgBox("El Código de Etiqueta Especificada debe tener 13 digitos", 48, "Lectura Inválida")
+                    MsgBox("El Código de Etiqueta Especificada debe tener 13 digitos", MsgBoxStyle.Exclamation, "Lectura Inválida")
                     Return
                 End If
 
@@ -123,7 +123,7 @@ Partial Public Class ventas
             ElseIf ComoBuscoAqui = 2 Then
 
                 If Len(txtsearch.Text) < 12 Then
-                    MsgBox("El Código de Ticket Especificado debe tener 13 digitos", 48, "Lectura Inválida")
+                    MsgBox("El Código de Ticket Especificado debe tener 13 digitos", MsgBoxStyle.Exclamation, "Lectura Inválida")
                     Return
                 End If
 
