@@ -159,7 +159,7 @@ Public Class Rfinanciero
                 If IsNumeric(Dbcaja.Item(9, kk).Value) Then
                     NdobaroFake2 = Dbcaja.Item(9, kk).Value
                 End If
-                Dim nniii As String = Dbcaja.Item(1, kk).Value
+                Dim NombreMedio As String = Dbcaja.Item(1, kk).Value
                 Dim n_Tipo_val As Integer = Val(Dbcaja.Item(6, kk).Value)
                 Dim IncluiDa As Boolean = True
 
@@ -181,7 +181,7 @@ Public Class Rfinanciero
                     ' throws, and the empty Catch ends the method with the totals grid still
                     ' empty. Medio id 0 is shared by the credit row from CargarRepCredits and by
                     ' any other id-0 payment, and the slot takes its name from the last such row.
-                    MyDbArrayNameMone(n_Tipo_val) = nniii
+                    MyDbArrayNameMone(n_Tipo_val) = NombreMedio
                     MyDbArrayTotales(n_Tipo_val) += Dobarofake
                     MyDbArrayTotales2(n_Tipo_val) += NdobaroFake2
                     ' The rates of all counted rows are summed here and divided by their count
