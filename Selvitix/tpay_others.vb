@@ -684,19 +684,19 @@ Public Class tpay_others
         End If
         ' A total above the amount due is refused only when CerrarsiFalta = 1, except for PagoCtrl
         ' and Egresosmultip with nothing due.
-        Dim kiera As Boolean = True
+        Dim TotalAceptado As Boolean = True
         If AquienLlamas = "PagoCtrl" And masmount = 0 Then
-            If CerrarsiFalta = 0 Then kiera = True
+            If CerrarsiFalta = 0 Then TotalAceptado = True
         ElseIf AquienLlamas = "Egresosmultip" And masmount = 0 Then
-            If CerrarsiFalta = 0 Then kiera = True
+            If CerrarsiFalta = 0 Then TotalAceptado = True
         Else
             If CerrarsiFalta = 0 Then
-                kiera = True
+                TotalAceptado = True
             Else
-                If lbltotalotros.Text > masmount Then kiera = False
+                If lbltotalotros.Text > masmount Then TotalAceptado = False
             End If
         End If
-        If kiera = False Then
+        If TotalAceptado = False Then
             MsgBox("El Valor total en " & cmbmedio.Text & " No puede ser Mayor a " & My_Formati(masmount, DecTot, 1), MsgBoxStyle.Exclamation, "Valor superior al total") : Exit Sub
         End If
 
