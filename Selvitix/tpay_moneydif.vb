@@ -131,13 +131,13 @@ Public Class tpay_moneydif
     ''' </summary>
     Private Sub Istok()
         Dim Faltacapos As Short
-        Dim cntsraf As Double = 0
+        Dim Cantidad As Double = 0
 
-        If IsNumeric(txtc1.Text) Then cntsraf = txtc1.Text
+        If IsNumeric(txtc1.Text) Then Cantidad = txtc1.Text
         If Not IsNumeric(txttasacambio.Text) Then txttasacambio.Text = 0
 
         If cmbmoneda.Text = "" Then Faltacapos += 1
-        lbltotalalcambio.Text = My_Formati(cntsraf * txttasacambio.Text, DecTot, 1)
+        lbltotalalcambio.Text = My_Formati(Cantidad * txttasacambio.Text, DecTot, 1)
         If lbltotalalcambio.Text <= 0 Then Faltacapos += 1
 
         If Faltacapos = 0 Then
