@@ -46,13 +46,13 @@ Public Class SellToCredit
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Sent as 1 only when the box is ticked.
-        Dim ifgt As Byte = 0
+        Dim ConIgtf As Byte = 0
 
         If ChkIgtfCalc.Checked Then
-            ifgt = 1
+            ConIgtf = 1
         End If
 
-        PagoNew.AdjudicarCredito(Nu1.Value, ifgt)
+        PagoNew.AdjudicarCredito(Nu1.Value, ConIgtf)
 
         Me.Close()
         Me.Dispose()
