@@ -353,12 +353,12 @@ Partial Public Class RetencionesIVA
         sfd.Filter = "Archivo de texto (*.txt) |*.txt"
         sfd.FileName = "Retenciones IVA " & sss1
         If sfd.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Function
-        Dim deed As Date = fdesde
+        Dim FechaDesde As Date = fdesde
         Try
             FileOpen(1, sfd.FileName, OpenMode.Output)
             For i = 0 To spp.Rows.Count - 1
                 If spp(20, i).Value = "ANULADO" Then Continue For
-                PrintLine(1, Replace(RifEmpresa.ToString, "-", "") & vbTab & deed.Year & Format(deed.Month, "00") & vbTab & FechaFormatedYMD(spp(2, i).Value) & vbTab & "C" & vbTab & spp(4, i).Value & vbTab &
+                PrintLine(1, Replace(RifEmpresa.ToString, "-", "") & vbTab & FechaDesde.Year & Format(FechaDesde.Month, "00") & vbTab & FechaFormatedYMD(spp(2, i).Value) & vbTab & "C" & vbTab & spp(4, i).Value & vbTab &
                     Replace(spp(5, i).Value, "-", "") & vbTab & spp(6, i).Value & vbTab & spp(7, i).Value & vbTab & Format(CDbl(spp(9, i).Value), "0.00") & vbTab & Format(CDbl(spp(11, i).Value), "0.00") & vbTab &
                     Format(CDbl(spp(15, i).Value), "0.00") & vbTab & If(spp(8, i).Value = "", "0", spp(8, i).Value) & vbTab & spp(0, i).Value & vbTab & Format(CDbl(spp(10, i).Value), "0.00") & vbTab &
                     Format(CDbl(spp(12, i).Value), "0.00") & vbTab & If(spp(17, i).Value = "", "0", spp(17, i).Value))
