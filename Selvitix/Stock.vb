@@ -1246,7 +1246,7 @@ Public Class Stock
                             Dim thePrice As Double = reader.GetDouble("cventa1")
                             Dim elDepaid As Integer = reader.GetInt32("pdepaid")
                             Dim Cantidadvar As Double = itemsqtyDet * Lacantidad
-                            Dim WheGArs As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
+                            Dim CostoTotal As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
                             If elDepaid <> 4 Then
                                 Dim haypero As Double = GET_ExistenceInUbicaTry(itemscode, FromWhere)
                                 If Cantidadvar > haypero Then
@@ -1287,7 +1287,7 @@ Public Class Stock
                             Dim thePrice As Double = reader.GetDouble("cventa1")
                             Dim elDepaid As Integer = reader.GetInt32("pdepaid")
                             Dim Cantidadvar As Double = itsqty * Lacantidad
-                            Dim WheGArs As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
+                            Dim CostoTotal As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
                             If elDepaid <> 4 Then
                                 Dim Resho As Integer = Set_ComprometeProducts(itscode, Cantidadvar, FromWhere, Nsines)
                                 If Resho <> 1 Then
@@ -1335,7 +1335,7 @@ Public Class Stock
                             Dim thePrice As Double = reader.GetDouble("cventa1")
                             Dim elDepaid As Integer = reader.GetInt32("pdepaid")
                             Dim Cantidadvar As Double = itsqty * Lacantidad
-                            Dim WheGArs As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
+                            Dim CostoTotal As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
                             If elDepaid <> 4 Then
                                 Dim Resho As Integer = Des_ComprometeProducts(itscode, Cantidadvar, FromWhere)
                                 If Resho <> 1 Then
@@ -1413,7 +1413,7 @@ Public Class Stock
                             Dim thePrice As Double = reader.GetDouble("cventa1")
                             Dim elDepaid As Integer = reader.GetInt32("pdepaid")
                             Dim Cantidadvar As Double = itsqty * Lacantidad
-                            Dim WheGArs As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
+                            Dim CostoTotal As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
                             Dim cargado As Boolean = elDepaid <> 4 AndAlso Set_RellenarExistenciasLocales(itscode)
                             hayque = Lexist
                             If FromWhere = 1 Then
@@ -1471,7 +1471,7 @@ Public Class Stock
                             Dim thePrice As Double = reader.GetDouble("cventa1")
                             Dim elDepaid As Integer = reader.GetInt32("pdepaid")
                             Dim Cantidadvar As Double = itsqty * Lacantidad
-                            Dim WheGArs As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
+                            Dim CostoTotal As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
                             If elDepaid <> 4 Then
                                 Dim Resho As Boolean = CrearVarios("UPDATE productos SET papartado=papartado+" & PrepararMontosDBLparaDB(Cantidadvar) & ",pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(Cantidadvar) & " WHERE pcode='" & itscode & "'", 0)
                                 If Resho = False Then
@@ -1518,7 +1518,7 @@ Public Class Stock
                             Dim thePrice As Double = reader.GetDouble("cventa1")
                             Dim elDepaid As Integer = reader.GetInt32("pdepaid")
                             Dim Cantidadvar As Double = itsqty * Lacantidad
-                            Dim WheGArs As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
+                            Dim CostoTotal As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
                             If elDepaid <> 4 Then
                                 Dim wherruta As String = "pexiste=pexiste"
                                 If FromWhere > 0 Then
@@ -1840,10 +1840,10 @@ Public Class Stock
                             Dim thePrice As Double = reader.GetDouble("cventa1")
                             Dim elDepaid As Integer = reader.GetInt32("pdepaid")
                             Dim Cantidadvar As Double = itsqty * Lacantidad
-                            Dim WheGArs As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
+                            Dim CostoTotal As Double = My_Formati(theCosto * Lacantidad, DecTot, 0)
 
                             Dim selactualizar As String = "pexiste=pexiste"
-                            Dim seleQty As String = "-" & PrepararMontosDBLparaDB(Cantidadvar) & ",pajustadox=pajustadox+" & PrepararMontosDBLparaDB(Cantidadvar) & ",ptotalajustado=ptotalajustado+" & PrepararMontosDBLparaDB(WheGArs)
+                            Dim seleQty As String = "-" & PrepararMontosDBLparaDB(Cantidadvar) & ",pajustadox=pajustadox+" & PrepararMontosDBLparaDB(Cantidadvar) & ",ptotalajustado=ptotalajustado+" & PrepararMontosDBLparaDB(CostoTotal)
                             If mSitio <> "EX" Then
                                 Dim lug As Integer = Val(mSitio.Remove(0, 1))
                                 Dim namel As String = "pdeposito" & lug
@@ -1852,7 +1852,7 @@ Public Class Stock
                             Dim totalsite As String = selactualizar & seleQty
                             Dim yescrear As Boolean = CrearVarios("UPDATE productos SET " & totalsite & " WHERE pcode='" & itscode & "'", 0)
                             If yescrear Then
-                                HistoricoMovimientosProductosDiarioLocaL(Main.LblFecaja.Text, itscode, "Autoconsumo o Ajuste por Combos", dnumero, My_Formati(Cantidadvar, 3, 0), My_Formati(WheGArs, DecTot, 0), 1, 0)
+                                HistoricoMovimientosProductosDiarioLocaL(Main.LblFecaja.Text, itscode, "Autoconsumo o Ajuste por Combos", dnumero, My_Formati(Cantidadvar, 3, 0), My_Formati(CostoTotal, DecTot, 0), 1, 0)
                             Else
                                 elloop += 1
                             End If
@@ -1954,8 +1954,8 @@ Public Class Stock
                             Dim thePrice As Double = reader.GetDouble("cventa1")
                             Dim elDepaid As Integer = reader.GetInt32("pdepaid")
                             Dim Cantidadvar As Double = itsqty * Lacantidad
-                            Dim WheGArs As Double = theCosto * Lacantidad
-                            Dim yescrear As Integer = Set_IngresoExistenciasProducts(itscode, Cantidadvar, WheGArs, mSitio, dnumero)
+                            Dim CostoTotal As Double = theCosto * Lacantidad
+                            Dim yescrear As Integer = Set_IngresoExistenciasProducts(itscode, Cantidadvar, CostoTotal, mSitio, dnumero)
                             If yescrear <> 1 Then
                                 elloop += 1
                             End If
