@@ -259,7 +259,7 @@ Partial Public Class TiendaVirtualForm
         Try
             MyAdapter.SelectCommand = MyCommand
             MyAdapter.Fill(MyData)
-            Dim gasp As Integer = 0
+            Dim NoActualizados As Integer = 0
             ' With zero rows the maximum is 0 and the loop does not run. The bar's last value is
             ' Rows.Count - 1.
             pb1.Maximum = MyData.Rows.Count
@@ -324,12 +324,12 @@ Partial Public Class TiendaVirtualForm
                     ' update.
                     strq2 = "Update " & txti0.Text.Trim & " SET " & txtdescribe.Text.Trim & "='" & EscaparTextoSql(Strings.Left(MyData.Rows(fila).Item("pdescribe").ToString, 200)) & "'," & txtdepartamento.Text.Trim & "='" & EscaparTextoSql(MyData.Rows(fila).Item("pdepartamento").ToString) & "'," & txtsubdepart.Text.Trim & "='" & EscaparTextoSql(MyData.Rows(fila).Item("psublinea").ToString) & "'," & txtclasifica.Text.Trim & "='" & EscaparTextoSql(MyData.Rows(fila).Item("psublineaa").ToString) & "'," & txtmarca.Text.Trim & "='" & EscaparTextoSql(MyData.Rows(fila).Item("pmarca").ToString) & "'," & txtextras.Text.Trim & "='" & EscaparTextoSql(MyData.Rows(fila).Item("pextras").ToString) & "'," & Txtprecio1.Text.Trim & "=" & PrepararMontosDBLparaDB(Prix1) & "," & Txtprecio2.Text.Trim & "=" & PrepararMontosDBLparaDB(Prix2) & "," & Txtprecio3.Text.Trim & "=" & PrepararMontosDBLparaDB(Prix3) & "," & Txtprecio4.Text.Trim & "=" & PrepararMontosDBLparaDB(Prix4) & "," & txtexistencia.Text.Trim & "=" & PrepararMontosDBLparaDB(cantTotal1) & "," & txttax.Text.Trim & "=" & Val(MyData.Rows(fila).Item("piva").ToString) & "," & txtobserva.Text.Trim & "='" & EscaparTextoSql(Strings.Left(MyData.Rows(fila).Item("pobservacion").ToString, 250)) & "'," & txtum.Text.Trim & "=" & Val(MyData.Rows(fila).Item("pmedida").ToString) & "," & txtref.Text.Trim & "='" & EscaparTextoSql(Strings.Left(MyData.Rows(fila).Item("preferencia").ToString, 15)) & "'," & txtgarantia.Text.Trim & "='" & EscaparTextoSql(Strings.Left(MyData.Rows(fila).Item("pgarantia").ToString, 50)) & "' where " & txtcode.Text.Trim & "='" & EscaparTextoSql(codep) & "';"
                 End If
-                ' Each product is sent on its own. A failed row is counted in gasp and does not
+                ' Each product is sent on its own. A failed row is counted in NoActualizados and does not
                 ' stop the loop. The return value counts only rows that succeeded.
                 If CrearVariosVirtualStore(txtweb1.Text, txtuser1.Text, txtport1.Text, txtpass1.Text, txtdatabase1.Text, strq2) = True Then
                     ActualizaProductos = ActualizaProductos + 1
                 Else
-                    gasp = gasp + 1 'producto no actualizado
+                    NoActualizados = NoActualizados + 1 'producto no actualizado
                 End If
                 pb1.Value = fila
             Next
