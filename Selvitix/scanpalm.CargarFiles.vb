@@ -75,8 +75,8 @@ Partial Public Class scanpalm
          ' "Deposito 7" becomes warehouse code "D7"; "Existencia Local" and "Sin Ubicación" keep
          ' "EX".
          If Strings.Left(lblubicac.Text, 2) = "De" Then
-            Dim desss = lblubicac.Text.Replace("Deposito ", "")
-            whe = "D" & Val(desss)
+            Dim NumDeposito = lblubicac.Text.Replace("Deposito ", "")
+            whe = "D" & Val(NumDeposito)
          End If
          Dim obj = New Stock
 
