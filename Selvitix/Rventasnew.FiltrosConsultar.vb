@@ -141,14 +141,14 @@ Partial Class RventasNew
 
         If alto.SelectedPath = Nothing Then Exit Sub
 
-        Dim risx As String = alto.SelectedPath
+        Dim RutaCarpeta As String = alto.SelectedPath
 
         ' Adds a trailing separator only when one is missing. For example, C:\Reportes becomes
         ' C:\Reportes\, while C:\ stays as it is.
-        If risx <> Nothing And Strings.Right(risx, 1) <> "\" Then risx &= "\"
+        If RutaCarpeta <> Nothing And Strings.Right(RutaCarpeta, 1) <> "\" Then RutaCarpeta &= "\"
 
-        If risx <> Nothing Then _
-           ExportarDocumentosIndividuales(risx)
+        If RutaCarpeta <> Nothing Then _
+           ExportarDocumentosIndividuales(RutaCarpeta)
 
 
     End Sub
@@ -275,13 +275,13 @@ Partial Class RventasNew
         If lblCriterio.Text = "Dirección" And TxtCriterio.Text = "" Then MsgBox("¡Especifique los datos de busqueda en la dirección!", vbExclamation, "Falta Criterio de Busqueda") : TxtCriterio.Focus() : Exit Sub
 
         If lblCriterio.Text = "Monto Determinado" Then
-            Dim mkv As Double = 0
+            Dim MontoLimite As Double = 0
             ' Text that is not numeric becomes 0 and is rejected below. "abc", "0" and "-5" fail,
             ' while "150.5" passes.
-            If IsNumeric(TxtCriterio.Text) = True Then mkv = CDbl(TxtCriterio.Text)
+            If IsNumeric(TxtCriterio.Text) = True Then MontoLimite = CDbl(TxtCriterio.Text)
 
             ' Zero and negative amounts are refused, so a limit query always has a positive bound.
-            If mkv <= 0 Then MsgBox("¡Especifique un monto Limite Válido para consultar!", vbExclamation, "Monto Limite incorrecto") : TxtCriterio.Focus() : Exit Sub
+            If MontoLimite <= 0 Then MsgBox("¡Especifique un monto Limite Válido para consultar!", vbExclamation, "Monto Limite incorrecto") : TxtCriterio.Focus() : Exit Sub
 
         End If
 
