@@ -120,7 +120,7 @@ Partial Public Class ventas
 
     Private Function EjercePrecion(ByVal elndoc As Integer, ByVal nubica As String, ByVal ecodajuste As String, ByVal edescribe As String, ByVal ncantidad As Double, ByVal nprices As Double, ByVal etipoprod As Short, ByVal nlote As String, ByVal nfechalote As String, ByVal ntalla As Integer, ByVal ncolores As Integer) As Boolean
 
-        Dim iww As Integer
+        Dim ResultadoAutoconsumo As Integer
         Dim cnt1 As Double = 0
         Dim ur1 As Double = ncantidad
         Dim unoerror As Integer = 0
@@ -131,13 +131,13 @@ Partial Public Class ventas
         If cnt1 > 0 Then
         Else
             If etipoprod = 2 Then
-                iww = Pro.Set_AutoconsumoCombos(ecodajuste, ur1, nprices, nubica, elndoc)
+                ResultadoAutoconsumo = Pro.Set_AutoconsumoCombos(ecodajuste, ur1, nprices, nubica, elndoc)
             Else
-                iww = Pro.Set_AutoconsumoProducts(ecodajuste, ur1, nprices, nubica, elndoc)
+                ResultadoAutoconsumo = Pro.Set_AutoconsumoProducts(ecodajuste, ur1, nprices, nubica, elndoc)
             End If
             ' Only a return value of exactly 1 counts as success. Any other value skips the lot,
             ' size/colour and report steps for this row.
-            If iww <> 1 Then
+            If ResultadoAutoconsumo <> 1 Then
                 unoerror += 1
             Else
                 Dim elotro As Short = 0

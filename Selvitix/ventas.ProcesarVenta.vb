@@ -145,15 +145,15 @@ Partial Public Class ventas
         PrecioSinIVa = db1.Item(3, Slrow).Value
         PrecioSiniva2 = db1.Item(4, Slrow).Value
         If PrecioSinIVa = 0 Then Exit Sub
-        Dim tasw As Double = DevTaxNowValorDbl(db1.Item(5, Slrow).Value)
+        Dim TasaImpuesto As Double = DevTaxNowValorDbl(db1.Item(5, Slrow).Value)
         Dim TextM As String = "Con " & IVApais.ToString & " Incluido"
         If YesIva = True Then
             ' Val always reads "." as the decimal point, so the comma or dot that Format may produce
-            ' is removed. Example: tasw 16 formats to "16,00", becomes "1.1600", and Val gives
+            ' is removed. Example: TasaImpuesto 16 formats to "16,00", becomes "1.1600", and Val gives
             ' 1.16. A rate of 8 gives 1.08. The "00.00" pattern keeps two integer digits, so this
             ' only holds for rates below 100.
-            PrecioSinIVa = My_Formati(PrecioSinIVa * Val("1." & Replace(Replace(Format(tasw, "00.00"), ",", ""), ".", "")), DecTot, 0)
-            PrecioSiniva2 = My_Formati(PrecioSiniva2 * Val("1." & Replace(Replace(Format(tasw, "00.00"), ",", ""), ".", "")), DecTot, 0)
+            PrecioSinIVa = My_Formati(PrecioSinIVa * Val("1." & Replace(Replace(Format(TasaImpuesto, "00.00"), ",", ""), ".", "")), DecTot, 0)
+            PrecioSiniva2 = My_Formati(PrecioSiniva2 * Val("1." & Replace(Replace(Format(TasaImpuesto, "00.00"), ",", ""), ".", "")), DecTot, 0)
             TextM = "Sin " & IVApais.ToString & " Incluido"
         End If
         Dim measage As String = db1.Item(6, Slrow).Value
@@ -280,9 +280,9 @@ Partial Public Class ventas
                 MsgBox("¡No hay ningún Cliente asignado!", MsgBoxStyle.Exclamation, "Debe existir un cliente para esta operación")
                 Exit Sub
             End If
-            Dim FCDALGO1 As String = "¿Desea procesar un apartado a: " & vbCrLf & LblNcliente.Text & "?"
+            Dim Pregunta As String = "¿Desea procesar un apartado a: " & vbCrLf & LblNcliente.Text & "?"
             Dim nre As Int16
-            nre = MsgBox(FCDALGO1, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Cliente ID # " & lblidcl.Text)
+            nre = MsgBox(Pregunta, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Cliente ID # " & lblidcl.Text)
             If nre = vbNo Then Exit Sub
             TrazasLogs("Inicia proceso de Apartado" & "|Pedido: " & lblpedido.Text & "|Procesado para Apartado x Monto Total " & Lbltotalventa.Text)
             ' The order's listing rows are deleted before the layaway is recorded. If either call
@@ -320,9 +320,9 @@ Partial Public Class ventas
                 MsgBox("¡No hay ningún Cliente asignado!", MsgBoxStyle.Exclamation, "Debe existir un cliente para esta operación")
                 Exit Sub
             End If
-            Dim FCDALGO1 As String = "¿Desea procesar este pedido de Consignación al Cliente: " & LblNcliente.Text & "?"
+            Dim Pregunta As String = "¿Desea procesar este pedido de Consignación al Cliente: " & LblNcliente.Text & "?"
             Dim nre As Int16
-            nre = MsgBox(FCDALGO1, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Cliente ID # " & lblidcl.Text)
+            nre = MsgBox(Pregunta, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Cliente ID # " & lblidcl.Text)
             If nre = vbNo Then Exit Sub
             TrazasLogs("Inicio proceso de Consignación" & "|Pedido: " & lblpedido.Text & "|Procesando Consignación x Monto Total " & Lbltotalventa.Text)
             ConsignaProcess.lblidcliente.Text = Val(lblidcl.Text)
