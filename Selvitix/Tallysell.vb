@@ -55,15 +55,15 @@ Public Class Tallysell
 
         ' The stock column depends on the location. With nubica 0 it is tfexiste; with 3 it is
         ' tfexiste3. Only an Integer is appended, so only digits reach the column name.
-        Dim sweand As String = "tfexiste"
+        Dim CampoExistencia As String = "tfexiste"
         If nubica > 0 Then
-            sweand = "tfexiste" & nubica
+            CampoExistencia = "tfexiste" & nubica
         End If
 
         ' Only sizes with stock above zero are returned. They are sorted, so repeated sizes come
         ' out next to each other.
         Dim stTock1 As String = "Select tcftalla from tycolorfull where " _
-        & "tcfcod =@tcfcod and " & sweand & "> 0 order by tcftalla ASC;"
+        & "tcfcod =@tcfcod and " & CampoExistencia & "> 0 order by tcftalla ASC;"
 
         MyCommand.CommandText = stTock1
         MyCommand.Parameters.Clear()
