@@ -54,30 +54,30 @@ Public Class Tpay_Cashea
                         ' comma goes before the last two digits, e.g. "123450" becomes "1234,50".
                         ' A field shorter than two characters makes Remove throw; text that does
                         ' not parse leaves the amount at 0.
-                        Dim ploo As String = nRets(6).Remove(nRets(6).Length - 2, 2) + "," + Strings.Right(nRets(6), 2)
+                        Dim MontoTexto As String = nRets(6).Remove(nRets(6).Length - 2, 2) + "," + Strings.Right(nRets(6), 2)
                         Dim PPun As Double = 0
-                        If IsNumeric(ploo) Then
-                            PPun = CDbl(ploo)
+                        If IsNumeric(MontoTexto) Then
+                            PPun = CDbl(MontoTexto)
                         End If
                         LblInicial.Text = My_Formati(PPun, DecTot, 1)
-                        ploo = nRets(8).Remove(nRets(8).Length - 2, 2) + "," + Strings.Right(nRets(8), 2)
+                        MontoTexto = nRets(8).Remove(nRets(8).Length - 2, 2) + "," + Strings.Right(nRets(8), 2)
                         PPun = 0
-                        If IsNumeric(ploo) Then
-                            PPun = CDbl(ploo)
+                        If IsNumeric(MontoTexto) Then
+                            PPun = CDbl(MontoTexto)
                         End If
                         LblInicialDiv.Text = My_Formati(PPun, DecTot, 1)
 
-                        ploo = nRets(12).Remove(nRets(12).Length - 2, 2) + "," + Strings.Right(nRets(12), 2)
+                        MontoTexto = nRets(12).Remove(nRets(12).Length - 2, 2) + "," + Strings.Right(nRets(12), 2)
                         PPun = 0
-                        If IsNumeric(ploo) Then
-                            PPun = CDbl(ploo)
+                        If IsNumeric(MontoTexto) Then
+                            PPun = CDbl(MontoTexto)
                         End If
                         LblaFinanciar.Text = My_Formati(PPun, DecTot, 1)
 
-                        ploo = nRets(9).Remove(nRets(9).Length - 2, 2) + "," + Strings.Right(nRets(9), 2)
+                        MontoTexto = nRets(9).Remove(nRets(9).Length - 2, 2) + "," + Strings.Right(nRets(9), 2)
                         PPun = 0
-                        If IsNumeric(ploo) Then
-                            PPun = CDbl(ploo)
+                        If IsNumeric(MontoTexto) Then
+                            PPun = CDbl(MontoTexto)
                         End If
                         LblaFinanciarDiv.Text = My_Formati(PPun, DecTot, 1)
 
@@ -115,10 +115,10 @@ Public Class Tpay_Cashea
                                     If nc1(0) = "200" Then
                                         ' SITEF amounts are parsed as sent, without the
                                         ' implied-cents step used for Megasoft.
-                                        Dim ploo As String = nc1(12)
+                                        Dim MontoTexto As String = nc1(12)
                                         Dim PPun As Double = 0
-                                        If IsNumeric(ploo) Then
-                                            PPun = CDbl(ploo)
+                                        If IsNumeric(MontoTexto) Then
+                                            PPun = CDbl(MontoTexto)
                                         End If
                                         LblInicial.Text = My_Formati(PPun, DecTot, 1)
                                         ' The local exchange rate is the fallback; a numeric rate
@@ -127,16 +127,16 @@ Public Class Tpay_Cashea
                                         If IsNumeric(nc1(9)) Then
                                             TasaCLiente = CDbl(nc1(9))
                                         End If
-                                        ploo = nc1(14)
+                                        MontoTexto = nc1(14)
                                         PPun = 0
-                                        If IsNumeric(ploo) Then
-                                            PPun = CDbl(ploo)
+                                        If IsNumeric(MontoTexto) Then
+                                            PPun = CDbl(MontoTexto)
                                         End If
                                         LblInicialDiv.Text = My_Formati(PPun, DecTot, 1)
-                                        ploo = nc1(8)
+                                        MontoTexto = nc1(8)
                                         PPun = 0
-                                        If IsNumeric(ploo) Then
-                                            PPun = CDbl(ploo)
+                                        If IsNumeric(MontoTexto) Then
+                                            PPun = CDbl(MontoTexto)
                                         End If
                                         LblaFinanciarDiv.Text = My_Formati(PPun, DecTot, 1)
                                         ' The local-currency financed amount is derived from the
