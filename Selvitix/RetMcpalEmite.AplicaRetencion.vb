@@ -536,24 +536,24 @@ Partial Public Class RetMcpalEmite
         ' Export does nothing when the grid is empty. The header labels are joined with tabs to
         ' match the tab separator passed below.
         If db1.Rows.Count = 0 Then Exit Sub
-        Dim dlga As New SaveFileDialog
+        Dim DialogoGuardar As New SaveFileDialog
 
-        dlga.Title = "Exportar Listado de Retenciones de Impuestos"
-        dlga.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
+        DialogoGuardar.Title = "Exportar Listado de Retenciones de Impuestos"
+        DialogoGuardar.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
 
         Try
 
-            If dlga.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If DialogoGuardar.ShowDialog = Windows.Forms.DialogResult.OK Then
                 If ExportarReporteS( _
                            db1,
                            Replace(datePeriodoDesde.Text, "/", "-") & " - " & Replace(datePeriodoHasta.Text, "/", "-"),
-                            dlga.FileName,
+                            DialogoGuardar.FileName,
                            Label4.Text & vbTab & Label11.Text & vbTab & Label10.Text & vbTab & Label12.Text,
                            vbTab, False) Then
 
                     MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio")
                 Else
-                    MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, dlga.Title)
+                    MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, DialogoGuardar.Title)
                 End If
             End If
 
@@ -575,15 +575,15 @@ Partial Public Class RetMcpalEmite
         Else
             tNorden = False
         End If
-        Dim dlga As New SaveFileDialog
+        Dim DialogoGuardar As New SaveFileDialog
         Dim nameDoc As String = "Reteneción de Impuestos " & Label20.Text & ".pdf"
 
-        dlga.Title = "Exportar " & nameDoc
-        dlga.Filter = "Archivo PDF(*.pdf) |*.pdf"
-        dlga.FileName = nameDoc
+        DialogoGuardar.Title = "Exportar " & nameDoc
+        DialogoGuardar.Filter = "Archivo PDF(*.pdf) |*.pdf"
+        DialogoGuardar.FileName = nameDoc
         Try
 
-            If dlga.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If DialogoGuardar.ShowDialog = Windows.Forms.DialogResult.OK Then
                 '### Remplazando primeros los Decimales usados en la base de datos por las Comas usadas en la importacion
                 Dim ofPDF As New dPdf
                 Dim tVinculo As Boolean = True
@@ -604,7 +604,7 @@ Partial Public Class RetMcpalEmite
                         lblTotaRetiene.Text & "|" & _
                         txtDateEntrega.Text
 
-                If ofPDF.RetencionMCPal_PDF(dlga.FileName, Contenido2x) Then MsgBox("¡Exportado satisfactoriamente!", MsgBoxStyle.Information, "Archivo Exportado en PDF")
+                If ofPDF.RetencionMCPal_PDF(DialogoGuardar.FileName, Contenido2x) Then MsgBox("¡Exportado satisfactoriamente!", MsgBoxStyle.Information, "Archivo Exportado en PDF")
 
             End If
 
