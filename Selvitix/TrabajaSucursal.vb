@@ -2,7 +2,7 @@ Public Class TrabajaSucursal
 
     Dim errort As Integer = 0
     Dim idsucursalunica As Boolean = True
-    Dim polina As Boolean = True
+    Dim SucursalIncluida As Boolean = True
 
     Private Sub TrabajaSucursal_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.lbltitulo1.BackColor = MyColorDordaBex
@@ -73,12 +73,12 @@ Public Class TrabajaSucursal
             Dim i As Integer
             For i = 0 To Me.db1.Rows.Count - 1
                 If Val(Me.lblall.Text) > 0 Then
-                    polina = False
+                    SucursalIncluida = False
                     If Val(Me.lblall.Text) = Val(Me.db1.Item(0, i).Value) Then
-                        polina = True
+                        SucursalIncluida = True
                     End If
                 End If
-                If (polina) Then
+                If (SucursalIncluida) Then
                     Me.lblinforma.Text = "En Sucursal " & i + 1 & " de " & Me.db1.Rows.Count
                     If Val(Me.lblaqui.Text) = 0 Then
                         Me.lbltitulo1.Text = "Crear Productos en Sucursales"
