@@ -281,7 +281,7 @@ ByVal ValorTax As Double, ByVal idmultiselling As Integer, ByVal naterceros As I
 
         Dim DecimalesUnidad As Short
         ' The quantity is shown with the number of decimals of its unit of measure.
-        DecimalesUnidad = CInt(ModMain.DevFormatoUnidadINT(nTipoMedida))
+        DecimalesUnidad = ModMain.DevFormatoUnidadINT(nTipoMedida)
 
         Dim Desccomp As String = ""
         ' The prefix goes only to the grid text, not to the stored order.
