@@ -1,4 +1,0 @@
-Partial Class ExpedientImportation
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class Main
-    Inherits System.Windows.Forms.Form
-
-End Class

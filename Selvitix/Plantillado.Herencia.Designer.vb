@@ -1,4 +1,0 @@
-Partial Class Plantillado
-    Inherits System.Windows.Forms.Form
-
-End Class
