@@ -10,7 +10,7 @@ Partial Public Class FiscalPrinters_Pnp
     ''' Tracks whether this class considers the port open. PNPOpenPort returns True at once while it
     ''' is set, and PNPCierraPuerto clears it whenever it actually attempts a close.
     ''' </summary>
-    Dim Yesisopne As Boolean = False
+    Dim PuertoAbierto As Boolean = False
 #End Region
 
 #Region "Conexiones al Puerto"
@@ -24,15 +24,15 @@ Partial Public Class FiscalPrinters_Pnp
             PNPOpenPort = PNPOpenPortWifi()
         Else
             Try
-                If Yesisopne Then
+                If PuertoAbierto Then
                     Return True
                 Else
                     Dim sPuerto As String = OpenPort(PFpuerto.ToString)
                     If sPuerto = "OK" Then
-                        Yesisopne = True
+                        PuertoAbierto = True
                         Return True
                     Else
-                        Yesisopne = False
+                        PuertoAbierto = False
                         If sPuerto = "ER" Then
                         ElseIf sPuerto = "NP" Then
                             sPuerto = OpenPort(PFpuerto.ToString)
@@ -45,7 +45,7 @@ Partial Public Class FiscalPrinters_Pnp
                     Return False
                 End If
             Catch ex As Exception
-                Yesisopne = False
+                PuertoAbierto = False
                 Return False
             End Try
         End If
@@ -57,12 +57,12 @@ Partial Public Class FiscalPrinters_Pnp
         localnip = NdataPrintIPFollow.ToString()
         Try
 
-            If Yesisopne Then
+            If PuertoAbierto Then
                 Return True
             Else
                 sPuerto = OpenPortWifi(localnip, "5000")
                 If sPuerto = "OK" Then
-                    Yesisopne = True
+                    PuertoAbierto = True
                     Return True
                 Else
                     If sPuerto = "ER" Then
@@ -70,17 +70,17 @@ Partial Public Class FiscalPrinters_Pnp
                         sPuerto = OpenPortWifi(localnip, "5000")
                         ' probar sino el comando 23
                         If sPuerto = "OK" Then
-                            Yesisopne = True
+                            PuertoAbierto = True
                             Return True
                         End If
                     ElseIf sPuerto = "TO" Then
                     End If
                 End If
-                Yesisopne = False
+                PuertoAbierto = False
                 Return False
             End If
         Catch ex As Exception
-            Yesisopne = False
+            PuertoAbierto = False
             Return False
         End Try
     End Function
@@ -98,7 +98,7 @@ Partial Public Class FiscalPrinters_Pnp
             Dim sPuerto As String = ClosePort()
             ' Cleared before the result is checked, so even a failed close makes the next
             ' PNPOpenPort try a real open.
-            Yesisopne = False
+            PuertoAbierto = False
             If sPuerto = "OK" Then
                 Return True
             Else
