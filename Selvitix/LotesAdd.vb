@@ -175,8 +175,7 @@ Public Class LotesAdd
                 ' already had.
                 If CDbl(lblpreciolote.Text) > 0 Then
                     Dim dprecio As Double = CDbl(lblpreciolote.Text)
-                    Dim dprecioOUT As Double = dprecio
-                    ventas.txtprecio.Text = My_Formati(dprecioOUT, DecTot, 1)
+                    ventas.txtprecio.Text = My_Formati(dprecio, DecTot, 1)
                 End If
                 Close()
                 Dispose()
