@@ -8,7 +8,7 @@ Imports System.Windows.Forms
 Imports MySql.Data.MySqlClient
 Imports Selvitix
 
-' Administration (issue 17): the configuration read back from fijos, users and their privileges,
+' Administration: the configuration read back from fijos, users and their privileges,
 ' and the exchange rates, on the schema and start rows the program ships (Database/selvitix.sql
 ' and seed.sql) loaded into selvitix_admin_test.
 <Collection("BaseDeDatos")>

@@ -6,7 +6,7 @@ Imports System.Threading
 Imports MySql.Data.MySqlClient
 Imports Selvitix
 
-' Misceláneos (issue 18): the dispatch validator, the SMS gateway call and the e-mail with an
+' Misceláneos: the dispatch validator, the SMS gateway call and the e-mail with an
 ' attachment, on the schema the program ships loaded into selvitix_misc_db; the SMS gateway and the
 ' SMTP server are small stand-ins on loopback that the call is pointed at, as the settings would.
 Public Class MiscTests

@@ -4,7 +4,7 @@ Imports System.Threading
 Imports MySql.Data.MySqlClient
 Imports Selvitix
 
-' The start (issue 3): the Center\eLoad.ini the program ships, read by LeerInicio, then the
+' The start: the Center\eLoad.ini the program ships, read by LeerInicio, then the
 ' database checks of the splash, VerificarVerDB and CargarSetupValues, on the schema and start
 ' rows the program ships (Database/selvitix.sql and seed.sql) loaded into selvitix_start_db.
 Public Class StartTests
