@@ -14,7 +14,7 @@ Partial Public Class RetMcpalEmite
 
     Private Sub btnfinaliza_Click(sender As Object, e As EventArgs) Handles btnfinaliza.Click
         Dim esd As Int16 = MsgBox("¿Confirme que desea Finalizar el Periodo de Impuestos " & lbldesde.Text & " - " & lblhasta.Text, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Finalizar Periodo de retenciones de Impuestos")
-        If esd = 7 Then Exit Sub
+        If esd = vbNo Then Exit Sub
         If CrearVarios("UPDATE preten SET imcplestadodia=0", 0) = True Then
             CargarConfiGLocal()
             datePeriodoDesde.Enabled = False

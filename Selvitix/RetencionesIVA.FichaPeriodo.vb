@@ -377,7 +377,7 @@ Partial Public Class RetencionesIVA
 
     Private Sub TlNewPeriodo_Click(sender As Object, e As EventArgs) Handles TlNewPeriodo.Click
         Dim esd As Int16 = MsgBox("¿Confirme que desea Iniciar un Nuevo Periodo para las Retenciones de IVA?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Iniciar Periodo de IVA")
-        If esd = 7 Then Exit Sub
+        If esd = vbNo Then Exit Sub
         datePeriodoDesde.Enabled = True
         TlAplicarPeriodo.Text = "Aplicar Periodo IVA"
         TlAplicarPeriodo.Enabled = True
@@ -388,7 +388,7 @@ Partial Public Class RetencionesIVA
 
     Private Sub TlFinalizarPeriodo_Click(sender As Object, e As EventArgs) Handles TlFinalizarPeriodo.Click
         Dim esd As Int16 = MsgBox("¿Confirme que desea Finalizar el Periodo de IVA " & lbldesde.Text & " - " & lblhasta.Text, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Finalizar Periodo de retenciones IVA")
-        If esd = 7 Then Exit Sub
+        If esd = vbNo Then Exit Sub
         If CrearVarios("UPDATE preten SET destadodia=0", 0) = True Then
             CargarConfiGLocal()
             datePeriodoDesde.Enabled = False

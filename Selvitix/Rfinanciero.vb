@@ -998,7 +998,7 @@ Public Class Rfinanciero
     Private Sub TlVincular_Click(sender As Object, e As EventArgs) Handles TlVincular.Click
         ' Style 36 is Yes/No with the question icon, and 7 is the No answer.
         Dim dialogresul As Int16 = MsgBox("¿Desea vincular este medio? ", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Medio no vinculado")
-        If dialogresul = 7 Then
+        If dialogresul = vbNo Then
             Exit Sub
         End If
         Seguro(15, "Vincular o eliminar medio de pago ID " & Dbcaja.Item(6, Slrow1).Value & " Por " & Dbcaja.Item(3, Slrow1).Value)

@@ -78,7 +78,7 @@ Partial Class RventasNew
 
         Dim wdp As Int16 = MsgBox("¡Este reporte puede tardar dependiendo del rango solicitado!" & vbNewLine & "¿Desea preparar este reporte de todas formas?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Reporte Especial")
         ' MsgBox returns 7 (vbNo) when the user declines the long-running export.
-        If wdp = 7 Then Exit Sub
+        If wdp = vbNo Then Exit Sub
 
         df.Title = "Exportar Contenido de todos los documentos en un archivo"
         df.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"

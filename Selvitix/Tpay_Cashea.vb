@@ -108,7 +108,7 @@ Public Class Tpay_Cashea
                             ' 52 is Yes/No with an exclamation icon; 6 is Yes. Answering No leaves
                             ' Verhecho False and the form closes when shown.
                             Dim resp As Int16 = MsgBox("Si ya escaneó el código QR Pulse SI para confirmar y continuar, de lo contrario pulse NO para salir", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Esperando confirmación")
-                            If resp = 6 Then
+                            If resp = vbYes Then
                                 uData = ncliente.CasheaConfirmarOrden(LblCedulaCliente.Text, CInt(Val(LblOrdenId.Text)))
                                 Dim nc1() As String = Split(uData, "|")
                                 If UBound(nc1) > 15 Then 'Cantidad de campos que debe tener la trama 
@@ -312,7 +312,7 @@ Public Class Tpay_Cashea
         If cmbAcciones.Text = "Confirmar Orden" Then
             ' 36 is Yes/No with a question icon; 7 is No.
             Dim ok As Short = MsgBox("¿Desea Confirmar la Operación con un Pago de incial de: " & CmbInstrumentoPay.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar Pago y procesamiento de Orden por " & LblInicial.Text)
-            If ok = 7 Then Exit Sub
+            If ok = vbNo Then Exit Sub
             ' PagiLosto is set only when the down payment was charged and recorded, so if approval
             ' fails and the user presses Aceptar again, the card is not charged a second time.
             If PagiLosto = False Then
@@ -329,7 +329,7 @@ Public Class Tpay_Cashea
             End If
         Else
             Dim ok As Short = MsgBox("¿Desea Cancelar y anular esta orden?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar petición de anulación")
-            If ok = 7 Then Exit Sub
+            If ok = vbNo Then Exit Sub
             If CancelarProceso() Then
                 MsgBox("Orden anulada Satisfactoriamente", MsgBoxStyle.Information, "Orden Nro. " & LblOrdenId.Text)
             Else

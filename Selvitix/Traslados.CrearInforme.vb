@@ -8,7 +8,7 @@ Partial Public Class Traslados
         Dim donde As Short
         ' Style 36 is Yes/No with a question icon. A result of 7 is No.
         donde = MsgBox("¿Desea ejecutar este " & LblFinalDestino.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Trasladar productos")
-        If donde = 7 Then Exit Sub
+        If donde = vbNo Then Exit Sub
         Main.UpdateHeres()
         MsgBox("Importante: Si el producto a trasladar no tiene existencias al momento del traslado no se ejecutará el traslado de ese producto en específico!", MsgBoxStyle.Exclamation, "Traslados sin existencia pueden dar error")
         ' "//" is reserved as the receiver/branch separator stored below, so it is replaced in the
@@ -24,7 +24,7 @@ Partial Public Class Traslados
             If LblIpaddersuc.Text = "" Then MsgBox("¡Faltan los datos de la Sucursal!", MsgBoxStyle.Exclamation, "Traslados") : TabControl1.SelectTab(1) : Exit Sub
             If LblModoSuc.Text <> "En Linea" Then
                 donde = MsgBox("¿Esta seguro de realizar un " & LblFinalDestino.Text & " en la modalidad <Sin Conexión>", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Modalidad detectada Sin Conexión")
-                If donde = 7 Then Exit Sub
+                If donde = vbNo Then Exit Sub
             End If
             If VerificarEtapa3() = False Then MsgBox("¡Fallo al verificar productos localmente", MsgBoxStyle.Exclamation, "Error en validación") : Exit Sub
         Else

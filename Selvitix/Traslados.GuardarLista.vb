@@ -266,7 +266,7 @@ Partial Public Class Traslados
         Dim rspt As Short = MsgBox("¿Desea Guardar este " + LblFinalDestino.Text + " para Aplicarlo Luego?", MsgBoxStyle.Question + MsgBoxStyle.YesNo,
                                    "Guardar Traslado en proceso")
         ' 7 is the No answer of a Yes/No box.
-        If rspt = 7 Then Exit Sub
+        If rspt = vbNo Then Exit Sub
 
         ' The empty suffix writes the main pending file, and the YoSoy copy made on open is then
         ' removed.

@@ -550,7 +550,7 @@ Public Class TrasladosRecibidos
         If TxtExtFail.Text > 0 Then
             Dim res As Int16 = MsgBox("¿Desea declarar un faltante en el traslado recibido?", MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo, "Exitencia con falla recibida")
             ' 7 is the No answer of MsgBox.
-            If res = 7 Then Exit Sub
+            If res = vbNo Then Exit Sub
             MsgBox("¡Para esta acción debe contactar al supervisor de maximo nivel para ejecutar esta acción!", MsgBoxStyle.Exclamation, "Error en posible faltante de recepción")
             ' Cleared so only a granted authorization lets the save continue.
             HrespA = False

@@ -182,7 +182,7 @@ Partial Public Class ventas
             If DesactivarCTRS = False Then
                 Dim answer As Int16 = MsgBox("¿Desea crear un Producto de SERVICIO por este Total?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Ticket Inválido")
                 ' 6 is the value of MsgBoxResult.Yes.
-                If answer = 6 Then
+                If answer = vbYes Then
                     ServicioCtrlS.TxtCant.Text = "1"
                     ServicioCtrlS.TxtPrecio.Text = CDbl(TickeTotal)
                     ServicioCtrlS.TxtDescribe.Text = "TICKET CON PRODUCTOS " & Ticketnums

@@ -51,7 +51,7 @@ Public Class VincularMedioPago
         End If
         ' Style 36 is Yes/No with a question icon; a result of 7 means No, so nothing is changed.
         Dim op As Short = MsgBox(Msg, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Proceso de afectación de medio")
-        If op = 7 Then Exit Sub
+        If op = vbNo Then Exit Sub
         Dim idmedio As Integer = Val(lblIDMedio.Text)
 
         If iopcion = 1 Then

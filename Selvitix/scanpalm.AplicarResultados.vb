@@ -14,7 +14,7 @@ Partial Public Class scanpalm
 
         Dim resp As Int16 = MsgBox("¿Desea Iniciar el proceso de Aplicación de Cambios al Inventario?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Iniciar Cambios")
         ' 7 is the No result of MsgBox.
-        If resp = 7 Then Exit Sub
+        If resp = vbNo Then Exit Sub
         lblfuncion.Text = "Iniciando Aplicación de Cambios de " & lblitcontb.Text & " de " & lblmaxitemsl.Text & " Productos con modificaciones. ... "
         ' inpross marks that processing is running and is cleared once the results have been
         ' reported.

@@ -151,7 +151,7 @@ Public Class sripfile
         Dim ReplyX As Short
         ReplyX = MsgBox("¿Desea Eliminar el contenido del Scrip?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Eliminar Listado")
         ' 7 is the No answer, which leaves both the grid and the file untouched.
-        If ReplyX = 7 Then Exit Sub
+        If ReplyX = vbNo Then Exit Sub
         ' The grid is emptied before the file is deleted, even if deletion fails.
         DbScrpit.Rows.Clear()
         Try
