@@ -144,7 +144,7 @@ Partial Public Class Plantillado
             ' Any failure while opening or writing ends up here. File number 1 is closed so the
             ' next save can open it again, the error is shown, and the caller gets False.
             FileClose(1)
-            MsgBox("No se pudo almacenar la plantilla: " + ex.Message, 16 + 0, "Plantilla de documento")
+            MsgBox("No se pudo almacenar la plantilla: " + ex.Message, MsgBoxStyle.Critical, "Plantilla de documento")
             Return False
         End Try
 

@@ -114,18 +114,18 @@ Partial Public Class RetencionesISLR
     Private Sub TlEditarComprobante_Click(sender As Object, e As EventArgs) Handles TlEditarComprobante.Click
         If lblComprobanteNro.Text = "" Then Exit Sub
         If lblestado.Text = "Finalizado" Then
-            MsgBox("¡Periodo finalizado!", 48, "Periodo Finalizado") : Exit Sub
+            MsgBox("¡Periodo finalizado!", MsgBoxStyle.Exclamation, "Periodo Finalizado") : Exit Sub
         End If
         ' A voucher with a control digit cannot be edited while digital invoicing is on.
         If UsingDigInvoice = True And lblControlDig.Text <> "" Then
-            MsgBox("¡No se puede editar una retención de ISLR cuando se utiliza facturación digital, ya que la misma no se editará en la plataforma!", 16, "Proceso no posible por Plataforma") : Exit Sub
+            MsgBox("¡No se puede editar una retención de ISLR cuando se utiliza facturación digital, ya que la misma no se editará en la plataforma!", MsgBoxStyle.Critical, "Proceso no posible por Plataforma") : Exit Sub
         End If
         ' The period key is the start and end text joined with the slashes removed. A voucher
         ' outside the current period cannot be edited.
         If FindrelacionesISLR(Replace(lbldesde.Text & lblhasta.Text, "/", ""), txtrif.Text, txtnum.Text, txtb1.Text, 0) = False Then
-            MsgBox("¡Este documento No se encuentra en la relación del Periodo actual!" & vbNewLine & "¡No puede modificarse una retención fuera del Periodo actual!", 16, "Retención fuera de Periodo") : Exit Sub
+            MsgBox("¡Este documento No se encuentra en la relación del Periodo actual!" & vbNewLine & "¡No puede modificarse una retención fuera del Periodo actual!", MsgBoxStyle.Critical, "Retención fuera de Periodo") : Exit Sub
         End If
-        Dim resp As Int16 = MsgBox("¿Desea Modificar este comprobante de retención?", 36, "Comprobante " & lblComprobanteNro.Text)
+        Dim resp As Int16 = MsgBox("¿Desea Modificar este comprobante de retención?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Comprobante " & lblComprobanteNro.Text)
         If resp = vbNo Then Exit Sub
         ' These Tags hold the pre-edit document number, control number, base and withheld amount.
         ' The UPDATE in SaveRelacionISLR and the first debt call depend on them, so they must be
@@ -166,7 +166,7 @@ Partial Public Class RetencionesISLR
         If Nnuevo = 1 Then Exit Sub
         If lblComprobanteNro.Text = "" Then Exit Sub
         If lblmail.Text = "" Then
-            MsgBox("¡El Sujeto a Retener No posee Ningún Correo Válido!" & vbNewLine & "Debe asignarle un correo valido en su perfil", 48, "Falta el Correo a Enviar")
+            MsgBox("¡El Sujeto a Retener No posee Ningún Correo Válido!" & vbNewLine & "Debe asignarle un correo valido en su perfil", MsgBoxStyle.Exclamation, "Falta el Correo a Enviar")
             Exit Sub
         End If
         Dim m1 As New Correo
@@ -181,9 +181,9 @@ Partial Public Class RetencionesISLR
         If cpdf2.RetencionISLR_PDF(RutaLocal.ToString & "Reteneción ISLR " & lblComprobanteNro.Text & ".pdf", MontarDatosReten(), Totales, DbDocsVinc) Then
 
             If m1.Enviar_correo(lblmail.Text, "Retención de ISLR " & lblComprobanteNro.Text, "Envío de Reteneción ISLR " & lblComprobanteNro.Text & vbNewLine & "Empresa: " & NombreEmpresa.ToString, RutaLocal.ToString & "Reteneción ISLR " & lblComprobanteNro.Text & ".pdf", "") Then
-                MsgBox("¡Retención Enviada Satisfactoriamente!", 64, "Envio de Retenciones")
+                MsgBox("¡Retención Enviada Satisfactoriamente!", MsgBoxStyle.Information, "Envio de Retenciones")
             Else
-                MsgBox("¡No se puede enviar el correo!", 48, "Envío de Retenciones")
+                MsgBox("¡No se puede enviar el correo!", MsgBoxStyle.Exclamation, "Envío de Retenciones")
             End If
         End If
     End Sub
@@ -230,7 +230,7 @@ Partial Public Class RetencionesISLR
                 ' The sheet name is the period with slashes turned into dashes. The header is the
                 ' four label texts joined by tabs.
                 If ExportarReporteS(db1, Replace(datePeriodoDesde.Text, "/", "-") & " - " & Replace(datePeriodoHasta.Text, "/", "-"), abrir.FileName, Label4.Text & vbTab & Label11.Text & vbTab & Label10.Text & vbTab & Label12.Text, vbTab, False) Then
-                    MsgBox("¡Reporte Exportado Satisfactoriamente!", 64, "Reporte Satisfactorio")
+                    MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio")
                 Else
                     MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, abrir.Title)
                 End If
@@ -255,16 +255,16 @@ Partial Public Class RetencionesISLR
         Try
             If openF1.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim cpdf1 As New dPdf
-                If cpdf1.RetencionISLR_PDF(openF1.FileName, MontarDatosReten(), Totales, DbDocsVinc) = True Then MsgBox("¡Exportado satisfactoriamente!", 64, "Archivo Exportado en PDF")
+                If cpdf1.RetencionISLR_PDF(openF1.FileName, MontarDatosReten(), Totales, DbDocsVinc) = True Then MsgBox("¡Exportado satisfactoriamente!", MsgBoxStyle.Information, "Archivo Exportado en PDF")
             End If
         Catch ex As Exception
-            MsgBox("¡Error al Exportar!", 48, "Error en PDF")
+            MsgBox("¡Error al Exportar!", MsgBoxStyle.Exclamation, "Error en PDF")
         End Try
     End Sub
 
     Private Sub CorregirErroresEnLaFechaDelPeriodoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CorregirErroresEnLaFechaDelPeriodoToolStripMenuItem.Click
-        MsgBox("Esta opción Reestablece el Periodo de ISLR al mes anterior desde el actual", 64, "Modificar Periodo ISLR")
-        Dim xe As String = MsgBox("¿Confirme que desea Cambiar el Periodo de ISLR (" & lbldesde.Text & " - " & lblhasta.Text & ")" & vbNewLine & "¡El Periodo se reiniciará al mes anterior!", 36, "Reiniciar Periodo ISLR")
+        MsgBox("Esta opción Reestablece el Periodo de ISLR al mes anterior desde el actual", MsgBoxStyle.Information, "Modificar Periodo ISLR")
+        Dim xe As String = MsgBox("¿Confirme que desea Cambiar el Periodo de ISLR (" & lbldesde.Text & " - " & lblhasta.Text & ")" & vbNewLine & "¡El Periodo se reiniciará al mes anterior!", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Reiniciar Periodo ISLR")
         ' 7 is the No answer, and the String result is converted back to a number for the
         ' comparison.
         If xe = 7 Then Exit Sub
@@ -281,7 +281,7 @@ Partial Public Class RetencionesISLR
         ' isrlestadodia=1.
         If CrearVarios("UPDATE preten SET isrlestadodia=1, isrlfecha1='" & FechaFormatedYMD(FechaIniEg) & "',isrlfecha2='" & FechaFormatedYMD(FechaFinEg) & "'", 0) Then
             CargarConfiGLocal()
-            MsgBox("¡Periodo Modificado satisfactoriamente!", 64, "Periodo Corregido")
+            MsgBox("¡Periodo Modificado satisfactoriamente!", MsgBoxStyle.Information, "Periodo Corregido")
         End If
     End Sub
 End Class

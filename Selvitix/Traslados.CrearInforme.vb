@@ -65,12 +65,12 @@ Partial Public Class Traslados
             If DbTrasl.RowCount = 0 Then
                 Killguardado("")
                 Killguardado(YoSoy)
-                MsgBox("¡" & LblFinalDestino.Text.ToUpper & ", Realizado por " & REsultadotraslado & " Productos satisfactoriamente sin Errores!", 64, LblFinalDestino.Text & " Satisfactoriamente")
+                MsgBox("¡" & LblFinalDestino.Text.ToUpper & ", Realizado por " & REsultadotraslado & " Productos satisfactoriamente sin Errores!", MsgBoxStyle.Information, LblFinalDestino.Text & " Satisfactoriamente")
                 ' Printing runs here, before the next line clears the transfer fields.
                 If chkorden.CheckState = CheckState.Checked Then ImprimirOrdenes(0)
                 LimpiarDatosTRaslado() : AutoprotecT(False) : cmdnewtr.Enabled = True : LimpiarDatosSucursal() : LimpiarTraslados() : cmdsaves.Enabled = False : tlkill2.Enabled = False
             Else
-                MsgBox("¡" & LblFinalDestino.Text & ", Realizado de " & REsultadotraslado & " de " & (REsultadotraslado + DbTrasl.RowCount) & " Productos, pero quedaron algunos productos que no se pudieron trasladar!", 64, LblFinalDestino.Text & " con Errores")
+                MsgBox("¡" & LblFinalDestino.Text & ", Realizado de " & REsultadotraslado & " de " & (REsultadotraslado + DbTrasl.RowCount) & " Productos, pero quedaron algunos productos que no se pudieron trasladar!", MsgBoxStyle.Information, LblFinalDestino.Text & " con Errores")
                 GuardarDatosLista(YoSoy)
                 If chkorden.CheckState = CheckState.Checked Then ImprimirOrdenes(0)
             End If

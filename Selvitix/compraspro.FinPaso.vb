@@ -101,7 +101,7 @@ Partial Public Class compraspro
         End If
 
         If FecAplicacion > Fecotizacion Then
-            MsgBox("¡No puede Registrar una compra con fecha de Aplicación superior a la actual!", 48, "Fecha de Registro: " & txtdateaplica.Text & " -  Fecha de Hoy: " & Main.LblFecaja.Text)
+            MsgBox("¡No puede Registrar una compra con fecha de Aplicación superior a la actual!", vbExclamation, "Fecha de Registro: " & txtdateaplica.Text & " -  Fecha de Hoy: " & Main.LblFecaja.Text)
             txtdateaplica.Focus()
             Exit Sub
         End If
@@ -109,7 +109,7 @@ Partial Public Class compraspro
         ' e.g. emission in March and application in February of the same year.
         If FecAplicacion.Year * 12 + FecAplicacion.Month < Fecemision.Year * 12 + Fecemision.Month Then
             Dim resdates As Short : Dim aclaradatesTXT As String
-            MsgBox("¡El Mes (Fecha)de Aplicación de esta compra es menor al mes(Periodo) en curso!", 48, "Fecha de Registro: " & txtdateaplica.Value & " Fecha de Hoy: " & Main.LblFecaja.Text)
+            MsgBox("¡El Mes (Fecha)de Aplicación de esta compra es menor al mes(Periodo) en curso!", vbExclamation, "Fecha de Registro: " & txtdateaplica.Value & " Fecha de Hoy: " & Main.LblFecaja.Text)
             aclaradatesTXT = "Fecha de Emisión: " & txtdateemite.Value & ",Fecha de Aplicación: " & txtdateaplica.Text & ControlChars.NewLine & "¿Desea Permitir este Cambio? "
             resdates = MsgBox(aclaradatesTXT, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Fecha de Aplicación distinta a Emisión")
             If resdates = MsgBoxResult.No Then
@@ -191,7 +191,7 @@ Partial Public Class compraspro
                 End If
             ElseIf dbIDfrom = 2 Then
                 aclaTXT = lbldetordenc.Text & " de fecha " & lblfechaordenc.Text
-                MsgBox(cmbprotocolo.Text & " " & aclaTXT & ", Ya fue aplicada en su totalidad", 48, cmbprotocolo.Text & " aplicada previamente!")
+                MsgBox(cmbprotocolo.Text & " " & aclaTXT & ", Ya fue aplicada en su totalidad", vbExclamation, cmbprotocolo.Text & " aplicada previamente!")
                 Exit Sub
             End If
             ' The supplier name is cut to 30 characters in the summary.
@@ -204,7 +204,7 @@ Partial Public Class compraspro
             "Fecha de Vencimiento: " & txtdatevence.Text & ControlChars.NewLine & _
             "Fecha de Registro en Libros: " & txtdateaplica.Text & ControlChars.NewLine & _
             "Moneda de Documento: " & cmbtipomenda.Text
-            MsgBox(Odatos, 64, "Datos de la " & Label13.Text)
+            MsgBox(Odatos, vbInformation, "Datos de la " & Label13.Text)
             LockProdts(False)
             LlamaListas()
         Else
