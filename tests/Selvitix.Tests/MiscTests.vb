@@ -35,15 +35,6 @@ Public Class MiscTests
         End Using
     End Function
 
-    ' Selvitix, the program's folder, found upwards from the test's folder.
-    Private Shared Function Fuente() As String
-        Dim carpeta As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until File.Exists(Path.Combine(carpeta.FullName, "Selvitix", "Selvitix.vbproj"))
-            carpeta = carpeta.Parent
-        Loop
-        Return Path.Combine(carpeta.FullName, "Selvitix")
-    End Function
-
     <Fact>
     Public Sub TheValidatorValidatesTheDaysOrderOnceAndRefusesItAgain()
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "14/12/2026"
