@@ -95,10 +95,10 @@ Public Class MiscTests
         Using f As New enviarcorreo
             f.TextBox1.Text = "Factura 5" : f.TextBox2.Text = carpeta & "factura5.txt" : f.TextBox3.Text = "Adjunto su factura"
             ' Without a recipient the form refuses: nothing reaches the server, not even for the setup's recipient.
-            Responder(Sub() f.btnenviar.PerformClick())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.btnenviar.PerformClick())
             Assert.Equal("", recibido.ToString)
             f.txtrecip.Text = "cliente@correo.example"
-            Responder(Sub() f.btnenviar.PerformClick())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.btnenviar.PerformClick())
         End Using
         atiende.Join(5000)
         servidor.Stop()
@@ -150,7 +150,7 @@ Public Class MiscTests
         Dim pedido As Integer = Val(f.lblpedido.Text)
         Dim cupon As New CuponOferAction
         cupon.TxtCupon.Text = "PROMO10"
-        Responder(Sub() cupon.btnaplicar.PerformClick())
+        Responder(System.Windows.Forms.DialogResult.OK, Sub() cupon.btnaplicar.PerformClick())
         Assert.Equal(10.0, CDbl(f.lbldpor.Text))
         ModMain.NFacturaGeneral = "42"
         f.ListoII("FCT", "CONTADO", 0, "05/03/2026", 0, "", "0", False)
@@ -160,7 +160,7 @@ Public Class MiscTests
         ' Used once, it is refused.
         cupon = New CuponOferAction
         cupon.TxtCupon.Text = "PROMO10"
-        Responder(Sub() cupon.btnaplicar.PerformClick())
+        Responder(System.Windows.Forms.DialogResult.OK, Sub() cupon.btnaplicar.PerformClick())
         Assert.Equal(0.0, CDbl(f.lbldpor.Text))
         cupon.Dispose()
         f.Dispose()
@@ -194,7 +194,7 @@ Public Class MiscTests
         End Using
         ' No service answering: the close is refused with the communication error, after its message box.
         Dim fallo As String = ""
-        Responder(Sub() fallo = New Merchan_megasoft With {.MypuertoVpos = puerto}.Cierre_Caja())
+        Responder(System.Windows.Forms.DialogResult.OK, Sub() fallo = New Merchan_megasoft With {.MypuertoVpos = puerto}.Cierre_Caja())
         Assert.StartsWith("199|Error de Comunicación con el Servicio Merchant|", fallo)
     End Sub
 
@@ -255,7 +255,7 @@ Public Class MiscTests
         Dim decimales = ModMain.DecTot
         ModMain.CargarSetupValues()
         Using f As New PriceConsulter
-            Responder(Sub() f.Show())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.Show())
             f.txtsearch.Text = "7591"
             Pulsar(f, "Txtsearch_KeyPress", f.txtsearch)
             Assert.Equal("ACEITE 1L", f.lbldetalle.Text)
@@ -273,18 +273,18 @@ Public Class MiscTests
         Venta()
         Dim carpeta As String = NuevaCarpeta()
         Using f As New listadespacho
-            Responder(Sub() f.Show())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.Show())
             f.btnnuevo.PerformClick()
             f.cmbdestino.Text = "VALENCIA" : f.cmbtransporte.Text = "CAMION 01" : f.cmbacargo.Text = "JOSE"
             For vez As Integer = 1 To 2
                 f.TxtpedidoNro.Text = "7"
                 Pulsar(f, "TxtpedidoNro_KeyPress", f.TxtpedidoNro)
                 ' The second time the order is in the list already: refused with a message.
-                Responder(Sub() f.btnagree.PerformClick())
+                Responder(System.Windows.Forms.DialogResult.OK, Sub() f.btnagree.PerformClick())
             Next
             Assert.Equal(1, f.Dbdocus.Rows.Count)
             Assert.Equal(3.0, CDbl(f.Dbproductos.Item(0, 0).Value))
-            Responder(Sub() f.cmdsalvar.PerformClick())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.cmdsalvar.PerformClick())
         End Using
         Dim lista() As String = File.ReadAllLines(Directory.GetFiles(carpeta & "Base/Clientes/Despachos", "ld*.pp1").Single())
         Assert.Matches("^\*\d+\^VALENCIA\^JOSE\^CAMION 01\^", lista(0))
@@ -304,7 +304,7 @@ Public Class MiscTests
             Assert.Equal(3.0, CDbl(f.Dbcaja.Item(6, 0).Value))
             f.Dbcaja.Item(7, 0).Value = 1
             f.SumarTodo()
-            Responder(Sub() f.TlSalvar.PerformClick())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.TlSalvar.PerformClick())
         End Using
         ' Code, name, ..., sold 3, stock 3, counted 1: 2 missing.
         Dim linea As String = File.ReadAllLines(Directory.GetFiles(carpeta & "Base/Servicios", "contInvres*.dat").Single())(0)
@@ -323,7 +323,7 @@ Public Class MiscTests
             Dim leche As Integer = If(CStr(f.Dbcaja.Item(0, 0).Value) = "300", 0, 1)
             f.Dbcaja.Item(7, leche).Value = 3
             f.SumarTodo()
-            Responder(Sub() f.TlSalvar.PerformClick())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.TlSalvar.PerformClick())
         End Using
         ' Only the milk was counted: the bread keeps its stock and is not reported missing.
         Dim lineas() As String = File.ReadAllLines(Directory.GetFiles(carpeta & "Base/Servicios", "contInvres*.dat").Single())
@@ -336,15 +336,15 @@ Public Class MiscTests
         Ejecutar("INSERT INTO clientes(cnombre,crif) VALUES('MARIA PEREZ','V12345678')")
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
         Using f As New ExpedientImportation
-            Responder(Sub() f.Show())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.Show())
             ' On the case's page, as the user fills it in.
             f.tbAll.SelectedTab = f.TabPage7
             f.TlNewExp.PerformClick()
             f.TxtExpediente.Text = "EXP-001" : f.TxtValorador.Text = "PEDRO GOMEZ"
-            Responder(Sub() f.TlSalvar.PerformClick())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.TlSalvar.PerformClick())
             Assert.Equal(0L, CLng(Ejecutar("select count(*) from expedienteimport")))
             Assert.True(f.FindCliente("1", 0))
-            Responder(Sub() f.TlSalvar.PerformClick())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.TlSalvar.PerformClick())
             Assert.Equal(1, CInt(Ejecutar("select lidcustomer from expedienteimport where lexpediente='EXP-001' and lvaluador='PEDRO GOMEZ'")))
             Assert.Equal("MARIA PEREZ", f.DbHisExp.Item(2, 0).Value)
         End Using
@@ -355,14 +355,14 @@ Public Class MiscTests
         Ejecutar("INSERT INTO clientes(cnombre,crif) VALUES('MARIA PEREZ','V12345678')")
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
         Using f As New ExpedientImportation
-            Responder(Sub() f.Show())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.Show())
             f.tbAll.SelectedTab = f.TabPage7
             For Each caso In {"EXP-001", "EXP-002"}
                 f.TlNewExp.PerformClick()
                 f.TxtExpediente.Text = caso
                 If caso = "EXP-001" Then f.TxtBultos.Text = "5" : f.cmbPrioridad.Text = "Minima"
                 Assert.True(f.FindCliente("1", 0))
-                Responder(Sub() f.TlSalvar.PerformClick())
+                Responder(System.Windows.Forms.DialogResult.OK, Sub() f.TlSalvar.PerformClick())
             Next
             Assert.Equal("4|5", CStr(Ejecutar("select concat(lprioridad,'|',lbultos) from expedienteimport where lexpediente='EXP-001'")))
             Assert.Equal(0.0, CDbl(Ejecutar("select lbultos from expedienteimport where lexpediente='EXP-002'")))
@@ -379,7 +379,7 @@ Public Class MiscTests
             f.Show()
             Assert.StartsWith("1 imágenes en ", f.LblInfo.Text)
             f.TxtTiempo.Text = "0"
-            Responder(Sub() f.BtnGuardar.PerformClick())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.BtnGuardar.PerformClick())
             Assert.False(File.Exists(carpeta & "PubX1.DAT"))
             f.TxtTiempo.Text = "3"
             f.BtnGuardar.PerformClick()
@@ -411,19 +411,6 @@ Public Class MiscTests
     ' Enter in a text box of the form, as the scanner or the keyboard ends an entry.
     Private Shared Sub Pulsar(forma As Object, manejador As String, caja As Object)
         forma.GetType().GetMethod(manejador, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(forma, {caja, New System.Windows.Forms.KeyPressEventArgs(ChrW(13))})
-    End Sub
-
-    ' Answers the message boxes that accion opens: a timer on the test's thread ticks inside each box's own loop.
-    Private Shared Sub Responder(accion As Action)
-        Using t As New System.Windows.Forms.Timer With {.Interval = 200}
-            AddHandler t.Tick, Sub()
-                                   For Each v As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
-                                       If v.Modal Then v.DialogResult = System.Windows.Forms.DialogResult.OK
-                                   Next
-                               End Sub
-            t.Start()
-            accion()
-        End Using
     End Sub
 
     <Fact>
@@ -506,7 +493,7 @@ Public Class MiscTests
         Dim decimales = ModMain.DecTot
         PrepararConsultor()
         Using f As New PriceConsulter
-            Responder(Sub() f.Show())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.Show())
             f.EtiquetasCodiToolStripMenuItem.PerformClick()
             f.txtsearch.Text = "75"
             Pulsar(f, "Txtsearch_KeyPress", f.txtsearch)
@@ -523,7 +510,7 @@ Public Class MiscTests
         Dim decimales = ModMain.DecTot
         PrepararConsultor()
         Using f As New PriceConsulter
-            Responder(Sub() f.Show())
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.Show())
             f.mnuticketqr.PerformClick()
             Dim total As String = ""
             For vez As Integer = 1 To 2
