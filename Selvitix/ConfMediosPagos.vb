@@ -371,15 +371,10 @@ Public Class ConfMediosPagos
                 If My.Computer.FileSystem.FileExists(RutaImg) = False Then Exit Sub
             End If
 
-            Dim ms As New IO.MemoryStream()
             ' A Bitmap opened from a path keeps the file locked until disposed. Disposing it here
             ' lets pbpict_Click overwrite the same file later.
             Dim bmp = New Bitmap(RutaImg)
-            bmp.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
-            Using fromMem As Image = Image.FromStream(ms)
-                pbpict.Image = New Bitmap(fromMem)
-            End Using
-            ms.Dispose()
+            pbpict.Image = New Bitmap(bmp)
             bmp.Dispose()
         Catch ex As Exception
             pbpict.Image = Nothing
