@@ -590,9 +590,7 @@ Partial Public Class OrderServices
         dbplant.Rows.Add("Vehiculo o Transporte", "Placa", "Modelo", "Marca", "Color", "Año", "Kilometraje", "Opcional 2", "Opcional 3", "Opcional 4", "")
         dbplant.Rows.Add("Talabarteria y Otros", "Objeto", "Modelo", "Marca", "Color", "Estado", "Opcional 1", "Opcional 2", "Opcional 3", "Opcional 4", "")
 
-        Dim rr As Boolean
-        rr = GuardarPlantillaX()
-        Return rr
+        Return GuardarPlantillaX()
     End Function
 
 End Class
