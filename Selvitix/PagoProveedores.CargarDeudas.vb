@@ -410,14 +410,13 @@ Partial Public Class PagoProveedores
             Dim tascambio As Double = Dbh1(7, i).Value
             Dim sown As String = ""
             If oka = 1 Then sown = "-"
+            Dim condir As Boolean = nrecibo <= 0 OrElse nrecibo = Val(Dbh1(21, i).Value)
             If Dbh1(1, i).Value = "RET-IVA" Or Dbh1(1, i).Value = "RET-MCPAL" Or Dbh1(1, i).Value = "RET-ISLR" Then
-                Dim condir As Boolean = nrecibo <= 0 OrElse nrecibo = Val(Dbh1(21, i).Value)
                 If condir Then
                     TotalARET += mon
                 End If
 
             Else
-                Dim condir As Boolean = nrecibo <= 0 OrElse nrecibo = Val(Dbh1(21, i).Value)
                 If condir Then
                     TotalFAV += (mon - tascambio)
                 End If
