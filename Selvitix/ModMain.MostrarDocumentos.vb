@@ -458,7 +458,6 @@ Partial Module ModMain
                 EmiteRecibos.LblTasaCambio.Text = MyData.Rows(0).Item("fameri").ToString() '-Tasa de Cambio
 
                 If EmiteRecibos.LblMoneda.Text = "" Then EmiteRecibos.LblMoneda.Text = Mone.ToString
-                EmiteRecibos.LblTasaCambio.Text = MyData.Rows(0).Item("fameri").ToString() '-Tasa de Cambio
 
                 If IsNumeric(EmiteRecibos.LblTasaCambio.Text) = False Then
                     EmiteRecibos.LblTasaCambio.Text = CStr(0)
