@@ -58,11 +58,15 @@ Partial Module Module1
     ''' Runs one statement on the shared connection and closes it. Returns True when the statement
     ''' ran without error. With Nmostrar = 1 a failure is also shown to the user; with 0 the
     ''' caller gives its own message. Every failure goes to the local error log with the SQL text.
+    ''' Values given after Nmostrar go in as the parameters @p0, @p1, … in their order.
     ''' </summary>
-    Friend Function CrearVarios(ByVal Nsentencia As String, ByVal Nmostrar As Integer) As Boolean
+    Friend Function CrearVarios(ByVal Nsentencia As String, ByVal Nmostrar As Integer, ByVal ParamArray Valores() As Object) As Boolean
         If Not ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then Return False
         Dim Comando As New MySqlCommand(Nsentencia, CoN)
         Comando.CommandTimeout = TimeOutMainSql
+        For i As Integer = 0 To Valores.Length - 1
+            Comando.Parameters.AddWithValue("@p" & i, Valores(i))
+        Next
         Try
             Comando.ExecuteNonQuery()
             CN_Close(CoN)

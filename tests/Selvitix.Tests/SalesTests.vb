@@ -78,7 +78,7 @@ Public Class SalesTests
 
     <Fact>
     Public Sub ASaleClosedOnTheSalesScreenIsStoredForTheReportAndLowersTheStock()
-        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pventa1,piva,pden) VALUES('100','CABLE UTP CAT6',10,5.5,1,0),('200','CONECTOR RJ45',50,0.25,1,0)")
+        Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pventa1,piva,pden) VALUES('100','CABLE UTP CAT6',10,5.5,1,0),('200','CONECTOR D''ORO',50,0.25,1,0)")
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "05/03/2026"
         Selvitix.My.MyProject.Forms.Main.lblhora.Text = "10:30:00"
         Using f As New ventas
@@ -92,6 +92,7 @@ Public Class SalesTests
             Assert.Equal(2, f.db1.Rows.Count)
             Dim pedido As Integer = Val(f.lblpedido.Text)
             Assert.True(pedido > 0)
+            Assert.Equal(2L, Ejecutar("select count(*) from pedidos where jid=" & pedido))
             ' The number the printer handed for the invoice; PagoNew then closes the sale.
             ModMain.NFacturaGeneral = "41"
             f.ListoII("FCT", "CONTADO", 0, "05/03/2026", 0, "", "0", False)
