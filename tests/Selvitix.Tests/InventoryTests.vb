@@ -126,8 +126,10 @@ Public Class InventoryTests
         Assert.Contains("Error en campo", Mensajes)
         f.CrearFromCompras("p1")
         f.txtdescribe.Text = "Harina" : f.txtprecio1.Text = "12,5" : f.txtexistencia.Text = "4"
+        f.txtintercode.Text = "A'1" : f.txtespecie.Text = "D'ORO"
         f.GuardarToolStripMenuItem.PerformClick()
         Assert.Equal("HARINA", Valor("select pdescribe from productos where pcode='P1'"))
+        Assert.Equal("A'1 D'ORO", Valor("select concat(pintercode,' ',pespecie) from productos where pcode='P1'"))
         Assert.Equal(12.5, CDbl(Valor("select pventa1 from productos where pcode='P1'")))
         Assert.Equal(4.0, CDbl(Valor("select pexiste from productos where pcode='P1'")))
         f.ModificarYAgregarToolStripMenuItem.PerformClick()
