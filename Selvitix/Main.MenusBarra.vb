@@ -267,6 +267,8 @@ Partial Class Main
         ValidadorDocumentos.ShowDialog()
     End Sub
     Private Sub AuditoriaSeniatToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AuditoriaSeniatToolStripMenuItem.Click
+        Seguro(37, "Auditoría por Deberes Formales")
+        If Not HrespA Then Exit Sub
         Dim InputPsw = InputBox("¡Introduzca su clave de Auditoria!", "Función de Soporte")
         Dim FechaView = CDate(LblFecaja.Text)
         Dim Palabra As String = "fiscal"

@@ -72,6 +72,42 @@ Public Class AdminTests
         Assert.True(ModMain.ValidarPrivilegios(1))
     End Sub
 
+    ' Utilidades › Auditoría por Deberes Formales asks for the user's privilege before its audit key:
+    ' a cashier who types the key is refused, the admin gets the audit screen.
+    <Fact>
+    Public Sub TheFiscalAuditOpensOnlyForAUserWithItsPrivilege()
+        Assert.True(New usuariosf().CreateUser("Cajero3", "1234", StrDup(200, "0"), 21, 0))
+        Dim m = Global.Selvitix.My.MyProject.Forms.Main
+        m.LblFecaja.Text = Format(Today, "dd/MM/yyyy")
+        ModMain.MyCodeCountry = 862
+        Dim Usuario As String = ""
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each v In Application.OpenForms.Cast(Of Form).ToList()
+                                   ' Posted, so that the denial's message box opens outside this tick and the timer answers it too.
+                                   If TypeOf v Is Password AndAlso v.Visible Then CType(v, Password).txtUser.Text = Usuario : CType(v, Password).txtpasword.Text = If(Usuario = "admin", "0000", "1234") : v.BeginInvoke(New MethodInvoker(AddressOf CType(v, Password).Button1.PerformClick))
+                                   If v.Text = "Función de Soporte" Then v.Controls.OfType(Of TextBox).First().Text = "seniat" & Today.Year : CType(v.AcceptButton, Button).PerformClick()
+                                   If v.GetType().Name.Contains("MessageBox") Then v.Controls.OfType(Of Button).First().PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Dim Abrir = Function(quien As String) As Boolean
+                        Usuario = quien
+                        GetType(Main).GetMethod("AuditoriaSeniatToolStripMenuItem_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m, {Nothing, EventArgs.Empty})
+                        Dim Abierta = m.MdiChildren.OfType(Of AuditoriaFiscal).Any()
+                        For Each a In m.MdiChildren.OfType(Of AuditoriaFiscal).ToList()
+                            a.Close()
+                        Next
+                        Return Abierta
+                    End Function
+        Try
+            Assert.False(Abrir("cajero3"))
+            Assert.True(Abrir("admin"))
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub AnExchangeRateIsStoredReloadedAndFollowedByTheLinkedProducts()
         Consultar("insert into productos(pcode, pmoneydif, ptasac) values ('P1', 1, 1)")
