@@ -1216,7 +1216,8 @@ Public Class FctDig_Unidigital
         If UrlLink = "" Then AbrirConfLocal()
         If UniToken = "" Then ObtenerTokenValid()
 
-        Dim nDerechoa As Byte = GetTipoCedulaCustomer(Cii)
+        ' The voucher carries the id type as a number: V 1, P 2, J 3, E 4, G 5, C 6, anything else 1.
+        Dim nDerechoa As Byte = Math.Max(1, InStr("VPJEGC", GetTipoCedulaCustomer(Cii)))
         Dim ciiproveedor As String = Cii
         If Not IsNumeric((ciiproveedor).Substring(0, 1)) And ciiproveedor <> "" Then ciiproveedor = ciiproveedor.Substring(1, ciiproveedor.Length - 1)
 

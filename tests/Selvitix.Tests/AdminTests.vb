@@ -400,7 +400,7 @@ Public Class AdminTests
     End Sub
 
     <Fact>
-    Public Sub AWithholdingVoucherOfTwoDocumentsIsAcceptedBySerdimpre()
+    Public Sub AWithholdingVoucherOfTwoDocumentsIsAcceptedBySerdimpreAndUnidigital()
         Dim carpeta As String = CarpetaDeDatos("serdimpre", "Servicios")
         ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(carpeta)
         Selvitix.My.MyProject.Forms.Main.lblhora.Text = "10:30:00"
@@ -413,12 +413,12 @@ Public Class AdminTests
                                            Do
                                                Dim ctx = oyente.GetContext()
                                                Dim texto = Text.Encoding.UTF8.GetBytes(New StreamReader(ctx.Request.InputStream).ReadToEnd())
-                                               Dim respuesta = "{""success"":true,""token"":""T1""}"
-                                               If ctx.Request.Url.AbsolutePath.EndsWith("EmitirDocumento") Then
+                                               Dim respuesta = "{""success"":true,""token"":""T1"",""accessToken"":""T1""}"
+                                               If ctx.Request.Url.AbsolutePath.EndsWith("EmitirDocumento") OrElse ctx.Request.Url.AbsolutePath.EndsWith("createandapprove") Then
                                                    Try
                                                        Dim lector = Runtime.Serialization.Json.JsonReaderWriterFactory.CreateJsonReader(texto, Xml.XmlDictionaryReaderQuotas.Max)
                                                        Do While lector.Read() : Loop
-                                                       respuesta = "{""status"":true,""resultado"":{""nroControl"":""00000051""}}"
+                                                       respuesta = "{""status"":true,""resultado"":{""nroControl"":""00000051""},""hasErrors"":false,""result"":""2026-12-14""}"
                                                    Catch ex As Xml.XmlException
                                                        ctx.Response.StatusCode = 400
                                                    End Try
@@ -441,11 +441,19 @@ Public Class AdminTests
         Try
             Responder(DialogResult.OK, Sub() hecha = New FctDigital().RealizarRetencioncDig("Factura Digital Serdimpre", 2, 174, 0, 0, 150, 24, 18, "J123456789", "PROVEEDOR, C.A.", "CARACAS", "0212-5551234",
                                                                                         "pagos@example.com", "20261200000001", "14/12/2026", "14/12/2026", "12", "2026", 1, Grid))
+            Assert.Equal("True", hecha)
+            Assert.Equal("00000051", ModMain.NControlft)
+            ' Configuración › Factura Digital Unidigital on the same platform: user, password, series; 19 the service URL.
+            Dim uni(19) As String
+            uni(0) = "USUARIO" : uni(1) = "CLAVE" : uni(2) = "1" : uni(19) = campos(19)
+            Assert.True(New FctDigital().SaveProfileConFact("Unidigital", String.Join("||", uni)))
+            hecha = ""
+            Responder(DialogResult.OK, Sub() hecha = New FctDigital().RealizarRetencioncDig("Factura Digital Unidigital", 2, 174, 0, 0, 150, 24, 18, "J123456789", "PROVEEDOR, C.A.", "CARACAS", "0212-5551234",
+                                                                                        "pagos@example.com", "20261200000001", "14/12/2026", "14/12/2026", "12", "2026", 1, Grid))
+            Assert.Equal("True", hecha)
         Finally
             oyente.Stop()
         End Try
-        Assert.Equal("True", hecha)
-        Assert.Equal("00000051", ModMain.NControlft)
     End Sub
 
     <Fact>
