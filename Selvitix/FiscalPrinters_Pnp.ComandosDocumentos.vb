@@ -459,7 +459,7 @@ Partial Public Class FiscalPrinters_Pnp
             Dim nCommand As String = Convert.ToDecimal(64)
             Dim ni As Integer = UBound(nombre)
             Dim ir As Integer = UBound(rif)
-            Dim bufferX(20 + ni + ir) As Byte
+            Dim bufferX(20 + Math.Max(ni, 1) + Math.Max(ir, 1)) As Byte
             Dim Nsum() As Byte
 
             bufferX(0) = STX
