@@ -1,6 +1,6 @@
 ''' <summary>
-''' Picks a batch of one product and hands the chosen quantity to the sales, adjustment, transfer or
-''' quote screen, depending on the window title.
+''' Picks a batch of one product and hands the chosen quantity to the sales, adjustment, transfer,
+''' quote or web order screen, depending on the window title.
 ''' </summary>
 Public Class LotesAdd
     Dim Loedita As Short
@@ -285,6 +285,17 @@ Public Class LotesAdd
                     Dim dprecio As Double = CDbl(lblpreciolote.Text)
                     Presupuestos.txtprecio.Text = My_Formati(dprecio, DecTot, 1)
                 End If
+                Close()
+                Dispose()
+            End If
+        ElseIf Text = "Pedidos Remotos por Lotes - Pedidos" Then
+            If CDbl(txtexist.Text) > CDbl(lblexitencialote.Text) Then
+                MsgBox("¡La Cantidad es Superior al Lote seleccionado!", vbExclamation, "Existencia Inferior")
+                txtexist.Focus()
+            Else
+                PedidosRemotos.lblnlote.Text = lbllote.Text
+                PedidosRemotos.lblfechalote.Text = lbldate.Text
+                PedidosRemotos.LblCant.Text = txtexist.Text
                 Close()
                 Dispose()
             End If

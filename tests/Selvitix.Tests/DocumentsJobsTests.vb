@@ -359,6 +359,34 @@ Public Class DocumentsJobsTests
     End Sub
 
     <Fact>
+    Public Sub AWebOrderLineOfAProductInBatchesTakesTheBatchPicked()
+        ' The screw is kept in batches, ten in batch L-001: its window opens, the batch is picked and two of it added.
+        Using cn As New MySqlConnection(Servidor & ";database=" & Base)
+            cn.Open()
+            Ejecutar(cn, "update productos set ploteis=1 where pcode='1001'; insert into lotes(lpcode,lpcombo,lpvence,lexiste) values('1001','L-001','2027-12-31',10)")
+        End Using
+        Dim Pulsado As Boolean = False
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f In System.Windows.Forms.Application.OpenForms.OfType(Of LotesAdd).ToList()
+                                   If Pulsado Then f.Close() : Continue For
+                                   Pulsado = True
+                                   Llamar(f, "LaAccion")
+                                   f.txtexist.Text = "2"
+                                   f.btnadd.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Assert.True(CBool(Llamar(Global.Selvitix.My.MyProject.Forms.PedidosRemotos, "Add_productos", 9, "1001", 10.0, 1.0, 0, 1, "", 1.0)))
+        Finally
+            t.Dispose()
+        End Try
+        Assert.Equal("L-001|2", CStr(Leer("select concat(jlote,'|',jcant) from pedidos where jid=9")))
+        Assert.Equal(8.0, CDbl(Leer("select lexiste from lotes where lpcombo='L-001'")))
+    End Sub
+
+    <Fact>
     Public Sub ASerialTypedInLowerCaseOnAReturnLeavesOnlyTheOthersUnreturned()
         Dim Emite = Global.Selvitix.My.MyProject.Forms.Emisiones
         Using f As New Seriales
