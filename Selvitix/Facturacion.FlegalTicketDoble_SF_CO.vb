@@ -14,8 +14,8 @@ Partial Public Class Facturacion
 
     ''' <summary>
     ''' PrintPage handler that draws the receipt body three times (ContadorCopias 0 to 2) in one
-    ''' call. Each pass restarts from the top margin, and HasMorePages is cleared only after all
-    ''' passes, so everything lands on one page.
+    ''' call. Each pass starts at the top margin below the pass before, and HasMorePages is cleared
+    ''' only after all passes, so everything lands on one page, one copy below the other.
     ''' </summary>
     Private Sub FlegalTicketDoble_SF_CO(sender As Object, ev As System.Drawing.Printing.PrintPageEventArgs)
         Dim FConten As String = "Arial"
@@ -317,6 +317,8 @@ Partial Public Class Facturacion
                 ' Adds an extra feed of Plt_Opciones(21) times 20 pixels before the closing mark.
                 Cory += (Val(Plt_Opciones(21))) * 20
                 ev.Graphics.DrawString("-", FFact, Brushes.Black, 0, Cory)
+                ' The next copy is drawn from the line below this dash.
+                ev.Graphics.TranslateTransform(0, Cory + FCTama)
                 ' Resetting ItemsImpresos lets the next pass of the outer loop print every item
                 ' again. Without it, later copies would skip the item loop and go straight to the
                 ' totals. Cory is set again at the top of each pass.

@@ -46,8 +46,8 @@ Partial Public Class Facturacion
             ElseIf TipoTicket = 5 Then 'Nota de Débito'
                 Anchofactura = 30
             End If
-            ' Each copy starts Plt_Opciones(17) * 20 units down. For example, a setting of 2
-            ' starts at 40.
+            ' Each copy starts Plt_Opciones(17) * 20 units below the top of the page or the end of
+            ' the copy before it. For example, a setting of 2 starts 40 down.
             Cory = (Plt_Opciones(17) * 20)
             CorX = 0
             If Plt_Opciones(3) = 1 Then
@@ -448,6 +448,8 @@ Partial Public Class Facturacion
                 Cory += Val(Plt_Opciones(21)) * 20 'Margen Final'
                 ' A dash marks where the bottom margin ends.
                 ev.Graphics.DrawString("-", ff2, Brushes.Black, 0, Cory)
+                ' The next copy is drawn from the line below this dash.
+                ev.Graphics.TranslateTransform(0, Cory + IntervalLineas)
                 ' The resets let the next copy print all items again from row 0.
                 ItemsImpresos = 0
                 ItemsActuales = 0
