@@ -206,6 +206,25 @@ Public Class AdminTests
     End Sub
 
     <Fact>
+    Public Sub TheOlderSalaryFileIsMigratedOnceAndItsEmployeesKeepTheirProfile()
+        Dim carpeta As String = CarpetaDeDatos("perfiles", "Data")
+        ' Profile 1 of the older file at 3000, with the weekly hours line left blank.
+        Dim lineas As New List(Of String)
+        For i As Integer = 0 To 48
+            lineas.Add("Ü" & If(i = 0, "3000", If(i = 48, "", "0")))
+        Next
+        File.WriteAllLines(carpeta & "Base/Data/perfilE_01_.dat", lineas)
+        Consultar("insert into employes(emnombre, emrif, emsueldotxt) values ('ANA RUIZ', 'V7', 'Sueldo Base 1')")
+        Dim f As New Empleados
+        Dim abrir = GetType(Empleados).GetMethod("CONF_Perfil_Open", BindingFlags.Instance Or BindingFlags.NonPublic)
+        ' The form opens twice: the second open finds nothing left to migrate.
+        Responder(DialogResult.OK, Sub() abrir.Invoke(f, Nothing))
+        Responder(DialogResult.OK, Sub() abrir.Invoke(f, Nothing))
+        Assert.False(File.Exists(carpeta & "Base/Data/perfilE_01_.dat"))
+        Assert.Equal(1L, Consultar("select count(*) from employes e join emprofile p on e.emsueldotxt=concat(p.emprid, '-Sueldo Base') where e.emrif='V7'"))
+    End Sub
+
+    <Fact>
     Public Sub TheCompanyPickedFromTheLinkedListBecomesTheOneTheProgramRunsOn()
         Dim carpeta As String = CarpetaDeDatos("empresas")
         Directory.CreateDirectory(carpeta & "Center")
