@@ -209,8 +209,9 @@ Partial Public Class Gastos
         PreparaTipoDoc()
     End Sub
     ''' <summary>
-    ''' Renumbers every expense whose gref is above the current "f" sequence value, newest date
-    ''' first, giving each the next number from AumentarNumbers("f"c). It needs authorisation 107
+    ''' Renumbers every expense whose gref is above the current "f" sequence value, lowest gref
+    ''' first, giving each the next number from AumentarNumbers("f"c), so no new number meets a
+    ''' gref not yet renumbered. It needs authorisation 107
     ''' and no entry in progress, and it empties the grid without reloading it.
     ''' </summary>
     Private Sub EjecutarUnaVerificaciónDeReferenciasToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles EjecutarUnaVerificaciónDeReferenciasToolStripMenuItem.Click
@@ -227,7 +228,7 @@ Partial Public Class Gastos
         MyCommand.Connection = CoN
         Dim mymin As Integer = Val(LoadSecuencial_Numbers("f"c))
         Try
-            MyCommand.CommandText = "select gref from lista_gastos where gref > " & mymin & " order by gfecha Desc;"
+            MyCommand.CommandText = "select gref from lista_gastos where gref > " & mymin & " order by gref;"
             MyAdapter.SelectCommand = MyCommand
             pb1.Value = 0
             MyAdapter.Fill(MyData)

@@ -561,6 +561,23 @@ Public Class PurchasesTests
     End Sub
 
     <Fact>
+    Public Sub TheReferenceCheckRenumbersExpensesAboveTheCounterWithoutRepeatingANumber()
+        CrearBase()
+        Consultar("insert into usuarios(user,password,permisos,logsg,logsr) values('admin',sha2('0000',256),repeat('1',200),25,25); update correlos set corre6=10;" &
+                  "insert into lista_gastos(gref,gfecha) values(11,'2026-03-02'),(12,'2026-03-03'),(14,'2026-03-04')")
+        ' Archivo › "Ejecutar una verificación de referencias", confirmed, with admin / 0000 as its password.
+        Dim t As Timer = Contestador()
+        Try
+            Using f As New Gastos
+                GetType(Gastos).GetMethod("EjecutarUnaVerificaciónDeReferenciasToolStripMenuItem_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
+            End Using
+        Finally
+            t.Stop() : t.Dispose()
+        End Try
+        Assert.Equal("11,12,13", CStr(Consultar("select group_concat(gref order by gref) from lista_gastos")))
+    End Sub
+
+    <Fact>
     Public Sub APurchaseOrderFoundByItsDateShowsItsStatusUnderStatus()
         CrearBase()
         Consultar("insert into ordencyr(otipo,oidlist,odate,oidprov,orifprov,onombreprov,omoneda,ostatus,oidea) values(0,1,curdate(),1,'J-1','ALFA',0,1,0)")
