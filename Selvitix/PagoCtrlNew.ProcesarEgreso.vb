@@ -182,7 +182,7 @@ Partial Public Class PagoCtrlNew
                         End If
                         If Totalapagar > 0 Then
                             'determinar cuanto se pagará en la moneda que entra
-                            If Totalapagar < DPPMonetarioOriginalMOneda Then
+                            If Totalapagar < DPPTotalpagadoenLMone Then
                                 DPPTotalpagadoenLMone = Totalapagar
                             End If
                             If DPPTotalpagadoenLMone > 0 Then
@@ -203,13 +203,11 @@ Partial Public Class PagoCtrlNew
                                     Dim GSText As String = iDPP & "|*|" & ElMontoRestaMONE0 & "|*|" & DPPMone & "|*|" & CDbl(LblTasaCambio.Text) &
                                             "|*|" & FechadeEmiDPP & "|*|" & NumerodeDoc & "|*|" & TipoDocDPP & "|*|" & DPPTotalpagadoenMONE0Finalmas & "|*|" & DPPTotalpagadoenMONE0 & "~"
                                     GuardarCualquierDato_Append(GFText, GSText)
-                                    ' The full document amount is subtracted, not just the applied
-                                    ' part, so once Totalapagar reaches zero or less the remaining
-                                    ' documents are skipped. For example, with 150 to pay and
-                                    ' documents of 100 and 80 whose paid fields are zero, the
-                                    ' first gets 100, the second gets 50, and Totalapagar ends at
-                                    ' -30.
-                                    Totalapagar = Totalapagar - DPPMonetarioOriginalMOneda
+                                    ' Only the applied part is subtracted, so what is left goes on
+                                    ' to the next documents until Totalapagar reaches zero. For
+                                    ' example, with 150 to pay and documents of 100 and 80 whose
+                                    ' paid fields are zero, the first gets 100 and the second 50.
+                                    Totalapagar = Totalapagar - DPPTotalpagadoenLMone
                                 End If
                             End If
                         End If
