@@ -116,7 +116,7 @@ dv_iddeparta,dv_costo,dv_dctos,dv_cce,dv_globaldesc,dv_tasac1,dv_tasac2,dv_ndocs
                     ' Tax is taken on the total after both discounts: 256.5 at 16 percent gives
                     ' 41.04.
                     valoriva = My_Formati(cantitotalsale * TaxValueDbl / 100, DecTot, 0)
-                    totalcostoProd = MyData.Rows(Roi)("dv_costo").ToString
+                    totalcostoProd = CDbl(MyData.Rows(Roi)("dv_costo").ToString) * cantiid
                     Medidaunix = DevUniMedidaStr(idUnimedidad_Int)
                     ntipoprod = Val(MyData.Rows(Roi)("dv_cce").ToString)
 
