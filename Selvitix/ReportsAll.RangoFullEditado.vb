@@ -77,7 +77,7 @@ Partial Public Class ReportsAll
                         If r = "x" Then
                             Try
                                 ' A failed add is swallowed and not counted in contador.
-                                VirtualGrid.Rows.Add(CDbl(Lgrd.Item(0, index).Value) * cantidadesxs, Lgrd.Item(1, index).Value, Lgrd.Item(2, index).Value, Lgrd.Item(3, index).Value, My_Formati(varpreciouniAux, DecTot, 1), Lgrd.Item(5, index).Value, Lgrd.Item(6, index).Value, Lgrd.Item(7, index).Value, Lgrd.Item(8, index).Value, Lgrd.Item(11, index).Value, Lgrd.Item(13, index).Value)
+                                VirtualGrid.Rows.Add(CDbl(Lgrd.Item(0, index).Value) * cantidadesxs, Lgrd.Item(1, index).Value, Lgrd.Item(2, index).Value, Lgrd.Item(3, index).Value, My_Formati(varpreciouniAux, DecTot, 1), Lgrd.Item(5, index).Value, Lgrd.Item(6, index).Value, Lgrd.Item(7, index).Value, Lgrd.Item(8, index).Value, CDbl(Lgrd.Item(11, index).Value) * Abs(CDbl(Lgrd.Item(0, index).Value)), Lgrd.Item(13, index).Value)
                                 contador = contador + 1
                             Catch ex As Exception
 
@@ -89,7 +89,7 @@ Partial Public Class ReportsAll
                             ' Two lines at 90 give 180, whatever their quantities.
                             VirtualGrid.Item(0, tempes).Value = VirtualGrid.Item(0, tempes).Value + (CDbl(Lgrd.Item(0, index).Value) * cantidadesxs)
                             VirtualGrid.Item(4, tempes).Value = VirtualGrid.Item(4, tempes).Value + varpreciouniAux
-                            VirtualGrid.Item(9, tempes).Value = VirtualGrid.Item(9, tempes).Value + CDbl(Lgrd.Item(11, index).Value)
+                            VirtualGrid.Item(9, tempes).Value = VirtualGrid.Item(9, tempes).Value + CDbl(Lgrd.Item(11, index).Value) * Abs(CDbl(Lgrd.Item(0, index).Value))
                             contador += 1
                         End If
                     End If
