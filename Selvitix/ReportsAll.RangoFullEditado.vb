@@ -85,8 +85,8 @@ Partial Public Class ReportsAll
                         Else
                             Dim tempes As Integer = Val(r)
                             ' Merges into the existing row whose index came back in r. Column 4
-                            ' adds the discounted unit price once per line, not times quantity.
-                            ' Two lines at 90 give 180, whatever their quantities.
+                            ' adds the line's discounted subtotal, which is already price times
+                            ' quantity: lines of 90 and 60 give 150.
                             VirtualGrid.Item(0, tempes).Value = VirtualGrid.Item(0, tempes).Value + (CDbl(Lgrd.Item(0, index).Value) * cantidadesxs)
                             VirtualGrid.Item(4, tempes).Value = VirtualGrid.Item(4, tempes).Value + varpreciouniAux
                             VirtualGrid.Item(9, tempes).Value = VirtualGrid.Item(9, tempes).Value + CDbl(Lgrd.Item(11, index).Value) * Abs(CDbl(Lgrd.Item(0, index).Value))
