@@ -392,11 +392,11 @@ Partial Public Class Empleados
             txa7.Text = items(44)
             txa8.Text = items(45)
 
-            ' Set through Text, as the newer file is read below, so a blank or non-numeric line
-            ' cannot throw after the database changes are already done.
-            numax1.Text = items(48)
-            numax2.Text = items(49)
-            numax3.Text = items(50)
+            ' A blank or non-numeric line is skipped, so it no longer throws after the database
+            ' changes are already done. A value outside the control's Minimum/Maximum still would.
+            If IsNumeric(items(48)) Then numax1.Value = CDec(items(48))
+            If IsNumeric(items(49)) Then numax2.Value = CDec(items(49))
+            If IsNumeric(items(50)) Then numax3.Value = CDec(items(50))
             ' This value is set directly rather than read from the older file; the control's
             ' Maximum must allow 80 or the assignment throws.
             numax4.Value = 80

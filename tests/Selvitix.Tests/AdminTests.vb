@@ -208,10 +208,10 @@ Public Class AdminTests
     <Fact>
     Public Sub TheOlderSalaryFileIsMigratedOnceAndItsEmployeesKeepTheirProfile()
         Dim carpeta As String = CarpetaDeDatos("perfiles", "Data")
-        ' Profile 1 of the older file at 3000, with the weekly hours line left blank.
+        ' Profile 1 of the older file at 3000, with the weekly hours line left blank and the next limit at 44.
         Dim lineas As New List(Of String)
-        For i As Integer = 0 To 48
-            lineas.Add("Ü" & If(i = 0, "3000", If(i = 48, "", "0")))
+        For i As Integer = 0 To 49
+            lineas.Add("Ü" & If(i = 0, "3000", If(i = 48, "", If(i = 49, "44", "0"))))
         Next
         File.WriteAllLines(carpeta & "Base/Data/perfilE_01_.dat", lineas)
         Consultar("insert into employes(emnombre, emrif, emsueldotxt) values ('ANA RUIZ', 'V7', 'Sueldo Base 1')")
@@ -222,6 +222,7 @@ Public Class AdminTests
         Responder(DialogResult.OK, Sub() abrir.Invoke(f, Nothing))
         Assert.False(File.Exists(carpeta & "Base/Data/perfilE_01_.dat"))
         Assert.Equal(1L, Consultar("select count(*) from employes e join emprofile p on e.emsueldotxt=concat(p.emprid, '-Sueldo Base') where e.emrif='V7'"))
+        Assert.Equal(44D, f.numax2.Value)
     End Sub
 
     <Fact>
