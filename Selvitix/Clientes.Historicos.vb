@@ -44,12 +44,14 @@ Partial Public Class Clientes
                 End If
             End If
             'cobros realizados
-            If dbg1.Item(1, ii).Value = "COB" Then
+            ' Debt and layaway payments are both "COB" rows, told apart by the message each is
+            ' stored with, which Historico_Clientes keeps in the row's Tag.
+            If dbg1.Item(1, ii).Value = "COB" And dbg1.Rows(ii).Tag Like "Pago*Documento*" Then
                 If IsNumeric(dbg1.Item(6, ii).Value) Then
                     xdx(2) = xdx(2) + dbg1.Item(6, ii).Value
                 End If
             End If
-            If dbg1.Item(1, ii).Value = "COB" Then
+            If dbg1.Item(1, ii).Value = "COB" And dbg1.Rows(ii).Tag Like "Pago de Apartado*" Then
                 If IsNumeric(dbg1.Item(6, ii).Value) Then
                     xdx(3) = xdx(3) + dbg1.Item(6, ii).Value
                 End If
@@ -169,6 +171,7 @@ Partial Public Class Clientes
                     ' condition, 6 total), the print routine (0-6, 9) and Proceder (0-3). Columns
                     ' 12 and 13 show the stored rates unconverted.
                     dbg1.Rows.Add(New Object() {CDate(FechaFormatedCustomFromYMD(MyData.Rows(c)("fdate").ToString)), MyData.Rows(c)("ftipo").ToString, MyData.Rows(c)("fpedid").ToString, MyData.Rows(c)("fnumero").ToString, MyData.Rows(c)("fhora").ToString, MyData.Rows(c)("fcondicion").ToString, My_Formati(D6, DecTot, 1), MyData.Rows(c)("fequipo").ToString, MyData.Rows(c)("fidvende").ToString, MyData.Rows(c)("fvende").ToString, MyData.Rows(c)("fvencimiento").ToString, My_Formati(D11, DecTot, 1), My_Formati(D12, DecTot, 1), My_Formati(D13, DecTot, 1)})
+                    dbg1.Rows(dbg1.Rows.Count - 1).Tag = MyData.Rows(c)("fmensaje").ToString
                 Next
                 printB = True
             End If
