@@ -108,11 +108,13 @@ Partial Public Class Espreports
                     nvarios1 += 1
                     totvar1 += CDbl(RventasNew.Db1.Item(8, j).Value)
                 End If
-                If RventasNew.Db1.Item(1, j).Value = "COB" Then
+                ' Payments are "COB" rows; column 26 holds the message each is stored with, which
+                ' tells advance and layaway payments from debt payments.
+                If RventasNew.Db1.Item(1, j).Value = "COB" And (RventasNew.Db1.Item(26, j).Value Like "Aumento Saldo a Favor*" Or RventasNew.Db1.Item(26, j).Value Like "Pago de Apartado*") Then
                     nctes += 1
                     totctes += CDbl(RventasNew.Db1.Item(8, j).Value)
                 End If
-                If RventasNew.Db1.Item(1, j).Value = "COB" Then
+                If RventasNew.Db1.Item(1, j).Value = "COB" And RventasNew.Db1.Item(26, j).Value Like "Pago*Documento*" Then
                     nctic += 1
                     totctic += CDbl(RventasNew.Db1.Item(8, j).Value)
                 End If
