@@ -24,12 +24,13 @@ Partial Public Class RventasNew
             Tot = 0 : j = 0
             For i = 0 To Db1.Rows.Count - 1
                 OkCol = False
-                Dim Sfornd As String = ""
-                ' Slon 0 and 1 both select "COB" rows and 2 selects "ADM". Any other value leaves
-                ' the filter empty, so every row of Db1 is listed.
-                If Slon = 0 Then Sfornd = "COB" Else If Slon = 1 Then Sfornd = "COB" Else If Slon = 2 Then Sfornd = "ADM"
+                Dim Sfornd As String = "", Smensaje As String = "*"
+                ' Slon 0 selects the "COB" rows of debt payments and 1 those of layaway payments,
+                ' told apart by the message each is stored with (column 26); 2 selects "ADM". Any
+                ' other value leaves the filter empty, so every row of Db1 is listed.
+                If Slon = 0 Then Sfornd = "COB" : Smensaje = "Pago*Documento*" Else If Slon = 1 Then Sfornd = "COB" : Smensaje = "Pago de Apartado*" Else If Slon = 2 Then Sfornd = "ADM"
                 If Sfornd <> "" Then
-                    If Db1.Item(1, i).Value = Sfornd Then OkCol = True
+                    If Db1.Item(1, i).Value = Sfornd And Db1.Item(26, i).Value Like Smensaje Then OkCol = True
                 Else
                     OkCol = True
                 End If
