@@ -373,9 +373,9 @@ Public Class ConfMediosPagos
 
             ' A Bitmap opened from a path keeps the file locked until disposed. Disposing it here
             ' lets pbpict_Click overwrite the same file later.
-            Dim bmp = New Bitmap(RutaImg)
-            pbpict.Image = New Bitmap(bmp)
-            bmp.Dispose()
+            Using bmp As New Bitmap(RutaImg)
+                pbpict.Image = New Bitmap(bmp)
+            End Using
         Catch ex As Exception
             pbpict.Image = Nothing
         End Try
