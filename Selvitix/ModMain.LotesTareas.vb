@@ -480,13 +480,12 @@ Partial Module ModMain
     ''' is swallowed and nothing is shown.
     ''' </summary>
     Friend Sub MensajeEmergenteTopText(ByVal Lmsg As String, ByVal Nobjet As System.Object, ByVal Ntime As Integer)
-        Dim aktobjt As Object = Nobjet
         Dim toolMSG As New ToolTip
         Try
             With toolMSG
                 .IsBalloon = True
                 .ToolTipIcon = ToolTipIcon.Info
-                .Show(Lmsg, aktobjt, Ntime)
+                .Show(Lmsg, Nobjet, Ntime)
             End With
             If Ntime > 0 Then
                 Dim tmrMSG As New System.Windows.Forms.Timer With {.Interval = Ntime}

@@ -226,8 +226,6 @@ Partial Public Class ventas
 
         Dim costos As Double = ModMain.My_Formati(0.0, DecTot, 0)
 
-        Dim comis As Double = ecomis
-        Dim dctos As Double = edcto
 
 
         Dim multiseller As String = ""
@@ -258,13 +256,13 @@ Partial Public Class ventas
         ' gets the full text. If storing fails, an incident is reported but the grid row is still
         ' added.
         If ModMain.AddItemInPedido(Val(lblpedido.Text), Trim(Main.LblFecaja.Text), cant1, "SERVICIO", Microsoft.VisualBasic.Left(describe, 200), dbscpre, X2, Loiva, TipoMedida, Strings.Left(logarantia, 70), "SERVICIOS",
-                    "", "", "", "", costos, dctos, comis, lblidcl.Text, CStr(Val(lblvendId.Text)), ModMain.YoSoy, 0, 0, ldevmultiseller, "", lblmultiseller.Text, Val(lblubica.Text), Val(0),
+                    "", "", "", "", costos, edcto, ecomis, lblidcl.Text, CStr(Val(lblvendId.Text)), ModMain.YoSoy, 0, 0, ldevmultiseller, "", lblmultiseller.Text, Val(lblubica.Text), Val(0),
                     Val(0), "", 0.0, lblutcode.Text, "", 0.0, CShort(0), "", 0, Val(lblFacturacaTercerosPro.Text), itemsig, 0.0) = False Then
             ReportarInicidencia()
         End If
 
         AddItemInRows(cant1, "SERVICIO", describe, ModMain.My_Formati(dbscpre, DecTot, 1), ModMain.My_Formati(X2, DecTot, 1), Loiva, TipoMedida, logarantia, "SERVICIO",
-                     "", "", costos, 0, ldevmultiseller, "", Val(lblubica.Text), dctos, comis, multiseller, CStr(0), 0, 0, "", 1.0, "", 0.0, 0, Val(lblFacturacaTercerosPro.Text), "", "", 0.0, 0.0, 0, "", ModMain.My_Formati(lbscprecioOtraMoneda, DecTot, 1), ModMain.My_Formati(x2SubTotalOtraMoneda, DecTot, 1), 0, itemsig, 0.0)
+                     "", "", costos, 0, ldevmultiseller, "", Val(lblubica.Text), edcto, ecomis, multiseller, CStr(0), 0, 0, "", 1.0, "", 0.0, 0, Val(lblFacturacaTercerosPro.Text), "", "", 0.0, 0.0, 0, "", ModMain.My_Formati(lbscprecioOtraMoneda, DecTot, 1), ModMain.My_Formati(x2SubTotalOtraMoneda, DecTot, 1), 0, itemsig, 0.0)
 
         TrazasLogs("Inclusión de Item de Servicio" & "|" & "Pedido: " & lblpedido.Text & "|" & CStr(cant1) & " x " & LBLCODE.Text & " " & describe & " x " & ModMain.My_Formati(dbscpre, DecTot, 1))
         AutosumaFac()
