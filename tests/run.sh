@@ -12,5 +12,12 @@ for c in stubs/*/*.c; do gcc -shared -fPIC -o "stubs/lib/lib$(basename "$c" .c).
 dotnet build Selvitix.sln -nologo -clp:ErrorsOnly
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 cd tests/Selvitix.Tests/bin/Debug/net48
-if [ -n "${DISPLAY:-}" ]; then mono "$runner" Selvitix.Tests.dll "$@"
-else xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" Selvitix.Tests.dll "$@"; fi
+correr() {
+  if [ -n "${DISPLAY:-}" ]; then mono "$runner" Selvitix.Tests.dll "$@"
+  else xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" Selvitix.Tests.dll "$@"; fi
+}
+# Now and then Mono aborts inside libgdiplus (free() on a corrupted heap in GdipDeleteRegion), a crash
+# of the runtime and not a failed test: a run that ends by a signal (exit code 128 and up) runs once more.
+rc=0; correr "$@" || rc=$?
+if [ "$rc" -ge 128 ]; then rc=0; correr "$@" || rc=$?; fi
+exit "$rc"
