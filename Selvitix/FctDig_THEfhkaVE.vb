@@ -1513,7 +1513,7 @@ Public Class FctDig_TheFhkaVE
 		Else
 			ResultadoSalidaInvoice = "199|" & LocalAnswer
 			' A rejected or failed send gives back the number drawn for this type. The letter per
-			' type matches the one used when drawing it.
+			' type matches the one used when drawing it; type "05" draws none.
 			If Idtipoc = 1 Then
 				If Nrft = "0" Then
 					DisminuirNumbers("b"c)
@@ -1526,7 +1526,7 @@ Public Class FctDig_TheFhkaVE
 				If Nrft = "0" Then
 					DisminuirNumbers("d"c)
 				End If
-			Else
+			ElseIf Idtipoc <> 4 Then
 				If Nrft = "0" Then
 					DisminuirNumbers("a"c)
 				End If

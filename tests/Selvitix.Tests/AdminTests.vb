@@ -354,6 +354,28 @@ Public Class AdminTests
         Assert.Contains("""monto"":""22""", registro.ToString())
     End Sub
 
+    <Fact>
+    Public Sub ATypeFiveDocumentThatTheFactoryPlatformRefusesGivesNoInvoiceNumberBack()
+        CarpetaDeDatos("tfhka", "Servicios")
+        ' Configuración › Factura Digital TheFHKA_VE: user, password, e-mail; 19 the service URL, a port where nothing answers.
+        Dim libre As New TcpListener(IPAddress.Loopback, 0)
+        libre.Start() : Dim puerto As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port : libre.Stop()
+        Dim campos(19) As String
+        campos(0) = "USUARIO" : campos(1) = "CLAVE" : campos(2) = "ventas@example.com" : campos(19) = "http://127.0.0.1:" & puerto & "/"
+        Assert.True(New FctDigital().SaveProfileConFact("TheFHKA_VE", String.Join("||", campos)))
+        Dim Grid As New DataGridView With {.ColumnCount = 20, .AllowUserToAddRows = False}
+        Grid.Rows.Add(2, "1001", "TORNILLO", 10, 20, "GENERAL")
+        Dim Pagos(10) As Double : Pagos(0) = 23.2
+        Dim Ceros() As Double = {0, 0, 0, 0, 0, 0}
+        Dim Anterior As Integer = ModMain.LoadSecuencial_Numbers("a"c)
+        Dim respuesta As String = ""
+        Responder(DialogResult.OK, Sub() respuesta = New FctDig_TheFhkaVE().ProcesaInvoice(4, "0", "", "", "", Grid, 23.2, 0, 20, 0, 0, 0, 0, False, "JUAN PEREZ", "V12345678", "CARACAS", "", "juan@example.com", "", "",
+                                                     "14/12/2026", "14/12/2026", "", "", "", "", Pagos, Enumerable.Repeat("", 11).ToArray(), 23.2, "", 7, {20.0, 0, 0, 0, 0, 0}, {3.2, 0, 0}, Ceros, Ceros, 0, "Bs", 1, "", "", 0, 0, 0))
+        Assert.StartsWith("199|", respuesta)
+        ' Type "05" takes no invoice number, so none goes back to the counter.
+        Assert.Equal(Anterior, ModMain.LoadSecuencial_Numbers("a"c))
+    End Sub
+
     ' The platform's stand-in on a free loopback port, and Configuración › Factura Digital Smart set up
     ' for the issuer rif: token, RIF, branch, e-mail and items options; 18 the branch address, 19 the
     ' service URL, which names the stand-in's port.
