@@ -1128,7 +1128,9 @@ Public Class Merchan_LatinPagos
         Dim resultadoLogin As String
 
         Dim metodoenviarup As String = linkApi & "pagos/qrcode"
-        resultadoLogin = PostComEnviar(metodoenviarup, Nothing, "Bearer " & TokenAuth)
+        ' PostComEnviar sends the fields of the body above as form parameters.
+        Dim paramsQR As New Dictionary(Of String, String) From {{"nombre", Cuentacomple}, {"banco", nbanco}, {"identificacion", Ncedula}, {"telefono", Ntelefono}, {"monto", My_Formati(Nmonto, DecTot, 0)}, {"comentario", Cuentaname}}
+        resultadoLogin = PostComEnviar(metodoenviarup, paramsQR, "Bearer " & TokenAuth)
 
 
         Dim llermensajenuevo As String() = Split(resultadoLogin & "|", "|")

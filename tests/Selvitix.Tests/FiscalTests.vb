@@ -1,5 +1,7 @@
 Imports System.Globalization
 Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Threading
 Imports System.Windows.Forms
@@ -245,6 +247,34 @@ Public Class FiscalTests
         Assert.False(vx.Vx_ReciboPos(vacio, 40))
         ' The non-fiscal document the receipt opened is closed again, so the next one opens.
         Assert.True(vx.Vx_PrintText("PRUEBA"))
+    End Sub
+
+    <Fact>
+    Public Sub ALatinPagosQrRequestIsSentToTheGateway()
+        ' The gateway is reached through a proxy on this machine, which reads the request line and hangs up.
+        Dim proxy As New TcpListener(IPAddress.Loopback, 0)
+        proxy.Start()
+        Dim pedido As String = ""
+        Dim atiende As New Thread(Sub()
+                                      Try
+                                          Using c = proxy.AcceptTcpClient()
+                                              pedido = New StreamReader(c.GetStream()).ReadLine()
+                                          End Using
+                                      Catch ex As SocketException
+                                      End Try
+                                  End Sub)
+        atiende.Start()
+        Dim anterior As IWebProxy = WebRequest.DefaultWebProxy
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & CType(proxy.LocalEndpoint, IPEndPoint).Port)
+        Try
+            ' With no answer there is no QR.
+            Assert.Equal("", New Selvitix.Merchan_LatinPagos().ObtenerQR(10, "V12345678", "04145551234", "0102"))
+            atiende.Join(5000)
+        Finally
+            WebRequest.DefaultWebProxy = anterior
+            proxy.Stop()
+        End Try
+        Assert.StartsWith("CONNECT desarrollo.latin-pagos.com:9092", pedido)
     End Sub
 
     <Fact>
