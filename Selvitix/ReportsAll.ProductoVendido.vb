@@ -294,7 +294,7 @@ Partial Public Class ReportsAll
                 ls = Split(Xt.ToString & vbTab & vbTab & vbTab & vbTab, Chr(9))
                 Dim saca As Boolean
                 Dim mves As String = Replace(nfile, "-", "/", 1)
-                saca = True
+                saca = False
                 ' The first character of field 0 is dropped, and the rest is used as the shown
                 ' date and for the month match.
                 mves = Mid(ls(0), 2)
