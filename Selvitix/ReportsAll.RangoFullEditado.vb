@@ -124,7 +124,7 @@ Partial Public Class ReportsAll
                 ' 16 gives 28.8.
                 Dim tot As String = My_Formati(CDbl(VirtualGrid.Item(4, index).Value) * CDbl(Format(nel3, "00.00")) / 100, DecTot, 1)
                 Dim xdep As String = DevolverDepartayMarcaSTR(0, Val(VirtualGrid.Item(8, index).Value))
-            Lreports.Dbh.Rows.Add(VirtualGrid.Item(1, index).Value, VirtualGrid.Item(2, index).Value, xdep, My_Formati(VirtualGrid.Item(3, index).Value, DecTot, 1), VirtualGrid.Item(5, index).Value, VirtualGrid.Item(0, index).Value, My_Formati(VirtualGrid.Item(4, index).Value, DecTot, 1), My_Formati(VirtualGrid.Item(9, index).Value, DecTot, 1), tot, VirtualGrid.Item(6, index).Value, DevTipoProdSTR(Val(VirtualGrid.Item(13, index).Value)))
+            Lreports.Dbh.Rows.Add(VirtualGrid.Item(1, index).Value, VirtualGrid.Item(2, index).Value, xdep, My_Formati(VirtualGrid.Item(3, index).Value, DecTot, 1), VirtualGrid.Item(5, index).Value, VirtualGrid.Item(0, index).Value, My_Formati(VirtualGrid.Item(4, index).Value, DecTot, 1), My_Formati(VirtualGrid.Item(9, index).Value, DecTot, 1), tot, VirtualGrid.Item(6, index).Value, DevTipoProdSTR(Val(VirtualGrid.Item(10, index).Value)))
             Next
             ' The sort orders rows by the Producto text.
             Lreports.Dbh.Sort(Lreports.Dbh.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
