@@ -5,9 +5,8 @@ Partial Public Class ReportsAll
     Private Sub SumaRepTrMoney()
 
 
-        ' With no rows this returns before BorrarAqui and before any label is written, so the
-        ' labels keep whatever text they already showed.
-        If Lreports.Dbh.RowCount = 0 Then Exit Sub
+        ' With no rows the labels are cleared and nothing more is written.
+        If Lreports.Dbh.RowCount = 0 Then Lreports.BorrarAqui() : Exit Sub
         Dim Index As Integer
         ' Bounds 0 to 23 give 24 slots. Grid column n is added into Suma(n - 3), so columns 3 to
         ' 25 fill Suma(0) to Suma(22).
