@@ -186,8 +186,9 @@ Partial Public Class RetMcpalEmite
                 "" & Val(lblVinculoMain.Text) & "," &
                 "''" &
               ")"
+            Resultado = CrearVarios(tSQLx, 0)
             ' ### Efectuar el Abono a la deuda
-            AbonarDeudaSupplierSinNroLyo(Val(lblIdProveedor.Text), Val(lblRefDoc.Text), TotalRetienex, 0, True)
+            If Resultado Then AbonarDeudaSupplierSinNroLyo(Val(lblIdProveedor.Text), Val(lblRefDoc.Text), TotalRetienex, 0, True)
         Else
             ' ### Se edita el comprobante
             Dim montoPrev As Double = 0
@@ -196,16 +197,16 @@ Partial Public Class RetMcpalEmite
             ' makes one call with 50/False and one with 80/True. If the Tag is not numeric,
             ' nothing is reversed.
             If IsNumeric(lblTotaRetiene.Tag) Then montoPrev = CDbl(lblTotaRetiene.Tag)
+            Resultado = CrearVarios(tSQLx, 0)
             ' ### Al Editar, proceder a devolver el total de la retencion
-            If montoPrev > 0 Then AbonarDeudaSupplierSinNroLyo(Val(lblIdProveedor.Text), Val(lblRefDoc.Text), montoPrev, 0, False)
+            If Resultado And montoPrev > 0 Then AbonarDeudaSupplierSinNroLyo(Val(lblIdProveedor.Text), Val(lblRefDoc.Text), montoPrev, 0, False)
             ' ### Efectuar el Abono a la deuda
-            AbonarDeudaSupplierSinNroLyo(Val(lblIdProveedor.Text), Val(lblRefDoc.Text), TotalRetienex, 0, True)
+            If Resultado Then AbonarDeudaSupplierSinNroLyo(Val(lblIdProveedor.Text), Val(lblRefDoc.Text), TotalRetienex, 0, True)
 
         End If
 
-        ' This SQL runs only after the debt calls above have already been made. The return value
-        ' comes from CrearVarios alone.
-        Resultado = CrearVarios(tSQLx, 0)
+        ' The debt is credited or reversed above only when CrearVarios stored the voucher. The
+        ' return value comes from CrearVarios alone.
         Return Resultado
 
     End Function

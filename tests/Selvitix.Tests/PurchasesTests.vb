@@ -241,6 +241,37 @@ Public Class PurchasesTests
     End Sub
 
     <Fact>
+    Public Sub AMunicipalVoucherCreditsTheSupplierDebtOnlyWhenItIsStored()
+        CrearBase()
+        Consultar("update preten set imcplestadodia=1, imcplfecha1=date_format(curdate(),'%Y-%m-01'), imcplfecha2=last_day(curdate()); insert into deudasupplierlist(lidcliente,lidreferencia,ltotaldeuda,ltotalpagado,lmonedeuda) values(1,7,1160,0,0)")
+        Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
+        Dim t As Timer = Contestador()
+        Dim f As New RetMcpalEmite
+        Try
+            f.Show()
+            ' What the payment screen's "Retenciones Municipales" opens on purchase 7 (1160, base 1000), then 3% and a
+            ' concept typed and "Aplicar": the voucher is stored and 30 credited; a second one while the voucher table is
+            ' out of reach is refused and credits nothing.
+            Dim Aplicar = Sub(documento As String)
+                              f.PrepararEntornoRetMcpal("J-1", "ALFA", Today.ToString("dd/MM/yyyy"), documento, "C1", 1160, 1000, 7, 0)
+                              f.txtPorcent.Text = "3" : f.TxtConcepto.Text = "SERVICIOS" : f.txtDateEntrega.Value = Today
+                              GetType(RetMcpalEmite).GetMethod("MeSumar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+                              f.TlAplicaRetenc.PerformClick()
+                              Assert.Equal(30.0, CDbl(Consultar("select ltotalpagado from deudasupplierlist where lidreferencia=7")))
+                          End Sub
+            Aplicar("F100")
+            Consultar("rename table retmcpal to retmcpal_fuera")
+            Mensajes.Clear()
+            Aplicar("F200")
+            Assert.Contains("Falla al aplicar Retención: OK", Mensajes)
+            Assert.Equal("F100", CStr(Consultar("select group_concat(pendoc) from retmcpal_fuera")))
+        Finally
+            t.Stop() : t.Dispose()
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AProductCodeTypedInThePurchaseOrderSearchBoxFillsTheLine()
         CrearBase()
         Using f As New OrdenC
