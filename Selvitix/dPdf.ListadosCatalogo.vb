@@ -250,7 +250,7 @@ Partial Public Class dPdf
                     cb.SetColorFill(BaseColor.BLACK)
                     posY = posY - 20
 
-                    cb.SetFontAndSize(bf2, 7)
+                    cb.SetFontAndSize(bf2, tamañoletra2)
                     'DIBUJO DE LINEA Y TITULOS
                     posX = 0
                     For ci = 0 To cantcolumnas
@@ -264,7 +264,7 @@ Partial Public Class dPdf
                     Next
 
                     posY = posY - 10
-                    cb.SetFontAndSize(bf1, 7)
+                    cb.SetFontAndSize(bf1, tamañoletra1)
 
                 End If
 

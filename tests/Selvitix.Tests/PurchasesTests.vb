@@ -556,6 +556,23 @@ Public Class PurchasesTests
     End Sub
 
     <Fact>
+    Public Sub AnInventoryListOfTwoPagesIsExportedToPdfInTheFontSizeChosenOnEveryPage()
+        Dim Pdf As String = CarpetaDeDatos("listadopdf") & "listado.pdf"
+        Dim db As New DataGridView With {.AllowUserToAddRows = False}
+        db.Columns.Add("0", "Codigo") : db.Columns.Add("1", "Descripcion")
+        For i As Integer = 1 To 80
+            db.Rows.Add("P" & i, "PRODUCTO " & i)
+        Next
+        ' As Expinvent's "Formato PDF" calls it with a font size of 11: rows in 11, column headers in 12.
+        Assert.True(New dPdf().PDFListadosFiles(False, Pdf, db, "Listado", "en Moneda: Bs", 11, 12, {0, 1}, {10, 30}, {0, 0}, {0, 60}))
+        Dim Lector As New iTextSharp.text.pdf.PdfReader(Pdf)
+        Assert.Equal(2, Lector.NumberOfPages)
+        Dim Tamaños = Text.RegularExpressions.Regex.Matches(Text.Encoding.ASCII.GetString(Lector.GetPageContent(2)), " (\d+) Tf").Cast(Of Text.RegularExpressions.Match).Select(Function(m) CInt(m.Groups(1).Value))
+        Assert.Equal({6, 7, 8, 10, 11, 12, 14}, Tamaños.Distinct().OrderBy(Function(x) x))
+        Lector.Close()
+    End Sub
+
+    <Fact>
     Public Sub ASupplierOrderListReopensOnItsSupplierWhoseIDHasHyphens()
         CrearBase()
         ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(CarpetaDeDatos("listaproveedor", "Cuentas"))
