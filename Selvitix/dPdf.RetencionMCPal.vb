@@ -218,22 +218,24 @@ Partial Public Class dPdf
             cb.ShowTextAligned(0, My_Formati(BaseImponible - Alicuota, DecTot, 1), Wi + 600, medidaY, 0)
 
             medidaY -= 40
+            ' Paths are drawn outside the text object, which is closed here and opened again after them.
+            cb.EndText()
             cb.Stroke()
+
+            ' Zero-height rectangles drawn by the next Stroke become signature lines. They sit at
+            ' a fixed Y of 80, not relative to medidaY.
+            cb.Rectangle(Wi + 50, 80, 200, 0)
+            cb.Rectangle(Wi + 440, 80, 200, 0)
+            cb.Stroke()
+            cb.BeginText()
 
             cb.SetFontAndSize(fuente_b, 20)
             cb.ShowTextAligned(0, "Total a Retener " & Mone.ToString & " " & My_Formati(Alicuota, DecTot, 1), Wi + 50, medidaY, 0)
 
             cb.SetFontAndSize(fuente_b, 7)
 
-            ' Zero-height rectangles drawn by the next Stroke become signature lines. They sit at
-            ' a fixed Y of 80, not relative to medidaY.
-            cb.Rectangle(Wi + 50, 80, 200, 0)
-            cb.Rectangle(Wi + 440, 80, 200, 0)
-
-
             cb.ShowTextAligned(0, "El Agente de Retención", Wi + 50, 70, 0)
             cb.ShowTextAligned(0, "El Sujeto Retenido", Wi + 440, 70, 0)
-            cb.Stroke()
 
             'Sello y firma
             Dim N_Selloyfirma As String = RutaMain.ToString & EmpFolder & "Servicios\selloyfirma.png"

@@ -272,6 +272,20 @@ Public Class PurchasesTests
     End Sub
 
     <Fact>
+    Public Sub AMunicipalVoucherExportedToPdfDrawsItsSignatureLinesOutsideItsText()
+        Dim Pdf As String = CarpetaDeDatos("retmcpalpdf") & "retencion.pdf"
+        ' The fourteen fields that "Exportar a PDF" joins from the voucher on screen.
+        Assert.True(New dPdf().RetencionMCPal_PDF(Pdf, "1|J1|ALFA|CALLE 1|01/12/2026|01/12/2026|F100|C100|1160|1000|3|SERVICIOS|30|01/12/2026"))
+        Dim Lector As New iTextSharp.text.pdf.PdfReader(Pdf)
+        Dim Contenido As String = Text.Encoding.ASCII.GetString(Lector.GetPageContent(1))
+        Lector.Close()
+        ' The two signature lines (re) and the strokes (S) stand between the text objects (BT … ET), never inside one.
+        Dim Textos = Text.RegularExpressions.Regex.Matches(Contenido, "(?s)BT\n.*?\nET").Cast(Of Text.RegularExpressions.Match).Select(Function(m) m.Value)
+        Assert.DoesNotContain(Textos, Function(t) Text.RegularExpressions.Regex.IsMatch(t, "(?m)( re|^S)$"))
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(Contenido, "(?m) re$").Count)
+    End Sub
+
+    <Fact>
     Public Sub AProductCodeTypedInThePurchaseOrderSearchBoxFillsTheLine()
         CrearBase()
         Using f As New OrdenC
