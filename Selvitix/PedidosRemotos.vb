@@ -383,9 +383,9 @@ Public Class PedidosRemotos
                 MyCansec += 1
                 If Not IsNumeric(Db2.Item(7, i).Value) Then Db2.Item(7, i).Value = 0
                 ' Column 6 holds "1" for full, "2" for partial, and "0" for none or an unknown
-                ' product. Partial counts as processable. For example, quantities 3, 4, 1 against
-                ' stock 5, 2, 0 give flags 1, 2, 0, so Tl1 shows 2 and Tl2 shows 3.
-                If Val(Db2.Item(6, i).Value) > 0 Then n += 1
+                ' product. Only full lines count as covered. For example, quantities 3, 4, 1 against
+                ' stock 5, 2, 0 give flags 1, 2, 0, so Tl1 shows 1 and Tl2 shows 3.
+                If Val(Db2.Item(6, i).Value) = 1 Then n += 1
 
                 pb1.Value = i
             Next

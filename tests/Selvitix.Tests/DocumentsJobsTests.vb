@@ -359,6 +359,19 @@ Public Class DocumentsJobsTests
     End Sub
 
     <Fact>
+    Public Sub AWebOrderLineLargerThanItsStockIsNotCountedAsCovered()
+        ' 150 screws against the 100 in stock, 2 nuts against 100: one line of the two is covered,
+        ' so processing the order warns that stock falls short.
+        Using f As New PedidosRemotos
+            f.Db2.ColumnCount = 8
+            f.Db2.Rows.Add("1001", "", "", 10, 150)
+            f.Db2.Rows.Add("1002", "", "", 4, 2)
+            f.SumarPedidos()
+            Assert.Equal({"1", "2"}, {f.Tl1.Text, f.Tl2.Text})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AWebOrderLineOfAProductInBatchesTakesTheBatchPicked()
         ' The screw is kept in batches, ten in batch L-001: its window opens, the batch is picked and two of it added.
         Using cn As New MySqlConnection(Servidor & ";database=" & Base)
