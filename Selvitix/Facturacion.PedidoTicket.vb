@@ -385,6 +385,7 @@ Partial Public Class Facturacion
                 Cory += FuenteP.GetHeight(ev.Graphics)
                 FuenteP = New Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(FisMsgDynamic.ToString, FuenteP, Brushes.Black, 0, Cory)
+                Cory += FuenteP.GetHeight(ev.Graphics)
             End If
 
             '---->> Imprimir Mensaje en Factura
