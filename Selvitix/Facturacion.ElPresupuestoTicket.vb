@@ -442,6 +442,7 @@ Partial Public Class Facturacion
                 Cory += font.GetHeight(ev.Graphics)
                 font = New Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(FisMsgDynamic.ToString(), font, Brushes.Black, 0, Cory)
+                Cory += font.GetHeight(ev.Graphics)
             End If
             If MensajeEnFacturayNotas.ToString() <> "" Then
 

@@ -420,11 +420,12 @@ Partial Public Class Facturacion
                 '---
                 fuente = New System.Drawing.Font(Fnt, 8, System.Drawing.FontStyle.Regular)
             End If
-            ' Advances one line before the fiscal message but not after it.
+            ' Advances one line before the fiscal message and one after it.
             If FisMsgDynamic.ToString <> Nothing Then
                 Cory += fuente.GetHeight(ev.Graphics)
                 fuente = New System.Drawing.Font("Arial", 8, System.Drawing.FontStyle.Bold)
                 ev.Graphics.DrawString(FisMsgDynamic.ToString, fuente, Brushes.Black, 0, Cory)
+                Cory += fuente.GetHeight(ev.Graphics)
             End If
             '--------------- MENSAJE PIE  
             Dim Ccar As Integer, cant As Integer

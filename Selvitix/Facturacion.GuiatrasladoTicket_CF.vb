@@ -297,6 +297,7 @@ Partial Public Class Facturacion
                 fontTitleInStore.Dispose()
                 fontTitleInStore = New Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(FisMsgDynamic.ToString(), fontTitleInStore, Brushes.Black, 0, Cory)
+                Cory += fontTitleInStore.GetHeight(ev.Graphics)
             End If
 
             If MensajeEnFacturayNotas.ToString <> "" Then

@@ -310,6 +310,7 @@ Partial Public Class Facturacion
                 Cory += My_font_Detalle.GetHeight(ev.Graphics)
                 My_font_Detalle.Dispose() : My_font_Detalle = New Drawing.Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(FisMsgDynamic.ToString, My_font_Detalle, Brushes.Black, 0, Cory)
+                Cory += My_font_Detalle.GetHeight(ev.Graphics)
             End If
 
             If MensajeEnFacturayNotas.ToString <> "" Then
