@@ -115,7 +115,7 @@ Public Class backup
                 comand.Arguments = " --opt --user=" & UserDordaBexRoot & " --password=" & PassDordaBexRoot & " --host=" & Ser_localHost & " --databases " & DBGlobal & " -r " & Chr(34) & structBuilder.ToString & "1.sql" & Chr(34)
                 comand.WindowStyle = ProcessWindowStyle.Hidden
                 Dim proceso = System.Diagnostics.Process.Start(comand)
-                Thread.Sleep(1000)
+                proceso.WaitForExit()
                 pb1.Value = pb1.Maximum
                 pb1.Value = 100
                 TrmShowOne.Enabled = False

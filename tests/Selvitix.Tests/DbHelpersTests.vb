@@ -78,4 +78,26 @@ Public Class DbHelpersTests
         Assert.Contains("CREATE TABLE `prueba_db`", texto)
         Assert.Contains("'respaldada'", texto)
     End Sub
+
+    <Fact>
+    Public Sub TheBackupScreenWaitsForADumpThatTakesSomeSeconds()
+        ' A larger database takes its seconds to dump: here mysqldump.exe waits 5 s before it starts.
+        Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "selvitix_copia_" & Guid.NewGuid.ToString("N")) & "/"
+        IO.Directory.CreateDirectory(carpeta & "bin")
+        IO.File.WriteAllText(carpeta & "bin/mysqldump.exe", "#!/bin/sh" & vbLf & "sleep 5" & vbLf & "exec /usr/bin/mysqldump ""$@""" & vbLf)
+        Process.Start("chmod", "+x " & carpeta & "bin/mysqldump.exe").WaitForExit()
+        ModMain.RutaMysqlS.Length = 0
+        ModMain.RutaMysqlS.Append(carpeta & "bin/")
+        Ejecutar("DELETE FROM prueba_db")
+        Ejecutar("INSERT INTO prueba_db VALUES(42,'copiada')")
+        Dim f As New backup
+        f.Show()
+        ' Copia de seguridad, only the database, into the folder picked.
+        f.rbcopia.Checked = True : f.chkr2.Checked = True
+        f.Tx2.Text = carpeta & "destino/" : f.BtnIniciar.Enabled = True
+        Responder(System.Windows.Forms.DialogResult.OK, Sub() f.BtnIniciar.PerformClick())
+        Assert.Contains("Base de Datos Respaldada {OK}", f.TextBox3.Text)
+        Assert.Contains("'copiada'", IO.File.ReadAllText(IO.Directory.GetFiles(carpeta & "destino", "1.sql", IO.SearchOption.AllDirectories).Single()))
+        f.Close()
+    End Sub
 End Class
