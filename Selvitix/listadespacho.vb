@@ -1148,7 +1148,7 @@ Public Class listadespacho
         ' With several rows, the document row is removed only if its products could be taken off.
         ' The last row clears both grids without reading the database.
         If Dbdocus.Rows.Count > 1 Then
-            If YesRemove(Dbdocus.Item(1, slrow).Value, Dbdocus.Item(0, slrow).Value, Dbdocus.Item(2, slrow).Value) Then
+            If YesRemove(Dbdocus.Item(1, slrow).Value, Dbdocus.Item(0, slrow).Value, Split(Dbdocus.Item(2, slrow).Value, "-")(0)) Then
                 Dbdocus.Rows.RemoveAt(slrow)
             End If
         Else

@@ -293,6 +293,33 @@ Public Class MiscTests
     End Sub
 
     <Fact>
+    Public Sub ADocumentTakenOffTheDispatchListTakesItsProductsWithIt()
+        Sembrar()
+        Venta()
+        Ejecutar("INSERT INTO ventas(fpedid,fnumero,fdate,ftipo,fclienten,ftotal,fameri,fcondicion) VALUES(9,'102','2026-12-14','FCT','JOSE DIAZ',8,1,'CONTADO')")
+        Ejecutar("INSERT INTO docventas(dv_idpedido,dv_code,dv_details,dv_qty,dv_dateseals,dv_freenow,dv_cce,dv_priceunit,dv_qtyemp) VALUES(9,'300','LECHE UHT',4,'2026-12-14',0,0,2,1)")
+        NuevaCarpeta()
+        Using f As New listadespacho
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.Show())
+            f.btnnuevo.PerformClick()
+            For Each pedido In {"7", "9"}
+                f.TxtpedidoNro.Text = pedido
+                Pulsar(f, "TxtpedidoNro_KeyPress", f.TxtpedidoNro)
+                f.btnagree.PerformClick()
+            Next
+            Assert.Equal(2, f.Dbdocus.Rows.Count)
+            Assert.Equal(7.0, CDbl(f.Dbproductos.Item(0, 0).Value))
+            ' The second document (FCT-102) picked and taken off: its 4 go with it.
+            f.Dbdocus.CurrentCell = f.Dbdocus.Item(0, 1)
+            GetType(listadespacho).GetMethod("Hacer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+            f.btndevol1.PerformClick()
+            Assert.Equal(1, f.Dbdocus.Rows.Count)
+            Assert.Equal("FCT-101", f.Dbdocus.Item(2, 0).Value)
+            Assert.Equal(3.0, CDbl(f.Dbproductos.Item(0, 0).Value))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheManualCountComparesTheDaysSalesWithTheStockAndIsStored()
         Venta()
         Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste) VALUES('300','LECHE UHT',3)")
