@@ -424,8 +424,8 @@ Partial Module ModMain
                     If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\" & "CB" & MyData.Rows(x).Item("pcode").ToString & ".lss") Then
                         Dim Tra As Boolean = ABuscaComb(MyData.Rows(x).Item("pcode").ToString)
                         If Tra Then
-                            If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\CB\" & MyData.Rows(x).Item("pcode").ToString & ".lss") Then
-                                My.Computer.FileSystem.DeleteFile(RutaMain.ToString & EmpFolder & "Data\CB\" & MyData.Rows(x).Item("pcode").ToString & ".lss")
+                            If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\CB" & MyData.Rows(x).Item("pcode").ToString & ".lss") Then
+                                My.Computer.FileSystem.DeleteFile(RutaMain.ToString & EmpFolder & "Data\CB" & MyData.Rows(x).Item("pcode").ToString & ".lss")
                             End If
                             interno = interno + 1
                         End If

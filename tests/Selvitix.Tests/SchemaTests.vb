@@ -30,6 +30,30 @@ Public Class SchemaTests
         Assert.True(fallas.Count = 0, String.Join(vbLf, fallas))
     End Sub
 
+    <Fact>
+    Public Sub TheComboMigrationMovesEachComboFileIntoTheTableOnce()
+        ' A combo product (pden 1) and its file Data\CB<code>.lss: one line of 50 % of C1, cost 10, price 20.
+        Using cn As New MySqlConnection(Servidor)
+            cn.Open()
+            Ejecutar(cn, "drop database if exists selvitix_combotest; create database selvitix_combotest character set utf8mb4")
+            cn.ChangeDatabase("selvitix_combotest")
+            Ejecutar(cn, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", "selvitix.sql")))
+            Ejecutar(cn, "insert into productos(pcode,pdescribe,pden) values('K1','COMBO','1')")
+        End Using
+        ModMain.Ser_localHost = "127.0.0.1" : ModMain.UserDordaBexRoot = "root_admin" : ModMain.PassDordaBexRoot = "secret" : ModMain.DBGlobal = "selvitix_combotest"
+        Dim ruta = CarpetaDeDatos("combos", "Data")
+        File.WriteAllText(ruta & "Base/Data/CBK1.lss", String.Join(vbTab, {"º", "50", "C1", "COMPONENTE", "10", "20", "1", "VARIOS"}) & vbCrLf)
+        Assert.True(ModMain.MigradorCombos())
+        ' The file read is gone, so a later run adds no second row.
+        Assert.False(File.Exists(ruta & "Base/Data/CBK1.lss"))
+        Assert.False(ModMain.MigradorCombos())
+        Using cn As New MySqlConnection(Servidor & ";database=selvitix_combotest")
+            cn.Open()
+            Assert.Equal(1L, CLng(New MySqlCommand("select count(*) from comboss where ccode1='K1' and ccode2='C1' and cventa1=20", cn).ExecuteScalar()))
+            Ejecutar(cn, "drop database selvitix_combotest")
+        End Using
+    End Sub
+
     Private Shared Sub Ejecutar(cn As MySqlConnection, sql As String)
         Using cmd As New MySqlCommand(sql, cn)
             cmd.ExecuteNonQuery()
