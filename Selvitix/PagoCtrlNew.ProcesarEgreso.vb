@@ -169,9 +169,6 @@ Partial Public Class PagoCtrlNew
                         Dim TipoDocDPP As Object = Subdatos(6)
                         Dim DPPTotalpagadoenLMone As Double = Subdatos(7)
                         Dim DPPTotalpagadoenMONE0 As Object = Val(Subdatos(8))
-                        ' Holds the number of the last entry parsed, whether or not an amount was
-                        ' applied to it.
-                        LastMone = NumerodeDoc
                         ' A zero paid amount means the whole original amount is to be applied.
                         If DPPTotalpagadoenLMone = 0 Then DPPTotalpagadoenLMone = DPPMonetarioOriginalMOneda
                         ' Documents in another currency are raised with LblTasaCambio so they can
@@ -196,6 +193,8 @@ Partial Public Class PagoCtrlNew
                                 End If
                                 If Inst_AbonarDevolverDeudaSupplierDocs(iDPP, DPPTotalpagadoenMONE0Finalmas, Main.LblFecaja.Text, True) Then
                                     DontaDocs += 1
+                                    ' Holds the number of the last document an amount was applied to.
+                                    LastMone = NumerodeDoc
                                     ' Each applied document is appended to
                                     ' Cuentas\cxpp<CtrlInterno>.tmp under the company folder, in
                                     ' the same "|*|" and "~" layout that was read.
