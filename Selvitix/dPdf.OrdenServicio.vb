@@ -198,14 +198,13 @@ Partial Public Class dPdf
             For I1 = 0 To gri.RowCount - 1
                 MenosP = 15
                 Dim Conse As String
-                ' An empty cell leaves Conse as Nothing. Conse.Length then throws, and the catch
-                ' returns False and deletes the file.
+                ' An empty cell leaves Conse as Nothing, which Left, Len and Mid take as "".
                 Conse = CType(gri.Item(0, I1).Value, String)
                 CDoc.ShowTextAligned(PdfContentByte.ALIGN_LEFT, Left(Conse, 50), MenosP, Epos, 0)
                 Dim EstaLineaQ As Integer = 0
                 ' Only the first 100 characters are printed. A 120-character description shows
                 ' characters 1 to 50 on one line and 51 to 100 on the next.
-                If Conse.Length > 50 Then
+                If Len(Conse) > 50 Then
                     EstaLineaQ = Epos - 10
                     CDoc.ShowTextAligned(PdfContentByte.ALIGN_LEFT, Mid(Conse, 51, 50), MenosP, EstaLineaQ, 0)
                 End If

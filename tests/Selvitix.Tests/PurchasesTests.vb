@@ -587,6 +587,19 @@ Public Class PurchasesTests
     End Sub
 
     <Fact>
+    Public Sub AServiceOrderExportedToPdfIsWrittenWhenALineHasNoDescription()
+        Dim Pdf As String = CarpetaDeDatos("ordenpdf") & "orden.pdf"
+        ModMain.DecTot = 2
+        ' The order's grid of one line, and below it a grid's blank new-entry row, its description cell empty.
+        Dim db As New DataGridView
+        db.Columns.Add("0", "Descripción") : db.Columns.Add("1", "Moneda") : db.Columns.Add("2", "Costo Estimado") : db.Columns.Add("3", "PR")
+        db.Rows.Add("PANTALLA", "Bs", "120,00", "")
+        Dim campos As String = String.Concat(Enumerable.Repeat("|~|", 9))
+        Assert.True(New dPdf().PDFOrdenServicio(Pdf, "1", "Cliente", "V-1", "TALLER", "CALLE 1", "0212", "", "", "", "Equipo", campos, campos, db, 120, "Bs", "01/01/2026"))
+        Assert.True(IO.File.Exists(Pdf))
+    End Sub
+
+    <Fact>
     Public Sub ASupplierOrderListReopensOnItsSupplierWhoseIDHasHyphens()
         CrearBase()
         ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(CarpetaDeDatos("listaproveedor", "Cuentas"))
