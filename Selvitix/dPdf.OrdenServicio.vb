@@ -482,9 +482,8 @@ Partial Public Class dPdf
             Epos = Epos - 10
             CDoc.SetFontAndSize(Font2, 12)
 
-            ' Zero-pads to six digits, so 42 becomes "000042". Val returns 0 for a value that is
-            ' not numeric.
-            CDoc.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Recibo  # " & Format(Val(NreciboX), "000000"), MenosP, Epos, 0)
+            ' Zero-pads to six digits, so 42 becomes "000042".
+            CDoc.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Recibo  # " & Format(NroRecibo, "000000"), MenosP, Epos, 0)
             Epos = Epos - 40
 
             'Datos del Cliente
