@@ -387,50 +387,47 @@ Partial Public Class PagoCtrlNew
 
                     MsgBox("¡Egreso procesado satisfactoriamente!", MsgBoxStyle.Information, "Proceso Satisfactorio")
 
+                    If chkrecibo.CheckState = CheckState.Checked Then
+                        Dim iV As Double = DevMonedaValorcambioDeCobroDBL(DevMonedaSTR(Val(LblRegistarenMOneda.Text)))
+                        Dim camaniar As Double = CDbl(LblDeudaInicial.Text) - CDbl(LblPagado.Text)
+                        If camaniar < 0 Then camaniar = 0
+
+                        Dim DepoINdodolares As New ReciboDatosInlude(0, "Comprobante de Egreso", "Egreso Extraordinario", "", lbllocalid.Text, Main.LblFecaja.Text, LblFechaInicio.Text, PrepararFormatoTimeFree(Main.lblhora.Text), LblNrodoc.Text, LblEstation.Text, LblOperador.Text, LblDeudaInicial.Text,
+                                                                       LblPagosPrevios.Text, My_Formati(camaniar, DecTot, 1), CStr(iV), DevMonedaSTR(Val(LblRegistarenMOneda.Text)), LblPagado.Text,
+                                                                       LblAmbito.Text, "", LineaPagoStandar())
+                        RecibosGenerales(0, DepoINdodolares)
+                        DepoINdodolares = Nothing
+                    End If
+
+
+                    If chkrecibo.CheckState = CheckState.Checked Then
+                        Dim TasaCambi As Double = LocalTasaCambio
+                        Dim cama1t As Double = 0
+                        If IsNumeric(LblDeudaInicial.Text) Then cama1t = CDbl(LblDeudaInicial.Text)
+                        Dim Cama2t As Double = 0
+                        If IsNumeric(LblPagosPrevios.Text) Then Cama2t = CDbl(LblPagosPrevios.Text)
+                        Dim cama3t As Double = 0
+                        If IsNumeric(LblPagado.Text) Then cama3t = CDbl(LblPagado.Text)
+                        Dim Cama4t As Double = cama1t - (Cama2t + cama3t)
+
+                        If Cama4t < 0 Then Cama4t = 0
+
+                        Dim DOcTipot As String = "Comprobante de Egreso"
+
+                        Dim DocNombret As String = "Egreso Extraordinario"
+                        Dim Doctelef As String = ""
+
+                        Dim DepoINdodolares As New ReciboDatosInlude(0, DOcTipot, DocNombret, Doctelef, lbllocalid.Text, Main.LblFecaja.Text, LblFechaInicio.Text, PrepararFormatoTimeFree(Main.lblhora.Text), LblNrodoc.Text, LblEstation.Text, LblOperador.Text, My_Formati(cama1t, DecTot, 1),
+                                                                               My_Formati(Cama2t, DecTot, 1), My_Formati(Cama4t, DecTot, 1), CStr(TasaCambi), DevMonedaSTR(Val(LblRegistarenMOneda.Text)), My_Formati(cama3t, DecTot, 1),
+                                                                               LblAmbito.Text, "", LineaPagoStandar())
+
+                        RecibosGenerales(0, DepoINdodolares)
+                        DepoINdodolares = Nothing
+
+                    End If
+
+                    EXLOk = True
                 End If
-
-                ' Receipts for case 5 are printed even when ReportarDocumentoEgreso returned
-                ' False, and EXLOk is still set below.
-                If chkrecibo.CheckState = CheckState.Checked Then
-                    Dim iV As Double = DevMonedaValorcambioDeCobroDBL(DevMonedaSTR(Val(LblRegistarenMOneda.Text)))
-                    Dim camaniar As Double = CDbl(LblDeudaInicial.Text) - CDbl(LblPagado.Text)
-                    If camaniar < 0 Then camaniar = 0
-
-                    Dim DepoINdodolares As New ReciboDatosInlude(0, "Comprobante de Egreso", "Egreso Extraordinario", "", lbllocalid.Text, Main.LblFecaja.Text, LblFechaInicio.Text, PrepararFormatoTimeFree(Main.lblhora.Text), LblNrodoc.Text, LblEstation.Text, LblOperador.Text, LblDeudaInicial.Text,
-                                                                   LblPagosPrevios.Text, My_Formati(camaniar, DecTot, 1), CStr(iV), DevMonedaSTR(Val(LblRegistarenMOneda.Text)), LblPagado.Text,
-                                                                   LblAmbito.Text, "", LineaPagoStandar())
-                    RecibosGenerales(0, DepoINdodolares)
-                    DepoINdodolares = Nothing
-                End If
-
-
-                If chkrecibo.CheckState = CheckState.Checked Then
-                    Dim TasaCambi As Double = LocalTasaCambio
-                    Dim cama1t As Double = 0
-                    If IsNumeric(LblDeudaInicial.Text) Then cama1t = CDbl(LblDeudaInicial.Text)
-                    Dim Cama2t As Double = 0
-                    If IsNumeric(LblPagosPrevios.Text) Then Cama2t = CDbl(LblPagosPrevios.Text)
-                    Dim cama3t As Double = 0
-                    If IsNumeric(LblPagado.Text) Then cama3t = CDbl(LblPagado.Text)
-                    Dim Cama4t As Double = cama1t - (Cama2t + cama3t)
-
-                    If Cama4t < 0 Then Cama4t = 0
-
-                    Dim DOcTipot As String = "Comprobante de Egreso"
-
-                    Dim DocNombret As String = "Egreso Extraordinario"
-                    Dim Doctelef As String = ""
-
-                    Dim DepoINdodolares As New ReciboDatosInlude(0, DOcTipot, DocNombret, Doctelef, lbllocalid.Text, Main.LblFecaja.Text, LblFechaInicio.Text, PrepararFormatoTimeFree(Main.lblhora.Text), LblNrodoc.Text, LblEstation.Text, LblOperador.Text, My_Formati(cama1t, DecTot, 1),
-                                                                           My_Formati(Cama2t, DecTot, 1), My_Formati(Cama4t, DecTot, 1), CStr(TasaCambi), DevMonedaSTR(Val(LblRegistarenMOneda.Text)), My_Formati(cama3t, DecTot, 1),
-                                                                           LblAmbito.Text, "", LineaPagoStandar())
-
-                    RecibosGenerales(0, DepoINdodolares)
-                    DepoINdodolares = Nothing
-
-                End If
-
-                EXLOk = True
 
             Case 6
                 Dim UserOperate As String = LblOperador.Text
