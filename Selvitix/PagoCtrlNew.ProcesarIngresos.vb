@@ -92,8 +92,8 @@ Partial Public Class PagoCtrlNew
                         '-->SI QUEDO DINERO COMO SALDO EN LA CUENTA
                         If (ValidarestePago > 0) Then
                             ' The last document reached may be paid only in part. For example,
-                            ' with 30 left against a line of 50, only 30 is applied.
-                            If (ValidarestePago < MontoLineaaPagar) Then
+                            ' with 30 left against 50 still to pay, only 30 is applied.
+                            If (ValidarestePago < MontoLineaaPAgarDB) Then
                                 MontoLineaaPAgarDB = ValidarestePago
                             End If
                             '-->SI LA CANTIDAD A PAGAR DE LA LINEA DEL DOCUMENTO ES MAOR QUE CERO(0) HA
