@@ -364,7 +364,7 @@ Partial Public Class Clientes
                 ev.Graphics.DrawString(Strings.Left(dbcontrolintegral.Item(3, ItemsImpresos).Value, 18), font2, Brushes.Black, X + 200, Y)
                 ev.Graphics.DrawString(dbcontrolintegral.Item(4, ItemsImpresos).Value, font2, Brushes.Black, X + 300, Y)
                 ev.Graphics.DrawString(My_Formati(dbcontrolintegral.Item(5, ItemsImpresos).Value, DecTot, 1), font2, Brushes.Black, ev.MarginBounds.Width - 50, Y, z)
-                ev.Graphics.DrawString(My_Formati(dbcontrolintegral.Item(6, ItemsImpresos).Value, DecTot, 1), font2, Brushes.Black, ev.MarginBounds.Width + 580, Y, z)
+                ev.Graphics.DrawString(My_Formati(dbcontrolintegral.Item(6, ItemsImpresos).Value, DecTot, 1), font2, Brushes.Black, ev.MarginBounds.Width + 50, Y, z)
 
                 ' Rows whose column 3 starts with "*" print column 7 as is. Other rows print it
                 ' only when it is numeric and otherwise print 0.
