@@ -431,11 +431,11 @@ Partial Public Class proveedor
         topmargin += font.GetHeight(ev.Graphics) + 20
 
         font2 = CambiarFuente(font2, 7, FontStyle.Bold)
-        ev.Graphics.DrawString("Fecha", font2, Brushes.Black, leftmargin, topmargin)
-        ev.Graphics.DrawString("Referencia", font2, Brushes.Black, leftmargin + 70, topmargin)
-        ev.Graphics.DrawString("Documento", font2, Brushes.Black, leftmargin + 170, topmargin)
-        ev.Graphics.DrawString("Control", font2, Brushes.Black, leftmargin + 270, topmargin)
-        ev.Graphics.DrawString("Vencimiento", font2, Brushes.Black, leftmargin + 370, topmargin)
+        ev.Graphics.DrawString("ID Proveedor", font2, Brushes.Black, leftmargin, topmargin)
+        ev.Graphics.DrawString("Documento", font2, Brushes.Black, leftmargin + 70, topmargin)
+        ev.Graphics.DrawString("Fecha", font2, Brushes.Black, leftmargin + 170, topmargin)
+        ev.Graphics.DrawString("Vencimiento", font2, Brushes.Black, leftmargin + 270, topmargin)
+        ev.Graphics.DrawString("Tipo", font2, Brushes.Black, leftmargin + 370, topmargin)
         ev.Graphics.DrawString("Total " & Mone.ToString, font2, Brushes.Black, ev.MarginBounds.Width - 80, topmargin, dcha1)
         ev.Graphics.DrawString("Pagado " & Mone.ToString, font2, Brushes.Black, ev.MarginBounds.Width, topmargin, dcha1)
         ev.Graphics.DrawString("Por Pagar " & Mone.ToString, font2, Brushes.Black, ev.MarginBounds.Width + 80, topmargin, dcha1)
