@@ -72,7 +72,6 @@ Partial Public Class PagoCtrlNew
                         Dim MontoOriginalLinea = DetalleDocumentoaPagar(5)
                         Dim MontoLineaaPAgarDB As Double = DetalleDocumentoaPagar(6)
                         Dim FechaPagoLinea = Val(DetalleDocumentoaPagar(7))
-                        ReferenciaUnica = nrodoclinea
                         '--->VALIDACION MONEDA
                         If (MontoLineaaPAgarDB = 0) Then
                             MontoLineaaPAgarDB = MontoLineaaPagar
@@ -102,6 +101,7 @@ Partial Public Class PagoCtrlNew
                                 ' cx file and reduces the remaining cash.
                                 If (Inst_AbonarDevolverDeudaClientexDocs(idunicoline, MontoLineaaPAgarDB, Main.LblFecaja.Text, True) = True) Then
                                     RecibosMany = RecibosMany + 1
+                                    ReferenciaUnica = nrodoclinea
                                     Dim ArchivoCtrlCx As String = RutaMain.ToString & EmpFolder & "Cuentas\cx" & CtrlInterno & ".tmp"
                                     ' Each appended record uses the same "|*|" and "~" layout,
                                     ' with the rate applied at this moment, so the file can be
