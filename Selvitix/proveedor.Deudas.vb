@@ -443,24 +443,26 @@ Partial Public Class proveedor
         topmargin += font2.GetHeight(ev.Graphics) + 2
         font2 = CambiarFuente(font2, 7, FontStyle.Regular)
 
-        ' The loop body always runs at least once, so at least one row is drawn per page. It stops
-        ' at the bottom margin or after row maximoTotal.
-        Do
-            'imprimimos el detalle
+        ' With an empty grid no rows are drawn. Otherwise the loop body runs at least once, so at
+        ' least one row is drawn per page. It stops at the bottom margin or after row maximoTotal.
+        If DbFact.RowCount > 0 Then
+            Do
+                'imprimimos el detalle
 
-            ev.Graphics.DrawString(Strings.Left(DbFact.Item(1, ItemsImpresos).Value, 20), font2, Brushes.Black, leftmargin, topmargin)
-            ev.Graphics.DrawString(Strings.Left(DbFact.Item(2, ItemsImpresos).Value, 20), font2, Brushes.Black, leftmargin + 70, topmargin)
-            ev.Graphics.DrawString(Strings.Left(DbFact.Item(3, ItemsImpresos).Value, 20), font2, Brushes.Black, leftmargin + 170, topmargin)
-            ev.Graphics.DrawString(DbFact.Item(4, ItemsImpresos).Value, font2, Brushes.Black, leftmargin + 270, topmargin)
-            ev.Graphics.DrawString(DbFact.Item(5, ItemsImpresos).Value, font2, Brushes.Black, leftmargin + 370, topmargin)
-            ev.Graphics.DrawString(DbFact.Item(6, ItemsImpresos).Value, font2, Brushes.Black, ev.MarginBounds.Width - 80, topmargin, dcha1)
-            ev.Graphics.DrawString(DbFact.Item(8, ItemsImpresos).Value, font2, Brushes.Black, ev.MarginBounds.Width, topmargin, dcha1)
-            ev.Graphics.DrawString(DbFact.Item(9, ItemsImpresos).Value, font2, Brushes.Black, ev.MarginBounds.Width + 80, topmargin, dcha1)
-            ev.Graphics.DrawString(Strings.Left(DbFact.Item(18, ItemsImpresos).Value, 15), font2, Brushes.Black, ev.MarginBounds.Width + 140, topmargin, dcha1)
-            ItemsImpresos += 1
-            topmargin += font2.GetHeight(ev.Graphics)
+                ev.Graphics.DrawString(Strings.Left(DbFact.Item(1, ItemsImpresos).Value, 20), font2, Brushes.Black, leftmargin, topmargin)
+                ev.Graphics.DrawString(Strings.Left(DbFact.Item(2, ItemsImpresos).Value, 20), font2, Brushes.Black, leftmargin + 70, topmargin)
+                ev.Graphics.DrawString(Strings.Left(DbFact.Item(3, ItemsImpresos).Value, 20), font2, Brushes.Black, leftmargin + 170, topmargin)
+                ev.Graphics.DrawString(DbFact.Item(4, ItemsImpresos).Value, font2, Brushes.Black, leftmargin + 270, topmargin)
+                ev.Graphics.DrawString(DbFact.Item(5, ItemsImpresos).Value, font2, Brushes.Black, leftmargin + 370, topmargin)
+                ev.Graphics.DrawString(DbFact.Item(6, ItemsImpresos).Value, font2, Brushes.Black, ev.MarginBounds.Width - 80, topmargin, dcha1)
+                ev.Graphics.DrawString(DbFact.Item(8, ItemsImpresos).Value, font2, Brushes.Black, ev.MarginBounds.Width, topmargin, dcha1)
+                ev.Graphics.DrawString(DbFact.Item(9, ItemsImpresos).Value, font2, Brushes.Black, ev.MarginBounds.Width + 80, topmargin, dcha1)
+                ev.Graphics.DrawString(Strings.Left(DbFact.Item(18, ItemsImpresos).Value, 15), font2, Brushes.Black, ev.MarginBounds.Width + 140, topmargin, dcha1)
+                ItemsImpresos += 1
+                topmargin += font2.GetHeight(ev.Graphics)
 
-        Loop While (topmargin < ev.MarginBounds.Bottom() And ItemsImpresos <= maximoTotal)
+            Loop While (topmargin < ev.MarginBounds.Bottom() And ItemsImpresos <= maximoTotal)
+        End If
         ' After the last row the counter goes back to 0, so the next print starts at the first
         ' row.
         If ItemsImpresos > maximoTotal Then
