@@ -229,7 +229,7 @@ Partial Public Class ReportsAll
         Lreports.lbl22.Text = "Pago Movil " & Monex2.ToString
 
 
-        ' Value label lblpN always shows Efe(N - 1), and every value label uses the same DecTot
+        ' Value labels lblp1 to lblp19 show Efe(N - 1), and every value label uses the same DecTot
         ' decimals.
         Lreports.lblp1.Text = My_Formati(Efe(0), DecTot, 1)
         Lreports.lblp2.Text = My_Formati(Efe(1), DecTot, 1)
@@ -250,11 +250,11 @@ Partial Public Class ReportsAll
         Lreports.lblp17.Text = My_Formati(Efe(16), DecTot, 1)
         Lreports.lblp18.Text = My_Formati(Efe(17), DecTot, 1)
         Lreports.lblp19.Text = My_Formati(Efe(18), DecTot, 1)
-        ' The mobile payment totals in lblp20 to lblp22 read Efe(19) to Efe(21). Because of the
-        ' skipped sign column, these come from grid columns 21, 23 and 24.
-        Lreports.lblp20.Text = My_Formati(Efe(19), DecTot, 1)
-        Lreports.lblp21.Text = My_Formati(Efe(20), DecTot, 1)
-        Lreports.lblp22.Text = My_Formati(Efe(21), DecTot, 1)
+        ' The mobile payment totals in lblp20 to lblp22 read Efe(20) to Efe(22), grid columns 23
+        ' to 25. Efe(19), the undefined column 21, has no label.
+        Lreports.lblp20.Text = My_Formati(Efe(20), DecTot, 1)
+        Lreports.lblp21.Text = My_Formati(Efe(21), DecTot, 1)
+        Lreports.lblp22.Text = My_Formati(Efe(22), DecTot, 1)
 
 
     End Sub
