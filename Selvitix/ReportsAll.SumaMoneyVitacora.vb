@@ -4,9 +4,8 @@ Partial Public Class ReportsAll
 
 #Region "Reportes Dos XZ en uno"
     Private Sub SumaRepMoneyVitacora()
-        ' An empty grid returns here, before BorrarAqui and before any label is written, so every
-        ' label keeps the text it already had.
-        If Lreports.Dbh.RowCount = 0 Then Exit Sub
+        ' With no rows the labels are cleared and nothing more is written.
+        If Lreports.Dbh.RowCount = 0 Then Lreports.BorrarAqui() : Exit Sub
 
         Dim i As Integer
         ' Slots 0 to 19 take grid columns 2 to 21 in order. Column 22 holds the sign, so slots 20
