@@ -326,6 +326,8 @@ Partial Public Class ReportsAll
                         End If
 
                     End If
+                    ' The unit price is the line's total price over the units sold.
+                    Tcostuni = PrecioTotalD / canti
 
                     ' The tax rate comes from the name looked up by dv_taxid, not from the stored
                     ' dv_taxvalue. For example, 85 at 16 gives 13.6.
