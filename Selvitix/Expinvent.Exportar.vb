@@ -319,8 +319,8 @@ Partial Public Class Expinvent
         savedialog.FileName = Replace(lblresultado.Text, "/", "-")
         Try
             If savedialog.ShowDialog = DialogResult.OK Then
-                ' This call matches the text export, tab delimiter included. The two files differ
-                ' only in the apostrophe prefix and the extension offered.
+                ' This call matches the text export, but ExportarReporteS writes a .csv name with
+                ' ";" in place of the tab.
                 If ExportarReporteS(db1, lblresultado.Text + " en Moneda: " + cmbmoneda.Text, savedialog.FileName, "", vbTab, False) = True Then
                     MsgBox("¡Exportado satisfactoriamente!", MsgBoxStyle.Information, "Exportar")
                 Else
