@@ -214,9 +214,9 @@ Partial Public Class ReportsAll
 
             ' Commission columns are read only in the wider layout. Narrower grids leave t(14) and
             ' t(15) at 0.
-            If Lreports.Dbh.ColumnCount > 27 Then
-                If IsNumeric(Lreports.Dbh.Item(27, i).Value) Then t(14) += Lreports.Dbh.Item(27, i).Value 'TOTAL COMISION DIVISA
-                If IsNumeric(Lreports.Dbh.Item(28, i).Value) Then t(15) += Lreports.Dbh.Item(28, i).Value
+            If Lreports.Dbh.ColumnCount > 29 Then
+                If IsNumeric(Lreports.Dbh.Item(28, i).Value) Then t(14) += Lreports.Dbh.Item(28, i).Value 'TOTAL COMISION DIVISA
+                If IsNumeric(Lreports.Dbh.Item(29, i).Value) Then t(15) += Lreports.Dbh.Item(29, i).Value
             End If
 
         Next
@@ -253,7 +253,7 @@ Partial Public Class ReportsAll
         Lreports.lblp11.Text = My_Formati(t(10), DecTot, 1)
         Lreports.lblp12.Text = My_Formati(t(11), DecTot, 1)
 
-        ' The tax label shows column 28's total, and the next label adds it to the column 15
+        ' The tax label shows column 29's total, and the next label adds it to the column 15
         ' total.
         Lreports.lblp13.Text = My_Formati(t(15), DecTot, 1)
         Lreports.lblp14.Text = My_Formati(t(8) + t(15), DecTot, 1)
