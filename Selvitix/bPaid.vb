@@ -536,8 +536,8 @@ Public Class bPaid
                         ' The written quantity is committed plus on-hand. For example, 10 on hand
                         ' and 2.5 committed gives "12.5", which iReemplace then writes as "125".
                         Dim totalExistenciafin As String = Replace(totalComprometido + totalexist, ",", ".")
-                        Dim costo As String = Replace(MyData.Rows(r).Item("pcostoreal").ToString, ",", ".")
-                        Dim precio As String = Replace(MyData.Rows(r).Item("pventa1").ToString, ",", ".")
+                        Dim costo As String = My_Formati(MyData.Rows(r).Item("pcostoreal").ToString, DecTot, 0)
+                        Dim precio As String = My_Formati(MyData.Rows(r).Item("pventa1").ToString, DecTot, 0)
                         Dim serv As String = MyData.Rows(r).Item("pcode").ToString
 
                         Dim avail As String = MyData.Rows(r).Item("pdatevoid").ToString

@@ -442,14 +442,16 @@ Public Class MiscTests
 
     <Fact>
     Public Sub TheBpaidStockFileAddsTheDepotsOfEachCodedProduct()
+        ModMain.DecTot = 2
         Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste,pdeposito1,pdeposito2,pcomprometido,pintercode,pcostoreal,pventa1) VALUES('100','CABLE',8,2.5,1,0,'MAT100',3,5.5),('200','CONECTOR',50,0,0,0,'',0.1,0.25)")
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = "14/12/2026"
         Dim archivo As String = Path.Combine(Path.GetTempPath(), "selvitix_bpaid_" & Guid.NewGuid.ToString("N") & ".csv")
         Using f As New bPaid
             Assert.True(f.Stock_file("", "S1", "A1", "1", "R1", archivo))
         End Using
-        ' 8 + 2,5 + 1 = 11,5 on hand, written without its decimal comma; the product without a code is left out.
-        Assert.Equal({"20261214;S1;A1;MAT100;DISPONIBLE;WS01;115;EA;3;55;100;"}, File.ReadAllLines(archivo))
+        ' 8 + 2,5 + 1 = 11,5 on hand, written without its decimal comma; cost 3 and price 5,5 with two decimals, as the
+        ' Sell Out file writes its prices; the product without a code is left out.
+        Assert.Equal({"20261214;S1;A1;MAT100;DISPONIBLE;WS01;115;EA;300;550;100;"}, File.ReadAllLines(archivo))
     End Sub
 
     <Fact>
