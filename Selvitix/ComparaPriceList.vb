@@ -574,8 +574,6 @@ Public Class ComparaPriceList
             Else
                 If PseudoCompareCosa(Comparado, Nname) Then
                     lConseguido = True
-                Else
-                    lConseguido = False
                 End If
             End If
         Next

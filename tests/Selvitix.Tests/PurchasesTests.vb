@@ -441,6 +441,32 @@ Public Class PurchasesTests
     End Sub
 
     <Fact>
+    Public Sub APriceListItemIsMergedBesideTheProductItsDescriptionMatches()
+        CrearBase()
+        Consultar("insert into productos(pcode,pdescribe,pexiste,pcosto,pcostoreal,pmoneydif,pventa1,pporc1,piva) values('P002','AZUCAR',0,5,5,0,8,60,1)")
+        Dim datos As String = CarpetaDeDatos("comparar_orden", "PrCompTr")
+        ModMain.Mone.Length = 0 : ModMain.Mone.Append("Bs")
+        File.WriteAllText(datos & "Base/PrCompTr/ncomPsiz.inf", "*BETA^1^1^2^1^2^0^3^0^BETA^Bs^" & vbCrLf)
+        ' "ARROZ BLANCO" holds every word of the first product, ARROZ, but not of the last, AZUCAR.
+        File.WriteAllText(datos & "lista.csv", "PROVEEDOR BETA;;" & vbCrLf & "ARROZ BLANCO;8;B1" & vbCrLf & "AZUCAR;6;B2" & vbCrLf)
+        Dim f As New ComparaPriceList
+        Try
+            f.Show()
+            f.InventarioToolStripMenuItem.PerformClick()
+            f.tllistperfilMain.SelectedIndex = 0
+            f.LLenarelTipoordenParametro("BETA")
+            Assert.True(CBool(GetType(ComparaPriceList).GetMethod("AbrirArchivo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {datos & "lista.csv"})))
+            f.tlsatrtcompare.PerformClick()
+            ' Both lines join the products' rows; none becomes a row of its own.
+            Assert.Equal(2, f.dbmain.RowCount)
+            Assert.Equal({"ARROZ", "ARROZ BLANCO", "8"}, {f.dbmain.Item(1, 0).Value, f.dbmain.Item(7, 0).Value, f.dbmain.Item(10, 0).Value})
+            Assert.Equal({"AZUCAR", "AZUCAR", "6"}, {f.dbmain.Item(1, 1).Value, f.dbmain.Item(7, 1).Value, f.dbmain.Item(10, 1).Value})
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AServiceOrderOfTwoLinesIsSavedAndFoundAgain()
         CrearBase()
         Selvitix.My.MyProject.Forms.Main.LblFecaja.Text = Today.ToString("dd/MM/yyyy")
