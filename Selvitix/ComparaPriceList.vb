@@ -465,27 +465,27 @@ Public Class ComparaPriceList
                     dbmain.Rows.Add(lblproveefull.Text, dbreconize.Item(0, iic).Value, dbreconize.Item(3, iic).Value, dbreconize.Item(2, iic).Value, dbreconize.Item(1, iic).Value, "")
                     dbmain.Item(0, iic).Style.BackColor = Color.LightGray
                 Else
-                    ' Only found or not found comes back. A found item is written into row iic,
-                    ' the row with the same index as the list line, starting at the supplier's
-                    ' block column.
-                    If EnccuentroComparoyAdd(dbreconize.Item(0, iic).Value, LimitecomparDate) Then
+                    ' A found item is written into the row it matched, Nfila, starting at the
+                    ' supplier's block column.
+                    Dim Nfila As Integer
+                    If EnccuentroComparoyAdd(dbreconize.Item(0, iic).Value, LimitecomparDate, Nfila) Then
                         Dim rt As Integer = ColumaDelProveedor
-                        dbmain.Item(rt, iic).Value = lblproveefull.Text
+                        dbmain.Item(rt, Nfila).Value = lblproveefull.Text
                         rt += 1
-                        dbmain.Item(rt, iic).Value = dbreconize.Item(0, iic).Value
+                        dbmain.Item(rt, Nfila).Value = dbreconize.Item(0, iic).Value
                         rt += 1
-                        dbmain.Item(rt, iic).Value = dbreconize.Item(3, iic).Value
+                        dbmain.Item(rt, Nfila).Value = dbreconize.Item(3, iic).Value
                         rt += 1
-                        dbmain.Item(rt, iic).Value = dbreconize.Item(2, iic).Value
+                        dbmain.Item(rt, Nfila).Value = dbreconize.Item(2, iic).Value
                         rt += 1
-                        dbmain.Item(rt, iic).Value = dbreconize.Item(1, iic).Value
+                        dbmain.Item(rt, Nfila).Value = dbreconize.Item(1, iic).Value
                         rt += 1
-                        dbmain.Item(rt, iic).Value = ""
+                        dbmain.Item(rt, Nfila).Value = ""
                     Else
                         ' Items not found go into a new row, using the first block's columns.
-                        dbmain.Rows.Add(lblproveefull.Text, dbreconize.Item(0, iic).Value, dbreconize.Item(3, iic).Value, dbreconize.Item(2, iic).Value, dbreconize.Item(1, iic).Value, "")
+                        Nfila = dbmain.Rows.Add(lblproveefull.Text, dbreconize.Item(0, iic).Value, dbreconize.Item(3, iic).Value, dbreconize.Item(2, iic).Value, dbreconize.Item(1, iic).Value, "")
                     End If
-                    dbmain.Item(ColumaDelProveedor, iic).Style.BackColor = Color.LightGray
+                    dbmain.Item(ColumaDelProveedor, Nfila).Style.BackColor = Color.LightGray
                 End If
             End If
             pbcompare.Value = iic
@@ -559,8 +559,9 @@ Public Class ComparaPriceList
     End Function
     ''' <summary>
     ''' Looks for Nname in column 1 of dbmain, which holds the description of the first block.
+    ''' The row found is left in Nfila.
     ''' </summary>
-    Private Function EnccuentroComparoyAdd(Nname As String, Nlimite As Integer) As Boolean
+    Private Function EnccuentroComparoyAdd(Nname As String, Nlimite As Integer, ByRef Nfila As Integer) As Boolean
         If dbmain.RowCount = 0 Then Return False
         Dim nposition As Integer
         Dim lConseguido As Boolean
@@ -570,9 +571,12 @@ Public Class ComparaPriceList
             Dim Comparado As String = dbmain.Item(1, nposition).Value
             If Comparado = Nname Then
                 lConseguido = True
+                Nfila = nposition
                 Exit For
             Else
                 If PseudoCompareCosa(Comparado, Nname) Then
+                    ' An exact match on a later row still wins over the first fuzzy one.
+                    If lConseguido = False Then Nfila = nposition
                     lConseguido = True
                 End If
             End If

@@ -447,8 +447,9 @@ Public Class PurchasesTests
         Dim datos As String = CarpetaDeDatos("comparar_orden", "PrCompTr")
         ModMain.Mone.Length = 0 : ModMain.Mone.Append("Bs")
         File.WriteAllText(datos & "Base/PrCompTr/ncomPsiz.inf", "*BETA^1^1^2^1^2^0^3^0^BETA^Bs^" & vbCrLf)
-        ' "ARROZ BLANCO" holds every word of the first product, ARROZ, but not of the last, AZUCAR.
-        File.WriteAllText(datos & "lista.csv", "PROVEEDOR BETA;;" & vbCrLf & "ARROZ BLANCO;8;B1" & vbCrLf & "AZUCAR;6;B2" & vbCrLf)
+        ' The list holds the products in another order; "ARROZ BLANCO" holds every word of the first
+        ' product, ARROZ, but not of the last, AZUCAR.
+        File.WriteAllText(datos & "lista.csv", "PROVEEDOR BETA;;" & vbCrLf & "AZUCAR;6;B2" & vbCrLf & "ARROZ BLANCO;8;B1" & vbCrLf)
         Dim f As New ComparaPriceList
         Try
             f.Show()
