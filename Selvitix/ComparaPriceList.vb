@@ -649,10 +649,12 @@ Public Class ComparaPriceList
                     ' skipped.
                     Dim datoslinea As String() = Split(Mid(str_actual & "^^^^^^^^^^", 2), "^")
                     If NCrea = False Then
-                        Createcolumnas(UBound(datoslinea))
+                        ' One column for each field GuardarProtocoloMain wrote, each followed by "^".
+                        CreateNuevascolumnas(UBound(Split(Mid(str_actual, 2), "^")) - 1)
                         NCrea = True
                     End If
                     If datoslinea(0) <> "" Then
+                        ReDim Preserve datoslinea(dbmain.ColumnCount - 1)
                         dbmain.Rows.Add(datoslinea)
                     End If
                 End If
@@ -695,11 +697,11 @@ Public Class ComparaPriceList
         End Try
     End Function
     ''' <summary>
-    ''' Works like Createcolumnas but on dbmain, with at least seven columns (0 to 6).
+    ''' Works like Createcolumnas but on dbmain, with at least six columns (0 to 5), one list's block.
     ''' </summary>
     Public Sub CreateNuevascolumnas(ncosita As Integer)
         dbmain.Columns.Clear()
-        Dim ncolsimp As Integer = 6
+        Dim ncolsimp As Integer = 5
         If ncolsimp > ncosita Then ncosita = ncolsimp
         Dim iicol As Integer
         For iicol = 0 To ncosita

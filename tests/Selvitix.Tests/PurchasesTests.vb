@@ -462,6 +462,12 @@ Public Class PurchasesTests
             Assert.Equal(2, f.dbmain.RowCount)
             Assert.Equal({"ARROZ", "ARROZ BLANCO", "8"}, {f.dbmain.Item(1, 0).Value, f.dbmain.Item(7, 0).Value, f.dbmain.Item(10, 0).Value})
             Assert.Equal({"AZUCAR", "AZUCAR", "6"}, {f.dbmain.Item(1, 1).Value, f.dbmain.Item(7, 1).Value, f.dbmain.Item(10, 1).Value})
+            ' Closed and opened again, the screen brings back the merged list whole.
+            f.Close()
+            f = New ComparaPriceList
+            f.Show()
+            Assert.Equal({2, 12}, {f.dbmain.RowCount, f.dbmain.ColumnCount})
+            Assert.Equal({"AZUCAR", "6"}, {f.dbmain.Item(7, 1).Value, f.dbmain.Item(10, 1).Value})
         Finally
             f.Close()
         End Try
