@@ -67,7 +67,7 @@ Public Class FctDig_smart
         Dim Fatalerro As Byte = 1
         Dim Ndocumento As String = NroControl
 
-        ' This type mapping matches ProcesaInvoice for types 1–3: 1 to 3, 2 to 2 and 3 to 4. Every
+        ' This type mapping matches ProcesaInvoice: 1 to 3, 2 to 2, 3 to 4 and 4 to 5. Every
         ' other value is sent as 1.
         Dim Ntipodoc As Byte = 1
         If Idtipoc = 1 Then
@@ -76,6 +76,8 @@ Public Class FctDig_smart
             Ntipodoc = 2
         ElseIf Idtipoc = 3 Then
             Ntipodoc = 4
+        ElseIf Idtipoc = 4 Then
+            Ntipodoc = 5
         Else
             Ntipodoc = 1
         End If

@@ -512,6 +512,29 @@ Public Class AdminTests
         Assert.True(emitida)
     End Sub
     <Fact>
+    Public Sub ADispatchGuideIsVoidedOnTheDigitalPlatformUnderTheTypeItWasIssuedAs()
+        CarpetaDeDatos("digitalguia", "Servicios")
+        PlataformaSmart("J000000030")
+        Dim Grid As New DataGridView With {.ColumnCount = 20, .AllowUserToAddRows = False}
+        Grid.Rows.Add(2, "1001", "TORNILLO", 10, 20, "GENERAL")
+        Dim Pagos(10) As Double : Pagos(0) = 23.2
+        Dim Ceros() As Double = {0, 0, 0, 0, 0, 0}
+        Dim registro As New StringWriter, consola As TextWriter = Console.Out
+        Console.SetOut(registro)
+        Dim emitida, anulada As Boolean
+        Try
+            Responder(DialogResult.OK, Sub() emitida = ModMain.StarInvoiceService(4, False, "Factura Digital Smart", "0", "", "", "", Grid, 20, 23.2, 0, 0, 0, 0, 0, False, "JUAN PEREZ", "V12345678", "CARACAS", "", "juan@example.com", 1, "", "", "", "", "", "", "14/12/2026", "14/12/2026", "10:00",
+                                                     "", "", "", "", Pagos, Enumerable.Repeat("", 11).ToArray(), 23.2, "", 7, {20.0, 0, 0, 0, 0, 0}, {3.2, 0, 0}, Ceros, Ceros, "Bs", 1, 0, 0, "", "", "", "", "", "", "", 0, 0, 0, False))
+            anulada = New FctDigital().AnularDocumentoDig("Factura Digital Smart", 4, "1", ModMain.NControlft, "Anulación por concepto", "", "14/12/2026", "10:00")
+        Finally
+            Console.SetOut(consola)
+        End Try
+        Assert.True(emitida)
+        Assert.True(anulada)
+        ' The guide went out as type 5, and its voiding names type 5 too.
+        Assert.Contains("""idtipodocumento"":""5"",""numerodocumento"":""" & ModMain.NControlft & """", registro.ToString())
+    End Sub
+    <Fact>
     Public Sub DeletingOneOfTwoUsersShowsTheOneThatRemains()
         Dim u As New usuariosf
         Assert.True(u.CreateUser("Cajero2", "1234", StrDup(200, "0"), 21, 0))
