@@ -1156,12 +1156,12 @@ Public Class FctDig_TheFhkaVE
 				End If
 				Dim MitasaLocal As Double = DevTaxNowValorDbl(.Item(5, i).Value)
 				Dim TotalItenImpuesto As Double = 0
-				' Continuing: PrecioUnit = 85.5 / 2 = 42.75, and the tax is computed on this unit
-				' price: 42.75 × 16 / 100 = 6.84, making valorTotalItem 49.59. A zero quantity
+				' Continuing: PrecioUnit = 85.5 / 2 = 42.75, and the tax is computed on the line
+				' amount: 85.5 × 16 / 100 = 13.68, making valorTotalItem 99.18. A zero quantity
 				' makes the Double division return NaN or Infinity rather than throw.
 				Dim PrecioUnit As Double = TotalDescuento / canti
 				If MitasaLocal > 0 Then
-					TotalItenImpuesto = My_Formati((PrecioUnit * MitasaLocal) / 100, DecTot)
+					TotalItenImpuesto = My_Formati((TotalDescuento * MitasaLocal) / 100, DecTot)
 				End If
 				Dim DescripcION As String = ""
 				If Fis7 And CStr(.Item(18, i).Value) <> "" And CStr(.Item(19, i).Value) <> "" Then
@@ -1180,7 +1180,7 @@ Public Class FctDig_TheFhkaVE
 				End If
 				' Comma before every item but the first.
 				If NItemsAutoriz Then DatosItems.Append(",")
-				DatosItems.Append("{""numeroLinea"":""" & i + 1 & """,""codigoCIIU"":""" & "" & """,""codigoPLU"":""" & .Item(1, i).Value & """,""indicadorBienoServicio""" & ":" & """" & IDEsServicio & """,""descripcion""" & ":" & """" & .Item(2, i).Value & """,""cantidad""" & ":" & """" & PrepararMontosDBLparaDB(canti) & """,""unidadMedida""" & ":" & """" & unidadMedida & """,""precioUnitario""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, Precio_Flex, NmonedaFCT), DecTot, 0)) & """,""precioUnitarioDescuento""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, PrecioUnit, NmonedaFCT), DecTot, 0)) & """,""montoBonificacion""" & ":" & """" & "" & """,""descripcionBonificacion""" & ":" & """" & "" & """,""descuentoMonto""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalMontoIncluidoImpuestoLTFcalculado, NmonedaFCT), DecTot, 0)) & """,""precioItem""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalDescuento, NmonedaFCT), DecTot, 0)) & """,""codigoImpuesto""" & ":" & """" & TipoImpuesto & """,""tasaIVA""" & ":" & """" & PrepararMontosDBLparaDB(MitasaLocal) & """,""valorIVA""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalItenImpuesto, NmonedaFCT), DecTot, 0)) & """,""valorTotalItem""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalItenImpuesto + PrecioUnit, NmonedaFCT), DecTot, 0)) & """,""infoAdicionalItem""" & ": [{" & """campo""" & ":" & """" & "" & """,""valor""" & ":" & """" & "" & """}],""listaItemOTI""" & ": [{" & """tasaOTI""" & ":" & """" & "" & """,""codigoOTI""" & ":" & """" & "" & """,""valorOTI""" & ":" & """" & "" & """}]" & "}")
+				DatosItems.Append("{""numeroLinea"":""" & i + 1 & """,""codigoCIIU"":""" & "" & """,""codigoPLU"":""" & .Item(1, i).Value & """,""indicadorBienoServicio""" & ":" & """" & IDEsServicio & """,""descripcion""" & ":" & """" & .Item(2, i).Value & """,""cantidad""" & ":" & """" & PrepararMontosDBLparaDB(canti) & """,""unidadMedida""" & ":" & """" & unidadMedida & """,""precioUnitario""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, Precio_Flex, NmonedaFCT), DecTot, 0)) & """,""precioUnitarioDescuento""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, PrecioUnit, NmonedaFCT), DecTot, 0)) & """,""montoBonificacion""" & ":" & """" & "" & """,""descripcionBonificacion""" & ":" & """" & "" & """,""descuentoMonto""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalMontoIncluidoImpuestoLTFcalculado, NmonedaFCT), DecTot, 0)) & """,""precioItem""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalDescuento, NmonedaFCT), DecTot, 0)) & """,""codigoImpuesto""" & ":" & """" & TipoImpuesto & """,""tasaIVA""" & ":" & """" & PrepararMontosDBLparaDB(MitasaLocal) & """,""valorIVA""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalItenImpuesto, NmonedaFCT), DecTot, 0)) & """,""valorTotalItem""" & ":" & """" & PrepararMontosDBLparaDB(My_Formati(LTmonedaCH(NtasaCambio, TotalItenImpuesto + TotalDescuento, NmonedaFCT), DecTot, 0)) & """,""infoAdicionalItem""" & ": [{" & """campo""" & ":" & """" & "" & """,""valor""" & ":" & """" & "" & """}],""listaItemOTI""" & ": [{" & """tasaOTI""" & ":" & """" & "" & """,""codigoOTI""" & ":" & """" & "" & """,""valorOTI""" & ":" & """" & "" & """}]" & "}")
 				NItemsAutoriz = True
 			Next
 		End With

@@ -376,6 +376,46 @@ Public Class AdminTests
         Assert.Equal(Anterior, ModMain.LoadSecuencial_Numbers("a"c))
     End Sub
 
+    <Fact>
+    Public Sub TheFactoryPlatformGetsTheTaxOfTheWholeLineForAnItemOfTwoUnits()
+        CarpetaDeDatos("tfhkaiva", "Servicios")
+        ModMain.DecTot = 2 : ModMain.Iva1 = 16
+        Dim cuerpos As New List(Of String)
+        Dim campos(19) As String
+        campos(0) = "USUARIO" : campos(1) = "CLAVE" : campos(2) = "ventas@example.com"
+        campos(19) = PlataformaQueAnota(cuerpos, Function(ruta) If(ruta.EndsWith("Autenticacion"), "{""codigo"":200,""mensaje"":""ok"",""token"":""T1"",""expiracion"":""2099-01-01T00:00:00""}",
+                                                                   "{""codigo"":""200"",""mensaje"":""ok"",""resultado"":{""numeroControl"":""00-1"",""numeroDocumento"":""1""}}"))
+        Assert.True(New FctDigital().SaveProfileConFact("TheFHKA_VE", String.Join("||", campos)))
+        Dim Grid As New DataGridView With {.ColumnCount = 20, .AllowUserToAddRows = False}
+        Grid.Rows.Add(2, "1001", "TORNILLO", 10, 20, "GENERAL")
+        Dim Pagos(10) As Double : Pagos(0) = 23.2
+        Dim Ceros() As Double = {0, 0, 0, 0, 0, 0}
+        Dim respuesta As String = ""
+        Responder(DialogResult.OK, Sub() respuesta = New FctDig_TheFhkaVE().ProcesaInvoice(0, "0", "", "", "", Grid, 23.2, 0, 20, 0, 0, 0, 0, False, "JUAN PEREZ", "V12345678", "CARACAS", "", "juan@example.com", "", "",
+                                                     "14/12/2026", "14/12/2026", "", "", "", "", Pagos, Enumerable.Repeat("", 11).ToArray(), 23.2, "", 7, {20.0, 0, 0, 0, 0}, {3.2, 0, 0}, Ceros, Ceros, 0, "Bs", 1, "", "", 0, 0, 0))
+        Assert.StartsWith("201|true", respuesta)
+        ' 2 at 10: the line of 20 carries 3.20 of tax, 23.20 in all.
+        Assert.Contains("""precioItem"":""20"",""codigoImpuesto"":""G"",""tasaIVA"":""16"",""valorIVA"":""3.2"",""valorTotalItem"":""23.2""", cuerpos.Last())
+    End Sub
+
+    ' A platform on a free loopback port: it keeps the body of each request and answers what
+    ' respuesta gives for the request's path. Gives its address.
+    Private Shared Function PlataformaQueAnota(cuerpos As List(Of String), respuesta As Func(Of String, String)) As String
+        Dim libre As New TcpListener(IPAddress.Loopback, 0)
+        libre.Start() : Dim puerto As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port : libre.Stop()
+        Dim oyente As New HttpListener : oyente.Prefixes.Add("http://127.0.0.1:" & puerto & "/") : oyente.Start()
+        Dim servidor As New Thread(Sub()
+                                       Do
+                                           Dim ctx = oyente.GetContext()
+                                           SyncLock cuerpos : cuerpos.Add(New StreamReader(ctx.Request.InputStream).ReadToEnd()) : End SyncLock
+                                           Dim b = Text.Encoding.UTF8.GetBytes(respuesta(ctx.Request.Url.AbsolutePath))
+                                           ctx.Response.OutputStream.Write(b, 0, b.Length) : ctx.Response.Close()
+                                       Loop
+                                   End Sub) With {.IsBackground = True}
+        servidor.Start()
+        Return "http://127.0.0.1:" & puerto & "/"
+    End Function
+
     ' The platform's stand-in on a free loopback port, and Configuración › Factura Digital Smart set up
     ' for the issuer rif: token, RIF, branch, e-mail and items options; 18 the branch address, 19 the
     ' service URL, which names the stand-in's port.
@@ -511,6 +551,7 @@ Public Class AdminTests
                                                      "", "", "", "", Pagos, Enumerable.Repeat("", 11).ToArray(), 23.2, "", 7, {20.0, 0, 0, 0, 0, 0}, {3.2, 0, 0}, Ceros, Ceros, "Bs", 1, 0, 0, "", "", "", "", "", "", "", 0, 0, 0, False))
         Assert.True(emitida)
     End Sub
+
     <Fact>
     Public Sub ADispatchGuideIsVoidedOnTheDigitalPlatformUnderTheTypeItWasIssuedAs()
         CarpetaDeDatos("digitalguia", "Servicios")
