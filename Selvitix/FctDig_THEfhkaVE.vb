@@ -888,8 +888,7 @@ Public Class FctDig_TheFhkaVE
 
 	''' <summary>
 	''' Queries all ranges with empty filters and shows only the first one. An empty numeraciones
-	''' list throws on index 0, and that exception reaches the caller because nothing here catches
-	''' it.
+	''' list shows nothing and returns False.
 	''' </summary>
 	Private Function ObtenerCorrelativos() As Boolean
 		If TfhTokenMain = "" Then ObtenerTokenValid()
@@ -903,7 +902,7 @@ Public Class FctDig_TheFhkaVE
 		If valordeta(0) = "201" Then
 			Dim serializerJ As New Script.Serialization.JavaScriptSerializer()
 			Dim objs As Respuesta = serializerJ.Deserialize(Of Respuesta)(valordeta(1))
-			If 200 = CDbl(objs.codigo) Then
+			If 200 = CDbl(objs.codigo) AndAlso objs.numeraciones.Count > 0 Then
 				MsgBox("Serie: " & objs.numeraciones(0).serie & vbNewLine & "Desde: " & objs.numeraciones(0).desde & " Hasta: " & objs.numeraciones(0).hasta & vbNewLine & "Correlativo: " & objs.numeraciones(0).correlativo & vbNewLine & "Estado: " & objs.numeraciones(0).estado & vbNewLine & "Tipo Documento: " & objs.numeraciones(0).tipoDocumento & vbNewLine & "Titulo: " & objs.numeraciones(0).titulo, MsgBoxStyle.Information, objs.mensaje)
 				procesook = True
 			End If

@@ -398,6 +398,17 @@ Public Class AdminTests
         Assert.Contains("""precioItem"":""20"",""codigoImpuesto"":""G"",""tasaIVA"":""16"",""valorIVA"":""3.2"",""valorTotalItem"":""23.2""", cuerpos.Last())
     End Sub
 
+    <Fact>
+    Public Sub TheFactoryNumberRangesOfAnAccountWithoutAnyAreReportedAsNotObtained()
+        CarpetaDeDatos("tfhkarangos", "Servicios")
+        Dim campos(19) As String
+        campos(0) = "USUARIO" : campos(1) = "CLAVE" : campos(2) = "ventas@example.com"
+        campos(19) = PlataformaQueAnota(New List(Of String), Function(ruta) If(ruta.EndsWith("Autenticacion"), "{""codigo"":200,""mensaje"":""ok"",""token"":""T1"",""expiracion"":""2099-01-01T00:00:00""}",
+                                                                                  "{""codigo"":""200"",""mensaje"":""ok"",""numeraciones"":[]}"))
+        Assert.True(New FctDigital().SaveProfileConFact("TheFHKA_VE", String.Join("||", campos)))
+        Assert.False(New FctDigital().ValidarCorrelatios("Factura Digital TheFHKA_VE"))
+    End Sub
+
     ' A platform on a free loopback port: it keeps the body of each request and answers what
     ' respuesta gives for the request's path. Gives its address.
     Private Shared Function PlataformaQueAnota(cuerpos As List(Of String), respuesta As Func(Of String, String)) As String
