@@ -409,6 +409,27 @@ Public Class AdminTests
         Assert.False(New FctDigital().ValidarCorrelatios("Factura Digital TheFHKA_VE"))
     End Sub
 
+    <Fact>
+    Public Sub ACreditNoteGoesToTheCgPlatformWithItsTypeAndTheInvoiceItAffects()
+        CarpetaDeDatos("cgnota", "Servicios")
+        ModMain.DecTot = 2 : ModMain.Iva1 = 16
+        Dim cuerpos As New List(Of String)
+        ' Configuración › Factura Digital CG: user, password, series; 17 the branch, 19 the service URL.
+        Dim campos(19) As String
+        campos(0) = "USUARIO" : campos(1) = "CLAVE" : campos(2) = "1" : campos(17) = "PRINCIPAL"
+        campos(19) = PlataformaQueAnota(cuerpos, Function(ruta) "{""success"":true,""token"":""T1"",""invoice_list_success"":[{""invoice_number"":""00001"",""control_number"":""00-1""}]}")
+        Assert.True(New FctDigital().SaveProfileConFact("CG", String.Join("||", campos)))
+        Dim Grid As New DataGridView With {.ColumnCount = 20, .AllowUserToAddRows = False}
+        Grid.Rows.Add(2, "1001", "TORNILLO", 10, 20, "GENERAL")
+        Dim Pagos(10) As Double : Pagos(0) = 23.2
+        Dim Ceros() As Double = {0, 0, 0, 0, 0, 0}
+        Dim respuesta As String = ""
+        Responder(DialogResult.OK, Sub() respuesta = New FctDig_CGImprenta().ProcesaInvoice(1, "0", "00042", "", "", Grid, 23.2, 0, 20, 0, 0, 0, 0, False, "JUAN PEREZ", "V12345678", "CARACAS", "", "juan@example.com", "", "",
+                                                     "14/12/2026", "14/12/2026", "", "", "", Pagos, Enumerable.Repeat("", 11).ToArray(), 23.2, "", 7, {20.0, 0, 0, 0, 0}, {3.2, 0, 0}, Ceros, Ceros, "", 0, "Bs", 1))
+        Assert.StartsWith("201|true", respuesta)
+        Assert.Contains("""DocumentType"": ""2"",""AffectedDocumentNumber"":""00042"",", cuerpos.Last())
+    End Sub
+
     ' A platform on a free loopback port: it keeps the body of each request and answers what
     ' respuesta gives for the request's path. Gives its address.
     Private Shared Function PlataformaQueAnota(cuerpos As List(Of String), respuesta As Func(Of String, String)) As String
