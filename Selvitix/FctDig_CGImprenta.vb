@@ -868,7 +868,7 @@ C:      Return Resultado
         '  POR FACTURA 
         Renglones.Append("{" & coma2 & "numeroSerie" & coma2 & ":" & coma2 & JsonTexto(Nserie) & coma2 & "," & coma2 & "cantidadFactura" & coma2 & _
                         ": 1," & coma2 & "facturas" & coma2 & ":  " & _
-                        "[ {" & coma2 & "numeroFactura" & coma2 & ": " & coma2 & JsonTexto(NdocumentoOK) & coma2 & "," & coma2 & "DocumentType" & coma2 & ": " & coma2 & prefixDocument & coma2 & "," & Nnotanc & coma2 & "documentoIdentidadCliente" & _
+                        "[ {" & coma2 & "numeroFactura" & coma2 & ": " & coma2 & JsonTexto(NdocumentoOK) & coma2 & "," & coma2 & "DocumentType" & coma2 & ": " & coma2 & prefixDocument & coma2 & "," & Nnotanc & Renglones2.ToString & coma2 & "documentoIdentidadCliente" & _
                               coma2 & ": " & coma2 & JsonTexto(TipoCedula1 & Ncedul) & coma2 & "," & coma2 & "nombreRazonSocialCliente" & coma2 & ": " & coma2 & _
                               JsonTexto(clinti) & coma2 & "," & coma2 & "correoCliente" & coma2 & ": " & coma2 & _
                               JsonTexto(Nemail) & coma2 & "," & coma2 & "direccionCliente" & coma2 & ": " & coma2 & JsonTexto(Ndireccione) & coma2 & "," & coma2 & "telefonoCliente" & coma2 & ": " & coma2 & JsonTexto(Ntelefcliente) & coma2 & "," & coma2 & "descripcionFactura" & coma2 & ": " & _

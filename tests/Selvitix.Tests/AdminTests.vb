@@ -428,6 +428,11 @@ Public Class AdminTests
                                                      "14/12/2026", "14/12/2026", "", "", "", Pagos, Enumerable.Repeat("", 11).ToArray(), 23.2, "", 7, {20.0, 0, 0, 0, 0}, {3.2, 0, 0}, Ceros, Ceros, "", 0, "Bs", 1))
         Assert.StartsWith("201|true", respuesta)
         Assert.Contains("""DocumentType"": ""2"",""AffectedDocumentNumber"":""00042"",", cuerpos.Last())
+        ' An invoice with 10 of third-party exempt amounts sends them too.
+        Responder(DialogResult.OK, Sub() respuesta = New FctDig_CGImprenta().ProcesaInvoice(0, "0", "", "", "", Grid, 23.2, 10, 20, 0, 0, 0, 0, False, "JUAN PEREZ", "V12345678", "CARACAS", "", "juan@example.com", "", "",
+                                                     "14/12/2026", "14/12/2026", "", "", "", Pagos, Enumerable.Repeat("", 11).ToArray(), 23.2, "", 7, {20.0, 0, 0, 0, 0}, {3.2, 0, 0}, {0, 0, 0, 0, 10.0}, Ceros, "", 0, "Bs", 1))
+        Assert.StartsWith("201|true", respuesta)
+        Assert.Contains("""ExemptAmountThirdVES"":10,", cuerpos.Last())
     End Sub
 
     ' A platform on a free loopback port: it keeps the body of each request and answers what
