@@ -613,10 +613,10 @@ Partial Public Class FiscalPrinters_Aeg
     ''' <summary>
     ''' Same as Fis_Fct_Header but with the encNC command.
     ''' </summary>
-    Private Function Fis_Ncd_Header() As Boolean 'cabecera 1.- nombre, 2.-Rif, 3.- Direccion, 4.- Telefono, 5.- Modalidad
+    Private Function Fis_Ncd_Header() As Boolean 'cabecera 1.- nombre, 2.-Rif, 3.- Direccion, 4.- Telefono, 5.- Mensaje auxiliar
         Try
             Dim result As Boolean = False
-            Dim encabezadoFct(5) As String
+            Dim encabezadoFct() As String = {NombreEmpresa.ToString, RifEmpresa.ToString, DirEmpresa.ToString, TelEmpresa.ToString, MensajeInAlldocsFiscales.ToString}
             Dim SendResultsCommand As Boolean
 
             Dim ndFisico As String = "{""cmd"": ""encNC"",""data"": [" & """" & ReemP(encabezadoFct(0)) & """," & """" & encabezadoFct(1) & """," & """" & nx.CleanStringForUTF8(ReemP(encabezadoFct(2))) & """," & """" & ReemP(encabezadoFct(3)) & """," & """" & ReemP(encabezadoFct(4)) & """" & "]}"
