@@ -422,7 +422,12 @@ Fra:
             Dim mvp As String = ""
             mvp = "Pedido: " & PedNum & " " & MsgCondicion & " "
             ' Footer lines are numbered from "i01" in this order: order line, seller, packages and
-            ' transport, message, dynamic message, then the exchange-rate line.
+            ' transport, message, dynamic message, then the exchange-rate line. An order and
+            ' condition that do not fit one line (order 12345 on credit) take a line each.
+            If mvp.Length > maxlnclte + 1 Then
+                dkWT = dkWT + 1 : flag50 = SendCmdToLast("i" & Format(dkWT, "00") & Microsoft.VisualBasic.Left("Pedido: " & PedNum, maxlnclte), 50)
+                mvp = MsgCondicion
+            End If
             dkWT = dkWT + 1 : flag50 = SendCmdToLast("i" & Format(dkWT, "00") & Microsoft.VisualBasic.Left(mvp, maxlnclte), 50)
             If vendedor.Length > 2 Then
                 dkWT = dkWT + 1 : flag50 = SendCmdToLast("i" & Format(dkWT, "00") & Microsoft.VisualBasic.Left("Vendedor: " & vendedor, maxlnclte), 50)
