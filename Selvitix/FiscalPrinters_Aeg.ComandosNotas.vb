@@ -114,7 +114,7 @@ Partial Public Class FiscalPrinters_Aeg
         Try
             Dim nRta As Boolean = False
 
-            Dim Vec(5) As String
+            Dim Vec() As String = {NombreEmpresa.ToString, RifEmpresa.ToString, DirEmpresa.ToString, TelEmpresa.ToString, MensajeInAlldocsFiscales.ToString}
 
             'encND()as{“data”:[<nombre>,<rif>,<direccion>,<telefono>,<mensaje auxiliar>]}
             Dim json As String = "{""cmd"": ""encND"",""data"": [""" & ReemP(Vec(0)) & """,""" & Vec(1) & """,""" & nx.CleanStringForUTF8(ReemP(Vec(2))) & """,""" & ReemP(Vec(3)) & """,""" & ReemP(Vec(4)) & """]}"
