@@ -392,13 +392,13 @@ Partial Public Class FiscalPrinters_Aeg
             Dim cantS, precioS As String
             ' If the formatted price is 12.50, stripping gives 1250. Below 1 the leading zero is
             ' dropped, so 0.75 gives 075 and then 75. That step assumes a single leading 0 digit.
-            precioS = PrepararMontosDBLparaDB(My_Formati(nprecio, DecTot, 0))
+            precioS = My_Formati(nprecio, DecTot, 0)
             precioS = precioS.Replace(".", "").Replace(",", "")
             If nprecio < 1 Then
                 precioS = precioS.Substring(1, precioS.Length - 1)
             End If
             ' Quantity 2.5 gives 2500 and 0.5 gives 0500, then 500.
-            cantS = PrepararMontosDBLparaDB(My_Formati(ncant, 3, 0))
+            cantS = My_Formati(ncant, 3, 0)
             cantS = cantS.Replace(".", "").Replace(",", "")
             If ncant < 1 Then
                 cantS = cantS.Substring(1, cantS.Length - 1)
@@ -455,7 +455,7 @@ Partial Public Class FiscalPrinters_Aeg
         Try
             Dim result As Boolean = False
             Dim SendResultsCommand As Boolean
-            Dim DescVal As String = PrepararMontosDBLparaDB(My_Formati(nMOnto, DecTot, 0))
+            Dim DescVal As String = My_Formati(nMOnto, DecTot, 0)
             DescVal = DescVal.Replace(".", "")
             DescVal = DescVal.Replace(",", "")
             Dim TipoFunDesc As String = "desPoF"
@@ -555,7 +555,7 @@ Partial Public Class FiscalPrinters_Aeg
             '*******************************CODE**********************************************************
             Dim SendResultsCommand As Boolean
             Dim result As Boolean = False
-            Dim mo As String = PrepararMontosDBLparaDB(My_Formati(nmontoDesoRec, DecTot, 0))
+            Dim mo As String = My_Formati(nmontoDesoRec, DecTot, 0)
             mo = mo.Replace(".", "").Replace(",", "")
             If nmontoDesoRec = 0 Then
                 mo = "0"
@@ -650,12 +650,12 @@ Partial Public Class FiscalPrinters_Aeg
             '***********Price And Quantity Process***************************
 
             Dim cantS, precioS As String
-            precioS = PrepararMontosDBLparaDB(My_Formati(nprecio, DecTot, 0))
+            precioS = My_Formati(nprecio, DecTot, 0)
             precioS = precioS.Replace(".", "").Replace(",", "")
             If nprecio < 1 Then
                 precioS = precioS.Substring(1, precioS.Length - 1)
             End If
-            cantS = PrepararMontosDBLparaDB(My_Formati(ncant, 3, 0))
+            cantS = My_Formati(ncant, 3, 0)
             cantS = cantS.Replace(".", "").Replace(",", "")
             If ncant < 1 Then
                 cantS = cantS.Substring(1, cantS.Length - 1)
@@ -706,7 +706,7 @@ Partial Public Class FiscalPrinters_Aeg
         Try
             Dim result As Boolean = False
             Dim SendResultsCommand As Boolean
-            Dim DescVal As String = PrepararMontosDBLparaDB(My_Formati(nMOnto, DecTot, 0))
+            Dim DescVal As String = My_Formati(nMOnto, DecTot, 0)
             DescVal = DescVal.Replace(".", "")
             DescVal = DescVal.Replace(",", "")
             Dim TipoFunDesc As String = "desPoNC"

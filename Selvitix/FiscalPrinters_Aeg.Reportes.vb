@@ -28,7 +28,7 @@ Partial Public Class FiscalPrinters_Aeg
     ''' note. A negative monto takes that amount back.
     ''' </summary>
     Private Function Fis_PayWyAll(ByVal ndonde As Byte, ByVal nmet As Byte, ByVal monto As Double) As Boolean
-        Dim mo As String = PrepararMontosDBLparaDB(My_Formati(monto, DecTot, 0)).Replace(".", "").Replace(",", "")
+        Dim mo As String = My_Formati(monto, DecTot, 0).Replace(".", "").Replace(",", "")
         Dim sufijo As String = "F"
         If ndonde = 1 Then sufijo = "NC"
         If ndonde = 2 Then sufijo = "ND"
