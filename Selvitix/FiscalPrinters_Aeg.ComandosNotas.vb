@@ -61,7 +61,7 @@ Partial Public Class FiscalPrinters_Aeg
         Try
             Dim nRta As Boolean = False
 
-            Dim nmonto As String = PrepararMontosDBLparaDB(My_Formati(nmontoDesoRec, DecTot, 0))
+            Dim nmonto As String = My_Formati(nmontoDesoRec, DecTot, 0)
             ' Both separators are stripped so the amount travels as a plain run of digits. For
             ' example, a value formatted as 12,50 becomes 1250.
             nmonto = nmonto.Replace(".", "").Replace(",", "")
@@ -142,13 +142,13 @@ Partial Public Class FiscalPrinters_Aeg
 
             itemDescribe = ReemP(itemDescribe)
             'prodND()as{“data”:{“imp”:x,”pre”:xxxx,”can”:xx,”des0”:”xxxxxxxxxxxxxxxxxxxxxxxxxxxxxxxxxxxxxxxx”}}
-            Dim MPrecio As String = PrepararMontosDBLparaDB(My_Formati(nprecio, DecTot, 0))
+            Dim MPrecio As String = My_Formati(nprecio, DecTot, 0)
             MPrecio = MPrecio.Replace(".", "").Replace(",", "")
             ' For prices below 1 the first character of the digit string is dropped. Prices of 1
             ' or more keep every digit.
             If nprecio < 1 Then MPrecio = MPrecio.Substring(1, MPrecio.Length - 1)
 
-            Dim Mcant As String = PrepararMontosDBLparaDB(My_Formati(ncant, 3, 0))
+            Dim Mcant As String = My_Formati(ncant, 3, 0)
             Mcant = Mcant.Replace(".", "").Replace(",", "")
             ' Same rule as the price: quantities below 1 lose the first character of their digit
             ' string.
@@ -189,7 +189,7 @@ Partial Public Class FiscalPrinters_Aeg
         Try
             Dim nRta As Boolean = False
 
-            Dim Mspe As String = PrepararMontosDBLparaDB(My_Formati(nMOnto, DecTot, 0))
+            Dim Mspe As String = My_Formati(nMOnto, DecTot, 0)
             Mspe = Mspe.Replace(".", "")
             Mspe = Mspe.Replace(",", "")
 
@@ -269,7 +269,7 @@ Partial Public Class FiscalPrinters_Aeg
         Try
             Dim nRta As Boolean = False
 
-            Dim nmonto As String = PrepararMontosDBLparaDB(My_Formati(nmontoDesoRec, DecTot, 0))
+            Dim nmonto As String = My_Formati(nmontoDesoRec, DecTot, 0)
             nmonto = nmonto.Replace(".", "").Replace(",", "")
             If nmontoDesoRec = 0 Then
                 nmonto = "0"

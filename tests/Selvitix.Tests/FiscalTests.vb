@@ -168,6 +168,9 @@ Public Class FiscalTests
         ' A whole price keeps its decimals: 10.00 x 1.000 goes as 1000 and 1000, not as 10 and 1.
         grid.Rows(0).Cells(3).Value = 10.0 : pagos(0) = 10
         Assert.True(aeg.AEG_Legal("", grid, 10, 0, 0, 0, 0, False, "CLIENTE", "V12345678", "CALLE 1", "0212", "", "", "", "", "", pagos, New String(10) {}, 10, "", 1))
+        ' The same for a credit note and a debit note on that invoice.
+        Assert.True(aeg.AEG_LegNotaCr("", grid, 10, 0, 0, 0, 0, False, "CLIENTE", "V12345678", "CALLE 1", "0212", "", "", "", "", "", pagos, New String(10) {}, 10, "", 1, ModMain.NFacturaGeneral, "01/12/2026", "AEG0000001", 0))
+        Assert.True(aeg.AEG_LegNotaDebito("", grid, 10, 0, 0, 0, 0, False, "CLIENTE", "V12345678", "CALLE 1", "0212", "", "", "", "", "", pagos, New String(10) {}, 10, "", 1, ModMain.NFacturaGeneral, "01/12/2026", "AEG0000001", 0))
     End Sub
 
     <Fact>
