@@ -2,6 +2,7 @@
  * Mono loads it as libvmax3fpi.so in place of the DLL. It talks to no device: it answers each
  * command from what it was sent, keeping the open document's items and payments, the document
  * counters and the day's totals, which a Z report closes. A printer answers on ports 1 and up.
+ * The text lines of a document ("V") go on the paper roll: the file VMAX3FPI_ROLLO names, if set.
  * Build: gcc -shared -fPIC -o libvmax3fpi.so vmax3fpi.c */
 #include <stdio.h>
 #include <stdlib.h>
@@ -44,6 +45,7 @@ static void mf(char *out, size_t sz, unsigned z) {
 static void run(void) {
     char buf[1024], fh[32];
     const char *m = msg;
+    FILE *rollo;
     nresp = 0; lasterr = 0;
     switch (m[0]) {
     case 'L':                                   /* open a fiscal document: "L&" + type */
@@ -52,6 +54,9 @@ static void run(void) {
         snprintf(buf, sizeof buf, "%u*%u", doc == 'F' ? ultFact + 1 : ultNC + 1, doc == 'F' ? ultFactAnul : ultNCAnul);
         reply(buf); break;
     case 'H': case 'N': item(m, 0); break;
+    case 'V':
+        if (getenv("VMAX3FPI_ROLLO") && (rollo = fopen(getenv("VMAX3FPI_ROLLO"), "a"))) { fprintf(rollo, "%s\n", m + 1); fclose(rollo); }
+        break;
     case 'I': case 'R': item(m, 1); break;
     case 'O': snprintf(buf, sizeof buf, "%lld", subtotal); reply(buf); break;
     case 'P': case 'a':                         /* payment: letter, type, 20 chars, amount */

@@ -46,6 +46,26 @@ Public Class FiscalTests
     End Sub
 
     <Fact>
+    Public Sub VmaxPrintsEachRowOfAnItemDescriptionOnce()
+        ' The stand-in puts the document's text lines on the roll this file holds.
+        Dim rollo As String = CarpetaDeDatos("vmaxrollo") & "rollo.txt"
+        Environment.SetEnvironmentVariable("VMAX3FPI_ROLLO", rollo)
+        Dim vmax As New VmaxComVe.VmaxComClass
+        Assert.Equal(0UI, vmax.AbrirPuerto("COM3"))
+        Try
+            Assert.Equal(0UI, vmax.AbrirCF("CLIENTE DE CONTADO", "V12345678", "1", "", "", "", ""))
+            ' A description exactly one row of 40 long.
+            Dim descripcion As String = "PRODUCTO DE CUARENTA CARACTERES DE ANCHO"
+            Assert.Equal(0UI, vmax.Item(descripcion, "1.000", "0", "1", "1"))
+            Assert.Single(File.ReadAllLines(rollo), descripcion)
+        Finally
+            Environment.SetEnvironmentVariable("VMAX3FPI_ROLLO", Nothing)
+            vmax.Cancelar()
+            vmax.CerrarPuerto()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheFactoryInvoiceTakesTheNextNumberAndZClosesTheDay()
         Dim tf As New Selvitix.FiscalPrinters_TheFactory
         ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM3")
