@@ -58,6 +58,9 @@ Public Class FiscalTests
             Dim descripcion As String = "PRODUCTO DE CUARENTA CARACTERES DE ANCHO"
             Assert.Equal(0UI, vmax.Item(descripcion, "1.000", "0", "1", "1"))
             Assert.Single(File.ReadAllLines(rollo), descripcion)
+            Dim descuento As String = "DESCUENTO DE UN PRODUCTO DE CUARENTA CAR"
+            Assert.Equal(0UI, vmax.ItemDesc(descuento, "1.000", "0", "1", "0"))
+            Assert.Single(File.ReadAllLines(rollo), descuento)
         Finally
             Environment.SetEnvironmentVariable("VMAX3FPI_ROLLO", Nothing)
             vmax.Cancelar()
