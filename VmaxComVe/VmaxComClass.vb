@@ -1872,7 +1872,7 @@ Public Class VmaxComClass
                 NewMessage()
                 AddMessageField("V", 1)
                 AddMessageField(Microsoft.VisualBasic.Left(sDescripcion, iCW), Microsoft.VisualBasic.Left(sDescripcion, iCW).Length)
-                If sDescripcion.Length > iCW Then sDescripcion = sDescripcion.Remove(0, iCW)
+                If sDescripcion.Length >= iCW Then sDescripcion = sDescripcion.Remove(0, iCW)
                 lResult = SendSerialMessage(3000)
                 If lResult <> SUCCESS Then Exit For
 

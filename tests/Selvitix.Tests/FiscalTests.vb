@@ -61,6 +61,9 @@ Public Class FiscalTests
             Dim descuento As String = "DESCUENTO DE UN PRODUCTO DE CUARENTA CAR"
             Assert.Equal(0UI, vmax.ItemDesc(descuento, "1.000", "0", "1", "0"))
             Assert.Single(File.ReadAllLines(rollo), descuento)
+            Dim devolucion As String = "DEVOLUCION DE UN PRODUCTO DE CUARENTA CA"
+            Assert.Equal(0UI, vmax.ItemDev(devolucion, "1.000", "0", "1", "1"))
+            Assert.Single(File.ReadAllLines(rollo), devolucion)
         Finally
             Environment.SetEnvironmentVariable("VMAX3FPI_ROLLO", Nothing)
             vmax.Cancelar()
