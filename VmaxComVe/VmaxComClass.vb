@@ -1487,11 +1487,11 @@ Public Class VmaxComClass
                     ' The field length is the visible part of the name plus the 14-character
                     ' label.
                     AddMessageField(sRef, Microsoft.VisualBasic.Left(sRazonSocial, iCw - 14).Length + 14)
-                    If sRazonSocial.Length > iCw - 14 Then sRazonSocial = sRazonSocial.Remove(0, iCw - 14)
+                    If sRazonSocial.Length >= iCw - 14 Then sRazonSocial = sRazonSocial.Remove(0, iCw - 14)
                 Else
                     sRef = Microsoft.VisualBasic.Left(sRazonSocial, iCw)
                     AddMessageField(sRef, Microsoft.VisualBasic.Left(sRazonSocial, iCw).Length)
-                    If sRazonSocial.Length > iCw Then sRazonSocial = sRazonSocial.Remove(0, iCw)
+                    If sRazonSocial.Length >= iCw Then sRazonSocial = sRazonSocial.Remove(0, iCw)
                 End If
                 iRes = SendSerialMessage(4000)
                 If iRes <> SUCCESS Then Exit For

@@ -46,14 +46,18 @@ Public Class FiscalTests
     End Sub
 
     <Fact>
-    Public Sub VmaxPrintsEachRowOfAnItemDescriptionOnce()
+    Public Sub VmaxPrintsEachRowOfANameOrDescriptionOnce()
         ' The stand-in puts the document's text lines on the roll this file holds.
         Dim rollo As String = CarpetaDeDatos("vmaxrollo") & "rollo.txt"
         Environment.SetEnvironmentVariable("VMAX3FPI_ROLLO", rollo)
         Dim vmax As New VmaxComVe.VmaxComClass
         Assert.Equal(0UI, vmax.AbrirPuerto("COM3"))
         Try
-            Assert.Equal(0UI, vmax.AbrirCF("CLIENTE DE CONTADO", "V12345678", "1", "", "", "", ""))
+            ' A name that fills the row after its label's row, and then one that fills the label's row.
+            Dim nombre As String = "DISTRIBUIDORA LOS ANDES CA"
+            Dim largo As String = nombre & "COMERCIALIZADORA DEL CENTRO Y OCCIDENTE."
+            Assert.Equal(0UI, vmax.AbrirCF(largo, "J123456789", "1", "", "", "", ""))
+            Assert.Single(File.ReadAllLines(rollo), Mid(largo, 27))
             ' A description exactly one row of 40 long.
             Dim descripcion As String = "PRODUCTO DE CUARENTA CARACTERES DE ANCHO"
             Assert.Equal(0UI, vmax.Item(descripcion, "1.000", "0", "1", "1"))
@@ -64,6 +68,9 @@ Public Class FiscalTests
             Dim devolucion As String = "DEVOLUCION DE UN PRODUCTO DE CUARENTA CA"
             Assert.Equal(0UI, vmax.ItemDev(devolucion, "1.000", "0", "1", "1"))
             Assert.Single(File.ReadAllLines(rollo), devolucion)
+            Assert.Equal(0UI, vmax.Cancelar())
+            Assert.Equal(0UI, vmax.AbrirCF(nombre, "J123456789", "1", "", "", "", ""))
+            Assert.DoesNotContain(nombre, File.ReadAllLines(rollo))
         Finally
             Environment.SetEnvironmentVariable("VMAX3FPI_ROLLO", Nothing)
             vmax.Cancelar()
