@@ -1744,7 +1744,7 @@ Public Class VmaxComClass
         Dim sReturn As String = Space(20)
         Dim lFieldLenght As UInt32
         Dim sMontoFinal As String
-        Dim sMontoDouble As Long = 0
+        Dim sMontoDouble As Double = 0
         Dim sCantidadxPrecio As String = ""
         Dim sMontoString As String = ""
         Dim iRenglones, i As Integer
@@ -1781,10 +1781,7 @@ Public Class VmaxComClass
                 'Calculo de Monto x Cantidad
                 sCantidad = Convert.ToString(Convert.ToDouble(sCantidad))
                 sPrecio = Convert.ToString(Convert.ToDouble(sPrecio))
-                ' sMontoDouble is a Long here, so the product is rounded to the nearest integer on
-                ' assignment, with ties going to even, and the Fix below changes nothing. Item
-                ' keeps a Double and truncates instead. Quantity "1500" at price "1" gives 2 here
-                ' and 1 in Item.
+                ' The product is truncated as in Item.
                 sMontoDouble = Convert.ToDouble(sCantidad) / 1000 * Convert.ToDouble(sPrecio)
                 sMontoDouble = Fix(sMontoDouble + 0.0000000001)
 

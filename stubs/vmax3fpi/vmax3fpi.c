@@ -26,12 +26,12 @@ static void now(char *out, const char *fmt) { time_t t = time(NULL); strftime(ou
 static long long digits(const char *s) { long long v = 0; for (; *s && *s != FS; s++) if (isdigit((unsigned char)*s)) v = v * 10 + (*s - '0'); return v; }
 static void reply(const char *s) { snprintf(resp[nresp++], sizeof resp[0], "%s", s); }
 
-static void item(const char *m, int devolucion) {
-    /* letter, type, 20 chars quantity x price, amount (12 or 10 digits, cents), tax code */
+static void item(const char *m, int devolucion, int signo) {
+    /* letter, type, 20 chars quantity x price, amount (12 or 10 digits, cents), tax code; a discount takes it off */
     size_t n = strlen(m); if (n < 24) { lasterr = 4; return; }
     char amount[16] = {0}; size_t w = n - 23; if (w > 12) w = 12;
     memcpy(amount, m + 22, w);
-    long long v = digits(amount); int tax = m[n - 1] - '0'; if (tax < 0 || tax > 3) tax = 0;
+    long long v = signo * digits(amount); int tax = m[n - 1] - '0'; if (tax < 0 || tax > 3) tax = 0;
     subtotal += v;
     if (doc == 'C' || devolucion) dev[tax] += v; else venta[tax] += v;
 }
@@ -53,11 +53,12 @@ static void run(void) {
         doc = (m[2] == '2') ? 'C' : 'F'; subtotal = pagado = 0;
         snprintf(buf, sizeof buf, "%u*%u", doc == 'F' ? ultFact + 1 : ultNC + 1, doc == 'F' ? ultFactAnul : ultNCAnul);
         reply(buf); break;
-    case 'H': case 'N': item(m, 0); break;
+    case 'H': case 'N': item(m, 0, 1); break;
+    case '`': case '[': item(m, 0, -1); break;
     case 'V':
         if (getenv("VMAX3FPI_ROLLO") && (rollo = fopen(getenv("VMAX3FPI_ROLLO"), "a"))) { fprintf(rollo, "%s\n", m + 1); fclose(rollo); }
         break;
-    case 'I': case 'R': item(m, 1); break;
+    case 'I': case 'R': item(m, 1, 1); break;
     case 'O': snprintf(buf, sizeof buf, "%lld", subtotal); reply(buf); break;
     case 'P': case 'a':                         /* payment: letter, type, 20 chars, amount */
         if (doc != 'F' && doc != 'C') { lasterr = 4; break; }

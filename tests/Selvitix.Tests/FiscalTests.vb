@@ -79,6 +79,24 @@ Public Class FiscalTests
     End Sub
 
     <Fact>
+    Public Sub VmaxTruncatesADiscountOrReturnAmountAsTheSaleAmount()
+        ' 1,500 units at 10,33 come to 15,495: the sale takes 15,49 and so does its discount.
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-VE")
+        Dim vmax As New VmaxComVe.VmaxComClass
+        Assert.Equal(0UI, vmax.AbrirPuerto("COM3"))
+        Try
+            Assert.Equal(0UI, vmax.AbrirCF("CLIENTE DE CONTADO", "V12345678", "1", "", "", "", ""))
+            Assert.Equal(0UI, vmax.Item("PRODUCTO", "1.500", "10.33", "0", "1"))
+            Assert.Equal(0UI, vmax.ItemDesc("DESCUENTO", "1.500", "10.33", "0", "0"))
+            Assert.Equal(0UI, vmax.Subtotal())
+            Assert.Equal(0UI, vmax.RetornoSubtotal.uiSubtotal)
+        Finally
+            vmax.Cancelar()
+            vmax.CerrarPuerto()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheFactoryInvoiceTakesTheNextNumberAndZClosesTheDay()
         Dim tf As New Selvitix.FiscalPrinters_TheFactory
         ModMain.PFpuerto.Length = 0 : ModMain.PFpuerto.Append("COM3")
