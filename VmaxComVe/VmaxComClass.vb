@@ -1848,7 +1848,7 @@ Public Class VmaxComClass
         Dim sReturn As String = Space(20)
         Dim lFieldLenght As UInt32
         Dim sMontoFinal As String
-        Dim sMontoDouble As Long = 0
+        Dim sMontoDouble As Double = 0
         Dim sCantidadxPrecio As String = ""
         Dim sMontoString As String = ""
         Dim iRenglones, i As Integer
@@ -1885,8 +1885,7 @@ Public Class VmaxComClass
                 'Calculo de Monto x Cantidad
                 sCantidad = Convert.ToString(Convert.ToDouble(sCantidad))
                 sPrecio = Convert.ToString(Convert.ToDouble(sPrecio))
-                ' As in ItemDesc, the Long variable rounds the product on assignment instead of
-                ' truncating it.
+                ' The product is truncated as in Item.
                 sMontoDouble = Convert.ToDouble(sCantidad) / 1000 * Convert.ToDouble(sPrecio)
                 sMontoDouble = Fix(sMontoDouble + 0.0000000001)
 

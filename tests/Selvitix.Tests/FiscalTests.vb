@@ -80,7 +80,7 @@ Public Class FiscalTests
 
     <Fact>
     Public Sub VmaxTruncatesADiscountOrReturnAmountAsTheSaleAmount()
-        ' 1,500 units at 10,33 come to 15,495: the sale takes 15,49 and so does its discount.
+        ' 1,500 units at 10,33 come to 15,495: the sale takes 15,49, and so does its discount.
         Thread.CurrentThread.CurrentCulture = New CultureInfo("es-VE")
         Dim vmax As New VmaxComVe.VmaxComClass
         Assert.Equal(0UI, vmax.AbrirPuerto("COM3"))
@@ -90,6 +90,12 @@ Public Class FiscalTests
             Assert.Equal(0UI, vmax.ItemDesc("DESCUENTO", "1.500", "10.33", "0", "0"))
             Assert.Equal(0UI, vmax.Subtotal())
             Assert.Equal(0UI, vmax.RetornoSubtotal.uiSubtotal)
+            ' Its return on a credit note comes to the same 15,49.
+            Assert.Equal(0UI, vmax.Cancelar())
+            Assert.Equal(0UI, vmax.AbrirCF("CLIENTE DE CONTADO", "V12345678", "2", "1", "Z1A2345678", "01012026", "12:00"))
+            Assert.Equal(0UI, vmax.ItemDev("PRODUCTO", "1.500", "10.33", "0", "1"))
+            Assert.Equal(0UI, vmax.Subtotal())
+            Assert.Equal(1549UI, vmax.RetornoSubtotal.uiSubtotal)
         Finally
             vmax.Cancelar()
             vmax.CerrarPuerto()
