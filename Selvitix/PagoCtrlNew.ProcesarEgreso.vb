@@ -225,7 +225,7 @@ Partial Public Class PagoCtrlNew
                     TipoDePago = "Pago " & DontaDocs & " Documentos" & MasSaldoAfavor
                 End If
 
-                If ReportarDocumentoEgreso(CtrlInterno, tip, Strings.Left(LastMone, 20), Val(lbllocalid.Text), proveedor.txtproveedor.Text, proveedor.txtrif.Text, proveedor.txtdir.Text, proveedor.txttel.Text, TipoDePago) Then
+                If DontaDocs > 0 AndAlso ReportarDocumentoEgreso(CtrlInterno, tip, Strings.Left(LastMone, 20), Val(lbllocalid.Text), proveedor.txtproveedor.Text, proveedor.txtrif.Text, proveedor.txtdir.Text, proveedor.txttel.Text, TipoDePago) Then
 
                     MsgBox("¡Pago Registrado correctamente!", MsgBoxStyle.Information, "Pagos realizados")
 
@@ -255,22 +255,19 @@ Partial Public Class PagoCtrlNew
                         DepoINdodolares = Nothing
                     End If
 
-                End If
-
-                ' The advance is added after the payment report, whether or not that report
-                ' succeeded.
-                If SaldoaFavor > 0 Then
-                    If Saldo_Proveedores(CStr(Val(lbllocalid.Text)), SaldoaFavor, SaldoenMone, "+", 1) Then
-                        MsgBox("¡Se incluyó adelanto a favor del Proveedor por " & DevMonedaSTR(SaldoenMone) & " " & My_Formati(SaldoaFavor, DecTot, 1) & "!", MsgBoxStyle.Information, "Adelanto Satisfactorio")
+                    ' The advance is added, and the payment counts as done, only when a document
+                    ' took part of it and the payment report succeeded.
+                    If SaldoaFavor > 0 Then
+                        If Saldo_Proveedores(CStr(Val(lbllocalid.Text)), SaldoaFavor, SaldoenMone, "+", 1) Then
+                            MsgBox("¡Se incluyó adelanto a favor del Proveedor por " & DevMonedaSTR(SaldoenMone) & " " & My_Formati(SaldoaFavor, DecTot, 1) & "!", MsgBoxStyle.Information, "Adelanto Satisfactorio")
+                        End If
                     End If
-                End If
-                'SALDO A FAVOR DE PROVEEDOR
+                    'SALDO A FAVOR DE PROVEEDOR
 
+                    EXLOk = True
+                End If
 
                 proveedor.FindProvee(lbllocalid.Text, 0)
-
-                ' Case 2 always reports success once it gets past the advance questions.
-                EXLOk = True
             Case 3 'incremento de saldo adelantado a proveedor
                 ' The advance is converted to the base currency with the rate of the selected
                 ' currency and added ("+") to the supplier's balance.
