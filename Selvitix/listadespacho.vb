@@ -281,8 +281,8 @@ Public Class listadespacho
     End Function
     ''' <summary>
     ''' Fills Obju with one row per line of the sales document matching order, date and type.
-    ''' Returns True only if at least one line was added. Any exception, including a failed CDbl on
-    ''' dv_qtyemp, makes the whole document read as not found.
+    ''' Returns True only if at least one line was added. Any exception makes the whole document read
+    ''' as not found; an empty dv_qtyemp is passed on as it is, and Yesadd stores it as 1.
     ''' </summary>
     Private Function Inf_EncontrarItemsinDoc(ByVal Nfile As String, ByVal Ante As String, ByVal Ndate As String, ByVal Obju As Object) As Boolean
         Dim Consulta As String
@@ -341,7 +341,7 @@ Public Class listadespacho
                     Dim Costo As Double = Reemplazardecimales(MyData.Rows(i).Item("dv_costo").ToString)
                     vs(11) = My_Formati(Costo, DecTot, 1)
                     vs(12) = MyData.Rows(i).Item("dv_empaque").ToString
-                    vs(13) = CDbl(MyData.Rows(i).Item("dv_qtyemp").ToString)
+                    vs(13) = MyData.Rows(i).Item("dv_qtyemp").ToString
                     'GANANCIAS
                     Dim CalG As Double = 0
                     CalG = My_Formati(((vs(4) * Format(tasaiva, "00.00") / 100)), DecTot, 0)

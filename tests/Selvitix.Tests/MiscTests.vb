@@ -320,6 +320,23 @@ Public Class MiscTests
     End Sub
 
     <Fact>
+    Public Sub ADocumentWhoseLineHasNoQuantityPerPackageJoinsTheDispatchListWithOne()
+        Sembrar()
+        Ejecutar("INSERT INTO ventas(fpedid,fnumero,fdate,ftipo,fclienten,ftotal,fameri,fcondicion) VALUES(9,'102','2026-12-14','FCT','JOSE DIAZ',8,1,'CONTADO')")
+        Ejecutar("INSERT INTO docventas(dv_idpedido,dv_code,dv_details,dv_qty,dv_dateseals,dv_freenow,dv_cce,dv_priceunit,dv_qtyemp) VALUES(9,'300','LECHE UHT',4,'2026-12-14',0,0,2,NULL)")
+        NuevaCarpeta()
+        Using f As New listadespacho
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.Show())
+            f.btnnuevo.PerformClick()
+            f.TxtpedidoNro.Text = "9"
+            Pulsar(f, "TxtpedidoNro_KeyPress", f.TxtpedidoNro)
+            Responder(System.Windows.Forms.DialogResult.OK, Sub() f.btnagree.PerformClick())
+            Assert.Equal(1, f.Dbdocus.Rows.Count)
+            Assert.Equal(1.0, CDbl(f.Dbproductos.Item(6, 0).Value))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheManualCountComparesTheDaysSalesWithTheStockAndIsStored()
         Venta()
         Ejecutar("INSERT INTO productos(pcode,pdescribe,pexiste) VALUES('300','LECHE UHT',3)")
