@@ -1087,7 +1087,7 @@ Public Class listadespacho
             h.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
             Try
                 If h.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    If ExportarReporteS(Dbdocus, "Lista de Documentos de Despacho (" & cmbdestino.Text & ") " & lblnumdespacho.Text, h.FileName, vbCrLf & "TOTALES " & vbTab & Lbltotalprod.Text, vbTab, False) Then
+                    If ExportarReporteS(Dbdocus, "Lista de Documentos de Despacho (" & cmbdestino.Text & ") " & lblnumdespacho.Text, h.FileName, vbCrLf & "TOTALES " & vbTab & LblTotalDespachos.Text, vbTab, False) Then
                         MsgBox("¡Exportado satisfactoriamente!", MsgBoxStyle.Information, "Exportar")
                     Else
                         MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, "No Encontrado")

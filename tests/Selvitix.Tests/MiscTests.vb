@@ -285,6 +285,9 @@ Public Class MiscTests
             Assert.Equal(1, f.Dbdocus.Rows.Count)
             Assert.Equal(3.0, CDbl(f.Dbproductos.Item(0, 0).Value))
             Responder(System.Windows.Forms.DialogResult.OK, Sub() f.cmdsalvar.PerformClick())
+            ' "Exportar" › "Lista" of the saved list: its totals line carries the documents' amount.
+            GuardarComo(carpeta & "docs.txt", Sub() f.ListaToolStripMenuItem.PerformClick())
+            Assert.Equal("TOTALES " & vbTab & "6", File.ReadAllLines(carpeta & "docs.txt").Last())
         End Using
         Dim lista() As String = File.ReadAllLines(Directory.GetFiles(carpeta & "Base/Clientes/Despachos", "ld*.pp1").Single())
         Assert.Matches("^\*\d+\^VALENCIA\^JOSE\^CAMION 01\^", lista(0))
@@ -451,6 +454,30 @@ Public Class MiscTests
         ModMain.RutaLocal.Length = 0 : ModMain.RutaLocal.Append(ruta)
         Return ruta
     End Function
+
+    ' Answers the save dialog that accion opens with the file name ruta, and the message boxes with OK.
+    Private Shared Sub GuardarComo(ruta As String, accion As Action)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                                   If Not f.Modal Then Continue For
+                                   ' The file name box: the dialog's one plain ComboBox that takes typing.
+                                   Dim Nombre = f.Controls.OfType(Of System.Windows.Forms.ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(System.Windows.Forms.ComboBox) AndAlso c.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown)
+                                   If Nombre Is Nothing Then
+                                       f.DialogResult = System.Windows.Forms.DialogResult.OK
+                                   Else
+                                       Nombre.Text = ruta
+                                       f.AcceptButton.PerformClick()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
 
     ' Enter in a text box of the form, as the scanner or the keyboard ends an entry.
     Private Shared Sub Pulsar(forma As Object, manejador As String, caja As Object)
