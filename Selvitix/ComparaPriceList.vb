@@ -681,10 +681,13 @@ Public Class ComparaPriceList
                 If Microsoft.VisualBasic.Left(str_actual, 1) = "*" Then
                     Dim datoslinea As String() = Split(Mid(str_actual & "^^^^^^^^^^", 2), "^")
                     If NCrea = False Then
-                        Createcolumnas(UBound(datoslinea))
+                        ' One column for each field of the line, each followed by "^", as in the
+                        ' working list.
+                        CreateNuevascolumnas(UBound(Split(Mid(str_actual, 2), "^")) - 1)
                         NCrea = True
                     End If
                     If datoslinea(0) <> "" Then
+                        ReDim Preserve datoslinea(dbmain.ColumnCount - 1)
                         dbmain.Rows.Add(datoslinea)
                     End If
                 End If

@@ -468,6 +468,13 @@ Public Class PurchasesTests
             f.Show()
             Assert.Equal({2, 12}, {f.dbmain.RowCount, f.dbmain.ColumnCount})
             Assert.Equal({"AZUCAR", "6"}, {f.dbmain.Item(7, 1).Value, f.dbmain.Item(10, 1).Value})
+            ' The same list as an analysis result, opened from it ("fc1"), comes in whole too.
+            f.Close()
+            File.Copy(datos & "Base/PrCompTr/ntempdatlist.dat", datos & "Base/PrCompTr/fromrecanalise.dat")
+            f = New ComparaPriceList With {.Tag = "fc1"}
+            f.Show()
+            Assert.Equal({2, 12}, {f.dbmain.RowCount, f.dbmain.ColumnCount})
+            Assert.Equal({"AZUCAR", "6"}, {f.dbmain.Item(7, 1).Value, f.dbmain.Item(10, 1).Value})
         Finally
             f.Close()
         End Try
