@@ -269,6 +269,7 @@ Public Class MiscTests
 
     <Fact>
     Public Sub ADispatchListGathersTheOrdersProductsOnceAndIsSaved()
+        ModMain.DecTot = 2
         Sembrar()
         Venta()
         Dim carpeta As String = NuevaCarpeta()
@@ -287,7 +288,7 @@ Public Class MiscTests
             Responder(System.Windows.Forms.DialogResult.OK, Sub() f.cmdsalvar.PerformClick())
             ' "Exportar" › "Lista" of the saved list: its totals line carries the documents' amount.
             GuardarComo(carpeta & "docs.txt", Sub() f.ListaToolStripMenuItem.PerformClick())
-            Assert.Equal("TOTALES " & vbTab & "6", File.ReadAllLines(carpeta & "docs.txt").Last())
+            Assert.Equal("TOTALES " & vbTab & "6,00", File.ReadAllLines(carpeta & "docs.txt").Last())
         End Using
         Dim lista() As String = File.ReadAllLines(Directory.GetFiles(carpeta & "Base/Clientes/Despachos", "ld*.pp1").Single())
         Assert.Matches("^\*\d+\^VALENCIA\^JOSE\^CAMION 01\^", lista(0))
