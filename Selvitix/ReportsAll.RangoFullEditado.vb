@@ -249,7 +249,7 @@ Partial Public Class ReportsAll
             ' query does not inherit @fecha1 and @fecha2.
             MyCommand.Parameters.Clear()
 
-            ' With no result rows, the grid is left as it was before the call.
+            ' With no result rows, the grid and its totals are cleared.
             If MyData.Rows.Count > 0 Then
                 Lreports.Dbh.Columns.Clear()
                 Lreports.Dbh.Rows.Clear()
@@ -340,6 +340,8 @@ Partial Public Class ReportsAll
                     Lreports.Dbh.Rows.Add(producCode, producName, deptaSTR, Tcostuni, NombreImpuesto, canti, PrecioTotalD, CostoTotal, IvaTotal, DevUniMedidaStr(Medi), Dctos)
                 Next
                 Suma_Inf_ProdVendidosEnRango()
+            Else
+                Lreports.Dbh.Rows.Clear() : Lreports.BorrarAqui()
             End If
 
             CN_Close(CoN)
