@@ -145,7 +145,7 @@ Public Class backup
             MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "Error ")
             pb1.Value = 0
         Finally
-            If erango > 0 Then
+            If erango > 0 Or Not ProcesoSegundoPlano.IsBusy Then
                 EBlock(True)
                 Tx2.Text = ""
                 TrmShowOne.Enabled = False

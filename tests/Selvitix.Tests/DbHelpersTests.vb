@@ -80,7 +80,7 @@ Public Class DbHelpersTests
     End Sub
 
     <Fact>
-    Public Sub TheBackupScreenWaitsForADumpThatTakesSomeSeconds()
+    Public Sub TheBackupScreenWaitsForADumpThatTakesSomeSecondsAndGivesItsButtonsBack()
         ' A larger database takes its seconds to dump: here mysqldump.exe waits 5 s before it starts.
         Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "selvitix_copia_" & Guid.NewGuid.ToString("N")) & "/"
         IO.Directory.CreateDirectory(carpeta & "bin")
@@ -90,6 +90,7 @@ Public Class DbHelpersTests
         ModMain.RutaMysqlS.Append(carpeta & "bin/")
         Ejecutar("DELETE FROM prueba_db")
         Ejecutar("INSERT INTO prueba_db VALUES(42,'copiada')")
+        ModMain.NombreEmpresa.Length = 0 : ModMain.NombreEmpresa.Append("EMPRESA")
         Dim f As New backup
         f.Show()
         ' Copia de seguridad, only the database, into the folder picked.
@@ -98,6 +99,12 @@ Public Class DbHelpersTests
         Responder(System.Windows.Forms.DialogResult.OK, Sub() f.BtnIniciar.PerformClick())
         Assert.Contains("Base de Datos Respaldada {OK}", f.TextBox3.Text)
         Assert.Contains("'copiada'", IO.File.ReadAllText(IO.Directory.GetFiles(carpeta & "destino", "1.sql", IO.SearchOption.AllDirectories).Single()))
+        ' A full copy of a company without its data folder: no file copy runs, and the screen gives its buttons back.
+        ModMain.RutaMain.Length = 0 : ModMain.RutaMain.Append(carpeta & "datos/") : ModMain.EmpFolder = "Base\"
+        f.chkr1.Checked = True
+        f.Tx2.Text = carpeta & "destino/" : f.BtnIniciar.Enabled = True
+        Responder(System.Windows.Forms.DialogResult.OK, Sub() f.BtnIniciar.PerformClick())
+        Assert.True(f.BtnSalir.Enabled)
         f.Close()
     End Sub
 End Class
