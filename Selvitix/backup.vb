@@ -292,10 +292,10 @@ Public Class backup
                     pb1.Maximum = 100
                     TrmShowOne.Enabled = True
                     If My.Computer.FileSystem.DirectoryExists(RutaMain.ToString & EmpFolder) = False Then My.Computer.FileSystem.CreateDirectory(RutaMain.ToString & EmpFolder)
-                    Copydata("", Tx2.Text & "Base\", RutaMain.ToString & EmpFolder, CStr(Today.Date))
+                    Dim copiado As Boolean = Copydata("", Tx2.Text & "Base\", RutaMain.ToString & EmpFolder, CStr(Today.Date))
                     TrmShowOne.Enabled = False
                     pb1.Value = 100
-                    TextBox3.Text = (TextBox3.Text & "-> Restauración Archivos (OK)" & vbNewLine)
+                    TextBox3.Text = (TextBox3.Text & If(copiado, "-> Restauración Archivos (OK)", "-> Fallo al restaurar Archivos {Fallido}") & vbNewLine)
                     lblinforma.Text = ("Restaurados " & NoArchivos & " Archivos...")
                     Me.Refresh()
                 End If
@@ -329,10 +329,10 @@ Public Class backup
                     Me.Refresh()
                     pb1.Maximum = 100
                     TrmShowOne.Enabled = True
-                    Copydata("", RutaMain.ToString & EmpFolder, RutaAx & "Base\", CStr(Today.Date))
+                    Dim copiado As Boolean = Copydata("", RutaMain.ToString & EmpFolder, RutaAx & "Base\", CStr(Today.Date))
                     TrmShowOne.Enabled = False
                     pb1.Value = 100
-                    TextBox3.Text = (TextBox3.Text & "-> Respaldo Archivos (OK)" & vbNewLine)
+                    TextBox3.Text = (TextBox3.Text & If(copiado, "-> Respaldo Archivos (OK)", "-> Fallo al respaldar Archivos {Fallido}") & vbNewLine)
                     lblinforma.Text = ("Respaldados " & NoArchivos & " Archivos...")
                 End If
             End If
@@ -367,6 +367,7 @@ Public Class backup
                     My.Computer.FileSystem.CopyFile(strFile, ahasta & rute2 & info.Name, True)
                 End If
             Next
+            Return True
         Catch ex As Exception
         End Try
     End Function

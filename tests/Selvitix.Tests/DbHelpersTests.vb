@@ -80,7 +80,7 @@ Public Class DbHelpersTests
     End Sub
 
     <Fact>
-    Public Sub TheBackupScreenWaitsForADumpThatTakesSomeSecondsAndGivesItsButtonsBack()
+    Public Sub TheBackupScreenWaitsForADumpThatTakesSomeSecondsAndGivesItsButtonsBackOrTellsAFailedFileCopy()
         ' A larger database takes its seconds to dump: here mysqldump.exe waits 5 s before it starts.
         Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "selvitix_copia_" & Guid.NewGuid.ToString("N")) & "/"
         IO.Directory.CreateDirectory(carpeta & "bin")
@@ -105,6 +105,14 @@ Public Class DbHelpersTests
         f.Tx2.Text = carpeta & "destino/" : f.BtnIniciar.Enabled = True
         Responder(System.Windows.Forms.DialogResult.OK, Sub() f.BtnIniciar.PerformClick())
         Assert.True(f.BtnSalir.Enabled)
+        ' A monthly copy of a file of the month that cannot be written, as a folder stands under its name, is told as failed.
+        IO.Directory.CreateDirectory(carpeta & "datos/Base")
+        IO.File.WriteAllText(carpeta & "datos/Base/dato.txt", "mes")
+        IO.Directory.CreateDirectory(IO.Directory.GetDirectories(carpeta & "destino").Single() & "/Base/dato.txt")
+        f.chkr3.Checked = True
+        f.Tx2.Text = carpeta & "destino/" : f.BtnIniciar.Enabled = True
+        Responder(System.Windows.Forms.DialogResult.OK, Sub() f.BtnIniciar.PerformClick())
+        Assert.Contains("-> Fallo al respaldar Archivos {Fallido}", f.TextBox3.Text)
         f.Close()
     End Sub
 End Class
