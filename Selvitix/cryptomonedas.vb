@@ -487,7 +487,7 @@ Public Class cryptomonedas
             Return False 'RESUTADO REPARTO
         End If
 
-        Return lresulSTR
+        Return lresulSTR <> ""
 
     End Function
 
